@@ -1,0 +1,355 @@
+Imports System.Data.SqlClient
+Imports System.Drawing.Printing
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+Partial Public Class FrmBOM
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Every handler below reads IsOke to decide whether an edit may enable the delete tool (True)
+    ''' or may disable it (False).
+    ''' </summary>
+    Dim IsOke As Boolean
+
+    ''' <summary>
+    ''' These are the baselines each box's trimmed text is compared against: 001 for TboxPUp, 001Lm
+    ''' for TboxPProses, 002 for TboxPSerat, 003 for TboxPPlano, 004 for TboxPPotong, 005 for
+    ''' TboxPKertas, 90 for TboxPUPotong, 91 for TboxPCruise, 99 for TBoxOFilm and 100 for
+    ''' TBoxOMesin. VB string comparison treats Nothing as "", so an empty box matches a baseline
+    ''' that was never assigned.
+    ''' </summary>
+    Dim TPMin001 As String
+    Dim TPMin001Lm As String
+    Dim TPMin002 As String
+    Dim TPMin003 As String
+    Dim TPMin004 As String
+    Dim TPMin005 As String
+    Dim TPMin99 As String
+    Dim TPMin90 As String
+    Dim TPMin91 As String
+    Dim TPMin100 As String
+
+    ''' <summary>
+    ''' Enter walks the fields in this order: TboxPUPotong, TboxPCruise, TboxPSerat, TboxPUp,
+    ''' TboxPPlano, TboxPPotong, TboxPKertas, TboxPProses, TBoxOFilm, TBoxOMesin. The other KeyUp
+    ''' handlers follow the same pattern as this one.
+    ''' </summary>
+    Private Sub TboxPUPotong_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPUPotong.KeyUp
+        Dim kode As Integer = e.KeyValue
+
+        ' KeyValue 13 is Enter. It only moves focus and returns before the rights check, so
+        ' pressing Enter alone never changes the delete tool.
+        If kode = 13 Then
+            TboxPCruise.Focus()
+            Exit Sub
+        End If
+
+        ' KeyUp fires for every key, including arrows and Tab, but the tool changes only while the
+        ' trimmed text differs from the baseline. When IsOke is True, only users whose Admind
+        ' matches get the tool enabled. When it is False, only users whose AdmindEdit matches get
+        ' it disabled. Everyone else keeps the current state.
+        If TboxPUPotong.Text.Trim <> TPMin90 Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+    End Sub
+
+    Private Sub TboxPCruise_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPCruise.KeyUp
+        Dim kode As Integer = e.KeyValue
+
+        If kode = 13 Then
+            TboxPSerat.Focus()
+            Exit Sub
+        End If
+
+        If TboxPCruise.Text.Trim <> TPMin91 Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+
+    End Sub
+
+
+    Private Sub TboxPSerat_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPSerat.KeyUp
+        Dim kode As Integer = e.KeyValue
+
+        If kode = 13 Then
+            TboxPUp.Focus()
+            Exit Sub
+        End If
+
+        If TboxPSerat.Text.Trim <> TPMin002 Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+    End Sub
+
+    Private Sub TboxPUp_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPUp.KeyUp
+        Dim kode As Integer = e.KeyValue
+
+        If kode = 13 Then
+            TboxPPlano.Focus()
+            Exit Sub
+        End If
+
+        If TboxPUp.Text.Trim <> TPMin001 Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+    End Sub
+    Private Sub TboxPPlano_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPPlano.KeyUp
+        Dim kode As Integer = e.KeyValue
+
+        If kode = 13 Then
+            TboxPPotong.Focus()
+            Exit Sub
+        End If
+
+        If TboxPPlano.Text.Trim <> TPMin003 Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+    End Sub
+    Private Sub TboxPPotong_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPPotong.KeyUp
+        Dim kode As Integer = e.KeyValue
+
+        If kode = 13 Then
+            TboxPKertas.Focus()
+            Exit Sub
+        End If
+
+        If TboxPPotong.Text.Trim <> TPMin004 Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+    End Sub
+    ''' <summary>
+    ''' A right-click runs the same lookup as F2. The name box and the delete tool are left alone
+    ''' until Enter is pressed.
+    ''' </summary>
+    Private Sub TboxPKertas_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TboxPKertas.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Right Then
+            TboxPKertas.Text = FBrw("224", TboxPKertas.Text)
+        End If
+    End Sub
+    ''' <summary>
+    ''' Enter validates the code through FTampilProduk, and an empty name means the code is unknown.
+    ''' In that case a message is shown, focus stays here, and the name box keeps its previous text.
+    ''' </summary>
+    Private Sub TboxPKertas_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPKertas.KeyUp
+        Dim kode As Integer = e.KeyValue
+        Dim Nama As String
+        If kode = 13 Then
+            Nama = FTampilProduk(TboxPKertas.Text)
+            If Nama = "" Then
+                Dim Pesan As DialogResult = MessageBox.Show("Kode tidak didaftarkan")
+                TboxPKertas.Focus()
+            Else
+                TboxPKertasNm.Text = Nama
+                ' The rights check runs only after a valid code. Focus then moves on to
+                ' TboxPProses whatever the outcome.
+                If TboxPKertas.Text.Trim <> TPMin005 Then
+                    If IsOke = True Then
+                        If userDtDsn.Admind = HakAksesAdmin Then
+                            TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                        End If
+                    Else
+                        If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                            TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                        End If
+                    End If
+
+                End If
+                TboxPProses.Focus()
+            End If
+            Exit Sub
+        End If
+        ' KeyValue 113 is F2. It returns before the rights check, so choosing a code from the
+        ' lookup does not change the delete tool until another key is released.
+        If kode = 113 Then
+            TboxPKertas.Text = FBrw("224", TboxPKertas.Text)
+            Exit Sub
+        End If
+        If TboxPKertas.Text.Trim <> TPMin005 Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+    End Sub
+
+    Private Sub TboxPProses_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPProses.KeyUp
+        Dim kode As Integer = e.KeyValue
+
+        If kode = 13 Then
+            ' The second tab (index 1) must be activated first, because a control on a hidden tab
+            ' page cannot take focus.
+            TabC.Tabs.Item(1).Active = True
+            TBoxOFilm.Focus()
+            Exit Sub
+        End If
+
+        If TboxPProses.Text.Trim <> TPMin001Lm Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+    End Sub
+
+
+    ''' <summary>
+    ''' A checkbox has no baseline to compare, so every click reapplies the rights rule.
+    ''' </summary>
+    Private Sub ChkBoxOW1_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ChkBoxOW1.MouseClick
+        Try
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub ChkBoxOW2_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ChkBoxOW2.MouseClick
+        Try
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                    Exit Sub
+                End If
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+
+    Private Sub TBoxOFilm_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TBoxOFilm.KeyUp
+        Dim kode As Integer = e.KeyValue
+
+        If kode = 13 Then
+            TBoxOMesin.Focus()
+            Exit Sub
+        End If
+
+        If TBoxOFilm.Text.Trim <> TPMin99 Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+    End Sub
+    Private Sub TBoxOMesin_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TBoxOMesin.KeyUp
+        Dim kode As Integer = e.KeyValue
+
+        ' TBoxOMesin is the last field, so Enter has nowhere to move and only skips the check.
+        If kode = 13 Then
+
+            Exit Sub
+        End If
+
+        If TBoxOMesin.Text.Trim <> TPMin100 Then
+            If IsOke = True Then
+                If userDtDsn.Admind = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
+                End If
+                Exit Sub
+            Else
+                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                    TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
+                End If
+            End If
+
+        End If
+    End Sub
+
+End Class

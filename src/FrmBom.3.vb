@@ -1,0 +1,30 @@
+Partial Public Class FrmBOM
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Runs on every activation, so returning to the form always puts the cursor back in the
+    ''' product field.
+    ''' </summary>
+    Private Sub FrmBOM_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+        TBoxProduk.Focus()
+    End Sub
+
+    Dim uRight As WELTEVIKUser
+    Private Sub FrmBOM_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        ' Rights are looked up by user name and the lower-cased form caption, so renaming the
+        ' caption changes which rights apply. This runs before the Save and Delete flags are read
+        ' below.
+        uRight.F_frmrights(rWELTEVIKUser.UserName, LCase(Me.Text))
+        TBarMgr.Tools("Save").SharedProps.Enabled = CBool(rWELTEVIKUser.Save)
+        ' Only the user named "consultan" gets Delete from their rights. Every other user has
+        ' Delete turned off, whatever their rights say.
+        If rWELTEVIKUser.UserName = "consultan" Then
+            TBarMgr.Tools("Delete").SharedProps.Enabled = CBool(rWELTEVIKUser.Delete)
+        Else
+            ' CBool(0) is False.
+            TBarMgr.Tools("Delete").SharedProps.Enabled = CBool(0)
+        End If
+        ' The Boolean result of Focus is stored but never read.
+        Dim bln As Boolean = TBoxProduk.Focus()
+    End Sub
+End Class

@@ -1,0 +1,161 @@
+''' <summary>
+''' Borderless lookup popup. Column 0 of the picked row always goes to Nilai_Balik1. Slots 2 to 8
+''' take the column index held as text in the matching Letak_Nilai_Balik field.
+''' </summary>
+Public Class FrmBrowse
+
+    ''' <summary>
+    ''' KeyData includes modifier keys, so Shift+Enter or Ctrl+Escape match no case and do nothing
+    ''' here.
+    ''' </summary>
+    Private Sub DtGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DtGrid.KeyDown
+        Select Case e.KeyData
+            Case Keys.Enter
+                ' With no rows, Enter still closes the form and leaves every return slot
+                ' unchanged.
+                If DtGrid.Rows.Count > 0 Then
+                    Nilai_Balik1 = DtGrid.ActiveRow.Cells(0).Text
+                    ' An empty position skips the slot, so it keeps whatever value it held before
+                    ' the popup opened.
+                    If Letak_Nilai_Balik2 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik2 Then
+                            Dim Posisi As Int16 = Int(Letak_Nilai_Balik2)
+                            ' Slot 2 receives the cell's display text. Slots 3 to 8 receive the
+                            ' raw cell value.
+                            Nilai_Balik2 = DtGrid.ActiveRow.Cells(Posisi).Text
+                        End If
+                    End If
+                    If Letak_Nilai_Balik3 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik3 Then
+                            Dim Posisi As Int16 = Int(Letak_Nilai_Balik3)
+                            Nilai_Balik3 = DtGrid.ActiveRow.Cells(Posisi).Value
+                        End If
+                    End If
+                    If Letak_Nilai_Balik4 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik4 Then
+                            Dim Posisi As Int16 = Int(Letak_Nilai_Balik4)
+                            Nilai_Balik4 = DtGrid.ActiveRow.Cells(Posisi).Value
+                        End If
+                    End If
+                    If Letak_Nilai_Balik5 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik5 Then
+                            Dim Posisi As Int16 = Int(Letak_Nilai_Balik5)
+                            Nilai_Balik5 = DtGrid.ActiveRow.Cells(Posisi).Value
+                        End If
+                    End If
+                    If Letak_Nilai_Balik6 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik6 Then
+                            Dim Posisi As Int16 = Int(Letak_Nilai_Balik6)
+                            Nilai_Balik6 = DtGrid.ActiveRow.Cells(Posisi).Value
+                        End If
+                    End If
+                    If Letak_Nilai_Balik7 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik7 Then
+                            Dim Posisi As Int16 = Int(Letak_Nilai_Balik7)
+                            Nilai_Balik7 = DtGrid.ActiveRow.Cells(Posisi).Value
+                        End If
+                    End If
+                    If Letak_Nilai_Balik8 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik8 Then
+                            Dim Posisi As Int16 = Int(Letak_Nilai_Balik8)
+                            Nilai_Balik8 = DtGrid.ActiveRow.Cells(Posisi).Value
+                        End If
+                    End If
+                End If
+                Me.Close()
+            ' Only Escape sets FlagBrowse, so the caller can tell a cancel from a pick.
+            Case Keys.Escape
+                FlagBrowse = True
+                Me.Close()
+        End Select
+    End Sub
+
+    Private Sub DtGrid_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DtGrid.MouseDown
+        Select Case e.Button
+            ' Right-click closes without setting FlagBrowse or any return slot.
+            Case Windows.Forms.MouseButtons.Right
+                Me.Close()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' This reads the same columns as the Enter path, so keep the two in step when changing either
+    ''' one.
+    ''' </summary>
+    Private Sub DtGrid_DoubleClickRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.DoubleClickRowEventArgs) Handles DtGrid.DoubleClickRow
+        Nilai_Balik1 = DtGrid.ActiveRow.Cells(0).Text
+        If Letak_Nilai_Balik2 <> "" Then
+            If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik2 Then
+                Dim Posisi As Int16 = Int(Letak_Nilai_Balik2)
+                Nilai_Balik2 = DtGrid.ActiveRow.Cells(Posisi).Text
+            End If
+        End If
+        If Letak_Nilai_Balik3 <> "" Then
+            If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik3 Then
+                Dim Posisi As Int16 = Int(Letak_Nilai_Balik3)
+                Nilai_Balik3 = DtGrid.ActiveRow.Cells(Posisi).Value
+            End If
+        End If
+        If Letak_Nilai_Balik4 <> "" Then
+            If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik4 Then
+                Dim Posisi As Int16 = Int(Letak_Nilai_Balik4)
+                Nilai_Balik4 = DtGrid.ActiveRow.Cells(Posisi).Value
+            End If
+        End If
+        If Letak_Nilai_Balik5 <> "" Then
+            If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik5 Then
+                Dim Posisi As Int16 = Int(Letak_Nilai_Balik5)
+                Nilai_Balik5 = DtGrid.ActiveRow.Cells(Posisi).Value
+            End If
+        End If
+        If Letak_Nilai_Balik6 <> "" Then
+            If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik6 Then
+                Dim Posisi As Int16 = Int(Letak_Nilai_Balik6)
+                Nilai_Balik6 = DtGrid.ActiveRow.Cells(Posisi).Value
+            End If
+        End If
+        If Letak_Nilai_Balik7 <> "" Then
+            If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik7 Then
+                Dim Posisi As Int16 = Int(Letak_Nilai_Balik7)
+                Nilai_Balik7 = DtGrid.ActiveRow.Cells(Posisi).Value
+            End If
+        End If
+        If Letak_Nilai_Balik8 <> "" Then
+            If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik8 Then
+                Dim Posisi As Int16 = Int(Letak_Nilai_Balik8)
+                Nilai_Balik8 = DtGrid.ActiveRow.Cells(Posisi).Value
+            End If
+        End If
+        Me.Close()
+    End Sub
+
+    Private Sub TBoxCari_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBoxCari.TextChanged
+        If DtGrid.Rows.Count > 0 Then
+            For Each Baris As Infragistics.Win.UltraWinGrid.UltraGridRow In DtGrid.Rows
+                If RBtn1.Checked = True Then
+                    ' This is a case-insensitive prefix match. The typed text is trimmed but the
+                    ' cell text is not. For example, "ab" matches "ABC01". An empty box matches
+                    ' the first row. The first match in grid order wins.
+                    If TBoxCari.Text.ToLower.Trim = Microsoft.VisualBasic.Left(Baris.Cells(0).Text.ToLower, TBoxCari.Text.Trim.Length) Then
+                        Baris.Activate()
+                        Exit For
+                    End If
+                End If
+                ' The second option searches column 1 instead of column 0.
+                If RBtn2.Checked = True Then
+                    If TBoxCari.Text.ToLower.Trim = Microsoft.VisualBasic.Left(Baris.Cells(1).Text.ToLower, TBoxCari.Text.Trim.Length) Then
+                        Baris.Activate()
+                        Exit For
+                    End If
+                End If
+            Next
+
+        End If
+    End Sub
+
+    Private Sub FrmBrowse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DtGrid.DisplayLayout.Bands(0).ColHeaderLines = 1
+        ' This is reset on each load, so an earlier Escape does not carry over into this lookup.
+        FlagBrowse = False
+    End Sub
+End Class

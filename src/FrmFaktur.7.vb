@@ -1,0 +1,142 @@
+Partial Public Class FrmFaktur
+    Inherits System.Windows.Forms.Form
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+    Private Frm As Boolean
+    Private Tgl As Date
+    Private KD As String
+    Private TEMPSEARCH As String
+
+    Private Sub TBoxNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
+        If e.KeyCode = Keys.F2 Then
+            TBoxNo.Text = FBrw(CStr(FORM_ID.frm_FakturPenjualan), TBoxNo.Text)
+        End If
+        If e.KeyCode = Keys.Enter Then
+            If TBoxNo.Text.Trim <> "" Then
+                ' A failed lookup flags the field, clears the form and keeps focus on the number.
+                If (FTampil1(TBoxNo.Text) = False) Then
+                    Me.ErrProv.SetError(Me.TBoxNo, MSG_CONT_DLU)
+                    PClear()
+                    Me.TBoxNo.Focus()
+                    Exit Sub
+                End If
+            Else
+                ' An empty number with Frm set and the Add right enables Clear.
+                If Frm And ToolSubMenu_Add Then
+                    TBarMgr.Tools(TOOL_CLEAR).SharedProps.Enabled = True
+                End If
+            End If
+            Me.DtpTgl.Focus()
+        End If
+    End Sub
+
+    Private Sub TBoxNo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Right Then
+            TBoxNo.Text = FBrw(CStr(FORM_ID.frm_FakturPenjualan), TBoxNo.Text)
+        End If
+    End Sub
+
+    Private Sub DtpTgl_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DtpTgl.KeyUp
+        Select Case e.KeyCode
+            Case Keys.Enter : CboCus.Focus() : Exit Sub
+        End Select
+
+        ' Print is enabled only when the date's text differs from Tgl. With Frm set, the Add right
+        ' decides; otherwise ViewAll does, or View when KD equals UserName.
+        If DtpTgl.Value.ToString <> Tgl.ToString Then
+            If Frm Then
+                If ToolSubMenu_Add Then TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
+            Else
+                If ToolSubMenu_ViewAll Or (ToolSubMenu_View And KD = UserName) Then
+                    TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
+                End If
+            End If
+            ' An exception ends the loop silently, so later rows keep their old due date.
+            Try
+                If DTFak.Rows.Count > 0 Then
+                    For Each r In DTFak.Rows
+                        If r("Val") > 0 Then
+                            ' Rows with Val above zero fall due Cbd days after the invoice date,
+                            ' so 1 March with Cbd 30 gives 31 March; other rows fall due on the
+                            ' invoice date itself.
+                            r("Tgl") = DtpTgl.Value.AddDays(r("Cbd"))
+                        Else
+                            r("Tgl") = DtpTgl.Value
+                        End If
+                    Next
+                End If
+            Catch ex As Exception
+
+            End Try
+        End If
+    End Sub
+
+    Private Sub DtpTgl_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpTgl.ValueChanged
+        Try
+            If DTFak.Rows.Count > 0 Then
+                For Each r In DTFak.Rows
+                    If r("Val") > 0 Then
+                        r("Tgl") = DtpTgl.Value.AddDays(r("Cbd"))
+                    Else
+                        r("Tgl") = DtpTgl.Value
+                    End If
+                Next
+                ' Totals are recalculated after every due date is set, and only when lines exist.
+                phitung1()
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub TBoxKet_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxKet.KeyUp
+        Select Case e.KeyCode
+            Case Keys.Enter
+                If GridFak.Rows.Count > 0 Then
+                    GridFak.Refresh()
+                    GridFak.Rows(0).Activate()
+                    GridFak.ActiveRow.Cells(1).Activate()
+                    ' The TAB is sent after cell 1 is activated, so the grid moves on from that
+                    ' cell.
+                    System.Windows.Forms.SendKeys.Send("{TAB}")
+                    Exit Sub
+                End If
+        End Select
+
+        If TBoxKet.Text <> TEMPSEARCH Then
+            If Frm Then
+                If ToolSubMenu_Add Then TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
+            Else
+                If ToolSubMenu_ViewAll Or (ToolSubMenu_View And KD = UserName) Then
+                    TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub GridFak_CellChange(ByVal sender As Object, ByVal e As Global.Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridFak.CellChange
+        If e.Cell.DataChanged Then
+            If Frm Then
+                If ToolSubMenu_Add Then
+                    ' The edited row is marked "SO" or "*" depending on Frm, and only when the
+                    ' user holds the matching right.
+                    GridFak.ActiveRow.Cells(0).Value = "SO"
+                    TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
+                End If
+            Else
+                If ToolSubMenu_ViewAll Or (ToolSubMenu_View And KD = UserName) Then
+                    GridFak.ActiveRow.Cells(0).Value = "*"
+                    TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
+                End If
+            End If
+            Select Case e.Cell.Column.Key.ToLower
+                Case "idbrg" : phitung1()
+                ' A keterangan edit still marks the row but does not recalculate totals.
+                Case "keterangan" : Exit Sub
+                Case Else : phitung1()
+            End Select
+        End If
+    End Sub
+End Class

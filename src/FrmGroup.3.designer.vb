@@ -1,0 +1,4 @@
+Partial Class FrmGroup
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,79 @@
+Imports WELTEVIK.DML
+Partial Public Class FrmLokasi
+    Inherits System.Windows.Forms.Form
+
+    Dim TDrag As Boolean
+    Dim BornTxt As String
+    Dim BornCmb As String
+    Dim BornCmbPKat As String
+    ''' <summary>
+    ''' Enter only moves focus and never enables Save. Any other key enables Save when the name
+    ''' differs from BornTxt. Nothing here disables Save, so typing the original name back leaves it
+    ''' enabled.
+    ''' </summary>
+    Private Sub TBoxNama_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNama.KeyUp
+        Select Case e.KeyCode
+            Case Keys.Enter
+                TBoxRem.Focus()
+            Case Else
+                If TBoxNama.Text <> BornTxt Then
+                    ' With TDrag set, the tab check reads MNU.Name, otherwise MNU.ActiveName. Save
+                    ' is enabled only when that value equals CMN_TAB.
+                    If TDrag Then
+                        If MNU.Name = CMN_TAB Then
+                            TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                        End If
+                    Else
+                        If MNU.ActiveName = CMN_TAB Then
+                            TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                        End If
+                    End If
+                End If
+        End Select
+    End Sub
+    Private Sub TBoxRem_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxRem.KeyUp
+        Select Case e.KeyCode
+            Case Keys.Enter
+                ' Enter in remarks sends focus back to the code field.
+                TBoxKode.Focus()
+
+            Case Else
+
+                ' The remarks baseline is BornCmb.
+                If TBoxRem.Text <> BornCmb Then
+                    If TDrag Then
+
+                        If MNU.Name = CMN_TAB Then
+                            TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                        End If
+                    Else
+
+                        If MNU.ActiveName = CMN_TAB Then
+                            TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                        End If
+                    End If
+                End If
+        End Select
+    End Sub
+    Private Sub CBoxPKat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBoxPKat.SelectedIndexChanged
+        Try
+            ' This compares the shown text, so picking another item with identical text does not
+            ' enable Save.
+            If CBoxPKat.Text <> BornCmbPKat Then
+
+                If TDrag Then
+
+                    If MNU.Name = CMN_TAB Then
+                        TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                    End If
+                Else
+
+                    If MNU.ActiveName = CMN_TAB Then
+                        TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,34 @@
+Imports System.Data.OleDb
+Imports System.Object
+Imports Infragistics.Win
+Imports Infragistics.Win.UltraWinToolbars
+Imports MySql.Data.MySqlClient
+
+Partial Public Class FrmPO
+    Inherits System.Windows.Forms.Form
+
+    Dim MyUser As WELTEVIKUser
+
+    Private Sub FrmPO_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        ' Runs on every activation, not only the first, so returning to the form always puts the
+        ' cursor back in the order number box.
+        Me.TBoxNo.Select()
+    End Sub
+
+    ''' <summary>
+    ''' Runs each time the form gains focus, so the rights and toolbar states are applied again
+    ''' rather than kept from load time.
+    ''' </summary>
+    Private Sub FrmPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        MyUser.F_frmrights(frmPS, PSC.Rights.Fakturjual_Sementara_Rights)
+        ' The new command is enabled only when the user's permission for its command string is
+        ' true.
+        TBarMgr.Tools.Item(BaruKomand).SharedProps.Enabled = UserPerms(KomandStr(BaruKomand))
+        If UserID = PSC.UserLogin Then
+            TBarMgr.Tools.Item(HapusKomand).SharedProps.Enabled = UserPerms(KomandStr(HapusKomand))
+        Else
+            TBarMgr.Tools.Item(HapusKomand).SharedProps.Enabled = UserPerms(KomandStr(HapusKomand))
+        End If
+    End Sub
+
+End Class

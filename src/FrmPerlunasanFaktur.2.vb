@@ -1,0 +1,38 @@
+Option Explicit On
+Imports System.Data.SqlClient
+Imports System.Data
+Imports Infragistics.Win.UltraWinGrid
+Imports Infragistics.Win.UltraWinToolbars
+Partial Public Class FrmPerlunasanFaktur
+    Inherits System.Windows.Forms.Form
+
+    Private CU As WELTEVIKUser
+
+    ''' <summary>
+    ''' Each time the form is activated, the cursor goes back to the number box.
+    ''' </summary>
+    Private Sub FrmPerlunasanFaktur_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        TBoxNo.Select()
+
+    End Sub
+
+    Private Sub FrmPerlunasanFaktur_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        ' Rights are looked up on every focus, so the toolbar follows this user's current rights
+        ' for the form named by Me.Tag.
+        CU.F_frmrights(Glob.UserID, Me.Tag)
+        ' Save needs a nonzero ReadOnly value that also differs from Improvement.UserLevelx. Both
+        ' sides of And are always evaluated.
+        TbarM.Tools(Improvement.Save).SharedProps.Enabled = (Glob.ReadOnly <> 0 And Not Glob.ReadOnly = Improvement.UserLevelx)
+        If Glob.UserLevel = Improvement.UserLevelx Then
+            ' Glob.UserLevel already equals Improvement.UserLevelx on this branch, so this is
+            ' always True and Add stays enabled even when ReadOnly is 0.
+            TbarM.Tools(Improvement.AddSet).SharedProps.Enabled = (Glob.ReadOnly <> 0 Or Glob.UserLevel = Improvement.UserLevelx)
+        Else
+            ' For every other user level, Add follows ReadOnly alone: 0 disables it, and any other
+            ' value enables it.
+            TbarM.Tools(Improvement.AddSet).SharedProps.Enabled = (Glob.ReadOnly <> 0)
+        End If
+
+    End Sub
+
+End Class

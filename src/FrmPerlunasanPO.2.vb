@@ -1,0 +1,27 @@
+Imports MySql.Data.MySqlClient
+
+Partial Public Class FrmPerlunasanPO
+    Inherits System.Windows.Forms.Form
+
+    Dim Fr As WELTEVIKUser
+    Private Sub FrmPerlunasanPO_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        ' Runs on every activation, so focus goes back to the number box each time the user
+        ' returns to this form.
+        TBoxNo.Select()
+    End Sub
+    Private Sub FrmPerlunasanPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        ' This runs before the toolbar lines below, so they read _Save, _Delete and _isAdmin as
+        ' they stand after this call, on each focus.
+        Fr.F_frmrights(FrmName, Tag)
+        ' Save gets _Save itself only when it equals WOSave.Write, and False otherwise. The value
+        ' is converted to Boolean, so Save turns on only if WOSave.Write is nonzero.
+        TbarM.Tools("Save").SharedProps.Enabled = IIf(_Save = WOSave.Write, _Save, False)
+        If _isAdmin = XNoDel Then
+            ' As with Save, Delete is on only when _Delete equals WODelete.Del and that value is
+            ' nonzero. Any other value turns it off.
+            TbarM.Tools("Delete").SharedProps.Enabled = IIf(_Delete = WODelete.Del, _Delete, False)
+        Else
+            TbarM.Tools("Delete").SharedProps.Enabled = IIf(_Delete = WODelete.Del, _Delete, False)
+        End If
+    End Sub
+End Class

@@ -1,0 +1,51 @@
+Partial Class FrmProduk
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TBarMgr As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
+    Friend WithEvents FrmProduk_Fill_Panel As System.Windows.Forms.Panel
+    Friend WithEvents _FrmProduk_Toolbars_Dock_Area_Left As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FrmProduk_Toolbars_Dock_Area_Right As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FrmProduk_Toolbars_Dock_Area_Top As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FrmProduk_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents DSProduk As System.Data.DataSet
+    Friend WithEvents DTProduk As System.Data.DataTable
+    Friend WithEvents DataColumn1 As System.Data.DataColumn
+    Friend WithEvents DataColumn2 As System.Data.DataColumn
+    Friend WithEvents DataColumn3 As System.Data.DataColumn
+    Friend WithEvents DataColumn4 As System.Data.DataColumn
+    Friend WithEvents ErrProv As System.Windows.Forms.ErrorProvider
+    Friend WithEvents GridProduk As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents TabCtrl As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl1 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Gbox1 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents BtnPNew As Button
+    Friend WithEvents Label10 As Label
+    Friend WithEvents DataColumn5 As DataColumn
+    Friend WithEvents TBoxPStdu As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents DataColumn6 As DataColumn
+    Friend WithEvents TBoxPNama As TextBox
+    Friend WithEvents TBoxCari As TextBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents CBoxPKat As ComboBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraGroupBox1 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents TBoxTTipe As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents BtnTNew As Button
+    Friend WithEvents LBoxTipe As ListBox
+    Friend WithEvents DataColumn7 As DataColumn
+    Friend WithEvents CBoxPTipe As ComboBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents TBoxMin As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
+    Friend WithEvents DataColumn8 As DataColumn
+    Friend WithEvents UltraTabPageControl3 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraGroupBox2 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents LBoxCategory As ListBox
+    Friend WithEvents TBoxKKategori As TextBox
+    Friend WithEvents Label3 As Label
+End Class

@@ -1,0 +1,165 @@
+Imports MySql.Data.MySqlClient
+
+Partial Public Class FrmProduk
+    Inherits System.Windows.Forms.Form
+
+    Dim Cl As ClsFungsi
+
+    Private Flagdet_Jenis As Boolean
+    Dim sidjenis As String
+    Dim djenis As String
+    Dim dkategori As String
+    Dim dtipe As String
+
+    ''' <summary>
+    ''' A Nothing input gives "" instead of an exception.
+    ''' </summary>
+    Private Function EscapeSql(ByVal nilai As String) As String
+        If nilai Is Nothing Then Return ""
+        Return MySqlHelper.EscapeString(nilai)
+    End Function
+
+    Private Sub SaveDataJenis(ByVal id As String)
+        Me.Cursor = Cursors.WaitCursor
+        Dim kosong As Boolean = False
+        If TBoxKKategori.Text.Trim = "" Then ErrProv.SetError(TBoxKKategori, Pesan(10)) : kosong = True
+        ' VB's And binds tighter than Or, so this reads kosong Or (Flagdet_Jenis And id empty);
+        ' both sides are always evaluated, with no short-circuit.
+        If kosong = True Or Flagdet_Jenis = True And id = cFG.Empty Then Me.Cursor = Cursors.Default : Exit Sub
+
+        Dim NCn As New MySqlConnection
+        Dim NCm As New MySqlCommand
+        NCn = Cl.F_con(Server_Name, DB_Name, User_Name, Password)
+        Dim queri As String = ""
+        Try
+            NCn.Open()
+            If id = cFG.Empty Then
+                queri = "INSERT INTO ref_jenis_produk (`JNS_PROD_NAMA`) "
+                queri = queri & "VALUES ( @nama)"
+                NCm = New MySqlCommand(queri, NCn)
+                ' The insert takes its name from sidjenis, not from the text box. If sidjenis is
+                ' Nothing, Trim throws, and the Catch reports it.
+                NCm.Parameters.AddWithValue("@nama", sidjenis.Trim)
+                Dim nRowAffected As Integer = NCm.ExecuteNonQuery()
+            Else
+                If Flagdet_Jenis = True Then
+                    queri = "UPDATE ref_jenis_produk "
+                    queri = queri & "" & User_Login & "" & Tgl_Sekarang & "" & EscapeSql(TBoxKKategori.Text) & ""
+                Else
+                    ' If the name equals sidjenis, queri stays empty and nothing is executed, but
+                    ' the update message below is still shown.
+                    If TBoxKKategori.Text <> sidjenis Then
+                        If queri.Trim = "" Then
+                            queri = "UPDATE ref_jenis_produk SET JNS_PROD_NAMA = @nama"
+                        Else
+                            queri = queri & ", JNS_PROD_NAMA = @nama"
+                        End If
+                    End If
+                    If queri.Trim <> "" Then
+                        queri = queri & "" & User_Login & "" & Tgl_Sekarang & "'"
+                        queri = "" & queri & " WHERE JNS_PROD_ID = @id"
+                    End If
+
+                End If
+
+                If queri.Trim <> "" Then
+                    NCm = New MySqlCommand(queri, NCn)
+                    NCm.Parameters.AddWithValue("@nama", TBoxKKategori.Text)
+                    ' If() turns a Nothing id into "" before Trim is called.
+                    NCm.Parameters.AddWithValue("@id", If(sidjenis, "").Trim)
+                    NCm.ExecuteNonQuery()
+                End If
+            End If
+            djenis = ""
+            ' Pesan(34) is shown after an insert, and Pesan(35) after an update.
+            If id = cFG.Empty Then
+                Dim dr As DialogResult = MessageBox.Show(TBoxKKategori.Text & " : " & Pesan(34))
+            Else
+                Dim dr As DialogResult = MessageBox.Show(TBoxKKategori.Text & " : " & Pesan(35))
+            End If
+        Catch MyEX As Exception
+            Dim dr As DialogResult = MessageBox.Show(Pesan(36) & MyEX.Message.ToString)
+        End Try
+        NCn.Close()
+        Me.Cursor = Cursors.Default
+        ' This also runs after a failure, so the inputs are cleared either way.
+        Pclear()
+    End Sub
+
+    Private Sub SaveData(ByVal id As String)
+        Me.Cursor = Cursors.WaitCursor
+        Dim kosong As Boolean = False
+        ' Each missing field gets its own error, so both can show at once.
+        If CBoxTKategori.Text = "" Then ErrProv.SetError(CBoxTKategori, Pesan(10)) : kosong = True
+        If TBoxTTipe.Text = "" Then ErrProv.SetError(TBoxTTipe, Pesan(23)) : kosong = True
+        ' Same precedence as in SaveDataJenis: this is kosong Or (Flagdet_Jenis And id empty).
+        If kosong = True Or Flagdet_Jenis = True And id = cFG.Empty Then Me.Cursor = Cursors.Default : Exit Sub
+
+        Dim NCn As New MySqlConnection
+        Dim NCm As New MySqlCommand
+        NCn = Cl.F_con(Server_Name, DB_Name, User_Name, Password)
+        Dim queri As String = ""
+        Try
+            NCn.Open()
+            If id = cFG.Empty Then
+                queri = "INSERT INTO ref_kategori_produk (`PROD_JNS_PROD_ID`,`PROD_KTGR_NAMA`) "
+                queri = queri & "VALUES (@jenis, @nama)"
+                NCm = New MySqlCommand(queri, NCn)
+                ' The insert uses the stored dkategori and dtipe, not the controls.
+                NCm.Parameters.AddWithValue("@jenis", dkategori)
+                NCm.Parameters.AddWithValue("@nama", dtipe.Trim)
+                Dim nRowAffected As Integer = NCm.ExecuteNonQuery()
+            Else
+                If Flagdet_Jenis = True Then
+                    queri = "UPDATE ref_kategori_produk "
+                    queri = queri & "" & User_Login & "" & Tgl_Sekarang & "" & EscapeSql(CBoxTKategori.Text) & "" & EscapeSql(TBoxTTipe.Text) & ""
+                Else
+                    If CBoxTKategori.Text <> dkategori Then
+                        If queri.Trim = "" Then
+                            queri = "UPDATE ref_kategori_produk SET PROD_JNS_PROD_ID = @kategori"
+                        Else
+                            queri = queri & ", PROD_JNS_PROD_ID = @kategori"
+                        End If
+                    End If
+                    If TBoxTTipe.Text <> dtipe Then
+                        If queri.Trim = "" Then
+                            queri = "UPDATE ref_kategori_produk SET PROD_KTGR_NAMA = @tipe"
+                        Else
+                            queri = queri & ", PROD_KTGR_NAMA = @tipe"
+                        End If
+                    End If
+                    If queri.Trim <> "" Then
+                        queri = queri & "" & User_Login & "" & Tgl_Sekarang & "'"
+                        ' The SET clause is built in step order: the first changed column starts
+                        ' the UPDATE, and each later one is appended after a comma. When both
+                        ' columns differ, the text reads "SET PROD_JNS_PROD_ID = @kategori,
+                        ' PROD_KTGR_NAMA = @tipe".
+                        queri = "" & queri & " WHERE PROD_KTGR_ID = @jenis, @nama"
+                    End If
+
+                End If
+
+                If queri.Trim <> "" Then
+                    NCm = New MySqlCommand(queri, NCn)
+                    NCm.Parameters.AddWithValue("@kategori", CBoxTKategori.Text)
+                    NCm.Parameters.AddWithValue("@tipe", TBoxTTipe.Text)
+                    NCm.Parameters.AddWithValue("@jenis", If(dkategori, ""))
+                    NCm.Parameters.AddWithValue("@nama", If(dtipe, "").Trim)
+                    Dim nRowAffected As Integer = NCm.ExecuteNonQuery()
+                End If
+            End If
+            djenis = ""
+            If id = cFG.Empty Then
+                Dim dr As DialogResult = MessageBox.Show(TBoxTTipe.Text & " : " & Pesan(34))
+            Else
+                MessageBox.Show(TBoxTTipe.Text & " : " & Pesan(35))
+            End If
+        Catch MyEX As Exception
+            Dim dr As DialogResult = MessageBox.Show(Pesan(36) & MyEX.Message.ToString)
+        End Try
+        NCn.Close()
+        Me.Cursor = Cursors.Default
+        Pclear()
+    End Sub
+
+End Class

@@ -1,0 +1,105 @@
+Imports MySql.Data.MySqlClient
+Imports Infragistics.Win
+Imports Infragistics.Win.UltraWinGrid
+Partial Public Class FrmProdukPrice
+    Inherits System.Windows.Forms.Form
+
+    Dim fungsikonek As WELTEVIK
+    Dim Query As String
+    Dim CmdQuery As MySqlCommand
+
+
+    Private Sub GridProduk_AfterRowActivate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridProduk.AfterRowActivate
+        Try
+            ' Old tiers are cleared first, so if loading fails the tier grid stays empty rather
+            ' than showing the previous product's tiers.
+            DtHarga.Rows.Clear()
+            Dim Cn2 As New MySqlConnection
+            Cn2 = fungsikonek.F_con(Hostname, UserId, Password, DBnameAS)
+            Try
+                Cn2.Open()
+                Dim Query As String
+                Dim ReadHargaprod As MySqlDataReader
+                ' Column 0 gets a running counter: the first row read gets 47371, the next 47372,
+                ' and so on.
+                Dim i As Integer = 47370
+                Query = "Select * from " & DBname & ".HargaProduk where Kd_Produk=@KdProduk Order By IdHarga ASC"
+                Dim CmdHarga As New MySqlCommand(Query, Cn2)
+                CmdHarga.Parameters.AddWithValue("@KdProduk", GridProduk.ActiveRow.Cells(0).Text)
+                ReadHargaprod = CmdHarga.ExecuteReader()
+                While ReadHargaprod.Read
+                    Dim myrow As DataRow
+                    myrow = DtHarga.NewRow
+                    i = i + 1
+                    myrow(0) = i
+                    ' Null database values become 0, including the text columns Uraian and Satuan.
+                    myrow(1) = IIf(IsDBNull(ReadHargaprod("Qty")), 0, ReadHargaprod("Qty"))
+                    myrow(2) = IIf(IsDBNull(ReadHargaprod("Uraian")), 0, ReadHargaprod("Uraian"))
+                    myrow(3) = IIf(IsDBNull(ReadHargaprod("Satuan")), 0, ReadHargaprod("Satuan"))
+                    myrow(4) = IIf(IsDBNull(ReadHargaprod("Harga")), 0, ReadHargaprod("Harga"))
+                    DtHarga.Rows.Add(myrow)
+                End While
+            Catch ex As Exception
+            End Try
+            Cn2.Close()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub GrdHarga_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GrdHarga.BeforeRowsDeleted
+        ' The grid's built-in prompt is turned off because the confirmation below replaces it.
+        e.DisplayPromptMsg = False
+        If StatusHapusProd = 0 Then
+            e.Cancel = True
+        Else
+            Dim Answer As DialogResult = MessageBox.Show("Hapus Data Dengan Kode " & GrdHarga.ActiveRow.Cells(0).Value & " ?", "Konfirmasi Delete Data", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            If vbYes = Answer Then
+                ' A row with no key in column 0 was never stored, so it is only removed from the
+                ' grid.
+                If IsDBNull(GrdHarga.ActiveRow.Cells(0).Value) Then
+                    e.Cancel = False
+                Else
+                    Dim Kdkprod As Integer
+                    Dim Cn78 As New MySqlConnection
+                    Kdkprod = GrdHarga.ActiveRow.Cells(0).Value
+                    Cn78 = fungsikonek.F_con(Hostname, UserId, Password, DBnameAS)
+                    Try
+                        Cn78.Open()
+                        ' The delete matches both product code and tier id, so a tier of another
+                        ' product is never removed.
+                        Query = "Delete from " & DBname & ".HargaProduk where Kd_Produk=@KdProduk And IdHarga=@IdHarga"
+                        CmdQuery = New MySqlCommand(Query, Cn78)
+                        CmdQuery.Parameters.AddWithValue("@KdProduk", GridProduk.ActiveRow.Cells(0).Text)
+                        CmdQuery.Parameters.AddWithValue("@IdHarga", Kdkprod)
+                        Dim Jdauthor As Integer = CmdQuery.ExecuteNonQuery()
+                    Catch ex As Exception
+                        MessageBox.Show("Data Gagal di hapus " + ex.Message)
+                    End Try
+                    Cn78.Close()
+                End If
+            Else
+                e.Cancel = True
+            End If
+        End If
+    End Sub
+
+    Private Sub GrdHarga_CellChange(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GrdHarga.CellChange
+        If e.Cell.DataChanged Then
+            ' A stored row enables Save only in edit mode; a new row needs add mode.
+            If Not IsDBNull(GrdHarga.ActiveRow.Cells(0).Value) Then
+                If StatusEditProd = 1 Then
+                    TBarMgr.Tools("Save").SharedProps.Enabled = True
+                End If
+            Else
+                If StatusaddProd = 1 Then
+                    ' After this the key is no longer null, so later changes to this row follow
+                    ' the edit-mode branch.
+                    GrdHarga.ActiveRow.Cells(0).Value = 0
+                    TBarMgr.Tools("Save").SharedProps.Enabled = True
+                End If
+            End If
+        End If
+    End Sub
+
+
+End Class

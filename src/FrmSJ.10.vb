@@ -1,0 +1,350 @@
+Imports System.Data.Odbc
+Imports MySql.Data.MySqlClient
+Imports System.Drawing.Printing
+Imports CrystalDecisions.Shared
+Imports CrystalDecisions.CrystalReports.Engine
+
+Partial Public Class FrmSJ
+    Inherits Form
+
+    Public Function PSavedAuto() As Boolean
+        Dim i As Integer
+        Dim ii As Integer
+        Me.Cursor = Cursors.WaitCursor
+
+        Dim Gagal As Boolean = False
+        Dim Cetak As Boolean = False
+
+        GridSJ.UpdateData()
+        Dim xTgl, xKtr, xKk, xKd As String
+        Dim Trl As New WELTEVIKTra
+        Dim TVal As Integer
+        Dim TNm As Integer
+        Dim Ba As Decimal
+        If Trl.F_Period(DtpTgl.Value) <> PerOpen Then
+            Dim xMsg = MessageBox.Show("Periode sudah di Tutup - " & DtpTgl.Value.ToString(t6) & " - cek di Menu Tutup Periode")
+            Return False
+        Else
+            If TBoxCO.Text.Trim = "" Then
+                ErrProv.SetError(TBoxCO, EC0)
+                Gagal = True
+            End If
+            If TBoxPlat.Text.Trim = "" Then
+                ErrProv.SetError(TBoxPlat, EC1)
+                Gagal = True
+            End If
+
+            If CboAddr.Text.Trim = "" Then
+                ErrProv.SetError(CboAddr, EC2)
+                Gagal = True
+            End If
+
+            If dg = True And TBoxNo.Text.Trim <> LjuNo.Trim Then
+                ErrProv.SetError(DtpTgl, EC3)
+                Gagal = True
+            End If
+
+            If DTSJ.Rows.Count <= 0 Then
+                MessageBox.Show(E9)
+                Gagal = True
+            Else
+                Dim ada As Boolean = False
+                For ii = 0 To GridSJ.Rows.Count - 1
+                    If GridSJ.Rows(ii).Cells(Pcd).Value <> "" Then
+                        ada = True
+                        Exit For
+                    End If
+                Next
+                If ada Then
+                    Dim xx = MessageBox.Show(E9)
+                    Gagal = True
+                End If
+            End If
+
+            If Gagal Then
+                Return False
+            End If
+
+            TVal = 0
+            Try
+                TVal = Integer.Parse(TBoxCO.Text)
+            Catch ex As Exception
+            End Try
+            SQL = ""
+            xTgl = DtpTgl.Value.ToString(t1)
+            xKk = ""
+            xKd = ""
+            For Each dr As DataRow In DTSJKonsinyasi.Select(t4 & CboAddr.Text.Trim & t3, t0)
+                xKd = dr(ty)
+                xKk = dr(tz)
+                Exit For
+            Next
+
+            TNm = 0
+            For Each r As Infragistics.Win.UltraWinGrid.UltraGridRow In GridSJ.Rows
+                If r.Cells(Pcd).Value <> "" Then
+                    If FTampilProduk(r.Cells(Pcd).Value, t2).Trim = "" Then
+                        Dim tnya = MessageBox.Show(A0 & r.Cells(P0).Text & A1)
+                        Return False
+                    End If
+                    If r.Cells(P1).Value = A2 Then
+                        If r.Cells(P7).Value = a2 And r.Cells(P0).Value = a1 Then
+                            If r.Cells(P0).Text <> r.Cells(P0).Text Or r.Cells(P1).Text <> r.Cells(P1).Text _
+                                Or r.Cells(P2).Text <> r.Cells(P2).Text Or r.Cells(Pcd).Value <> r.Cells(Pcd).Value Then
+                                Ba = Trl.F_stok(r.Cells(P0).Text, r.Cells(P1).Text, r.Cells(P2).Text, r.Cells(P3).Text, r.Cells(Pcgr).Value)
+                                If r.Cells(Pcgr).Value > Ba Then
+                                    If r.Cells(P0).Text <> r.Cells(P0).Text _
+                                        Or r.Cells(Pcd).Value <> r.Cells(Pcd).Value Then
+                                        Dim xz = MessageBox.Show(A3 & r.Cells(Pna).Text.Trim & A4 & Format(Ba, t5))
+                                        Return False
+                                    ElseIf r.Cells(P1).Text <> r.Cells(P1).Text Then
+                                        MessageBox.Show(A5 & r.Cells(Pna).Text.Trim & A4 & Format(Ba, t5))
+                                        Return False
+                                    ElseIf r.Cells(P2).Text <> r.Cells(P2).Text Then
+                                        MessageBox.Show(A6 & r.Cells(Pna).Text.Trim & A4 & Format(Ba, t5))
+                                        Return False
+                                    End If
+                                End If
+                            End If
+                            If r.Cells(Pcgr).Value > r.Cells(Pqty).Value Then
+                                Ba = Trl.F_stok(r.Cells(P0).Text, r.Cells(P1).Text, r.Cells(P2).Text, r.Cells(P3).Text, r.Cells(Pcgr).Value)
+                                If r.Cells(Pcgr).Value - r.Cells(Pqty).Value > Ba Then
+                                    Dim xs = MessageBox.Show(A7 & r.Cells(Pna).Text.Trim & A8 & Format(r.Cells(Pcgr).Value + Ba, t5))
+                                    Return False
+                                End If
+                            End If
+                        End If
+                    ElseIf r.Cells(P1).Value = B0 Then
+                        Ba = Trl.F_stok(r.Cells(P0).Text, r.Cells(P1).Text, r.Cells(P2).Text, r.Cells(P3).Text, r.Cells(Pcgr).Value)
+                        If r.Cells(Pcgr).Value > Ba Then
+                            MessageBox.Show(A7 & r.Cells(Pna).Text.Trim & A8 & Format(Ba, t5))
+                            Return False
+                        End If
+                    End If
+                End If
+                If r.Cells(Pcd).Value <> "" And r.Cells(Pqty).Value > 0 And r.Cells(Pcgr).Value > 0 _
+                    And r.Cells(P1).Text.Trim <> "" And r.Cells(P2).Text.Trim <> "" Then
+                    TNm += 1
+                    If TNm > NPriceCheck Then
+                        Dim x = MessageBox.Show(C7)
+                        Return False
+                    End If
+                End If
+            Next
+            Try
+                Con.Open()
+                If dg Then
+                    i = Trl.F_Generate(KdTrans, GenCode)
+                    If i = 0 Then
+                        Dim xy = MessageBox.Show(A10)
+                        Return False
+                    End If
+                Else
+                    i = Integer.Parse(TBoxNo.Text)
+                End If
+
+                SQL = ""
+                If dg Then
+                    SQL = B1
+                    SQL = SQL & B2 & DbNm & B3 & DbPre & B4 & KdTrans & B5 & i & B6 &
+                        xTgl & B5 & TVal & B6 &
+                        Esc(xKk) & B4 & Esc(xKd) & B4 &
+                        Esc(TBoxPlat.Text) & B4 &
+                        Esc(TBoxKet.Text) & B4 &
+                        cb0 & B5 &
+                        cb1 & Cr1 &
+                        cb2 & Cr1 &
+                        cb3 & x0
+                Else
+                    If DtpTgl.Value.ToString(t1) <> CekStok.ToString(t1) Then
+                        If SQL.Trim = "" Then
+                            SQL = B8 & xTgl & t3
+                        Else
+                            SQL = SQL & B9 & xTgl & t3
+                        End If
+                    End If
+                    If TBoxPlat.Text <> LplatNo Then
+                        If SQL.Trim = "" Then
+                            SQL = B10 & Esc(TBoxPlat.Text) & t3
+                        Else
+                            SQL = SQL & B11 & Esc(TBoxPlat.Text) & t3
+                        End If
+                    End If
+                    If xKd <> LKkNo Then
+                        If SQL.Trim = "" Then
+                            SQL = B12 & Esc(xKd) & t3
+                        Else
+                            SQL = SQL & B13 & Esc(xKd) & t3
+                        End If
+                    End If
+                    If TBoxKet.Text <> LKet Then
+                        If SQL.Trim = "" Then
+                            SQL = B14 & Esc(TBoxKet.Text) & t3
+                        Else
+                            SQL = SQL & B15 & Esc(TBoxKet.Text) & t3
+                        End If
+                    End If
+                    If cb3 <> LTD Then
+                        If SQL.Trim = "" Then
+                            SQL = C4 & cb3
+                        Else
+                            SQL = SQL & C5 & cb3
+                        End If
+                    End If
+                    If SQL.Trim <> "" Then
+                        SQL = C6 & DbNm & C8 & DbPre & B5 & SQL
+                        SQL = C9 & SQL & C10 & KdTrans & C11 & i & C12
+                    End If
+                End If
+                If SQL <> "" Then
+                    Cetak = True
+                    Com = New MySqlCommand(SQL, Con)
+                    Dim id2 = Com.ExecuteNonQuery
+                End If
+
+                Dim SQL1 As String = ""
+                Dim SQL2 As String = ""
+                Dim xKdBrg, xKgs, xGrd, xHg, xPtA, xUrg, xThk, xQRemark, Pdp As String
+                Dim SQLStok As String = ""
+                Dim xQtA, xHgA, xSHA, xQHRate As Decimal
+                Dim iKondisi, iAddr, iTbl As Short
+                For Each r As Infragistics.Win.UltraWinGrid.UltraGridRow In GridSJ.Rows
+                    xKdBrg = Esc(r.Cells(P0).Value)
+                    xGrd = Esc(r.Cells(P1).Text)
+                    xKtr = Esc(r.Cells(Pdd).Text)
+                    xQtA = r.Cells(Pqty).Value
+                    xHgA = r.Cells(Pcgr).Value
+                    xKgs = Esc(r.Cells(P2).Text)
+                    xHg = Esc(r.Cells(P3).Text)
+                    iAddr = r.Cells(Pc0).Value
+                    iKondisi = r.Cells(Pck).Value
+                    iTbl = r.Cells(Pw0).Value
+                    xSHA = r.Cells(Pw).Value
+                    xPtA = Esc(r.Cells(P5).Text)
+                    xUrg = Esc(r.Cells(Pc).Text)
+                    xThk = Esc(r.Cells(Ptbl).Text)
+                    xQRemark = Esc(r.Cells(P6).Text)
+                    Pdp = Esc(r.Cells(Pr).Text)
+                    xQHRate = r.Cells(Pqty0).Value
+                    If xKdBrg.Trim <> "" And xQtA > 0 And xHgA > 0 _
+                        And xKgs.Trim <> "" And xHg.Trim <> "" And r.Cells(Pc2).Value = 0 Then
+                        SQL = ""
+                        If iAddr = 1 Then
+                            If SQL1 = "" Then
+                                SQL1 = B2 & DbNm & B3 & DbPre & B4 & KdTrans & B4 & i & B4 & xKtr & B4 & xKdBrg & B4 & xGrd & B5 &
+                                    xQtA & B6 & xKgs & B5 & xHgA & B6 & xHg & B5 & xSHA & Cr1 &
+                                    r.Cells(Ph).Value & Cr1 & r.Cells(Pw1).Value & Cr1 & r.Cells(Pc1).Value & B6 &
+                                    xPtA & B4 & xUrg & B4 & xThk & B4 & xQRemark & B4 & Pdp & B5 &
+                                    xQHRate & Cr1 & iTbl & Cr1 & r.Cells(P7).Value & D3
+                            Else
+                                SQL1 = SQL1 & D4 & DbNm & B3 & DbPre & B4 & KdTrans & B4 & i & B4 & xKtr & B4 & xKdBrg & B4 & xGrd & B5 &
+                                    xQtA & B6 & xKgs & B5 & xHgA & B6 & xHg & B5 & xSHA & Cr1 &
+                                    r.Cells(Ph).Value & Cr1 & r.Cells(Pw1).Value & Cr1 & r.Cells(Pc1).Value & B6 &
+                                    xPtA & B4 & xUrg & B4 & xThk & B4 & xQRemark & B4 & Pdp & B5 &
+                                    xQHRate & Cr1 & iTbl & Cr1 & r.Cells(P7).Value & D3
+                            End If
+                            SQLStok = SQLStok & D5 & DbNm & D6 & DbPre & D7 & xQtA & D8 & KdTrans & C11 & TVal & D9 &
+                                xKdBrg & D10
+                        ElseIf iKondisi = 1 Then
+                            SQL = C6 & DbNm & C8 & DbPre & E1 & xKtr & E2 & xKdBrg & E3 & xGrd & E4 & xQtA & E5 &
+                                xKgs & E6 & xHgA & E7 & xHg & E8 & xSHA & F0 &
+                                r.Cells(Ph).Value & F1 & r.Cells(Pw1).Value & F2 & r.Cells(Pc1).Value & F3 &
+                                xPtA & F4 & xUrg & F5 & xThk & F6 & xQRemark & F7 & Pdp & F8 & xQHRate & F9 &
+                                r.Cells(P7).Value
+                            SQL = G0 & SQL & C10 & KdTrans & C11 & i & D9 & iTbl & D10
+                            If SQL2 = "" Then
+                                SQL2 = SQL
+                            Else
+                                SQL2 = SQL2 & G1 & SQL
+                            End If
+                            If r.Cells(Pqty).Value <> r.Cells(P4).Value Then
+                                SQLStok = SQLStok & D5 & DbNm & D6 & DbPre & D7 & (xQtA - r.Cells(P4).Value) & D8 &
+                                    KdTrans & C11 & TVal & D9 & xKdBrg & D10
+                            End If
+                        End If
+                    End If
+                Next
+                If SQL1 <> "" Then
+                    SQL1 = G2 & SQL1 & G3
+                End If
+                If SQL1 <> "" Or SQL2 <> "" Then
+                    Cetak = True
+                    SQL1 = SQL2 & G4 & SQL1 & G4 & SQLStok
+                    SQL1 = SQL1 & G5 & KdTrans & G6 & TVal & G7
+                    Com = New MySqlCommand(SQL1, Con)
+                    Com.ExecuteNonQuery()
+                End If
+
+                For Each r As Infragistics.Win.UltraWinGrid.UltraGridRow In GridSJ.Rows
+                    If r.Cells(P0).Text.Trim <> "" And r.Cells(Pqty).Value > 0 Then
+                        If r.Cells(Pc0).Value = 1 Then
+                            If r.Cells(Pc2).Value = 0 Then
+                                Trl.StokUpd(KdTrans, r.Cells(P0).Text, r.Cells(P1).Text, r.Cells(P2).Text, r.Cells(P3).Text, r.Cells(Pcgr).Value,
+                                            -r.Cells(Pqty).Value)
+                            End If
+                        ElseIf r.Cells(Pck).Value = 1 Then
+                            If r.Cells(Pc2).Value = 1 Then
+                                Trl.StokUpd(KdTrans, r.Cells(P0).Text, r.Cells(P1).Text, r.Cells(P2).Text, r.Cells(P3).Text, r.Cells(Pcgr).Value,
+                                            r.Cells(P4).Value)
+                            End If
+                            If r.Cells(Pc2).Value = 0 Then
+                                Trl.StokUpd(KdTrans, r.Cells(P0).Text, r.Cells(P1).Text, r.Cells(P2).Text, r.Cells(P3).Text, r.Cells(Pcgr).Value,
+                                            -r.Cells(Pqty).Value)
+                            End If
+                        End If
+                        r.Cells(Pc0).Value = 0
+                        r.Cells(Pck).Value = 0
+                        r.Cells(P0).Value = r.Cells(P0).Text
+                        r.Cells(P1).Value = r.Cells(P1).Text
+                        r.Cells(Pc1).Value = r.Cells(Pc2).Value
+                        r.Cells(P4).Value = r.Cells(Pqty).Value
+                        r.Cells(P2).Value = r.Cells(P2).Text
+                        r.Cells(P3).Value = r.Cells(P3).Text
+                        r.Cells(Pdd).Value = r.Cells(Pdd).Text
+                        r.Cells(Pcd).Value = r.Cells(Pcd).Text
+                        r.Cells(P5).Value = r.Cells(P5).Text
+                        r.Cells(Pc).Value = r.Cells(Pc).Text
+                        r.Cells(P6).Value = r.Cells(P6).Text
+                        r.Cells(Ptbl).Value = r.Cells(Ptbl).Text
+                        r.Cells(Pw0).Value = r.Cells(Pw0).Text
+                        r.Cells(Pr).Value = r.Cells(Pr).Text
+                        Try
+                            With r.Cells(Pc1)
+                                .Value += r.Cells(Pc1).Value - r.Cells(Pc1).Value
+                                r.Cells(Pqty0).Value = r.Cells(Pc1).Value * r.Cells(Pqty0).Value
+                            End With
+                        Catch ex As Exception
+                        End Try
+                    End If
+                Next
+
+                GridSJ.UpdateData()
+
+                If Cetak Then
+                    dg = False
+                    TBoxNo.Text = i
+                    LjuNo = i
+                    CekStok = DtpTgl.Value
+                    LKet = TBoxKet.Text
+                    Kkno = TBoxCO.Text
+                    LplatNo = TBoxPlat.Text
+                End If
+
+            Catch ex As Exception
+                Dim ss = MessageBox.Show(Z0 & ex.Message.ToString)
+            End Try
+            Con.Close()
+            Me.Cursor = Cursors.Default
+            If i > 0 Then
+                FCheckTotal(i)
+            End If
+            Return True
+        End If
+    End Function
+
+    Private Shared Function Esc(ByVal s As String) As String
+        If s Is Nothing Then Return s
+        Return MySqlHelper.EscapeString(s)
+    End Function
+
+End Class

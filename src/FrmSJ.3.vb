@@ -1,0 +1,239 @@
+Imports Infragistics.Win.UltraWinGrid
+Imports Infragistics.Win
+Imports MySql.Data.MySqlClient
+
+Partial Public Class FrmSJ
+    Inherits System.Windows.Forms.Form
+
+    Private myReg As WELTEVIK
+    Private M_User As WELTEVIKUser
+    Private MTra As WELTEVIKTra
+    Private isHoliday As Boolean
+    Private MCon As MySqlConnection
+    Private StrSQL As String
+    Private MCom As MySqlCommand
+    Private DTKons As System.Data.DataTable
+    Private DTCons As System.Data.DataTable
+    Private StrCons As String
+    Private StrofArt2 As String
+    Private StrofArts As String
+    Private StrofArtc As String
+    Private StrofArtz As String
+    Private StrofArtm As String
+    Private StrofArt7 As String
+    Private StrofArtat As String
+    Private CboLokasi As Infragistics.Win.UltraWinGrid.UltraCombo
+    Private StrofArt6 As String
+    Private dblQty3 As Decimal
+    Private dblQty4 As Decimal
+    Private dblQty5 As Decimal
+    Private dblTotalSisa As Decimal
+    Private intmode As Integer
+
+    ''' <summary>
+    ''' This runs on every focus, so the menu_sj rights are checked again each time the form is
+    ''' re-entered, not only at load.
+    ''' </summary>
+    Private Sub FrmSJ_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        M_User.F_frmrights(myReg.FFrmRights, Cons.menu_sj)
+        TBarMgr.Tools("Nw").SharedProps.Enabled = FTBartools.Enabled
+        If myReg.MasterAdm = Cons.constYes Then
+            TBarMgr.Tools("Add").SharedProps.Enabled = FTBartools.Enabled
+        Else
+            TBarMgr.Tools("Add").SharedProps.Enabled = FTBartools.Enabled
+        End If
+
+    End Sub
+
+    Private Sub FrmSJ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        M_User.F_frmrights(myReg.FFrmRights, Cons.menu_sj)
+        TBarMgr.Tools("Sv").SharedProps.Enabled = FTBartools.Enabled
+        If myReg.MasterAdm = Cons.constYes Then
+            TBarMgr.Tools("Ed").SharedProps.Enabled = FTBartools.Enabled
+        Else
+            TBarMgr.Tools("Ed").SharedProps.Enabled = FTBartools.Enabled
+        End If
+        TTips.SetToolTip(TBoxNo, Prompt.tipjurnal)
+        isHoliday = FTBartools.Enabled
+        StrCons = "SJ"
+        ' The "SJ" code shown here is what the Print tool passes to FrmSJPrint.
+        TBoxCons.Text = MTra.F_formcode(StrCons)
+        TBoxCons1.Text = MTra.F_formcode("SJK")
+        Dim col As New System.Data.DataColumn
+        Dim coc As New System.Data.DataColumn
+        Dim cob As New System.Data.DataColumn
+        Dim vd As New System.Data.DataColumn
+        Dim yg As New System.Data.DataColumn
+        Dim sg As New System.Data.DataColumn
+        Dim dv As New System.Data.DataColumn
+        Dim dvc As New System.Data.DataColumn
+        Dim mug As New System.Data.DataColumn
+        Dim mgug As New System.Data.DataColumn
+        Dim sah As New System.Data.DataColumn
+        coc.ColumnName = "kode"
+        col.ColumnName = "nama"
+        cob.ColumnName = "stok"
+        vd.ColumnName = "kants"
+        vd.DataType = System.Type.GetType("System.Boolean")
+        yg.ColumnName = "gdg"
+        sg.ColumnName = "rak"
+        dv.ColumnName = "shelf"
+        dvc.ColumnName = "bin"
+        mug.ColumnName = "lot"
+        mgug.ColumnName = "exp"
+        sah.ColumnName = "zona"
+        vd.DefaultValue = 0
+        ' The order of these adds sets the column positions used below. DTKons gets gdg 0, rak 1,
+        ' shelf 2, bin 3, lot 4, exp 5 and zona 6, so exp and zona are the hidden ones. DTAddr
+        ' gets stok 0 and kants 1.
+        DTCons.Columns.Add(col)
+        DTCons.Columns.Add(coc)
+        DTAddr.Columns.Add(cob)
+        DTAddr.Columns.Add(vd)
+        DTKons.Columns.Add(yg)
+        DTKons.Columns.Add(sg)
+        DTKons.Columns.Add(dv)
+        DTKons.Columns.Add(dvc)
+        DTKons.Columns.Add(mug)
+        DTKons.Columns.Add(mgug)
+        DTKons.Columns.Add(sah)
+        intmode = 0
+        MCon = myReg.F_con(myReg.Server, myReg.UserID, myReg.Password, myReg.Catalogue)
+        Try
+            MCon.Open()
+            ' The table name is prefixed with myReg.DataPrev, and only locations with falokasi '0'
+            ' are loaded.
+            StrSQL = "Select * from " & myReg.DataPrev & "tlokasi where falokasi = '0'"
+            MCom = New MySqlCommand(StrSQL, MCon)
+            Dim MReader As MySqlDataReader = MCom.ExecuteReader
+            While MReader.Read
+                Dim rowt As System.Data.DataRow = DTCons.NewRow
+                ' NULL codes and names are stored as empty strings, so every location row holds
+                ' text.
+                rowt("kode") = IIf(IsDBNull(MReader("falocode")) = True, "", MReader("falocode"))
+                rowt("nama") = IIf(IsDBNull(MReader("faloname")) = True, "", MReader("faloname"))
+                DTCons.Rows.Add(rowt)
+            End While
+            MReader.Close()
+            ' The print setting is only checked when no warehouse code is set.
+            If myReg.WhsCode.Trim = "" Then
+                StrSQL = "select fstatsj from tsetup where falevel='1'"
+                MCom = New MySqlCommand(StrSQL, MCon)
+                MReader = MCom.ExecuteReader
+                ' Only the first row of the level-1 setup is read; the loop exits after it either
+                ' way.
+                While MReader.Read
+                    ' A NULL fstatsj counts as Cons.constNo, and any value below Cons.constYes
+                    ' leaves the Print tool as it was.
+                    If CInt(IIf(IsDBNull(MReader("fstatsj")) = True, Cons.constNo, MReader("fstatsj"))) < Cons.constYes Then
+                        Exit While
+                    End If
+                    TBarMgr.Tools("Pt").SharedProps.Visible = FTBartools.Enabled
+                    Exit While
+                End While
+                MReader.Close()
+                ' If Print is still hidden, the connection is closed early and a message is shown.
+                ' Closing it again below is allowed on a closed connection.
+                If TBarMgr.Tools("Pt").SharedProps.Visible = False Then
+                    MCon.Close()
+                    Dim tanya As DialogResult
+                    tanya = MessageBox.Show(Prompt.tipcons)
+                End If
+            End If
+        Catch ex As Exception
+            Dim ErrMessage As DialogResult
+            ErrMessage = MessageBox.Show("Error: " & ex.Message)
+        End Try
+        ' This runs after both the normal path and the catch, so the connection is also closed
+        ' when a query fails.
+        MCon.Close()
+        CboAddr.DataSource = DTKons
+        CboAddr.DisplayLayout.Bands(0).Columns(0).Width = 150
+        CboAddr.DisplayLayout.Bands(0).Columns(1).Width = 550
+        CboAddr.DisplayLayout.Bands(0).Columns(2).Width = 120
+        CboAddr.DisplayLayout.Bands(0).Columns(3).Width = 500
+        CboAddr.DisplayLayout.Bands(0).Columns(4).Width = 120
+        CboAddr.DisplayLayout.Bands(0).Columns(5).Hidden = True
+        CboAddr.DisplayLayout.Bands(0).Columns(6).Hidden = True
+        CboLokasi.DataSource = DTAddr
+        CboLokasi.DisplayLayout.Bands(0).Columns(0).Width = 120
+        ' Band 0 of GridSJ must already have a "lks" column, or this lookup fails.
+        GridSJ.DisplayLayout.Bands(0).Columns("lks").Style = ColumnStyle.DropDown
+        GridSJ.DisplayLayout.Bands(0).Columns("lks").ValueList = CboLokasi
+        ErrProv.Clear()
+        StrofArtm = ""
+        StrofArt2 = ""
+        StrofArt7 = ""
+        StrofArts = ""
+        StrofArtc = ""
+        StrofArtz = ""
+        StrofArtat = ""
+        StrofArt6 = ""
+        dblQty3 = 0
+        dblQty4 = 0
+        dblQty5 = 0
+        dblTotalSisa = 0
+    End Sub
+
+    Private Sub TBarMgr_ToolClick(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles TBarMgr.ToolClick
+        ' This matches on the tool's position, so reordering the toolbar changes which action each
+        ' tool runs.
+        Select Case e.Tool.Index
+            Case FToolBar.Nw
+                PClear()
+            Case FToolBar.Sv
+                ' Save and Edit differ only in the argument to panjang: empty for Save, "*" for
+                ' Edit.
+                panjang("")
+            Case FToolBar.Ed
+                panjang("*")
+            Case FToolBar.Pt
+                Dim printform As New FrmSJPrint
+                printform.MdiParent = CType(MdiParent, FrmMain)
+                printform.strcons = TBoxCons.Text
+                printform.intfprint = myReg.MasterAdm
+                ' This second assignment is the one that holds, so the print form's parent is
+                ' ParentForm.
+                printform.MdiParent = Me.ParentForm
+                printform.Show()
+            Case FToolBar.Ex
+                Me.Close()
+        End Select
+    End Sub
+
+    Public Sub PClear()
+        TBarMgr.Tools("Sv").SharedProps.Enabled = FTBartools.Enabled
+        TBarMgr.Tools("Ed").SharedProps.Enabled = FTBartools.Disabled
+        ErrProv.Clear()
+        isHoliday = FTBartools.Disabled
+        DTSJ.Rows.Clear()
+        ' Clearing DTKons also empties the CboAddr list, because it is bound to that table.
+        DTKons.Rows.Clear()
+        CboAddr.Enabled = FTBartools.Enabled
+        CboAddr.Text = ""
+        TBoxCO.Enabled = FTBartools.Enabled
+        TBoxNo.Text = ""
+        DtpTgl.Value = Now()
+        TBoxKet.Text = ""
+        TBoxCO.Text = ""
+        TBoxPlat.Text = ""
+        StrofArt2 = ""
+        StrofArts = ""
+        StrofArtc = ""
+        StrofArtz = ""
+        StrofArtm = ""
+        StrofArt7 = ""
+        StrofArtat = ""
+        StrofArt6 = ""
+        dblQty3 = 0
+        dblQty4 = 0
+        dblQty5 = 0
+        ' These values live on myReg rather than on the form, and they are reset here too.
+        myReg.Qtyx = 0
+        myReg.Qtyin = 0
+        myReg.sisax_qtynw = False
+        dblTotalSisa = 0
+        GridSJ.DisplayLayout.Bands(0).Override.RowSelectors = DefaultableBoolean.True
+        Dim bol As Boolean = TBoxNo.Focus
+    End Sub
+End Class

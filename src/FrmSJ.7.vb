@@ -1,0 +1,131 @@
+Option Compare Text
+
+Imports MySql.Data.MySqlClient
+Partial Public Class FrmSJ
+    Inherits System.Windows.Forms.Form
+
+    Private pub_WELTEVIK As WELTEVIK
+    Private pub_koneksi As MySqlConnection
+    Private pvar_stringSQL As String
+    Private pub_perintah As MySqlCommand
+    Private isi_nama_produk As String
+    Private pvar_intlnco, intlnnco As Integer
+
+    ''' <summary>
+    ''' Returns the item name from the last matched row, or "" when nothing matched. Also sets
+    ''' isi_nama_produk, pvar_intlnco (iditem) and intlnnco (idgudang) from that same row.
+    ''' </summary>
+    Public Function FTampilProdukCO(ByVal stritem As String, ByVal strjns As String, ByVal intlnco As Int32) As String
+        Me.Cursor = Cursors.WaitCursor
+        pub_koneksi = pub_WELTEVIK.F_con(pub_constr.pbc_server, pub_constr.pbc_username, pub_constr.pbc_password, pub_constr.pbc_database)
+        isi_nama_produk = ""
+        ' These defaults remain when no row is read.
+        pvar_intlnco = 9
+        intlnnco = 30
+        ' Option Compare Text makes this match case-insensitive. If strjns matches neither type,
+        ' pvar_stringSQL keeps the text built by the previous call.
+        If strjns = "SO Borongan" Then
+            If intlnco = 0 Then
+                pvar_stringSQL = "select " & _
+                    " tdetail.iditem," & _
+                    " mstbarang.item," & _
+                    " tgudang.gudang," & _
+                    " tdetail.idgudang " & _
+                    " from (tdetail " & _
+                    " left join mstbarang on mstbarang.iditem = tdetail.iditem)" & _
+                    " left join tgudang on tgudang.idgudang = tdetail.idgudang" & _
+                    " where" & _
+                    " tdetail.noso like @stritem" & _
+                    " and tdetail.statbrg = 1 and tdetail.statco = 1" & _
+                    " and (tdetail.qtyso - tdetail.qtyco > 0)" & _
+                    " and tdetail.satuan <> @satuan" & _
+                    " and left(mstbarang.item," & Integer.Parse(TBoxCO.Text) & _
+                    " order by item"
+            Else
+                ' intlnco is a prefix length. For example, with intlnco 2 and TBoxCO "12", the
+                ' filter is left(item,2) = 12. Integer.Parse runs outside the Try, so non-numeric
+                ' TBoxCO text throws to the caller.
+                pvar_stringSQL = "select " & _
+                    " tdetail.iditem," & _
+                    " mstbarang.item," & _
+                    " tgudang.gudang," & _
+                    " tdetail.idgudang " & _
+                    " from (tdetail " & _
+                    " left join mstbarang on mstbarang.iditem = tdetail.iditem)" & _
+                    " left join tgudang on tgudang.idgudang = tdetail.idgudang" & _
+                    " where" & _
+                    " tdetail.noso like @stritem" & _
+                    " and tdetail.statbrg = 1 and tdetail.statco = 1" & _
+                    " and (tdetail.qtyso - tdetail.qtyco > 0)" & _
+                    " and tdetail.satuan <> @satuan" & _
+                    " and left(mstbarang.item," & intlnco & ") = " & Integer.Parse(TBoxCO.Text) & _
+                    " order by item"
+            End If
+        End If
+        If strjns = "Kode Barang" Then
+            If intlnco = 0 Then
+                pvar_stringSQL = "select" & _
+                    " mstbarang.iditem," & _
+                    " mstbarang.item," & _
+                    " tgudang.gudang," & _
+                    " tgudang.idgudang" & _
+                    " from mstbarang" & _
+                    " inner join tgudang on tgudang.kod = left(mstbarang.item,2)" & _
+                    " where" & _
+                    " mstbarang.item like @stritem" & _
+                    " and tdetail.statbrg = 1 and tdetail.statco = 1" & _
+                    " and (tdetail.qtyso - tdetail.qtyco > 0)" & _
+                    " and tdetail.satuan <> @satuan" & _
+                    " and left(mstbarang.item," & Integer.Parse(TBoxCO.Text) & _
+                    " order by item"
+            Else
+                pvar_stringSQL = "select" & _
+                    " mstbarang.iditem," & _
+                    " mstbarang.item," & _
+                    " tgudang.gudang," & _
+                    " tgudang.idgudang" & _
+                    " from mstbarang" & _
+                    " inner join tgudang on tgudang.kod = left(mstbarang.item,2)" & _
+                    " where" & _
+                    " mstbarang.item like @stritem" & _
+                    " and tdetail.statbrg = 1 and tdetail.statco = 1" & _
+                    " and (tdetail.qtyso - tdetail.qtyco > 0)" & _
+                    " and tdetail.satuan <> @satuan" & _
+                    " and left(mstbarang.item," & intlnco & ") = " & Integer.Parse(TBoxCO.Text) & _
+                    " order by item"
+            End If
+        End If
+
+        Dim pria_baca As MySqlDataReader
+        Dim strjnscari As String = ""
+        Try
+            pub_koneksi.Open()
+            pub_perintah = New MySqlCommand(pvar_stringSQL, pub_koneksi)
+            ' Wrapping in % makes this a contains match: "AB" becomes "%AB%". A % or _ typed in
+            ' stritem also acts as a wildcard.
+            pub_perintah.Parameters.AddWithValue("@stritem", "%" & stritem & "%")
+            ' Rows whose unit equals SatPalet are excluded.
+            pub_perintah.Parameters.AddWithValue("@satuan", pub_constr.SatPalet)
+            pria_baca = pub_perintah.ExecuteReader
+            ' Each row overwrites the previous one, so the last row in item order wins.
+            While pria_baca.Read
+                strjnscari = IIf(IsDBNull(pria_baca.Item("item")), "", pria_baca.Item("item"))
+                isi_nama_produk = IIf(IsDBNull(pria_baca.Item("item")), "", pria_baca.Item("item"))
+                pvar_intlnco = IIf(IsDBNull(pria_baca.Item("iditem")), 0, pria_baca.Item("iditem"))
+                intlnnco = IIf(IsDBNull(pria_baca.Item("idgudang")), 0, pria_baca.Item("idgudang"))
+            End While
+            pria_baca.Close()
+
+        Catch ex As Exception
+            Dim peringatan As DialogResult
+            ' After an error, the function still returns whatever rows were read before it failed.
+            peringatan = MessageBox.Show("Terdapat Kesalahan Pada Sistem" & ex.Message.ToString())
+        End Try
+
+        ' This runs whether or not the query failed.
+        pub_koneksi.Close()
+        Me.Cursor = Cursors.Default
+        Return strjnscari
+
+    End Function
+End Class

@@ -1,0 +1,183 @@
+Imports MySql.Data.MySqlClient
+Partial Public Class FrmSM
+    Inherits System.Windows.Forms.Form
+
+    Dim WELTEVIK As WELTEVIK, WELTEVIKUser As WELTEVIKUser, WELTEVIKTra As WELTEVIKTra
+    Dim BolAddGrid As Boolean
+    Dim ConDB As MySqlConnection
+    Dim Query As String
+    Dim CmdDB As MySqlCommand
+    Dim Kode1 As String
+    Dim DtLokasi1 As DataTable
+    Dim DtLokasi As DataTable
+    Dim strlokasino, strdo, strdotergrid, LKSi As String
+    Dim strnama, strnamalks As String
+    Dim CboNo As Infragistics.Win.UltraWinGrid.UltraCombo
+
+    ''' <summary>
+    ''' Rights are applied again every time the form regains focus. Edit is always enabled, and
+    ''' Delete only when the login equals WELTEVIK_ROOT_NAME.
+    ''' </summary>
+    Private Sub FrmSM_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        WELTEVIKUser.F_frmrights(WELTEVIK.FLogInID, WELTEVIK.ReadXMLFile(gs_rights))
+        TBarMgr.Tools(WELTEVIK.mPerson_Edit).SharedProps.Enabled = WELTEVIK_TRUE
+        If WELTEVIK.FLogIn = WELTEVIK_ROOT_NAME Then
+            TBarMgr.Tools(WELTEVIK.mPerson_Delete).SharedProps.Enabled = WELTEVIK_TRUE
+        Else
+            TBarMgr.Tools(WELTEVIK.mPerson_Delete).SharedProps.Enabled = WELTEVIK_FALSE
+        End If
+
+    End Sub
+
+    Private Sub FrmSM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        WELTEVIKUser.F_frmrights(WELTEVIK.FLogInID, WELTEVIK.ReadXMLFile(gs_rights))
+        TBarMgr.Tools(WELTEVIK.mPerson_Cancel).SharedProps.Enabled = WELTEVIK_TRUE
+        If WELTEVIK.FLogIn = WELTEVIK_ROOT_NAME Then
+            TBarMgr.Tools(WELTEVIK.mPerson_Delete).SharedProps.Enabled = WELTEVIK_TRUE
+        Else
+            TBarMgr.Tools(WELTEVIK.mPerson_Delete).SharedProps.Enabled = WELTEVIK_FALSE
+        End If
+        TTips.SetToolTip(TBoxNo, CStr("ENTER For Browse No. or ESC for Cancel"))
+        BolAddGrid = WELTEVIK_FALSE
+        Kode1 = CStr("SM")
+        ' The prefix codes "SM" and "SPK" select which document number F_formcode builds for each
+        ' box.
+        TBoxCons.Text = WELTEVIKTra.F_formcode(Kode1)
+        TBoxCons1.Text = WELTEVIKTra.F_formcode(CStr("SPK"))
+        Dim TloC As New DataColumn
+        Dim TloN As New DataColumn
+        Dim TlokC As New DataColumn
+        Dim TlokN As New DataColumn
+        TloN.ColumnName = CStr("TloN")
+        TloC.ColumnName = CStr("TloC")
+        TlokC.ColumnName = CStr("TlokC")
+        TlokN.ColumnName = CStr("TlokN")
+        TlokN.DataType = System.Type.[GetType]("System.Boolean")
+        TlokN.DefaultValue = WELTEVIK_FALSE
+        DtLokasi.Columns.Add(TloC)
+        DtLokasi.Columns.Add(TloN)
+
+        DtLokasi1.Columns.Add(TlokC)
+        DtLokasi1.Columns.Add(TlokN)
+
+
+        ConDB = WELTEVIK.F_con(DBHost, DBName, DBUser, DBPasswd)
+        Try
+            Dim DR As MySqlDataReader
+            ConDB.Open()
+            'Jenis Servis
+            Query = "SELECT * from " & DBTable.TabJenisServis & ""
+            CmdDB = New MySqlCommand(Query, ConDB)
+            DR = CmdDB.ExecuteReader
+            While DR.Read
+                Dim NewRowTo As DataRow
+                NewRowTo = DtLokasi.NewRow()
+                ' Code and name both take NamaJenisServis, so the combo shows the same text it
+                ' stores; a null becomes "".
+                NewRowTo("TloC") = IIf(IsDBNull(DR("NamaJenisServis")) = True, "", DR("NamaJenisServis"))
+                NewRowTo("TloN") = IIf(IsDBNull(DR("NamaJenisServis")) = True, "", DR("NamaJenisServis"))
+                DtLokasi.Rows.Add(NewRowTo)
+            End While
+            DR.Close()
+            ' Root skips this check. The location table is read only when the user ID is blank or
+            ' the user name is not "root", ignoring case and spaces.
+            If WELTEVIK.FUserID.Trim = "" Or WELTEVIK.FUserName.ToLower.Trim <> "root" Then
+                Query = "SELECT * From " & DBTable.TabLokasiServis
+                CmdDB = New MySqlCommand(Query, ConDB)
+                DR = CmdDB.ExecuteReader
+                'Lokasi Servis
+                While DR.Read
+                    ' Only the first row decides. A null IDUser falls back to WELTEVIK_FALSE before
+                    ' CInt, and a value below 1 leaves the New tool as it was.
+                    If CInt(IIf(IsDBNull(DR("IDUser")) = True, WELTEVIK_FALSE, DR("IDUser"))) < 1 Then Exit While
+                    TBarMgr.Tools(WELTEVIK.mPerson_New).SharedProps.Visible = WELTEVIK_TRUE
+                    Exit While
+                End While
+                DR.Close()
+                ' If New is still hidden, the connection is closed and "No Rights" shown, but the
+                ' load goes on and still binds the combos and grid below.
+                If TBarMgr.Tools(WELTEVIK.mPerson_New).SharedProps.Visible = WELTEVIK_FALSE Then
+                    ConDB.Close()
+                    Dim Msg1 = MessageBox.Show("No Rights")
+                End If
+            End If
+        Catch SMExc As Exception
+            Dim Msg = MessageBox.Show("F_GetDtLokasi " & SMExc.Message)
+        End Try
+        ' This runs after the Catch as well, so the connection is closed on both the normal and
+        ' the error path.
+        ConDB.Close()
+
+        CboLokasi.DataSource = DtLokasi
+        CboLokasi.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns(CStr("TloN")).Width = 300
+
+        CboNo.DataSource = DtLokasi1
+        CboNo.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns(CStr("TlokN")).Width = 300
+
+        ' The KodeJs column must already exist in band 0, and its dropdown lists the rows of
+        ' DtLokasi1 through CboNo.
+        GridSM.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns(CStr("KodeJs")).Style = Infragistics.Win.UltraWinGrid.ColumnStyle.DropDown
+        GridSM.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns(CStr("KodeJs")).ValueList = CboNo
+
+        ErrProv.Clear()
+        strdotergrid = CStr(WELTEVIK_EmptyString)
+        strlokasino = CStr(WELTEVIK_EmptyString)
+        strnama = CStr(WELTEVIK_EmptyString)
+        LKSi = CStr(WELTEVIK_FALSE)
+        strdo = CStr("SPK")
+    End Sub
+
+    Private Sub TBarMgr_ToolClick(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles TBarMgr.ToolClick
+        ' The Case numbers follow the tool order in the toolbar: 0 clear, 1 save, 2 delete, 3
+        ' print, 4 close. Reordering the tools changes what each click does.
+        Select Case e.Tool.Index
+            Case 0
+                PClear()
+            Case 1
+                PSave("")
+            Case 2
+                PSave("Delete")
+            Case 3
+                ' DirectCast throws if this form's MDI parent is not a FrmMain.
+                Dim FrmSMPrint As New FrmSMPrint, F As FrmMain = DirectCast(Me.MdiParent, FrmMain)
+                FrmSMPrint.strcons = TBoxCons.Text
+                FrmSMPrint.intfprint = WELTEVIK.FLogIn
+                FrmSMPrint.MdiParent = F
+                FrmSMPrint.Show()
+            Case 4
+                Me.Close()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Resets the form to a fresh SPK entry, clearing grid rows and cached names before focus
+    ''' returns to the number box.
+    ''' </summary>
+    Public Sub PClear()
+        TBarMgr.Tools(WELTEVIK.mPerson_Save).SharedProps.Enabled = WELTEVIK_TRUE
+        TBarMgr.Tools(WELTEVIK.mPerson_Cancel).SharedProps.Enabled = WELTEVIK_TRUE
+        ErrProv.Clear()
+        BolAddGrid = WELTEVIK_FALSE
+        DTSM.Rows.Clear()
+        CBoJenis.Enabled = WELTEVIK_TRUE
+        CboLokasi.Enabled = WELTEVIK_TRUE
+        TBoxSPK.Enabled = WELTEVIK_TRUE
+        Label3.Visible = WELTEVIK_TRUE
+        TBoxCons1.Visible = WELTEVIK_TRUE
+        TBoxSPK.Visible = WELTEVIK_TRUE
+        TBoxNo.Text = CStr(WELTEVIK_EmptyString)
+        DtpTgl.Value = Now()
+        CBoJenis.Text = CStr("SPK")
+        CboLokasi.Text = CStr(WELTEVIK_EmptyString)
+        TBoxSPK.Text = CStr(WELTEVIK_EmptyString)
+        TBoxKet.Text = CStr(WELTEVIK_EmptyString)
+        strdo = CStr(WELTEVIK_EmptyString)
+        strdotergrid = CStr(WELTEVIK_EmptyString)
+        strnama = CStr(WELTEVIK_EmptyString)
+        strnamalks = CStr(WELTEVIK_EmptyString)
+        strlokasino = CStr(WELTEVIK_EmptyString)
+        GridSM.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Override.RowSelectors = WELTEVIK_TRUE
+        TBoxNo.Focus()
+    End Sub
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class FrmSM
+    Inherits System.Windows.Forms.Form
+
+    Dim cc As WELTEVIK
+    Dim conn As MySql.Data.MySqlClient.MySqlConnection
+    Dim sql As String
+    Dim cmd As MySql.Data.MySqlClient.MySqlCommand
+    Dim Sqls As String
+    ''' <summary>
+    ''' strjns picks the table: "Barang" reads items and "Jasa" reads services. The matched
+    ''' description is left in Sqls.
+    ''' </summary>
+    Public Function FTampilProduk(ByVal stritem As String, ByVal strjns As String) As String
+        Me.Cursor = Cursors.WaitCursor
+        conn = cc.F_con(pub.server, pub.user, pub.pass, pub.db)
+        Sqls = ""
+
+        If strjns = "Barang" Then
+            sql = "select sm_itemcode as Itemcode, sm_itemdesc as Description from [04a_m_item] where sm_itemcode=@stritem"
+        End If
+
+        If strjns = "Jasa" Then
+            sql = "select sl_code as Itemcode, sl_type as Description from [05a_m_sales] where sl_code=@stritem"
+        End If
+
+        Dim r As MySql.Data.MySqlClient.MySqlDataReader
+        Dim vConst As String = ""
+        Try
+            conn.Open()
+            cmd = New MySql.Data.MySqlClient.MySqlCommand(sql, conn)
+            cmd.Parameters.AddWithValue("@stritem", stritem)
+            r = cmd.ExecuteReader
+
+            ' When several rows match, the last row read wins. With no match, both values stay
+            ' empty strings.
+            While r.Read
+                vConst = IIf(IsDBNull(r("Remarks")) = True, "", r("Remarks"))
+                Sqls = IIf(IsDBNull(r("Description")) = True, "", r("Description"))
+            End While
+            r.Close()
+        Catch myerror As Exception
+            MessageBox.Show("Error message : " + myerror.Message.ToString)
+        End Try
+        ' Errors are caught above, so the connection is closed and the cursor reset even after a
+        ' failed query.
+        conn.Close()
+        Me.Cursor = Cursors.Default
+        Return vConst
+    End Function
+End Class

@@ -1,0 +1,33 @@
+Partial Public Class FrmSPK
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Must be assigned before the form gets focus.
+    ''' </summary>
+    Dim _user As WELTEVIKUser
+
+    ''' <summary>
+    ''' Activated fires each time the form becomes active, so the cursor returns to the order number
+    ''' every time.
+    ''' </summary>
+    Private Sub FrmAfter_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        TBoxNo.Select()
+    End Sub
+
+    Private Sub FrmAfter_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
+        ' Runs before the toolbar checks so they read rights loaded for this form and record
+        ' status, refreshed each time focus returns.
+        _user.F_frmrights(trans_no, trans_recidx)
+
+        ' Only a flag value of exactly 1 enables a command; 0 or any other value disables it.
+        TBarMgr.Tools(menutrans_pestana).SharedProps.Enabled = IIf((trans_canprint = 1), True, False)
+        ' Received records use the cancel-received right for the status command; any other status
+        ' uses the manual-close right instead.
+        If trans_recidx = statreceived Then
+            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = IIf((trans_cancancelreceived = 1), True, False)
+        Else
+            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = IIf((trans_canmanualclosed = 1), True, False)
+        End If
+    End Sub
+
+End Class

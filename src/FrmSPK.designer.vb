@@ -1,0 +1,53 @@
+Partial Class FrmSPK
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TBarMgr As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
+    Friend WithEvents FrmPO_Fill_Panel As System.Windows.Forms.Panel
+    Friend WithEvents _FrmMasuk_Toolbars_Dock_Area_Left As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FrmMasuk_Toolbars_Dock_Area_Right As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FrmMasuk_Toolbars_Dock_Area_Top As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FrmMasuk_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents Gbox1 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents TBoxNo As MaskedTextBox
+    Friend WithEvents TBoxKet As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents TBoxCons As TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents CMnProduk As ContextMenuStrip
+    Friend WithEvents TTips As System.Windows.Forms.ToolTip
+    Friend WithEvents ErrProv As System.Windows.Forms.ErrorProvider
+    Friend WithEvents DtpTgl As DateTimePicker
+    Friend WithEvents DtpKirim As DateTimePicker
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents RBtnJ2 As RadioButton
+    Friend WithEvents RBtnJ1 As RadioButton
+    Friend WithEvents TBoxStdu As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents TBoxNama As TextBox
+    Friend WithEvents TBoxProduct As MaskedTextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents TBoxCO As MaskedTextBox
+    Friend WithEvents TBoxCons1 As TextBox
+    Friend WithEvents TBoxJlh As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
+    Friend WithEvents GrdProses As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents DSBom As System.Data.DataSet
+    Friend WithEvents DTProses As System.Data.DataTable
+    Friend WithEvents DataColumn40 As System.Data.DataColumn
+    Friend WithEvents DataColumn41 As System.Data.DataColumn
+    Friend WithEvents DataColumn2 As System.Data.DataColumn
+    Friend WithEvents DataColumn4 As System.Data.DataColumn
+    Friend WithEvents DataColumn3 As System.Data.DataColumn
+    Friend WithEvents TBoxNama1 As TextBox
+    Friend WithEvents TBoxProduk1 As MaskedTextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents TBoxCruise As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents DataColumn1 As System.Data.DataColumn
+    Friend WithEvents TabC As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl1 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+End Class

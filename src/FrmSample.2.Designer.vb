@@ -1,0 +1,51 @@
+Partial Class FrmSample
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TBarMgr As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
+    Friend WithEvents FrmPO_Fill_Panel As Panel
+    Friend WithEvents _FrmMasuk_Toolbars_Dock_Area_Left As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FrmMasuk_Toolbars_Dock_Area_Right As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FrmMasuk_Toolbars_Dock_Area_Top As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FrmMasuk_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents Gbox1 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents TBoxNo As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TBoxCons As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents CMnProduk As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TTips As System.Windows.Forms.ToolTip
+    Friend WithEvents ErrProv As System.Windows.Forms.ErrorProvider
+    Friend WithEvents DtpTgl As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DtpDel As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents DataSet2 As System.Data.DataSet
+    Friend WithEvents DSCO As System.Data.DataSet
+    Friend WithEvents DTCO As System.Data.DataTable
+    Friend WithEvents DataColumn40 As System.Data.DataColumn
+    Friend WithEvents DataColumn41 As System.Data.DataColumn
+    Friend WithEvents DataColumn42 As System.Data.DataColumn
+    Friend WithEvents DataColumn43 As System.Data.DataColumn
+    Friend WithEvents DataColumn44 As System.Data.DataColumn
+    Friend WithEvents DataColumn45 As System.Data.DataColumn
+    Friend WithEvents DataColumn46 As System.Data.DataColumn
+    Friend WithEvents DataColumn47 As System.Data.DataColumn
+    Friend WithEvents DataColumn48 As System.Data.DataColumn
+    Friend WithEvents DataColumn49 As System.Data.DataColumn
+    Friend WithEvents DataColumn50 As System.Data.DataColumn
+    Friend WithEvents DataColumn51 As System.Data.DataColumn
+    Friend WithEvents DataColumn52 As System.Data.DataColumn
+    Friend WithEvents CBoJenis As System.Windows.Forms.ComboBox
+    Friend WithEvents DataColumn53 As System.Data.DataColumn
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TBoxUkuran As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents TBoxMaterial As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TBoxProduk As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBoxD8 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBoxD7 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBoxD6 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBoxD5 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBoxD4 As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,42 @@
+Imports VB = Microsoft.VisualBasic
+Imports System
+Imports System.Windows.Forms
+Imports System.Data
+Imports System.Data.SqlClient
+Imports System.Data.Odbc
+Imports System.Object
+Imports MySql.Data.MySqlClient
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+Imports Infragistics.Win.UltraWinEditors
+Partial Public Class FrmTT
+    Inherits System.Windows.Forms.Form
+
+    Dim UsrCode As WELTEVIKUser
+
+    ''' <summary>
+    ''' Button states are recomputed every time the form gets focus, so they always reflect the
+    ''' current values of c_user, kdkd1 and kdkd3 rather than those at load time.
+    ''' </summary>
+    Private Sub FrmPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        UsrCode.F_frmrights(c_user, kdkd2)
+
+        ' "BtnSave" and "BtnDelete" must match the tool keys defined on TBarMgr.
+        TBarMgr.Tools("BtnSave").SharedProps.Enabled = kdkd1
+        ' When c_user equals uname, delete follows the same flag as save (kdkd1); otherwise it
+        ' follows kdkd3.
+        If c_user = uname Then
+            TBarMgr.Tools("BtnDelete").SharedProps.Enabled = kdkd1
+        Else
+            TBarMgr.Tools("BtnDelete").SharedProps.Enabled = kdkd3
+        End If
+    End Sub
+
+    Private Sub FrmPO_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        ' Runs on every activation, so switching back to this form always moves the cursor to the
+        ' number field, even if another control last had focus.
+        TBoxNo.Select()
+    End Sub
+
+
+End Class

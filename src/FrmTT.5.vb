@@ -1,0 +1,83 @@
+Imports MySql.Data.MySqlClient
+Partial Public Class FrmTT
+    Inherits Form
+
+    Private c67c8a199cc18d781150e69619d08de9d As WELTEVIK
+
+    Private c843c693983e78a2e1683c91941889327 As MySqlConnection
+    Private c2410580ef1b5b08058a1f803172b0b89 As String
+    Private c6ba953b7d424d84a9918b843fdc87fa7 As MySqlCommand
+    Private cee5045afb4c700f9c756edba263988ef As String
+
+    ''' <summary>
+    ''' Fills DTFak with the supplier's invoices that still have a balance, and returns whether any
+    ''' were added.
+    ''' </summary>
+    Function FTampil1(ByVal strsup As String) As Boolean
+        TBarMgr.Tools(K0000).SharedProps.Enabled = K0001
+        TBarMgr.Tools(K0002).SharedProps.Enabled = K0003
+        Me.Cursor = Cursors.WaitCursor
+        c843c693983e78a2e1683c91941889327 = c67c8a199cc18d781150e69619d08de9d.F_con(gserver, guser, gpwd, gdb)
+        cee5045afb4c700f9c756edba263988ef = ""
+
+        Dim KRD As MySqlDataReader
+        Dim kRecCount As Boolean = K0004
+        Dim i1 As Integer
+        ' Cleared before the query, so a failed load leaves an empty table rather than the
+        ' previous supplier's rows.
+        DTFak.Rows.Clear()
+        Try
+            c843c693983e78a2e1683c91941889327.Open()
+            c2410580ef1b5b08058a1f803172b0b89 = "select t1.nokb_krd,t2.bayar,t1.total " _
+                    & "FROM t_kb_hd t1 " _
+                    & "LEFT JOIN t_kb_dt5 t2 ON t1.nokb_krd=t2.selected_krd " _
+                    & "WHERE t1.sup_npwp=" & gSqlPart & K0005 & MySqlHelper.EscapeString(strsup) & K0006
+            c6ba953b7d424d84a9918b843fdc87fa7 = New MySqlCommand(c2410580ef1b5b08058a1f803172b0b89, c843c693983e78a2e1683c91941889327)
+            c6ba953b7d424d84a9918b843fdc87fa7.CommandTimeout = K0007
+            KRD = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteReader
+            i1 = K0008
+            While KRD.Read
+                Dim KB As String = IIf(IsDBNull(KRD.Item(K0009)), "", KRD.Item(K0009))
+                Dim STAT As String = IIf(IsDBNull(KRD.Item(K0012)), K0014, KRD.Item(K0012))
+                Dim NV As Decimal = IIf(IsDBNull(KRD.Item(K0015)), K0017, KRD.Item(K0015))
+                Dim BYR As Decimal = IIf(IsDBNull(KRD.Item(K0018)), K0020, KRD.Item(K0018))
+                If STAT <> K0021 And (KB <> K0022 Or KB <> K0023) Then
+                    NV = CDec(CDbl(NV) / K0025)
+                End If
+                ' BYR now holds the outstanding balance: an adjusted amount of 1000 with 400 paid
+                ' leaves 600.
+                BYR = NV - BYR
+                ' Fully paid or overpaid invoices are not listed.
+                If BYR > 0 Then
+                    ' Numbering counts only the listed rows, so it stays consecutive.
+                    i1 = i1 + K0027
+                    Dim DR As DataRow = DTFak.NewRow
+                    DR(K0028) = i1
+                    DR(K0029) = IIf(IsDBNull(KRD.Item(K0030)), K0032, KRD.Item(K0030))
+                    DR(K0033) = KRD.GetDateTime(K0034)
+                    DR(K0035) = BYR
+                    DR(K0036) = K0037
+                    DR(K0038) = FNoUrut()
+                    DR(K0039) = IIf(IsDBNull(KRD.Item(K0040)), "", KRD.Item(K0040))
+                    DTFak.Rows.Add(DR)
+                    kRecCount = K0043
+                End If
+            End While
+
+            KRD.Close()
+        Catch ex As Exception
+            Dim d As DialogResult = MessageBox.Show(K0044 & ex.Message.ToString)
+        End Try
+
+        ' Runs even after an error, because the Catch block does not rethrow.
+        c843c693983e78a2e1683c91941889327.Close()
+        Me.Cursor = Cursors.Default
+        ' The tool is re-enabled only when at least one row was added and the user has the
+        ' matching role.
+        If kRecCount And gUserrole = K0045 Then
+            TBarMgr.Tools(K0046).SharedProps.Enabled = K0047
+        End If
+        Return kRecCount
+    End Function
+
+End Class

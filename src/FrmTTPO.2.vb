@@ -1,0 +1,33 @@
+Partial Public Class FrmTTPO
+    Inherits System.Windows.Forms.Form
+
+    Dim ClsUser As WELTEVIKUser
+
+    ''' <summary>
+    ''' Runs every time the window comes forward, so the cursor returns to the number field even if
+    ''' another field had it before.
+    ''' </summary>
+    Private Sub FileStuff_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+        TBoxNo.Select()
+    End Sub
+
+    ''' <summary>
+    ''' Rights are read again on every focus, so each toolbar state follows the current rights
+    ''' values.
+    ''' </summary>
+    Private Sub FileStuff_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        ' Mid is 1-based, so this drops the first four characters of the form name. A length past
+        ' the end just returns the rest, so a 7-character name yields characters 5 to 7. A name
+        ' shorter than 5 characters yields an empty string.
+        ClsUser.F_frmrights(Mid(Me.Name, 5, Me.Name.Length), ClsWELTEVIK.Jari_2.dsnull)
+        ' Enabled unless colnew equals tdk. This is read only after the rights call above.
+        Me.TBarMgr.Tools(bt_new1).SharedProps.Enabled = colnew <> tdk
+
+        If Clsq = ads Then
+            Me.TBarMgr.Tools(bt_new2).SharedProps.Enabled = colnew <> tdk
+        Else
+            Me.TBarMgr.Tools(bt_new2).SharedProps.Enabled = colnew <> tdk
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,144 @@
+Imports MySql.Data.MySqlClient
+Imports System.Windows.Forms
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+Imports System.Data.OleDb
+Partial Public Class FrmTTPO
+    Inherits System.Windows.Forms.Form
+
+    Dim BL As WELTEVIK
+    Dim StatusLimit As Boolean
+    Dim SQLstring As String
+    Dim cmdmy As MySqlCommand
+    Dim Al As String
+    Dim NoTran As String
+    Dim Ket As String
+    Dim KdSup As String
+    Dim CetakTgl As Date
+
+#Region "Tampilan Per Bukti"
+    Public Function FTampil0(ByVal strtrno As String) As Object
+        ' Save and edit stay disabled while loading; edit is re-enabled only by the check after
+        ' the connection closes.
+        TBarMgr.Tools(Trim("SimpanSJ")).SharedProps.Enabled = False
+        TBarMgr.Tools(Trim("EditSJ")).SharedProps.Enabled = False
+        Cursor = Cursors.WaitCursor
+        cn = BL.F_con(ConDB, UserName, Password, ConServer)
+        SQLstring = "SELECT b.DivisiKode,a.kodepembayaran,a.TotalTagihan,a.notransaksi,a.SupplierKode,d.SupplierNama,a.TglSP,a.Tgl,a.Keterangan " +
+                    "FROM pembayaranhutang a inner JOIN divisi b on a.DivisiKode=b.DivisiKode " +
+                    "Inner Join Supplier d on d.SupplierKode=a.SupplierKode Where a.LokasiKode=@Lokasi and a.NoTransaksi=@NoTransaksi"
+        Al = ""
+        Dim DR As MySqlDataReader
+        Dim stsedit As Boolean = True
+        ' Clear the grid first so that reloading a document replaces its lines instead of
+        ' appending to them.
+        DTFak.Rows.Clear()
+        Try
+            cn.Open()
+            cmdmy = New MySqlCommand(SQLstring, cn)
+            cmdmy.Parameters.AddWithValue("@Lokasi", KdLokasi)
+            cmdmy.Parameters.AddWithValue("@NoTransaksi", strtrno)
+            ' CommandTimeout is in seconds.
+            cmdmy.CommandTimeout = 630000
+            DR = cmdmy.ExecuteReader
+            While DR.Read
+                stsedit = True
+                StatusLimit = False
+                ' Al is overwritten below by the header's division code, so after the loop it
+                ' holds the last row's division code, or stays empty if no header matched.
+                Al = "GT"
+                NoTran = strtrno
+                CetakTgl = IIf(IsDBNull(DR.GetDateTime("tgl")) = True, Now, DR.GetDateTime("tgl"))
+                Ket = IIf(IsDBNull(DR("Keterangan")) = True, "", DR("Keterangan"))
+                KdSup = IIf(IsDBNull(DR("SupplierKode")) = True, "", DR("SupplierKode"))
+
+                TBoxNo.Text = strtrno
+                DtpTgl.Value = CetakTgl
+                TBoxDari.Text = Ket
+                Dim rowsdt() As DataRow
+                ' Single quotes are doubled so the DataTable filter expression stays valid. If
+                ' several rows match, the last supplier name wins.
+                rowsdt = DTSup.Select("SupplierKode='" + KdSup.Replace("'", "''") + "'", "")
+                Dim r As DataRow
+                For Each r In rowsdt
+                    CboSup.Text = r("SupplierNama")
+                Next
+                Al = IIf(IsDBNull(DR("Divisikode")) = True, "", DR("Divisikode"))
+            End While
+            DR.Close()
+            Dim blTra As New WELTEVIKTra
+            SQLstring = "select  NoTransaksi,NoFaktur,Tgl,NColiX,Berat,Ket1 " +
+                        "FROM pembayaranhutangfaktur " +
+                        "where NoTransaksi=@NoTransaksi and LokasiKode=@Lokasi"
+            cmdmy = New MySqlCommand(SQLstring, cn)
+            cmdmy.Parameters.AddWithValue("@NoTransaksi", strtrno)
+            cmdmy.Parameters.AddWithValue("@Lokasi", KdLokasi)
+            cmdmy.CommandTimeout = 630000
+            DR = cmdmy.ExecuteReader
+            Dim NoUrut As Integer = 0
+            While DR.Read
+                NoUrut = NoUrut + 1
+                Dim BarisBaru = DTFak.NewRow
+                BarisBaru("NoUrut") = NoUrut
+                BarisBaru("NoFaktur") = IIf(IsDBNull(DR("NoFaktur")) = True, "", DR("NoFaktur"))
+                BarisBaru("Tgl") = DR("Tgl")
+                BarisBaru("NColix") = IIf(IsDBNull(DR.GetDecimal("NColix")) = True, 0, DR.GetDecimal("NColix"))
+                BarisBaru("Berat") = 0
+                BarisBaru("NoDetail") = IIf(IsDBNull(DR.GetInt32("NoUrut")) = True, 0, DR.GetInt32("NoUrut"))
+                BarisBaru("Ukuran") = IIf(IsDBNull(DR("Ket1")) = True, "", DR("Ket1"))
+                BarisBaru("Ket") = IIf(IsDBNull(DR("Ket")) = True, "", DR("Ket"))
+                DTFak.Rows.Add(BarisBaru)
+                stsedit = True
+            End While
+            DR.Close()
+            ' The premium query uses the supplier code read from the header above.
+            SQLstring = "call Ttpo_1_BELIH("
+            SQLstring = SQLstring & "@Lokasi,@SupplierKode)"
+            cmdmy = New MySqlCommand(SQLstring, cn)
+            cmdmy.Parameters.AddWithValue("@Lokasi", KdLokasi)
+            cmdmy.Parameters.AddWithValue("@SupplierKode", KdSup)
+            cmdmy.CommandTimeout = 630000
+            DR = cmdmy.ExecuteReader
+            While DR.Read()
+
+                Dim BeliH As Decimal = IIf(IsDBNull(DR.GetDecimal("BeliH")) = True, 0, DR.GetDecimal("BeliH"))
+                Dim Premi As Decimal = IIf(IsDBNull(DR.GetDecimal("Premi")) = True, 0, DR.GetDecimal("Premi"))
+
+                ' A premium row is added only when Premi exceeds BeliH, and it carries the
+                ' difference. For example, Premi 150 and BeliH 100 give a row with NColix 50.
+                If Premi > BeliH Then
+                    Premi = Premi - BeliH
+                    ' Numbering continues after the invoice lines, so with 3 invoice lines the
+                    ' first premium row gets NoUrut 4.
+                    NoUrut = NoUrut + 1
+                    Dim Baris2 As DataRow = DTFak.NewRow
+                    Baris2("NoUrut") = NoUrut
+                    ' For premium rows, the NoFaktur column holds UrutanKe instead of an invoice
+                    ' number.
+                    Baris2("NoFaktur") = IIf(IsDBNull(DR.GetInt32("UrutanKe")) = True, 0, DR.GetInt32("UrutanKe"))
+                    Baris2("Tgl") = DR.GetDateTime("tgl")
+                    Baris2("NColix") = Premi
+                    Baris2("Berat") = 0
+                    Baris2("NoDetail") = FNoUrut()
+                    DTFak.Rows.Add(Baris2)
+                End If
+            End While
+            DR.Close()
+
+        Catch ex As Exception
+            ' On error, the rows already loaded stay in the grid.
+            MessageBox.Show("GTRA-Error on Load Data " & ex.Message.ToString)
+        End Try
+        cn.Close()
+        If stsedit = True Then
+            ' Editing is offered only when the division code is not "GT" and LokNonPPH is 0.
+            If (Al <> "GT" And LokNonPPH = 0) Then
+                TBarMgr.Tools(Trim("EditSJ")).SharedProps.Enabled = True
+            End If
+        End If
+        Cursor = Cursors.Default
+        Return stsedit
+    End Function
+#End Region
+
+End Class
