@@ -22,14 +22,14 @@ Public Class FrmAlert
 
         Me.Cursor = Cursors.WaitCursor
         Dim A As String = ""
-        Myconn = Cfg.F_con(sServer, sUser, sPassword, sDatabase)
+        Myconn = Cfg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Dim iRow As Integer
             Dim stok1, stok2 As Decimal
 
             Myconn.Open()
             A = "select *, "
-            A = A & "(select sum(ifnull(saldoakhir,0)) from " & sSchfile & ".saldo where bahankode=A.bahankode and bulan=month(now()) and tahun=year(now())) as Fisik from bahan A "
+            A = A & "(select sum(ifnull(saldoakhir,0)) from " & SvrDB_ & ".saldo where bahankode=A.bahankode and bulan=month(now()) and tahun=year(now())) as Fisik from bahan A "
             Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(A, Myconn)
             Dim dr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
             DtStok.Rows.Clear()

@@ -4,7 +4,7 @@ Option Explicit On
 Imports MySql.Data.MySqlClient
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
-    Dim MyBase_ As Global.WELTEVIK.WELTEVIK
+    Dim MyBase_ As New Global.WELTEVIK.WELTEVIK
     Dim Alerted As Boolean
 
     'Required by the Windows Form Designer
@@ -17,13 +17,13 @@ Partial Public Class FrmMain
             If LoginVariables.ClickCount > 0 Then
                 If LoginVariables.ClickCount > 1 And LoginVariables.ClickCount < 5 Then
                     ' The status text changes only while the count is 2, 3 or 4.
-                    StBar.Panels("Panel0").Text = "مدة عدم النشاط : " & LoginVariables.ClickCount
+                    StBar.Panels(0).Text = "مدة عدم النشاط : " & LoginVariables.ClickCount
                 End If
                 ' The user is marked offline only when a tick starts with the count at exactly 5.
                 ' Any database error here is ignored.
                 If LoginVariables.ClickCount = 5 Then
                     Dim myConnection As New MySqlConnection
-                    myConnection = MyBase_.F_con(LoginVariables.HostName, LoginVariables.Username, LoginVariables.Password, LoginVariables.DatabaseName)
+                    myConnection = MyBase_.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                     Try
                         myConnection.Open()
@@ -31,7 +31,7 @@ Partial Public Class FrmMain
                         mySQL = "UPDATE `Users` SET `IsOnline` = '0' WHERE `Users`.`UserID`= @UserID;"
 
                         Dim mycmd As New MySqlCommand(mySQL, myConnection)
-                        mycmd.Parameters.AddWithValue("@UserID", LoginVariables.UserId)
+                        mycmd.Parameters.AddWithValue("@UserID", Ps_ID)
                         Dim mdr As Integer = mycmd.ExecuteNonQuery()
 
                         myConnection.Close()
@@ -63,7 +63,7 @@ Partial Public Class FrmMain
             If LoginVariables.ClickCount = 0 Then
 
                 Dim myConnection As New MySqlConnection
-                myConnection = MyBase_.F_con(LoginVariables.HostName, LoginVariables.Username, LoginVariables.Password, LoginVariables.DatabaseName)
+                myConnection = MyBase_.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 Try
                     myConnection.Open()
@@ -72,7 +72,7 @@ Partial Public Class FrmMain
                     mySQL = "SELECT * FROM `AppPrimitives` WHERE PropertyKey = @UserID;"
 
                     Dim mycmd As New MySqlCommand(mySQL, myConnection)
-                    mycmd.Parameters.AddWithValue("@UserID", LoginVariables.UserId)
+                    mycmd.Parameters.AddWithValue("@UserID", Ps_ID)
                     Dim mdr As MySqlDataReader = mycmd.ExecuteReader()
 
                     While mdr.Read()

@@ -143,7 +143,7 @@ Partial Public Class FrmMain
             Dim StrSq, StrFun As String
             Dim ConnSq As New MySqlConnection
 
-            ConnSq = F_WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, Ps_PORT)
+            ConnSq = F_WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Try
                 ConnSq.Open()

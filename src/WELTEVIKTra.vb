@@ -12,7 +12,7 @@ Public Class WELTEVIKTra
         Dim ConServet As New MySqlConnection
         Dim strman As String = ""
 
-        ConServet = FcpServer.F_con(SvrIP_, Uid_, Pwd_, SvrDB_)
+        ConServet = FcpServer.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             ConServet.Open()
@@ -45,7 +45,7 @@ Public Class WELTEVIKTra
         Dim CmdSql As New MySqlCommand
         Dim ConServet As New MySqlConnection
 
-        ConServet = FcpServer.F_con(SvrIP_, Uid_, Pwd_, SvrDB_)
+        ConServet = FcpServer.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             ConServet.Open()
@@ -81,7 +81,7 @@ Public Class WELTEVIKTra
         Dim ConMySql As New MySqlConnection
         Dim bolHasil As Boolean = False
 
-        ConMySql = FcpServer.F_con(SvrIP_, Uid_, Pwd_, SvrDB_)
+        ConMySql = FcpServer.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             ConMySql.Open()
@@ -135,7 +135,7 @@ Public Class WELTEVIKTra
     End Function
 
     ''' <summary>
-    ''' Every call also sends the current UserID_ and Periode_. Errors are shown but not rethrown,
+    ''' Every call also sends the current Ps_ID and Periode_. Errors are shown but not rethrown,
     ''' so the caller cannot tell whether the stock changed.
     ''' </summary>
     Public Sub StokUpd(ByVal strbranch As String, ByVal strcdloc As String, ByVal strproduk As String, ByVal strcolli As String, ByVal strstdu As String, ByVal decModal As Decimal, ByVal decstdq As Decimal)
@@ -143,7 +143,7 @@ Public Class WELTEVIKTra
         Dim CmdSql As New MySqlCommand
         Dim ConServet As New MySqlConnection
 
-        ConServet = Fcpserver.F_con(SvrIP_, Uid_, Pwd_, SvrDB_)
+        ConServet = Fcpserver.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             ConServet.Open()
@@ -151,7 +151,7 @@ Public Class WELTEVIKTra
             With CmdSql
                 .CommandText = R.bo
                 .CommandType = CommandType.StoredProcedure
-                .Parameters.AddWithValue(R.bp, UserID_)
+                .Parameters.AddWithValue(R.bp, Ps_ID)
                 .Parameters(R.bp).Direction = ParameterDirection.Input
                 .Parameters.AddWithValue(R.cb, Periode_)
                 .Parameters(R.cb).Direction = ParameterDirection.Input
@@ -189,11 +189,11 @@ Public Class WELTEVIKTra
         Dim strCmd As String
         Dim decAmount As Decimal = 0
 
-        ConMySql = Fcpserver.F_con(SvrIP_, Uid_, Pwd_, SvrDB_)
+        ConMySql = Fcpserver.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             ConMySql.Open()
             strCmd = ""
-            strCmd = R.cc & CompCode_ & R.cmt & R.t & R.cn.e & R.ae & MySqlHelper.EscapeString(strproduk.Trim()) & R.bk & R.cn.h & R.ae & MySqlHelper.EscapeString(strcolli.Trim()) & R.bk & R.l & R.ae & MySqlHelper.EscapeString(strlok.Trim()) & R.bk & R.s & R.ae & MySqlHelper.EscapeString(strstdu.Trim()) & R.bk & R.K & R.q & Decprice
+            strCmd = R.cc & Ps_comID & R.cmt & R.t & R.cn.e & R.ae & MySqlHelper.EscapeString(strproduk.Trim()) & R.bk & R.cn.h & R.ae & MySqlHelper.EscapeString(strcolli.Trim()) & R.bk & R.l & R.ae & MySqlHelper.EscapeString(strlok.Trim()) & R.bk & R.s & R.ae & MySqlHelper.EscapeString(strstdu.Trim()) & R.bk & R.K & R.q & Decprice
             DrMySql = New MySqlCommand(strCmd, ConMySql).ExecuteReader
             While DrMySql.Read
                 ' Only the first row is used. Exit While skips the rest.
@@ -225,13 +225,13 @@ Public Class WELTEVIKTra
         Dim decPrice As Decimal = 0
         Dim intQMin, intQMax As Integer
 
-        ConMySql = Fcpserver.F_con(SvrIP_, Uid_, Pwd_, SvrDB_)
+        ConMySql = Fcpserver.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             ConMySql.Open()
             strCmd = ""
             Select Case Strjenis
                 Case "CASH"
-                    strCmd = R.cc & CompCode_ & R.cmt & R.t & R.cn.e & R.ae & MySqlHelper.EscapeString(If(stritem, "")) & R.bk & R.p
+                    strCmd = R.cc & Ps_comID & R.cmt & R.t & R.cn.e & R.ae & MySqlHelper.EscapeString(If(stritem, "")) & R.bk & R.p
                     DrMySql = New MySqlCommand(strCmd, ConMySql).ExecuteReader
                     While DrMySql.Read
                         decPrice = IIf(IsDBNull(DrMySql.GetDecimal(R.by)), 0, DrMySql.GetDecimal(R.by))
@@ -252,7 +252,7 @@ Public Class WELTEVIKTra
                 ' This branch reads its price from the column named by R.bx. The "CASH" branch
                 ' uses R.by instead. Both compare against the same min/max columns.
                 Case R.bx
-                    strCmd = R.cc & CompCode_ & R.cmt & R.t & R.cn.e & R.ae & MySqlHelper.EscapeString(If(stritem, "")) & R.bk & R.p
+                    strCmd = R.cc & Ps_comID & R.cmt & R.t & R.cn.e & R.ae & MySqlHelper.EscapeString(If(stritem, "")) & R.bk & R.p
                     DrMySql = New MySqlCommand(strCmd, ConMySql).ExecuteReader
                     While DrMySql.Read
                         decPrice = IIf(IsDBNull(DrMySql.GetDecimal(R.bx)), 0, DrMySql.GetDecimal(R.bx))
@@ -277,7 +277,7 @@ Public Class WELTEVIKTra
     End Function
 
     ''' <summary>
-    ''' Resolves the period for dtdate within CompCode_. It returns "" on failure.
+    ''' Resolves the period for dtdate within Ps_comID. It returns "" on failure.
     ''' </summary>
     Public Function F_Period(ByVal dtdate As Date) As String
         Dim FcpServer As New WELTEVIK
@@ -285,7 +285,7 @@ Public Class WELTEVIKTra
         Dim ConServet As New MySqlConnection
         Dim strman As String = ""
 
-        ConServet = FcpServer.F_con(SvrIP_, Uid_, Pwd_, SvrDB_)
+        ConServet = FcpServer.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             ConServet.Open()
@@ -293,7 +293,7 @@ Public Class WELTEVIKTra
             With CmdSql
                 .CommandText = R.bz
                 .CommandType = CommandType.StoredProcedure
-                .Parameters.AddWithValue(R.ca, CompCode_)
+                .Parameters.AddWithValue(R.ca, Ps_comID)
                 .Parameters(R.ca).Direction = ParameterDirection.Input
                 .Parameters.AddWithValue(R.cc, dtdate)
                 .Parameters(R.cc).Direction = ParameterDirection.Input
@@ -319,12 +319,12 @@ Public Class WELTEVIKTra
         Dim Fcpserver As New WELTEVIK
         Dim strCmd As String
 
-        ConMySql = Fcpserver.F_con(SvrIP_, Uid_, Pwd_, SvrDB_)
+        ConMySql = Fcpserver.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             ConMySql.Open()
             strCmd = R.cf
-            strCmd = strCmd & R.ah & R.ae & MySqlHelper.EscapeString(If(strusrx, "")) & R.bk & R.cg & Now.ToString(R.cl) & R.bk & R.cg & Now.ToString(R.ch) & R.bk & R.cg & CompCode_ & R.bk & R.cg & MySqlHelper.EscapeString(If(strtrx, "")) & R.bk & R.cg & MySqlHelper.EscapeString(If(strtrxno, "")) & R.bk & R.cg & MySqlHelper.EscapeString(If(stralasan, "")) & R.bk & R.cg & MySqlHelper.EscapeString(If(straction, "")) & R.p
+            strCmd = strCmd & R.ah & R.ae & MySqlHelper.EscapeString(If(strusrx, "")) & R.bk & R.cg & Now.ToString(R.cl) & R.bk & R.cg & Now.ToString(R.ch) & R.bk & R.cg & Ps_comID & R.bk & R.cg & MySqlHelper.EscapeString(If(strtrx, "")) & R.bk & R.cg & MySqlHelper.EscapeString(If(strtrxno, "")) & R.bk & R.cg & MySqlHelper.EscapeString(If(stralasan, "")) & R.bk & R.cg & MySqlHelper.EscapeString(If(straction, "")) & R.p
             Dim intHassil As Integer = New MySqlCommand(strCmd, ConMySql).ExecuteNonQuery
         Catch ex As Exception
             Dim dlgHasil As DialogResult = MessageBox.Show(R.t & ex.Message)

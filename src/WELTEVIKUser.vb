@@ -12,7 +12,7 @@ Public Class WELTEVIKUser
         Dim o As New WELTEVIK
         SetRightsVar()
         Dim con As New MySqlConnection
-        con = o.F_con(F_Server, F_user, F_PW, F_DB)
+        con = o.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim cmd As MySqlCommand
         Dim dtpr As MySqlDataReader

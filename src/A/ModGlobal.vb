@@ -47,5 +47,45 @@ Module ModGlobal
     Public Amount1 As Decimal
     Public Amount2 As Decimal
     Public Number7 As Integer
+
+    ' The session: one field per value, set by the connection setup and the login (FrmLogin).
+    ' Every other name a file used for one of these values points here.
+    Public Ps_Server As String = ""      ' database server
+    Public Ps_PORT As String = ""        ' database port
+    Public Ps_User_A As String = ""      ' database user
+    Public Ps_Pass_S As String = ""      ' database password
+    Public SvrDB_ As String = ""         ' database (schema) name
+    Public Ps_R0 As String = ""
+    Public Ps_ID As String = ""          ' user id of the login; empty: nobody logged in
+    Public Ps_User As String = ""        ' user name of the login
+    Public Ps_Name As String = ""        ' the user's full name
+    Public Ps_Group As String = ""       ' the user's group name
+    Public Ps_ID10 As String = ""        ' the user's group id
+    Public Ps_ap11 As Integer            ' 1: the user sees every tool
+    Public Ps_comID As String = ""       ' company
+    Public KodeCabang As String = ""     ' branch
+    Public Periode_ As String = ""       ' period (yyyyMM)
+    Public cTAB As String = "   |   "
+
+    ' The rights table that WELTEVIKUser.F_frmrights reads, and its group and module columns.
+    Public F_UserRIGHT As String = "user_rights"
+    Public F_UserRIGHTGROUP As String = "grp"
+    Public F_UserRIGHTMODULE As String = "module"
+    Public F_DBEerror As String = "Database error : "
+End Module
+
+' Rights of the form last asked for through WELTEVIKUser.F_frmrights.
+Module RightsVar
+    Public Kadd As Boolean
+    Public Kdel As Boolean
+    Public Kedit As Boolean
+    Public Kpost As Boolean
+    Public Kview As Boolean
+    Public Kadmin As Boolean
+End Module
+
+' Idle countdown of FrmMain's timers.
+Module LoginVariables
+    Public ClickCount As Integer
 End Module
 End Namespace

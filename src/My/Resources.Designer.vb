@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Namespace My
+Namespace My.Resources
     
     '''<summary>
     '''  A strongly-typed resource class, for looking up localized strings, etc.

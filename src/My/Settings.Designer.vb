@@ -43,6 +43,70 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Connection")> _
+        Public ReadOnly Property Key1() As String
+            Get
+                Return CType(Me("Key1"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Server")> _
+        Public ReadOnly Property Key2() As String
+            Get
+                Return CType(Me("Key2"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Option")> _
+        Public ReadOnly Property Key3() As String
+            Get
+                Return CType(Me("Key3"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("User")> _
+        Public ReadOnly Property Key4() As String
+            Get
+                Return CType(Me("Key4"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Port")> _
+        Public ReadOnly Property Key5() As String
+            Get
+                Return CType(Me("Key5"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Database")> _
+        Public ReadOnly Property Key6() As String
+            Get
+                Return CType(Me("Key6"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Password")> _
+        Public ReadOnly Property Key7() As String
+            Get
+                Return CType(Me("Key7"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("R0")> _
+        Public ReadOnly Property Key14() As String
+            Get
+                Return CType(Me("Key14"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
