@@ -2,7 +2,12 @@
 ''' Borderless lookup popup. Column 0 of the picked row always goes to Nilai_Balik1. Slots 2 to 8
 ''' take the column index held as text in the matching Letak_Nilai_Balik field.
 ''' </summary>
+Imports MySql.Data.MySqlClient
 Public Class FrmBrowse
+    Public Nilai_Balik1, Nilai_Balik2 As String, Nilai_Balik3, Nilai_Balik4, Nilai_Balik5, Nilai_Balik6, Nilai_Balik7, Nilai_Balik8 As Object
+    Public Letak_Nilai_Balik2, Letak_Nilai_Balik3, Letak_Nilai_Balik4, Letak_Nilai_Balik5, Letak_Nilai_Balik6, Letak_Nilai_Balik7, Letak_Nilai_Balik8 As String
+    Public FlagBrowse As Boolean
+    Public Shared Kode, Nama, Kode2, Kode3, Kode4, Kode5, Kode6, Kode7, Nama2, Nama3, Nama4, Nama5, Nama6, Bon, Tran As String, Pilih As Boolean
 
     ''' <summary>
     ''' KeyData includes modifier keys, so Shift+Enter or Ctrl+Escape match no case and do nothing
@@ -14,7 +19,8 @@ Public Class FrmBrowse
                 ' With no rows, Enter still closes the form and leaves every return slot
                 ' unchanged.
                 If DtGrid.Rows.Count > 0 Then
-                    Nilai_Balik1 = DtGrid.ActiveRow.Cells(0).Text
+                    Nilai_Balik1 = DtGrid.ActiveRow.Cells(0).Text : Kode = Nilai_Balik1 : Pilih = True
+                    If DtGrid.DisplayLayout.Bands(0).Columns.Count > 1 Then Nama = DtGrid.ActiveRow.Cells(1).Text
                     ' An empty position skips the slot, so it keeps whatever value it held before
                     ' the popup opened.
                     If Letak_Nilai_Balik2 <> "" Then
@@ -83,7 +89,8 @@ Public Class FrmBrowse
     ''' one.
     ''' </summary>
     Private Sub DtGrid_DoubleClickRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.DoubleClickRowEventArgs) Handles DtGrid.DoubleClickRow
-        Nilai_Balik1 = DtGrid.ActiveRow.Cells(0).Text
+        Nilai_Balik1 = DtGrid.ActiveRow.Cells(0).Text : Kode = Nilai_Balik1 : Pilih = True
+        If DtGrid.DisplayLayout.Bands(0).Columns.Count > 1 Then Nama = DtGrid.ActiveRow.Cells(1).Text
         If Letak_Nilai_Balik2 <> "" Then
             If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Letak_Nilai_Balik2 Then
                 Dim Posisi As Int16 = Int(Letak_Nilai_Balik2)
@@ -156,6 +163,53 @@ Public Class FrmBrowse
     Private Sub FrmBrowse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DtGrid.DisplayLayout.Bands(0).ColHeaderLines = 1
         ' This is reset on each load, so an earlier Escape does not carry over into this lookup.
-        FlagBrowse = False
+        FlagBrowse = False : Pilih = False
     End Sub
+
+    ''' <summary>
+    ''' Lists the numbers of the table the print form's own check reads (key not case-sensitive), the
+    ''' row starting with myvar2 active, and returns the pick's column 0, or myvar2 as given.
+    ''' </summary>
+    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+        Dim sqlstr As String = ""
+        Select Case LCase(myvar1)
+            Case "idkeluark"
+                sqlstr = "SELECT DISTINCT idkeluark FROM barangkeluark ORDER BY idkeluark DESC"
+            Case "ttp"
+                sqlstr = "SELECT DISTINCT TT_PO_Import FROM tran_header WHERE TT_PO_Import<>'' ORDER BY TT_PO_Import DESC"
+            Case "no"
+                sqlstr = "SELECT DISTINCT trnomor FROM po_r ORDER BY trnomor DESC"
+            Case "fnojual"
+                sqlstr = "SELECT DISTINCT fnojual FROM TRNPENJUALAN ORDER BY fnojual DESC"
+            Case "no_tandaterima"
+                sqlstr = "SELECT DISTINCT no_kwitansijadi FROM kpgjual WHERE KodeCabang=@cid ORDER BY no_kwitansijadi DESC"
+            Case "no_faktur"
+                sqlstr = "SELECT DISTINCT No_Faktur FROM Sample_Print_H ORDER BY No_Faktur DESC"
+            Case Else
+                Return myvar2
+        End Select
+        Try
+            Dim disp As New FrmBrowse
+            Dim ds As New DataSet
+            Dim sda As New MySqlDataAdapter(sqlstr, New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_))
+            sda.SelectCommand.Parameters.AddWithValue("@cid", KodeCabang)
+            sda.Fill(ds, "ds")
+            disp.DtGrid.DataSource = ds
+            disp.DtGrid.DataMember = "ds"
+            disp.Name = myvar1
+            If myvar2.Trim <> "" Then
+                For Each dr As Infragistics.Win.UltraWinGrid.UltraGridRow In disp.DtGrid.Rows
+                    If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(dr.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        dr.Activated = True
+                        Exit For
+                    End If
+                Next
+            End If
+            disp.ShowDialog()
+            If disp.FlagBrowse = False And disp.Nilai_Balik1 <> "" Then myvar2 = disp.Nilai_Balik1
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+        Return myvar2
+    End Function
 End Class

@@ -40,7 +40,7 @@ Public Class FrmCompany
     End Sub
     Private Sub FrmCompany_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
         'Form Rights
-        User.F_frmrights(cGLB.UserNameLogin, Me.Name)
+        User.F_frmrights(Ps_ID10, Me.Name)
         ' Unlike Load, this leaves Save alone, so a Save button already enabled by an edit stays
         ' enabled when focus returns.
         Me.TBarMgr.Tools(0).SharedProps.Enabled = False
@@ -49,7 +49,7 @@ Public Class FrmCompany
     End Sub
     Private Sub FrmCompany_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Form Rights
-        User.F_frmrights(cGLB.UserNameLogin, Me.Name)
+        User.F_frmrights(Ps_ID10, Me.Name)
         ' Tools are indexed in the order they were added: 0 New, 1 Save, 2 Delete, 3 Print, 4
         ' Exit. Save starts disabled and is enabled by the change handlers below.
         Me.TBarMgr.Tools(1).SharedProps.Enabled = False
@@ -80,7 +80,7 @@ Public Class FrmCompany
         Me.Cursor = Cursors.WaitCursor
         If TBoxNama.Text.Trim = "" Then ErrProv.SetError(TBoxNama, "Company name must be filled")
 
-        con = P.F_con(cGLB.DBServer, cGLB.DBUsername, cGLB.DBPassword, cGLB.DBName)
+        con = P.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Sqlstr = ""
 
         ' The SET list is built only from fields that differ from their loaded copies. If only
@@ -194,8 +194,8 @@ Public Class FrmCompany
             ' form never produces an UPDATE that touches only ComputerName and UserUpdate.
             If Sqlstr.Trim <> "" Then
                 Sqlstr = Sqlstr & ", ComputerName=@ComputerName, UserUpdate=@UserUpdate"
-                CMD.Parameters.AddWithValue("@ComputerName", cGLB.ComputerName)
-                CMD.Parameters.AddWithValue("@UserUpdate", cGLB.UserNameLogin)
+                CMD.Parameters.AddWithValue("@ComputerName", My.Computer.Name)
+                CMD.Parameters.AddWithValue("@UserUpdate", Ps_User)
                 Sqlstr = "Update Company set " & Sqlstr & " Where ID=1"
             End If
 
@@ -225,7 +225,7 @@ Public Class FrmCompany
     ''' </summary>
     Public Sub ptampil()
         Dim con As New MySql.Data.MySqlClient.MySqlConnection
-        con = P.F_con(cGLB.DBServer, cGLB.DBUsername, cGLB.DBPassword, cGLB.DBName)
+        con = P.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim dtreader As MySql.Data.MySqlClient.MySqlDataReader
         Me.TBarMgr.Tools(1).SharedProps.Enabled = False
         Me.TBarMgr.Tools(0).SharedProps.Enabled = False
@@ -288,7 +288,7 @@ Public Class FrmCompany
                 DTPtgl.Focus()
             Case Else
                 If TBoxNama.Text <> TNama Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -303,7 +303,7 @@ Public Class FrmCompany
                 TBoxNama.Focus()
             Case Else
                 If DTPtgl.Value <> Ttgl.Date Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -316,12 +316,12 @@ Public Class FrmCompany
     Private Sub DTPtgl_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DTPtgl.ValueChanged
         If DTPtgl.Value <> Ttgl.Date Then
             If Boobaru = True Then
-                If cGLB.C_Menu_New = 1 Then
+                If RightsVar.Kadd Then
                     Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     Exit Sub
                 End If
             Else
-                If cGLB.C_Menu_Edit = 1 Then
+                If RightsVar.Kedit Then
                     Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
 
@@ -337,7 +337,7 @@ Public Class FrmCompany
                 DTPtgl.Focus()
             Case Else
                 If TBoxNpwp.Text <> TNpwp Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -351,7 +351,7 @@ Public Class FrmCompany
                 TBoxNpwp.Focus()
             Case Else
                 If TBoxPKP.Text <> TNPKP Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -365,7 +365,7 @@ Public Class FrmCompany
                 TBoxPKP.Focus()
             Case Else
                 If DTPpkp.Value <> Tpkp.Date Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -374,12 +374,12 @@ Public Class FrmCompany
     Private Sub DTPpkp_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DTPpkp.ValueChanged
         If DTPpkp.Value <> Tpkp.Date Then
             If Boobaru = True Then
-                If cGLB.C_Menu_New = 1 Then
+                If RightsVar.Kadd Then
                     Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     Exit Sub
                 End If
             Else
-                If cGLB.C_Menu_Edit = 1 Then
+                If RightsVar.Kedit Then
                     Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
             End If
@@ -394,7 +394,7 @@ Public Class FrmCompany
                 DTPpkp.Focus()
             Case Else
                 If TBoxalamat.Text <> Talamat Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -409,7 +409,7 @@ Public Class FrmCompany
                 TBoxalamat.Focus()
             Case Else
                 If TBoxKota.Text <> TKota Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -423,7 +423,7 @@ Public Class FrmCompany
                 TBoxKota.Focus()
             Case Else
                 If TBoxPos.Text <> TPos Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -437,7 +437,7 @@ Public Class FrmCompany
                 TBoxPos.Focus()
             Case Else
                 If TBoxTlp.Text <> Ttlp Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -451,7 +451,7 @@ Public Class FrmCompany
                 TBoxTlp.Focus()
             Case Else
                 If TBoxFax.Text <> TFax Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -465,7 +465,7 @@ Public Class FrmCompany
                 TBoxFax.Focus()
             Case Else
                 If TBoxFax.Text <> TFax Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -479,7 +479,7 @@ Public Class FrmCompany
                 TBoxPerson.Focus()
             Case Else
                 If TBoxWeb.Text <> TWeb Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -493,7 +493,7 @@ Public Class FrmCompany
                 TBoxWeb.Focus()
             Case Else
                 If TBoxEmail.Text <> TEmail Then
-                    If cGLB.C_Menu_Edit = 1 Then
+                    If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If

@@ -31,7 +31,7 @@ Public Class FrmCustPrint
         cStrSql = ""
 
         'CEK KONEKSI MYSQL 
-        MyFCon = myfc.F_con(WELTEVIKData.WELTEVIKSvr, WELTEVIKData.WELTEVIKUser, WELTEVIKData.WELTEVIKPswd, WELTEVIKData.WELTEVIKDb)
+        MyFCon = myfc.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim DSMaster As New DSMaster
         Try
             MyFCon.Open()
@@ -76,7 +76,7 @@ Public Class FrmCustPrint
 
         ' The title has three lines: company header, date as yyyyMMdd, and time as H:M:S. Month
         ' and day are padded ("0" & 5 gives "05"), but the time parts are not, e.g. 9:5:3.
-        Title = "" & CRPT_HEADER_COMPANY.ToUpper.Trim & vbNewLine & _
+        Title = "" & Ps_comID.ToUpper.Trim & vbNewLine & _
            "" & Microsoft.VisualBasic.Now.Year & "" & Strings.Right("0" & Microsoft.VisualBasic.Now.Month, 2) & Strings.Right("0" & Microsoft.VisualBasic.Now.Day, 2) & vbNewLine & _
            "" & Microsoft.VisualBasic.Now.TimeOfDay.Hours & ":" & Microsoft.VisualBasic.Now.TimeOfDay.Minutes & ":" & Microsoft.VisualBasic.Now.TimeOfDay.Seconds
 
@@ -87,7 +87,8 @@ Public Class FrmCustPrint
 
         ' Print and export are shown only when the server name is exactly "localhost". Any other
         ' name hides them, even one that points at the same machine.
-        If WELTEVIKSvr = "localhost" Then
+        If Ps_Server = "localhost" Then
+
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

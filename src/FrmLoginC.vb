@@ -26,7 +26,7 @@ Public Class FrmLoginC
             iSsave = False
             Dim g As WELTEVIK = New WELTEVIK()
             Dim myConn As New MySqlConnection
-            myConn = g.F_con(Db.MySrv, Db.MyUser, Db.MyPass, Db.MyDb)
+            myConn = g.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Dim Opass As String = ""
             Try
@@ -142,7 +142,7 @@ Public Class FrmLoginC
         '' ## input  data
         Dim myConn As New MySqlConnection
         Dim myCmd As New MySqlCommand
-        myConn = g.F_con(Db.MySrv, Db.MyUser, Db.MyPass, Db.MyDb)
+        myConn = g.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
 

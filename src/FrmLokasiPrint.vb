@@ -30,7 +30,7 @@ Public Class FrmLokasiPrint
         Dim cn As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim SQL As String = ""
-        cn = xfo.F_con(Login.xServer, Login.xUsrNm, Login.xPass, Login.xInitC)
+        cn = xfo.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim ds As New DSMaster
 
@@ -40,7 +40,7 @@ Public Class FrmLokasiPrint
             SQL = "Select * from m_lokasi where Company=@Company"
 
             Dim cmd As New MySqlCommand(SQL, cn)
-            cmd.Parameters.AddWithValue("@Company", Login.ComboBox1.Text)
+            cmd.Parameters.AddWithValue("@Company", Ps_comID)
             Dim dr As MySqlDataReader = cmd.ExecuteReader
 
             ds.Tables("TblFreport").Clear()
@@ -66,14 +66,15 @@ Public Class FrmLokasiPrint
         Dim xKriteria As String
         ' Month and day are zero-padded but hours, minutes and seconds are not, so 9:05:07 prints
         ' as "9:5:7".
-        xKriteria = "KRITERIA : - " & Login.ComboBox1.Text.ToUpper.Trim & " - " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
+        xKriteria = "KRITERIA : - " & Ps_comID.ToUpper.Trim & " - " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
 
         rpt.SetDataSource(ds)
         rpt.SetParameterValue("xKriteria", xKriteria)
         CRptV.Visible = True
         CRptV.ReportSource = rpt
         ' Only the exact value "ADMINISTRATOR" shows print and export; any other level hides both.
-        If Level = "ADMINISTRATOR" Then
+        If Ps_Group = "ADMINISTRATOR" Then
+
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

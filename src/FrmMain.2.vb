@@ -5,42 +5,42 @@ Partial Public Class FrmMain
     ''' Each Case string must equal the Key of a tool in utamaTbar exactly, case included. A key
     ''' with no matching Case falls through the Select and the click does nothing.
     ''' </summary>
-    Private Sub utamaTbar_ToolClick(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles utamaTbar.ToolClick
+    Private Sub utamaTbar_ToolClick(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles TBarM.ToolClick
         Select Case e.Tool.Key
-            Case "btnPO"
+            Case "MSTS"
                 Dim frm As New FrmPO
                 ' MdiParent must be set before Show so the window opens inside the main window.
                 ' Setting it requires this form to be an MDI container, otherwise an
                 ' ArgumentException is thrown.
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnPOR"
+            Case "MSTH"
                 Dim frm As New FrmPOR
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnPSL" 'Tutup Pembelian
+            Case "MSTC" 'Tutup Pembelian
                 Dim frm As New FrmPerlunasanPO
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnTTPO"
+            Case "MSTP"
                 Dim frm As New FrmTTPO
                 frm.MdiParent = Me
                 frm.Show()
             ' This key has a space and no "btn" prefix, and it must stay that way to match its
             ' tool.
-            Case "Stock Check"
+            Case "P1"
                 Dim frm As New FrmMsk
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnBarangKeluar"
+            Case "P2"
                 Dim frm As New FrmKeluar
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnCO"
+            Case "MLM10"
                 Dim frm As New FrmCO
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnSJ"
+            Case "ML10"
                 ' Application.OpenForms lists every open form in the application, not only this
                 ' window's children, so a FrmSJ shown anywhere counts as already open.
                 Dim collection As FormCollection = Application.OpenForms
@@ -59,173 +59,179 @@ Partial Public Class FrmMain
                     frm.MdiParent = Me
                     frm.Show()
                 End If
-            Case "btnInvoice"
+            Case "MLB10"
                 Dim frm As New FrmFaktur
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnPSI" ' Perlunasan Faktur
+            Case "MLJ10" ' Perlunasan Faktur
                 Dim frm As New FrmPerlunasanFaktur
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnTT"
+            Case "MLK10"
                 Dim frm As New FrmTT
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnSample"
+            Case "MSTIN"
                 Dim frm As New FrmSample
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnPC"
+            Case "MSTOU"
                 Dim frm As New FrmSPK
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnSupplyMaterial"
+            Case "PRMS"
                 Dim frm As New FrmSM
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnPH" 'Pemakaian Hasil
+            Case "PRPP" 'Pemakaian Hasil
                 Dim frm As New FrmPH
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnUser"
+            Case "MSU2"
                 Dim frm As New FrmUser
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnGroupUser"
+            Case "MSU10"
                 Dim frm As New FrmGroup
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnCompany" ' CV
+            Case "MSID1" ' CV
                 Dim frm As New FrmCompany
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnBranch" 'Cabang
+            Case "MSID2" 'Cabang
                 Dim frm As New FrmCab
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnDepartement"
+            Case "MSID3"
                 Dim frm As New FrmLokasi
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnSales"
+            Case "MSID4"
                 Dim frm As New FrmSales
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnCust"
+            Case "MSPL"
                 Dim frm As New FrmCust
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnSupplier"
+            Case "MSSP"
                 Dim frm As New FrmSupplier
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnProduk"
+            Case "MSB1"
                 Dim frm As New FrmProduk
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnPU"
+            Case "MSB2"
                 Dim frm As New FrmProdukUnit
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnPH2"
+            Case "MSB3"
                 Dim frm As New FrmProdukPrice
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnBOM"
+            Case "MSB4"
                 Dim frm As New FrmBOM
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnPS"
+            Case "MSB5"
                 Dim frm As New FrmProdukSet
                 frm.MdiParent = Me
                 frm.Show()
 
-            Case "btnLaporanPembelian"
+            Case "LAP42"
                 Dim frm As New FrmLapPembelianPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanReturPembelian"
+            Case "LAP11"
                 Dim frm As New FrmLapReturPembelianPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanOutSPembelian"
+            Case "LAP21"
                 Dim frm As New FrmLapOutSPembelianPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanSupplier"
+            Case "LAP34"
                 Dim frm As New FrmLapHutangPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanBarangMasuk"
+            Case "LAP12"
                 Dim frm As New FrmLapPemasukkanPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanBarangKeluar"
+            Case "LAP13"
                 Dim frm As New FrmLapPengeluaranPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanStock"
+            Case "LAP45"
                 Dim frm As New FrmLapPersediaanPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanPenjualan"
+            Case "LAP22"
                 Dim frm As New FrmLapPenjualanPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanARCO"
+            Case "LAP33"
                 Dim frm As New FrmLapCOPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanARSJ"
+            Case "LAP47"
                 Dim frm As New FrmLapSJPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanARInvoice"
+            Case "LAP35"
                 Dim frm As New FrmLapPiutangPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanARAging"
+            Case "LAP23"
                 Dim frm As New FrmLapARAging
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanPengontrolanProduksi"
+            Case "LAP41"
                 Dim frm As New FrmLapSPKPrint
                 frm.MdiParent = Me
                 frm.Show()
             ' From here on, the report opened is fixed by the form created in each case, not by
             ' the wording of its key. Change a key and its toolbar tool together.
-            Case "btnLaporanPengikatanPolis"
+            Case "LAP43"
                 Dim frm As New FrmLapSupplyMaterialPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanKeputusanPenerimaanProduksi"
+            Case "LAP31"
                 Dim frm As New FrmLapPengeluaranMaterialPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanPenyerahanBuktiPolis"
+            Case "LAP32"
                 Dim frm As New FrmLapPemakaianMaterialPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanPengirimanPolis"
+            Case "LAP14"
                 Dim frm As New FrmLapProduksiHarianPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnLaporanPemberianPolis"
+            Case "LAP44"
                 Dim frm As New FrmLapOutStandingProduksiPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnPemakaianTools"
+            Case "LAP46"
                 Dim frm As New FrmLapPemakaianToolsPrint
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnBackupDB"
+            Case "MSHP1"
                 Dim frm As New FrmBackupRestore
                 frm.MdiParent = Me
                 frm.Show()
-            Case "btnClosing"
+            Case "MSHP3"
                 Dim frm As New FrmClosing
                 frm.MdiParent = Me
                 frm.Show()
+            Case "MSU3"
+                Dim frm As New FrmLoginC
+                frm.LblUser.Text = Ps_User
+                frm.ShowDialog()
+            Case "MSHP2"
+                Me.Close()
         End Select
     End Sub
 End Class

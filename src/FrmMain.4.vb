@@ -63,6 +63,8 @@ Partial Public Class FrmMain
         Dim PopupMenuTool21 As Infragistics.Win.UltraWinToolbars.PopupMenuTool = New Infragistics.Win.UltraWinToolbars.PopupMenuTool("MSHP")
         Dim ButtonTool24 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool("MSHP1")
         Dim ButtonTool25 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool("MSHP2")
+        Dim ButtonTool99 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool("MSHP3")
+        Dim ButtonTool100 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool("MSU3")
         Dim ButtonTool26 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool("MLB10")
         Dim Appearance8 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
         Dim ButtonTool27 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool("MSTC")
@@ -258,7 +260,7 @@ Partial Public Class FrmMain
         ButtonTool23.SharedProps.AppearancesSmall.Appearance = Appearance7
         ButtonTool23.SharedProps.Caption = "Sales Order"
         PopupMenuTool21.SharedProps.Caption = "MSHP"
-        PopupMenuTool21.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool24, ButtonTool25})
+        PopupMenuTool21.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool24, ButtonTool99, ButtonTool25})
         Appearance8.Image = Global.WELTEVIK.My.Resources.Resources.gbrfaktur
         ButtonTool26.SharedProps.AppearancesSmall.Appearance = Appearance8
         ButtonTool26.SharedProps.Caption = "Faktur Pajak"
@@ -299,7 +301,7 @@ Partial Public Class FrmMain
         Appearance19.Image = Global.WELTEVIK.My.Resources.Resources.gbruser
         PopupMenuTool26.SharedProps.AppearancesSmall.Appearance = Appearance19
         PopupMenuTool26.SharedProps.Caption = "Setting User"
-        PopupMenuTool26.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool52, ButtonTool53})
+        PopupMenuTool26.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool52, ButtonTool53, ButtonTool100})
         Appearance20.Image = Global.WELTEVIK.My.Resources.Resources.gbrcompany
         PopupMenuTool27.SharedProps.AppearancesSmall.Appearance = Appearance20
         PopupMenuTool27.SharedProps.Caption = "Perusahaan"
@@ -416,7 +418,9 @@ Partial Public Class FrmMain
         Appearance57.Image = Global.WELTEVIK.My.Resources.Resources.gbrlaporan
         ButtonTool98.SharedProps.AppearancesSmall.Appearance = Appearance57
         ButtonTool98.SharedProps.Caption = "Surat Perintah Kerja"
-        Me.TBarM.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {PopupMenuTool8, PopupMenuTool9, PopupMenuTool10, PopupMenuTool11, PopupMenuTool12, PopupMenuTool17, ButtonTool18, ButtonTool19, ButtonTool20, ButtonTool21, ButtonTool22, ButtonTool23, PopupMenuTool21, ButtonTool26, ButtonTool27, ButtonTool28, ButtonTool29, ButtonTool30, ButtonTool31, ButtonTool32, PopupMenuTool22, PopupMenuTool23, PopupMenuTool24, PopupMenuTool25, PopupMenuTool26, PopupMenuTool27, ButtonTool58, ButtonTool59, PopupMenuTool28, ButtonTool65, ButtonTool66, ButtonTool67, ButtonTool68, ButtonTool69, ButtonTool70, ButtonTool71, ButtonTool72, ButtonTool73, ButtonTool74, ButtonTool75, ButtonTool76, ButtonTool77, ButtonTool78, ButtonTool79, ButtonTool80, ButtonTool81, ButtonTool82, ButtonTool83, ButtonTool84, ButtonTool85, ButtonTool86, ButtonTool87, ButtonTool88, ButtonTool89, ButtonTool90, ButtonTool91, ButtonTool92, ButtonTool93, ButtonTool94, ButtonTool95, ButtonTool96, ButtonTool97, ButtonTool98})
+        ButtonTool99.SharedProps.Caption = "Tutup Buku"
+        ButtonTool100.SharedProps.Caption = "Ganti Password"
+        Me.TBarM.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {PopupMenuTool8, PopupMenuTool9, PopupMenuTool10, PopupMenuTool11, PopupMenuTool12, PopupMenuTool17, ButtonTool18, ButtonTool19, ButtonTool20, ButtonTool21, ButtonTool22, ButtonTool23, PopupMenuTool21, ButtonTool26, ButtonTool27, ButtonTool28, ButtonTool29, ButtonTool30, ButtonTool31, ButtonTool32, PopupMenuTool22, PopupMenuTool23, PopupMenuTool24, PopupMenuTool25, PopupMenuTool26, PopupMenuTool27, ButtonTool58, ButtonTool59, PopupMenuTool28, ButtonTool65, ButtonTool66, ButtonTool67, ButtonTool68, ButtonTool69, ButtonTool70, ButtonTool71, ButtonTool72, ButtonTool73, ButtonTool74, ButtonTool75, ButtonTool76, ButtonTool77, ButtonTool78, ButtonTool79, ButtonTool80, ButtonTool81, ButtonTool82, ButtonTool83, ButtonTool84, ButtonTool85, ButtonTool86, ButtonTool87, ButtonTool88, ButtonTool89, ButtonTool90, ButtonTool91, ButtonTool92, ButtonTool93, ButtonTool94, ButtonTool95, ButtonTool96, ButtonTool97, ButtonTool98, ButtonTool99, ButtonTool100})
         Me.TBarM.UseLargeImagesOnMenu = True
         Me.TBarM.UseLargeImagesOnToolbar = True
         '

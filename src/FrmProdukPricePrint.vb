@@ -12,6 +12,8 @@ Public Class FrmProdukPricePrint
     Dim SQLC As MySqlCommand
     Dim SQLQ As String
     Public intfprint As Integer
+    Dim RTag As Integer
+
 
     Private Sub FrmProdukPricePrint_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
@@ -36,7 +38,7 @@ Public Class FrmProdukPricePrint
         Dim conData As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim strSQL As String = ""
-        conData = C_WELTEVIK.F_con(DBSERVER, DBNAME, DBUSER, DBPASSWORD)
+        conData = C_WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim DS As New DSMaster
         Try
@@ -47,7 +49,7 @@ Public Class FrmProdukPricePrint
             ' name.
             strSQL = "Select A.*, A.Price AS SellPrice,B.* From mproduk A JOIN mcabang B ON A.IDCabang = B.IDCabang WHERE A.DeletedState IN (0) AND A.IDCabang = @IDCabang"
             Dim cmdT As MySqlCommand = New MySqlCommand(strSQL, conData)
-            cmdT.Parameters.AddWithValue("@IDCabang", LoggedCabangID)
+            cmdT.Parameters.AddWithValue("@IDCabang", KodeCabang)
             Dim drT As MySqlDataReader
             drT = cmdT.ExecuteReader
             DS.Tables("DTMASTER").Clear()
@@ -101,7 +103,7 @@ Public Class FrmProdukPricePrint
 
             ' Hours, minutes and seconds are joined without padding, so 9:05:07 becomes "957" and
             ' the time part can be ambiguous. Each part also reads Now separately.
-            LoginStr = "Print User :" + LoggedUserID.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121078) + Strings.Right("0" + CStr(Now.Day), 121086) + " @" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
+            LoginStr = "Print User :" + Ps_User.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121078) + Strings.Right("0" + CStr(Now.Day), 121086) + " @" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
             Report.SetDataSource(DS)
             Report.SetParameterValue("LoginStr", LoginStr)
             CRptV.Visible = CBool(121106)
@@ -122,7 +124,7 @@ Public Class FrmProdukPricePrint
             Dim Report2 As New RptFrmProdukPricePrint2
             Dim LoginStr As String
 
-            LoginStr = "Print User :" + LoggedUserID.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121154) + Strings.Right("0" + CStr(Now.Day), 121162) + " @" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
+            LoginStr = "Print User :" + Ps_User.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121154) + Strings.Right("0" + CStr(Now.Day), 121162) + " @" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
             Report2.SetDataSource(DS)
             Report2.SetParameterValue("LoginStr", LoginStr)
             CRptV.Visible = CBool(121182)
@@ -140,7 +142,7 @@ Public Class FrmProdukPricePrint
             Dim Report3 As New RptFrmProdukPricePrint3
             Dim LoginStr As String
 
-            LoginStr = "Print User :" + LoggedUserID.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121230) + Strings.Right("0" + CStr(Now.Day), 121238) + " @" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
+            LoginStr = "Print User :" + Ps_User.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121230) + Strings.Right("0" + CStr(Now.Day), 121238) + " @" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
             Report3.SetDataSource(DS)
             Report3.SetParameterValue("LoginStr", LoginStr)
             CRptV.Visible = CBool(121258)

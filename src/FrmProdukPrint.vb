@@ -35,7 +35,7 @@ Public Class FrmProdukPrint
         Dim myrd As MySqlDataReader
 
         ' The connection uses the credentials and settings entered on the login form.
-        myConPrint = MyWELTEVIK.F_con(FrmLogin.Txtuser.Text, FrmLogin.Txtpass.Text, FrmLogin.c1, FrmLogin.cB)
+        myConPrint = MyWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim MyDS As New DSMaster
         Dim MyDt As DataRow
         Try
@@ -45,7 +45,8 @@ Public Class FrmProdukPrint
 
             mycd = New MySqlCommand(MyStr, myConPrint)
             ' The store comes from the store chosen at login.
-            mycd.Parameters.AddWithValue("@store_code", CStr(FrmLogin.CBStore.SelectedValue))
+            mycd.Parameters.AddWithValue("@store_code", CStr(KodeCabang)
+)
             myrd = mycd.ExecuteReader
 
             MyDS.Tables("Produk").Clear()

@@ -34,7 +34,7 @@ Public Class FrmProdukSetPrint
         Cursor = Cursors.WaitCursor
 
         Dim StrSQL As String = ""
-        cnLocal = CLSCmn.F_con(Master.ServerName, Master.UserName, Master.Password, Master.DbName)
+        cnLocal = CLSCmn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim ds As New DSMaster
 
@@ -46,7 +46,7 @@ Public Class FrmProdukSetPrint
             Dim dr As MySqlDataReader
             Dim cmd As MySqlCommand
             cmd = New MySqlCommand(StrSQL, cnLocal)
-            cmd.Parameters.AddWithValue("@comp_cd", Master.sCompCode)
+            cmd.Parameters.AddWithValue("@comp_cd", Ps_comID)
             dr = cmd.ExecuteReader
             ' Cleared before refilling so a repeated preview does not append the same rows again.
             ds.Tables("Rpt_GetAllRpTData").Clear()
@@ -76,14 +76,15 @@ Public Class FrmProdukSetPrint
         Dim FileOuts As String
         ' Month and day are zero-padded to two digits; hours, minutes and seconds are not, so
         ' 9:05:03 gives "953".
-        FileOuts = "Produk_SET_" & Master.sCompName.ToUpper().Trim() & "_" & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "_" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        FileOuts = "Produk_SET_" & Ps_comID.ToUpper().Trim() & "_" & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "_" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
 
         rpt.SetDataSource(ds)
         rpt.SetParameterValue("FileOuts", FileOuts)
         CRptV.Visible = True
         CRptV.ReportSource = rpt
         ' Only level 1 gets the print and export buttons; every other level can only view.
-        If Master.sLCLvl = 1 Then
+        If Ps_ap11 = 1 Then
+
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

@@ -36,7 +36,7 @@ Public Class FrmProdukUnitPrint
         Dim CmdReader As MySql.Data.MySqlClient.MySqlDataReader
         Me.Cursor = Cursors.WaitCursor
         Dim StrSql As String = ""
-        CnDb = ObjWeltevik.F_con(con_ser, con_db, con_usr, con_pwd)
+        CnDb = ObjWeltevik.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim DsReports As New DSMaster
         Dim NewRow As DataRow
         Try
@@ -80,7 +80,8 @@ Public Class FrmProdukUnitPrint
         CRptV.ReportSource = Rpts
         ' Only the exact group name "Administrator" gets print and export, checked again on each
         ' preview.
-        If gc_usr_group = "Administrator" Then
+        If Ps_Group = "Administrator" Then
+
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

@@ -15,10 +15,10 @@ Public Class FrmSales
     End Sub
 
     Private Sub FrmSales_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
-        Cfgn1.F_frmrights(uThisUser, cn(176))
+        Cfgn1.F_frmrights(Ps_Group, cn(176))
         ' Save stays off until a field changes. Delete is enabled for any LevelUser other than 0.
         TBarMgr.Tools(1).SharedProps.Enabled = False
-        If LevelUser = 0 Then
+        If Ps_ap11 = 0 Then
             TBarMgr.Tools(2).SharedProps.Enabled = False
         Else
             TBarMgr.Tools(2).SharedProps.Enabled = True
@@ -26,15 +26,15 @@ Public Class FrmSales
     End Sub
 
     Private Sub FrmSales_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Cfgn1.F_frmrights(uThisUser, cn(176))
+        Cfgn1.F_frmrights(Ps_Group, cn(176))
         TBarMgr.Tools(1).SharedProps.Enabled = False
-        If LevelUser = 0 Then
+        If Ps_ap11 = 0 Then
             TBarMgr.Tools(2).SharedProps.Enabled = False
         Else
             TBarMgr.Tools(2).SharedProps.Enabled = True
         End If
         uBoleh = True
-        If lvlbtnsave = 1 Then
+        If RightsVar.Kadd Then
             BtnUNew.Enabled = True
         End If
         ErrProv.Clear()
@@ -61,7 +61,7 @@ Public Class FrmSales
                 ' The print form opens as a child of the same MDI parent, which must be a FrmMain
                 ' for this assignment.
                 Dim chForm As FrmMain = Me.MdiParent
-                FN.intfprint = LevelUser
+                FN.intfprint = Ps_ap11
                 FN.MdiParent = chForm
                 FN.Show()
             Case 4
@@ -72,7 +72,7 @@ Public Class FrmSales
     Sub Ptampil()
         Me.Cursor = Cursors.WaitCursor
         Dim Conn As New MySqlConnection
-        Conn = Cfgn.F_con(thisServer, thisUser, thispass, thisdb)
+        Conn = Cfgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Rows are cleared before connecting, so a failed query leaves the grid empty.
         DTSls.Rows.Clear()
         Dim S As String
@@ -82,7 +82,7 @@ Public Class FrmSales
             Conn.Open()
             S = "Select * from sls where scomp=@scomp"
             Dim CmdTampil As New MySqlCommand(S, Conn)
-            CmdTampil.Parameters.AddWithValue("@scomp", ncomp)
+            CmdTampil.Parameters.AddWithValue("@scomp", Ps_comID)
             dtreader = CmdTampil.ExecuteReader
             While dtreader.Read
                 ' This local shadows the Date field Ssts, so reading the status here leaves the
@@ -176,10 +176,10 @@ Public Class FrmSales
         ' rights; loaded ones need edit rights.
         If TBoxNama.Text <> Sn Then
             If uBoleh = True Then
-                If lvlbtnsave = 1 Then
+                If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
-            ElseIf lvlbtnedit = 1 Then
+            ElseIf RightsVar.Kedit Then
                 TBarMgr.Tools(1).SharedProps.Enabled = True
             End If
         End If
@@ -196,10 +196,10 @@ Public Class FrmSales
         End Select
         If TBoxalamat.Text <> Salmt Then
             If uBoleh = True Then
-                If lvlbtnsave = 1 Then
+                If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
-            ElseIf lvlbtnedit = 1 Then
+            ElseIf RightsVar.Kedit Then
                 TBarMgr.Tools(1).SharedProps.Enabled = True
             End If
         End If
@@ -216,10 +216,10 @@ Public Class FrmSales
         End Select
         If TBoxTlp.Text <> Stlp Then
             If uBoleh = True Then
-                If lvlbtnsave = 1 Then
+                If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
-            ElseIf lvlbtnedit = 1 Then
+            ElseIf RightsVar.Kedit Then
                 TBarMgr.Tools(1).SharedProps.Enabled = True
             End If
         End If
@@ -236,10 +236,10 @@ Public Class FrmSales
         End Select
         If DtpTgl.Value <> Ssts Then
             If uBoleh = True Then
-                If lvlbtnsave = 1 Then
+                If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
-            ElseIf lvlbtnedit = 1 Then
+            ElseIf RightsVar.Kedit Then
                 TBarMgr.Tools(1).SharedProps.Enabled = True
             End If
         End If
@@ -247,10 +247,10 @@ Public Class FrmSales
     Private Sub DtpTgl_ValueChanged(sender As Object, e As EventArgs) Handles DtpTgl.ValueChanged
         If DtpTgl.Value <> Ssts.Date Then
             If uBoleh = True Then
-                If lvlbtnsave = 1 Then
+                If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
-            ElseIf lvlbtnedit = 1 Then
+            ElseIf RightsVar.Kedit Then
                 TBarMgr.Tools(1).SharedProps.Enabled = True
             End If
         End If
@@ -268,10 +268,10 @@ Public Class FrmSales
         End Select
         If TBoxrem.Text <> Srem Then
             If uBoleh = True Then
-                If lvlbtnsave = 1 Then
+                If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
-            ElseIf lvlbtnedit = 1 Then
+            ElseIf RightsVar.Kedit Then
                 TBarMgr.Tools(1).SharedProps.Enabled = True
             End If
         End If
@@ -297,14 +297,14 @@ Public Class FrmSales
         End If
         Dim Conn As New MySqlConnection
         Dim Cmd As New MySqlCommand
-        Conn = Cfgn.F_con(thisServer, thisUser, thispass, thisdb)
+        Conn = Cfgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim S As String = ""
         Try
             Conn.Open()
             Cmd.Connection = Conn
             ' All parameters are added once up front. Each statement below uses only the ones it
             ' names.
-            Cmd.Parameters.AddWithValue("@scomp", ncomp)
+            Cmd.Parameters.AddWithValue("@scomp", Ps_comID)
             Cmd.Parameters.AddWithValue("@scd", TBoxKode.Text)
             Cmd.Parameters.AddWithValue("@snm", TBoxNama.Text)
             Cmd.Parameters.AddWithValue("@salmt1", TBoxalamat.Text)
@@ -312,8 +312,8 @@ Public Class FrmSales
             ' Only the date part is sent; the time of day from the picker is dropped.
             Cmd.Parameters.AddWithValue("@sts", DtpTgl.Value.ToString("yyyy-MM-dd"))
             Cmd.Parameters.AddWithValue("@drem", TBoxrem.Text)
-            Cmd.Parameters.AddWithValue("@waktu", nwaktu)
-            Cmd.Parameters.AddWithValue("@wuser", uThisUser)
+            Cmd.Parameters.AddWithValue("@waktu", Now)
+            Cmd.Parameters.AddWithValue("@wuser", Ps_User)
             If Cf = cn(186) Then
                 S = "delete from sls where scd=@scd and scomp=@scomp"
                 Cmd.CommandText = S
@@ -398,7 +398,7 @@ Public Class FrmSales
     Sub ptampil2(strkey As String)
         Me.Cursor = Cursors.WaitCursor
         Dim Conn As New MySqlConnection
-        Conn = Cfgn.F_con(thisServer, thisUser, thispass, thisdb)
+        Conn = Cfgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Save and Delete start disabled. Delete comes back only with delete rights, and Save
         ' waits for an edit.
         TBarMgr.Tools(1).SharedProps.Enabled = False
@@ -408,7 +408,7 @@ Public Class FrmSales
             Dim ql As String = "Select * from sls where scd=@scd and scomp=@scomp"
             Dim CmdTampil As New MySqlCommand(ql, Conn)
             CmdTampil.Parameters.AddWithValue("@scd", strkey)
-            CmdTampil.Parameters.AddWithValue("@scomp", ncomp)
+            CmdTampil.Parameters.AddWithValue("@scomp", Ps_comID)
             Dim dtreader As MySqlDataReader = CmdTampil.ExecuteReader
             While dtreader.Read
                 Scl = strkey
@@ -432,7 +432,7 @@ Public Class FrmSales
                 ' False switches the form to edit mode. TBoxKode_TextChanged locks the code, Save
                 ' needs edit rights, and Psimpan issues an update instead of an insert.
                 uBoleh = False
-                If lvlbtndel = 1 Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools(2).SharedProps.Enabled = True
                 End If
             End While
@@ -456,10 +456,10 @@ Public Class FrmSales
     Private Sub Gridsls_CellChange(sender As Object, e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles Gridsls.CellChange
         If e.Cell.DataChanged Then
             Select Case e.Cell.Column.Key.ToLower
-                Case "ssts"
+                Case "datacolumn7"
                     Dim Conn As New MySqlConnection
                     Dim Cmd As New MySqlCommand
-                    Conn = Cfgn.F_con(thisServer, thisUser, thispass, thisdb)
+                    Conn = Cfgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     Try
                         Conn.Open()
                         ' Any value other than 1 is written as 0.
@@ -467,7 +467,7 @@ Public Class FrmSales
                         Cmd.Connection = Conn
                         Cmd.CommandText = S
                         Cmd.Parameters.AddWithValue("@scd", Gridsls.ActiveRow.Cells(1).Text.Trim)
-                        Cmd.Parameters.AddWithValue("@scomp", ncomp)
+                        Cmd.Parameters.AddWithValue("@scomp", Ps_comID)
                         Dim ExeS As Integer = Cmd.ExecuteNonQuery
                     Catch ex As Exception
 
@@ -477,4 +477,11 @@ Public Class FrmSales
         End If
     End Sub
 
+    ' Hidden lookup: these texts are named only by number; they are read by name from the
+    ' program's resources, none of which is shipped here, so each reads as Nothing.
+    Private Function cn(ByVal n As Integer) As String
+        Return My.Resources.ResourceManager.GetString("cn" & n)
+    End Function
+
 End Class
+

@@ -7,6 +7,9 @@ Public Class FrmSalesPrint
     Dim FormCmd As MySql.Data.MySqlClient.MySqlCommand
     Dim FormSQL As String
     Public intfprint As Integer
+    ' The invoice whose lines are printed; the opener sets it.
+    Public Invno As String = ""
+
 
     Private Sub FrmSalesPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -30,14 +33,14 @@ Public Class FrmSalesPrint
         Dim xSql, xTitle As String
         Me.Cursor = Cursors.WaitCursor
 
-        xCon = CtrlFunc.F_con(CLASS_CompConfig.ServerName, CLASS_CompConfig.IniPath, CLASS_CompConfig.DBaseName, CLASS_CompConfig.UserId)
+        xCon = CtrlFunc.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim dsReport As New DSMaster
         Try
             xCon.Open()
             xSql = "SELECT * From invoicedetail where invoicedetail.InvNo = @InvNo "
 
             Dim cmdReport As New MySql.Data.MySqlClient.MySqlCommand(xSql, xCon)
-            cmdReport.Parameters.AddWithValue("@InvNo", CLASS_Transaction.Invno)
+            cmdReport.Parameters.AddWithValue("@InvNo", Invno)
             Dim drReport As MySql.Data.MySqlClient.MySqlDataReader = cmdReport.ExecuteReader
             ' Cleared first so pressing Preview again does not append duplicate line items.
             dsReport.Tables("invoicedetail").Clear()
@@ -67,7 +70,7 @@ Public Class FrmSalesPrint
 
         ' Month and day are zero-padded (month 3, day 7 gives 0307); hours, minutes and seconds
         ' are not.
-        xTitle = "WELTEVIK - Sales Invoice - " & CLASS_CompConfig.CompName.ToUpper.Trim & " - " & _
+        xTitle = "WELTEVIK - Sales Invoice - " & Ps_comID.ToUpper.Trim & " - " & _
                             Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " - " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
 
         rptPrint.SetDataSource(dsReport)
@@ -76,7 +79,7 @@ Public Class FrmSalesPrint
         CRptV.Visible = True
         CRptV.ReportSource = rptPrint
         ' Both branches set the buttons, so each preview reapplies the current user's level.
-        If CLASS_UserConfig.Level = 1 Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

@@ -34,7 +34,7 @@ Public Class FrmSupplierPrint
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         SQL = ""
-        myConnection = KLib.F_con(Ktra.serv, Ktra.P, Ktra.ID, Ktra.Pwd)
+        myConnection = KLib.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         '=================================================================================================
         Dim DS As New DSMaster
         Try
@@ -81,7 +81,7 @@ Public Class FrmSupplierPrint
         ' Builds the ParamText stamp: "Tahun " plus the working year, a line break, the date as
         ' zero-padded yyyyMMdd, the same date as unpadded year/month/day, then unpadded
         ' hours:minutes:seconds, so 09:07:04 prints as 9:7:4.
-        PName = "Tahun " & KUser.Thn.ToUpper.Trim & "," & vbNewLine & Now.Year & _
+        PName = "Tahun " & Microsoft.VisualBasic.Left(Periode_, 4).ToUpper.Trim & "," & vbNewLine & Now.Year & _
                 Microsoft.VisualBasic.Right("0" & Now.Month, 2) & _
                 Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "," & Now.Year & "/" & Now.Month & "/" & Now.Day & "," & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
         rptdoc.SetDataSource(DS)
@@ -91,7 +91,8 @@ Public Class FrmSupplierPrint
         CRptV.ReportSource = rptdoc
         ' Only user level "001" may print or export; other levels can view only. This is set again
         ' on every preview.
-        If KUser.ULev = "001" Then
+        If Ps_ID10 = "001" Then
+
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

@@ -26,21 +26,21 @@ Partial Class FrmUser
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
-        Dim UltraToolbar1 As Infragistics.Win.UltraWinToolbars.UltraToolbar = New Infragistics.Win.UltraWinToolbars.UltraToolbar(Global.WELTEVIK.My.Resources.Resource_ID.mnutoolmenu)
-        Dim ButtonTool1 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbaru)
-        Dim ButtonTool2 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbarsave)
-        Dim ButtonTool3 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbardel)
-        Dim ButtonTool4 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbarp)
-        Dim ButtonTool5 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbarclose)
-        Dim ButtonTool6 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbaru)
+        Dim UltraToolbar1 As Infragistics.Win.UltraWinToolbars.UltraToolbar = New Infragistics.Win.UltraWinToolbars.UltraToolbar(Global.WELTEVIK.My.Resources.mnutoolmenu)
+        Dim ButtonTool1 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbaru)
+        Dim ButtonTool2 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbarsave)
+        Dim ButtonTool3 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbardel)
+        Dim ButtonTool4 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbarp)
+        Dim ButtonTool5 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbarclose)
+        Dim ButtonTool6 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbaru)
         Dim Appearance2 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
-        Dim ButtonTool7 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbarsave)
+        Dim ButtonTool7 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbarsave)
         Dim Appearance3 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
-        Dim ButtonTool8 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbardel)
+        Dim ButtonTool8 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbardel)
         Dim Appearance4 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
-        Dim ButtonTool9 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbarp)
+        Dim ButtonTool9 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbarp)
         Dim Appearance5 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
-        Dim ButtonTool10 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.Resource_ID.mbarclose)
+        Dim ButtonTool10 As Infragistics.Win.UltraWinToolbars.ButtonTool = New Infragistics.Win.UltraWinToolbars.ButtonTool(Global.WELTEVIK.My.Resources.mbarclose)
         Dim Appearance6 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
         Dim Appearance7 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
         Dim Appearance8 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
@@ -125,27 +125,27 @@ Partial Class FrmUser
         UltraToolbar1.DockedColumn = 0
         UltraToolbar1.DockedRow = 0
         UltraToolbar1.NonInheritedTools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool1, ButtonTool2, ButtonTool3, ButtonTool4, ButtonTool5})
-        UltraToolbar1.Text = Global.WELTEVIK.My.Resources.Resource_ID.mnutoolmenu
+        UltraToolbar1.Text = Global.WELTEVIK.My.Resources.mnutoolmenu
         Me.TBarMgr.Toolbars.AddRange(New Infragistics.Win.UltraWinToolbars.UltraToolbar() {UltraToolbar1})
-        Appearance2.Image = Global.WELTEVIK.My.Resources.Resource_ID.gbrnew
+        Appearance2.Image = Global.WELTEVIK.My.Resources.gbrnew
         ButtonTool6.SharedPropsInternal.AppearancesSmall.Appearance = Appearance2
-        ButtonTool6.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.Resource_ID.mbaru
+        ButtonTool6.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.mbaru
         ButtonTool6.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.F2
-        Appearance3.Image = Global.WELTEVIK.My.Resources.Resource_ID.gbrsave
+        Appearance3.Image = Global.WELTEVIK.My.Resources.gbrsave
         ButtonTool7.SharedPropsInternal.AppearancesSmall.Appearance = Appearance3
-        ButtonTool7.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.Resource_ID.mbarsave
+        ButtonTool7.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.mbarsave
         ButtonTool7.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.F3
-        Appearance4.Image = Global.WELTEVIK.My.Resources.Resource_ID.gbrdelete
+        Appearance4.Image = Global.WELTEVIK.My.Resources.gbrdelete
         ButtonTool8.SharedPropsInternal.AppearancesSmall.Appearance = Appearance4
-        ButtonTool8.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.Resource_ID.mbardel
+        ButtonTool8.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.mbardel
         ButtonTool8.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.F5
-        Appearance5.Image = Global.WELTEVIK.My.Resources.Resource_ID.gbrPrint
+        Appearance5.Image = Global.WELTEVIK.My.Resources.gbrPrint
         ButtonTool9.SharedPropsInternal.AppearancesSmall.Appearance = Appearance5
-        ButtonTool9.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.Resource_ID.mbarp
+        ButtonTool9.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.mbarp
         ButtonTool9.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.ShiftF6
-        Appearance6.Image = Global.WELTEVIK.My.Resources.Resource_ID.gbrexit
+        Appearance6.Image = Global.WELTEVIK.My.Resources.gbrexit
         ButtonTool10.SharedPropsInternal.AppearancesSmall.Appearance = Appearance6
-        ButtonTool10.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.Resource_ID.mbarclose
+        ButtonTool10.SharedPropsInternal.Caption = Global.WELTEVIK.My.Resources.mbarclose
         ButtonTool10.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.ShiftF9
         Me.TBarMgr.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool6, ButtonTool7, ButtonTool8, ButtonTool9, ButtonTool10})
         Me.TBarMgr.UseLargeImagesOnToolbar = True
@@ -482,8 +482,8 @@ Partial Class FrmUser
         'DataColumn7
         '
         Me.DataColumn7.ColumnName = "passw"
-        Me.DataColumn7.DataType = GetType(Long)
-        Me.DataColumn7.DefaultValue = CType(0, Long)
+        Me.DataColumn7.DataType = GetType(String)
+        Me.DataColumn7.DefaultValue = ""
         '
         'DataColumn4
         '

@@ -13,15 +13,15 @@ Public Class FrmUser
 
 
     Private Sub FrmUser_GotFocus(sender As Object, e As System.EventArgs) Handles Me.GotFocus
-        Upriv.F_frmrights(sUsr_id, Me.Name)
+        Upriv.F_frmrights(Ps_ID10, Me.Name)
         TBarMgr.Tools(1).SharedProps.Enabled = True
     End Sub
 
     Private Sub FrmUser_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Upriv.F_frmrights(sUsr_id, Me.Name)
+        Upriv.F_frmrights(Ps_ID10, Me.Name)
         TBarMgr.Tools(4).SharedProps.Enabled = True
         TBarMgr.Tools(3).SharedProps.Visible = False
-        If Ulvl = 1 Then BtnUNew.Enabled = True
+        If Ps_ap11 = 1 Then BtnUNew.Enabled = True
         IsNew = False
         ErrProv.Clear()
         p_user()
@@ -46,9 +46,9 @@ Public Class FrmUser
         TBarMgr.Tools(1).SharedProps.Enabled = True
         TBarMgr.Tools(2).SharedProps.Enabled = True
         ErrProv.Clear()
+        Uuserid = ""
         TBoxUserid.Text = ""
         TBoxName.Text = ""
-        Uuserid = ""
         Uname = ""
         p_user()
         Dim setFc1 As Boolean
@@ -58,8 +58,8 @@ Public Class FrmUser
         TBarMgr.Tools(1).SharedProps.Enabled = False
         TBarMgr.Tools(2).SharedProps.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        Conn = ComNow.F_con(dbhost, dbname, dbuser, dbpass)
-        SQLPar = "SELECT usrid,usrname,indate,passw,idst,stname,lvl from [user] where null = null order by usrid"
+        Conn = ComNow.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+        SQLPar = "SELECT usrid,usrname,indate,passw,idst,stname,lvl from `user` order by usrid"
         Dim banyak As Integer = 0, dr As MySqlDataReader
         DTUser.Rows.Clear()
         Try
@@ -70,8 +70,8 @@ Public Class FrmUser
                 banyak = banyak + 1
                 Dim r As DataRow = DTUser.NewRow
                 r(0) = banyak
-                r(1) = IIf(IsDBNull(dr("usrname")), "", dr("usrname")).ToString.ToUpper
-                r(2) = IIf(IsDBNull(dr("indate")), "", dr("indate"))
+                r(1) = IIf(IsDBNull(dr("usrid")), "", dr("usrid")).ToString.ToUpper
+                r(2) = IIf(IsDBNull(dr("usrname")), "", dr("usrname"))
                 r(3) = IIf(IsDBNull(dr("passw")), 0, dr("passw"))
                 r(4) = IIf(IsDBNull(dr("lvl")), 0, dr("lvl"))
                 r(5) = IIf(IsDBNull(dr("stname")), 0, dr("stname"))
@@ -79,9 +79,9 @@ Public Class FrmUser
                 DTUser.Rows.Add(r)
             Loop
             dr.Close()
-            SQLPar = "SELECT usrid,usrname,indate,passw,idst,stname,lvl from [user] where null = @adm"
+            SQLPar = "SELECT usrid,usrname,indate,passw,idst,stname,lvl from `user` where usrid = @adm"
             MyCommand = New MySqlCommand(SQLPar, Conn)
-            MyCommand.Parameters.AddWithValue("@adm", sAdmspv)
+            MyCommand.Parameters.AddWithValue("@adm", Ps_ID)
             dr = MyCommand.ExecuteReader
             Do While dr.Read
                 AdmUserid = CStr(IIf(IsDBNull(dr("usrid")), "", dr("usrid")))
@@ -101,14 +101,14 @@ Public Class FrmUser
         TBarMgr.Tools(2).SharedProps.Enabled = True
         IsNew = False
         ErrProv.Clear()
-        Uuserid = GridUser.ActiveRow.Cells(0).Text
+        Uuserid = GridUser.ActiveRow.Cells(1).Text
         TBoxUserid.Text = GridUser.ActiveRow.Cells(1).Text
         TBoxName.Text = GridUser.ActiveRow.Cells(2).Text
         Uname = GridUser.ActiveRow.Cells(2).Text
         TBoxPass.Text = GridUser.ActiveRow.Cells(3).Text
         Upass = GridUser.ActiveRow.Cells(3).Text
-        Conn = ComNow.F_con(dbhost, dbname, dbuser, dbpass)
-        SQLPar = "SELECT shutdown FROM [user] WHERE usrid = @usrid"
+        Conn = ComNow.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+        SQLPar = "SELECT shutdown FROM `user` WHERE usrid = @usrid"
         Try
             Conn.Open()
             MyCommand = New MySqlCommand(SQLPar, Conn)
@@ -125,7 +125,7 @@ Public Class FrmUser
         Conn.Dispose()
         NUDShutdown.Visible = False
         Label2.Visible = False
-        If Uadm = 1 Then TBarMgr.Tools(1).SharedProps.Enabled = True
+        If Ps_ap11 = 1 Then TBarMgr.Tools(1).SharedProps.Enabled = True
     End Sub
 
     Private Sub BtnUNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUNew.Click
@@ -152,7 +152,7 @@ Public Class FrmUser
         End If
     End Sub
     Private Sub TBoxUserid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBoxUserid.TextChanged
-        If IsNew And CBool(TBoxUserid.Text <> Uuserid) Then
+        If Not IsNew And CBool(TBoxUserid.Text <> Uuserid) Then
             ErrProv.SetError(TBoxUserid, "Sudah ada yang lain")
             TBoxUserid.Text = Uuserid
             Dim setFc1 As Boolean
@@ -170,8 +170,8 @@ Public Class FrmUser
             Case Else
                 If CBool(TBoxName.Text <> Uname) = True Then
                     If IsNew = True Then
-                        If Ulvl = 1 Then TBarMgr.Tools(1).SharedProps.Enabled = True
-                    ElseIf Uspv = 1 Then
+                        If Ps_ap11 = 1 Then TBarMgr.Tools(1).SharedProps.Enabled = True
+                    ElseIf Ps_ap11 = 1 Then
                         TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -186,8 +186,8 @@ Public Class FrmUser
                 setFc1 = TBoxName.Focus()
             Case Else
                 If IsNew Then
-                    If Ulvl = 1 Then TBarMgr.Tools(1).SharedProps.Enabled = True
-                ElseIf Uspv = 1 Then
+                    If Ps_ap11 = 1 Then TBarMgr.Tools(1).SharedProps.Enabled = True
+                ElseIf Ps_ap11 = 1 Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
         End Select
@@ -206,18 +206,18 @@ Public Class FrmUser
         If ErrorP = True Or IsNew = True And CBool(p_save = "DEL") = True Then Me.Cursor = Cursors.Default : Exit Sub
         Dim SqlStr As String, MyCommand As New MySqlCommand
         Dim Conn As New MySqlConnection, Tambah As Integer
-        Conn = ComNow.F_con(dbhost, dbname, dbuser, dbpass)
+        Conn = ComNow.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         SQLstr = ""
         Try
             Conn.Open()
             If CBool(p_save = "DEL") Then
-                SQLstr = "DELETE FROM [user] WHERE usrid = @usrid"
+                SQLstr = "DELETE FROM `user` WHERE usrid = @usrid"
                 MyCommand = New MySqlCommand(SQLstr, Conn)
                 MyCommand.Parameters.AddWithValue("@usrid", TBoxUserid.Text)
                 Tambah = MyCommand.ExecuteNonQuery
             Else
                 If IsNew Then
-                    SQLstr = "INSERT INTO [user](idst,usrbuat,tgldibuat,usrid,usrname,passw)"
+                    SQLstr = "INSERT INTO `user`(idst,usrbuat,tgldibuat,usrid,usrname,passw)"
                     SQLstr = SQLstr & " VALUES(@idst, @usr, NOW(), @usrid, @usrname, @passw)"
                 Else
                     If CBool(TBoxName.Text <> Uname) Then
@@ -237,13 +237,13 @@ Public Class FrmUser
 
                     If CBool(SQLstr.Trim <> "") Then
                         SQLstr = SQLstr & ", idst = @idst, usrbuat = @usr, tgldibuat = NOW()"
-                        SQLstr = "UPDATE [user] SET " & SQLstr & " WHERE usrid = @usrid"
+                        SQLstr = "UPDATE `user` SET " & SQLstr & " WHERE usrid = @usrid"
                     End If
                 End If
                 If CBool(SQLstr.Trim <> "") Then
                     MyCommand = New MySqlCommand(SQLstr, Conn)
-                    MyCommand.Parameters.AddWithValue("@idst", sToko)
-                    MyCommand.Parameters.AddWithValue("@usr", sUsr_id)
+                    MyCommand.Parameters.AddWithValue("@idst", KodeCabang)
+                    MyCommand.Parameters.AddWithValue("@usr", Ps_ID)
                     MyCommand.Parameters.AddWithValue("@usrid", TBoxUserid.Text)
                     MyCommand.Parameters.AddWithValue("@usrname", TBoxName.Text)
                     MyCommand.Parameters.AddWithValue("@passw", ComNow.EncryptText(TBoxPass.Text.Trim))
@@ -272,13 +272,13 @@ Public Class FrmUser
             If CBool(t = "lvl") Then
                 Dim Conn1 As New MySqlConnection
                 Dim MyCom As New MySqlCommand
-                Conn1 = ComNow.F_con(dbhost, dbname, dbuser, dbpass)
+                Conn1 = ComNow.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     Conn1.Open()
-                    SQLPar = "UPDATE [user] SET lvl = " & If(e.Cell.Value = 1, 1, 0) & ", idst = @idst, usrbuat = @usr WHERE usrid = @usrid"
+                    SQLPar = "UPDATE `user` SET lvl = " & If(e.Cell.Value = 1, 1, 0) & ", idst = @idst, usrbuat = @usr WHERE usrid = @usrid"
                     MyCom = New MySqlCommand(SQLPar, Conn1)
-                    MyCom.Parameters.AddWithValue("@idst", sToko)
-                    MyCom.Parameters.AddWithValue("@usr", sUsr_id)
+                    MyCom.Parameters.AddWithValue("@idst", KodeCabang)
+                    MyCom.Parameters.AddWithValue("@usr", Ps_ID)
                     MyCom.Parameters.AddWithValue("@usrid", GridUser.ActiveRow.Cells(1).Text.Trim)
                     Dim Tambah As Integer = MyCom.ExecuteNonQuery
                 Catch er As Exception

@@ -40,6 +40,9 @@ Friend Class R
         Public Shared Widening Operator CType(ByVal n As Node) As String
             Return Lookup(n.name)
         End Operator
+        Public Shared Operator &(ByVal s As String, ByVal n As Node) As String
+            Return s & Lookup(n.name)
+        End Operator
     End Class
 
     Friend Shared ReadOnly Property cn As New Node("cn")

@@ -21,5 +21,11 @@ Namespace My.Resources
         Friend ReadOnly Property str49 As String = Lookup("str49")
         Friend ReadOnly Property str52 As String = Lookup("str52")
         Friend ReadOnly Property str76 As String = Lookup("str76")
+        Friend ReadOnly Property mbaru As String = Lookup("mbaru")
+        Friend ReadOnly Property mbarsave As String = Lookup("mbarsave")
+        Friend ReadOnly Property mbardel As String = Lookup("mbardel")
+        Friend ReadOnly Property mbarp As String = Lookup("mbarp")
+        Friend ReadOnly Property mbarclose As String = Lookup("mbarclose")
+        Friend ReadOnly Property mnutoolmenu As String = Lookup("mnutoolmenu")
     End Module
 End Namespace

@@ -1,0 +1,14 @@
+#!/bin/bash
+# Starts the program here: MariaDB on 127.0.0.1 (loaded from db/), the connection settings pointed at it,
+# the program under Mono (under Xvfb where there is no display).
+set -e
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+bash db/start.sh
+dotnet build src/WELTEVIK.vbproj -c Release -v q -nologo
+BIN=src/bin/Release/net48
+# The connection settings (the password as WELTEVIK.EncryptText writes it); the login then asks for
+# the program's user: admin / admin.
+printf '[Connection]\nServer=127.0.0.1\nPort=3306\nUser=weltevik\nPassword=%s\nDatabase=weltevik\n' \
+  "Khhv8Lwjrj20WL9so/51jw==" > "$BIN/WELTEVIK.ini"
+if [ -z "$DISPLAY" ]; then exec xvfb-run -a mono "$BIN/WELTEVIK.exe"; else exec mono "$BIN/WELTEVIK.exe"; fi

@@ -1,0 +1,9 @@
+#!/bin/bash
+# Builds the program, the stand-ins and the tests, loads the database and runs the tests under Xvfb.
+set -e
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+bash db/start.sh
+dotnet build WELTEVIK.sln -c Release -v q -nologo
+xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
+  tests/bin/Release/net48/WELTEVIK.Tests.dll -parallel none -noshadow
