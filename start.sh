@@ -11,4 +11,9 @@ BIN=src/bin/Release/net48
 # the program's user: admin / admin.
 printf '[Connection]\nServer=127.0.0.1\nPort=3306\nUser=weltevik\nPassword=%s\nDatabase=weltevik\n' \
   "Khhv8Lwjrj20WL9so/51jw==" > "$BIN/WELTEVIK.ini"
-if [ -z "$DISPLAY" ]; then exec xvfb-run -a mono "$BIN/WELTEVIK.exe"; else exec mono "$BIN/WELTEVIK.exe"; fi
+cd "$BIN"
+if [ -n "$DISPLAY" ]; then exec mono WELTEVIK.exe; fi
+# No display: a virtual one, with a window manager so the windows get focus (FrmMain opens the login
+# when it is first activated).
+exec xvfb-run -a -s "-screen 0 1280x800x24" bash -c 'matchbox-window-manager -use_titlebar no & exec mono WELTEVIK.exe'
+

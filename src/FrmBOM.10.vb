@@ -21,7 +21,7 @@ Partial Public Class FrmBOM
         ' The grid's own prompt is turned off because the message below asks instead. When TKdUser
         ' is "0", deletion is always cancelled.
         e.DisplayPromptMsg = False
-        If TKdUser.ToString() = "0" Then
+        If Ps_ID.ToString() = "0" Then
             e.Cancel = True
         Else
             Dim Pesan As New WELTEVIKTra
@@ -39,7 +39,7 @@ Partial Public Class FrmBOM
                 Dim Cnn As New MySqlConnection
                 bln = GrdOffsetW.ActiveRow.Cells("Dept").Value
 
-                Cnn = cnb.F_con(cSvr, cUsr, cPwd, "")
+                Cnn = cnb.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     Cnn.Open()
                     ' A table name cannot be a command parameter, so the Dept number is appended
@@ -48,7 +48,7 @@ Partial Public Class FrmBOM
                     WSQL = "UPDATE TblDeptProdL" & Trim(bln) & " SET CusBOM=@CusBOM WHERE YMech=@YMech AND Flag='O'"
                     WCmd = New MySqlCommand(WSQL, Cnn)
                     WCmd.Parameters.AddWithValue("@CusBOM", KdCus)
-                    WCmd.Parameters.AddWithValue("@YMech", TYymM)
+                    WCmd.Parameters.AddWithValue("@YMech", Periode_)
 
                     Dim Tes As Integer = WCmd.ExecuteNonQuery
 

@@ -37,7 +37,7 @@ Partial Public Class FrmBOM
                     ' Quotes are doubled so a customer name containing an apostrophe still forms a
                     ' valid DataTable.Select filter. Only the first matching row's addrcode goes
                     ' to PAddr. With no match, the address is left as it was.
-                    For Each r As DataRow In dtcu.Select("customer_name='" & CboCus.Text.Replace("'", "''") & "'", "")
+                    For Each r As DataRow In DtCus.Select("customer_name='" & CboCus.Text.Replace("'", "''") & "'", "")
                         PAddr(r("addrcode"))
                         Exit For
                     Next
@@ -59,7 +59,7 @@ Partial Public Class FrmBOM
     ''' both events, which runs PAddr twice with the same code.
     ''' </summary>
     Private Sub CboCus_ValueChanged(sender As Object, e As EventArgs) Handles CboCus.ValueChanged
-        For Each r As DataRow In dtcu.Select("customer_name='" & CboCus.Text.Replace("'", "''") & "'", "")
+        For Each r As DataRow In DtCus.Select("customer_name='" & CboCus.Text.Replace("'", "''") & "'", "")
             PAddr(r("addrcode"))
             Exit For
         Next

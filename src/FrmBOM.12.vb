@@ -51,12 +51,12 @@ Partial Public Class FrmBOM
         ' it disabled. Everyone else keeps the current state.
         If TboxPUPotong.Text.Trim <> TPMin90 Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -74,12 +74,12 @@ Partial Public Class FrmBOM
 
         If TboxPCruise.Text.Trim <> TPMin91 Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -99,12 +99,12 @@ Partial Public Class FrmBOM
 
         If TboxPSerat.Text.Trim <> TPMin002 Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -122,12 +122,12 @@ Partial Public Class FrmBOM
 
         If TboxPUp.Text.Trim <> TPMin001 Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -144,12 +144,12 @@ Partial Public Class FrmBOM
 
         If TboxPPlano.Text.Trim <> TPMin003 Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -166,12 +166,12 @@ Partial Public Class FrmBOM
 
         If TboxPPotong.Text.Trim <> TPMin004 Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -205,11 +205,11 @@ Partial Public Class FrmBOM
                 ' TboxPProses whatever the outcome.
                 If TboxPKertas.Text.Trim <> TPMin005 Then
                     If IsOke = True Then
-                        If userDtDsn.Admind = HakAksesAdmin Then
+                        If RightsVar.Kdel Then
                             TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                         End If
                     Else
-                        If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                        If RightsVar.Kedit Then
                             TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                         End If
                     End If
@@ -227,12 +227,12 @@ Partial Public Class FrmBOM
         End If
         If TboxPKertas.Text.Trim <> TPMin005 Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -253,12 +253,12 @@ Partial Public Class FrmBOM
 
         If TboxPProses.Text.Trim <> TPMin001Lm Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -273,11 +273,11 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOW1_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ChkBoxOW1.MouseClick
         Try
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -290,12 +290,12 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOW2_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ChkBoxOW2.MouseClick
         Try
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                     Exit Sub
                 End If
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -316,12 +316,12 @@ Partial Public Class FrmBOM
 
         If TBoxOFilm.Text.Trim <> TPMin99 Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If
@@ -339,12 +339,12 @@ Partial Public Class FrmBOM
 
         If TBoxOMesin.Text.Trim <> TPMin100 Then
             If IsOke = True Then
-                If userDtDsn.Admind = HakAksesAdmin Then
+                If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
                 Exit Sub
             Else
-                If userDtDsn.AdmindEdit = HakAksesAdmin Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
                 End If
             End If

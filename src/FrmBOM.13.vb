@@ -19,12 +19,12 @@ Partial Public Class FrmBOM
             ' With fAllowNotice set only the user level is checked and the group is ignored; with
             ' it clear only the group must equal getFN(). The two tests never combine.
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     ' Handlers here only ever enable the tool, so unticking a box leaves it
                     ' enabled until other code resets it.
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
         Catch ex As Exception
@@ -34,10 +34,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOv2_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv2.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
         Catch ex As Exception
@@ -47,10 +47,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOv3_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv3.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
         Catch ex As Exception
@@ -60,10 +60,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOv4_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv4.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
         Catch ex As Exception
@@ -73,10 +73,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOv5_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv5.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
         Catch ex As Exception
@@ -86,10 +86,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOv6_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv6.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
         Catch ex As Exception
@@ -99,10 +99,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOv7_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv7.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
         Catch ex As Exception
@@ -112,10 +112,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOv8_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv8.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
             ' Focus moves to TBoxOVL on every click, ticking or unticking, whether or not the tool
@@ -128,10 +128,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxOv9_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv9.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
             ' Focus moves to another check box here, not to a text field.
@@ -155,10 +155,10 @@ Partial Public Class FrmBOM
                 ' change. Any other key, arrows included, runs the check again.
                 If TBoxOVL.Text.Trim <> fFillGuard Then
                     If fAllowNotice Then
-                        If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                        If Ps_ap11 = KEY_MANAGER Then
                             TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                         End If
-                    ElseIf gVar.MyUserGroupInt = getFN() Then
+                    ElseIf Ps_ID10 = getFN() Then
                         TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                     End If
                 End If
@@ -170,10 +170,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxP1_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxP1.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
         Catch ex As Exception
@@ -183,10 +183,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxP2_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxP2.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
         Catch ex As Exception
@@ -196,10 +196,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxP3_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxP3.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
             ' After the enable check, focus moves to the text field tied to this box.
@@ -218,10 +218,10 @@ Partial Public Class FrmBOM
                 ' the two fields decide "changed" against different values.
                 If TBoxPP.Text.Trim <> fLastSearchString Then
                     If fAllowNotice Then
-                        If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                        If Ps_ap11 = KEY_MANAGER Then
                             TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                         End If
-                    ElseIf gVar.MyUserGroupInt = getFN() Then
+                    ElseIf Ps_ID10 = getFN() Then
                         TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                     End If
                 End If
@@ -233,10 +233,10 @@ Partial Public Class FrmBOM
     Private Sub ChkBoxPE_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxPE.MouseClick
         Try
             If fAllowNotice Then
-                If gVar.MyUserLevelInt = modUtil.ModEnum.KEY_MANAGER Then
+                If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
-            ElseIf gVar.MyUserGroupInt = getFN() Then
+            ElseIf Ps_ID10 = getFN() Then
                 TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
             End If
             ' Focus moves to TBoxPPE even when the box was unticked.

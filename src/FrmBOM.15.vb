@@ -280,21 +280,21 @@ Partial Public Class FrmBOM
     Private Sub TboxLSF_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TboxLSF.MouseDown
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Right
-                TboxLSF.Text = FBrw(GVar.RePath, TboxLSF.Text)
+                TboxLSF.Text = FBrw(RePath, TboxLSF.Text)
             Case Windows.Forms.MouseButtons.Left
         End Select
     End Sub
     Private Sub TboxLSheet_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TboxLSheet.MouseDown
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Right
-                TboxLSheet.Text = FBrw(GVar.RePath, TboxLSheet.Text)
+                TboxLSheet.Text = FBrw(RePath, TboxLSheet.Text)
             Case Windows.Forms.MouseButtons.Left
         End Select
     End Sub
     Private Sub TboxLDuplex_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TboxLDuplex.MouseDown
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Right
-                TboxLDuplex.Text = FBrw(GVar.RePath, TboxLDuplex.Text)
+                TboxLDuplex.Text = FBrw(RePath, TboxLDuplex.Text)
             Case Windows.Forms.MouseButtons.Left
         End Select
     End Sub
@@ -307,7 +307,7 @@ Partial Public Class FrmBOM
     Private Sub TBoxPLayer_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxPLayer.MouseDown
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Right
-                Dim namaFile As String = FBrw(GVar.RePath, "")
+                Dim namaFile As String = FBrw(RePath, "")
                 If namaFile <> "" Then
                     TBoxPLayer.AppendText(namaFile & Chr(13) & Chr(10))
                 End If
@@ -331,7 +331,7 @@ Partial Public Class FrmBOM
                 Case 0
                     ' The cell's current text is passed to FBrw, and its result replaces the cell
                     ' value.
-                    GrdOffsetW.ActiveCell.Value = FBrw(GVar.RePath, GrdOffsetW.ActiveCell.Text)
+                    GrdOffsetW.ActiveCell.Value = FBrw(RePath, GrdOffsetW.ActiveCell.Text)
                 Case Else
 
             End Select

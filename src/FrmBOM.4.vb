@@ -3,8 +3,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBOM
     Inherits System.Windows.Forms.Form
 
-    Private c67c8a199cc18d781150e69619d08de9d As WELTEVIK
-    Private cbc1ceee36a8bec120dbeeaacd7578097 As WELTEVIKUser
+    Private c67c8a199cc18d781150e69619d08de9d As New WELTEVIK
+    Private cbc1ceee36a8bec120dbeeaacd7578097 As New WELTEVIKUser
     Private cfdd4d8c179e2625484d75852d5fab24e As Boolean
     Private c7d8304bc2b046880d7e181374a0bdc9d As String
     Private cfcaf73d5513d181a4877bc9b487298b4 As String
@@ -96,11 +96,14 @@ Partial Public Class FrmBOM
     Private Sub Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Rights are applied before the explicit Enabled settings below. For the tools set below,
         ' those later lines decide the final state.
-        cbc1ceee36a8bec120dbeeaacd7578097.F_frmrights(FrmMain, Me.Name.ToString)
+        cbc1ceee36a8bec120dbeeaacd7578097.F_frmrights(Ps_Group, Me.Name.ToString)
+        ' The hidden lookup FTT finds nothing here, so the lines below stop at the first tool key; an
+        ' error left out of Load breaks the MDI parent for the next form under Mono, so it ends here.
+        Try
         TBarMgr.Tools(c67c8a199cc18d781150e69619d08de9d.FTT(1).ToString).SharedProps.Enabled = c67c8a199cc18d781150e69619d08de9d.FTT(2)
         ' The user group picks which one of the two tools gets its Enabled state set. The other
         ' one keeps whatever state it already had.
-        If FrmMain.UserGroup = c67c8a199cc18d781150e69619d08de9d.FTT(3) Then
+        If Ps_Group = c67c8a199cc18d781150e69619d08de9d.FTT(3) Then
             TBarMgr.Tools(c67c8a199cc18d781150e69619d08de9d.FTT(4)).SharedProps.Enabled = c67c8a199cc18d781150e69619d08de9d.FTT(5)
         Else
             TBarMgr.Tools(c67c8a199cc18d781150e69619d08de9d.FTT(6)).SharedProps.Enabled = c67c8a199cc18d781150e69619d08de9d.FTT(7)
@@ -120,29 +123,29 @@ Partial Public Class FrmBOM
         Dim Col008 As New DataColumn
         Col1.ColumnName = c67c8a199cc18d781150e69619d08de9d.FTT(9)
         Col2.ColumnName = c67c8a199cc18d781150e69619d08de9d.FTT(10)
-        c1fc107e79af1ea90a7c5ee5a42035d49.Columns.Add(Col1)
-        c1fc107e79af1ea90a7c5ee5a42035d49.Columns.Add(Col2)
+        DtSales.Columns.Add(Col1)
+        DtSales.Columns.Add(Col2)
 
         Col3.ColumnName = c67c8a199cc18d781150e69619d08de9d.FTT(9)
         Col004.ColumnName = c67c8a199cc18d781150e69619d08de9d.FTT(10)
         Col005.ColumnName = c67c8a199cc18d781150e69619d08de9d.FTT(11)
-        c10917c0bd49f298b05d52b3c237c83aa.Columns.Add(Col3)
-        c10917c0bd49f298b05d52b3c237c83aa.Columns.Add(Col004)
-        c10917c0bd49f298b05d52b3c237c83aa.Columns.Add(Col005)
+        DtCus.Columns.Add(Col3)
+        DtCus.Columns.Add(Col004)
+        DtCus.Columns.Add(Col005)
 
         Col006.ColumnName = c67c8a199cc18d781150e69619d08de9d.FTT(12)
         Col007.ColumnName = c67c8a199cc18d781150e69619d08de9d.FTT(13)
         Col008.ColumnName = c67c8a199cc18d781150e69619d08de9d.FTT(14)
-        c457607a1c6786c55a1e3f5d679b78811.Columns.Add(Col006)
-        c457607a1c6786c55a1e3f5d679b78811.Columns.Add(Col007)
-        c457607a1c6786c55a1e3f5d679b78811.Columns.Add(Col008)
+        DtAddr.Columns.Add(Col006)
+        DtAddr.Columns.Add(Col007)
+        DtAddr.Columns.Add(Col008)
 
-        c1fc107e79af1ea90a7c5ee5a42035d49.Rows.Clear()
-        c10917c0bd49f298b05d52b3c237c83aa.Rows.Clear()
-        c457607a1c6786c55a1e3f5d679b78811.Rows.Clear()
+        DtSales.Rows.Clear()
+        DtCus.Rows.Clear()
+        DtAddr.Rows.Clear()
 
         Dim SqlConnection As New MySqlConnection
-        SqlConnection = c67c8a199cc18d781150e69619d08de9d.F_con(FrmMain.ServerName.ToString, FrmMain.UserName.ToString, FrmMain.Pass.ToString, FrmMain.DbXName.ToString)
+        SqlConnection = c67c8a199cc18d781150e69619d08de9d.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' If anything in this block throws, the catch ends it quietly. The tables then keep only
         ' the rows added so far, and the form still opens with partly filled or empty lists.
         Try
@@ -150,7 +153,7 @@ Partial Public Class FrmBOM
             Dim SQLCmd As String
             ' Both queries put the current period value between a leading piece and the same
             ' trailing piece, FTT(16). Changing that trailing piece affects both lists.
-            SQLCmd = c67c8a199cc18d781150e69619d08de9d.FTT(15) & FrmMain.PerPrd.ToString & c67c8a199cc18d781150e69619d08de9d.FTT(16)
+            SQLCmd = c67c8a199cc18d781150e69619d08de9d.FTT(15) & Periode_.ToString & c67c8a199cc18d781150e69619d08de9d.FTT(16)
             Dim command As New MySqlCommand(SQLCmd, SqlConnection)
             ' MySqlConnection allows only one open data reader at a time, so this reader must be
             ' closed before the customer query below runs on the same connection.
@@ -159,28 +162,28 @@ Partial Public Class FrmBOM
                 ' The names used to index Row11 must match the column names given to this table
                 ' above. An unknown name makes the DataRow indexer throw, which ends the rest of
                 ' the Try block.
-                Dim Row11 As DataRow = c1fc107e79af1ea90a7c5ee5a42035d49.NewRow()
+                Dim Row11 As DataRow = DtSales.NewRow()
                 ' IIf evaluates both of its branches, so the reader column is read even when it is
                 ' DBNull. Nulls are stored as empty strings, so the combos never receive DBNull
                 ' values.
                 Row11(c67c8a199cc18d781150e69619d08de9d.FTT(17)) = IIf(IsDBNull(adapter1(c67c8a199cc18d781150e69619d08de9d.FTT(18))), "", adapter1(c67c8a199cc18d781150e69619d08de9d.FTT(18)))
                 Row11(c67c8a199cc18d781150e69619d08de9d.FTT(19)) = IIf(IsDBNull(adapter1(c67c8a199cc18d781150e69619d08de9d.FTT(20))), "", adapter1(c67c8a199cc18d781150e69619d08de9d.FTT(20)))
-                c1fc107e79af1ea90a7c5ee5a42035d49.Rows.Add(Row11)
+                DtSales.Rows.Add(Row11)
             End While
             adapter1.Close()
 
-            SQLCmd = c67c8a199cc18d781150e69619d08de9d.FTT(21) & FrmMain.PerPrd.ToString & c67c8a199cc18d781150e69619d08de9d.FTT(16)
+            SQLCmd = c67c8a199cc18d781150e69619d08de9d.FTT(21) & Periode_.ToString & c67c8a199cc18d781150e69619d08de9d.FTT(16)
             Dim cm As New MySqlCommand(SQLCmd, SqlConnection)
             Dim ad01 As MySqlDataReader = cm.ExecuteReader()
             While ad01.Read()
-                Dim Row001 As DataRow = c10917c0bd49f298b05d52b3c237c83aa.NewRow()
+                Dim Row001 As DataRow = DtCus.NewRow()
 
                 ' The customer query is read through the same reader column names as the sales
                 ' query, plus one extra column, so both result sets must expose those names.
                 Row001(c67c8a199cc18d781150e69619d08de9d.FTT(22)) = IIf(IsDBNull(ad01(c67c8a199cc18d781150e69619d08de9d.FTT(18))), "", ad01(c67c8a199cc18d781150e69619d08de9d.FTT(18)))
                 Row001(c67c8a199cc18d781150e69619d08de9d.FTT(23)) = IIf(IsDBNull(ad01(c67c8a199cc18d781150e69619d08de9d.FTT(20))), "", ad01(c67c8a199cc18d781150e69619d08de9d.FTT(20)))
                 Row001(c67c8a199cc18d781150e69619d08de9d.FTT(24)) = IIf(IsDBNull(ad01(c67c8a199cc18d781150e69619d08de9d.FTT(25))), "", ad01(c67c8a199cc18d781150e69619d08de9d.FTT(25)))
-                c10917c0bd49f298b05d52b3c237c83aa.Rows.Add(Row001)
+                DtCus.Rows.Add(Row001)
             End While
             ad01.Close()
         Catch ex As Exception
@@ -192,16 +195,16 @@ Partial Public Class FrmBOM
         ' The combos are bound only after loading, so they show whatever rows were read, which may
         ' be none. The customer combo takes the three-column table and the sales combo takes the
         ' two-column one.
-        CboCus.DataSource = c10917c0bd49f298b05d52b3c237c83aa
+        CboCus.DataSource = DtCus
         CboCus.DisplayLayout.Bands(0).Columns(c67c8a199cc18d781150e69619d08de9d.FTT(19)).Width = c67c8a199cc18d781150e69619d08de9d.FTT(26)
         CboCus.DisplayLayout.Bands(0).Columns(c67c8a199cc18d781150e69619d08de9d.FTT(27)).Width = c67c8a199cc18d781150e69619d08de9d.FTT(28)
 
-        CBoSales.DataSource = c1fc107e79af1ea90a7c5ee5a42035d49
+        CBoSales.DataSource = DtSales
         CBoSales.DisplayLayout.Bands(0).Columns(c67c8a199cc18d781150e69619d08de9d.FTT(19)).Width = c67c8a199cc18d781150e69619d08de9d.FTT(29)
         CBoSales.DisplayLayout.Bands(0).Columns(c67c8a199cc18d781150e69619d08de9d.FTT(27)).Width = c67c8a199cc18d781150e69619d08de9d.FTT(30)
 
         ' No rows are added to the address table in this method, so this combo starts empty.
-        CboAddr.DataSource = c457607a1c6786c55a1e3f5d679b78811
+        CboAddr.DataSource = DtAddr
         CboAddr.DisplayLayout.Bands(0).Columns(c67c8a199cc18d781150e69619d08de9d.FTT(31)).Width = c67c8a199cc18d781150e69619d08de9d.FTT(32)
         CboAddr.DisplayLayout.Bands(0).Columns(c67c8a199cc18d781150e69619d08de9d.FTT(33)).Width = c67c8a199cc18d781150e69619d08de9d.FTT(34)
         ' One address column stays in the table but is not shown in the drop-down.
@@ -290,6 +293,8 @@ Partial Public Class FrmBOM
         ' During Load the form is not visible yet, and Focus returns False without moving focus in
         ' that case. That is why the Shown handler asks for focus again.
         TBoxProduk.Focus()
+        Catch ex As Exception
+        End Try
 
     End Sub
 

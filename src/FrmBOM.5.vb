@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBOM
     Inherits System.Windows.Forms.Form
 
-    Private objCon As WELTEVIK
+    Private objCon As New WELTEVIK
 
     ''' <summary>
     ''' Shows an account lookup chosen by myvar1 (case-insensitive) with myvar2 as the typed text.
@@ -34,7 +34,7 @@ Partial Public Class FrmBOM
                 modVar.S_form_nam = "select_acc"
                 Dim frmBrw As New FrmBrowse
                 Dim cnn As New MySqlConnection
-                cnn = objCon.F_con(S_hOST, S_uID, S_pwd, S_sData)
+                cnn = objCon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' "customer" draws from a wider set of account groups than "select_acc" and
                 ' "acc_nam", which both use only 001 and 002.
                 dcol_nam = "SELECT acc_id, acc_nam, add1, add2 FROM " & S_sUsr & "acc_mast  where acc_end = 0 and group_id in('001','002','005','007','008','009','010','011','004') order by acc_nam"
@@ -92,7 +92,7 @@ Partial Public Class FrmBOM
                 modVar.S_form_nam = "select_acc"
                 Dim frmBrw As New FrmBrowse
                 Dim cnn As New MySqlConnection
-                cnn = objCon.F_con(S_hOST, S_uID, S_pwd, S_sData)
+                cnn = objCon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' Only acc_id and acc_nam get captions here. add1 to add4 show under their column
                 ' names.
                 dcol_nam = "SELECT acc_id, acc_nam, add1, add2, add3, add4 FROM " & S_sUsr & "acc_mast  where acc_end = 0 and group_id in('001','002') order by acc_nam"
@@ -138,7 +138,7 @@ Partial Public Class FrmBOM
                 modVar.S_form_nam = "select_acc"
                 Dim frmBrw As New FrmBrowse
                 Dim cnn As New MySqlConnection
-                cnn = objCon.F_con(S_hOST, S_uID, S_pwd, S_sData)
+                cnn = objCon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 dcol_nam = "SELECT acc_id, acc_nam FROM " & S_sUsr & "acc_mast  where acc_end = 0 and group_id in('001','002') order by acc_nam"
                 Dim adp As New MySqlDataAdapter(dcol_nam, cnn)
                 Dim col1 As New DataColumn

@@ -41,7 +41,7 @@ Partial Public Class FrmBOM
         Dim baris_trans As Int32 = 0
         ' Only the first row whose column 1 (trimmed) equals the combo text is used, and its
         ' column 0 is taken. With no match, kode_cus stays "" and an empty code is written.
-        For Each dr In dbCus.Rows
+        For Each dr In DtCus.Rows
             If dr(1).ToString.Trim = CboCus.Text.Trim Then
                 kode_cus = dr(0)
                 Exit For
@@ -49,7 +49,7 @@ Partial Public Class FrmBOM
         Next
 
         ' Same lookup rule as for customers. If no sales row matches, NamaSales stays "".
-        For Each dr In dbSales.Rows
+        For Each dr In DtSales.Rows
             If dr(1).ToString.Trim = CBoSales.Text.Trim Then
                 NamaSales = dr(0)
                 Exit For
@@ -66,7 +66,7 @@ Partial Public Class FrmBOM
 
         Dim cn As New MySqlConnection
         Dim cmdAwal As New MySqlCommand
-        cn = Koneksi.F_con(DbServer, DbUser, DbPassword, DbName)
+        cn = c.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim sSql As String = ""
         Dim nChk1 As Integer = 0
@@ -189,7 +189,7 @@ Partial Public Class FrmBOM
                     ' In a .NET custom format, "/" stands for the current culture's date
                     ' separator. MySQL accepts any punctuation between the year, month and day
                     ' parts.
-                    sSql = sSql & "('" & KodeComp & "','" & KodeCabang & "','" & KodeCust0 & "','" & EscSql(TBoxProduk.Text) & "','" & EscSql(TBoxNoMC.Text) & "','" & DtpTgl.Value.ToString("yyyy/MM/dd") & "','" & NamaSales & "','" & kode_cus & "'," & baris_trans & "," & nChk1 & "," & nChk2 & "," & nChk3 & "," & nChk4 & "," & nChk5 & "," & nChk6 & "," & nChk7 & "," & nChk8 & "," & nChk9 & "," & nChk10 & "," & nChk11
+                    sSql = sSql & "('" & Ps_comID & "','" & KodeCabang & "','" & KodeCust0 & "','" & EscSql(TBoxProduk.Text) & "','" & EscSql(TBoxNoMC.Text) & "','" & DtpTgl.Value.ToString("yyyy/MM/dd") & "','" & NamaSales & "','" & kode_cus & "'," & baris_trans & "," & nChk1 & "," & nChk2 & "," & nChk3 & "," & nChk4 & "," & nChk5 & "," & nChk6 & "," & nChk7 & "," & nChk8 & "," & nChk9 & "," & nChk10 & "," & nChk11
                     sSql = sSql & ",'" & EscSql(TboxPDimensi.Text) & "','" & EscSql(TboxPCruise.Text) & "','" & EscSql(TboxPUp.Text) & "','" & EscSql(TboxPKertas.Text) & "','" & EscSql(TboxPProses.Text) & "','" & EscSql(TboxPUPotong.Text) & "','" & EscSql(TboxPSerat.Text) & "','" & EscSql(TboxPPlano.Text) & "','" & EscSql(TboxPPotong.Text) & "'"
                     sSql = sSql & "," & nOW1 & "," & nOW2 & ",'" & EscSql(TBoxOFilm.Text) & "','" & EscSql(TBoxOMesin.Text) & "'," & nOv1 & "," & nOv2 & "," & nOv3 & "," & nOv4 & "," & nOv5 & "," & nOv6 & "," & nOv7 & "," & nOv8 & "," & nOv9 & ",'" & EscSql(TBoxOVL.Text) & "'"
                     sSql = sSql & "," & nP1 & "," & nP2 & "," & nP3 & ",'" & EscSql(TBoxPP.Text) & "'," & nPE & ",'" & EscSql(TBoxPPE.Text) & "'"
@@ -805,11 +805,11 @@ Partial Public Class FrmBOM
                         ' Chk_3 changed, the result is "Update Data_LB1 Set No_MC = 'A1',
                         ' Chk_3 = 1 Where Kode_Comp = ... And Kode_Cabang = ... And
                         ' Kode_Produk = ... And Kode_Cust = ...;".
-                        sSql = sSql & " Where Kode_Comp = '" & KodeComp & "' And Kode_Cabang = '" & KodeCabang & "'"
+                        sSql = sSql & " Where Kode_Comp = '" & Ps_comID & "' And Kode_Cabang = '" & KodeCabang & "'"
                         ' The row is found by OldProduk, not by TBoxProduk. The product code
                         ' is never in the SET list, so editing TBoxProduk does not change
                         ' which Data_LB1 row is updated.
-                        sSql = "Update Data_LB1 Set " & sSql & " And Kode_Produk = '" & EscSql(OldProduk) & "' And Kode_Cust = '" & KodeCust0 & "';"
+                        sSql = "Update Data_LB1 Set " & sSql & " And Kode_Produk = '" & EscSql(GLSelProd) & "' And Kode_Cust = '" & KodeCust0 & "';"
                     End If
                 End If
 
@@ -834,16 +834,16 @@ Partial Public Class FrmBOM
                     ' use the code in TBoxProduk, while deletes match OldProduk.
                     If R.Cells(1).Value = True Then
                         If pes1 = "" Then
-                            pes1 = "('" & KodeComp & "','" & KodeCabang & "','" & KodeCust0 & "','" & EscSql(TBoxProduk.Text) & "','" & EscSql(R.Cells(0).Text) & "'," & R.Cells(2).Value & ")"
+                            pes1 = "('" & Ps_comID & "','" & KodeCabang & "','" & KodeCust0 & "','" & EscSql(TBoxProduk.Text) & "','" & EscSql(R.Cells(0).Text) & "'," & R.Cells(2).Value & ")"
                         Else
-                            pes1 = pes1 & ",('" & KodeComp & "','" & KodeCabang & "','" & KodeCust0 & "','" & EscSql(TBoxProduk.Text) & "','" & EscSql(R.Cells(0).Text) & "'," & R.Cells(2).Value & ")"
+                            pes1 = pes1 & ",('" & Ps_comID & "','" & KodeCabang & "','" & KodeCust0 & "','" & EscSql(TBoxProduk.Text) & "','" & EscSql(R.Cells(0).Text) & "'," & R.Cells(2).Value & ")"
                         End If
                     ElseIf R.Cells(1).Value = False Then
                         ' An unticked row deletes only the Data_LB2 row that matches this
                         ' material code and the same Jumlah. A row saved with a different
                         ' quantity is left in place.
-                        sSql = "Kode_Comp = '" & KodeComp & "' And Kode_Cabang = '" & KodeCabang & "' And Kode_Bahan = '" & EscSql(R.Cells(0).Text) & "'"
-                        sSql = "Delete From Data_LB2 Where " & sSql & " And Kode_Cust = '" & KodeCust0 & "' And Kode_Produk = '" & EscSql(OldProduk) & "' And Jumlah = " & R.Cells(2).Value & ";"
+                        sSql = "Kode_Comp = '" & Ps_comID & "' And Kode_Cabang = '" & KodeCabang & "' And Kode_Bahan = '" & EscSql(R.Cells(0).Text) & "'"
+                        sSql = "Delete From Data_LB2 Where " & sSql & " And Kode_Cust = '" & KodeCust0 & "' And Kode_Produk = '" & EscSql(GLSelProd) & "' And Jumlah = " & R.Cells(2).Value & ";"
                         If pes2 = "" Then
                             pes2 = sSql
                         Else
@@ -865,8 +865,8 @@ Partial Public Class FrmBOM
                 ' any command in this method, so statements that already ran stay applied if a
                 ' later one fails.
                 pes1 = pes2 & " " & pes1
-                cmd = New MySqlCommand(pes1, cn)
-                cmd.ExecuteNonQuery()
+                Com = New MySqlCommand(pes1, cn)
+                Com.ExecuteNonQuery()
             End If
 
             ' The message depends only on pAksi, not on which SQL branch ran.

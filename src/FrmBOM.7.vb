@@ -4,13 +4,13 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBOM
     Inherits System.Windows.Forms.Form
 
-    Private clsWELTEVIK As WELTEVIK
+    Private clsWELTEVIK As New WELTEVIK
 
 #Region "FUNCTION"   ' *** FUNCTION *** '
    
     Sub PAddr(strcus As String)  ' *** Read cusname seller ***
         Dim cn As New MySql.Data.MySqlClient.MySqlConnection
-        cn = clsWELTEVIK.F_con(cDataName, cServer, cUid, cPwd)
+        cn = clsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             cn.Open()

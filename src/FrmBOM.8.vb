@@ -11,7 +11,7 @@ Partial Public Class FrmBOM
         Dim Del As Boolean
         Dim SqlStr As String
 
-        Cn = F_Con(FLogIn.DBaddr, FLogIn.DbUserName, FLogIn.DBPassword, FLogIn.DBName)
+        Cn = c.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Del becomes True as soon as either table returns a row. It decides whether the fallback
         ' query runs and is also the return value.
         Del = False
@@ -20,7 +20,7 @@ Partial Public Class FrmBOM
         DtOffset.Rows.Clear()
         Try
             Cn.Open()
-            SqlStr = "Select * From  " & FLogIn.DBPrefix & "Product Where ProdCode = @ProdCode"
+            SqlStr = "Select * From  " & DBPrefix & "Product Where ProdCode = @ProdCode"
             Cmd = New MySqlCommand(SqlStr, Cn)
             Cmd.Parameters.AddWithValue("@ProdCode", TBoxProduk.Text)
             Dr1 = Cmd.ExecuteReader
@@ -381,7 +381,7 @@ Partial Public Class FrmBOM
                 ' SelP is set before the query, so it is True even when the Offset table also has
                 ' no row.
                 SelP = True
-                SqlStr = "Select ProdName, ProdType, Std_Unit From  " & FLogIn.DBPrefix & "Offset Where ProdCode = @ProdCode"
+                SqlStr = "Select ProdName, ProdType, Std_Unit From  " & DBPrefix & "Offset Where ProdCode = @ProdCode"
                 Cmd = New MySqlCommand(SqlStr, Cn)
                 Cmd.Parameters.AddWithValue("@ProdCode", TBoxProduk.Text)
                 Dr1 = Cmd.ExecuteReader
@@ -396,7 +396,7 @@ Partial Public Class FrmBOM
                 ' This runs only when a Product row was found. It loads that product's Offset rows
                 ' with PaBoxHead in column 0 and SeqNo in column 1, and nulls become "" and 0. The
                 ' query has no ORDER BY, so row order comes from the server.
-                SqlStr = "Select PaBoxHead, SeqNo From  " & FLogIn.DBPrefix & "Offset Where ProdCode = @ProdCode"
+                SqlStr = "Select PaBoxHead, SeqNo From  " & DBPrefix & "Offset Where ProdCode = @ProdCode"
                 Cmd = New MySqlCommand(SqlStr, Cn)
                 Cmd.Parameters.AddWithValue("@ProdCode", TBoxProduk.Text)
                 Dr1 = Cmd.ExecuteReader
@@ -422,9 +422,9 @@ Partial Public Class FrmBOM
             ' An address is picked only when dtCusAddr has more than one row. Otherwise CboAddr
             ' keeps the blank set earlier. Rows are sorted by SeqNo and the first one's column 1
             ' is shown.
-            If dtCusAddr.Rows.Count > 1 Then
+            If dtAddr.Rows.Count > 1 Then
                 Dim oRowC() As DataRow
-                oRowC = dtCusAddr.Select("Custaddr_id = " & CStr(CBoAddrChk), "SeqNo")
+                oRowC = dtAddr.Select("Custaddr_id = " & CStr(CBoAddrChk), "SeqNo")
                 For Each oRowCusAddr As DataRow In oRowC
                     CboAddr.Text = CStr(oRowCusAddr(1))
                     Exit For
@@ -434,7 +434,7 @@ Partial Public Class FrmBOM
             TboxPKertasNm.Text = FTampilProduk(BBoxPKertas)
 
             TBarMgr.Tools(0).SharedProps.Enabled = True
-            If FLogIn.LvL = 1 Then
+            If Ps_ap11 = 1 Then
                 TBarMgr.Tools(0).SharedProps.Enabled = True
             End If
         End If

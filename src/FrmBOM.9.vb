@@ -19,15 +19,15 @@ Partial Public Class FrmBOM
             Case 0
                 PClear()
             Case 1
-                PEdit("")
+                SimpanData("")
             Case 2
-                PEdit(AccEdit)
+                SimpanData(AccEdit)
             Case 3
                 Dim CetakPriBOM As New FrmBOMPrint
                 ' MdiParent is converted to FrmMain implicitly, so this throws if the parent is
                 ' some other form type.
                 Dim MDIfrm As FrmMain = Me.MdiParent
-                CetakPriBOM.intfprint = PubCrCompName
+                CetakPriBOM.intfprint = Ps_comID
                 CetakPriBOM.MdiParent = MDIfrm
                 CetakPriBOM.Show()
 
@@ -232,7 +232,7 @@ Partial Public Class FrmBOM
                 ' Any other key enables delete, but only when SecDel is set and AccDel equals
                 ' A_H_All.
                 If SecDel = True Then
-                    If AccDel = A_H_All Then
+                    If RightsVar.Kdel Then
                         TBarMgr.Tools(DelAct).SharedProps.Enabled = True
                     End If
                 End If
@@ -262,16 +262,16 @@ Partial Public Class FrmBOM
         ' The cursor is reset and the connection closed after the Try block, so both happen even
         ' when the query fails.
         Me.Cursor = Cursors.WaitCursor
-        ConMsSql = Koneksi.F_con(Svr, Dbs, Uid, Pwd)
+        ConMsSql = c.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strcmd = "select ITM_PRD_N from ITEM where ITM_ID=@ITM_ID and ITM_CMP=@ITM_CMP"
         Dim dtr As MySqlDataReader
         Dim stgudang = ""
         Try
             ConMsSql.Open()
-            cmd = New MySqlCommand(strcmd, ConMsSql)
-            cmd.Parameters.AddWithValue("@ITM_ID", stritem)
-            cmd.Parameters.AddWithValue("@ITM_CMP", PubCompId)
-            dtr = cmd.ExecuteReader
+            Com = New MySqlCommand(strcmd, ConMsSql)
+            Com.Parameters.AddWithValue("@ITM_ID", stritem)
+            Com.Parameters.AddWithValue("@ITM_CMP", Ps_comID)
+            dtr = Com.ExecuteReader
             ' If several rows match, the last one read wins.
             While dtr.Read
                 ' A NULL name becomes an empty string, so callers get "" for no match, a NULL name

@@ -14,6 +14,8 @@ Public Class FrmBOMPrint
     Dim StrSql As String
     Dim ds As New DataTable
     Public intfprint As Integer
+    ' Print and export stay on in the viewer.
+    Dim SNServer As Boolean = True
     ''' <summary>
     ''' The product combo is filled with the distinct codes and names from trBOMInJualH in the
     ''' CB.KdBank schema.
@@ -30,12 +32,12 @@ Public Class FrmBOMPrint
         ds.Columns.Add(New_column1)
         ds.Columns.Add(New_column2)
 
-        sqlConnection1 = F_WELTEVIK.F_con(CB.DB_APPS_SERVER, CB.DB_APPS_UserName, CB.DB_APPS_UserPassword, CB.DB_APPS_Name)
+        sqlConnection1 = F_WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             sqlConnection1.Open()
             ' DISTINCT applies to the code and name pair, so a code stored under two different
             ' names appears twice in the list.
-            StrSql = "Select distinct bh.KdProduk,bh.NamaProduk From " & CB.KdBank & ".trBOMInJualH bh "
+            StrSql = "Select distinct bh.KdProduk,bh.NamaProduk From " & SvrDB_ & ".trBOMInJualH bh "
             cmd = New MySqlCommand(StrSql, sqlConnection1)
             Dim reader As MySqlDataReader = cmd.ExecuteReader()
             Do While reader.Read()
@@ -93,7 +95,7 @@ Public Class FrmBOMPrint
             ' when a query fails, because the Catch only shows a message.
             Me.Cursor = Cursors.WaitCursor
             StrSqlRpt = ""
-            MySqlConn = F_WELTEVIK.F_con(CB.DB_APPS_SERVER, CB.DB_APPS_UserName, CB.DB_APPS_UserPassword, CB.DB_APPS_Name)
+            MySqlConn = F_WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim StrDataset As New DSMaster
             Dim objRpt As RptFrmBOMPrint
             Dim stET As String
@@ -117,7 +119,7 @@ Public Class FrmBOMPrint
                          "b.ADDQty2,b.ADDSatuan2,b.ADDSerialNo2,b.ADDMerk2,b.ADDType2,b.ADDModel2,b.ADDDimensi2," & _
                          "b.ADDColor2,b.ADDProduksi2,b.ADDKuantitas2,b.ADDKeterangan2,b.ADDPrice2, " & _
                          "b.Exist,b.Status,b.KdBarang1,b.KdBarang2,b.KdBarang3,b.KdBarang4,b.KdBarang5 " & _
-                         "from " & CB.KdBank & ".trBOMInJualD b left join mstbahan lh on b.kdbarang1=lh.kdbahan " & _
+                         "from " & SvrDB_ & ".trBOMInJualD b left join mstbahan lh on b.kdbarang1=lh.kdbahan " & _
                          "where b.KdProduk = @KdProduk"
                 Dim CmdDAset As New MySqlCommand(StrSqlRpt, MySqlConn)
                 ' The combo text is sent as the product code, so only rows whose KdProduk equals
@@ -258,7 +260,7 @@ Public Class FrmBOMPrint
                 ' least one detail row exists.
                 If StrDataset.Tables("Aset").Rows.Count > 0 Then
                     StrSqlRpt = "SELECT mm.MatNama1 " & _
-                             "FROM " & CB.KdBank & ".trBOMInJualD b left join MstMat1 mm on b.Materials1=mm.KdMat1 " & _
+                             "FROM " & SvrDB_ & ".trBOMInJualD b left join MstMat1 mm on b.Materials1=mm.KdMat1 " & _
                              "WHERE b.kdproduk = @KdProduk"
                     Dim CmdDAset2 As New MySqlCommand(StrSqlRpt, MySqlConn)
                     CmdDAset2.Parameters.AddWithValue("@KdProduk", CBoProduk.Text)
@@ -290,7 +292,7 @@ Public Class FrmBOMPrint
             ' The stamp is the user name in upper case, then the date as year plus two-digit month
             ' and day. The time follows as unpadded hours, minutes and seconds, so 09:05:07 is
             ' written as 957.
-            stET = "Print :" & CB.Nama.ToUpper().Trim & "-" & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "-" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            stET = "Print :" & Ps_Name.ToUpper().Trim & "-" & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "-" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
             objRpt.SetDataSource(StrDataset)
             ' The "User" parameter must exist in RptFrmBOMPrint, or this call fails.
             objRpt.SetParameterValue("User", stET)
@@ -298,7 +300,7 @@ Public Class FrmBOMPrint
             CRptV.ReportSource = objRpt
             ' Print and export buttons follow the server setting on every preview, so the viewer
             ' never keeps them from an earlier state.
-            If CB.SNServer = True Then
+            If SNServer = True Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else

@@ -42,9 +42,9 @@ Public Class FrmBackupRestore
             [Kosongkan Jika menggunakan Default Backup]
             ")
 
-        If sDB <> "" Then
+        If SvrDB_ <> "" Then
             Dim Con As New MySql.Data.MySqlClient.MySqlConnection
-            Con = disp.F_con(sHostK, sUsernameK, sPasswordK, sDBK)
+            Con = disp.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 Con.Open()
                 Dim Query As String = "SHOW TABLES"
@@ -74,12 +74,12 @@ Public Class FrmBackupRestore
 
             '------------------------------------
 
-            Con = disp.F_con(sHostK, sUsernameK, sPasswordK, "ExelVPN")
+            Con = disp.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, "ExelVPN")
             Try
                 Con.Open()
                 ' The companion schema name is the lower-cased database name plus "esxcel". For
                 ' example, sDBK "Toko" lists tables from "tokoesxcel".
-                Dim Query As String = "SHOW TABLES FROM " & sDBK.ToLower & "esxcel"
+                Dim Query As String = "SHOW TABLES FROM " & SvrDB_.ToLower & "esxcel"
                 Dim cm As New MySql.Data.MySqlClient.MySqlCommand(Query, Con)
                 Dim dr As MySql.Data.MySqlClient.MySqlDataReader = cm.ExecuteReader
                 Do While dr.Read
@@ -164,8 +164,8 @@ Public Class FrmBackupRestore
 
         'Membuat File Backup nya
         Dim fileBac As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\"
-        Dim sf As String = Environment.CurrentDirectory.ToString & "\File\All" & sDBK.ToUpper & "_" & IDProyek.Trim & Microsoft.VisualBasic.Right("/" & Now.Day, 3) & Microsoft.VisualBasic.Right("/" & Now.Month, 3) & Now.Year & ".sql"
-        Dim df As String = TBoxLokasi.Text & "Backup" & sDBK.ToUpper & "_" & IDProyek.Trim & Microsoft.VisualBasic.Right("/" & Now.Day, 3) & Microsoft.VisualBasic.Right("/" & Now.Month, 3) & Now.Year & ".acb"
+        Dim sf As String = Environment.CurrentDirectory.ToString & "\File\All" & SvrDB_.ToUpper & "_" & IDProyek.Trim & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Now.Year & ".sql"
+        Dim df As String = TBoxLokasi.Text & "Backup" & SvrDB_.ToUpper & "_" & IDProyek.Trim & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Now.Year & ".acb"
         If Not IO.File.Exists(sf) Then
             Try
                 IO.File.Delete(sf)
@@ -183,7 +183,7 @@ Public Class FrmBackupRestore
         Dim sSQLb As String
         Dim Com As MySql.Data.MySqlClient.MySqlCommand
         Dim DTR As MySql.Data.MySqlClient.MySqlDataReader
-        Con = cl.F_con(sHostK, sUsernameK, sPasswordK, sDBK) 'Db Target
+        Con = cl.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_) 'Db Target
         Try
             Con.Open()
 
@@ -407,13 +407,13 @@ Public Class FrmBackupRestore
                 ' not to the project database.
                 swd.Write("USE ExelVPN;")
                 swd.Write(vbNewLine)
-                Con = cl.F_con(sHostK, sUsernameK, sPasswordK, "ExelVPN")
+                Con = cl.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, "ExelVPN")
                 Con.Open()
                 ' The name is passed as a parameter, lower-cased to match how 363 names the
                 ' companion schema.
                 sSQLb = "SELECT * FROM proyek WHERE NamaDB = @NamaDB"
                 Com = New MySql.Data.MySqlClient.MySqlCommand(sSQLb, Con)
-                Com.Parameters.AddWithValue("@NamaDB", sDBK.ToLower)
+                Com.Parameters.AddWithValue("@NamaDB", SvrDB_.ToLower)
                 DTR = Com.ExecuteReader
                 jumFieldV = 0
                 Field = ""
@@ -629,4 +629,20 @@ Public Class FrmBackupRestore
         Next
         Return bytResult
     End Function
+    ' Values only this form uses: the project id in the file names (none is kept), the quote of
+    ' table and column names and the NULL literal of the SQL text it writes.
+    Dim IDProyek As String = ""
+    Const ch As String = "`"
+    Const nl As String = "NULL"
+    ' The file crypt Encrypfile calls: Triple DES with the 24-byte key and 8-byte IV that CreateKey
+    ' and CreateIV make; en.backup encrypts strffrom into strfto, en.restore decrypts it.
+    Private Sub CryptFile(ByVal strffrom As String, ByVal strfto As String, ByVal key As Byte(), ByVal IV As Byte(), ByVal direction As en)
+        Using fsIn As New IO.FileStream(strffrom, IO.FileMode.Open, IO.FileAccess.Read), fsOut As New IO.FileStream(strfto, IO.FileMode.Create, IO.FileAccess.Write)
+            Dim des As New System.Security.Cryptography.TripleDESCryptoServiceProvider
+            Dim transform As System.Security.Cryptography.ICryptoTransform = If(direction = en.backup, des.CreateEncryptor(key, IV), des.CreateDecryptor(key, IV))
+            Using csOut As New System.Security.Cryptography.CryptoStream(fsOut, transform, System.Security.Cryptography.CryptoStreamMode.Write)
+                fsIn.CopyTo(csOut)
+            End Using
+        End Using
+    End Sub
 End Class

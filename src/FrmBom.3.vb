@@ -9,20 +9,20 @@ Partial Public Class FrmBOM
         TBoxProduk.Focus()
     End Sub
 
-    Dim uRight As WELTEVIKUser
+    Dim uRight As New WELTEVIKUser
     Private Sub FrmBOM_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Rights are looked up by user name and the lower-cased form caption, so renaming the
         ' caption changes which rights apply. This runs before the Save and Delete flags are read
         ' below.
-        uRight.F_frmrights(rWELTEVIKUser.UserName, LCase(Me.Text))
-        TBarMgr.Tools("Save").SharedProps.Enabled = CBool(rWELTEVIKUser.Save)
+        uRight.F_frmrights(Ps_Group, LCase(Me.Text))
+        TBarMgr.Tools("BtnSave").SharedProps.Enabled = CBool(RightsVar.Kedit)
         ' Only the user named "consultan" gets Delete from their rights. Every other user has
         ' Delete turned off, whatever their rights say.
-        If rWELTEVIKUser.UserName = "consultan" Then
-            TBarMgr.Tools("Delete").SharedProps.Enabled = CBool(rWELTEVIKUser.Delete)
+        If Ps_User = "consultan" Then
+            TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = CBool(RightsVar.Kdel)
         Else
             ' CBool(0) is False.
-            TBarMgr.Tools("Delete").SharedProps.Enabled = CBool(0)
+            TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = CBool(0)
         End If
         ' The Boolean result of Focus is stored but never read.
         Dim bln As Boolean = TBoxProduk.Focus()

@@ -1,8 +1,8 @@
+Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Borderless lookup popup. Column 0 of the picked row always goes to Nilai_Balik1. Slots 2 to 8
 ''' take the column index held as text in the matching Letak_Nilai_Balik field.
 ''' </summary>
-Imports MySql.Data.MySqlClient
 Public Class FrmBrowse
     Public Nilai_Balik1, Nilai_Balik2 As String, Nilai_Balik3, Nilai_Balik4, Nilai_Balik5, Nilai_Balik6, Nilai_Balik7, Nilai_Balik8 As Object
     Public Letak_Nilai_Balik2, Letak_Nilai_Balik3, Letak_Nilai_Balik4, Letak_Nilai_Balik5, Letak_Nilai_Balik6, Letak_Nilai_Balik7, Letak_Nilai_Balik8 As String

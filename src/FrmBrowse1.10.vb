@@ -4,7 +4,7 @@ Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Loads SP_RV_FAB rows for CFG.Dept between the two pickers' dates into the grid. Any failure
+    ''' Loads SP_RV_FAB rows for Dept between the two pickers' dates into the grid. Any failure
     ''' ends in a message box, not an exception.
     ''' </summary>
     Public Sub PviewFAB()
@@ -12,7 +12,7 @@ Partial Public Class FrmBrowse1
             Dim x As Short
             Dim ds As DataSet = New DataSet
             Dim con As New MySqlConnection
-            con = cn.F_con(CFG.Svr, CFG.Usr, CFG.Pass, CFG.DB)
+            con = cn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim i As Integer
             Dim DV, DI, DG As String
             Dim Asq As String
@@ -22,7 +22,7 @@ Partial Public Class FrmBrowse1
             DI = DtpTo.Value.ToString("yyyy-MM-dd")
             Asq = "CALL SP_RV_FAB(@Dept, @From, @To)"
             Dim da As New MySqlDataAdapter(Asq, con)
-            da.SelectCommand.Parameters.AddWithValue("@Dept", CFG.Dept)
+            da.SelectCommand.Parameters.AddWithValue("@Dept", Dept)
             da.SelectCommand.Parameters.AddWithValue("@From", DV)
             da.SelectCommand.Parameters.AddWithValue("@To", DI)
             Dim dc As New DataColumn
@@ -77,7 +77,7 @@ Partial Public Class FrmBrowse1
             Dim x As Short
             Dim ds As DataSet = New DataSet
             Dim con As New MySqlConnection
-            con = cn.F_con(CFG.Svr, CFG.Usr, CFG.Pass, CFG.DB)
+            con = cn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim i As Integer
             Dim DV, DI, DG As String
             Dim Asq As String
@@ -85,7 +85,7 @@ Partial Public Class FrmBrowse1
             DI = DtpTo.Value.ToString("yyyy-MM-dd")
             Asq = "CALL SP_RV_TTF(@Dept, @From, @To)"
             Dim da As New MySqlDataAdapter(Asq, con)
-            da.SelectCommand.Parameters.AddWithValue("@Dept", CFG.Dept)
+            da.SelectCommand.Parameters.AddWithValue("@Dept", Dept)
             da.SelectCommand.Parameters.AddWithValue("@From", DV)
             da.SelectCommand.Parameters.AddWithValue("@To", DI)
             Dim dc As New DataColumn

@@ -5,13 +5,12 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Private db As WELTEVIK
-
+    Private db As New WELTEVIK
     Public Sub PviewTtp()
         Try
             Dim Dt As New DataSet()
             Dim MsCon As New MySqlConnection
-            MsCon = db.F_con(P.Host, P.User, P.Pw, P.Db)
+            MsCon = db.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Dim MySqlX As String
             ' Only the date part of each picker is sent, as yyyy-MM-dd text, and BETWEEN includes
@@ -24,17 +23,17 @@ Partial Public Class FrmBrowse1
             ' negated only for display: a total of 5,000 with 300 returned shows -300 and a net of
             ' 4,700.
             MySqlX = "SELECT " _
-                & P.Comp & ".sh_group.sh_group_code_2,sh_group.sh_group_name, " _
+                & SvrDB_ & ".sh_group.sh_group_code_2,sh_group.sh_group_name, " _
                 & "SUM(sell.total_price) AS total_price, " _
                 & "(IFNULL(b.return_price,0)*-1) AS return_price, SUM(sell.total_price)-IFNULL(b.return_price,0) AS netprice " _
-                & "FROM " & P.Comp & ".sell  " _
-                & "LEFT JOIN " & P.Comp & ".po_sell ON sell.po_sell_code = po_sell.po_sell_code " _
-                & "LEFT JOIN " & P.Comp & ".sh_group ON sell.product_group = sh_group.sh_group_code  " _
+                & "FROM " & SvrDB_ & ".sell  " _
+                & "LEFT JOIN " & SvrDB_ & ".po_sell ON sell.po_sell_code = po_sell.po_sell_code " _
+                & "LEFT JOIN " & SvrDB_ & ".sh_group ON sell.product_group = sh_group.sh_group_code  " _
                 & "LEFT JOIN (SELECT " _
                 & "sh_group.sh_group_code_2,sh_group.sh_group_name,SUM(sell_return.total_price) AS return_price " _
-                & "FROM " & P.Comp & ".sell   " _
-                & "LEFT JOIN " & P.Comp & ".sell_return ON sell_return.sell_code = sell.sell_code  " _
-                & "LEFT JOIN " & P.Comp & ".sh_group ON sell.product_group = sh_group.sh_group_code  " _
+                & "FROM " & SvrDB_ & ".sell   " _
+                & "LEFT JOIN " & SvrDB_ & ".sell_return ON sell_return.sell_code = sell.sell_code  " _
+                & "LEFT JOIN " & SvrDB_ & ".sh_group ON sell.product_group = sh_group.sh_group_code  " _
                 & "WHERE (return_date BETWEEN '" & StartDate & "' AND '" & EndDate & "') AND (sell.status<>0) " _
                 & "AND sell.branch_code = @BranchCode " _
                 & "GROUP BY sh_group.sh_group_code_2 " _
@@ -46,7 +45,7 @@ Partial Public Class FrmBrowse1
             Dim MyAdapter As MySqlDataAdapter = New MySqlDataAdapter(MySqlX, MsCon)
             ' This one parameter fills every @BranchCode, in both the subquery and the outer
             ' WHERE, so sales and returns are taken from the same branch.
-            MyAdapter.SelectCommand.Parameters.AddWithValue("@BranchCode", Mainform.BranchCode.Text)
+            MyAdapter.SelectCommand.Parameters.AddWithValue("@BranchCode", KodeCabang)
             Dim dr As DataColumn
             Dim sID As Int16
             Dim rint As Integer = MyAdapter.Fill(Dt, "Table")
@@ -98,7 +97,7 @@ Partial Public Class FrmBrowse1
         Try
             Dim Dt As New DataSet()
             Dim MsCon As New MySqlConnection
-            MsCon = db.F_con(P.Host, P.User, P.Pw, P.Db)
+            MsCon = db.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim MySqlX As String
             Dim StartDate As String = DtpFrom.Value.ToString("yyyy-MM-dd")
             Dim EndDate As String = DtpTo.Value.ToString("yyyy-MM-dd")
@@ -107,25 +106,25 @@ Partial Public Class FrmBrowse1
             ' price is a plain average of line prices, not total divided by quantity, so lines at
             ' 10 and 20 show 15 whatever their quantities.
             MySqlX = "SELECT " _
-                & P.Comp & ".sh_group.sh_group_code_2,sh_group.sh_group_name,sell.product_code," _
+                & SvrDB_ & ".sh_group.sh_group_code_2,sh_group.sh_group_name,sell.product_code," _
                 & "CONCAT(sh_product.sh_product_name,' ',sh_product_detail.sh_product_detail_name) AS product, " _
                 & "sh_unit.unit_name,SUM(sell.total_qty) AS total_qty, " _
                 & "AVG(sell.price) AS price, " _
                 & "SUM(sell.total_price) AS total_price, " _
                 & "(IFNULL(c.return_qty,0)*-1) AS return_qty,(IFNULL(b.return_price,0)*-1) AS return_price, " _
                 & "SUM(sell.total_price)-IFNULL(b.return_price,0) AS netprice " _
-                & "FROM " & P.Comp & ".sell  " _
-                & "LEFT JOIN " & P.Comp & ".po_sell ON sell.po_sell_code = po_sell.po_sell_code " _
-                & "LEFT JOIN " & P.Comp & ".sh_group ON sell.product_group = sh_group.sh_group_code  " _
-                & "LEFT JOIN " & P.Comp & ".sh_product ON sell.product_code = sh_product.sh_product_code " _
-                & "LEFT JOIN " & P.Comp & ".sh_product_detail ON sell.product_detail= sh_product_detail.sh_product_detail_code " _
-                & "LEFT JOIN " & P.Comp & ".sh_unit ON sell.unit_code = sh_unit.unit_code  " _
+                & "FROM " & SvrDB_ & ".sell  " _
+                & "LEFT JOIN " & SvrDB_ & ".po_sell ON sell.po_sell_code = po_sell.po_sell_code " _
+                & "LEFT JOIN " & SvrDB_ & ".sh_group ON sell.product_group = sh_group.sh_group_code  " _
+                & "LEFT JOIN " & SvrDB_ & ".sh_product ON sell.product_code = sh_product.sh_product_code " _
+                & "LEFT JOIN " & SvrDB_ & ".sh_product_detail ON sell.product_detail= sh_product_detail.sh_product_detail_code " _
+                & "LEFT JOIN " & SvrDB_ & ".sh_unit ON sell.unit_code = sh_unit.unit_code  " _
                 & "LEFT JOIN (SELECT sell_return.product_code, contact.contact_name,sell_return.return_code," _
                 & "DATE_FORMAT(sell_return.return_date, '%d/%m/%Y') AS dd,SUM(sell_return.total_qty) AS return_qty," _
                 & "SUM(sell_return.total_price) AS return_price " _
-                & "FROM " & P.Comp & ".sell   " _
-                & "LEFT JOIN " & P.Comp & ".sell_return ON sell_return.sell_code = sell.sell_code  " _
-                & "LEFT JOIN " & P.Comp & ".contact ON sell_return.cus_code = contact.contact_code  " _
+                & "FROM " & SvrDB_ & ".sell   " _
+                & "LEFT JOIN " & SvrDB_ & ".sell_return ON sell_return.sell_code = sell.sell_code  " _
+                & "LEFT JOIN " & SvrDB_ & ".contact ON sell_return.cus_code = contact.contact_code  " _
                 & "WHERE (return_date BETWEEN '" & StartDate & "' AND '" & EndDate & "') AND (sell.status<>0) " _
                 & "AND sell.branch_code = @BranchCode " _
                 & "GROUP BY sell_return.product_code " _
@@ -133,9 +132,9 @@ Partial Public Class FrmBrowse1
                 & "LEFT JOIN (SELECT sell_return.product_code, contact.contact_name,sell_return.return_code," _
                 & "DATE_FORMAT(sell_return.return_date, '%d/%m/%Y') AS dd,SUM(sell_return.total_qty) AS return_qty," _
                 & "SUM(sell_return.total_price) AS return_price " _
-                & "FROM " & P.Comp & ".sell   " _
-                & "LEFT JOIN " & P.Comp & ".sell_return ON sell_return.sell_code = sell.sell_code  " _
-                & "LEFT JOIN " & P.Comp & ".contact ON sell_return.cus_code = contact.contact_code  " _
+                & "FROM " & SvrDB_ & ".sell   " _
+                & "LEFT JOIN " & SvrDB_ & ".sell_return ON sell_return.sell_code = sell.sell_code  " _
+                & "LEFT JOIN " & SvrDB_ & ".contact ON sell_return.cus_code = contact.contact_code  " _
                 & "WHERE (return_date BETWEEN '" & StartDate & "' AND '" & EndDate & "') AND (sell.status<>0) " _
                 & "AND sell.branch_code = @BranchCode " _
                 & "GROUP BY sell_return.product_code " _
@@ -144,7 +143,7 @@ Partial Public Class FrmBrowse1
                 & "AND sell.branch_code = @BranchCode " _
                 & "GROUP BY sh_group.sh_group_name,sell.product_code ORDER BY sh_group.sh_group_name,product_code"
             Dim MyAdapter As MySqlDataAdapter = New MySqlDataAdapter(MySqlX, MsCon)
-            MyAdapter.SelectCommand.Parameters.AddWithValue("@BranchCode", Mainform.BranchCode.Text)
+            MyAdapter.SelectCommand.Parameters.AddWithValue("@BranchCode", KodeCabang)
             Dim dr As DataColumn
             Dim sID As Int16
             Dim rint As Integer = MyAdapter.Fill(Dt, "Table")

@@ -2,8 +2,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Private cb As WELTEVIK
-
+    Private cb As New WELTEVIK
     ''' <summary>
     ''' Loads the selected date range into DtGrid and stores the query text in MySql; any failure is
     ''' only shown in a message box.
@@ -12,7 +11,7 @@ Partial Public Class FrmBrowse1
         Try
             Dim cnS As New DataSet
             Dim cncb As New MySqlConnection
-            cncb = cb.F_con(strDataServerName, strDataUser, strDataPass, strDBName)
+            cncb = cb.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim strFrom As String
             Dim strTo As String
             Dim MySqlClnt As String
@@ -33,15 +32,15 @@ Partial Public Class FrmBrowse1
             MySqlClnt = MySqlClnt + " inner join tb_mtM_unit_kerja on tb_mtM_unit_kerja.UK_ID = tb_ptwp.UK_ID"
             MySqlClnt = MySqlClnt + " inner join tb_mtM_jns_frek_pm on tb_mtM_jns_frek_pm.JNSFREK_ID = tb_ptwp.JNSFREK_ID"
             MySqlClnt = MySqlClnt + " inner join tb_dtl_aset On tb_dtl_aset.DTLAST_ID = tb_ptwp_detail.DTLAST_ID"
-            MySqlClnt = MySqlClnt + " where tb_ptwp_detail.PTWPD_WO_NO=@UserId"
+            MySqlClnt = MySqlClnt + " where tb_ptwp_detail.PTWPD_WO_NO=@Ps_ID"
             ' Both dates are inclusive and sent as yyyy/MM/dd text; if DtpFrom is later than
             ' DtpTo, no rows come back.
             MySqlClnt = MySqlClnt + " and tb_ptwp.PTWP_DATE >= '" + strFrom + "'and tb_ptwp.PTWP_DATE <= '" + strTo + "'"
-            ' MySql keeps a runnable copy of the query with the escaped UserId inlined, while the
-            ' adapter below still runs MySqlClnt with @UserId bound as a parameter.
-            MySql = MySqlClnt.Replace("@UserId", "'" + MySqlHelper.EscapeString(UserId) + "'")
+            ' MySql keeps a runnable copy of the query with the escaped Ps_ID inlined, while the
+            ' adapter below still runs MySqlClnt with @Ps_ID bound as a parameter.
+            MySql = MySqlClnt.Replace("@Ps_ID", "'" + MySqlHelper.EscapeString(Ps_ID) + "'")
             Dim da1 As New MySqlDataAdapter(MySqlClnt, cncb)
-            da1.SelectCommand.Parameters.AddWithValue("@UserId", UserId)
+            da1.SelectCommand.Parameters.AddWithValue("@Ps_ID", Ps_ID)
             Dim MyDatac As New DataColumn
             ' An empty result still yields the column set, so the renaming loop runs as usual.
             Dim i As Integer = da1.Fill(cnS, "data")

@@ -2,14 +2,13 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Private koneksiDb As WELTEVIK
-
+    Private koneksiDb As New WELTEVIK
     Sub PviewPBB()
         Dim urut As Short
         Try
             Dim ds3 As DataSet = New DataSet
             Dim conS As MySqlConnection = New MySqlConnection
-            conS = koneksiDb.F_con(informasiaplikasi, jenisdb, ipserver, userpass)
+            conS = koneksiDb.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Dim qsl As String
             Dim tgl1 As String = DtpFrom.Value.ToString("yyyy/MM/dd")

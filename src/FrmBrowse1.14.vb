@@ -13,8 +13,7 @@ Imports Infragistics.Win
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Private ConnHelper As WELTEVIK
-
+    Private ConnHelper As New WELTEVIK
 #Region "View"
 
     ''' <summary>
@@ -29,14 +28,14 @@ Partial Public Class FrmBrowse1
             Dim dtmapconn As MySqlDataAdapter
             Dim strSQL As String
 
-            tdbcon = CType(ConnHelper.F_con(ServerIP, Databasedefault, ServerUser, ServerPwd), MySqlConnection)
+            tdbcon = CType(ConnHelper.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
 
             Dim a As String
             ' Both dates are sent as yyyy-MM-dd text, and BETWEEN includes both ends of the range.
             Dim tglf As String = DtpFrom.Value.ToString("yyyy-MM-dd")
             Dim tglt As String = DtpTo.Value.ToString("yyyy-MM-dd")
 
-            strSQL = "SELECT * FROM " & Databasedefault & ".al " & " where proses1_date between '" & tglf & "' AND '" & tglt & "';"
+            strSQL = "SELECT * FROM " & SvrDB_ & ".al " & " where proses1_date between '" & tglf & "' AND '" & tglt & "';"
             dtmapconn = New MySqlDataAdapter(strSQL, tdbcon)
             Dim noMaster As New DataColumn
             dtmapconn.Fill(ds, "x")

@@ -4,9 +4,27 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Dim CN As WELTEVIK
+    Dim CN As New WELTEVIK
     Public strtransaksi, MySql As String
     Dim Dt1, Dt2, Dt3, Dt4, DtSales As DataTable
+    ' The return values and the names this form's queries use, as fields of the form.
+    Public strKdUser, strno, strField0, strField1, strField2, strLookUp0, strLookUp1, strLookUp2 As String
+    Public NamaConn, NamaDatabase, NamaServer, Dts As String
+    Public Conn, Host, Portal As String
+    Dim KdUnit, nDP, BrowseLF, Bulan_Angka, Dept As String
+    Dim DBTB2 As String = "sk"
+    Dim ES As String = "yyyy-MM-dd"
+    Dim StrStandar_Nm As String = "Nm", StrStandar_Sm As String = "Sm", StrStandar_Qty As String = "Qty", StrStandar_Dtm As String = "Dtm", StrStandar_Dtr As String = "Dtr"
+    Dim StrStandarTxt_Nm As String = "Nm", StrStandarTxt_Sm As String = "Sm", StrStandarTxt_Qty As String = "Qty", StrStandarTxt_Dtm As String = "Dtm", StrStandarTxt_Dtr As String = "Dtr"
+
+    Public Sub New()
+        InitializeComponent()
+        Dt1 = New DataTable : Dt2 = New DataTable : Dt3 = New DataTable : Dt4 = New DataTable : DtSales = New DataTable
+    End Sub
+
+    Private Function GET_DOUBLE(ByVal value As Object) As Double
+        Return Val(value)
+    End Function
 
     Private Sub BrowseH_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim Col1, Col2, Col3, Col4, Col5, Col6, Col7, Col8, Col9, Col10 As New DataColumn
@@ -36,10 +54,10 @@ Partial Public Class FrmBrowse1
         DtSales.Columns.Add(Col10)
 
         Dim con As New MySqlConnection
-        con = CN.F_con(Other.Server, Other.db, Other.Username, Other.Password)
+        con = CN.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             con.Open()
-            MySql = "Select * from sales where Sales_KodeStatus='1' " & Other.strKdUser & " order by Sales_id;"
+            MySql = "Select * from sales where Sales_KodeStatus='1' " & strKdUser & " order by Sales_id;"
 
             Dim dtr As MySqlDataReader
             dtr = New MySqlCommand(MySql, con).ExecuteReader
@@ -52,7 +70,7 @@ Partial Public Class FrmBrowse1
                 Dt4.Rows.Add(Row)
             Loop
             dtr.Close()
-            MySql = "Select Cust_Kode,Cust_Nama from custumer " & Other.strKdUser & " order by Sales_id;"
+            MySql = "Select Cust_Kode,Cust_Nama from custumer " & strKdUser & " order by Sales_id;"
             dtr = New MySqlCommand(MySql, con).ExecuteReader
             Do While dtr.Read = True
                 Dim RowSales As DataRow
@@ -135,26 +153,26 @@ Partial Public Class FrmBrowse1
         Select Case c
             Case Keys.Enter
                 If DtGrid.Rows.Count > 0 Then
-                    ' Cell 0 always goes to Other.strno. Each non-empty strFieldN is taken as a
+                    ' Cell 0 always goes to strno. Each non-empty strFieldN is taken as a
                     ' column index, and that cell of the active row goes to strLookUpN. strLookUp0
                     ' gets the shown text, while 1 and 2 get the raw Value.
-                    Other.strno = DtGrid.ActiveRow.Cells(0).Text
-                    If Other.strField0 <> "" Then
-                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Other.strField0 Then
-                            Dim Col0 As Int16 = Int(Other.strField0)
-                            Other.strLookUp0 = DtGrid.ActiveRow.Cells(Col0).Text
+                    strno = DtGrid.ActiveRow.Cells(0).Text
+                    If strField0 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= strField0 Then
+                            Dim Col0 As Int16 = Int(strField0)
+                            strLookUp0 = DtGrid.ActiveRow.Cells(Col0).Text
                         End If
                     End If
-                    If Other.strField1 <> "" Then
-                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Other.strField1 Then
-                            Dim Col1 As Int16 = Int(Other.strField1)
-                            Other.strLookUp1 = DtGrid.ActiveRow.Cells(Col1).Value
+                    If strField1 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= strField1 Then
+                            Dim Col1 As Int16 = Int(strField1)
+                            strLookUp1 = DtGrid.ActiveRow.Cells(Col1).Value
                         End If
                     End If
-                    If Other.strField2 <> "" Then
-                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= Other.strField2 Then
-                            Dim Col2 As Int16 = Int(Other.strField2)
-                            Other.strLookUp2 = DtGrid.ActiveRow.Cells(Col2).Value
+                    If strField2 <> "" Then
+                        If DtGrid.DisplayLayout.Bands(0).Columns.Count >= strField2 Then
+                            Dim Col2 As Int16 = Int(strField2)
+                            strLookUp2 = DtGrid.ActiveRow.Cells(Col2).Value
                         End If
                     End If
                 End If

@@ -5,8 +5,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Private Fc As WELTEVIK
-
+    Private Fc As New WELTEVIK
     Private Sub DtGrid_DoubleClickRow(sender As Object, e As Infragistics.Win.UltraWinGrid.DoubleClickRowEventArgs) Handles DtGrid.DoubleClickRow
         NamaConn = DtGrid.ActiveRow.Cells("ConnStr").Text
         If Conn <> "" Then
@@ -34,7 +33,7 @@ Partial Public Class FrmBrowse1
         Try
             Dim dsa1 As New DataSet
             Dim sc1 As New MySqlConnection
-            sc1 = Fc.F_con(P1, P2, P3, P4)
+            sc1 = Fc.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim SQLa As String
 
             Dim dta As New DataTable

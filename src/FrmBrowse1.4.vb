@@ -6,8 +6,7 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Private cls_aray As WELTEVIK
-
+    Private cls_aray As New WELTEVIK
     Sub PviewPO()
         Dim xno As Short
         Try
@@ -15,7 +14,7 @@ Partial Public Class FrmBrowse1
             Dim frmdate, todate, Msql, column As String
             Dim ds As New DataSet
             Dim con As New MySqlConnection
-            con = cls_aray.F_con(My.Settings.server, My.Settings.user, My.Settings.password, My.Settings.database)
+            con = cls_aray.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             frmdate = DtpFrom.Value.ToString("yyyy-MM-dd")
             todate = DtpTo.Value.ToString("yyyy-MM-dd")
@@ -23,7 +22,7 @@ Partial Public Class FrmBrowse1
             ' The procedure name comes from the MySql field. The bounds run from 00:00:01 on the
             ' From day to 23:59:59 on the To day, so choosing the same date in both pickers asks
             ' for that one day.
-            Msql = "CALL `" & My.Settings.database & "`.`" & MySql & "`(" & Chr(39) & "" & frmdate & " 00:00:01" & Chr(39) & ", " & Chr(39) & "" & todate & " 23:59:59" & Chr(39) & ");"
+            Msql = "CALL `" & SvrDB_ & "`.`" & MySql & "`(" & Chr(39) & "" & frmdate & " 00:00:01" & Chr(39) & ", " & Chr(39) & "" & todate & " 23:59:59" & Chr(39) & ");"
 
             Dim cmdb As New MySqlDataAdapter(Msql, con)
             Dim columns As New System.Data.DataColumn()

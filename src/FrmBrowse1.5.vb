@@ -4,7 +4,7 @@ Imports MySql.Data.MySqlClient.MySqlDataAdapter
 Imports MySql.Data.MySqlClient
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
-    Dim ClsFun As WELTEVIK.ClsFunction
+    Dim ClsFun As New WELTEVIK
 #Region "Pview POR"
     ''' <summary>
     ''' Loads the current user's purchase order register rows for the picked date range into the
@@ -15,7 +15,7 @@ Partial Public Class FrmBrowse1
 
             Dim DtsView As New DataSet
             Dim _MySqlConnection As MySqlConnection = New MySqlConnection
-            _MySqlConnection = ClsFun.F_con(ClsVar.ServerName, ClsVar.UserName, ClsVar.PassWord, ClsVar.Database)
+            _MySqlConnection = ClsFun.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim Sql As String
             Dim StrFrom, strTo As String
             ' Dates are sent as yyyy-MM-dd strings. BETWEEN includes both ends, and a From date
@@ -26,7 +26,7 @@ Partial Public Class FrmBrowse1
             ' Filtering on UserName limits the grid to the rows stored under the logged-in user.
             Sql = "select * from TmpRpt where UserName=@UserName and Date_ between @DateFrom and @DateTo order by Date_,SMNo"
             Dim _MySqlDataAdapter As New MySqlDataAdapter(Sql, _MySqlConnection)
-            _MySqlDataAdapter.SelectCommand.Parameters.AddWithValue("@UserName", ClsVar.LoginUser)
+            _MySqlDataAdapter.SelectCommand.Parameters.AddWithValue("@UserName", Ps_User)
             _MySqlDataAdapter.SelectCommand.Parameters.AddWithValue("@DateFrom", StrFrom)
             _MySqlDataAdapter.SelectCommand.Parameters.AddWithValue("@DateTo", strTo)
             Dim DtColumn As New DataColumn
@@ -113,7 +113,7 @@ Partial Public Class FrmBrowse1
 
             Dim DtsView As New DataSet
             Dim _MySqlConnection As MySqlConnection = New MySqlConnection
-            _MySqlConnection = ClsFun.F_con(ClsVar.ServerName, ClsVar.UserName, ClsVar.PassWord, ClsVar.Database)
+            _MySqlConnection = ClsFun.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim Sql As String
             Dim StrFrom, strTo As String
             StrFrom = DtpFrom.Value.ToString("yyyy-MM-dd")
@@ -121,7 +121,7 @@ Partial Public Class FrmBrowse1
 
             Sql = "select * from TmpSOrd where UserName=@UserName and Date_ between @DateFrom and @DateTo order by Date_,SMNo"
             Dim _MySqlDataAdapter As New MySqlDataAdapter(Sql, _MySqlConnection)
-            _MySqlDataAdapter.SelectCommand.Parameters.AddWithValue("@UserName", ClsVar.LoginUser)
+            _MySqlDataAdapter.SelectCommand.Parameters.AddWithValue("@UserName", Ps_User)
             _MySqlDataAdapter.SelectCommand.Parameters.AddWithValue("@DateFrom", StrFrom)
             _MySqlDataAdapter.SelectCommand.Parameters.AddWithValue("@DateTo", strTo)
             Dim DtColumn As New DataColumn

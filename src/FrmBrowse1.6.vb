@@ -4,14 +4,13 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Private MNU As WELTEVIK
-
+    Private MNU As New WELTEVIK
     Public Sub PviewSK()
         Try
             Dim Ds As New DataSet
             Dim X As New MySqlConnection
             Dim Str As String
-            X = MNU.F_con(Var.DBNAME, Var.DBUSER, Var.DBPWD, Var.DBSRV)
+            X = MNU.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim DT1, DT2, Nm, Cln As String
             Dim A As Short
 
@@ -19,7 +18,7 @@ Partial Public Class FrmBrowse1
             ' the "to" day are shown.
             DT1 = DtpFrom.Value.ToString("yyyy/MM/dd")
             DT2 = DtpTo.Value.ToString("yyyy/MM/dd")
-            Str = "SELECT * FROM " & Var.DBTB2 & " where Tgl BETWEEN @DT1 AND @DT2"
+            Str = "SELECT * FROM " & DBTB2 & " where Tgl BETWEEN @DT1 AND @DT2"
             Dim Da As New MySqlDataAdapter(Str, X)
             Da.SelectCommand.Parameters.AddWithValue("@DT1", DT1)
             Da.SelectCommand.Parameters.AddWithValue("@DT2", DT2)

@@ -5,8 +5,7 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Private Con As WELTEVIK
-
+    Private Con As New WELTEVIK
     ''' <summary>
     ''' Loads Flag = 1 prices for the chosen category and date range into DtGrid, oldest first. Any
     ''' failure is shown in a message box and leaves the grid as it was, since binding happens only
@@ -22,7 +21,7 @@ Partial Public Class FrmBrowse1
             Dim strDtFrom As String
             Dim strDtTo As String
             Dim JudulBar As String
-            cn = Con.F_con(C_ConStr.Provider, C_ConStr.User, C_ConStr.Pass, C_ConStr.Db)
+            cn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             ' Both bounds cover whole days because the query compares DATE() of each row. Picking
             ' the same day in both pickers returns every row of that day, whatever its time. A
             ' From later than To returns no rows.
@@ -54,7 +53,7 @@ FROM
             Inner Join m_item ON lf_price.ID_Item = m_item.ID
             Inner Join Supplier ON lf_price.ID_Supplier = Supplier.IDSUPP WHERE lf_price.Flag = 1 AND m_item.Category = @Category AND Date(lf_price.DATE)>= @DtFrom AND Date(lf_price.DATE)<= @DtTo ORDER BY lf_price.DATE ASC"
             da = New MySqlDataAdapter(StrCon, cn)
-            da.SelectCommand.Parameters.AddWithValue("@Category", C_Global.cValDoc4.BrowseLF)
+            da.SelectCommand.Parameters.AddWithValue("@Category", BrowseLF)
             da.SelectCommand.Parameters.AddWithValue("@DtFrom", strDtFrom)
             da.SelectCommand.Parameters.AddWithValue("@DtTo", strDtTo)
             Dim table As New DataColumn
@@ -62,28 +61,28 @@ FROM
             ' If the connection is closed, Fill opens it and closes it again afterwards. With no
             ' matching rows the table still gets its columns, so the renaming and layout steps
             ' below still find them.
-            da.Fill(ds, C_Tables.tBrowse1)
+            da.Fill(ds, "tBrowse1")
 
-            For Each i In ds.Tables(C_Tables.tBrowse1).Columns
+            For Each i In ds.Tables("tBrowse1").Columns
                 ' f has no initializer, so VB keeps its value between passes and it counts 0, 1,
                 ' 2… in step with the For Each. Writing "= 0" here would rename column 0 on every
                 ' pass.
                 Dim f As Short
                 Select Case i.ColumnName
-                    Case StrStandar.Nm
-                        JudulBar = StrStandarTxt.Nm
-                    Case StrStandar.Sm
-                        JudulBar = StrStandarTxt.Sm
-                    Case StrStandar.Qty
-                        JudulBar = StrStandarTxt.Qty
-                    Case StrStandar.Dtm
-                        JudulBar = StrStandarTxt.Dtm
-                    Case StrStandar.Dtr
-                        JudulBar = StrStandarTxt.Dtr
+                    Case StrStandar_Nm
+                        JudulBar = StrStandarTxt_Nm
+                    Case StrStandar_Sm
+                        JudulBar = StrStandarTxt_Sm
+                    Case StrStandar_Qty
+                        JudulBar = StrStandarTxt_Qty
+                    Case StrStandar_Dtm
+                        JudulBar = StrStandarTxt_Dtm
+                    Case StrStandar_Dtr
+                        JudulBar = StrStandarTxt_Dtr
                     Case Else
                         JudulBar = i.ColumnName
                 End Select
-                ds.Tables(C_Tables.tBrowse1).Columns(f).ColumnName = JudulBar
+                ds.Tables("tBrowse1").Columns(f).ColumnName = JudulBar
                 f = f + 1
             Next
 
@@ -91,20 +90,20 @@ FROM
 
 
             DtGrid.DataSource = ds
-            DtGrid.DataMember = C_Tables.tBrowse1
+            DtGrid.DataMember = "tBrowse1"
 
             Me.Name = "Browse Data Price Confirm Lead Free"
 
             ' Columns are addressed by position, which follows the SELECT list order, because the
             ' renaming above changed their names. Adding or moving a selected field shifts which
             ' column gets the highlight, the date format and the widths.
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c7Col).CellAppearance.FontData.Bold = C_Global.cIdx.c2Col
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c7Col).CellAppearance.ForeColor = Color.DarkGreen
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c0Col).Format = C_Global.cFormat.tgl
+            DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.FontData.Bold = 2
+            DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.ForeColor = Color.DarkGreen
+            DtGrid.DisplayLayout.Bands(0).Columns(0).Format = "dd/MM/yyyy"
 
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c0Col).Width = 110
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c5Col).Width = 100
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c7Col).Width = 250
+            DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 110
+            DtGrid.DisplayLayout.Bands(0).Columns(5).Width = 100
+            DtGrid.DisplayLayout.Bands(0).Columns(7).Width = 250
 
 
         Catch ex As Exception
@@ -128,7 +127,7 @@ FROM
             Dim strDtFrom As String
             Dim strDtTo As String
             Dim JudulBar As String
-            cn = Con.F_con(C_ConStr.Provider, C_ConStr.User, C_ConStr.Pass, C_ConStr.Db)
+            cn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             strDtFrom = DtpFrom.Value.ToString("yyyy-MM-dd")
             strDtTo = DtpTo.Value.ToString("yyyy-MM-dd")
 
@@ -157,47 +156,47 @@ FROM
 
 
             da = New MySqlDataAdapter(StrCon, cn)
-            da.SelectCommand.Parameters.AddWithValue("@Category", C_Global.cValDoc4.BrowseLF)
+            da.SelectCommand.Parameters.AddWithValue("@Category", BrowseLF)
             da.SelectCommand.Parameters.AddWithValue("@DtFrom", strDtFrom)
             da.SelectCommand.Parameters.AddWithValue("@DtTo", strDtTo)
             Dim table As New DataColumn
 
-            da.Fill(ds, C_Tables.tBrowse1)
+            da.Fill(ds, "tBrowse1")
 
-            For Each i In ds.Tables(C_Tables.tBrowse1).Columns
+            For Each i In ds.Tables("tBrowse1").Columns
                 Dim f As Short
                 Select Case i.ColumnName
-                    Case StrStandar.Nm
-                        JudulBar = StrStandarTxt.Nm
-                    Case StrStandar.Sm
-                        JudulBar = StrStandarTxt.Sm
-                    Case StrStandar.Qty
-                        JudulBar = StrStandarTxt.Qty
-                    Case StrStandar.Dtm
-                        JudulBar = StrStandarTxt.Dtm
-                    Case StrStandar.Dtr
-                        JudulBar = StrStandarTxt.Dtr
+                    Case StrStandar_Nm
+                        JudulBar = StrStandarTxt_Nm
+                    Case StrStandar_Sm
+                        JudulBar = StrStandarTxt_Sm
+                    Case StrStandar_Qty
+                        JudulBar = StrStandarTxt_Qty
+                    Case StrStandar_Dtm
+                        JudulBar = StrStandarTxt_Dtm
+                    Case StrStandar_Dtr
+                        JudulBar = StrStandarTxt_Dtr
                     Case Else
                         JudulBar = i.ColumnName
                 End Select
-                ds.Tables(C_Tables.tBrowse1).Columns(f).ColumnName = JudulBar
+                ds.Tables("tBrowse1").Columns(f).ColumnName = JudulBar
                 f = f + 1
             Next
 
             DtGrid.Text = "Data Price Confirm Lead Social"
 
             DtGrid.DataSource = ds
-            DtGrid.DataMember = C_Tables.tBrowse1
+            DtGrid.DataMember = "tBrowse1"
 
             Me.Name = "Browse Data Price Confirm Lead Social"
 
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c7Col).CellAppearance.FontData.Bold = C_Global.cIdx.c2Col
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c7Col).CellAppearance.ForeColor = Color.DarkGreen
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c0Col).Format = C_Global.cFormat.tgl
+            DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.FontData.Bold = 2
+            DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.ForeColor = Color.DarkGreen
+            DtGrid.DisplayLayout.Bands(0).Columns(0).Format = "dd/MM/yyyy"
 
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c0Col).Width = 110
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c5Col).Width = 100
-            DtGrid.DisplayLayout.Bands(C_Global.cIdx.c0Band).Columns(C_Global.cIdx.c7Col).Width = 250
+            DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 110
+            DtGrid.DisplayLayout.Bands(0).Columns(5).Width = 100
+            DtGrid.DisplayLayout.Bands(0).Columns(7).Width = 250
 
 
         Catch ex As Exception

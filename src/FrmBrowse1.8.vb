@@ -6,13 +6,12 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Private LS As WELTEVIK
-
+    Private LS As New WELTEVIK
     Public Sub PviewCO()
         Try
             Dim DS As New DataSet
             Dim Con As New MySqlConnection
-            Con = LS.F_con(G_UID, G_pass, G_Server, G_port)
+            Con = LS.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim Sql, FrDate, ToDate, SpCO, ColName, colHead As String
             Dim CIndex As Int16
             Dim Column As DataColumn
@@ -40,7 +39,7 @@ Partial Public Class FrmBrowse1
             Sql &= ");"
 
             CMD = New MySqlDataAdapter(Sql, Con)
-            CMD.SelectCommand.Parameters.AddWithValue("@DbPfix", G_DbPfix)
+            CMD.SelectCommand.Parameters.AddWithValue("@DbPfix", SvrDB_)
             CMD.SelectCommand.Parameters.AddWithValue("@FrDate", FrDate)
             CMD.SelectCommand.Parameters.AddWithValue("@ToDate", ToDate)
             ' The test above uses the untrimmed name, so a name of only spaces still adds the

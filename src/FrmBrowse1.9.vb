@@ -3,14 +3,14 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBrowse1
     Inherits System.Windows.Forms.Form
 
-    Dim Myfk As WELTEVIK
+    Dim Myfk As New WELTEVIK
 #Region "PviewSJ"
     Public Sub PviewSJ()
         Try
             Dim DsVw As New DataSet
             Dim n, c As Short
             Dim CnVw As New MySqlConnection
-            CnVw = Myfk.F_con(Trim(Fregn.Text), Trim(FPengguna.Text), Trim(FSandi.Text), Trim(Bank))
+            CnVw = Myfk.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim Cmd As String
             Dim Ram3, Ram1, Ram As String
             Ram1 = DtpFrom.Value.ToString("yyyy-MM-dd")
@@ -58,7 +58,7 @@ Partial Public Class FrmBrowse1
             Dim DsVw As New DataSet
             Dim n, c As Short
             Dim CnVw As New MySqlConnection
-            CnVw = Myfk.F_con(Trim(Fregn.Text), Trim(FPengguna.Text), Trim(FSandi.Text), Trim(Bank))
+            CnVw = Myfk.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim Cmd As String
             Dim Ram3, Ram1, Ram As String
             Ram1 = DtpFrom.Value.ToString("yyyy-MM-dd")

@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
-    Private KK As WELTEVIK
+    Private KK As New WELTEVIK
     Private KONN As MySqlConnection
     Private SQL As String
     Private ObjCmd As MySqlCommand
@@ -13,7 +13,7 @@ Partial Public Class FrmCO
     ''' the user and never rethrown, so callers get no failure signal.
     ''' </summary>
     Sub PSet(ByVal strsta As String, ByVal intnco As Integer, ByVal strmprod As String, ByVal decq As Decimal, ByVal intbaris As Integer)
-        KONN = KK.F_con(ObjLogin.DB_SERVER, ObjLogin.DB_SERVER_USERNAME, ObjLogin.DB_SERVER_PASSWORD, ObjLogin.DB_SERVER_DBNAME)
+        KONN = KK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             KONN.Open()
 
@@ -27,10 +27,10 @@ Partial Public Class FrmCO
             Select Case strsta.ToLower
                 Case "sparepart"
                     SQL = "select mprod.produk,sp.namaunit,spu.jumlah,spu.kode_unit_konversi,spd.kode_unit_pecah," & _
-                         "spd.jumlah as jumlah_unit_pecah from " & ObjLogin.DB_NAME & ".data_sparepart_unit spu " & _
-                         "left join " & ObjLogin.DB_NAME & ".data_sparepart_unit_pecah spd on spd.kode_unit_konversi=spu.kode_unit_konversi and spd.kode_sparepart=spu.kode_sparepart " & _
-                         "inner join " & ObjLogin.DB_NAME & ".sparepart sp on sp.kode_sparepart=spu.kode_unit_konversi " & _
-                         "inner join " & ObjLogin.DB_NAME & ".manufaktur_produk mprod on mprod.kode_produk=spu.kode_sparepart and mprod.kode_produk='" & MySqlHelper.EscapeString(strmprod) & "'"
+                         "spd.jumlah as jumlah_unit_pecah from " & SvrDB_ & ".data_sparepart_unit spu " & _
+                         "left join " & SvrDB_ & ".data_sparepart_unit_pecah spd on spd.kode_unit_konversi=spu.kode_unit_konversi and spd.kode_sparepart=spu.kode_sparepart " & _
+                         "inner join " & SvrDB_ & ".sparepart sp on sp.kode_sparepart=spu.kode_unit_konversi " & _
+                         "inner join " & SvrDB_ & ".manufaktur_produk mprod on mprod.kode_produk=spu.kode_sparepart and mprod.kode_produk='" & MySqlHelper.EscapeString(strmprod) & "'"
 
                     ObjCmd = New MySqlCommand(SQL, KONN)
                     rd = ObjCmd.ExecuteReader
@@ -45,12 +45,12 @@ Partial Public Class FrmCO
                         ' An empty buffer marks the first row. It gets no "(" because the insert
                         ' prefix supplies it, while later rows start with ",(".
                         If MyRichTB.Text = "" Then
-                            MyRichTB.AppendText("'" & MySqlHelper.EscapeString(ObjLogin.USERNAME & ObjLogin.USER_ID) & "','" & MySqlHelper.EscapeString(ObjLogin.DB_NAME) & "'," & _
+                            MyRichTB.AppendText("'" & MySqlHelper.EscapeString(Ps_User & Ps_ID) & "','" & MySqlHelper.EscapeString(SvrDB_) & "'," & _
                                 intnco & ",'" & MySqlHelper.EscapeString(strmprod) & "','" & MySqlHelper.EscapeString(stratom) & "'," & _
                                 decjumlahperunit & "," & decjumlahperunit * decq & ",'" & MySqlHelper.EscapeString(strupaheso) & "'," & _
                                 intkodeunitku & "," & intbaris & ")")
                         Else
-                            MyRichTB.AppendText(",('" & MySqlHelper.EscapeString(ObjLogin.USERNAME & ObjLogin.USER_ID) & "','" & MySqlHelper.EscapeString(ObjLogin.DB_NAME) & "'," & _
+                            MyRichTB.AppendText(",('" & MySqlHelper.EscapeString(Ps_User & Ps_ID) & "','" & MySqlHelper.EscapeString(SvrDB_) & "'," & _
                                 intnco & ",'" & MySqlHelper.EscapeString(strmprod) & "','" & MySqlHelper.EscapeString(stratom) & "'," & _
                                 decjumlahperunit & "," & decjumlahperunit * decq & ",'" & MySqlHelper.EscapeString(strupaheso) & "'," & _
                                 intkodeunitku & "," & intbaris & ")")
@@ -66,11 +66,11 @@ Partial Public Class FrmCO
                     End If
 
                 Case "serbuk sinar mas isi"
-                    MyRichTB.Text = "" & ObjLogin.USERNAME & "" & ObjLogin.USER_ID & "" & decq & "" & _
-                        ObjLogin.DB_NAME & "" & intnco & "" & MySqlHelper.EscapeString(strmprod) & "" & intbaris & ""
+                    MyRichTB.Text = "" & Ps_User & "" & Ps_ID & "" & decq & "" & _
+                        SvrDB_ & "" & intnco & "" & MySqlHelper.EscapeString(strmprod) & "" & intbaris & ""
 
                 Case ""
-                    MyRichTB.Text = "" & ObjLogin.DB_NAME & "" & intnco & "" & _
+                    MyRichTB.Text = "" & SvrDB_ & "" & intnco & "" & _
                         MySqlHelper.EscapeString(strmprod) & "" & intbaris & ""
 
             End Select

@@ -1,11 +1,11 @@
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
-    Dim ConOn As WELTEVIK
+    Dim ConOn As New WELTEVIK
 
     Private ISUpdate As Boolean
     Private sqlCmd As MySql.Data.MySqlClient.MySqlCommand
-    Private dtDetail As DataTable
+    Private dtDetail As New DataTable
     Private vbTransaksi As String
     Private dtpTglTemp As Date
 
@@ -13,7 +13,7 @@ Partial Public Class FrmCO
 
 
         Dim pConnectionString As New MySql.Data.MySqlClient.MySqlConnection
-        pConnectionString = ConOn.F_con(fol.svrName, fol.UID, fol.PSW, fol.dbName)
+        pConnectionString = ConOn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
 
         ' Rows are cleared before the query, so a failed or empty lookup leaves dtDetail empty
@@ -22,7 +22,7 @@ Partial Public Class FrmCO
         Try
             pConnectionString.Open()
 
-            strSQL = "SELECT * FROM " & fol.dbMaster & ".dtlist WHERE KD_LIST=@KD_LIST ORDER BY KD_LIST "
+            strSQL = "SELECT * FROM " & SvrDB_ & ".dtlist WHERE KD_LIST=@KD_LIST ORDER BY KD_LIST "
 
             sqlCmd = New MySql.Data.MySqlClient.MySqlCommand(strSQL, pConnectionString)
             sqlCmd.Parameters.AddWithValue("@KD_LIST", strcus)
@@ -70,8 +70,8 @@ Partial Public Class FrmCO
                 End If
             Else
                 ' A blank number enables Save only when strU is "01" and ISUpdate is False.
-                If fol.strU = "01" And ISUpdate = False Then
-                    TBarMgr.Tools("CMDSave").SharedProps.Enabled = True
+                If RightsVar.Kedit And ISUpdate = False Then
+                    TBarMgr.Tools("Save").SharedProps.Enabled = True
                 End If
 
             End If
@@ -99,12 +99,12 @@ Partial Public Class FrmCO
                 ' only strU "01", while other cases also need strIA "01".
                 If DtpTgl.Value.ToString <> dtpTglTemp.ToString Then
                     If ISUpdate = True Then
-                        If fol.strU = "01" Then
-                            TBarMgr.Tools("CMDSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarMgr.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If fol.strIA = "01" And fol.strU = "01" Then
-                            TBarMgr.Tools("CMDSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd And RightsVar.Kedit Then
+                            TBarMgr.Tools("Save").SharedProps.Enabled = True
                         End If
 
                     End If
@@ -139,8 +139,8 @@ Partial Public Class FrmCO
                     Exit Sub
                 End If
             Else
-                If fol.strU = "01" And ISUpdate = False Then
-                    TBarMgr.Tools("CMDSave").SharedProps.Enabled = True
+                If RightsVar.Kedit And ISUpdate = False Then
+                    TBarMgr.Tools("Save").SharedProps.Enabled = True
                 End If
 
             End If

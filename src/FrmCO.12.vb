@@ -4,9 +4,54 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
-    Dim FTra As WELTEVIKTra
+    ' The schedule grid's columns, by position, and the kinds of schedule row.
+    Enum GJK
+        Zind
+        Tgl
+        Isi
+        Bruto
+        Dest
+        Eta
+    End Enum
+    Enum Zind
+        LWR
+        Isi
+    End Enum
+    Dim CrKontrak As String = ""
+    Dim NoMaster As String = ""
+    Dim Kons As String = ""
+    Dim Tls_Ed As String = "Save"
+    Private Class StatD
+        Public Const Faktur As String = "Faktur"
+    End Class
+
+    ' Hidden lookups: the schedule's messages and SQL pieces are named only; read by name from
+    ' the program's resources, none shipped, so each reads as Nothing.
+    Enum MsgId
+        Wan1
+        SaDa2
+        SaDa21
+        Expp
+        NoAut
+        SqlEr
+        disp1
+        revis
+        revis1
+        UpErr
+    End Enum
+    Private Function MsgMaster(ByVal id As MsgId) As String
+        Return My.Resources.ResourceManager.GetString("MsgMaster." & id.ToString)
+    End Function
+    Private ReadOnly Property Msg_3 As String = My.Resources.ResourceManager.GetString("Msg_3")
+    Private ReadOnly Property QTbl As String = My.Resources.ResourceManager.GetString("QTbl")
+    Private ReadOnly Property Q_Ins_Cko As String = My.Resources.ResourceManager.GetString("Q_Ins_Cko")
+    Private Class Tbel
+        Public Shared ReadOnly Property Cko As String = My.Resources.ResourceManager.GetString("Tbel.Cko")
+    End Class
+
+    Dim FTra As New WELTEVIKTra
     Dim CrTra As Boolean
-    Dim MySqlConn As MySqlConnection
+    Dim MySqlConn As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
     Dim SqlCom As MySqlCommand
     Dim StrMstr As String
     Dim TampilGrd As String
@@ -185,13 +230,13 @@ Partial Public Class FrmCO
         ' is not Faktur.
         If TBoxPO.Text <> NoSOAwal Then
             If CrTra = True Then
-                If User_Wenang = User_Admin Then
+                If Ps_ap11 = 1 Then
                     'Langsung Edit, Tidak Lewat Save
                     TBarMgr.Tools(Tls_Ed).SharedProps.Enabled = True
                     Exit Sub
                 End If
             Else
-                If User_Bagian = Users.OPR_MKT And StrMstr <> StatD.Faktur Then
+                If RightsVar.Kedit And StrMstr <> StatD.Faktur Then
                     'Langsung Edit, Tidak Lewat Save
                     TBarMgr.Tools(Tls_Ed).SharedProps.Enabled = True
                     Exit Sub

@@ -1,6 +1,11 @@
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
+    ' The module setting that decides when a change enables Save (3: insert and edit).
+    Private Class MSet
+        Public Shared SetModules As Integer = 3
+    End Class
+
     ''' <summary>
     ''' Baselines for the loaded order. The change handlers compare the controls against these to
     ''' decide whether to enable Save.
@@ -39,11 +44,11 @@ Partial Public Class FrmCO
                 ' handlers only ever turn Save on, never off.
                 If MInsert = True Then
 
-                    If MSet.SetModules = 3 Then TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                    If MSet.SetModules = 3 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
 
                 ElseIf MSet.SetModules = 1 Or MSet.SetModules = 3 Then
 
-                    TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                    TBarMgr.Tools("Save").SharedProps.Enabled = True
 
                 End If
                 TBoxPO.Focus()
@@ -86,10 +91,10 @@ Partial Public Class FrmCO
             Case Else
                 If CBoJenis.Text <> MJenis Then
                     If MInsert = True Then
-                        If MSet.SetModules = 3 Then TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        If MSet.SetModules = 3 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
                     ElseIf MSet.SetModules = 1 Or MSet.SetModules = 3 Then
 
-                        TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -104,9 +109,9 @@ Partial Public Class FrmCO
             Case Else
                 If NUDLama.Value <> MCBOSerial Then
                     If MInsert = True Then
-                        If MSet.SetModules = 3 Then TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        If MSet.SetModules = 3 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
                     ElseIf MSet.SetModules = 1 Or MSet.SetModules = 3 Then
-                        TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -121,10 +126,10 @@ Partial Public Class FrmCO
                 ' day, so a time-only change also enables Save.
                 If DtpDel.Value.ToString <> MDate.ToString Then
                     If MInsert = True Then
-                        If MSet.SetModules = 3 Then TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        If MSet.SetModules = 3 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
                     ElseIf MSet.SetModules = 1 Or MSet.SetModules = 3 Then
 
-                        TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
 
                     End If
                 End If
@@ -147,10 +152,10 @@ Partial Public Class FrmCO
     Private Sub CBoSales_ValueChanged(sender As Object, e As EventArgs) Handles CBoSales.ValueChanged
         If CBoSales.Text <> MSales Then
             If MInsert = True Then
-                If MSet.SetModules = 3 Then TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                If MSet.SetModules = 3 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
             ElseIf MSet.SetModules = 1 Or MSet.SetModules = 3 Then
 
-                TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                TBarMgr.Tools("Save").SharedProps.Enabled = True
             End If
         End If
 
@@ -162,10 +167,10 @@ Partial Public Class FrmCO
             Case Else
                 If CBoSales.Text <> MSales Then
                     If MInsert = True Then
-                        If MSet.SetModules = 3 Then TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        If MSet.SetModules = 3 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
 
                     ElseIf MSet.SetModules = 1 Or MSet.SetModules = 3 Then
-                        TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -174,10 +179,10 @@ Partial Public Class FrmCO
     Private Sub CboCus_ValueChanged(sender As Object, e As EventArgs) Handles CboCus.ValueChanged
         If CboCus.Text <> MCus Then
             If MInsert = True Then
-                If MSet.SetModules = 3 Then TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                If MSet.SetModules = 3 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
             ElseIf MSet.SetModules = 1 Or MSet.SetModules = 3 Then
 
-                TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                TBarMgr.Tools("Save").SharedProps.Enabled = True
             End If
 
             ' The customer's default duration is read only when the text is non-empty and
@@ -201,10 +206,10 @@ Partial Public Class FrmCO
             Case Else
                 If CboCus.Text <> MCus Then
                     If MInsert = True Then
-                        If MSet.SetModules = 3 Then TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        If MSet.SetModules = 3 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
 
                     ElseIf MSet.SetModules = 1 Or MSet.SetModules = 3 Then
-                        TBarMgr.Tools("TbLSave").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
 
                     If CboCus.Text <> "" Then

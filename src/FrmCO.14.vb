@@ -3,6 +3,12 @@ Imports Infragistics.Win
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
+    ' The order's status and its warehouse status ("I": being entered).
+    Private Class CO
+        Public Shared STS As Char = "I"c
+        Public Shared STSGudang As Char = "I"c
+    End Class
+
     Dim IsGudang As Boolean
     Dim StSimpan, StKet As String
 
@@ -36,12 +42,12 @@ Partial Public Class FrmCO
                 If TBoxKet.Text <> StKet Then
                     If IsGudang Then
                         If CO.STSGudang = "I"c Then
-                            TBarMgr.Tools("BTSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
                     Else
                         If CO.STS = "I"c And StSimpan <> "01/01/0001" Then
-                            TBarMgr.Tools("BTSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -61,11 +67,11 @@ Partial Public Class FrmCO
                 phitung("Disc")
                 If IsGudang Then
                     If CO.STSGudang = "I"c Then
-                        TBarMgr.Tools("BTSimpan").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 Else
                     If CO.STS = "I"c And StSimpan <> "01/01/0001" Then
-                        TBarMgr.Tools("BTSimpan").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -79,11 +85,11 @@ Partial Public Class FrmCO
                 phitung("DiscA")
                 If IsGudang Then
                     If CO.STSGudang = "I"c Then
-                        TBarMgr.Tools("BTSimpan").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 Else
                     If CO.STS = "I"c And StSimpan <> "01/01/0001" Then
-                        TBarMgr.Tools("BTSimpan").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -96,11 +102,11 @@ Partial Public Class FrmCO
                 phitung("")
                 If IsGudang Then
                     If CO.STSGudang = "I"c Then
-                        TBarMgr.Tools("BTSimpan").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 Else
                     If CO.STS = "I"c And StSimpan <> "01/01/0001" Then
-                        TBarMgr.Tools("BTSimpan").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -147,7 +153,7 @@ Partial Public Class FrmCO
             CEdtBayar.Value = CEdtGTotal.Value + CEdtPPN.Value - CEdtDP.Value
             If Not IsGudang Then
                 If CO.STS = "I"c And StSimpan <> "01/01/0001" Then
-                    TBarMgr.Tools("BTSimpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("Save").SharedProps.Enabled = True
                 End If
             End If
         Catch ex As Exception

@@ -6,11 +6,12 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
-    Private ObjKon As WELTEVIK
-    Private ObjKonT As WELTEVIKTra
+    Private ObjKon As New WELTEVIK
+    Private ObjKonT As New WELTEVIKTra
+    Dim IsetAuOt As Boolean = False
     Private SqlKonT As String
     Private CmdTeksT As MySqlCommand
-    Dim UCRkmbgn As Infragistics.Win.UltraWinGrid.UltraCombo
+    Dim UCRkmbgn As New Infragistics.Win.UltraWinGrid.UltraCombo
 
     Public Sub phitung1(ByVal strbaris As String)
         Dim jmlTOTAL As Decimal
@@ -98,14 +99,14 @@ Partial Public Class FrmCO
             ' throws out of the handler.
             Dim NOMER As Integer = Integer.Parse(TBoxNo.Text)
             Dim BARIS As Integer = GrdCO.ActiveRow.Cells(0).Value
-            Conn = ObjKon.F_con(SQLServer, DBAuto, AuOtUser, AuOtPass)
+            Conn = ObjKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 Conn.Open()
                 Cek = True
                 ' Both deletes run in one command against the period's table pair. No and Baris
                 ' pick the line.
-                SqlKonT = "DELETE FROM `KMBGNCO" & TblPeriode & "` WHERE No = " & NOMER & " and Baris = " & BARIS & ";"
-                SqlKonT = SqlKonT & "DELETE FROM `GRDCO" & TblPeriode & "` WHERE No = " & NOMER & " and Baris = " & BARIS & ";"
+                SqlKonT = "DELETE FROM `KMBGNCO" & Periode_ & "` WHERE No = " & NOMER & " and Baris = " & BARIS & ";"
+                SqlKonT = SqlKonT & "DELETE FROM `GRDCO" & Periode_ & "` WHERE No = " & NOMER & " and Baris = " & BARIS & ";"
                 CmdTeksT = New MySqlCommand(SqlKonT, Conn)
                 Dim existComm As Integer = CmdTeksT.ExecuteNonQuery
             Catch ex As Exception
@@ -121,7 +122,7 @@ Partial Public Class FrmCO
                 ' The header is saved again once the line is gone.
                 PsimpanHeader(NOMER)
             End If
-            TBarMgr.Tools("BTNHapus").SharedProps.Enabled = True
+            TBarMgr.Tools("Del").SharedProps.Enabled = True
         End If
     End Sub
 

@@ -8,22 +8,27 @@ Imports System.Data.SqlClient
 
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
-    Private mcn As WELTEVIKTra
-    Private mdtbsat As DataTable
-    Private mCboGKtr As Infragistics.Win.UltraWinGrid.UltraCombo
+    Private mcn As New WELTEVIKTra
+    Private mCboGKtr As New Infragistics.Win.UltraWinGrid.UltraCombo
+    Dim StateFrm, StateFrmCO As Integer
+    ' GrdCO's cells, by position.
+    Const cKodePrdk As Integer = 0, cKodeBrg As Integer = 1, cKBrgKmsSat As Integer = 3, cdisNmon As Integer = 4
+    Const cKodeSat As Integer = 4, cqty As Integer = 5, cKBrgKmsSatuan As Integer = 6, cUnit As Integer = 6
+    Const chglux As Integer = 8, cDisKo As Integer = 9, cDisper As Integer = 10, cKBrgKmsnPPn As Integer = 12
+    Const cDisNmKo As Integer = 13, cDisNominal As Integer = 14, cNamaSat As Integer = 0
     Private FunctionName As String
 
     Private Sub GrdCO_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GrdCO.CellChange
         If e.Cell.DataChanged = True Then
             If GrdCO.ActiveRow.Cells(cKodePrdk).Value = False Then
                 If StateFrm = 1 And FunctionName <> "TbBr_Add" Then
-                    TBarMgr.Tools("TbBr_Del").SharedProps.Enabled = True
+                    TBarMgr.Tools("Del").SharedProps.Enabled = True
                 End If
             ElseIf StateFrmCO = 1 And FunctionName <> "TbBr_Add" Then
                 ' The flag is cleared before delete is enabled, so a later edit takes the first
                 ' branch.
                 GrdCO.ActiveRow.Cells(cKodePrdk).Value = False
-                TBarMgr.Tools("TbBr_Del").SharedProps.Enabled = True
+                TBarMgr.Tools("Del").SharedProps.Enabled = True
             End If
             Select Case e.Cell.Column.Index
                 Case cqty, cKBrgKmsSatuan
@@ -32,9 +37,9 @@ Partial Public Class FrmCO
 
                     Try
                         ' With no rows, the unit cells keep their previous values.
-                        If mdtbsat.Rows.Count > 0 Then
-                            GrdCO.ActiveRow.Cells(cUnit).Value = mdtbsat.Rows(0)(cNamaSat)
-                            GrdCO.ActiveRow.Cells(cKodeSat).Value = mdtbsat.Rows(0)(cKodeSat)
+                        If DTProd.Rows.Count > 0 Then
+                            GrdCO.ActiveRow.Cells(cUnit).Value = DTProd.Rows(0)(cNamaSat)
+                            GrdCO.ActiveRow.Cells(cKodeSat).Value = DTProd.Rows(0)(cKodeSat)
                         End If
                     Catch ex As Exception
 

@@ -4,12 +4,15 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
-    Dim Pub_Fn As WELTEVIK
-    Dim Pub_Tra As WELTEVIKTra
+    Dim Pub_Fn As New WELTEVIK
+    Dim Pub_Tra As New WELTEVIKTra
+    Dim Pub_Cancel As Boolean
+    Dim Pub_Val As String
+    Dim Pub_Edit, Pub_Add As Integer
+    Dim Pub_FFID As String = ""
     Dim fsql As String
     Dim frc As MySqlCommand
-    Dim rst As DataTable
-    Dim Tabel As String
+    Dim Tabel As String = "titip_order"
 
 
     ''' <summary>
@@ -50,11 +53,11 @@ Partial Public Class FrmCO
                         ' never enabled here.
                         If GrdCO.ActiveRow.Cells("FCOCODE").Value = 3 Then
                             If Pub_Edit = 1 And Tabel <> "NLOADCTR" Then
-                                TBarMgr.Tools.Item("Btn_update").SharedProps.Enabled = True
+                                TBarMgr.Tools.Item("Save").SharedProps.Enabled = True
                             End If
                         ElseIf Pub_Add = 1 And Tabel <> "NLOADCTR" Then
                             GrdCO.ActiveRow.Cells("FQTY").Value = 0
-                            TBarMgr.Tools.Item("Btn_update").SharedProps.Enabled = True
+                            TBarMgr.Tools.Item("Save").SharedProps.Enabled = True
                         End If
 
                         Try
@@ -77,11 +80,11 @@ Partial Public Class FrmCO
                         GrdCO.ActiveRow.Cells("FCOCODE").Value = Pub_Val
                         If GrdCO.ActiveRow.Cells("FCOCODE").Value = 3 Then
                             If Pub_Edit = 1 And Tabel <> "NLOADCTR" Then
-                                TBarMgr.Tools.Item("Btn_update").SharedProps.Enabled = True
+                                TBarMgr.Tools.Item("Save").SharedProps.Enabled = True
                             End If
                         ElseIf Pub_Add = 1 And Tabel <> "NLOADCTR" Then
                             GrdCO.ActiveRow.Cells("FQTY").Value = 0
-                            TBarMgr.Tools.Item("Btn_update").SharedProps.Enabled = True
+                            TBarMgr.Tools.Item("Save").SharedProps.Enabled = True
                         End If
 
                         Try
@@ -103,9 +106,9 @@ Partial Public Class FrmCO
             ' cells unchanged.
             If GrdCO.ActiveRow.Cells("FDONO").Value.ToString.Trim <> "" Then
                 PUnit(GrdCO.ActiveRow.Cells("FUNIT").Text)
-                If rst.Rows.Count > 0 Then
-                    GrdCO.ActiveRow.Cells("FCOCODE").Value = rst.Rows(0).Item(0)
-                    GrdCO.ActiveRow.Cells("FFC").Value = rst.Rows(0).Item(1)
+                If DTProd.Rows.Count > 0 Then
+                    GrdCO.ActiveRow.Cells("FCOCODE").Value = DTProd.Rows(0).Item(0)
+                    GrdCO.ActiveRow.Cells("FFC").Value = DTProd.Rows(0).Item(1)
 
                 End If
             End If
@@ -136,7 +139,7 @@ Partial Public Class FrmCO
             ' This is outside the Try, so non-numeric order text throws out of the handler.
             No_do = Integer.Parse(TBoxNo.Text)
             No_ship = GrdJadwal.ActiveRow.Cells("FRITASE").Value
-            con = Pub_Fn.F_con(Pub_Server, Pub_User, Pub_Password, Pub_Database)
+            con = Pub_Fn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Try
                 con.Open()

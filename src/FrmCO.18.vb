@@ -9,6 +9,8 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
+    Dim Status As Integer
+
     Private Sub GrdJadwal_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GrdJadwal.CellChange
         If e.Cell.DataChanged Then
             If GrdJadwal.ActiveRow.Cells(6).Value = 1 Then
@@ -123,6 +125,23 @@ Partial Public Class FrmCO
                     GrdJadwal.Rows(GrdJadwal.ActiveRow.Index - 1).Activate()
                     GrdJadwal.ActiveRow.Cells(x).Activate()
                     SendKeys.Send(Chr(Keys.F2))
+                End If
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Enter and Right move along the order line, as in the schedule grid; on the line's last
+    ''' cell they save the line (PSavedBaris).
+    ''' </summary>
+    Private Sub GrdCO_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GrdCO.KeyUp
+        If IsNothing(GrdCO.ActiveCell) Then Exit Sub
+        Select Case (e.KeyCode)
+            Case Keys.Return, Keys.Right
+                Dim x As Integer = GrdCO.ActiveCell.Column.Index
+                If x < GrdCO.DisplayLayout.Bands(0).Columns.Count - 1 Then
+                    GrdCO.ActiveRow.Cells(x + 1).Activate()
+                Else
+                    PSavedBaris(GrdCO.ActiveRow.Index)
                 End If
         End Select
     End Sub

@@ -1,10 +1,20 @@
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
-    Dim nWELTEVIK As WELTEVIK
+    Dim nWELTEVIK As New WELTEVIK
+    ' The header procedures' settings and parameters.
+    Dim M_RUTINGAMBILOB As Boolean = True
+    Dim M_PPNENABLE As Integer = 1
+    Dim M_PPNDATE As String = "20220401"
+    Dim trcO As String = "CO"
+    Dim vertt As String = ""
+    Dim NamePC As String = Environment.MachineName
+    Dim pKosong As String = ""
+    ' Hidden lookup: the error message is named only (none shipped, so it reads as Nothing).
+    Private ReadOnly Property pMsg12 As String = My.Resources.ResourceManager.GetString("pMsg12")
     Dim kon As MySql.Data.MySqlClient.MySqlConnection
     Dim Sjson As String
-    Dim DtTemp As DataTable
+    Dim DtTemp As New DataTable
 
     ''' <summary>
     ''' Totals the grid lines, then recalculates and stores the header amounts for order strtrno
@@ -25,7 +35,7 @@ Partial Public Class FrmCO
         Dim NReader As MySql.Data.MySqlClient.MySqlDataReader
         CEdtTotal.Value = M_Total
         phitung("cTotal")
-        kon = nWELTEVIK.F_con(ServerN, DbUseridN, DbPwN, DbDBN)
+        kon = nWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Sjson = "call sp_CONTROLPCL(@ppnenable, @trno, @trc, @pc)"
         ' Recalculation runs only when M_RUTINGAMBILOB is set and sp_CONTROLPCL returns no rows;
         ' any returned row clears NCheck.
@@ -60,7 +70,7 @@ Partial Public Class FrmCO
                 sqlcmd.Parameters.AddWithValue("@trc", CStr(trcO))
                 ' The order number is escaped because this text is concatenated into SQL that the
                 ' procedure runs.
-                sqlcmd.Parameters.AddWithValue("@query", "select * FROM TCOO WHERE txnO='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(strtrno) & "' ORDER BY cIDA;")
+                sqlcmd.Parameters.AddWithValue("@query", "select * FROM TCOO WHERE txnO='" & Global.MySql.Data.MySqlClient.MySqlHelper.EscapeString(strtrno) & "' ORDER BY cIDA;")
                 sqlcmd.Parameters.AddWithValue("@pc", CStr(NamePC))
                 NReader = sqlcmd.ExecuteReader()
                 While NReader.Read

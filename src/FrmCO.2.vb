@@ -5,7 +5,8 @@ Partial Public Class FrmCO
     ''' <summary>
     ''' GotFocus reads cUser, so it must be assigned before the form can receive focus.
     ''' </summary>
-    Dim cUser As WELTEVIKUser
+    Dim cUser As New WELTEVIKUser
+    Dim MenuAktif As String = ""
 #End Region
     ''' <summary>
     ''' Activated fires each time the form becomes active again, so the cursor goes back to the
@@ -18,18 +19,18 @@ Partial Public Class FrmCO
     Private Sub FrmCO_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
         ' Rights are re-applied on every focus gain, not once at load, so switching back to this
         ' form picks up the current main-menu state.
-        cUser.F_frmrights(Me.Name, Menu_Utama.TBarMgr.Tools("TBBantu").SharedProps.Visible)
+        cUser.F_frmrights(Ps_Group, Me.Name)
 
         ' This reads the main menu's TBBantu after the F_frmrights call, so it copies whatever
         ' enabled state the main menu has at that point.
-        TBarMgr.Tools("TBBantu").SharedProps.Enabled = Menu_Utama.TBarMgr.Tools("TBBantu").SharedProps.Enabled
+        TBarMgr.Tools("Print").SharedProps.Enabled = RightsVar.Kview
 
         ' Only an empty MenuAktif enables TBBaru, and any other value disables it. In Visual
         ' Basic, Nothing = "" is True, so an unset MenuAktif also enables it.
         If MenuAktif = "" Then
-            TBarMgr.Tools("TBBaru").SharedProps.Enabled = True
+            TBarMgr.Tools("New_").SharedProps.Enabled = True
         Else
-            TBarMgr.Tools("TBBaru").SharedProps.Enabled = False
+            TBarMgr.Tools("New_").SharedProps.Enabled = False
 
         End If
 

@@ -4,15 +4,34 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
-    Dim TKPG As WELTEVIK
-    Dim TKPGUser As WELTEVIKUser
+    Dim TKPG As New WELTEVIK
+    Dim TKPGUser As New WELTEVIKUser
     Dim cfdeltra As Boolean
     Dim koneksi As MySqlConnection
     Dim strSQL As String
     Dim formname As String
     Dim mySQLCmd As MySqlCommand
-    Dim dtCus, dtAddr, dtSales, dtInfo As DataTable
-    Dim UCSales As UltraCombo
+    Dim dtCus, dtAddr, dtSales, dtInfo As New DataTable
+    Dim UCSales As New UltraCombo
+    Dim G_formprint As Integer = 1
+    Dim G_Lang As String = ""
+    Dim G_Jenis As Integer = 0
+
+    ' The toolbar's tools, in the order the designer adds them.
+    Enum TBtn
+        Cancel
+        New_
+        Save
+        Print
+        Close
+        Del
+    End Enum
+
+    ' Hidden lookup: the customer and sales queries are named only; read by name from the
+    ' program's resources, none shipped, so each reads as Nothing.
+    Private ReadOnly Property MyQryCus As String = My.Resources.ResourceManager.GetString("MyQryCus")
+    Private ReadOnly Property MyQrySales As String = My.Resources.ResourceManager.GetString("MyQrySales")
+    Private ReadOnly Property MyQryLang As String = My.Resources.ResourceManager.GetString("MyQryLang")
 
     Dim pkey, stredt, strket, strform, strsts, strbu, strcrt, strbuh, stros As String
     Dim dtsuf, dtsuj As Date
@@ -21,7 +40,7 @@ Partial Public Class FrmCO
 
     Private Sub FrmCO_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        TKPGUser.F_frmrights(G_ActiveForm, "FrmCO")
+        TKPGUser.F_frmrights(Ps_Group, "FrmCO")
 
 
         ' rights
@@ -93,7 +112,7 @@ Partial Public Class FrmCO
         dtAddr.Columns.Add(datcol13)
         dtAddr.Columns.Add(datcol14)
 
-        koneksi = TKPG.F_con(G_server, G_user, G_pwd, G_db)
+        koneksi = TKPG.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             koneksi.Open()
@@ -132,7 +151,7 @@ Partial Public Class FrmCO
             mySQLReader.Close()
 
             ' The branch check runs only when the user has no branch set in G_cab.
-            If G_cab.Trim = "" Then
+            If KodeCabang.Trim = "" Then
 
                 strSQL = "select * from mcab"
                 mySQLCmd = New MySqlCommand(strSQL, koneksi)
@@ -231,9 +250,9 @@ Partial Public Class FrmCO
             Case TBtn.New_
                 ' New and Save both call pNew. The only difference is the argument: "" for New,
                 ' the detail form name for Save.
-                pNew("")
+                BtnSave_Click("")
             Case TBtn.Save
-                pNew("FrmCOD")
+                BtnSave_Click("FrmCOD")
             Case TBtn.Print
                 Dim frm As New FrmCOPrint
                 Dim mdifrm As FrmMain = MdiParent

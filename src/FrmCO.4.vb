@@ -2,11 +2,11 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
-    Dim Con As Clsconn
+    Dim Con As New WELTEVIK
     Dim Cek_Add As Boolean
     Dim MyConn As MySqlConnection
     Dim MyCommand As MySqlCommand
-    Dim DTProd As DataTable
+    Dim DTProd As New DataTable
     Dim StrDefWrh As String
     Dim StrKdPos As String
     Dim StrCustNm As String
@@ -26,10 +26,10 @@ Partial Public Class FrmCO
     ''' goes on to close the connection.
     ''' </summary>
     Public Sub PUnit(ByVal strprod As String)
-        MyConn = Con.F_con(DBNm, SvNm, ID, PW)
+        MyConn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             MyConn.Open()
-            StrSql = "CALL `" & DBNmSP & "`.`SP_Get_Uom`(@prod)"
+            StrSql = "CALL `" & SvrDB_ & "`.`SP_Get_Uom`(@prod)"
             MyCommand = New MySqlCommand(StrSql, MyConn)
             MyCommand.Parameters.AddWithValue("@prod", strprod)
             Dim MyReader As MySqlDataReader
@@ -100,8 +100,8 @@ Partial Public Class FrmCO
         StrDefWrh = ""
         Nomor = 0
         BtnJadwal.Enabled = True
-        TBarMgr.Tools("BtnClose").SharedProps.Enabled = True
-        TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+        TBarMgr.Tools("Close").SharedProps.Enabled = True
+        TBarMgr.Tools("Save").SharedProps.Enabled = True
         GrdCO.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
         Cek_Add = True
         ' Focus is set last so it lands on the order number after all other resets.

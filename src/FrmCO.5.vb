@@ -12,6 +12,23 @@ Imports WELTEVIK.ClsUtil
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
+    ' Order loaded by FTampil1: the connection, the header table and its key columns, and the
+    ' header's values.
+    Dim Conn As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+    Dim Cmd As MySqlCommand
+    Dim no_trans As String = "no_trans"
+    Dim tahun As String = "tahun"
+    Dim tabel_jadwal As String = "titip_order_jadwal"
+    Dim tahun_proses As String = Strings.Left(Periode_, 4)
+    Dim int_level As Integer = 0
+    Dim IsEdit As Boolean
+    Dim StrDeletedBy, StrNoTransAktif, StrPO, StrIdCus, StrIdSales, StrKeterangan, StrSttj, StrJenis, StrIdCabang As String
+    Dim DtmTglMasuk, DtmDeadline As Date
+    Dim IntLama As Integer
+    Dim DecDP, DecDisc, DecDiscAdd, DecBayar As Decimal
+    Dim DtCustomer As New DataTable
+    Dim DtAlamat As New DataTable
+
 #Region "PROSEDUR"
 #Region "Function Tampil"
     ''' <summary>
@@ -20,8 +37,8 @@ Partial Public Class FrmCO
     ''' </summary>
     Public Function FTampil1(ByVal strtrno As String)
 
-        TBarMgr.Tools("ZSimpan").SharedProps.Enabled = True
-        TBarMgr.Tools("ZHapus").SharedProps.Enabled = True
+        TBarMgr.Tools("Save").SharedProps.Enabled = True
+        TBarMgr.Tools("Del").SharedProps.Enabled = True
         BtnJadwal.Enabled = True
         RBtn1.Checked = True
         RBtn2.Checked = True
@@ -29,7 +46,7 @@ Partial Public Class FrmCO
 
         Cursor = Cursors.WaitCursor
 
-        Conn = ClsConnectionNew.F_con(str_server, str_uid, str_pass, str_database_main)
+        Conn = _ClassWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         StrSQL = " SELECT * FROM " & tabel &
             " WHERE " & no_trans & " = @no_trans AND " & tahun & " = @tahun"
@@ -125,10 +142,10 @@ Partial Public Class FrmCO
                 '''''''''''''''DETAIL ------
 
 
-                StrSQL = " SELECT " & db_ & ".brg.no_brg, " & db_ & ".brg.nm_brg, " & db_ & ".titip_order_dtl.addr, " & db_ & ".titip_order_dtl.pcs, " & db_ & ".titip_order_dtl.isi, " & db_ & ".titip_order_dtl.unit, " & db_ & ".titip_order_dtl.jml, " & db_ & ".titip_order_dtl.harga, " & db_ & ".titip_order_dtl.disc, " & db_ & ".titip_order_dtl.disc_add, " & db_ & ".titip_order_dtl.Subtot_Disc, " & db_ & ".titip_order_dtl.Subtot_DAdd, " & db_ & ".titip_order_dtl.nett " &
-                    " FROM " & db_ & ".brg INNER JOIN " & db_ & ".titip_order_dtl ON " & db_ & ".brg.ID_brg=" & db_ & ".titip_order_dtl.ID_brg" &
-                    " WHERE " & db_ & ".titip_order_dtl." & no_trans & " = @no_trans " &
-                    " AND " & db_ & ".titip_order_dtl." & tahun & " = @tahun "
+                StrSQL = " SELECT " & SvrDB_ & ".brg.no_brg, " & SvrDB_ & ".brg.nm_brg, " & SvrDB_ & ".titip_order_dtl.addr, " & SvrDB_ & ".titip_order_dtl.pcs, " & SvrDB_ & ".titip_order_dtl.isi, " & SvrDB_ & ".titip_order_dtl.unit, " & SvrDB_ & ".titip_order_dtl.jml, " & SvrDB_ & ".titip_order_dtl.harga, " & SvrDB_ & ".titip_order_dtl.disc, " & SvrDB_ & ".titip_order_dtl.disc_add, " & SvrDB_ & ".titip_order_dtl.Subtot_Disc, " & SvrDB_ & ".titip_order_dtl.Subtot_DAdd, " & SvrDB_ & ".titip_order_dtl.nett " &
+                    " FROM " & SvrDB_ & ".brg INNER JOIN " & SvrDB_ & ".titip_order_dtl ON " & SvrDB_ & ".brg.ID_brg=" & SvrDB_ & ".titip_order_dtl.ID_brg" &
+                    " WHERE " & SvrDB_ & ".titip_order_dtl." & no_trans & " = @no_trans " &
+                    " AND " & SvrDB_ & ".titip_order_dtl." & tahun & " = @tahun "
 
 
                 Cmd = New MySqlCommand(StrSQL, Conn)
@@ -254,7 +271,7 @@ Partial Public Class FrmCO
             ' Row selectors are switched on in both branches. Only the delete tool depends on the
             ' deleted marker and level 7.
             If StrDeletedBy <> "" And int_level = 7 Then
-                TBarMgr.Tools("ZHapus").SharedProps.Enabled = True
+                TBarMgr.Tools("Del").SharedProps.Enabled = True
                 GrdCO.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
                 GrdJadwal.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
             Else

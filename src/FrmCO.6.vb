@@ -4,21 +4,21 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
-    Dim DB2 As WELTEVIK
+    Dim DB2 As New WELTEVIK
     Dim C2 As MySqlConnection
     Dim Sq2 As String
     Dim Cmd2 As MySqlCommand
 
     Function FTampilPS(strtrno As String)
         Me.Cursor = Cursors.WaitCursor
-        C2 = DB2.F_con(ServerName, DbName, DbUser, DbPassword)
+        C2 = DB2.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim rd As MySqlDataReader
         Dim pesan As String = ""
         Dim tampil As Boolean = True
         Try
             C2.Open()
             ' A Nothing order number is escaped as an empty string.
-            Sq2 = My.Resources.S0001 & MySqlHelper.EscapeString(If(strtrno, "")) & My.Resources.S0002 & DBFinal & My.Resources.S0005
+            Sq2 = My.Resources.S0001 & MySqlHelper.EscapeString(If(strtrno, "")) & My.Resources.S0002 & SvrDB_ & My.Resources.S0005
             Cmd2 = New MySqlCommand(Sq2, C2)
             rd = Cmd2.ExecuteReader
             ' Rows are cleared only after the reader opens. If the query fails, the previous
@@ -68,12 +68,12 @@ Partial Public Class FrmCO
 
     Function FTampilProduk(stritem As String, strjns As String) As String
         Me.Cursor = Cursors.WaitCursor
-        C2 = DB2.F_con(ServerName, DbName, DbUser, DbPassword)
+        C2 = DB2.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         If strjns = My.Resources.S0042 Then
-            Sq2 = My.Resources.S0920 & MySqlHelper.EscapeString(If(stritem, "")) & My.Resources.S0921 & DBFinal & My.Resources.S0922
+            Sq2 = My.Resources.S0920 & MySqlHelper.EscapeString(If(stritem, "")) & My.Resources.S0921 & SvrDB_ & My.Resources.S0922
         End If
         If strjns = My.Resources.S0023 Then
-            Sq2 = My.Resources.S0012 & MySqlHelper.EscapeString(If(stritem, "")) & My.Resources.S0921 & DBFinal & My.Resources.S0922
+            Sq2 = My.Resources.S0012 & MySqlHelper.EscapeString(If(stritem, "")) & My.Resources.S0921 & SvrDB_ & My.Resources.S0922
         End If
         Dim rd As MySqlDataReader
         Dim pesan As String = ""

@@ -2,6 +2,14 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
+    ' What the lookup dialogs hand back to FBrw.
+    Private hf As New HfBrowse
+    Private Class HfBrowse
+        Public cFJT, cDEPT, cGOL, cIDBARANG, cKonv, cPer, CID, CREKENING, CREKPEMBANTU, [CTYPE], CSPL, cID2, CNMBRGBLN As String
+        Public CFR_REK, CFR_DEPT, CFR_SKPD, cSelect, cTglt As String
+        Public bcancel As Boolean
+    End Class
+
     ''' <summary>
     ''' Opens the lookup dialog named by myvar1 and returns the chosen code. When nothing is picked,
     ''' or myvar1 matches no case, it returns myvar2 as it was passed in.
@@ -27,7 +35,7 @@ Partial Public Class FrmCO
                 Dim browse As New FrmBrowse
                 Dim sAmbilConn As New MySqlConnection
                 ' If the connection is closed, Fill opens it and closes it again afterwards.
-                sAmbilConn = F_con(hf.user, hf.pass, hf.host, hf.db)
+                sAmbilConn = _ClassWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 sSQL = "SELECT nmfungsi, cfjt, ethn Tahun, ket_uk Ukuran From fjt " & _
                     "ORDER BY cfjt"
                 Dim sqlDA As New MySqlDataAdapter(sSQL, sAmbilConn)
@@ -85,7 +93,7 @@ Partial Public Class FrmCO
                 hf.cFJT = "KP"
                 Dim browse As New FrmBrowse
                 Dim sAmbilConn As New MySqlConnection
-                sAmbilConn = F_con(hf.user, hf.pass, hf.host, hf.db)
+                sAmbilConn = _ClassWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 sSQL = "SELECT Concat(nmkel,nmsatker) 'Nama SKPD', ckel, csatker 'Kode SKPD'  FROM skpd " & _
                     "ORDER BY concat(ckel, csatker)"
                 Dim sqlDA As New MySqlDataAdapter(sSQL, sAmbilConn)
@@ -122,7 +130,7 @@ Partial Public Class FrmCO
                 hf.CFR_REK = "A"
                 Dim browse As New FrmBrowse
                 Dim sAmbilConn As New MySqlConnection
-                sAmbilConn = F_con(hf.user, hf.pass, hf.host, hf.db)
+                sAmbilConn = _ClassWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' The list mixes 4-part rek5 codes with 5-part rek6 codes in one column. UNION
                 ' drops rows that are exact duplicates.
                 sSQL = "SELECT Concat(cKel,cJns,cObj,cRinc) 'Kode Rekening', nmrinc 'Uraian' " & _
@@ -170,7 +178,7 @@ Partial Public Class FrmCO
             Case "barang", "bhp", "nmbrg"
                 Dim browse As New FrmBrowse
                 Dim sAmbilConn As New MySqlConnection
-                sAmbilConn = F_con(hf.user, hf.pass, hf.host, hf.db)
+                sAmbilConn = _ClassWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' A row with cijinkunci NULL also fails the <> '0' test and is left out.
                 sSQL = "SELECT nmrinc 'NAMA BARANG',Concat(cKel,cJns,cObj,cRinc) 'KD RINC', ckonv KODEB From Rek5 " & _
                     "where cijinkunci <> '0' ORDER BY cKel,cJns,cObj,cRinc"
@@ -216,7 +224,7 @@ Partial Public Class FrmCO
                 hf.CFR_REK = "A"
                 Dim browse As New FrmBrowse
                 Dim sAmbilConn As New MySqlConnection
-                sAmbilConn = F_con(hf.user, hf.pass, hf.host, hf.db)
+                sAmbilConn = _ClassWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 sSQL = "SELECT nmsub 'NAMA BARANG', Concat(cKel,cJns,cObj,cRinc, cSub) KD_SUB From Rek6 " & _
                     "ORDER BY cKel,cJns,cObj,cRinc, cSub"
                 Dim sqlDA As New MySqlDataAdapter(sSQL, sAmbilConn)
@@ -254,7 +262,7 @@ Partial Public Class FrmCO
             Case "nmpeg"
                 Dim browse As New FrmBrowse
                 Dim sAmbilConn As New MySqlConnection
-                sAmbilConn = F_con(hf.user, hf.pass, hf.host, hf.db)
+                sAmbilConn = _ClassWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 sSQL = "SELECT nmpeg 'NAMA PEGAWAI',nip BARCODE From pegawai " & _
                     "ORDER BY nmpeg"
                 Dim sqlDA As New MySqlDataAdapter(sSQL, sAmbilConn)

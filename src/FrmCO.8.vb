@@ -4,6 +4,20 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
+    ' The save's SQL text and command, its settings, and the values of the invoice as loaded,
+    ' which the save compares against.
+    Dim cscom As String
+    Dim Command As MySqlCommand
+    Dim vCekOtoGenerate As Boolean = False
+    Dim vLokasi As String = ""
+    Dim G_sys_date As String = Now.ToString("yyyy-MM-dd")
+    Dim CS_Produk As String = ""
+    Dim CS_Inv As String = "FrmCO"
+    Dim CS_Tgl, CS_Del As Date
+    Dim CS_KdCus, CS_KdSales, CS_NmSales, cs_ket, CS_JT, CS_PO, CS_Jenis As String
+    Dim CS_Top As Integer
+    Dim xCls_DP, CS_Disc1, CS_Disc2, CS_Total As Decimal
+
     ''' <summary>
     ''' codebtn "Pembayaran" marks an existing invoice as paid; any other value inserts or updates
     ''' the sale and its lines.
@@ -14,7 +28,7 @@ Partial Public Class FrmCO
         ' Commits the cell being edited so the checks and the save read the current grid values.
         GrdCO.UpdateData()
         ' A date outside the open period stops the save at once, before the other checks.
-        If F_Period(DtpTgl.Value) <> Label17.Text Then
+        If _ClassWELTEVIKTra.F_Period(DtpTgl.Value) <> Label17.Text Then
             Dim resultIn As DialogResult = MessageBox.Show("Tanggal diluar periode, silahkan ganti periode dahulu... ! [ " & DtpTgl.Value.ToString("dd-MM-yyyy") & " ]")
             Me.Cursor = Cursors.Default
             Exit Sub
@@ -142,7 +156,7 @@ Partial Public Class FrmCO
                 If vCekOtoGenerate = True Then
                     ' F_Generate returns 0 on failure; the connection is closed before leaving so
                     ' it is not left open.
-                    Vno = F_Generate(kdcab, CS_Inv)
+                    Vno = _ClassWELTEVIKTra.F_Generate(KodeCabang, CS_Inv)
                     If Vno = 0 Then
                         Dim resultIn1 As DialogResult = MessageBox.Show("Generate Nomor gagal... ! ")
                         Conn.Close()
@@ -166,13 +180,13 @@ Partial Public Class FrmCO
                 ' Payment marks the invoice "Lunas" in t_sales, t_salesdetail, t_piutang and t_kas
                 ' in one batch; the grid details are not rewritten.
                 If codebtn = "Pembayaran" Then
-                    cscom = "update t_sales set Status = 'Lunas' where Kode_Cab = '" & kdcab & "' and no_sales = '" & Vno & "'; "
-                    cscom = cscom & "update t_salesdetail set Status = 'Lunas' where Kode_Cab = '" & kdcab & "' and no_sales = '" & Vno & "'; "
-                    cscom = cscom & "update t_piutang set Status = 'Lunas' where Kode_Cab = '" & kdcab & "' and no_sales = '" & Vno & "'; "
-                    cscom = cscom & "update t_kas set Status = 'Lunas' where Kode_Cab = '" & kdcab & "' and no_sales = '" & Vno & "'; "
+                    cscom = "update t_sales set Status = 'Lunas' where Kode_Cab = '" & KodeCabang & "' and no_sales = '" & Vno & "'; "
+                    cscom = cscom & "update t_salesdetail set Status = 'Lunas' where Kode_Cab = '" & KodeCabang & "' and no_sales = '" & Vno & "'; "
+                    cscom = cscom & "update t_piutang set Status = 'Lunas' where Kode_Cab = '" & KodeCabang & "' and no_sales = '" & Vno & "'; "
+                    cscom = cscom & "update t_kas set Status = 'Lunas' where Kode_Cab = '" & KodeCabang & "' and no_sales = '" & Vno & "'; "
                     If NoInsert > 0 Then
                         ' Once paid, the t_order rows under NoInsert are removed.
-                        cscom = cscom & "delete from t_order where Kode_Cab = '" & kdcab & "' and no_sales = '" & NoInsert & "'; "
+                        cscom = cscom & "delete from t_order where Kode_Cab = '" & KodeCabang & "' and no_sales = '" & NoInsert & "'; "
                     End If
                     Command = New MySqlCommand(cscom, Conn)
                     Dim execInsert As Integer = Command.ExecuteNonQuery()
@@ -180,11 +194,11 @@ Partial Public Class FrmCO
                     cscom = ""
                     If vCekOtoGenerate = True Then
                         cscom = "insert into t_sales (user_p,tgl_update,Kode_Cab,no_sales,tgl_penj,alamat_kirim,no_order,id_customer,id_sales,nm_sales,keterangan,"
-                        cscom &= "('" & MySqlHelper.EscapeString(G_User) & "','" & G_sys_date & "','" & kdcab & "','" & Vno & "','" & VTgl & "','" & MySqlHelper.EscapeString(TBoxPO.Text) & "'," & NoInsert & ",'" & MySqlHelper.EscapeString(VKdCus) & "','" & VKdSales & "','" & MySqlHelper.EscapeString(VNmSales) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & VTglDel & "','" & VJT & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "','" & VJml & "','" & xVDP & "','" & VDisc1 & "','" & VDisc2 & "'," & Vbayar & ",'" & VDtpJT & "')"
+                        cscom &= "('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & VTgl & "','" & MySqlHelper.EscapeString(TBoxPO.Text) & "'," & NoInsert & ",'" & MySqlHelper.EscapeString(VKdCus) & "','" & VKdSales & "','" & MySqlHelper.EscapeString(VNmSales) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & VTglDel & "','" & VJT & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "','" & VJml & "','" & xVDP & "','" & VDisc1 & "','" & VDisc2 & "'," & Vbayar & ",'" & VDtpJT & "')"
                         If NoInsert > 0 Then
                             ' Moves t_order rows from the temporary number NoInsert to the
                             ' generated invoice number.
-                            cscom &= "; update t_order set no_sales = '" & Vno & "' where Kode_Cab = '" & kdcab & "' and no_sales = '" & NoInsert & "'; "
+                            cscom &= "; update t_order set no_sales = '" & Vno & "' where Kode_Cab = '" & KodeCabang & "' and no_sales = '" & NoInsert & "'; "
                         End If
                     Else
                         ' In edit mode only columns that differ from the CS_ values captured for
@@ -293,8 +307,8 @@ Partial Public Class FrmCO
                         If cscom.Trim <> "" Then
                             ' The user and timestamp are added only when at least one column
                             ' changed.
-                            cscom = "user_p = '" & MySqlHelper.EscapeString(G_User) & "',tgl_update = '" & G_sys_date & "'," & cscom
-                            cscom = "update t_sales set " & cscom & " where Kode_Cab = '" & kdcab & "' and no_sales = '" & Vno & "'"
+                            cscom = "user_p = '" & MySqlHelper.EscapeString(Ps_User) & "',tgl_update = '" & G_sys_date & "'," & cscom
+                            cscom = "update t_sales set " & cscom & " where Kode_Cab = '" & KodeCabang & "' and no_sales = '" & Vno & "'"
                         End If
                     End If
                     If cscom <> "" Then
@@ -326,13 +340,13 @@ Partial Public Class FrmCO
                             ' id_barang from column 9. Other lines are not written.
                             If VItem_ID = 1 Then
                                 If vAddrInsert = "" Then
-                                    vAddrInsert = "('" & MySqlHelper.EscapeString(G_User) & "','" & G_sys_date & "','" & kdcab & "','" & Vno & "','" & MySqlHelper.EscapeString(VnoSer) & "'," & VHrg & ",'" & MySqlHelper.EscapeString(VKdProd) & "'," & VDisc & "," & vDpp & "," & VPpnA & ",'" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'," & VTot_Del & ")"
+                                    vAddrInsert = "('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & MySqlHelper.EscapeString(VnoSer) & "'," & VHrg & ",'" & MySqlHelper.EscapeString(VKdProd) & "'," & VDisc & "," & vDpp & "," & VPpnA & ",'" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'," & VTot_Del & ")"
                                 Else
-                                    vAddrInsert = vAddrInsert & ",('" & MySqlHelper.EscapeString(G_User) & "','" & G_sys_date & "','" & kdcab & "','" & Vno & "','" & MySqlHelper.EscapeString(VnoSer) & "'," & VHrg & ",'" & MySqlHelper.EscapeString(VKdProd) & "'," & VDisc & "," & vDpp & "," & VPpnA & ",'" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'," & VTot_Del & ")"
+                                    vAddrInsert = vAddrInsert & ",('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & MySqlHelper.EscapeString(VnoSer) & "'," & VHrg & ",'" & MySqlHelper.EscapeString(VKdProd) & "'," & VDisc & "," & vDpp & "," & VPpnA & ",'" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'," & VTot_Del & ")"
                                 End If
                             ElseIf VItem_KET = 2 Then
-                                cscom = "user_p = '" & MySqlHelper.EscapeString(G_User) & "',tgl_update = '" & G_sys_date & "',id_jual = '" & MySqlHelper.EscapeString(VnoSer) & "',harga1 = " & VHrg & ",kd_produk = '" & MySqlHelper.EscapeString(VKdProd) & "',disc_a = " & VDisc & ",dpp = " & vDpp & ",ppn = " & VPpnA & ",kd_aks = '" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'"
-                                cscom = "update t_salesdetail set " & cscom & " where Kode_Cab = '" & kdcab & "' and no_sales = '" & Vno & "' and id_barang = '" & VTot_Del & "'; "
+                                cscom = "user_p = '" & MySqlHelper.EscapeString(Ps_User) & "',tgl_update = '" & G_sys_date & "',id_jual = '" & MySqlHelper.EscapeString(VnoSer) & "',harga1 = " & VHrg & ",kd_produk = '" & MySqlHelper.EscapeString(VKdProd) & "',disc_a = " & VDisc & ",dpp = " & vDpp & ",ppn = " & VPpnA & ",kd_aks = '" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'"
+                                cscom = "update t_salesdetail set " & cscom & " where Kode_Cab = '" & KodeCabang & "' and no_sales = '" & Vno & "' and id_barang = '" & VTot_Del & "'; "
                                 If vAddrFix = "" Then
                                     vAddrFix = cscom
                                 Else

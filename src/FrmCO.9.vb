@@ -3,6 +3,19 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCO
     Inherits System.Windows.Forms.Form
 
+    ' State of the row save: new or existing order, the last order number, its lists, and the
+    ' header values last saved.
+    Dim Baru As Boolean = True
+    Dim KodeAkhirCo As String = ""
+    Dim sNamaFileGambarbukti As String
+    Dim PGabungAngkaTgl As String = "FrmCO"
+    Dim cons As MySqlConnection
+    Dim Dt_CO2, Dt_Sales, DTCUSTADD As New DataTable
+    Dim TrdTgl, TrdDel As Date
+    Dim TrdCus, TrdSales, TrdPOK, TrdKet, TrdVal, TrdJns As String
+    Dim TrdLama As Integer
+    Dim TrdK1, TrdK2, TrdK3, TrdBayar As Decimal
+
     ''' <summary>
     ''' Saves grid row intbaris: validates the header, builds the detail and header SQL as one
     ''' batch, runs it, posts payment entries, then keeps the saved header values.
@@ -24,7 +37,7 @@ Partial Public Class FrmCO
         Dim noser As Integer
         ' Any result from F_Period other than "01/01/1970" means the date is outside the current
         ' period, and the save stops before anything is written.
-        If F_Period(DtpTgl.Value) <> "01/01/1970" Then
+        If _ClassWELTEVIKTra.F_Period(DtpTgl.Value) <> "01/01/1970" Then
             MessageBox.Show("Tanggal Permintaan Pembayaran tgl :" & DtpTgl.Value.ToString & " ada diluar PERIODE sekarang... mohon dicek lagi")
             Exit Sub
         End If
@@ -137,7 +150,7 @@ Partial Public Class FrmCO
             If Not StrPrdk.Trim = "" And xFor > 0 Then
                 If Baru Then
                     ' If F_Generate returns 0, the save stops before any SQL runs.
-                    noser = F_Generate(PGabungAngkaTgl, DtpTgl.Value)
+                    noser = _ClassWELTEVIKTra.F_Generate(PGabungAngkaTgl, DtpTgl.Value)
                     If noser = 0 Then
                         MessageBox.Show("Tidak dapat generate kode")
                         Exit Sub
@@ -191,13 +204,13 @@ Partial Public Class FrmCO
             ' All statements are joined with ";" and run as one batch in a single ExecuteNonQuery.
             strOlah = strOlah & ";" & strx
             If Not strOlah = "" Then
-                cons = F_con(cUserid, cPwd, cServer, cDBname)
+                cons = _ClassWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     cons.Open()
                     ' Every parameter is added even when the batch does not reference it, so all
                     ' statements share one parameter set.
                     sqlcom = New MySqlCommand(strOlah, cons)
-                    sqlcom.Parameters.AddWithValue("@NoSo", NoSoTextBox.Text)
+                    sqlcom.Parameters.AddWithValue("@NoSo", TBoxNo.Text)
                     sqlcom.Parameters.AddWithValue("@Prdk", StrPrdk)
                     sqlcom.Parameters.AddWithValue("@Pelanggan", StrSls)
                     sqlcom.Parameters.AddWithValue("@KodePelanggan", CboCus.Text.Trim)
@@ -275,7 +288,7 @@ Partial Public Class FrmCO
                     Exit For
                 Next
                 If Not Perbaiki Then
-                    TBarMgr.Tools.Item("SpecialUpdate").SharedProps.Enabled = True
+                    TBarMgr.Tools.Item("Save").SharedProps.Enabled = True
                 End If
             End If
         End If

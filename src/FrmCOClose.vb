@@ -15,10 +15,10 @@ Public Class FrmCOClose
             ' Only a column whose key is "close", in any letter case, writes back to the database;
             ' edits in other columns stay in the grid.
             Select Case e.Cell.Column.Key.ToLower
-                Case "close"
+                Case "lock c.o.a"
                     Dim Dc As New MySql.Data.MySqlClient.MySqlConnection
                     Dim Dl As New MySql.Data.MySqlClient.MySqlCommand
-                    Dc = Lkpg.F_con(MyServ, MyUser, MyPass, MyDBse)
+                    Dc = Lkpg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     Try
                         Dc.Open()
                         ' The flag is taken from the cell text: "True" stores 1, any other text
@@ -28,7 +28,7 @@ Public Class FrmCOClose
                                  "last_ed = @last_ed " & _
                                  "WHERE id_coa = @id_coa "
                         Dl = New MySql.Data.MySqlClient.MySqlCommand(strQry, Dc)
-                        Dl.Parameters.AddWithValue("@last_ed", MyUserId)
+                        Dl.Parameters.AddWithValue("@last_ed", Ps_ID)
                         ' The account is identified by the active row's id_coa text, trimmed of
                         ' spaces.
                         Dl.Parameters.AddWithValue("@id_coa", DtGrid.ActiveRow.Cells("id_coa").Text.Trim)
@@ -47,7 +47,7 @@ Public Class FrmCOClose
         Try
             Dim ds As New DataSet
             Dim dc As New MySql.Data.MySqlClient.MySqlConnection
-            dc = Lkpg.F_con(MyServ, MyUser, MyPass, MyDBse)
+            dc = Lkpg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             strQry = "SELECT * FROM tbl_coa "
             Dim da As New MySql.Data.MySqlClient.MySqlDataAdapter(strQry, dc)
             Dim ca As New DataColumn

@@ -47,13 +47,13 @@ Public Class FrmCOPrint
 
     Private Sub TBoxNo1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo1.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo1.Text = My.Forms.FrmMain.FBrw("BNo_Verf", TBoxNo1.Text)
+            TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("BNo_Verf", TBoxNo1.Text)
         End If
     End Sub
 
     Private Sub TBoxNo1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo1.KeyUp
         If e.KeyCode = Keys.F3 Then
-            TBoxNo1.Text = My.Forms.FrmMain.FBrw("BNo_Verf", TBoxNo1.Text)
+            TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("BNo_Verf", TBoxNo1.Text)
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo1.Text.Trim <> "" Then
@@ -73,13 +73,13 @@ Public Class FrmCOPrint
 
     Private Sub TBoxNo2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo2.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Me.TBoxNo2.Text = My.Forms.FrmMain.FBrw("BNo_Verf", TBoxNo2.Text)
+            Me.TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("BNo_Verf", TBoxNo2.Text)
         End If
     End Sub
 
     Private Sub TBoxNo2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo2.KeyUp
         If e.KeyCode = Keys.F3 Then
-            Me.TBoxNo2.Text = My.Forms.FrmMain.FBrw("BNo_Verf", TBoxNo2.Text)
+            Me.TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("BNo_Verf", TBoxNo2.Text)
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo2.Text.Trim <> "" Then
@@ -101,14 +101,14 @@ Public Class FrmCOPrint
     Private Function F_Cocd(ByVal COcd As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
         Dim tCon As New MySqlConnection
-        tCon = IniWELTEVIK.F_con(sLocal, sDbLocal, sUserLocal, sPwdLocal)
+        tCon = IniWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim Readerku As MySqlDataReader
         Dim SQLcop As String
         Dim Jmlrec As Integer = 0
         Dim AdaData As Boolean = False
 
-        SQLcop = "Select Cnt,Date Format(TglVerf,'yyyyMMdd') as FTglVerf" _
-        & " from " & Dbku & ".tr_coout1 Where CoCd = @COcd"
+        SQLcop = "Select Cnt,DATE_FORMAT(TglVerf,'yyyyMMdd') as FTglVerf" _
+        & " from " & SvrDB_ & ".tr_coout1 Where CoCd = @COcd"
         Try
             tCon.Open()
             Dim Cmd As New MySqlCommand(SQLcop, tCon)
@@ -151,17 +151,17 @@ Public Class FrmCOPrint
         Me.Cursor = Cursors.WaitCursor
         Headr = TrIni.F_formcode("NEMorMr")
         SQLcop = ""
-        TCon = IniWELTEVIK.F_con(sLocal, sDbLocal, sUserLocal, sPwdLocal)
+        TCon = IniWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             TCon.Open()
             ' If either box is blank, every row is loaded with no range filter. The parameters are
             ' still added but no placeholder uses them.
             If Me.TBoxNo1.Text.Trim = "" Or Me.TBoxNo2.Text.Trim = "" Then
                 SQLcop = "Select *"
-                SQLcop = SQLcop & " from " & Dbku & ".tr_coout1 order by CoCd"
+                SQLcop = SQLcop & " from " & SvrDB_ & ".tr_coout1 order by CoCd"
             Else
                 SQLcop = "Select *"
-                SQLcop = SQLcop & " from " & Dbku _
+                SQLcop = SQLcop & " from " & SvrDB_ _
                 & ".tr_coout1 Where CoCd>=@No1" _
                 & " And  CoCd<=@No2" _
                 & " order by CoCd"
@@ -236,7 +236,7 @@ Public Class FrmCOPrint
         Dim TNowSmua As String
         ' The date is zero-padded to yyyyMMdd but the time parts are not, so 9:05:07 prints as
         ' "957".
-        TNowSmua = "TNOW&SMUA=" & "CO Data Per: " & sNamaPT.ToUpper.Trim _
+        TNowSmua = "TNOW&SMUA=" & "CO Data Per: " & Ps_comID.ToUpper.Trim _
         & " Pada Tanggal : " & Now.Year _
         & Strings.Right("0" & Now.Month, 2) _
         & Strings.Right("0" & Now.Day, 2) _

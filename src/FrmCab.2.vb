@@ -6,7 +6,7 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmCab
     Inherits Form
 
-    Dim Fungsiku As WELTEVIK
+    Dim Fungsiku As New WELTEVIK
     Dim Con As MySqlConnection
     Dim StrSql As String
     Dim Sqlcom As MySqlCommand
@@ -18,7 +18,7 @@ Partial Public Class FrmCab
         TBarMgr.Tools(FungsiPrimer.NameTools.ToolAdd).SharedProps.Enabled = FungsiPrimer.BtnAdd
         TBarMgr.Tools(FungsiPrimer.NameTools.ToolSave).SharedProps.Enabled = FungsiPrimer.BtnSave
         Me.Cursor = Cursors.WaitCursor
-        Con = Fungsiku.F_con(FungsiPrimer.ServerName, FungsiPrimer.Username, FungsiPrimer.PSSword, FungsiPrimer.DBName)
+        Con = Fungsiku.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         StrSql = FungsiPrimer.KonfigurasiMulti("T016")
         Dim hitung As Integer = 1
         Dim Row As Integer = 0
@@ -103,7 +103,7 @@ Partial Public Class FrmCab
 
     Public Sub PtampilAddr(ByVal strkey As String)
         Dim Mycon As New MySqlConnection
-        Mycon = Fungsiku.F_con(FungsiPrimer.ServerName, FungsiPrimer.Username, FungsiPrimer.PSSword, FungsiPrimer.DBName)
+        Mycon = Fungsiku.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         TBarMgr.Tools(FungsiPrimer.NameTools.ToolAdd).SharedProps.Enabled = FungsiPrimer.BtnAdd
         TBarMgr.Tools(FungsiPrimer.NameTools.ToolSave).SharedProps.Enabled = FungsiPrimer.BtnSave
         ' The code box is editable only when adding is allowed.

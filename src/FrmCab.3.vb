@@ -21,20 +21,20 @@ Partial Public Class FrmCab
         End If
         ' A cAdd call while isAdd is set returns without touching the database, so the delete
         ' below only runs when isAdd is off.
-        If iAkses Or (isAdd And pFlag = cAdd) Then
+        If iAkses Or (AddAbl And pFlag = cAdd) Then
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
         Dim strSQL As String
         Dim Con As New MySqlConnection
         Dim sqlCommand As New MySqlCommand
-        Con = F_con(MDIForm.Server, MDIForm.User, MDIForm.Password, MDIForm.Database)
+        Con = ClssWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strSQL = ""
         sqlCommand.Connection = Con
         ' Every parameter is bound whatever the branch, so each SQL text below can reference any
         ' of them.
-        sqlCommand.Parameters.AddWithValue("@entitas", MDIForm.User_Entitas)
-        sqlCommand.Parameters.AddWithValue("@user_id", MDIForm.User_ID)
+        sqlCommand.Parameters.AddWithValue("@entitas", Ps_comID)
+        sqlCommand.Parameters.AddWithValue("@user_id", Ps_ID)
         sqlCommand.Parameters.AddWithValue("@kode", TBoxKode.Text)
         sqlCommand.Parameters.AddWithValue("@nama", TBoxNama.Text)
         sqlCommand.Parameters.AddWithValue("@id_cab", TBoxKacab.Text)
@@ -61,7 +61,7 @@ Partial Public Class FrmCab
                 sqlCommand.CommandText = strSQL
                 Dim RecUp As Integer = sqlCommand.ExecuteNonQuery
             Else
-                If isAdd Then
+                If AddAbl Then
                     strSQL = "INSERT INTO rekanan(entitas,user_id,kode,nama,id_cab,alamat,kota,pos,tlp,fax,web,cp,npwp,tgl_pkp,pkp,tgl,w) "
                     strSQL = strSQL & "VALUES(@entitas, @user_id, @kode, @nama, @id_cab, @alamat, @kota, @pos"
                     strSQL = strSQL & ", @tlp, @fax, @web, @cp, @npwp, @tgl_pkp"

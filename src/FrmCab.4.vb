@@ -6,7 +6,7 @@ Imports System.Drawing.Printing
 Partial Public Class FrmCab
     Inherits System.Windows.Forms.Form
 
-    Dim obj As WELTEVIK
+    Dim obj As New WELTEVIK
     Dim cmd As MySqlCommand
     ''' <summary>
     ''' strstat "Add" only runs the INACTIVE update; any other value saves the address grid as one
@@ -27,7 +27,7 @@ Partial Public Class FrmCab
         Dim Crow_Addr As String = GridStore.ActiveRow.Cells("KD_CUST").Text
         Dim conb As New MySqlConnection
         Dim cmdb As New MySqlCommand
-        conb = obj.F_con(GConst.IP_UTAMA, GConst.USR_UTAMA, GConst.PW_UTAMA, GConst.DBKPG)
+        conb = obj.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             'Memulai Penyimpanan Data ke Database (MySQL)
 

@@ -6,7 +6,7 @@ Partial Public Class FrmCab
     Inherits System.Windows.Forms.Form
 
 #Region "Deklarasi - Layout Set & Parameter"
-    Dim Kpgn As WELTEVIK
+    Dim Kpgn As New WELTEVIK
     Dim er As Boolean
     Dim seabut As String
     Dim KODE As String
@@ -33,8 +33,8 @@ Partial Public Class FrmCab
                 Case PBAddr
                     Dim sparsi As String
                     sparsi = GridStore.ActiveRow.Cells("KODE").Text
-                    TBarMgr.Tools("Delete").SharedProps.Enabled = True
-                    TBarMgr.Tools("Edit").SharedProps.Enabled = True
+                    TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = True
+                    TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = True
                     KODE = GridStore.ActiveRow.Cells("KODE").Text
                     TBoxNama.Text = GridStore.ActiveRow.Cells("Nama Sbu").Text
                     TBoxKode.Text = KODE
@@ -69,7 +69,7 @@ Partial Public Class FrmCab
                     er = False
                     ErrProv.Clear()
                     If KacabEdt = ModeSave Then
-                        TBarMgr.Tools("Save").SharedProps.Enabled = True
+                        TBarMgr.Tools("RollbackToolbar").SharedProps.Enabled = True
                         Exit Sub
                     Else
                     End If
@@ -102,7 +102,7 @@ Partial Public Class FrmCab
             wot = GridStore.ActiveRow.Cells("KODE").Text
             hapus = GridAddr.ActiveRow.Cells("Index").Value
 
-            conhps = Kpgn.F_con(servernm, dbname, uname, pass)
+            conhps = Kpgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 conhps.Open()
                 qry = StrRes.GetText(148890) & wot & StrRes.GetText(35433) & hapus
@@ -138,13 +138,13 @@ Partial Public Class FrmCab
         If e.Cell.DataChanged Then
             If GridAddr.ActiveRow.Cells("VALID").Value = DefEmp Then
                 If FrmAddrEdt = ModeSave Then
-                    TBarMgr.Tools("Save").SharedProps.Enabled = True
+                    TBarMgr.Tools("RollbackToolbar").SharedProps.Enabled = True
                     Exit Sub
                 Else
                 End If
             ElseIf FrmAddrStat = ModeNew Then
                 GridAddr.ActiveRow.Cells("VALID").Value = DefEmp
-                TBarMgr.Tools("Save").SharedProps.Enabled = True
+                TBarMgr.Tools("RollbackToolbar").SharedProps.Enabled = True
             Else
             End If
         Else

@@ -130,7 +130,7 @@ Partial Public Class FrmCab
     Private Sub TBoxKode_TextChanged(sender As Object, e As EventArgs) Handles TBoxKode.TextChanged
         ' The code is locked unless AutoNo is set, and any edit is reverted to Kode. The
         ' reassignment raises TextChanged again, which then matches Kode and stops.
-        If AutoNo = False And TBoxKode.Text <> Kode Then
+        If AddAbl = False And TBoxKode.Text <> Kode Then
             ErrProv.SetError(TBoxKode, "Kode tidak boleh diubah")
             TBoxKode.Text = Kode
             TBoxKode.Focus()
@@ -149,13 +149,13 @@ Partial Public Class FrmCab
                 ' Saving is enabled only when the name differs from StatucString and the flag for
                 ' the current mode is 0. This handler never disables it.
                 If TBoxNama.Text <> StatucString Then
-                    If AutoNo = True Then
+                    If AddAbl = True Then
                         If IsHome = 0 Then
-                            TBarMgr.Tools.Item("Simpan").SharedProps.Enabled = True
+                            TBarMgr.Tools.Item("RollbackToolbar").SharedProps.Enabled = True
                         End If
                     Else
                         If IsHomeEdit = 0 Then
-                            TBarMgr.Tools.Item("Simpan").SharedProps.Enabled = True
+                            TBarMgr.Tools.Item("RollbackToolbar").SharedProps.Enabled = True
                         End If
                     End If
                 End If

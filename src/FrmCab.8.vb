@@ -53,11 +53,11 @@ Partial Public Class FrmCab
         ' New records use the add level and existing ones the edit level; only "SES" enables Save.
         If BlnFormBaru = True Then
             If LoginLevel = "SES" Then
-                TBarMgr.Tools("BttnSaveT").SharedProps.Enabled = True
+                TBarMgr.Tools("RollbackToolbar").SharedProps.Enabled = True
             End If
         Else
             If LoginLevelEdit = "SES" Then
-                TBarMgr.Tools("BttnSaveT").SharedProps.Enabled = True
+                TBarMgr.Tools("RollbackToolbar").SharedProps.Enabled = True
             End If
         End If
 
@@ -78,11 +78,11 @@ Partial Public Class FrmCab
 
         If BlnFormBaru = True Then
             If LoginLevel = "SES" Then
-                TBarMgr.Tools("BttnSaveT").SharedProps.Enabled = True
+                TBarMgr.Tools("RollbackToolbar").SharedProps.Enabled = True
             End If
         Else
             If LoginLevelEdit = "SES" Then
-                TBarMgr.Tools("BttnSaveT").SharedProps.Enabled = True
+                TBarMgr.Tools("RollbackToolbar").SharedProps.Enabled = True
             End If
         End If
 

@@ -847,7 +847,7 @@ Partial Class FrmCab
         '
         'DtAddr
         '
-        Me.DtAddr.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn17, Me.DataColumn18, Me.DataColumn19, Me.DataColumn20, Me.DataColumn21, Me.DataColumn22, Me.DataColumn23, Me.DataColumn24, Me.DataColumn25, Me.DataColumn26, Me.DataColumn27, Me.DataColumn28})
+        Me.DtAddr.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn17, Me.DataColumn18, Me.DataColumn19, Me.DataColumn20, Me.DataColumn21, Me.DataColumn22, Me.DataColumn23, Me.DataColumn24, Me.DataColumn25, Me.DataColumn26, Me.DataColumn27, Me.DataColumn28, New System.Data.DataColumn("INDEX"), New System.Data.DataColumn("VALID"), New System.Data.DataColumn("ADDRESS_ID"), New System.Data.DataColumn("ADDRESS_TYPE"), New System.Data.DataColumn("ADDRESS"), New System.Data.DataColumn("Kode"), New System.Data.DataColumn("ROW_ADDR"), New System.Data.DataColumn("TIPE_ID"), New System.Data.DataColumn("EDIT"), New System.Data.DataColumn("DESC_"), New System.Data.DataColumn("ADDR2"), New System.Data.DataColumn("ADDR3"), New System.Data.DataColumn("ZIP"), New System.Data.DataColumn("COUNTRY"), New System.Data.DataColumn("CITY"), New System.Data.DataColumn("EMAIL"), New System.Data.DataColumn("PHONE1"), New System.Data.DataColumn("btjdStac")})
         Me.DtAddr.TableName = "Cabang"
         '
         'DataColumn17

@@ -95,4 +95,124 @@ Partial Public Class FrmCab
         End Try
     End Sub
 
+    ' Names the form's parts use and nothing declared: tool and tab keys are the designer's (tools
+    ' by the index ToolClick acts on: 0 clear, 1 save, 2 delete, 4 exit), rights are what
+    ' WELTEVIKUser.F_frmrights leaves in RightsVar, texts are the program's own.
+    Dim AddAbl As Boolean
+    Dim UserLevel As String = ""
+    Private ReadOnly Property AuthRead As String
+        Get
+            Return If(RightsVar.Kview, "Y", "")
+        End Get
+    End Property
+    Dim Tempcdper, Tempcpem, TempCket, TempcdperKeu, TempcpemKeu, TempCketKeu As String
+    Dim TempcdperBank, TempcpemBank, TempCketBank, TempNPWPBank, TempAdmBank, TempJbtSales, TempCketSales As String
+    Dim Tempdper, Tempdper2 As Date
+
+    Private Class FungsiPrimer
+        Public Class NameTools
+            Public Const ToolAdd As String = "SimpanToolbar"
+            Public Const ToolSave As String = "RollbackToolbar"
+        End Class
+        Public Shared ReadOnly Property BtnAdd As Boolean
+            Get
+                Return RightsVar.Kadd
+            End Get
+        End Property
+        Public Shared ReadOnly Property BtnSave As Boolean
+            Get
+                Return RightsVar.Kedit
+            End Get
+        End Property
+        ' Hidden lookup: the branch list and address SQL, read by name from the program's
+        ' resources; none is shipped, so it reads as Nothing.
+        Public Shared Function KonfigurasiMulti(ByVal strkode As String) As String
+            Return My.Resources.ResourceManager.GetString(strkode)
+        End Function
+    End Class
+
+    Const pMessageErrorBlank As String = "Tidak boleh kosong"
+    Const cAdd As String = "Edit"
+    Const pMsgSave As String = " Terhapus"
+    Const pMsgUpdate As String = "UPDATE rekanan SET "
+    Const pMsgUpdate1 As String = " Tersimpan"
+    Dim savedate As String
+    Dim newRNAMA, newXCAB, newNPWP, newPKP, newALAMAT, newKOTA, newPOS, newTLP, newFAX, newWEB, newEMAIL, newREM As String
+    Dim newTGL, newPKPtgl As Date
+
+    Private Class GConst
+        Public Const address As Short = 0
+        Public Const [char] As String = "'"
+        Public Const CustKodeCust As String = ""
+        Public Const CustNamaCust As String = ""
+    End Class
+
+    Const PBAddr As String = "First"
+    Const PBSubSbu As String = "Second"
+    Private ReadOnly Property KacabEdt As Boolean
+        Get
+            Return RightsVar.Kedit
+        End Get
+    End Property
+    Private ReadOnly Property FrmAddrEdt As Boolean
+        Get
+            Return RightsVar.Kedit
+        End Get
+    End Property
+    Private ReadOnly Property FrmAddrStat As Boolean
+        Get
+            Return RightsVar.Kadd
+        End Get
+    End Property
+    Const ModeSave As Boolean = True
+    Const ModeNew As Boolean = True
+    Const DefEmp As String = ""
+    Dim MmDefRow As Integer = 0
+    ' Hidden lookup: the address delete's SQL and messages.
+    Private Class StrRes
+        Public Shared Function GetText(ByVal n As Integer) As String
+            Return My.Resources.ResourceManager.GetString("StrRes_" & n)
+        End Function
+    End Class
+
+    Dim IsHome As Integer = 0
+    Dim IsHomeEdit As Integer = 0
+
+    ' Hidden lookup: the keys, tool keys and flags of the date and box handlers (FrmCab.7.vb).
+    Private Class Umum
+        Public Class Konstanta
+            Public Shared Function Nilai(ByVal n As Integer) As Integer
+                Dim o As Object = My.Resources.ResourceManager.GetObject("Nilai_" & n)
+                Return If(o Is Nothing, 0, CInt(o))
+            End Function
+        End Class
+        Public Class Pengguna
+            Public Shared ReadOnly Property HakUbah As Boolean
+                Get
+                    Return RightsVar.Kedit
+                End Get
+            End Property
+            Public Shared ReadOnly Property HakTambah As Boolean
+                Get
+                    Return RightsVar.Kadd
+                End Get
+            End Property
+        End Class
+    End Class
+
+    Private ReadOnly Property LoginLevel As String
+        Get
+            Return If(RightsVar.Kadd, "SES", "")
+        End Get
+    End Property
+    Private ReadOnly Property LoginLevelEdit As String
+        Get
+            Return If(RightsVar.Kedit, "SES", "")
+        End Get
+    End Property
+    Private ReadOnly Property LoginLevelAdd As String
+        Get
+            Return If(RightsVar.Kadd, "SES", "")
+        End Get
+    End Property
 End Class

@@ -22,33 +22,33 @@ Partial Public Class FrmCab
     ''' form gets focus, not only when it opens.
     ''' </summary>
     Private Sub FrmCab_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
-        F_frmrights(user, cfg.FORM_HAK_CABANG)
-        TBarMgr.Tools("BtnUEdit").SharedProps.Enabled = EditAbl
+        ClssUser.F_frmrights(Ps_ID10, Me.Name)
+        TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = RightsVar.Kedit
         If UserLevel = "SYSTEM" Then
-            TBarMgr.Tools("BtnUDel").SharedProps.Enabled = DeleteAbl
+            TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = RightsVar.Kdel
         Else
-            TBarMgr.Tools("BtnUDel").SharedProps.Enabled = DeleteAbl
+            TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = RightsVar.Kdel
         End If
 
         ' The New button is enabled from AddAbl only when AuthRead is "Y". Otherwise it keeps
         ' whatever state it already had.
         If AuthRead = "Y" Then
-            BtnUNew.Enabled = AddAbl
+            BtnUNew.Enabled = RightsVar.Kadd
         End If
     End Sub
 
     Private Sub FrmCab_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        F_frmrights(user, cfg.FORM_HAK_CABANG)
-        TBarMgr.Tools("BtnUEdit").SharedProps.Enabled = EditAbl
+        ClssUser.F_frmrights(Ps_ID10, Me.Name)
+        TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = RightsVar.Kedit
 
         If UserLevel = "SYSTEM" Then
-            TBarMgr.Tools("BtnUDel").SharedProps.Enabled = DeleteAbl
+            TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = RightsVar.Kdel
         Else
-            TBarMgr.Tools("BtnUDel").SharedProps.Enabled = DeleteAbl
+            TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = RightsVar.Kdel
         End If
 
         If AuthRead = "Y" Then
-            BtnUNew.Enabled = AddAbl
+            BtnUNew.Enabled = RightsVar.Kadd
         End If
         ' Rights are applied before the list is loaded.
         Ptampil()
@@ -63,12 +63,12 @@ Partial Public Class FrmCab
                 Ptampil()
             Case 1
                 Select Case TabCtrl.ActiveTab.Key
-                    Case "TabUmum"
+                    Case "First"
                         ' An empty argument saves a new record and "Edit" updates an existing one.
                         ' The list is reloaded afterwards to show the result.
-                        Psave("")
+                        SimpanSaveAdd("")
                         Ptampil()
-                    Case "TabAlamat"
+                    Case "Second"
                         PsaveAddr("")
                         ' The address list reloads using the Kode of the active address row, so
                         ' this needs an active row in GridAddr.
@@ -76,10 +76,10 @@ Partial Public Class FrmCab
                 End Select
             Case 2
                 Select Case TabCtrl.ActiveTab.Key
-                    Case "TabUmum"
-                        Psave("Edit")
+                    Case "First"
+                        SimpanSaveAdd("Edit")
                         Ptampil()
-                    Case "TabAlamat"
+                    Case "Second"
                         PsaveAddr("Edit")
                         PtampilAddr(GridAddr.ActiveRow.Cells("Kode").Text)
                 End Select
@@ -89,10 +89,10 @@ Partial Public Class FrmCab
     End Sub
 
     Public Sub Pclear()
-        TBarMgr.Tools("BtnUExit").SharedProps.Enabled = True
+        TBarMgr.Tools("KeluarToolbar").SharedProps.Enabled = True
         ' Save stays disabled after clearing. The date pickers reset to the current time because
         ' they cannot be blank.
-        TBarMgr.Tools("BtnUsave").SharedProps.Enabled = False
+        TBarMgr.Tools("RollbackToolbar").SharedProps.Enabled = False
         ErrProv.Clear()
         TBoxKode.Text = ""
         TBoxNama.Text = ""
@@ -180,8 +180,8 @@ Partial Public Class FrmCab
         TempCketSales = ""
 
         AddAbl = True
-        TBarMgr.Tools("BtnUDel").SharedProps.Enabled = False
-        TBarMgr.Tools("BtnUEdit").SharedProps.Enabled = False
+        TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = False
+        TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = False
         ErrProv.Clear()
         TBoxKode.Focus()
 

@@ -24,10 +24,17 @@ Partial Public Class FrmClosing
         cloumn2.Caption = "Nama Bulan"
         cloumn3.Caption = "Tahun"
         cloumn4.Caption = "Bulan"
-        cloumn4.DataType = Type.GetType("System.Int32")
+        cloumn1.DataType = Type.GetType("System.Int32")
         cloumn5.Caption = "Tahun"
-        cloumn5.DataType = Type.GetType("System.Int32")
+        cloumn2.DataType = Type.GetType("System.Int32")
         cloumn6.Caption = "Quarter"
+        ' The names BtnOk reads the chosen period by (FrmClosing.3.vb).
+        cloumn1.ColumnName = "Periode"
+        cloumn2.ColumnName = "Tahun"
+        cloumn3.ColumnName = "Kode"
+        cloumn4.ColumnName = "Qty"
+        cloumn5.ColumnName = "Start"
+        cloumn6.ColumnName = "End"
 
         cloumn7.Caption = "Subject"
         cloumn8.Caption = "Kode Item"
@@ -50,7 +57,7 @@ Partial Public Class FrmClosing
         Dim CS As New WELTEVIK
         Dim SQLString As String
         Dim con As New MySqlConnection
-        con = CS.F_con(My.Settings.MysqlHost, My.Settings.MysqlPort, My.Settings.MysqlUser, My.Settings.MysqlPasswd)
+        con = CS.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Any error during the query or the read is swallowed. The combo is then bound to whatever
         ' rows were added before the error.
         Try
@@ -60,7 +67,7 @@ Partial Public Class FrmClosing
             ' Only periods for the configured program are listed.
             SQLString = SQLString & "WHERE VarSystem=@VarSystem order by TglAwal desc"
             Dim cmd As New MySqlCommand(SQLString, con)
-            cmd.Parameters.AddWithValue("@VarSystem", My.Settings.Program)
+            cmd.Parameters.AddWithValue("@VarSystem", My.Application.Info.AssemblyName)
             Dim DtRead As MySqlDataReader = cmd.ExecuteReader
 
             While DtRead.Read

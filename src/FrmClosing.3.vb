@@ -33,7 +33,7 @@ Partial Public Class FrmClosing
         Dim MySql As String
         Dim cn As New MySqlConnection
 
-        cn = WELTEVIK.F_con(Server, User, Pass, DatabaseName)
+        cn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         MySql = ""
 
         Dim ReadPeriod As MySqlDataReader
@@ -102,7 +102,7 @@ Partial Public Class FrmClosing
         PgrBar.Refresh()
 
         Label3.Text = "Get Saldo Awal dan Pembelian"
-        cn = WELTEVIK.F_con(Server, User, Pass, DatabaseName)
+        cn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         MySql = ""
 
         Dim NoPeriode, NoJenis As Integer

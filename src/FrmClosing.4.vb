@@ -26,7 +26,7 @@ Partial Public Class FrmClosing
 
         vbConnect = New MySqlConnection
         ' All readers and commands below share this one connection.
-        vbConnect = LibWELTEVIK.F_con(DB_Host, DB_Port, DB_User, DB_Password)
+        vbConnect = LibWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             ' Connector/NET allows only one open reader per connection, so each section must close
@@ -42,7 +42,7 @@ Partial Public Class FrmClosing
                     CmdBaca.CommandTimeout = 100
                     ' @Cabang is used as LIKE '%' + branch + '%' on DocNo, so any document number
                     ' that contains the branch code anywhere is counted.
-                    CmdBaca.Parameters.AddWithValue("@Cabang", tx_weltevik_cabang.Text.Trim)
+                    CmdBaca.Parameters.AddWithValue("@Cabang", KodeCabang.Trim)
                     ' The period is half-open for most sections: Dtdocdate >= @DtFrom AND < @DtTo.
                     ' A document dated exactly @DtTo belongs to the next period.
                     CmdBaca.Parameters.AddWithValue("@DtFrom", strdtfrom)
@@ -51,7 +51,7 @@ Partial Public Class FrmClosing
                 End Function
 
             '1. Pemasukan
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetildo AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetildo AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND A.Dtdocdate <@DtFrom GROUP BY GdgCode,BrgCode,DocNo ORDER BY GdgCode,BrgCode,DocNo"
 
             ' Section 1 is the only one that reads dates before @DtFrom (Dtdocdate < @DtFrom), not
@@ -120,7 +120,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '2. Pengeluaran
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilsj AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilsj AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             ' Sections marked (-) add their Qty into Qty2, and SaldoAwal adds Qty2 rather than
@@ -160,7 +160,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '3. Selisih OPNAME - (+)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetiladj AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetiladj AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='0' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             ' tbdetiladj is read twice and split on DtlCNA: '0' rows go to Qty1 here, and '1' rows
@@ -198,7 +198,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '4. Selisih OPNAME - (-)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetiladj AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetiladj AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='1' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -235,7 +235,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '5. Sales Return - (+)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilsr AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilsr AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='0' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             ' The sales return, purchase return, non-CNA, CNA and ditolak toko tables use the same
@@ -275,7 +275,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '6. Sales Return - (-)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilsr AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilsr AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='1' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -312,7 +312,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '7. Purchase Return - (+)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilpr AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilpr AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='0' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -350,7 +350,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '8. Purchase Return - (-)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilpr AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilpr AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='1' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -387,8 +387,8 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '9. Transfer Stock IN (From Other Warehouse) - (+)
-            SQL = "SELECT A.AcuanDcmNo AS AcuanDcmNo,GdgCode,BrgCode,BrgType,BrgLocation,(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM (SELECT A.* FROM " & DB_Name & ".tbdetiltsttotgdg AS A INNER JOIN " & DB_Name & ".tbhdrtsttogdg AS B ON A.DocNo=B.DocNo WHERE " & _
-                  "DtlDiskon='" & DocLock & "' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo AND A.GdgCode like 'GU-%') AS A JOIN " & DB_Name & ".tbdetiltsttotgdgx AS C ON A.AcuanDcmNo=C.AcuanDcmNo JOIN " & DB_Name & ".tbmasterbarang2 AS D ON A.BrgCode=D.BrgDocNo WHERE " & _
+            SQL = "SELECT A.AcuanDcmNo AS AcuanDcmNo,A.GdgCode AS GdgCode,BrgCode,BrgType,BrgLocation,(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM (SELECT A.* FROM " & SvrDB_ & ".tbdetiltsttotgdg AS A INNER JOIN " & SvrDB_ & ".tbhdrtsttogdg AS B ON A.DocNo=B.DocNo WHERE " & _
+                  "DtlDiskon='" & DocLock & "' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo AND A.GdgCode like 'GU-%') AS A JOIN " & SvrDB_ & ".tbdetiltsttotgdgx AS C ON A.AcuanDcmNo=C.AcuanDcmNo JOIN " & SvrDB_ & ".tbmasterbarang2 AS D ON A.BrgCode=D.BrgDocNo WHERE " & _
                   "DtlDiskon='" & DocLock & "' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo AND C.GdgCode like '%GU-%' ORDER BY GdgCode,BrgCode,DocNo"
 
             ' The transfer queries have no SUM or GROUP BY, so each detail line is a separate
@@ -430,8 +430,8 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '10. Transfer Stock OUT (To Other Warehouse) - (-)
-            SQL = "SELECT A.AcuanDcmNo AS AcuanDcmNo,GdgCode,BrgCode,BrgType,BrgLocation,(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM (SELECT A.* FROM " & DB_Name & ".tbdetiltsttotgdg AS A INNER JOIN " & DB_Name & ".tbhdrtsttogdg AS B ON A.DocNo=B.DocNo WHERE " & _
-                  "DtlDiskon='" & DocLock & "' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo AND B.GdgCode like 'GU-%') AS A JOIN " & DB_Name & ".tbdetiltsttotgdgx AS C ON A.AcuanDcmNo=C.AcuanDcmNo JOIN " & DB_Name & ".tbmasterbarang2 AS D ON A.BrgCode=D.BrgDocNo WHERE " & _
+            SQL = "SELECT A.AcuanDcmNo AS AcuanDcmNo,A.GdgCode AS GdgCode,BrgCode,BrgType,BrgLocation,(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM (SELECT A.* FROM " & SvrDB_ & ".tbdetiltsttotgdg AS A INNER JOIN " & SvrDB_ & ".tbhdrtsttogdg AS B ON A.DocNo=B.DocNo WHERE " & _
+                  "DtlDiskon='" & DocLock & "' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo AND B.GdgCode like 'GU-%') AS A JOIN " & SvrDB_ & ".tbdetiltsttotgdgx AS C ON A.AcuanDcmNo=C.AcuanDcmNo JOIN " & SvrDB_ & ".tbmasterbarang2 AS D ON A.BrgCode=D.BrgDocNo WHERE " & _
                   "DtlDiskon='" & DocLock & "' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo AND C.GdgCode like '%GU-%'"
 
             ' OUT filters on the header's GdgCode instead of the detail's. It has no ORDER BY,
@@ -470,7 +470,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '11. Non CNA - (+)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilnca AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilnca AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='0' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -510,7 +510,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '12. Non CNA - (-)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilnca AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilnca AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='1' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -547,7 +547,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '13. CNA - (+)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilcna AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilcna AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='0' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -585,7 +585,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '14. CNA - (-)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilcna AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilcna AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='1' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -622,7 +622,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '15. DItolak Toko - (+)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilditolaktoko AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilditolaktoko AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='0' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -660,7 +660,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '16. DItolak Toko - (-)
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & DB_Name & ".tbdetilditolaktoko AS A JOIN " & DB_Name & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,B.BrgType,BrgLocation,SUM(CONVERT(DtlDOQty,DECIMAL(18,4))) AS Qty FROM " & SvrDB_ & ".tbdetilditolaktoko AS A JOIN " & SvrDB_ & ".tbmasterbarang2 AS B ON A.BrgCode=B.BrgDocNo WHERE AcuanDcmNo is not null AND A.DocNo Like CONCAT('%',@Cabang,'%') AND " & _
                                                             "DtlDiskon='" & DocLock & "' AND DtlCNA='1' AND A.Dtdocdate >=@DtFrom AND A.DtDocDate < @DtTo GROUP BY GdgCode,BrgCode,DocNo  ORDER BY GdgCode,BrgCode,DocNo"
 
             SqCmd2 = BukaReader(SQL)
@@ -697,8 +697,8 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '17. Konversi Barang - (+)
-            SQL = "SELECT Convert(AcuanDcmNo,char(50)) as AcuanDcmNo,GdgCode,BrgCode,`BrgType`, `BrgLocation`,(Qty) as Qty FROM (SELECT * FROM `" & DB_Name & "`.`vwkonversikeluar` WHERE Dtdocdate >=@DtFrom AND Dtdocdate <@DtTo AND DocNo Like CONCAT('%',@Cabang,'%') UNION ALL " & _
-                  "SELECT * FROM `" & DB_Name & "`.`vwkonversimasuk` WHERE Dtdocdate >=@DtFrom AND Dtdocdate <@DtTo AND DocNo Like CONCAT('%',@Cabang,'%')) ORDER BY GdgCode,BrgCode,DocNo"
+            SQL = "SELECT Convert(AcuanDcmNo,char(50)) as AcuanDcmNo,GdgCode,BrgCode,`BrgType`, `BrgLocation`,(Qty) as Qty FROM (SELECT * FROM `" & SvrDB_ & "`.`vwkonversikeluar` WHERE Dtdocdate >=@DtFrom AND Dtdocdate <@DtTo AND DocNo Like CONCAT('%',@Cabang,'%') UNION ALL " & _
+                  "SELECT * FROM `" & SvrDB_ & "`.`vwkonversimasuk` WHERE Dtdocdate >=@DtFrom AND Dtdocdate <@DtTo AND DocNo Like CONCAT('%',@Cabang,'%')) AS K ORDER BY GdgCode,BrgCode,DocNo"
 
             ' Both conversion views are added to Qty1 with their Qty as stored. These queries have
             ' no DtlDiskon filter. AcuanDcmNo is converted to char(50) so it reads as a string
@@ -738,8 +738,8 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '18. Konversi Barang - (-)
-            SQL = "SELECT Convert(AcuanDcmNo,char(50)) as AcuanDcmNo,GdgCode,BrgCode,`BrgType`, `BrgLocation`,(Qty)*-1 as Qty FROM (SELECT * FROM `" & DB_Name & "`.`vwkonversimasukx` WHERE Dtdocdate >=@DtFrom AND Dtdocdate <@DtTo AND DocNo Like CONCAT('%',@Cabang,'%') UNION ALL " & _
-                  "SELECT * FROM `" & DB_Name & "`.`vwkonversikeluarx` WHERE Dtdocdate >=@DtFrom AND Dtdocdate <@DtTo AND DocNo Like CONCAT('%',@Cabang,'%')) ORDER BY GdgCode,BrgCode,DocNo"
+            SQL = "SELECT Convert(AcuanDcmNo,char(50)) as AcuanDcmNo,GdgCode,BrgCode,`BrgType`, `BrgLocation`,(Qty)*-1 as Qty FROM (SELECT * FROM `" & SvrDB_ & "`.`vwkonversimasukx` WHERE Dtdocdate >=@DtFrom AND Dtdocdate <@DtTo AND DocNo Like CONCAT('%',@Cabang,'%') UNION ALL " & _
+                  "SELECT * FROM `" & SvrDB_ & "`.`vwkonversikeluarx` WHERE Dtdocdate >=@DtFrom AND Dtdocdate <@DtTo AND DocNo Like CONCAT('%',@Cabang,'%')) AS K ORDER BY GdgCode,BrgCode,DocNo"
 
             ' Qty is negated in SQL (*-1) before it goes into Qty2. A stored 5 arrives as -5, and
             ' SaldoAwal drops by 5.
@@ -777,7 +777,7 @@ Partial Public Class FrmClosing
             SqCmd2.Close()
 
             '18. Memerahkan Barang
-            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,BrgType,BrgLocation,(CONVERT(DtlDOQty,DECIMAL(18,4)))*-1 AS Qty FROM " & DB_Name & ".tbdetilmemerahkanbarang WHERE " & _
+            SQL = "SELECT AcuanDcmNo,GdgCode,BrgCode,BrgType,BrgLocation,(CONVERT(DtlDOQty,DECIMAL(18,4)))*-1 AS Qty FROM " & SvrDB_ & ".tbdetilmemerahkanbarang WHERE " & _
                   "DtlDiskon='" & DocLock & "' AND Dtdocdate >=@DtFrom AND Dtdocdate <@DtTo AND DocNo Like CONCAT('%',@Cabang,'%') ORDER BY GdgCode,BrgCode,DocNo"
 
             ' Also negated in SQL and added to Qty2, so each line lowers SaldoAwal by its stored
@@ -846,7 +846,7 @@ Partial Public Class FrmClosing
                 CmdHistori.Parameters.AddWithValue("@hg" & IdxHis, KolGdg)
                 ' The quantity and date are concatenated as literals and only the codes are bound.
                 ' SaldoAwal is written to both HisQty and HisUnit.
-                RichEditControl2.AppendText("INSERT INTO " & DB_Name & ".tbhistoribarang (BrgCode,HisType,HisCode,HisDocCode,HisDate,HisQty,HisUnit,HisQtyUsed,HisQtyUnused,HisQtyUnusedII)" +
+                RichEditControl2.AppendText("INSERT INTO " & SvrDB_ & ".tbhistoribarang (BrgCode,HisType,HisCode,HisDocCode,HisDate,HisQty,HisUnit,HisQtyUsed,HisQtyUnused,HisQtyUnusedII)" +
                                             " VALUES(@hb" & IdxHis & ",'','ADJ',@hg" & IdxHis & ",'" & DttglAwalPeriode.ToString("yyyy-MM-dd") & "'," & KolQty3 & "," & KolQty3 & ",0,0,0);" & vbNewLine)
                 ' RowCount is not reset after this loop, so the next loop starts from the row
                 ' count mod 100. With 250 table rows it starts at 50, and its first flush comes
@@ -881,7 +881,7 @@ Partial Public Class FrmClosing
                 ' before the positive balances below are inserted, so rerunning the close for the
                 ' same date does not stack them. The delete is not limited to a branch or
                 ' warehouse.
-                Dim rowsAffected As Integer = New MySqlCommand("Delete from " & DB_Name & ".tbhistoribarang WHERE HisCode='ADJ' AND HisDate='" & DttglAwalPeriode.ToString("yyyy-MM-dd") & "'", vbConnect).ExecuteNonQuery
+                Dim rowsAffected As Integer = New MySqlCommand("Delete from " & SvrDB_ & ".tbhistoribarang WHERE HisCode='ADJ' AND HisDate='" & DttglAwalPeriode.ToString("yyyy-MM-dd") & "'", vbConnect).ExecuteNonQuery
             Catch ex As Exception
             End Try
 
@@ -900,13 +900,13 @@ Partial Public Class FrmClosing
                     ' Each row adds three parameters, so the suffixes go 0, 3, 6. The second row
                     ' uses @sb3, @sg3 and @sq3.
                     Dim IdxSaldo As Integer = CmdSaldo.Parameters.Count
-                    CmdSaldo.Parameters.AddWithValue("@sb" & IdxSaldo, dttable.Rows(0).Item("KodeBarang").ToString())
+                    CmdSaldo.Parameters.AddWithValue("@sb" & IdxSaldo, dtrow("BrgCode").ToString())
                     CmdSaldo.Parameters.AddWithValue("@sg" & IdxSaldo, dtrow("GdgCode").ToString())
                     CmdSaldo.Parameters.AddWithValue("@sq" & IdxSaldo, dtrow("SaldoAwal").ToString())
                     ' The first row opens a multi-row INSERT ... VALUES(...), and later rows
                     ' append ,(...) to the same statement.
                     If RichEditControl1.Text = "" Then
-                        RichEditControl1.AppendText("INSERT INTO " & DB_Name & ".tbhistoribarang (BrgCode,HisType,HisCode,HisDocCode,HisDate,HisQty,HisUnit,HisQtyUsed,HisQtyUnused,HisQtyUnusedII)" +
+                        RichEditControl1.AppendText("INSERT INTO " & SvrDB_ & ".tbhistoribarang (BrgCode,HisType,HisCode,HisDocCode,HisDate,HisQty,HisUnit,HisQtyUsed,HisQtyUnused,HisQtyUnusedII)" +
                                                     " VALUES(@sb" & IdxSaldo & ",'','ADJ',@sg" & IdxSaldo & ",'" + DttglAwalPeriode.ToString("yyyy-MM-dd") + "',@sq" & IdxSaldo & ",@sq" & IdxSaldo & ",0,0,0)" & vbNewLine)
                     Else
                         RichEditControl1.AppendText(",(@sb" & IdxSaldo & ",'','ADJ',@sg" & IdxSaldo & ",'" + DttglAwalPeriode.ToString("yyyy-MM-dd") + "',@sq" & IdxSaldo & ",@sq" & IdxSaldo & ",0,0,0)" & vbNewLine)
@@ -952,8 +952,8 @@ Partial Public Class FrmClosing
                 ' The WHERE clause requires StsClosing='Ready', so a closing already Running or in
                 ' any other state is left unchanged. KodeGdg must equal the branch text exactly,
                 ' unlike the substring match on DocNo.
-                Sqcmd = New MySqlCommand(String.Concat("Update `", DB_Name, "`.`tbddoclosing` SET `StsClosing`='Running' WHERE `StsClosing`='Ready' AND `KodeGdg` = @Cabang AND `DttglTo` ='" + DttglAwalPeriode.ToString + "'"), vbConnect)
-                Sqcmd.Parameters.AddWithValue("@Cabang", tx_weltevik_cabang.Text.Trim)
+                Sqcmd = New MySqlCommand(String.Concat("Update `", SvrDB_, "`.`tbddoclosing` SET `StsClosing`='Running' WHERE `StsClosing`='Ready' AND `KodeGdg` = @Cabang AND `DttglTo` ='" + DttglAwalPeriode.ToString + "'"), vbConnect)
+                Sqcmd.Parameters.AddWithValue("@Cabang", KodeCabang.Trim)
                 Sqcmd.CommandTimeout = 100
                 Sqcmd.ExecuteNonQuery()
             Catch ex As Exception

@@ -57,13 +57,13 @@ Partial Public Class FrmClosing
         ' fail. It is closed only at the end, leaving whatever was written before an error.
         Dim sw As New StreamWriter(strtbCopyAbsen)
 
-        ConX = P_SQLconn.F_con(ModKoneksi.strServer, ModKoneksi.strUserLocal, ModKoneksi.strPassLocal, "WELTEVIK_db_local")
+        ConX = P_SQLconn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, "WELTEVIK_db_local")
 
         Try
             ConX.Open()
             Dim DR As MySqlDataReader
             Dim SqlQueryx As String
-            SqlQueryx = "db_cabang" & ModKoneksi.strKodeCabang.ToLower & "filter_tgl_data"
+            SqlQueryx = "db_cabang" & KodeCabang.ToLower & "filter_tgl_data"
             DR = New MySqlCommand(SqlQueryx, ConX).ExecuteReader
 
             Dim c1 As String
@@ -106,7 +106,7 @@ Partial Public Class FrmClosing
 
         ' Uses server credentials with the branch code as the database name. Both key tables are
         ' queried through this one connection.
-        ConX = P_SQLconn.F_con(ModKoneksi.strServer, ModKoneksi.strUserServer, ModKoneksi.strPassServer, ModKoneksi.strKodeCabang)
+        ConX = P_SQLconn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, KodeCabang)
         Try
             ConX.Open()
             Dim DR As MySqlDataReader

@@ -20,7 +20,7 @@ Partial Public Class FrmClosing
         End If
 
         Dim SConn As New MySqlConnection
-        SConn = New WELTEVIK().F_con(cst_host, cst_user, cst_pwd, cst_db)
+        SConn = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim fs As New StreamWriter(strFlUpdate)
         Try
             SConn.Open()
@@ -81,7 +81,7 @@ Partial Public Class FrmClosing
 
         ' Allow User Variables lets script @variables pass through instead of being read as
         ' command parameters.
-        myConn.ConnectionString = "server=" & cst_host & ";user id=" & cst_user & ";password=" & cst_pwd & ";database=" & cst_db & ";Allow User Variables=true"
+        myConn.ConnectionString = "server=" & Ps_Server & ";user id=" & Ps_User_A & ";password=" & Ps_Pass_S & ";database=" & SvrDB_ & ";Allow User Variables=true"
         'Update koreksi.
         Try
             myConn.Open()
@@ -112,7 +112,7 @@ Partial Public Class FrmClosing
                         stebiasa = strcombak
                         Try
                             myConn.Close()
-                            myConn.ConnectionString = "server=" & cst_host & ";user id=" & cst_user & ";password=" & cst_pwd & ";database=" & strcombak & ";Allow User Variables=true"
+                            myConn.ConnectionString = "server=" & Ps_Server & ";user id=" & Ps_User_A & ";password=" & Ps_Pass_S & ";database=" & strcombak & ";Allow User Variables=true"
                             'Update koreksi.
 
                             myConn.Open()

@@ -75,10 +75,10 @@ Partial Public Class FrmClosing
             Dim jawab As DialogResult = MessageBox.Show("Hapus File Backup : " & ex.Message)
         End Try
 
-        Dim filenameheader As String = strheader & dbhost & "KC01" & projid.Trim & Microsoft.VisualBasic.Right("00" & CStr(Now.Day), 2) & Microsoft.VisualBasic.Right("00" & CStr(Now.Month), 2) & CStr(Now.Year) & strjenis & "000.txt"
-        Dim filenamedetail As String = Application.StartupPath & "\" & dbhost & "KC01" & projid.Trim & Microsoft.VisualBasic.Right("00" & CStr(Now.Day), 2) & Microsoft.VisualBasic.Right("00" & CStr(Now.Month), 2) & CStr(Now.Year) & strjenis & "000.txt"
-        filenameheader = strheader & dbhost & "KC01" & projid.Trim & Microsoft.VisualBasic.Right("00" & CStr(Now.Day), 2) & Microsoft.VisualBasic.Right("00" & CStr(Now.Month), 2) & CStr(Now.Year) & strjenis & "000.txt"
-        filenamedetail = Application.StartupPath & "\" & dbhost & "KC01" & projid.Trim & Microsoft.VisualBasic.Right("00" & CStr(Now.Day), 2) & Microsoft.VisualBasic.Right("00" & CStr(Now.Month), 2) & CStr(Now.Year) & strjenis & "000.txt"
+        Dim filenameheader As String = strheader & Ps_Server & "KC01" & projid.Trim & Microsoft.VisualBasic.Right("00" & CStr(Now.Day), 2) & Microsoft.VisualBasic.Right("00" & CStr(Now.Month), 2) & CStr(Now.Year) & strjenis & "000.txt"
+        Dim filenamedetail As String = Application.StartupPath & "\" & Ps_Server & "KC01" & projid.Trim & Microsoft.VisualBasic.Right("00" & CStr(Now.Day), 2) & Microsoft.VisualBasic.Right("00" & CStr(Now.Month), 2) & CStr(Now.Year) & strjenis & "000.txt"
+        filenameheader = strheader & Ps_Server & "KC01" & projid.Trim & Microsoft.VisualBasic.Right("00" & CStr(Now.Day), 2) & Microsoft.VisualBasic.Right("00" & CStr(Now.Month), 2) & CStr(Now.Year) & strjenis & "000.txt"
+        filenamedetail = Application.StartupPath & "\" & Ps_Server & "KC01" & projid.Trim & Microsoft.VisualBasic.Right("00" & CStr(Now.Day), 2) & Microsoft.VisualBasic.Right("00" & CStr(Now.Month), 2) & CStr(Now.Year) & strjenis & "000.txt"
         If File.Exists(filenamedetail) = True Then
             Try
                 File.Delete(filenamedetail)
@@ -88,7 +88,7 @@ Partial Public Class FrmClosing
         End If
 
         Dim dbcon As New MySqlConnection
-        dbcon = New WELTEVIK().F_con(dbuser, dbpass, dbname, dbhost)
+        dbcon = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim objWriterHead As New System.IO.StreamWriter(filenamedetail)
         Dim drHead As MySqlDataReader

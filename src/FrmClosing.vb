@@ -57,4 +57,12 @@ Partial Public Class FrmClosing
     Public DtBranch As New DataTable
     Private FileStream As FileStream
     Private FileStream1 As FileStream
+    ' Values only this form uses, as their use implies: the closing tables sit in the program's
+    ' database under the tb_ prefix (tb_closing_header, tb_closing_detail), the location is the
+    ' login's branch, the document flag is the '0' the detail tables use, no project id is kept.
+    Dim KodeLokasi As String = KodeCabang
+    Dim DbClosing As String = SvrDB_
+    Dim TablePrefix As String = "tb_"
+    Dim DocLock As String = "0"
+    Dim projid As String = ""
 End Class

@@ -169,14 +169,14 @@ Partial Public Class FrmCust
     Private Sub TabCtrl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabCtrl.Click
         Dim SKey As String
         SKey = TabCtrl.ActiveTab.Key
-        If SKey = "Ubahdtcust1" Then
+        If SKey = "New" Then
             ' Both tabs load data for the customer in GrdCus's active row, so a row must be active
             ' before a tab is clicked.
-            ptampil2(GrdCus.ActiveRow.Cells("iidcust").Text)
+            ptampil2(GrdCus.ActiveRow.Cells("Kode").Text)
 
-        ElseIf SKey = "Ubahdtcust2" Then
+        ElseIf SKey = "Detil" Then
 
-            PtampilAddr(GrdCus.ActiveRow.Cells("iidcust").Text)
+            PtampilAddr(GrdCus.ActiveRow.Cells("Kode").Text)
         End If
     End Sub
 
@@ -209,13 +209,13 @@ Partial Public Class FrmCust
                 ' Save is enabled only when the text differs from strAddrLama and
                 ' Frmmenu.kodeinduk is 2. Both lUbah branches apply the same rule, and nothing
                 ' here disables Save again.
-                If TBoxNPWP.Text <> strAddrLama Then
-                    If lUbah = True Then
-                        If Frmmenu.kodeinduk = 2 Then
+                If TBoxNPWP.Text <> AkNPWP Then
+                    If Aktif = True Then
+                        If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If Frmmenu.kodeinduk = 2 Then
+                        If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If

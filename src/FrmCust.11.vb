@@ -5,6 +5,8 @@ Partial Public Class FrmCust
     Dim IsNewRecord As Boolean
     Dim IsUpdateTabelC As Integer
     Dim IsUpdateTabelTOP As Integer
+    ' The form's mode: "A" adding, "E" editing.
+    Dim sts As String
 
     Private Sub NUDTOP_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NUDTOP.KeyUp
         Select Case CInt(e.KeyCode)
@@ -14,21 +16,21 @@ Partial Public Class FrmCust
                 ' Any key other than Enter re-checks the term, so typing or arrow keys can enable
                 ' Save. It is only switched on while the value differs from IsUpdateTabelTOP;
                 ' changing it back does not switch Save off again here.
-                If NUDTOP.Value <> IsUpdateTabelTOP Then 'maksudnya datanya berubah
+                If NUDTOP.Value <> AkTOP Then 'maksudnya datanya berubah
                     ' A new record needs mode "A" and an existing one needs mode "E". In any other
                     ' mode a change leaves Save disabled.
-                    Select Case IsNewRecord
+                    Select Case Not Aktif
                         Case True
                             If (sts = "A") Then
-                                TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = True
+                                TBarM.Tools.Item("Save").SharedProps.Enabled = True
                             Else
-                                TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = False
+                                TBarM.Tools.Item("Save").SharedProps.Enabled = False
                             End If
                         Case False
                             If (sts = "E") Then
-                                TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = True
+                                TBarM.Tools.Item("Save").SharedProps.Enabled = True
                             Else
-                                TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = False
+                                TBarM.Tools.Item("Save").SharedProps.Enabled = False
                             End If
                     End Select
                 End If
@@ -39,7 +41,7 @@ Partial Public Class FrmCust
     ''' This handles the key-up of ChkBoxBerikat, not TBoxAlamat. Enter passes focus on to
     ''' TBoxAlamat, continuing the order NUDTOP, then ChkBoxBerikat, then TBoxAlamat.
     ''' </summary>
-    Private Sub TBoxAlamat_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ChkBoxBerikat.KeyUp
+    Private Sub ChkBoxBerikat_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ChkBoxBerikat.KeyUp
         Select Case CInt(e.KeyCode)
             Case Keys.Enter
                 TBoxAlamat.Focus()
@@ -54,19 +56,19 @@ Partial Public Class FrmCust
                     setcekBerikat = 1
                 End If
 
-                If setcekBerikat <> IsUpdateTabelC Then 'maksudnya datanya berubah
-                    Select Case IsNewRecord
+                If setcekBerikat <> AkBrk Then 'maksudnya datanya berubah
+                    Select Case Not Aktif
                         Case True
                             If (sts = "A") Then
-                                TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = True
+                                TBarM.Tools.Item("Save").SharedProps.Enabled = True
                             Else
-                                TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = False
+                                TBarM.Tools.Item("Save").SharedProps.Enabled = False
                             End If
                         Case False
                             If (sts = "E") Then
-                                TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = True
+                                TBarM.Tools.Item("Save").SharedProps.Enabled = True
                             Else
-                                TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = False
+                                TBarM.Tools.Item("Save").SharedProps.Enabled = False
                             End If
                     End Select
                 End If
@@ -84,19 +86,19 @@ Partial Public Class FrmCust
             If ChkBoxBerikat.Checked = True Then
                 setcekBerikat = 1
             End If
-            If setcekBerikat <> IsUpdateTabelC Then 'maksudnya datanya berubah
-                Select Case IsNewRecord
+            If setcekBerikat <> AkBrk Then 'maksudnya datanya berubah
+                Select Case Not Aktif
                     Case True
                         If (sts = "A") Then
-                            TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = True
+                            TBarM.Tools.Item("Save").SharedProps.Enabled = True
                         Else
-                            TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = False
+                            TBarM.Tools.Item("Save").SharedProps.Enabled = False
                         End If
                     Case False
                         If (sts = "E") Then
-                            TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = True
+                            TBarM.Tools.Item("Save").SharedProps.Enabled = True
                         Else
-                            TBarM.Tools.Item("ButtonTool_Save").SharedProps.Enabled = False
+                            TBarM.Tools.Item("Save").SharedProps.Enabled = False
                         End If
 
                 End Select

@@ -2,8 +2,20 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCust
     Inherits System.Windows.Forms.Form
 
-    Dim cLib As WELTEVIK
-    Dim cUser As WELTEVIKUser
+    Dim cLib As New WELTEVIK
+    Dim cUser As New WELTEVIKUser
+    ' The delete tool's flags, the form's browse status, the toolbar's keys (the designer's), the
+    ' user table the salespersons come from, and the lowest level that sees the list.
+    Dim FF_IsAccessDelivery_Data, FF_IsDelivery_Data, MStatus As Integer
+    Const CSTAT_BROWSE As Integer = 1
+    Const CTOOLDEL As String = "Delete"
+    Const CTOOLOK As String = "Save"
+    Const CTOOLCANCEL As String = "Silang"
+    Const CTabUser As String = "user"
+    Const CFUserID As String = "usrid"
+    Const CFUserName As String = "usrname"
+    Const SMAXUSERID As Integer = 30
+    Const CUSRANONIM As Integer = 0
 
     Dim bShared As Boolean
     Dim CONN_M_O As MySqlConnection
@@ -16,7 +28,7 @@ Partial Public Class FrmCust
     Private Sub FrmCust_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Rights are applied again on every focus, so the toolbar follows changes made while the
         ' form stays open.
-        cUser.F_frmrights(Name, TBarM)
+        cUser.F_frmrights(Ps_Group, Name)
         ' This delete-tool rule repeats the one in Load, so the two must be kept in step.
         If FF_IsAccessDelivery_Data = 3 Then
             TBarM.Tools(CTOOLDEL).SharedProps.Enabled = (FF_IsDelivery_Data = 2)
@@ -25,7 +37,7 @@ Partial Public Class FrmCust
         End If
     End Sub
     Private Sub FrmCust_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        cUser.F_frmrights(Name, TBarM)
+        cUser.F_frmrights(Ps_Group, Name)
         If FF_IsAccessDelivery_Data = 3 Then
             TBarM.Tools(CTOOLDEL).SharedProps.Enabled = (FF_IsDelivery_Data = 2)
         Else
@@ -33,9 +45,9 @@ Partial Public Class FrmCust
         End If
         TTips.SetToolTip(TBoxCari, "[F5] Cari Barang ")
 
-        bShared = (LibMB.MStatus = CSTAT_BROWSE)
+        bShared = (MStatus = CSTAT_BROWSE)
 
-        CONN_M_O = cLib.F_con(LibMB.SMServer, LibMB.SMPort, LibMB.SMUser, LibMB.SMPswd)
+        CONN_M_O = cLib.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         CBoxSales.Items.Clear()
 
         Try
@@ -75,8 +87,8 @@ Partial Public Class FrmCust
 
         ErrProv.Clear()
 
-        TBarM.Tools(CTOOLOK).SharedProps.Enabled = (LibMB.MStatus <> CSTAT_BROWSE)
-        If LibMB.MStatus <> CSTAT_BROWSE Then
+        TBarM.Tools(CTOOLOK).SharedProps.Enabled = (MStatus <> CSTAT_BROWSE)
+        If MStatus <> CSTAT_BROWSE Then
             TBarM.Tools(CTOOLCANCEL).SharedProps.Enabled = True
         Else
             TBarM.Tools(CTOOLCANCEL).SharedProps.Enabled = False
@@ -84,7 +96,7 @@ Partial Public Class FrmCust
 
         ' Data is shown only when the first two characters of the rights string are numeric and
         ' above CUSRANONIM.
-        If IsNumeric(Strings.Left(MUserRight.Trim, 2)) And Strings.Left(MUserRight.Trim, 2) > CUSRANONIM Then
+        If IsNumeric(Strings.Left(CStr(Ps_ap11).Trim, 2)) And Strings.Left(CStr(Ps_ap11).Trim, 2) > CUSRANONIM Then
             Ptampil()
         End If
     End Sub

@@ -3,7 +3,7 @@ Imports Infragistics.Win
 Partial Public Class FrmCust
     Inherits System.Windows.Forms.Form
 
-    Dim ClsF As WELTEVIK
+    Dim ClsF As New WELTEVIK
     Dim mdfcust As Boolean
 
     ''' <summary>
@@ -67,7 +67,7 @@ Partial Public Class FrmCust
                 ' The report opens as a child of this form's MDI parent, beside this screen rather
                 ' than inside it.
                 Dim Mdi As FrmMain = Me.MdiParent
-                frm.intfprint = PrintR
+                frm.intfprint = Ps_ap11
                 frm.MdiParent = Mdi
                 frm.Show()
             Case 4
@@ -180,7 +180,7 @@ Partial Public Class FrmCust
         Dim DR As DataRow
         Dim qstr As String = ""
         Dim no As Integer
-        Mycon = ClsF.F_con(msgdba, msguser, msgdbs, msgpass)
+        Mycon = ClsF.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         ' Rows are cleared before the query runs. A failed load leaves an empty or partial list,
         ' never the previous one.
@@ -191,7 +191,7 @@ Partial Public Class FrmCust
             Mycon.Open()
 
             ' The database name msgdbn is joined into the SQL text between two fixed parts.
-            qstr = msgstr(140266) + msgdbn + msgstr(2759)
+            qstr = msgstr(140266) + SvrDB_ + msgstr(2759)
             Mycom = New MySqlCommand(qstr, Mycon)
             Myread = Mycom.ExecuteReader
             Dim CCusCode, CCusName, CPerson, CTop, CInfo, Cdtype As String
@@ -237,4 +237,12 @@ Partial Public Class FrmCust
     End Sub
 #End Region
 
+    ' Hidden lookups: these texts and numbers are named only by number; they are read by name from
+    ' the program's resources, none of which is shipped here, so each reads as Nothing (or 0).
+    Private Function msgstr(ByVal n As Integer) As String
+        Return My.Resources.ResourceManager.GetString("msgstr" & n)
+    End Function
+    Private Function msgnum(ByVal n As Integer) As Integer
+        Return CInt(Val(My.Resources.ResourceManager.GetString("msgnum" & n)))
+    End Function
 End Class

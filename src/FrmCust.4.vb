@@ -4,15 +4,17 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmCust
     Inherits System.Windows.Forms.Form
 
-    Private dbHelper As WELTEVIK
+    Private dbHelper As New WELTEVIK
+    ' The address table PtampilAddr reads.
+    Const Tabelalamat As String = "alamat_kirim"
 
     Public Sub PtampilAddr(ByVal strkey As String)
         Dim con As New MySqlConnection
-        con = dbHelper.F_con(Data_Server, Data_User, Data_Password, Data_Name)
+        con = dbHelper.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' These controls are enabled before loading, so they stay enabled even when the load
         ' fails.
-        TBarM.Tools("BTdaftar").SharedProps.Enabled = True
-        TBarM.Tools("BTAddrNew").SharedProps.Enabled = True
+        TBarM.Tools("Save").SharedProps.Enabled = True
+        TBarM.Tools("New").SharedProps.Enabled = True
         Me.TBoxKode.Enabled = True
         Try
             con.Open()

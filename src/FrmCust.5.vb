@@ -3,14 +3,18 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCust
     Inherits Form
 
+    ' The top a saved customer had (30, or 0 when bonded), and the member code last saved.
+    Dim oldTop As Integer
+    Dim sesmember As String
+
     ''' <summary>
     ''' Validates the form, then deletes the customer when stat is "NO", inserts when ceknew is
     ''' set, or otherwise updates only the fields that differ from the old* values.
     ''' </summary>
-    Private Sub Psimpan(ByVal stat As String)
+    Private Sub Psave(ByVal stat As String)
         Me.Cursor = Cursors.WaitCursor
         Dim msgError As Boolean = False
-        If TBoxKode.Text.Trim = "" And ceknew = True Then
+        If TBoxKode.Text.Trim = "" And Aktif = False Then
             ErrProv.SetError(TBoxKode, "Maaf, Pelanggan belum di isi")
             msgError = True
         End If
@@ -24,7 +28,7 @@ Partial Public Class FrmCust
         End If
         ' Stops before any database work when a required field is blank. It also stops when a
         ' delete is asked for while the form holds a new, unsaved customer.
-        If msgError = True Or (ceknew = True And stat = "NO") Then
+        If msgError = True Or (Aktif = False And stat = "NO") Then
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -35,7 +39,7 @@ Partial Public Class FrmCust
 
         ' The salesperson code is the first five characters of the combo text, trimmed.
         kdsales = Strings.Left(CBoxSales.Text, 5).Trim
-        sqlCon = F_con(vSrv, vUsr, vPss, vDB)
+        sqlCon = cLib.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Builds a year-month-day string with zero-padded month and day. For example, month 3
         ' and day 7 become "03" and "07", while month 11 stays "11".
         tglgabung = DTPGabung.Value.Year & Strings.Right(0 & DTPGabung.Value.Month, 2) + Strings.Right(0 & DTPGabung.Value.Day, 2)
@@ -47,10 +51,10 @@ Partial Public Class FrmCust
         If ChkBoxBerikat.Checked = True Then top = 0
         Try
             sqlCon.Open()
-            If ceknew = True Then
+            If Aktif = False Then
                 ' A code is generated only for new customers, and it replaces whatever is in
                 ' TBoxKode.
-                Dim kdpel As Integer = F_Generate(sestoko, "MCustomer")
+                Dim kdpel As Integer = WELTEVIKTra.F_Generate(KodeCabang, "MCustomer")
                 If kdpel = 0 Then
                     Dim msg As DialogResult = MessageBox.Show("Kode belum dipilih!")
                     Exit Sub
@@ -67,11 +71,11 @@ Partial Public Class FrmCust
                 qry = "DELETE FROM `MCustomer` WHERE replace(Cust,'''','`') = @kode AND Kdtoko = @toko"
                 Dim cmdDel As New MySqlCommand(qry, sqlCon)
                 cmdDel.Parameters.AddWithValue("@kode", TBoxKode.Text)
-                cmdDel.Parameters.AddWithValue("@toko", sestoko)
+                cmdDel.Parameters.AddWithValue("@toko", KodeCabang)
                 Dim rd As Integer
                 rd = cmdDel.ExecuteNonQuery()
             Else
-                If ceknew = True Then
+                If Aktif = False Then
                     qry = "INSERT INTO `MCustomer` (`Cust` ,`Custname` ,`Alamat` ,`Kota` ,`Kodepos` ,`Telp` ,`Fax` ,`Web` ,`Email` ,`Contactperson` ,`Nohp` ,`Nippnpwp`, `Persen`, `Flag_Point`,`Sales`, `Tgl_gabung`, `Ket`, DTOP, `User_ID`, `Created` ,`Last_Updated_By` ,`Last_Updated`, `Kdtoko`) "
                     qry = qry + "VALUES (@user,now(),@tgl,@toko,@kode,@nama,@alamat,@kota,@pos,@tlp"
                     qry = qry + ",@fax,@web,@email,@person,@hp,@npwp,@sales,@gabung," + CStr(NUDTOP.Value) + "," + CStr(top) + ")"
@@ -80,77 +84,77 @@ Partial Public Class FrmCust
                     ' field differs from its stored old value. The first fragment gets no
                     ' leading comma. If qry is still empty after these blocks, nothing
                     ' changed.
-                    If TBoxNama.Text <> oldNama Then
+                    If TBoxNama.Text <> AkNama Then
                         If qry.Trim = "" Then
                             qry = " `Custname` = @nama "
                         Else
                             qry = qry + ", `Custname` = @nama "
                         End If
                     End If
-                    If TBoxAlamat.Text <> oldAlamat Then
+                    If TBoxAlamat.Text <> AkAlamat Then
                         If qry.Trim = "" Then
                             qry = " `Alamat` = @alamat "
                         Else
                             qry = qry + ", `Alamat` = @alamat "
                         End If
                     End If
-                    If TBoxKota.Text <> oldKota Then
+                    If TBoxKota.Text <> AkKota Then
                         If qry.Trim = "" Then
                             qry = " `Kota` = @kota "
                         Else
                             qry = qry + ", `Kota` = @kota "
                         End If
                     End If
-                    If TBoxPos.Text <> oldPos Then
+                    If TBoxPos.Text <> AkPos Then
                         If qry.Trim = "" Then
                             qry = " `Kodepos` = @pos "
                         Else
                             qry = qry + ", `Kodepos` = @pos "
                         End If
                     End If
-                    If TBoxTlp.Text <> oldTlp Then
+                    If TBoxTlp.Text <> AkTlp Then
                         If qry.Trim = "" Then
                             qry = " `Telp` = @tlp "
                         Else
                             qry = qry + ", `Telp` = @tlp "
                         End If
                     End If
-                    If TBoxFax.Text <> oldFax Then
+                    If TBoxFax.Text <> AkFax Then
                         If qry.Trim = "" Then
                             qry = " `Fax` = @fax "
                         Else
                             qry = qry + ", `Fax` = @fax "
                         End If
                     End If
-                    If TBoxWeb.Text <> oldWeb Then
+                    If TBoxWeb.Text <> AkWeb Then
                         If qry.Trim = "" Then
                             qry = " `Web` = @web "
                         Else
                             qry = qry + ", `Web` = @web "
                         End If
                     End If
-                    If TBoxEmail.Text <> oldEmail Then
+                    If TBoxEmail.Text <> AkEml Then
                         If qry.Trim = "" Then
                             qry = " `Email` = @email "
                         Else
                             qry = qry + ", `Email` = @email "
                         End If
                     End If
-                    If TBoxPerson.Text <> oldPerson Then
+                    If TBoxPerson.Text <> AkPerson Then
                         If qry.Trim = "" Then
                             qry = " `Contactperson` = @person "
                         Else
                             qry = qry + ", `Contactperson` = @person "
                         End If
                     End If
-                    If TBoxHP.Text <> oldHP Then
+                    If TBoxHP.Text <> AkHP Then
                         If qry.Trim = "" Then
                             qry = " `Nohp` = @hp "
                         Else
                             qry = qry + ", `Nohp` = @hp "
                         End If
                     End If
-                    If TBoxNPWP.Text <> oldNPWP Then
+                    If TBoxNPWP.Text <> AkNPWP Then
                         If qry.Trim = "" Then
                             qry = " `Nippnpwp` = @npwp "
                         Else
@@ -158,14 +162,14 @@ Partial Public Class FrmCust
                         End If
                     End If
 
-                    If kdsales <> oldSales Then
+                    If kdsales <> AkSales Then
                         If qry.Trim = "" Then
                             qry = " sales = @sales "
                         Else
                             qry = qry + ", sales = @sales "
                         End If
                     End If
-                    If DTPGabung.Value <> oldGabung Then
+                    If DTPGabung.Value <> AkDOB Then
                         If qry.Trim = "" Then
                             qry = " Tgl_gabung = @gabung "
                         Else
@@ -180,7 +184,7 @@ Partial Public Class FrmCust
                             qry = qry + ", `dtop` = " + CStr(top)
                         End If
                     End If
-                    If NUDTOP.Value <> oldDTOP Then
+                    If NUDTOP.Value <> AkTOP Then
                         If qry.Trim = "" Then
                             qry = " `dtop` = " + CStr(NUDTOP.Value)
                         Else
@@ -201,9 +205,9 @@ Partial Public Class FrmCust
                     ' The insert and the update share this one parameter set, filled from the
                     ' current form values.
                     Dim cmdIns As New MySqlCommand(qry, sqlCon)
-                    cmdIns.Parameters.AddWithValue("@user", sesuser)
-                    cmdIns.Parameters.AddWithValue("@tgl", sestgl)
-                    cmdIns.Parameters.AddWithValue("@toko", sestoko)
+                    cmdIns.Parameters.AddWithValue("@user", Ps_User)
+                    cmdIns.Parameters.AddWithValue("@tgl", Now)
+                    cmdIns.Parameters.AddWithValue("@toko", KodeCabang)
                     cmdIns.Parameters.AddWithValue("@kode", TBoxKode.Text)
                     cmdIns.Parameters.AddWithValue("@nama", TBoxNama.Text)
                     cmdIns.Parameters.AddWithValue("@alamat", TBoxAlamat.Text)

@@ -2,7 +2,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmCust
     Inherits System.Windows.Forms.Form
 
-    Private Fungsi As WELTEVIK
+    Private Fungsi As New WELTEVIK
+    ' The time stamped on saved addresses.
+    Dim sTglNow As String = Format(Now, "yyyy-MM-dd HH:mm:ss")
     Dim strinsert As String
     Dim cmd As MySqlCommand
 
@@ -23,11 +25,11 @@ Partial Public Class FrmCust
         custcode = GrdCus.ActiveRow.Cells("Kode").Text
         Dim cnn As MySqlConnection
         Dim cmdaddr As MySqlCommand = New MySqlCommand
-        cnn = Fungsi.F_con(sPrshServer, sPrshUser, sPrshPwd, sPrshDB)
+        cnn = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cnn.Open()
             If strstat = "EDIT" Then
-                strinsertaddr = "Update appia_cust_addr set CustKode='" & MySqlHelper.EscapeString(TBoxKode.Text) & "' where CustPrsh=" & sPrshKode & ";"
+                strinsertaddr = "Update appia_cust_addr set CustKode='" & MySqlHelper.EscapeString(TBoxKode.Text) & "' where CustPrsh=" & Ps_comID & ";"
                 cmd = New MySqlCommand(strinsertaddr, cnn)
                 cmd.ExecuteNonQuery()
             Else
@@ -45,7 +47,7 @@ Partial Public Class FrmCust
                             If strinsertaddr = "" Then
                                 ' The 13 values must stay in the same order as the column list of
                                 ' the Insert built below.
-                                strinsertaddr = "('" & sUserID & "','" & sTglNow & "','" & sPrshKode & "','" & MySqlHelper.EscapeString(custcode) & "','" & _
+                                strinsertaddr = "('" & Ps_ID & "','" & sTglNow & "','" & Ps_comID & "','" & MySqlHelper.EscapeString(custcode) & "','" & _
                                                 MySqlHelper.EscapeString(rowdet.Cells("Alamat").Text) & "','" & _
                                                 MySqlHelper.EscapeString(rowdet.Cells("Kota").Text) & "','" & MySqlHelper.EscapeString(rowdet.Cells("Propinsi").Text) & "','" & _
                                                 MySqlHelper.EscapeString(rowdet.Cells("Kodepos").Text) & "','" & MySqlHelper.EscapeString(rowdet.Cells("Telphone1").Text) & "','" & _
@@ -54,7 +56,7 @@ Partial Public Class FrmCust
                             Else
                                 ' Each further new row adds another tuple, so two new rows give
                                 ' "(...),(...)" inside one Insert.
-                                strinsertaddr = strinsertaddr & ",('" & sUserID & "','" & sTglNow & "','" & sPrshKode & "','" & MySqlHelper.EscapeString(custcode) & "','" & _
+                                strinsertaddr = strinsertaddr & ",('" & Ps_ID & "','" & sTglNow & "','" & Ps_comID & "','" & MySqlHelper.EscapeString(custcode) & "','" & _
                                                 MySqlHelper.EscapeString(rowdet.Cells("Alamat").Text) & "','" & _
                                                 MySqlHelper.EscapeString(rowdet.Cells("Kota").Text) & "','" & MySqlHelper.EscapeString(rowdet.Cells("Propinsi").Text) & "','" & _
                                                 MySqlHelper.EscapeString(rowdet.Cells("Kodepos").Text) & "','" & MySqlHelper.EscapeString(rowdet.Cells("Telphone1").Text) & "','" & _
@@ -62,7 +64,7 @@ Partial Public Class FrmCust
                                                 MySqlHelper.EscapeString(rowdet.Cells("HandPhone").Text) & "'," & addrtype & ")"
                             End If
                         ElseIf intseqaddr = 1 Then
-                            strinsert = "Fuserup='" & sUserID & "',Fjamup='" & sTglNow & "',CustAddress1='" & MySqlHelper.EscapeString(rowdet.Cells("Alamat").Text) & _
+                            strinsert = "Fuserup='" & Ps_ID & "',Fjamup='" & sTglNow & "',CustAddress1='" & MySqlHelper.EscapeString(rowdet.Cells("Alamat").Text) & _
                                         "',CustCity='" & MySqlHelper.EscapeString(rowdet.Cells("Kota").Text) & "',CustState='" & MySqlHelper.EscapeString(rowdet.Cells("Propinsi").Text) & _
                                         "',CustZipCode='" & MySqlHelper.EscapeString(rowdet.Cells("Kodepos").Text) & "',CustPhone1='" & MySqlHelper.EscapeString(rowdet.Cells("Telphone1").Text) & _
                                         "',CustPhone2='" & MySqlHelper.EscapeString(rowdet.Cells("Telphone2").Text) & "',CustFax='" & MySqlHelper.EscapeString(rowdet.Cells("Fax").Text) & _
@@ -70,7 +72,7 @@ Partial Public Class FrmCust
                             ' Each update matches sequence 1, customer code, company and address
                             ' type, so each address type updates its own main row.
                             strinsert = "Update appia_cust_addr set " & strinsert & " where CustSeq=1 and CustKode='" & MySqlHelper.EscapeString(custcode) & _
-                                        "' and CustPrsh=" & sPrshKode & " and CustAddrType=" & addrtype & ";"
+                                        "' and CustPrsh=" & Ps_comID & " and CustAddrType=" & addrtype & ";"
                             If strgabungaddr = "" Then
                                 strgabungaddr = strinsert
                             Else

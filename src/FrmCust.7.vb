@@ -3,7 +3,9 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmCust
     Inherits System.Windows.Forms.Form
 
-    Dim db As WELTEVIK
+    Dim db As New WELTEVIK
+    ' The customer table ptampil2 reads.
+    Const ATCust As String = "atcust"
 
 
     Dim Aktif As Boolean               'Aktif Form 
@@ -28,15 +30,15 @@ Partial Public Class FrmCust
 Private Sub GrdCus_AfterRowActivate(sender As Object, e As EventArgs) Handles GrdCus.AfterRowActivate
     Dim AKbar As String
     ' A row with an empty custid is skipped, so no load runs for it.
-    If GrdCus.ActiveRow.Cells("custid").Text <> "" Then
+    If GrdCus.ActiveRow.Cells("Kode").Text <> "" Then
         ' The tab key is compared as a number, so key "0" loads the detail fields and key "1"
         ' loads the address view. Any other tab loads nothing.
         AKbar = Me.TabCtrl.ActiveTab.Key
         Select Case AKbar
-            Case 0
-                ptampil2(GrdCus.ActiveRow.Cells("custcode").Text)
-            Case 1
-                PtampilAddr(GrdCus.ActiveRow.Cells("custcode").Text)
+            Case "New"
+                ptampil2(GrdCus.ActiveRow.Cells("Kode").Text)
+            Case "Detil"
+                PtampilAddr(GrdCus.ActiveRow.Cells("Kode").Text)
 
         End Select
     End If
@@ -83,10 +85,10 @@ Sub ptampil2(ByVal strkey As String)
 
 
     Dim con As New MySqlConnection
-    con = db.F_con(MainIP, MainUser, MainPassword, MainDB)
+    con = db.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
-    TBarM.Tools("Tool_Baru").SharedProps.Enabled = 1
-    TBarM.Tools("Tool_Koreksi").SharedProps.Enabled = 1
+    TBarM.Tools("New").SharedProps.Enabled = 1
+    TBarM.Tools("Delete").SharedProps.Enabled = 1
     TBoxKode.Enabled = 1
     Try
         con.Open()
@@ -97,7 +99,7 @@ Sub ptampil2(ByVal strkey As String)
 
         Dim cmd As New MySqlCommand(qstring, con)
         cmd.Parameters.AddWithValue("@custid", strkey)
-        cmd.Parameters.AddWithValue("@compid", kodekomp2)
+        cmd.Parameters.AddWithValue("@compid", Ps_comID)
         Dim reader As MySqlDataReader
         reader = cmd.ExecuteReader()
         Dim akTemp As String
@@ -163,8 +165,8 @@ Sub ptampil2(ByVal strkey As String)
             Aktif = 1    
             TBoxKode.Text = AkCode
 
-            If HakAdmin = 1 Then
-                TBarM.Tools("Tool_Koreksi").SharedProps.Enabled = 1 
+            If Ps_ap11 = 1 Then
+                TBarM.Tools("Delete").SharedProps.Enabled = 1 
             End If
 
             ' AkSales holds the code read from the row, not the combo text.
@@ -202,12 +204,12 @@ Private Sub DTPGabung_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Fo
         ' Save is only ever enabled here, never disabled. An existing customer needs HakAkses, and
         ' a new entry needs HakAkses2.
         If Aktif Then
-            If HakAkses = 1 Then
-                TBarM.Tools("Tool_Simpan").SharedProps.Enabled = 1
+            If RightsVar.Kedit Then
+                TBarM.Tools("Save").SharedProps.Enabled = 1
             End If
         Else
-            If HakAkses2 = 1 Then
-                TBarM.Tools("Tool_Simpan").SharedProps.Enabled = 1
+            If RightsVar.Kadd Then
+                TBarM.Tools("Save").SharedProps.Enabled = 1
             End If
         End If
     End If
@@ -220,12 +222,12 @@ Private Sub TBoxNama_KeyUp(ByVal sender As Object, ByVal e As System.Windows.For
         CBoxSales.Focus()
     ElseIf TBoxNama.Text <> AkNama Then
         If Aktif Then
-            If HakAkses = 1 Then
-                TBarM.Tools("Tool_Simpan").SharedProps.Enabled = 1
+            If RightsVar.Kedit Then
+                TBarM.Tools("Save").SharedProps.Enabled = 1
             End If
         Else
-            If HakAkses2 = 1 Then
-                TBarM.Tools("Tool_Simpan").SharedProps.Enabled = 1
+            If RightsVar.Kadd Then
+                TBarM.Tools("Save").SharedProps.Enabled = 1
             End If
         End If
     End If
@@ -234,12 +236,12 @@ End Sub
 Private Sub CbSales_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBoxSales.SelectedIndexChanged
     If CBoxSales.Text <> AkSales Then
         If Aktif Then
-            If HakAkses = 1 Then
-                TBarM.Tools("Tool_Simpan").SharedProps.Enabled = 1
+            If RightsVar.Kedit Then
+                TBarM.Tools("Save").SharedProps.Enabled = 1
             End If
         Else
-            If HakAkses2 = 1 Then
-                TBarM.Tools("Tool_Simpan").SharedProps.Enabled = 1
+            If RightsVar.Kadd Then
+                TBarM.Tools("Save").SharedProps.Enabled = 1
             End If
         End If
     End If

@@ -4,6 +4,10 @@ Partial Public Class FrmCust
     Inherits System.Windows.Forms.Form
 
     Dim IsDataRecord As Boolean
+    ' The customer table, its salesperson column and its key (the table ptampil2 reads).
+    Const tbl_cust As String = "atcust"
+    Const f_Sales As String = "salesman"
+    Const f_Cust As String = "custid"
     Dim qry As String
     Dim c2 As String
     Dim c3 As String
@@ -21,12 +25,12 @@ Partial Public Class FrmCust
         ' stored value, Save stays on.
         If CBoxSales.Text <> c2 Then
             If IsDataRecord = True Then
-                If AksesEdit = 1 Then
-                    TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                If RightsVar.Kedit Then
+                    TBarM.Tools("Save").SharedProps.Enabled = True
                 End If
             Else
-                If AksesInput = 1 Then
-                    TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                If RightsVar.Kadd Then
+                    TBarM.Tools("Save").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -52,12 +56,12 @@ Partial Public Class FrmCust
                 ' Enter skips this check. Only other keys can enable Save from this box.
                 If TBoxAlamat.Text <> c3 Then
                     If IsDataRecord = True Then
-                        If AksesEdit = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesInput = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -72,12 +76,12 @@ Partial Public Class FrmCust
             Case Else
                 If TBoxKota.Text <> c4 Then
                     If IsDataRecord = True Then
-                        If AksesEdit = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesInput = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -91,12 +95,12 @@ Partial Public Class FrmCust
             Case Else
                 If TBoxPos.Text <> c5 Then
                     If IsDataRecord = True Then
-                        If AksesEdit = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesInput = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -110,12 +114,12 @@ Partial Public Class FrmCust
             Case Else
                 If TBoxTlp.Text <> c6 Then
                     If IsDataRecord = True Then
-                        If AksesEdit = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesInput = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -129,12 +133,12 @@ Partial Public Class FrmCust
             Case Else
                 If TBoxFax.Text <> c7 Then
                     If IsDataRecord = True Then
-                        If AksesEdit = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesInput = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -148,12 +152,12 @@ Partial Public Class FrmCust
             Case Else
                 If TBoxPerson.Text <> c8 Then
                     If IsDataRecord = True Then
-                        If AksesEdit = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesInput = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -167,12 +171,12 @@ Partial Public Class FrmCust
             Case Else
                 If TBoxHP.Text <> c9 Then
                     If IsDataRecord = True Then
-                        If AksesEdit = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesInput = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -186,12 +190,12 @@ Partial Public Class FrmCust
             Case Else
                 If TBoxWeb.Text <> c10 Then
                     If IsDataRecord = True Then
-                        If AksesEdit = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesInput = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -206,12 +210,12 @@ Partial Public Class FrmCust
             Case Else
                 If TBoxEmail.Text <> c11 Then
                     If IsDataRecord = True Then
-                        If AksesEdit = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesInput = 1 Then
-                            TBarM.Tools("TBarBtnSave").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -256,10 +260,10 @@ Partial Public Class FrmCust
         If e.Cell.DataChanged = True Then
             ' The column key is lowercased, so "Salesman" and "SALESMAN" both reach the update.
             Select Case e.Cell.Column.Key.ToLower
-                Case "salesman"
+                Case "sales"
                     Dim MysqlConn As New MySqlConnection()
                     Dim MySqlCmd As New MySqlCommand
-                    MysqlConn = Db.F_con(Hst, Usr, Pwd, DbName)
+                    MysqlConn = Db.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     ' Errors from opening or updating are caught and dropped, so the Close below
                     ' runs on both paths.
                     Try

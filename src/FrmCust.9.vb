@@ -4,7 +4,7 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmCust
     Inherits System.Windows.Forms.Form
 
-    Dim S_Mast As WELTEVIK
+    Dim S_Mast As New WELTEVIK
     Dim SQLString As String
     Dim Commands As MySqlCommand
 
@@ -20,10 +20,10 @@ Partial Public Class FrmCust
                     e.Cancel = False
                 Else
                     Dim oCon As New MySqlConnection
-                    Dim ss As String = GrdCus.ActiveRow.Cells("CustID").Text
+                    Dim ss As String = GrdCus.ActiveRow.Cells("Kode").Text
                     Dim ii As Integer = CInt(GridAddr.ActiveRow.Cells("Line").Value)
 
-                    oCon = S_Mast.F_con(USER_HostName, USER_userName, USER_Password, USER_DBase)
+                    oCon = S_Mast.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     Try
                         oCon.Open()
                         SQLString = ID_LNG(143532) & OpnMast.TbleCust & ID_LNG(143631) & ss & ID_LNG(35433) & CStr(ii)
@@ -78,4 +78,19 @@ Partial Public Class FrmCust
         End If
     End Sub
 
+    ' Whether an address delete asks first, and the address table it deletes from; whether a
+    ' changed address row is taken off "Current".
+    Private Class OpnMast
+        Public Const TestYN As Integer = 1
+        Public Const TbleCust As String = "appia_cust_addr"
+    End Class
+    Private Class OpnSal
+        Public Const TestCrnt As Integer = 1
+    End Class
+
+    ' Hidden lookup: these texts are named only by number; they are read by name from the
+    ' program's resources, none of which is shipped here, so each reads as Nothing.
+    Private Function ID_LNG(ByVal n As Integer) As String
+        Return My.Resources.ResourceManager.GetString("ID_LNG" & n)
+    End Function
 End Class

@@ -919,27 +919,27 @@ Partial Class FrmCust
         UltraToolbar1.NonInheritedTools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool1, ButtonTool2, ButtonTool3, ButtonTool4, ButtonTool5})
         UltraToolbar1.Text = "mnstrip"
         Me.TBarM.Toolbars.AddRange(New Infragistics.Win.UltraWinToolbars.UltraToolbar() {UltraToolbar1})
-        Appearance28.Image = Global.WELTEVIK.My.Resources.GbrGabung2.gbrnew
+        Appearance28.Image = Global.WELTEVIK.My.Resources.gbrnew
         ButtonTool6.SharedPropsInternal.AppearancesSmall.Appearance = Appearance28
         ButtonTool6.SharedPropsInternal.Caption = "Baru"
         ButtonTool6.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.F2
         ButtonTool6.SharedPropsInternal.ToolTipText = "Baru"
-        Appearance29.Image = Global.WELTEVIK.My.Resources.GbrGabung2.gbrsave
+        Appearance29.Image = Global.WELTEVIK.My.Resources.gbrsave
         ButtonTool7.SharedPropsInternal.AppearancesSmall.Appearance = Appearance29
         ButtonTool7.SharedPropsInternal.Caption = "Save"
         ButtonTool7.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.F3
         ButtonTool7.SharedPropsInternal.ToolTipText = "Save"
-        Appearance30.Image = Global.WELTEVIK.My.Resources.GbrGabung2.gbrdelete
+        Appearance30.Image = Global.WELTEVIK.My.Resources.gbrdelete
         ButtonTool8.SharedPropsInternal.AppearancesSmall.Appearance = Appearance30
         ButtonTool8.SharedPropsInternal.Caption = "Delete"
         ButtonTool8.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.F9
         ButtonTool8.SharedPropsInternal.ToolTipText = "Delete"
-        Appearance31.Image = Global.WELTEVIK.My.Resources.GbrGabung2.gbrPrint
+        Appearance31.Image = Global.WELTEVIK.My.Resources.gbrPrint
         ButtonTool9.SharedPropsInternal.AppearancesSmall.Appearance = Appearance31
         ButtonTool9.SharedPropsInternal.Caption = "Print"
         ButtonTool9.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.F5
         ButtonTool9.SharedPropsInternal.ToolTipText = "Print"
-        Appearance32.Image = Global.WELTEVIK.My.Resources.GbrGabung2.gbrexit
+        Appearance32.Image = Global.WELTEVIK.My.Resources.gbrexit
         ButtonTool10.SharedPropsInternal.AppearancesSmall.Appearance = Appearance32
         ButtonTool10.SharedPropsInternal.Caption = "Batal"
         ButtonTool10.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.F11

@@ -88,7 +88,6 @@ Public Class FrmCustPrint
         ' Print and export are shown only when the server name is exactly "localhost". Any other
         ' name hides them, even one that points at the same machine.
         If Ps_Server = "localhost" Then
-
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

@@ -6,6 +6,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmFaktur
     Inherits System.Windows.Forms.Form
 
+    ' The toolbar's keys for add (save) and edit (delete), and the admin level of Ps_ap11.
+    Dim ADD As String = "CmdUbah", EDIT As String = "CmdHapus", ADM As Integer = 1
+
     ''' <summary>
     ''' Activated runs each time the form becomes the active window, so the cursor goes back to the
     ''' invoice number box whenever the user returns to this screen.
@@ -21,13 +24,13 @@ Partial Public Class FrmFaktur
     Private Sub FrmFaktur_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Must stay before the toolbar lines below, so rights_add and rights_edit are read only
         ' after this call has run for Auth.Fak and frm_noseq.
-        F_frmrights(Auth.Fak, frm_noseq)
+        WELTEVIKUser.F_frmrights(Ps_ID10, Me.Name)
         ' Any value other than FALSE turns Add on, so the flag does not have to be exactly TRUE.
-        TBarMgr.Tools(ADD).SharedProps.Enabled = rights_add <> FALSE
-        If Auth.LvlUsr = ADM Then
-            TBarMgr.Tools(EDIT).SharedProps.Enabled = rights_edit <> FALSE
+        TBarMgr.Tools(ADD).SharedProps.Enabled = RightsVar.Kadd <> FALSE
+        If Ps_ap11 = ADM Then
+            TBarMgr.Tools(EDIT).SharedProps.Enabled = RightsVar.Kedit <> FALSE
         Else
-            TBarMgr.Tools(EDIT).SharedProps.Enabled = rights_edit <> FALSE
+            TBarMgr.Tools(EDIT).SharedProps.Enabled = RightsVar.Kedit <> FALSE
         End If
     End Sub
 

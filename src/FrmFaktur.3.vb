@@ -13,7 +13,7 @@ Partial Public Class FrmFaktur
     Dim cmd As MySqlCommand
 
     Dim strstp As String
-    Dim DTCus As DataTable
+    Dim DTCus As New DataTable
     Dim strcus As String
     Dim strbrg As String
 
@@ -29,14 +29,14 @@ Partial Public Class FrmFaktur
     Dim intps As Integer
 
     Private Sub FrmFaktur_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        WELTEVIKUser.F_frmrights(DBUser, "FrmFaktur")
+        WELTEVIKUser.F_frmrights(Ps_ID10, "FrmFaktur")
 
-        TBarMgr.Tools("TBarSave").SharedProps.Enabled = 1
+        TBarMgr.Tools("CmdUbah").SharedProps.Enabled = 1
         ' Save is always enabled, but delete is enabled only for level 1 users.
-        If FLevel = 1 Then
-            TBarMgr.Tools("TBarDel").SharedProps.Enabled = 1
+        If Ps_ap11 = 1 Then
+            TBarMgr.Tools("CmdHapus").SharedProps.Enabled = 1
         Else
-            TBarMgr.Tools("TBarDel").SharedProps.Enabled = 0
+            TBarMgr.Tools("CmdHapus").SharedProps.Enabled = 0
         End If
 
         TTips.SetToolTip(TBoxNo, "Tekan F1 Untuk Bantuan")
@@ -67,13 +67,13 @@ Partial Public Class FrmFaktur
         DTCus.Columns.Add(dCusStp)
         '   end di row header
 
-        con = WELTEVIK.F_con(FDB, FUser, FPW, FServer)
+        con = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             '   Database is open
             con.Open()
 
-            sql = "SELECT * FROM " & FDBMain & ".kpgcabang ORDER BY kdcabang ASC"
+            sql = "SELECT * FROM " & SvrDB_ & ".kpgcabang ORDER BY kdcabang ASC"
             cmd = New MySqlCommand(sql, con)
 
             Dim dtr As MySqlDataReader = cmd.ExecuteReader
@@ -93,7 +93,7 @@ Partial Public Class FrmFaktur
             dtr.Close()
 
             ' The head-office setup check runs only when no branch code is set.
-            If FCab.Trim = "" Then
+            If KodeCabang.Trim = "" Then
                 sql = "SELECT * FROM kpgsetup"
                 cmd = New MySqlCommand(sql, con)
 
@@ -105,7 +105,7 @@ Partial Public Class FrmFaktur
                     If CInt(IIf(IsDBNull(dtr.Item("lm")), 1, dtr.Item("lm"))) < 2 Then
                         Exit While
                     End If
-                    TBarMgr.Tools("TBarSave").SharedProps.Visible = 0
+                    TBarMgr.Tools("CmdUbah").SharedProps.Visible = 0
                     Exit While
                 End While
 
@@ -113,7 +113,7 @@ Partial Public Class FrmFaktur
 
                 ' The save button's visibility is the only signal that the loop blocked entry, so
                 ' this check must stay after the loop.
-                If TBarMgr.Tools("TBarSave").SharedProps.Visible = 0 Then
+                If TBarMgr.Tools("CmdUbah").SharedProps.Visible = 0 Then
                     con.Close()
                     Dim diares As DialogResult = MessageBox.Show("Anda tidak bisa mengentry pada lokasi selain kantor pusat")
                 End If
@@ -153,15 +153,15 @@ Partial Public Class FrmFaktur
             Case 0
                 Call PClear()
             Case 1
-                Call PSave("")
+                Call SimpanA("")
             Case 2
-                Call PSave("Delete")
+                Call SimpanA("Delete")
             Case 3
                 ' The print form gets the current code and user level; its MDI parent ends up as
                 ' ParentForm, which is set last.
                 Dim frmNew As New FrmFakturPrint With {.MdiParent = CType(MdiParent, FrmMain)}
                 frmNew.strcons = TBoxCons.Text
-                frmNew.intfprint = FLevel
+                frmNew.intfprint = Ps_ap11
                 frmNew.MdiParent = ParentForm
                 frmNew.Show()
 
@@ -171,9 +171,9 @@ Partial Public Class FrmFaktur
     End Sub
 
     Sub PClear()
-        TBarMgr.Tools("TBarSave").SharedProps.Enabled = 1
+        TBarMgr.Tools("CmdUbah").SharedProps.Enabled = 1
         ' Clearing the form disables delete for every level, including level 1.
-        TBarMgr.Tools("TBarDel").SharedProps.Enabled = False
+        TBarMgr.Tools("CmdHapus").SharedProps.Enabled = False
 
         ErrProv.Clear()
         StatAdd = False

@@ -5,13 +5,21 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmFaktur
     Inherits System.Windows.Forms.Form
 
+    Dim scon As MySqlConnection
+    Dim sCmd As MySqlCommand
+    Dim strSql, KdTrm, kode, strKs, strket, strBayar, strDue As String
+    Dim TxtCri As String = ""
+    Dim swibaru As Boolean
+    Dim disca, ppnmana As Decimal
+    Dim saring, ppnmanas As Integer
+
 #Region "Tampil"
     Function FTampil1(ByVal strtrno As String)
         TBarMgr.Tools(N(175342)).SharedProps.Enabled = CBool(N(175346))
         TBarMgr.Tools(N(175350)).SharedProps.Enabled = CBool(N(175354))
 
         Me.Cursor = Cursors.WaitCursor
-        scon = F_con(ConServer, ConUser, ConPass, ConDb)
+        scon = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strSql = S(224879) + strtrno + S(140740) + TxtCri + S(2759)
         KdTrm = ""
 
@@ -45,7 +53,7 @@ Partial Public Class FrmFaktur
                 TBoxKet.Text = strket
                 If strKs.Trim <> "" Then
 
-                    For Each dr In DtsCus.Rows
+                    For Each dr In DTCus.Rows
                         If dr("Nama").ToString.Trim = strKs.Trim Then
                             CboCus.Text = dr("Kode")
                             Exit For
@@ -142,7 +150,7 @@ Partial Public Class FrmFaktur
 
             CboCus.Enabled = CBool(N(175646))
 
-            If KdTrm <> S(27802) And Tingkat = N(175658) Then
+            If KdTrm <> S(27802) And Ps_ap11 = N(175658) Then
 
                 TBarMgr.Tools(N(175662)).SharedProps.Enabled = CBool(N(175666))
             End If

@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmFaktur
     Inherits System.Windows.Forms.Form
 
-    Dim n As WELTEVIK
+    Dim nKon As New WELTEVIK
     Dim CnDb As MySqlConnection
     Dim _str As String
     Dim _cmd As MySqlCommand
@@ -14,20 +14,26 @@ Partial Public Class FrmFaktur
     Dim tdec1 As Decimal
     Dim tdec2 As Decimal
 
+    ' The lookup results the browse dialogs leave, and the access level that locks saving.
+    Private Class KONSTAN
+        Public Shared mycari, NamaObject, mykdsupp, mykdcbg, myGrps, mykdbrg, repKdCus, mytipeform, MyTipeLaporan, MyTipech, kdcs, tgl1, tgl2, mykdgdg, mynotrans As String
+        Public Shared akses As Integer
+    End Class
+
     Function FTampilSJ(ByVal strcus As String)
         Dim IsExist As Boolean
         Me.Cursor = Cursors.WaitCursor
-        CnDb = n.F_con(KONSTAN.Server, KONSTAN.UserID, KONSTAN.Password, KONSTAN.Database)
+        CnDb = nKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         LstKode = ""
         IsExist = False
         Dim hitung As Integer
         'tampilkan DO yang sudah lewat JTP nya dan belum full di faktur
         Try
             CnDb.Open()
-            _str = "EXEC bacafaktur_new @cus,@cbg,0"
+            _str = "CALL bacafaktur_new(@cus,@cbg,0)"
             _cmd = New MySqlCommand(_str, CnDb)
             _cmd.Parameters.AddWithValue("@cus", strcus)
-            _cmd.Parameters.AddWithValue("@cbg", KONSTAN.Cabang)
+            _cmd.Parameters.AddWithValue("@cbg", KodeCabang)
             Dim DaReader As MySqlDataReader = _cmd.ExecuteReader()
             ' Old rows are cleared only after the query succeeds, so a failed connection leaves
             ' the previous grid contents in place.
@@ -90,7 +96,7 @@ Partial Public Class FrmFaktur
         ' whatever state the previous load left, and Save is never re-enabled here.
         If IsExist Then
             If KONSTAN.akses = 2 Then
-                TBarMgr.Tools("Save").SharedProps.Enabled = False
+                TBarMgr.Tools("CmdUbah").SharedProps.Enabled = False
                 GridFak.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
             Else
                 GridFak.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.False
@@ -144,13 +150,13 @@ Partial Public Class FrmFaktur
 
                 Dim con As New MySqlConnection
 
-                con = n.F_con(KONSTAN.Server, KONSTAN.UserID, KONSTAN.Password, KONSTAN.Database)
+                con = nKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 StrSQL = "select Pel.Nama as Customer,cbg.TOP as TOP,Pel.Alamat,Pel.KodePos,pel.Kota,pel.Telepon,pel.Kode as KodeC,pel.Propinsi,pel.Email,pel.NPWP,pel.alamatnpwp from mscustomer Pel left join mscustomercabang cbg on pel.Kode=cbg.KodeC where pel.Kode LIKE @cbg"
 
                 Dim adapter = New MySqlDataAdapter(StrSQL, con)
                 ' The leading wildcard matches customer codes that end with the current branch
                 ' code.
-                adapter.SelectCommand.Parameters.AddWithValue("@cbg", "%" & KONSTAN.Cabang)
+                adapter.SelectCommand.Parameters.AddWithValue("@cbg", "%" & KodeCabang)
                 Dim myColumn As New DataColumn
                 Dim custom As Integer
                 custom = adapter.Fill(SearchDs, "tbs")

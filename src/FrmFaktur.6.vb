@@ -8,6 +8,46 @@ Imports System.Data
 Imports Infragistics.Win.UltraWinGrid
 Imports VB = Microsoft.VisualBasic
 Partial Public Class FrmFaktur
+    ' The save's connection, command and text, its state (new invoice, loaded number, kind,
+    ' customer, consignment) and the values loaded last, which an edit is compared with.
+    Dim CNn As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+    Dim CmN As MySqlCommand
+    Dim vcSq As String
+    Dim vbBaru As Boolean = True
+    Dim vcNo As String = "", vcJenisFak As String = "FJ", vcKdCus As String = "", vcNmCus As String = ""
+    Dim viKons As Integer
+    Dim visimpanTgl As Date, visimpanCD, visimpanCdA, visimpanByr As Decimal, visimpanKons As Integer, visimpanKT As String = ""
+
+    ' The pieces the save's SQL is built from: quotes, column prefix, date format, the row's
+    ' kind, user and time, statement heads, the delete mode, column names and messages.
+    Const HChr As String = "'", HChr2 As String = "'", HQB As String = "", HF3 As String = "yyyy-MM-dd"
+    Private Class HKn
+        Public Const Kode As String = "FJ"
+        Public Shared ReadOnly Property User As String
+            Get
+                Return Ps_ID
+            End Get
+        End Property
+        Public Shared ReadOnly Property Tgl As String
+            Get
+                Return Now.ToString("yyyy-MM-dd HH:mm:ss")
+            End Get
+        End Property
+    End Class
+    Private Class HQu
+        Public Const Ubah_Awal As String = "UPDATE ", Sisip_Awal As String = "INSERT INTO ", Sisip_Akhir As String = ";"
+    End Class
+    Private Class HOp
+        Public Const Ubah As String = "Delete"
+    End Class
+    Private Class HInfo
+        Public Const k_custid As String = "Konsumen", k_faktur As String = "Kp"
+        Public Const b_None As String = "Data barang belum diisi", a_NoError As String = "Nomor transaksi gagal dibuat", a_Head As String = "Gagal simpan data, "
+    End Class
+    Private Class HPeriod
+        Public Const F_Get As String = "", F_LGet As String = "Tanggal ", F_LInfo As String = " diluar periode yang aktif", F_NoFak As String = "Nomor faktur tidak sesuai periode"
+    End Class
+
     Private Sub SimpanA(ByVal tJenis As String)
         Me.Cursor = Cursors.WaitCursor
         Dim ADA As Boolean = False
@@ -22,7 +62,7 @@ Partial Public Class FrmFaktur
         End If
         vcNoGen = ""
         Dim xRds As DataRow()
-        xRds = DTSTra.Select(
+        xRds = DTFak.Select(
                              HQB & HInfo.k_custid & " = '" & CboCus.Text.Trim.Replace("'", "''") & "'", HInfo.k_faktur & " ASC")
         For j = 0 To xRds.Length - 1
             vcNoGen = xRds(j).Item(HInfo.k_faktur)

@@ -8,6 +8,11 @@ Partial Public Class FrmFaktur
     Private Tgl As Date
     Private KD As String
     Private TEMPSEARCH As String
+    ' The browse key of this form's invoices, the not-found message and the clear and print tools.
+    Private Class FORM_ID
+        Public Const frm_FakturPenjualan As String = "nolink"
+    End Class
+    Const MSG_CONT_DLU As String = "Nomor tidak ada", TOOL_CLEAR As String = "CmdSimpan", TOOL_PRINT As String = "CmdPrint"
 
     Private Sub TBoxNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
         If e.KeyCode = Keys.F2 Then
@@ -24,7 +29,7 @@ Partial Public Class FrmFaktur
                 End If
             Else
                 ' An empty number with Frm set and the Add right enables Clear.
-                If Frm And ToolSubMenu_Add Then
+                If Frm And RightsVar.Kadd Then
                     TBarMgr.Tools(TOOL_CLEAR).SharedProps.Enabled = True
                 End If
             End If
@@ -47,9 +52,9 @@ Partial Public Class FrmFaktur
         ' decides; otherwise ViewAll does, or View when KD equals UserName.
         If DtpTgl.Value.ToString <> Tgl.ToString Then
             If Frm Then
-                If ToolSubMenu_Add Then TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
+                If RightsVar.Kadd Then TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
             Else
-                If ToolSubMenu_ViewAll Or (ToolSubMenu_View And KD = UserName) Then
+                If RightsVar.Kadmin Or (RightsVar.Kview And KD = Ps_User) Then
                     TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
                 End If
             End If
@@ -107,9 +112,9 @@ Partial Public Class FrmFaktur
 
         If TBoxKet.Text <> TEMPSEARCH Then
             If Frm Then
-                If ToolSubMenu_Add Then TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
+                If RightsVar.Kadd Then TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
             Else
-                If ToolSubMenu_ViewAll Or (ToolSubMenu_View And KD = UserName) Then
+                If RightsVar.Kadmin Or (RightsVar.Kview And KD = Ps_User) Then
                     TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
                 End If
             End If
@@ -119,14 +124,14 @@ Partial Public Class FrmFaktur
     Private Sub GridFak_CellChange(ByVal sender As Object, ByVal e As Global.Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridFak.CellChange
         If e.Cell.DataChanged Then
             If Frm Then
-                If ToolSubMenu_Add Then
+                If RightsVar.Kadd Then
                     ' The edited row is marked "SO" or "*" depending on Frm, and only when the
                     ' user holds the matching right.
                     GridFak.ActiveRow.Cells(0).Value = "SO"
                     TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
                 End If
             Else
-                If ToolSubMenu_ViewAll Or (ToolSubMenu_View And KD = UserName) Then
+                If RightsVar.Kadmin Or (RightsVar.Kview And KD = Ps_User) Then
                     GridFak.ActiveRow.Cells(0).Value = "*"
                     TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True
                 End If

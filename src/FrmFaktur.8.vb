@@ -3,11 +3,30 @@ Partial Public Class FrmFaktur
 
 #Region "Field"
     Private mstate As Boolean
-    Private msdtb_SH As DataTable
+    Private msdtb_SH As DataTable = FTabelSH()
+    ' Packaging kinds, the two tax factors, and the access kinds that let a customer pick enable
+    ' saving.
+    Private Class Kemasan
+        Public Const SATUAN As Integer = 1, KECIL As Integer = 2
+    End Class
+    Private Class KlmpkTipeAskes
+        Public Const KDO As Integer = 1
+    End Class
+    Dim sabtu As Decimal = 1.11D, senin As Decimal = 1.1D
+    Dim mGTipeAskes, mGTipeUnit As Integer
     Private msKdNmBrg As String
     Private msKdSatuan As String
     Private msJenTrans As String
     Private miIdSalesP As Integer
+
+    ' The customers' salespersons the customer pick looks up (IdCustomer, IdSalesP, NamaSalesP).
+    Private Shared Function FTabelSH() As DataTable
+        Dim dtb As New DataTable
+        dtb.Columns.Add("IdCustomer")
+        dtb.Columns.Add("IdSalesP")
+        dtb.Columns.Add("NamaSalesP")
+        Return dtb
+    End Function
 #End Region
 
 #Region "Control Procedure"
@@ -140,7 +159,7 @@ Partial Public Class FrmFaktur
                     For Each row As DataRow In dRow
                         If msKdSatuan <> row("IdSalesP") Then
                             If (mGTipeAskes = KlmpkTipeAskes.KDO And mstate) Or (mGTipeUnit = KlmpkTipeAskes.KDO And mstate = False And msKdNmBrg <> "") Then
-                                TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                                TBarMgr.Tools("CmdUbah").SharedProps.Enabled = True
                                 If mstate Then
                                     miIdSalesP = CInt(row("IdSalesP"))
                                     If FTampilSJ(CStr(row("IdCustomer"))) = True Then
@@ -167,7 +186,7 @@ Partial Public Class FrmFaktur
             For Each row As DataRow In dRow
                 If msKdSatuan <> row("IdSalesP") Then
                     If (mGTipeAskes = KlmpkTipeAskes.KDO And mstate) Or (mGTipeUnit = KlmpkTipeAskes.KDO And mstate = False And msKdNmBrg <> "") Then
-                        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                        TBarMgr.Tools("CmdUbah").SharedProps.Enabled = True
                         If mstate Then
                             miIdSalesP = CInt(row("IdSalesP"))
                             If FTampilSJ(CStr(row("IdCustomer"))) = True Then

@@ -6,6 +6,10 @@ Public Class FrmFakturPrint
     Public strpes, strcons, strkota As String
     Public intfprint As Integer
     Public DSJual1 As New DSJual
+    ' The invoice table the number check reads (its alias is the number column), the form codes
+    ' of the city and the kind, and the error message heads.
+    Dim tb As String = "tx_jual ", kd1 As String = "Kota", cktj As String = "Faktur"
+    Dim er_re As String = "Error : ", err_load As String = "Gagal memuat data : "
 #End Region
 
 #Region "Form Event"
@@ -47,13 +51,13 @@ Public Class FrmFakturPrint
     Private Sub TBoxNo1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo1.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' A left click replaces the text with whatever FBrw returns for the tx_data lookup.
-            TBoxNo1.Text = FBrw("tx_data", TBoxNo1.Text)
+            TBoxNo1.Text = FrmBrowse.FBrw("tx_data", TBoxNo1.Text)
         End If
     End Sub
 
     Private Sub TBoxNo1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo1.KeyUp
         If e.KeyCode = Keys.F1 Then
-            TBoxNo1.Text = FBrw("tx_data", TBoxNo1.Text)
+            TBoxNo1.Text = FrmBrowse.FBrw("tx_data", TBoxNo1.Text)
         End If
 
         ' An empty box skips the check and focus just moves on. A registered number is copied into
@@ -77,13 +81,13 @@ Public Class FrmFakturPrint
 
     Private Sub TBoxNo2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo2.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            TBoxNo2.Text = FBrw("tx_data", TBoxNo2.Text)
+            TBoxNo2.Text = FrmBrowse.FBrw("tx_data", TBoxNo2.Text)
         End If
     End Sub
 
     Private Sub TBoxNo2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo2.KeyUp
         If e.KeyCode = Keys.F1 Then
-            TBoxNo2.Text = FBrw("tx_data", TBoxNo2.Text)
+            TBoxNo2.Text = FrmBrowse.FBrw("tx_data", TBoxNo2.Text)
         End If
 
         If e.KeyCode = Keys.Enter Then
@@ -110,7 +114,7 @@ Public Class FrmFakturPrint
         Dim bolCek As Boolean = False
         Me.Cursor = Cursors.WaitCursor
         ssql = ""
-        mysqlconn = subkpg.F_con(ss, uid, pwd, dtb)
+        mysqlconn = subkpg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ssql = "SELECT Count(tx_data) as jml FROM " & tb & "tx_data WHERE tx_data=@nomor"
 
         Try
@@ -161,7 +165,7 @@ Public Class FrmFakturPrint
         Dim ClssRptSup As RptFrmFakturPrint
         Dim tSJ As String
         Me.Cursor = Cursors.WaitCursor
-        mysqlconn = subkpg.F_con(ss, uid, pwd, dtb)
+        mysqlconn = subkpg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ssql = ""
         sskota = subkpgtr.F_formcode(kd1)
         ClssRptSup = New RptFrmFakturPrint

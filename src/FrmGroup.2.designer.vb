@@ -535,7 +535,7 @@ Partial Class FrmGroup
         '
         'DtModul
         '
-        Me.DtModul.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn4, Me.DataColumn5, Me.DataColumn8, Me.DataColumn9, Me.DataColumn10, Me.DataColumn11, Me.DataColumn17, Me.DataColumn20, Me.DataColumn21})
+        Me.DtModul.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn4, Me.DataColumn5, Me.DataColumn8, Me.DataColumn9, Me.DataColumn10, Me.DataColumn11, Me.DataColumn17, Me.DataColumn20, Me.DataColumn21, New System.Data.DataColumn("nmaster"), New System.Data.DataColumn("ndetil"), New System.Data.DataColumn("aactive"), New System.Data.DataColumn("aview"), New System.Data.DataColumn("aadd"), New System.Data.DataColumn("aupd"), New System.Data.DataColumn("adel"), New System.Data.DataColumn("cuser_input"), New System.Data.DataColumn("dinput"), New System.Data.DataColumn("nfield"), New System.Data.DataColumn("acheck"), New System.Data.DataColumn("key_id", GetType(String), "nmaster")})
         Me.DtModul.TableName = "Modul"
         '
         'DataColumn4
@@ -593,7 +593,7 @@ Partial Class FrmGroup
         '
         'DtBranch
         '
-        Me.DtBranch.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn12, Me.DataColumn13, Me.DataColumn14, Me.DataColumn18, Me.DataColumn22, Me.DataColumn23})
+        Me.DtBranch.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn12, Me.DataColumn13, Me.DataColumn14, Me.DataColumn18, Me.DataColumn22, Me.DataColumn23, New System.Data.DataColumn("nmaster"), New System.Data.DataColumn("ndetil"), New System.Data.DataColumn("aactive"), New System.Data.DataColumn("aview"), New System.Data.DataColumn("aadd"), New System.Data.DataColumn("aupd"), New System.Data.DataColumn("acheck"), New System.Data.DataColumn("key_id", GetType(String), "ndetil"), New System.Data.DataColumn("bra_code", GetType(String), "ndetil"), New System.Data.DataColumn("gp_check", GetType(Short)) With {.DefaultValue = CType(0, Short)}})
         Me.DtBranch.TableName = "Branch"
         '
         'DataColumn12
@@ -632,7 +632,7 @@ Partial Class FrmGroup
         '
         'DtUser
         '
-        Me.DtUser.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn15, Me.DataColumn16, Me.DataColumn19, Me.DataColumn24, Me.DataColumn25})
+        Me.DtUser.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn15, Me.DataColumn16, Me.DataColumn19, Me.DataColumn24, Me.DataColumn25, New System.Data.DataColumn("nmaster"), New System.Data.DataColumn("ndetil"), New System.Data.DataColumn("acheck"), New System.Data.DataColumn("aview")})
         Me.DtUser.TableName = "User"
         '
         'DataColumn15

@@ -4,8 +4,8 @@ Imports Infragistics.Win
 Partial Public Class FrmGroup
     Inherits System.Windows.Forms.Form
 
-    Dim FMain As WELTEVIK
-    Dim Fsub As WELTEVIKUser
+    Dim FMain As New WELTEVIK
+    Dim Fsub As New WELTEVIKUser
     Private PSts As Boolean
     Dim sqlconn As MySqlConnection
     Dim strconn As String
@@ -21,23 +21,23 @@ Partial Public Class FrmGroup
     ''' </summary>
     Private Sub FrmGroup_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
 #Enable Warning IDE1006 ' Naming Styles
-        Fsub.F_frmrights(Name, Text)
+        Fsub.F_frmrights(Ps_ID10, Name)
         ' The same PRght3 flag drives both Enabled and Visible, so the button is hidden whenever
         ' it is disabled.
-        TBarMgr.Tools.Item("BtnCCCtool").SharedProps.Enabled = Not Fsub.PRght3
-        TBarMgr.Tools.Item("BtnCCCtool").SharedProps.Visible = Not Fsub.PRght3
+        TBarMgr.Tools.Item("Print").SharedProps.Enabled = RightsVar.Kview
+        TBarMgr.Tools.Item("Print").SharedProps.Visible = RightsVar.Kview
     End Sub
 
 #Disable Warning IDE1006 ' Naming Styles
     Private Sub FrmGroup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 #Enable Warning IDE1006 ' Naming Styles
-        Fsub.F_frmrights(Name, Text)
-        TBarMgr.Tools.Item("BtnNew").SharedProps.Enabled = Not Fsub.PRght4
-        TBarMgr.Tools.Item("BtnNew").SharedProps.Visible = Not Fsub.PRght4
+        Fsub.F_frmrights(Ps_ID10, Name)
+        TBarMgr.Tools.Item("New").SharedProps.Enabled = RightsVar.Kadd
+        TBarMgr.Tools.Item("New").SharedProps.Visible = RightsVar.Kadd
         ' BtnGNew follows PRght4 only for the user "Admin"; for anyone else it keeps its
         ' design-time state.
-        If FMain.UserN = "Admin" Then BtnGNew.Enabled = Not Fsub.PRght4
-        PSts = Not Fsub.PRght5
+        If Ps_User = "Admin" Then BtnGNew.Enabled = RightsVar.Kadd
+        PSts = RightsVar.Kedit
         ErrProv.Clear()
         p_Group()
     End Sub
@@ -53,16 +53,16 @@ Partial Public Class FrmGroup
             Case 1 'save
                 Select Case TabSCtl.ActiveTab.Key
 
-                    Case "P0"
+                    Case "1"
                         ' Only the groups tab reloads the grid after saving, so the list shows the
                         ' stored state.
-                        P_Saveg("")
+                        Save_rec("")
                         p_Group()
-                    Case "P1"
-                        P_SaveUsr("")
-                    Case "P2"
-                        P_SaveAuth("")
-                    Case "P3"
+                    Case "4"
+                        PSave("")
+                    Case "2"
+                        SimpanHak("")
+                    Case "3"
                         P_SaveDflt("")
                     Case Else
                         Exit Sub
@@ -72,30 +72,30 @@ Partial Public Class FrmGroup
                 ' with the argument "Delete".
                 If MessageBox.Show("Yakin men-delete data ini ?", "Delete Data", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                     Select Case TabSCtl.ActiveTab.Key
-                        Case "P0"
-                            P_Saveg("Delete")
+                        Case "1"
+                            Save_rec("Delete")
                             p_Group()
-                        Case "P1"
-                            P_SaveUsr("Delete")
-                        Case "P2"
-                            P_SaveAuth("Delete")
-                        Case "P3"
+                        Case "4"
+                            PSave("Delete")
+                        Case "2"
+                            SimpanHak("Delete")
+                        Case "3"
                             P_SaveDflt("Delete")
                         Case Else
                             Exit Sub
                     End Select
                 End If
-            Case 3 'close
+            Case 4 'close
                 Me.Close()
                 Exit Sub
-            Case 4
+            Case 3
 
         End Select
     End Sub
 
     Public Sub Pclear()
-        TBarMgr.Tools.Item("BtnNew").SharedProps.Enabled = True
-        TBarMgr.Tools.Item("BtnUbah").SharedProps.Enabled = True
+        TBarMgr.Tools.Item("New").SharedProps.Enabled = True
+        TBarMgr.Tools.Item("Save").SharedProps.Enabled = True
         ErrProv.Clear()
         TBoxGGroup.Text = ""
         TBoxGnm.Text = ""
@@ -106,7 +106,7 @@ Partial Public Class FrmGroup
 
         p_Group()
         Select Case TabSCtl.ActiveTab.Key
-            Case "P0"
+            Case "1"
                 TBoxGGroup.Focus()
             Case Else
                 Exit Sub
@@ -117,10 +117,10 @@ Partial Public Class FrmGroup
     ''' Rebuilds DTGroup from mgroup. "No" is a 1-based running count, so the third row read gets 3.
     ''' </summary>
     Public Sub p_Group()
-        TBarMgr.Tools.Item("BtnNew").SharedProps.Enabled = True
-        TBarMgr.Tools.Item("BtnUbah").SharedProps.Enabled = True
+        TBarMgr.Tools.Item("New").SharedProps.Enabled = True
+        TBarMgr.Tools.Item("Save").SharedProps.Enabled = True
         Cursor = Cursors.WaitCursor
-        sqlconn = FMain.F_con(FMain.SrvAddr, FMain.SQLUsr, FMain.SQLPass, FMain.DBName)
+        sqlconn = FMain.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strconn = "Select * From mgroup "
         Dim sqlreader As MySqlDataReader
         Dim rowCount As Integer = 0
@@ -134,13 +134,13 @@ Partial Public Class FrmGroup
             While sqlreader.Read = True
                 rowCount += 1
                 Dim drow As DataRow = Me.DTGroup.NewRow
-                drow("No") = rowCount
+                drow("ListNo") = rowCount
                 drow("Group") = IIf(IsDBNull(sqlreader.Item("X1Grup")), "", sqlreader.Item("X1Grup"))
-                drow("Name") = IIf(IsDBNull(sqlreader.Item("X3Name")), "", sqlreader.Item("X3Name"))
+                drow("Nama") = IIf(IsDBNull(sqlreader.Item("X3Name")), "", sqlreader.Item("X3Name"))
                 ' Missing Endis or Quicklink values default to "1", and missing text fields
                 ' default to "".
-                drow("EnDis") = IIf(IsDBNull(sqlreader.Item("X4Endis")), "1", sqlreader.Item("X4Endis"))
-                drow("X5Quicklink") = IIf(IsDBNull(sqlreader.Item("X5Quicklink")), "1", sqlreader.Item("X5Quicklink"))
+                drow("Aktive") = IIf(IsDBNull(sqlreader.Item("X4Endis")), "1", sqlreader.Item("X4Endis"))
+                drow("Active") = IIf(IsDBNull(sqlreader.Item("X5Quicklink")), "1", sqlreader.Item("X5Quicklink"))
                 Me.DTGroup.Rows.Add(drow)
             End While
             sqlreader.Close()

@@ -7,7 +7,7 @@ Partial Public Class FrmGroup
 #End Region
 
 #Region "Code Module"
-    Dim z_dal As WELTEVIK
+    Dim z_dal As New WELTEVIK
     Dim cn As MySqlConnection
     Dim strquery As String
     Dim cmd As MySqlCommand
@@ -20,12 +20,12 @@ Partial Public Class FrmGroup
     Public Sub p_GroupRights(ByVal StrGGp As String)
         ' Save and Delete are enabled before loading, so they stay enabled even when the load
         ' fails.
-        TBarMgr.Tools("CTR_BTN_SAVE").SharedProps.Enabled = True
-        TBarMgr.Tools("CTR_BTN_DEL").SharedProps.Enabled = True
+        TBarMgr.Tools("Save").SharedProps.Enabled = True
+        TBarMgr.Tools("Delete").SharedProps.Enabled = True
 
 
         Me.Cursor = Cursors.WaitCursor
-        cn = z_dal.F_con(CP_strServer_Name, CP_strUser_Name, CP_strPassword, CP_strDatabase)
+        cn = z_dal.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strquery = "SELECT * FROM v_user_authorize"
         Dim myreader As MySqlDataReader
         Dim StrFMod As String = ""
@@ -94,12 +94,12 @@ Partial Public Class FrmGroup
     ''' StrGGp.
     ''' </summary>
     Public Sub p_GroupStore(ByVal StrGGp As String)
-        TBarMgr.Tools("CTR_BTN_SAVE").SharedProps.Enabled = True
-        TBarMgr.Tools("CTR_BTN_DEL").SharedProps.Enabled = True
+        TBarMgr.Tools("Save").SharedProps.Enabled = True
+        TBarMgr.Tools("Delete").SharedProps.Enabled = True
 
 
         Me.Cursor = Cursors.WaitCursor
-        cn = z_dal.F_con(CP_strServer_Name, CP_strUser_Name, CP_strPassword, CP_strDatabase)
+        cn = z_dal.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strquery = "SELECT cstore, nstore from stores order by cstore"
         Dim myreader As MySqlDataReader
         Dim StrFMod As String = ""
@@ -150,12 +150,12 @@ Partial Public Class FrmGroup
     ''' Loads all users into DtUser and pre-checks those that match StrGGp.
     ''' </summary>
     Public Sub p_GroupUser(ByVal StrGGp As String)
-        TBarMgr.Tools("CTR_BTN_SAVE").SharedProps.Enabled = True
-        TBarMgr.Tools("CTR_BTN_DEL").SharedProps.Enabled = True
+        TBarMgr.Tools("Save").SharedProps.Enabled = True
+        TBarMgr.Tools("Delete").SharedProps.Enabled = True
 
 
         Me.Cursor = Cursors.WaitCursor
-        cn = z_dal.F_con(CP_strServer_Name, CP_strUser_Name, CP_strPassword, CP_strDatabase)
+        cn = z_dal.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strquery = "SELECT cuser, fullname from users order by cuser"
         Dim myreader As MySqlDataReader
 

@@ -14,7 +14,7 @@ Partial Public Class FrmGroup
         ErrProv.Clear()
         ' Only the active tab's content is loaded for the selected row.
         Select Case TabSCtl.ActiveTab.Key
-            Case "Group"
+            Case "1"
                 ' GName must be set before the code box is filled, so the TextChanged guard sees
                 ' matching text and does not flag it.
                 GName = GridGroup.ActiveRow.Cells(0).Text
@@ -29,11 +29,11 @@ Partial Public Class FrmGroup
                     Mode = 2
                     ChkBoxGAccess.Checked = True
                 End If
-            Case "GroupRights"
+            Case "2"
                 p_GroupRights(GridGroup.ActiveRow.Cells(0).Text)
-            Case "GroupStore"
+            Case "3"
                 p_GroupStore(GridGroup.ActiveRow.Cells(0).Text)
-            Case "GroupUser"
+            Case "4"
                 p_GroupUser(GridGroup.ActiveRow.Cells(0).Text)
         End Select
         ' In new mode, selecting a row keeps the New button disabled.

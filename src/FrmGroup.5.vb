@@ -1,7 +1,7 @@
 Partial Public Class FrmGroup
     Inherits System.Windows.Forms.Form
 
-    Dim KFun As WELTEVIK
+    Dim KFun As New WELTEVIK
     Dim modeEditGroup As Boolean
     Dim MessageFromGroupform As String  'makerchecker
     Dim gnm As String                   'makerchecker
@@ -25,7 +25,7 @@ Partial Public Class FrmGroup
             status = True
         End If
         ' In edit mode an approve request returns without writing anything.
-        If status = True Or ((modeEditGroup = True) And (m = "Approve")) Then
+        If status = True Or ((Not BtnGNew_Status) And (m = "Approve")) Then
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -34,7 +34,7 @@ Partial Public Class FrmGroup
         ga = 0
         Dim g As New MySql.Data.MySqlClient.MySqlConnection
         Dim K As New MySql.Data.MySqlClient.MySqlCommand
-        g = KFun.F_con(KGlobal.strdblocation, KGlobal.comp_id, KGlobal.duser, KGlobal.dpwd)
+        g = KFun.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Q = ""
         If ChkBoxGAccess.Checked Then
             ga = 1
@@ -56,10 +56,10 @@ Partial Public Class FrmGroup
                 Q = Q + " WHERE gname_notapprove =@grp"
                 Dim df As New MySql.Data.MySqlClient.MySqlCommand(Q, g)
                 df.Parameters.AddWithValue("@grp", TBoxGGroup.Text)
-                df.Parameters.AddWithValue("@uid", KGlobal.user_id)
+                df.Parameters.AddWithValue("@uid", Ps_ID)
                 df.ExecuteNonQuery()
             Else
-                If modeEditGroup Then
+                If Not BtnGNew_Status Then
                     ' A new group gets identical pending and live values and is flagged approved
                     ' at once.
                     Q = "INSERT INTO groups(gname_notapprove,gnm_notapprove,gaccess_notapprove,gname,gnm,gaccess,gname_approvedflag) VALUES("

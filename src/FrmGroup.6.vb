@@ -8,7 +8,7 @@ Partial Public Class FrmGroup
         Dim sql As String
         Dim con As MySqlConnection = New MySqlConnection
         Dim cmd As MySqlCommand = New MySqlCommand
-        con = clsKonekDB.F_con(DbSetting.Server, DbSetting.UserId, DbSetting.Password, DbSetting.Database)
+        con = clsKonekDB.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         sql = ""
         Dim sqlUbah, sqlTambah As String
         Try

@@ -2,13 +2,13 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmGroup
     Inherits System.Windows.Forms.Form
 
-    Dim LicMe As WELTEVIK
+    Dim LicMe As New WELTEVIK
     Dim InsertId As String
     ''' <summary>
     ''' Saves the branch list of the active group row in GridGroup; that row must exist, otherwise
     ''' the exception is caught and shown as an error.
     ''' </summary>
-    Private Sub Psave(ByVal step1 As String)
+    Private Sub P_SaveDflt(ByVal step1 As String)
         Me.Cursor = Cursors.WaitCursor
         ' Commits pending grid edits to DtBranch so that ticks the user has just made are read
         ' below.
@@ -16,7 +16,7 @@ Partial Public Class FrmGroup
 
         Dim con As New MySqlConnection
         Dim Cmd As New MySqlCommand
-        con = LicMe.F_con(StrSvr, StrUser, StrPass, StrDb)
+        con = LicMe.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim S = ""
 
@@ -27,7 +27,7 @@ Partial Public Class FrmGroup
                         ' The update path only removes the group's branch rows here.
                         S = " DELETE FROM t_group_pri WHERE gp_group = @gp_group"
                         Cmd = New MySqlCommand(S, con)
-                        Cmd.Parameters.AddWithValue("@gp_group", GridGroup.ActiveRow.Cells("gro_code").Text.Trim)
+                        Cmd.Parameters.AddWithValue("@gp_group", GridGroup.ActiveRow.Cells("Group").Text.Trim)
                         Cmd.ExecuteNonQuery()
                     Else
                         Dim chk As Short = CK_OFF
@@ -58,7 +58,7 @@ Partial Public Class FrmGroup
                                                         " INSERT INTO t_group_pri ",
                                                         " (gp_bra,gp_group )VALUES ",
                                                         " ('" & MySqlHelper.EscapeString(rr.Item("bra_code").ToString) & "'",
-                                                        ",'" & MySqlHelper.EscapeString(GridGroup.ActiveRow.Cells("gro_code").Text.Trim) & "')"
+                                                        ",'" & MySqlHelper.EscapeString(GridGroup.ActiveRow.Cells("Group").Text.Trim) & "')"
                                                     }
 
                                                 ' One multi-row insert is built, e.g. branches A and
@@ -69,7 +69,7 @@ Partial Public Class FrmGroup
                                                 Dim qrr_shop() = {
                                                         "" & txt_shop & ",",
                                                         "('" & MySqlHelper.EscapeString(rr.Item("bra_code").ToString) & "'",
-                                                        ",'" & MySqlHelper.EscapeString(GridGroup.ActiveRow.Cells("gro_code").Text.Trim) & "')"
+                                                        ",'" & MySqlHelper.EscapeString(GridGroup.ActiveRow.Cells("Group").Text.Trim) & "')"
                                                     }
                                                 txt_shop = String.Concat(qrr_shop) & ""
                                             End If
@@ -83,14 +83,14 @@ Partial Public Class FrmGroup
                                                 " INSERT INTO t_group_pri ",
                                                 " (gp_bra,gp_group )VALUES ",
                                                 " ('" & MySqlHelper.EscapeString(rr.Item("bra_code").ToString) & "'",
-                                                ",'" & MySqlHelper.EscapeString(GridGroup.ActiveRow.Cells("gro_code").Text.Trim) & "')"
+                                                ",'" & MySqlHelper.EscapeString(GridGroup.ActiveRow.Cells("Group").Text.Trim) & "')"
                                             }
                                         txt_shop = String.Concat(qrr_shop) & ""
                                     Else
                                         Dim qrr_shop() = {
                                                 "" & txt_shop & ",",
                                                 "('" & MySqlHelper.EscapeString(rr.Item("bra_code").ToString) & "'",
-                                                ",'" & MySqlHelper.EscapeString(GridGroup.ActiveRow.Cells("gro_code").Text.Trim) & "')"
+                                                ",'" & MySqlHelper.EscapeString(GridGroup.ActiveRow.Cells("Group").Text.Trim) & "')"
                                             }
                                         txt_shop = String.Concat(qrr_shop) & ""
                                     End If
@@ -113,9 +113,9 @@ Partial Public Class FrmGroup
 
             InsertId = ""
             If step1 = STEP_ADD Then
-                MessageBox.Show(GridGroup.ActiveRow.Cells("gro_name_en").Text & "  " & ITEM_ADD)
+                MessageBox.Show(GridGroup.ActiveRow.Cells("Nama").Text & "  " & ITEM_ADD)
             Else
-                MessageBox.Show(GridGroup.ActiveRow.Cells("gro_name_en").Text & "  " & ITEM_EDIT)
+                MessageBox.Show(GridGroup.ActiveRow.Cells("Nama").Text & "  " & ITEM_EDIT)
             End If
 
         Catch ex As Exception

@@ -8,7 +8,7 @@ Imports Infragistics.Win
 Partial Public Class FrmGroup
     Inherits System.Windows.Forms.Form
 
-    Dim Fl As WELTEVIK
+    Dim Fl As New WELTEVIK
     Dim cmdDB2 As MySqlCommand
     ''' <summary>
     ''' Saves the access entries of the group in the active GridGroup row. Status decides between
@@ -22,7 +22,7 @@ Partial Public Class FrmGroup
         Dim mKonek As New MySqlConnection
         Dim Rd As MySqlDataReader
         Dim Cmd As New MySqlCommand
-        mKonek = Fl.F_con(StrCon.Server, StrCon.DB, StrCon.UID, StrCon.PWD)
+        mKonek = Fl.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         CmdTmp = ""
         Dim SQLCmd As String
         Try

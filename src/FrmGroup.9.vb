@@ -20,12 +20,12 @@ Partial Public Class FrmGroup
         ErrProv.Clear()
 
         ' New is set only for superusers; for other levels it keeps whatever state it already had.
-        If UserLevel = Su_Level Then
+        If Ps_ap11 = Su_Level Then
             TBarMgr.Tools(Pk_New).SharedProps.Enabled = AddGRight
         End If
         Try
             Select Case e.Tab.Key
-                Case "Data Group"
+                Case "1"
                     FNm = GridGroup.ActiveRow.Cells("Group").Text
                     TBoxGGroup.Text = GridGroup.ActiveRow.Cells("Group").Text
                     TBoxGnm.Text = GridGroup.ActiveRow.Cells("Nama").Text
@@ -35,11 +35,11 @@ Partial Public Class FrmGroup
                     If (GridGroup.ActiveRow.Cells("Akses").Value = cYes) Then
                         ChkBoxGAccess.Checked = True
                     End If
-                Case "Tab Access"
+                Case "2"
                     p_GroupRights(GridGroup.ActiveRow.Cells("Group").Text)
-                Case "Tab Store"
+                Case "3"
                     p_GroupStore(GridGroup.ActiveRow.Cells("Group").Text)
-                Case "Tab User"
+                Case "4"
                     p_GroupUser(GridGroup.ActiveRow.Cells("Group").Text)
             End Select
         Catch ex As Exception

@@ -2,8 +2,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
-    Dim Utbj As WELTEVIK
-    Dim tra As WELTEVIKTra
+    Dim Utbj As New WELTEVIK
+    Dim tra As New WELTEVIKTra
+    Dim Hapus_sts As Integer = 1, Tgl_Skr As Date = Now
     Dim Squery As String
     Dim Jenis As String
     ''' <summary>
@@ -14,7 +15,7 @@ Partial Public Class FrmKeluar
         e.DisplayPromptMsg = False
         ' With Hapus_sts 0 or Jenis "Keluar", the row leaves the grid with no prompt and no
         ' database change.
-        If Module_Umum.Hapus_sts = 0 Or Jenis = "Keluar" Then
+        If Hapus_sts = 0 Or Jenis = "Keluar" Then
             e.Cancel = 0
             Exit Sub
         End If
@@ -31,7 +32,7 @@ Partial Public Class FrmKeluar
                 Dim isUpd As Boolean = Nothing
                 Dim surat_lain As Integer
                 Dim surat_po As Integer
-                cnT = Utbj.F_con(server, uid, pwd, db)
+                cnT = Utbj.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     cnT.Open()
                     Squery = "DELETE FROM tbKeluar WHERE kode=@kode and id_surat=@id_surat and id_brg=@id_brg;"
@@ -53,11 +54,11 @@ Partial Public Class FrmKeluar
                     ' with isUpd still False, so StokUpd is skipped.
                     isUpd = True
                     cmd = New MySqlCommand(Squery, cnT)
-                    cmd.Parameters.AddWithValue("@kode", w)
+                    cmd.Parameters.AddWithValue("@kode", KodeCabang)
                     cmd.Parameters.AddWithValue("@id_surat", id_surat)
                     cmd.Parameters.AddWithValue("@id_brg", id_brg)
                     cmd.Parameters.AddWithValue("@tgl", Tgl_Skr)
-                    cmd.Parameters.AddWithValue("@user", User_Aktif)
+                    cmd.Parameters.AddWithValue("@user", Ps_User)
                     cmd.Parameters.AddWithValue("@jml", GridKeluar.ActiveRow.Cells(8).Value)
                     ' Both are bound even when the query doesn't use them, and stay 0 then.
                     cmd.Parameters.AddWithValue("@surat_lain", surat_lain)
@@ -71,7 +72,7 @@ Partial Public Class FrmKeluar
                 If isUpd Then
                     ' Runs after the connection is closed and reads the row before the grid
                     ' removes it.
-                    tra.StokUpd(w, GridKeluar.ActiveRow.Cells(6).Text, GridKeluar.ActiveRow.Cells(18).Text, GridKeluar.ActiveRow.Cells(15).Text, GridKeluar.ActiveRow.Cells(7).Text, GridKeluar.ActiveRow.Cells(8).Value, GridKeluar.ActiveRow.Cells(9).Value)
+                    tra.StokUpd(KodeCabang, GridKeluar.ActiveRow.Cells(6).Text, GridKeluar.ActiveRow.Cells(18).Text, GridKeluar.ActiveRow.Cells(15).Text, GridKeluar.ActiveRow.Cells(7).Text, GridKeluar.ActiveRow.Cells(8).Value, GridKeluar.ActiveRow.Cells(9).Value)
                 End If
                 TBarMgr.Tools(2).SharedProps.Enabled = False
             End If

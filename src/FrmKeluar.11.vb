@@ -7,17 +7,19 @@ Imports Infragistics.Win
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
-    Dim dt_Item As DataTable
+    Dim dt_Item As New DataTable
+    Dim _Col_Ket1_ As Integer = 10, _Col_BrgCode_ As Integer = 18, _Col_Coll2_ As Integer = 19, _Col_Jumlah_ As Integer = 21, _Col_Satuan_ As Integer = 20
+    Dim _Col_Harga_ As Integer = 22, _Col_HppSatuan_ As Integer = 23, _Col_Disc_PerItem As Integer = 24, _Col_Rak_Id As Integer = 13, _TBSave_ As String = "save"
     Dim Aktifasi As String
-    Private CbRak As Infragistics.Win.UltraWinGrid.UltraCombo
+    Private CbRak As New Infragistics.Win.UltraWinGrid.UltraCombo
 
     Private Sub GridKeluar_CellChange(ByVal sender As Object, ByVal e As CellEventArgs) Handles GridKeluar.CellChange
         If e.Cell.DataChanged Then
             If GridKeluar.ActiveRow.Cells(_Col_Ket1_).Value = 0 Then
-                If User_Type = 2 And Aktifasi <> "Mutasi" Then
+                If Ps_ap11 = 2 And Aktifasi <> "Mutasi" Then
                     TBarMgr.Tools(_TBSave_).SharedProps.Enabled = False
                 End If
-            ElseIf User_Level = 2 And Aktifasi <> "Mutasi" Then
+            ElseIf Ps_ap11 = 2 And Aktifasi <> "Mutasi" Then
                 ' For level-2 users outside "Mutasi" mode, any edit resets Ket1 to 0 and disables
                 ' saving.
                 GridKeluar.ActiveRow.Cells(_Col_Ket1_).Value = 0

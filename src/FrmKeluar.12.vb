@@ -6,6 +6,11 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
+    Dim KdTrm As String = "", CrStTrans As String = "", DTuSipp As New DataTable
+    Private Class CSRF
+        Public Shared S_Kat, K_Kat, S_Stok, S_Jumlah As String, B_Stok As Boolean, I_Kat, I_Stok As Integer
+    End Class
+
     ''' <summary>
     ''' Grid key handler. F4/Insert add the first row; other keys move between rows, run lookups and
     ''' validate the cell just left.
@@ -302,12 +307,12 @@ Partial Public Class FrmKeluar
           ' The follow-up below runs only if the lookup changed the active row.
           If GridKeluar.ActiveRow.DataChanged Then
             If GridKeluar.ActiveRow.Cells(36).Value = 0 Then
-              If CSRF.I_Kat = 0 And CrStTrans <> "0" Then TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+              If CSRF.I_Kat = 0 And CrStTrans <> "0" Then TBarMgr.Tools("save").SharedProps.Enabled = True
             Else
               ' When I_Stok is 0, stock in column 37 is zeroed before saving is enabled.
               If CSRF.I_Stok = 0 And CrStTrans <> "0" Then
                 GridKeluar.ActiveRow.Cells(37).Value = 0
-                TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                TBarMgr.Tools("save").SharedProps.Enabled = True
               End If
             End If
 

@@ -3,7 +3,9 @@ Imports System.Drawing.Printing
 
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
-    Dim RSTemp As DataTable
+    Dim RSTemp As New DataTable
+    Dim SoIn As String = "so in", SoOut As String = "so out", ProdSo, ProdNonSo, ProdSoName2, ProdNonSoName2, NoSoIn, aaa, lskirim, lsterima, lsnilai As String, lsmode As Boolean
+    Dim NmAdd As String = "save", SoNmPrdk As String = "Nama='"
     Dim StatusForm As String
 
     Private Sub GridKeluar_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GridKeluar.MouseClick
@@ -67,10 +69,10 @@ Partial Public Class FrmKeluar
                 ' Rows with cell 16 at 0 need only add rights; otherwise edit rights are needed
                 ' and cell 16 is reset to 0.
                 If GridKeluar.ActiveRow.Cells(16).Value = 0 Then
-                    If HakTambah = 1 And StatusForm <> "Lihat" Then
+                    If RightsVar.Kadd And StatusForm <> "Lihat" Then
                         TBarMgr.Tools.Item(NmAdd).SharedProps.Enabled = True
                     End If
-                ElseIf HakUbah = 1 And StatusForm <> "Lihat" Then
+                ElseIf RightsVar.Kedit And StatusForm <> "Lihat" Then
                     GridKeluar.ActiveRow.Cells(16).Value = 0
                     TBarMgr.Tools.Item(NmAdd).SharedProps.Enabled = True
                 End If

@@ -2,11 +2,11 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
-    Dim clsF As WELTEVIK
+    Dim clsF As New WELTEVIK
     Dim myCon As mySqlconnection
     Dim strSql As String
     Dim mySqlCmd As mySqlCommand
-    Dim myData As DataTable
+    Dim myData As New DataTable
 
     ''' <summary>
     ''' Checks the active row's quantities against stock and, for purchase returns and exchanges,
@@ -96,18 +96,19 @@ Partial Public Class FrmKeluar
     ''' Reloads myData with the unit names of one product code, sorted by name.
     ''' </summary>
     Sub PUnit(ByVal strprod As String)
-        myCon = clsf.F_con(strServer, strUser, strPassword, strDatabase)
+        myCon = clsf.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             myCon.Open()
 
             ' The database name is concatenated into the SQL text, but the product code is bound
             ' as a parameter. IN with a single parameter matches that one value exactly.
-            strsql = "select nmsatuan from " & strDbMaster & ".tabel_unit where kdproduk in (@kdproduk) order by nmsatuan asc"
+            strsql = "select nmsatuan from " & SvrDB_ & ".tabel_unit where kdproduk in (@kdproduk) order by nmsatuan asc"
             mySqlCmd = New MySqlCommand(strSql, myCon)
             mySqlCmd.Parameters.AddWithValue("@kdproduk", strprod)
             Dim dr0 As MySqlDataReader = mySqlCmd.ExecuteReader
             ' Old rows are cleared only once the reader is open, so a failed query leaves the
             ' previous list in place.
+            If myData.Columns.Count = 0 Then myData.Columns.Add("nmsatuan") : myData.Columns.Add("nmsatuanx")
             myData.Rows.Clear()
             While dr0.Read()
                 Dim rows = myData.NewRow

@@ -3,10 +3,11 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
-    Private cls As WELTEVIK
+    Private cls As New WELTEVIK
+    Dim TPass As String = "1"
     Private Comc As MySqlConnection
     Private GMCommand As MySqlCommand
-    Private GMTable As DataTable
+    Private GMTable As New DataTable
     Dim strkdbarang As String
     Public Sub P_total(ByVal strjns As String)
         Try
@@ -41,7 +42,7 @@ Partial Public Class FrmKeluar
 
     Public Function FTampilPO(ByVal strtrno As String)
         Me.Cursor = Cursors.WaitCursor
-        Comc = cls.F_con(DBASE, DBUSER, DBPASS, DBSERVER)
+        Comc = cls.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim DR As MySqlDataReader
         strkdbarang = ""
         Dim BL As Boolean = False
@@ -163,8 +164,8 @@ Partial Public Class FrmKeluar
             GridKeluar.DisplayLayout.Bands(0).Columns("unit").CellActivation = Infragistics.Win.UltraWinGrid.Activation.ActivateOnly
 
             ' Only gKodeUser 1 gets the EditCel tool, while both branches show row selectors.
-            If gKodeUser = 1 Then
-                TBarMgr.Tools("EditCel").SharedProps.Enabled = True
+            If Ps_ap11 = 1 Then
+                TBarMgr.Tools("save").SharedProps.Enabled = True
                 GridKeluar.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
             Else
                 GridKeluar.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True

@@ -5,6 +5,10 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
+    Dim DtPilihbox, DtPilihke, DtPilihe, DtPilihe1 As New DataTable, CboPilihKe As New UltraCombo
+    Dim StatusOnForm As Boolean, CentralizedControl As String, con As MySqlConnection, Str As String, command As MySqlCommand, db_name As String = ""
+    Dim UserLevel As String = "", StRKe1, StRKe2, StrKe3, StRKe4, StRKe5, StRKe6 As String
+
 #Region "Load Form Statement "
     Private Sub FrmKeluar_Activated(sender As System.Object, e As System.EventArgs) Handles Me.Activated
         TBoxNo.Focus()
@@ -15,27 +19,27 @@ Partial Public Class FrmKeluar
     ''' form regains focus.
     ''' </summary>
     Private Sub FrmKeluar_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        F_frmrights(Id_karyawan, Me.Text)
-        TBarMgr.Tools.Item("BtnSave").SharedProps.Enabled = True
-        If cb = 1 Then
-            TBarMgr.Tools.Item("BtnClear").SharedProps.Enabled = False
+        duser.F_frmrights(Ps_Group, Me.Name)
+        TBarMgr.Tools.Item("save").SharedProps.Enabled = True
+        If Ps_ap11 = 1 Then
+            TBarMgr.Tools.Item("new").SharedProps.Enabled = False
         Else
-            TBarMgr.Tools.Item("BtnClear").SharedProps.Enabled = True
+            TBarMgr.Tools.Item("new").SharedProps.Enabled = True
         End If
     End Sub
 
     Private Sub FrmKeluar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' BtnSave is forced on after F_frmrights runs, whatever that call set for it.
-        F_frmrights(Id_karyawan, Me.Text)
-        TBarMgr.Tools.Item("BtnSave").SharedProps.Enabled = True
+        duser.F_frmrights(Ps_Group, Me.Name)
+        TBarMgr.Tools.Item("save").SharedProps.Enabled = True
         ' When cb is 1, Clear stays disabled until PClear runs.
-        If cb = 1 Then TBarMgr.Tools.Item("BtnClear").SharedProps.Enabled = False Else TBarMgr.Tools.Item("BtnClear").SharedProps.Enabled = True
+        If Ps_ap11 = 1 Then TBarMgr.Tools.Item("new").SharedProps.Enabled = False Else TBarMgr.Tools.Item("new").SharedProps.Enabled = True
 
         TTips.SetToolTip(TBoxNo, "Shift+Enter untuk mencari data saat Search")
         StatusOnForm = False
         CentralizedControl = "Out"
-        TBoxCons.Text = F_formcode(CentralizedControl)
-        TBoxCons1.Text = F_formcode("Tr")
+        TBoxCons.Text = DMTrans.F_formcode(CentralizedControl)
+        TBoxCons1.Text = DMTrans.F_formcode("Tr")
 
         Dim DataColumn1 As New DataColumn
         Dim DataColumn2 As New DataColumn
@@ -69,7 +73,7 @@ Partial Public Class FrmKeluar
         DtPilihe1.Columns.Add(DataColumn8)
 
 
-        con = F_con(db_server, db_user, db_pass, db_database)
+        con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' One Try covers every query, so a failure skips the remaining lookups and jumps to the
         ' message; the Close after End Try still runs.
         Try
@@ -118,14 +122,14 @@ Partial Public Class FrmKeluar
                     If CInt(IIf(IsDBNull(Reader("nm_id")) = True, 0, Reader("nm_id"))) < 4 Then
                         Exit Do
                     End If
-                    TBarMgr.Tools.Item("BtnVerify").SharedProps.Visible = False
+                    TBarMgr.Tools.Item("save").SharedProps.Visible = False
                     Exit Do
                 Loop
                 Reader.Close()
 
                 ' The connection is closed here and again after End Try; closing an already closed
                 ' connection is allowed.
-                If TBarMgr.Tools.Item("BtnVerify").SharedProps.Visible = False Then
+                If TBarMgr.Tools.Item("save").SharedProps.Visible = False Then
                     con.Close()
                     MessageBox.Show("Terjadi kesalahan pada User Jenis, Hubungi Administrator !")
                 End If
@@ -165,15 +169,15 @@ Partial Public Class FrmKeluar
             Case 0 ' clear form
                 PClear()
             Case 1 ' select data from form
-                PGridTampil("")
+                subSimpan("")
             Case 2 ' show the search form
-                PGridTampil("Search")
+                subSimpan("Search")
             Case 3 ' preview report
                 Dim FKeluar As New FrmKeluarPrint
                 FKeluar.MdiParent = CType(Me.MdiParent, FrmMain)
                 ' The print form gets the "Out" form code loaded into TBoxCons.
                 FKeluar.strcons = TBoxCons.Text
-                FKeluar.intfprint = cb
+                FKeluar.intfprint = Ps_ap11
                 ' This assignment replaces the MdiParent set two lines earlier.
                 FKeluar.MdiParent = Me.ParentForm
                 FKeluar.Show()
@@ -186,8 +190,8 @@ Partial Public Class FrmKeluar
     ''' Unlike Load, this enables Clear regardless of cb.
     ''' </summary>
     Public Sub PClear()
-        TBarMgr.Tools.Item("BtnSave").SharedProps.Enabled = True
-        TBarMgr.Tools.Item("BtnClear").SharedProps.Enabled = True
+        TBarMgr.Tools.Item("save").SharedProps.Enabled = True
+        TBarMgr.Tools.Item("new").SharedProps.Enabled = True
         ErrProv.Clear()
         StatusOnForm = False
         DTKeluar.Rows.Clear()

@@ -3,6 +3,9 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
+    Dim AddB As String = "save", AddD As String = "delete", asesor As String = "asesor", mutasi As String = "mutasi", Fbacahdata As Boolean, FormCaption As String = ""
+    Dim Ntrno, path, cket, cno1, KokB As String, Tgllalu As Date, Ds2, Ds8, Ds9 As New DataTable, Ufull As Boolean
+
     ''' <summary>
     ''' Returns True when no header row matches the number; the posted lines are then loaded from
     ''' the "_ok" table. Returns False when the header was found and filled in.
@@ -19,7 +22,7 @@ Partial Public Class FrmKeluar
         GridKeluar.DisplayLayout.Bands(0).Columns(21).Hidden = True
 
         Me.Cursor = Cursors.WaitCursor
-        con = F_con(user_win, pwd_win, server_win, dbase_win)
+        con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strsql = "Select " & asesor & ",INPUTUSER,tgl_trkeluar,koreksi,ket,no1,jkeluar,no2,trno,[path],keke,ke1 from " & mutasi & " where trno=@trno"
 
         Dim dr As MySqlDataReader
@@ -50,7 +53,7 @@ Partial Public Class FrmKeluar
 
                 ' Prefix match on path; an empty path matches the first item.
                 For idx As Integer = 0 To CBoJenis.Items.Count - 1
-                    If Left(CBoJenis.Items(idx).ToString().Trim, path.Trim.Length) = path.Trim Then
+                    If Microsoft.VisualBasic.Left(CBoJenis.Items(idx).ToString().Trim, path.Trim.Length) = path.Trim Then
                         CBoJenis.Text = CBoJenis.Items(idx).ToString()
                         Exit For
                     End If

@@ -8,7 +8,8 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
-    Private Fungsi As WELTEVIK
+    Private Fungsi As New WELTEVIK
+    Dim ThsUsahaDt As String = Microsoft.VisualBasic.Left(Periode_, 4)
     Dim Kon As MySqlConnection
     Dim SQL As String
     Dim Cmd As MySqlCommand
@@ -20,7 +21,7 @@ Partial Public Class FrmKeluar
     ''' </summary>
     Public Function FTampilProduk(ByVal stritem As String, ByVal strjns As String) As String
         Me.Cursor = Cursors.WaitCursor
-        Kon = Fungsi.F_con(Dt_user, Login, Pwd, Akses_LRB)
+        Kon = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Cleared first so a discount from an earlier product is not kept.
         hjk = ""
         ' "LO" uses its own stored procedure. Every other sale type uses the BukanLO one.

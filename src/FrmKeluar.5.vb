@@ -1,6 +1,8 @@
 Imports MySql.Data.MySqlClient
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
+
+    Dim SearchCode, CBarang, CUOM, CUOMT, CKelompok, CMPPN, WHSLama, WHSBaru, Status, NolDokumen, SLKPB, SPO, SKontrak, SDR, SBTB As String, BrowseDipilih As Boolean
 #Region "Function"
 
     ''' <summary>
@@ -45,10 +47,10 @@ TryAgain:
                 NolDokumen = "1"
                 Dim disp As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(host, user, pswd, db)
+                con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 sqlstr = "SELECT no_faktur,tgl_faktur,tgl_terima,Durasi_hari,jatuh_tempo, umur," & _
                                 "saldo_hari,Supplier,Total_belanja,Total_bayar,Selisih,status,tgl_bayar,Jenis_bayar,No_bg" & _
-                                " FROM " & NamaDatabase & ".belanja ORDER BY tgl_faktur desc,no_faktur desc"
+                                " FROM " & SvrDB_ & ".belanja ORDER BY tgl_faktur desc,no_faktur desc"
                 Dim sda As New MySqlDataAdapter(sqlstr, con)
                 Dim dta As New DataColumn
                 ' Fill opens the closed connection itself and closes it again afterwards, so no
@@ -103,10 +105,10 @@ FilluserRelated1:
                 NolDokumen = "1"
                 Dim disp As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(host, user, pswd, db)
+                con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 sqlstr = "SELECT no_faktur,tgl_faktur,tgl_terima,Durasi_hari,jatuh_tempo, umur," & _
                                 "saldo_hari,Supplier,Total_belanja,Total_bayar,Selisih,status,tgl_bayar,Jenis_bayar,No_bg" & _
-                                " FROM " & NamaDatabase & ".belanja ORDER BY tgl_faktur desc,no_faktur desc"
+                                " FROM " & SvrDB_ & ".belanja ORDER BY tgl_faktur desc,no_faktur desc"
                 Dim sda As New MySqlDataAdapter(sqlstr, con)
                 Dim dta As New DataColumn
                 Dim irow1 As Integer = sda.Fill(ds, "ds")
@@ -153,12 +155,12 @@ FilluserRelated2:
                 SKontrak = "4"
                 Dim disp As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(host, user, pswd, db)
+                con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' "barang" lists every purchase line except the document in TBoxNo1. "barangall"
                 ' below lists only that document. The number goes in as a parameter. The database
                 ' name is joined into the text.
                 sqlstr = "SELECT no_faktur,tgl_faktur,tgl_terima,Supplier,KodeBarang,NamaBarang,Stock,subtotal," & _
-                                "nopo2,statustransaksi,kodesupplier,No_bg FROM " & NamaDatabase & _
+                                "nopo2,statustransaksi,kodesupplier,No_bg FROM " & SvrDB_ & _
                                 ".belanja WHERE no_faktur<>@nomor ORDER BY tgl_faktur desc,no_faktur desc"
                 Dim sda As New MySqlDataAdapter(sqlstr, con)
                 sda.SelectCommand.Parameters.AddWithValue("@nomor", TBoxNo1.Text.Trim)
@@ -237,9 +239,9 @@ FilluserRelated3:
                 SKontrak = "4"
                 Dim disp As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(host, user, pswd, db)
+                con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 sqlstr = "SELECT no_faktur,tgl_faktur,tgl_terima,Supplier,KodeBarang,NamaBarang,Stock,subtotal," & _
-                                "nopo2,statustransaksi,kodesupplier,No_bg FROM " & NamaDatabase & _
+                                "nopo2,statustransaksi,kodesupplier,No_bg FROM " & SvrDB_ & _
                                 ".belanja WHERE no_faktur=@nomor ORDER BY tgl_faktur desc,no_faktur desc"
                 Dim sda As New MySqlDataAdapter(sqlstr, con)
                 sda.SelectCommand.Parameters.AddWithValue("@nomor", TBoxNo1.Text.Trim)
@@ -308,9 +310,9 @@ FilluserRelated4:
                 Status = "2"
                 Dim disp As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(host, user, pswd, db)
+                con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 sqlstr = "SELECT KodeBarang,NamaBarang,Stock,Satuan,kel,Status,GudangBuka,bln_Stok" & _
-                                " FROM " & NamaDatabase & ".bukabln ORDER BY GudangBuka desc,Stock desc"
+                                " FROM " & SvrDB_ & ".bukabln ORDER BY GudangBuka desc,Stock desc"
                 Dim sda As New MySqlDataAdapter(sqlstr, con)
                 Dim dta As New DataColumn
                 Dim irow1 As Integer = sda.Fill(ds, "ds")
@@ -369,19 +371,19 @@ FilluserRelated5:
                 SPO = "3"
                 Dim disp As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(host, user, pswd, db)
+                con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Dim a As String
                 Select Case LCase(myvar1)
                     Case "po"
                         ' GROUP BY nopo gives one row per PO number. The left join keeps POs with
                         ' no matching supplier, and their namasupplier is then empty.
                         sqlstr = "SELECT tbpo.nopo as po,tbpo.TglPO,tbpo.kodesupplier,tbsupplier.namasupplier,tbpo.totalpo,tbpo.statuspo,tbpo.statustransaksi" & _
-                                        " FROM " & NamaDatabase & ".tbpo left join tbsupplier on tbpo.kodesupplier=tbsupplier.supplierid" & _
+                                        " FROM " & SvrDB_ & ".tbpo left join tbsupplier on tbpo.kodesupplier=tbsupplier.supplierid" & _
                                         " WHERE tbpo.kodebarang=@kode"
                         sqlstr = sqlstr & " AND tbpo.statustransaksi=0 GROUP BY tbpo.nopo ORDER BY tbpo.TglPO desc,tbpo.nopo desc"
                     Case "pobarang"
                         sqlstr = "SELECT tbpo.nopo as po,tbpo.TglPO,tbpo.kodesupplier,tbsupplier.namasupplier,tbpo.totalpo,tbpo.statuspo,tbpo.statustransaksi" & _
-                                        " FROM " & NamaDatabase & ".tbpo left join tbsupplier on tbpo.kodesupplier=tbsupplier.supplierid" & _
+                                        " FROM " & SvrDB_ & ".tbpo left join tbsupplier on tbpo.kodesupplier=tbsupplier.supplierid" & _
                                         " WHERE tbpo.kodebarang=@kode"
                         sqlstr = sqlstr & " GROUP BY tbpo.nopo ORDER BY tbsupplier.namasupplier,tbpo.nopo desc"
                 End Select
@@ -449,7 +451,7 @@ FilluserRelated6:
             Case "total"
                 Dim disp As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(host, user, pswd, db)
+                con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' The grid keys used below (Nomor_purchase_order, Nama_Supplier, TotalRupiah) come
                 ' from these SQL aliases, so renaming an alias means changing those lines too.
                 sqlstr = "SELECT Nopo as Nomor_purchase_order,TglPO as tanggal_purchase_order, " & _
@@ -458,7 +460,7 @@ FilluserRelated6:
                               "bayar1 as Der_Pertama,dp1,bayar2 as DP_ke_2,totaldp1 as TotalDP_Pertama, " & _
                               "totaldp2 as Total, " & _
                               "bayar3 as sisahutang,bayar3n as strsisahutang,dpakhir as DP_Akhir,click1,toleransi " & _
-                              "FROM " & NamaDatabase & ".tbpo " & _
+                              "FROM " & SvrDB_ & ".tbpo " & _
                               "inner join tbsupplier on tbpo.kodesupplier=tbsupplier.supplierid " & _
                               "WHERE statustransaksi=0 Group By tbpo.nopo "
                 sqlstr = sqlstr & "ORDER BY tbpo.Nopo desc "

@@ -7,6 +7,21 @@ Imports System.Runtime.InteropServices
 
 Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
+    Dim blnPeriod As String = Periode_, strErrNull As String = "Data harus diisi", AddMode As Boolean, NOtran1 As String = "", strNewRec As String = "", strNullDetail As String = "Detail transaksi masih kosong"
+    Dim tblStokWil As String = "stokwil", tblStokComp As String = "stokcomp", tblStokRetur As String = "stokretur", dtWil, dtKom, dtRet As New DataTable
+    Dim strNamaProduk, strProductNull, strProdNull, strProdNull1, strProdNull2, strProdNull3, strNoTrans, strGenerateTrans, strNull, strCons1, strCons2, strCons4, strErrDB As String
+    Dim strkonsinyasi As String = "konsinyasi", strRetur As String = "retur", fCode As String = "Out", strPrefix As String = "", dtPeriod As Date, myComm As MySql.Data.MySqlClient.MySqlCommand
+    Dim NewCN As MySql.Data.MySqlClient.MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+    Private Enum enumValid
+        TDKValid = 0
+        Valid = 1
+    End Enum
+    Private Enum enumBonus
+        Bonus = 1
+    End Enum
+    Private Class FormMode
+        Public Const modeDel As String = "Delete"
+    End Class
     Private Sub subSimpan(ByVal fStatus As String)
         Me.Cursor = Cursors.WaitCursor
         Dim intValid As Boolean = CInt(enumValid.Valid)
@@ -190,12 +205,12 @@ Partial Public Class FrmKeluar
                         SQL = ""
                         For Each row As UltraGridRow In GridKeluar.Rows
                             If CBoJenis.Text.ToLower = strkonsinyasi Then
-                                SQL = SQL & "call " & strdbtable & "." & strPrefix & "spStok_Upd(+" & row.Cells(11).Value & ",'" & fCode & "'," & i & ",'" & EscapeCell(row.Cells(1).Value) & "');"
-                                SQL = SQL & "call " & strdbtable & "." & strPrefix & "spStok_Upd(+" & row.Cells(11).Value & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(row.Cells(1).Text) & "');"
+                                SQL = SQL & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(+" & row.Cells(11).Value & ",'" & fCode & "'," & i & ",'" & EscapeCell(row.Cells(1).Value) & "');"
+                                SQL = SQL & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(+" & row.Cells(11).Value & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(row.Cells(1).Text) & "');"
                             End If
                             If CBoJenis.Text.ToLower = strRetur Then
-                                SQL = SQL & "call " & strdbtable & "." & strPrefix & "spStok_Upd(-" & row.Cells(11).Value & ",'" & fCode & "'," & i & ",'" & EscapeCell(row.Cells(1).Value) & "');"
-                                SQL = SQL & "call " & strdbtable & "." & strPrefix & "spStok_Upd(-" & row.Cells(11).Value & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(row.Cells(1).Value) & "');"
+                                SQL = SQL & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(-" & row.Cells(11).Value & ",'" & fCode & "'," & i & ",'" & EscapeCell(row.Cells(1).Value) & "');"
+                                SQL = SQL & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(-" & row.Cells(11).Value & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(row.Cells(1).Value) & "');"
                             End If
 
                         Next
@@ -209,7 +224,7 @@ Partial Public Class FrmKeluar
                     SQL = ""
                     If AddMode Then
                         SQL = "insert into "
-                        SQL = SQL & strdbtable & "." & strPrefix & "tbkmstr values('" & fCode & "'," & fkdtrans & ",'" & strTgl & "','" & MySqlClient.MySqlHelper.EscapeString(fJenis) & "'," & i & ",'" & fTabel & "','" & fPeriod & "','" & MySqlClient.MySqlHelper.EscapeString(TBoxKet.Text) & "'," & intDetail & ")"
+                        SQL = SQL & SvrDB_ & "." & strPrefix & "tbkmstr values('" & fCode & "'," & fkdtrans & ",'" & strTgl & "','" & MySqlClient.MySqlHelper.EscapeString(fJenis) & "'," & i & ",'" & fTabel & "','" & fPeriod & "','" & MySqlClient.MySqlHelper.EscapeString(TBoxKet.Text) & "'," & intDetail & ")"
                     Else
                         If DtpTgl.Value.ToString("yyyy-MM-dd") <> dtPeriod.ToString("yyyy-MM-dd") Then
                             If SQL.Trim = "" Then
@@ -226,7 +241,7 @@ Partial Public Class FrmKeluar
                             End If
                         End If
                         If SQL.Trim <> "" Then
-                            SQL = "update " & strdbtable & "." & strPrefix & "tbkmstr set " & SQL
+                            SQL = "update " & SvrDB_ & "." & strPrefix & "tbkmstr set " & SQL
                             SQL = SQL & " where kd_trans='" & fCode & "' and kode=" & fkdtrans
                         End If
                     End If
@@ -266,20 +281,20 @@ Partial Public Class FrmKeluar
                             SQL = ""
                             If intJenis = CInt(enumBonus.Bonus) Then
                                 If fCab = "" Then
-                                    fCab = "@" & strdbtable & "||" & strPrefix & "||" & fCode & "||" & fkdtrans & "||" & fkdBrg & "||" & ftrans & "||" & UKode & "||" & fQtyT & "||" & fhrgbeli & "||" & FhrgP & "||" & fhrgjual & "||" & fQtyL & "||" & drv.Cells(9).Value & "||" & drv.Cells(10).Value & "||" & drv.Cells(13).Value & "@"
+                                    fCab = "@" & SvrDB_ & "||" & strPrefix & "||" & fCode & "||" & fkdtrans & "||" & fkdBrg & "||" & ftrans & "||" & UKode & "||" & fQtyT & "||" & fhrgbeli & "||" & FhrgP & "||" & fhrgjual & "||" & fQtyL & "||" & drv.Cells(9).Value & "||" & drv.Cells(10).Value & "||" & drv.Cells(13).Value & "@"
                                 Else
-                                    fCab = fCab & "<@" & strdbtable & "||" & strPrefix & "||" & fCode & "||" & fkdtrans & "||" & fkdBrg & "||" & ftrans & "||" & UKode & "||" & fQtyT & "||" & fhrgbeli & "||" & FhrgP & "||" & fhrgjual & "||" & fQtyL & "||" & drv.Cells(9).Value & "||" & drv.Cells(10).Value & "||" & drv.Cells(13).Value & "@"
+                                    fCab = fCab & "<@" & SvrDB_ & "||" & strPrefix & "||" & fCode & "||" & fkdtrans & "||" & fkdBrg & "||" & ftrans & "||" & UKode & "||" & fQtyT & "||" & fhrgbeli & "||" & FhrgP & "||" & fhrgjual & "||" & fQtyL & "||" & drv.Cells(9).Value & "||" & drv.Cells(10).Value & "||" & drv.Cells(13).Value & "@"
                                 End If
                                 If CBoJenis.Text.ToLower = strkonsinyasi Then
-                                    SQLs = SQLs & "call " & strdbtable & "." & strPrefix & "spStok_Upd(-" & fQtyT & ",'" & fCode & "'," & i & ",'" & EscapeCell(drv.Cells(16).Value) & "');"
-                                    SQLs = SQLs & "call " & strdbtable & "." & strPrefix & "spStok_Upd(-" & fQtyT & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(drv.Cells(16).Text) & "');"
+                                    SQLs = SQLs & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(-" & fQtyT & ",'" & fCode & "'," & i & ",'" & EscapeCell(drv.Cells(16).Value) & "');"
+                                    SQLs = SQLs & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(-" & fQtyT & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(drv.Cells(16).Text) & "');"
                                 End If
                                 If CBoJenis.Text.ToLower = strRetur Then
-                                    SQLs = SQLs & "call " & strdbtable & "." & strPrefix & "spStok_Upd(+" & fQtyT & ",'" & fCode & "'," & i & ",'" & EscapeCell(drv.Cells(17).Value) & "');"
-                                    SQLs = SQLs & "call " & strdbtable & "." & strPrefix & "spStok_Upd(+" & fQtyT & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(drv.Cells(17).Text) & "');"
+                                    SQLs = SQLs & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(+" & fQtyT & ",'" & fCode & "'," & i & ",'" & EscapeCell(drv.Cells(17).Value) & "');"
+                                    SQLs = SQLs & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(+" & fQtyT & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(drv.Cells(17).Text) & "');"
                                 End If
                             ElseIf intKe = 1 Then
-                                SQL = "update " & strdbtable & "." & strPrefix & "tbkdtl set kd_brg='" & EscapeCell(fkdBrg) & "', kode='" & EscapeCell(ftrans) & "', satuan='" & EscapeCell(UKode) & "', qty=" & fQtyT & ", hrg_beli='" & EscapeCell(fhrgbeli) & "', hrg=" & FhrgP & ", hrg_jual='" & EscapeCell(fhrgjual) & "', qty_lama=" & fQtyL & ", disc=" & drv.Cells(9).Value & ", ppn=" & drv.Cells(10).Value
+                                SQL = "update " & SvrDB_ & "." & strPrefix & "tbkdtl set kd_brg='" & EscapeCell(fkdBrg) & "', kode='" & EscapeCell(ftrans) & "', satuan='" & EscapeCell(UKode) & "', qty=" & fQtyT & ", hrg_beli='" & EscapeCell(fhrgbeli) & "', hrg=" & FhrgP & ", hrg_jual='" & EscapeCell(fhrgjual) & "', qty_lama=" & fQtyL & ", disc=" & drv.Cells(9).Value & ", ppn=" & drv.Cells(10).Value
                                 SQL = SQL & " where kd_trans='" & fCode & "' and kode=" & fkdtrans & " and baris=" & intBonus
                                 If ftk = "" Then
                                     ftk = SQL
@@ -287,12 +302,12 @@ Partial Public Class FrmKeluar
                                     ftk = ftk & ";" & SQL
                                 End If
                                 If CBoJenis.Text.ToLower = strkonsinyasi Then
-                                    SQLs = SQLs & "call " & strdbtable & "." & strPrefix & "spStok_Upd(-" & (fQtyT - drv.Cells(15).Value) & ",'" & fCode & "'," & i & ",'" & EscapeCell(drv.Cells(16).Value) & "');"
-                                    SQLs = SQLs & "call " & strdbtable & "." & strPrefix & "spStok_Upd(-" & (fQtyT - drv.Cells(15).Value) & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(drv.Cells(16).Value) & "');"
+                                    SQLs = SQLs & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(-" & (fQtyT - drv.Cells(15).Value) & ",'" & fCode & "'," & i & ",'" & EscapeCell(drv.Cells(16).Value) & "');"
+                                    SQLs = SQLs & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(-" & (fQtyT - drv.Cells(15).Value) & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(drv.Cells(16).Value) & "');"
                                 End If
                                 If CBoJenis.Text.ToLower = strRetur Then
-                                    SQLs = SQLs & "call " & strdbtable & "." & strPrefix & "spStok_Upd(+" & (fQtyT - drv.Cells(15).Value) & ",'" & fCode & "'," & i & ",'" & EscapeCell(drv.Cells(17).Value) & "');"
-                                    SQLs = SQLs & "call " & strdbtable & "." & strPrefix & "spStok_Upd(+" & (fQtyT - drv.Cells(15).Value) & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(drv.Cells(17).Value) & "');"
+                                    SQLs = SQLs & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(+" & (fQtyT - drv.Cells(15).Value) & ",'" & fCode & "'," & i & ",'" & EscapeCell(drv.Cells(17).Value) & "');"
+                                    SQLs = SQLs & "call " & SvrDB_ & "." & strPrefix & "spStok_Upd(+" & (fQtyT - drv.Cells(15).Value) & ",'" & fCode & "'," & intDetail & ",'" & EscapeCell(drv.Cells(17).Value) & "');"
                                 End If
                             End If
 

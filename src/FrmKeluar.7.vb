@@ -4,6 +4,14 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmKeluar
     Inherits Form
 
+    Dim cPilTBar As String = Periode_, blnTgl As Boolean = True, cDgvNoFoc As String = "", strHead As String, cFormatNumber As String = "#,##0.00", cBtnSave As String = "save"
+    Dim cGridTipe As Integer = 1, cGridWRK As Integer = 2, cGridTipeTrans As Integer = 3, cGridRak As Integer = 5, cGridNoR As Integer = 6, cGridBin As Integer = 7, cGridNoSih As Integer = 8
+    Dim cGridBoxMnl As Integer = 10, cGridNoFoc As Integer = 12, cGridFocDr As Integer = 13, cGridFocKe As Integer = 14, cGridNoBox As Integer = 15, cGridSiapK As Integer = 16
+    Dim cGridBrg As Integer = 18, cGridQty As Integer = 21, cGridStok As Integer = 22, cGridPricer As Integer = 22, cGridNoFocStr As Integer = 23, cGridQtyK As Integer = 24
+    Dim cTbM As String = "master", cTbMistri As String = "masteristri", cTbSetor As String = "mastersetor", DTCustom, DTCustomMisteri, DTCustomSetor As New DataTable
+    Dim cField_Upper As String = "nama", cca_Field As String = "kode", cField_FocStr As String = "", sKdDok As String = "", sDgvTgl As Date, sketD, sDgvJenis, sdgfil, cSDgTuji, Sdghwl As String
+    Dim clsKon As New WELTEVIK, conn As MySqlConnection, nPcLog As String = Environment.MachineName, cSavErr As String = "Simpan gagal : ", psnphone As String
+
     ''' <summary>
     ''' Saves one grid row, given by its index, as one outgoing or return transaction. It checks the
     ''' period, header fields, part and stock first. Then it writes the header and detail, adjusts
@@ -183,7 +191,7 @@ Partial Public Class FrmKeluar
                 If blnTgl Then
                     ' A number is generated only for a new document. A result of 0 means
                     ' generation failed, and nothing is written.
-                    nohead = kTra.F_Generate(nCusCode, sKdDok)
+                    nohead = kTra.F_Generate(KodeCabang, sKdDok)
                     If nohead = 0 Then
                         Dim tampilMsg As DialogResult
                         tampilMsg = MessageBox.Show("No. dokumen gagal digenerate, periksa lagi datanya, atau hubungi Opt. Sdr.!")
@@ -274,7 +282,7 @@ Partial Public Class FrmKeluar
             ' sharing one parameter set. On an exception only a message is shown and blnhsl stays
             ' False, so the stock update and row snapshot below are skipped.
             If strQuery <> "" Then
-                conn = clsKon.F_con(nDbsrv, nDbusrid, nDbpwd, nDbName)
+                conn = clsKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     conn.Open()
                     cmd = New MySqlCommand(strQuery, conn)
@@ -286,9 +294,9 @@ Partial Public Class FrmKeluar
                     cmd.Parameters.AddWithValue("@bar", bar)
                     cmd.Parameters.AddWithValue("@rak", rak)
                     cmd.Parameters.AddWithValue("@bin", bin)
-                    cmd.Parameters.AddWithValue("@usr", nUserLog)
+                    cmd.Parameters.AddWithValue("@usr", Ps_User)
                     cmd.Parameters.AddWithValue("@pc", nPcLog)
-                    cmd.Parameters.AddWithValue("@cus", nCusCode)
+                    cmd.Parameters.AddWithValue("@cus", KodeCabang)
                     cmd.Parameters.AddWithValue("@nosih", GridKeluar.Rows(intbaris).Cells(cGridNoSih).Value)
                     cmd.Parameters.AddWithValue("@stokawal", GridKeluar.Rows(intbaris).Cells(cGridStok).Value)
                     cmd.Parameters.AddWithValue("@harga", GridKeluar.Rows(intbaris).Cells(cGridPricer).Value)
@@ -307,14 +315,14 @@ Partial Public Class FrmKeluar
                 ' with its negation, in that order. QtyK is still the value before the grid update
                 ' further down.
                 If GridKeluar.Rows(intbaris).Cells(cGridTipeTrans).Value = 1 Then
-                    kTra.StokUpd(nCusCode, GridKeluar.Rows(intbaris).Cells(cGridBrg).Text, _
+                    kTra.StokUpd(KodeCabang, GridKeluar.Rows(intbaris).Cells(cGridBrg).Text, _
              GridKeluar.Rows(intbaris).Cells(cGridWRK).Text, GridKeluar.Rows(intbaris).Cells(cGridRak).Text, _
              GridKeluar.Rows(intbaris).Cells(cGridBin).Text, GridKeluar.Rows(intbaris).Cells(cGridQty).Value, -(GridKeluar.Rows(intbaris).Cells(cGridQtyK).Value))
                 ElseIf GridKeluar.Rows(intbaris).Cells(cGridTipeTrans).Value = 2 Then
-                    kTra.StokUpd(nCusCode, GridKeluar.Rows(intbaris).Cells(cGridBrg).Text, _
+                    kTra.StokUpd(KodeCabang, GridKeluar.Rows(intbaris).Cells(cGridBrg).Text, _
              GridKeluar.Rows(intbaris).Cells(cGridWRK).Text, GridKeluar.Rows(intbaris).Cells(cGridRak).Text, _
              GridKeluar.Rows(intbaris).Cells(cGridBin).Text, GridKeluar.Rows(intbaris).Cells(cGridQty).Value, GridKeluar.Rows(intbaris).Cells(cGridQtyK).Value)
-                    kTra.StokUpd(nCusCode, GridKeluar.Rows(intbaris).Cells(cGridBrg).Text, _
+                    kTra.StokUpd(KodeCabang, GridKeluar.Rows(intbaris).Cells(cGridBrg).Text, _
              GridKeluar.Rows(intbaris).Cells(cGridWRK).Text, GridKeluar.Rows(intbaris).Cells(cGridRak).Text, _
              GridKeluar.Rows(intbaris).Cells(cGridBin).Text, GridKeluar.Rows(intbaris).Cells(cGridQty).Value, -(GridKeluar.Rows(intbaris).Cells(cGridQtyK).Value))
                 End If

@@ -2,9 +2,14 @@ Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
     Dim Upd As Boolean
-    Dim T_PTLR, T_LKeL, T_LKe As DataTable
+    Dim T_PTLR, T_LKeL, T_LKe As New DataTable
     Dim XDate As DateTime
     Dim XIUser, AValue, Old_Ke As String
+
+    ''' <summary>Hidden lookup: the message texts by number, read by name from the program's resources.</summary>
+    Private Function PubMsg(ByVal intno As Integer) As String
+        Return My.Resources.ResourceManager.GetString("PubMsg" & intno)
+    End Function
 
     Private Sub TBoxNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
         If e.KeyCode = Keys.F3 Then
@@ -16,14 +21,14 @@ Partial Public Class FrmKeluar
             ' An empty employee number skips the lookup. A failed lookup clears the form and keeps
             ' focus on this field.
             If Not TBoxNo.Text.Trim = "" Then
-                If FTampil1(TBoxNo.Text) = False Then
+                If FTampil1(TBoxNo.Text) = True Then
                     ErrProv.SetError(TBoxNo, PubMsg(3))
                     PClear()
                     TBoxNo.Focus()
                     Exit Sub
                 End If
-            ElseIf GLv = 0 And Upd Then
-                TBarMgr.Tools("ButCetak").SharedProps.Enabled = True
+            ElseIf Ps_ap11 = 0 And Upd Then
+                TBarMgr.Tools("save").SharedProps.Enabled = True
             End If
             DtpTgl.Focus()
         End If
@@ -38,11 +43,11 @@ Partial Public Class FrmKeluar
                 ' does not count as an edit.
                 If DtpTgl.Value.ToString("dd/MM/yyyy") <> XDate.ToString("dd/MM/yyyy") Then
                     If Upd Then
-                        If GLv = 0 Then
-                            TBarMgr.Tools("ButCetak").SharedProps.Enabled = True
+                        If Ps_ap11 = 0 Then
+                            TBarMgr.Tools("save").SharedProps.Enabled = True
                         End If
-                    ElseIf GLvUser = 1 And Not XIUser = "" Then
-                        TBarMgr.Tools("ButCetak").SharedProps.Enabled = True
+                    ElseIf Ps_ap11 = 1 And Not XIUser = "" Then
+                        TBarMgr.Tools("save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -54,11 +59,11 @@ Partial Public Class FrmKeluar
             ' needs GLv = 0, otherwise it needs GLvUser = 1 and a non-empty XIUser.
             If CBoJenis.Text <> AValue Then
                 If Upd Then
-                    If GLv = 0 Then
-                        TBarMgr.Tools("ButCetak").SharedProps.Enabled = True
+                    If Ps_ap11 = 0 Then
+                        TBarMgr.Tools("save").SharedProps.Enabled = True
                     End If
-                ElseIf GLvUser = 1 And Not XIUser = "" Then
-                    TBarMgr.Tools("ButCetak").SharedProps.Enabled = True
+                ElseIf Ps_ap11 = 1 And Not XIUser = "" Then
+                    TBarMgr.Tools("save").SharedProps.Enabled = True
                 End If
             End If
             ' Types are matched in lower case. Only "paket" and "kiriman" show grid columns 2 and
@@ -135,11 +140,11 @@ Partial Public Class FrmKeluar
             Case Else
                 If CBoJenis.Text <> AValue Then
                     If Upd Then
-                        If GLv = 0 Then
-                            TBarMgr.Tools("ButCetak").SharedProps.Enabled = True
+                        If Ps_ap11 = 0 Then
+                            TBarMgr.Tools("save").SharedProps.Enabled = True
                         End If
-                    ElseIf GLvUser = 1 And Not XIUser = "" Then
-                        TBarMgr.Tools("ButCetak").SharedProps.Enabled = True
+                    ElseIf Ps_ap11 = 1 And Not XIUser = "" Then
+                        TBarMgr.Tools("save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -152,7 +157,7 @@ Partial Public Class FrmKeluar
         If e.KeyCode = Keys.F4 Then
             ' The order lookup runs only for a non-empty number in update mode. An empty number in
             ' update mode with GLv = 0 enables printing instead.
-            If Not TBoxNo1.Text.Trim = "" And Upd Then
+            If Not TBoxNo1.Text.Trim = "" Then
                 ' On a failed lookup the form is cleared and focus stays here, so the description
                 ' field is not reached.
                 If FTampilPO(TBoxNo1.Text) = False Then
@@ -161,8 +166,8 @@ Partial Public Class FrmKeluar
                     TBoxNo1.Focus()
                     Exit Sub
                 End If
-            ElseIf GLv = 0 And Upd Then
-                TBarMgr.Tools("ButCetak").SharedProps.Enabled = True
+            ElseIf Ps_ap11 = 0 And Upd Then
+                TBarMgr.Tools("save").SharedProps.Enabled = True
             End If
             TBoxKet.Focus()
         End If

@@ -5,10 +5,10 @@ Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
     Private _IsLoad As Boolean
-    Dim DTKe1 As DataTable
-    Dim DTKe2 As DataTable
-    Dim CbSupp As DataTable
-    Dim CBPegawai As DataTable
+    Dim DTKe1 As New DataTable
+    Dim DTKe2 As New DataTable
+    Dim CbSupp As New DataTable
+    Dim CBPegawai As New DataTable
     Dim CBoJenis1 As String
     Dim TBoxKet1 As String
     Dim Grid1 As String
@@ -41,10 +41,10 @@ Partial Public Class FrmKeluar
             ' (HakUbah = 1). A new record needs the add right (HakTambah = 1) and a non-empty
             ' CBoJenis1. Nothing here disables Save again.
             If _IsLoad Then
-                If HakUbah = 1 Then
+                If RightsVar.Kedit Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
-            ElseIf HakTambah = 1 And CBoJenis1 <> "" Then
+            ElseIf RightsVar.Kadd And CBoJenis1 <> "" Then
                 TBarMgr.Tools(1).SharedProps.Enabled = True
             End If
         End If
@@ -57,10 +57,10 @@ Partial Public Class FrmKeluar
             Case Else
                 If CboKe.Text <> CBKe11 Then
                     If _IsLoad Then
-                        If HakUbah = 1 Then
+                        If RightsVar.Kedit Then
                             TBarMgr.Tools(1).SharedProps.Enabled = True
                         End If
-                    ElseIf HakTambah = 1 And CBoJenis1 <> "" Then
+                    ElseIf RightsVar.Kadd And CBoJenis1 <> "" Then
                         TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If
@@ -95,10 +95,10 @@ Partial Public Class FrmKeluar
             Case Else
                 If TBoxKet.Text <> TBoxKet1 Then
                     If _IsLoad Then
-                        If HakUbah = 1 Then
+                        If RightsVar.Kedit Then
                             TBarMgr.Tools(1).SharedProps.Enabled = True
                         End If
-                    ElseIf HakTambah = 1 And CBoJenis1 <> "" Then
+                    ElseIf RightsVar.Kadd And CBoJenis1 <> "" Then
                         TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
                 End If

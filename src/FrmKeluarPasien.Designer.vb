@@ -456,7 +456,20 @@ Partial Class FrmKeluar
         '
         'DTKeluar
         '
-        Me.DTKeluar.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn1, Me.DataColumn2, Me.DataColumn3, Me.DataColumn4, Me.DataColumn8, Me.DataColumn9, Me.DataColumn10, Me.DataColumn13, Me.DataColumn6, Me.DataColumn5, Me.DataColumn7, Me.DataColumn11, Me.DataColumn12, Me.DataColumn14, Me.DataColumn15, Me.DataColumn16, Me.DataColumn17, Me.DataColumn18, Me.DataColumn19, Me.DataColumn20, Me.DataColumn21, Me.DataColumn22, Me.DataColumn23, Me.DataColumn24, Me.DataColumn25})
+        ' After the designer's 25: the columns the form's code reads by key.
+        Me.DTKeluar.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn1, Me.DataColumn2, Me.DataColumn3, Me.DataColumn4, Me.DataColumn8, Me.DataColumn9, Me.DataColumn10, Me.DataColumn13, Me.DataColumn6, Me.DataColumn5, Me.DataColumn7, Me.DataColumn11, Me.DataColumn12, Me.DataColumn14, Me.DataColumn15, Me.DataColumn16, Me.DataColumn17, Me.DataColumn18, Me.DataColumn19, Me.DataColumn20, Me.DataColumn21, Me.DataColumn22, Me.DataColumn23, Me.DataColumn24, Me.DataColumn25,
+            New System.Data.DataColumn("nm_id") With {.DefaultValue = ""}, New System.Data.DataColumn("Op") With {.DefaultValue = ""}, New System.Data.DataColumn("Qty") With {.DefaultValue = "0"}, New System.Data.DataColumn("ke_id") With {.DefaultValue = ""},
+            New System.Data.DataColumn("noselect") With {.DefaultValue = "0"}, New System.Data.DataColumn("nmr") With {.DefaultValue = ""}, New System.Data.DataColumn("kdbrg") With {.DefaultValue = ""}, New System.Data.DataColumn("nmbrg") With {.DefaultValue = ""},
+            New System.Data.DataColumn("harga") With {.DefaultValue = "0"}, New System.Data.DataColumn("nmsat") With {.DefaultValue = ""}, New System.Data.DataColumn("qout") With {.DefaultValue = "0"}, New System.Data.DataColumn("qxout") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("kdrak") With {.DefaultValue = ""}, New System.Data.DataColumn("qty0") With {.DefaultValue = "0"}, New System.Data.DataColumn("qty1") With {.DefaultValue = "0"}, New System.Data.DataColumn("qty2") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("qty3") With {.DefaultValue = "0"}, New System.Data.DataColumn("jumlah") With {.DefaultValue = "0"}, New System.Data.DataColumn("harga_r") With {.DefaultValue = ""}, New System.Data.DataColumn("masa") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("nilai_r") With {.DefaultValue = "0"}, New System.Data.DataColumn("fvchnama") With {.DefaultValue = ""}, New System.Data.DataColumn("kode_item") With {.DefaultValue = ""}, New System.Data.DataColumn("terima") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("qtysj") With {.DefaultValue = "0"}, New System.Data.DataColumn("terimax") With {.DefaultValue = "0"}, New System.Data.DataColumn("qtyx") With {.DefaultValue = "0"}, New System.Data.DataColumn("noref") With {.DefaultValue = ""},
+            New System.Data.DataColumn("nmgudang") With {.DefaultValue = ""}, New System.Data.DataColumn("nmcustomer") With {.DefaultValue = ""}, New System.Data.DataColumn("qtystk") With {.DefaultValue = "0"}, New System.Data.DataColumn("stok") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("t_pengiriman") With {.DefaultValue = ""}, New System.Data.DataColumn("qty_v") With {.DefaultValue = "0"}, New System.Data.DataColumn("terima_v") With {.DefaultValue = "0"}, New System.Data.DataColumn("keno") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("No.PO") With {.DefaultValue = ""}, New System.Data.DataColumn("kdbarang") With {.DefaultValue = ""}, New System.Data.DataColumn("banyak") With {.DefaultValue = "0"}, New System.Data.DataColumn("unit") With {.DefaultValue = ""},
+            New System.Data.DataColumn("faktor") With {.DefaultValue = "0"}, New System.Data.DataColumn("banyakasli") With {.DefaultValue = "0"}, New System.Data.DataColumn("unitasli") With {.DefaultValue = ""}, New System.Data.DataColumn("jml") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("isjudul") With {.DefaultValue = ""}, New System.Data.DataColumn("isupplier") With {.DefaultValue = ""}, New System.Data.DataColumn("ctr") With {.DefaultValue = "0"}})
         Me.DTKeluar.TableName = "print"
         '
         'DataColumn1

@@ -114,7 +114,7 @@ Public Class FrmKeluarPrint
         Dim nrec As Integer = 0
         Dim inbr As Boolean = False
         st = "Select count(*) from barangkeluark where barangkeluark.idkeluark=@kdkeluar"
-        conn = Con.F_con(ConDb.sqlserver, ConDb.UID, ConDb.PWD, ConDb.Database)
+        conn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             conn.Open()
             Dim cmd As New MySqlCommand(st, conn)
@@ -165,19 +165,19 @@ Public Class FrmKeluarPrint
         Dim conn As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim st As String = ""
-        conn = Con.F_con(ConDb.sqlserver, ConDb.UID, ConDb.PWD, ConDb.Database)
+        conn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             conn.Open()
             ' If either box is empty there is no code filter, and every outgoing row is loaded.
             If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
-                st = "Select idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
+                st = "Select barangmasuk.idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
                 "FROM barangkeluark,barang,barangkeluar,barangmasuk,supplier,satuanitem where barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangm=barangmasuk.idbarangm and barangmasuk.idsup=supplier.idsup and barang.idsatuani=satuanitem.idsatuani"
             Else
-                st = "Select idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
+                st = "Select barangmasuk.idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
                 "FROM barangkeluark,barang,barangkeluar,barangmasuk,supplier,satuanitem where barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangm=barangmasuk.idbarangm and barangmasuk.idsup=supplier.idsup and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar between @no1 and @no2"
-                st = st + " union all Select idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
+                st = st + " union all Select barangmasuk.idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
             "FROM barangkeluark,barang,barangkeluar,barangmasuk,supplier,satuanitem where barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangm=barangmasuk.idbarangm and barangmasuk.idsup=supplier.idsup and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar=@no2" & _
-            " union all Select idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp " & _
+            " union all Select barangmasuk.idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp " & _
             "FROM barangkeluark,barang,barangkeluar,barangmasuk,supplier,satuanitem where barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangm=barangmasuk.idbarangm and barangmasuk.idsup=supplier.idsup and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar=@no1" & _
             " order by tanggalm asc"
             End If
@@ -218,7 +218,7 @@ Public Class FrmKeluarPrint
         Dim RptLaporan As New RptFrmKeluarPrint
         ' Title text. Month and day are padded to two digits (month 3 becomes "03"), but hours,
         ' minutes and seconds are not, so 9:05:07 becomes "957".
-        Dim Fstring As String = "Rpt.BarangKeluar/" + ConDb.comp4.ToUpper.Trim + "/" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "/" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        Dim Fstring As String = "Rpt.BarangKeluar/" + Ps_comID.ToUpper.Trim + "/" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "/" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         ' The data source is set before the parameters, and the report is assigned to the viewer
         ' only after both are set.
         RptLaporan.SetDataSource(DSWH1)
@@ -244,18 +244,18 @@ Public Class FrmKeluarPrint
         Dim conn As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim st As String = ""
-        conn = Con.F_con(ConDb.sqlserver, ConDb.UID, ConDb.PWD, ConDb.Database)
+        conn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             conn.Open()
             If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
-                st = "Select idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp " & _
+                st = "Select barangtrans.idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp " & _
                 "FROM barangkeluark,barang,barangkeluar,barangtrans,supirkirim,satuanitem where barangtrans.idsupirkirim=supirkirim.idsupirkirim and barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangt=barangtrans.idbarangt and barang.idsatuani=satuanitem.idsatuani"
             Else
-                st = "Select idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp " & _
+                st = "Select barangtrans.idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp " & _
                 "FROM barangkeluark,barang,barangkeluar,barangtrans,supirkirim,satuanitem where barangtrans.idsupirkirim=supirkirim.idsupirkirim and barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangt=barangtrans.idbarangt and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar between @no1 and @no2"
-                st = st + " union all Select idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
+                st = st + " union all Select barangtrans.idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
           "FROM barangkeluark,barang,barangkeluar,barangtrans,supirkirim,satuanitem where barangtrans.idsupirkirim=supirkirim.idsupirkirim and barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangt=barangtrans.idbarangt and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar=@no2" & _
-            " union all Select idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
+            " union all Select barangtrans.idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
             "FROM barangkeluark,barang,barangkeluar,barangtrans,supirkirim,satuanitem where barangtrans.idsupirkirim=supirkirim.idsupirkirim and barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangt=barangtrans.idbarangt and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar=@no1" & _
             " order by tanggalt asc"
             End If
@@ -267,7 +267,7 @@ Public Class FrmKeluarPrint
             DSJual1.Tables("V_Laporan").Clear()
             While rdr.Read
                 Dim row As DataRow = DSJual1.Tables("V_Laporan").NewRow()
-                row("kdbeli") = IIf(IsDBNull(rdr("idkeluark")) = True, "", rdr("idkeluark"))
+                row("kdbeli") = IIf(IsDBNull(rdr("idbarangk")) = True, "", rdr("idbarangk"))
                 row("kdbarang") = rdr("idbarang")
                 row("namabarang") = ""
                 row("Ket") = IIf(IsDBNull(rdr("ketk")) = True, "", rdr("ketk"))
@@ -299,7 +299,7 @@ Public Class FrmKeluarPrint
         End Try
         conn.Close()
         Dim RptLaporan As New RptFrmSJGudangPrint
-        Dim Fstring As String = "Rpt.BarangKeluar/" + ConDb.comp4.ToUpper.Trim + "/" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "/" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        Dim Fstring As String = "Rpt.BarangKeluar/" + Ps_comID.ToUpper.Trim + "/" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "/" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         RptLaporan.SetDataSource(DSJual1)
         RptLaporan.SetParameterValue("Judul", Fstring)
         RptLaporan.SetParameterValue("Kondisi", strcons)

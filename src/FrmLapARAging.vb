@@ -11,7 +11,7 @@ Public Class FrmLapARAging
     Private Sub FrmLapARAging_GotFocus(sender As Object, e As EventArgs) Handles MyBase.GotFocus
         With CType(Me.MdiParent, FrmMain)
             Dim UR As New WELTEVIKUser
-            UR.F_frmrights(UserID, "FrmLapARAging")
+            UR.F_frmrights(Ps_Group, "FrmLapARAging")
 
             'SET Ukuran FORM
             If .Width >= 1000 Then
@@ -25,7 +25,7 @@ Public Class FrmLapARAging
     Private Sub FrmLapARAging_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         With CType(Me.MdiParent, FrmMain)
             Dim UR As New WELTEVIKUser
-            UR.F_frmrights(UserID, "FrmLapARAging")
+            UR.F_frmrights(Ps_Group, "FrmLapARAging")
 
             'SET Ukuran FORM
             If .Width >= 1013 Then
@@ -79,7 +79,7 @@ Public Class FrmLapARAging
 
         Dim ML As New MySql.Data.MySqlClient.MySqlConnection
 
-        ML = Conn.F_con(Well, User, Pass, Port)
+        ML = Conn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         ' Cleared first so calling Pview again does not duplicate the lists.
         DT.Rows.Clear()
@@ -102,7 +102,7 @@ Public Class FrmLapARAging
             End While
             MySQLRD.Close()
 
-            Sqlstr = "SELECT fn_pelanggan_ID AS KD1,fn_pelanggan_name AS DESC1 FROM " & DBName & ".weltevik_ref_pelanggan"
+            Sqlstr = "SELECT fn_pelanggan_ID AS KD1,fn_pelanggan_name AS DESC1 FROM " & SvrDB_ & ".weltevik_ref_pelanggan"
 
             MySQLCmd = New MySql.Data.MySqlClient.MySqlCommand(Sqlstr, ML)
             MySQLRD = MySQLCmd.ExecuteReader
@@ -117,7 +117,7 @@ Public Class FrmLapARAging
             End While
             MySQLRD.Close()
 
-            Sqlstr = "SELECT fn_pelanggan_ID AS KD1,fn_pelanggan_name AS DESC1 FROM " & DBName & ".weltevik_ref_pelanggan"
+            Sqlstr = "SELECT fn_pelanggan_ID AS KD1,fn_pelanggan_name AS DESC1 FROM " & SvrDB_ & ".weltevik_ref_pelanggan"
 
             MySQLCmd = New MySql.Data.MySqlClient.MySqlCommand(Sqlstr, ML)
             MySQLRD = MySQLCmd.ExecuteReader
@@ -192,7 +192,7 @@ Public Class FrmLapARAging
             rptARA.SetParameterValue("FName", NmFile)
             CRptV.Visible = True
             CRptV.ReportSource = rptARA
-            If UserLevel = 1 Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else
@@ -214,7 +214,7 @@ Public Class FrmLapARAging
             rptARA.SetParameterValue("FName", NmFile)
             CRptV.Visible = True
             CRptV.ReportSource = rptARA
-            If UserLevel = 1 Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else
@@ -232,13 +232,13 @@ Public Class FrmLapARAging
         Dim MyCBO As String = ""
 
         Me.Cursor = Cursors.WaitCursor
-        MyConn = Conn.F_con(Well, User, Pass, Port)
+        MyConn = Conn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         ' Cleared on every run so a second View does not stack rows from the previous one.
         dSet.Tables("rptCustomer").Rows.Clear()
 
         If CBoPelanggan.Text.Trim <> "" Then
-            Dim Rw As DataRow() = DtPel.Select("fn_pelanggan_name = '" + CBoPelanggan.Text.Replace("'", "''") + "'", "")
+            Dim Rw As DataRow() = DtPel.Select("DESC1 = '" + CBoPelanggan.Text.Replace("'", "''") + "'", "")
             Dim x As Integer
             For x = 0 To Rw.Length - 1
                 ' Only the first match is used; an empty MyCBO means no customer filter is added.
@@ -261,7 +261,7 @@ Public Class FrmLapARAging
 
                 If MyCBO <> "" Then
 
-                    Sqlstr = Sqlstr & " WHERE fn_pelanggan_ID = @pelanggan;"
+                    Sqlstr = "CALL PROC_RPT_ARAGING (@tgl,@user,@pelanggan);"
 
                 End If
             End If
@@ -270,7 +270,7 @@ Public Class FrmLapARAging
             ' The date goes as a yyyy-MM-dd string; @pelanggan is always bound, even when the text
             ' does not use it.
             MySQLCmd.Parameters.AddWithValue("@tgl", (DTPTgl1.Value).ToString("yyyy-MM-dd"))
-            MySQLCmd.Parameters.AddWithValue("@user", User)
+            MySQLCmd.Parameters.AddWithValue("@user", Ps_User)
             MySQLCmd.Parameters.AddWithValue("@pelanggan", MyCBO)
             MySQLCmd.CommandTimeout = 100
             MySQLRD = MySQLCmd.ExecuteReader
@@ -291,6 +291,7 @@ Public Class FrmLapARAging
                 Dim Origin_Amt As Double = IIf(IsDBNull(MySQLRD.Item("DebitOriGin")) = True, 0, MySQLRD.Item("DebitOriGin"))
 
                 Dim nRow As DataRow = dSet.Tables("rptCustomer").NewRow
+                nRow.Item("fn_pelanggan") = MySQLRD.Item("fn_pelanggan_ID")
                 nRow.Item("PerTglStr") = "Per Tanggal : " + (DTPTgl1.Value.ToString("dd/MM/yyyy"))
                 nRow.Item("fs_pelanggan_Name") = FormAR + ": " & IIf(IsDBNull(MySQLRD.Item("fn_pelanggan_name")) = True, "", MySQLRD.Item("fn_pelanggan_name"))
                 nRow.Item("lastPayment") = Tgl
@@ -328,7 +329,7 @@ Public Class FrmLapARAging
             If CBoPelanggan.Text.Trim <> "" Then
                 If MyCBO <> "" Then
 
-                    Sqlstr = Sqlstr & " WHERE fn_pelanggan_ID = @pelanggan;"
+                    Sqlstr = "CALL PROC_RPT_ARAGING_KONS (@tgl,@tgl,@user,@pelanggan);"
                 End If
 
             End If
@@ -336,7 +337,7 @@ Public Class FrmLapARAging
 
             MySQLCmd = New MySql.Data.MySqlClient.MySqlCommand(Sqlstr, MyConn)
             MySQLCmd.Parameters.AddWithValue("@tgl", (DTPTgl1.Value).ToString("yyyy-MM-dd"))
-            MySQLCmd.Parameters.AddWithValue("@user", User)
+            MySQLCmd.Parameters.AddWithValue("@user", Ps_User)
             MySQLCmd.Parameters.AddWithValue("@pelanggan", MyCBO)
             MySQLCmd.CommandTimeout = 100
             MySQLRD = MySQLCmd.ExecuteReader

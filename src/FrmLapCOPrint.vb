@@ -14,11 +14,11 @@ Public Class FrmLapCOPrint
 
     Private Sub FrmLapCOPrint_GotFocus(sender As Object, e As System.EventArgs) Handles Me.GotFocus
         ' Rights are applied on load and again each time the form gets focus.
-        KonsUsr.F_frmrights(Var.UserType, Me.Name)
+        KonsUsr.F_frmrights(Ps_Group, Me.Name)
     End Sub
 
     Private Sub FrmLapCOPrint_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        KonsUsr.F_frmrights(Var.UserType, Me.Name)
+        KonsUsr.F_frmrights(Ps_Group, Me.Name)
         Dim Col As New DataColumn
         Dim Col2 As New DataColumn
         Col.ColumnName = "Pelanggan"
@@ -27,14 +27,14 @@ Public Class FrmLapCOPrint
         dt.Columns.Add(Col2)
         ' The Close call sits after the Try, so the connection is released even when loading
         ' fails.
-        Con = Kons.F_con(Var.ServerName, Var.DbName, Var.MyUserName, Var.MyPassword)
+        Con = Kons.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Con.Open()
             ' Only accounts in the current group that are flagged consigment = '1' are offered as
             ' customers.
             strSQL = "SELECT c.def,c.name FROM chartofaccount c WHERE c.category = @grp and c.consigment = '1' ORDER BY c.type_,c.group_,c.category,c.def"
             CMD = New MySqlCommand(strSQL, Con)
-            CMD.Parameters.AddWithValue("@grp", Var.Group)
+            CMD.Parameters.AddWithValue("@grp", Ps_Group)
             Dim rsData As MySqlDataReader
             rsData = CMD.ExecuteReader
             While rsData.Read
@@ -99,7 +99,7 @@ Public Class FrmLapCOPrint
         If CBoCus.Text.Trim <> "" Then
             Cutomer = CBoCus.ActiveRow.Cells(0).Text.Trim
         End If
-        Conn = Kons.F_con(Var.ServerName, Var.DbName, Var.MyUserName, Var.MyPassword)
+        Conn = Kons.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim DSLapJual As DSLapPenjualan
         DSLapJual = New DSLapPenjualan
         Try
@@ -156,7 +156,7 @@ Public Class FrmLapCOPrint
                 SQL += ") As CashIn where D.noref = CashIn.trnumb ORDER BY D.noref"
             End If
             CMD = New MySqlCommand(SQL, Conn)
-            CMD.Parameters.AddWithValue("@grp", Var.Group)
+            CMD.Parameters.AddWithValue("@grp", Ps_Group)
             ' Every query shape takes its values from this single parameter set, so all parameters
             ' are added whichever branch built the SQL.
             CMD.Parameters.AddWithValue("@cust", Cutomer.Trim)
@@ -232,7 +232,7 @@ Public Class FrmLapCOPrint
                 ' Str puts a leading space before non-negative numbers and does not pad. Month and
                 ' day are padded by Right("00" & n, 2), so 7 becomes "07". Hours, minutes and
                 ' seconds are not padded: 9, 5 and 7 print as " 9: 5: 7".
-                Par = "Nama : " & Var.CompName.ToUpper().Trim() & " / Printed On : " & Str(Now.Year)
+                Par = "Nama : " & Ps_comID.ToUpper().Trim() & " / Printed On : " & Str(Now.Year)
                 Par += Microsoft.VisualBasic.Right("00" & Now.Month, 2)
                 Par += Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "/"
                 Par += Str(Now.TimeOfDay.Hours) & ":"
@@ -245,7 +245,7 @@ Public Class FrmLapCOPrint
                 CRptV.Visible = True
                 CRptV.ReportSource = rp
                 ' Print and export buttons appear only when TouchScreen is 1.
-                If Var.TouchScreen = 1 Then
+                If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
                 Else
@@ -255,7 +255,7 @@ Public Class FrmLapCOPrint
             End If
             If RBtn2.Checked Then
                 Dim rp As New RptFrmLapCOPrint
-                Par = "Nama : " & Var.CompName.ToUpper().Trim() & " / Printed On : " & Str(Now.Year)
+                Par = "Nama : " & Ps_comID.ToUpper().Trim() & " / Printed On : " & Str(Now.Year)
                 Par += Microsoft.VisualBasic.Right("00" & Now.Month, 2)
                 Par += Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "/"
                 Par += Str(Now.TimeOfDay.Hours) & ":"
@@ -267,7 +267,7 @@ Public Class FrmLapCOPrint
                 rp.SetParameterValue("Par2", Par2)
                 CRptV.Visible = True
                 CRptV.ReportSource = rp
-                If Var.TouchScreen = 1 Then
+                If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
                 Else
@@ -279,7 +279,7 @@ Public Class FrmLapCOPrint
         Else
             If RBtn1.Checked Then
                 Dim rp As New RptFrmLapCOPrint1A
-                Par = "Nama : " & Var.CompName.ToUpper().Trim() & " / Printed On : " & Str(Now.Year)
+                Par = "Nama : " & Ps_comID.ToUpper().Trim() & " / Printed On : " & Str(Now.Year)
                 Par += Microsoft.VisualBasic.Right("00" & Now.Month, 2)
                 Par += Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "/"
                 Par += Str(Now.TimeOfDay.Hours) & ":"
@@ -291,7 +291,7 @@ Public Class FrmLapCOPrint
                 rp.SetParameterValue("Par2", Par2)
                 CRptV.Visible = True
                 CRptV.ReportSource = rp
-                If Var.TouchScreen = 1 Then
+                If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
                 Else
@@ -301,7 +301,7 @@ Public Class FrmLapCOPrint
             End If
             If RBtn2.Checked Then
                 Dim rp As New RptFrmLapCOPrint1
-                Par = "Nama : " & Var.CompName.ToUpper().Trim() & " / Printed On : " & Str(Now.Year)
+                Par = "Nama : " & Ps_comID.ToUpper().Trim() & " / Printed On : " & Str(Now.Year)
                 Par += Microsoft.VisualBasic.Right("00" & Now.Month, 2)
                 Par += Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "/"
                 Par += Str(Now.TimeOfDay.Hours) & ":"
@@ -313,7 +313,7 @@ Public Class FrmLapCOPrint
                 rp.SetParameterValue("Par2", Par2)
                 CRptV.Visible = True
                 CRptV.ReportSource = rp
-                If Var.TouchScreen = 1 Then
+                If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
                 Else

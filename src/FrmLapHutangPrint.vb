@@ -10,6 +10,8 @@ Public Class FrmLapHutangPrint
     Dim KU As New WELTEVIKUser
     Dim KT As New WELTEVIKTra
     Dim dtsup As New DataTable
+    ' The plant join spliced after each FROM/JOIN; none here, so every plant is read.
+    Dim XPlant As String = ""
 
     Private Sub FrmLapPenjualanDetail_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' The date picker gets focus on every activation, not only the first.
@@ -18,11 +20,11 @@ Public Class FrmLapHutangPrint
 
     Private Sub FrmLapPenjualanDetail_GotFocus(sender As Object, e As System.EventArgs) Handles Me.GotFocus
         ' Rights are checked again on focus as well as on load.
-        KU.F_frmrights(XFrmName, "Report")
+        KU.F_frmrights(Ps_Group, "Report")
     End Sub
 
     Private Sub FrmLapPenjualanDetail_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        KU.F_frmrights(XFrmName, "Report")
+        KU.F_frmrights(Ps_Group, "Report")
 
         Dim dcsup As DataColumn
         Dim dcsup1 As DataColumn
@@ -40,7 +42,7 @@ Public Class FrmLapHutangPrint
         Dim V_CRd As MySqlDataReader
         Dim V_CConn As New MySqlConnection
 
-        V_CConn = KP.F_con(Pub_Conn, Pub_ConnUsr, Pub_ConnPwd, Pub_DB)
+        V_CConn = KP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             V_CConn.Open()
             Dim V_CStr As String = "SELECT PCode , PName FROM MSupplier " & XPlant & "  Order By Pcode & Pname"
@@ -117,7 +119,7 @@ Public Class FrmLapHutangPrint
         Dim V_CConn As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim V_CStr As String = ""
-        V_CConn = KP.F_con(Pub_Conn, Pub_ConnUsr, Pub_ConnPwd, Pub_DB)
+        V_CConn = KP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim Xsup As String = ""
         If CBoSup.Text.Trim <> "" Then
@@ -250,7 +252,7 @@ Public Class FrmLapHutangPrint
 
         ' Print and export are offered only when Pub_Hakakses is "SYSTEM". Every other value hides
         ' both buttons.
-        If Pub_Hakakses = "SYSTEM" Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else
@@ -266,7 +268,7 @@ Public Class FrmLapHutangPrint
         Dim V_CConn As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim V_CStr As String = ""
-        V_CConn = KP.F_con(Pub_Conn, Pub_ConnUsr, Pub_ConnPwd, Pub_DB)
+        V_CConn = KP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim Xsup As String = ""
         If CBoSup.Text.Trim <> "" Then
@@ -400,7 +402,7 @@ Public Class FrmLapHutangPrint
         CRptV.Visible = True
         CRptV.ReportSource = ReportData
 
-        If Pub_Hakakses = "SYSTEM" Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else
@@ -418,7 +420,7 @@ Public Class FrmLapHutangPrint
         Dim V_CConn As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim V_CStr As String = ""
-        V_CConn = KP.F_con(Pub_Conn, Pub_ConnUsr, Pub_ConnPwd, Pub_DB)
+        V_CConn = KP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim xsup As String = ""
         xsup = ""
@@ -517,7 +519,7 @@ Public Class FrmLapHutangPrint
         CRptV.Visible = True
         CRptV.ReportSource = ReportData
 
-        If Pub_Hakakses = "SYSTEM" Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

@@ -7,6 +7,8 @@ Public Class FrmLapOutSPembelianPrint
     Dim Sqlcmd As MySqlCommand
     Dim dt As New DataTable
     Dim Sqlstr As String
+    ' The active mark of the suppliers and receipts this report lists.
+    Dim KodeAktif As String = "1"
 
     Private Sub FrmLapKartuStok_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Dtp1.Select()
@@ -14,11 +16,11 @@ Public Class FrmLapOutSPembelianPrint
 
     Private Sub FrmLapKartuStok_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Form rights are reapplied each time the form gets focus, as well as on load.
-        CUser.F_frmrights(Userid, "FrmLapOutSPembelianPrint")
+        CUser.F_frmrights(Ps_Group, "FrmLapOutSPembelianPrint")
     End Sub
 
     Private Sub FrmLapKartuStok_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        CUser.F_frmrights(Userid, "FrmLapOutSPembelianPrint")
+        CUser.F_frmrights(Ps_Group, "FrmLapOutSPembelianPrint")
         Dim T_Col1 As New DataColumn
         Dim T_Col2 As New DataColumn
         T_Col1.ColumnName = "KD_Sup"
@@ -26,7 +28,7 @@ Public Class FrmLapOutSPembelianPrint
         dt.Columns.Add(T_Col1)
         dt.Columns.Add(T_Col2)
 
-        Sqlcon = CSistem.F_con(DbServer, DbUser, DbPass, DBName)
+        Sqlcon = CSistem.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Sqlcon.Open()
             Sqlstr = "SELECT*from supplier where Kd_Aktif=@KodeAktif"
@@ -55,7 +57,7 @@ Public Class FrmLapOutSPembelianPrint
         CBoSup.DisplayLayout.Bands(0).Columns(0).Width = 100
         CBoSup.DisplayLayout.Bands(0).Columns(1).Width = 200
 
-        If UserLevel = 1 Then
+        If Ps_ap11 = 1 Then
             Me.CBoxPrice.Visible = True
         Else
             Me.CBoxPrice.Visible = False
@@ -109,7 +111,7 @@ Public Class FrmLapOutSPembelianPrint
             Kd_Sup = CBoSup.ActiveRow.Cells(0).Text.Trim
         End If
 
-        Sqlconn = CSistem.F_con(DbServer, DbUser, DbPass, DBName)
+        Sqlconn = CSistem.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim DtSt As New DSLapPembelian
         Try
             Sqlconn.Open()
@@ -231,7 +233,7 @@ Public Class FrmLapOutSPembelianPrint
         If CBoxPrice.Checked = True Then
             Dim VRpt As New RptFrmLapOutSPembelianPrint1
             ' The time parts are not zero-padded, so 09:05:07 prints as "957".
-            Periode = "Dicetak Oleh : " & UserName.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) &
+            Periode = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) &
             " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
             w = Dtp1.Value.ToString("dd-MM-yyyy") & " s/d " & Dtp2.Value.ToString("dd-MM-yyyy")
             ' In single-date mode the period label is " s/d " followed by Dtp1 alone.
@@ -244,7 +246,7 @@ Public Class FrmLapOutSPembelianPrint
             CRptV.Visible = True
             CRptV.ReportSource = VRpt
             ' Only UserGroup 1 gets the print and export buttons.
-            If UserGroup = 1 Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else
@@ -253,7 +255,7 @@ Public Class FrmLapOutSPembelianPrint
             End If
         Else
             Dim VRpt As New RptFrmLapOutSPembelianPrint
-            Periode = "Dicetak Oleh : " & UserName.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) &
+            Periode = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) &
               Strings.Right("0" & Now.Day, 2) &
               " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
 
@@ -266,7 +268,7 @@ Public Class FrmLapOutSPembelianPrint
             VRpt.SetParameterValue("Per", w)
             CRptV.Visible = True
             CRptV.ReportSource = VRpt
-            If UserGroup = 1 Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else

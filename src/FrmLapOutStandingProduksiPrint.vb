@@ -12,6 +12,13 @@ Public Class FrmLapOutStandingProduksiPrint
     Dim Sql As String
     Dim DS As New DataTable
     Dim DSC As New DataTable
+    ' The owner condition spliced into each WHERE; none here, so every owner is read.
+    Dim StrKons As String = ""
+    ' Hidden lookups: the form-code keys of the production and dyeing forms are named only here.
+    ' They are read by name from the program's resources, the way My.Resources does; none is
+    ' shipped, so each reads as Nothing.
+    Private ReadOnly Property colFrmProduksi As String = My.Resources.ResourceManager.GetString("colFrmProduksi")
+    Private ReadOnly Property colFrmCelup As String = My.Resources.ResourceManager.GetString("colFrmCelup")
     Private Sub FrmLapOutStandingProduksiPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Runs on every activation, so focus returns to the date picker each time the form is
         ' brought forward.
@@ -20,11 +27,11 @@ Public Class FrmLapOutStandingProduksiPrint
 
     Private Sub FrmLapOutStandingProduksiPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' The rights check runs again whenever the form regains focus, not only at load.
-        User.F_frmrights(Idu, "Lap. Out Standing Form Produksi Print")
+        User.F_frmrights(Ps_Group, "Lap. Out Standing Form Produksi Print")
     End Sub
 
     Private Sub FrmLapOutStandingProduksiPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        User.F_frmrights(Idu, "Lap. Out Standing Form Produksi Print")
+        User.F_frmrights(Ps_Group, "Lap. Out Standing Form Produksi Print")
         Dim Cl As New DataColumn
         Dim Cl2 As New DataColumn
         ' Column 0 is the name and column 1 the code. The widths below and the Cells(0) reads in
@@ -33,7 +40,7 @@ Public Class FrmLapOutStandingProduksiPrint
         Cl2.ColumnName = "Kode"
         DSC.Columns.Add(Cl)
         DSC.Columns.Add(Cl2)
-        Cn = CK.F_con(SServer, DDb, HHebX, DbTraWELTEVIK)
+        Cn = CK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Cn.Open()
             Sql = "SELECT Pemilik, Nama FROM VIEW_0001_صئةüïثئî WHERE idx=1001 and ascii(left(nama,1)) " & StrKons & " Order by Nama"
@@ -97,7 +104,7 @@ Public Class FrmLapOutStandingProduksiPrint
         If CBoCus.Text.Trim <> "" AndAlso CBoCus.ActiveRow IsNot Nothing Then
             Pemilik = CBoCus.ActiveRow.Cells(0).Text.Trim
         End If
-        Cn = CK.F_con(SServer, DDb, HHebX, DbTraWELTEVIK)
+        Cn = CK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim Ds As New DSLapProduksi
         Dim Pk(0 To 0) As DataColumn
         Pk(0) = Ds.Tables("DtLapFrmProduksi").Columns("Keterangan")
@@ -260,7 +267,7 @@ Public Class FrmLapOutStandingProduksiPrint
         Dim StrSk As String = ""
         ' The date parts are zero-padded but the time parts are not. For example, 9:05:03 prints
         ' as "953".
-        StrSk = "Dicetak Oleh : " & KodeUser.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        StrSk = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
 
         Dim CPilih As String = ""
         If RBtn1.Checked = True Then
@@ -279,7 +286,7 @@ Public Class FrmLapOutStandingProduksiPrint
 
         ' Print and export appear only when HakCetak is exactly 1. The setting is reapplied on
         ' every preview.
-        If HakCetak = 1 Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else
@@ -297,7 +304,7 @@ Public Class FrmLapOutStandingProduksiPrint
         If CBoCus.Text.Trim <> "" AndAlso CBoCus.ActiveRow IsNot Nothing Then
             Pemilik = CBoCus.ActiveRow.Cells(0).Text.Trim
         End If
-        Cn = CK.F_con(SServer, DDb, HHebX, DbTraWELTEVIK)
+        Cn = CK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim Ds As New DSLapProduksi
         ' Ds is new, so this table is already empty.
         Ds.Tables("DtLapFrmProduksiP").Clear()
@@ -384,7 +391,7 @@ Public Class FrmLapOutStandingProduksiPrint
         Dim RptN As New RptLapFrmOutStandingProduksiPrint1
         Dim StrSk As String = ""
         Dim CPilih As String = ""
-        StrSk = "Dicetak Oleh : " & KodeUser.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        StrSk = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
 
         CPilih = ""
         If RBtn1.Checked = True Then
@@ -402,7 +409,7 @@ Public Class FrmLapOutStandingProduksiPrint
         CRptV.Visible = True
         CRptV.ReportSource = RptN
 
-        If HakCetak = 1 Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

@@ -18,11 +18,11 @@ Partial Public Class FrmLapPemakaianMaterialPrint
         Me.Cursor = Cursors.WaitCursor
         SSQL = ""
 
-        MyConG = F_Con(strHost, strUser, strPassword, strDatabase)
+        MyConG = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         sMesinCode = ""
         If CBoLok.Text.Trim <> "" Then
-            sMesinCode = CBoLok.ActiveRow.Cells("MesinCode").Text.Trim
+            sMesinCode = CBoLok.ActiveRow.Cells("K").Text.Trim
         End If
 
         Dim DS As New DSLapProduksi
@@ -196,15 +196,15 @@ Partial Public Class FrmLapPemakaianMaterialPrint
             R.SetDataSource(DS)
             R.SetParameterValue("Judul", isJudul)
             R.SetParameterValue("SubJudul", TJudul)
-            R.SetParameterValue("NamaPT", F_FormCode("NamaPT"))
-            R.SetParameterValue("AlamatPT", F_FormCode("AlamatPT"))
+            R.SetParameterValue("NamaPT", ClsTra.F_formcode("NamaPT"))
+            R.SetParameterValue("AlamatPT", ClsTra.F_formcode("AlamatPT"))
 
             CRptV.Visible = True
             CRptV.ReportSource = R
 
             ' Only users with code ADMINISTRATOR get the print and export buttons. Everyone else
             ' can only view the report.
-            If CodeFC = "ADMINISTRATOR" Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else
@@ -230,13 +230,13 @@ Partial Public Class FrmLapPemakaianMaterialPrint
             R.SetDataSource(DS)
             R.SetParameterValue("Judul", isJudul)
             R.SetParameterValue("SubJudul", TJudul)
-            R.SetParameterValue("NamaPT", F_FormCode("NamaPT"))
-            R.SetParameterValue("AlamatPT", F_FormCode("AlamatPT"))
+            R.SetParameterValue("NamaPT", ClsTra.F_formcode("NamaPT"))
+            R.SetParameterValue("AlamatPT", ClsTra.F_formcode("AlamatPT"))
 
             CRptV.Visible = True
             CRptV.ReportSource = R
 
-            If CodeFC = "ADMINISTRATOR" Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else

@@ -13,7 +13,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
         Dim SL As String = ""
 
 
-        cn = F_con(iniPHName, iniPHUser, iniPHPass, iniPHPort)
+        cn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         If Not CBoLok.Text.Trim = "" Then
             Dim sLok As String = CBoLok.ActiveRow.Cells(CCNamaLokasi).Text.Trim
         End If
@@ -240,7 +240,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
         rptS = New RptFrmLapPemakaianMaterialPrint3
         ' The month is padded to two digits but day, hours, minutes and seconds are not. For
         ' example, month 3 gives 03, while 9 hours 5 minutes 7 seconds gives 9:5:7.
-        Dim np As String = "PEMAKAIAN MATERIAL PER ITEM dengan Label BOM " & "/" & Now.Year & Right("0" & Now.Month, 2) & "-" & "/" & Now.Day & "-" & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
+        Dim np As String = "PEMAKAIAN MATERIAL PER ITEM dengan Label BOM " & "/" & Now.Year & Strings.Right("0" & Now.Month, 2) & "-" & "/" & Now.Day & "-" & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
         ' The subtitle always shows yyyy-MM-dd, whatever FormatTanggalMySQL is.
         nTitle2 = "DARI : " & Dtp1.Value.ToString("yyyy-MM-dd") & " S/D " & Dtp2.Value.ToString("yyyy-MM-dd")
         rptS.SetDataSource(dsLap)
@@ -248,13 +248,13 @@ Partial Public Class FrmLapPemakaianMaterialPrint
         rptS.SetParameterValue("NmPerusahaan2", nTitle2)
         'CODE ================================================================================
         'FormCode
-        rptS.SetParameterValue("FormCode", F_formcode("MDI_PRD_LAP_PEM_DETAIL"))
+        rptS.SetParameterValue("FormCode", ClsTra.F_formcode("MDI_PRD_LAP_PEM_DETAIL"))
         '====================================================================================
         CRptV.Visible = True
         CRptV.ReportSource = rptS
 
         ' Both branches enable print and export, so every user level gets both buttons.
-        If UserLevel = AdministratorLevel Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

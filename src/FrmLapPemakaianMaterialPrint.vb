@@ -30,9 +30,23 @@ Partial Public Class FrmLapPemakaianMaterialPrint
     Dim cmd As MySqlCommand
     Dim sSqlLokasi As String
 
-    Dim mTabelLokasi, mTabelKategori, mTabelTipe As DataTable
-    Dim Con As WELTEVIK
-    Dim ClsUser As WELTEVIKUser
+    Dim mTabelLokasi As New DataTable, mTabelKategori As New DataTable, mTabelTipe As New DataTable
+    Dim Con As New WELTEVIK
+    Dim ClsUser As New WELTEVIKUser
+    Dim ClsTra As New WELTEVIKTra
+    ' The condition appended to the location query; none here, so every location is listed.
+    Dim cth_Selamanya As String = ""
+    ' The location combo's name column, the date format of the SQL literals, and whether the
+    ' location box shows for the usage and BOM reports.
+    Dim CCNamaLokasi As String = "N"
+    Dim FormatTanggalMySQL As String = "yyyy-MM-dd"
+    Dim sys As Boolean = False
+
+    Private components As System.ComponentModel.IContainer
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
 
     Private Sub FrmLapPemakaianMaterialPrint_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Activated fires on every return to the form, so focus always goes back to the start
@@ -43,10 +57,10 @@ Partial Public Class FrmLapPemakaianMaterialPrint
 
     Private Sub FrmLapPemakaianMaterialPrint_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
         ' Rights are checked again each time the form regains focus, not only on load.
-        ClsUser.F_frmrights(FrmMain.UserID, "LapPemakaianMaterial")
+        ClsUser.F_frmrights(Ps_Group, "LapPemakaianMaterial")
     End Sub
     Private Sub FrmLapPemakaianMaterialPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ClsUser.F_frmrights(FrmMain.UserID, "LapPemakaianMaterial")
+        ClsUser.F_frmrights(Ps_Group, "LapPemakaianMaterial")
 
         Dim XKd As New DataColumn
         Dim XNm As New DataColumn
@@ -69,11 +83,11 @@ Partial Public Class FrmLapPemakaianMaterialPrint
         XKd4.ColumnName = "K"
         mTabelTipe.Columns.Add(XKd4)
 
-        cn = Con.F_con(FrmMain.User, FrmMain.Pass, FrmMain.Data, FrmMain.Port)
+        cn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cn.Open()
 
-            sSqlLokasi = "SELECT * FROM LOKASI" & FrmMain.cth_Selamanya & ""
+            sSqlLokasi = "SELECT * FROM LOKASI" & cth_Selamanya & ""
             cmd = New MySqlCommand(sSqlLokasi, cn)
 
             Dim dr As MySqlDataReader = cmd.ExecuteReader()
@@ -117,7 +131,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
     End Sub
 
     Public Sub Ptipe()
-        cn = Con.F_con(FrmMain.User, FrmMain.Pass, FrmMain.Data, FrmMain.Port)
+        cn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         'menampilkan tipe material
         mTabelTipe.Rows.Clear()
         Try

@@ -9,6 +9,8 @@ Public Class FrmLapPemakaianToolsPrint
     Dim Cmd As MySqlCommand
     Dim StrSql As String
     Dim Dtpnl1 As System.Data.DataTable = New System.Data.DataTable
+    ' The inventory category whose classes (the tools) the class list offers.
+    Dim C_cat As String = "1"
 
     ''' <summary>
     ''' This handles Activated rather than GotFocus, so the start date gets focus each time the form
@@ -20,11 +22,11 @@ Public Class FrmLapPemakaianToolsPrint
 
     Private Sub FrmLapProduksi2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Rights are checked again whenever the form gets focus, not only on load.
-        Call ClsUser.F_frmrights(G.UserLog, "Lap.Pemakaian Tools Print")
+        Call ClsUser.F_frmrights(Ps_Group, "Lap.Pemakaian Tools Print")
     End Sub
 
     Private Sub FrmLapProduksi2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call ClsUser.F_frmrights(G.UserLog, "Lap.Pemakaian Tools Print")
+        Call ClsUser.F_frmrights(Ps_Group, "Lap.Pemakaian Tools Print")
 
         Dim ColIDD As New System.Data.DataColumn
         Dim ColCode As New DataColumn
@@ -35,14 +37,14 @@ Public Class FrmLapPemakaianToolsPrint
         Dtpnl1.Columns.Add(ColIDD)
         Dtpnl1.Columns.Add(ColCode)
 
-        Concpnl = ClsWELTEVIK.F_con(G.C_srv, G.C_usr, G.C_pwd, G.C_dbs)
+        Concpnl = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             Concpnl.Open()
 
             StrSql = "Select ID,code from invensiclass where idinvensicat=@Cat order by invensiclass"
             Cmd = New MySqlCommand(StrSql, Concpnl)
-            Cmd.Parameters.AddWithValue("@Cat", G.C_cat)
+            Cmd.Parameters.AddWithValue("@Cat", C_cat)
             Dim Readerpnl As MySqlDataReader = Cmd.ExecuteReader
             While Readerpnl.Read = True
                 Dim DRrow As DataRow
@@ -113,7 +115,7 @@ Public Class FrmLapPemakaianToolsPrint
         Cursor = Cursors.WaitCursor
 
         Strsqlpnl = ""
-        Conpnl = ClsWELTEVIK.F_con(G.C_srv, G.C_usr, G.C_pwd, G.C_dbs)
+        Conpnl = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim formcodepnl As String = ClsTra.F_formcode("Lap.Pemakaian Tools Print")
 
         Dim CLID As String = ""
@@ -181,7 +183,7 @@ Public Class FrmLapPemakaianToolsPrint
         Dim TitlePnl As String
         ' Each date and time part is left-padded to two digits, giving yyyyMMddHHmmss. For
         ' example, hour 9, minute 5 and second 3 become "090503".
-        TitlePnl = "printed by : " & G.UserLog.ToUpper.Trim & " at : " & Now.Year & Strings.Right("00" & Now.Month, 2) &
+        TitlePnl = "printed by : " & Ps_User.ToUpper.Trim & " at : " & Now.Year & Strings.Right("00" & Now.Month, 2) &
                    Strings.Right("00" & Now.Day, 2) & Strings.Right("00" & Now.TimeOfDay.Hours, 2) &
                    Strings.Right("00" & Now.TimeOfDay.Minutes, 2) & Strings.Right("00" & Now.TimeOfDay.Seconds, 2)
 
@@ -197,7 +199,7 @@ Public Class FrmLapPemakaianToolsPrint
 
         ' Only a user logged in exactly as "ADMINISTRATOR" gets print and export. This is set
         ' again on every preview.
-        If G.UserLog = "ADMINISTRATOR" Then
+        If Ps_ap11 = 1 Then
             Me.CRptV.ShowPrintButton = True
             Me.CRptV.ShowExportButton = True
         Else

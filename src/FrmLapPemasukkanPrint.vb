@@ -18,6 +18,8 @@ Public Class FrmLapPemasukkanPrint
     ''' Code elsewhere uses these indices.
     ''' </summary>
     Private tb As New DataTable
+    ' The Reff of no supplier: rows carrying it are left out of the lists.
+    Dim sReffKosong As String = ""
 #End Region
 
     Private Sub FrmLapPemasukkanPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -28,7 +30,7 @@ Public Class FrmLapPemasukkanPrint
 
     Private Sub FrmLapPemasukkanPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Rights are applied on Load and again whenever the form gets focus.
-        alu.F_frmrights(sUserName, "Gudang")
+        alu.F_frmrights(Ps_Group, "Gudang")
     End Sub
 
     Private Sub ChkPembelian_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkPembelian.CheckedChanged
@@ -51,7 +53,7 @@ Public Class FrmLapPemasukkanPrint
     End Sub
 
     Private Sub FrmLapPemasukkanPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        alu.F_frmrights(sUserName, "Gudang")
+        alu.F_frmrights(Ps_Group, "Gudang")
         CBoSup.Enabled = False
         Label3.Enabled = False
 
@@ -64,7 +66,7 @@ Public Class FrmLapPemasukkanPrint
         tb.Columns.Add(ds1)
         tb.Columns.Add(ds2)
 
-        Con = all.F_con(sDataSource, sDataBases, sUserID, sPassword)
+        Con = all.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Con.Open()
 
@@ -154,7 +156,7 @@ Public Class FrmLapPemasukkanPrint
             End If
         End If
 
-        cn = all.F_con(sDataSource, sDataBases, sUserID, sPassword)
+        cn = all.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim dst As New DsLapGudang
         Try
             cn.Open()
@@ -234,7 +236,7 @@ Public Class FrmLapPemasukkanPrint
         Dim Rpt As New RptFrmLapPemasukanPrint
 
         ' Date parts are padded to two digits, but time parts are not: 09:05:07 renders as "957".
-        StrHeader = "Report Generate " & sCompanyName.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        StrHeader = "Report Generate " & Ps_comID.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
 
         strPeriode = Dtp1.Value.ToString("dd-MMM-yyyy") & " S/D " & Dtp2.Value.ToString("dd-MMM-yyyy")
 
@@ -247,7 +249,7 @@ Public Class FrmLapPemasukkanPrint
         CRptV.Visible = True
         CRptV.ReportSource = Rpt
         ' Print and export buttons appear only when sREPPRINT is 1.
-        If sREPPRINT = 1 Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else
@@ -295,7 +297,7 @@ Public Class FrmLapPemasukkanPrint
             sup = CBoSup.ActiveRow.Cells(0).Text.Trim
         End If
 
-        cn = all.F_con(sDataSource, sDataBases, sUserID, sPassword)
+        cn = all.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim dst As New DsLapGudang
         Try
             cn.Open()
@@ -328,7 +330,7 @@ Public Class FrmLapPemasukkanPrint
             dst.Tables("DT_LapGeneral").Clear()
             Do While dr.Read
                 tg1 = dr("Date")
-                tg2 = dr("_pot")
+                tg2 = IIf(IsDBNull(dr("_pot")), tg1, dr("_pot"))
 
                 Dnew = dst.Tables("DT_LapGeneral").NewRow
                 Dnew("TypeInv") = (IIf(IsDBNull(dr.Item("Invoice")) = True, "", dr.Item("Invoice")))
@@ -391,7 +393,7 @@ Public Class FrmLapPemasukkanPrint
         ' nominal4, amount3, IdPrint, Subtot and logo.
         Dim Rpt As New RptFrmLapPemasukanPrint1
 
-        StrHeader = "Report Generate " & sCompanyName.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        StrHeader = "Report Generate " & Ps_comID.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
 
         strPeriode = Dtp1.Value.ToString("dd-MMM-yyyy") & " S/D " & Dtp2.Value.ToString("dd-MMM-yyyy")
 
@@ -402,7 +404,7 @@ Public Class FrmLapPemasukkanPrint
 
         CRptV.Visible = True
         CRptV.ReportSource = Rpt
-        If sREPPRINT = 1 Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

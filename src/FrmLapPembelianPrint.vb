@@ -15,11 +15,11 @@ Public Class FrmLapPembelianPrint
 
     Private Sub FrmLapPembelianPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Form rights are applied on load and again every time the form gets focus.
-        CUser.F_frmrights(Nm, "Laporan Pembelian Print")
+        CUser.F_frmrights(Ps_Group, "Laporan Pembelian Print")
     End Sub
 
     Private Sub FrmLapPembelianPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        CUser.F_frmrights(Nm, "Laporan Pembelian Print")
+        CUser.F_frmrights(Ps_Group, "Laporan Pembelian Print")
 
         Dim ColA As New DataColumn
         Dim colb As DataColumn = New DataColumn
@@ -32,12 +32,12 @@ Public Class FrmLapPembelianPrint
         DaTTb.Columns.Add(ColA)
         DaTTb.Columns.Add(colb)
 
-        ConX = Con.F_con(MySQL_Srv_WELTEVIK, MySQL_User_WELTEVIK, MySQL_Pass_WELTEVIK, MySQL_Db_WELTEVIK)
+        ConX = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             ConX.Open()
             Sqlstr = "Select distinct Kode,Nama from msupplier where Prsh=@Prsh"
             CmX = New MySqlCommand(Sqlstr, ConX)
-            CmX.Parameters.AddWithValue("@Prsh", Prsh)
+            CmX.Parameters.AddWithValue("@Prsh", Ps_comID)
             Dim Mrd As MySqlDataReader
             Mrd = CmX.ExecuteReader
             While Mrd.Read()
@@ -101,7 +101,7 @@ Public Class FrmLapPembelianPrint
             GsC = CBoSup.ActiveRow.Cells(0).Text.Trim
         End If
 
-        ConX = Con.F_con(MySQL_Srv_WELTEVIK, MySQL_User_WELTEVIK, MySQL_Pass_WELTEVIK, MySQL_Db_WELTEVIK)
+        ConX = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim RptDs As New DSLapPembelian
         Try
             ConX.Open()
@@ -126,7 +126,7 @@ Public Class FrmLapPembelianPrint
             Dim TglM As Date
 
             Dim CmdT As New MySqlCommand(GsT, ConX)
-            CmdT.Parameters.AddWithValue("@Prsh", Prsh)
+            CmdT.Parameters.AddWithValue("@Prsh", Ps_comID)
             CmdT.Parameters.AddWithValue("@Tgl1", Dtp1.Value.ToString("yyyy/MM/dd"))
             CmdT.Parameters.AddWithValue("@Tgl2", Dtp2.Value.ToString("yyyy/MM/dd"))
             CmdT.Parameters.AddWithValue("@Sup", GsC)
@@ -167,6 +167,8 @@ Public Class FrmLapPembelianPrint
                 ' gives JmlDisc 5000 and Jml 45000.
                 If D_row!Disc > 0 Then
                     D_row.Item("JmlDisc") = D_row!Qty * D_row!Hrg * (D_row!Disc / 100)
+                Else
+                    D_row.Item("JmlDisc") = 0
                 End If
                 D_row.Item("Jml") = D_row!Qty * D_row!Hrg - D_row!JmlDisc
                 Dim NPpn As Decimal = 0
@@ -205,7 +207,7 @@ Public Class FrmLapPembelianPrint
         End If
 
         ' Month and day are padded to two digits; hours, minutes and seconds are not.
-        GsLok = "FRM PEMBELIAN_" & NmPrsh.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "_" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        GsLok = "FRM PEMBELIAN_" & Ps_comID.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "_" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         Dim GSTan As String
         GSTan = Dtp1.Value.ToString("dd-MM-yyyy") & " s.d. - " & Dtp2.Value.ToString("dd-MM-yyyy")
         Rpt1.SetDataSource(RptDs)
@@ -217,7 +219,7 @@ Public Class FrmLapPembelianPrint
 
         ' Print and export buttons appear only for user type 48. They are reset on every preview,
         ' so an earlier state never carries over.
-        If MyUserTyp = 48 Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
 

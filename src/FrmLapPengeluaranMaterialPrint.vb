@@ -18,11 +18,11 @@ Public Class FrmLapPengeluaranMaterialPrint
 
     Private Sub FrmLapPengeluaranMaterialPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Access rights are reapplied each time the form regains focus, not only on load.
-        US.F_frmrights(UsrID, Name)
+        US.F_frmrights(Ps_Group, Name)
     End Sub
 
     Private Sub FrmLapPengeluaranMaterialPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        US.F_frmrights(UsrID, Name)
+        US.F_frmrights(Ps_Group, Name)
         Dim ColKodeLok As New DataColumn
         Dim ColNamaLok As New DataColumn
         ColKodeLok.ColumnName = "kdlok"
@@ -32,12 +32,12 @@ Public Class FrmLapPengeluaranMaterialPrint
 
         ' Fills the location list with the current branch's locations only. On failure a message
         ' is shown and the combo is bound to an empty list.
-        CONNX = CN.F_con(SvrName, MySUID, MySPwd, DBName)
+        CONNX = CN.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             CONNX.Open()
             SQLX = "SELECT kode_lok as 'KODE',nama_lok as 'NAMA LOKASI' from mst_lokasi where alias_lok=@alias"
             CMDX = New MySqlCommand(SQLX, CONNX)
-            CMDX.Parameters.AddWithValue("@alias", CabKode)
+            CMDX.Parameters.AddWithValue("@alias", KodeCabang)
             Dim DRX As MySqlDataReader
             DRX = CMDX.ExecuteReader()
             While DRX.Read
@@ -92,7 +92,7 @@ Public Class FrmLapPengeluaranMaterialPrint
         Dim CONN As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim SQL As String = ""
-        CONN = CN.F_con(SvrName, MySUID, MySPwd, "")
+        CONN = CN.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim LokX As String = ""
         If CBoLok.Text.Trim <> "" Then
             ' The location is taken from the selected row's code cell, not from the displayed
@@ -126,8 +126,8 @@ Public Class FrmLapPengeluaranMaterialPrint
                 End If
             End If
             Dim CMD As New MySqlCommand(SQL, CONN)
-            CMD.Parameters.AddWithValue("@cab", CabKode)
-            CMD.Parameters.AddWithValue("@mid", MID)
+            CMD.Parameters.AddWithValue("@cab", KodeCabang)
+            CMD.Parameters.AddWithValue("@mid", Ps_ID)
             CMD.Parameters.AddWithValue("@tgl1", Dtp1.Value.ToString("yyyy-MM-dd"))
             CMD.Parameters.AddWithValue("@tgl2", Dtp2.Value.ToString("yyyy-MM-dd"))
             CMD.Parameters.AddWithValue("@lok", LokX.Trim)
@@ -163,7 +163,7 @@ Public Class FrmLapPengeluaranMaterialPrint
             Dim report As New RptFrmLapPengeluaranMaterialPrint1
             ' Month and day are zero-padded (7 becomes "07"), but the time parts are not: 09:05:07
             ' gives "957".
-            Dim xPCode As String = CabKode.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Strings.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim xPCode As String = KodeCabang.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Strings.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
             Dim xPeriod As String = Dtp1.Value.ToString("dd/MM/yyyy") & " - " & Dtp2.Value.ToString("dd/MM/yyyy")
             report.SetDataSource(DS)
             report.SetParameterValue("PCode", xPCode)
@@ -174,7 +174,7 @@ Public Class FrmLapPengeluaranMaterialPrint
             CRptV.ReportSource = report
             ' Print and export appear only when the role is exactly "Admin". The comparison is
             ' case-sensitive.
-            If RoleUsr = "Admin" Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else
@@ -185,7 +185,7 @@ Public Class FrmLapPengeluaranMaterialPrint
 
         If RBtn2.Checked = True Then
             Dim report As New RptFrmLapPengeluaranMaterialPrint2
-            Dim xPCode As String = CabKode.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Strings.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim xPCode As String = KodeCabang.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Strings.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
             Dim xPeriod As String = Dtp1.Value.ToString("dd/MM/yyyy") & " - " & Dtp2.Value.ToString("dd/MM/yyyy")
             report.SetDataSource(DS)
             report.SetParameterValue("PCode", xPCode)
@@ -194,7 +194,7 @@ Public Class FrmLapPengeluaranMaterialPrint
             report.SetParameterValue("ncode", TR.F_formcode("Laporan Aktivitas"))
             CRptV.Visible = True
             CRptV.ReportSource = report
-            If RoleUsr = "Admin" Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else

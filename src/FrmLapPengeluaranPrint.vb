@@ -10,6 +10,8 @@ Public Class FrmLapPengeluaranPrint
     Private SQL As String
 
     Dim DTSat As New DataTable
+    ' The warehouse this report covers (the code its queries name).
+    Dim Gudang As String = "316"
 
     Private Sub FrmAwalJournalPrint_Activated(sender As Object, e As System.EventArgs) Handles MyBase.Activated
         Dtp1.Select()
@@ -20,7 +22,7 @@ Public Class FrmLapPengeluaranPrint
     ''' applied.
     ''' </summary>
     Private Sub IniJournalPrint_GotFocus(sender As Object, e As System.EventArgs) Handles MyBase.GotFocus
-        Aktivitas.F_frmrights(Var.UserLevel, Me.Text)
+        Aktivitas.F_frmrights(Ps_Group, Me.Text)
     End Sub
 
     ''' <summary>
@@ -38,7 +40,7 @@ Public Class FrmLapPengeluaranPrint
     ''' per product code because of GROUP BY. NULL codes or names become "".
     ''' </summary>
     Private Sub INIsf2Journalukuran5_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        Aktivitas.F_frmrights(Var.UserLevel, Me.Text)
+        Aktivitas.F_frmrights(Ps_Group, Me.Text)
 
         Dim Col_Kode_Produk As New DataColumn
         Dim Col_Nama_Produk As New DataColumn
@@ -49,12 +51,12 @@ Public Class FrmLapPengeluaranPrint
         DTSat.Columns.Add(Col_Kode_Produk)
         DTSat.Columns.Add(Col_Nama_Produk)
 
-        MySqlConn = C1.F_con(Var.IpServer, Var.UserServer, Var.PassServer, Var.dbname)
+        MySqlConn = C1.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             MySqlConn.Open()
             SQL = "SELECT a.Kode_Produk,b.Nama_Produk from T_DPJ_PO as a INNER JOIN M_Produk as b on a.Kode_Produk=b.Kode_Produk WHERE a.Kode_Gudang=@Gudang GROUP BY a.Kode_Produk "
             MySqlCmd = New MySqlCommand(SQL, MySqlConn)
-            MySqlCmd.Parameters.AddWithValue("@Gudang", Var.Gudang)
+            MySqlCmd.Parameters.AddWithValue("@Gudang", Gudang)
 
             Dim MySqlRd As MySqlDataReader = MySqlCmd.ExecuteReader
 
@@ -131,7 +133,7 @@ Public Class FrmLapPengeluaranPrint
             End If
         End If
 
-        MySqlConn = C1.F_con(Var.IpServer, Var.UserServer, Var.PassServer, Var.dbname)
+        MySqlConn = C1.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim DS As New DsLapGudang
         Try
 
@@ -154,7 +156,7 @@ Public Class FrmLapPengeluaranPrint
                 SQL = SQL & "UNION ALL SELECT A.Tgl_Bukti, A.No_Bukti, '316','Tokyo',B.Kode_Produk,B.Nama_Produk, B.Qty,B.Satuan_Barang "
                 SQL = SQL & "FROM T_SDTPJual A INNER JOIN T_DPJual B ON A.No_bons=B.No_bons "
                 SQL = SQL & "WHERE A.Status_Revisi='' AND K_decrypt(B.Kode_Gudang)='316') "
-                SQL = SQL & ")"
+                SQL = SQL & " AS X"
                 If Me.CBoProduk.Text <> "" Then
                     SQL = SQL & " WHERE Kode_Proyek=@Produk"
                 End If
@@ -171,7 +173,7 @@ Public Class FrmLapPengeluaranPrint
                 SQL = SQL & "UNION ALL SELECT A.Tgl_Bukti, A.No_Bukti, '316','Tokyo',B.Kode_Produk,B.Nama_Produk, B.Qty,B.Satuan_Barang "
                 SQL = SQL & "FROM T_SDTPJual A INNER JOIN T_DPJual B ON A.No_bons=B.No_bons "
                 SQL = SQL & "WHERE A.Status_Revisi='' AND K_decrypt(B.Kode_Gudang)='316') "
-                SQL = SQL & ")"
+                SQL = SQL & " AS X"
                 If Me.CBoProduk.Text <> "" Then
                     SQL = SQL & " WHERE Kode_Proyek=@Produk"
                 End If
@@ -225,7 +227,7 @@ Public Class FrmLapPengeluaranPrint
 
         ' The date is zero-padded as yyyyMMdd, but the hours, minutes and seconds are not, so 9 h
         ' 5 min 3 s prints as "9:5:3".
-        Dim se2clab As String = "PRINTED BY : " & Var.KodeUser.ToUpper().Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
+        Dim se2clab As String = "PRINTED BY : " & Ps_User.ToUpper().Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
         Dim se2clab1 As String = Dtp1.Value.ToString("dd MMM yyyy") & " to " & Dtp2.Value.ToString("dd MMM yyyy")
 
         CetakPO.SetDataSource(DS)
@@ -238,7 +240,7 @@ Public Class FrmLapPengeluaranPrint
 
         ' Only user level "0" gets the print and export buttons. The flags are set again on every
         ' preview.
-        If Var.UserLevel = "0" Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else
@@ -273,7 +275,7 @@ Public Class FrmLapPengeluaranPrint
             End If
         End If
 
-        MySqlConn = C1.F_con(Var.IpServer, Var.UserServer, Var.PassServer, Var.dbname)
+        MySqlConn = C1.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim DS As New DsLapGudang
         Try
             MySqlConn.Open()
@@ -312,7 +314,7 @@ Public Class FrmLapPengeluaranPrint
             ' opening-stock subquery counts only receipts dated before @Tgl1.
             MySqlCmd.Parameters.AddWithValue("@Tgl1", Dtp1.Value.ToString("yyyy-MM-dd"))
             MySqlCmd.Parameters.AddWithValue("@Tgl2", Dtp2.Value.ToString("yyyy-MM-dd"))
-            MySqlCmd.Parameters.AddWithValue("@Gudang", Var.Gudang)
+            MySqlCmd.Parameters.AddWithValue("@Gudang", Gudang)
             MySqlCmd.Parameters.AddWithValue("@Produk", Me.CBoProduk.Text)
             Dim MySqlRd As MySqlDataReader = MySqlCmd.ExecuteReader
 
@@ -358,7 +360,7 @@ Public Class FrmLapPengeluaranPrint
         ' A separate report layout fed from the same DsLapGudang dataset.
         Dim CetakPO As New RptFrmLapPengeluaranPrint1
 
-        Dim se2clab As String = "PRINTED BY : " & Var.KodeUser.ToUpper().Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
+        Dim se2clab As String = "PRINTED BY : " & Ps_User.ToUpper().Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
         Dim se2clab1 As String = Dtp1.Value.ToString("dd MMM yyyy") & " to " & Dtp2.Value.ToString("dd MMM yyyy")
 
         CetakPO.SetDataSource(DS)
@@ -370,7 +372,7 @@ Public Class FrmLapPengeluaranPrint
         CRptV.Visible = True
         CRptV.ReportSource = CetakPO
 
-        If Var.UserLevel = "0" Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

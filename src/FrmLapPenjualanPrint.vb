@@ -9,6 +9,8 @@ Public Class FrmLapPenjualanPrint
     Dim CM As MySqlCommand
     Dim DT As New DataTable
     Dim strSQL As String
+    ' The outlet join spliced before each WHERE / ORDER BY; none here, so every outlet is read.
+    Dim strAPO As String = ""
 
 
     Private Sub FrmLapPenjualanPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -19,12 +21,12 @@ Public Class FrmLapPenjualanPrint
     Private Sub FrmLapPenjualanPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles Me.GotFocus
         ' User rights are read again each time the form regains focus, not only at load.
-        US.F_frmrights(ID, Me.Name)
+        US.F_frmrights(Ps_Group, Me.Name)
     End Sub
 
     Private Sub FrmLapPenjualanPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles Me.Load
-        US.F_frmrights(ID, Me.Name)
+        US.F_frmrights(Ps_Group, Me.Name)
 
 
         Dim CL1 As New DataColumn
@@ -38,7 +40,7 @@ Public Class FrmLapPenjualanPrint
         DT.Columns.Add(CL1)
         DT.Columns.Add(CL2)
 
-        CN = CK.F_con(intel, lojel, NEMA, TOKO)
+        CN = CK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             CN.Open()
             ' strAPO is spliced in before "order by", so it must end in a clause that fits there.
@@ -118,7 +120,7 @@ Public Class FrmLapPenjualanPrint
         If CBoCus.Text.Trim <> "" AndAlso CBoCus.ActiveRow IsNot Nothing Then
             NC = CBoCus.ActiveRow.Cells(0).Text.Trim
         End If
-        CN = CK.F_con(intel, lojel, NEMA, TOKO)
+        CN = CK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ds = New DSLapPenjualan
         Try
             CN.Open()
@@ -223,7 +225,7 @@ Public Class FrmLapPenjualanPrint
         Dim Rpt As New RptFrmLapPenjualan
         ' The hour, minute and second are appended without zero padding. For example, 09:05:07
         ' adds "957", so this part has no fixed width.
-        strAP = "Penjualan" + unitimer.ToUpper.Trim + "" + _
+        strAP = "Penjualan" + Ps_User.ToUpper.Trim + "" + _
                 Now.Year.ToString + _
                 Microsoft.VisualBasic.Right("0" + Now.Month.ToString, 2) + _
                 Microsoft.VisualBasic.Right("0" + Now.Day.ToString, 2) + "" + _
@@ -241,7 +243,7 @@ Public Class FrmLapPenjualanPrint
         CRptV.Visible = True
         CRptV.ReportSource = Rpt
         ' Print and export are shown only when LValue is 1; any other value hides both.
-        If LValue = 1 Then
+        If Ps_ap11 = 1 Then
             Me.CRptV.ShowPrintButton = True
             Me.CRptV.ShowExportButton = True
         Else
@@ -267,7 +269,7 @@ Public Class FrmLapPenjualanPrint
         If CBoCus.Text.Trim <> "" AndAlso CBoCus.ActiveRow IsNot Nothing Then
             NC = CBoCus.ActiveRow.Cells(0).Text.Trim
         End If
-        CN = CK.F_con(intel, lojel, NEMA, TOKO)
+        CN = CK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ds = New DSLapPenjualan
         Try
             CN.Open()
@@ -354,7 +356,7 @@ Public Class FrmLapPenjualanPrint
         ' The summary uses its own report class and takes its header from form code "109"; the
         ' detail view uses "66".
         Dim Rpt As New RptFrmLapPenjualanO
-        strAP = "Penjualan" + unitimer.ToUpper.Trim + "" + _
+        strAP = "Penjualan" + Ps_User.ToUpper.Trim + "" + _
                 Now.Year.ToString + _
                 Microsoft.VisualBasic.Right("0" + Now.Month.ToString, 2) + _
                 Microsoft.VisualBasic.Right("0" + Now.Day.ToString, 2) + "" + _
@@ -371,7 +373,7 @@ Public Class FrmLapPenjualanPrint
 
         CRptV.Visible = True
         CRptV.ReportSource = Rpt
-        If LValue = 1 Then
+        If Ps_ap11 = 1 Then
             Me.CRptV.ShowPrintButton = True
             Me.CRptV.ShowExportButton = True
         Else

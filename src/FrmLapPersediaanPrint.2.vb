@@ -5,7 +5,7 @@ Partial Public Class FrmLapPersediaanPrint
     ''' <summary>
     ''' Holds the current user whose access rights are applied to this form.
     ''' </summary>
-    Dim User As WELTEVIKUser
+    Dim User As New WELTEVIKUser
 
     ''' <summary>
     ''' Runs on every activation, not just the first, so returning to this form from another window
@@ -20,6 +20,6 @@ Partial Public Class FrmLapPersediaanPrint
     ''' FrmMain instance and creates one if none exists yet.
     ''' </summary>
     Private Sub FrmLapPersediaanPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        User.F_frmrights(My.Forms.FrmMain, "")
+        User.F_frmrights(Ps_Group, "")
     End Sub
 End Class

@@ -4,14 +4,16 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmLapPersediaanPrint
     Inherits System.Windows.Forms.Form
 
-    Dim sub_fcombo As WELTEVIK
-    Dim sub_c_user As WELTEVIKUser
+    Dim sub_fcombo As New WELTEVIK
+    Dim sub_c_user As New WELTEVIKUser
     Dim myConn As MySqlConnection
     Dim SQL As String
-    Dim DT_Bagian, DT_Period, DT_Jenis, DT_Produk As DataTable
+    Dim DT_Bagian As New DataTable, DT_Period As New DataTable, DT_Jenis As New DataTable, DT_Produk As New DataTable
+    ' The work-unit condition spliced into the lookup queries; none here.
+    Dim Get_Bagian As String = ""
 
     Private Sub FrmLapPersediaanPrint_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        sub_c_user.F_frmrights(Var.Kode_User, 78226)
+        sub_c_user.F_frmrights(Ps_Group, 78226)
         '' ----- Struktur DatatTable
         Dim _i_fdt1_18, _i_fdt1_19, _i_fdt3_0, _i_fdt3_1, _i_fdt3_2, _i_fdt3_3 As DataColumn
         Dim _i_fdt2_0, _i_fdt2_1, _i_fdt2_2 As DataColumn
@@ -39,11 +41,11 @@ Partial Public Class FrmLapPersediaanPrint
         Dim CurrYear = Now.Year
         Dim LastYear = CurrYear - 1
 
-        myConn = sub_fcombo.F_con(Var.Server, Var.User, Var.Pass, Var.DBNm)
+        myConn = sub_fcombo.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             '' 1. BagianKerja
             myConn.Open()
-            SQL = Label.CMB_1 & Var.Get_Bagian & Label.CMB_2
+            SQL = Label.CMB_1 & Get_Bagian & Label.CMB_2
             myCmd = New MySqlCommand(SQL, myConn)
             Dim dr1 As MySqlDataReader = myCmd.ExecuteReader
             Dim _bulan, _tahun As Integer
@@ -55,7 +57,7 @@ Partial Public Class FrmLapPersediaanPrint
                 DT_Bagian.Rows.Add(row)
             Loop : dr1.Close()
             ''2. Produk
-            SQL = Proses.QUERY_13 & Var.Get_Bagian & Proses.QUERY_14
+            SQL = Proses.QUERY_13 & Get_Bagian & Proses.QUERY_14
             ' Only the product query gets a longer command timeout.
             myCmd = New MySqlCommand(SQL, myConn) : myCmd.CommandTimeout = Rpt.QUERY_20
             dr1 = myCmd.ExecuteReader
@@ -73,7 +75,7 @@ Partial Public Class FrmLapPersediaanPrint
                 DT_Jenis.Rows.Add(row)
             Loop : dr1.Close()
             ''4. Periode
-            SQL = QUERY_25 & Var.Get_Bagian & Label.SUB_8 & CurrYear & Label.SUB_9 &
+            SQL = QUERY_25 & Get_Bagian & Label.SUB_8 & CurrYear & Label.SUB_9 &
                     LastYear & QUERY_29
             myCmd = New MySqlCommand(SQL, myConn)
             dr1 = myCmd.ExecuteReader
@@ -129,7 +131,7 @@ Partial Public Class FrmLapPersediaanPrint
         Next
 
         ' The price option is shown only for the plant equal to Label.GROUP_131.
-        If Var.Plant = Label.GROUP_131 Then
+        If KodeCabang = Label.GROUP_131 Then
             CBoxPrice.Visible = True
         Else
             CBoxPrice.Visible = False
@@ -164,4 +166,80 @@ Partial Public Class FrmLapPersediaanPrint
     Private Sub Btnexit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btnexit.Click
         Me.Close()
     End Sub
+
+    ' Pusat covers every location, so the location filter is hidden; Cabang and Dept show it.
+    Private Sub RBtn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBtn1.Click
+        If RBtn1.Checked = True Then
+            Label2.Visible = False
+            CBoLok.Visible = False
+        End If
+    End Sub
+
+    Private Sub RBtn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBtn2.Click
+        If RBtn2.Checked = True Then
+            Label2.Visible = True
+            CBoLok.Visible = True
+        End If
+    End Sub
+
+    Private Sub RBtn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBtn3.Click
+        If RBtn3.Checked = True Then
+            Label2.Visible = True
+            CBoLok.Visible = True
+        End If
+    End Sub
+
+    ' Hidden lookups: Load names its queries, columns, captions and messages only through these
+    ' holders. They are read by name from the program's resources, the way My.Resources does; none is
+    ' shipped, so each reads as Nothing.
+    Private Shared Function GetRes(ByVal name As String) As String
+        Return My.Resources.ResourceManager.GetString(name)
+    End Function
+
+    Private ReadOnly Property QUERY_24 As String = GetRes("QUERY_24")
+    Private ReadOnly Property QUERY_25 As String = GetRes("QUERY_25")
+    Private ReadOnly Property QUERY_29 As String = GetRes("QUERY_29")
+    Private ReadOnly Property ERR_LOAD As String = GetRes("ERR_LOAD")
+    Private ReadOnly Property DATE_FORMAT As String = GetRes("DATE_FORMAT")
+    Private ReadOnly Property LABEL_8 As String = GetRes("LABEL_8")
+    Private ReadOnly Property LABEL_47 As String = GetRes("LABEL_47")
+
+    Private Class Label
+        Friend Shared ReadOnly Property CMB_1 As String = GetRes("Label.CMB_1")
+        Friend Shared ReadOnly Property CMB_2 As String = GetRes("Label.CMB_2")
+        Friend Shared ReadOnly Property COLUMN_1 As String = GetRes("Label.COLUMN_1")
+        Friend Shared ReadOnly Property COLUMN_2 As String = GetRes("Label.COLUMN_2")
+        Friend Shared ReadOnly Property COLUMN_4 As String = GetRes("Label.COLUMN_4")
+        Friend Shared ReadOnly Property COLUMN_17 As String = GetRes("Label.COLUMN_17")
+        Friend Shared ReadOnly Property COLUMN_18 As String = GetRes("Label.COLUMN_18")
+        Friend Shared ReadOnly Property COLUMN_19 As String = GetRes("Label.COLUMN_19")
+        Friend Shared ReadOnly Property COLUMN_21 As String = GetRes("Label.COLUMN_21")
+        Friend Shared ReadOnly Property COLUMN_30 As String = GetRes("Label.COLUMN_30")
+        Friend Shared ReadOnly Property SUB_8 As String = GetRes("Label.SUB_8")
+        Friend Shared ReadOnly Property SUB_9 As String = GetRes("Label.SUB_9")
+        Friend Shared ReadOnly Property SUB_10 As String = GetRes("Label.SUB_10")
+        Friend Shared ReadOnly Property SUB_11 As String = GetRes("Label.SUB_11")
+        Friend Shared ReadOnly Property GROUP_131 As String = GetRes("Label.GROUP_131")
+    End Class
+
+    Private Class Proses
+        Friend Shared ReadOnly Property FIELD_8 As String = GetRes("Proses.FIELD_8")
+        Friend Shared ReadOnly Property FIELD_10 As String = GetRes("Proses.FIELD_10")
+        Friend Shared ReadOnly Property FIELD_17 As String = GetRes("Proses.FIELD_17")
+        Friend Shared ReadOnly Property FIELD_20 As String = GetRes("Proses.FIELD_20")
+        Friend Shared ReadOnly Property FIELD_21 As String = GetRes("Proses.FIELD_21")
+        Friend Shared ReadOnly Property QUERY_13 As String = GetRes("Proses.QUERY_13")
+        Friend Shared ReadOnly Property QUERY_14 As String = GetRes("Proses.QUERY_14")
+    End Class
+
+    Private Class Management
+        Friend Shared ReadOnly Property FIELD_1 As String = GetRes("Management.FIELD_1")
+        Friend Shared ReadOnly Property FIELD_2 As String = GetRes("Management.FIELD_2")
+        Friend Shared ReadOnly Property FIELD_4 As String = GetRes("Management.FIELD_4")
+    End Class
+
+    Private Class Rpt
+        Friend Shared ReadOnly Property GENERAL As String = GetRes("Rpt.GENERAL")
+        Friend Shared ReadOnly Property QUERY_20 As String = GetRes("Rpt.QUERY_20")
+    End Class
 End Class

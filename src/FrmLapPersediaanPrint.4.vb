@@ -30,7 +30,7 @@ Partial Public Class FrmLapPersediaanPrint
                 ' width.
                 Dim user As String() = New String(9) {}
                 user(0) = "".PadRight(150, " ")
-                user(1) = FrmUtama.LblUser.Text.ToUpper.Trim
+                user(1) = Ps_User.ToUpper.Trim
                 user(2) = "".PadRight(150, " ")
                 ' Now is read once per part, so the parts can come from different instants across
                 ' a second, day or year boundary.
@@ -63,7 +63,7 @@ Partial Public Class FrmLapPersediaanPrint
                 Dim cr As New RptFrmLapPersediaanPrint2aa
                 Dim user As String() = New String(9) {}
                 user(0) = "".PadRight(150, " ")
-                user(1) = FrmUtama.LblUser.Text.ToUpper.Trim
+                user(1) = Ps_User.ToUpper.Trim
                 user(2) = "".PadRight(150, " ")
                 user(3) = Now.Year
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
@@ -95,7 +95,7 @@ Partial Public Class FrmLapPersediaanPrint
                 Dim cr As New RptFrmLapPersediaanPrint1
                 Dim user As String() = New String(9) {}
                 user(0) = "".PadRight(150, " ")
-                user(1) = FrmUtama.LblUser.Text.ToUpper.Trim
+                user(1) = Ps_User.ToUpper.Trim
                 user(2) = "".PadRight(150, " ")
                 user(3) = Now.Year
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
@@ -123,7 +123,7 @@ Partial Public Class FrmLapPersediaanPrint
                 Dim cr As New RptFrmLapPersediaanPrint1a
                 Dim user As String() = New String(9) {}
                 user(0) = "".PadRight(150, " ")
-                user(1) = FrmUtama.LblUser.Text.ToUpper.Trim
+                user(1) = Ps_User.ToUpper.Trim
                 user(2) = "".PadRight(150, " ")
                 user(3) = Now.Year
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
@@ -155,7 +155,7 @@ Partial Public Class FrmLapPersediaanPrint
                 Dim cr As New RptFrmLapPersediaanPrint3
                 Dim user As String() = New String(9) {}
                 user(0) = "".PadRight(150, " ")
-                user(1) = FrmUtama.LblUser.Text.ToUpper.Trim
+                user(1) = Ps_User.ToUpper.Trim
                 user(2) = "".PadRight(150, " ")
                 user(3) = Now.Year
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
@@ -183,7 +183,7 @@ Partial Public Class FrmLapPersediaanPrint
                 Dim cr As New RptFrmLapPersediaanPrint3a
                 Dim user As String() = New String(9) {}
                 user(0) = "".PadRight(150, " ")
-                user(1) = FrmUtama.LblUser.Text.ToUpper.Trim
+                user(1) = Ps_User.ToUpper.Trim
                 user(2) = "".PadRight(150, " ")
                 user(3) = Now.Year
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
@@ -209,5 +209,16 @@ Partial Public Class FrmLapPersediaanPrint
             End If
         End If
         Cursor = Cursors.Default
+    End Sub
+
+    ' The stock rows the six reports show, which PTampil loads for the chosen period and filters.
+    Dim DsLapPersediaan As New DataSet
+
+    ''' <summary>
+    ''' The stock load behind every report is not in the sources (this form names its queries only
+    ''' through hidden lookups), so DsLapPersediaan stays empty and the reports show no rows.
+    ''' </summary>
+    Sub PTampil()
+        DsLapPersediaan.Clear()
     End Sub
 End Class

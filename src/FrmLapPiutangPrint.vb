@@ -9,17 +9,19 @@ Public Class FrmLapPiutangPrint
 
     Dim DtaBace As New DataTable
     Dim StrSql As String
+    ' The account shown for a row that has none.
+    Dim sCOA As String = ""
     Private Sub FrmLapPiutangPrint_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Focus returns to the start date each time the form is activated.
         Dtp1.Select()
     End Sub
     Private Sub FrmLapPiutangPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
         ' Rights are applied again on every focus, not only at load.
-        C1ClsUser.F_frmrights(Username, Me.Name)
+        C1ClsUser.F_frmrights(Ps_Group, Me.Name)
     End Sub
 
     Private Sub FrmLapPiutangPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        C1ClsUser.F_frmrights(Username, Me.Name)
+        C1ClsUser.F_frmrights(Ps_Group, Me.Name)
         Dim Newrow1 As DataColumn = New DataColumn
         Dim Newrow2 As DataColumn = New DataColumn
 
@@ -28,7 +30,7 @@ Public Class FrmLapPiutangPrint
         DtaBace.Columns.Add(Newrow1)
         DtaBace.Columns.Add(Newrow2)
 
-        C2clsConn = C0ClsFun.F_con(GambarHost, GambarUser, GambarPass, GambarDb)
+        C2clsConn = C0ClsFun.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             C2clsConn.Open()
 
@@ -37,7 +39,7 @@ Public Class FrmLapPiutangPrint
                      " FROM CSAR " & _
                      " WHERE DBCODE =@DB ORDER BY NAME"
             Cmd1 = New MySqlCommand(StrSql, C2clsConn)
-            Cmd1.Parameters.AddWithValue("@DB", DB)
+            Cmd1.Parameters.AddWithValue("@DB", Ps_comID)
             Dim Dr1 As MySqlDataReader = Cmd1.ExecuteReader
             While Dr1.Read
                 Dim NewRowPro As DataRow = DtaBace.NewRow()
@@ -100,7 +102,7 @@ Public Class FrmLapPiutangPrint
         Dim C2cls As New MySqlConnection
         Cursor = Cursors.WaitCursor
         Dim dsourw As String = ""
-        C2cls = C0ClsFun.F_con(GambarHost, GambarUser, GambarPass, GambarDb)
+        C2cls = C0ClsFun.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim XCus As String = ""
         ' The code comes from the Code column (index 1) of the active row, and only when the combo
         ' shows some text.
@@ -115,7 +117,7 @@ Public Class FrmLapPiutangPrint
             ' division below with a rate of 1.
             dsourw = "SELECT MM.TDATE,MM.JULIANDATE,MC.VOUCHER,MC.DREMARK,MM.AREMARK,MM.SPC,MM.SSPC,MM.AMOUNT," _
                         & "MC.SREFERENCE,MM.ACCOUNT,CASE WHEN MM.DBCODE<>@DB AND MC.VOUCHER NOT LIKE 'AP/%' AND MC.VOUCHER NOT LIKE 'TT/%' THEN MM.RATE ELSE 1 END AS RATE " _
-                        & "FROM MCUS AS MM INNER JOIN MATCH AS MC ON MC.SREFERENCE=MM.REFERENCE WHERE MM.AMOUNT>0 AND MM.TDATE BETWEEN '" _
+                        & "FROM MCUS AS MM INNER JOIN `MATCH` AS MC ON MC.SREFERENCE=MM.REFERENCE WHERE MM.AMOUNT>0 AND MM.TDATE BETWEEN '" _
                         & Dtp1.Value.ToString("yyyy-MM-dd") & "' AND '" & Dtp2.Value.ToString("yyyy-MM-dd") & "' "
 
             If XCus.Trim <> "" Then
@@ -124,7 +126,7 @@ Public Class FrmLapPiutangPrint
             dsourw = dsourw & "ORDER BY MM.TDATE,MM.JULIANDATE"
 
             Dim CmdRpt As New MySqlCommand(dsourw, C2cls)
-            CmdRpt.Parameters.AddWithValue("@DB", DB)
+            CmdRpt.Parameters.AddWithValue("@DB", Ps_comID)
             ' The pattern wraps the code in %, so it matches any SPC that contains it. For
             ' example, code C1 also matches C10 and AC1.
             CmdRpt.Parameters.AddWithValue("@Cus", "%" & XCus & "%")
@@ -147,7 +149,7 @@ Public Class FrmLapPiutangPrint
                 ' Only TT/, DN/ and CN/ vouchers are divided, with the divisor chosen by
                 ' transaction date. For example, a TT/ rate of 1 becomes 1 / 1.1 ≈ 0.909 on or
                 ' after the cutoff date, and 1 / 1.0725 ≈ 0.932 before it.
-                If (XVoucher <> "AB/") And (((Dr.Item("VOUCHER")).Substring(0, 3) = "TT/") Or ((Dr.Item("VOUCHER")).Substring(0, 3) = "DN/") Or ((Dr.Item("VOUCHER")).Substring(0, 3) = "CN/")) Then
+                If (XVoucher <> "AB/") And ((Strings.Left(XVoucher, 3) = "TT/") Or (Strings.Left(XVoucher, 3) = "DN/") Or (Strings.Left(XVoucher, 3) = "CN/")) Then
                     ' Both sides are yyyy-MM-dd strings, so a text comparison orders them the same
                     ' way the dates would.
                     If XDate.ToString("yyyy-MM-dd") >= "2013-06-07" Then
@@ -173,7 +175,7 @@ Public Class FrmLapPiutangPrint
         '------------ report object
         Dim objectRptw As New RptFrmLapPiutang
         ' Hours, minutes and seconds are not zero-padded, so 9:05:07 gives the suffix "957".
-        Dim FileNmw As String = "P" & LoginName.ToUpper.Trim & "_" & Strings.Right("0" & Now.Year, 4) & Strings.Right("00" & Now.Month, 2) & Strings.Right("00" & Now.Day, 2) & "_" _
+        Dim FileNmw As String = "P" & Ps_User.ToUpper.Trim & "_" & Strings.Right("0" & Now.Year, 4) & Strings.Right("00" & Now.Month, 2) & Strings.Right("00" & Now.Day, 2) & "_" _
                                 & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         Dim pperiodw As String = "Periode " & Dtp1.Value.ToString("dd/MMM/yyyy") & " s.d. " & Dtp2.Value.ToString("dd/MMM/yyyy")
         objectRptw.SetDataSource(dscnw)
@@ -181,7 +183,7 @@ Public Class FrmLapPiutangPrint
         objectRptw.SetParameterValue("pperiode", pperiodw)
         CRptV.Visible = True
         CRptV.ReportSource = objectRptw
-        If c_Mod = 1 Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else
@@ -199,7 +201,7 @@ Public Class FrmLapPiutangPrint
         Dim C2cls As New MySqlConnection
         Cursor = Cursors.WaitCursor
         Dim dsourw As String = ""
-        C2cls = C0ClsFun.F_con(GambarHost, GambarUser, GambarPass, GambarDb)
+        C2cls = C0ClsFun.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim XMatchingNo As String = ""
         Dim XCus As String = ""
         If CBoCus.Text.Trim <> "" Then
@@ -211,7 +213,7 @@ Public Class FrmLapPiutangPrint
             Dim FormCodeSPC As String = C3ClsTra.F_formcode("6561")
             ' This query joins MATCH on REF rather than SREFERENCE. It yields one row per matching
             ' line, ordered by matching number.
-            dsourw = "SELECT MC.MatchingNo,MM.SPC,MM.SSPC,MM.TDate,MM.Account,MC.AMOUNT,MP.Remark FROM MCUS AS MM INNER JOIN MATCH AS MC ON MC.REF=MM.REFERENCE " _
+            dsourw = "SELECT MC.MatchingNo,MM.SPC,MM.SSPC,MM.TDate,MM.Account,MC.AMOUNT,MP.Remark FROM MCUS AS MM INNER JOIN `MATCH` AS MC ON MC.REF=MM.REFERENCE " _
                      & "INNER JOIN MMATCH AS MP ON MC.MatchingNo=MP.MatchingNo WHERE Mm.AMOUNT>0 AND MM.TDATE BETWEEN '" _
                         & Dtp1.Value.ToString("yyyy-MM-dd") & "' AND '" & Dtp2.Value.ToString("yyyy-MM-dd") & "' "
             If XCus.Trim <> "" Then
@@ -246,7 +248,7 @@ Public Class FrmLapPiutangPrint
         C2cls.Close()
         '------------ report object
         Dim objectRptw As New RptFrmLapPerlunasan
-        Dim FileNmw As String = "P" & LoginName.ToUpper.Trim & "_" & Strings.Right("0" & Now.Year, 4) & Strings.Right("00" & Now.Month, 2) & Strings.Right("00" & Now.Day, 2) & "_" _
+        Dim FileNmw As String = "P" & Ps_User.ToUpper.Trim & "_" & Strings.Right("0" & Now.Year, 4) & Strings.Right("00" & Now.Month, 2) & Strings.Right("00" & Now.Day, 2) & "_" _
                                 & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         Dim pperiodw As String = "Periode " & Dtp1.Value.ToString("dd/MMM/yyyy") & " s.d. " & Dtp2.Value.ToString("dd/MMM/yyyy")
         objectRptw.SetDataSource(dscnw)
@@ -254,7 +256,7 @@ Public Class FrmLapPiutangPrint
         objectRptw.SetParameterValue("pperiode", pperiodw)
         CRptV.Visible = True
         CRptV.ReportSource = objectRptw
-        If c_Mod = 1 Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

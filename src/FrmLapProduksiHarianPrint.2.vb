@@ -14,7 +14,7 @@ Partial Public Class FrmLapProduksiHarianPrint
         Dim Cn As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim Sql As String = ""
-        Cn = F_con(GS_tcpip, GS_userid, GS_pass, GS_port)
+        Cn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim FltLokasiID As String = ""
         ' The location filter uses the lok_id cell of the active row, not the displayed text.
@@ -145,19 +145,19 @@ Partial Public Class FrmLapProduksiHarianPrint
             ' Chr(10) splits the title into three lines. Month and day are zero-padded and joined
             ' to the year with no separator, so month 3 and day 5 give "0305" after the year. The
             ' time parts are not padded, so 9:05:07 prints as 9:5:7.
-            Dim Pn1 = GS_PanelHead1.ToUpper.Trim & "" & Chr(10) & "LAPORAN PRODUKSI HARIAN" & Chr(10) & "Tanggal " & Format(Now.Year) & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
+            Dim Pn1 = Ps_comID.ToUpper.Trim & "" & Chr(10) & "LAPORAN PRODUKSI HARIAN" & Chr(10) & "Tanggal " & Format(Now.Year) & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
             Dim Pn2 = Dtp1.Value.ToString("dd-MM-yyyy") & " s/d " & Dtp2.Value.ToString("dd-MM-yyyy")
             Ckr0.SetDataSource(DSR)
             CType(Ckr0, ReportDocument).SetParameterValue("Judul", Pn1)
             CType(Ckr0, ReportDocument).SetParameterValue("Periode", Pn2)
             ' Only layout 1 receives View and UserID. Layout 2 is given just Judul and Periode.
-            CType(Ckr0, ReportDocument).SetParameterValue("View", F_formcode("__FORMCODE__.ReportingPROD"))
-            CType(Ckr0, ReportDocument).SetParameterValue("UserID", F_formcode("__FORMCODE__.UsrID"))
+            CType(Ckr0, ReportDocument).SetParameterValue("View", ClsTra.F_formcode("__FORMCODE__.ReportingPROD"))
+            CType(Ckr0, ReportDocument).SetParameterValue("UserID", ClsTra.F_formcode("__FORMCODE__.UsrID"))
             CRptV.Visible = True
             CRptV.ReportSource = Ckr0
             ' Only administrators get print and export. For everyone else, both buttons are hidden
             ' on each load.
-            If GN_UAdmin = True Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else
@@ -168,14 +168,14 @@ Partial Public Class FrmLapProduksiHarianPrint
 
         If RBtn2.Checked = True Then
             Dim Ckr0 As New RptLapFrmPHPrint2
-            Dim Pn1 = GS_PanelHead1.ToUpper.Trim & "" & Chr(10) & "LAPORAN PRODUKSI HARIAN" & Chr(10) & "Tanggal " & Format(Now.Year) & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
+            Dim Pn1 = Ps_comID.ToUpper.Trim & "" & Chr(10) & "LAPORAN PRODUKSI HARIAN" & Chr(10) & "Tanggal " & Format(Now.Year) & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
             Dim Pn2 = Dtp1.Value.ToString("dd-MM-yyyy") & " s/d " & Dtp2.Value.ToString("dd-MM-yyyy")
             Ckr0.SetDataSource(DSR)
             CType(Ckr0, ReportDocument).SetParameterValue("Judul", Pn1)
             CType(Ckr0, ReportDocument).SetParameterValue("Periode", Pn2)
             CRptV.Visible = True
             CRptV.ReportSource = Ckr0
-            If GN_UAdmin = True Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else

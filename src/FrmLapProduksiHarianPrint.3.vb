@@ -12,10 +12,10 @@ Partial Public Class FrmLapProduksiHarianPrint
         Dim ReportName As String
         Me.Cursor = Cursors.WaitCursor
         Dim SqlStr As String = ""
-        Dim creditt As String = F_formcode(CrCore)
-        Dim debitt As String = F_formcode(SaCore)
+        Dim creditt As String = ClsTra.F_formcode(CrCore)
+        Dim debitt As String = ClsTra.F_formcode(SaCore)
 
-        MysqlConn = F_con(V_SvrName, V_Dbase, V_DbUserName, V_DbPassword)
+        MysqlConn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         If Not CBoLok.Text.Trim = "" Then
             Dim lokstr As String = CBoLok.ActiveRow.Cells(C_LokasiCORE).Text.Trim
         End If
@@ -27,7 +27,7 @@ Partial Public Class FrmLapProduksiHarianPrint
 
             SqlStr = MeCore
             SqlStr += MeCoreWhere
-            SqlStr += SqlCabang & V_KdCabang & SqlTglMulai & Dtp1.Value.ToString("yyyy-MM-dd") & "' and '" & Dtp2.Value.ToString("yyyy-MM-dd") & SqlOrder
+            SqlStr += SqlCabang & KodeCabang & SqlTglMulai & Dtp1.Value.ToString("yyyy-MM-dd") & "' and '" & Dtp2.Value.ToString("yyyy-MM-dd") & SqlOrder
             oDataReader = New MySqlCommand(SqlStr, MysqlConn).ExecuteReader
             ' Clearing the table keeps rows from an earlier print out of this one.
             ds.Tables(ITBuat).Clear()
@@ -64,7 +64,7 @@ Partial Public Class FrmLapProduksiHarianPrint
 
                 SqlStr = MeCore2
                 SqlStr += MeCore2Where
-                SqlStr += SqlCabang & V_KdCabang & SqlTglMulai2 & Dtp1.Value.ToString("yyyy-MM-dd") & "' and '" & Dtp2.Value.ToString("yyyy-MM-dd") & SqlGroup2
+                SqlStr += SqlCabang & KodeCabang & SqlTglMulai2 & Dtp1.Value.ToString("yyyy-MM-dd") & "' and '" & Dtp2.Value.ToString("yyyy-MM-dd") & SqlGroup2
                 oDataReader = New MySqlCommand(SqlStr, MysqlConn).ExecuteReader
                 While oDataReader.Read
                     Dim col As Integer = IIf(IsDBNull(oDataReader.Item(MERECID)), "", oDataReader.Item(MERECID))
@@ -151,7 +151,7 @@ Partial Public Class FrmLapProduksiHarianPrint
         Dim crpt As New RptLapFrmPHPrint3
         ' Month and day are left-padded with Tol to two characters. The time parts are not padded,
         ' so 9:05:07 becomes "957".
-        ReportName = RptJudul & CmName.ToUpper.Trim & " - " & Now.Year & _
+        ReportName = RptJudul & Ps_comID.ToUpper.Trim & " - " & Now.Year & _
             Microsoft.VisualBasic.Right(Tol & Now.Month, 2) & _
             Microsoft.VisualBasic.Right(Tol & Now.Day, 2) & _
             " - " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
@@ -164,7 +164,7 @@ Partial Public Class FrmLapProduksiHarianPrint
         CRptV.Visible = True
         CRptV.ReportSource = crpt
         ' Both branches show the print and export buttons.
-        If UserType = CLevelTerendah Then
+        If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else
@@ -175,4 +175,77 @@ Partial Public Class FrmLapProduksiHarianPrint
         Me.Cursor = Cursors.Default
     End Sub
 
+    ' Hidden lookups: PPH2 names its SQL, table, columns, numbers and captions only through these
+    ' names. They are read by name from the program's resources, the way My.Resources does; none is
+    ' shipped, so each reads as Nothing (a number as 0).
+    Private ReadOnly Property CrCore As String = My.Resources.ResourceManager.GetString("CrCore")
+    Private ReadOnly Property SaCore As String = My.Resources.ResourceManager.GetString("SaCore")
+    Private ReadOnly Property C_LokasiCORE As String = My.Resources.ResourceManager.GetString("C_LokasiCORE")
+    Private ReadOnly Property MeCore As String = My.Resources.ResourceManager.GetString("MeCore")
+    Private ReadOnly Property MeCoreWhere As String = My.Resources.ResourceManager.GetString("MeCoreWhere")
+    Private ReadOnly Property SqlCabang As String = My.Resources.ResourceManager.GetString("SqlCabang")
+    Private ReadOnly Property SqlTglMulai As String = My.Resources.ResourceManager.GetString("SqlTglMulai")
+    Private ReadOnly Property SqlOrder As String = My.Resources.ResourceManager.GetString("SqlOrder")
+    Private ReadOnly Property MeCore2 As String = My.Resources.ResourceManager.GetString("MeCore2")
+    Private ReadOnly Property MeCore2Where As String = My.Resources.ResourceManager.GetString("MeCore2Where")
+    Private ReadOnly Property SqlTglMulai2 As String = My.Resources.ResourceManager.GetString("SqlTglMulai2")
+    Private ReadOnly Property SqlGroup2 As String = My.Resources.ResourceManager.GetString("SqlGroup2")
+    Private ReadOnly Property ITBuat As String = My.Resources.ResourceManager.GetString("ITBuat")
+    Private ReadOnly Property HR0001 As String = My.Resources.ResourceManager.GetString("HR0001")
+    Private ReadOnly Property HR0001k As String = My.Resources.ResourceManager.GetString("HR0001k")
+    Private ReadOnly Property HR0002 As String = My.Resources.ResourceManager.GetString("HR0002")
+    Private ReadOnly Property HR0003 As String = My.Resources.ResourceManager.GetString("HR0003")
+    Private ReadOnly Property HR0004 As String = My.Resources.ResourceManager.GetString("HR0004")
+    Private ReadOnly Property HR0004k As String = My.Resources.ResourceManager.GetString("HR0004k")
+    Private ReadOnly Property HRFK As String = My.Resources.ResourceManager.GetString("HRFK")
+    Private ReadOnly Property HR0005 As String = My.Resources.ResourceManager.GetString("HR0005")
+    Private ReadOnly Property HR0006 As String = My.Resources.ResourceManager.GetString("HR0006")
+    Private ReadOnly Property HR0007 As String = My.Resources.ResourceManager.GetString("HR0007")
+    Private ReadOnly Property HR0008 As String = My.Resources.ResourceManager.GetString("HR0008")
+    Private ReadOnly Property HR0009 As String = My.Resources.ResourceManager.GetString("HR0009")
+    Private ReadOnly Property HR0010 As String = My.Resources.ResourceManager.GetString("HR0010")
+    Private ReadOnly Property HR0011 As String = My.Resources.ResourceManager.GetString("HR0011")
+    Private ReadOnly Property HR0012 As String = My.Resources.ResourceManager.GetString("HR0012")
+    Private ReadOnly Property HR0013 As String = My.Resources.ResourceManager.GetString("HR0013")
+    Private ReadOnly Property HRPERSEN As String = My.Resources.ResourceManager.GetString("HRPERSEN")
+    Private ReadOnly Property HRPPJ As String = My.Resources.ResourceManager.GetString("HRPPJ")
+    Private ReadOnly Property HCHARACTERISTICSNAME As String = My.Resources.ResourceManager.GetString("HCHARACTERISTICSNAME")
+    Private ReadOnly Property VPRODUCTID As String = My.Resources.ResourceManager.GetString("VPRODUCTID")
+    Private ReadOnly Property VNAME As String = My.Resources.ResourceManager.GetString("VNAME")
+    Private ReadOnly Property HCHARACTERISTICSLONGDESCR As String = My.Resources.ResourceManager.GetString("HCHARACTERISTICSLONGDESCR")
+    Private ReadOnly Property IMStartDate As String = My.Resources.ResourceManager.GetString("IMStartDate")
+    Private ReadOnly Property VNAMECUSTOMER As String = My.Resources.ResourceManager.GetString("VNAMECUSTOMER")
+    Private ReadOnly Property VNO As String = My.Resources.ResourceManager.GetString("VNO")
+    Private ReadOnly Property ICREATEDBY As String = My.Resources.ResourceManager.GetString("ICREATEDBY")
+    Private ReadOnly Property VQA0008 As String = My.Resources.ResourceManager.GetString("VQA0008")
+    Private ReadOnly Property VQA0015 As String = My.Resources.ResourceManager.GetString("VQA0015")
+    Private ReadOnly Property VQA0033 As String = My.Resources.ResourceManager.GetString("VQA0033")
+    Private ReadOnly Property VQA0032 As String = My.Resources.ResourceManager.GetString("VQA0032")
+    Private ReadOnly Property VQA0027 As String = My.Resources.ResourceManager.GetString("VQA0027")
+    Private ReadOnly Property VNOEFAKTUR As String = My.Resources.ResourceManager.GetString("VNOEFAKTUR")
+    Private ReadOnly Property VQA0020 As String = My.Resources.ResourceManager.GetString("VQA0020")
+    Private ReadOnly Property MERECID As String = My.Resources.ResourceManager.GetString("MERECID")
+    Private ReadOnly Property VRATJAM As String = My.Resources.ResourceManager.GetString("VRATJAM")
+    Private ReadOnly Property FltHR0001 As String = My.Resources.ResourceManager.GetString("FltHR0001")
+    Private ReadOnly Property VMONTH As String = My.Resources.ResourceManager.GetString("VMONTH")
+    Private ReadOnly Property RptJudul As String = My.Resources.ResourceManager.GetString("RptJudul")
+    Private ReadOnly Property Tol As String = My.Resources.ResourceManager.GetString("Tol")
+    Private ReadOnly Property Rcap01 As String = My.Resources.ResourceManager.GetString("Rcap01")
+    Private ReadOnly Property Rcap02 As String = My.Resources.ResourceManager.GetString("Rcap02")
+    Private ReadOnly Property A0 As Integer = CInt(My.Resources.ResourceManager.GetObject("A0"))
+    Private ReadOnly Property A1 As Integer = CInt(My.Resources.ResourceManager.GetObject("A1"))
+    Private ReadOnly Property A2 As Integer = CInt(My.Resources.ResourceManager.GetObject("A2"))
+    Private ReadOnly Property A45 As Integer = CInt(My.Resources.ResourceManager.GetObject("A45"))
+    Private ReadOnly Property A500 As Integer = CInt(My.Resources.ResourceManager.GetObject("A500"))
+    Private ReadOnly Property A1000 As Integer = CInt(My.Resources.ResourceManager.GetObject("A1000"))
+
+    ' The date format of the period caption, a hidden lookup as well; Format with arguments stays
+    ' the Visual Basic function for the rest of this form.
+    Private Function Format() As String
+        Return My.Resources.ResourceManager.GetString("Format")
+    End Function
+
+    Private Function Format(ByVal Expression As Object, Optional ByVal Style As String = "") As String
+        Return Strings.Format(Expression, Style)
+    End Function
 End Class

@@ -10,9 +10,9 @@ Partial Public Class FrmLapProduksiHarianPrint
         Dim SqlQ As String = ""
         Me.Cursor = Cursors.WaitCursor
 
-        Dim f_code As String = F_formcode(MNo46)
-        Dim f_code_jp As String = F_formcode(MNo47)
-        CnO = F_con(DB_SRV, DB_USR, DB_PWD, DB_DTB)
+        Dim f_code As String = ClsTra.F_formcode(MNo46)
+        Dim f_code_jp As String = ClsTra.F_formcode(MNo47)
+        CnO = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim ds = New DSLapProduksi
         Dim _IDR As MySqlDataReader
@@ -35,7 +35,7 @@ Partial Public Class FrmLapProduksiHarianPrint
             End If
 
             Dim CmD As New MySqlCommand(SqlQ, CnO)
-            CmD.Parameters.AddWithValue("@plant", MKdPlant)
+            CmD.Parameters.AddWithValue("@plant", KodeCabang)
             ' BETWEEN includes both the start date and the end date.
             CmD.Parameters.AddWithValue("@tgl1", Dtp1.Value.ToString("yyyy-MM-dd"))
             CmD.Parameters.AddWithValue("@tgl2", Dtp2.Value.ToString("yyyy-MM-dd"))
@@ -122,7 +122,7 @@ Partial Public Class FrmLapProduksiHarianPrint
         If RBtn4.Checked = True Then
             Dim rptP As New RptLapFrmPHPrint4
             ' The time parts are not zero-padded, so 09:05:07 appears as "957".
-            Dim judul As String = "Kode Produk" & " ; " & MCsAdm.ToUpper.Trim & "," & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "," & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim judul As String = "Kode Produk" & " ; " & Ps_User.ToUpper.Trim & "," & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "," & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
             Dim per As String = Dtp1.Value.ToString("dd MMM yyyy") & " - " & Dtp2.Value.ToString("dd MMM yyyy")
 
             rptP.SetDataSource(ds)
@@ -131,7 +131,7 @@ Partial Public Class FrmLapProduksiHarianPrint
             CRptV.Visible = True
             CRptV.ReportSource = rptP
             ' Print and export appear only when MStatLPrint is exactly 1.
-            If MStatLPrint = 1 Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
 
@@ -143,7 +143,7 @@ Partial Public Class FrmLapProduksiHarianPrint
         End If
         If RBtn5.Checked = True Then
             Dim rptP As New RptLapFrmPHPrint5
-            Dim judul As String = "Kode Produk" & " ; " & MCsAdm.ToUpper.Trim & "," & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "," & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim judul As String = "Kode Produk" & " ; " & Ps_User.ToUpper.Trim & "," & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "," & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
             Dim per As String = Dtp1.Value.ToString("dd MMM yyyy") & " - " & Dtp2.Value.ToString("dd MMM yyyy")
 
             rptP.SetDataSource(ds)
@@ -151,7 +151,7 @@ Partial Public Class FrmLapProduksiHarianPrint
             rptP.SetParameterValue("periode", per)
             CRptV.Visible = True
             CRptV.ReportSource = rptP
-            If MStatLPrint = 1 Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
 
@@ -164,4 +164,10 @@ Partial Public Class FrmLapProduksiHarianPrint
         Me.Cursor = Cursors.Default
     End Sub
 
+    ' Hidden lookups: the two form-code keys and the error message head of this report are named
+    ' only here. They are read by name from the program's resources, the way My.Resources does; none
+    ' is shipped, so each reads as Nothing.
+    Private ReadOnly Property MNo46 As String = My.Resources.ResourceManager.GetString("MNo46")
+    Private ReadOnly Property MNo47 As String = My.Resources.ResourceManager.GetString("MNo47")
+    Private ReadOnly Property MSG41 As String = My.Resources.ResourceManager.GetString("MSG41")
 End Class

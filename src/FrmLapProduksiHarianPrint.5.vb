@@ -4,9 +4,9 @@ Imports CrystalDecisions.Shared
 Partial Public Class FrmLapProduksiHarianPrint
     Inherits System.Windows.Forms.Form
 
-    Dim dtLok As DataTable
-    Dim dtMesin As DataTable
-    Dim dtProses As DataTable
+    Dim dtLok As New DataTable
+    Dim dtMesin As New DataTable
+    Dim dtProses As New DataTable
 
     Private Sub RBtn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBtn1.Click
         If RBtn1.Checked = True Then

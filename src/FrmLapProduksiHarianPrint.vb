@@ -25,18 +25,37 @@ Partial Public Class FrmLapProduksiHarianPrint
     Friend WithEvents RBtn4 As System.Windows.Forms.RadioButton
     Friend WithEvents RBtn3 As System.Windows.Forms.RadioButton
 
-    Private WELTEVIK As WELTEVIK
-    Private WELTEVIKUser As WELTEVIKUser
+    Private WELTEVIK As New WELTEVIK
+    Private WELTEVIKUser As New WELTEVIKUser
+    Private ClsTra As New WELTEVIKTra
     Private con As MySqlConnection
     Private Cmd As MySqlCommand
     Private Str As String
-    Private Dttable1 As DataTable
-    Private DtLokasi As DataTable
-    Private DtKel As DataTable
+    Private Dttable1 As New DataTable
+    Private DtLokasi As New DataTable
+    Private DtKel As New DataTable
+    ' The table-name prefix spliced into the lookup queries; none here.
+    Private DBPrefix As String = ""
+
+    Private components As System.ComponentModel.IContainer
+
+    Public Sub New()
+        InitializeComponent()
+        ' The line, machine and operator lists RBtn4, RBtn2 and RBtn5 show, with the columns they read;
+        ' no query in the sources fills them.
+        dtLok.Columns.Add("produksi_line_kode") : dtMesin.Columns.Add("mesin_kode") : dtMesin.Columns.Add("mesin_nama") : dtProses.Columns.Add("operator_kode")
+    End Sub
+
+    ' Hidden lookup: this form names its lookup SQL, columns, captions and messages only by number.
+    ' They are read by name from the program's resources, the way My.Resources does; none is shipped,
+    ' so each reads as Nothing.
+    Private Function GetMsg(ByVal n As Integer) As String
+        Return My.Resources.ResourceManager.GetString("GetMsg" & n)
+    End Function
 
     Private Sub UserControl_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Rights are applied again whenever the form gets focus, not only on load.
-        Call WELTEVIKUser.F_frmrights(frmrights, GetMsg(123177))
+        Call WELTEVIKUser.F_frmrights(Ps_Group, GetMsg(123177))
     End Sub
 
     Private Sub CekDefault(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -44,7 +63,7 @@ Partial Public Class FrmLapProduksiHarianPrint
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call WELTEVIKUser.F_frmrights(frmrights, GetMsg(123177))
+        Call WELTEVIKUser.F_frmrights(Ps_Group, GetMsg(123177))
 
         Dim Colum1 As New DataColumn
         Dim Colum2 As New DataColumn
@@ -62,7 +81,7 @@ Partial Public Class FrmLapProduksiHarianPrint
         DtKel.Columns.Add(Colum4)
 
         ''----------------------------------Untuk combo lokasi----------------------------------
-        con = WELTEVIK.F_con(ServerName, UserName, password, DatabaseName)
+        con = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' One Try covers all three queries, so a failure stops the remaining loads and leaves the
         ' tables partly filled; the combo is still bound below.
         Try

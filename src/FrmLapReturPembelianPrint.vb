@@ -14,11 +14,11 @@ Public Class FrmLapReturPembelianPrint
     End Sub
 
     Private Sub FrmLapHBP_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
-        FUser.F_frmrights(Tex.UserId, "FrmLapReturPembelianPrint")
+        FUser.F_frmrights(Ps_Group, "FrmLapReturPembelianPrint")
     End Sub
 
     Private Sub FrmLapHBP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        FUser.F_frmrights(Tex.UserId, "FrmLapReturPembelianPrint")
+        FUser.F_frmrights(Ps_Group, "FrmLapReturPembelianPrint")
 
         Dim Col0, Col1 As DataColumn
         Col0 = New DataColumn
@@ -28,10 +28,10 @@ Public Class FrmLapReturPembelianPrint
         Dta.Columns.Add(Col0)
         Dta.Columns.Add(Col1)
 
-        Cn = FFile.F_con(Tex.Md, Tex.Us, Tex.Ps, Tex.Sr)
+        Cn = FFile.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Cn.Open()
-            Sqlstr = "select KdSup,NSup from " & Tex.Db & ".msupplier where KdSup<>'0' order By NSup"
+            Sqlstr = "select KdSup,NSup from " & SvrDB_ & ".msupplier where KdSup<>'0' order By NSup"
             Cmd = New MySqlCommand(Sqlstr, Cn)
             Dim Dr As MySqlDataReader = Cmd.ExecuteReader
             While Dr.Read()
@@ -85,7 +85,7 @@ Public Class FrmLapReturPembelianPrint
             Kd = CBoSup.ActiveRow.Cells(0).Text.Trim
         End If
 
-        Cn = FFile.F_con(Tex.Md, Tex.Us, Tex.Ps, Tex.Sr)
+        Cn = FFile.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim DSLapHBP As New DSLapPembelian
         Dim FC As String = FTra.F_formcode(Mod_.CapFormCode)
@@ -93,9 +93,9 @@ Public Class FrmLapReturPembelianPrint
             Cn.Open()
 
             If Kd.Trim = "" Then
-                Strq2 = Mod_.CapSR & Tex.Sr & ";zcompany=" & Tex.Md & " ;ZDtm1=" & Dtp1.Value.ToString("dd-MMM-yyyy") & ";ZDtm2=" & Dtp2.Value.ToString("dd-MMM-yyyy")
+                Strq2 = Mod_.CapSR & SvrDB_ & ";zcompany=" & Ps_Server & " ;ZDtm1=" & Dtp1.Value.ToString("dd-MMM-yyyy") & ";ZDtm2=" & Dtp2.Value.ToString("dd-MMM-yyyy")
             Else
-                Strq2 = Mod_.CapSR & Tex.Sr & ";zcompany=" & Tex.Md & " ;ZDtm1=" & Dtp1.Value.ToString("dd-MMM-yyyy") & ";ZDtm2=" & Dtp2.Value.ToString("dd-MMM-yyyy") & ";Zsup=" & Kd
+                Strq2 = Mod_.CapSR & SvrDB_ & ";zcompany=" & Ps_Server & " ;ZDtm1=" & Dtp1.Value.ToString("dd-MMM-yyyy") & ";ZDtm2=" & Dtp2.Value.ToString("dd-MMM-yyyy") & ";Zsup=" & Kd
             End If
 
             Dim MyReader As MySqlDataReader = New MySqlCommand(Strq2, Cn).ExecuteReader()
@@ -161,7 +161,7 @@ Public Class FrmLapReturPembelianPrint
             Perk = CBoSup.Text
         End If
 
-        Dim LPrint As String = "RPRTL" + Tex.Us.ToUpper.Trim + Now.Year.ToString + Strings.Right("00" & Now.Month.ToString, 2) + Strings.Right("00" & Now.Day.ToString, 2) + Now.TimeOfDay.Hours.ToString + Now.TimeOfDay.Minutes.ToString + Now.TimeOfDay.Seconds.ToString
+        Dim LPrint As String = "RPRTL" + Ps_User.ToUpper.Trim + Now.Year.ToString + Strings.Right("00" & Now.Month.ToString, 2) + Strings.Right("00" & Now.Day.ToString, 2) + Now.TimeOfDay.Hours.ToString + Now.TimeOfDay.Minutes.ToString + Now.TimeOfDay.Seconds.ToString
         Per = Dtp1.Value.ToString("dd-MMMM-yyyy") & " Sampai " & Dtp2.Value.ToString("dd-MMMM-yyyy")
         RptLapHBP.SetDataSource(DSLapHBP)
         RptLapHBP.SetParameterValue("prints", LPrint)
@@ -181,3 +181,11 @@ Public Class FrmLapReturPembelianPrint
 
     End Sub
 End Class
+
+' Hidden lookup: the preview's command and form-code keys are named only here. They are read by name
+' from the program's resources, the way My.Resources does; none is shipped, so each reads as Nothing.
+Friend Module Mod_
+    Friend ReadOnly Property CapFormCode As String = My.Resources.ResourceManager.GetString("CapFormCode")
+    Friend ReadOnly Property CapSR As String = My.Resources.ResourceManager.GetString("CapSR")
+    Friend ReadOnly Property CapClosedBy As String = My.Resources.ResourceManager.GetString("CapClosedBy")
+End Module

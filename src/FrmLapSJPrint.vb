@@ -11,16 +11,18 @@ Public Class FrmLapSJPrint
 
     Private Sub FrmLapBukti_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Rights are checked again whenever the form gets focus, not only at load.
-        Call Cu.F_frmrights(GblMasterUserCode, Me.Name)
+        Call Cu.F_frmrights(Ps_Group, Me.Name)
     End Sub
 
     Dim Msqlcon As New MySqlConnection
     Dim Cmd As MySqlCommand
     Dim DtTable As New DataTable
     Dim SS As String
+    ' The status of the customers the list offers.
+    Dim GblIDStatus As String = "1"
 
     Private Sub FrmLapBukti_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Call Cu.F_frmrights(GblMasterUserCode, Me.Name)
+        Call Cu.F_frmrights(Ps_Group, Me.Name)
 
         'Masukin Column untuk Combo
 
@@ -33,7 +35,7 @@ Public Class FrmLapSJPrint
         DtTable.Columns.Add(Dc1)
         DtTable.Columns.Add(DC2)
 
-        Msqlcon = Clss.F_con(DtsetNm, HostNm, UserNm, SecNm)
+        Msqlcon = Clss.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Msqlcon.Open()
             SS = "select * from mstcus where idstatus = @idstatus"
@@ -65,7 +67,7 @@ Public Class FrmLapSJPrint
         Me.CBoCus.DisplayLayout.Bands(0).Columns(1).Width = 400
 
         ' For level SS the box is hidden while unchecked, so those users always get RptFrmLapSJ.
-        If GblLevel = "SS" Then
+        If Ps_ap11 <> 1 Then
             CBoxPrice.Visible = False
         Else
             CBoxPrice.Visible = True
@@ -124,7 +126,7 @@ Public Class FrmLapSJPrint
             C39 = CBoCus.ActiveRow.Cells(0).Text.Trim
         End If
 
-        Msqlcon = Clss.F_con(DtsetNm, HostNm, UserNm, SecNm)
+        Msqlcon = Clss.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         DS = New DSLapPenjualan
         Try
             Msqlcon.Open()
@@ -148,7 +150,7 @@ Public Class FrmLapSJPrint
 
             Cmd = New MySqlCommand(SSQL, Msqlcon)
             Cmd.Parameters.AddWithValue("@Frm", Frm)
-            Cmd.Parameters.AddWithValue("@Divisi", GblDivisiNm)
+            Cmd.Parameters.AddWithValue("@Divisi", KodeCabang)
             ' Dates are sent as yyyy/MM/dd text, so the time of day in the pickers is dropped.
             Cmd.Parameters.AddWithValue("@Tgl1", Dtp1.Value.ToString("yyyy/MM/dd"))
             Cmd.Parameters.AddWithValue("@Tgl2", Dtp2.Value.ToString("yyyy/MM/dd"))
@@ -207,7 +209,7 @@ Public Class FrmLapSJPrint
         If Not CBoxPrice.Checked Then
             Rpt = New RptFrmLapSJ
 
-            Dim Nom As String = "REPORT_WELTEVIK_BIP_" & GblNmPrsh.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("" & Now.Month, 2) & Microsoft.VisualBasic.Right("" & Now.Day, 2) & "" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim Nom As String = "REPORT_WELTEVIK_BIP_" & Ps_comID.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("" & Now.Month, 2) & Microsoft.VisualBasic.Right("" & Now.Day, 2) & "" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
             Dim tgl As String
             tgl = Dtp1.Value.ToString("dd.MMMM.yyyy") & " s/d " & Dtp2.Value.ToString("dd.MMMM.yyyy")
             Rpt.SetDataSource(DS)
@@ -217,7 +219,7 @@ Public Class FrmLapSJPrint
             Me.CRptV.Visible = True
             CRptV.ReportSource = Rpt
             ' Only level SP gets the print and export buttons. Every other level can only view.
-            If GblLevel = "SP" Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else
@@ -227,7 +229,7 @@ Public Class FrmLapSJPrint
         Else
             Rpt1 = New RptFrmLapSJ1
 
-            Dim Nom As String = "REPORT_WELTEVIK_BIP_" & GblNmPrsh.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("" & Now.Month, 2) & Microsoft.VisualBasic.Right("" & Now.Day, 2) & "" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim Nom As String = "REPORT_WELTEVIK_BIP_" & Ps_comID.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("" & Now.Month, 2) & Microsoft.VisualBasic.Right("" & Now.Day, 2) & "" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
             Dim tgl As String
             tgl = Dtp1.Value.ToString("dd.MMMM.yyyy") & " s/d " & Dtp2.Value.ToString("dd.MMMM.yyyy")
             Rpt1.SetDataSource(DS)
@@ -236,7 +238,7 @@ Public Class FrmLapSJPrint
             Rpt1.SetParameterValue("Pers", ClsFr.F_formcode("ALLPRSH"))
             Me.CRptV.Visible = True
             CRptV.ReportSource = Rpt1
-            If GblLevel = "SP" Then
+            If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
             Else

@@ -13,6 +13,11 @@ Public Class FrmLapSPKPrint
 
   Dim DtTemp                    As New DataTable
 
+  ' Hidden lookups: the two error message heads are named only here. They are read by name from
+  ' the program's resources, the way My.Resources does; none is shipped, so each reads as Nothing.
+  Private ReadOnly Property ErrMsg01 As String = My.Resources.ResourceManager.GetString("ErrMsg01")
+  Private ReadOnly Property ErrMsg02 As String = My.Resources.ResourceManager.GetString("ErrMsg02")
+
 #End Region
 
 #Region " Rutin - Rutin Umum "
@@ -32,7 +37,7 @@ Public Class FrmLapSPKPrint
 
     ' F_frmrights runs on every focus as well as at load.
     WELTEVIKUser.F_frmrights( _
-      K_login_username, _
+      Ps_Group, _
       Name)
 
   End Sub
@@ -42,7 +47,7 @@ Public Class FrmLapSPKPrint
               Handles MyBase.Load
 
     WELTEVIKUser.F_frmrights( _
-      K_login_username, _
+      Ps_Group, _
       Name)
 
   End Sub
@@ -110,7 +115,7 @@ Public Class FrmLapSPKPrint
     Me.Cursor = Cursors.WaitCursor
 
     SQLStr = ""
-    Connection = WELTEVIK.F_con(MySqlHost, MySqlUser, MySqlPass, MySqlDb)
+    Connection = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
 
     '----------------------------------------------------------------------------------------------
@@ -127,7 +132,7 @@ Public Class FrmLapSPKPrint
         SQLStr = SQLStr & "FROM produksi_detail x, produksi_header z "
         SQLStr = SQLStr & "WHERE x.kode_buat=z.kode "
 
-        SQLStr = SQLStr & "and z.gudang = " & gudang & " "
+        SQLStr = SQLStr & "and z.gudang = " & KodeCabang & " "
         ' BETWEEN includes both ends, so orders handed over on Dtp1's and Dtp2's dates are both
         ' listed.
         SQLStr = SQLStr & "and STR_TO_DATE(z.tanggal_serah ,'%Y-%m-%d') between " & _
@@ -140,7 +145,7 @@ Public Class FrmLapSPKPrint
         SQLStr = SQLStr & "FROM produksi_detail x, produksi_header z "
         SQLStr = SQLStr & "WHERE x.kode_buat=z.kode "
 
-        SQLStr = SQLStr & "and z.gudang = " & gudang & " "
+        SQLStr = SQLStr & "and z.gudang = " & KodeCabang & " "
         SQLStr = SQLStr & "and x.jenis=@jenis "
         SQLStr = SQLStr & "and STR_TO_DATE(z.tanggal_serah ,'%Y-%m-%d') between " & _
                             "'" & Dtp1.Value.ToString("yyyy-MM-dd") & "' " & _
@@ -186,7 +191,7 @@ Public Class FrmLapSPKPrint
     ' The print date is yyyyMMdd with month and day zero-padded, e.g. 5 March 2024 gives 20240305.
     ' The time is not padded, so 09:05:07 shows as 9:5:7.
     Kriteria = "Gudang" & _
-                ": " & gudang_nama.ToUpper.Trim & _
+                ": " & KodeCabang.ToUpper.Trim & _
                 "  Tanggal Cetak : " & _
                 Now.Year & IIf(Now.Month < 10, "0" & Now.Month, Now.Month) & IIf(Now.Day < 10, "0" & Now.Day, Now.Day) & _
                 "    " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
@@ -211,7 +216,7 @@ Public Class FrmLapSPKPrint
     CRptV.Visible = True
     CRptV.ReportSource = RptProjemen
     ' Only login group 9999 gets the print and export buttons. This is reset on every refresh.
-    If K_login_group = 9999 Then
+    If Ps_ap11 = 1 Then
       CRptV.ShowPrintButton = True
       CRptV.ShowExportButton = True
     Else

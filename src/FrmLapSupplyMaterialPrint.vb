@@ -15,11 +15,11 @@ Public Class FrmLapSupplyMaterialPrint
 
     Private Sub FrmLapSupplyMaterialPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Rights are applied again each time the form gains focus, not only on load.
-        WELTEVIKUser.F_frmrights(UserAktif, "Laporan Supply Material")
+        WELTEVIKUser.F_frmrights(Ps_Group, "Laporan Supply Material")
     End Sub
 
     Private Sub FrmLapSupplyMaterialPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        WELTEVIKUser.F_frmrights(UserAktif, "Laporan Supply Material")
+        WELTEVIKUser.F_frmrights(Ps_Group, "Laporan Supply Material")
 
     End Sub
 
@@ -56,7 +56,7 @@ Public Class FrmLapSupplyMaterialPrint
             Me.Cursor = Cursors.WaitCursor
 
             Dim sql As String = ""
-            CNerr = WELTEVIK.F_con(ComboLokasi, ComboUser, ComboPassword, ComboServer)
+            CNerr = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim dssup As New DSLapProduksi
 
 
@@ -76,7 +76,7 @@ Public Class FrmLapSupplyMaterialPrint
                 End If
 
                 Dim cmdsup As New MySqlCommand(sql, CNerr)
-                cmdsup.Parameters.AddWithValue("@lokasi", LokasiPenyimpanan)
+                cmdsup.Parameters.AddWithValue("@lokasi", KodeCabang)
                 cmdsup.Parameters.AddWithValue("@tgl1", Me.Dtp1.Value.ToString("yyyy-MM-dd"))
                 cmdsup.Parameters.AddWithValue("@tgl2", Me.Dtp2.Value.ToString("yyyy-MM-dd"))
                 Dim dtrsup As MySqlDataReader = cmdsup.ExecuteReader
@@ -123,7 +123,7 @@ Public Class FrmLapSupplyMaterialPrint
                 Dim RptFrmLapObat As New RptFrmLapSupplyMaterialPrint1
                 ' Month and day are padded to two digits (3 becomes 03), but hours, minutes and
                 ' seconds are not, so 9:05:07 is written as 957.
-                Dim NamaPT As String = "PT. " & NamaPerusahaan.ToUpper.Trim & "-" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "-" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+                Dim NamaPT As String = "PT. " & Ps_comID.ToUpper.Trim & "-" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "-" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
                 Dim TglCetak As String = Me.Dtp1.Value.ToString("dd/MM/yyyy") + " - " + Me.Dtp2.Value.ToString("dd/MM/yyyy")
 
 
@@ -137,7 +137,7 @@ Public Class FrmLapSupplyMaterialPrint
                 CRptV.ReportSource = RptFrmLapObat
                 ' Only level 1 gets print and export. The buttons are set again on every preview,
                 ' so a hidden button stays hidden for other levels.
-                If LevelUser = 1 Then
+                If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
                 Else
@@ -148,7 +148,7 @@ Public Class FrmLapSupplyMaterialPrint
 
             If RBtn2.Checked Then
                 Dim RptFrmLapObat As New RptFrmLapSupplyMaterialPrint2
-                Dim NamaPT As String = "PT. " & NamaPerusahaan.ToUpper.Trim & "-" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "-" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+                Dim NamaPT As String = "PT. " & Ps_comID.ToUpper.Trim & "-" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "-" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
                 Dim TglCetak As String = Me.Dtp1.Value.ToString("dd/MM/yyyy") + " - " + Me.Dtp2.Value.ToString("dd/MM/yyyy")
 
 
@@ -160,7 +160,7 @@ Public Class FrmLapSupplyMaterialPrint
 
                 CRptV.Visible = True
                 CRptV.ReportSource = RptFrmLapObat
-                If LevelUser = 1 Then
+                If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
                 Else

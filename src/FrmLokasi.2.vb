@@ -1,8 +1,9 @@
 Partial Public Class FrmLokasi
     Inherits System.Windows.Forms.Form
 
-    Dim cls As WELTEVIKUser
+    Dim cls As New WELTEVIKUser
     Dim tambah As Boolean
+    Dim Batalprint As Boolean
 
     Private Sub FrmLokasi_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' Activated fires every time the form becomes active, so the cursor goes back to the code
@@ -14,35 +15,35 @@ Partial Public Class FrmLokasi
         ' The form's caption is passed in, so renaming Me.Text changes what the rights lookup
         ' receives. It runs before F_frmrights_Save and F_frmrights_Delete are read below, and
         ' again every time the form gets focus, so rights changes are picked up without reopening.
-        cls.F_frmrights(Info_User.UserGroup, Me.Text)
+        cls.F_frmrights(Ps_Group, Me.Text)
 
-        TBarM.Tools(HT.Simpan).SharedProps.Enabled = F_frmrights_Save
+        TBarM.Tools("BSave").SharedProps.Enabled = RightsVar.Kadd
         ' For the Staff group, delete is off no matter what F_frmrights_Delete holds.
-        If Info_User.UserGroup = HU.Staff Then
-            TBarM.Tools(HT.Hapus).SharedProps.Enabled = HB.No
+        If Ps_Group = "Staff" Then
+            TBarM.Tools("BDel").SharedProps.Enabled = False
         Else
-            TBarM.Tools(HT.Hapus).SharedProps.Enabled = F_frmrights_Delete
+            TBarM.Tools("BDel").SharedProps.Enabled = RightsVar.Kdel
         End If
 
 
         ' Only the Direksi group has the add buttons set from F_frmrights_Save. Other groups keep
         ' whatever Enabled state the buttons already had.
-        If Info_User.UserGroup = HU.Direksi Then
-            BtnUNew.Enabled = F_frmrights_Save
-            BtnTNew.Enabled = F_frmrights_Save
-            BtnKNew.Enabled = F_frmrights_Save
+        If Ps_Group = "Direksi" Then
+            BtnUNew.Enabled = RightsVar.Kadd
+            BtnTNew.Enabled = RightsVar.Kadd
+            BtnKNew.Enabled = RightsVar.Kadd
         End If
     End Sub
 
     Private Sub FrmLokasi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        cls.F_frmrights(Info_User.UserGroup, Me.Text)
+        cls.F_frmrights(Ps_Group, Me.Text)
 
         tambah = False
 
         ' Load keeps save off regardless of rights. Only the GotFocus handler turns it on from
         ' F_frmrights_Save.
-        TBarM.Tools(HT.Simpan).SharedProps.Enabled = False
-        TBarM.Tools(HT.Hapus).SharedProps.Enabled = HB.No
+        TBarM.Tools("BSave").SharedProps.Enabled = False
+        TBarM.Tools("BDel").SharedProps.Enabled = False
         Batalprint = False
         PTampil()
     End Sub

@@ -5,7 +5,8 @@ Imports Infragistics.Win.UltraWinTabControl
 Partial Public Class FrmLokasi
     Inherits System.Windows.Forms.Form
 
-    Dim Fgen As WELTEVIK
+    Dim Fgen As New WELTEVIK
+    Dim JenisPrint As Integer
     Dim Sqlstr As String
     Dim Aksi As Boolean 'true = new false=edit
     Dim Con As MySqlConnection
@@ -149,10 +150,10 @@ Partial Public Class FrmLokasi
         TBarM.Tools(Keterangan(3)).SharedProps.Enabled = True 'Save
         TBarM.Tools(Keterangan(251)).SharedProps.Enabled = True 'Batal
         Me.Cursor = Cursors.WaitCursor
-        Con = Fgen.F_con(Server, User, Pass, DB)
+        Con = Fgen.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         'ini lokasi
-        Sqlstr = Keterangan(1729) & Perusahaan & Keterangan(1699)
+        Sqlstr = Keterangan(1729) & Ps_comID & Keterangan(1699)
 
         ktmp = Keterangan(94)
         ' The table is emptied before the query runs, so a failed load leaves the grid empty
@@ -210,10 +211,10 @@ Partial Public Class FrmLokasi
 
     Public Sub RefreshOpr()
         Dim Conopr As New MySqlConnection
-        Conopr = Fgen.F_con(Server, User, Pass, DB)
+        Conopr = Fgen.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Conopr.Open()
-            Dim SqlEmp As String = Keterangan(1692) & Perusahaan & Keterangan(1693)
+            Dim SqlEmp As String = Keterangan(1692) & Ps_comID & Keterangan(1693)
             Dim Cmdemp As New MySqlCommand(SqlEmp, Conopr)
             Dim DreadEmp As MySqlDataReader
             DreadEmp = Cmdemp.ExecuteReader
@@ -236,12 +237,12 @@ Partial Public Class FrmLokasi
     Public Sub RefreshMsn()
 
         Dim Conmachine As New MySqlConnection
-        Conmachine = Fgen.F_con(Server, User, Pass, DB)
+        Conmachine = Fgen.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Conmachine.Open()
             ' The machine query shares its trailing part and name column with the operator query,
             ' so changing one of those entries affects both lists.
-            Dim SqlMsn As String = Keterangan(1694) & Perusahaan & Keterangan(1693)
+            Dim SqlMsn As String = Keterangan(1694) & Ps_comID & Keterangan(1693)
             Dim Cmdmsn As New MySqlCommand(SqlMsn, Conmachine)
             Dim DreadMsn As MySqlDataReader
             DreadMsn = Cmdmsn.ExecuteReader
@@ -260,4 +261,10 @@ Partial Public Class FrmLokasi
 
     End Sub
 
+    ' Hidden lookup: these texts and numbers (SQL, tool and tab keys, column names, counters) are
+    ' named only by number; they are read by name from the program's resources, none of which is
+    ' shipped here, so each reads as 0.
+    Private Function Keterangan(ByVal n As Integer) As Integer
+        Return CInt(Val(My.Resources.ResourceManager.GetString("Keterangan" & n)))
+    End Function
 End Class

@@ -4,10 +4,10 @@ Imports System.Math
 Partial Public Class FrmLokasi
     Inherits System.Windows.Forms.Form
 
-    Dim conn As WELTEVIK
+    Dim conn As New WELTEVIK
     Dim Ganti As Boolean
     Dim SKode, NamaLokasi, Alasan, Tipe As String
-    Private Sub simpan(ByVal Kon As String)
+    Private Sub Prefsh(ByVal Kon As String)
         Me.Cursor = Cursors.WaitCursor
         Dim msg As Boolean = False
         If TBoxKode.Text.Trim = "" Then
@@ -20,14 +20,14 @@ Partial Public Class FrmLokasi
         End If
         ' VB's And binds tighter than Or, so this exits when a required field is empty, or when
         ' Ganti is set during an add.
-        If msg Or Ganti And Kon = "Tambah" Then
+        If msg Or EditOK And Kon = "Tambah" Then
             Cursor = Cursors.Default
             Exit Sub
         End If
         Dim scmd, Panjang As String
         Dim Koneksi As New MySqlConnection
         Dim exe As New MySqlCommand
-        Koneksi = CType(conn.F_con(DBServer, DBUserID, DBPass, DBName), MySqlConnection)
+        Koneksi = CType(conn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
         scmd = ""
         Dim Kategori As String = CBoxPKat.Text.Trim.ToLower
         ' Single-letter categories map to fixed three-digit type codes, for example "L" gives
@@ -53,11 +53,11 @@ Partial Public Class FrmLokasi
                      & "kodeunit=@unit"
                 Dim da2 As New MySqlCommand(scmd, Koneksi)
                 da2.Parameters.AddWithValue("@kode", TBoxKode.Text)
-                da2.Parameters.AddWithValue("@unit", KodeUnit)
+                da2.Parameters.AddWithValue("@unit", KodeCabang)
                 Dim exe2 As Integer = da2.ExecuteNonQuery()
             Else
                 ' With Ganti set, every column is rewritten, matching on kodelok alone.
-                If Ganti Then
+                If EditOK Then
                     scmd = "update rkplokasi "
                     scmd = scmd _
                         & "set diubah=@user," _
@@ -72,7 +72,7 @@ Partial Public Class FrmLokasi
                     ' Otherwise only the fields that differ from the loaded NamaLokasi, Tipe and
                     ' Alasan are set. For example, a changed name and remark give
                     ' "Namalokasi=@nama,Rem=@rem".
-                    If TBoxNama.Text <> NamaLokasi Then
+                    If TBoxNama.Text <> LNama Then
                         If scmd.Trim = "" Then
                             scmd = "Namalokasi=@nama"
                         Else
@@ -81,7 +81,7 @@ Partial Public Class FrmLokasi
                         End If
                     End If
                     ' The type comparison is trimmed and case-insensitive.
-                    If Panjang.Trim.ToLower <> Tipe.Trim.ToLower Then
+                    If Panjang.Trim.ToLower <> PKatLama.Trim.ToLower Then
                         If scmd.Trim = "" Then
                             scmd = "Tipelokasi=@tipe"
                         Else
@@ -89,7 +89,7 @@ Partial Public Class FrmLokasi
                             "Tipelokasi=@tipe"
                         End If
                     End If
-                    If TBoxRem.Text <> Alasan Then
+                    If TBoxRem.Text <> LRem Then
                         If scmd.Trim = "" Then
                             scmd = "Rem=@rem"
                         Else
@@ -116,9 +116,9 @@ Partial Public Class FrmLokasi
                     da2.Parameters.AddWithValue("@nama", TBoxNama.Text)
                     da2.Parameters.AddWithValue("@rem", TBoxRem.Text)
                     da2.Parameters.AddWithValue("@tipe", VB.Left(Panjang.ToUpper, 3))
-                    da2.Parameters.AddWithValue("@unit", KodeUnit)
-                    da2.Parameters.AddWithValue("@user", UserID)
-                    da2.Parameters.AddWithValue("@tgl", Tanggal)
+                    da2.Parameters.AddWithValue("@unit", KodeCabang)
+                    da2.Parameters.AddWithValue("@user", Ps_ID)
+                    da2.Parameters.AddWithValue("@tgl", Now)
                     Dim exe2 As Integer = da2.ExecuteNonQuery()
                 End If
             End If

@@ -1,7 +1,11 @@
 Partial Public Class FrmLokasi
     Inherits System.Windows.Forms.Form
 
-    Dim Pembaharuan As WELTEVIK
+    Dim Pembaharuan As New WELTEVIK
+    ' The mode the callers pass for a new entry; the date and computer stamped on it.
+    Const TXTBARB As String = "Newdata"
+    Dim AdminTgl As String = Format(Now, "yyyy-MM-dd")
+    Dim AdminKomp As String = Environment.MachineName
     Dim EditOK As Boolean
     Dim LKode, LNama, LRem, KodeE As String
     Dim PKatLama As String
@@ -11,7 +15,7 @@ Partial Public Class FrmLokasi
     ''' Saves the operator side of a location. Empty input or adding a new row while a grid row is
     ''' loaded for edit returns early, before any connection opens.
     ''' </summary>
-    Private Sub Simpan(ByVal StatusI As String)
+    Private Sub Prefshopr(ByVal StatusI As String)
         Cursor = Cursors.WaitCursor
         Dim SimpanBlock As Boolean = False
         If TBoxOperator.Text.Trim = "" Then
@@ -27,7 +31,7 @@ Partial Public Class FrmLokasi
         Dim sqlkode As String
         Dim con As New MySql.Data.MySqlClient.MySqlConnection
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        con = Pembaharuan.F_con(AdminConDb, AdminConServ, AdminConUser, AdminConPass)
+        con = Pembaharuan.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim qty As Integer
         sqlkode = ""
         Try
@@ -65,7 +69,7 @@ Partial Public Class FrmLokasi
                     ' reference any of them.
                     cmd.Parameters.AddWithValue("@Kode", TBoxOperator.Text)
                     cmd.Parameters.AddWithValue("@KodeLama", KodeOperator & "")
-                    cmd.Parameters.AddWithValue("@User", AdminUser & "")
+                    cmd.Parameters.AddWithValue("@User", Ps_User & "")
                     cmd.Parameters.AddWithValue("@Tgl", AdminTgl & "")
                     cmd.Parameters.AddWithValue("@Komp", AdminKomp & "")
                     cmd.ExecuteNonQuery()
@@ -92,7 +96,7 @@ Partial Public Class FrmLokasi
     ''' Mirrors Simpan for the machine field, using TBoxMEsin and KodeMEsin and selecting
     ''' Nama_Lokasi.
     ''' </summary>
-    Private Sub Simpan2(ByVal StatusI As String)
+    Private Sub Prefshmsn(ByVal StatusI As String)
         Cursor = Cursors.WaitCursor
         Dim SimpanBlock As Boolean = False
         If TBoxMEsin.Text.Trim = "" Then
@@ -106,7 +110,7 @@ Partial Public Class FrmLokasi
         Dim sqlkode As String
         Dim con As New MySql.Data.MySqlClient.MySqlConnection
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        con = Pembaharuan.F_con(AdminConDb, AdminConServ, AdminConUser, AdminConPass)
+        con = Pembaharuan.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim qty As Integer
         sqlkode = ""
         Try
@@ -137,7 +141,7 @@ Partial Public Class FrmLokasi
                     cmd = New MySql.Data.MySqlClient.MySqlCommand(sqlkode, con)
                     cmd.Parameters.AddWithValue("@Kode", TBoxMEsin.Text)
                     cmd.Parameters.AddWithValue("@KodeLama", KodeMEsin & "")
-                    cmd.Parameters.AddWithValue("@User", AdminUser & "")
+                    cmd.Parameters.AddWithValue("@User", Ps_User & "")
                     cmd.Parameters.AddWithValue("@Tgl", AdminTgl & "")
                     cmd.Parameters.AddWithValue("@Komp", AdminKomp & "")
                     qty = cmd.ExecuteNonQuery
@@ -159,13 +163,13 @@ Partial Public Class FrmLokasi
 
     Private Sub GrdLokasi_AfterRowActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrdLokasi.AfterRowActivate
         Dim GRow = GrdLokasi.ActiveRow.Cells(0).Text
-        TBarM.Tools("Hapus").SharedProps.Enabled = True
-        TBarM.Tools("Edit").SharedProps.Enabled = True
+        TBarM.Tools("BDel").SharedProps.Enabled = True
+        TBarM.Tools("BSave").SharedProps.Enabled = True
         ' KodeE must be set before TBoxKode.Text. Otherwise TextChanged would compare against the
         ' previous row's code and revert the new one while EditOK is still True.
-        KodeE = GrdLokasi.ActiveRow.Cells(0).Text
-        TBoxNama.Text = GrdLokasi.ActiveRow.Cells(1).Text
-        TBoxRem.Text = GrdLokasi.ActiveRow.Cells(2).Text
+        KodeE = GrdLokasi.ActiveRow.Cells(1).Text
+        TBoxNama.Text = GrdLokasi.ActiveRow.Cells(2).Text
+        TBoxRem.Text = GrdLokasi.ActiveRow.Cells(3).Text
         ' Cell 3 is not loaded into any field.
         CBoxPKat.Text = GrdLokasi.ActiveRow.Cells(4).Text
         TBoxKode.Text = KodeE
@@ -176,8 +180,8 @@ Partial Public Class FrmLokasi
         EditOK = True
         ErrProv.Clear()
         ' Delete is enabled above for everyone, then turned off again for the Operator level.
-        If AdminLevel = "Operator" Then
-            TBarM.Tools("Hapus").SharedProps.Enabled = False
+        If Ps_Group = "Operator" Then
+            TBarM.Tools("BDel").SharedProps.Enabled = False
         End If
     End Sub
 

@@ -16,16 +16,16 @@ Partial Public Class FrmLokasi
             Case Keys.Enter
                 TBoxRem.Focus()
             Case Else
-                If TBoxNama.Text <> BornTxt Then
+                If TBoxNama.Text <> LNama Then
                     ' With TDrag set, the tab check reads MNU.Name, otherwise MNU.ActiveName. Save
                     ' is enabled only when that value equals CMN_TAB.
                     If TDrag Then
-                        If MNU.Name = CMN_TAB Then
-                            TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                        If TabCtrl.ActiveTab.Key = "P1" Then
+                            TBarM.Tools("BSave").SharedProps.Enabled = True
                         End If
                     Else
-                        If MNU.ActiveName = CMN_TAB Then
-                            TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                        If TabCtrl.ActiveTab.Key = "P1" Then
+                            TBarM.Tools("BSave").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -40,16 +40,16 @@ Partial Public Class FrmLokasi
             Case Else
 
                 ' The remarks baseline is BornCmb.
-                If TBoxRem.Text <> BornCmb Then
+                If TBoxRem.Text <> LRem Then
                     If TDrag Then
 
-                        If MNU.Name = CMN_TAB Then
-                            TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                        If TabCtrl.ActiveTab.Key = "P1" Then
+                            TBarM.Tools("BSave").SharedProps.Enabled = True
                         End If
                     Else
 
-                        If MNU.ActiveName = CMN_TAB Then
-                            TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                        If TabCtrl.ActiveTab.Key = "P1" Then
+                            TBarM.Tools("BSave").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -59,17 +59,17 @@ Partial Public Class FrmLokasi
         Try
             ' This compares the shown text, so picking another item with identical text does not
             ' enable Save.
-            If CBoxPKat.Text <> BornCmbPKat Then
+            If CBoxPKat.Text <> PKatLama Then
 
                 If TDrag Then
 
-                    If MNU.Name = CMN_TAB Then
-                        TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                    If TabCtrl.ActiveTab.Key = "P1" Then
+                        TBarM.Tools("BSave").SharedProps.Enabled = True
                     End If
                 Else
 
-                    If MNU.ActiveName = CMN_TAB Then
-                        TBarM.Tools("CTRL_M_SAVE").SharedProps.Enabled = True
+                    If TabCtrl.ActiveTab.Key = "P1" Then
+                        TBarM.Tools("BSave").SharedProps.Enabled = True
                     End If
                 End If
             End If

@@ -138,27 +138,27 @@ Partial Class FrmLokasi
         UltraToolbar1.NonInheritedTools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool1, ButtonTool2, ButtonTool3, ButtonTool4, ButtonTool5})
         UltraToolbar1.Text = "Toolbar"
         Me.TBarM.Toolbars.AddRange(New Infragistics.Win.UltraWinToolbars.UltraToolbar() {UltraToolbar1})
-        Appearance2.Image = Global.WELTEVIK.My.Resources.Graphic.gbrnew
+        Appearance2.Image = Global.WELTEVIK.My.Resources.gbrnew
         ButtonTool6.SharedPropsInternal.AppearancesLarge.Appearance = Appearance2
         ButtonTool6.SharedPropsInternal.Caption = "New"
         ButtonTool6.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlN
         ButtonTool6.SharedPropsInternal.ToolTipText = "New"
-        Appearance3.Image = Global.WELTEVIK.My.Resources.Graphic.gbrsave
+        Appearance3.Image = Global.WELTEVIK.My.Resources.gbrsave
         ButtonTool7.SharedPropsInternal.AppearancesLarge.Appearance = Appearance3
         ButtonTool7.SharedPropsInternal.Caption = "Save"
         ButtonTool7.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlS
         ButtonTool7.SharedPropsInternal.ToolTipText = "Save"
-        Appearance4.Image = Global.WELTEVIK.My.Resources.Graphic.gbrdelete
+        Appearance4.Image = Global.WELTEVIK.My.Resources.gbrdelete
         ButtonTool8.SharedPropsInternal.AppearancesLarge.Appearance = Appearance4
         ButtonTool8.SharedPropsInternal.Caption = "Del"
         ButtonTool8.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlD
         ButtonTool8.SharedPropsInternal.ToolTipText = "Del"
-        Appearance5.Image = Global.WELTEVIK.My.Resources.Graphic.gbrPrint
+        Appearance5.Image = Global.WELTEVIK.My.Resources.gbrPrint
         ButtonTool9.SharedPropsInternal.AppearancesLarge.Appearance = Appearance5
         ButtonTool9.SharedPropsInternal.Caption = "Print"
         ButtonTool9.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlP
         ButtonTool9.SharedPropsInternal.ToolTipText = "Print"
-        Appearance6.Image = Global.WELTEVIK.My.Resources.Graphic.gbrexit
+        Appearance6.Image = Global.WELTEVIK.My.Resources.gbrexit
         ButtonTool10.SharedPropsInternal.AppearancesLarge.Appearance = Appearance6
         ButtonTool10.SharedPropsInternal.Caption = "Close"
         ButtonTool10.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlX

@@ -74,7 +74,6 @@ Public Class FrmLokasiPrint
         CRptV.ReportSource = rpt
         ' Only the exact value "ADMINISTRATOR" shows print and export; any other level hides both.
         If Ps_Group = "ADMINISTRATOR" Then
-
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

@@ -3,18 +3,19 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmMsk
     Inherits System.Windows.Forms.Form
 
-    Dim WELTEVIKClass As WELTEVIK
-    Dim WeltevikTraClass As WELTEVIKTra
+    Dim WELTEVIKClass As New WELTEVIK
+    Dim WeltevikTraClass As New WELTEVIKTra
+    Dim MsgBoxYes As DialogResult = DialogResult.Yes, Toolnew As String = "Cari"
     Dim sqlQuery As String
     Dim WeltevikCmd As MySqlCommand
-    Dim _Tabel As DataTable
+    Dim _Tabel As New DataTable
     Dim sqlPo As String
 
 
     Private Sub GridMasuk_BeforeRowsDeleted(sender As Object, e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GridMasuk.BeforeRowsDeleted
         ' The grid's own prompt is replaced by the confirmation below.
         e.DisplayPromptMsg = False
-        If UserLevel = WELTEVIKTxLv Or sqlPo = grNotPostQry Then
+        If Ps_Group = WELTEVIKTxLv Or sqlPo = grNotPostQry Then
             e.Cancel = True
             Exit Sub
         End If
@@ -46,10 +47,10 @@ Partial Public Class FrmMsk
                 ' Removing an incoming line lowers stock, so deletion is allowed only when Jumlah
                 ' does not exceed current stock.
                 If GridMasuk.ActiveRow.Cells("Jumlah").Value <= Stok Then
-                    Koneksi = WELTEVIKClass.F_con(WelteVikServerIP, WeltevikUser, WeltevikPassword, WeltevikDtaBase)
+                    Koneksi = WELTEVIKClass.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     Try
                         Koneksi.Open()
-                        sqlQuery = "DELETE FROM " & WeltevikDbStok & ".msk WHERE Nomor=@nomor and Item=@item"
+                        sqlQuery = "DELETE FROM " & SvrDB_ & ".msk WHERE Nomor=@nomor and Item=@item"
                         WeltevikCmd = New MySqlCommand()
                         WeltevikCmd.Parameters.AddWithValue("@nomor", NoAsli.ToString())
                         WeltevikCmd.Parameters.AddWithValue("@item", ItmAsli)
@@ -58,7 +59,7 @@ Partial Public Class FrmMsk
                             ' For these two entry types the same batch also deletes the goods
                             ' record by Kode and the paired msk row numbered from TBoxNo1, which
                             ' shares the same Item.
-                            sqlQuery = sqlQuery & "; DELETE FROM `" & WeltevikDbGdg & "`.`" & WeltevikTblGdg & "` WHERE Kode=@kode; DELETE FROM " & WeltevikDbStok & ".msk WHERE Nomor=@nomor1 and Item=@item;"
+                            sqlQuery = sqlQuery & "; DELETE FROM `" & SvrDB_ & "`.`" & WeltevikTblGdg & "` WHERE Kode=@kode; DELETE FROM " & SvrDB_ & ".msk WHERE Nomor=@nomor1 and Item=@item;"
                             WeltevikCmd.Parameters.AddWithValue("@kode", Convert.ToString(GridMasuk.ActiveRow.Cells("Barang").Value))
                             WeltevikCmd.Parameters.AddWithValue("@nomor1", Integer.Parse(TBoxNo1.Text).ToString())
                         End If
@@ -74,7 +75,7 @@ Partial Public Class FrmMsk
                     TBarMgr.Tools(Toolnew).SharedProps.Enabled = True
                     If NoAmbil = True Then ''----D/ Masuk
                         ' A negative quantity reverses the stock added when the line was entered.
-                        WeltevikTraClass.StokUpd(WeltevikDbStok, LokNo, GridMasuk.ActiveRow.Cells("Barang").Text, GridMasuk.ActiveRow.Cells("Item").Text, GridMasuk.ActiveRow.Cells("Satuan").Text, CDec(GridMasuk.ActiveRow.Cells("Berat").Value), CDec(-GridMasuk.ActiveRow.Cells("Jumlah").Value))
+                        WeltevikTraClass.StokUpd(SvrDB_, LokNo, GridMasuk.ActiveRow.Cells("Barang").Text, GridMasuk.ActiveRow.Cells("Item").Text, GridMasuk.ActiveRow.Cells("Satuan").Text, CDec(GridMasuk.ActiveRow.Cells("Berat").Value), CDec(-GridMasuk.ActiveRow.Cells("Jumlah").Value))
                     End If
                     Dim Hapus As DialogResult = MessageBox.Show("Data Entry " & GridMasuk.ActiveRow.Cells("Nama").Text & MsgJntHps, MsgBoxBox)
                     ' Leaving without e.Cancel lets the grid remove the row.

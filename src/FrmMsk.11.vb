@@ -3,16 +3,22 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmMsk
     Inherits System.Windows.Forms.Form
 
-    Dim dtCrClick As DataTable
+    Dim dtCrClick As New DataTable
     Dim AddNew As String
-    Dim GridDropDownO As UltraCombo
+    Dim GridDropDownO As New UltraCombo
+    ' Whether the grid adds (Tambah) or edits (Edit) rows.
+    Private Enum BtSimpanMode
+        Tambah
+        Edit
+    End Enum
+    Dim BtSimpan As BtSimpanMode
     Private Sub GridMasuk_AfterCellUpdate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridMasuk.CellChange
         If e.Cell.DataChanged = True Then
             If GridMasuk.ActiveRow.Cells("Kode").Value = "" Then
 
                 If BtSimpan = BtSimpan.Tambah And AddNew <> "Batal" Then
                     ' The tool key includes the surrounding spaces and must match exactly.
-                    TBarMgr.Tools(" " & "Bayar" & " ").SharedProps.Enabled = True
+                    TBarMgr.Tools("Save").SharedProps.Enabled = True
                 End If
 
 
@@ -21,7 +27,7 @@ Partial Public Class FrmMsk
                     ' Only rows that already have a code are flagged as changed, and only in Edit
                     ' mode.
                     GridMasuk.ActiveRow.Cells("Ubah").Value = True
-                    TBarMgr.Tools(" " & "Bayar" & " ").SharedProps.Enabled = True
+                    TBarMgr.Tools("Save").SharedProps.Enabled = True
                 End If
             End If
             ' These indexes follow the band's column order, so adding or reordering grid columns

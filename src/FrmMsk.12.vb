@@ -4,6 +4,15 @@ Imports MySql.Data.MySqlClient
 Imports Infragistics.Win.UltraWinGrid
 
 Partial Public Class FrmMsk
+    Const SendTab As String = "{TAB}"
+    ' What the browse dialogs leave behind (nothing picked yet).
+    Private Class Band
+        Friend Shared BrwBatal As Boolean = True, BrwNilai1 As String, BrwNilai2 As String
+    End Class
+    ' The form's mode (StatusLihat: only viewing) and the names the lookups fill.
+    Dim StatusForm As Integer, StatusLihat As Integer = 1
+    Dim dtbnamabrg As New DataTable
+
     Private Sub GridMasuk_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridMasuk.KeyUp
 
         ' Only plain Up/Down end here, since KeyData keeps modifier bits. KeyCode drops them, so
@@ -38,9 +47,9 @@ Partial Public Class FrmMsk
         ' Columns 3 and 4 show the Pcs / Pack hint in status panel 13. Every other column clears
         ' it.
         If GridMasuk.ActiveCell.Column.Index = 3 Or GridMasuk.ActiveCell.Column.Index = 4 Then
-            CType(Me.MdiParent, FrmMain).StBar.Panels(13).Text = "Pcs / Pack"
+            CType(Me.MdiParent, FrmMain).StBar.Panels(1).Text = "Pcs / Pack"
         Else
-            CType(Me.MdiParent, FrmMain).StBar.Panels(13).Text = ""
+            CType(Me.MdiParent, FrmMain).StBar.Panels(1).Text = ""
         End If
 
         Select Case e.KeyCode
@@ -313,11 +322,11 @@ Partial Public Class FrmMsk
                 If GridMasuk.ActiveRow.DataChanged Then
                     If GridMasuk.ActiveRow.Cells("Produk").Value = "" Then
                         ' A new row left without a product disables tool 0, except in view mode.
-                        If NewBaris = 1 And StatusForm <> StatusLihat Then
+                        If Kadd And StatusForm <> StatusLihat Then
                             TBarMgr.Tools(0).SharedProps.Enabled = False
                         End If
                     Else
-                        If EditBaris = 1 And StatusForm <> StatusLihat Then
+                        If Kedit And StatusForm <> StatusLihat Then
                             ' An edited row with a product gets column 0 reset to 0 and tool 0
                             ' enabled.
                             GridMasuk.ActiveRow.Cells(0).Value = 0

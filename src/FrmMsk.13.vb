@@ -4,7 +4,8 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmMsk
     Inherits System.Windows.Forms.Form
 
-    Dim DTProduk As DataTable
+    Dim DTProduk As New DataTable
+    Dim GrFamily_Tree As Boolean, GrTxt As String, GrTxt2 As String
     Dim StrMode As String
 
     Private Sub GridMasuk_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GridMasuk.MouseClick
@@ -64,14 +65,14 @@ Partial Public Class FrmMsk
             If GridMasuk.ActiveRow.DataChanged Then 'jika cellupdate
                 If GridMasuk.ActiveRow.Cells(1).Value = Nothing Then
                     If GrFamily_Tree = True And StrMode = "BARU" Then
-                        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 Else
                     If GrFamily_Tree = True And StrMode = "BARU" Then
                         ' The row is marked BARU only in BARU mode and only when column 1 has a
                         ' value.
                         GridMasuk.ActiveRow.Cells(0).Value = "BARU"
-                        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                        TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
                 End If
 

@@ -3,8 +3,8 @@ Partial Public Class FrmMsk
     Inherits System.Windows.Forms.Form
 
     Dim Con As MySqlConnection
-    Dim Tb1, Tb2 As DataTable
-    Dim WELTEVIK As WELTEVIK
+    Dim Tb1 As New DataTable, Tb2 As New DataTable
+    Dim WELTEVIK As New WELTEVIK
     ''' <summary>
     ''' Checks the active row after an edit on an outgoing row and reverts product, lot or expiry
     ''' changes when the stock left at the chosen location is too small.
@@ -62,10 +62,10 @@ Partial Public Class FrmMsk
         GridMasuk.Refresh()
     End Sub
     Sub PUnit(ByVal strprod As String)
-        Con = WELTEVIK.F_con(ModGlobal.tipe, ModGlobal.servr, ModGlobal.user, ModGlobal.pass)
+        Con = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Con.Open()
-            strsql = "select s.unt_cd,u.unit_nm from " & ModGlobal.dbnm & ".product s inner join unit u on s.unt_cd = u.unt where s.prd_cd = @prd_cd order by unt_cd"
+            strsql = "select s.unt_cd,u.unit_nm from " & SvrDB_ & ".product s inner join unit u on s.unt_cd = u.unt where s.prd_cd = @prd_cd order by unt_cd"
             cmd = New MySqlCommand(strsql, Con)
             cmd.Parameters.AddWithValue("@prd_cd", strprod)
             Dim reader As MySqlDataReader

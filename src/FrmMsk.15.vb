@@ -4,10 +4,21 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmMsk
     Inherits System.Windows.Forms.Form
 
-    Dim FUNC As WELTEVIK
+    Dim FUNC As New WELTEVIK
+    ' The user's type (3 may save loaded requests), whether service AR is chosen, and the fixed
+    ' exchange rate with the date it starts (none: the rate of tm_kurs is used).
+    Private Class Var
+        Friend Shared N_tipe As Integer = 0
+    End Class
+    Private Class CS
+        Friend Class CFG
+            Friend Shared PilihARSasServis As Boolean = False
+        End Class
+    End Class
+    Dim gs_tglkurs As String = "9999-12-31", gs_kurs As Decimal = 1
     Dim CNN As MySqlConnection
     Dim SQLT As String
-    Dim DS As DataTable
+    Dim DS As New DataTable
     Dim STR As String
 
     ''' <summary>
@@ -16,7 +27,7 @@ Partial Public Class FrmMsk
     ''' </summary>
     Public Function FTampilPO(ByVal strtrno As String)
         Me.Cursor = Cursors.WaitCursor
-        CNN = FUNC.F_con(Var.K_server, Var.K_port, Var.K_user, Var.K_pass)
+        CNN = FUNC.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim nextRow As Boolean = CS.CFG.PilihARSasServis
         STR = ""
@@ -27,7 +38,7 @@ Partial Public Class FrmMsk
             CNN.Open()
             SQLT = "SELECT TRNo,MohonBeliDriDept,MohonBeliDtTerima, " _
                       & " HrgDisc1,HrgDisc2,PayType,MataUang,CUR.KursIDR, " _
-                      & "Harga,Discount1,Discount2,KodeSPK,QtySisa FROM " & Var.K_P1 & ".TS_MohonBeli_Detail MohonBeli_Detail " _
+                      & "Harga,Discount1,Discount2,KodeSPK,QtySisa FROM " & SvrDB_ & ".TS_MohonBeli_Detail MohonBeli_Detail " _
                       & "JOIN gudangdb.tm_kurs CUR ON CUR.Kode=MohonBeli_Detail.MataUang " _
                       & "WHERE TRNo=@TRNo AND StatusOK='1' AND ApproveTolak<>'1' AND Prind<>'1'"
             CMD = New MySqlCommand(SQLT, CNN)
@@ -102,7 +113,7 @@ Partial Public Class FrmMsk
             Dim Harga As String
             SQLT = "SELECT TRNo,MohonBeliDriDept,MohonBeliDtTerima, " _
                       & " HrgDisc1,HrgDisc2,PayType,MataUang,CUR.KursIDR, " _
-                      & "Harga,Discount1,Discount2,KodeSPK,QtySisa FROM " & Var.K_P1 & ".TS_MohonBeli_Detail MohonBeli_Detail " _
+                      & "Harga,Discount1,Discount2,KodeSPK,QtySisa FROM " & SvrDB_ & ".TS_MohonBeli_Detail MohonBeli_Detail " _
                       & "JOIN gudangdb.tm_kurs CUR ON CUR.Kode=MohonBeli_Detail.MataUang " _
                       & "WHERE TRNo=@TRNo AND StatusOK='1' AND ApproveTolak<>'1' AND Prind<>'1'"
             CMD = New MySqlCommand(SQLT, CNN)
@@ -147,7 +158,7 @@ Partial Public Class FrmMsk
                 .DisplayLayout.Bands(0).Columns("JUMLAH").CellActivation = Activation.AllowEdit
                 ' Only N_tipe 3 enables the save button and shows row selectors.
                 If Var.N_tipe = 3 Then
-                    TBarMgr.Tools("BSimpen").SharedProps.Enabled = True
+                    TBarMgr.Tools("Save").SharedProps.Enabled = True
                     .DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
                 Else
                     .DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.False
@@ -166,7 +177,7 @@ Partial Public Class FrmMsk
 
             Dim ff2 As New WELTEVIK
             Dim cnn2 As New MySqlConnection
-            cnn2 = ff2.F_con(Var.K_server, Var.K_port, Var.K_user, Var.K_pass)
+            cnn2 = ff2.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim PeriodeAwal As Date
             Dim PeriodeAkhir As Date
             Dim reader As MySqlDataReader
@@ -177,7 +188,7 @@ Partial Public Class FrmMsk
                 SQLT = "SELECT FgClosing,fgudang,FgStokOpname,PeriodeAwal,PeriodeAkhir "
                 ' Only a period whose closing, warehouse and stock-opname flags are all '0'
                 ' qualifies, and only the first such row is used.
-                SQLT = SQLT & "from " & Var.K_P1 & ".PERIODE_TRANSAKSI where Fgclosing='0' and fgudang='0' AND FgStokOpname='0' "
+                SQLT = SQLT & "from " & SvrDB_ & ".PERIODE_TRANSAKSI where Fgclosing='0' and fgudang='0' AND FgStokOpname='0' "
                 reader = New MySqlCommand(SQLT, cnn2).ExecuteReader
                 While reader.Read
                     PeriodeAwal = CDate(reader("PeriodeAwal"))

@@ -9,7 +9,16 @@ Partial Public Class FrmMsk
     ''' then written back in batches. The function always returns True, also after the outer Catch
     ''' has shown an error.
     ''' </summary>
+    ' The opening-balance table of DsLapGudang, and the insert prefix (hidden, see HiddenText), the
+    ' location type and the batch size of the opname; the price list name written with each row.
+    Const Tbl_103 As String = "Tbl_103"
+    Private Class Class_Admin
+        Friend Shared SAL_App As String = HiddenText("SAL_App"), Loc_Type As String = "", ttl_add_std As Integer = 500
+    End Class
+    Dim FPHP As String = ""
+
     Public Function Chk_Saldo_Awal(strdtfrom As String, strdtto As String) As Boolean
+        Dim x As Integer
         Dim dt As New DsLapGudang
         Dim Sis As New WELTEVIK
         ' Rows are cleared so that totals build up only from the reads made in this call.
@@ -18,7 +27,7 @@ Partial Public Class FrmMsk
         Dim cn As New MySqlConnection
         Dim Str As String = ""
         ' One connection serves every read and every batched write below.
-        cn = Sis.F_con(DB_Name_SiPad, Login_Name, Login_Pwd, Server_Name)
+        cn = Sis.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         ' Any exception raised while reading or building rows ends all the remaining steps.
         ' Batches already sent before that point stay written.

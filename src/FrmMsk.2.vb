@@ -6,6 +6,7 @@ Partial Public Class FrmMsk
     Inherits System.Windows.Forms.Form
 
     Dim st As Boolean
+    Dim Cmd_New As String = "Cari", Cmd_save As String = "Save"
     Dim nama_part As String
     Dim namaproyek As String
     Dim namaleveransir As String
@@ -38,7 +39,7 @@ Partial Public Class FrmMsk
 
         ' The receipt number is built from the server's clock, while the date picker below takes
         ' the local clock; the two can differ near midnight.
-        TBoxNo.Text = Generate_Code_Non_Proyek("hmasuk", GetServerDateTime, "0")
+        TBoxNo.Text = F_tra.F_Generate("hmasuk", "0")
         DtpTgl.Value = Now
         CboLokasi.Text = ""
         CBoJenis.Text = "Proyek"

@@ -9,6 +9,23 @@ Partial Public Class FrmMsk
     ''' Returns True only if a header row was found. Errors are shown in a message box and never
     ''' rethrown, so the caller sees False, or True with a partial load.
     ''' </summary>
+    ' The receipt as loaded.
+    Dim dskripsi, txtNo, kode, kode1, jns, nosj, noPO, ket As String
+    Dim FlagbBaru As Boolean
+    Dim TglMsk As Date
+    ' The supplier, work-order and sales-order lists the source names are looked up in.
+    Dim DTSupp As New DataTable, DTSet As New DataTable, DTSales As New DataTable
+
+    ''' <summary>
+    ''' This workstation's IPv4 address, kept as NoUrut of its receipts ("" when it has none).
+    ''' </summary>
+    Function TampilIPv4() As String
+        For Each ip As System.Net.IPAddress In System.Net.Dns.GetHostAddresses(System.Net.Dns.GetHostName())
+            If ip.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then Return ip.ToString
+        Next
+        Return ""
+    End Function
+
     Function FTampil1(ByVal strtrno As String)
         Dim Row As Integer
         ' Save and Delete start disabled. Delete is never re-enabled here, and Save only at
@@ -21,8 +38,8 @@ Partial Public Class FrmMsk
         ' Qty Terima stays read-only for every receipt type. The branch further down only sets
         ' NoEdit again.
         GridMasuk.DisplayLayout.Bands(0).Columns("Qty Terima").CellActivation = Activation.NoEdit
-        con = F_con(My.Settings.DBCon, My.Settings.User,
-               My.Settings.Pass, My.Settings.Port)
+        con = Fungsi.F_con(Ps_Server, Ps_User_A,
+               Ps_Pass_S, SvrDB_)
         strsql = "Select * from tMSK where NoTransaksi=@NoTransaksi and NoUrut=@NoUrut order by NoTransaksi"
         dskripsi = ""
         Dim sbaru As Boolean = False
@@ -185,7 +202,7 @@ Partial Public Class FrmMsk
             End If
             ' Save and row selectors need master or manager level, and a dskripsi that is not
             ' "hr".
-            If dskripsi <> "hr" And (LevelUser = "master" Or LevelUser = "manager") Then
+            If dskripsi <> "hr" And (Ps_Group = "master" Or Ps_Group = "manager") Then
                 TBarMgr.Tools("Save").SharedProps.Enabled = True
                 GridMasuk.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
             Else

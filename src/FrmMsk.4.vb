@@ -5,7 +5,7 @@ Imports Microsoft.Win32
 Partial Public Class FrmMsk
     Inherits System.Windows.Forms.Form
 
-    Private objCls As WELTEVIK
+    Private objCls As New WELTEVIK
     Private Strsql As String
     Private Cmd As MySqlCommand
     Private ndiskon As String
@@ -17,7 +17,7 @@ Partial Public Class FrmMsk
     Public Function FTampilProduk(ByVal stritem As String, ByVal strjns As String) As String
 
         Me.Cursor = Cursors.WaitCursor
-        Conn = objCls.F_con(My.mstNmDb.ServerName, My.mstNmDb.UserName, My.mstNmDb.Password, My.mstNmDb.NmDatabse)
+        Conn = objCls.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
 
         ' Cleared first so a discount from an earlier call does not remain when no row is read.
@@ -38,7 +38,7 @@ Partial Public Class FrmMsk
             Conn.Open()
             Cmd = New MySqlCommand(Strsql, Conn)
             Cmd.Parameters.AddWithValue("@stritem", stritem)
-            Cmd.Parameters.AddWithValue("@userid", My.userGlobal.UserId)
+            Cmd.Parameters.AddWithValue("@userid", Ps_ID)
             dr = Cmd.ExecuteReader
             While (dr.Read())
                 ' If several rows come back, the last row's name and discount win.

@@ -1,6 +1,10 @@
 Partial Public Class FrmMsk
     Inherits System.Windows.Forms.Form
 
+    ' What the browse dialogs leave behind, and the cash-book argument of the list procedures.
+    Dim Rsmst, Rsmst1, Rsmst2, Rsmst3, Rsmst4, Rsmst5, Rsmst6, Rsmst7, Rskd, Rsnm, Rsnm1, Rsnm2, Rsnm3, Rsnm4, Rsnm5 As String
+    Dim cb_Cash As String = ""
+
     ''' <summary>
     ''' Opens the browse dialog chosen by myvar1 and returns the code picked in it. If nothing is
     ''' picked, or the key matches no case, myvar2 comes back unchanged.
@@ -24,7 +28,7 @@ Partial Public Class FrmMsk
                 Rskd = "Skd662aw" : Rsnm = "Nama Barang"
                 Dim f As New FrmBrowse
                 Dim cnn As New MySql.Data.MySqlClient.MySqlConnection
-                cnn = F_con(user, over, frmmenu, server1)
+                cnn = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 s = "call viewdata010('" & cb_Cash & "'); "
                 Dim dadapter As New MySql.Data.MySqlClient.MySqlDataAdapter(s, cnn)
                 Dim da As New DataColumn()
@@ -86,7 +90,7 @@ Partial Public Class FrmMsk
                 Rskd = "Skd662aw" : Rsnm = "Nama Barang"
                 Dim f As New FrmBrowse
                 Dim cnn As New MySql.Data.MySqlClient.MySqlConnection
-                cnn = F_con(user, over, frmmenu, server1)
+                cnn = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 s = "call viewdata010('" & cb_Cash & "'); "
                 Dim dadapter As New MySql.Data.MySqlClient.MySqlDataAdapter(s, cnn)
                 Dim da As New DataColumn()
@@ -134,7 +138,7 @@ Partial Public Class FrmMsk
                 Rskd = "Skd662aw" : Rsnm = "Nama Barang" : Rsnm1 = "Kode" : Rsnm2 = "Nama" : Rsnm3 = "Stock"
                 Dim f As New FrmBrowse
                 Dim cnn As New MySql.Data.MySqlClient.MySqlConnection
-                cnn = F_con(user, over, frmmenu, server1)
+                cnn = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' EscapeString escapes quotes in the typed box text before it goes inside the
                 ' quoted literal, so a quote in the text cannot end the argument early.
                 s = "view_data03('" & cb_Cash & "','" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TBoxNo1.Text.Trim) & "','')"
@@ -214,7 +218,7 @@ Partial Public Class FrmMsk
                 Rskd = "Skd662aw" : Rsnm = "Nama Barang" : Rsnm1 = "Kode" : Rsnm2 = "Nama" : Rsnm3 = "Stock"
                 Dim f As New FrmBrowse
                 Dim cnn As New MySql.Data.MySqlClient.MySqlConnection
-                cnn = F_con(user, over, frmmenu, server1)
+                cnn = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 s = "view_data021('" & cb_Cash & "','" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TBoxNo1.Text.Trim) & "','')"
                 Dim dadapter As New MySql.Data.MySqlClient.MySqlDataAdapter(s, cnn)
                 Dim da As New DataColumn()
@@ -285,7 +289,7 @@ Partial Public Class FrmMsk
             Case "nmnadok"
                 Dim f As New FrmBrowse
                 Dim cnn As New MySql.Data.MySqlClient.MySqlConnection
-                cnn = F_con(user, over, frmmenu, server1)
+                cnn = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 s = "call viewdata004('" & cb_Cash & "'); "
                 Dim dadapter As New MySql.Data.MySqlClient.MySqlDataAdapter(s, cnn)
                 Dim da As New DataColumn()

@@ -4,6 +4,14 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmMsk
     Inherits Form
 
+    ' The save's statement text and command, the new-receipt flag with the number kept, the
+    ' number's location, the unit, the source lists, and the receipt as loaded.
+    Dim sSQL As String = ""
+    Dim command As MySqlCommand
+    Dim pbAuto As Boolean = True, cNoOto As String = "", sLokasi As String = "", cKodeUnit As String = ""
+    Dim DTDari1 As New DataTable, DTDari2 As New DataTable
+    Dim sJenisAwal As String = "", sSjAwal As String = "", sKetAwal As String = "", dTglAwal As Date
+
     Private Sub SimpanData(ByVal lcCrud As String)
         Dim lbEr As Boolean
         Dim tNoBuk, tNoRef As Integer
@@ -19,7 +27,7 @@ Partial Public Class FrmMsk
 
         Dim FungsiTrans As New WELTEVIKTra
 
-        If FungsiTrans.F_Period(DtpTgl.Value) <> sPilihPeriod Then
+        If FungsiTrans.F_Period(DtpTgl.Value) <> Periode_ Then
             MessageBox.Show("Priode " & DtpTgl.Value.ToString("MM-yyyy") & " telah ditutup..")
             Exit Sub
         End If
@@ -119,7 +127,7 @@ Partial Public Class FrmMsk
 
                 If pbAuto Then
                     'Ambil Nomor transaksi terakhir
-                    tNoBuk = FungsiTrans.F_Generate(cKodeCab, sLokasi)
+                    tNoBuk = FungsiTrans.F_Generate(KodeCabang, sLokasi)
 
                     If tNoBuk = 0 Then
                         Dim result As DialogResult = MessageBox.Show("Nomor transaksi gagal..ingin dicoba lagi")
@@ -151,8 +159,8 @@ Partial Public Class FrmMsk
                         Exit Sub
                     End If
 
-                    sSQL = "" & cKodeCab & "" & tNoBuk & ""
-                    sSQL = sSQL & "" & cKodeCab & "" & tNoBuk & ""
+                    sSQL = "" & KodeCabang & "" & tNoBuk & ""
+                    sSQL = sSQL & "" & KodeCabang & "" & tNoBuk & ""
 
                     command = New MySqlCommand(sSQL, conn)
                     Hasil = command.ExecuteNonQuery()
@@ -161,7 +169,7 @@ Partial Public Class FrmMsk
                         sSQL = ""
                         For Each jArow As UltraGridRow In GridMasuk.Rows
                             If jArow.Cells(14).Value > 0 Then
-                                sSQL = sSQL & "" & cKodePT & "" & cKodeUnit & "" & jArow.Cells(14).Value & "" & cKodeCab & "" & tNoRef & "" & jArow.Cells(11).Value & ""
+                                sSQL = sSQL & "" & Ps_comID & "" & cKodeUnit & "" & jArow.Cells(14).Value & "" & KodeCabang & "" & tNoRef & "" & jArow.Cells(11).Value & ""
                             End If
                         Next
 
@@ -170,8 +178,8 @@ Partial Public Class FrmMsk
                             Hasil = command.ExecuteNonQuery()
                         End If
 
-                        If FungsiTrans.FDst("" & cKodeCab & "" & tNoRef & "") Then
-                            sSQL = "" & cKodeCab & "" & tNoRef & ""
+                        If FungsiTrans.FDst("" & KodeCabang & "" & tNoRef & "") Then
+                            sSQL = "" & KodeCabang & "" & tNoRef & ""
 
                             command = New MySqlCommand(sSQL, conn)
                             Hasil = command.ExecuteNonQuery()
@@ -181,7 +189,7 @@ Partial Public Class FrmMsk
                     sSQL = ""
                     If pbAuto Then
                         sSQL = ""
-                        sSQL = sSQL & "" & cKodePT & "" & cKodeUnit & "" & cKodeCab & "" & tNoBuk & "" & TTgl & "" & CBoJenis.Text & "" & tNoRef & "" & TAsal1 & "" & TAsal2 & "" & TAsal & "" & TBoxSj.Text & "" & TBoxKet.Text & "" & TBoxSPK.Text & ""
+                        sSQL = sSQL & "" & Ps_comID & "" & cKodeUnit & "" & KodeCabang & "" & tNoBuk & "" & TTgl & "" & CBoJenis.Text & "" & tNoRef & "" & TAsal1 & "" & TAsal2 & "" & TAsal & "" & TBoxSj.Text & "" & TBoxKet.Text & "" & TBoxSPK.Text & ""
                     Else
                         If DtpTgl.Value.ToString("") <> dTglAwal.ToString("") Then
                             If sSQL.Trim = "" Then
@@ -208,8 +216,8 @@ Partial Public Class FrmMsk
                         End If
 
                         If sSQL.Trim <> "" Then
-                            sSQL = "" & cKodePT & "" & cKodeUnit & "" & sSQL
-                            sSQL = "" & sSQL & "" & cKodeCab & "" & tNoBuk & ""
+                            sSQL = "" & Ps_comID & "" & cKodeUnit & "" & sSQL
+                            sSQL = "" & sSQL & "" & KodeCabang & "" & tNoBuk & ""
                         End If
                     End If
 
@@ -240,17 +248,17 @@ Partial Public Class FrmMsk
                             sSQL = ""
                             If jOrd = 1 Then
                                 If sDpBaru = "" Then
-                                    sDpBaru = "" & cKodePT & "" & cKodeUnit & "" & cKodeCab & "" & tNoBuk & "" & jTgl & "" & jRef & "" & jmlPk & "" & jTAsal & "" & Hrg & "" & jTAsal1 & "" & Hrg1 & "" & Hrg2 & "" & CInt(jUrut) & ""
+                                    sDpBaru = "" & Ps_comID & "" & cKodeUnit & "" & KodeCabang & "" & tNoBuk & "" & jTgl & "" & jRef & "" & jmlPk & "" & jTAsal & "" & Hrg & "" & jTAsal1 & "" & Hrg1 & "" & Hrg2 & "" & CInt(jUrut) & ""
                                 Else
-                                    sDpBaru = sDpBaru & "" & cKodePT & "" & cKodeUnit & "" & cKodeCab & "" & tNoBuk & "" & jTgl & "" & jRef & "" & jmlPk & "" & jTAsal & "" & Hrg & "" & jTAsal1 & "" & Hrg1 & "" & Hrg2 & "" & CInt(jUrut) & ""
+                                    sDpBaru = sDpBaru & "" & Ps_comID & "" & cKodeUnit & "" & KodeCabang & "" & tNoBuk & "" & jTgl & "" & jRef & "" & jmlPk & "" & jTAsal & "" & Hrg & "" & jTAsal1 & "" & Hrg1 & "" & Hrg2 & "" & CInt(jUrut) & ""
                                 End If
 
                                 If CBoJenis.Text.ToLower = "pembayaran" Or CBoJenis.Text.ToLower = "pembayaran kasbon" Then
-                                    sDpBayar = sDpBayar & "" & cKodePT & "" & cKodeUnit & "" & jmlPk & "" & cKodeCab & "" & tNoRef & "" & jArow.Cells(11).Value & ""
+                                    sDpBayar = sDpBayar & "" & Ps_comID & "" & cKodeUnit & "" & jmlPk & "" & KodeCabang & "" & tNoRef & "" & jArow.Cells(11).Value & ""
                                 End If
                             ElseIf jStatus = 2 Then
-                                sSQL = "" & cKodePT & "" & cKodeUnit & "" & jTgl & "" & jRef & "" & jmlPk & "" & jTAsal & "" & Hrg & "" & jTAsal1 & "" & Hrg1 & "" & Hrg2
-                                sSQL = "" & sSQL & "" & cKodeCab & "" & tNoBuk & "" & CInt(jUrut) & ""
+                                sSQL = "" & Ps_comID & "" & cKodeUnit & "" & jTgl & "" & jRef & "" & jmlPk & "" & jTAsal & "" & Hrg & "" & jTAsal1 & "" & Hrg1 & "" & Hrg2
+                                sSQL = "" & sSQL & "" & KodeCabang & "" & tNoBuk & "" & CInt(jUrut) & ""
 
                                 If sDpUbah = "" Then
                                     sDpUbah = sSQL
@@ -259,7 +267,7 @@ Partial Public Class FrmMsk
                                 End If
 
                                 If CBoJenis.Text.ToLower = "pembayaran" Or CBoJenis.Text.ToLower = "pembayaran kasbon" Then
-                                    sDpBayar = sDpBayar & "" & cKodePT & "" & cKodeUnit & "" & (jmlPk - jArow.Cells(14).Value) & "" & cKodeCab & "" & tNoRef & "" & jArow.Cells(11).Value & ""
+                                    sDpBayar = sDpBayar & "" & Ps_comID & "" & cKodeUnit & "" & (jmlPk - jArow.Cells(14).Value) & "" & KodeCabang & "" & tNoRef & "" & jArow.Cells(11).Value & ""
                                 End If
                             End If
                         End If
@@ -279,7 +287,7 @@ Partial Public Class FrmMsk
                 If lcCrud = "HAPUS" Then
                     For Each jArow As UltraGridRow In GridMasuk.Rows
                         If jArow.Cells(11).Value > 0 And jArow.Cells(8).Text <> "" Then
-                            FungsiTrans.StokUpd(cKodeCab, TAsal, jArow.Cells(8).Text, jArow.Cells(9).Text, jArow.Cells(10).Text, CDec(jArow.Cells(11).Value), CDec(-jArow.Cells(11).Value))
+                            FungsiTrans.StokUpd(KodeCabang, TAsal, jArow.Cells(8).Text, jArow.Cells(9).Text, jArow.Cells(10).Text, CDec(jArow.Cells(11).Value), CDec(-jArow.Cells(11).Value))
                         End If
                     Next
 
@@ -288,10 +296,10 @@ Partial Public Class FrmMsk
                     For Each jArow As UltraGridRow In GridMasuk.Rows
                         If jArow.Cells(8).Text.Trim <> "" And jArow.Cells(11).Value > 0 Then
                             If jArow.Cells(6).Value = 1 Then
-                                FungsiTrans.StokUpd(cKodeCab, TAsal, jArow.Cells(8).Text, jArow.Cells(9).Text, jArow.Cells(10).Text, CDec(jArow.Cells(11).Value), CDec(jArow.Cells(11).Value))
+                                FungsiTrans.StokUpd(KodeCabang, TAsal, jArow.Cells(8).Text, jArow.Cells(9).Text, jArow.Cells(10).Text, CDec(jArow.Cells(11).Value), CDec(jArow.Cells(11).Value))
                             ElseIf jArow.Cells(7).Value = 2 Then
-                                FungsiTrans.StokUpd(cKodeCab, TAsal, jArow.Cells(8).Text, jArow.Cells(9).Text, jArow.Cells(10).Text, CDec(jArow.Cells(14).Value), CDec(-jArow.Cells(14).Value))
-                                FungsiTrans.StokUpd(cKodeCab, TAsal, jArow.Cells(8).Text, jArow.Cells(9).Text, jArow.Cells(10).Text, CDec(jArow.Cells(11).Value), CDec(jArow.Cells(11).Value))
+                                FungsiTrans.StokUpd(KodeCabang, TAsal, jArow.Cells(8).Text, jArow.Cells(9).Text, jArow.Cells(10).Text, CDec(jArow.Cells(14).Value), CDec(-jArow.Cells(14).Value))
+                                FungsiTrans.StokUpd(KodeCabang, TAsal, jArow.Cells(8).Text, jArow.Cells(9).Text, jArow.Cells(10).Text, CDec(jArow.Cells(11).Value), CDec(jArow.Cells(11).Value))
                             End If
                         End If
                     Next

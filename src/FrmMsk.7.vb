@@ -6,6 +6,23 @@ Imports Infragistics.Win
 Partial Public Class FrmMsk
     Inherits Form
 
+    ' The row save: new-receipt flag with the number kept, statement text, the filters of the
+    ' source lists, the number's kind, the date format of the SQL, its connection, and the header
+    ' as last saved.
+    Dim IsUpd As Boolean = True, FNoMKSJ As String = ""
+    Dim SimpanBarang As String
+    Dim DtTokoFilter As New DataTable, DtLokasiFilter As New DataTable
+    Dim JenisTra As String = "", MyFormatTgl As String = "yyyy-MM-dd"
+    Dim CMysql As MySqlConnection
+    Dim CMysqlCmd As MySqlCommand
+    Dim FTglMKSJ As Date
+    Dim FSuratJalan, FCatatan, FJenisMKSJ, FKodeSumMKSJ, FGrupMKSJ, FDariMKSJ, FNoSjMKSJ As String
+    ReadOnly Property MyTglJam As String
+        Get
+            Return Now.ToString("yyyy-MM-dd HH:mm:ss")
+        End Get
+    End Property
+
     Public Sub PSavedBaris(ByVal intbaris As Integer)
         Me.Cursor = Cursors.WaitCursor
         Dim HapusProduk As Boolean
@@ -13,7 +30,7 @@ Partial Public Class FrmMsk
         GridMasuk.UpdateData()
         Dim Tra As New WELTEVIKTra
         ' Dates outside the current period stop the save before any field checks are run.
-        If Tra.F_Period(DtpTgl.Value) <> MyNamPer Then
+        If Tra.F_Period(DtpTgl.Value) <> Periode_ Then
             MessageBox.Show(MSG0001 & DtpTgl.Value.ToString(MyFormatTgl) & MSG0002)
             Me.Cursor = Cursors.Default
             Exit Sub
@@ -109,7 +126,7 @@ Partial Public Class FrmMsk
                 ' Otherwise the number in TBoxNo is reused and only changed header fields are
                 ' written.
                 If IsUpd Then
-                    NoBaru = Tra.F_Generate(MyKdToko, JenisTra)
+                    NoBaru = Tra.F_Generate(KodeCabang, JenisTra)
                     ' F_Generate returning 0 is treated as failure, and nothing is saved.
                     If NoBaru = 0 Then
                         MessageBox.Show("Kode Gagal Diupdate")
@@ -122,7 +139,7 @@ Partial Public Class FrmMsk
                 SimpanBarang = ""
                 If IsUpd Then
                     SimpanBarang = "insert into pbj"
-                    SimpanBarang += " values('" & MyUname & "','" & MyTglJam & "','" & MyKdToko & "'," & NoBaru & ",'" & Tgl30e2 & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "'," & NoSjBaru & ",'" & Pesan8030 & "','" & MySqlHelper.EscapeString(Grupnya) & "','" & MySqlHelper.EscapeString(KodeSum30e2) & "','" & MySqlHelper.EscapeString(TBoxSj.Text) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & MySqlHelper.EscapeString(TBoxSPK.Text) & "');"
+                    SimpanBarang += " values('" & Ps_User & "','" & MyTglJam & "','" & KodeCabang & "'," & NoBaru & ",'" & Tgl30e2 & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "'," & NoSjBaru & ",'" & Pesan8030 & "','" & MySqlHelper.EscapeString(Grupnya) & "','" & MySqlHelper.EscapeString(KodeSum30e2) & "','" & MySqlHelper.EscapeString(TBoxSj.Text) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & MySqlHelper.EscapeString(TBoxSPK.Text) & "');"
                 Else
                     ' The dates are compared as formatted strings, so a change in time alone does
                     ' not trigger an update.
@@ -151,8 +168,8 @@ Partial Public Class FrmMsk
                     ' statements are sent. The audit columns are added only when something
                     ' changed.
                     If SimpanBarang.Trim <> "" Then
-                        SimpanBarang = "tgladm='" & MyUname & "',tglupd='" & MyTglJam & "'," & SimpanBarang
-                        SimpanBarang = "update pbj set " & SimpanBarang & " where idinvent='" & MyKdToko & "' and idtransaksi=" & NoBaru & ";"
+                        SimpanBarang = "tgladm='" & Ps_User & "',tglupd='" & MyTglJam & "'," & SimpanBarang
+                        SimpanBarang = "update pbj set " & SimpanBarang & " where idinvent='" & KodeCabang & "' and idtransaksi=" & NoBaru & ";"
                     End If
                 End If
 
@@ -162,27 +179,27 @@ Partial Public Class FrmMsk
                 ' outstanding amount. Type 0 updates the existing line instead.
                 If ProdStatus = 1 Then
                     SimpanBarang = "insert into pbjdet"
-                    SimpanBarang += " values('" & MyUname & "','" & MyTglJam & "','" & MyKdToko & "','" & NoBaru & "','" & MySqlHelper.EscapeString(ProdID) & "','" & MySqlHelper.EscapeString(ProdNama) & "'," & QtySjM & ",'" & MySqlHelper.EscapeString(ProdKode) & "'," & QtySjK & ",'" & MySqlHelper.EscapeString(ProdSatuan) & "'," & QtyBeliRp & "," & QtyLabaRp & "," & ProdKategori & ");"
+                    SimpanBarang += " values('" & Ps_User & "','" & MyTglJam & "','" & KodeCabang & "','" & NoBaru & "','" & MySqlHelper.EscapeString(ProdID) & "','" & MySqlHelper.EscapeString(ProdNama) & "'," & QtySjM & ",'" & MySqlHelper.EscapeString(ProdKode) & "'," & QtySjK & ",'" & MySqlHelper.EscapeString(ProdSatuan) & "'," & QtyBeliRp & "," & QtyLabaRp & "," & ProdKategori & ");"
                     SimpanProduk30e2 += SimpanBarang
                     If CBoJenis.Text.ToLower = "masuk lain" Or CBoJenis.Text.ToLower = "masuk retur" Then
-                        SimpanProduk30e2 = SimpanProduk30e2 & "update ygharus set tgladm='" & MyUname & "',tglupd='" & MyTglJam & "',nilai=nilai-" & QtySjM & " where idtoko='" & MyKdToko & "' and idtransaksi=" & NoSjBaru & " and idproduk='" & MySqlHelper.EscapeString(ProdID) & "';"
+                        SimpanProduk30e2 = SimpanProduk30e2 & "update ygharus set tgladm='" & Ps_User & "',tglupd='" & MyTglJam & "',nilai=nilai-" & QtySjM & " where idtoko='" & KodeCabang & "' and idtransaksi=" & NoSjBaru & " and idproduk='" & MySqlHelper.EscapeString(ProdID) & "';"
                     End If
                 ElseIf ProdJenis = 0 Then
-                    SimpanBarang = "tgladm='" & MyUname & "',tglupd='" & MyTglJam & "',idproduk='" & MySqlHelper.EscapeString(ProdID) & "',nama='" & MySqlHelper.EscapeString(ProdNama) & "',qtymasuk=" & QtySjM & ",kode='" & MySqlHelper.EscapeString(ProdKode) & "',qtykonversi=" & QtySjK & ",satuan='" & MySqlHelper.EscapeString(ProdSatuan) & "',hargabeli=" & QtyBeliRp & ",nilai=" & QtyLabaRp
+                    SimpanBarang = "tgladm='" & Ps_User & "',tglupd='" & MyTglJam & "',idproduk='" & MySqlHelper.EscapeString(ProdID) & "',nama='" & MySqlHelper.EscapeString(ProdNama) & "',qtymasuk=" & QtySjM & ",kode='" & MySqlHelper.EscapeString(ProdKode) & "',qtykonversi=" & QtySjK & ",satuan='" & MySqlHelper.EscapeString(ProdSatuan) & "',hargabeli=" & QtyBeliRp & ",nilai=" & QtyLabaRp
                     ' The detail line is matched by kategori within the transaction, not by
                     ' product ID, so a changed product overwrites the same line.
-                    SimpanBarang = "update pbjdet set " & SimpanBarang & " where idinvent='" & MyKdToko & "' and idtransaksi=" & NoBaru & " and kategori=" & ProdKategori & ";"
+                    SimpanBarang = "update pbjdet set " & SimpanBarang & " where idinvent='" & KodeCabang & "' and idtransaksi=" & NoBaru & " and kategori=" & ProdKategori & ";"
                     SimpanProduk30e2 += SimpanBarang
                     If CBoJenis.Text.ToLower = "masuk lain" Or CBoJenis.Text.ToLower = "masuk retur" Then
                         ' For an existing line only the change is taken off the outstanding
                         ' amount: cell 15 holds the quantity from the last save. With 10 saved and
                         ' 12 now, nilai drops by 2; with 8 now, it rises by 2.
-                        SimpanProduk30e2 = SimpanProduk30e2 & "update ygharus set tgladm='" & MyUname & "',tglupd='" & MyTglJam & "',nilai=nilai-" & (QtySjM - GridMasuk.Rows(intbaris).Cells(15).Value) & " where idtoko='" & MyKdToko & "' and idtransaksi=" & NoSjBaru & " and idproduk='" & MySqlHelper.EscapeString(ProdID) & "';"
+                        SimpanProduk30e2 = SimpanProduk30e2 & "update ygharus set tgladm='" & Ps_User & "',tglupd='" & MyTglJam & "',nilai=nilai-" & (QtySjM - GridMasuk.Rows(intbaris).Cells(15).Value) & " where idtoko='" & KodeCabang & "' and idtransaksi=" & NoSjBaru & " and idproduk='" & MySqlHelper.EscapeString(ProdID) & "';"
                     End If
                 End If
 
                 If SimpanProduk30e2 <> "" Then
-                    CMysql = MySQLcon.F_con(h0, us, pw, db)
+                    CMysql = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                     Try
                         CMysql.Open()
@@ -201,14 +218,14 @@ Partial Public Class FrmMsk
             If HapusProduk Then
 
                 If ProdStatus = 1 Then
-                    Tra.StokUpd(MyKdToko, KodeSum30e2, ProdID, ProdNama, ProdSatuan, QtyLabaRp, QtySjK)
+                    Tra.StokUpd(KodeCabang, KodeSum30e2, ProdID, ProdNama, ProdSatuan, QtyLabaRp, QtySjK)
                 ElseIf ProdJenis = 0 Then
                     ' The earlier posting is reversed first, using the saved product, name and
                     ' value in cells 16 to 18 and the negated saved quantity in cell 15. The new
                     ' posting follows. With 10 of A saved and 12 of B now, A moves by -10 and B by
                     ' +12.
-                    Tra.StokUpd(MyKdToko, KodeSum30e2, GridMasuk.Rows(intbaris).Cells(16).Text, GridMasuk.Rows(intbaris).Cells(17).Text, GridMasuk.Rows(intbaris).Cells(5).Text, GridMasuk.Rows(intbaris).Cells(18).Value, -GridMasuk.Rows(intbaris).Cells(15).Value)
-                    Tra.StokUpd(MyKdToko, KodeSum30e2, GridMasuk.Rows(intbaris).Cells(0).Text, GridMasuk.Rows(intbaris).Cells(1).Text, GridMasuk.Rows(intbaris).Cells(5).Text, GridMasuk.Rows(intbaris).Cells(10).Value, GridMasuk.Rows(intbaris).Cells(2).Value)
+                    Tra.StokUpd(KodeCabang, KodeSum30e2, GridMasuk.Rows(intbaris).Cells(16).Text, GridMasuk.Rows(intbaris).Cells(17).Text, GridMasuk.Rows(intbaris).Cells(5).Text, GridMasuk.Rows(intbaris).Cells(18).Value, -GridMasuk.Rows(intbaris).Cells(15).Value)
+                    Tra.StokUpd(KodeCabang, KodeSum30e2, GridMasuk.Rows(intbaris).Cells(0).Text, GridMasuk.Rows(intbaris).Cells(1).Text, GridMasuk.Rows(intbaris).Cells(5).Text, GridMasuk.Rows(intbaris).Cells(10).Value, GridMasuk.Rows(intbaris).Cells(2).Value)
                 End If
                 ' After a save, the header snapshots are reset to the saved values, so the next
                 ' save of this receipt only writes fields changed after this point.

@@ -7,6 +7,8 @@ Partial Public Class FrmMsk
     Dim CONS As String
     Dim wf As String
 
+    Dim sub_menu As Integer, [cType] As String
+
     Private Sub TBoxNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
         ' F3 replaces the text with the browse result. Enter is checked separately, so F3 never
         ' triggers the lookup.
@@ -15,7 +17,7 @@ Partial Public Class FrmMsk
             If TBoxNo.Text.Trim <> "" Then
                 ' A True result counts as no match, so the form is cleared and focus stays here.
                 ' Lookup only runs for a non-blank number.
-                If FTampil1(TBoxNo.Text) = True Then
+                If FTampil1(TBoxNo.Text) = False Then
                     ErrProv.SetError(TBoxNo, "Data Not Found ..!")
                     PClear()
                     TBoxNo.Focus()
@@ -23,7 +25,7 @@ Partial Public Class FrmMsk
                 End If
             Else
                 ' A blank number enables saving only when cek is set and sub_menu is 1.
-                If sub_menu = 1 And cek = True Then TBarMgr.Tools("BtnSv").SharedProps.Enabled = True
+                If sub_menu = 1 And cek = True Then TBarMgr.Tools("Save").SharedProps.Enabled = True
             End If
             DtpTgl.Focus()
         End If
@@ -42,9 +44,9 @@ Partial Public Class FrmMsk
                 ' value enables saving only under sub_menu 1, when cek is set or cType is "Trx".
                 If DtpTgl.Value.ToString <> bln.ToString Then
                     If cek = True Then
-                        If sub_menu = 1 Then TBarMgr.Tools("BtnSv").SharedProps.Enabled = True
+                        If sub_menu = 1 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
                     ElseIf Not cek And [cType] = "Trx" Then
-                        If sub_menu = 1 Then TBarMgr.Tools("BtnSv").SharedProps.Enabled = True
+                        If sub_menu = 1 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
                     Else
                     End If
                 End If
@@ -57,10 +59,10 @@ Partial Public Class FrmMsk
         ' under the same cek, cType and sub_menu rules as the date.
         If CBoJenis.Text <> wf Then
             If cek = True Then
-                If sub_menu = 1 Then TBarMgr.Tools("BtnSv").SharedProps.Enabled = True
+                If sub_menu = 1 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
 
             ElseIf Not cek And [cType] = "Trx" Then
-                If sub_menu = 1 Then TBarMgr.Tools("BtnSv").SharedProps.Enabled = True
+                If sub_menu = 1 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
             Else
             End If
         End If
@@ -151,10 +153,10 @@ Partial Public Class FrmMsk
         End If
         If CBoJenis.Text <> wf Then
             If cek = True Then
-                If sub_menu = 1 Then TBarMgr.Tools("BtnSv").SharedProps.Enabled = True
+                If sub_menu = 1 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
 
             ElseIf Not cek And [cType] = "Trx" Then
-                If sub_menu = 1 Then TBarMgr.Tools("BtnSv").SharedProps.Enabled = True
+                If sub_menu = 1 Then TBarMgr.Tools("Save").SharedProps.Enabled = True
             Else
             End If
         End If
@@ -174,7 +176,7 @@ Partial Public Class FrmMsk
                     Exit Sub
                 End If
             ElseIf TBoxNo1.Text.Trim = "" And sub_menu = 1 And cek = False Then
-                TBarMgr.Tools("BtnSv").SharedProps.Enabled = True
+                TBarMgr.Tools("Save").SharedProps.Enabled = True
             End If
             TBoxSj.Focus()
         End If

@@ -2,16 +2,24 @@ Partial Public Class FrmMsk
     Inherits System.Windows.Forms.Form
 
     Dim V_DataLoad As Boolean
-    Dim DTBarang As DataTable
-    Dim DTProduksi As DataTable
-    Dim Dtlokal As DataTable
-    Dim DTLuar As DataTable
+    Dim DTBarang As New DataTable
+    Dim DTProduksi As New DataTable
+    Dim Dtlokal As New DataTable
+    Dim DTLuar As New DataTable
+    Dim ID_Trs As String = ""
     Dim ST_aktif As String
     Dim ST_kode As String
     Dim ST_KODE_Lokal As String
     Dim ST_KODE_LOKASI As String
     Dim ST_KODE_DARI1 As String
     Dim ST_KODE_DARI As String
+
+    ''' <summary>
+    ''' Approvals of transaction strid: this program keeps no approval records, so none is found.
+    ''' </summary>
+    Function CheckApp(ByVal strid As String) As Integer
+        Return 0
+    End Function
 
     Private Sub TBoxSj_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxSj.KeyUp
         ' Enter moves focus to CboLokasi. The chain continues CBoDari1, CBoDari, CboLokasi,
@@ -23,13 +31,13 @@ Partial Public Class FrmMsk
             ' CheckApp(ID_Trs) are both required. The button is only ever enabled here, never
             ' disabled.
             If V_DataLoad = True Then
-                If Hapus = True Then
-                    TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                If Kdel = True Then
+                    TBarMgr.Tools("Delete").SharedProps.Enabled = True
                 End If
             Else
                 ' And does not short-circuit, so CheckApp runs even when Tambah is False.
-                If Tambah = True And CheckApp(ID_Trs) > 0 Then
-                    TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                If Kadd = True And CheckApp(ID_Trs) > 0 Then
+                    TBarMgr.Tools("Delete").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -75,12 +83,12 @@ Partial Public Class FrmMsk
     Private Sub CBoDari_TabIndexChanged(sender As Object, e As System.EventArgs) Handles CBoDari.TabIndexChanged
         If CBoDari.Text <> ST_KODE_DARI Then
             If V_DataLoad = True Then
-                If Hapus = True Then
-                    TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                If Kdel = True Then
+                    TBarMgr.Tools("Delete").SharedProps.Enabled = True
                 End If
             Else
-                If Tambah = True And CheckApp(ID_Trs) > 0 Then
-                    TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                If Kadd = True And CheckApp(ID_Trs) > 0 Then
+                    TBarMgr.Tools("Delete").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -93,12 +101,12 @@ Partial Public Class FrmMsk
             Case Else
                 If CBoDari.Text <> ST_KODE_DARI Then
                     If V_DataLoad = True Then
-                        If Hapus = True Then
-                            TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                        If Kdel = True Then
+                            TBarMgr.Tools("Delete").SharedProps.Enabled = True
                         End If
                     Else
-                        If Tambah = True And CheckApp(ID_Trs) > 0 Then
-                            TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                        If Kadd = True And CheckApp(ID_Trs) > 0 Then
+                            TBarMgr.Tools("Delete").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -108,12 +116,12 @@ Partial Public Class FrmMsk
     Private Sub CboLokasi_TabIndexChanged(sender As Object, e As System.EventArgs) Handles CboLokasi.TabIndexChanged
         If CboLokasi.Text <> ST_KODE_LOKASI Then
             If V_DataLoad = True Then
-                If Hapus = True Then
-                    TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                If Kdel = True Then
+                    TBarMgr.Tools("Delete").SharedProps.Enabled = True
                 End If
             Else
-                If Tambah = True And CheckApp(ID_Trs) > 0 Then
-                    TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                If Kadd = True And CheckApp(ID_Trs) > 0 Then
+                    TBarMgr.Tools("Delete").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -126,12 +134,12 @@ Partial Public Class FrmMsk
             Case Else
                 If CboLokasi.Text <> ST_KODE_LOKASI Then
                     If V_DataLoad = True Then
-                        If Hapus = True Then
-                            TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                        If Kdel = True Then
+                            TBarMgr.Tools("Delete").SharedProps.Enabled = True
                         End If
                     Else
-                        If Tambah = True And CheckApp(ID_Trs) > 0 Then
-                            TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                        If Kadd = True And CheckApp(ID_Trs) > 0 Then
+                            TBarMgr.Tools("Delete").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -170,12 +178,12 @@ Partial Public Class FrmMsk
                 ' This compares against ST_KODE_Lokal, not a remark value.
                 If TBoxKet.Text <> ST_KODE_Lokal Then
                     If V_DataLoad = True Then
-                        If Hapus = True Then
-                            TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                        If Kdel = True Then
+                            TBarMgr.Tools("Delete").SharedProps.Enabled = True
                         End If
                     Else
-                        If Tambah = True And CheckApp(ID_Trs) > 0 Then
-                            TBarMgr.Tools("BtnHapus").SharedProps.Enabled = True
+                        If Kadd = True And CheckApp(ID_Trs) > 0 Then
+                            TBarMgr.Tools("Delete").SharedProps.Enabled = True
                         End If
                     End If
                 End If

@@ -202,27 +202,27 @@ Partial Class FrmMsk
         UltraToolbar1.NonInheritedTools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool1, ButtonTool2, ButtonTool3, ButtonTool4, ButtonTool5})
         UltraToolbar1.Text = "FrmMasuk_Toolbars_Dock_Area_Left"
         Me.TBarMgr.Toolbars.AddRange(New Infragistics.Win.UltraWinToolbars.UltraToolbar() {UltraToolbar1})
-        Appearance2.Image = My.Resources.Resource.gbrnew
+        Appearance2.Image = My.Resources.gbrnew
         ButtonTool6.SharedPropsInternal.AppearancesSmall.Appearance = Appearance2
         ButtonTool6.SharedPropsInternal.Caption = "Cari"
         ButtonTool6.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlN
         ButtonTool6.SharedPropsInternal.ToolTipText = "Tambah Kata Sandi"
-        Appearance3.Image = My.Resources.Resource.gbrsave
+        Appearance3.Image = My.Resources.gbrsave
         ButtonTool7.SharedPropsInternal.AppearancesSmall.Appearance = Appearance3
         ButtonTool7.SharedPropsInternal.Caption = "Save"
         ButtonTool7.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlS
         ButtonTool7.SharedPropsInternal.ToolTipText = "Simpan"
-        Appearance4.Image = My.Resources.Resource.gbrdelete
+        Appearance4.Image = My.Resources.gbrdelete
         ButtonTool8.SharedPropsInternal.AppearancesSmall.Appearance = Appearance4
         ButtonTool8.SharedPropsInternal.Caption = "Delete"
         ButtonTool8.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlD
         ButtonTool8.SharedPropsInternal.ToolTipText = "Hapus "
-        Appearance5.Image = My.Resources.Resource.gbrPrint
+        Appearance5.Image = My.Resources.gbrPrint
         ButtonTool9.SharedPropsInternal.AppearancesSmall.Appearance = Appearance5
         ButtonTool9.SharedPropsInternal.Caption = "Print"
         ButtonTool9.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlP
         ButtonTool9.SharedPropsInternal.ToolTipText = "Cetak"
-        Appearance6.Image = My.Resources.Resource.gbrexit
+        Appearance6.Image = My.Resources.gbrexit
         ButtonTool10.SharedPropsInternal.AppearancesSmall.Appearance = Appearance6
         ButtonTool10.SharedPropsInternal.Caption = "Exit"
         ButtonTool10.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlL

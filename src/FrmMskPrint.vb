@@ -9,6 +9,8 @@ Public Class FrmMskPrint
     Public strpes, strcons As String
     Public intfprint As Integer
     Public DSWH1 As New DSWH
+    ' No prefix before the request table's name.
+    Dim DBPrefix As String = ""
 
     Private Sub FrmMskPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Focus returns to the first number every time the form is activated.
@@ -46,13 +48,13 @@ Public Class FrmMskPrint
     Private Sub TBoxNo1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo1.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' Right-click and F2 both replace the box text with the value returned by FBrw.
-            TBoxNo1.Text = MySQLToQuery.FBrw("reqfmnoID", TBoxNo1.Text)
+            TBoxNo1.Text = FrmBrowse.FBrw("reqfmnoID", TBoxNo1.Text)
         End If
     End Sub
 
     Private Sub TBoxNo1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo1.KeyUp
         If e.KeyCode = Keys.F2 Then
-            TBoxNo1.Text = MySQLToQuery.FBrw("reqfmnoID", TBoxNo1.Text)
+            TBoxNo1.Text = FrmBrowse.FBrw("reqfmnoID", TBoxNo1.Text)
         End If
         If e.KeyCode = Keys.F3 Then
             If TBoxNo1.Text.Trim <> "" Then
@@ -75,13 +77,13 @@ Public Class FrmMskPrint
     End Sub
     Private Sub TBoxNo2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo2.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo2.Text = MySQLToQuery.FBrw("reqfmnoID", TBoxNo2.Text)
+            TBoxNo2.Text = FrmBrowse.FBrw("reqfmnoID", TBoxNo2.Text)
         End If
     End Sub
 
     Private Sub TBoxNo2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo2.KeyUp
         If e.KeyCode = Keys.F2 Then
-            TBoxNo2.Text = MySQLToQuery.FBrw("reqfmnoID", TBoxNo2.Text)
+            TBoxNo2.Text = FrmBrowse.FBrw("reqfmnoID", TBoxNo2.Text)
         End If
         If e.KeyCode = Keys.F3 Then
             If TBoxNo2.Text.Trim <> "" Then
@@ -104,7 +106,7 @@ Public Class FrmMskPrint
     Private Function CekNo1(ByVal stX As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
         Dim cn As New MySqlConnection
-        cn = config.F_con(SrvrNme, DB, User, Pass)
+        cn = config.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim Strq, nCek As String
         Dim Ds As MySqlDataReader
         Dim HslCek As Integer = 0
@@ -148,7 +150,7 @@ Public Class FrmMskPrint
         Dim Ds As MySqlDataReader
         Dim BN As DataRow
         StrF = ""
-        cn = config.F_con(SrvrNme, DB, User, Pass)
+        cn = config.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cn.Open()
             ' With either box blank, no WHERE clause or Keterangan filter is applied, so every
@@ -240,7 +242,7 @@ Public Class FrmMskPrint
         ' The date part is zero-padded to yyyyMMdd, but hours, minutes and seconds are not. For
         ' example, 09:05:07 on 3 March 2024 gives "20240303 | 957".
         Dim tTeksPer As String = "DAFTAR PENERIMAAN BARANG MASUK | " &
-            Indentitas.Nmperusahaan.ToUpper.Trim & " | " & Now.Year & Microsoft.VisualBasic.Right("00" & (Now.Month), 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " | " & _
+            Ps_comID.ToUpper.Trim & " | " & Now.Year & Microsoft.VisualBasic.Right("00" & (Now.Month), 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " | " & _
         Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         Rptdok.SetDataSource(DSWH1)
         Rptdok.SetParameterValue("NmPT", tTeksPer)

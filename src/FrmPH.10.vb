@@ -10,7 +10,8 @@ Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
     Dim ubahØ As Boolean
-    Dim dt As DataTable
+    Dim dt As New DataTable
+    Dim langkah1, langkah2 As Boolean
     Dim edtmd, CBol As String
     Dim CBol2, CBol3, CBol4 As String
     Dim jumlah1, jumlah2 As Decimal
@@ -30,12 +31,12 @@ Partial Public Class FrmPH
                     ' edtmd must not be a single space.
                     If ubahØ = True Then
                         If langkah2 = True Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
                     Else
                         If langkah1 = True And edtmd <> " " Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -50,12 +51,12 @@ Partial Public Class FrmPH
                 If TBoxReject.Value <> jumlah2 Then
                     If ubahØ = True Then
                         If langkah2 = True Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
                     Else
                         If langkah1 = True And edtmd <> " " Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -69,7 +70,7 @@ Partial Public Class FrmPH
                 ' This field has no snapshot to compare against. Any non-Enter key enables Save,
                 ' but only when ubahØ and langkah2 are both set.
                 If ubahØ = True And langkah2 = True Then
-                    TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                    TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                 End If
         End Select
     End Sub
@@ -84,12 +85,12 @@ Partial Public Class FrmPH
                 If TboxJ1.Text <> CBol Then
                     If ubahØ = True Then
                         If langkah2 = True Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
                     Else
                         If langkah1 = True And edtmd <> " " Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -104,12 +105,12 @@ Partial Public Class FrmPH
                 If TboxJ2.Text <> CBol2 Then
                     If ubahØ = True Then
                         If langkah2 = True Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
                     Else
                         If langkah1 = True And edtmd <> " " Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -124,12 +125,12 @@ Partial Public Class FrmPH
                 If TboxJT.Text <> CBol3 Then
                     If ubahØ = True Then
                         If langkah2 = True Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
                     Else
                         If langkah1 = True And edtmd <> " " Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -164,12 +165,12 @@ Partial Public Class FrmPH
                 If TboxJS.Text <> CBol4 Then
                     If ubahØ = True Then
                         If langkah2 = True Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
                     Else
                         If langkah1 = True And edtmd <> " " Then
-                            TBarMgr.Tools("SimpanTBarMgr").SharedProps.Enabled = True
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -181,11 +182,11 @@ Partial Public Class FrmPH
             Case 1
                 ' This cast assumes the form is an MDI child of FrmMain. Without that parent, the
                 ' StBar access throws.
-                CType(Me.MdiParent, FrmMain).StBar.Panels(4).Text = "Tekan Tombol [F2] Untuk Mencari"
+                CType(Me.MdiParent, FrmMain).StBar.Panels(3).Text = "Tekan Tombol [F2] Untuk Mencari"
             Case 2
-                CType(Me.MdiParent, FrmMain).StBar.Panels(4).Text = "Tekan Tombol [F2] Untuk Nota Pembelian"
+                CType(Me.MdiParent, FrmMain).StBar.Panels(3).Text = "Tekan Tombol [F2] Untuk Nota Pembelian"
             Case Else
-                CType(Me.MdiParent, FrmMain).StBar.Panels(4).Text = ""
+                CType(Me.MdiParent, FrmMain).StBar.Panels(3).Text = ""
         End Select
     End Sub
 

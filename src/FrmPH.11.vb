@@ -4,11 +4,12 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
-    Dim DB As WELTEVIK
-    Dim DK As WELTEVIKTra
+    Dim DB As New WELTEVIK
+    Dim DK As New WELTEVIKTra
+    Dim KasKecil As Integer = 1, KodeTransKK As String = "", NoBuktiKK As String = ""
     Dim Sqlstr As String
     Dim sCom As MySqlCommand
-    Dim DTransaksi As DataTable
+    Dim DTransaksi As New DataTable
     Dim sKodeBrg As String
 
 #Region "Grid"
@@ -17,7 +18,7 @@ Partial Public Class FrmPH
         e.DisplayPromptMsg = False
         ' Deletion goes ahead only when KasKecil is nonzero and sKodeBrg is exactly "USER ADMIN".
         ' Both sides are always evaluated.
-        If FrmMenu.KasKecil = 0 Or sKodeBrg <> "USER ADMIN" = True Then
+        If KasKecil = 0 Or sKodeBrg <> "USER ADMIN" = True Then
             e.Cancel = True
         Else
             Dim Hh As New DialogResult
@@ -50,7 +51,7 @@ Partial Public Class FrmPH
                         Exit For
                     Next
 
-                    ConH = DB.F_con(FrmMenu.ComNameKK, FrmMenu.LoginId, FrmMenu.UserKDId, FrmMenu.UserKD2Id)
+                    ConH = DB.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                     Try
                         ConH.Open()
@@ -75,9 +76,9 @@ Partial Public Class FrmPH
 
                         KKReal = CBool(0)
                         sCom = New MySqlCommand(Sqlstr, ConH)
-                        sCom.Parameters.AddWithValue("@Produksi", FrmMenu.AreaInputSts)
-                        sCom.Parameters.AddWithValue("@KodeTrans", FrmMenu.KodeTransKK)
-                        sCom.Parameters.AddWithValue("@NoTransaksi", FrmMenu.NoBuktiKK)
+                        sCom.Parameters.AddWithValue("@Produksi", KodeCabang)
+                        sCom.Parameters.AddWithValue("@KodeTrans", KodeTransKK)
+                        sCom.Parameters.AddWithValue("@NoTransaksi", NoBuktiKK)
                         sCom.Parameters.AddWithValue("@NoBPrg", CStr(GridPH.ActiveRow.Cells("Produksi").Value))
                         ' The detail row is matched on good plus reject, e.g. 90 + 10 = 100.
                         sCom.Parameters.AddWithValue("@Jumlah", TBoxBagus.Value + TBoxReject.Value)
@@ -93,11 +94,11 @@ Partial Public Class FrmPH
                     ConH.Close()
 
                     If KKReal = True Then
-                        DK.StokUpd(FrmMenu.AreaInputSts, KodeLok, GridPH.ActiveRow.Cells("Kode").Text, GridPH.ActiveRow.Cells("Seri").Text, GridPH.ActiveRow.Cells("Satuan Terkecil").Text, CDec(GridPH.ActiveRow.Cells("Qty").Value), CDec(GridPH.ActiveRow.Cells("Fisik").Value))
+                        DK.StokUpd(KodeCabang, KodeLok, GridPH.ActiveRow.Cells("Kode").Text, GridPH.ActiveRow.Cells("Seri").Text, GridPH.ActiveRow.Cells("Satuan Terkecil").Text, CDec(GridPH.ActiveRow.Cells("Qty").Value), CDec(GridPH.ActiveRow.Cells("Fisik").Value))
                     End If
                     ' The button is disabled after any confirmed BAHAN delete, even if the
                     ' database call failed.
-                    TBarMgr.Tools("BarDelete").SharedProps.Enabled = CBool(0)
+                    TBarMgr.Tools("Delete").SharedProps.Enabled = CBool(0)
                 End If
             Else
                 ' Cancelling keeps the row in the grid.

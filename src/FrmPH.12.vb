@@ -5,22 +5,22 @@ Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
     Dim strSimpan As String
-    Dim C_Finish As Infragistics.Win.UltraWinGrid.UltraCombo
+    Dim C_Finish As New Infragistics.Win.UltraWinGrid.UltraCombo
 
     Private Sub GridPH_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridPH.CellChange
         ' Only edits that changed the cell value are handled.
         If e.Cell.DataChanged Then
             If GridPH.ActiveRow.Cells("StatLine").Value = 0 Then
                 ' The delete button is never enabled in "Tambah" mode.
-                If FK_PUser = 1 And strSimpan <> "Tambah" Then
-                    TBarMgr.Tools.Item("CmdHps").SharedProps.Enabled = True
+                If RightsVar.Kedit And strSimpan <> "Tambah" Then
+                    TBarMgr.Tools.Item("Delete").SharedProps.Enabled = True
                 End If
             Else
-                If FK_PUser1 = 1 And strSimpan <> "Tambah" Then
+                If RightsVar.Kadd And strSimpan <> "Tambah" Then
                     ' A line whose StatLine is not 0 is reset to 0 and becomes deletable for
                     ' FK_PUser1 users outside "Tambah" mode.
                     GridPH.ActiveRow.Cells("StatLine").Value = 0
-                    TBarMgr.Tools.Item("CmdHps").SharedProps.Enabled = True
+                    TBarMgr.Tools.Item("Delete").SharedProps.Enabled = True
                 End If
             End If
 

@@ -1,6 +1,8 @@
 Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
+    Dim bb, lID, Satuan As String
+
     Private Sub GridPH_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles GridPH.KeyUp
         ' Plain Enter and Right, or a keystroke with no active cell, land here. KeyData carries
         ' modifier bits and KeyCode does not, so Case Keys.Right below only sees Right pressed
@@ -27,9 +29,9 @@ Partial Public Class FrmPH
         Else
             ' Columns 3 and 10 get the edit hint. Every other column clears the status panel.
             If (GridPH.ActiveCell.Column.Index = 3) Or (GridPH.ActiveCell.Column.Index = 10) Then
-                CType(Me.MdiParent, FrmMain).StBar.Panels("pesan").Text = "Tekan [+/-] untuk Edit !"
+                CType(Me.MdiParent, FrmMain).StBar.Panels(3).Text = "Tekan [+/-] untuk Edit !"
             Else
-                CType(Me.MdiParent, FrmMain).StBar.Panels("pesan").Text = ""
+                CType(Me.MdiParent, FrmMain).StBar.Panels(3).Text = ""
             End If
 
             Select Case e.KeyCode

@@ -4,7 +4,8 @@ Imports System.Windows.Forms.MessageBox
 Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
-    Dim DSUnit, DSLok As DataTable
+    Dim DSUnit, DSLok As New DataTable
+    Dim gHasil, gKode, gNama As String, gJudul, gStatus, gMode As Boolean
     Dim Akt$
 
     ''' <summary>

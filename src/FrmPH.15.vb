@@ -2,23 +2,24 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
-    Private Tabel As DataTable
+    Private Tabel As New DataTable
     Private thtrlalu As String
-    Private Koneksi As WELTEVIK
+    Private Koneksi As New WELTEVIK
 
     ''' <summary>
     ''' Refills Tabel with the units of one product. Tabel is cleared only after the query runs, so
     ''' a failed query leaves the old rows.
     ''' </summary>
     Sub PUnit(ByVal strprod As String)
-        Me.cn = Koneksi.F_con(Login.Tuser, Login.Tpwd, Login.Tdb, Login.Tsrv)
+        Me.cn = Koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             cn.Open()
-            Me.strsql = "SELECT kdpro2, kdsat FROM " & Login.Tschema & ".produk2 WHERE kdpro1 = @kdpro1 ORDER BY kdpro2;"
+            Me.strsql = "SELECT kdpro2, kdsat FROM " & SvrDB_ & ".produk2 WHERE kdpro1 = @kdpro1 ORDER BY kdpro2;"
             Me.cmd = New MySqlCommand(strsql, cn)
             Me.cmd.Parameters.AddWithValue("@kdpro1", strprod)
             Dim Dr As MySqlDataReader = cmd.ExecuteReader
+            If Tabel.Columns.Count = 0 Then Tabel.Columns.Add("kdpro2") : Tabel.Columns.Add("kdsat")
             Me.Tabel.Rows.Clear()
             While Dr.Read = True
                 Dim row As DataRow
@@ -74,13 +75,13 @@ Partial Public Class FrmPH
     ''' </summary>
     Function FTampilSPK(ByVal strtrno As String)
         Me.Cursor = Cursors.WaitCursor
-        Me.cn = Koneksi.F_con(Login.Tuser, Login.Tpwd, Login.Tdb, Login.Tsrv)
+        Me.cn = Koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Me.thtrlalu = ""
         Dim Dr As MySqlDataReader
         Dim ketemu As Boolean = False
         Try
             cn.Open()
-            Me.strsql = "SELECT stdsa, kdpro3, hrgsa, ketdt2 FROM " & Login.Tschema & ".table1 WHERE trno = @trno AND rdno = @rdno ORDER BY trno;"
+            Me.strsql = "SELECT stdsa, kdpro3, hrgsa, ketdt2 FROM " & SvrDB_ & ".table1 WHERE trno = @trno AND rdno = @rdno ORDER BY trno;"
             Me.cmd = New MySqlCommand(strsql, cn)
             Me.cmd.Parameters.AddWithValue("@trno", strtrno)
             ' The process number is read from the combo text, so CboProses must be set before

@@ -9,7 +9,7 @@ Partial Public Class FrmPH
     ''' Must be assigned before the form first gets focus, because the GotFocus handler calls into
     ''' it.
     ''' </summary>
-    Private UserLevel As WELTEVIKUser
+    Private UserLevel As New WELTEVIKUser
 
     ''' <summary>
     ''' Runs on every activation, so returning to this form from another window always puts the
@@ -22,16 +22,16 @@ Partial Public Class FrmPH
 
     Private Sub FrmPH_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
         ' Rights for the production function are reloaded on every focus, not once at load.
-        UserLevel.F_frmrights(FUNCList.Produksi, Me.Text)
+        UserLevel.F_frmrights(Ps_Group, Me.Name)
 
-        TBarMgr.Tools(ToolList.showall).SharedProps.Enabled = UserLevel.f_optionvisible
+        TBarMgr.Tools("Excel").SharedProps.Enabled = RightsVar.Kview
 
         ' Save is decided only by the group level in ClassUser. It ignores the rights loaded
         ' above, and every non-administrator level disables it.
-        If ClassUser.UserLevel = GroupLevel.Administrator Then
-            TBarMgr.Tools(ToolList.save).SharedProps.Enabled = True
+        If Ps_ap11 = 1 Then
+            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
         Else
-            TBarMgr.Tools(ToolList.save).SharedProps.Enabled = False
+            TBarMgr.Tools("Add | Save").SharedProps.Enabled = False
         End If
     End Sub
 

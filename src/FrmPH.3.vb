@@ -1,26 +1,32 @@
 Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient.MySqlConnection
 Imports MySql.Data.MySqlClient.MySqlCommand
-Imports MySql.Data.MySqlClient.MySqlDataReader
+Imports MySql.Data.MySqlClient
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports Infragistics.Win
 Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
+    Dim DTLok1, DTLok2, DTJenis, DTMesin, DTOper As New DataTable
+    Dim conn As MySql.Data.MySqlClient.MySqlConnection, query As String, myCommand As MySql.Data.MySqlClient.MySqlCommand
+    Dim UCboJenis As New Infragistics.Win.UltraWinGrid.UltraCombo, strjenis As String
+    Dim IsNo As Boolean, cbectmpbeli As String = "", cbectrwin As String = ""
+    Dim tcst, tetap, tbmc_code, tubah, twacode, tapvcd1, tapvcd2, tsrvmc, tak1, tak2, tdta, nknow As String, nEnte, tbex, tcpr, tck1 As Integer
+
     Private Sub FrmPH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        F_frmrights(c_sys_group, "FrmPH")
-        TBarMgr.Tools("buka").SharedProps.Enabled = True
-        If c_sys_user = 1 Then
-            TBarMgr.Tools("hapus").SharedProps.Enabled = True
+        UserLevel.F_frmrights(Ps_Group, "FrmPH")
+        TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
+        If Ps_ap11 = 1 Then
+            TBarMgr.Tools("Delete").SharedProps.Enabled = True
         Else
-            TBarMgr.Tools("hapus").SharedProps.Enabled = False
+            TBarMgr.Tools("Delete").SharedProps.Enabled = False
         End If
         TTips.SetToolTip(TBoxNo, "Nomor transaksi")
         IsNo = True
         strjenis = "PHH"
-        TBoxCons.Text = F_formcode(strjenis)
-        TBoxCons1.Text = F_formcode("PH")
+        TBoxCons.Text = ClsTra.F_formcode(strjenis)
+        TBoxCons1.Text = ClsTra.F_formcode("PH")
         Dim Kdcab As New DataColumn
         Dim NmaCab As New DataColumn
         Dim Nmajns As New DataColumn
@@ -49,10 +55,10 @@ Partial Public Class FrmPH
         ' This column is named "Kode" but holds the names selected below.
         DTMesin.Columns.Add(Kduom)
         DTOper.Columns.Add(Kdvalas)
-        conn = F_con(c_sys_connsvr, c_sys_connusr, c_sys_connpwd, c_sys_dbfrm)
+        conn = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             conn.Open()
-            query = "Select cst_code,cst_name from " & c_sys_dbtrn & ".JNS_PROSESH order by cst_code"
+            query = "Select cst_code,cst_name from " & SvrDB_ & ".JNS_PROSESH order by cst_code"
             myCommand = New MySql.Data.MySqlClient.MySqlCommand(query, conn)
             Dim myReader As MySql.Data.MySqlClient.MySqlDataReader
             myReader = myCommand.ExecuteReader()
@@ -65,7 +71,7 @@ Partial Public Class FrmPH
             myReader.Close()
             ' The filter compares strings, so codes that sort at or below '0', such as "0" or "",
             ' are left out.
-            query = "Select cst_code,cst_name from " & c_sys_dbtrn & ".KANEE where cst_code > '0' order by cst_code"
+            query = "Select cst_code,cst_name from " & SvrDB_ & ".KANEE where cst_code > '0' order by cst_code"
             myCommand = New MySql.Data.MySqlClient.MySqlCommand(query, conn)
             myReader = myCommand.ExecuteReader()
             While (myReader.Read())
@@ -77,7 +83,7 @@ Partial Public Class FrmPH
             myReader.Close()
             ' Operators and machines come from the same table, filter and order as DTLok2. All
             ' three lists therefore have the same rows in the same order.
-            query = "Select cst_code as cst_ref from " & c_sys_dbtrn & ".KANEE where cst_code > '0' order by cst_code"
+            query = "Select cst_code as cst_ref from " & SvrDB_ & ".KANEE where cst_code > '0' order by cst_code"
             myCommand = New MySql.Data.MySqlClient.MySqlCommand(query, conn)
             myReader = myCommand.ExecuteReader()
             While (myReader.Read())
@@ -86,7 +92,7 @@ Partial Public Class FrmPH
                 DTOper.Rows.Add(DTRow)
             End While
             myReader.Close()
-            query = "Select cst_name as cst_ref from " & c_sys_dbtrn & ".KANEE where cst_code > '0' order by cst_code"
+            query = "Select cst_name as cst_ref from " & SvrDB_ & ".KANEE where cst_code > '0' order by cst_code"
             myCommand = New MySql.Data.MySqlClient.MySqlCommand(query, conn)
             myReader = myCommand.ExecuteReader()
             While (myReader.Read())
@@ -108,12 +114,12 @@ Partial Public Class FrmPH
                     ' Only the first row read decides, because both branches leave the loop. A
                     ' first row of 0 leaves width2 as it was.
                     If CInt(IIf(IsDBNull(myReader("fld_boleh")), 0, myReader("fld_boleh"))) < 1 Then Exit While
-                    TBarMgr.Tools("width2").SharedProps.Visible = True
+                    TBarMgr.Tools("Excel").SharedProps.Visible = True
                     Exit While
                 End While
                 myReader.Close()
                 ' The message is shown but loading goes on, and the form stays open.
-                If TBarMgr.Tools("width2").SharedProps.Visible = False Then
+                If TBarMgr.Tools("Excel").SharedProps.Visible = False Then
                     conn.Close()
                     Dim result As DialogResult = MessageBox.Show("Akses tidak diizinkan.")
                 End If
@@ -165,15 +171,15 @@ Partial Public Class FrmPH
             Case 0
                 PClear()
             Case 1
-                PCariGrid("")
+                SimpanData("")
             Case 2
-                PCariGrid("R")
+                SimpanData("R")
             Case 3
                 Dim BBRPHP As New FrmPHPrint
                 Dim MDIParentForm As FrmMain = CType(Me.MdiParent, FrmMain)
                 ' The print form gets the code made from "PHH" at load and the current user.
                 BBRPHP.strcons = TBoxCons.Text
-                BBRPHP.intfprint = c_sys_user
+                BBRPHP.intfprint = Ps_ap11
                 BBRPHP.MdiParent = MDIParentForm
                 BBRPHP.Show()
             Case 4
@@ -185,8 +191,8 @@ Partial Public Class FrmPH
     ''' have locked.
     ''' </summary>
     Public Sub PClear()
-        TBarMgr.Tools("simpan").SharedProps.Enabled = True
-        TBarMgr.Tools("undo").SharedProps.Enabled = True
+        TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
+        TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
         ErrProv.Clear()
         IsNo = False
         DTPH.Rows.Clear()

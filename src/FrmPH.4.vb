@@ -7,13 +7,16 @@ Imports MySql.Data
 Imports MySql.Data.MySqlClient
 
 Partial Public Class FrmPH
+    Dim Xsql As String, mDBPrefix As String = "", DBName() As String = {"", "", "", "tbph"}, rs As MySqlCommand, kode_group As String, MskKeyPress As Boolean
+    Dim mNoTrans, mJenis, mKdMesin, mKdShift, mSPK, mNmMesin, mOperator, mKet, mJam1, mJam2, mJmlTge, mStoptime As String, mTgl As Date, mTotal, mBagus, mReject As Decimal
+    Dim DtLok As New DataTable, Actived As Integer
     Function FTampil1(ByVal strtrno As String)
         Dim nUrut As Integer
-        TBarMgr.Tools("Ubah").SharedProps.Enabled = False
-        TBarMgr.Tools("Hapus").SharedProps.Enabled = False
+        TBarMgr.Tools("Add | Save").SharedProps.Enabled = False
+        TBarMgr.Tools("Delete").SharedProps.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        conn = F_con(server, user, pwd, dbs)
+        conn = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' sSQL is appended right after the NoTrans condition, so it must be empty or text that can
         ' follow a WHERE condition.
         Xsql = "Select * From " + mDBPrefix + DBName(3) + " Where NoTrans = @NoTrans " + sSQL
@@ -143,7 +146,7 @@ Partial Public Class FrmPH
             ' Editing is offered only when kode_group is not "D" and Actived is 5. Otherwise row
             ' selectors are hidden.
             If kode_group <> "D" And Actived = 5 Then
-                TBarMgr.Tools("Ubah").SharedProps.Enabled = True
+                TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                 GridPH.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
             Else
                 GridPH.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.False

@@ -5,7 +5,7 @@ Partial Public Class FrmPH
 
 
     Dim Cn As MySqlConnection
-    Dim pcs As WELTEVIK
+    Dim pcs As New WELTEVIK
     Dim sSQL As String
     Dim Cmd As MySqlCommand
     Dim fncmd As String
@@ -20,7 +20,7 @@ Partial Public Class FrmPH
 
         Me.Cursor = Cursors.WaitCursor
 
-        Cn = pcs.F_con(localHost, localUid, localPwd, localDb)
+        Cn = pcs.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         fncmd = ""
         ' "" matches on kditem and "C" on kode; any other value leaves sSQL unchanged.
         If strjns = "" Then
@@ -35,7 +35,7 @@ Partial Public Class FrmPH
             Cn.Open()
             Cmd = New MySqlCommand(sSQL, Cn)
             Cmd.Parameters.AddWithValue("@stritem", stritem)
-            Cmd.Parameters.AddWithValue("@kdcust", GLBkdcust)
+            Cmd.Parameters.AddWithValue("@kdcust", Ps_comID)
             Rd = Cmd.ExecuteReader
             While Rd.Read
                 namanya = IIf(IsDBNull(Rd("nama")), "", (Rd("nama")))

@@ -1,5 +1,6 @@
 Imports MySql.Data.MySqlClient
 Partial Public Class FrmPH
+    Dim FAlamat As String = "relasi.Alamat", DtLokasi As New DataTable
 
     ''' <summary>
     ''' Runs the lookup named by myvar1 (matched case-insensitively) and returns the chosen code. If
@@ -44,12 +45,12 @@ Partial Public Class FrmPH
                 FrmBrowse.Tran = "Hutang"
                 Dim d As New FrmBrowse
                 Dim conn As New MySqlConnection
-                conn = F_con(FProgram.FServer, FProgram.FUser, FProgram.FPwd, FProgram.FCatalog)
+                conn = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' Only purchases with Sts_Hutang = 'No' are listed, oldest first. FAlamat is
                 ' spliced in as SQL text for the Alamat column. Tanggal comes back as dd/mm/yyyy
                 ' text, not a date. Nomor_Bukti must stay the first column, because the widths and
                 ' the pre-select use column 0.
-                str = "Select purchase.No_Bukti as Nomor_Bukti, DATE_FORMAT(purchase.Tgl_Bukti, '%d/%m/%Y') as Tanggal, relasi.Nama_Relasi as Nama_Relasi, " & FProgram.FAlamat & " as Alamat, purchase.Hutang, concat(Keterangan_NA1,' - ',Keterangan_NA4) as Keterangan, purchase.Bayar as Pembayaran, purchase.Sisa from purchase " &
+                str = "Select purchase.No_Bukti as Nomor_Bukti, DATE_FORMAT(purchase.Tgl_Bukti, '%d/%m/%Y') as Tanggal, relasi.Nama_Relasi as Nama_Relasi, " & FAlamat & " as Alamat, purchase.Hutang, concat(Keterangan_NA1,' - ',Keterangan_NA4) as Keterangan, purchase.Bayar as Pembayaran, purchase.Sisa from purchase " &
                     "left join relasi on purchase.Distributor = relasi.Kode_Relasi " &
                     "left join na1 on purchase.Github = na1.Kode_NA1 " &
                     "left join na4 on purchase.Gudang = na4.Kode_NA4 " &
@@ -116,8 +117,8 @@ Partial Public Class FrmPH
                 FrmBrowse.Tran = "Hutang"
                 Dim d As New FrmBrowse
                 Dim conn As New MySqlConnection
-                conn = F_con(FProgram.FServer, FProgram.FUser, FProgram.FPwd, FProgram.FCatalog)
-                str = "" & FProgram.FAlamat & ""
+                conn = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+                str = "" & FAlamat & ""
 
                 Dim adp As New MySqlDataAdapter(str, conn)
                 Dim dt As New DataColumn
@@ -167,8 +168,8 @@ Partial Public Class FrmPH
                 FrmBrowse.Bon = ""
                 Dim d As New FrmBrowse
                 Dim conn As New MySqlConnection
-                conn = F_con(FProgram.FServer, FProgram.FUser, FProgram.FPwd, FProgram.FCatalog)
-                str = "" & FProgram.FAlamat & ""
+                conn = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+                str = "" & FAlamat & ""
 
                 Dim adp As New MySqlDataAdapter(str, conn)
                 Dim dt As New DataColumn
@@ -261,10 +262,10 @@ Partial Public Class FrmPH
                 FrmBrowse.Tran = "Hutang"
                 Dim d As New FrmBrowse
                 Dim conn As New MySqlConnection
-                conn = F_con(FProgram.FServer, FProgram.FUser, FProgram.FPwd, FProgram.FCatalog)
+                conn = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' Same listing as the "nosup" lookup, but narrowed to one distributor and one
                 ' Gudang. Both values go in as parameters, not text.
-                str = "Select purchase.No_Bukti as Nomor_Bukti, DATE_FORMAT(purchase.Tgl_Bukti, '%d/%m/%Y') as Tanggal, relasi.Nama_Relasi as Nama_Relasi, " & FProgram.FAlamat & " as Alamat, purchase.Hutang, concat(Keterangan_NA1,' - ',Keterangan_NA4) as Keterangan, purchase.Bayar as Pembayaran, purchase.Sisa from purchase " &
+                str = "Select purchase.No_Bukti as Nomor_Bukti, DATE_FORMAT(purchase.Tgl_Bukti, '%d/%m/%Y') as Tanggal, relasi.Nama_Relasi as Nama_Relasi, " & FAlamat & " as Alamat, purchase.Hutang, concat(Keterangan_NA1,' - ',Keterangan_NA4) as Keterangan, purchase.Bayar as Pembayaran, purchase.Sisa from purchase " &
                     "left join relasi on purchase.Distributor = relasi.Kode_Relasi " &
                     "left join na1 on purchase.Github = na1.Kode_NA1 " &
                     "left join na4 on purchase.Gudang = na4.Kode_NA4 " &
@@ -328,8 +329,8 @@ Partial Public Class FrmPH
             Case ""
                 Dim d As New FrmBrowse
                 Dim conn As New MySqlConnection
-                conn = F_con(FProgram.FServer, FProgram.FUser, FProgram.FPwd, FProgram.FCatalog)
-                str = "" & FProgram.FAlamat & ""
+                conn = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+                str = "" & FAlamat & ""
                 str &= ""
                 Dim adp As New MySqlDataAdapter(str, conn)
                 Dim dt As New DataColumn

@@ -4,6 +4,10 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
+    Dim strperiod As String = Periode_, DataBaru As Boolean = True, SPKNo As String = "", DT_Rak1, DT_Rak2 As New DataTable, NoPO As String = ""
+    Dim MyConn As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), comm As MySqlCommand, NamaKomputer As String = Environment.MachineName
+    Dim TglLama As Date, OperatorLama, MesinLama, J1Lama, J2Lama, JTLama, JSLama, KetLama As String, decBagus As Decimal
+
     Private Sub SimpanData(ByVal Status As String)
         Me.Cursor = Cursors.WaitCursor
         Dim err As Boolean = False
@@ -120,12 +124,12 @@ Partial Public Class FrmPH
                     comm = New MySqlCommand(strSQL, MyConn)
                     comm.ExecuteNonQuery()
                     If CBoJenis.Text.ToLower = "output" Then
-                        strSQL = "" & UserID & "" & NamaKomputer & "" & TBoxBagus.Value & "" & TBoxReject.Value & _
+                        strSQL = "" & Ps_ID & "" & NamaKomputer & "" & TBoxBagus.Value & "" & TBoxReject.Value & _
                                  "" & KodeCabang & "" & jml & "" & CboProses.Text & ""
                         For Each s As UltraGridRow In GridPH.Rows
-                            strSQL = strSQL & "" & UserID & "" & NamaKomputer & "" & s.Cells(9).Value & _
+                            strSQL = strSQL & "" & Ps_ID & "" & NamaKomputer & "" & s.Cells(9).Value & _
                                      "" & KodeCabang & "" & jml & "" & s.Cells(1).Text & ""
-                            strSQL = strSQL & "" & UserID & "" & NamaKomputer & "" & TBoxBagus.Value + TBoxReject.Value & _
+                            strSQL = strSQL & "" & Ps_ID & "" & NamaKomputer & "" & TBoxBagus.Value + TBoxReject.Value & _
                                      "" & KodeCabang & "" & jml & "" & s.Cells(1).Text & "" & s.Cells(5).Text & ""
                         Next
                         If strSQL <> "" Then
@@ -137,14 +141,14 @@ Partial Public Class FrmPH
                     strSQL = ""
                     If DataBaru Then
                         strSQL = ""
-                        strSQL = strSQL & "('" & UserID & "" & NamaKomputer & "','" & KodeCabang & "'," & NoTrans & _
+                        strSQL = strSQL & "('" & Ps_ID & "" & NamaKomputer & "','" & KodeCabang & "'," & NoTrans & _
                                  ",'" & Tgl & "','" & Proses & "'," & jml & ",'" & CboProses.Text & "','" & RakLok1 & _
                                  "','" & RakLok2 & "','" & CBoMesin.Text & "','" & CBoOperator.Text & "','" & TBoxProduct.Text & _
                                  "','" & TBoxColli.Text & "'," & TBoxTotal.Value & "," & TBoxBagus.Value & "," & TBoxReject.Value & _
                                  ",'" & TBoxStdu.Text & "','" & TboxJ1.Text & "','" & TboxJ2.Text & "','" & TboxJT.Text & _
                                  "','" & TboxJS.Text & "','" & TBoxKet.Text & "')"
                         If CBoJenis.Text.ToLower = "output" Then
-                            strSQL = strSQL & "" & UserID & "" & NamaKomputer & "" & TBoxBagus.Value & "" & TBoxReject.Value & _
+                            strSQL = strSQL & "" & Ps_ID & "" & NamaKomputer & "" & TBoxBagus.Value & "" & TBoxReject.Value & _
                                      "" & KodeCabang & "" & jml & "" & CboProses.Text & ""
                         End If
                     Else
@@ -205,7 +209,7 @@ Partial Public Class FrmPH
                             End If
                         End If
                         If strSQL.Trim <> "" Then
-                            strSQL = "" & UserID & "" & NamaKomputer & "'," & strSQL
+                            strSQL = "" & Ps_ID & "" & NamaKomputer & "'," & strSQL
                             strSQL = "" & strSQL & "" & KodeCabang & "" & NoTrans & ""
                         End If
                     End If
@@ -238,22 +242,22 @@ Partial Public Class FrmPH
                             strSQL = ""
                             If baru = 0 Then
                                 If Nolap = "" Then
-                                    Nolap = "('" & UserID & "" & NamaKomputer & "','" & KodeCabang & "','" & NoTrans & "','" & kode & _
+                                    Nolap = "('" & Ps_ID & "" & NamaKomputer & "','" & KodeCabang & "','" & NoTrans & "','" & kode & _
                                             "','" & nama & "'," & jumlah & ",'" & satuan & "'," & jumlah2 & ",'" & lokasi & "'," & jumlah3 & _
                                             "," & r.Cells(19).Value & "," & r.Cells(20).Value & ")"
                                 Else
-                                    Nolap = Nolap & ",('" & UserID & "" & NamaKomputer & "','" & KodeCabang & "','" & NoTrans & "','" & kode & _
+                                    Nolap = Nolap & ",('" & Ps_ID & "" & NamaKomputer & "','" & KodeCabang & "','" & NoTrans & "','" & kode & _
                                             "','" & nama & "'," & jumlah & ",'" & satuan & "'," & jumlah2 & ",'" & lokasi & "'," & jumlah3 & _
                                             "," & r.Cells(19).Value & "," & r.Cells(20).Value & ")"
                                 End If
                                 If CBoJenis.Text.ToLower = "output" Then
-                                    ket = ket & "" & UserID & "" & NamaKomputer & "" & r.Cells(9).Value & _
+                                    ket = ket & "" & Ps_ID & "" & NamaKomputer & "" & r.Cells(9).Value & _
                                           "" & KodeCabang & "" & jml & "" & r.Cells(1).Text & ""
-                                    ket = ket & "" & UserID & "" & NamaKomputer & "" & TBoxBagus.Value + TBoxReject.Value & _
+                                    ket = ket & "" & Ps_ID & "" & NamaKomputer & "" & TBoxBagus.Value + TBoxReject.Value & _
                                           "" & KodeCabang & "" & jml & "" & r.Cells(1).Text & "" & r.Cells(5).Text & ""
                                 End If
                             ElseIf ubah = 1 Then
-                                strSQL = "" & UserID & "" & NamaKomputer & "" & kode & "" & nama & "" & jumlah & "" & satuan & _
+                                strSQL = "" & Ps_ID & "" & NamaKomputer & "" & kode & "" & nama & "" & jumlah & "" & satuan & _
                                          "" & jumlah2 & "" & lokasi & "" & jumlah3 & "" & r.Cells(19).Value
                                 strSQL = "" & strSQL & "" & KodeCabang & "" & NoTrans & "" & idRow & ""
                                 If Nolap1 = "" Then
@@ -262,12 +266,12 @@ Partial Public Class FrmPH
                                     Nolap1 = Nolap1 & Chr(13) & strSQL
                                 End If
                                 If CBoJenis.Text.ToLower = "output" Then
-                                    ket = ket & "" & UserID & "" & NamaKomputer & "" & jumlah - r.Cells(12).Value & _
+                                    ket = ket & "" & Ps_ID & "" & NamaKomputer & "" & jumlah - r.Cells(12).Value & _
                                           "" & KodeCabang & "" & jml & "" & r.Cells(1).Text & ""
                                     If kode <> r.Cells(11).Text Or nama <> r.Cells(13).Text Then
-                                        ket = ket & "" & UserID & "" & NamaKomputer & "" & TBoxBagus.Value + TBoxReject.Value & _
+                                        ket = ket & "" & Ps_ID & "" & NamaKomputer & "" & TBoxBagus.Value + TBoxReject.Value & _
                                               "" & KodeCabang & "" & jml & "" & r.Cells(11).Text & "" & r.Cells(13).Text & ""
-                                        ket = ket & "" & UserID & "" & NamaKomputer & "" & TBoxBagus.Value + TBoxReject.Value & _
+                                        ket = ket & "" & Ps_ID & "" & NamaKomputer & "" & TBoxBagus.Value + TBoxReject.Value & _
                                               "" & KodeCabang & "" & jml & "" & kode & "" & nama & ""
                                     End If
                                 End If

@@ -3,6 +3,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
+    Dim AllowEdit As Boolean = True, iNO As String = "", strdet As String, dts, dtsTujuan As New DataTable, AyDTHP As String = "PH"
+    Dim TglServer As String = Now.ToString("yyyy-MM-dd HH:mm:ss"), iTGL As Date, iOPT, iMSN, iJ1, iJ2, iJT, iJS, iKET, iJENIS As String, iBGS, iTGT, iRJK As Decimal, iSPK As Integer
+
     Sub PSavedBaris(ByVal intbaris As Integer)
         Me.Cursor = Cursors.WaitCursor
         Dim er As Boolean = False
@@ -138,9 +141,9 @@ Partial Public Class FrmPH
                 strdet = ""
                 If AllowEdit Then
                     strdet = "insert into ph"
-                    strdet = strdet & " values('" & UserName & "','" & TglServer & "','" & KodeCabang & "'," & id & ",'" & th & "','" & MySqlHelper.EscapeString(Jns) & "'," & spk & ",'" & MySqlHelper.EscapeString(CboProses.Text) & "','" & MySqlHelper.EscapeString(Prd_Name) & "','" & MySqlHelper.EscapeString(pembuat_name) & "','" & MySqlHelper.EscapeString(CBoMesin.Text) & "','" & MySqlHelper.EscapeString(CBoOperator.Text) & "','" & MySqlHelper.EscapeString(TBoxProduct.Text) & "','" & MySqlHelper.EscapeString(TBoxColli.Text) & "'," & TBoxTotal.Value & "," & TBoxBagus.Value & "," & TBoxReject.Value & ",'" & MySqlHelper.EscapeString(TBoxStdu.Text) & "','" & MySqlHelper.EscapeString(TboxJ1.Text) & "','" & MySqlHelper.EscapeString(TboxJ2.Text) & "','" & MySqlHelper.EscapeString(TboxJT.Text) & "','" & MySqlHelper.EscapeString(TboxJS.Text) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "');"
+                    strdet = strdet & " values('" & Ps_User & "','" & TglServer & "','" & KodeCabang & "'," & id & ",'" & th & "','" & MySqlHelper.EscapeString(Jns) & "'," & spk & ",'" & MySqlHelper.EscapeString(CboProses.Text) & "','" & MySqlHelper.EscapeString(Prd_Name) & "','" & MySqlHelper.EscapeString(pembuat_name) & "','" & MySqlHelper.EscapeString(CBoMesin.Text) & "','" & MySqlHelper.EscapeString(CBoOperator.Text) & "','" & MySqlHelper.EscapeString(TBoxProduct.Text) & "','" & MySqlHelper.EscapeString(TBoxColli.Text) & "'," & TBoxTotal.Value & "," & TBoxBagus.Value & "," & TBoxReject.Value & ",'" & MySqlHelper.EscapeString(TBoxStdu.Text) & "','" & MySqlHelper.EscapeString(TboxJ1.Text) & "','" & MySqlHelper.EscapeString(TboxJ2.Text) & "','" & MySqlHelper.EscapeString(TboxJT.Text) & "','" & MySqlHelper.EscapeString(TboxJS.Text) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "');"
                     If CBoJenis.Text.ToLower = "produksi" Then
-                        strdet = strdet & "update produksi set userupdate='" & UserName & "',tglupdate='" & TglServer & "',qty=qty+" & TBoxBagus.Value & ",reject=reject+" & TBoxReject.Value & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and proses='" & MySqlHelper.EscapeString(CboProses.Text) & "';"
+                        strdet = strdet & "update produksi set userupdate='" & Ps_User & "',tglupdate='" & TglServer & "',qty=qty+" & TBoxBagus.Value & ",reject=reject+" & TBoxReject.Value & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and proses='" & MySqlHelper.EscapeString(CboProses.Text) & "';"
                     End If
                 Else
                     If DtpTgl.Value.ToString("yyyy") <> iTGL.ToString("yyyy") Then
@@ -200,7 +203,7 @@ Partial Public Class FrmPH
                         End If
                     End If
                     If strdet.Trim <> "" Then
-                        strdet = "userupdate='" & UserName & "',tglupdate='" & TglServer & "'," & strdet
+                        strdet = "userupdate='" & Ps_User & "',tglupdate='" & TglServer & "'," & strdet
                         strdet = "update ph set " & strdet & " where cabang='" & KodeCabang & "' and nomor=" & id & ";"
                     End If
                 End If
@@ -209,14 +212,14 @@ Partial Public Class FrmPH
 
                 If v11x = 1 Then
                     strdet = "insert into phdetail"
-                    strdet = strdet & " values('" & UserName & "','" & TglServer & "','" & KodeCabang & "','" & id & "','" & MySqlHelper.EscapeString(brg) & "','" & MySqlHelper.EscapeString(v1) & "'," & v1y & ",'" & MySqlHelper.EscapeString(v2) & "'," & v3y & ",'" & MySqlHelper.EscapeString(v4) & "'," & v5y & "," & GridPH.Rows(intbaris).Cells(17).Value & "," & GridPH.Rows(intbaris).Cells(18).Value & ");"
+                    strdet = strdet & " values('" & Ps_User & "','" & TglServer & "','" & KodeCabang & "','" & id & "','" & MySqlHelper.EscapeString(brg) & "','" & MySqlHelper.EscapeString(v1) & "'," & v1y & ",'" & MySqlHelper.EscapeString(v2) & "'," & v3y & ",'" & MySqlHelper.EscapeString(v4) & "'," & v5y & "," & GridPH.Rows(intbaris).Cells(17).Value & "," & GridPH.Rows(intbaris).Cells(18).Value & ");"
                     str &= strdet
                     If CBoJenis.Text.ToLower = "produksi" Then
-                        str = str & "update stok set userupdate='" & UserName & "',tglupdate='" & TglServer & "',stok=stok-" & GridPH.Rows(intbaris).Cells(10).Value & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(7).Text) & "';"
-                        str = str & "update stokjadi set userupdate='" & UserName & "',tglupdate='" & TglServer & "',qty=qty+" & (TBoxBagus.Value + TBoxReject.Value) & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(7).Text) & "' and nama='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(8).Text) & "';"
+                        str = str & "update stok set userupdate='" & Ps_User & "',tglupdate='" & TglServer & "',stok=stok-" & GridPH.Rows(intbaris).Cells(10).Value & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(7).Text) & "';"
+                        str = str & "update stokjadi set userupdate='" & Ps_User & "',tglupdate='" & TglServer & "',qty=qty+" & (TBoxBagus.Value + TBoxReject.Value) & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(7).Text) & "' and nama='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(8).Text) & "';"
                     End If
                 ElseIf v12x = 1 Then
-                    strdet = "userupdate='" & UserName & "',tgl_update='" & TglServer & "',kode='" & MySqlHelper.EscapeString(brg) & "',nama='" & MySqlHelper.EscapeString(v1) & "',qty=" & v1y & ",colli='" & MySqlHelper.EscapeString(v2) & "',konversi=" & v3y & ",stdunit='" & MySqlHelper.EscapeString(v4) & "',harga=" & v5y & ",urutan=" & GridPH.Rows(intbaris).Cells(18).Value
+                    strdet = "userupdate='" & Ps_User & "',tgl_update='" & TglServer & "',kode='" & MySqlHelper.EscapeString(brg) & "',nama='" & MySqlHelper.EscapeString(v1) & "',qty=" & v1y & ",colli='" & MySqlHelper.EscapeString(v2) & "',konversi=" & v3y & ",stdunit='" & MySqlHelper.EscapeString(v4) & "',harga=" & v5y & ",urutan=" & GridPH.Rows(intbaris).Cells(18).Value
                     strdet = "update phdetail set " & strdet & " where cabang='" & KodeCabang & "' and nomor=" & id & " and urut=" & v9x & ";"
                     If str = "" Then
                         str = strdet
@@ -224,17 +227,17 @@ Partial Public Class FrmPH
                         str = str & " " & strdet
                     End If
                     If CBoJenis.Text.ToLower = "produksi" Then
-                        str = str & "update stok set userupdate='" & UserName & "',tglupdate='" & TglServer & "',stok=stok-" & (v1y - GridPH.Rows(intbaris).Cells(16).Value) & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(7).Text) & "';"
+                        str = str & "update stok set userupdate='" & Ps_User & "',tglupdate='" & TglServer & "',stok=stok-" & (v1y - GridPH.Rows(intbaris).Cells(16).Value) & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(7).Text) & "';"
                         If brg <> GridPH.Rows(intbaris).Cells(14).Text Or v1 <> GridPH.Rows(intbaris).Cells(15).Text Then
-                            str = str & "update stokjadi set userupdate='" & UserName & "',tglupdate='" & TglServer & "',qty=qty-" & (TBoxBagus.Value + TBoxReject.Value) & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(14).Text) & "' and nama='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(15).Text) & "';"
-                            str = str & "update stokjadi set userupdate='" & UserName & "',tglupdate='" & TglServer & "',qty=qty+" & (TBoxBagus.Value + TBoxReject.Value) & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(brg) & "' and nama='" & MySqlHelper.EscapeString(v1) & "';"
+                            str = str & "update stokjadi set userupdate='" & Ps_User & "',tglupdate='" & TglServer & "',qty=qty-" & (TBoxBagus.Value + TBoxReject.Value) & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(14).Text) & "' and nama='" & MySqlHelper.EscapeString(GridPH.Rows(intbaris).Cells(15).Text) & "';"
+                            str = str & "update stokjadi set userupdate='" & Ps_User & "',tglupdate='" & TglServer & "',qty=qty+" & (TBoxBagus.Value + TBoxReject.Value) & " where cabang='" & KodeCabang & "' and nomor=" & spk & " and kode='" & MySqlHelper.EscapeString(brg) & "' and nama='" & MySqlHelper.EscapeString(v1) & "';"
                         End If
                     End If
                 End If
             End If
 
             If str <> "" Then
-                Con = CType(Koneksi.F_con(ConServerName, ConUserID, ConPassword, ConDatabaseName), MySqlConnection)
+                Con = CType(Koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
                 Try
                     Con.Open()
                     CMD = New MySqlCommand(str, Con)
@@ -304,7 +307,7 @@ Partial Public Class FrmPH
                     cari = True
                     Exit For
                 Next
-                If Not cari Then TBarMgr.Tools(4).SharedProps.Enabled = False
+                If Not cari Then TBarMgr.Tools(0).SharedProps.Enabled = False
             End If
             Me.Cursor = Cursors.Default
         End If

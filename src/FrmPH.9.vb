@@ -35,7 +35,7 @@ Partial Public Class FrmPH
     ''' </summary>
     Private Sub TBoxNo_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
         If e.KeyCode = Keys.F1 Then
-            TBoxNo.Text = FBrw(Me.Title, TBoxNo.Text)
+            TBoxNo.Text = FBrw(Me.Text, TBoxNo.Text)
         End If
 
         If e.KeyCode = Keys.Enter Then
@@ -43,7 +43,7 @@ Partial Public Class FrmPH
             If TBoxNo.Text.Trim <> "" Then
                 ' When FTampil1 returns True the number is rejected: the form is cleared and focus
                 ' stays here, so the date is not reached.
-                If FTampil1(TBoxNo.Text) = True Then
+                If FTampil1(TBoxNo.Text) = False Then
                     ErrProv.SetError(TBoxNo, "No Lsdh Ada Silahkan Masukan No Lain")
                     PClear()
                     TBoxNo.Focus()
@@ -52,9 +52,9 @@ Partial Public Class FrmPH
             Else
                 ' A blank number still moves on to the date, and Save is enabled only for SA on a
                 ' new record.
-                If User = "SA" And neww = True Then
+                If Ps_User = "SA" And neww = True Then
                     ' 1 converts to True under Visual Basic's implicit Boolean conversion.
-                    TBarMgr.Tools("BSimpan").SharedProps.Enabled = 1
+                    TBarMgr.Tools("Add | Save").SharedProps.Enabled = 1
                 End If
             End If
             DtpTgl.Focus()
@@ -62,7 +62,7 @@ Partial Public Class FrmPH
     End Sub
     Private Sub TBoxNo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo.Text = FBrw(Me.Title, TBoxNo.Text)
+            TBoxNo.Text = FBrw(Me.Text, TBoxNo.Text)
         End If
     End Sub
 #End Region
@@ -78,12 +78,12 @@ Partial Public Class FrmPH
                 ' never counts as an edit.
                 If tgll.ToString("dd/MM/yyyy") <> TDate.ToString("dd/MM/yyyy") Then
                     If neww = True Then
-                        If User = "SA" Then
-                            TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                        If Ps_User = "SA" Then
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf UBah = True And TUser <> "SA" Then
-                        TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                    ElseIf ubahØ = True And TUser <> "SA" Then
+                        TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -97,11 +97,11 @@ Partial Public Class FrmPH
 
             If CBoJenis.Text <> flagC Then
                 If neww = True Then
-                    If User = "SA" Then
-                        TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                    If Ps_User = "SA" Then
+                        TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
-                ElseIf UBah = True And TUser <> "SA" Then
-                    TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                ElseIf ubahØ = True And TUser <> "SA" Then
+                    TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                 End If
             End If
 
@@ -161,12 +161,12 @@ Partial Public Class FrmPH
             Case Else
                 If CBoJenis.Text <> flagC Then
                     If neww = True Then
-                        If User = "SA" Then
-                            TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                        If Ps_User = "SA" Then
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf UBah = True And TUser <> "SA" Then
-                        TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                    ElseIf ubahØ = True And TUser <> "SA" Then
+                        TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -183,17 +183,17 @@ Partial Public Class FrmPH
         If e.KeyCode = Keys.Enter Then
             ' The SPK is checked only on a new record. A blank SPK, or any SPK when editing, goes
             ' to the Else branch and then on to location.
-            If TboxSPK.Text.Trim <> "" And neww = True Then
+            If TboxSPK.Text.Trim <> "" Then
                 ' When FTampilSPK returns True the SPK is rejected and the form is cleared.
-                If FTampilSPK(TboxSPK.Text) = True Then
+                If FTampilSPK(TboxSPK.Text) = False Then
                     ErrProv.SetError(TboxSPK, "No SPK Tidak Ada Silahkan Masukan No lain")
                     PClear()
                     TboxSPK.Focus()
                     Exit Sub
                 End If
             Else
-                If User = "SA" And neww = True Then
-                    TBarMgr.Tools("BSimpan").SharedProps.Enabled = 1
+                If Ps_User = "SA" And neww = True Then
+                    TBarMgr.Tools("Add | Save").SharedProps.Enabled = 1
                 End If
             End If
             CBoLok1.Focus()
@@ -215,8 +215,8 @@ Partial Public Class FrmPH
             Case Else
                 ' Process and location keep no baseline, so any key other than Enter, arrows
                 ' included, enables Save for SA on a new record.
-                If User = "SA" And neww = True Then
-                    TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                If Ps_User = "SA" And neww = True Then
+                    TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                 End If
         End Select
     End Sub
@@ -229,8 +229,8 @@ Partial Public Class FrmPH
             Case Keys.Enter
                 CBoMesin.Focus()
             Case Else
-                If User = "SA" And neww = True Then
-                    TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                If Ps_User = "SA" And neww = True Then
+                    TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                 End If
         End Select
     End Sub
@@ -246,12 +246,12 @@ Partial Public Class FrmPH
                 ' value.
                 If CBoMesin.Text <> A5 Then
                     If neww = True Then
-                        If User = "SA" Then
-                            TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                        If Ps_User = "SA" Then
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf UBah = True And TUser <> "SA" Then
-                        TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                    ElseIf ubahØ = True And TUser <> "SA" Then
+                        TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
 
                 End If
@@ -268,12 +268,12 @@ Partial Public Class FrmPH
             Case Else
                 If CBoOperator.Text <> A4 Then
                     If neww = True Then
-                        If User = "SA" Then
-                            TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                        If Ps_User = "SA" Then
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf UBah = True And TUser <> "SA" Then
-                        TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                    ElseIf ubahØ = True And TUser <> "SA" Then
+                        TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -291,12 +291,12 @@ Partial Public Class FrmPH
                 ' not enable Save.
                 If (TBoxTotal.Value <> A1) Then
                     If neww = True Then
-                        If User = "SA" Then
-                            TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                        If Ps_User = "SA" Then
+                            TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf UBah = True And TUser <> "SA" Then
-                        TBarMgr.Tools("BSimpan").SharedProps.Enabled = True
+                    ElseIf ubahØ = True And TUser <> "SA" Then
+                        TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
                 End If
         End Select

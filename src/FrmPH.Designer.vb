@@ -493,7 +493,19 @@ Partial Class FrmPH
         '
         'DTPH
         '
-        Me.DTPH.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn1, Me.DataColumn2, Me.DataColumn3, Me.DataColumn5, Me.DataColumn6, Me.DataColumn7, Me.DataColumn8, Me.DataColumn9, Me.DataColumn10, Me.DataColumn11, Me.DataColumn12, Me.DataColumn13, Me.DataColumn14, Me.DataColumn15, Me.DataColumn16, Me.DataColumn17, Me.DataColumn18, Me.DataColumn19, Me.DataColumn4, Me.DataColumn20})
+        ' After the designer's 20: the columns the form's code reads by key.
+        Me.DTPH.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn1, Me.DataColumn2, Me.DataColumn3, Me.DataColumn5, Me.DataColumn6, Me.DataColumn7, Me.DataColumn8, Me.DataColumn9, Me.DataColumn10, Me.DataColumn11, Me.DataColumn12, Me.DataColumn13, Me.DataColumn14, Me.DataColumn15, Me.DataColumn16, Me.DataColumn17, Me.DataColumn18, Me.DataColumn19, Me.DataColumn4, Me.DataColumn20,
+            New System.Data.DataColumn("fld_procode") With {.DefaultValue = ""}, New System.Data.DataColumn("id") With {.DefaultValue = ""}, New System.Data.DataColumn("kd_brg") With {.DefaultValue = ""}, New System.Data.DataColumn("kd_sat") With {.DefaultValue = ""},
+            New System.Data.DataColumn("NoUrut") With {.DefaultValue = "0"}, New System.Data.DataColumn("NoUrutP") With {.DefaultValue = "0"}, New System.Data.DataColumn("jml") With {.DefaultValue = "0"}, New System.Data.DataColumn("ket") With {.DefaultValue = ""},
+            New System.Data.DataColumn("NomorUrut") With {.DefaultValue = ""}, New System.Data.DataColumn("Kode_Persediaan") With {.DefaultValue = ""}, New System.Data.DataColumn("Nama_Barang") With {.DefaultValue = ""}, New System.Data.DataColumn("StatLine") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("Qty") With {.DefaultValue = "0"}, New System.Data.DataColumn("Berat") With {.DefaultValue = "0"}, New System.Data.DataColumn("Kadar") With {.DefaultValue = "0"}, New System.Data.DataColumn("Beratmm") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("Kode") With {.DefaultValue = ""}, New System.Data.DataColumn("Unit") With {.DefaultValue = ""}, New System.Data.DataColumn("Nama") With {.DefaultValue = ""}, New System.Data.DataColumn("Finish") With {.DefaultValue = ""},
+            New System.Data.DataColumn("kdpro") With {.DefaultValue = ""}, New System.Data.DataColumn("vtotalkg") With {.DefaultValue = "0"}, New System.Data.DataColumn("qtkg") With {.DefaultValue = "0"}, New System.Data.DataColumn("vhargakg") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("kdpro2") With {.DefaultValue = ""}, New System.Data.DataColumn("status") With {.DefaultValue = "0"}, New System.Data.DataColumn("nomor") With {.DefaultValue = ""}, New System.Data.DataColumn("Produksi") With {.DefaultValue = ""},
+            New System.Data.DataColumn("Keterangan") With {.DefaultValue = ""}, New System.Data.DataColumn("Seri") With {.DefaultValue = ""}, New System.Data.DataColumn("Satuan Terkecil") With {.DefaultValue = ""}, New System.Data.DataColumn("Fisik") With {.DefaultValue = "0"},
+            New System.Data.DataColumn("No") With {.DefaultValue = "0"}, New System.Data.DataColumn("Barang") With {.DefaultValue = ""}, New System.Data.DataColumn("Mesin") With {.DefaultValue = ""}, New System.Data.DataColumn("Colli") With {.DefaultValue = ""},
+            New System.Data.DataColumn("Jumlah") With {.DefaultValue = "0"}, New System.Data.DataColumn("Jumlah_b") With {.DefaultValue = "0"}, New System.Data.DataColumn("Reject") With {.DefaultValue = ""}, New System.Data.DataColumn("Satuan") With {.DefaultValue = ""},
+            New System.Data.DataColumn("jam1") With {.DefaultValue = ""}, New System.Data.DataColumn("jam2") With {.DefaultValue = ""}, New System.Data.DataColumn("jmltge") With {.DefaultValue = ""}, New System.Data.DataColumn("stoptime") With {.DefaultValue = ""}})
         Me.DTPH.TableName = "DTPH"
         '
         'DataColumn1

@@ -52,13 +52,13 @@ Public Class FrmPHPrint
     End Sub
 
     Private Sub TBoxNo1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo1.MouseDown
-        If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo1.Text = Cls1.FBrw("No_Terima", TBoxNo1.Text)
+        If e.Button = System.Windows.Forms.MouseButtons.Right Then
+            TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("No_Terima", TBoxNo1.Text)
         End If
     End Sub
     Private Sub TBoxNo1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo1.KeyUp
         If e.KeyCode = Keys.F4 Then
-            TBoxNo1.Text = Cls1.FBrw("No_Terima", TBoxNo1.Text)
+            TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("No_Terima", TBoxNo1.Text)
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo1.Text.Trim <> "" Then 'jika diisi
@@ -79,13 +79,13 @@ Public Class FrmPHPrint
     End Sub
 
     Private Sub TBoxNo2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo2.MouseDown
-        If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo2.Text = Cls1.FBrw("No_Terima", TBoxNo2.Text)
+        If e.Button = System.Windows.Forms.MouseButtons.Right Then
+            TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("No_Terima", TBoxNo2.Text)
         End If
     End Sub
     Private Sub TBoxNo2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo2.KeyUp
         If e.KeyCode = Keys.F4 Then
-            TBoxNo2.Text = Cls1.FBrw("No_Terima", TBoxNo2.Text)
+            TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("No_Terima", TBoxNo2.Text)
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo2.Text.Trim <> "" Then 'jika diisi
@@ -113,7 +113,7 @@ Public Class FrmPHPrint
         Dim hari As Integer = 0
         Dim TFNoPro As Boolean = False
         strc = "Select * from PRDGdg where No_Proses = @NoPro"
-        Cn = FLo.F_con(MyServer, MyUser, MyPwd, MyDB)
+        Cn = FLo.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Cn.Open()
             Cm = New MySqlCommand(strc, Cn)
@@ -152,7 +152,7 @@ Public Class FrmPHPrint
             Dim CmRead As MySqlDataReader
             Dim strc As String = ""
             Dim FormCode As String
-            Cn = FLo.F_con(MyServer, MyUser, MyPwd, MyDB)
+            Cn = FLo.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 Cn.Open()
                 ' If either box is blank, every receipt is loaded. The two parameters are still
@@ -210,7 +210,7 @@ Public Class FrmPHPrint
             Cn.Close()
             Dim RptFrmPHPrint As New RptFrmPHPrint
             ' Hours, minutes and seconds are not zero-padded, so 9:05:07 becomes "957".
-            Dim strX As String = "PERIODE TANGGAL : " & MyPer1.ToUpper.Trim & " s/d " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " s/d " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim strX As String = "PERIODE TANGGAL : " & Periode_.ToUpper.Trim & " s/d " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " s/d " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
             RptFrmPHPrint.SetDataSource(DSproduksi1)
             RptFrmPHPrint.SetParameterValue("Pr1", strX)
             RptFrmPHPrint.SetParameterValue("strtotal", strcons)

@@ -8,6 +8,19 @@ Imports System.Data.OleDb
 Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
+    Dim cn As MySqlConnection
+    Dim SQL As String
+    ' PO master and detail with their number, company, discount and payable columns; the grid's
+    ' item code and line amount keys.
+    Dim v_POt_m As String = "po", v_POt_d As String = "po_order", F_NoTrans As String = "po_no", F_kd_comp As String = "comp_cd"
+    Dim F_TXTDisc As String = "po_disc_amount", F_TXTBayar As String = "po_pay_total"
+    Dim C_kd As String = "KodeItem", C_jml_brs As String = "GTotal"
+    Dim FXPPN As String = "0"
+    ' Form state of the key handlers: messages and names they compare, the Save tool's key.
+    Dim F_Empty As String = "", DefaultD As Date, pedit As Boolean
+    Dim FC_Administrator As String = "Administrator", CbSave As String = "", FC_Save As String = "", FC_CTax As String, FC_Ijin As String
+    Dim F_Save As String = "BtAktif"
+
 #Region "Auto Komputasi"
     Sub PsimpanHeader(ByVal strtrno As String)
         Me.Cursor = Cursors.WaitCursor
@@ -26,7 +39,7 @@ Partial Public Class FrmPO
         'hitung discount dan ppn
         phitung(v_POt_m)
         Dim FRS_po As MySqlDataReader
-        cn = F_con(myServer, myUB, myPasswordDB, myInitialCatalog)
+        cn = KPGM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         SQL = "select * from " & v_POt_m & " where " & _
               F_NoTrans & "= @notrans and " & _
               F_kd_comp & " = @kdcomp"
@@ -44,7 +57,7 @@ Partial Public Class FrmPO
             cn.Open()
             cmd = New MySqlCommand(SQL, cn)
             cmd.Parameters.AddWithValue("@notrans", strtrno)
-            cmd.Parameters.AddWithValue("@kdcomp", mdikode)
+            cmd.Parameters.AddWithValue("@kdcomp", Ps_comID)
             FRS_po = cmd.ExecuteReader()
             Do While FRS_po.Read()
                 ' Columns are read by position from "select *", so reordering the master table's
@@ -63,7 +76,7 @@ Partial Public Class FrmPO
                       F_kd_comp & " = @kdcomp"
                 cmd = New MySqlCommand(SQL, cn)
                 cmd.Parameters.AddWithValue("@notrans", strtrno)
-                cmd.Parameters.AddWithValue("@kdcomp", mdikode)
+                cmd.Parameters.AddWithValue("@kdcomp", Ps_comID)
                 FRS_po = cmd.ExecuteReader()
                 Do While FRS_po.Read()
                     ' Per line, the amount at position 23 minus the line discount at position 48
@@ -122,7 +135,7 @@ Partial Public Class FrmPO
             cmdCek.Parameters.AddWithValue("@disc", jdiscA)
             cmdCek.Parameters.AddWithValue("@bayar", jgbayar)
             cmdCek.Parameters.AddWithValue("@notrans", strtrno)
-            cmdCek.Parameters.AddWithValue("@kdcomp", mdikode)
+            cmdCek.Parameters.AddWithValue("@kdcomp", Ps_comID)
             ' Only the order with this transaction number and company code is updated.
             Dim q4 As Integer = cmdCek.ExecuteNonQuery()
 
@@ -167,7 +180,7 @@ Partial Public Class FrmPO
                     Exit Sub
                 End If
 
-            ElseIf Pfa_updt = True And pedit = False Then
+            ElseIf Kedit = True And pedit = False Then
                 TBarMgr.Tools(F_Save).SharedProps.Enabled = True
             End If
             DtpTgl.Focus()
@@ -185,12 +198,12 @@ Partial Public Class FrmPO
             CBoJenis.Focus()
 
         ElseIf DtpTgl.Value.ToString <> DefaultD.ToString Then
-            If Pfa_updt = True Then
+            If Kedit = True Then
                 ' Administrators do not get Save enabled through the update permission.
-                If V_User <> FC_Administrator Then
+                If Ps_Group <> FC_Administrator Then
                     TBarMgr.Tools(F_Save).SharedProps.Enabled = True
                 End If
-            ElseIf Pfa_simpan = True Or Pfa_simpan = True And String.Compare(CbSave, FC_Save) > 0 Then
+            ElseIf Kadd = True Or Kadd = True And String.Compare(CbSave, FC_Save) > 0 Then
                 TBarMgr.Tools(F_Save).SharedProps.Enabled = True
             End If
         End If
@@ -207,11 +220,11 @@ Partial Public Class FrmPO
                     NUDLama.Enabled = False
             End Select
 
-            If Pfa_updt = True Then
-                If V_User <> FC_Administrator Then
+            If Kedit = True Then
+                If Ps_Group <> FC_Administrator Then
                     TBarMgr.Tools(F_Save).SharedProps.Enabled = True
                 End If
-            ElseIf Pfa_simpan = True Or Pfa_simpan = False And String.Compare(CbSave, FC_Save) > 0 Then
+            ElseIf Kadd = True Or Kadd = False And String.Compare(CbSave, FC_Save) > 0 Then
                 TBarMgr.Tools(F_Save).SharedProps.Enabled = True
             End If
         End If
@@ -236,11 +249,11 @@ Partial Public Class FrmPO
                 DtpDel.Focus()
             End If
         ElseIf CBoJenis.Text <> F_Empty Then
-            If Pfa_updt = True Then
-                If V_User <> FC_Administrator Then
+            If Kedit = True Then
+                If Ps_Group <> FC_Administrator Then
                     TBarMgr.Tools(F_Save).SharedProps.Enabled = True
                 End If
-            ElseIf Pfa_simpan = True Or Pfa_simpan = False And String.Compare(CbSave, FC_Save) > 0 Then
+            ElseIf Kadd = True Or Kadd = False And String.Compare(CbSave, FC_Save) > 0 Then
                 TBarMgr.Tools(F_Save).SharedProps.Enabled = True
             End If
         End If
@@ -251,11 +264,11 @@ Partial Public Class FrmPO
             TBoxSPK.Focus()
 
         ElseIf NUDLama.Value <> 0 Then
-            If Pfa_updt = True Then
-                If V_User <> FC_Administrator Then
+            If Kedit = True Then
+                If Ps_Group <> FC_Administrator Then
                     TBarMgr.Tools(F_Save).SharedProps.Enabled = True
                 End If
-            ElseIf Pfa_simpan = True Or Pfa_simpan = False And String.Compare(CbSave, FC_Save) > 0 Then
+            ElseIf Kadd = True Or Kadd = False And String.Compare(CbSave, FC_Save) > 0 Then
                 TBarMgr.Tools(F_Save).SharedProps.Enabled = True
             End If
         End If

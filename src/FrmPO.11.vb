@@ -22,12 +22,12 @@ Partial Public Class FrmPO
                     ' ever enable BtnSaveWItem and never disable it, so undoing an edit leaves
                     ' saving available.
                     If GAutoBrg Then
-                        If Login.c_User_tran.Text = "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                        If Ps_User = "WELTEVIK" Then
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
-                    ElseIf Login.c_User_tran.Text <> "" Then
+                    ElseIf Ps_User <> "" Then
                         If GrupUser <> "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -44,12 +44,12 @@ Partial Public Class FrmPO
                 ' changed.
                 If DtpDel.Value.ToString <> TglLast.ToString Then
                     If GAutoBrg Then
-                        If Login.c_User_tran.Text = "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                        If Ps_User = "WELTEVIK" Then
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
-                    ElseIf Login.c_User_tran.Text <> "" Then
+                    ElseIf Ps_User <> "" Then
                         If GrupUser <> "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -63,12 +63,12 @@ Partial Public Class FrmPO
     Private Sub CBoSup_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBoSup.ValueChanged
         If CBoSup.Text <> KodeSupplier Then
             If GAutoBrg Then
-                If Login.c_User_tran.Text = "WELTEVIK" Then
-                    TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                If Ps_User = "WELTEVIK" Then
+                    TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                 End If
-            ElseIf Login.c_User_tran.Text <> "" Then
+            ElseIf Ps_User <> "" Then
                 If GrupUser <> "WELTEVIK" Then
-                    TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                    TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -81,12 +81,12 @@ Partial Public Class FrmPO
             Case Else
                 If CBoSup.Text <> KodeSupplier Then
                     If GAutoBrg Then
-                        If Login.c_User_tran.Text = "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                        If Ps_User = "WELTEVIK" Then
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
-                    ElseIf Login.c_User_tran.Text <> "" Then
+                    ElseIf Ps_User <> "" Then
                         If GrupUser <> "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -97,12 +97,12 @@ Partial Public Class FrmPO
         Try
             If CBoAddr.Text <> KodeAddr Then
                 If GAutoBrg Then
-                    If Login.c_User_tran.Text = "WELTEVIK" Then
-                        TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                    If Ps_User = "WELTEVIK" Then
+                        TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                     End If
-                ElseIf Login.c_User_tran.Text <> "" Then
+                ElseIf Ps_User <> "" Then
                     If GrupUser <> "WELTEVIK" Then
-                        TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                        TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                     End If
                 End If
 
@@ -119,12 +119,12 @@ Partial Public Class FrmPO
             Case Else
                 If CBoAddr.Text <> KodeAddr Then
                     If GAutoBrg Then
-                        If Login.c_User_tran.Text = "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                        If Ps_User = "WELTEVIK" Then
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
-                    ElseIf Login.c_User_tran.Text <> "" Then
+                    ElseIf Ps_User <> "" Then
                         If GrupUser <> "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -158,12 +158,12 @@ Partial Public Class FrmPO
             Case Else
                 If TBoxKet.Text <> KodeKet Then
                     If GAutoBrg Then
-                        If Login.c_User_tran.Text = "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                        If Ps_User = "WELTEVIK" Then
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
-                    ElseIf Login.c_User_tran.Text <> "" Then
+                    ElseIf Ps_User <> "" Then
                         If GrupUser <> "WELTEVIK" Then
-                            TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -186,12 +186,12 @@ Partial Public Class FrmPO
                 ' Unlike the other fields, any key except Enter enables saving here, even if the
                 ' discount value ends up unchanged.
                 If GAutoBrg Then
-                    If Login.c_User_tran.Text = "WELTEVIK" Then
-                        TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                    If Ps_User = "WELTEVIK" Then
+                        TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                     End If
-                ElseIf Login.c_User_tran.Text <> "" Then
+                ElseIf Ps_User <> "" Then
                     If GrupUser <> "WELTEVIK" Then
-                        TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                        TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -205,12 +205,12 @@ Partial Public Class FrmPO
             Case Else
                 phitung("CEdtDiscA")
                 If GAutoBrg Then
-                    If Login.c_User_tran.Text = "WELTEVIK" Then
-                        TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                    If Ps_User = "WELTEVIK" Then
+                        TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                     End If
-                ElseIf Login.c_User_tran.Text <> "" Then
+                ElseIf Ps_User <> "" Then
                     If GrupUser <> "WELTEVIK" Then
-                        TBarMgr.Tools("BtnSaveWItem").SharedProps.Enabled = True
+                        TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                     End If
                 End If
         End Select

@@ -3,7 +3,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
-    Dim KK As WELTEVIK
+    Dim KK As New WELTEVIK
+    Dim KONFIRMASI As String = "Konfirmasi"
     Dim ZStatus As Boolean
     Dim sSQL As String
     Dim Kmd As MySqlCommand
@@ -49,8 +50,8 @@ Partial Public Class FrmPO
             ' Save is enabled only when ZStatus is false, the user is Admin and the status is not
             ' "Pesan".
             If Not ZStatus Then
-                If LevelUser = "Admin" And sStatus <> "Pesan" Then
-                    TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                If Ps_Group = "Admin" And sStatus <> "Pesan" Then
+                    TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                 End If
             End If
         Catch ex As Exception
@@ -106,13 +107,13 @@ Partial Public Class FrmPO
     Private Sub GrdPO_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GrdPO.BeforeRowsDeleted
         ' The grid's own prompt is suppressed because a confirmation is shown below.
         e.DisplayPromptMsg = False
-        If Level_Access = "User" Or sStatus = "Pesan" Then
+        If Ps_Group = "User" Or sStatus = "Pesan" Then
             e.Cancel = True
         Else
             Dim Tr As New WELTEVIKTra
             ' A date whose period is nonzero and differs from Periode is closed, so nothing is
             ' deleted from the database.
-            If Tr.F_Period(DtpTgl.Value) <> Periode And Tr.F_Period(DtpTgl.Value) <> 0 Then
+            If Tr.F_Period(DtpTgl.Value) <> Periode_ And Tr.F_Period(DtpTgl.Value) <> "0" Then
                 Dim pesan As DialogResult = MessageBox.Show("Maaf.. " & DtpTgl.Value & " telah menjadi history.")
             Else
                 Dim pesan As DialogResult = MessageBox.Show("Yakin Akan Menghapus Order ID " & GrdPO.ActiveRow.Cells("ID_Item").Value & " ?", KONFIRMASI, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -128,7 +129,7 @@ Partial Public Class FrmPO
                     Dim Konek As New MySqlConnection
                     IdPO = TBoxNo.Text
                     IdItem = GrdPO.ActiveRow.Cells("ID_Item").Value
-                    Konek = KK.F_con(MH_IP, MH_User, MH_Password, MH_Database)
+                    Konek = KK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     ' ar becomes true once the connection opens, so the header save and message
                     ' below still run when the DELETE raises.
                     Dim ar As Boolean = False
@@ -151,7 +152,7 @@ Partial Public Class FrmPO
                         PsimpanHeader(IdPO)
                         pesan = MessageBox.Show("Berhasil menghapus Item " + GrdPO.ActiveRow.Cells("ID_Item").Text + " dalam Pemesanan ini.", KONFIRMASI)
                     End If
-                    TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
                 End If
             End If
         End If

@@ -7,7 +7,8 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
-    Dim dtgiavl As DataTable
+    Dim dtgiavl As New DataTable
+    Dim InPo, InPoEdit As Boolean
 
     Dim strEditStatus As String
 
@@ -18,11 +19,11 @@ Partial Public Class FrmPO
         If e.Cell.DataChanged = False Then Exit Sub
         If GrdPO.ActiveRow.Cells("ChietKhau").Value = 0 Then
             If InPo = True And strEditStatus <> "Add" Then
-                TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
             End If
         ElseIf InPoEdit = True And strEditStatus <> "Add" Then
             GrdPO.ActiveRow.Cells("ChietKhau").Value = 0
-            TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+            TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
         End If
 
         Select Case e.Cell.Column.Index

@@ -11,6 +11,8 @@ Partial Public Class FrmPO
     ''' queued F4, duplicate and unknown items are rejected, and finishing a line saves it and moves
     ''' on.
     ''' </summary>
+    Const vbBlank As String = ""
+
     Private Sub GrdPO_KeyUp(sender As Object, e As KeyEventArgs) Handles GrdPO.KeyUp
         ' Right, Enter, or having no active cell all land in this branch. It only acts when the
         ' grid is empty, so every other key is handled in the Else branch.
@@ -261,12 +263,12 @@ Partial Public Class FrmPO
                     Select Case ine
                         Case 13
                             GrdPO.ActiveCell.Value = FBrw("Unit1_AW", GrdPO.ActiveCell.Text)
-                            GrdPO.ActiveRow.Cells(12).Value = UserId
+                            GrdPO.ActiveRow.Cells(12).Value = Ps_ID
 
 
                         Case 14
                             GrdPO.ActiveCell.Value = FBrw("Unit1_id", GrdPO.ActiveCell.Text)
-                            GrdPO.ActiveRow.Cells(14).Value = UserId
+                            GrdPO.ActiveRow.Cells(14).Value = Ps_ID
 
 
                     End Select

@@ -9,7 +9,7 @@ Imports System.Data
 Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
-    Dim DTunit As DataTable
+    Dim DTunit As New DataTable
 
     Private Sub GrdPO_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles GrdPO.MouseClick
         If GrdPO.Rows.Count = 0 Then

@@ -7,7 +7,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
-    Dim MyUser As WELTEVIKUser
+    Dim MyUser As New WELTEVIKUser
+    ' Tool indexes of New and Delete.
+    Const BaruKomand As Integer = 0, HapusKomand As Integer = 2
 
     Private Sub FrmPO_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Runs on every activation, not only the first, so returning to the form always puts the
@@ -20,14 +22,14 @@ Partial Public Class FrmPO
     ''' rather than kept from load time.
     ''' </summary>
     Private Sub FrmPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        MyUser.F_frmrights(frmPS, PSC.Rights.Fakturjual_Sementara_Rights)
+        MyUser.F_frmrights(Ps_Group, FrmMain.ST(21846))
         ' The new command is enabled only when the user's permission for its command string is
         ' true.
-        TBarMgr.Tools.Item(BaruKomand).SharedProps.Enabled = UserPerms(KomandStr(BaruKomand))
-        If UserID = PSC.UserLogin Then
-            TBarMgr.Tools.Item(HapusKomand).SharedProps.Enabled = UserPerms(KomandStr(HapusKomand))
+        TBarMgr.Tools.Item(BaruKomand).SharedProps.Enabled = Kadd
+        If Ps_ID = Ps_User Then
+            TBarMgr.Tools.Item(HapusKomand).SharedProps.Enabled = Kdel
         Else
-            TBarMgr.Tools.Item(HapusKomand).SharedProps.Enabled = UserPerms(KomandStr(HapusKomand))
+            TBarMgr.Tools.Item(HapusKomand).SharedProps.Enabled = Kdel
         End If
     End Sub
 

@@ -3,14 +3,24 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
+    Dim MyConC As MySqlConnection
+    Dim MyCom As String
+    Dim MCom As MySqlCommand
+    Dim StrPCS As String = ""
+    ' Form state that Load sets.
+    Dim FTsave As Boolean
+    Dim FStrCons, FSupCode, FAddrCode, FNmAddr, FAddress, FAddrNo1, FAddrNo2, FAddrNo3, FConsRef As String
+    Dim FTSO, FTRcv As Date
+    Dim FSbayar, FSbonus, FScons2 As Decimal
+    Dim FStDetail As Integer
 
 #Region "Procedure"
     Private Sub FrmPO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        F_frmrights(StrRole, FrmMain.ST(21846))
+        KU.F_frmrights(Ps_Group, FrmMain.ST(21846))
         TBarMgr.Tools(FrmMain.NI(141554)).SharedProps.Enabled = False
         TBarMgr.Tools(FrmMain.NI(141562)).SharedProps.Enabled = False
         ' These tool settings come after F_frmrights, so they are the ones left in effect.
-        If IntLevel = FrmMain.NI(141570) Then
+        If Ps_ap11 = FrmMain.NI(141570) Then
             TBarMgr.Tools(FrmMain.NI(141574)).SharedProps.Enabled = True
         Else
             TBarMgr.Tools(FrmMain.NI(141582)).SharedProps.Enabled = False
@@ -60,10 +70,10 @@ Partial Public Class FrmPO
         Dset2.Columns.Add(mDset2topc8)
         Dset3.Columns.Add(mDset2topc1)
 
-        MyConC = F_con(DBServer, DBUserName, DBPassword, StrDB)
+        MyConC = KPGM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             MyConC.Open()
-            MyCom = FrmMain.ST(69502) + StrCompCode + FrmMain.ST(2160)
+            MyCom = FrmMain.ST(69502) + Ps_comID + FrmMain.ST(2160)
             MCom = New MySqlCommand(MyCom, MyConC)
             Dim MyData As MySqlDataReader = MCom.ExecuteReader
             Do While MyData.Read = True
@@ -75,7 +85,7 @@ Partial Public Class FrmPO
                 Dset1.Rows.Add(Drow)
             Loop
             MyData.Close()
-            MyCom = FrmMain.ST(194693) + StrCompCode + FrmMain.ST(2759)
+            MyCom = FrmMain.ST(194693) + Ps_comID + FrmMain.ST(2759)
             MCom = New MySqlCommand(MyCom, MyConC)
             MyData = MCom.ExecuteReader
             Do While MyData.Read = True
@@ -160,16 +170,16 @@ Partial Public Class FrmPO
             Case 0  'New
                 PClear()
             Case 1   'Save
-                PSave("")
+                BtnSave_Click("")
             Case 2   'delete
                 ' Delete goes through the same routine as save, only with a non-empty argument.
-                PSave(FrmMain.ST(27482))
+                BtnSave_Click(FrmMain.ST(27482))
             Case 3  'print
                 Dim staging As New FrmPOPrint
                 Dim mMdi As FrmMain = Me.MdiParent
                 ' The print view opens whatever code is in TBoxCons at the time of the click.
                 staging.strcons = TBoxCons.Text
-                staging.intfprint = IntLevel
+                staging.intfprint = Ps_ap11
                 staging.MdiParent = mMdi
                 staging.Show()
             Case 4  'Exit
@@ -180,11 +190,11 @@ Partial Public Class FrmPO
 
 #Region "Function"
     Sub PUnit(ByVal strprod As String)
-        MyConC = F_con(DBServer, DBUserName, DBPassword, StrDB)
+        MyConC = KPGM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             MyConC.Open()
             ' The product code is escaped before it is placed in the query text.
-            MyCom = FrmMain.ST(194881) + StrCompCode + FrmMain.ST(33116) + MySqlHelper.EscapeString(strprod) + FrmMain.ST(38097)
+            MyCom = FrmMain.ST(194881) + Ps_comID + FrmMain.ST(33116) + MySqlHelper.EscapeString(strprod) + FrmMain.ST(38097)
             MCom = New MySqlCommand(MyCom, MyConC)
             Dim MyData As MySqlDataReader = MCom.ExecuteReader
             ' The list is cleared only after the query has run, so if the query fails, the units

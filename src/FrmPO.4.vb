@@ -4,6 +4,9 @@ Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
     Dim fNew As Boolean
+    ' The form's default settings (none stored: each reads as 0) and the Save and Delete tool indexes.
+    Dim G_SettingDefault(61) As String
+    Dim NUAm As Integer = 1, NDel As Integer = 2
 
     Dim KodeBrg As String
     Dim KodeSup As String

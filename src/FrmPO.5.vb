@@ -1,6 +1,21 @@
 Partial Public Class FrmPO
     Inherits Form
 
+    Dim Condb As MySql.Data.MySqlClient.MySqlConnection
+    Dim Com1 As MySql.Data.MySqlClient.MySqlCommand
+    Dim strto1, blok1, NoBukti, SUP, SPK, Addr, Ket, Purpose, Jenis As String
+    ' The order table FTampil1 reads, and no extra join after it.
+    Dim TRPO1 As String = "trpo1", KomDB1 As String = ""
+    Dim oke0Baru As Boolean = True
+    Dim tgl As Date
+    Dim sLama As Integer
+    Dim nPers1, nPers2, cDT As Decimal
+    ' The purposes, as BtnSave_Click writes the three choices.
+    Dim SPECIAL_ORDER As String = "Tunai", CUSTOM_ORDER As String = "Transfer", MARKET_BASED As String = "Skontro"
+    ' VAT: 11% from 1 April 2022, 10% before (as PsimpanHeader).
+    Dim PPN_DATE As String = "2022-04-01", PPN_PERCENTAGE As Decimal = 11, PPN_PERCENT As Decimal = 10
+    Dim KDSPV As Integer
+
 #Region "FTampil1"
     Function FTampil1(ByVal strtrno As String)
         ' Both toolbar buttons and all three purpose options are reset first, so an order that
@@ -12,7 +27,7 @@ Partial Public Class FrmPO
         RBtn3.Checked = False
         Me.Cursor = Cursors.WaitCursor
 
-        Condb = F_con(DBServer, DBPort, DBUser, DBPswd)
+        Condb = KPGM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' The sort takes the first character, then the rest as a number (MySQL turns text + 0
         ' into a number), so "P9" comes before "P10".
         strto1 = "SELECT tgl,tgl_delivery,no_proo,sup,pembayaran,purpose" & _
@@ -163,7 +178,7 @@ Partial Public Class FrmPO
 
         If oke1 Then
             ' Row selectors are hidden only for a supervisor viewing a non-"MATERIAL" order.
-            If blok1 <> "MATERIAL" And Level = KDSPV Then
+            If blok1 <> "MATERIAL" And Ps_ap11 = KDSPV Then
                 TBarMgr.Tools(1).SharedProps.Enabled = False
                 GrdPO.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.False
             Else

@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
-    Dim CLS As WELTEVIK
+    Dim CLS As New WELTEVIK
     Dim QUERY As String
     ''' <summary>
     ''' Returns the item code matched for stritem in the current branch, or an empty string when
@@ -10,7 +10,7 @@ Partial Public Class FrmPO
     ''' </summary>
     Public Function FTampilProduk(stritem As String, strjns As String) As String
         Me.Cursor = Cursors.WaitCursor
-        CONN = CLS.F_con(DB_Server, DB_database, DB_username, DB_password)
+        CONN = CLS.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         If strjns = "Unit" Then
             QUERY = "select a.KODE,a.nama,a.MATUANG,a.KONVERSI  from mstitembrg_group  a left join (SELECT kode_item,matuang AS piece FROM mstitembrg_satuan WHERE konversi = 1) b on a.kode_item = b.kode_item where a.KODE = @kode" & " AND a.KD_CABANG = @cabang"
         End If

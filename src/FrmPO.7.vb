@@ -12,7 +12,10 @@ Imports CrystalDecisions.Shared
 Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
-    Private clsWELTEVIK As WELTEVIK
+    Private clsWELTEVIK As New WELTEVIK
+    ' What the browse dialogs leave behind, and the tables they list.
+    Dim vNoTrans, vEntry, vShipto, vFinal, vKet, vKey, vKategori, vtitel, vField, vKode, vstr1, vstr2, vstr3, vsql, vstr4, vstr5 As String
+    Dim c_po, c_master_rack, c_customer, c_master_kota As String
 
     Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
         ' Starts at 0, and only one case runs per call, so it indexes the result columns from the
@@ -50,7 +53,7 @@ Partial Public Class FrmPO
                 vField = "PO_TERKIRIM"
                 Dim fb As New FrmBrowse
                 Dim vcon As New MySqlConnection
-                vcon = clsWELTEVIK.F_con(vdbserver, vdbuser, vdbpass, vnamadb)
+                vcon = clsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 strsql = "SELECT DATE_ALL,PO_PELANGGAN,PO_PELANGGAN FROM " & c_po & _
                              " WHERE PO_TERKIRIM Like @cari"
                 Dim da As New MySqlDataAdapter(strsql, vcon)
@@ -105,7 +108,7 @@ Partial Public Class FrmPO
                 vField = "RACK_NO"
                 Dim fb As New FrmBrowse
                 Dim vcon As New MySqlConnection
-                vcon = clsWELTEVIK.F_con(vdbserver, vdbuser, vdbpass, vnamadb)
+                vcon = clsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' The widths and the preselect below index columns in this SELECT order, so
                 ' reordering the SELECT moves them.
                 strsql = "SELECT RACK_NO,DESCRIPTION FROM " & c_master_rack & _
@@ -151,7 +154,7 @@ Partial Public Class FrmPO
             Case "customer"
                 Dim fb As New FrmBrowse
                 Dim vcon As New MySqlConnection
-                vcon = clsWELTEVIK.F_con(vdbserver, vdbuser, vdbpass, vnamadb)
+                vcon = clsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' The join on the city code drops customers whose KOTA has no row in the city
                 ' table.
                 strsql = "SELECT A.CUSTOMER_ID,A.NAMA,A.ALAMAT, B.KOTA,A.FAX,A.EMAIL FROM " &

@@ -10,6 +10,20 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class FrmPO
     Inherits System.Windows.Forms.Form
 
+    ' The save's statement text, command and connection; the new-order flag, the number kept and
+    ' the F_Generate argument; and the values of the order as loaded (compared to find changes).
+    Dim c2410580ef1b5b08058a1f803172b0b89 As String = ""
+    Dim c6ba953b7d424d84a9918b843fdc87fa7 As MySqlCommand
+    Dim c843c693983e78a2e1683c91941889327 As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+    Dim cfdd4d8c179e2625484d75852d5fab24e As Boolean = True
+    Dim c80b3bcb01f5bf9074d64b09b2e56c855 As String = "", c51eff789f50d2bf9ca9657579d1fbe95 As String = ""
+    Dim c5000b9a4bbd635ed57dd2810790373b0, c00d79e08cb332ed687053cfe51b21c55 As Date
+    Dim c8476d1f822340aa40a11365755b93d66, cbab19dd694f69e1673cfcfcdbfa5b7af, cc43ad2f8d6b07ffffc78fb71c289b968, cda4cfd130b032b8849ab12f24a54f1d4, cd9e1845afafe038f00bb49a8f31bff5b, cb5b8c9cc8b6e8504b39481e6f5869272 As String
+    Dim c25a4ce3b3a1e73838cc7cf4304940d5d As Integer
+    Dim ca0a43ecb63d36944fd8289d982c7326a, c26e017240ebc9df52138190350e63f7a, c51ab248b72eb589ee846505f485f1abe As Decimal
+    ' The warehouse of the order (the session holds company and branch only).
+    Dim KG As String = ""
+
     Private Sub BtnSave_Click(ByVal mode As String)
 
         Cursor = Cursors.WaitCursor
@@ -19,8 +33,8 @@ Partial Public Class FrmPO
 
         ' The period check runs before any field validation, so a date outside the active period
         ' Form1.Prd stops the save with only this message.
-        If Not cc.F_Period(DtpTgl.Value) = Form1.Prd Then
-            MessageBox.Show("Periode transaksi berbeda, periode yang aktif pada prosedur ini adalah periode " & Form1.Prd & " sedangkan periode " & CDate(DtpTgl.Value).ToString("MMM yyyy") & " dipilih pada saat penginputan data.")
+        If Not cc.F_Period(DtpTgl.Value) = Periode_ Then
+            MessageBox.Show("Periode transaksi berbeda, periode yang aktif pada prosedur ini adalah periode " & Periode_ & " sedangkan periode " & CDate(DtpTgl.Value).ToString("MMM yyyy") & " dipilih pada saat penginputan data.")
             Exit Sub
         End If
 
@@ -137,7 +151,7 @@ Partial Public Class FrmPO
                 ' and 0 means no sequence is set up. Otherwise TBoxNo must parse as an integer. If
                 ' it does not, the exception is caught below.
                 If cfdd4d8c179e2625484d75852d5fab24e Then
-                    [noT] = cc.F_Generate(Form1.KC, c51eff789f50d2bf9ca9657579d1fbe95)
+                    [noT] = cc.F_Generate(Ps_comID, c51eff789f50d2bf9ca9657579d1fbe95)
                     If [noT] = 0 Then
                         MessageBox.Show("Tentukan nomor urut pada prosedur")
                         Exit Sub
@@ -152,13 +166,13 @@ Partial Public Class FrmPO
                 If mode = "Revisi" Then
                     c2410580ef1b5b08058a1f803172b0b89 = "insert into po_h select * from po where comp_cd=@kc and po_no=@no"
                     c6ba953b7d424d84a9918b843fdc87fa7 = New MySql.Data.MySqlClient.MySqlCommand(c2410580ef1b5b08058a1f803172b0b89, c843c693983e78a2e1683c91941889327)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Form1.KC)
+                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Ps_comID)
                     c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@no", [noT].ToString())
                     Dim jmlHeader As Integer = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteNonQuery
 
                     c2410580ef1b5b08058a1f803172b0b89 = "insert into po_order_h select * from po_order where comp_cd=@kc and po_no=@no"
                     c6ba953b7d424d84a9918b843fdc87fa7 = New MySql.Data.MySqlClient.MySqlCommand(c2410580ef1b5b08058a1f803172b0b89, c843c693983e78a2e1683c91941889327)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Form1.KC)
+                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Ps_comID)
                     c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@no", [noT].ToString())
                     Dim jmlDetailLama As Integer = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteNonQuery
                 Else
@@ -166,9 +180,9 @@ Partial Public Class FrmPO
                     ' @ks, @kg, @kc and @no are shared by both the insert and the update text.
                     ' Other parameters are added only when their column is written.
                     c6ba953b7d424d84a9918b843fdc87fa7 = New MySql.Data.MySqlClient.MySqlCommand("", c843c693983e78a2e1683c91941889327)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ks", Form1.KS)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kg", Form1.KG)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Form1.KC)
+                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ks", KodeCabang)
+                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kg", KG)
+                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Ps_comID)
                     c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@no", [noT].ToString())
                     If cfdd4d8c179e2625484d75852d5fab24e Then
                         c2410580ef1b5b08058a1f803172b0b89 = "insert into po(cab_cd,gdg_cd,comp_cd,po_no,po_dt,ref_lpb,sup_kd,po_to_lokasi,po_ket,po_del_dt,po_tempo_dt,po_pay_by,jns_trn,po_tempo,po_disc,po_disc_amount,po_pay_total) values"
@@ -314,9 +328,9 @@ Partial Public Class FrmPO
                     ' All line statements share one command. The suffix keeps parameter names
                     ' apart, so the third kept row uses @prd2, @qty2 and so on.
                     c6ba953b7d424d84a9918b843fdc87fa7 = New MySql.Data.MySqlClient.MySqlCommand("", c843c693983e78a2e1683c91941889327)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ks", Form1.KS)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kg", Form1.KG)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Form1.KC)
+                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ks", KodeCabang)
+                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kg", KG)
+                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Ps_comID)
                     c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@no", [noT].ToString())
                     For Each baris As UltraGridRow In GrdPO.Rows
                         ' CDec and CShort throw on empty cells. The exception is caught below and

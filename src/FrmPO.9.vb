@@ -8,6 +8,21 @@ Partial Public Class FrmPO
     ''' header field is blank, or the product code is unknown. The header text and the line text
     ''' are joined and run as one command.
     ''' </summary>
+    ' The row save's log text, its connection, the new-document flag with the number kept, the
+    ' F_Generate arguments, and the header values as last saved.
+    Dim KetCetak As String
+    Dim ObjKon As New WELTEVIK
+    Dim MyConnection As MySqlConnection
+    Dim MyCommand As MySqlCommand
+    Dim fLoad As Boolean = True
+    Dim NoT4 As String = "", A1Mn1z6 As String = "", str2 As String = ""
+    Dim NamaKomputer As String = Environment.MachineName
+    Dim tHp9xx As String = "BtAktif"
+    Dim F_Tgl, F_TglDel As Date
+    Dim F_Supp, F_SPK, F_Addr, F_Ket, F_KetC, F_Jenis As String
+    Dim F_NoUrut As Integer
+    Dim F_Disc, F_DiscA, F_Bayar As Decimal
+
     Public Sub PSavedBaris(ByVal intbaris As Integer)
         ' Commits the pending grid edit, so the cell values read below include what the user
         ' just typed.
@@ -18,7 +33,7 @@ Partial Public Class FrmPO
         Dim ObjTr As New WELTEVIKTra
 
         'Validasi Tanggal
-        If ObjTr.F_Period(DtpTgl.Value) <> FLPeriod Then
+        If ObjTr.F_Period(DtpTgl.Value) <> Periode_ Then
             ' The document date must fall in the open period FLPeriod. This check returns
             ' before the other checks and before anything is written.
             Dim A = MessageBox.Show("Forbidden!" + vbNewLine + "Document Period : " + DtpTgl.Value.ToString("dd MMMM yyyy") + vbNewLine + "Has Been Closed.")
@@ -115,7 +130,7 @@ Partial Public Class FrmPO
             KetCetak = ""
             If fLoad Then
                 KetCetak = My.Resources.Msg_94
-                KetCetak = KetCetak + " Values('" + UserLogin + "','" + NamaKomputer + "','" + A1Mn1z6 + "','" + CStr(no) + "','" + tANGGAL + "','" + MySqlHelper.EscapeString(TBoxSPK.Text) + "','" + MySqlHelper.EscapeString(nosupp) + "','" + MySqlHelper.EscapeString(suppname) + "','" + MySqlHelper.EscapeString(TBoxKet.Text) + "','" + PD + "','" + rcv + "','" + keteranganC + "','" + MySqlHelper.EscapeString(CBoJenis.Text) + "','" + CStr(nourut) + "','" + CStr(dis1) + "','" + CStr(DiscA) + "','" + CStr(Bayar) + "')"
+                KetCetak = KetCetak + " Values('" + Ps_User + "','" + NamaKomputer + "','" + A1Mn1z6 + "','" + CStr(no) + "','" + tANGGAL + "','" + MySqlHelper.EscapeString(TBoxSPK.Text) + "','" + MySqlHelper.EscapeString(nosupp) + "','" + MySqlHelper.EscapeString(suppname) + "','" + MySqlHelper.EscapeString(TBoxKet.Text) + "','" + PD + "','" + rcv + "','" + keteranganC + "','" + MySqlHelper.EscapeString(CBoJenis.Text) + "','" + CStr(nourut) + "','" + CStr(dis1) + "','" + CStr(DiscA) + "','" + CStr(Bayar) + "')"
             Else
                 ' Each changed field adds one tab-indented entry, separated from earlier
                 ' entries by a comma. The F_ values hold what was saved last, so only changes
@@ -209,7 +224,7 @@ Partial Public Class FrmPO
                 ' The user, computer, table and document prefix is added only when at least
                 ' one field changed. An unchanged header leaves KetCetak empty.
                 If KetCetak.Trim <> "" Then
-                    KetCetak = "User : " + UserLogin + ", Komputer : " + NamaKomputer + "," + vbNewLine + KetCetak
+                    KetCetak = "User : " + Ps_User + ", Komputer : " + NamaKomputer + "," + vbNewLine + KetCetak
                     KetCetak = vbTab + "Dengan Perubahan : " + KetCetak + ", Tabel : " + A1Mn1z6 + ", Document No. " + CStr(no) + "."
                 End If
             End If
@@ -234,9 +249,9 @@ Partial Public Class FrmPO
                 ' the Msg_99 text. If neither holds, KetCetak stays empty.
                 If SatBsar = 1 Then
                     KetCetak = My.Resources.Msg_96
-                    KetCetak = KetCetak + " Values('" + UserLogin + "','" + NamaKomputer + "','" + A1Mn1z6 + "','" + CStr(no) + "','" + MySqlHelper.EscapeString(BRPesan) + "'," + CStr(JmlPesan) + ",'" + MySqlHelper.EscapeString(KodeProduk) + "'," + CStr(JmlTerima) + "," + CStr(Harga) + "," + CStr(CashDiskon) + "," + CStr(ExpDate) + ")"
+                    KetCetak = KetCetak + " Values('" + Ps_User + "','" + NamaKomputer + "','" + A1Mn1z6 + "','" + CStr(no) + "','" + MySqlHelper.EscapeString(BRPesan) + "'," + CStr(JmlPesan) + ",'" + MySqlHelper.EscapeString(KodeProduk) + "'," + CStr(JmlTerima) + "," + CStr(Harga) + "," + CStr(CashDiskon) + "," + CStr(ExpDate) + ")"
                 ElseIf Satkcil = 1 Then
-                    KetCetak = "User : " + UserLogin + ", Komputer : " + NamaKomputer + ", PD Baru : " + MySqlHelper.EscapeString(BRPesan) + ", Qty : " + CStr(JmlPesan) + ", Kode : " + MySqlHelper.EscapeString(KodeProduk) + ", Qty OP : " + CStr(JmlTerima) + ", Nilai : " + CStr(Harga) + ", DiskA : " + CStr(CashDiskon)
+                    KetCetak = "User : " + Ps_User + ", Komputer : " + NamaKomputer + ", PD Baru : " + MySqlHelper.EscapeString(BRPesan) + ", Qty : " + CStr(JmlPesan) + ", Kode : " + MySqlHelper.EscapeString(KodeProduk) + ", Qty OP : " + CStr(JmlTerima) + ", Nilai : " + CStr(Harga) + ", DiskA : " + CStr(CashDiskon)
                     KetCetak = My.Resources.Msg_99 + KetCetak + ", Tabel : " + A1Mn1z6 + ", Document No. " + CStr(no) + ", Exp : " + CStr(ExpDate) + "."
                 End If
                 ' The header and line parts are joined with "; ". An empty header part leaves
@@ -245,7 +260,7 @@ Partial Public Class FrmPO
             End If
 
             If strSQL.Trim <> "" Then
-                MyConnection = CType(ObjKon.F_con(LogServer, LogDatabase, LogUser, LogPassword), MySqlConnection)
+                MyConnection = CType(ObjKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
                 Try
                     MyConnection.Open()
                     MyCommand = New MySqlCommand(strSQL, MyConnection)

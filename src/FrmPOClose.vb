@@ -19,7 +19,7 @@ Public Class FrmPOClose
             If col = "isorder" Then
                 Dim cn2 As New MySqlConnection
                 Dim cmd2 As New MySqlCommand
-                cn2 = ClsWELTEVIK.F_con(HOST_LOCAL, PORT_LOCAL, UID_LOCAL, PWD_LOCAL)
+                cn2 = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     cn2.Open()
                     ' A ticked box writes selesai 1 and an unticked one writes 2. The loader shows
@@ -29,8 +29,8 @@ Public Class FrmPOClose
                                 IIf(e.Cell.Text = "True", 1, 2) & ",updated=now(), " & _
                                 "uuser=@uuser, uid=@uid where no_order=@no_order "
                     cmd2 = New MySqlCommand(SQL_Param, cn2)
-                    cmd2.Parameters.AddWithValue("@uuser", USER_NAME_LOGIN)
-                    cmd2.Parameters.AddWithValue("@uid", USER_ID_LOGIN)
+                    cmd2.Parameters.AddWithValue("@uuser", Ps_User)
+                    cmd2.Parameters.AddWithValue("@uid", Ps_ID)
                     ' The order number is read from cell position 1 of the active row, so the
                     ' grid's column order decides which order is updated. Every row with that
                     ' no_order is changed.
@@ -52,14 +52,14 @@ Public Class FrmPOClose
         Try
             Dim ds As New DataSet
             Dim cn As New MySqlConnection
-            cn = ClsWELTEVIK.F_con(HOST_LOCAL, PORT_LOCAL, UID_LOCAL, PWD_LOCAL)
+            cn = ClsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             ' Orders are limited to the current calendar year and the user's area. The inner join
             ' drops orders whose kode_client has no customer row. A null or 0 flag_outstanding
             ' shows the create prompt, and unlisted flags show an empty text. Grouping by no_order
             ' keeps one row per order when several receipts match.
             SQL_Param = "select a.*,b.nm_customer_short,if(a.selesai=1,'True','False') as isorder," & _
-                        "if(a.flag_outstanding is null or a.flag_outstanding=0,'Klik Untuk Create PO',if(a.flag_outstanding=1,'Outstanding PO lebih dari 3 hari',if(a.flag_outstanding=2,'Outstanding PO Kurang dari 3 hari',if(a.flag_outstanding=3,'Ready Receive Goods',if(a.flag_outstanding=5,'Completed',if(a.flag_outstanding=50,'Closing PO',''))))) as ket_status,dtR.ket_soRh,no_penerimaan from " & _
+                        "if(a.flag_outstanding is null or a.flag_outstanding=0,'Klik Untuk Create PO',if(a.flag_outstanding=1,'Outstanding PO lebih dari 3 hari',if(a.flag_outstanding=2,'Outstanding PO Kurang dari 3 hari',if(a.flag_outstanding=3,'Ready Receive Goods',if(a.flag_outstanding=5,'Completed',if(a.flag_outstanding=50,'Closing PO','')))))) as ket_status,dtR.ket_soRh,no_penerimaan from " & _
                         "(select * from t_po_supply_temp where YEAR(tgl_order)=YEAR(CURDATE()) and id_area=@id_area) a " & _
                         "INNER JOIN " & _
                         "(select customer_id,nm_customer_short from master_customer) b on a.kode_client = b.customer_id " & _
@@ -67,7 +67,7 @@ Public Class FrmPOClose
                         "UNION ALL SELECT id_so,tgl_kirim,ket_soRh,no_penerimaan FROM t_penerimaan_warehouse)dtR ON dtR.id_so=a.no_order group by no_order "
 
             Dim da As New MySqlDataAdapter(SQL_Param, cn)
-            da.SelectCommand.Parameters.AddWithValue("@id_area", USER_AREA_ID)
+            da.SelectCommand.Parameters.AddWithValue("@id_area", KodeCabang)
             Dim myCol As New DataColumn
 
             Dim count As Integer = da.Fill(ds, "qry")

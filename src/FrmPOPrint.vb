@@ -5,6 +5,8 @@ Imports Infragistics.Win
 Public Class FrmPOPrint
     Dim mdlWELTEVIK As New WELTEVIK
     Dim mdlWELTEVIKTra As New WELTEVIKTra
+    ' The table of printed purchase orders.
+    Dim TblPO As String = "tblpo"
 
     ''' <summary>
     ''' Message shown when the end number sorts before the start number.
@@ -55,13 +57,13 @@ Public Class FrmPOPrint
 
     Private Sub TBoxNo1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo1.MouseDown
         If e.Button = MouseButtons.Right Then
-            Me.TBoxNo1.Text = FrmBrw.FBrw("txt_pono", Me.TBoxNo1.Text)
+            Me.TBoxNo1.Text = FrmBrowse.FBrw("txt_pono", Me.TBoxNo1.Text)
         End If
     End Sub
 
     Private Sub TBoxNo1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo1.KeyUp
         If e.KeyCode = Keys.F5 Then
-            Me.TBoxNo1.Text = FrmBrw.FBrw("txt_pono", Me.TBoxNo1.Text)
+            Me.TBoxNo1.Text = FrmBrowse.FBrw("txt_pono", Me.TBoxNo1.Text)
         End If
         ' A valid start number is copied into the end box, so by default a single order is
         ' printed.
@@ -83,13 +85,13 @@ Public Class FrmPOPrint
     End Sub
     Private Sub TBoxNo2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo2.MouseDown
         If e.Button = MouseButtons.Right Then
-            Me.TBoxNo2.Text = FrmBrw.FBrw("txt_pono", Me.TBoxNo2.Text)
+            Me.TBoxNo2.Text = FrmBrowse.FBrw("txt_pono", Me.TBoxNo2.Text)
         End If
     End Sub
 
     Private Sub TBoxNo2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo2.KeyUp
         If e.KeyCode = Keys.F5 Then
-            Me.TBoxNo2.Text = FrmBrw.FBrw("txt_pono", Me.TBoxNo2.Text)
+            Me.TBoxNo2.Text = FrmBrowse.FBrw("txt_pono", Me.TBoxNo2.Text)
         End If
         If e.KeyCode = Keys.Enter Then
             If Me.TBoxNo2.Text.Trim <> "" Then
@@ -111,7 +113,7 @@ Public Class FrmPOPrint
     Private Function F_Exist(ByVal strParam As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
         Dim mycon As New MySqlConnection
-        mycon = mdlWELTEVIK.F_con(DbLocal, DbUser, DbPass, DbName)
+        mycon = mdlWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim sqlstr As String
         Dim Exist As Boolean = False
         Dim JmlRecord As Integer = 0
@@ -153,7 +155,7 @@ Public Class FrmPOPrint
         Dim mycon As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim sqlstr As String = ""
-        mycon = mdlWELTEVIK.F_con(DbLocal, DbUser, DbPass, DbName)
+        mycon = mdlWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim ds As New DSBeli
         Try
             mycon.Open()
@@ -346,7 +348,7 @@ Public Class FrmPOPrint
         Dim pliterangan As String
         ' Month and day are zero-padded to two digits, but hours, minutes and seconds are not. For
         ' example, 9:05:07 becomes 957.
-        pliterangan = "Dicetak Oleh : " & VarUserName.ToUpper.Trim & " " & Now.Year & _
+        pliterangan = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & _
                       Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & _
                       " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         rpt.SetDataSource(ds)

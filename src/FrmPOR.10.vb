@@ -2,7 +2,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPOR
     Inherits System.Windows.Forms.Form
 
-    Dim KP As WELTEVIK
+    Dim KP As New WELTEVIK
+    Dim YEARS As Integer = Today.Year
     Dim CCon As MySqlConnection
     Dim sql As String
     Dim Total As Decimal
@@ -13,7 +14,7 @@ Partial Public Class FrmPOR
     ''' </summary>
     Sub PsimpanHeader(ByVal strtrno As String)
         Me.Cursor = Cursors.WaitCursor
-        CCon = KP.F_con(Tipedb, DATACENTER, UID, PW)
+        CCon = KP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Both reads match only rows dated in the year held in YEARS.
         sql = "SELECT * From po_m Where No=@nopo And year(tgl)=@tahun"
         Dim RD As MySqlDataReader
@@ -68,8 +69,8 @@ Partial Public Class FrmPOR
             CMD.Parameters.AddWithValue("@bayar", TotPotongan)
             CMD.Parameters.AddWithValue("@tahun", YEARS)
             CMD.Parameters.AddWithValue("@nopo", strtrno)
-            CMD.Parameters.AddWithValue("@iduser", USERID)
-            CMD.Parameters.AddWithValue("@user", USERNAME)
+            CMD.Parameters.AddWithValue("@iduser", Ps_ID)
+            CMD.Parameters.AddWithValue("@user", Ps_User)
             ' Total here is the form field; the loop's Total is a separate local.
             CMD.Parameters.AddWithValue("@sisa", Total - TotPotongan)
             CMD.Parameters.AddWithValue("@nopopo", TBoxNopo.Text)

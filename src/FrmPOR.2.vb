@@ -2,8 +2,12 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPOR
     Inherits System.Windows.Forms.Form
 
-    Private Cons As WELTEVIK
-    Private Usr As WELTEVIKUser
+    Private Cons As New WELTEVIK
+    Private Usr As New WELTEVIKUser
+    ' Tool indexes (New, Delete, the admin-only tool, Print), the level the user's is compared with,
+    ' the level used when the signature table has none, the default supplier name and the print right.
+    Dim KClear As Integer = 0, KDHps As Integer = 2, KDHaps As Integer = 2, KPrint As Integer = 3
+    Dim KGL As Integer, User02 As String = "0", KUndf As String = "", GUDG As Integer
     Private headercheck As Boolean
     Private cnMySQL As MySqlConnection
     Private strSQL, frmcode As String
@@ -11,7 +15,7 @@ Partial Public Class FrmPOR
     Private strnopo, stridcus, stridsup, strnosup, stridbnk, strnamasup As String
     Private dtgrup As Date
     Private dcdisc, TotB As Decimal
-    Private dta As DataTable
+    Private dta As New DataTable
 
     ''' <summary>
     ''' Each activation puts the cursor back in the entry-number box so typing can resume at once.
@@ -21,9 +25,9 @@ Partial Public Class FrmPOR
     End Sub
 
     Private Sub FrmPOR_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        Usr.F_frmrights(KGL, KNGUL)
+        Usr.F_frmrights(Ps_Group, Me.Name)
         TBarMgr.Tools(KClear).SharedProps.Enabled = TBarMgr.Tools(KClear).SharedProps.Enabled
-        If KGL = Usrlvl Then
+        If KGL = Ps_ap11 Then
             TBarMgr.Tools(KDHps).SharedProps.Enabled = TBarMgr.Tools(KDHps).SharedProps.Enabled
         Else
             TBarMgr.Tools(KDHps).SharedProps.Enabled = TBarMgr.Tools(KDHps).SharedProps.Enabled
@@ -37,9 +41,9 @@ Partial Public Class FrmPOR
         Dim Drc As MySqlDataReader
         Dim strm, strds As String
         Dim ToLvl As String
-        Usr.F_frmrights(KGL, KNGUL)
+        Usr.F_frmrights(Ps_Group, Me.Name)
         TBarMgr.Tools(KClear).SharedProps.Enabled = TBarMgr.Tools(KClear).SharedProps.Enabled
-        If KGL = Usrlvl Then
+        If KGL = Ps_ap11 Then
             TBarMgr.Tools(KDHps).SharedProps.Enabled = TBarMgr.Tools(KDHps).SharedProps.Enabled
         Else
             TBarMgr.Tools(KDHps).SharedProps.Enabled = TBarMgr.Tools(KDHps).SharedProps.Enabled
@@ -53,14 +57,14 @@ Partial Public Class FrmPOR
         DCDta.Caption = ("Level")
         dta.Columns.Add(DCDta)
         dta.Columns.Add(DCDtas)
-        cnMySQL = Cons.F_con(My.Settings.server1, My.Settings.database1, My.Settings.uid1, My.Settings.pass1)
+        cnMySQL = Cons.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cnMySQL.Open()
             strSQL1 = "Select namalevel, idlevel From signature Where sid = @sid"
 
             CMD = New MySqlCommand(strSQL1, cnMySQL)
             ' The session id is bound as a parameter rather than joined into the SQL text.
-            CMD.Parameters.AddWithValue("@sid", DTS.Cid)
+            CMD.Parameters.AddWithValue("@sid", Ps_ID)
             Drc = CMD.ExecuteReader
             Do While Drc.Read
                 ' NULL columns become empty strings, so each added row holds text and never
@@ -80,7 +84,7 @@ Partial Public Class FrmPOR
             Drc.Close()
 
             ' The highest-level check runs only when DTS.Ct is not empty.
-            If Not DTS.Ct = "" Then
+            If Not Ps_ID10 = "" Then
                 strSQL1 = "Select max(idlevel) From signature"
                 CMD = New MySqlCommand(strSQL1, cnMySQL)
                 Drc = CMD.ExecuteReader
@@ -93,7 +97,7 @@ Partial Public Class FrmPOR
                     ' Both levels are compared as integers. With ToLvl 3 and Usrlvl 5, 3 >= 5 is
                     ' false, so the tool stays hidden. Non-numeric text makes CInt throw, which
                     ' lands in the Catch below.
-                    If Not CInt(ToLvl) >= CInt(Usrlvl) Then
+                    If Not CInt(ToLvl) >= CInt(Ps_ap11) Then
                         Exit Do
                     End If
                     TBarMgr.Tools(KDHaps).SharedProps.Visible = True
@@ -102,7 +106,7 @@ Partial Public Class FrmPOR
                     Exit Do
                 Loop
                 Drc.Close()
-                If TBarMgr.Tools(51).SharedProps.Visible = False Then
+                If TBarMgr.Tools(KDHaps).SharedProps.Visible = False Then
                     cnMySQL.Close()
                     MessageBox.Show("Not Authorize to open this window.")
                 End If
@@ -134,9 +138,9 @@ Partial Public Class FrmPOR
             Case 0
                 PClear()
             Case 1
-                PNGU("")
+                SaveData("")
             Case 2
-                PNGU(KGL)
+                SaveData("Batal")
             Case 3
                 Dim child As New FrmPORPrint
                 Dim MDI As FrmMain

@@ -4,6 +4,15 @@ Imports Infragistics.Win
 Partial Public Class FrmPOR
     Inherits Form
 
+    Dim sq As String
+    Dim cm As MySqlCommand
+    ' The receipt as loaded, and the connection mode (this program connects locally).
+    Dim LRekap, _PorNo, _Nopo, _Supid, _Ket, _Post As String
+    Dim _Tgl As Date
+    Dim _PostHrg, _PostQty, tBayar As Decimal
+    Dim NVBarU1 As Boolean
+    Dim LKoneksi As String = "Local", Conn_Local As String = "Local"
+
     Public Function FTampil1(ByVal strtrno As String)
         ' Saving and editing start locked, so a missing or failed lookup leaves them locked.
         TBarMgr.Tools.Item("TSimpan1").SharedProps.Enabled = 0
@@ -16,7 +25,7 @@ Partial Public Class FrmPOR
         RBtn3.Checked = 0
 
         Me.Cursor = Cursors.WaitCursor
-        cn = F_con(v_server, v_user, v_password, v_port)
+        cn = BCls.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         sq = "Select * from v_po where por_no=@trno and comp_id=@comp"
         ' Reset so a recap status from an earlier load cannot carry over when no header row is
         ' found.
@@ -27,7 +36,7 @@ Partial Public Class FrmPOR
             cn.Open()
             cm = New MySqlCommand(sq, cn)
             cm.Parameters.AddWithValue("@trno", strtrno)
-            cm.Parameters.AddWithValue("@comp", v_comp)
+            cm.Parameters.AddWithValue("@comp", Ps_comID)
             Rd = cm.ExecuteReader()
             ' If several header rows match, the last row's values are the ones kept.
             While Rd.Read()
@@ -78,7 +87,7 @@ Partial Public Class FrmPOR
                 sq = "Select * from v_po where pur_no=@trno and comp_id=@comp"
                 cm = New MySqlCommand(sq, cn)
                 cm.Parameters.AddWithValue("@trno", strtrno)
-                cm.Parameters.AddWithValue("@comp", v_comp)
+                cm.Parameters.AddWithValue("@comp", Ps_comID)
                 Rd = cm.ExecuteReader
                 ' Cleared so that loading again replaces the item lines instead of appending to
                 ' them.
@@ -141,7 +150,7 @@ Partial Public Class FrmPOR
                 sq = "Select * from v_po where pur_no=@nopo and comp_id=@comp"
                 cm = New MySqlCommand(sq, cn)
                 cm.Parameters.AddWithValue("@nopo", _Nopo)
-                cm.Parameters.AddWithValue("@comp", v_comp)
+                cm.Parameters.AddWithValue("@comp", Ps_comID)
                 Rd = cm.ExecuteReader
                 Dim val2 As String
                 Dim val3 As Decimal

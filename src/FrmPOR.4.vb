@@ -4,7 +4,11 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmPOR
     Inherits System.Windows.Forms.Form
 
-    Dim FungsiControl As WELTEVIK
+    Dim FungsiControl As New WELTEVIK
+    ' What the browse dialogs leave behind.
+    Private Class GlobVar
+        Friend Shared TampilNoTR, TempCr, TempDB, TampilTmp, TampilItem, TabelBrw, KdBrw, TampilNoTR1, TampilNoTR2, ListTabel, FieldCr, strSQL, strsortBy, strrowno, FieldsTampil As String
+    End Class
     Dim PK As Boolean
     Dim CN As MySqlConnection
     Dim queri As MySqlCommand
@@ -13,7 +17,7 @@ Partial Public Class FrmPOR
     Dim stat As String
     Dim rbMode As String
     Dim GTotal As Decimal
-    Dim dtSup As DataTable
+    Dim dtSup As New DataTable
 
     ''' <summary>
     ''' Returns True even when no order matches the number, and the grid is then emptied.
@@ -26,11 +30,11 @@ Partial Public Class FrmPOR
         RBtn2.Checked = False
         RBtn3.Checked = False
         Cursor = Cursors.WaitCursor
-        CN = FungsiControl.F_con(GlobVar.DSUser, GlobVar.CN_UserName, GlobVar.CN_Pass, GlobVar.DBName)
+        CN = FungsiControl.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         StrSql = "select a.tr_no,a.tr_date,a.cu_id,a.crn,a.so_at,a.wh_id,a.bp_at,a.bp_date,a.sales_id,a.ref_no,b.* from POR_master a left outer join POR_det b on a.tr_no = b.tr_no where a.tr_no=@trno"
         StrQL = ""
         Dim rd As MySqlDataReader
-        Dim _Ok As Boolean = True
+        Dim _Ok As Boolean = False
         Try
             CN.Open()
             queri = New MySqlCommand(StrSql, CN)
@@ -49,6 +53,7 @@ Partial Public Class FrmPOR
                 ' come from POR_master. It is reread on every joined row, so the last detail row's
                 ' value wins.
                 GTotal = IIf(IsDBNull(rd.GetDecimal(15)), 0, rd.GetDecimal(15))
+                Tgl = IIf(IsDBNull(rd("tr_date")), Now, rd("tr_date"))
                 Dim dataRow As DataRow
                 Select Case rbMode
                     Case "CASH"
@@ -115,7 +120,7 @@ Partial Public Class FrmPOR
         If _Ok Then
             ' Only user 1 gets toolbar tool 0 enabled. Other users have row selectors hidden and
             ' the tool left as it was.
-            If GlobVar.User_ID = 1 Then
+            If Ps_ID = "1" Then
                 TBarMgr.Tools(0).SharedProps.Enabled = True
                 GrdPO.DisplayLayout.Bands(0).Override.RowSelectors = DefaultableBoolean.True
             Else

@@ -4,6 +4,20 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPOR
     Inherits Form
 
+    ' The active period (this month), the new-receipt flag with the number kept, the statement text,
+    ' connection and command, the number's prefix and period, the computer, and the values of the
+    ' receipt as loaded.
+    Dim sPeriod As Date = Today
+    Dim cek_baru As Boolean = True, noi As String = ""
+    Dim nQ As String
+    Dim CKon As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+    Dim CCmd As MySqlCommand
+    Dim sPrefix As String = "", cPeriod As String = ""
+    Dim sKomputer As String = Environment.MachineName
+    Dim cTgl As Date
+    Dim cSup, cAlamat, cLoc As String
+    Dim cDisc, cDiscA, cBayar As Decimal
+
     Private Sub SaveData(ByVal status As String)
         Me.Cursor = Cursors.WaitCursor
         Dim cancel As Boolean = 0
@@ -97,11 +111,11 @@ Partial Public Class FrmPOR
                 If status = "Batal" Then
                     nQ = "Update beli set status='Batal' where prefix='" & sPrefix & "' and nomor=" & rp_tdisc & ";"
                     nQ = nQ & "Update detbeli2 set status='Batal' where prefix='" & sPrefix & "' and nomor=" & rp_tdisc & ";"
-                    nQ = nQ & "Update po set u_edit='" & sUser & "',komputer='" & sKomputer & "',terima=terima-" & Bayar & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
+                    nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima-" & Bayar & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
                     CCmd = New MySqlCommand(nQ, CKon)
                     Dim t1 As Integer = CCmd.ExecuteNonQuery
                     For Each xRow As UltraGridRow In GrdPO.Rows
-                        txtket = txtket & "Update po2 set u_edit='" & sUser & "',komputer='" & sKomputer & "',qty_terima=qty_terima-" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & xRow.Cells("Urut").Value & ";"
+                        txtket = txtket & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima-" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & xRow.Cells("Urut").Value & ";"
                     Next
                     If txtket <> "" Then
                         CCmd = New MySqlCommand(txtket, CKon)
@@ -116,8 +130,8 @@ Partial Public Class FrmPOR
                     nQ = ""
                     If cek_baru Then
                         nQ = "Insert into beli(u_entry,komputer,prefix,nomor,no_po,tanggal,sup_id,alamat,lokasi,disc,disc_p,bayar) values "
-                        nQ = nQ & "('" & sUser & "','" & sKomputer & "','" & sPrefix & "'," & rp_tdisc & "," & nopo & ",'" & tgl & "','" & supid & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & loc & "'," & Pdisc & "," & Pdisc_a & "," & Bayar & ");"
-                        nQ = nQ & "Update po set u_edit='" & sUser & "',komputer='" & sKomputer & "',terima=terima+" & Bayar & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
+                        nQ = nQ & "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "'," & rp_tdisc & "," & nopo & ",'" & tgl & "','" & supid & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & loc & "'," & Pdisc & "," & Pdisc_a & "," & Bayar & ");"
+                        nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima+" & Bayar & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
                     Else
                         'cek perubahan master
                         If DtpTgl.Value.ToString("yyyy-MM-dd") <> cTgl.ToString("yyyy-MM-dd") Then
@@ -176,10 +190,10 @@ Partial Public Class FrmPOR
                         End If
 
                         If nQ.Trim <> "" Then
-                            nQ = "u_edit='" & sUser & "',komputer='" & sKomputer & "'," & nQ
+                            nQ = "u_edit='" & Ps_User & "',komputer='" & sKomputer & "'," & nQ
                             nQ = "Update beli set " & nQ & " where prefix='" & sPrefix & "' and nomor=" & rp_tdisc & ";"
                             If Bayar <> cBayar Then
-                                nQ = nQ & "Update po set u_edit='" & sUser & "',komputer='" & sKomputer & "',terima=terima+" & (Bayar - cBayar) & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
+                                nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima+" & (Bayar - cBayar) & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
                             End If
                         End If
                     End If
@@ -208,16 +222,16 @@ Partial Public Class FrmPOR
                             nQ = ""
                             If ada = 0 Then
                                 If lastqty = "" Then
-                                    lastqty = "('" & sUser & "','" & sKomputer & "','" & sPrefix & "','" & rp_tdisc & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
-                                    txtket = "Update po2 set u_edit='" & sUser & "',qty_terima=qty_terima+" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
+                                    lastqty = "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & rp_tdisc & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
+                                    txtket = "Update po2 set u_edit='" & Ps_User & "',qty_terima=qty_terima+" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
                                 Else
-                                    lastqty = lastqty & ",('" & sUser & "','" & sKomputer & "','" & sPrefix & "','" & rp_tdisc & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
-                                    txtket = txtket & "Update po2 set u_edit='" & sUser & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
+                                    lastqty = lastqty & ",('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & rp_tdisc & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
+                                    txtket = txtket & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
                                 End If
                             ElseIf ubah = 1 Then
-                                nQ = "u_edit='" & sUser & "',komputer='" & sKomputer & "',barang='" & nom & "',qty=" & qty & ",satuan='" & satuan & "',harga=" & hrg & ",subtotal=" & subtot & ",disc=" & disc_i
+                                nQ = "u_edit='" & Ps_User & "',komputer='" & sKomputer & "',barang='" & nom & "',qty=" & qty & ",satuan='" & satuan & "',harga=" & hrg & ",subtotal=" & subtot & ",disc=" & disc_i
                                 nQ = "Update detbeli2 set " & nQ & " where prefix='" & sPrefix & "' and nomor=" & rp_tdisc & " and urut=" & urut & ";"
-                                nQ = nQ & "Update po2 set u_edit='" & sUser & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & (xRow.Cells("Qty").Value - xRow.Cells("Qty_Lama").Value) & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
+                                nQ = nQ & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & (xRow.Cells("Qty").Value - xRow.Cells("Qty_Lama").Value) & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
                                 If updpo = "" Then
                                     updpo = nQ
                                 Else

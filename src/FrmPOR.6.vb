@@ -12,6 +12,18 @@ Partial Public Class FrmPOR
     ''' Saves grid row intbaris: header statement(s) first, then at most one line statement, sent
     ''' together as one multi-statement command.
     ''' </summary>
+    ' The row save's statement text and connection, the receipt's tables, the number's kind, the
+    ' period's month and year, and the receipt as last saved.
+    Dim strSQLUtama As String
+    Dim Con As MySqlConnection
+    Dim Cmdb As MySqlCommand
+    Dim YG01 As String = "yg01", YG02 As String = "yg02", intJenis As String = ""
+    Dim UserBulan As String = Mid(Periode_, 5, 2), UserTahun As String = Mid(Periode_, 1, 4)
+    Dim NewMode As Boolean = True
+    Dim Modnomor As String = "", ModNopor, ModKdSup, ModKet, ModKurs As String
+    Dim ModTgl As Date
+    Dim ModDisc, ModDiscA, ModBayar As Decimal
+
     Public Sub PSavedBaris(ByVal intbaris As Integer)
         ' Commits pending cell edits so the values read from the row below are current.
         GrdPO.UpdateData()
@@ -29,7 +41,7 @@ Partial Public Class FrmPOR
 
         ' The transaction date must fall in the user's active period; otherwise nothing is
         ' validated or written.
-        If Cmd.F_Period(DtpTgl.Value) <> UserLevel.UserPeriode Then
+        If Cmd.F_Period(DtpTgl.Value) <> Periode_ Then
             Dim dlgi As New DialogResult
             dlgi = MessageBox.Show("Tanggal Transaksi : " & Me.DtpTgl.Value.ToString("dd/MM/yyyy") & ", diluar Periode, Proses batal")
             Me.Cursor = Cursors.Default
@@ -95,7 +107,7 @@ Partial Public Class FrmPOR
             If NewMode = True Then
                 ' F_Generate returns 0 when it cannot issue a number, and the save stops before
                 ' any SQL runs.
-                noTran = Cmd.F_Generate(UserLevel.UserCabang, intJenis)
+                noTran = Cmd.F_Generate(KodeCabang, intJenis)
                 If noTran = 0 Then
                     Dim dlgi As New DialogResult
                     dlgi = MessageBox.Show("MAAF No Transaksi Gagal Dibuat Proses Batal, mohon informasikan ke bag System Analyst")
@@ -112,9 +124,9 @@ Partial Public Class FrmPOR
             strSQLUtama = ""
             If NewMode = True Then
                 strSQLUtama = "INSERT INTO " & YG01 & " (bln, thn, kode_cab, nopor, nopo, tgl, nam_sup, ket, kurs, disc, discA, tot) VALUES ("
-                strSQLUtama += "'" & UserLevel.UserBulan & "', '" & UserLevel.UserTahun & "', '" & UserLevel.UserCabang & "', " & noTran & ", " & noTranPo & ", '" & tgl & "', '" & MySqlHelper.EscapeString(nam_sup) & "', '" & MySqlHelper.EscapeString(TBoxKet.Text) & "', '" & strtipeuang & "', " & dbdisc & ", " & dbdiscA & ", " & dbtot & ")"
+                strSQLUtama += "'" & UserBulan & "', '" & UserTahun & "', '" & KodeCabang & "', " & noTran & ", " & noTranPo & ", '" & tgl & "', '" & MySqlHelper.EscapeString(nam_sup) & "', '" & MySqlHelper.EscapeString(TBoxKet.Text) & "', '" & strtipeuang & "', " & dbdisc & ", " & dbdiscA & ", " & dbtot & ")"
                 ' A new receipt adds its whole total to the order's bayar.
-                strSQLUtama += "; UPDATE tb_po SET bln='" & UserLevel.UserBulan & "', thn='" & UserLevel.UserTahun & "', bayar = bayar + " & dbtot & " WHERE kode_cab = '" & UserLevel.UserCabang & "' AND nopo=" & noTranPo & " "
+                strSQLUtama += "; UPDATE tb_po SET bln='" & UserBulan & "', thn='" & UserTahun & "', bayar = bayar + " & dbtot & " WHERE kode_cab = '" & KodeCabang & "' AND nopo=" & noTranPo & " "
 
             Else
 
@@ -179,12 +191,12 @@ Partial Public Class FrmPOR
                 If strSQLUtama.Trim <> "" Then
                     ' bln/thn are added only when some field changed; with no change no header
                     ' statement is sent.
-                    strSQLUtama = "bln='" & UserLevel.UserBulan & "', thn='" & UserLevel.UserTahun & "', " & strSQLUtama
-                    strSQLUtama = "UPDATE " & YG01 & " SET " & strSQLUtama & " WHERE kode_cab='" & UserLevel.UserCabang & "' AND nopor=" & noTran & " "
+                    strSQLUtama = "bln='" & UserBulan & "', thn='" & UserTahun & "', " & strSQLUtama
+                    strSQLUtama = "UPDATE " & YG01 & " SET " & strSQLUtama & " WHERE kode_cab='" & KodeCabang & "' AND nopor=" & noTran & " "
                     If dbtot <> ModBayar Then
                         ' Only the difference is added, e.g. previous total 500 and new total 700
                         ' gives bayar + 200, so bayar keeps the sum of the receipts.
-                        strSQLUtama += "; UPDATE tb_po SET bln='" & UserLevel.UserBulan & "', thn='" & UserLevel.UserTahun & "', bayar = bayar + " & (dbtot - ModBayar) & " WHERE kode_cab = '" & UserLevel.UserCabang & "' AND nopo=" & noTranPo & " "
+                        strSQLUtama += "; UPDATE tb_po SET bln='" & UserBulan & "', thn='" & UserTahun & "', bayar = bayar + " & (dbtot - ModBayar) & " WHERE kode_cab = '" & KodeCabang & "' AND nopo=" & noTranPo & " "
                     End If
                 End If
 
@@ -228,15 +240,15 @@ Partial Public Class FrmPOR
                 ' sends no line statement.
                 If intTOP1 = 0 Then
                     strSQLUtama = "INSERT INTO " & YG02 & " (bln, thn, kode_cab, nopor, kode_bar, qty, nam_brg, harga, disc, discA, nT2) VALUES ("
-                    strSQLUtama += "'" & UserLevel.UserBulan & "', '" & UserLevel.UserTahun & "', '" & UserLevel.UserCabang & "', '" & noTran & "', '" & MySqlHelper.EscapeString(str_kode_bar) & "', " & dbQty & ", '" & MySqlHelper.EscapeString(str_nam_brg) & "', " & dbHarga & ", " & dbDisc1 & ", " & dbDisc2 & ", " & intTop & ")"
-                    strSQLUtama = strSQLUtama & "; UPDATE tb_po_det SET bln='" & UserLevel.UserBulan & "', terima = terima + " & dbTerima & " WHERE kode_cab='" & UserLevel.UserCabang & "' AND nopo=" & noTranPo & " AND nT2=" & intTop & " "
+                    strSQLUtama += "'" & UserBulan & "', '" & UserTahun & "', '" & KodeCabang & "', '" & noTran & "', '" & MySqlHelper.EscapeString(str_kode_bar) & "', " & dbQty & ", '" & MySqlHelper.EscapeString(str_nam_brg) & "', " & dbHarga & ", " & dbDisc1 & ", " & dbDisc2 & ", " & intTop & ")"
+                    strSQLUtama = strSQLUtama & "; UPDATE tb_po_det SET bln='" & UserBulan & "', terima = terima + " & dbTerima & " WHERE kode_cab='" & KodeCabang & "' AND nopo=" & noTranPo & " AND nT2=" & intTop & " "
 
                 ElseIf intCetak = 1 Then
-                    strSQLUtama = "bln='" & UserLevel.UserBulan & "', thn='" & UserLevel.UserTahun & "', kode_bar='" & MySqlHelper.EscapeString(str_kode_bar) & "', qty = " & dbQty & ", nam_brg='" & MySqlHelper.EscapeString(str_nam_brg) & "', harga = " & dbHarga & ", disc = " & dbDisc1 & ", discA = " & dbDisc2
-                    strSQLUtama = "UPDATE " & YG02 & " SET " & strSQLUtama & " WHERE kode_cab='" & UserLevel.UserCabang & "' AND nopor=" & noTran & " AND nT2=" & intTop & " "
+                    strSQLUtama = "bln='" & UserBulan & "', thn='" & UserTahun & "', kode_bar='" & MySqlHelper.EscapeString(str_kode_bar) & "', qty = " & dbQty & ", nam_brg='" & MySqlHelper.EscapeString(str_nam_brg) & "', harga = " & dbHarga & ", disc = " & dbDisc1 & ", discA = " & dbDisc2
+                    strSQLUtama = "UPDATE " & YG02 & " SET " & strSQLUtama & " WHERE kode_cab='" & KodeCabang & "' AND nopor=" & noTran & " AND nT2=" & intTop & " "
                     ' discB holds the strf02 value from the last save, so only the change reaches
                     ' terima, e.g. discB 10 and strf02 15 gives terima + 5.
-                    strSQLUtama = strSQLUtama & "; UPDATE tb_po_det SET bln='" & UserLevel.UserBulan & "', thn='" & UserLevel.UserTahun & "', terima = terima + " & (dbTerima - CDec(GrdPO.Rows(intbaris).Cells("discB").Value)) & " WHERE kode_cab='" & UserLevel.UserCabang & "' AND nopo=" & noTranPo & " AND nT2=" & intTop & " "
+                    strSQLUtama = strSQLUtama & "; UPDATE tb_po_det SET bln='" & UserBulan & "', thn='" & UserTahun & "', terima = terima + " & (dbTerima - CDec(GrdPO.Rows(intbaris).Cells("discB").Value)) & " WHERE kode_cab='" & KodeCabang & "' AND nopo=" & noTranPo & " AND nT2=" & intTop & " "
 
                 End If
 
@@ -248,7 +260,7 @@ Partial Public Class FrmPOR
 
 
             If strError <> "" Then
-                Con = cls_Gen.F_con(DBUser, DBPwd, DBServer, DBPort)
+                Con = BCls.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
 
                     Con.Open()

@@ -6,6 +6,7 @@ Partial Public Class FrmPOR
     Dim NoOtomat As String
     Dim Nocheck As String
     Dim tblTgl As DateTime
+    Dim MsgTampil As String = "Data tidak ditemukan"
 
     Private Sub TBoxNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
         If e.KeyCode = Keys.F2 Then TBoxNo.Text = FBrw("PLH", TBoxNo.Text)
@@ -13,14 +14,14 @@ Partial Public Class FrmPOR
             If TBoxNo.Text.Trim <> "" Then
                 ' A True result is treated as a failed lookup: the form is cleared and focus stays
                 ' here.
-                If FTampil1(TBoxNo.Text) = True Then
+                If FTampil1(TBoxNo.Text) = False Then
                     ErrProv.SetError(TBoxNo, MsgTampil)
                     PClear()
                     TBoxNo.Focus()
                     Exit Sub
                 End If
             Else
-                If UserMode = 1 And Tambah = True Then
+                If Kadd And Tambah = True Then
                     TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             End If
@@ -41,12 +42,12 @@ Partial Public Class FrmPOR
         ' Dates are compared by day only, so a change in time alone does not enable saving.
         If DtpTgl.Value.ToString("dd/MM/yyyy") <> tblTgl.ToString("dd/MM/yyyy") Then
             If Tambah = True Then
-                If UserMode = 1 Then
+                If Kadd Then
                     TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     Exit Sub
                 End If
             Else
-                If UserEdit = 1 And Nocheck <> "" Then
+                If Kedit And Nocheck <> "" Then
                     TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     Exit Sub
                 End If
@@ -61,14 +62,14 @@ Partial Public Class FrmPOR
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNopo.Text.Trim <> "" Then
-                If FTampilPO(TBoxNopo.Text) = True Then
+                If FTampilPO(TBoxNopo.Text) = False Then
                     ErrProv.SetError(TBoxNopo, "Data PO tidak ditemukan")
                     PClear()
                     TBoxNopo.Focus()
                     Exit Sub
                 End If
             Else
-                If UserMode = 1 And Tambah = True Then
+                If Kadd And Tambah = True Then
                     TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             End If
@@ -94,12 +95,12 @@ Partial Public Class FrmPOR
         End Select
         If TBoxKet.Text <> NoOtomat Then
             If Tambah = True Then
-                If UserMode = 1 Then
+                If Kadd Then
                     TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     Exit Sub
                 End If
             Else
-                If UserEdit = 1 And Nocheck <> "" Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                If Kedit And Nocheck <> "" Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -146,7 +147,7 @@ Partial Public Class FrmPOR
         ' In edit mode, saving is enabled only for users with edit rights once a record has been
         ' loaded.
         If Tambah = False Then
-            If UserEdit = 1 And Nocheck <> "" Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+            If Kedit And Nocheck <> "" Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
         End If
     End Sub
 

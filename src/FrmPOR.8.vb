@@ -3,7 +3,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPOR
     Inherits System.Windows.Forms.Form
 
-    Dim CKPG As WELTEVIK
+    Dim CKPG As New WELTEVIK
+    ' Rows can't be deleted in StatusForm 1; the PO states; the log's status.
+    Dim StatusForm As Integer, IsPO As String = "", Podana As String = "", Statuspo As String = "", Adm_app As String = ""
 
     Dim cnpo As String
 
@@ -25,13 +27,14 @@ Partial Public Class FrmPOR
         Dim norx As Integer
         Dim nobar As Integer
         Dim admin_rt As Boolean
+        Dim queri As String
         ' Only rows whose cell 4 is 0 are marked and logged in the database.
         If GrdPO.ActiveRow.Cells(4).Value = 0 Then
             Dim conn As New MySqlConnection
 
             norx = Integer.Parse(TBoxNo.Text)
             nobar = GrdPO.ActiveRow.Cells(9).Value
-            conn = CKPG.F_con(server_com, port_com, user_com, pwd_com)
+            conn = CKPG.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Try
                 conn.Open()
@@ -43,11 +46,11 @@ Partial Public Class FrmPOR
                 queri = "UPDATE tpor_db.dpor SET user_app=@user_app WHERE norx=@norx AND nbrg=@nbrg;"
                 queri = queri + "INSERT INTO tpor_db.log_hapus (status, user, nama_barang, user_app, nopo, nbrg) VALUES (@status, @user, @nama_barang, @user_app, @nopo, @nbrg);"
                 cmd = New MySqlCommand(queri, conn)
-                cmd.Parameters.AddWithValue("@user_app", username_pub)
+                cmd.Parameters.AddWithValue("@user_app", Ps_User)
                 cmd.Parameters.AddWithValue("@norx", norx)
                 cmd.Parameters.AddWithValue("@nbrg", nobar)
                 cmd.Parameters.AddWithValue("@status", Adm_app)
-                cmd.Parameters.AddWithValue("@user", User)
+                cmd.Parameters.AddWithValue("@user", Ps_User)
                 cmd.Parameters.AddWithValue("@nama_barang", GrdPO.ActiveRow.Cells(3).Value)
                 cmd.Parameters.AddWithValue("@nopo", TBoxNopo.Text)
                 Dim reader_rt As Integer = cmd.ExecuteNonQuery
@@ -59,7 +62,7 @@ Partial Public Class FrmPOR
             If admin_rt Then
                 PsimpanHeader(CStr(norx))
             End If
-            TBarMgr.Tools.Item(11).SharedProps.Enabled = True
+            TBarMgr.Tools.Item(1).SharedProps.Enabled = True
             MessageBox.Show("Data Barang " + GrdPO.ActiveRow.Cells(2).Text + " berhasil dihapus", "Info")
         End If
     End Sub
@@ -70,11 +73,11 @@ Partial Public Class FrmPOR
             ' treated like a row with cell 4 at 0.
             If GrdPO.ActiveRow.Cells(4).Value = 0 Then
                 If IsPO = Podana And cnpo <> "Yes" Then
-                    TBarMgr.Tools.Item(11).SharedProps.Enabled = True
+                    TBarMgr.Tools.Item(1).SharedProps.Enabled = True
                 End If
             ElseIf IsPO = Statuspo And cnpo <> "Yes" Then
                 GrdPO.ActiveRow.Cells(4).Value = 0
-                TBarMgr.Tools.Item(11).SharedProps.Enabled = True
+                TBarMgr.Tools.Item(1).SharedProps.Enabled = True
             End If
             ' Stock and totals are recalculated only when column 5 changes.
             If e.Cell.Column.Index = 5 Then

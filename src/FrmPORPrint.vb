@@ -112,12 +112,12 @@ Public Class FrmPORPrint
     Private Function CekKode(ByVal kd As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
         Dim Cn2 As New MySqlConnection
-        Cn2 = Cn1.F_con(DGH, UL, Pwd, DGB)
+        Cn2 = Cn1.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim SqlStr As String
         Dim Ada As Integer
         Ada = 0
         CekKode = False
-        SqlStr = "Select count(*) as ada from " & MasterP & ".po_r where trnomor=@kd"
+        SqlStr = "Select count(*) as ada from " & SvrDB_ & ".po_r where trnomor=@kd"
 
         Try
             Cn2.Open()
@@ -161,7 +161,7 @@ Public Class FrmPORPrint
         Dim Cn2 As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim SqlStr As String = ""
-        Cn2 = Cn1.F_con(DGH, UL, Pwd, DGB)
+        Cn2 = Cn1.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim rds1 As New DSBeli
         Dim rptku1 As RptFrmPORPrint
@@ -179,7 +179,7 @@ Public Class FrmPORPrint
                 ' po_rd2 is left-joined, but the inner join to brg on b.pur2brgkode drops requests
                 ' that have no lines. Only po_r is qualified with MasterP; the other tables
                 ' resolve in the connection's default database.
-                SqlStr = SqlStr & " From " & MasterP & ".po_r a left join po_rd2 b on a.trnomor = b.pur2porr join sup c on c.supkode = a.pursupnomor" & _
+                SqlStr = SqlStr & " From " & SvrDB_ & ".po_r a left join po_rd2 b on a.trnomor = b.pur2porr join sup c on c.supkode = a.pursupnomor" & _
                 " left join brgd3sup e on e.supkode = b.pur2brgsup and e.brgkode = b.pur2brgkode" & _
                 " join brg d on d.brgkode=b.pur2brgkode left join prs on prs.prskode = a.purprsnomor left join " & _
                 "pttd1 on pttd1.pttkode = a.purpptnomor left join pttd2 ptt on ptt.pttkode = pttd1.pttkode and " & _
@@ -191,7 +191,7 @@ Public Class FrmPORPrint
                 "a.pursupnomor,a.purprsnomor,prs.prsnama,a.purpptnomor,ptt.pttnama,a.purpbrnomor,pbr.pbrnama,f.msanama,a.purmsanomor," & _
                 "o.personalname,e.supnamateknik,e.suptlp,u.oporderno,b.pur2brgkode,d.brgnama, b.pur2jumlah, e.supfax,d.brgsatuan," & _
                 "b.pur2hrgsatuan, d.brgjmlstok, b.pur2hargaM, b.pur2disc1, b.pur2disc2, a.trkd2nilai, b.pur2sisahari,b.pur2keterangan as pesan"
-                SqlStr = SqlStr & " From " & MasterP & ".po_r a left join po_rd2 b on a.trnomor = b.pur2porr join sup c on c.supkode = a.pursupnomor" & _
+                SqlStr = SqlStr & " From " & SvrDB_ & ".po_r a left join po_rd2 b on a.trnomor = b.pur2porr join sup c on c.supkode = a.pursupnomor" & _
                 " left join brgd3sup e on e.supkode = b.pur2brgsup and e.brgkode = b.pur2brgkode" & _
                 " join brg d on d.brgkode=b.pur2brgkode left join prs on prs.prskode = a.purprsnomor left join " & _
                 "pttd1 on pttd1.pttkode = a.purpptnomor left join pttd2 ptt on ptt.pttkode = pttd1.pttkode and " & _
@@ -263,7 +263,7 @@ Public Class FrmPORPrint
 
         rptku1 = New RptFrmPORPrint
         ' Month and day are zero-padded but the time parts are not, e.g. 7:05:09 prints as "759".
-        Dim strUser As String = "Dicetak tgl " & NamaUser.ToUpper.Trim & " (" & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " (" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        Dim strUser As String = "Dicetak tgl " & Ps_User.ToUpper.Trim & " (" & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " (" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         rptku1.SetDataSource(rds1)
         rptku1.SetParameterValue("strUser", strUser)
         rptku1.SetParameterValue("crsnama", strcons)

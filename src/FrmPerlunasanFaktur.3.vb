@@ -5,19 +5,24 @@ Partial Public Class FrmPerlunasanFaktur
 
     Dim pEvent As Boolean
     Dim sqlstr, Tracode As String
-    Dim DtCus As DataTable
+    Dim DtCus As New DataTable
     Dim tmpkdcus, tmpstatus, tmpno, tmpcons As String
     Dim tmptgl As DateTime
     Dim tmpjumlah As Decimal
+    ' The number box's tip, the form code's name, today (for the customers owing) and what the
+    ' browse dialog leaves.
+    Dim msgtru As String = "Tekan F1 untuk mencari nomor", frmmsg As String = "Pelunasan Faktur"
+    Dim curdate As String = Now.ToString("yyyy-MM-dd")
+    Dim strno, strtgl, strtgl1, strtgl2, strcus, struang, srtpajak, strbayar, strpiutg, strpor, Strpot1, strpoth, strpot2, strdisc, strtotal As String
 
     Private Sub FrmPerlunasanFaktur_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        User.F_frmrights(ugroup, Me.Text)
-        TbarM.Tools("cEdit").SharedProps.Enabled = True
-        TbarM.Tools("cDelete").SharedProps.Enabled = False
-        If usertype = 1 Then
-            TbarM.Tools("cMenu").SharedProps.Enabled = True
+        User.F_frmrights(Ps_ID10, Me.Text)
+        TbarM.Tools("BtnSave").SharedProps.Enabled = True
+        TbarM.Tools("BtnDel").SharedProps.Enabled = False
+        If Ps_ap11 = 1 Then
+            TbarM.Tools("BtnPrint").SharedProps.Enabled = True
         Else
-            TbarM.Tools("cMenu").SharedProps.Enabled = False
+            TbarM.Tools("BtnPrint").SharedProps.Enabled = False
         End If
 
         TTips.SetToolTip(TBoxNo, msgtru)
@@ -30,15 +35,15 @@ Partial Public Class FrmPerlunasanFaktur
 
         Dim kodeCon As New DataColumn
         Dim nameCon As New DataColumn
-        kodeCon.ColumnName = "custname"
-        nameCon.ColumnName = "custcode"
+        kodeCon.ColumnName = "nama"
+        nameCon.ColumnName = "kode"
         ' Code is added first, so column 0 holds the code and column 1 the name, matching the
         ' reader below and the widths set at the end of the load.
         DtCus.Columns.Add(nameCon)
         DtCus.Columns.Add(kodeCon)
 
         Dim cnn_Cus As New MySqlConnection
-        cnn_Cus = cls.F_con(conhost, conuser, conpass, condb)
+        cnn_Cus = cls.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cnn_Cus.Open()
             '.1 Customer name
@@ -60,7 +65,7 @@ Partial Public Class FrmPerlunasanFaktur
             Loop
             Drd.Close()
 
-            If ucode.Trim = "" Then
+            If Ps_ID.Trim = "" Then
                 sqlstr = "select * from posisigrp where posisi = ''"
                 cmd = New MySqlCommand(sqlstr, cnn_Cus)
                 Drd = cmd.ExecuteReader()
@@ -70,14 +75,14 @@ Partial Public Class FrmPerlunasanFaktur
                     If CInt(IIf(IsDBNull(Drd("idxgrp")), 0, Drd("idxgrp"))) < 2 Then
                         Exit Do
                     Else
-                        TbarM.Tools("cbrowse").SharedProps.Visible = False
+                        TbarM.Tools("BtnSave").SharedProps.Visible = False
                     End If
                     Exit Do
                 Loop
                 Drd.Close()
                 ' Browse was hidden above only when the first row's idxgrp is 2 or more, and in
                 ' that case the user is told they have no transaction rights.
-                If TbarM.Tools("cbrowse").SharedProps.Visible = False Then
+                If TbarM.Tools("BtnSave").SharedProps.Visible = False Then
                     cnn_Cus.Close()
                     MessageBox.Show("User tidak mempunyai hak transaksi...")
                 End If
@@ -114,17 +119,17 @@ Partial Public Class FrmPerlunasanFaktur
             Case 0
                 Pclear()
             Case 1
-                PSave("")
+                simpan_data("")
             Case 2
                 ' No is the default button, so pressing Enter does not delete.
                 If MessageBox.Show("apakah betul data transaksi ini akan dihapus ?", "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-                    PSave("postdel")
+                    simpan_data("postdel")
                 End If
             Case 3
                 Dim frmPrint As New FrmPerlunasanFakturPrint
                 Dim frmParent As FrmMain = Me.MdiParent
                 frmPrint.strcons = TBoxCons.Text
-                frmPrint.intfprint = usertype  'get usertype
+                frmPrint.intfprint = Ps_ap11  'get usertype
                 frmPrint.MdiParent = frmParent
                 frmPrint.Show()
             Case 4
@@ -133,8 +138,8 @@ Partial Public Class FrmPerlunasanFaktur
         End Select
     End Sub
     Sub Pclear()
-        TbarM.Tools("cSave").SharedProps.Enabled = True
-        TbarM.Tools("cDelete").SharedProps.Enabled = False
+        TbarM.Tools("BtnSave").SharedProps.Enabled = True
+        TbarM.Tools("BtnDel").SharedProps.Enabled = False
         ErrProv.Clear()
         pEvent = True
         TBoxNo.Text = ""

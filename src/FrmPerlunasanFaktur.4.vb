@@ -3,13 +3,30 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPerlunasanFaktur
     Inherits System.Windows.Forms.Form
 
-    Dim cn As WELTEVIK
+    Dim cn As New WELTEVIK
     Dim SQL As String
 
     Dim BBaru As Boolean
 
     Dim con As MySqlConnection
-    Dim DtSX As DataTable
+    Dim DtSX As New DataTable
+    ' A payment's header and detail tables (what simpan_data writes) and their columns, the grid's
+    ' columns, the query timeout, the payment kinds and the date format the amounts turn on.
+    Const TFK1 As String = "bukakecb", TFK21 As String = "bukakecbdtl", CmdTimeOut As Integer = 120
+    Const JHKURS As String = "K", PY As String = "PY", DP As String = "DP", DateFormat As String = "yyyy-MM-dd"
+    Dim AdaKoneksi As Integer
+    Private Class FKM0
+        Public Const NoFaktur As String = "Nomor", Urut As String = "nama"
+    End Class
+    Private Class FK1
+        Public Const NoFaktur As String = "Nomor", Tgl As String = "Tgl", Kurs As String = "Jumlah", Rm2 As String = "Keterangan", [Rem] As String = "Customer", SKode As String = "Kode", ACNo As String = "Kanwil", JnsPy As String = "Cabang"
+    End Class
+    Private Class FK2
+        Public Const NoFaktur As String = "Nomor", SKode As String = "Kode", Faktur As String = "NomorNota", [Rem] As String = "Urut", JnsNilai As String = "Urut", No As String = "Urut", Total As String = "Jumlah", JmlOriginal_Pelunasan As String = "Kurs"
+    End Class
+    Private Class TP
+        Public Const No As String = "Nomor", NoFaktur As String = "Pembayaran", Pel As String = "Cus", JmlOriginal_Pelunasan As String = "Bayar", Nilai As String = "Jumlah", JmlAsli As String = "Mutasi", JnsNilai As String = "KasId", Urut As String = "CusId", Tgl As String = "Faktur"
+    End Class
     Dim sNo As String
     Dim sCus As String
     Dim sOrd As String
@@ -26,7 +43,7 @@ Partial Public Class FrmPerlunasanFaktur
         Dim BolOK As Boolean = True
 
         Me.Cursor = Cursors.WaitCursor
-        con = cn.F_con(Username, Password, NamaDatabase, NamaServer)
+        con = cn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
 
         SQL = "select * from " & TFK1 & " where " & FKM0.NoFaktur & "=@NoFaktur"

@@ -7,11 +7,11 @@ Partial Public Class FrmPerlunasanFaktur
     Dim hari As String
 
     Public Function FTampil1(ByVal strsup As String)
-        Me.TbarM.Tools(KodeForm.Pelunasan_Faktur.ToString & ".Edit").SharedProps.Enabled = True
-        Me.TbarM.Tools(KodeForm.Pelunasan_Faktur.ToString & ".Save").SharedProps.Enabled = True
+        Me.TbarM.Tools("BtnBaru").SharedProps.Enabled = True
+        Me.TbarM.Tools("BtnSave").SharedProps.Enabled = True
 
         Me.Cursor = Cursors.WaitCursor
-        Cn2 = Cn.F_con(DB_Var.HostName, DB_Var.Uname, DB_Var.Paswd, DB_Var.DbName)
+        Cn2 = Cn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         hari = ""
 
         Dim drd As MySqlDataReader
@@ -31,9 +31,9 @@ Partial Public Class FrmPerlunasanFaktur
                     "BH.faktur As faktur,   " & _
                     "group_concat(case when DH.kd_pot<>'' then DH.kd_pot else null end order by DH.kd_pot separator ' ') as kd_pot, " & _
                     "BH.dk,BH.sudah_rekon,BH.jam,BH.pcs,BH.gross,BH.disc_tot,BH.disc_rp,BH.disc1,BH.disc2,BH.disc3,BH.hpp,BH.rp_promo,BH.potongan,BH.netto,BH.rp_lain,BH.tot_rp_pot FROM " & _
-                    DB_Var.DbName2 & _
+                    SvrDB_ & _
                     ".bayar_hutang_penjualan as BH " & _
-                    "left JOIN bayar_hutang_penjualan_detail as DH on deleted=0 and BH.no_faktur=DH.no_faktur " & _
+                    "left JOIN bayar_hutang_penjualan_detail as DH on DH.deleted=0 and BH.no_faktur=DH.no_faktur " & _
                     "inner join customer as CUS on CUS.deleted=0 and BH.kd_cs=CUS.kode_cs " & _
                     "WHERE BH.deleted='0' and CUS.kd_slsman=@kd_slsman " & _
                     "and (BH.flag_tutup='0' or BH.flag_tutup='2')  " & _
@@ -117,8 +117,8 @@ Partial Public Class FrmPerlunasanFaktur
         Cn2.Close()
         Me.Cursor = Cursors.Default
         ' Users with access level 1 get Save enabled after loading.
-        If Bdat = True And HakAksesUser = 1 Then
-            Me.TbarM.Tools(KodeForm.Pelunasan_Faktur.ToString & ".Save").SharedProps.Enabled = True
+        If Bdat = True And Ps_ap11 = 1 Then
+            Me.TbarM.Tools("BtnSave").SharedProps.Enabled = True
         End If
 
         Return (Bdat)

@@ -4,13 +4,21 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPerlunasanFaktur
     Inherits System.Windows.Forms.Form
 
+    ' The open period's answer, the cancel mode, the payments' book code, the connection, the new
+    ' payment's state and the values loaded last, which an edit is compared with.
+    Const FX_PERIOD_NULL As String = "", gs_batal As String = "postdel", gs_kode_bk As String = "BK"
+    Dim obj_kon As New WELTEVIK
+    Dim conn As MySqlConnection
+    Dim v_idcust As String, tambah As Boolean = True, tjuas As String = ""
+    Dim asal_tgl As Date, asal_rem As String = "", asal_jum As Decimal
+
     Private Sub simpan_data(ByVal lcstatus As String)
         Cursor = Cursors.WaitCursor
         Dim yes_simpan As Boolean = True
 
         Dim obj_trans As New WELTEVIKTra
         'validasi data entry
-        If obj_trans.F_Period(DTPTgl.Value) <> WELTEVIKTra.FX_PERIOD_NULL Then
+        If obj_trans.F_Period(DTPTgl.Value) <> FX_PERIOD_NULL Then
             Cursor = Cursors.Default
             MessageBox.Show("Tanggal Transaksi " & CDate(DTPTgl.Value) & " Posisi Periode Sudah Ditutup,,!!")
             Exit Sub
@@ -21,7 +29,7 @@ Partial Public Class FrmPerlunasanFaktur
                 ErrProv.SetError(CEdtBayar, "Pilih No Cust Terlebih dahulu")
                 yes_simpan = False
             Else
-                v_idcust = CboCus.ActiveRow.Cells("idcust").Text
+                v_idcust = CboCus.ActiveRow.Cells("kode").Text
             End If
 
             If CEdtBayar.Value = 0 Then
@@ -41,7 +49,7 @@ Partial Public Class FrmPerlunasanFaktur
         End If
 
         cmd = New MySqlCommand(sql, conn)
-        conn = obj_kon.F_con(con_strg_server, con_strg_user, con_strg_password, con_strg_db)
+        conn = obj_kon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         sql = ""
 
         Dim no_bk As Integer
@@ -51,7 +59,7 @@ Partial Public Class FrmPerlunasanFaktur
             conn.Open()
 
             If tambah Then
-                no_bk = obj_trans.F_Generate(gs_kode_bk, tgl_bk)
+                no_bk = obj_trans.F_Generate(gs_kode_bk, Periode_)
                 If no_bk = 0 Then
                     Dim mbox As DialogResult
                     mbox = MessageBox.Show("Tidak Terkoneksi ke Server, Transaksi Gagal Disimpan,, Cek Kembali Koneksi Anda")
@@ -73,7 +81,7 @@ Partial Public Class FrmPerlunasanFaktur
                 sql = ""
                 For Each Row As UltraGridRow In GrdAR.Rows
                     If Row.Cells("debet").Value > 0 Then
-                        sql = sql & "UPDATE piutang SET Kanwil='" & gs_kanwil & "',Bayar=Bayar-" & Row.Cells("nomor").Value _
+                        sql = sql & "UPDATE piutang SET Kanwil='" & Ps_comID & "',Bayar=Bayar-" & Row.Cells("nomor").Value _
                             & " WHERE Kode='" & gs_kode_bk & "' AND Nomor=" & Row.Cells("Jumlah").Value & ";"
                     End If
                 Next
@@ -86,7 +94,7 @@ Partial Public Class FrmPerlunasanFaktur
                 sql = ""
                 If tambah Then
                     sql = "INSERT INTO bukakecb (Kanwil,Cabang,Kode,Nomor,Tgl,Jumlah,Keterangan,Customer) VALUES "
-                    sql = sql & "('" & gs_kanwil & "', '" & gs_cabang & "','" & gs_kode_bk & "','" _
+                    sql = sql & "('" & Ps_comID & "', '" & KodeCabang & "','" & gs_kode_bk & "','" _
                         & no_bk & "','" & v_tgl & "'," _
                         & CEdtBayar.Value & ",'" & MySqlHelper.EscapeString(TBoxRem.Text) & "','" _
                         & v_idcust & "')"
@@ -113,7 +121,7 @@ Partial Public Class FrmPerlunasanFaktur
                         End If
                     End If
                     If sql.Trim <> "" Then
-                        sql = "Kanwil='" & gs_kanwil & "',Cabang='" & gs_cabang & "'," & sql
+                        sql = "Kanwil='" & Ps_comID & "',Cabang='" & KodeCabang & "'," & sql
                         sql = "UPDATE bukakecb SET " & sql _
                             & " WHERE Kode='" & gs_kode_bk & "' AND Nomor=" & no_bk
                     End If
@@ -142,29 +150,29 @@ Partial Public Class FrmPerlunasanFaktur
                         sql = ""
                         If kdcus = 85 Then
                             If s_1 = "" Then
-                                s_1 = "('" & gs_kanwil & "', '" & gs_cabang & "','" & gs_kode_bk & "'," _
+                                s_1 = "('" & Ps_comID & "', '" & KodeCabang & "','" & gs_kode_bk & "'," _
                                     & no_bk & "," & bayar & ",'" & kurs_nota & "','" _
                                     & ddate.ToString("yyyy-MM-dd") & "'," & Row.Cells("nomor").Value & ")"
-                                s_3 = "UPDATE piutang SET Kanwil='" & gs_kanwil & "',Bayar=Bayar+" & bayar _
+                                s_3 = "UPDATE piutang SET Kanwil='" & Ps_comID & "',Bayar=Bayar+" & bayar _
                                     & " WHERE Kode='" & gs_kode_bk & "' AND Nomor=" & kurs_nota & ";"
                             Else
-                                s_1 = s_1 & ",('" & gs_kanwil & "', '" & gs_cabang & "','" & gs_kode_bk & "'," _
+                                s_1 = s_1 & ",('" & Ps_comID & "', '" & KodeCabang & "','" & gs_kode_bk & "'," _
                                     & no_bk & "," & bayar & ",'" & kurs_nota & "','" _
                                     & ddate.ToString("yyyy-MM-dd") & "'," & Row.Cells("nomor").Value & ")"
-                                s_3 = s_3 & "UPDATE piutang SET Kanwil='" & gs_kanwil & "',Bayar=Bayar+" & bayar _
+                                s_3 = s_3 & "UPDATE piutang SET Kanwil='" & Ps_comID & "',Bayar=Bayar+" & bayar _
                                     & " WHERE Kode='" & gs_kode_bk & "' AND Nomor=" & kurs_nota & ";"
                             End If
                         ElseIf kdcurr = 1 Then
                             If bayar = 0 Then
                                 sql = "UPDATE bukakecbdtl SET Coret='Y' WHERE Kode='" & gs_kode_bk & "' AND Nomor='" & no_bk _
                                     & "' AND Urut=" & urut & ";"
-                                s_3 = s_3 & "UPDATE piutang SET Kanwil='" & gs_kanwil & "',Bayar=Bayar-" & Row.Cells("Jumlah").Value _
+                                s_3 = s_3 & "UPDATE piutang SET Kanwil='" & Ps_comID & "',Bayar=Bayar-" & Row.Cells("Jumlah").Value _
                                     & " WHERE Kode='" & gs_kode_bk & "' AND Nomor=" & kurs_nota & ";"
                             Else
-                                sql = "Kanwil='" & gs_kanwil & "',Cabang='" & gs_cabang & "',Jumlah=" & bayar
+                                sql = "Kanwil='" & Ps_comID & "',Cabang='" & KodeCabang & "',Jumlah=" & bayar
                                 sql = "UPDATE bukakecbdtl SET " & sql & " WHERE Kode='" & gs_kode_bk & "' AND Nomor='" & no_bk _
                                     & "' AND Urut=" & urut & ";"
-                                s_3 = s_3 & "UPDATE piutang SET Kanwil='" & gs_kanwil & "',Bayar=Bayar+" & (bayar - Row.Cells("Jumlah").Value) _
+                                s_3 = s_3 & "UPDATE piutang SET Kanwil='" & Ps_comID & "',Bayar=Bayar+" & (bayar - Row.Cells("Jumlah").Value) _
                                     & " WHERE Kode='" & gs_kode_bk & "' AND Nomor=" & kurs_nota & ";"
                             End If
                             If s_2 = "" Then

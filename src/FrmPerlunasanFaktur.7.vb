@@ -25,8 +25,8 @@ Partial Public Class FrmPerlunasanFaktur
             Else
                 ' A blank number enables saving only when cFrm is True and a = 1. Focus still
                 ' moves on to the date.
-                If a = 1 And cFrm = True Then
-                    TbarM.Tools("BTSimpan").SharedProps.Enabled = True
+                If RightsVar.Kadd And cFrm = True Then
+                    TbarM.Tools("BtnSave").SharedProps.Enabled = True
                 End If
             End If
             DTPTgl.Focus()
@@ -49,11 +49,11 @@ Partial Public Class FrmPerlunasanFaktur
                 ' is never tried.
                 If Not DTPTgl.Value.ToString = DteTgl.ToString Then
                     If cFrm = True Then
-                        If a = 1 Then
-                            TbarM.Tools("BTSimpan").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TbarM.Tools("BtnSave").SharedProps.Enabled = True
                         End If
-                    ElseIf b = 1 And StrStatus <> "Posting" Then
-                        TbarM.Tools("BTSimpan").SharedProps.Enabled = True
+                    ElseIf RightsVar.Kedit And StrStatus <> "Posting" Then
+                        TbarM.Tools("BtnSave").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -96,8 +96,8 @@ Partial Public Class FrmPerlunasanFaktur
                             If StrKdTbl <> CboCus.Rows(i).Cells("kode").Value Then
                                 ' Without save permission the loop stops here, so FTampil1 is not
                                 ' called either.
-                                If (cFrm = True And a = 1) Or (cFrm = False And b = 1 And StrStatus <> "Posting") Then
-                                    TbarM.Tools("BTSimpan").SharedProps.Enabled = True
+                                If (cFrm = True And RightsVar.Kadd) Or (cFrm = False And RightsVar.Kedit And StrStatus <> "Posting") Then
+                                    TbarM.Tools("BtnSave").SharedProps.Enabled = True
                                 Else
                                     Exit For
                                 End If
@@ -126,8 +126,8 @@ Partial Public Class FrmPerlunasanFaktur
             For i As Integer = 0 To CboCus.Rows.Count - 1
                 If CboCus.Text.Trim = CboCus.Rows(i).Cells("nama").Value.ToString.Trim Then
                     If StrKdTbl <> CboCus.Rows(i).Cells("kode").Value Then
-                        If (cFrm = True And a = 1) Or (cFrm = False And b = 1 And StrStatus <> "Posting") Then
-                            TbarM.Tools("BTSimpan").SharedProps.Enabled = True
+                        If (cFrm = True And RightsVar.Kadd) Or (cFrm = False And RightsVar.Kedit And StrStatus <> "Posting") Then
+                            TbarM.Tools("BtnSave").SharedProps.Enabled = True
                             If cFrm = True Then
                                 If FTampil1(CboCus.Rows(i).Cells("kode").Value) = True Then
                                     Pclear()
@@ -169,12 +169,12 @@ Partial Public Class FrmPerlunasanFaktur
                 ' The remark counts as changed when its text differs from StrNmTbl.
                 If Not TBoxRem.Text = StrNmTbl Then
                     If cFrm = True Then
-                        If a = 1 Then
-                            TbarM.Tools("BTSimpan").SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TbarM.Tools("BtnSave").SharedProps.Enabled = True
                         End If
                     Else
-                        If b = 1 And StrStatus <> "Posting" Then
-                            TbarM.Tools("BTSimpan").SharedProps.Enabled = True
+                        If RightsVar.Kedit And StrStatus <> "Posting" Then
+                            TbarM.Tools("BtnSave").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -187,14 +187,14 @@ Partial Public Class FrmPerlunasanFaktur
             ' When x is 0, saving needs a = 1. Otherwise, with b = 1 and the document not posted,
             ' Bayar is reset to 0.
             If GrdAR.ActiveRow.Cells("x").Value = 0 Then
-                If a = 1 And StrStatus <> "Posting" Then
-                    TbarM.Tools("BTSimpan").SharedProps.Enabled = True
+                If RightsVar.Kadd And StrStatus <> "Posting" Then
+                    TbarM.Tools("BtnSave").SharedProps.Enabled = True
                 End If
-            ElseIf b = 1 And StrStatus <> "Posting" Then
+            ElseIf RightsVar.Kedit And StrStatus <> "Posting" Then
                 ' This reset runs before phitung1, so an edit to Bayar on such a row is
                 ' recalculated as 0.
                 GrdAR.ActiveRow.Cells("Bayar").Value = 0
-                TbarM.Tools("BTSimpan").SharedProps.Enabled = True
+                TbarM.Tools("BtnSave").SharedProps.Enabled = True
             End If
 
             ' Only edits to the Bayar column trigger a recalculation. The key is lowercased, so

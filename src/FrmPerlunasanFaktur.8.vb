@@ -6,6 +6,9 @@ Partial Public Class FrmPerlunasanFaktur
     Inherits System.Windows.Forms.Form
 
     Private jenis As String
+    ' The credit kind, the buy and sell payment flags and the grid's key column.
+    Const cKredit As String = "K", kunci As String = "nomor"
+    Dim zBeliDev, zJualDev As Integer
 
     ''' <summary>
     ''' Handles the cell button: caps the payment at the remaining balance, sets bSelected, then
@@ -18,11 +21,11 @@ Partial Public Class FrmPerlunasanFaktur
                     ' The Payment tool changes state only when jenis is not cKredit and the
                     ' matching zBeliDev or zJualDev flag is 1.
                     If zBeliDev = 1 And jenis <> cKredit Then
-                        TbarM.Tools("Payment").SharedProps.Enabled = True
+                        TbarM.Tools("BtnSave").SharedProps.Enabled = True
                     End If
                 ElseIf zJualDev = 1 And jenis <> cKredit Then
                     GrdAR.ActiveRow.Cells("bayar").Value = 0
-                    TbarM.Tools("Payment").SharedProps.Enabled = False
+                    TbarM.Tools("BtnSave").SharedProps.Enabled = False
                 End If
                 If GrdAR.ActiveRow.Cells("selected").Value = False Then
                     ' A payment above the balance is cut down to it. For example, sisa 300 and

@@ -5,6 +5,8 @@ Public Class FrmPerlunasanFakturPrint
     Private m_Fs As New WELTEVIKTra
     Public strpes, strcons As String
     Public intfprint As Integer
+    ' The invoice number prefix the checks and the report keep to (none: every number).
+    Dim KD_TK As String = ""
     Private Sub FrmPerlunasanFakturPrint_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Dim ok_ As Boolean
         ok_ = TBoxNo1.Focus
@@ -103,10 +105,10 @@ Public Class FrmPerlunasanFakturPrint
         Dim con As New MySqlConnection
         Dim cmd As MySqlCommand
         Dim dr As MySqlDataReader
-        Servr_Name = SvrName
-        User_Name = UsrName
-        Password = PsWrd
-        DB_Name = DBName
+        Servr_Name = Ps_Server
+        User_Name = Ps_User_A
+        Password = Ps_Pass_S
+        DB_Name = SvrDB_
 
         con = M_F.F_con(Servr_Name, User_Name, Password, DB_Name)
         Dim sqltext As String
@@ -155,7 +157,7 @@ Public Class FrmPerlunasanFakturPrint
 
         Me.Cursor = Cursors.WaitCursor
         Dim sqltext As String = ""
-        con = M_F.F_con(SvrName, UsrName, PsWrd, DBName)
+        con = M_F.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim strformcode As String = m_Fs.F_formcode("Form Faktur Penjualan")
         Dim ds As New DSJual
@@ -230,7 +232,7 @@ Public Class FrmPerlunasanFakturPrint
         Dim strtglcetak As String
         ' The date comes out as yyyyMMdd with zero padding. The time parts are not padded, so
         ' 9:05:03 gives "953".
-        strtglcetak = "Tgl Cetak : " & NamaUser.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        strtglcetak = "Tgl Cetak : " & Ps_User.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         rptj.SetDataSource(ds)
         rptj.SetParameterValue("DTGLCETAK", strtglcetak)
         rptj.SetParameterValue("CONS", strcons)

@@ -3,7 +3,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPerlunasanPO
     Inherits System.Windows.Forms.Form
 
-    Dim Fr As WELTEVIKUser
+    Dim Fr As New WELTEVIKUser
+    Dim XNoDel As Boolean
     Private Sub FrmPerlunasanPO_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Runs on every activation, so focus goes back to the number box each time the user
         ' returns to this form.
@@ -12,16 +13,16 @@ Partial Public Class FrmPerlunasanPO
     Private Sub FrmPerlunasanPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' This runs before the toolbar lines below, so they read _Save, _Delete and _isAdmin as
         ' they stand after this call, on each focus.
-        Fr.F_frmrights(FrmName, Tag)
+        Fr.F_frmrights(Ps_Group, Tag)
         ' Save gets _Save itself only when it equals WOSave.Write, and False otherwise. The value
         ' is converted to Boolean, so Save turns on only if WOSave.Write is nonzero.
-        TbarM.Tools("Save").SharedProps.Enabled = IIf(_Save = WOSave.Write, _Save, False)
-        If _isAdmin = XNoDel Then
+        TbarM.Tools("Save").SharedProps.Enabled = IIf(Kadd = True, Kadd, False)
+        If Kadmin = XNoDel Then
             ' As with Save, Delete is on only when _Delete equals WODelete.Del and that value is
             ' nonzero. Any other value turns it off.
-            TbarM.Tools("Delete").SharedProps.Enabled = IIf(_Delete = WODelete.Del, _Delete, False)
+            TbarM.Tools("Delete").SharedProps.Enabled = IIf(Kdel = True, Kdel, False)
         Else
-            TbarM.Tools("Delete").SharedProps.Enabled = IIf(_Delete = WODelete.Del, _Delete, False)
+            TbarM.Tools("Delete").SharedProps.Enabled = IIf(Kdel = True, Kdel, False)
         End If
     End Sub
 End Class

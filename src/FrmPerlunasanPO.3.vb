@@ -3,30 +3,35 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPerlunasanPO
     Inherits System.Windows.Forms.Form
 
-    Dim MyKoneksi As WELTEVIK
-    Dim Keuser As WELTEVIKUser
+    Dim MyKoneksi As New WELTEVIK
+    Dim Keuser As New WELTEVIKUser
+    ' The PO passed in and what the browse dialog leaves behind.
+    Private Class WELTEVIKVarGlobal
+        Friend Shared nopo As String = ""
+        Friend Shared formkode, kodebarang, kodewarna, kodePriceLvl, namabarang, namawarna, satkode1, sat1, satkode2, sat2, satkode3, sat3jum1, sat3, satjum2, formnote As String
+    End Class
     Dim FNewRec As Boolean
     Dim StrSqlStmt As String
     Dim StrSqlCon As String
     Dim MySqlcmd As MySqlCommand
-    Dim DtOutstanding As DataTable
+    Dim DtOutstanding As New DataTable
     Dim StrParam1, StrParam2, StrParam3 As String
     Dim TglParam As DateTime
     Dim DecParam As Decimal
     Dim StrParam4 As String
 
     Private Sub FrmPerlunasanPO_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Keuser.F_frmrights(Me, Login.UserLoginID)
+        Keuser.F_frmrights(Ps_Group, Me.Name)
 
-        TbarM.Tools.Item("SMPN").SharedProps.Enabled = IIf(WELTEVIKVarGlobal.userupdate = 0, False, True)
-        TbarM.Tools.Item("SHPS").SharedProps.Enabled = IIf(WELTEVIKVarGlobal.userdelete = 0, False, True)
+        TbarM.Tools.Item("SMPN").SharedProps.Enabled = IIf(Kedit = 0, False, True)
+        TbarM.Tools.Item("SHPS").SharedProps.Enabled = IIf(Kdel = 0, False, True)
 
         ' Delete stays enabled only when both userall and userdelete are nonzero. This
         ' overrides the setting made two lines above.
-        If WELTEVIKVarGlobal.userall = 0 Then
+        If Ps_ap11 = 0 Then
             TbarM.Tools.Item("SHPS").SharedProps.Enabled = False
         Else
-            TbarM.Tools.Item("SHPS").SharedProps.Enabled = IIf(WELTEVIKVarGlobal.userdelete = 0, False, True)
+            TbarM.Tools.Item("SHPS").SharedProps.Enabled = IIf(Kdel = 0, False, True)
         End If
 
         TTips.SetToolTip(TBoxNo, "Nomor Pembayaran Nota")
@@ -47,7 +52,7 @@ Partial Public Class FrmPerlunasanPO
         DtOutstanding.Columns.Add(col2)
         DtOutstanding.Columns.Add(col1)
         Dim MyCmd As New MySqlConnection
-        MyCmd = MyKoneksi.F_con(HostName, UserName, Pwd, DBName)
+        MyCmd = MyKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
 
             MyCmd.Open()
@@ -131,11 +136,11 @@ Partial Public Class FrmPerlunasanPO
             Case 0
                 Call Pclear()
             Case 1
-                Call FProses("")
+                Call prosesTrx("")
             Case 2
                 ' No is the default button, so pressing Enter does not delete.
                 If MessageBox.Show("Delete data ?", "PELENGKAP DATA", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-                    Call FProses("delete")
+                    Call prosesTrx("BARUU")
                 End If
             Case 3
                 Dim FrmPembayaranPur As New FrmPerlunasanPOPrint
@@ -144,7 +149,7 @@ Partial Public Class FrmPerlunasanPO
                 ' The print form receives the receipt code from TBoxCons and uses userall as
                 ' its print flag.
                 FrmPembayaranPur.strcons = TBoxCons.Text
-                FrmPembayaranPur.intfprint = WELTEVIKVarGlobal.userall
+                FrmPembayaranPur.intfprint = Ps_ap11
                 FrmPembayaranPur.MdiParent = FrmMain
                 FrmPembayaranPur.Show()
             Case 4

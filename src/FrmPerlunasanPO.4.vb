@@ -1,12 +1,12 @@
 Partial Public Class FrmPerlunasanPO
     Inherits System.Windows.Forms.Form
 
-    Dim Main As WELTEVIK
+    Dim Main As New WELTEVIK
     Dim FBatal As Boolean
 
     Dim Str As String
     Dim Cmd As MySql.Data.MySqlClient.MySqlCommand
-    Dim DT As DataTable
+    Dim DT As New DataTable
     Dim Status, Nomor, [Rem], Sup As String
     Dim Tanggal As Date
     Dim Bayar As Decimal
@@ -16,12 +16,12 @@ Partial Public Class FrmPerlunasanPO
         TbarM.Tools.Item("Hapus").SharedProps.Enabled = True
         Me.Cursor = Cursors.WaitCursor
 
-        Conn = Main.F_con(GServer, GUid, GPwd, GDB)
-        Str = "Select * from " & GDBWeltevik & ".pelunasanpoh Where trno = @trno"
+        Conn = Main.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+        Str = "Select * from " & SvrDB_ & ".pelunasanpoh Where trno = @trno"
         Status = ""
 
         Dim DR As MySql.Data.MySqlClient.MySqlDataReader
-        Dim FStatus As Boolean = True
+        Dim FStatus As Boolean = False
 
         ' Clearing first keeps a reload from stacking rows on the previous record.
         DtAr.Rows.Clear()
@@ -62,8 +62,8 @@ Partial Public Class FrmPerlunasanPO
             DR.Close()
             Dim Tra As New WELTEVIKTra
             If FStatus = True Then
-                Str = "select jr.*, po.noreff from " & GDBWeltevik & ".pelunasanpod  jr " & _
-                    "left join " & GDBWeltevik & ".bikinpoh po on po.trno = jr.idpo " & _
+                Str = "select jr.*, po.noreff from " & SvrDB_ & ".pelunasanpod  jr " & _
+                    "left join " & SvrDB_ & ".bikinpoh po on po.trno = jr.idpo " & _
                     "Where jr.trno = @trno"
                 Cmd = New MySql.Data.MySqlClient.MySqlCommand(Str, Conn)
                 Cmd.Parameters.AddWithValue("@trno", strtrno)
@@ -100,7 +100,7 @@ Partial Public Class FrmPerlunasanPO
             ' Outstanding lines are the order detail rows whose nopo equals the Sup value read
             ' from the header.
             Str = "select * "
-            Str = Str & "from " & GDBWeltevik & ".bikinpodt " & _
+            Str = Str & "from " & SvrDB_ & ".bikinpodt " & _
                 "Where nopo = @sup"
 
             Cmd = New MySql.Data.MySqlClient.MySqlCommand(Str, Conn)
@@ -168,7 +168,7 @@ Partial Public Class FrmPerlunasanPO
         Conn.Close()
 
         If FStatus = True Then
-            If Status <> "MODIFY" And HLevel = 0 Then
+            If Status <> "MODIFY" And Ps_ap11 = 0 Then
                 TbarM.Tools.Item("Simpan").SharedProps.Enabled = True
             End If
         End If

@@ -3,7 +3,11 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmPerlunasanPO
     Inherits System.Windows.Forms.Form
 
-    Dim cMod As WELTEVIK
+    Dim cMod As New WELTEVIK
+    ' The command timeout (0: none) and whether AR and SO are kept apart (0: no).
+    Private Class S
+        Friend Shared CommandTimeout As Integer = 0, separate_ar_so As Integer = 0
+    End Class
     Dim CnPO As MySqlConnection
     Dim StrKonPO As String
     Dim CmPO As MySqlCommand
@@ -16,11 +20,11 @@ Partial Public Class FrmPerlunasanPO
         TbarM.Tools(1).SharedProps.Enabled = False
         TbarM.Tools(2).SharedProps.Enabled = False
         Cursor = Cursors.WaitCursor
-        CnPO = cMod.F_con(S.CommandTimeout, S.ServerName,
-                            S.UserID, S.Pwd)
+        CnPO = cMod.F_con(Ps_Server, Ps_User_A,
+                            Ps_Pass_S, SvrDB_)
         StrSupplier = ""
         Dim dtrPO As MySqlDataReader
-        Dim isi As Boolean = True
+        Dim isi As Boolean = False
         ' Clears earlier rows so a repeat call does not add a second copy of the list.
         DtAr.Rows.Clear()
         Try
@@ -36,7 +40,7 @@ tdate,
 suppliername
 "
             StrKonPO = StrKonPO & "FROM
-" & S.DBName & ".d_productbuy AS PRO
+" & SvrDB_ & ".d_productbuy AS PRO
 WHERE
 pricetype = '4' AND PRO.supplieridnumber=@strsup
 AND PRO.bayar = pro.total and 

@@ -8,6 +8,15 @@ Partial Public Class FrmPerlunasanPO
     ''' Status "BARUU" cancels the settlement shown; any other value saves it, as a new record when
     ''' Baru is set and as an edit otherwise.
     ''' </summary>
+    ' The settlement's statement text and connection, the new-record flag with the number kept, the
+    ' supplier, division and number kind, the computer, and the values as loaded.
+    Dim SqlCmd As String = ""
+    Dim Con As MySqlConnection
+    Dim Baru As Boolean = True, iNo As String = ""
+    Dim kdSup As String, ledDIV As String = "", kdJenis As String = ""
+    Dim UserPC As String = Environment.MachineName
+    Dim tgl_trans As Date, remLama As String, dlbr As Decimal
+
     Private Sub prosesTrx(ByVal status As String)
         Cursor = Cursors.WaitCursor
         Dim cek As Boolean = False
@@ -56,10 +65,10 @@ Partial Public Class FrmPerlunasanPO
             '============================================================================================================
             '  create new koneksi
             '============================================================================================================
-            cmd = New MySqlCommand(SqlCmd, Con)
+            Con = Konek.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             ' Every command that is executed below is created after this line, so each one runs on
             ' this connection.
-            Con = LM.F_con(DbServer, DbUser, DbPass, DbName)
+            cmd = New MySqlCommand(SqlCmd, Con)
             SqlCmd = ""
 
             Dim ttm As String
@@ -104,7 +113,7 @@ Partial Public Class FrmPerlunasanPO
 
                 SqlCmd = ""
                 cmd = New MySqlCommand("", Con)
-                cmd.Parameters.AddWithValue("@uid", UserID)
+                cmd.Parameters.AddWithValue("@uid", Ps_ID)
                 cmd.Parameters.AddWithValue("@div", ledDIV)
                 For Each g As UltraGridRow In GrdAR.Rows
                     ' Only rows that actually paid something have a balance to restore; the header
@@ -158,7 +167,7 @@ Partial Public Class FrmPerlunasanPO
                     ' If nothing changed, no header update is run.
                     If SqlCmd.Trim <> "" Then
                         SqlCmd = " SET UserID = @uid, UserPC = @upc," & SqlCmd
-                        SqlCmd = "UPDATE ap_perlunasan" & SqlCmd & " where KodeDiv = @div and NoBukti = @no"
+                        SqlCmd = "UPDATE ap_perlunasan" & SqlCmd & " where PEPKodeDiv = @div and PEPNo = @no"
                     End If
                 End If
 
@@ -169,7 +178,7 @@ Partial Public Class FrmPerlunasanPO
                     ' of them, an edit only some.
                     cmd.Parameters.AddWithValue("@ket", TBoxRem.Text)
                     cmd.Parameters.AddWithValue("@kdsup", kdSup)
-                    cmd.Parameters.AddWithValue("@uid", UserID)
+                    cmd.Parameters.AddWithValue("@uid", Ps_ID)
                     cmd.Parameters.AddWithValue("@upc", UserPC)
                     cmd.Parameters.AddWithValue("@div", ledDIV)
                     cmd.Parameters.AddWithValue("@no", griid)
@@ -195,7 +204,7 @@ Partial Public Class FrmPerlunasanPO
                 ' The fixed parameters are added first, so every value bound inside the loop gets
                 ' a later, unique name.
                 cmd = New MySqlCommand("", Con)
-                cmd.Parameters.AddWithValue("@uid", UserID)
+                cmd.Parameters.AddWithValue("@uid", Ps_ID)
                 cmd.Parameters.AddWithValue("@upc", UserPC)
                 cmd.Parameters.AddWithValue("@div", ledDIV)
                 cmd.Parameters.AddWithValue("@no", griid)
@@ -242,7 +251,7 @@ Partial Public Class FrmPerlunasanPO
                                 ' by the difference. With 300 paid before, 500 now lowers the
                                 ' balance by 200, while 100 now raises it by 200.
                                 SqlCmd = " SET UserID = @uid, UserPC = @upc, PEPJumlah = " & BindValue(cmd, tAmt)
-                                SqlCmd = "UPDATE ap_perlunasan_d" & SqlCmd & " where KodeDiv = @div and PEPNo = @no and PEPPeriod = " & BindValue(cmd, tperiod) & "; "
+                                SqlCmd = "UPDATE ap_perlunasan_d" & SqlCmd & " where PEPKodeDiv = @div and PEPNo = @no and PEPPeriod = " & BindValue(cmd, tperiod) & "; "
                                 sqlAR = sqlAR & "UPDATE ap_piutangdagang SET UserID = @uid, ARsaldo = ARsaldo - " & BindValue(cmd, tAmt - h.Cells(10).Value) & " where KodeDiv = @div and NoBukti = " & BindValue(cmd, h.Cells(2).Value) & "; "
                                 sqlAR = sqlAR & "UPDATE ap_piutangdagang_d SET UserID = @uid, ARsaldo = ARsaldo - " & BindValue(cmd, tAmt - h.Cells(10).Value) & " where KodeDiv = @div and NoBukti = " & BindValue(cmd, vNo) & "; "
                             End If

@@ -2,7 +2,9 @@ Partial Public Class FrmPerlunasanPO
     Inherits System.Windows.Forms.Form
 
     Dim SaveMode As Boolean
-    Dim DtCbo As DataTable
+    Dim DtCbo As New DataTable
+    ' The browse key FBrw handles.
+    Dim FBrw_PO_Lunas As String = "browse"
     Dim StSave As String
     Dim MinRemark As String
     Dim SupCdLama As String
@@ -16,13 +18,13 @@ Partial Public Class FrmPerlunasanPO
             If TBoxNo.Text.Trim <> "" Then
                 ' A True result from FTampil0 is the failure case: the error is shown, the form is
                 ' cleared and focus stays on the number box.
-                If FTampil0(TBoxNo.Text) = True Then
+                If FTampil0(TBoxNo.Text) = False Then
                     ErrProv.SetError(TBoxNo, "Nomor Invoice Tidak Ada Atau Tanggal Pelunasan PPN Terlalu Lama!")
                     Call Pclear()
                     TBoxNo.Focus()
                     Exit Sub
                 End If
-            ElseIf AksesUm = aksesUa And SaveMode Then
+            ElseIf Kadd And SaveMode Then
                 TbarM.Tools("Delete").SharedProps.Enabled = True
             End If
             DTPTgl.Focus()
@@ -45,13 +47,13 @@ Partial Public Class FrmPerlunasanPO
                 ' day, such as 09:00 to 17:30 on the same date, leaves Save disabled.
                 If d.ToString("yyyy/MM/dd") <> TanggalMin.ToString("yyyy/MM/dd") Then
                     If SaveMode = True Then
-                        If AksesUm = aksesUa Then
+                        If Kadd Then
                             TbarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
                         ' When SaveMode is False, Save also needs AksesUh, and a StSave of "0"
                         ' keeps it disabled.
-                        If AksesUh = aksesUa And StSave <> "0" Then
+                        If Kedit And StSave <> "0" Then
                             TbarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
@@ -75,7 +77,7 @@ Partial Public Class FrmPerlunasanPO
                     Next
 
                     If supcd.Trim <> "" Then
-                        If FTampil1(CboSup.ActiveRow.Cells("Sup_CD").Text) = True Then
+                        If FTampil1(CboSup.ActiveRow.Cells("Sup_CD").Text) = False Then
                             Pclear()
                             CboSup.Focus()
                             Exit Sub
@@ -95,10 +97,10 @@ Partial Public Class FrmPerlunasanPO
                             ' SupCdLama. The Exit For below stops at the first matching name, so
                             ' when two rows share a name, the first row decides.
                             If SupCdLama <> CboSup.Rows(i).Cells("Sup_CD").Value Then
-                                If (AksesUm = aksesUa And SaveMode) Or (AksesUh = aksesUa And SaveMode = False And StSave <> "0") Then
+                                If (Kadd And SaveMode) Or (Kedit And SaveMode = False And StSave <> "0") Then
                                     TbarM.Tools("Save").SharedProps.Enabled = True
                                     If SaveMode = True Then
-                                        If FTampil1(CboSup.Rows(i).Cells("Sup_CD").Text) = True Then
+                                        If FTampil1(CboSup.Rows(i).Cells("Sup_CD").Text) = False Then
                                             Call Pclear()
                                             CboSup.Focus()
                                             Exit Sub
@@ -122,10 +124,10 @@ Partial Public Class FrmPerlunasanPO
             For i As Integer = 0 To CboSup.Rows.Count - 1
                 If CboSup.Text.Trim = CboSup.Rows(i).Cells("Supplier").Value.ToString.Trim Then
                     If SupCdLama <> CboSup.Rows(i).Cells("Sup_CD").Value Then
-                        If (AksesUm = aksesUa And SaveMode) Or (AksesUh = aksesUa And SaveMode = False And StSave <> "0") Then
+                        If (Kadd And SaveMode) Or (Kedit And SaveMode = False And StSave <> "0") Then
                             TbarM.Tools("Save").SharedProps.Enabled = True
                             If SaveMode = True Then
-                                If FTampil1(CType(CboSup.Rows(i).Cells("Sup_CD").Value, String)) = True Then
+                                If FTampil1(CType(CboSup.Rows(i).Cells("Sup_CD").Value, String)) = False Then
                                     Call Pclear()
                                     CboSup.Focus()
                                     Exit Sub
@@ -155,11 +157,11 @@ Partial Public Class FrmPerlunasanPO
                 ' The comparison is not trimmed, so adding only a space still enables Save.
                 If TBoxRem.Text <> MinRemark Then
                     If SaveMode = True Then
-                        If AksesUm = aksesUa Then
+                        If Kadd Then
                             TbarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        If AksesUh = aksesUa And StSave <> "0" Then
+                        If Kedit And StSave <> "0" Then
                             TbarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     End If
@@ -174,10 +176,10 @@ Partial Public Class FrmPerlunasanPO
             ' A line whose Flag is already 0 needs the AksesUm right to enable Save. Any other
             ' line needs AksesUh and is then set to Flag 0, which marks it as edited.
             If GrdAR.ActiveRow.Cells("Flag").Value = 0 Then
-                If AksesUm = aksesUa And StSave <> "0" Then
+                If Kadd And StSave <> "0" Then
                     TbarM.Tools("Save").SharedProps.Enabled = True
                 End If
-            ElseIf AksesUh = aksesUa And StSave <> "0" Then
+            ElseIf Kedit And StSave <> "0" Then
                 GrdAR.ActiveRow.Cells("Flag").Value = 0
                 TbarM.Tools("Save").SharedProps.Enabled = True
             End If

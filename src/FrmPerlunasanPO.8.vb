@@ -16,7 +16,7 @@ Partial Public Class FrmPerlunasanPO
                 Select Case True
                     Case GrdAR.ActiveRow.Cells("jenis").Value = "H"
                         ' User code 1 or branch 001 leave the kpx tool and hamp_cb as they are.
-                        If xKdUsrInprogram = 1 Or m_keycab = "001" Then
+                        If Ps_ID = "1" Or m_keycab = "001" Then
                         Else
                             If GrdAR.ActiveRow.Cells("hamp_cb").Value = True Then
                                 TbarM.Tools("kpx").SharedProps.Enabled = True
@@ -25,7 +25,7 @@ Partial Public Class FrmPerlunasanPO
                             End If
                         End If
                     Case GrdAR.ActiveRow.Cells("jenis").Value = "D"
-                        If xKdUsrInProgRam = 1 Or m_keycab = "001" Then
+                        If Ps_ID = "1" Or m_keycab = "001" Then
                         Else
                             If GrdAR.ActiveRow.Cells("hampd_cb").Value = True Then
                                 ' A detail row takes its hamp_cb flag from hampd_cb.
@@ -141,7 +141,7 @@ Partial Public Class FrmPerlunasanPO
                 Case GrdAR.ActiveRow.Cells("jenis").Value = "H"
                     ' User code 1 or branch 001 skip both the overpayment check and the Rmmatabaru
                     ' update for the active row.
-                    If xKdUsrInProgRam = 1 Or m_keycab = "001" Then
+                    If Ps_ID = "1" Or m_keycab = "001" Then
                     Else
                         Select Case True
                             ' An overpayment resets the payment to 0 and leaves the remaining
@@ -159,7 +159,7 @@ Partial Public Class FrmPerlunasanPO
                         End Select
                     End If
                 Case GrdAR.ActiveRow.Cells("jenis").Value = "D"
-                    If xKdUsrInProgRam = 1 Or m_keycab = "001" Then
+                    If Ps_ID = "1" Or m_keycab = "001" Then
                     Else
                         Select Case True
                             Case GrdAR.ActiveRow.Cells("Rllapini").Value > GrdAR.ActiveRow.Cells("Rmmataua").Value

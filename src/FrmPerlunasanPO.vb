@@ -70,6 +70,15 @@ Partial Public Class FrmPerlunasanPO
     Dim DTime As Date
     Dim DecSisa As Decimal
 
+    ' Hidden lookup: the designer names its texts only by hex names. They are read by name from the
+    ' program's resources, the way My.Resources does; none of them is shipped here, so each reads as
+    ' Nothing.
+    Private Class ResourceUtil
+        Friend Shared Function GetString(ByVal name As String) As String
+            Return My.Resources.ResourceManager.GetString(name)
+        End Function
+    End Class
+
     ''' <summary>
     ''' The WithEvents controls stay Nothing until InitializeComponent assigns them, so nothing may
     ''' use them before this call.

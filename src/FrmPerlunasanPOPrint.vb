@@ -7,6 +7,16 @@ Public Class FrmPerlunasanPOPrint
     Public strcons As String
     Public intfprint As Integer
 
+    ' Hidden lookup: the messages are named only by key. They are read by name from the program's
+    ' resources, the way My.Resources does; none of them is shipped here, so each reads as Nothing.
+    Private Enum StandardMsg
+        kodesalah
+        synerror
+    End Enum
+    Private Function Pesan(ByVal key As StandardMsg) As String
+        Return My.Resources.ResourceManager.GetString(key.ToString)
+    End Function
+
 
     Private Sub FrmPerlunasanPOPrint_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         TBoxNo1.Focus()
@@ -43,11 +53,11 @@ Public Class FrmPerlunasanPOPrint
     End Sub
 
     Private Sub TBoxNo1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo1.MouseDown
-        If e.Button = Windows.Forms.MouseButtons.Right Then Me.TBoxNo1.Text = FBrw("IDSup", Me.TBoxNo1.Text)
+        If e.Button = Windows.Forms.MouseButtons.Right Then Me.TBoxNo1.Text = FrmBrowse.FBrw("IDSup", Me.TBoxNo1.Text)
     End Sub
 
     Private Sub TBoxNo1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo1.KeyUp
-        If e.KeyCode = Keys.F1 Then Me.TBoxNo1.Text = FBrw("IDSup", Me.TBoxNo1.Text)
+        If e.KeyCode = Keys.F1 Then Me.TBoxNo1.Text = FrmBrowse.FBrw("IDSup", Me.TBoxNo1.Text)
 
         ' A valid number is copied into TBoxNo2, so the default range is that single number. An
         ' unknown number is cleared and focus stays here. An empty box skips the check.
@@ -65,11 +75,11 @@ Public Class FrmPerlunasanPOPrint
     End Sub
 
     Private Sub TBoxNo2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo2.MouseDown
-        If e.Button = Windows.Forms.MouseButtons.Right Then Me.TBoxNo2.Text = FBrw("IDSup", Me.TBoxNo2.Text)
+        If e.Button = Windows.Forms.MouseButtons.Right Then Me.TBoxNo2.Text = FrmBrowse.FBrw("IDSup", Me.TBoxNo2.Text)
     End Sub
 
     Private Sub TBoxNo2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo2.KeyUp
-        If e.KeyCode = Keys.F1 Then Me.TBoxNo2.Text = FBrw("IDSup", Me.TBoxNo2.Text)
+        If e.KeyCode = Keys.F1 Then Me.TBoxNo2.Text = FrmBrowse.FBrw("IDSup", Me.TBoxNo2.Text)
 
         If e.KeyCode = Keys.Enter Then
             If TBoxNo2.Text.Trim <> "" Then
@@ -89,7 +99,7 @@ Public Class FrmPerlunasanPOPrint
     Private Function FGetData(ByVal Perlunasanpo As String) As Boolean
         Cursor = Cursors.WaitCursor
         Dim Conn As New MySqlConnection
-        Conn = fungsi.F_con(Status.SvrUsr, Status.SvrPwd, Status.SvrDtb, Status.DtbPwd)
+        Conn = fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim Sqlstring As String
         Dim intQty As Integer = 0
         Dim blnFGetData As Boolean = False
@@ -126,7 +136,7 @@ Public Class FrmPerlunasanPOPrint
         Dim Conn As New MySqlConnection
         Cursor = Cursors.WaitCursor
         Dim sqlstr As String = ""
-        Conn = fungsi.F_con(Status.SvrUsr, Status.SvrPwd, Status.SvrDtb, Status.DtbPwd) 'call koneksi
+        Conn = fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_) 'call koneksi
         Dim Data As DSBeli = New DSBeli
         Dim FormCode As String = FgCode.F_formcode("FrmPerlunasanPO")
         Dim Rpt As RptFrmPerlunasanPOPrint
@@ -137,7 +147,7 @@ Public Class FrmPerlunasanPOPrint
             If Me.TBoxNo1.Text.Trim <> "" = True Or Me.TBoxNo2.Text.Trim <> "" = True Then
                 sqlstr = "Select * from tblPerlunasanPOTransaksi"
                 ' The column is qualified with the database name held in Status.SvrDtb.
-                sqlstr = sqlstr & " Where " & Status.SvrDtb & ".tblPerlunasanPOTransaksi.IDSup Between @No1 and @No2"
+                sqlstr = sqlstr & " Where " & SvrDB_ & ".tblPerlunasanPOTransaksi.IDSup Between @No1 and @No2"
             Else
                 sqlstr = "Select * from tblPerlunasanPOTransaksi"
             End If
@@ -180,7 +190,7 @@ Public Class FrmPerlunasanPOPrint
         Rpt = New RptFrmPerlunasanPOPrint
         ' The date part is built as yyyyMMdd: Right("0" & 3, 2) gives "03" and Right("0" & 12, 2)
         ' gives "12". Hour, minute and second are not padded. Each field ends with "|".
-        StPrint = "Caption" & "|" & Status.ComNm.ToUpper.Trim & "|" & "Filter" & "|" & Year(Now) & Strings.Right("0" & Month(Now), 2) & Strings.Right("0" & Microsoft.VisualBasic.DateAndTime.Day(Now), 2) & "|" & Microsoft.VisualBasic.DateAndTime.Hour(Now) & "|" & Microsoft.VisualBasic.DateAndTime.Minute(Now) & "|" & Microsoft.VisualBasic.DateAndTime.Second(Now) & "|"
+        StPrint = "Caption" & "|" & Ps_comID.ToUpper.Trim & "|" & "Filter" & "|" & Year(Now) & Strings.Right("0" & Month(Now), 2) & Strings.Right("0" & Microsoft.VisualBasic.DateAndTime.Day(Now), 2) & "|" & Microsoft.VisualBasic.DateAndTime.Hour(Now) & "|" & Microsoft.VisualBasic.DateAndTime.Minute(Now) & "|" & Microsoft.VisualBasic.DateAndTime.Second(Now) & "|"
 
         Rpt.SetDataSource(Data)
         Rpt.SetParameterValue("StPrint", StPrint)

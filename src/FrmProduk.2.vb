@@ -5,14 +5,21 @@ Imports Infragistics.Win
 Partial Public Class FrmProduk
     Inherits System.Windows.Forms.Form
 
+    ' Values only this form uses: the tree flag and the left/right panel state the load resets,
+    ' and the search filter the product list is read with.
+    Dim tree As Integer
+    Dim detailafter As Boolean
+    Dim namaleft, namaleft2, namaleft3, stringright, childtext, produk_id As String
+    Dim detailid1, detailid2, detailid3, Detailidtop As String
+    Dim StrSearchProduk As String = ""
     Private Sub FrmProduk_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         TBoxPProduct.Focus()
     End Sub
 
     Private Sub FrmProduk_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
-        F_frmrights(it, something(170186))
+        WELTEVIKUser.F_frmrights(Ps_Group, something(170186))
         TBarMgr.Tools(new_id(116630)).SharedProps.Enabled = new_id(116634) <> 0
-        If usertype = new_id(116638) Then
+        If Ps_ap11 = new_id(116638) Then
             TBarMgr.Tools(new_id(116642)).SharedProps.Enabled = new_id(116646) <> 0
         Else
             TBarMgr.Tools(new_id(116650)).SharedProps.Enabled = new_id(116654) <> 0
@@ -21,9 +28,9 @@ Partial Public Class FrmProduk
     End Sub
 
     Private Sub FrmProduk_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        F_frmrights(it, something(170186))
+        WELTEVIKUser.F_frmrights(Ps_Group, something(170186))
         TBarMgr.Tools(new_id(116658)).SharedProps.Enabled = new_id(116662) <> 0
-        If usertype = new_id(116666) Then
+        If Ps_ap11 = new_id(116666) Then
             TBarMgr.Tools(new_id(116670)).SharedProps.Enabled = new_id(116674) <> 0
         Else
             TBarMgr.Tools(new_id(116678)).SharedProps.Enabled = new_id(116682) <> 0
@@ -43,7 +50,7 @@ Partial Public Class FrmProduk
     End Sub
     Sub PRefresh()
         Dim cn As New MySqlConnection
-        cn = F_con(svr, psw, usr, data)
+        cn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cn.Open()
             Dim no As Integer, sql As String, cmd As MySqlCommand, rs As MySqlDataReader
@@ -80,7 +87,7 @@ Partial Public Class FrmProduk
     End Sub
     Sub RefreshKat()
         Dim cn As New MySqlConnection
-        cn = F_con(svr, psw, usr, data)
+        cn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cn.Open()
             Dim sql As String, cmd As MySqlCommand, rs As MySqlDataReader, str As String
@@ -103,7 +110,7 @@ Partial Public Class FrmProduk
     End Sub
     Sub RefreshTipe()
         Dim cn As New MySqlConnection
-        cn = F_con(svr, psw, usr, data)
+        cn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cn.Open()
             Dim sql As String, cmd As MySqlCommand, rs As MySqlDataReader
@@ -121,7 +128,7 @@ Partial Public Class FrmProduk
     End Sub
     Sub RefreshTipe1(ByVal strcat As String)
         Dim cn As New MySqlConnection
-        cn = F_con(svr, psw, usr, data)
+        cn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         CBoxPTipe.Items.Clear()
         Try
             cn.Open()
@@ -139,4 +146,12 @@ Partial Public Class FrmProduk
         cn.Close()
     End Sub
 
+    ' Hidden lookups: these texts and numbers are named only by number; they are read by name from
+    ' the program's resources, none of which is shipped here, so each reads as Nothing (or 0).
+    Private Function something(ByVal n As Integer) As String
+        Return My.Resources.ResourceManager.GetString("something" & n)
+    End Function
+    Private Function new_id(ByVal n As Integer) As Integer
+        Return CInt(Val(My.Resources.ResourceManager.GetString("new_id" & n)))
+    End Function
 End Class

@@ -6,6 +6,9 @@ Partial Public Class FrmProduk
     Inherits System.Windows.Forms.Form
 
     Dim Baru As Boolean
+    ' The designer's New and Delete tools.
+    Const c_new As String = "Baru"
+    Const c_delete As String = "Hapus"
     Dim c_pkategori, c_ptipe, c_pnama, c_pproduct, c_pstdu, c_pset, c_tkategori As String
     Dim c_kkategori As String
     Dim c_tipe As String

@@ -2,8 +2,17 @@ Imports MySql.Data.MySqlClient
 
 Partial Public Class FrmProduk
 
+    ' The flag values a product is saved with (active, semi-finished, taxed or not), whether the
+    ' form edits every field at once, and the status the save clears.
+    Const Aktif As Integer = 1
+    Const Setengah As Integer = 2
+    Const Pajak As Integer = 1
+    Const Non_Pajak As Integer = 0
+    Dim edit As Boolean
+    Dim Sts As String
+
 #Region "PRIVATE SUBROUTINE"
-    Private Sub SimpanProduk(ByVal ms As String)
+    Private Sub SaveProduk(ByVal ms As String)
         Me.Cursor = Cursors.WaitCursor
         ' A value of 0 converts to False; any failed required-field check below sets it to True.
         Dim e As Boolean = 0
@@ -38,7 +47,7 @@ Partial Public Class FrmProduk
 
         Dim MyCon As New MySqlConnection
         Dim cmd As New MySqlCommand
-        MyCon = EnC.F_con(Nama_Prod, Usr_Prod, Pass_Prod, IpAddr_Prod)
+        MyCon = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         cmd.Connection = MyCon
         cmd.Parameters.AddWithValue("@no_produk", TBoxPProduct.Text)
         cmd.Parameters.AddWithValue("@nama", TBoxPNama.Text)
@@ -47,7 +56,7 @@ Partial Public Class FrmProduk
         cmd.Parameters.AddWithValue("@tipe", CBoxPTipe.Text)
         ' This holds the unit as loaded before editing, so a statement can still find the row
         ' after the unit field has changed.
-        cmd.Parameters.AddWithValue("@awal_stuan", Awal_Stdu)
+        cmd.Parameters.AddWithValue("@awal_stuan", Satuan_1)
 
         Dim query As String = ""
         Dim pn As Integer = Non_Pajak
@@ -83,28 +92,28 @@ Partial Public Class FrmProduk
                 Else
                     ' Each changed field adds one "column = value" pair, with a comma before every
                     ' pair after the first. If nothing changed, query stays empty.
-                    If TBoxPNama.Text <> Awal_Nama Then
+                    If TBoxPNama.Text <> nm_barang_1 Then
                         If query.Trim = "" Then
                             query = "`nama` = @nama"
                         Else
                             query = query & ",`nama` = @nama"
                         End If
                     End If
-                    If CBoxPKat.Text <> Awal_Kat Then
+                    If CBoxPKat.Text <> Kat_1 Then
                         If query.Trim = "" Then
                             query = "`kategori` = @kategori"
                         Else
                             query = query & ",`kategori` = @kategori"
                         End If
                     End If
-                    If CBoxPTipe.Text <> Awal_Tipe Then
+                    If CBoxPTipe.Text <> Id_1 Then
                         If query.Trim = "" Then
                             query = "`tipe`= @tipe"
                         Else
                             query = query & ",`tipe`= @tipe"
                         End If
                     End If
-                    If TBoxPStdu.Text <> Awal_Stdu Then
+                    If TBoxPStdu.Text <> Satuan_1 Then
                         If query.Trim = "" Then
                             query = "`stuan` = @stuan"
                         Else
@@ -112,21 +121,21 @@ Partial Public Class FrmProduk
                         End If
                     End If
 
-                    If Awal_min <> min Then
+                    If Min_1 <> min Then
                         If query.Trim = "" Then
                             query = "`min_stok` = '" & min & "'"
                         Else
                             query = query & ",`min_stok` = '" & min & "'"
                         End If
                     End If
-                    If CBoxPPN.Text <> Awal_PPN Then
+                    If CBoxPPN.Text <> PPN_1 Then
                         If query.Trim = "" Then
                             query = "`PPN` = '" & pn & "'"
                         Else
                             query = query & ",`PPN` = '" & pn & "'"
                         End If
                     End If
-                    If Awal_Set <> set_ Then
+                    If Set_1 <> set_ Then
                         If query.Trim = "" Then
                             query = "`setengah_jadi` = '" & set_ & "'"
                         Else
@@ -136,7 +145,7 @@ Partial Public Class FrmProduk
 
                     If query.Trim <> "" Then
                         query = "UPDATE tbproduk_price SET " & query & " WHERE `no_produk`= @no_produk and `stuan` = @stuan"
-                        If TBoxPStdu.Text <> Awal_Stdu Then
+                        If TBoxPStdu.Text <> Satuan_1 Then
                             ' This second statement matches on the original unit, so it renames
                             ' the unit of the row still stored under that unit.
                             query = query & ";UPDATE tbproduk_price SET `stuan` = @stuan WHERE `no_produk`= @no_produk and `stuan` = @awal_stuan"

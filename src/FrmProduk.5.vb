@@ -3,7 +3,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmProduk
     Inherits System.Windows.Forms.Form
 
-    Dim Cl As ClsFungsi
+    Dim Cl As New WELTEVIK
+    ' The date stamped on a changed category or type.
+    Dim Tgl_Sekarang As String = Format(Now, "yyyy-MM-dd")
 
     Private Flagdet_Jenis As Boolean
     Dim sidjenis As String
@@ -19,21 +21,21 @@ Partial Public Class FrmProduk
         Return MySqlHelper.EscapeString(nilai)
     End Function
 
-    Private Sub SaveDataJenis(ByVal id As String)
+    Private Sub SaveKat(ByVal id As String)
         Me.Cursor = Cursors.WaitCursor
         Dim kosong As Boolean = False
         If TBoxKKategori.Text.Trim = "" Then ErrProv.SetError(TBoxKKategori, Pesan(10)) : kosong = True
         ' VB's And binds tighter than Or, so this reads kosong Or (Flagdet_Jenis And id empty);
         ' both sides are always evaluated, with no short-circuit.
-        If kosong = True Or Flagdet_Jenis = True And id = cFG.Empty Then Me.Cursor = Cursors.Default : Exit Sub
+        If kosong = True Or Flagdet_Jenis = True And id = String.Empty Then Me.Cursor = Cursors.Default : Exit Sub
 
         Dim NCn As New MySqlConnection
         Dim NCm As New MySqlCommand
-        NCn = Cl.F_con(Server_Name, DB_Name, User_Name, Password)
+        NCn = Cl.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim queri As String = ""
         Try
             NCn.Open()
-            If id = cFG.Empty Then
+            If id = String.Empty Then
                 queri = "INSERT INTO ref_jenis_produk (`JNS_PROD_NAMA`) "
                 queri = queri & "VALUES ( @nama)"
                 NCm = New MySqlCommand(queri, NCn)
@@ -44,7 +46,7 @@ Partial Public Class FrmProduk
             Else
                 If Flagdet_Jenis = True Then
                     queri = "UPDATE ref_jenis_produk "
-                    queri = queri & "" & User_Login & "" & Tgl_Sekarang & "" & EscapeSql(TBoxKKategori.Text) & ""
+                    queri = queri & "" & Ps_User & "" & Tgl_Sekarang & "" & EscapeSql(TBoxKKategori.Text) & ""
                 Else
                     ' If the name equals sidjenis, queri stays empty and nothing is executed, but
                     ' the update message below is still shown.
@@ -56,7 +58,7 @@ Partial Public Class FrmProduk
                         End If
                     End If
                     If queri.Trim <> "" Then
-                        queri = queri & "" & User_Login & "" & Tgl_Sekarang & "'"
+                        queri = queri & "" & Ps_User & "" & Tgl_Sekarang & "'"
                         queri = "" & queri & " WHERE JNS_PROD_ID = @id"
                     End If
 
@@ -72,7 +74,7 @@ Partial Public Class FrmProduk
             End If
             djenis = ""
             ' Pesan(34) is shown after an insert, and Pesan(35) after an update.
-            If id = cFG.Empty Then
+            If id = String.Empty Then
                 Dim dr As DialogResult = MessageBox.Show(TBoxKKategori.Text & " : " & Pesan(34))
             Else
                 Dim dr As DialogResult = MessageBox.Show(TBoxKKategori.Text & " : " & Pesan(35))
@@ -86,22 +88,22 @@ Partial Public Class FrmProduk
         Pclear()
     End Sub
 
-    Private Sub SaveData(ByVal id As String)
+    Private Sub SaveTipe(ByVal id As String)
         Me.Cursor = Cursors.WaitCursor
         Dim kosong As Boolean = False
         ' Each missing field gets its own error, so both can show at once.
         If CBoxTKategori.Text = "" Then ErrProv.SetError(CBoxTKategori, Pesan(10)) : kosong = True
         If TBoxTTipe.Text = "" Then ErrProv.SetError(TBoxTTipe, Pesan(23)) : kosong = True
         ' Same precedence as in SaveDataJenis: this is kosong Or (Flagdet_Jenis And id empty).
-        If kosong = True Or Flagdet_Jenis = True And id = cFG.Empty Then Me.Cursor = Cursors.Default : Exit Sub
+        If kosong = True Or Flagdet_Jenis = True And id = String.Empty Then Me.Cursor = Cursors.Default : Exit Sub
 
         Dim NCn As New MySqlConnection
         Dim NCm As New MySqlCommand
-        NCn = Cl.F_con(Server_Name, DB_Name, User_Name, Password)
+        NCn = Cl.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim queri As String = ""
         Try
             NCn.Open()
-            If id = cFG.Empty Then
+            If id = String.Empty Then
                 queri = "INSERT INTO ref_kategori_produk (`PROD_JNS_PROD_ID`,`PROD_KTGR_NAMA`) "
                 queri = queri & "VALUES (@jenis, @nama)"
                 NCm = New MySqlCommand(queri, NCn)
@@ -112,7 +114,7 @@ Partial Public Class FrmProduk
             Else
                 If Flagdet_Jenis = True Then
                     queri = "UPDATE ref_kategori_produk "
-                    queri = queri & "" & User_Login & "" & Tgl_Sekarang & "" & EscapeSql(CBoxTKategori.Text) & "" & EscapeSql(TBoxTTipe.Text) & ""
+                    queri = queri & "" & Ps_User & "" & Tgl_Sekarang & "" & EscapeSql(CBoxTKategori.Text) & "" & EscapeSql(TBoxTTipe.Text) & ""
                 Else
                     If CBoxTKategori.Text <> dkategori Then
                         If queri.Trim = "" Then
@@ -129,7 +131,7 @@ Partial Public Class FrmProduk
                         End If
                     End If
                     If queri.Trim <> "" Then
-                        queri = queri & "" & User_Login & "" & Tgl_Sekarang & "'"
+                        queri = queri & "" & Ps_User & "" & Tgl_Sekarang & "'"
                         ' The SET clause is built in step order: the first changed column starts
                         ' the UPDATE, and each later one is appended after a comma. When both
                         ' columns differ, the text reads "SET PROD_JNS_PROD_ID = @kategori,
@@ -149,7 +151,7 @@ Partial Public Class FrmProduk
                 End If
             End If
             djenis = ""
-            If id = cFG.Empty Then
+            If id = String.Empty Then
                 Dim dr As DialogResult = MessageBox.Show(TBoxTTipe.Text & " : " & Pesan(34))
             Else
                 MessageBox.Show(TBoxTTipe.Text & " : " & Pesan(35))
@@ -162,4 +164,9 @@ Partial Public Class FrmProduk
         Pclear()
     End Sub
 
+    ' Hidden lookup: these messages are named only by number; they are read by name from the
+    ' program's resources, none of which is shipped here, so each reads as Nothing.
+    Private Function Pesan(ByVal n As Integer) As String
+        Return My.Resources.ResourceManager.GetString("Pesan" & n)
+    End Function
 End Class

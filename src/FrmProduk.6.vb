@@ -7,6 +7,19 @@ Imports Infragistics.Win.UltraWinTabControl
 Partial Public Class FrmProduk
     Inherits Form
 
+    ' The row loaded for editing (the snapshot the save and the change checks compare with), the
+    ' edit mode, and the id and text of the last grid update.
+    Dim kd_barang_1 As String = ""
+    Dim nm_barang_1 As String = ""
+    Dim Kat_1 As String = ""
+    Dim Satuan_1 As String = ""
+    Dim Id_1 As String = ""
+    Dim PPN_1 As String = ""
+    Dim Min_1 As Decimal
+    Dim Set_1 As Integer
+    Dim UpdatePrd As Boolean
+    Dim Qupdate As String
+    Dim selIdP As String
     ''' <summary>
     ''' Selecting a row loads it into the entry fields and switches the form to edit mode for that
     ''' product.
@@ -15,19 +28,19 @@ Partial Public Class FrmProduk
         Try
             ' A row with an empty product code is ignored, so the fields and the edit/delete
             ' buttons keep their previous state.
-            If GridProduk.ActiveRow.Cells("kode_produk").Text <> "" Then
-                TBarMgr.Tools("Tedit").SharedProps.Enabled = True
-                TBarMgr.Tools("TDelete").SharedProps.Enabled = True
+            If GridProduk.ActiveRow.Cells("KodeProduk").Text <> "" Then
+                TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                TBarMgr.Tools("Hapus").SharedProps.Enabled = True
 
                 ' The snapshot values are assigned before the controls are filled. The TextChanged
                 ' handlers compare each control against its snapshot, so filling the controls does
                 ' not count as a user change and does not enable Edit or Save.
-                kd_barang_1 = GridProduk.ActiveRow.Cells("kode_produk").Text
-                nm_barang_1 = GridProduk.ActiveRow.Cells("nama_produk").Text
-                Kat_1 = GridProduk.ActiveRow.Cells("kategori").Text
-                Satuan_1 = GridProduk.ActiveRow.Cells("satuan").Text
-                Id_1 = GridProduk.ActiveRow.Cells("Tipe").Text
-                Min_1 = GridProduk.ActiveRow.Cells("stok_min").Value
+                kd_barang_1 = GridProduk.ActiveRow.Cells("KodeProduk").Text
+                nm_barang_1 = GridProduk.ActiveRow.Cells("NamaProduk").Text
+                Kat_1 = GridProduk.ActiveRow.Cells("KategoriProduk").Text
+                Satuan_1 = GridProduk.ActiveRow.Cells("Stdu").Text
+                Id_1 = GridProduk.ActiveRow.Cells("TipeProduk").Text
+                Min_1 = GridProduk.ActiveRow.Cells("Minimum").Value
                 Set_1 = GridProduk.ActiveRow.Cells("set").Value
                 PPN_1 = GridProduk.ActiveRow.Cells("ppn").Text
 
@@ -49,8 +62,8 @@ Partial Public Class FrmProduk
                 ' kd_barang_1.
                 UpdatePrd = True
 
-                If Id_level = 1 Then
-                    TBarMgr.Tools("Tedit").SharedProps.Enabled = True
+                If Ps_ap11 = 1 Then
+                    TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 Else
                 End If
 
@@ -71,7 +84,7 @@ Partial Public Class FrmProduk
                 Case "nama_produk"
                     Dim Conn As New MySqlConnection
                     Dim CmdSqlPro As New MySqlCommand
-                    Conn = F_con(HostDB, UserDB, PasswordDB, NameDB)
+                    Conn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     Try
                         Conn.Open()
                         Qupdate = "UPDATE produk SET " _
@@ -95,7 +108,7 @@ Partial Public Class FrmProduk
                 Case "keterangan"
                     Dim Conn As New MySqlConnection
                     Dim CmdSqlPro As New MySqlCommand
-                    Conn = F_con(HostDB, UserDB, PasswordDB, NameDB)
+                    Conn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     Try
                         Conn.Open()
                         Qupdate = "UPDATE produk SET " _
@@ -122,7 +135,7 @@ Partial Public Class FrmProduk
         Dim tabKey As String = e.Tab.Key
 
         Select Case tabKey
-            Case "Master_Produk"
+            Case "Produk"
                 ' A refresh failure on this tab is swallowed, so focus still moves to the code
                 ' box.
                 Try
@@ -130,7 +143,7 @@ Partial Public Class FrmProduk
                 Catch ex As Exception
                 End Try
                 TBoxPProduct.Focus()
-            Case "Tipe_Produk"
+            Case "Tipe"
                 RefreshKat()
                 TBoxTTipe.Focus()
             Case "Kategori"
@@ -157,22 +170,22 @@ Partial Public Class FrmProduk
                     ' Quotes are doubled so the typed code stays inside the filter literal.
                     ' Without a wildcard the match is exact. With several matches, only the first
                     ' row in descending code order is used, because of Exit For.
-                    Dim dt As DataRow() = DTProduk.Select("kode_produk like '" & TBoxPProduct.Text.Trim.Replace("'", "''") & "'", "kode_produk DESC")
+                    Dim dt As DataRow() = DTProduk.Select("KodeProduk like '" & TBoxPProduct.Text.Trim.Replace("'", "''") & "'", "KodeProduk DESC")
                     For Each item As DataRow In dt
-                        TBoxPNama.Text = CStr(item.Item("nama_produk"))
-                        CBoxPKat.Text = CStr(item.Item("kategori"))
-                        TBoxPStdu.Text = CStr(item.Item("satuan"))
-                        CBoxPTipe.Text = CStr(item.Item("Tipe"))
-                        TBoxMin.Value = item.Item("stok_min")
+                        TBoxPNama.Text = CStr(item.Item("NamaProduk"))
+                        CBoxPKat.Text = CStr(item.Item("KategoriProduk"))
+                        TBoxPStdu.Text = CStr(item.Item("Stdu"))
+                        CBoxPTipe.Text = CStr(item.Item("TipeProduk"))
+                        TBoxMin.Value = item.Item("Minimum")
                         CBoxPPN.Text = CStr(item.Item("ppn"))
 
                         ' The snapshot takes the typed text, because that is what
                         ' TBoxProduct_TextChanged compares against.
                         kd_barang_1 = TBoxPProduct.Text
-                        nm_barang_1 = CStr(item.Item("nama_produk"))
-                        Kat_1 = CStr(item.Item("kategori"))
-                        Satuan_1 = CStr(item.Item("satuan"))
-                        Id_1 = CStr(item.Item("Tipe"))
+                        nm_barang_1 = CStr(item.Item("NamaProduk"))
+                        Kat_1 = CStr(item.Item("KategoriProduk"))
+                        Satuan_1 = CStr(item.Item("Stdu"))
+                        Id_1 = CStr(item.Item("TipeProduk"))
                         Set_1 = item.Item("set")
                         PPN_1 = CStr(item.Item("ppn"))
                         If Set_1 = 1 Then
@@ -204,11 +217,11 @@ Partial Public Class FrmProduk
                 ' has the edit right. Otherwise it enables Save if the user has the add right.
                 If TBoxPNama.Text.Trim <> nm_barang_1.Trim Then
                     If UpdatePrd = True Then
-                        If Hak_edit = 1 Then
-                            TBarMgr.Tools("TEdit").SharedProps.Enabled = True
+                        If RightsVar.Kedit Then
+                            TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                         End If
-                    ElseIf Hak_tambah = 1 Then
-                        TBarMgr.Tools("TSave").SharedProps.Enabled = True
+                    ElseIf RightsVar.Kadd Then
+                        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -224,11 +237,11 @@ Partial Public Class FrmProduk
         Try
             If CBoxPKat.Text.Trim <> Kat_1.Trim Then
                 If UpdatePrd = True Then
-                    If Hak_edit = 1 Then
-                        TBarMgr.Tools("TEdit").SharedProps.Enabled = True
+                    If RightsVar.Kedit Then
+                        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     End If
-                ElseIf Hak_tambah = 1 Then
-                    TBarMgr.Tools("TSave").SharedProps.Enabled = True
+                ElseIf RightsVar.Kadd Then
+                    TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             End If
         Catch ex As Exception
@@ -245,11 +258,11 @@ Partial Public Class FrmProduk
         Try
             If CBoxPPN.Text.Trim <> PPN_1.Trim Then
                 If UpdatePrd = True Then
-                    If Hak_edit = 1 Then
-                        TBarMgr.Tools("TEdit").SharedProps.Enabled = True
+                    If RightsVar.Kedit Then
+                        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     End If
-                ElseIf Hak_tambah = 1 Then
-                    TBarMgr.Tools("TSave").SharedProps.Enabled = True
+                ElseIf RightsVar.Kadd Then
+                    TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             End If
         Catch ex As Exception

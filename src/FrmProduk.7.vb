@@ -10,9 +10,13 @@ Partial Public Class FrmProduk
     Dim Tambah As Boolean
     Dim PStduLama As String
     Dim PTipeLama As String
-    Dim TTipeLama As String
-    Dim KategoriTLama As String
-    Dim KategoriKLama As String
+    Dim TTipeLama As String = ""
+    Dim KategoriTLama As String = ""
+    Dim KategoriKLama As String = ""
+    ' The user's level and the admin's, which the change checks compare; the form's mode.
+    Dim UserKg As Integer = Ps_ap11
+    Const NamaAdm As Integer = 1
+    Dim Mode As String
     Dim MinLama As Decimal
 
     ''' <summary>
@@ -24,13 +28,13 @@ Partial Public Class FrmProduk
             Exit Sub
         End If
         ' PStduLama must hold a string before the first key press, since this handler has no Try.
-        If TBoxPStdu.Text.Trim <> PStduLama.Trim Then
+        If TBoxPStdu.Text.Trim <> Satuan_1.Trim Then
             ' While Tambah is set, a change goes to CekDataPStdu instead of enabling Save
             ' directly; both paths apply only when UserKg equals NamaAdm.
             If Tambah = True Then
                 If UserKg = NamaAdm Then CekDataPStdu()
             Else
-                If UserKg = NamaAdm Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+                If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -46,11 +50,11 @@ Partial Public Class FrmProduk
     ''' </summary>
     Private Sub CBoxPTipe_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBoxPTipe.TextChanged
         Try
-            If CBoxPTipe.Text.Trim <> PTipeLama.Trim Then
+            If CBoxPTipe.Text.Trim <> Id_1.Trim Then
                 If Tambah = True Then
                     If UserKg = NamaAdm Then CekDataPTipe()
                 Else
-                    If UserKg = NamaAdm Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+                    If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             End If
         Catch ex As Exception
@@ -70,7 +74,7 @@ Partial Public Class FrmProduk
             If Tambah = True Then
                 If UserKg = NamaAdm Then CekDataKKategori()
             Else
-                If UserKg = NamaAdm Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+                If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -85,7 +89,7 @@ Partial Public Class FrmProduk
             If Tambah = True Then
                 If UserKg = NamaAdm Then CekDataTKategori()
             Else
-                If UserKg = NamaAdm Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+                If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -102,7 +106,7 @@ Partial Public Class FrmProduk
             If Tambah = True Then
                 If UserKg = NamaAdm Then CekDataTTipe()
             Else
-                If UserKg = NamaAdm Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+                If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -120,13 +124,13 @@ Partial Public Class FrmProduk
                 For intIndex = 0 To GridProduk.Rows.Count - 1
                     Baris = GridProduk.Rows(intIndex)
                     If RBtn1.Checked = True Then
-                        If TBoxCari.Text.Trim.ToUpper = Microsoft.VisualBasic.Left(Baris.Cells("ProductStandardID").Text.ToUpper, TBoxCari.Text.Trim.Length) Then
+                        If TBoxCari.Text.Trim.ToUpper = Microsoft.VisualBasic.Left(Baris.Cells("KodeProduk").Text.ToUpper, TBoxCari.Text.Trim.Length) Then
                             Baris.Activate()
                             Exit For
                         End If
                     End If
                     If RBtn2.Checked = True Then
-                        If TBoxCari.Text.Trim.ToUpper = Microsoft.VisualBasic.Left(Baris.Cells("ProductStandardType").Text.ToUpper, TBoxCari.Text.Trim.Length) Then
+                        If TBoxCari.Text.Trim.ToUpper = Microsoft.VisualBasic.Left(Baris.Cells("TipeProduk").Text.ToUpper, TBoxCari.Text.Trim.Length) Then
                             Baris.Activate()
                             Exit For
                         End If
@@ -146,7 +150,7 @@ Partial Public Class FrmProduk
             TBoxKKategori.Text = LBoxCategory.Text
             KategoriKLama = LBoxCategory.Text
             Tambah = True
-            If Mode = "Edit" Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+            If Mode = "Edit" Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
         Catch ex As Exception
         End Try
     End Sub
@@ -164,7 +168,7 @@ Partial Public Class FrmProduk
             TBoxTTipe.Text = words(1).Trim
             TTipeLama = words(1).Trim
             Tambah = True
-            If Mode = "Edit" Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+            If Mode = "Edit" Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
         Catch ex As Exception
         End Try
     End Sub
@@ -175,11 +179,11 @@ Partial Public Class FrmProduk
             Exit Sub
         End If
         Try
-            If TBoxMin.Value <> MinLama Then
+            If TBoxMin.Value <> Min_1 Then
                 If Tambah = True Then
                     If UserKg = NamaAdm Then CekDataMin()
                 Else
-                    If UserKg = NamaAdm Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+                    If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             End If
         Catch ex As Exception
@@ -191,10 +195,31 @@ Partial Public Class FrmProduk
     ''' </summary>
     Private Sub CBoxSet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBoxSet.Click
         If Tambah = True Then
-            If UserKg = NamaAdm Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+            If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
         Else
-            If UserKg = NamaAdm Then TBarMgr.Tools("Save").SharedProps.Enabled = True
+            If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
         End If
+    End Sub
+
+    ' The checks a changed field of a picked entry goes through: they enable Save, as a change of
+    ' an unpicked entry does.
+    Private Sub CekDataPStdu()
+        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+    End Sub
+    Private Sub CekDataPTipe()
+        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+    End Sub
+    Private Sub CekDataKKategori()
+        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+    End Sub
+    Private Sub CekDataTKategori()
+        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+    End Sub
+    Private Sub CekDataTTipe()
+        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+    End Sub
+    Private Sub CekDataMin()
+        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
     End Sub
 
 End Class

@@ -15,31 +15,38 @@ Partial Public Class FrmProdukPrice
 
 #Region "variable"
 
-    Dim me_ As WELTEVIK
-    Dim me_user As WELTEVIKUser
+    Dim me_ As New WELTEVIK
+    Dim me_user As New WELTEVIKUser
+    ' The view mode the print form gets, and the filter the price list is read with.
+    Dim intffrmviewmode As Integer
+    Dim strKriteria As String = "1=1"
+    ' The edit state the delete tool saves with.
+    Private Class str
+        Public Const formEditState As String = "Edit"
+    End Class
 #End Region
 
 #Region "load"
 
     Private Sub FrmProdukPrice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        me_user.F_frmrights(Me.Name, Enums.FormViewMode.ShowDialog_)
-        TBarMgr.Tools(ColsProdukPrice.Edit).SharedProps.Enabled = False
+        me_user.F_frmrights(Ps_Group, Me.Name)
+        TBarMgr.Tools("BtnSave").SharedProps.Enabled = False
         If intffrmviewmode = 173385 Then
-            TBarMgr.Tools(ColsProdukPrice.Delete).SharedProps.Enabled = False
+            TBarMgr.Tools("BtnDelete").SharedProps.Enabled = False
         Else
-            TBarMgr.Tools(ColsProdukPrice.Delete).SharedProps.Enabled = False
+            TBarMgr.Tools("BtnDelete").SharedProps.Enabled = False
         End If
         ErrProv.Clear()
         PRefresh()
     End Sub
 
     Private Sub FrmProdukPrice_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        me_user.F_frmrights(Me.Name, Enums.FormViewMode.ShowDialog_)
-        TBarMgr.Tools(ColsProdukPrice.Edit).SharedProps.Enabled = False
+        me_user.F_frmrights(Ps_Group, Me.Name)
+        TBarMgr.Tools("BtnSave").SharedProps.Enabled = False
         If intffrmviewmode = 173385 Then
-            TBarMgr.Tools(ColsProdukPrice.Delete).SharedProps.Enabled = False
+            TBarMgr.Tools("BtnDelete").SharedProps.Enabled = False
         Else
-            TBarMgr.Tools(ColsProdukPrice.Delete).SharedProps.Enabled = False
+            TBarMgr.Tools("BtnDelete").SharedProps.Enabled = False
         End If
     End Sub
 #End Region
@@ -72,7 +79,7 @@ Partial Public Class FrmProdukPrice
     Public Sub PRefresh()
         Dim cn As New MySqlConnection
         Dim dr As MySqlDataReader
-        cn = me_.F_con(MyComputer, MyPort, MyUID, MyPWD)
+        cn = me_.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cn.Open()
             Dim nomer As Integer = 0

@@ -4,7 +4,7 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmProdukPrice
     Inherits System.Windows.Forms.Form
 
-    Dim fungsikonek As WELTEVIK
+    Dim fungsikonek As New WELTEVIK
     Dim Query As String
     Dim CmdQuery As MySqlCommand
 
@@ -15,7 +15,7 @@ Partial Public Class FrmProdukPrice
             ' than showing the previous product's tiers.
             DtHarga.Rows.Clear()
             Dim Cn2 As New MySqlConnection
-            Cn2 = fungsikonek.F_con(Hostname, UserId, Password, DBnameAS)
+            Cn2 = fungsikonek.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 Cn2.Open()
                 Dim Query As String
@@ -23,9 +23,9 @@ Partial Public Class FrmProdukPrice
                 ' Column 0 gets a running counter: the first row read gets 47371, the next 47372,
                 ' and so on.
                 Dim i As Integer = 47370
-                Query = "Select * from " & DBname & ".HargaProduk where Kd_Produk=@KdProduk Order By IdHarga ASC"
+                Query = "Select * from " & SvrDB_ & ".HargaProduk where Kd_Produk=@KdProduk Order By IdHarga ASC"
                 Dim CmdHarga As New MySqlCommand(Query, Cn2)
-                CmdHarga.Parameters.AddWithValue("@KdProduk", GridProduk.ActiveRow.Cells(0).Text)
+                CmdHarga.Parameters.AddWithValue("@KdProduk", GridProduk.ActiveRow.Cells("Kode").Text)
                 ReadHargaprod = CmdHarga.ExecuteReader()
                 While ReadHargaprod.Read
                     Dim myrow As DataRow
@@ -49,7 +49,7 @@ Partial Public Class FrmProdukPrice
     Private Sub GrdHarga_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GrdHarga.BeforeRowsDeleted
         ' The grid's built-in prompt is turned off because the confirmation below replaces it.
         e.DisplayPromptMsg = False
-        If StatusHapusProd = 0 Then
+        If RightsVar.Kdel = False Then
             e.Cancel = True
         Else
             Dim Answer As DialogResult = MessageBox.Show("Hapus Data Dengan Kode " & GrdHarga.ActiveRow.Cells(0).Value & " ?", "Konfirmasi Delete Data", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -62,14 +62,14 @@ Partial Public Class FrmProdukPrice
                     Dim Kdkprod As Integer
                     Dim Cn78 As New MySqlConnection
                     Kdkprod = GrdHarga.ActiveRow.Cells(0).Value
-                    Cn78 = fungsikonek.F_con(Hostname, UserId, Password, DBnameAS)
+                    Cn78 = fungsikonek.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     Try
                         Cn78.Open()
                         ' The delete matches both product code and tier id, so a tier of another
                         ' product is never removed.
-                        Query = "Delete from " & DBname & ".HargaProduk where Kd_Produk=@KdProduk And IdHarga=@IdHarga"
+                        Query = "Delete from " & SvrDB_ & ".HargaProduk where Kd_Produk=@KdProduk And IdHarga=@IdHarga"
                         CmdQuery = New MySqlCommand(Query, Cn78)
-                        CmdQuery.Parameters.AddWithValue("@KdProduk", GridProduk.ActiveRow.Cells(0).Text)
+                        CmdQuery.Parameters.AddWithValue("@KdProduk", GridProduk.ActiveRow.Cells("Kode").Text)
                         CmdQuery.Parameters.AddWithValue("@IdHarga", Kdkprod)
                         Dim Jdauthor As Integer = CmdQuery.ExecuteNonQuery()
                     Catch ex As Exception
@@ -87,15 +87,15 @@ Partial Public Class FrmProdukPrice
         If e.Cell.DataChanged Then
             ' A stored row enables Save only in edit mode; a new row needs add mode.
             If Not IsDBNull(GrdHarga.ActiveRow.Cells(0).Value) Then
-                If StatusEditProd = 1 Then
-                    TBarMgr.Tools("Save").SharedProps.Enabled = True
+                If RightsVar.Kedit Then
+                    TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
             Else
-                If StatusaddProd = 1 Then
+                If RightsVar.Kadd Then
                     ' After this the key is no longer null, so later changes to this row follow
                     ' the edit-mode branch.
                     GrdHarga.ActiveRow.Cells(0).Value = 0
-                    TBarMgr.Tools("Save").SharedProps.Enabled = True
+                    TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
             End If
         End If

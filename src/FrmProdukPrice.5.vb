@@ -4,18 +4,32 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmProdukPrice
     Inherits System.Windows.Forms.Form
 
-    Dim objKoneksi As WELTEVIK
+    Dim objKoneksi As New WELTEVIK
+    ' The grids' columns the save and the search read (the designer's keys), and the table the
+    ' tiers are written to.
+    Const dbcProdukID As String = "Kode"
+    Const dbcProduk As String = "Nama"
+    Const dbcHargaNo As String = "iID"
+    Const dbcHargaStandard As String = "iPrice"
+    Const dbcHargaStart As String = "dFrom"
+    Const dbcHargaEnd As String = "DTo"
+    Const dbcKodeProduk As String = "Table"
+    Const dbcHargaActual As String = "Disc1"
+    Const dbcStatus As String = "Disc2"
+    Const dbcQtyStart As String = "Disc3"
+    Const dbcCabangAsal As String = "Disc3"
+    Const vTabel As String = "HargaProduk"
     Dim bolHargaBaru As Boolean
     Dim strkodeproduk As String
     Dim sqlCmd As MySqlCommand
 
-    Private Sub SimpanHarga(ByVal stat As String)
+    Private Sub FAddProdukHarga(ByVal stat As String)
         Dim sSQL As String
         Me.Cursor = Cursors.WaitCursor
         Dim flagError As Boolean = False
         Dim kdProd As String = GridProduk.ActiveRow.Cells.Item(dbcProdukID).Text
         If kdProd = "" Then
-            MessageBox.Show(My.Resources.Resources.msgProdukKosong)
+            MessageBox.Show(My.Resources.msgProdukKosong)
             flagError = True
         End If
         If flagError Or (bolHargaBaru And stat = "Simpan") Then
@@ -28,7 +42,7 @@ Partial Public Class FrmProdukPrice
         Dim koneksi As New MySqlConnection
         Dim cmd As New MySqlCommand
 
-        koneksi = objKoneksi.F_con(MyModule.vlogIn, MyModule.vlogPass, MyModule.vServer, MyModule.vport)
+        koneksi = objKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             koneksi.Open()
             For Each rowGrid As UltraGridRow In GrdHarga.Rows
@@ -45,10 +59,10 @@ Partial Public Class FrmProdukPrice
                     sSQL = ""
                     If vStatusHarga = 0 Then
                         sSQL = "localhost:test"
-                        sSQL &= "localhost:test" & MyModule.vDatabase & "localhost:test" & MyModule.vTabel & "localhost:test" & MyModule.vCabang & "localhost:test" & kdProd & "localhost:test" & vHargaStart & "localhost:test" & vHargaEnd & "localhost:test" & vHargaStandard & "localhost:test" & vHargaActual & "localhost:test" & vHargaNo & "localhost:test"
+                        sSQL &= "localhost:test" & SvrDB_ & "localhost:test" & vTabel & "localhost:test" & KodeCabang & "localhost:test" & kdProd & "localhost:test" & vHargaStart & "localhost:test" & vHargaEnd & "localhost:test" & vHargaStandard & "localhost:test" & vHargaActual & "localhost:test" & vHargaNo & "localhost:test"
                     ElseIf vQtyStart = 0 Then
-                        sSQL = "localhost:test" & MyModule.vDatabase & "localhost:test" & MyModule.vTabel & "localhost:test" & vHargaStart & "localhost:test" & vHargaEnd & "localhost:test" & vHargaStandard & "localhost:test" & vHargaActual
-                        sSQL = "localhost:test" & sSQL & "localhost:test" & MyModule.vCabang & "localhost:test" & kdProd & "localhost:test" & vHargaNo
+                        sSQL = "localhost:test" & SvrDB_ & "localhost:test" & vTabel & "localhost:test" & vHargaStart & "localhost:test" & vHargaEnd & "localhost:test" & vHargaStandard & "localhost:test" & vHargaActual
+                        sSQL = "localhost:test" & sSQL & "localhost:test" & KodeCabang & "localhost:test" & kdProd & "localhost:test" & vHargaNo
                     End If
                     If sSQL <> "" Then
                         sqlCmd = New MySqlCommand(sSQL, koneksi)
@@ -58,13 +72,13 @@ Partial Public Class FrmProdukPrice
             Next
             strkodeproduk = ""
             If stat = "Simpan" Then
-                MessageBox.Show(My.Resources.Resources.msgSimpan)
+                MessageBox.Show(My.Resources.msgSimpan)
             Else
-                MessageBox.Show(My.Resources.Resources.msgUpdate)
+                MessageBox.Show(My.Resources.msgUpdate)
             End If
         Catch ex As Exception
             Dim stpesan As DialogResult
-            stpesan = MessageBox.Show(My.Resources.Resources.msgErr + ex.Message.ToString)
+            stpesan = MessageBox.Show(My.Resources.msgErr + ex.Message.ToString)
         End Try
         koneksi.Close()
         Me.Cursor = Cursors.Default
@@ -73,7 +87,7 @@ Partial Public Class FrmProdukPrice
     Public Function FNoUrut() As Integer
         Dim sNoUrut As Integer = 1
         If GrdHarga.Rows.Count > 0 Then
-            Dim aRow() As DataRow = DtHarga.Select("", My.Resources.Resources.mbrsCabangKode & " DESC ")
+            Dim aRow() As DataRow = DtHarga.Select("", My.Resources.mbrsCabangKode & " DESC ")
             Dim iRowIdx As Integer = 0
             While iRowIdx < aRow.Length
                 sNoUrut = aRow(iRowIdx).Item(0)

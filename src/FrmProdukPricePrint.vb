@@ -14,7 +14,6 @@ Public Class FrmProdukPricePrint
     Public intfprint As Integer
     Dim RTag As Integer
 
-
     Private Sub FrmProdukPricePrint_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
     End Sub

@@ -2,15 +2,23 @@ Imports System.Data.SqlClient
 Partial Public Class FrmProdukSet
     Inherits System.Windows.Forms.Form
 
-    Dim KUser As WELTEVIKUser
+    Dim KUser As New WELTEVIKUser
+    ' The designer's New and Add/Update tools, the user's admin status, the print view mode, and
+    ' the delete prompt's text and caption (read by name from the program's resources).
+    Const C_Add As String = "Baru"
+    Const C_Updt As String = "Tambah/Update"
+    Dim UserStatus As String = If(Ps_ap11 = 1, "Admin", "NonAdmin")
+    Dim intfrm As Integer
+    Dim Msg_Del1 As String = My.Resources.ResourceManager.GetString("Msg_Del1")
+    Dim Msg_SysCap As String = My.Resources.ResourceManager.GetString("Msg_SysCap")
     Private Sub FrmProdukSet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' AddEnabled and UpdtEnabled are read after this call, so this order must be kept.
-        KUser.F_frmrights(Frm_ProdukSet, FrmProdukSet_Fill_Panel)
-        TBarMgr.Tools(C_Add).SharedProps.Enabled = AddEnabled
+        KUser.F_frmrights(Ps_Group, Me.Name)
+        TBarMgr.Tools(C_Add).SharedProps.Enabled = RightsVar.Kadd
         ' Only an exact "NonAdmin" status takes the rights-based flag; any other status always
         ' enables update.
         If UserStatus = "NonAdmin" Then
-            TBarMgr.Tools(C_Updt).SharedProps.Enabled = UpdtEnabled
+            TBarMgr.Tools(C_Updt).SharedProps.Enabled = RightsVar.Kedit
         Else
             TBarMgr.Tools(C_Updt).SharedProps.Enabled = True
         End If
@@ -21,10 +29,10 @@ Partial Public Class FrmProdukSet
     ''' state and data follow changes made elsewhere.
     ''' </summary>
     Private Sub FrmProdukSet_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
-        KUser.F_frmrights(Frm_ProdukSet, FrmProdukSet_Fill_Panel)
-        TBarMgr.Tools(C_Add).SharedProps.Enabled = AddEnabled
+        KUser.F_frmrights(Ps_Group, Me.Name)
+        TBarMgr.Tools(C_Add).SharedProps.Enabled = RightsVar.Kadd
         If UserStatus = "NonAdmin" Then
-            TBarMgr.Tools(C_Updt).SharedProps.Enabled = UpdtEnabled
+            TBarMgr.Tools(C_Updt).SharedProps.Enabled = RightsVar.Kedit
         Else
             TBarMgr.Tools(C_Updt).SharedProps.Enabled = True
         End If
@@ -42,7 +50,7 @@ Partial Public Class FrmProdukSet
             Case 2
                 ' Cancel is the default button, so pressing Enter on the prompt does not delete.
                 If MessageBox.Show(Msg_Del1, Msg_SysCap, MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
-                    Prosedurefresh("Kosong")
+                    Prosedurefresh("Hapus")
                 End If
                 ' The list is reloaded whether or not the user confirmed.
                 PRefresh()

@@ -7,13 +7,13 @@ Imports Infragistics.Win.UltraWinTabControl
 Partial Public Class FrmProdukSet
     Inherits System.Windows.Forms.Form
 
-    Private Conn As MySqlConnection
+    Private Conn As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
     Dim ComSQL As MySqlCommand
     ''' <summary>
     ''' StatRek "Hapus" deletes this branch's records for the active bundle. Any other value saves
     ''' the grid's Item and Produk rows.
     ''' </summary>
-    Private Sub CekRekord(ByVal StatRek As String)
+    Private Sub Prosedurefresh(ByVal StatRek As String)
 
 
         Me.Cursor = Cursors.WaitCursor
@@ -52,7 +52,7 @@ Partial Public Class FrmProdukSet
                     SQL = "delete from ProdukItemSet where CabangID = @CabangID and ProdukSetID = @ProdukSetID"
                     'Pelukan nonquery untuk melakukan perintah Manipulasi data
                     ComSQL = New MySqlCommand(SQL, Conn)
-                    ComSQL.Parameters.AddWithValue("@CabangID", PubCabangID)
+                    ComSQL.Parameters.AddWithValue("@CabangID", KodeCabang)
                     ComSQL.Parameters.AddWithValue("@ProdukSetID", GrdProduk.ActiveRow.Cells("ProdukSetID").Text)
                     ComSQL.ExecuteNonQuery()
                 Else
@@ -109,9 +109,9 @@ Partial Public Class FrmProdukSet
                         ' ExecuteNonQuery.
                         S = Ket & " " & S
                         ComSQL = New MySqlCommand(S, Conn)
-                        ComSQL.Parameters.AddWithValue("@UserID", PubUserID)
-                        ComSQL.Parameters.AddWithValue("@Tanggal", PubTanggal)
-                        ComSQL.Parameters.AddWithValue("@CabangID", PubCabangID)
+                        ComSQL.Parameters.AddWithValue("@UserID", Ps_ID)
+                        ComSQL.Parameters.AddWithValue("@Tanggal", Now)
+                        ComSQL.Parameters.AddWithValue("@CabangID", KodeCabang)
                         ComSQL.Parameters.AddWithValue("@ProdukSetID", GrdProduk.ActiveRow.Cells("ProdukItemID").Text)
                         ComSQL.Parameters.AddRange(Param.ToArray)
                         Dim iii As Integer = ComSQL.ExecuteNonQuery

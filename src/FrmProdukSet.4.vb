@@ -4,11 +4,18 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmProdukSet
     Inherits System.Windows.Forms.Form
 
-    Private Koneksi As WELTEVIK
+    Private Koneksi As New WELTEVIK
+    ' The set tables' names (<name><SessionSetujuan>), and what a browse leaves behind.
+    Const DBITEMSET As String = "itemset"
+    Const DBITEMSETDET As String = "itemsetdet"
+    Const DB_Produk_Data As String = "produk_data"
+    Const SessionSetujuan As String = ""
+    Dim ItemNo, ItemName, Satuan, Kelompok, KategoriItem, KdKelompok, Keterangan, StatusItem As String
+    Dim ItemKodeCari, ItemNamaCari, Kd_IKN, KodeOB, ItemNama, NIK, NAMA As String
 
     Sub PRefresh()
         Dim CONDB As New MySqlConnection
-        CONDB = Koneksi.F_con(SVR, DB, UID, PWD)
+        CONDB = Koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         ' Both tables are emptied before the connection opens, so if a query throws, the exception
         ' is swallowed and the tables stay empty or partly filled.
@@ -86,7 +93,7 @@ Partial Public Class FrmProdukSet
                 ItemKodeCari = "ItemNo" : ItemNamaCari = "ItemName"
                 Dim objfrm As New FrmBrowse
                 Dim CONDB As New MySqlConnection
-                CONDB = Koneksi.F_con(SVR, DB, UID, PWD)
+                CONDB = Koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 Sqlnyambrowse = "SELECT * FROM " & DBITEMSET & SessionSetujuan & ""
 
@@ -143,7 +150,7 @@ Partial Public Class FrmProdukSet
                 ItemKodeCari = "ItemNo" : ItemNamaCari = "ItemName"
                 Dim objfrm As New FrmBrowse
                 Dim CONDB As New MySqlConnection
-                CONDB = Koneksi.F_con(SVR, DB, UID, PWD)
+                CONDB = Koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 Sqlnyambrowse = "SELECT * FROM " & DB_Produk_Data & SessionSetujuan & " order by ItemNo"
 

@@ -2,9 +2,24 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmProdukSet
     Inherits System.Windows.Forms.Form
 
+    ' The production items' table and its columns, as the set's item list reads them.
+    Private Class F
+        Public Const ItemProduksi As String = "itemproduksi"
+    End Class
+    Private Class D
+        Public Const Bh_Kode As String = "bh_kode"
+        Public Const ItemProduksi_KodeItem As String = "kodeitem"
+        Public Const Bahan As String = "bahan"
+        Public Const Keterangan As String = "keterangan"
+    End Class
+    Private Class N
+        Public Const item As String = "item"
+        Public Const qty As String = "qty"
+        Public Const uom As String = "uom"
+    End Class
     Private Sub GrdProduk_AfterRowActivate(sender As Object, e As EventArgs) Handles GrdProduk.AfterRowActivate
         Dim ConD1 As New MySqlConnection
-        ConD1 = cn.F_con(F.HOst, F.Db_Name, F.User, F.Pass)
+        ConD1 = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             ConD1.Open()
             Dim qrsel As String
@@ -40,7 +55,7 @@ Partial Public Class FrmProdukSet
     Private Sub GrdItem_BeforeRowsDeleted(sender As Object, e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GrdItem.BeforeRowsDeleted
         e.DisplayPromptMsg = 1
         ' When F.BtnSave is 0, the delete is cancelled before any confirmation is shown.
-        If F.BtnSave = 0 Then
+        If Not RightsVar.Kdel Then
             e.Cancel = 1
             Exit Sub
         End If
@@ -54,7 +69,7 @@ Partial Public Class FrmProdukSet
         ' the row exists only in the grid, so it is just removed there.
         If GrdItem.ActiveRow.Cells(0).Value <> 0 Then
             Dim ConD1 As New MySqlConnection
-            ConD1 = cn.F_con(F.HOst, F.Db_Name, F.User, F.Pass)
+            ConD1 = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 ConD1.Open()
                 SQL = "DELETE FROM " & F.ItemProduksi & " where " & D.Bh_Kode & "=@kode and " & D.ItemProduksi_KodeItem & "=@item"
@@ -75,7 +90,7 @@ Partial Public Class FrmProdukSet
     Private Sub GrdItem_CellChange(sender As Object, e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GrdItem.CellChange
         If e.Cell.DataChanged Then
             If GrdItem.ActiveRow.Cells(1).Value = "" Then
-                If F.Form_Act = 0 Then
+                If RightsVar.Kadd Then
                     TBarMgr.Tools(Angka.Ambil(124002)).SharedProps.Enabled = 1
                 End If
             Else

@@ -1,6 +1,24 @@
 Partial Public Class FrmProdukSet
     Inherits System.Windows.Forms.Form
 
+    ' The unit and conversion columns, the default unit, the code a lookup found, what a browse
+    ' leaves behind and the row states; the lookups' messages (read by name from the resources).
+    Const CUnit As String = "kdunit"
+    Const CKonversi As String = "kdkonversi"
+    Private Class GC
+        Public Const KodeUnitDefault As String = ""
+    End Class
+    Private Enum Act
+        Add
+        Edit
+        View
+    End Enum
+    Dim KdCB As String
+    Dim BrwHasil1, BrwHasil2 As String
+    Dim StsBaris, Sts As Integer
+    Dim ItemSudahAda As String = My.Resources.ResourceManager.GetString("ItemSudahAda")
+    Dim DataIsTidakAda As String = My.Resources.ResourceManager.GetString("DataIsTidakAda")
+
     Private Sub GrdItem_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GrdItem.KeyUp
         'Insert
         If e.KeyData = Keys.Control + Keys.Insert Or e.KeyData = Keys.Control + Keys.Add Or IsNothing(GrdItem.ActiveCell) Then
@@ -200,18 +218,18 @@ Partial Public Class FrmProdukSet
                     Select Case Me.GrdItem.ActiveCell.Column.Index
                         Case 0 'Kd_Produk
                             ' FBrw returns the chosen value for the active cell and leaves extra
-                            ' fields in ModGlobal.BrwHasil1 and BrwHasil2, which are read right
+                            ' fields in BrwHasil1 and BrwHasil2, which are read right
                             ' after, so nothing may run in between.
                             Me.GrdItem.ActiveCell.Value = FBrw("select p.kdProduk Kode, p.barcode [Bar Code], p.nmproduk Produk, u.kdUnit Unit, k.kdkonversi Konversi, k.keterangan Keterangan ,p.kdmerk Merk, s.NmSupplier [Supplier Utama], p.ukurancrt UkuranKarton from Produk p INNER JOIN satuan u on u.kdSatuan = p.kdUnit INNER JOIN konversi k on k.kdKonversi = p.kdKonversi INNER JOIN supplier s on s.kdSupplier = p.kdSupplier order by nmProduk", Me.GrdItem.ActiveCell.Text)
-                            Me.GrdItem.ActiveRow.Cells(1).Value = ModGlobal.BrwHasil1
+                            Me.GrdItem.ActiveRow.Cells(1).Value = BrwHasil1
                             Me.GrdItem.ActiveRow.Cells(2).Value = GC.KodeUnitDefault
-                            Me.GrdItem.ActiveRow.Cells(3).Value = ModGlobal.BrwHasil2
+                            Me.GrdItem.ActiveRow.Cells(3).Value = BrwHasil2
 
                         Case 1 'Nm_produk
                             Me.GrdItem.ActiveCell.Value = FBrw("select nmProduk Produk, kdProduk Kode, kdUnit Unit, kdKonversi Konversi from Produk order by nmProduk", Me.GrdItem.ActiveCell.Text)
-                            Me.GrdItem.ActiveRow.Cells(0).Value = ModGlobal.BrwHasil1
+                            Me.GrdItem.ActiveRow.Cells(0).Value = BrwHasil1
                             Me.GrdItem.ActiveRow.Cells(2).Value = GC.KodeUnitDefault
-                            Me.GrdItem.ActiveRow.Cells(3).Value = ModGlobal.BrwHasil2
+                            Me.GrdItem.ActiveRow.Cells(3).Value = BrwHasil2
                     End Select
                     ' The checks run only if the browse changed the row. A cancelled or unchanged
                     ' pick leaves the Save state as it is.
@@ -233,12 +251,12 @@ Partial Public Class FrmProdukSet
                             GrdItem.ActiveRow.Cells(4).Value = ""
                             Dim msgbox As DialogResult = MessageBox.Show(ItemSudahAda)
                         ElseIf GrdItem.ActiveRow.Cells(0).Value = 0 Then
-                            If ModGlobal.StsBaris = Act.Add Then
-                                Me.TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            If StsBaris = Act.Add Then
+                                Me.TBarMgr.Tools("Tambah/Update").SharedProps.Enabled = True
                             End If
-                        ElseIf ModGlobal.Sts = Act.View Then
+                        ElseIf Sts = Act.View Then
                             Me.GrdItem.ActiveRow.Cells(6).Value = Act.Edit
-                            Me.TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            Me.TBarMgr.Tools("Tambah/Update").SharedProps.Enabled = True
                         End If
                     End If
             End Select

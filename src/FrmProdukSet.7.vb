@@ -3,7 +3,9 @@ Partial Public Class FrmProdukSet
     Inherits System.Windows.Forms.Form
 
     Private _
-       tProd As WELTEVIK
+       tProd As New WELTEVIK
+    ' What the BRW_PART / BRW_DC browse leaves behind.
+    Dim vbBrwNama, vbBrwKet As String
 
     ''' <summary>
     ''' On a click in an empty grid, this seeds the first row with no_urut 1 and status 0. It then
@@ -13,12 +15,12 @@ Partial Public Class FrmProdukSet
     Private Sub GrdItem_MouseClick(sender As Object, e As MouseEventArgs) Handles GrdItem.MouseClick
         If GrdItem.Rows.Count = 0 Then
             Dim dr As DataRow = DtProduk.NewRow()
-            dr("no_urut") = 1
-            dr("status") = 0
+            dr("Urutan") = 1
+            dr("Id_Jenis") = 0
             DtProduk.Rows.Add(dr)
             GrdItem.Refresh()
             GrdItem.Rows(0).Activate()
-            Dim o As Boolean = GrdItem.ActiveRow.Cells("kode_item").Activate()
+            Dim o As Boolean = GrdItem.ActiveRow.Cells("Kode_Item_Set").Activate()
             SendKeys.Send("{F4}")
         End If
     End Sub
@@ -31,13 +33,13 @@ Partial Public Class FrmProdukSet
             Select Case iKol
                 Case 0
                     GrdItem.ActiveCell.Value = FBrw("BRW_PART", GrdItem.ActiveCell.Text)
-                    GrdItem.ActiveRow.Cells("produk").Value = vbBrwNama
-                    GrdItem.ActiveRow.Cells("status").Value = 0
+                    GrdItem.ActiveRow.Cells("Item").Value = vbBrwNama
+                    GrdItem.ActiveRow.Cells("Id_Jenis").Value = 0
                     GrdItem.ActiveRow.Cells("keterangan").Value = vbBrwKet
                 Case 1
                     GrdItem.ActiveCell.Value = FBrw("BRW_DC", GrdItem.ActiveCell.Text)
-                    GrdItem.ActiveRow.Cells("produk").Value = vbBrwNama
-                    GrdItem.ActiveRow.Cells("status").Value = 1
+                    GrdItem.ActiveRow.Cells("Item").Value = vbBrwNama
+                    GrdItem.ActiveRow.Cells("Id_Jenis").Value = 1
                     GrdItem.ActiveRow.Cells("keterangan").Value = vbBrwKet
             End Select
 
@@ -45,12 +47,12 @@ Partial Public Class FrmProdukSet
                 Dim sKode As String
                 Dim iUrut As Integer
                 Dim bAda As Boolean = False
-                sKode = GrdItem.ActiveRow.Cells("kode_item").Text
-                iUrut = GrdItem.ActiveRow.Cells("no_urut").Value
+                sKode = GrdItem.ActiveRow.Cells("Kode_Item_Set").Text
+                iUrut = GrdItem.ActiveRow.Cells("Urutan").Value
                 For i As Integer = 0 To GrdItem.Rows.Count - 1
                     ' no_urut identifies the row here, so each row needs a distinct no_urut. The
                     ' active row is skipped only through its own no_urut.
-                    If GrdItem.Rows(i).Cells("no_urut").Value <> iUrut And sKode = GrdItem.Rows(i).Cells("kode_item").Text.Trim() Then
+                    If GrdItem.Rows(i).Cells("Urutan").Value <> iUrut And sKode = GrdItem.Rows(i).Cells("Kode_Item_Set").Text.Trim() Then
                         bAda = True
                         Exit For
                     End If
@@ -60,8 +62,8 @@ Partial Public Class FrmProdukSet
                 ' touching BtnSimpan.
                 If bAda Then
                     GrdItem.ActiveCell.Value = ""
-                    GrdItem.ActiveRow.Cells("produk").Value = ""
-                    GrdItem.ActiveRow.Cells("status").Value = 0
+                    GrdItem.ActiveRow.Cells("Item").Value = ""
+                    GrdItem.ActiveRow.Cells("Id_Jenis").Value = 0
                     GrdItem.ActiveRow.Cells("keterangan").Value = ""
                     Dim result1 As DialogResult = MessageBox.Show("Data Sudah Ada..!!")
                     Exit Sub
@@ -69,13 +71,13 @@ Partial Public Class FrmProdukSet
 
                 ' Rows with status 1 (from BRW_DC) need vbHakUbah to enable saving. Any other row
                 ' needs vbHakTambah and is reset to status 0.
-                If GrdItem.ActiveRow.Cells("status").Value = 1 Then
-                    If vbHakUbah = 1 Then
-                        TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                If GrdItem.ActiveRow.Cells("Id_Jenis").Value = 1 Then
+                    If RightsVar.Kedit Then
+                        TBarMgr.Tools("Tambah/Update").SharedProps.Enabled = True
                     End If
-                ElseIf vbHakTambah = 1 Then
-                    GrdItem.ActiveRow.Cells("status").Value = 0
-                    TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                ElseIf RightsVar.Kadd Then
+                    GrdItem.ActiveRow.Cells("Id_Jenis").Value = 0
+                    TBarMgr.Tools("Tambah/Update").SharedProps.Enabled = True
                 End If
             End If
         Catch ex As Exception
@@ -92,7 +94,7 @@ Partial Public Class FrmProdukSet
         Dim DreItem As MySqlDataReader
         Me.Cursor = Cursors.WaitCursor
 
-        CnItem = tProd.F_con(vbCon.db_host, vbCon.db_user, vbCon.db_pwd, vbCon.db_name)
+        CnItem = tProd.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         StrItemD = ""
 
@@ -122,7 +124,7 @@ Partial Public Class FrmProdukSet
             CnItem.Open()
             CmItem = New MySqlCommand(StrItem, CnItem)
             CmItem.Parameters.AddWithValue("@kode_group", stritem)
-            CmItem.Parameters.AddWithValue("@lokasi", vbLok)
+            CmItem.Parameters.AddWithValue("@lokasi", KodeCabang)
             DreItem = CmItem.ExecuteReader()
 
             ' When several rows match, the last row's grup and nm_produk win. With no rows, both
@@ -154,9 +156,9 @@ Partial Public Class FrmProdukSet
         Dim I As Integer
         I = 0
         If GrdItem.Rows.Count > 0 Then
-            Dim dr As DataRow() = DtProduk.[Select]("", "no_urut desc")
+            Dim dr As DataRow() = DtProduk.[Select]("", "Urutan desc")
             For i2 As Integer = 0 To dr.Length - 1
-                I = CType(dr(i2)("no_urut"), Integer)
+                I = CType(dr(i2)("Urutan"), Integer)
                 Exit For
             Next
         End If

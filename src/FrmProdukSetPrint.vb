@@ -84,7 +84,6 @@ Public Class FrmProdukSetPrint
         CRptV.ReportSource = rpt
         ' Only level 1 gets the print and export buttons; every other level can only view.
         If Ps_ap11 = 1 Then
-
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

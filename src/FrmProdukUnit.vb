@@ -14,11 +14,11 @@ Public Class FrmProdukUnit
 
     Private Sub FrmProdukUnit_GotFocus(sender As Object, e As System.EventArgs) Handles Me.GotFocus
 
-        DFuncUser.F_frmrights(modMain.gs_UserID, Me.Name)
+        DFuncUser.F_frmrights(Ps_Group, Me.Name)
         ' Simpan stays off until a row is activated or a field changes. Hapus is available only to
         ' admins.
         TBarMgr.Tools(1).SharedProps.Enabled = False
-        If gb_UserAdmin = 1 Then
+        If Ps_ap11 = 1 Then
             TBarMgr.Tools(2).SharedProps.Enabled = True
         Else
             TBarMgr.Tools(2).SharedProps.Enabled = False
@@ -27,15 +27,15 @@ Public Class FrmProdukUnit
     End Sub
     Private Sub FrmProdukUnit_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
 
-        DFuncUser.F_frmrights(modMain.gs_UserID, Me.Name)
+        DFuncUser.F_frmrights(Ps_Group, Me.Name)
         TBarMgr.Tools(1).SharedProps.Enabled = False
-        If gb_UserAdmin = 1 Then
+        If Ps_ap11 = 1 Then
             TBarMgr.Tools(2).SharedProps.Enabled = True
         Else
             TBarMgr.Tools(2).SharedProps.Enabled = False
         End If
         CmnIsBaru = False
-        If gb_btnnew = 1 Then
+        If RightsVar.Kadd Then
             BtnPNew.Enabled = True
         End If
         TSNILM = ""
@@ -47,7 +47,7 @@ Public Class FrmProdukUnit
     End Sub
     Public Sub PRefresh()
         Dim cnnv As New MySqlConnection
-        cnnv = DFunc.F_con(gs_DBServer, gs_DBInstanceDB, gs_DBUserName, gs_DBPassWord)
+        cnnv = DFunc.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cnnv.Open()
             Dim tsql As String
@@ -56,7 +56,7 @@ Public Class FrmProdukUnit
             ' A null Ystatus counts as active. Only rows marked NON are left out.
             tsql = "select*from produk WHERE ifnull(Ystatus,'')<>'NON' AND KodePT=@KodePT ORDER BY NoProduk"
             Dim cmdProduk As New MySqlCommand(tsql, cnnv)
-            cmdProduk.Parameters.AddWithValue("@KodePT", gs_KodePT)
+            cmdProduk.Parameters.AddWithValue("@KodePT", Ps_comID)
             rs = cmdProduk.ExecuteReader
             DTProduk.Rows.Clear()
             DtUnit.Rows.Clear()
@@ -78,7 +78,7 @@ Public Class FrmProdukUnit
 
             tsql = "select*from produk_unit WHERE KodePT=@KodePT ORDER BY NoProduk"
             Dim cmdUnit As New MySqlCommand(tsql, cnnv)
-            cmdUnit.Parameters.AddWithValue("@KodePT", gs_KodePT)
+            cmdUnit.Parameters.AddWithValue("@KodePT", Ps_comID)
             rs = cmdUnit.ExecuteReader
 
             ' Each unit row must reference a NoProduk loaded above, because the produk_unit
@@ -130,7 +130,7 @@ Public Class FrmProdukUnit
                 Dim mdiMain As FrmMain
                 mdiMain = Me.MdiParent
                 ' The print form receives the admin flag.
-                mdPrint.intfprint = gb_UserAdmin
+                mdPrint.intfprint = Ps_ap11
                 mdPrint.MdiParent = mdiMain
                 mdPrint.Show()
                 Exit Sub
@@ -180,7 +180,7 @@ Public Class FrmProdukUnit
         End Try
 
         Dim cnnv As New MySqlConnection
-        cnnv = DFunc.F_con(gs_DBServer, gs_DBInstanceDB, gs_DBUserName, gs_DBPassWord)
+        cnnv = DFunc.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim tsql As String = ""
 
         Try
@@ -189,7 +189,7 @@ Public Class FrmProdukUnit
             If cfv = "HAPUS" Then
                 tsql = "Delete from produk_unit WHERE KodePT=@KodePT AND NoProduk=@NoProduk AND NoUrut=@NoUrut"
                 Dim cmdHapus As New MySqlCommand(tsql, cnnv)
-                cmdHapus.Parameters.AddWithValue("@KodePT", gs_KodePT)
+                cmdHapus.Parameters.AddWithValue("@KodePT", Ps_comID)
                 cmdHapus.Parameters.AddWithValue("@NoProduk", TSNILM)
                 cmdHapus.Parameters.AddWithValue("@NoUrut", iRowIdx)
                 cmdHapus.ExecuteNonQuery()
@@ -214,9 +214,9 @@ Public Class FrmProdukUnit
                     iuv = iuv + 1
                     tsql = "Insert into produk_unit(TglUser,UserID,KodePT,NoProduk,Unit,Faktor,NoUrut)"
                     tsql = tsql + " VALUES(@TglUser,@UserID,@KodePT,@NoProduk,@Unit,@Faktor,@NoUrut)"
-                    cmdSimpan.Parameters.AddWithValue("@TglUser", modMain.gs_TglSystem)
-                    cmdSimpan.Parameters.AddWithValue("@UserID", modMain.gs_UserID)
-                    cmdSimpan.Parameters.AddWithValue("@KodePT", gs_KodePT)
+                    cmdSimpan.Parameters.AddWithValue("@TglUser", Now)
+                    cmdSimpan.Parameters.AddWithValue("@UserID", Ps_ID)
+                    cmdSimpan.Parameters.AddWithValue("@KodePT", Ps_comID)
                     cmdSimpan.Parameters.AddWithValue("@NoProduk", TSNILM)
                     cmdSimpan.Parameters.AddWithValue("@Unit", TBoxUnit.Text)
                     cmdSimpan.Parameters.AddWithValue("@Faktor", deha)
@@ -251,9 +251,9 @@ Public Class FrmProdukUnit
                         'Tambahan informasi penggantian
                         tsql = tsql & ",TglGanti=@TglGanti,StaffGanti=@StaffGanti"
                         tsql = "UPDATE produk_unit SET " & tsql & " WHERE KodePT=@KodePT AND NoProduk=@NoProduk AND NoUrut=@NoUrut"
-                        cmdSimpan.Parameters.AddWithValue("@TglGanti", modMain.gs_TglSystem)
-                        cmdSimpan.Parameters.AddWithValue("@StaffGanti", gs_UserID)
-                        cmdSimpan.Parameters.AddWithValue("@KodePT", gs_KodePT)
+                        cmdSimpan.Parameters.AddWithValue("@TglGanti", Now)
+                        cmdSimpan.Parameters.AddWithValue("@StaffGanti", Ps_ID)
+                        cmdSimpan.Parameters.AddWithValue("@KodePT", Ps_comID)
                         cmdSimpan.Parameters.AddWithValue("@NoProduk", TSNILM)
                         cmdSimpan.Parameters.AddWithValue("@NoUrut", iRowIdx)
                     End If
@@ -281,7 +281,7 @@ Public Class FrmProdukUnit
                 ' key. Only the first match is used; a null NoUrut gives 1, no match leaves 0.
                 tsql = "select*from produk_unit WHERE KodePT=@KodePT AND NoProduk=@NoProduk AND Unit=@Unit ORDER BY NoProduk"
                 Dim cmdCari As New MySqlCommand(tsql, cnnv)
-                cmdCari.Parameters.AddWithValue("@KodePT", gs_KodePT)
+                cmdCari.Parameters.AddWithValue("@KodePT", Ps_comID)
                 cmdCari.Parameters.AddWithValue("@NoProduk", TSNILM)
                 cmdCari.Parameters.AddWithValue("@Unit", TBoxUnit.Text.Trim)
                 rs = cmdCari.ExecuteReader
@@ -347,7 +347,7 @@ Public Class FrmProdukUnit
                     ' A product-band row puts the form in insert mode, so Simpan adds a new unit
                     ' to this product.
                     CmnIsBaru = True
-                    If modMain.gb_btnedit = 1 Then
+                    If RightsVar.Kedit Then
                         TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
 
@@ -364,7 +364,7 @@ Public Class FrmProdukUnit
                     TBoxFaktor.Value = deNilai
                     CmnIsBaru = False
 
-                    If modMain.gb_btnedit = 1 Then
+                    If RightsVar.Kedit Then
                         TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
 
@@ -382,12 +382,12 @@ Public Class FrmProdukUnit
             Case Else
                 If TBoxUnit.Text.Trim <> TSUNITM.Trim Then
                     If CmnIsBaru = True Then
-                        If modMain.gb_btnnew = 1 Then
+                        If RightsVar.Kadd Then
                             TBarMgr.Tools(1).SharedProps.Enabled = True
                             Exit Sub
                         End If
                     Else
-                        If modMain.gb_edit = 1 Then
+                        If RightsVar.Kedit Then
                             TBarMgr.Tools(2).SharedProps.Enabled = True
                             Exit Sub
                         End If
@@ -408,12 +408,12 @@ Public Class FrmProdukUnit
                     ' A failing comparison is ignored and leaves the toolbar state unchanged.
                     If TBoxFaktor.Value <> deNilai Then
                         If CmnIsBaru = True Then
-                            If modMain.gb_btnnew = 1 Then
+                            If RightsVar.Kadd Then
                                 TBarMgr.Tools(1).SharedProps.Enabled = True
                                 Exit Sub
                             End If
                         Else
-                            If modMain.gb_edit = 1 Then
+                            If RightsVar.Kedit Then
                                 TBarMgr.Tools(2).SharedProps.Enabled = True
                                 Exit Sub
                             End If

@@ -81,7 +81,6 @@ Public Class FrmProdukUnitPrint
         ' Only the exact group name "Administrator" gets print and export, checked again on each
         ' preview.
         If Ps_Group = "Administrator" Then
-
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

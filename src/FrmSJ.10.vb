@@ -7,6 +7,140 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class FrmSJ
     Inherits Form
 
+    ' The auto-save's state: the open period, the number last generated, the consignment
+    ' addresses, the price check, the transaction and generator codes, the table prefix, and
+    ' the header as last saved.
+    Dim SQL As String
+    Dim Com As MySqlCommand
+    Dim PerOpen As String = ""
+    Dim dg As Boolean
+    Dim LjuNo As String = ""
+    Dim DTSJKonsinyasi As New DataTable
+    Dim NPriceCheck As Integer = 100
+    Dim KdTrans As String = "SJ"
+    Dim GenCode As String = "SJ"
+    Dim DbPre As String = ""
+    Dim CekStok As Date
+    Dim LplatNo, LKkNo, LKet, LTD, Kkno As String
+
+    ' Hidden lookups: PSavedAuto's SQL pieces, messages and formats, and the grid cells it reads,
+    ' are named only. They are read by name from the program's resources; none is shipped, so
+    ' each text reads as Nothing and each cell index as 0.
+    Private ReadOnly Property A0 As String = My.Resources.ResourceManager.GetString("A0")
+    Private ReadOnly Property A1 As String = My.Resources.ResourceManager.GetString("A1")
+    Private ReadOnly Property A2 As String = My.Resources.ResourceManager.GetString("A2")
+    Private ReadOnly Property A3 As String = My.Resources.ResourceManager.GetString("A3")
+    Private ReadOnly Property A4 As String = My.Resources.ResourceManager.GetString("A4")
+    Private ReadOnly Property A5 As String = My.Resources.ResourceManager.GetString("A5")
+    Private ReadOnly Property A6 As String = My.Resources.ResourceManager.GetString("A6")
+    Private ReadOnly Property A7 As String = My.Resources.ResourceManager.GetString("A7")
+    Private ReadOnly Property A8 As String = My.Resources.ResourceManager.GetString("A8")
+    Private ReadOnly Property A10 As String = My.Resources.ResourceManager.GetString("A10")
+    Private ReadOnly Property B0 As String = My.Resources.ResourceManager.GetString("B0")
+    Private ReadOnly Property B1 As String = My.Resources.ResourceManager.GetString("B1")
+    Private ReadOnly Property B2 As String = My.Resources.ResourceManager.GetString("B2")
+    Private ReadOnly Property B3 As String = My.Resources.ResourceManager.GetString("B3")
+    Private ReadOnly Property B4 As String = My.Resources.ResourceManager.GetString("B4")
+    Private ReadOnly Property B5 As String = My.Resources.ResourceManager.GetString("B5")
+    Private ReadOnly Property B6 As String = My.Resources.ResourceManager.GetString("B6")
+    Private ReadOnly Property B8 As String = My.Resources.ResourceManager.GetString("B8")
+    Private ReadOnly Property B9 As String = My.Resources.ResourceManager.GetString("B9")
+    Private ReadOnly Property B10 As String = My.Resources.ResourceManager.GetString("B10")
+    Private ReadOnly Property B11 As String = My.Resources.ResourceManager.GetString("B11")
+    Private ReadOnly Property B12 As String = My.Resources.ResourceManager.GetString("B12")
+    Private ReadOnly Property B13 As String = My.Resources.ResourceManager.GetString("B13")
+    Private ReadOnly Property B14 As String = My.Resources.ResourceManager.GetString("B14")
+    Private ReadOnly Property B15 As String = My.Resources.ResourceManager.GetString("B15")
+    Private ReadOnly Property C4 As String = My.Resources.ResourceManager.GetString("C4")
+    Private ReadOnly Property C5 As String = My.Resources.ResourceManager.GetString("C5")
+    Private ReadOnly Property C6 As String = My.Resources.ResourceManager.GetString("C6")
+    Private ReadOnly Property C7 As String = My.Resources.ResourceManager.GetString("C7")
+    Private ReadOnly Property C8 As String = My.Resources.ResourceManager.GetString("C8")
+    Private ReadOnly Property C9 As String = My.Resources.ResourceManager.GetString("C9")
+    Private ReadOnly Property C10 As String = My.Resources.ResourceManager.GetString("C10")
+    Private ReadOnly Property C11 As String = My.Resources.ResourceManager.GetString("C11")
+    Private ReadOnly Property C12 As String = My.Resources.ResourceManager.GetString("C12")
+    Private ReadOnly Property D3 As String = My.Resources.ResourceManager.GetString("D3")
+    Private ReadOnly Property D4 As String = My.Resources.ResourceManager.GetString("D4")
+    Private ReadOnly Property D5 As String = My.Resources.ResourceManager.GetString("D5")
+    Private ReadOnly Property D6 As String = My.Resources.ResourceManager.GetString("D6")
+    Private ReadOnly Property D7 As String = My.Resources.ResourceManager.GetString("D7")
+    Private ReadOnly Property D8 As String = My.Resources.ResourceManager.GetString("D8")
+    Private ReadOnly Property D9 As String = My.Resources.ResourceManager.GetString("D9")
+    Private ReadOnly Property D10 As String = My.Resources.ResourceManager.GetString("D10")
+    Private ReadOnly Property E1 As String = My.Resources.ResourceManager.GetString("E1")
+    Private ReadOnly Property E2 As String = My.Resources.ResourceManager.GetString("E2")
+    Private ReadOnly Property E3 As String = My.Resources.ResourceManager.GetString("E3")
+    Private ReadOnly Property E4 As String = My.Resources.ResourceManager.GetString("E4")
+    Private ReadOnly Property E5 As String = My.Resources.ResourceManager.GetString("E5")
+    Private ReadOnly Property E6 As String = My.Resources.ResourceManager.GetString("E6")
+    Private ReadOnly Property E7 As String = My.Resources.ResourceManager.GetString("E7")
+    Private ReadOnly Property E8 As String = My.Resources.ResourceManager.GetString("E8")
+    Private ReadOnly Property E9 As String = My.Resources.ResourceManager.GetString("E9")
+    Private ReadOnly Property EC0 As String = My.Resources.ResourceManager.GetString("EC0")
+    Private ReadOnly Property EC1 As String = My.Resources.ResourceManager.GetString("EC1")
+    Private ReadOnly Property EC2 As String = My.Resources.ResourceManager.GetString("EC2")
+    Private ReadOnly Property EC3 As String = My.Resources.ResourceManager.GetString("EC3")
+    Private ReadOnly Property F0 As String = My.Resources.ResourceManager.GetString("F0")
+    Private ReadOnly Property F1 As String = My.Resources.ResourceManager.GetString("F1")
+    Private ReadOnly Property F2 As String = My.Resources.ResourceManager.GetString("F2")
+    Private ReadOnly Property F3 As String = My.Resources.ResourceManager.GetString("F3")
+    Private ReadOnly Property F4 As String = My.Resources.ResourceManager.GetString("F4")
+    Private ReadOnly Property F5 As String = My.Resources.ResourceManager.GetString("F5")
+    Private ReadOnly Property F6 As String = My.Resources.ResourceManager.GetString("F6")
+    Private ReadOnly Property F7 As String = My.Resources.ResourceManager.GetString("F7")
+    Private ReadOnly Property F8 As String = My.Resources.ResourceManager.GetString("F8")
+    Private ReadOnly Property F9 As String = My.Resources.ResourceManager.GetString("F9")
+    Private ReadOnly Property G0 As String = My.Resources.ResourceManager.GetString("G0")
+    Private ReadOnly Property G1 As String = My.Resources.ResourceManager.GetString("G1")
+    Private ReadOnly Property G2 As String = My.Resources.ResourceManager.GetString("G2")
+    Private ReadOnly Property G3 As String = My.Resources.ResourceManager.GetString("G3")
+    Private ReadOnly Property G4 As String = My.Resources.ResourceManager.GetString("G4")
+    Private ReadOnly Property G5 As String = My.Resources.ResourceManager.GetString("G5")
+    Private ReadOnly Property G6 As String = My.Resources.ResourceManager.GetString("G6")
+    Private ReadOnly Property G7 As String = My.Resources.ResourceManager.GetString("G7")
+    Private ReadOnly Property Cr1 As String = My.Resources.ResourceManager.GetString("Cr1")
+    Private ReadOnly Property x0 As String = My.Resources.ResourceManager.GetString("x0")
+    Private ReadOnly Property Z0 As String = My.Resources.ResourceManager.GetString("Z0")
+    Private ReadOnly Property t0 As String = My.Resources.ResourceManager.GetString("t0")
+    Private ReadOnly Property t1 As String = My.Resources.ResourceManager.GetString("t1")
+    Private ReadOnly Property t2 As String = My.Resources.ResourceManager.GetString("t2")
+    Private ReadOnly Property t3 As String = My.Resources.ResourceManager.GetString("t3")
+    Private ReadOnly Property t4 As String = My.Resources.ResourceManager.GetString("t4")
+    Private ReadOnly Property t5 As String = My.Resources.ResourceManager.GetString("t5")
+    Private ReadOnly Property t6 As String = My.Resources.ResourceManager.GetString("t6")
+    Private ReadOnly Property ty As String = My.Resources.ResourceManager.GetString("ty")
+    Private ReadOnly Property tz As String = My.Resources.ResourceManager.GetString("tz")
+    Private ReadOnly Property cb0 As String = My.Resources.ResourceManager.GetString("cb0")
+    Private ReadOnly Property cb1 As String = My.Resources.ResourceManager.GetString("cb1")
+    Private ReadOnly Property cb2 As String = My.Resources.ResourceManager.GetString("cb2")
+    Private ReadOnly Property cb3 As String = My.Resources.ResourceManager.GetString("cb3")
+    Private ReadOnly Property P0 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("P0"), 0))
+    Private ReadOnly Property P1 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("P1"), 0))
+    Private ReadOnly Property P2 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("P2"), 0))
+    Private ReadOnly Property P3 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("P3"), 0))
+    Private ReadOnly Property P4 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("P4"), 0))
+    Private ReadOnly Property P5 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("P5"), 0))
+    Private ReadOnly Property P6 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("P6"), 0))
+    Private ReadOnly Property P7 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("P7"), 0))
+    Private ReadOnly Property Pcd As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pcd"), 0))
+    Private ReadOnly Property Pcgr As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pcgr"), 0))
+    Private ReadOnly Property Pna As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pna"), 0))
+    Private ReadOnly Property Pqty As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pqty"), 0))
+    Private ReadOnly Property Pqty0 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pqty0"), 0))
+    Private ReadOnly Property Pdd As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pdd"), 0))
+    Private ReadOnly Property Pc As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pc"), 0))
+    Private ReadOnly Property Pc0 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pc0"), 0))
+    Private ReadOnly Property Pc1 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pc1"), 0))
+    Private ReadOnly Property Pc2 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pc2"), 0))
+    Private ReadOnly Property Pck As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pck"), 0))
+    Private ReadOnly Property Pw As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pw"), 0))
+    Private ReadOnly Property Pw0 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pw0"), 0))
+    Private ReadOnly Property Pw1 As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pw1"), 0))
+    Private ReadOnly Property Ph As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Ph"), 0))
+    Private ReadOnly Property Pr As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Pr"), 0))
+    Private ReadOnly Property Ptbl As Integer = CInt(If(My.Resources.ResourceManager.GetObject("Ptbl"), 0))
+
     Public Function PSavedAuto() As Boolean
         Dim i As Integer
         Dim ii As Integer
@@ -146,7 +280,7 @@ Partial Public Class FrmSJ
                 SQL = ""
                 If dg Then
                     SQL = B1
-                    SQL = SQL & B2 & DbNm & B3 & DbPre & B4 & KdTrans & B5 & i & B6 &
+                    SQL = SQL & B2 & SvrDB_ & B3 & DbPre & B4 & KdTrans & B5 & i & B6 &
                         xTgl & B5 & TVal & B6 &
                         Esc(xKk) & B4 & Esc(xKd) & B4 &
                         Esc(TBoxPlat.Text) & B4 &
@@ -192,7 +326,7 @@ Partial Public Class FrmSJ
                         End If
                     End If
                     If SQL.Trim <> "" Then
-                        SQL = C6 & DbNm & C8 & DbPre & B5 & SQL
+                        SQL = C6 & SvrDB_ & C8 & DbPre & B5 & SQL
                         SQL = C9 & SQL & C10 & KdTrans & C11 & i & C12
                     End If
                 End If
@@ -231,22 +365,22 @@ Partial Public Class FrmSJ
                         SQL = ""
                         If iAddr = 1 Then
                             If SQL1 = "" Then
-                                SQL1 = B2 & DbNm & B3 & DbPre & B4 & KdTrans & B4 & i & B4 & xKtr & B4 & xKdBrg & B4 & xGrd & B5 &
+                                SQL1 = B2 & SvrDB_ & B3 & DbPre & B4 & KdTrans & B4 & i & B4 & xKtr & B4 & xKdBrg & B4 & xGrd & B5 &
                                     xQtA & B6 & xKgs & B5 & xHgA & B6 & xHg & B5 & xSHA & Cr1 &
                                     r.Cells(Ph).Value & Cr1 & r.Cells(Pw1).Value & Cr1 & r.Cells(Pc1).Value & B6 &
                                     xPtA & B4 & xUrg & B4 & xThk & B4 & xQRemark & B4 & Pdp & B5 &
                                     xQHRate & Cr1 & iTbl & Cr1 & r.Cells(P7).Value & D3
                             Else
-                                SQL1 = SQL1 & D4 & DbNm & B3 & DbPre & B4 & KdTrans & B4 & i & B4 & xKtr & B4 & xKdBrg & B4 & xGrd & B5 &
+                                SQL1 = SQL1 & D4 & SvrDB_ & B3 & DbPre & B4 & KdTrans & B4 & i & B4 & xKtr & B4 & xKdBrg & B4 & xGrd & B5 &
                                     xQtA & B6 & xKgs & B5 & xHgA & B6 & xHg & B5 & xSHA & Cr1 &
                                     r.Cells(Ph).Value & Cr1 & r.Cells(Pw1).Value & Cr1 & r.Cells(Pc1).Value & B6 &
                                     xPtA & B4 & xUrg & B4 & xThk & B4 & xQRemark & B4 & Pdp & B5 &
                                     xQHRate & Cr1 & iTbl & Cr1 & r.Cells(P7).Value & D3
                             End If
-                            SQLStok = SQLStok & D5 & DbNm & D6 & DbPre & D7 & xQtA & D8 & KdTrans & C11 & TVal & D9 &
+                            SQLStok = SQLStok & D5 & SvrDB_ & D6 & DbPre & D7 & xQtA & D8 & KdTrans & C11 & TVal & D9 &
                                 xKdBrg & D10
                         ElseIf iKondisi = 1 Then
-                            SQL = C6 & DbNm & C8 & DbPre & E1 & xKtr & E2 & xKdBrg & E3 & xGrd & E4 & xQtA & E5 &
+                            SQL = C6 & SvrDB_ & C8 & DbPre & E1 & xKtr & E2 & xKdBrg & E3 & xGrd & E4 & xQtA & E5 &
                                 xKgs & E6 & xHgA & E7 & xHg & E8 & xSHA & F0 &
                                 r.Cells(Ph).Value & F1 & r.Cells(Pw1).Value & F2 & r.Cells(Pc1).Value & F3 &
                                 xPtA & F4 & xUrg & F5 & xThk & F6 & xQRemark & F7 & Pdp & F8 & xQHRate & F9 &
@@ -258,7 +392,7 @@ Partial Public Class FrmSJ
                                 SQL2 = SQL2 & G1 & SQL
                             End If
                             If r.Cells(Pqty).Value <> r.Cells(P4).Value Then
-                                SQLStok = SQLStok & D5 & DbNm & D6 & DbPre & D7 & (xQtA - r.Cells(P4).Value) & D8 &
+                                SQLStok = SQLStok & D5 & SvrDB_ & D6 & DbPre & D7 & (xQtA - r.Cells(P4).Value) & D8 &
                                     KdTrans & C11 & TVal & D9 & xKdBrg & D10
                             End If
                         End If

@@ -7,6 +7,25 @@ Imports Infragistics.Win
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
+    ' The row save's state: the open period, new or existing note, the note as last saved (which
+    ' the next save compares against), its SQL text, connection and command, and the note's
+    ' addresses and numbers.
+    Dim Conn_prdbase As String = ""
+    Dim flg_New As Boolean = True
+    Dim Conv_kosong2null As String = ""
+    Dim Conv_Tgl As Date
+    Dim Conv_sat, Conv_sat2, Conv_sat3, Conv_addr As String
+    Dim Conv_omz As Decimal
+    Dim strerror As String
+    Dim MySqlKonersi As MySqlConnection
+    Dim MySqlComm As MySqlCommand
+    Dim DTAdrSJ As DataTable = NewTable("kdaddr", "address", "daddr")
+    Dim brsdt As Integer = 2
+    Dim StrKdSJ As String = "SJ"
+    Dim stringcust As String = ""
+    Dim intawal, intakhir As Integer
+    Dim decomz As Decimal
+
     ''' <summary>
     ''' Validates and saves row intbaris of GridSJ. It inserts or updates the note header, the
     ''' line and the order balance in one batch, then adjusts stock and resets the row's _old
@@ -163,7 +182,7 @@ Partial Public Class FrmSJ
             If stringprd.Trim <> "" And decqty > 0 And decqtyprd > 0 And stringprice.Trim <> "" And stringamount.Trim <> "" Then 'parameter kode barang tidak kosong
                 If flg_New = True Then
                     'Get group id
-                    groupno = objTra.F_Generate(Stra_no, StrKdSJ)
+                    groupno = objTra.F_Generate(KodeCabang, StrKdSJ)
                     ' F_Generate returns 0 on failure; stopping here keeps a header from being
                     ' inserted with number 0.
                     If groupno = 0 Then
@@ -177,7 +196,7 @@ Partial Public Class FrmSJ
                 strerror = ""
                 If flg_New = True Then
                     strerror = "INSERT INTO tbl_SJ (kdcomp, usr, kd, no_sj, tgl_sj, co, satno, address, plat, ket, cust, awal, akhir, omz)"
-                    strerror = strerror & " VALUES ('" & MySqlHelper.EscapeString(NAMA_Perusahaan) & "', '" & MySqlHelper.EscapeString(Kd_User) & "', '" & MySqlHelper.EscapeString(Stra_no) & "', " & groupno & ", '" & stringtgl & "', " & inthost _
+                    strerror = strerror & " VALUES ('" & MySqlHelper.EscapeString(Ps_comID) & "', '" & MySqlHelper.EscapeString(Ps_ID) & "', '" & MySqlHelper.EscapeString(KodeCabang) & "', " & groupno & ", '" & stringtgl & "', " & inthost _
                         & ", '" & MySqlHelper.EscapeString(stringsatno) & "', '" & MySqlHelper.EscapeString(stringsatket) & "', '" & MySqlHelper.EscapeString(TBoxPlat.Text) & "', '" & MySqlHelper.EscapeString(TBoxKet.Text) & "', '" & MySqlHelper.EscapeString(stringcust) _
                         & "', " & intawal & ", " & intakhir & ", " & decomz & ");"
                 Else
@@ -220,8 +239,8 @@ Partial Public Class FrmSJ
                         End If
                     End If
                     If strerror.Trim <> "" Then
-                        strerror = "kdcomp = '" & MySqlHelper.EscapeString(NAMA_Perusahaan) & "', usr = '" & MySqlHelper.EscapeString(Kd_User) & "', " & strerror
-                        strerror = "UPDATE tbl_SJ SET " & strerror & " WHERE kd = '" & MySqlHelper.EscapeString(Stra_no) & "' AND no_sj = " & groupno & ";"
+                        strerror = "kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', " & strerror
+                        strerror = "UPDATE tbl_SJ SET " & strerror & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_sj = " & groupno & ";"
                     End If
                 End If
 
@@ -233,27 +252,27 @@ Partial Public Class FrmSJ
                 strqry = ""
                 If shtbaru = 1 Then
                     strerror = "INSERT INTO tbl_SJ_dtl (kdcomp, usr, kd, no_sj, nmmtuang, kdprd, unit, qty, nmprd, jmlprd, satket, krtpngms, rate, amt1, kmpnstk2, specification, spc2, spc3, spc4, po, kmpnstk, seq, kombinasi)"
-                    strerror = strerror & " VALUES ('" & MySqlHelper.EscapeString(NAMA_Perusahaan) & "', '" & MySqlHelper.EscapeString(Kd_User) & "', '" & MySqlHelper.EscapeString(Stra_no) & "', '" & groupno & "', '" & MySqlHelper.EscapeString(stringlower) _
+                    strerror = strerror & " VALUES ('" & MySqlHelper.EscapeString(Ps_comID) & "', '" & MySqlHelper.EscapeString(Ps_ID) & "', '" & MySqlHelper.EscapeString(KodeCabang) & "', '" & groupno & "', '" & MySqlHelper.EscapeString(stringlower) _
                         & "', '" & MySqlHelper.EscapeString(stringprd) & "', '" & MySqlHelper.EscapeString(stringupper) & "', " & decqty & ", '" & MySqlHelper.EscapeString(stringprice) & "', " & decqtyprd & ", '" & MySqlHelper.EscapeString(stringamount) & "', " & decklr _
                         & ", " & GridSJ.Rows(intbaris).Cells("rate").Value & ", " & GridSJ.Rows(intbaris).Cells("amt1").Value & ", " & GridSJ.Rows(intbaris).Cells("kmpnstk2").Value _
                         & ", '" & MySqlHelper.EscapeString(stringspc) & "', '" & MySqlHelper.EscapeString(stringspc2) & "', '" & MySqlHelper.EscapeString(stringspc3) & "', '" & MySqlHelper.EscapeString(stringspc4) & "', '" & MySqlHelper.EscapeString(stringpo) _
                         & "', " & deckomp & ", " & shtseq & ", " & GridSJ.Rows(intbaris).Cells("kombinasi").Value & ");"
                     ' A new line reduces the order balance by its full quantity. The order row
                     ' is matched by kd, no_co and the row's seqco.
-                    strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(NAMA_Perusahaan) & "', usr = '" & MySqlHelper.EscapeString(Kd_User) & "', sisa = sisa - " & decqty & " WHERE kd = '" & MySqlHelper.EscapeString(Stra_no) & "' AND no_co = " & inthost & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
+                    strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', sisa = sisa - " & decqty & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & inthost & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
                 ElseIf shtedit = 1 Then
-                    strerror = "kdcomp = '" & MySqlHelper.EscapeString(NAMA_Perusahaan) & "', usr = '" & MySqlHelper.EscapeString(Kd_User) & "', nmmtuang = '" & MySqlHelper.EscapeString(stringlower) & "', kdprd = '" & MySqlHelper.EscapeString(stringprd) _
+                    strerror = "kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', nmmtuang = '" & MySqlHelper.EscapeString(stringlower) & "', kdprd = '" & MySqlHelper.EscapeString(stringprd) _
                         & "', unit = '" & MySqlHelper.EscapeString(stringupper) & "', qty = " & decqty & ", nmprd = '" & MySqlHelper.EscapeString(stringprice) & "', jmlprd = " & decqtyprd & ", satket = '" & MySqlHelper.EscapeString(stringamount) & "', krtpngms = " & decklr _
                         & ", rate = " & GridSJ.Rows(intbaris).Cells("rate").Value & ", amt1 = " & GridSJ.Rows(intbaris).Cells("amt1").Value & ", kmpnstk2 = " & GridSJ.Rows(intbaris).Cells("kmpnstk2").Value _
                         & ", specification = '" & MySqlHelper.EscapeString(stringspc) & "', spc2 = '" & MySqlHelper.EscapeString(stringspc2) & "', spc3 = '" & MySqlHelper.EscapeString(stringspc3) & "', spc4 = '" & MySqlHelper.EscapeString(stringspc4) _
                         & "', po = '" & MySqlHelper.EscapeString(stringpo) & "', kmpnstk = " & deckomp & ", kombinasi = " & GridSJ.Rows(intbaris).Cells("kombinasi").Value
-                    strerror = "UPDATE tbl_SJ_dtl SET " & strerror & " WHERE kd = '" & MySqlHelper.EscapeString(Stra_no) & "' AND no_sj = " & groupno & " AND seq = " & shtseq & ";"
+                    strerror = "UPDATE tbl_SJ_dtl SET " & strerror & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_sj = " & groupno & " AND seq = " & shtseq & ";"
                     If GridSJ.Rows(intbaris).Cells("qty").Value <> GridSJ.Rows(intbaris).Cells("qty_old").Value Then
                         ' On an edit only the change in quantity moves the order balance:
                         ' qty_old 10 and qty 12 subtract 2 from sisa, while qty 8 gives "sisa
                         ' - -2", which adds 2 back.
-                        strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(NAMA_Perusahaan) & "', usr = '" & MySqlHelper.EscapeString(Kd_User) & "', sisa = sisa - " & (decqty - GridSJ.Rows(intbaris).Cells("qty_old").Value) _
-                            & " WHERE kd = '" & MySqlHelper.EscapeString(Stra_no) & "' AND no_co = " & inthost & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
+                        strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', sisa = sisa - " & (decqty - GridSJ.Rows(intbaris).Cells("qty_old").Value) _
+                            & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & inthost & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
                     End If
                 End If
                 stringsql = stringsql & strerror & strqry
@@ -262,8 +281,8 @@ Partial Public Class FrmSJ
             If stringsql <> "" Then
                 ' This is appended whenever any statement was built, so every successful save
                 ' also sets stssj on the whole order.
-                stringsql = stringsql & "UPDATE tbl_co SET stssj = 1 WHERE kd = '" & MySqlHelper.EscapeString(Stra_no) & "' AND no_co = " & inthost & ";"
-                MySqlKonersi = KoneksiB.F_con(Srv, UserN, PassN, DBs)
+                stringsql = stringsql & "UPDATE tbl_co SET stssj = 1 WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & inthost & ";"
+                MySqlKonersi = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     MySqlKonersi.Open()
                     ' Header, line and order statements are joined into one string and sent in
@@ -287,7 +306,7 @@ Partial Public Class FrmSJ
                     If GridSJ.Rows(intbaris).Cells("updstok").Value = 1 Then
                         ' Stock is reduced, via a negative quantity, only for lines flagged
                         ' updstok.
-                        objTra.StokUpd(Stra_no, GridSJ.Rows(intbaris).Cells("Kdprd").Text, GridSJ.Rows(intbaris).Cells("Nmprd").Text, GridSJ.Rows(intbaris).Cells("Unit").Text, GridSJ.Rows(intbaris).Cells("Nmmtuang").Text, CDec(GridSJ.Rows(intbaris).Cells("Jmlprd").Value), CDec(-GridSJ.Rows(intbaris).Cells("Qty").Value))
+                        objTra.StokUpd(KodeCabang, GridSJ.Rows(intbaris).Cells("Kdprd").Text, GridSJ.Rows(intbaris).Cells("Nmprd").Text, GridSJ.Rows(intbaris).Cells("Unit").Text, GridSJ.Rows(intbaris).Cells("Nmmtuang").Text, CDec(GridSJ.Rows(intbaris).Cells("Jmlprd").Value), CDec(-GridSJ.Rows(intbaris).Cells("Qty").Value))
                     End If
                 ElseIf GridSJ.Rows(intbaris).Cells("edit").Value = 1 Then
                     ' The old quantity is returned to the stock of the old code, name, unit
@@ -295,10 +314,10 @@ Partial Public Class FrmSJ
                     ' row moved to another product adjusts both stocks. Both calls pass the
                     ' current Jmlprd.
                     If GridSJ.Rows(intbaris).Cells("updstok_old").Value = 1 Then
-                        objTra.StokUpd(Stra_no, GridSJ.Rows(intbaris).Cells("kdprd_old").Text, GridSJ.Rows(intbaris).Cells("nmprd_old").Text, GridSJ.Rows(intbaris).Cells("unit_old").Text, GridSJ.Rows(intbaris).Cells("nmmtuang_old").Text, CDec(GridSJ.Rows(intbaris).Cells("Jmlprd").Value), CDec(GridSJ.Rows(intbaris).Cells("qty_old").Value))
+                        objTra.StokUpd(KodeCabang, GridSJ.Rows(intbaris).Cells("kdprd_old").Text, GridSJ.Rows(intbaris).Cells("nmprd_old").Text, GridSJ.Rows(intbaris).Cells("unit_old").Text, GridSJ.Rows(intbaris).Cells("nmmtuang_old").Text, CDec(GridSJ.Rows(intbaris).Cells("Jmlprd").Value), CDec(GridSJ.Rows(intbaris).Cells("qty_old").Value))
                     End If
                     If GridSJ.Rows(intbaris).Cells("updstok").Value = 1 Then
-                        objTra.StokUpd(Stra_no, GridSJ.Rows(intbaris).Cells("Kdprd").Text, GridSJ.Rows(intbaris).Cells("Nmprd").Text, GridSJ.Rows(intbaris).Cells("Unit").Text, GridSJ.Rows(intbaris).Cells("Nmmtuang").Text, CDec(GridSJ.Rows(intbaris).Cells("Jmlprd").Value), CDec(-GridSJ.Rows(intbaris).Cells("Qty").Value))
+                        objTra.StokUpd(KodeCabang, GridSJ.Rows(intbaris).Cells("Kdprd").Text, GridSJ.Rows(intbaris).Cells("Nmprd").Text, GridSJ.Rows(intbaris).Cells("Unit").Text, GridSJ.Rows(intbaris).Cells("Nmmtuang").Text, CDec(GridSJ.Rows(intbaris).Cells("Jmlprd").Value), CDec(-GridSJ.Rows(intbaris).Cells("Qty").Value))
                     End If
                 End If
 
@@ -352,7 +371,7 @@ Partial Public Class FrmSJ
                     Exit For
                 Next
                 If isdataorder = False Then
-                    TBarMgr.Tools("Tutup_Sj").SharedProps.Enabled = False
+                    TBarMgr.Tools("DELETE").SharedProps.Enabled = False
                 End If
             End If
 

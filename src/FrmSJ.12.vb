@@ -26,8 +26,8 @@ Partial Public Class FrmSJ
                     TBoxNo.Focus()
                     Exit Sub
                 End If
-            ElseIf Usr_level = 1 And Ubah = True Then
-                TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+            ElseIf Ps_ap11 = 1 And Ubah = True Then
+                TBarMgr.Tools("NEW").SharedProps.Enabled = False
             End If
             DtpTgl.Focus()
         End If
@@ -52,12 +52,12 @@ Partial Public Class FrmSJ
                     ' set, level 1 loses cancel; otherwise group 1 loses it unless KodeStat is
                     ' "ADM". These handlers only ever disable the button.
                     If Ubah = True Then
-                        If Usr_level = 1 Then
-                            TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                        If Ps_ap11 = 1 Then
+                            TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     Else
-                        If Usr_grp = 1 And KodeStat <> "ADM" Then
-                            TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                        If Ps_ID10 = 1 And KodeStat <> "ADM" Then
+                            TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     End If
                 End If
@@ -78,8 +78,8 @@ Partial Public Class FrmSJ
                     TBoxCO.Focus()
                     Exit Sub
                 End If
-            ElseIf Usr_level = 1 And Ubah = True Then
-                TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+            ElseIf Ps_ap11 = 1 And Ubah = True Then
+                TBarMgr.Tools("NEW").SharedProps.Enabled = False
             End If
             TBoxPlat.Focus()
         End If
@@ -99,12 +99,12 @@ Partial Public Class FrmSJ
                 ' Abahu is the plate value that edits are measured against.
                 If Not (TBoxPlat.Text = Abahu) Then
                     If Ubah = True Then
-                        If Usr_level = 1 Then
-                            TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                        If Ps_ap11 = 1 Then
+                            TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     Else
-                        If Usr_grp = 1 And KodeStat <> "ADM" Then
-                            TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                        If Ps_ID10 = 1 And KodeStat <> "ADM" Then
+                            TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     End If
                 End If
@@ -117,12 +117,12 @@ Partial Public Class FrmSJ
             ' as a change from Ambu.
             If CboAddr.Text <> Ambu Then
                 If Ubah = True Then
-                    If Usr_level = 1 Then
-                        TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                    If Ps_ap11 = 1 Then
+                        TBarMgr.Tools("NEW").SharedProps.Enabled = False
                     End If
                 Else
-                    If Usr_grp = 1 And KodeStat <> "ADM" Then
-                        TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                    If Ps_ID10 = 1 And KodeStat <> "ADM" Then
+                        TBarMgr.Tools("NEW").SharedProps.Enabled = False
                     End If
                 End If
             End If
@@ -138,12 +138,12 @@ Partial Public Class FrmSJ
             Case Else
                 If CboAddr.Text <> Ambu Then
                     If Ubah = True Then
-                        If Usr_level = 1 Then
-                            TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                        If Ps_ap11 = 1 Then
+                            TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     Else
-                        If Usr_grp = 1 And KodeStat <> "ADM" Then
-                            TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                        If Ps_ID10 = 1 And KodeStat <> "ADM" Then
+                            TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     End If
                 End If
@@ -172,12 +172,12 @@ Partial Public Class FrmSJ
             Case Else
                 If TBoxKet.Text <> KetLama Then
                     If Ubah = True Then
-                        If Usr_level = 1 Then
-                            TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                        If Ps_ap11 = 1 Then
+                            TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     Else
-                        If Usr_grp = 1 And KodeStat <> "ADM" Then
-                            TBarMgr.Tools("TBBatal").SharedProps.Enabled = False
+                        If Ps_ID10 = 1 And KodeStat <> "ADM" Then
+                            TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     End If
                 End If

@@ -3,7 +3,11 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
-    Dim dtProduct As DataTable
+    ' What the line-detail form starts from: the quantity, the back order and the title.
+    Dim g_intqty, g_intBO As Decimal
+    Dim g_strTitle1 As String
+
+    Dim dtProduct As New DataTable
 #Region "Event"
   
 
@@ -11,9 +15,9 @@ Partial Public Class FrmSJ
         Dim a As Integer = GridSJ.ActiveCell.Column.Index
         Select Case a
             Case 3 To 4
-                CType(MdiParent, FrmMain).StBar.Panels("INFO").Text = "Tekan Enter Untuk Memilih Stock"
+                CType(MdiParent, FrmMain).StBar.Panels(1).Text = "Tekan Enter Untuk Memilih Stock"
             Case 2, 5 To 6
-                If GridSJ.ActiveCell.Column.Index = 2 Then CType(MdiParent, FrmMain).StBar.Panels("INFO").Text = "Tekan Enter Untuk Menampilkan Seri"
+                If GridSJ.ActiveCell.Column.Index = 2 Then CType(MdiParent, FrmMain).StBar.Panels(1).Text = "Tekan Enter Untuk Menampilkan Seri"
                 ' Rows whose ParamID is not "0" only show the hint and never open the detail
                 ' window.
                 If GridSJ.ActiveCell.Row.Cells("ParamID").Value = "0" Then
@@ -78,7 +82,7 @@ Partial Public Class FrmSJ
 
             Case Else
 
-                CType(MdiParent, FrmMain).StBar.Panels("INFO").Text = ""
+                CType(MdiParent, FrmMain).StBar.Panels(1).Text = ""
         End Select
 
     End Sub

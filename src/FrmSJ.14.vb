@@ -11,11 +11,20 @@ Imports System.Data
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
+    ' The row delete's state: modal rights, access code, the order table, its command, and the
+    ' note's amounts and invoice flag.
+    Dim bModal As Boolean = True
+    Dim KodeAkses As String = ""
+    Dim TblTrn As String = "SuratJalan2"
+    Dim ComLoad As MySqlCommand
+    Dim Rupi, mRupi, mPot As Decimal
+    Dim mFaktur As String = ""
+
     Private Sub GridSJ_BeforeRowsDeleted(sender As Object, e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GridSJ.BeforeRowsDeleted
         ' The grid's own prompt is suppressed because the message box below asks instead.
         e.DisplayPromptMsg = False
         ' Deletion is refused outside modal mode and for the SYS access code.
-        If Var.bModal = False Or KodeAkses = "SYS" Then
+        If bModal = False Or KodeAkses = "SYS" Then
             e.Cancel = True
             Exit Sub
         End If
@@ -33,7 +42,7 @@ Partial Public Class FrmSJ
             nono = Integer.Parse(TBoxNo.Text)
             sk = GridSJ.ActiveRow.Cells("NSK").Value
             Dim IdBrg As String = ""
-            Cnn = DBConn.F_con(Var.ServerDB, Var.UserDB, Var.PassDB, Var.NamaDB)
+            Cnn = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 Cnn.Open()
                 Dim Dat As MySqlDataReader
@@ -45,7 +54,7 @@ Partial Public Class FrmSJ
                     bUpdate = False
                     Str = "select * from SuratJalan3 where Kode_Perush=@Kode and NID_SJual3=" & nono
                     ComLoad = New MySqlCommand(Str, Cnn)
-                    ComLoad.Parameters.AddWithValue("@Kode", Var.kode_Cb)
+                    ComLoad.Parameters.AddWithValue("@Kode", KodeCabang)
                     Dat = ComLoad.ExecuteReader
                     Dim StrDet As String
                     Dim param, xID, ket, Kredit As String
@@ -60,12 +69,12 @@ Partial Public Class FrmSJ
                         Kredit = IIf(IsDBNull(Dat("NSatuan")), "", Dat("NSatuan"))
                         Kredit2 = IIf(IsDBNull(Dat.GetDecimal("NHargaJ")), 0, Dat.GetDecimal("NHargaJ"))
                         IdBrg = IIf(IsDBNull(Dat("NPoint")), "", Dat("NPoint"))
-                        Trans.StokUpd(Var.kode_Cb, IdBrg, param, ket, Kredit, Kredit2, Debet)
+                        MTra.StokUpd(KodeCabang, IdBrg, param, ket, Kredit, Kredit2, Debet)
                         ' Count is read before this row's three parameters are added, so each row
                         ' gets its own suffix. The first row uses @Qty0, @ID0 and @NKode0, and the
                         ' second uses @Qty3.
                         Dim nDet As String = CStr(ParDet.Count)
-                        StrDet = StrDet & ";UPDATE " & Var.DBTrn & "." & Var.TblTrn & " SET Sisa=Sisa+@Qty" & nDet & " where Kode_Perush=@Kode and NID_Trn=@CO and NID=@ID" & nDet & " and NKode=@NKode" & nDet
+                        StrDet = StrDet & ";UPDATE " & SvrDB_ & "." & TblTrn & " SET Sisa=Sisa+@Qty" & nDet & " where Kode_Perush=@Kode and NID_Trn=@CO and NID=@ID" & nDet & " and NKode=@NKode" & nDet
                         ParDet.Add(New MySqlParameter("@Qty" & nDet, Debet))
                         ParDet.Add(New MySqlParameter("@ID" & nDet, xID))
                         ParDet.Add(New MySqlParameter("@NKode" & nDet, param))
@@ -80,16 +89,16 @@ Partial Public Class FrmSJ
                         Str = "DELETE FROM StokUpd where Kode_Perush=@Kode and NID_Trn=" & nono
                         Str += StrDet
                         ComLoad = New MySqlCommand(Str, Cnn)
-                        ComLoad.Parameters.AddWithValue("@Kode", Var.kode_Cb)
+                        ComLoad.Parameters.AddWithValue("@Kode", KodeCabang)
                         ComLoad.Parameters.AddWithValue("@CO", TBoxCO.Text)
                         ComLoad.Parameters.AddRange(ParDet.ToArray)
                         Dim iupdate = ComLoad.ExecuteNonQuery()
                     End If
                 End If
                 Str = "Delete from SuratJalan3 where Kode_Perush=@Kode and NID_SJual3=" & nono & " and NSK=" & sk & ";"
-                Str = Str & "UPDATE " & Var.DBTrn & "." & Var.TblTrn & " SET Sisa=Sisa+@Qty where Kode_Perush=@Kode and NID_Trn=" & Integer.Parse(TBoxCO.Text) & " and NSK=@NSK"
+                Str = Str & "UPDATE " & SvrDB_ & "." & TblTrn & " SET Sisa=Sisa+@Qty where Kode_Perush=@Kode and NID_Trn=" & Integer.Parse(TBoxCO.Text) & " and NSK=@NSK"
                 ComLoad = New MySqlCommand(Str, Cnn)
-                ComLoad.Parameters.AddWithValue("@Kode", Var.kode_Cb)
+                ComLoad.Parameters.AddWithValue("@Kode", KodeCabang)
                 ComLoad.Parameters.AddWithValue("@Qty", GridSJ.ActiveRow.Cells("NQty").Value)
                 ComLoad.Parameters.AddWithValue("@NSK", GridSJ.ActiveRow.Cells("NSK").Value)
                 ComLoad.ExecuteNonQuery()
@@ -126,7 +135,7 @@ Partial Public Class FrmSJ
                     End If
                 End If
 
-                Str = "UPDATE " & Var.DBTrn & "." & Var.TblTrn & " SET PotF=@Pot,Total=@Total"
+                Str = "UPDATE " & SvrDB_ & "." & TblTrn & " SET PotF=@Pot,Total=@Total"
                 ' Safe-update mode is turned off for this connection so the UPDATE is not
                 ' rejected.
                 Str = "SET SQL_SAFE_UPDATES=0;" & Str & " where Kode_Perush=@Kode and NID_Trn=" & nono & ";"
@@ -134,15 +143,15 @@ Partial Public Class FrmSJ
                 ' total check run unless an earlier step threw.
                 bUpdStk = True
                 ComLoad = New MySqlCommand(Str, Cnn)
-                ComLoad.Parameters.AddWithValue("@Kode", Var.kode_Cb)
+                ComLoad.Parameters.AddWithValue("@Kode", KodeCabang)
                 ComLoad.Parameters.AddWithValue("@Pot", mPot)
                 ComLoad.Parameters.AddWithValue("@Total", Rupi)
                 Dim ix = ComLoad.ExecuteNonQuery()
                 ' The linked SuratJalan4 record, if any, is reset to status 0.
-                If Trans.FDst("select * from SuratJalan4 where Kode_Perush='" & Var.kode_Cb & "' and NID_SJual4=" & Integer.Parse(TBoxCO.Text) & " limit 1") Then
+                If MTra.FDst("select * from SuratJalan4 where Kode_Perush='" & KodeCabang & "' and NID_SJual4=" & Integer.Parse(TBoxCO.Text) & " limit 1") Then
                     Str = "UPDATE SuratJalan4 SET Status=0 where Kode_Perush=@Kode and NID_SJual4=" & Integer.Parse(TBoxCO.Text) & ";"
                     ComLoad = New MySqlCommand(Str, Cnn)
-                    ComLoad.Parameters.AddWithValue("@Kode", Var.kode_Cb)
+                    ComLoad.Parameters.AddWithValue("@Kode", KodeCabang)
                     ComLoad.ExecuteNonQuery()
                 End If
 
@@ -153,10 +162,10 @@ Partial Public Class FrmSJ
 
             Cnn.Close()
             If bUpdStk = True Then
-                Trans.StokUpd(Var.kode_Cb, GridSJ.ActiveRow.Cells("NStk").Text, GridSJ.ActiveRow.Cells("NKode").Text, GridSJ.ActiveRow.Cells("NSatuan").Text, GridSJ.ActiveRow.Cells("NSat").Text, GridSJ.ActiveRow.Cells("NQty").Value, GridSJ.ActiveRow.Cells("NQty").Value)
+                MTra.StokUpd(KodeCabang, GridSJ.ActiveRow.Cells("NStk").Text, GridSJ.ActiveRow.Cells("NKode").Text, GridSJ.ActiveRow.Cells("NSatuan").Text, GridSJ.ActiveRow.Cells("NSat").Text, GridSJ.ActiveRow.Cells("NQty").Value, GridSJ.ActiveRow.Cells("NQty").Value)
                 Dim fg As Object = FCheckTotal(nono)
             End If
-            TBarMgr.Tools("SaveBarang").SharedProps.Enabled = False
+            TBarMgr.Tools("SAVE").SharedProps.Enabled = False
         End If
     End Sub
 

@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
-    Dim DtSat As DataTable
+    Dim DtSat As New DataTable
     Dim sp As String
 
     Private Sub GridSJ_CellChange(sender As Object, e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridSJ.CellChange
@@ -11,15 +11,15 @@ Partial Public Class FrmSJ
         ' every step below.
         If e.Cell.DataChanged = True Then
             If GridSJ.ActiveRow.Cells("visi").Value = "1" Then
-                If Akses.AEd = "false" And sp = "false" Then
-                    TBarMgr.Tools(BtnSimpan).SharedProps.Enabled = "true"
+                If RightsVar.Kedit = "false" And sp = "false" Then
+                    TBarMgr.Tools("SAVE").SharedProps.Enabled = "true"
                 End If
             Else
                 ' Marking the row with visi "1" means later edits take the branch above instead of
                 ' this one.
-                If Akses.AAdd = "true" And sp = "false" Then
+                If RightsVar.Kadd = "true" And sp = "false" Then
                     GridSJ.ActiveRow.Cells("visi").Value = "1"
-                    TBarMgr.Tools(BtnSimpan).SharedProps.Enabled = "true"
+                    TBarMgr.Tools("SAVE").SharedProps.Enabled = "true"
                 End If
             End If
             If e.Cell.Column.Index = 4 Or e.Cell.Column.Index = 6 Or e.Cell.Column.Index = 8 Or e.Cell.Column.Index = 18 Then

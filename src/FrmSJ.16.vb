@@ -1,6 +1,15 @@
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
+    ' What the product and order lookups hand back: the order's quantities, units and price,
+    ' the goods count, and the lock state of the transaction.
+    Dim mJmlOrkg, mJmlOrkc, mHjual As Decimal
+    Dim jumlahBrg As Integer
+    Dim bbrgCo As Boolean
+    Dim KodeCo, IdSatuanCo, Fsatuan1, Fsatuan2 As String
+    Dim JmlOrkg, JmlOrkc, Hjual As Object
+    Dim transOH, transOHBaru, nLock As Integer
+
     Private Sub GridSJ_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridSJ.KeyUp
         ' A lone Shift or Ctrl, or no active cell, only ever seeds the first row, and only when
         ' the grid is empty.
@@ -371,12 +380,12 @@ Partial Public Class FrmSJ
                     If GridSJ.ActiveRow.DataChanged Then
                         If GridSJ.ActiveRow.Cells(0).Value = 1 Then
                             If transOH = 0 And nLock <> "Edited" Then
-                                TBarMgr.Tools("NSimpan").SharedProps.Enabled = True
+                                TBarMgr.Tools("SAVE").SharedProps.Enabled = True
                             End If
                         Else
                             If transOHBaru = 0 And nLock <> "Edited" Then
                                 GridSJ.ActiveRow.Cells(0).Value = 1
-                                TBarMgr.Tools("NSimpan").SharedProps.Enabled = True
+                                TBarMgr.Tools("SAVE").SharedProps.Enabled = True
                             End If
                         End If
 
@@ -385,29 +394,29 @@ Partial Public Class FrmSJ
                         If GridSJ.ActiveCell.Column.Index = 1 Or GridSJ.ActiveCell.Column.Index = 19 Then
                             PUnit(GridSJ.ActiveRow.Cells(16).Text.Trim)
                             Try
-                                ' With no class in Cells(18), the first Bdgjual row supplies both
+                                ' With no class in Cells(18), the first myTB1 row supplies both
                                 ' Cells(15) and Cells(14). With a class but no matching row, the
                                 ' code falls back to the same first row.
                                 If GridSJ.ActiveRow.Cells(18).Text.Trim = "" Then
-                                    If Bdgjual.Rows.Count > 0 Then
-                                        GridSJ.ActiveRow.Cells(15).Value = Bdgjual.Rows(0).Item(0)
-                                        GridSJ.ActiveRow.Cells(14).Value = Bdgjual.Rows(0).Item(1)
+                                    If myTB1.Rows.Count > 0 Then
+                                        GridSJ.ActiveRow.Cells(15).Value = myTB1.Rows(0).Item(0)
+                                        GridSJ.ActiveRow.Cells(14).Value = myTB1.Rows(0).Item(1)
                                     End If
                                 Else
-                                    If Bdgjual.Rows.Count > 0 Then
+                                    If myTB1.Rows.Count > 0 Then
                                         Dim bnLan As Boolean = False
                                         ' Apostrophes are doubled so a class name containing one
                                         ' cannot break the DataTable filter expression. Matches
                                         ' are ordered by "total" and only the first is used.
-                                        For Each row As DataRow In Bdgjual.Select("kelas_bhrg='" & GridSJ.ActiveRow.Cells(18).Text.Trim.Replace("'", "''") & "'", "total")
+                                        For Each row As DataRow In myTB1.Select("kelas_bhrg='" & GridSJ.ActiveRow.Cells(18).Text.Trim.Replace("'", "''") & "'", "total")
                                             GridSJ.ActiveRow.Cells(14).Value = row.Item(1)
                                             bnLan = True
                                             Exit For
                                         Next
                                         If Not bnLan Then
-                                            If Bdgjual.Rows.Count > 0 Then
-                                                GridSJ.ActiveRow.Cells(15).Value = Bdgjual.Rows(0).Item(0)
-                                                GridSJ.ActiveRow.Cells(14).Value = Bdgjual.Rows(0).Item(1)
+                                            If myTB1.Rows.Count > 0 Then
+                                                GridSJ.ActiveRow.Cells(15).Value = myTB1.Rows(0).Item(0)
+                                                GridSJ.ActiveRow.Cells(14).Value = myTB1.Rows(0).Item(1)
                                             End If
                                         End If
                                     End If

@@ -5,7 +5,14 @@ Imports Infragistics.Win
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
-    Dim DTGdg As System.Data.DataTable
+    ' What the note lookups hand back for the line, and the line's status.
+    Dim TampilGrid As Boolean
+    Dim Kode_brg, Satuan, CURR As String
+    Dim QTY, F_CONVERSION, HARGA As Decimal
+    Dim NO_BALLE As String
+    Dim c_data, c_status As Integer
+
+    Dim DTGdg As New System.Data.DataTable
     Dim kd_pel As String
 #Region "Area Event Grid"
     Private Sub GridSJ_CellChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles CMnProduk.Opening
@@ -59,11 +66,11 @@ Partial Public Class FrmSJ
                 ' rows get mark "1" only when c_status is 3.
                 If GridSJ.ActiveRow.Cells("idBrg").Value = 0 Then
                     If c_data = 1 And kd_pel <> "" Then
-                        TBarMgr.Tools("BtnSaveX").SharedProps.Enabled = True
+                        TBarMgr.Tools("SAVE").SharedProps.Enabled = True
                     End If
                 ElseIf c_status = 3 And kd_pel <> "" Then
                     GridSJ.ActiveRow.Cells("mark").Value = "1"
-                    TBarMgr.Tools("BtnSaveX").SharedProps.Enabled = True
+                    TBarMgr.Tools("SAVE").SharedProps.Enabled = True
                 End If
                 ' Unit resolution, totals and stock run only for edits in columns 5 and 6.
                 If GridSJ.ActiveCell.Column.Index = 5 Or GridSJ.ActiveCell.Column.Index = 6 Then
@@ -97,7 +104,7 @@ Partial Public Class FrmSJ
                         End If
                     Catch ex As Exception
                     End Try
-                    P_total()
+                    P_total("")
                     PValStok()
                 End If
 

@@ -4,10 +4,10 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
-    Dim dbg As WELTEVIK
+    Dim dbg As New WELTEVIK
     Dim con As MySqlConnection
     Dim myCmd As MySqlCommand
-    Dim myTB1 As DataTable
+    Dim myTB1 As DataTable = NewTable("Unit1", "Unit2")
     Dim StrPpn As String
     Dim DiskonPot As Decimal
     Dim StrStok As Decimal
@@ -59,10 +59,10 @@ Partial Public Class FrmSJ
     ''' Fills myTB1 with Unit1 and Unit2 for every product whose Tipe starts with strprod.
     ''' </summary>
     Public Sub PUnit(strprod As String)
-        con = dbg.F_con(StrServer, StrPort, StrUser, StrPass)
+        con = dbg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             con.Open()
-            strsql = "select p.Unit1,p.Unit2 from " + StrDatabase + ".tbl_produk p where Tipe like @tipe"
+            strsql = "select p.Unit1,p.Unit2 from " + SvrDB_ + ".tbl_produk p where Tipe like @tipe"
             myCmd = New MySqlCommand(strsql, con)
             ' The trailing % makes this a prefix match, and the parameter keeps strprod out of the
             ' SQL text.

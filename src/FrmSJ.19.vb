@@ -3,14 +3,15 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
-    Private cls As WELTEVIK
+    Private cls As New WELTEVIK
+    Dim WSTR2 As String = ""
     Dim STR As String
 
     Sub PTampilCO_harga(ByVal strkdprod As String, ByVal Intlnco As Integer)
         ' Commits pending cell edits so that liter is read with its current value.
         GridSJ.UpdateData()
         Cursor = Cursors.WaitCursor
-        cn = cls.F_con(WServer, WUser, WPassword, WDatabase)
+        cn = cls.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             cn.Open()

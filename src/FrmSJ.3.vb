@@ -5,15 +5,15 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
-    Private myReg As WELTEVIK
-    Private M_User As WELTEVIKUser
-    Private MTra As WELTEVIKTra
+    Private myReg As New WELTEVIK
+    Private M_User As New WELTEVIKUser
+    Private MTra As New WELTEVIKTra
     Private isHoliday As Boolean
     Private MCon As MySqlConnection
     Private StrSQL As String
     Private MCom As MySqlCommand
-    Private DTKons As System.Data.DataTable
-    Private DTCons As System.Data.DataTable
+    Private DTKons As New System.Data.DataTable
+    Private DTCons As New System.Data.DataTable
     Private StrCons As String
     Private StrofArt2 As String
     Private StrofArts As String
@@ -22,36 +22,67 @@ Partial Public Class FrmSJ
     Private StrofArtm As String
     Private StrofArt7 As String
     Private StrofArtat As String
-    Private CboLokasi As Infragistics.Win.UltraWinGrid.UltraCombo
+    Private CboLokasi As New Infragistics.Win.UltraWinGrid.UltraCombo
     Private StrofArt6 As String
     Private dblQty3 As Decimal
     Private dblQty4 As Decimal
     Private dblQty5 As Decimal
     Private dblTotalSisa As Decimal
     Private intmode As Integer
+    ' The table prefix of the location list, the warehouse, and the quantities of the line last
+    ' edited.
+    Private DataPrev As String = ""
+    Private WhsCode As String = ""
+    Private Qtyx, Qtyin As Decimal
+    Private sisax_qtynw As Boolean
+
+    ' The toolbar's tools, in the order the designer adds them.
+    Enum FToolBar
+        Nw
+        Sv
+        Ed
+        Pt
+        Ex
+    End Enum
+    Private Class FTBartools
+        Public Const Enabled As Boolean = True
+        Public Const Disabled As Boolean = False
+    End Class
+    ' The form's rights module, and the yes/no values of the admin flag and the setup.
+    Private Class Cons
+        Public Const menu_sj As String = "FrmSJ"
+        Public Const constYes As Integer = 1
+        Public Const constNo As Integer = 0
+    End Class
+    ' Hidden lookup: the prompts are named only; read by name from the program's resources, none
+    ' shipped, so each reads as Nothing.
+    Private Class Prompt
+        Public Shared ReadOnly Property tipjurnal As String = My.Resources.ResourceManager.GetString("Prompt.tipjurnal")
+        Public Shared ReadOnly Property tipcons As String = My.Resources.ResourceManager.GetString("Prompt.tipcons")
+    End Class
 
     ''' <summary>
     ''' This runs on every focus, so the menu_sj rights are checked again each time the form is
     ''' re-entered, not only at load.
     ''' </summary>
     Private Sub FrmSJ_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        M_User.F_frmrights(myReg.FFrmRights, Cons.menu_sj)
-        TBarMgr.Tools("Nw").SharedProps.Enabled = FTBartools.Enabled
-        If myReg.MasterAdm = Cons.constYes Then
-            TBarMgr.Tools("Add").SharedProps.Enabled = FTBartools.Enabled
+        M_User.F_frmrights(Ps_Group, Cons.menu_sj)
+        TBarMgr.Tools("NEW").SharedProps.Enabled = FTBartools.Enabled
+        If Ps_ap11 = Cons.constYes Then
+            TBarMgr.Tools("NEW").SharedProps.Enabled = FTBartools.Enabled
         Else
-            TBarMgr.Tools("Add").SharedProps.Enabled = FTBartools.Enabled
+            TBarMgr.Tools("NEW").SharedProps.Enabled = FTBartools.Enabled
         End If
 
     End Sub
 
     Private Sub FrmSJ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        M_User.F_frmrights(myReg.FFrmRights, Cons.menu_sj)
-        TBarMgr.Tools("Sv").SharedProps.Enabled = FTBartools.Enabled
-        If myReg.MasterAdm = Cons.constYes Then
-            TBarMgr.Tools("Ed").SharedProps.Enabled = FTBartools.Enabled
+        M_User.F_frmrights(Ps_Group, Cons.menu_sj)
+        TBarMgr.Tools("SAVE").SharedProps.Enabled = FTBartools.Enabled
+        If Ps_ap11 = Cons.constYes Then
+            TBarMgr.Tools("DELETE").SharedProps.Enabled = FTBartools.Enabled
         Else
-            TBarMgr.Tools("Ed").SharedProps.Enabled = FTBartools.Enabled
+            TBarMgr.Tools("DELETE").SharedProps.Enabled = FTBartools.Enabled
         End If
         TTips.SetToolTip(TBoxNo, Prompt.tipjurnal)
         isHoliday = FTBartools.Enabled
@@ -98,12 +129,12 @@ Partial Public Class FrmSJ
         DTKons.Columns.Add(mgug)
         DTKons.Columns.Add(sah)
         intmode = 0
-        MCon = myReg.F_con(myReg.Server, myReg.UserID, myReg.Password, myReg.Catalogue)
+        MCon = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             MCon.Open()
-            ' The table name is prefixed with myReg.DataPrev, and only locations with falokasi '0'
+            ' The table name is prefixed with DataPrev, and only locations with falokasi '0'
             ' are loaded.
-            StrSQL = "Select * from " & myReg.DataPrev & "tlokasi where falokasi = '0'"
+            StrSQL = "Select * from " & DataPrev & "tlokasi where falokasi = '0'"
             MCom = New MySqlCommand(StrSQL, MCon)
             Dim MReader As MySqlDataReader = MCom.ExecuteReader
             While MReader.Read
@@ -116,7 +147,7 @@ Partial Public Class FrmSJ
             End While
             MReader.Close()
             ' The print setting is only checked when no warehouse code is set.
-            If myReg.WhsCode.Trim = "" Then
+            If WhsCode.Trim = "" Then
                 StrSQL = "select fstatsj from tsetup where falevel='1'"
                 MCom = New MySqlCommand(StrSQL, MCon)
                 MReader = MCom.ExecuteReader
@@ -128,13 +159,13 @@ Partial Public Class FrmSJ
                     If CInt(IIf(IsDBNull(MReader("fstatsj")) = True, Cons.constNo, MReader("fstatsj"))) < Cons.constYes Then
                         Exit While
                     End If
-                    TBarMgr.Tools("Pt").SharedProps.Visible = FTBartools.Enabled
+                    TBarMgr.Tools("PRINT").SharedProps.Visible = FTBartools.Enabled
                     Exit While
                 End While
                 MReader.Close()
                 ' If Print is still hidden, the connection is closed early and a message is shown.
                 ' Closing it again below is allowed on a closed connection.
-                If TBarMgr.Tools("Pt").SharedProps.Visible = False Then
+                If TBarMgr.Tools("PRINT").SharedProps.Visible = False Then
                     MCon.Close()
                     Dim tanya As DialogResult
                     tanya = MessageBox.Show(Prompt.tipcons)
@@ -158,8 +189,8 @@ Partial Public Class FrmSJ
         CboLokasi.DataSource = DTAddr
         CboLokasi.DisplayLayout.Bands(0).Columns(0).Width = 120
         ' Band 0 of GridSJ must already have a "lks" column, or this lookup fails.
-        GridSJ.DisplayLayout.Bands(0).Columns("lks").Style = ColumnStyle.DropDown
-        GridSJ.DisplayLayout.Bands(0).Columns("lks").ValueList = CboLokasi
+        GridSJ.DisplayLayout.Bands(0).Columns("KD_CAB").Style = ColumnStyle.DropDown
+        GridSJ.DisplayLayout.Bands(0).Columns("KD_CAB").ValueList = CboLokasi
         ErrProv.Clear()
         StrofArtm = ""
         StrofArt2 = ""
@@ -184,14 +215,14 @@ Partial Public Class FrmSJ
             Case FToolBar.Sv
                 ' Save and Edit differ only in the argument to panjang: empty for Save, "*" for
                 ' Edit.
-                panjang("")
+                Simpan("")
             Case FToolBar.Ed
-                panjang("*")
+                Simpan("True")
             Case FToolBar.Pt
                 Dim printform As New FrmSJPrint
                 printform.MdiParent = CType(MdiParent, FrmMain)
                 printform.strcons = TBoxCons.Text
-                printform.intfprint = myReg.MasterAdm
+                printform.intfprint = Ps_ap11
                 ' This second assignment is the one that holds, so the print form's parent is
                 ' ParentForm.
                 printform.MdiParent = Me.ParentForm
@@ -202,8 +233,8 @@ Partial Public Class FrmSJ
     End Sub
 
     Public Sub PClear()
-        TBarMgr.Tools("Sv").SharedProps.Enabled = FTBartools.Enabled
-        TBarMgr.Tools("Ed").SharedProps.Enabled = FTBartools.Disabled
+        TBarMgr.Tools("SAVE").SharedProps.Enabled = FTBartools.Enabled
+        TBarMgr.Tools("DELETE").SharedProps.Enabled = FTBartools.Disabled
         ErrProv.Clear()
         isHoliday = FTBartools.Disabled
         DTSJ.Rows.Clear()
@@ -229,9 +260,9 @@ Partial Public Class FrmSJ
         dblQty4 = 0
         dblQty5 = 0
         ' These values live on myReg rather than on the form, and they are reset here too.
-        myReg.Qtyx = 0
-        myReg.Qtyin = 0
-        myReg.sisax_qtynw = False
+        Qtyx = 0
+        Qtyin = 0
+        sisax_qtynw = False
         dblTotalSisa = 0
         GridSJ.DisplayLayout.Bands(0).Override.RowSelectors = DefaultableBoolean.True
         Dim bol As Boolean = TBoxNo.Focus

@@ -2,24 +2,25 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJ
     Inherits Form
 
-    Private objWELTEVIK As WELTEVIK
+    Private objWELTEVIK As New WELTEVIK
     Dim strSqlQuery As String
     Private MyCommand As MySqlCommand
-    Private dtMeRe As DataTable
+    Private dtMeRe As DataTable = NewTable("item_code", "Description", "height", "width", "Unit", "qty", "integrated_req_id")
+    Dim intGlobalid As String = ""
 
     ''' <summary>
     ''' Appends to dtMeRe without clearing it, so calling again adds the rows again.
     ''' </summary>
     Public Sub pAddr(ByVal strcus As String)
         Dim Mycon As New MySql.Data.MySqlClient.MySqlConnection
-        Mycon = objWELTEVIK.F_con(MySQL_Server_Name, MySQL_Database_Name, MySQL_User_Name, MySQL_Pass_Word)
+        Mycon = objWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim MyReader As MySqlDataReader
 
         Try
             Mycon.Open()
             ' Nothing in intGlobalid or strcus is sent as an empty quoted argument after the
             ' procedure name.
-            strSqlQuery = "Customer_Request_View" & "," & "'" & MySqlHelper.EscapeString(If(intGlobalid, "")) & "'" & "," & "'" & MySqlHelper.EscapeString(If(strcus, "")) & "'"
+            strSqlQuery = "CALL Customer_Request_View(" & "'" & MySqlHelper.EscapeString(If(intGlobalid, "")) & "'" & "," & "'" & MySqlHelper.EscapeString(If(strcus, "")) & "')"
 
             MyCommand = New MySqlCommand(strSqlQuery, Mycon)
             MyReader = MyCommand.ExecuteReader()
@@ -44,4 +45,13 @@ Partial Public Class FrmSJ
         Mycon.Close()
 
     End Sub
+
+    ' A table with the given text columns, for the lists the form fills by position.
+    Private Shared Function NewTable(ByVal ParamArray cols() As String) As DataTable
+        Dim dt As New DataTable
+        For Each c As String In cols
+            dt.Columns.Add(c)
+        Next
+        Return dt
+    End Function
 End Class

@@ -4,12 +4,24 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
+    ' The note FTampil1 loads: its header values, totals and status, the form's mode, the
+    ' sender addresses pAddr lists, and the user's level.
+    Dim SJGtTot, SjTotQty, SjTot, SJGt, SJVat, sJVatAmount As Decimal
+    Dim ModeForm As Integer
+    Dim Tbl As String = ""
+    Dim Upd As Boolean
+    Dim sjno, BoxCusID, BoxCo, BoxNopol, BoxKet, SJInvoiceID As String
+    Dim BoxAddrID As String = ""
+    Dim BoxTgl As Date
+    Dim tbPelPengirim As DataTable = NewTable("BpID", "BpName")
+    Dim lvlcodeLogin As Integer = 0
+
     Function FTampil1(strtrno As String)
         Dim no As Integer
         ' Both buttons start enabled; only the status and level check at the end turns Delete off
         ' again, so a note that isn't found leaves Delete enabled.
-        TBarMgr.Tools("CmdAdd").SharedProps.Enabled = True
-        TBarMgr.Tools("CmdDel").SharedProps.Enabled = True
+        TBarMgr.Tools("NEW").SharedProps.Enabled = True
+        TBarMgr.Tools("DELETE").SharedProps.Enabled = True
         ' Running totals and the form mode are reset before loading so nothing carries over from
         ' the previously shown note.
         SJGtTot = 0
@@ -17,7 +29,7 @@ Partial Public Class FrmSJ
         ModeForm = 0
         Cursor = Cursors.WaitCursor
 
-        con = F_Con(Mfkt.Server, Mfkt.DBase, Mfkt.UserID, Mfkt.PWD)
+        con = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         strSQL = "select * from tr_sj where sj_no=@sjno and sj_comp=@comp"
         Tbl = ""
@@ -27,7 +39,7 @@ Partial Public Class FrmSJ
             con.Open()
             cmd = New MySqlCommand(strSQL, con)
             cmd.Parameters.AddWithValue("@sjno", strtrno)
-            cmd.Parameters.AddWithValue("@comp", cmpcode)
+            cmd.Parameters.AddWithValue("@comp", Ps_comID)
             dr = cmd.ExecuteReader
             ' If several header rows match, the last one read wins, since each pass overwrites the
             ' same fields.
@@ -97,7 +109,7 @@ Partial Public Class FrmSJ
 
                 cmd = New MySqlCommand(strSQL, con)
                 cmd.Parameters.AddWithValue("@sjno", strtrno)
-                cmd.Parameters.AddWithValue("@comp", cmpcode)
+                cmd.Parameters.AddWithValue("@comp", Ps_comID)
                 dr = cmd.ExecuteReader
                 DTSJ.Rows.Clear()
                 Do While dr.Read
@@ -156,7 +168,7 @@ Partial Public Class FrmSJ
 
                 cmd = New MySqlCommand(strSQL, con)
                 cmd.Parameters.AddWithValue("@cocd", BoxCo)
-                cmd.Parameters.AddWithValue("@comp", cmpcode)
+                cmd.Parameters.AddWithValue("@comp", Ps_comID)
                 dr = cmd.ExecuteReader
                 Dim itemid As String
                 Dim qtysj As Decimal
@@ -200,7 +212,7 @@ Partial Public Class FrmSJ
             ' OPEN when the user's level is 1. Every other found note hides the row selectors.
             If Tbl <> "OPEN" _
                     And lvlcodeLogin = 1 Then
-                TBarMgr.Tools("CmdDel").SharedProps.Enabled = False
+                TBarMgr.Tools("DELETE").SharedProps.Enabled = False
                 GridSJ.DisplayLayout.Bands(0).Override.RowSelectors = DefaultableBoolean.True
             Else
                 GridSJ.DisplayLayout.Bands(0).Override.RowSelectors = DefaultableBoolean.False

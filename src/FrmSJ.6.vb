@@ -2,7 +2,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
-    Private PublicClass As WELTEVIK
+    Private PublicClass As New WELTEVIK
+    Dim StrTblJual As String = "tr_sj"
     Private cn As MySqlConnection
     Private cmd As MySqlCommand
     Dim MPLCODE As String
@@ -11,7 +12,7 @@ Partial Public Class FrmSJ
     ''' Always returns True, even after an error, so callers cannot detect a failed save.
     ''' </summary>
     Function FCheckTotal(ByVal strtrno As String)
-        cn = PublicClass.F_con(StrDbType, StrSvName, StrUid, StrPwd)
+        cn = PublicClass.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         sSQL = "CALL SP_TOTAL_SJ_RETTER(@trno, @user)"
 
@@ -31,7 +32,7 @@ Partial Public Class FrmSJ
             cn.Open()
             cmd = New MySqlCommand(sSQL, cn)
             cmd.Parameters.AddWithValue("@trno", strtrno)
-            cmd.Parameters.AddWithValue("@user", IdUserAktif)
+            cmd.Parameters.AddWithValue("@user", Ps_ID)
             dr0 = cmd.ExecuteReader
             ' The header fields are read from every row, so the last row's values are kept.
             Do While dr0.Read
@@ -50,7 +51,7 @@ Partial Public Class FrmSJ
 
                 cmd = New MySqlCommand(sSQL, cn)
                 cmd.Parameters.AddWithValue("@trno", strtrno)
-                cmd.Parameters.AddWithValue("@user", IdUserAktif)
+                cmd.Parameters.AddWithValue("@user", Ps_ID)
                 dr0 = cmd.ExecuteReader
 
                 Do While dr0.Read
@@ -92,11 +93,11 @@ Partial Public Class FrmSJ
             End If
 
             ' MJBTOT receives the discount amount and MJBDISCOUNT the net total.
-            sSQL = "UPDATE " & StrDbName & "." & StrTblJual & " SET MJBTOT = " & NOMPPN & ", MJBDISCOUNT = " & NOMDISCOUNT
+            sSQL = "UPDATE " & SvrDB_ & "." & StrTblJual & " SET MJBTOT = " & NOMPPN & ", MJBDISCOUNT = " & NOMDISCOUNT
 
             cmd = New MySqlCommand("CALL SP_UPDATE_NOTA_JUAL_SO(@sql, @user, @trno, @nom)", cn)
             cmd.Parameters.AddWithValue("@sql", sSQL)
-            cmd.Parameters.AddWithValue("@user", IdUserAktif)
+            cmd.Parameters.AddWithValue("@user", Ps_ID)
             cmd.Parameters.AddWithValue("@trno", strtrno)
             cmd.Parameters.AddWithValue("@nom", NOMDISCOUNT)
             sSQL = cmd.CommandText
@@ -110,7 +111,7 @@ Partial Public Class FrmSJ
 
     Function FTampilProduk(ByVal stritem As String, ByVal strjns As String) As String
         Me.Cursor = Cursors.WaitCursor
-        cn = PublicClass.F_con(StrDbType, StrSvName, StrUid, StrPwd)
+        cn = PublicClass.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         MPLCODE = ""
         ' Only "Stock" and "Assy" set a procedure for sSQL.
@@ -128,7 +129,7 @@ Partial Public Class FrmSJ
             cn.Open()
             cmd = New MySqlCommand(sSQL, cn)
             cmd.Parameters.AddWithValue("@item", stritem)
-            cmd.Parameters.AddWithValue("@user", IdUserAktif)
+            cmd.Parameters.AddWithValue("@user", Ps_ID)
             dr0 = cmd.ExecuteReader
             ' The last row wins. MPLCODE is set as a side effect, and both values stay empty when
             ' no row is returned.

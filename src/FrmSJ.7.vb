@@ -4,7 +4,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
-    Private pub_WELTEVIK As WELTEVIK
+    Private pub_WELTEVIK As New WELTEVIK
+    Dim SatPalet As String = "PALET"
     Private pub_koneksi As MySqlConnection
     Private pvar_stringSQL As String
     Private pub_perintah As MySqlCommand
@@ -17,7 +18,7 @@ Partial Public Class FrmSJ
     ''' </summary>
     Public Function FTampilProdukCO(ByVal stritem As String, ByVal strjns As String, ByVal intlnco As Int32) As String
         Me.Cursor = Cursors.WaitCursor
-        pub_koneksi = pub_WELTEVIK.F_con(pub_constr.pbc_server, pub_constr.pbc_username, pub_constr.pbc_password, pub_constr.pbc_database)
+        pub_koneksi = pub_WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         isi_nama_produk = ""
         ' These defaults remain when no row is read.
         pvar_intlnco = 9
@@ -105,7 +106,7 @@ Partial Public Class FrmSJ
             ' stritem also acts as a wildcard.
             pub_perintah.Parameters.AddWithValue("@stritem", "%" & stritem & "%")
             ' Rows whose unit equals SatPalet are excluded.
-            pub_perintah.Parameters.AddWithValue("@satuan", pub_constr.SatPalet)
+            pub_perintah.Parameters.AddWithValue("@satuan", SatPalet)
             pria_baca = pub_perintah.ExecuteReader
             ' Each row overwrites the previous one, so the last row in item order wins.
             While pria_baca.Read

@@ -11,6 +11,11 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
+    ' What the lookup dialogs hand back to FBrw, and the fields they show.
+    Dim strreturn1, strreturn2, strreturn3, strreturn4, strreturn5, strreturn6, strreturn7, strkodebrowse As String
+    Dim strfield1, strfield2, strfield3, strfield4, strfield5, strfield6, strfield7 As String
+    Dim bcancel As Boolean
+
     ''' <summary>
     ''' Opens the lookup dialog chosen by myvar1, ignoring case, and returns the picked value. If
     ''' nothing is picked, or no branch matches the key, myvar2 comes back as passed. The dialog
@@ -66,11 +71,11 @@ Partial Public Class FrmSJ
                 Dim con As New MySqlConnection
                 ' Fill opens a closed connection itself and closes it again afterwards, so no
                 ' explicit Open is needed here.
-                con = F_con(mserver, dbase, dlogin, dpass)
+                con = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 ' nmcust is selected twice. Fill gives a repeated column name a numeric suffix, so
                 ' the second copy becomes nmcust1 and is not renamed below.
-                str = "select nmcust,nmcust,almt,almt2,nmsales,kdc1 from " + strdb + ".thcust where nmcust =@kode order by nmcust"
+                str = "select nmcust,nmcust,almt,almt2,nmsales,kdc1 from " + SvrDB_ + ".thcust where nmcust =@kode order by nmcust"
 
                 Dim myadapter As New MySqlDataAdapter(str, con)
                 ' The filter value is TBoxCO.Text, not myvar2. myvar2 only drives which row is
@@ -147,10 +152,10 @@ Partial Public Class FrmSJ
                 strfield6 = ""
                 Dim frm As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(mserver, dbase, dlogin, dpass)
+                con = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 ' kdc1 is selected twice. The second copy comes back as kdc11 and keeps that name.
-                str = "select kdc1,nmcust,almt,almt2,nmsales,kdc1 from " + strdb + ".thcust where kdc1=@kode order by kdc1"
+                str = "select kdc1,nmcust,almt,almt2,nmsales,kdc1 from " + SvrDB_ + ".thcust where kdc1=@kode order by kdc1"
 
 
                 Dim myadapter As New MySqlDataAdapter(str, con)
@@ -210,11 +215,11 @@ Partial Public Class FrmSJ
             Case "leng"
                 Dim frm As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(mserver, dbase, dlogin, dpass)
+                con = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 ' There is no WHERE clause, so every thbarang row is loaded. Pre-selection matches
                 ' on ketleng because it is the first column.
-                str = "select  ketleng,kodebrg from " + strdb + ".thbarang"
+                str = "select  ketleng,kodebrg from " + SvrDB_ + ".thbarang"
 
                 Dim myadapter As New MySqlDataAdapter(str, con)
                 Dim mydatacolumn As New DataColumn
@@ -271,16 +276,16 @@ Partial Public Class FrmSJ
 
                 Dim frm As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(mserver, dbase, dlogin, dpass)
+                con = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 ' Both keys filter on kodebrg but swap the column order. Column 0 is hidden below,
                 ' so namabrg1 shows the name and kodebrg1 shows the code.
                 Select Case LCase(myvar1)
                     Case "namabrg1"
-                        str = "select kodebrg, namabrg from " + strdb + ".thbarang where kodebrg =@kode"
+                        str = "select kodebrg, namabrg from " + SvrDB_ + ".thbarang where kodebrg =@kode"
                         str += " order by kodebrg"
                     Case "kodebrg1"
-                        str = "select namabrg, kodebrg from " + strdb + ".thbarang where kodebrg =@kode"
+                        str = "select namabrg, kodebrg from " + SvrDB_ + ".thbarang where kodebrg =@kode"
                         str += " order by namabrg"
                 End Select
 
@@ -353,11 +358,11 @@ Partial Public Class FrmSJ
             Case "gudang"
                 Dim frm As New FrmBrowse
                 Dim con As New MySqlConnection
-                con = F_con(mserver, dbase, dlogin, dpass)
+                con = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 ' With select *, the layout below addresses columns by position. It needs thgdg to
                 ' have at least four columns, and the first one is used for pre-selection.
-                str = "select * from " + strdb + ".thgdg "
+                str = "select * from " + SvrDB_ + ".thgdg "
                 str += "order by kodegudang"
 
                 Dim myadapter As New MySqlDataAdapter(str, con)

@@ -4,6 +4,21 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
+    ' The save's SQL text and command, the period of its tables, the note as loaded (which the
+    ' save compares against), and the delivery's driver, distance, weight and cost.
+    Dim SQLc As String
+    Dim Comd As MySqlCommand
+    Dim PrdThn As String = Strings.Left(Periode_, 4)
+    Dim PrdBln As String = Strings.Right(Periode_, 2)
+    Dim vBaru As Boolean = True
+    Dim StrCode As String = ""
+    Dim KdGdg As String = "SJ"
+    Dim MaxPO As Integer = 100
+    Dim TAddr As DataTable = NewTable("Addr", "Addr1", "Addr2", "Kts", "Alamat")
+    Dim tgl2 As Date
+    Dim plat, kts2, Supir As String
+    Dim Jarak, Berat, ongkos, ogksr2 As Decimal
+
 #Region "Simpan Data Header/Body"
     Private Sub Simpan(ByVal Skr As String)
         Me.Cursor = Cursors.WaitCursor
@@ -178,7 +193,7 @@ Partial Public Class FrmSJ
         Try
             CN.Open()
             If vBaru Then
-                Lastno = KBT.F_Generate(KdCab, KdGdg)
+                Lastno = KBT.F_Generate(KodeCabang, KdGdg)
                 If Lastno = 0 Then
                     Dim msgRes As DialogResult = MessageBox.Show("Gagal update no urut!")
                     Exit Sub
@@ -196,7 +211,7 @@ Partial Public Class FrmSJ
                 SQLpen = ""
                 Dim Rd As MySqlDataReader
                 Dim adaData As Boolean = False
-                SQLc = "Select * from tdetsj where Cab='" & KdCab & "' and SJ_Id='" & Lastno & "'"
+                SQLc = "Select * from tdetsj where Cab='" & KodeCabang & "' and SJ_Id='" & Lastno & "'"
                 Comd = New MySqlCommand(SQLc, CN)
                 Rd = Comd.ExecuteReader
                 Do While Rd.Read
@@ -208,36 +223,36 @@ Partial Public Class FrmSJ
                     SatBahan = CDec(IIf(IsDBNull(Rd.GetDecimal("SatBahan")), 0, Rd.GetDecimal("SatBahan")))
                     Kd = CStr(IIf(IsDBNull(Rd("Kd")), "", Rd("Kd")))
                     'update stok
-                    KBT.StokUpd(KdCab, Kd, TPNG_ID, TPRO_ID, TJB_ID, SatBahan, TQTY_ALL)
+                    KBT.StokUpd(KodeCabang, Kd, TPNG_ID, TPRO_ID, TJB_ID, SatBahan, TQTY_ALL)
                     SQLpen = SQLpen & "update tdo" & PrdThn & "_" & PrdBln & " set QtyKirim = QtyKirim - " & TQTY_ALL &
-                             " where Cab='" & KdCab & "' and No_Id='" & MySqlHelper.EscapeString(TBoxCO.Text) &
+                             " where Cab='" & KodeCabang & "' and No_Id='" & MySqlHelper.EscapeString(TBoxCO.Text) &
                              "' and DO_Id='" & TDOid & "' and PNG_Id='" & TPNG_ID & "';"
                     adaData = True
                 Loop
                 Rd.Close()
                 If adaData Then
-                    SQLc = "update tsj set Batal = 1 where Cab='" & KdCab & "' and No_Id='" & Lastno & "';"
+                    SQLc = "update tsj set Batal = 1 where Cab='" & KodeCabang & "' and No_Id='" & Lastno & "';"
                     SQLc += SQLpen
                     Comd = New MySqlCommand(SQLc, CN)
                     Dim Qty11 As Integer = Comd.ExecuteNonQuery
                 End If
-                SQLc = "delete from tdetsj where Cab='" & KdCab & "' and No_Id='" & Lastno & "';"
-                SQLc = SQLc & "delete from tsj where Cab='" & KdCab & "' and No_Id='" & Lastno & "';"
+                SQLc = "delete from tdetsj where Cab='" & KodeCabang & "' and No_Id='" & Lastno & "';"
+                SQLc = SQLc & "delete from tsj where Cab='" & KodeCabang & "' and No_Id='" & Lastno & "';"
                 Comd = New MySqlCommand(SQLc, CN)
                 Dim Qty12 As Integer = Comd.ExecuteNonQuery
                 SQLc = ""
                 For Each row As UltraGridRow In GridSJ.Rows
                     If row.Cells("colTQTY_ALL").Value > 0 Then
                         SQLc = SQLc & "update tdo" & PrdThn & "_" & PrdBln & " set QtySJ = QtySJ - " & row.Cells("colTQTY_ALL").Value &
-                               " where Cab='" & KdCab & "' and No_Id='" & nn & "' and Kd_Id='" & MySqlHelper.EscapeString(CStr(row.Cells("colDO_Id").Value)) & "';"
+                               " where Cab='" & KodeCabang & "' and No_Id='" & nn & "' and Kd_Id='" & MySqlHelper.EscapeString(CStr(row.Cells("colDO_Id").Value)) & "';"
                     End If
                 Next
                 If SQLc <> "" Then
                     Comd = New MySqlCommand(SQLc, CN)
                     Dim Qty13 As Integer = Comd.ExecuteNonQuery
                 End If
-                If KBT.FDst("Select count(*) from tdetsj where Cab='" & KdCab & "' and CO_Id='" & nn & "'") Then
-                    SQLc = "update tco set Status = 0 where Cab='" & KdCab & "' and CO_Id=" & nn & ";"
+                If KBT.FDst("Select count(*) from tdetsj where Cab='" & KodeCabang & "' and CO_Id='" & nn & "'") Then
+                    SQLc = "update tco set Status = 0 where Cab='" & KodeCabang & "' and CO_Id=" & nn & ";"
                     Comd = New MySqlCommand(SQLc, CN)
                     Dim Qty14 As Integer = Comd.ExecuteNonQuery
                 End If
@@ -245,7 +260,7 @@ Partial Public Class FrmSJ
                 SQLc = ""
                 If vBaru Then
                     SQLc = "insert into tsj values"
-                    SQLc = SQLc & "('" & PrdThn & "-" & PrdBln & "','" & KdCab & "'," & Lastno & ",'" & per & "'," & nn & ",'" &
+                    SQLc = SQLc & "('" & PrdThn & "-" & PrdBln & "','" & KodeCabang & "'," & Lastno & ",'" & per & "'," & nn & ",'" &
                            addr & "','" & kts & "','" & MySqlHelper.EscapeString(TBoxPlat.Text) & "','" &
                            MySqlHelper.EscapeString(TBoxKet.Text) & "','" & Supir & "'," & CStr(Jarak) & "," & CStr(Berat) & "," &
                            CStr(ongkos) & ")"
@@ -287,7 +302,7 @@ Partial Public Class FrmSJ
                     End If
                     If SQLc.Trim <> "" Then
                         SQLc = "Prd = '" & PrdThn & "-" & PrdBln & "'," & SQLc
-                        SQLc = "update tsj set " & SQLc & " where Cab='" & KdCab & "' and No_Id='" & Lastno & "';"
+                        SQLc = "update tsj set " & SQLc & " where Cab='" & KodeCabang & "' and No_Id='" & Lastno & "';"
                     End If
                 End If
                 If SQLc <> "" Then
@@ -321,13 +336,13 @@ Partial Public Class FrmSJ
                         SQLc = ""
                         If IsiBANTU = 1 Then
                             If SQLdet = "" Then
-                                SQLdet = "('" & PrdThn & "-" & PrdBln & "','" & KdCab & "','" & Lastno & "','" & Kd & "','" & TDOid & "','" &
+                                SQLdet = "('" & PrdThn & "-" & PrdBln & "','" & KodeCabang & "','" & Lastno & "','" & Kd & "','" & TDOid & "','" &
                                          TPRO_ID & "'," & TQTY1 & ",'" & TISB_ID & "'," & TQTY_ALL & ",'" & TJB_ID & "'," & SatBANTU & "," &
                                          row.Cells("colHrg1").Value & "," & row.Cells("colHrg2").Value & "," & row.Cells("colHrg3").Value & ",'" &
                                          TOK_ID & "','" & MTKR_ID & "','" & Ket1 & "','" & Ket2 & "','" & Ket3 & "'," & SatBahan & "," &
                                          Urut & "," & row.Cells("colKd2").Value & ")"
                             Else
-                                SQLdet = SQLdet & ",('" & PrdThn & "-" & PrdBln & "','" & KdCab & "','" & Lastno & "','" & Kd & "','" & TDOid & "','" &
+                                SQLdet = SQLdet & ",('" & PrdThn & "-" & PrdBln & "','" & KodeCabang & "','" & Lastno & "','" & Kd & "','" & TDOid & "','" &
                                          TPRO_ID & "'," & TQTY1 & ",'" & TISB_ID & "'," & TQTY_ALL & ",'" & TJB_ID & "'," & SatBANTU & "," &
                                          row.Cells("colHrg1").Value & "," & row.Cells("colHrg2").Value & "," & row.Cells("colHrg3").Value & ",'" &
                                          TOK_ID & "','" & MTKR_ID & "','" & Ket1 & "','" & Ket2 & "','" & Ket3 & "'," & SatBahan & "," &
@@ -335,7 +350,7 @@ Partial Public Class FrmSJ
                             End If
                             If row.Cells("colTQty1").Value <> row.Cells("colQtyDO").Value Then
                                 SQLstok = SQLstok & "update tdo" & PrdThn & "_" & PrdBln & " set QtySJ = QtySJ + " & TQTY1 &
-                                          " where Cab='" & KdCab & "' and No_Id='" & nn & "' and Kd_Id='" & TDOid & "';"
+                                          " where Cab='" & KodeCabang & "' and No_Id='" & nn & "' and Kd_Id='" & TDOid & "';"
                             End If
                         ElseIf StatRow = 1 Then
                             SQLc = "Prd = '" & PrdThn & "-" & PrdBln & "', Kd = '" & Kd & "', DO_Id = '" & TDOid & "', Pro_Id = '" & TPRO_ID &
@@ -344,7 +359,7 @@ Partial Public Class FrmSJ
                                    ", Hrg3 = " & row.Cells("colHrg3").Value & ", OK_Id = '" & TOK_ID & "', Mtkr_Id = '" & MTKR_ID &
                                    "', Ket1 = '" & Ket1 & "', Ket2 = '" & Ket2 & "', Ket3 = '" & Ket3 & "', SatBahan = " & SatBahan &
                                    ", Kd2 = " & row.Cells("colKd2").Value
-                            SQLc = "update tdetsj set " & SQLc & " where Cab='" & KdCab & "' and No_Id='" & Lastno & "' and Kd_Id='" & Urut & "';"
+                            SQLc = "update tdetsj set " & SQLc & " where Cab='" & KodeCabang & "' and No_Id='" & Lastno & "' and Kd_Id='" & Urut & "';"
                             If SQLpen = "" Then
                                 SQLpen = SQLc
                             Else
@@ -352,7 +367,7 @@ Partial Public Class FrmSJ
                             End If
                             If row.Cells("colTQty1").Value <> row.Cells("colQtyDO").Value Then
                                 SQLstok = SQLstok & "update tdo" & PrdThn & "_" & PrdBln & " set QtySJ = QtySJ + " & (TQTY1 - row.Cells("colQtyDO").Value) &
-                                          " where Cab='" & KdCab & "' and No_Id='" & nn & "' and Kd_Id='" & TDOid & "';"
+                                          " where Cab='" & KodeCabang & "' and No_Id='" & nn & "' and Kd_Id='" & TDOid & "';"
                             End If
                         End If
                     End If
@@ -362,7 +377,7 @@ Partial Public Class FrmSJ
                 End If
                 If SQLdet <> "" Or SQLpen <> "" Then
                     SQLdet = SQLpen & " " & SQLdet & " " & SQLstok
-                    SQLdet = SQLdet & " update tco set Status = 1 where Cab='" & KdCab & "' and CO_Id=" & nn & ";"
+                    SQLdet = SQLdet & " update tco set Status = 1 where Cab='" & KodeCabang & "' and CO_Id=" & nn & ";"
                     Comd = New MySqlCommand(SQLdet, CN)
                     Dim Qty16 As Integer = Comd.ExecuteNonQuery
                 End If
@@ -372,7 +387,7 @@ Partial Public Class FrmSJ
                 For Each row As UltraGridRow In GridSJ.Rows
                     If row.Cells("colTQTY_ALL").Value > 0 And row.Cells("colPro_ID").Text <> "" And row.Cells("colBantu").Value = 1 Then
                         'update stok
-                        KBT.StokUpd(KdCab, row.Cells("colKd").Text, row.Cells("colPNGK_ID").Text, row.Cells("colPro_ID").Text,
+                        KBT.StokUpd(KodeCabang, row.Cells("colKd").Text, row.Cells("colPNGK_ID").Text, row.Cells("colPro_ID").Text,
                                     row.Cells("colJB_ID").Text, CDec(row.Cells("colSatBahan").Value), CDec(row.Cells("colTQTY_ALL").Value))
                     End If
                 Next
@@ -383,18 +398,18 @@ Partial Public Class FrmSJ
                         If row.Cells("colBantu").Value = 1 Then
                             If row.Cells("colStat").Value = 2 Then
                                 'update stok
-                                KBT.StokUpd(KdCab, row.Cells("colKd").Text, row.Cells("colPNGK_ID").Text, row.Cells("colPro_ID").Text,
+                                KBT.StokUpd(KodeCabang, row.Cells("colKd").Text, row.Cells("colPNGK_ID").Text, row.Cells("colPro_ID").Text,
                                             row.Cells("colJB_ID").Text, CDec(row.Cells("colSatBahan").Value), CDec(-row.Cells("colTQTY_ALL").Value))
                             End If
                         ElseIf row.Cells("colBantu").Value = 2 Then
                             If row.Cells("colStat").Value = 1 Then
                                 'update stok
-                                KBT.StokUpd(KdCab, row.Cells("colKd").Text, row.Cells("colPNGK_ID").Text, row.Cells("colPro_ID").Text,
+                                KBT.StokUpd(KodeCabang, row.Cells("colKd").Text, row.Cells("colPNGK_ID").Text, row.Cells("colPro_ID").Text,
                                             row.Cells("colJB_ID").Text, CDec(row.Cells("colSatBahan").Value), CDec(row.Cells("colTQTY_ALL").Value))
                             End If
                             If row.Cells("colStat").Value = 2 Then
                                 'update stok
-                                KBT.StokUpd(KdCab, row.Cells("colKd").Text, row.Cells("colPNGK_ID").Text, row.Cells("colPro_ID").Text,
+                                KBT.StokUpd(KodeCabang, row.Cells("colKd").Text, row.Cells("colPNGK_ID").Text, row.Cells("colPro_ID").Text,
                                             row.Cells("colJB_ID").Text, CDec(row.Cells("colSatBahan").Value), CDec(-row.Cells("colTQTY_ALL").Value))
                             End If
                         End If

@@ -3,7 +3,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJPrint
     Inherits System.Windows.Forms.Form
 
-    Private FKoneksi As WELTEVIK
+    Private FKoneksi As New WELTEVIK
+    Dim SCPY_STRING As String = "mdept"
 
     Private Sub FrmSJPrint_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         TBoxNo1.Focus()
@@ -41,14 +42,14 @@ Partial Public Class FrmSJPrint
 
     Private Sub TBoxNo1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo1.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo1.Text = Koneksi.FBrw("cdept", TBoxNo1.Text)
+            TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("cdept", TBoxNo1.Text)
         End If
     End Sub
 
     Private Sub TBoxNo1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo1.KeyUp
         ' F1 and right-click both open the lookup using the current text, and its result replaces
         ' that text.
-        If e.KeyCode = Keys.F1 Then TBoxNo1.Text = Koneksi.FBrw("cdept", TBoxNo1.Text)
+        If e.KeyCode = Keys.F1 Then TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("cdept", TBoxNo1.Text)
         If e.KeyCode = Keys.Enter Then
             'check apakah dept asal ada
             If TBoxNo1.Text.Trim <> "" Then
@@ -69,12 +70,12 @@ Partial Public Class FrmSJPrint
 
     Private Sub TBoxNo2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo2.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo2.Text = Koneksi.FBrw("cdept", TBoxNo2.Text)
+            TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("cdept", TBoxNo2.Text)
         End If
     End Sub
 
     Private Sub TBoxNo2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo2.KeyUp
-        If e.KeyCode = Keys.F1 Then TBoxNo2.Text = Koneksi.FBrw("cdept", TBoxNo2.Text)
+        If e.KeyCode = Keys.F1 Then TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("cdept", TBoxNo2.Text)
         If e.KeyCode = Keys.Enter Then
             'check apakah dept asal ada
             If TBoxNo2.Text.Trim <> "" Then
@@ -97,7 +98,7 @@ Partial Public Class FrmSJPrint
         '----------> cek apakah nama dept ada
         Cursor = Cursors.WaitCursor
         Dim cn As New MySqlConnection
-        cn = FKoneksi.F_con(SVR_STRING, SVR_INITCATALOG, USR_ID, PASS_ID)
+        cn = FKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim CmdString As String
         Dim mcek As Boolean = False
         Dim idxBaris As Integer = 0

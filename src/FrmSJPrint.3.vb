@@ -10,6 +10,22 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmSJPrint
     Inherits System.Windows.Forms.Form
 
+    ' The note tables (prefix, form number), the report table in DSJual, the report's title and
+    ' code parameters, the title's separators, and the form code of the notes.
+    Dim FAjual As String = "fajual"
+    Dim NumForm As String = "01"
+    Dim NmTrans As String = "NmTrans"
+    Dim pjudul As String = "JUDUL"
+    Dim pcons As String = "CONS"
+    Dim dolar As String = " "
+    Dim dsh As String = "0"
+    Private Class FKode
+        Public Const SuratJalan As String = "SJ"
+    End Class
+    Private Class MngUsNm
+        Public Shared StrMng As String = ""
+    End Class
+
     Private Sub BtnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPreview.Click
         ' Compared as strings, not numbers, so "10" sorts before "9". An empty end number with a
         ' filled start number is also rejected here.
@@ -27,7 +43,7 @@ Partial Public Class FrmSJPrint
 
         ' The database name is taken from CmbHRD, so the same form can read from different
         ' databases.
-        ConMy = F_con(StrServer, CmbHRD.Text.Trim, StrUnameHRD, StrPwdHRD)
+        ConMy = FKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, CmbHRD.Text.Trim)
         Try
             ConMy.Open()
 
@@ -89,7 +105,7 @@ Partial Public Class FrmSJPrint
                 dr(14) = St11 & ", " & St12
                 st6 = IIf(IsDBNull(drMyA("JualPrn")), "", drMyA("JualPrn"))
                 dr(8) = st6
-                st6 = strcab & IIf(IsDBNull(drMyA("SalesNm")), "", drMyA("SalesNm"))
+                st6 = KodeCabang & IIf(IsDBNull(drMyA("SalesNm")), "", drMyA("SalesNm"))
                 dr(17) = st6
                 dr(16) = IIf(IsDBNull(drMyA("DriverNm")), "", drMyA("DriverNm"))
                 dr(18) = IIf(IsDBNull(drMyA("LokasiNm")), "", drMyA("LokasiNm"))
@@ -352,9 +368,9 @@ Partial Public Class FrmSJPrint
             ' The title is the upper-cased company name, then the date and time separated by
             ' dolar. Right(dsh & n, 2) keeps the last two characters, so a one-digit month or day
             ' gets dsh in front. Hour, minute and second are not padded.
-            strjdl = Trim(MainMenu.NamaPT1.ToUpper) & _
-                   dolar & Year(Now) & Right(dsh & Month(Now), 2) & _
-                   Right(dsh & Day(Now), 2) & dolar & _
+            strjdl = Trim(Ps_comID.ToUpper) & _
+                   dolar & Year(Now) & Strings.Right(dsh & Month(Now), 2) & _
+                   Strings.Right(dsh & DateAndTime.Day(Now), 2) & dolar & _
                    Hour(TimeOfDay) & dolar & Minute(TimeOfDay) & dolar & _
                     Second(TimeOfDay)
 
@@ -378,9 +394,9 @@ Partial Public Class FrmSJPrint
         If RBtn2.Checked Then
             RptSJPrint = New RptFrmPLPrint
 
-            strjdl = Trim(MainMenu.NamaPT1.ToUpper) & _
-                   dolar & Year(Now) & Right(dsh & Month(Now), 2) & _
-                   Right(dsh & Day(Now), 2) & dolar & _
+            strjdl = Trim(Ps_comID.ToUpper) & _
+                   dolar & Year(Now) & Strings.Right(dsh & Month(Now), 2) & _
+                   Strings.Right(dsh & DateAndTime.Day(Now), 2) & dolar & _
                    Hour(TimeOfDay) & dolar & Minute(TimeOfDay) & dolar & _
                     Second(TimeOfDay)
 

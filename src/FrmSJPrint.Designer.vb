@@ -13,6 +13,7 @@ Partial Class FrmSJPrint
         Me.ErrProv = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.UltraGroupBox1 = New Infragistics.Win.Misc.UltraGroupBox()
         Me.RBtn2 = New System.Windows.Forms.RadioButton()
+        Me.CmbHRD = New System.Windows.Forms.ComboBox()
         Me.RBtn1 = New System.Windows.Forms.RadioButton()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Btnexit = New System.Windows.Forms.Button()
@@ -50,6 +51,7 @@ Partial Class FrmSJPrint
         UltraGroupBox1_Appearance.BackGradientStyle = Infragistics.Win.GradientStyle.BackwardDiagonal
         Me.UltraGroupBox1.Appearance = UltraGroupBox1_Appearance
         Me.UltraGroupBox1.Controls.Add(Me.RBtn2)
+        Me.UltraGroupBox1.Controls.Add(Me.CmbHRD)
         Me.UltraGroupBox1.Controls.Add(Me.RBtn1)
         Me.UltraGroupBox1.Controls.Add(Me.Label4)
         Me.UltraGroupBox1.Controls.Add(Me.Btnexit)
@@ -88,6 +90,14 @@ Partial Class FrmSJPrint
         Me.RBtn2.TabIndex = 30
         Me.RBtn2.Text = "Ext"
         Me.RBtn2.UseVisualStyleBackColor = False
+        '
+        'CmbHRD: the database the notes are read from
+        '
+        Me.CmbHRD.Location = New System.Drawing.Point(150, 18)
+        Me.CmbHRD.Name = "CmbHRD"
+        Me.CmbHRD.Size = New System.Drawing.Size(120, 21)
+        Me.CmbHRD.Items.Add(SvrDB_)
+        Me.CmbHRD.Text = SvrDB_
         '
         'RBtn1
         '

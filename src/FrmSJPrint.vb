@@ -19,6 +19,7 @@ Partial Public Class FrmSJPrint
     Friend WithEvents RBtn2 As System.Windows.Forms.RadioButton
     Friend WithEvents RBtn1 As System.Windows.Forms.RadioButton
     Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents CmbHRD As System.Windows.Forms.ComboBox
 
     Dim MyCls As New WELTEVIK
     Dim myClsTrn As New WELTEVIKTra

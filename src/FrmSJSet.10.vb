@@ -6,7 +6,9 @@ Imports System.Data.SqlClient
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
-    Dim dTbl3 As DataTable
+    Dim status, statusKetua As String
+
+    Dim dTbl3 As New DataTable
 #Region "VAR"
 #End Region
 

@@ -1,5 +1,11 @@
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
+
+    ' What the product lookups hand back, and the check and save flags of the row.
+    Dim BrwCancel As Boolean
+    Dim stId, SatBrg As String
+    Dim jmlh, QtyBrg As Decimal
+    Dim BolCek, BolCkSave As Boolean
     Private Sub GridSJ_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridSJ.KeyUp
         ' Any Enter or Return press ends the handler here. Only other keys pressed while a cell is
         ' active reach the Select Case below.
@@ -24,9 +30,9 @@ Partial Public Class FrmSJSet
             ' The status bar hint is shown only while column 5 or 8 is active and is cleared
             ' elsewhere.
             If GridSJ.ActiveCell.Column.Index = 5 Or GridSJ.ActiveCell.Column.Index = 8 Then
-                CType(MdiParent, FrmMain).StBar.Panels(6).Text = "Esc=Lihat Stock Barang"
+                CType(MdiParent, FrmMain).StBar.Panels(1).Text = "Esc=Lihat Stock Barang"
             Else
-                CType(MdiParent, FrmMain).StBar.Panels(6).Text = ""
+                CType(MdiParent, FrmMain).StBar.Panels(1).Text = ""
             End If
         End If
         Select Case e.KeyCode

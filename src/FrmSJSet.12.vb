@@ -5,7 +5,14 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
-    Private DTSatuan As DataTable
+    ' What the product lookup hands back, and the add and edit rights of the row.
+    Dim Br As Boolean
+    Dim BrwNama, BrwId As String
+    Dim BrwHarga, BrwDiskon As Decimal
+    Dim Permis As Boolean = True
+    Dim PermisEdit As Boolean = True
+
+    Private DTSatuan As New DataTable
 
     '------------------------------------------
     Private Sub GridSJ_MouseClick(sender As Object, e As MouseEventArgs) Handles GridSJ.MouseClick

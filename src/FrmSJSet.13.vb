@@ -4,11 +4,11 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
-    Private Utils As WELTEVIK
+    Private Utils As New WELTEVIK
 
     Private Conn As MySqlConnection
     Private CmDb As MySqlCommand
-    Private DTunit As DataTable
+    Private DTunit As New DataTable
 
     ''' <summary>
     ''' Caps the active row's standard quantity at available stock. Any failure, such as no active
@@ -51,11 +51,11 @@ Partial Public Class FrmSJSet
     Public Sub PUnit(ByVal strprod As String)
         ' The connection is closed after the Try block, so it runs whether the query succeeds or
         ' fails.
-        Conn = Utils.F_con(StrHost, StrUser, StrPass, StrDB)
+        Conn = Utils.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Conn.Open()
             StrSql = "SELECT MLPX.MATNR,MLPX.UMREZ,MLPX.UMREN,MA.OTHER_UNIT " _
-                & "FROM " & StrDBMaster & ".marm MLPX LEFT JOIN mara ma ON MLPX.MATNR=MA.MATNR " _
+                & "FROM " & SvrDB_ & ".marm MLPX LEFT JOIN mara ma ON MLPX.MATNR=MA.MATNR " _
                 & "WHERE MLPX.MATNR =@strprod;"
             CmDb = New MySqlCommand(StrSql, Conn)
             CmDb.Parameters.AddWithValue("@strprod", strprod)

@@ -4,16 +4,19 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
+    Dim SQLQuery As String
+    Dim SQLCommand As MySqlCommand
+
     Private Sub FrmSJSet_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         TBoxQtySJ.Focus()
     End Sub
 
     Private Sub FrmSJSet_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        F_frmrights(NmForm, nmenu)
+        ClsUser.F_frmrights(Ps_Group, Me.Name)
     End Sub
     Private Sub FrmSJSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Rights are applied on Load and again on every GotFocus.
-        F_frmrights(NmForm, nmenu)
+        ClsUser.F_frmrights(Ps_Group, Me.Name)
         Dim UnitNama, UnitSymbol As New DataColumn
         Dim UnitId As New DataColumn
         Dim DtSetup As New DataTable
@@ -28,7 +31,7 @@ Partial Public Class FrmSJSet
         DtSetup.Columns.Add(UnitSymbol)
         DtUnit.Columns.Add(UnitId)
         DtUnit.Columns.Add(Unitaktif)
-        Conn = F_con(MyIP, MyUsername, MyPassword, MyDBName)
+        Conn = ClsFrmDCbM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Conn.Open()
             SQLQuery = "select * from tb_satuan order by UnitNama"
@@ -75,13 +78,13 @@ Partial Public Class FrmSJSet
             Case 0 'Add
                 PClear()
             Case 1 'Delete
-                PDelete()
+                GridSJ.ActiveRow.Delete()
             Case 2 'Close
                 Me.Close()
         End Select
     End Sub
     Public Sub PClear()
-        TBarMgr.Tools(3).SharedProps.Enabled = False
+        TBarMgr.Tools(1).SharedProps.Enabled = False
         ErrProv.Clear()
         GridSJ.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.False
     End Sub

@@ -6,7 +6,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
-    Dim cls As WELTEVIK
+    Dim cls As New WELTEVIK
     Dim cn As MySqlConnection
     Dim strs As String
     Dim cmd As MySqlCommand
@@ -15,7 +15,7 @@ Partial Public Class FrmSJSet
         TBarMgr.Tools("BtnRfrs").SharedProps.Enabled = True
         Me.Cursor = Cursors.WaitCursor
 
-        cn = cls.F_con(My.Settings.servername, My.Settings.uname, My.Settings.pwd, My.Settings.dbname)
+        cn = cls.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Categories arrive joined by "','": "A','B" gives A and B. A null becomes one empty
         ' category, so the IN list below always has at least one entry.
         Dim kategori() As String = If(strproduk, "").Split(New String() {"','"}, StringSplitOptions.None)
@@ -25,7 +25,7 @@ Partial Public Class FrmSJSet
             ' enter the SQL text.
             namaParam(k) = "@kat" & k
         Next
-        strs = "select Item_Kode, Item_Nama, Satuan, Harga, Kategori from " & My.Settings.dbmaster & ".master_item " _
+        strs = "select Item_Kode, Item_Nama, Satuan, Harga, Kategori from " & SvrDB_ & ".master_item " _
             & "where Kategori in (" & String.Join(", ", namaParam) & ") order by Item_Nama"
 
         ' Both tables are emptied before the query, so rows from an earlier call never mix with

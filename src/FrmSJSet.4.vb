@@ -5,7 +5,7 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
-    Dim Controller As WELTEVIK
+    Dim Controller As New WELTEVIK
     Dim Koneksi As MySqlConnection
     Dim strsql As String
 
@@ -19,7 +19,7 @@ Partial Public Class FrmSJSet
         TBarMgr.Tools("CmTambah").SharedProps.Enabled = True
         Me.Cursor = Cursors.WaitCursor
 
-        Koneksi = Controller.F_con(dbhost, dbuser, dbpwd, dbName)
+        Koneksi = Controller.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Reset so a status from an earlier load cannot affect the rights check at the end.
         OldStrdst = ""
         Dim dr As MySqlDataReader
@@ -144,7 +144,7 @@ Partial Public Class FrmSJSet
         If ada = True Then
             ' Without rights and without the "SELESAI" status, both adding and row selection are
             ' turned off.
-            If OldStrdst <> "SELESAI" And CekHakAkses = False Then
+            If OldStrdst <> "SELESAI" And RightsVar.Kadd = False Then
                 TBarMgr.Tools("CmTambah").SharedProps.Enabled = False
                 GridSJ.DisplayLayout.Bands(0).Override.RowSelectors = DefaultableBoolean.False
             Else

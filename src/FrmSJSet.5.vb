@@ -8,7 +8,12 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
-    Dim obj As WELTEVIK
+    Dim obj As New WELTEVIK
+    ' The status of the standard and of the set items the lookups read.
+    Private Class cl
+        Public Shared stat As String = "1"
+        Public Shared statset As String = "1"
+    End Class
     Dim comm As MySqlCommand
 
     ''' <summary>
@@ -17,7 +22,7 @@ Partial Public Class FrmSJSet
     ''' </summary>
     Public Function FTampilProduk(ByVal stritem As String, ByVal strjns As String) As String
         Me.Cursor = Cursors.WaitCursor
-        koneksi = obj.F_con(cl.server, cl.user, cl.pasw, cl.dbname)
+        koneksi = obj.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         ' Reset first so a missing row or a failed lookup leaves the unit empty instead of the
         ' previous item's unit.
@@ -67,7 +72,7 @@ Partial Public Class FrmSJSet
     ''' </summary>
     Public Function FTampilProdukSet(ByVal stritem As String, ByVal strjns As String) As String
         Me.Cursor = Cursors.WaitCursor
-        koneksi = obj.F_con(cl.server, cl.user, cl.pasw, cl.dbname)
+        koneksi = obj.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim strproduk As String = ""
         strstdux = ""
 

@@ -9,6 +9,12 @@ Imports Infragistics.Win.UltraWinStatusBar
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
+    ' What the lookup dialogs hand back, and the part (bagian) filter of the product list.
+    Dim vxKode, vxNama, vxSat, vxHrgAvg, vxStdQty, vxStdKet, vxStdNeto, vxSet, vxKode2, vxNama2, vxSat2, vxKode3, vxNama3, vxJnsSJ, vxScan As String
+    Dim vbProK As String = ""
+    Friend WithEvents cbusebagian As New System.Windows.Forms.CheckBox
+    Friend WithEvents TBoxBagian As New System.Windows.Forms.TextBox
+
     ''' <summary>
     ''' Shows a browse grid chosen by myvar1 (compared case-insensitively) and returns the picked
     ''' code. myvar2 is the typed text used to preselect a row. It is returned unchanged when
@@ -47,7 +53,7 @@ Partial Public Class FrmSJSet
             vxJnsSJ = "Salesman"
             Dim scr As New FrmBrowse
             Dim connsql As New MySqlConnection
-            connsql = F_con(vHost, vUser, vPass, vPort)
+            connsql = ClsFrmDCbM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Dim sqlarr As String
 
@@ -128,7 +134,7 @@ Partial Public Class FrmSJSet
             vxJnsSJ = ""
             Dim scr As New FrmBrowse
             Dim connsql As New MySqlConnection
-            connsql = F_con(vHost, vUser, vPass, vPort)
+            connsql = ClsFrmDCbM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Dim sqlarr As String
 
@@ -190,7 +196,7 @@ Partial Public Class FrmSJSet
             vxJnsSJ = "Salesman"
             Dim scr As New FrmBrowse
             Dim connsql As New MySqlConnection
-            connsql = F_con(vHost, vUser, vPass, vPort)
+            connsql = ClsFrmDCbM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Select Case LCase(myvar1)
                 Case "sjset_satuan"
                     ' Units are listed for the product code in TBoxProduk and the branch name in

@@ -4,6 +4,18 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJSet
     Inherits Form
 
+    ' The all-rows save: the order's SQL text, the quantities of the line, the store, and the
+    ' region and credit schema of the temporary tables.
+    Dim noSO As String
+    Dim CMDqr As MySqlCommand
+    Dim StdQty, StdSat As Decimal
+    Dim Gline As Integer
+    Dim fTalbeToko As String = KodeCabang
+    Private Class DMy
+        Public Shared fkodereg As String = ""
+        Public Shared fdbkredit As String = SvrDB_
+    End Class
+
     ''' <summary>
     ''' Validates every grid line, writes the lines in one batched command, adjusts stock per line,
     ''' then resets the grid so the saved values become the baseline for the next edit.
@@ -101,10 +113,10 @@ Partial Public Class FrmSJSet
                 End If
             Next
 
-            MyCon = MyKonAcc.F_con(DMy.fhost, DMy.fuser, DMy.fpasswd, DMy.fdbacc)
+            MyCn = ClsFrmDCbM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Try
-                MyCon.Open()
+                MyCn.Open()
                 noSO = ""
                 Dim tmpSO As String = ""
                 Dim strInsertO As String = ""
@@ -217,7 +229,7 @@ Partial Public Class FrmSJSet
                     ' two strings, so it never runs alone.
                     tmpSO = strInsertO & " " & tmpSO & " " & typeSO
                     CMDqr = cmdSJ
-                    CMDqr.Connection = MyCon
+                    CMDqr.Connection = MyCn
                     CMDqr.CommandText = tmpSO
                     Dim imstr As Integer = CMDqr.ExecuteNonQuery
                 End If
@@ -247,7 +259,7 @@ Partial Public Class FrmSJSet
             End Try
 
             ' Runs on both the success and the error path, because it comes after the Try block.
-            MyCon.Close()
+            MyCn.Close()
 
             ' The form leaves new-entry mode and shows the transaction number that was used.
             boobaru = False

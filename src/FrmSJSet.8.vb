@@ -3,6 +3,14 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
+    ' The row save's SQL text, and the line's quantities, position and note number.
+    Dim TraKodeN1 As String
+    Private Class ClsFrmPa
+        Public Shared iQtySJ, iQtySJ2 As Decimal
+        Public Shared iGridline As Integer
+        Public Shared iNoTrans As String = ""
+    End Class
+
     ''' <summary>
     ''' Saves grid row intbaris: validates the product and stock, inserts the row, updates stock,
     ''' marks the row saved and may enable posting.
@@ -113,14 +121,14 @@ Partial Public Class FrmSJSet
                 End If
             End If
             If TraKodeN1 <> "" Then
-                koneksi = F_con(ClsFrmPa.HostDB, ClsFrmPa.UserDB, ClsFrmPa.PassDB, ClsFrmPa.Db)
+                koneksi = ClsFrmDCbM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     koneksi.Open()
                     ' Both insert texts are joined with ";" and sent as one command, so every
                     ' statement shares the parameter set bound below.
                     cmd = New MySqlCommand(TraKodeN1 & ";" & Spembahan, koneksi)
-                    cmd.Parameters.AddWithValue("@KodeCab", CStr(ClsFrmPa.iKodeCab))
-                    cmd.Parameters.AddWithValue("@UserID", CStr(ClsFrmPa.iUserID))
+                    cmd.Parameters.AddWithValue("@KodeCab", CStr(KodeCabang))
+                    cmd.Parameters.AddWithValue("@UserID", CStr(Ps_ID))
                     cmd.Parameters.AddWithValue("@TrNo", CStr(ClsFrmPa.iNoTrans))
                     cmd.Parameters.AddWithValue("@Line", CStr(Inttrno))
                     cmd.Parameters.AddWithValue("@KodeProduk", CekKdBrg)

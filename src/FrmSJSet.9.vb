@@ -3,11 +3,13 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
-    Dim ObjKon As WELTEVIK
-    Dim ObjTra As WELTEVIKTra
+    Dim ObjKon As New WELTEVIK
+    Dim ObjTra As New WELTEVIKTra
+    Dim tsj_D As String = "tsj_d"
+    Dim mStSJ As String = ""
 
     Dim EjecutarSQL As String
-    Dim Ds As DataTable
+    Dim Ds As New DataTable
 
     ''' <summary>
     ''' Sets the status-bar hint by active column: one text for columns 0 to 3, another for column
@@ -40,7 +42,7 @@ Partial Public Class FrmSJSet
                     Next
 
                 End If
-                P_total()
+                P_total("")
 
             Catch er As Exception
 
@@ -52,7 +54,7 @@ Partial Public Class FrmSJSet
         ' The grid's own prompt is suppressed in favour of the question below.
         e.DisplayPromptMsg = False
 
-        If MstAdmin = "0" Or OldStrdst <> "Menunggu" Then
+        If Ps_ap11 = "0" Or OldStrdst <> "Menunggu" Then
             e.Cancel = True
             Exit Sub
         End If
@@ -71,12 +73,12 @@ Partial Public Class FrmSJSet
             Dim Con As New MySqlConnection
             Dim Co = Integer.Parse(TBoxNo.Text)
             Dim It = CInt(GridSJ.ActiveRow.Cells(0).Value)
-            Con = ObjKon.F_con(MStServer, MStUser, MStPass, MStDB)
+            Con = ObjKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 Con.Open()
                 EjecutarSQL = "DELETE FROM " & tsj_D & " WHERE " & tsj_D & ".user=@user AND " & tsj_D & ".no_sj=@sj AND " & tsj_D & ".no_co=@co AND " & tsj_D & ".no_urut=@urut"
                 Comm = New MySqlCommand(EjecutarSQL, Con)
-                Comm.Parameters.AddWithValue("@user", mStUserID)
+                Comm.Parameters.AddWithValue("@user", Ps_ID)
                 Comm.Parameters.AddWithValue("@sj", mStSJ)
                 Comm.Parameters.AddWithValue("@co", CStr(Co))
                 Comm.Parameters.AddWithValue("@urut", CStr(It))
@@ -90,7 +92,7 @@ Partial Public Class FrmSJSet
             ' Stock is updated only after a successful delete, using the row's values before the
             ' grid removes it.
             If sukses Then ObjTra.StokUpd(mStSJ, GridSJ.ActiveRow.Cells(2).Text, GridSJ.ActiveRow.Cells(3).Text, GridSJ.ActiveRow.Cells(4).Text, GridSJ.ActiveRow.Cells(5).Text, CDec(GridSJ.ActiveRow.Cells(6).Value), CDec(GridSJ.ActiveRow.Cells(4).Value))
-            TBarMgr.Tools(3).SharedProps.Enabled = True
+            TBarMgr.Tools(1).SharedProps.Enabled = True
         End If
     End Sub
 End Class

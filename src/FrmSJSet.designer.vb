@@ -1351,24 +1351,24 @@ Partial Class FrmSJSet
     Private WithEvents TabC As Infragistics.Win.UltraWinTabControl.UltraTabControl
     Private WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
     Private WithEvents Gbox1 As Infragistics.Win.Misc.UltraGroupBox
-    Private WithEvents TBoxCO As System.Windows.Forms.MaskedTextBox
-    Private WithEvents TBoxCons1 As System.Windows.Forms.TextBox
+    Friend WithEvents TBoxCO As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TBoxCons1 As System.Windows.Forms.TextBox
     Private WithEvents Label6 As System.Windows.Forms.Label
     Private WithEvents Label1 As System.Windows.Forms.Label
-    Private WithEvents TBoxNo As System.Windows.Forms.MaskedTextBox
-    Private WithEvents TBoxCons As System.Windows.Forms.TextBox
-    Private WithEvents TBoxStdQSJ As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
+    Friend WithEvents TBoxNo As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TBoxCons As System.Windows.Forms.TextBox
+    Friend WithEvents TBoxStdQSJ As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
     Private WithEvents Label5 As System.Windows.Forms.Label
-    Private WithEvents TBoxQtySJ As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
+    Friend WithEvents TBoxQtySJ As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
     Private WithEvents Label4 As System.Windows.Forms.Label
-    Private WithEvents TBoxStdu As System.Windows.Forms.TextBox
-    Private WithEvents TBoxStdqO As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
+    Friend WithEvents TBoxStdu As System.Windows.Forms.TextBox
+    Friend WithEvents TBoxStdqO As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
     Private WithEvents Label3 As System.Windows.Forms.Label
-    Private WithEvents TBoxUnit As System.Windows.Forms.TextBox
-    Private WithEvents TBoxQtyO As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
+    Friend WithEvents TBoxUnit As System.Windows.Forms.TextBox
+    Friend WithEvents TBoxQtyO As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
     Private WithEvents Label11 As System.Windows.Forms.Label
-    Private WithEvents TBoxProdukNama As System.Windows.Forms.TextBox
-    Private WithEvents TBoxProduk As System.Windows.Forms.TextBox
+    Friend WithEvents TBoxProdukNama As System.Windows.Forms.TextBox
+    Friend WithEvents TBoxProduk As System.Windows.Forms.TextBox
     Private WithEvents Label2 As System.Windows.Forms.Label
     Private WithEvents TTips As System.Windows.Forms.ToolTip
     Private WithEvents ErrProv As System.Windows.Forms.ErrorProvider

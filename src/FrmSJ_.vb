@@ -1,11 +1,18 @@
 Partial Public Class FrmSJ
     Inherits System.Windows.Forms.Form
 
-    Private CKPG As WELTEVIK
+    Private CKPG As New WELTEVIK
+    ' The note tables' schema prefix and quote, the user's location and flags.
+    Private Class GV
+        Public Shared Dbase As String = ""
+        Public Shared Quotes As String = "'"
+        Public Shared User_Kdlok As String = ""
+        Public Shared UserFlags As Integer = 1
+    End Class
     Private Cn_ As MySql.Data.MySqlClient.MySqlConnection
     Private strSql_ As String
     Private Cmd_ As MySql.Data.MySqlClient.MySqlCommand
-    Private DTAddr As DataTable
+    Private DTAddr As New DataTable
     Private strtmp_ As String
     Private strAddr As String
     Private decTot, decDisc, decJML As Decimal
@@ -24,7 +31,7 @@ Partial Public Class FrmSJ
         Dim drowaddr As DataRow
 
         Me.Cursor = Cursors.WaitCursor
-        Cn_ = CKPG.F_con(GV.UserId, GV.iPwd, GV.iServer, GV.iDb)
+        Cn_ = CKPG.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strtmp_ = ""
         Try
             Cn_.Open()
@@ -137,7 +144,7 @@ Partial Public Class FrmSJ
         ' button is left unchanged.
         If tampil = True Then
             If GV.UserFlags = 1 Then
-                TBarMgr.Tools.Item("TBarBtnSaveAll").SharedProps.Enabled = True
+                TBarMgr.Tools.Item("SAVE").SharedProps.Enabled = True
                 Me.GridSJ.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
             Else
                 Me.GridSJ.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.False

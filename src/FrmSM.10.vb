@@ -3,9 +3,10 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSM
     Inherits System.Windows.Forms.Form
 
-    Dim CN As WELTEVIK
-    Dim Tral As WELTEVIKTra
-    Dim RS As DataTable
+    Dim CN As New WELTEVIK
+    Dim Tral As New WELTEVIKTra
+    Dim RS As New DataTable
+    Dim Konn As Integer = 1, NamaTabel As String = "", KolomId As String = ""
     Dim Jnm As String
 
     Private Sub GridSM_AfterCellListCloseUp(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridSM.AfterCellListCloseUp
@@ -30,7 +31,7 @@ Partial Public Class FrmSM
 
     Private Sub GridSM_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GridSM.BeforeRowsDeleted
         e.DisplayPromptMsg = True
-        If All.Konn = 0 Or Jnm = "Stok" Then
+        If Konn = 0 Or Jnm = "Stok" Then
             e.Cancel = True : Exit Sub
         End If
         Dim BA As DialogResult = MessageBox.Show("Anda yakin ingin menghapus item " & GridSM.ActiveRow.Cells(1).Value & " ?", "Hapus", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -40,12 +41,12 @@ Partial Public Class FrmSM
             Dim Na, Qt, Id As Integer, Ckon As New MySqlConnection, Tstok As Boolean
             Na = Integer.Parse(TBoxNo.Text) : Id = Integer.Parse(TBoxSPK.Text)
             Qt = GridSM.ActiveRow.Cells(GridSM.DisplayLayout.Bands(0).Columns("Id1").Index).Value
-            Ckon = CN.F_con(All.ipServer, All.port, All.userName, All.userPassword)
+            Ckon = CN.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 Ckon.Open()
-                Sql = "Delete from TR_" & All.UserID & "_std where Id_" & Na & "_std = " & Qt & " //"
+                Sql = "Delete from TR_" & Ps_ID & "_std where Id_" & Na & "_std = " & Qt & " //"
                 If CBoJenis.Text.ToLower = "StokMasuk" Then
-                    Sql = Sql & ";update tr_stok_masuk set Stock = (select (sum(Stock) - sum((select Jmlh from tr_" & All.NamaTabel & "_std where Id_" & All.KolomId & "_std = " & GridSM.ActiveRow.Cells(GridSM.DisplayLayout.Bands(0).Columns("Kode").Index).Value & " //" & All.UserID & "//" & Id & "//'" & GridSM.ActiveRow.Cells(GridSM.DisplayLayout.Bands(0).Columns("Kode").Index).Text & "')) from tr_stok_masuk where Kode_Brg = '"
+                    Sql = Sql & ";update tr_stok_masuk set Stock = (select (sum(Stock) - sum((select Jmlh from tr_" & NamaTabel & "_std where Id_" & KolomId & "_std = " & GridSM.ActiveRow.Cells(GridSM.DisplayLayout.Bands(0).Columns("Kode").Index).Value & " //" & Ps_ID & "//" & Id & "//'" & GridSM.ActiveRow.Cells(GridSM.DisplayLayout.Bands(0).Columns("Kode").Index).Text & "')) from tr_stok_masuk where Kode_Brg = '"
                 End If
                 Tstok = True
                 Cmd = New MySqlCommand(Sql, Ckon)
@@ -55,7 +56,7 @@ Partial Public Class FrmSM
             End Try
             Ckon.Close()
             If Tstok Then
-                Tral.StokUpd(All.UserID, GridSM.ActiveRow.Cells(2).Text, GridSM.ActiveRow.Cells(GridSM.DisplayLayout.Bands(0).Columns("Ket").Index).Text, GridSM.ActiveRow.Cells(3).Text, GridSM.ActiveRow.Cells(5).Text, GridSM.ActiveRow.Cells(4).Value, GridSM.ActiveRow.Cells(GridSM.DisplayLayout.Bands(0).Columns("Harga").Index).Value)
+                Tral.StokUpd(Ps_ID, GridSM.ActiveRow.Cells(2).Text, GridSM.ActiveRow.Cells(GridSM.DisplayLayout.Bands(0).Columns("Ket").Index).Text, GridSM.ActiveRow.Cells(3).Text, GridSM.ActiveRow.Cells(5).Text, GridSM.ActiveRow.Cells(4).Value, GridSM.ActiveRow.Cells(GridSM.DisplayLayout.Bands(0).Columns("Harga").Index).Value)
             End If
             TBarMgr.Tools(0).SharedProps.Enabled = True
         End If

@@ -12,9 +12,10 @@ Imports System.Math
 Partial Public Class FrmSM
     Inherits System.Windows.Forms.Form
 
-    Dim Dsm As DataTable
+    Dim Dsm As New DataTable
+    Dim fmod As String = "Add"
     Dim Criteria As String
-    Dim CmbClu As Infragistics.Win.UltraWinGrid.UltraCombo
+    Dim CmbClu As New Infragistics.Win.UltraWinGrid.UltraCombo
 
     Private Sub GridSM_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridSM.CellChange
 
@@ -24,7 +25,7 @@ Partial Public Class FrmSM
             If GridSM.ActiveRow.Cells("Check").Value = True Then
                 If fmod = "Add" Or fmod = "Edit" Then
 
-                    Me.TBarMgr.Tools("Save").SharedProps.Enabled = True
+                    Me.TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             Else
                 If fmod = "Add" Or fmod = "Edit" Then
@@ -34,7 +35,7 @@ Partial Public Class FrmSM
                     ' Check enables Save.
                     GridSM.ActiveRow.Cells("Nominal").Value = 0
 
-                    Me.TBarMgr.Tools("Save").SharedProps.Enabled = True
+                    Me.TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
 
 

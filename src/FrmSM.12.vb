@@ -1,6 +1,9 @@
 Partial Public Class FrmSM
     Inherits Form
 
+    Dim pesanTampilData As String = "Data barang tidak ditemukan", vIdOld, txidsatuan, sSatuan, sIsi, sAlias, stok As String, FBrkIsUsed As Boolean
+    Dim vtipeharga, vaksescabang As Integer, aksesYa As Integer = 1, cek As String = "", tblUnit As New DataTable
+
     Private Sub GridSM_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridSM.KeyUp
 
         ' Any key with no active cell lands here, and this branch always exits, so the Else
@@ -32,9 +35,9 @@ Partial Public Class FrmSM
             If GridSM.ActiveCell.Column.Index = 0 Or GridSM.ActiveCell.Column.Index = 1 Then
                 ' This requires the form to be an MDI child of FrmMain. Otherwise the cast or
                 ' the StBar access throws.
-                CType(Me.MdiParent, FrmMain).StBar.Panels(11).Text = "F2 : Daftar Barang"
+                CType(Me.MdiParent, FrmMain).StBar.Panels(3).Text = "F2 : Daftar Barang"
             Else
-                CType(Me.MdiParent, FrmMain).StBar.Panels(11).Text = ""
+                CType(Me.MdiParent, FrmMain).StBar.Panels(3).Text = ""
             End If
             Select Case e.KeyCode
                 Case Keys.Enter, Keys.Right
@@ -87,7 +90,7 @@ Partial Public Class FrmSM
                                     ' found.
                                     If kd.Trim = "" Then
                                         Dim mg As DialogResult
-                                        mg = MessageBox.Show(Module1.pesanTampilData)
+                                        mg = MessageBox.Show(pesanTampilData)
                                         GridSM.ActiveCell.Value = ""
                                         GridSM.ActiveRow.Cells(2).Value = ""
                                         GridSM.ActiveRow.Cells(3).Value = ""
@@ -146,7 +149,7 @@ Partial Public Class FrmSM
                                     ' unlike the idbarang case.
                                     If kd.Trim = "" Then
                                         Dim mg As DialogResult
-                                        mg = MessageBox.Show(Module1.pesanTampilData)
+                                        mg = MessageBox.Show(pesanTampilData)
                                         GridSM.ActiveCell.Value = ""
                                         GridSM.ActiveRow.Cells(1).Value = ""
                                         GridSM.ActiveRow.Cells(3).Value = ""
@@ -318,12 +321,12 @@ Partial Public Class FrmSM
                         ' disables it under vaksescabang and also zeroes cell 18.
                         If GridSM.ActiveRow.Cells(1).Value = 0 Then
                             If vtipeharga = aksesYa And cek <> "BARANG" Then
-                                TBarMgr.Tools(112).SharedProps.Enabled = False
+                                TBarMgr.Tools(1).SharedProps.Enabled = False
                             End If
                         Else
                             If vaksescabang = aksesYa And cek <> "BARANG" Then
                                 GridSM.ActiveRow.Cells(18).Value = 0
-                                TBarMgr.Tools(112).SharedProps.Enabled = False
+                                TBarMgr.Tools(1).SharedProps.Enabled = False
                             End If
                         End If
                         ' The unit is refilled only after a lookup on column 0 or 1. PUnit is

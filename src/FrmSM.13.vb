@@ -5,7 +5,8 @@ Imports Infragistics.Win
 Partial Public Class FrmSM
     Inherits System.Windows.Forms.Form
 
-    Dim DTBahan As DataTable
+    Dim DTBahan As New DataTable
+    Dim BahanNama, BahanKode, BrwNama, SatNama, SatId As String, BahanEdit As Boolean, oBtn, oBtnBaru As Integer, NUbah As String = "Simpan"
     Dim Kunci As String
 
     ''' <summary>

@@ -3,24 +3,25 @@ Imports WELTEVIK.ClsUtil
 Partial Public Class FrmSM
     Inherits System.Windows.Forms.Form
 
-    Private clsU As WELTEVIK
+    Private clsU As New WELTEVIK
     Private v_con As MySqlConnection
     Dim v_SQL As String
     Dim v_CMD As MySqlCommand
-    Dim DTItemP As DataTable
+    Dim DTItemP As New DataTable
     Dim vTgl As String
 
     Public Sub PUnit(ByVal strprod As String)
-        v_con = clsU.F_con(vServerName, vDB, vUserid, vPassword)
+        v_con = clsU.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             v_con.Open()
             v_SQL = "select itemunit1,itemunit2 from item " & "where nmperusahaan=@nmperusahaan" & " and itemno=@itemno"
             v_CMD = New MySqlCommand(v_SQL, v_con)
-            v_CMD.Parameters.AddWithValue("@nmperusahaan", vNamaPT)
+            v_CMD.Parameters.AddWithValue("@nmperusahaan", Ps_comID)
             v_CMD.Parameters.AddWithValue("@itemno", strprod)
             Dim v_dr As MySqlDataReader = v_CMD.ExecuteReader
             ' The old rows are cleared only after the query runs, so a failed query keeps the
             ' previous units.
+            If DTItemP.Columns.Count = 0 Then DTItemP.Columns.Add("ItemUnit1") : DTItemP.Columns.Add("ItemUnit2")
             DTItemP.Rows.Clear()
             Do While v_dr.Read
                 Dim row As DataRow
@@ -66,7 +67,7 @@ Partial Public Class FrmSM
     Public Function FTampilSPK(ByVal strtrno As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
         Dim bStatus As Boolean = False
-        v_con = clsU.F_con(vServerName, vDB, vUserid, vPassword)
+        v_con = clsU.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         vTgl = ""
         Dim dr As MySqlDataReader
         Try
@@ -74,7 +75,7 @@ Partial Public Class FrmSM
 
             v_SQL = "select trno,trtgl,custom from masterspk " & "where nmperusahaan=@nmperusahaan" & " and trno=@trno"
             v_CMD = New MySqlCommand(v_SQL, v_con)
-            v_CMD.Parameters.AddWithValue("@nmperusahaan", vNamaPT)
+            v_CMD.Parameters.AddWithValue("@nmperusahaan", Ps_comID)
             v_CMD.Parameters.AddWithValue("@trno", strtrno)
             dr = v_CMD.ExecuteReader
             ' Any matching work order row is enough for the result to be True.
@@ -88,7 +89,7 @@ Partial Public Class FrmSM
         v_con.Close()
         If bStatus = True Then
             ' Saving is switched on only for level 2 users. It is never switched off here.
-            If vLevelUser = 2 Then
+            If Ps_ap11 = 2 Then
                 TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
 

@@ -2,40 +2,44 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSM
     Inherits System.Windows.Forms.Form
 
-    Dim WELTEVIK As WELTEVIK, WELTEVIKUser As WELTEVIKUser, WELTEVIKTra As WELTEVIKTra
+    Dim WELTEVIK As New WELTEVIK, WELTEVIKUser As New WELTEVIKUser, WELTEVIKTra As New WELTEVIKTra
     Dim BolAddGrid As Boolean
     Dim ConDB As MySqlConnection
     Dim Query As String
     Dim CmdDB As MySqlCommand
     Dim Kode1 As String
-    Dim DtLokasi1 As DataTable
-    Dim DtLokasi As DataTable
+    Dim DtLokasi1 As New DataTable
+    Dim DtLokasi As New DataTable
     Dim strlokasino, strdo, strdotergrid, LKSi As String
     Dim strnama, strnamalks As String
-    Dim CboNo As Infragistics.Win.UltraWinGrid.UltraCombo
+    Dim CboNo As New Infragistics.Win.UltraWinGrid.UltraCombo
+    Dim WELTEVIK_TRUE As Boolean = True, WELTEVIK_FALSE As Boolean = False
+    Dim WELTEVIK_EmptyString As String = "", WELTEVIK_EmptyNumber As Integer = 0, WELTEVIK_ROOT_NAME As String = "root"
+    Dim mPerson_New As String = "Baru", mPerson_Cancel As String = "Baru", mPerson_Save As String = "Simpan", mPerson_Edit As String = "Simpan", mPerson_Delete As String = "Hapus"
+    Dim TabJenisServis As String = "jenisservis", TabLokasiServis As String = "lokasiservis"
 
     ''' <summary>
     ''' Rights are applied again every time the form regains focus. Edit is always enabled, and
     ''' Delete only when the login equals WELTEVIK_ROOT_NAME.
     ''' </summary>
     Private Sub FrmSM_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        WELTEVIKUser.F_frmrights(WELTEVIK.FLogInID, WELTEVIK.ReadXMLFile(gs_rights))
-        TBarMgr.Tools(WELTEVIK.mPerson_Edit).SharedProps.Enabled = WELTEVIK_TRUE
-        If WELTEVIK.FLogIn = WELTEVIK_ROOT_NAME Then
-            TBarMgr.Tools(WELTEVIK.mPerson_Delete).SharedProps.Enabled = WELTEVIK_TRUE
+        WELTEVIKUser.F_frmrights(Ps_Group, Me.Name)
+        TBarMgr.Tools(mPerson_Edit).SharedProps.Enabled = WELTEVIK_TRUE
+        If Ps_User = WELTEVIK_ROOT_NAME Then
+            TBarMgr.Tools(mPerson_Delete).SharedProps.Enabled = WELTEVIK_TRUE
         Else
-            TBarMgr.Tools(WELTEVIK.mPerson_Delete).SharedProps.Enabled = WELTEVIK_FALSE
+            TBarMgr.Tools(mPerson_Delete).SharedProps.Enabled = WELTEVIK_FALSE
         End If
 
     End Sub
 
     Private Sub FrmSM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        WELTEVIKUser.F_frmrights(WELTEVIK.FLogInID, WELTEVIK.ReadXMLFile(gs_rights))
-        TBarMgr.Tools(WELTEVIK.mPerson_Cancel).SharedProps.Enabled = WELTEVIK_TRUE
-        If WELTEVIK.FLogIn = WELTEVIK_ROOT_NAME Then
-            TBarMgr.Tools(WELTEVIK.mPerson_Delete).SharedProps.Enabled = WELTEVIK_TRUE
+        WELTEVIKUser.F_frmrights(Ps_Group, Me.Name)
+        TBarMgr.Tools(mPerson_Cancel).SharedProps.Enabled = WELTEVIK_TRUE
+        If Ps_User = WELTEVIK_ROOT_NAME Then
+            TBarMgr.Tools(mPerson_Delete).SharedProps.Enabled = WELTEVIK_TRUE
         Else
-            TBarMgr.Tools(WELTEVIK.mPerson_Delete).SharedProps.Enabled = WELTEVIK_FALSE
+            TBarMgr.Tools(mPerson_Delete).SharedProps.Enabled = WELTEVIK_FALSE
         End If
         TTips.SetToolTip(TBoxNo, CStr("ENTER For Browse No. or ESC for Cancel"))
         BolAddGrid = WELTEVIK_FALSE
@@ -61,12 +65,12 @@ Partial Public Class FrmSM
         DtLokasi1.Columns.Add(TlokN)
 
 
-        ConDB = WELTEVIK.F_con(DBHost, DBName, DBUser, DBPasswd)
+        ConDB = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Dim DR As MySqlDataReader
             ConDB.Open()
             'Jenis Servis
-            Query = "SELECT * from " & DBTable.TabJenisServis & ""
+            Query = "SELECT * from " & TabJenisServis & ""
             CmdDB = New MySqlCommand(Query, ConDB)
             DR = CmdDB.ExecuteReader
             While DR.Read
@@ -81,8 +85,8 @@ Partial Public Class FrmSM
             DR.Close()
             ' Root skips this check. The location table is read only when the user ID is blank or
             ' the user name is not "root", ignoring case and spaces.
-            If WELTEVIK.FUserID.Trim = "" Or WELTEVIK.FUserName.ToLower.Trim <> "root" Then
-                Query = "SELECT * From " & DBTable.TabLokasiServis
+            If Ps_ID.Trim = "" Or Ps_User.ToLower.Trim <> "root" Then
+                Query = "SELECT * From " & TabLokasiServis
                 CmdDB = New MySqlCommand(Query, ConDB)
                 DR = CmdDB.ExecuteReader
                 'Lokasi Servis
@@ -90,13 +94,13 @@ Partial Public Class FrmSM
                     ' Only the first row decides. A null IDUser falls back to WELTEVIK_FALSE before
                     ' CInt, and a value below 1 leaves the New tool as it was.
                     If CInt(IIf(IsDBNull(DR("IDUser")) = True, WELTEVIK_FALSE, DR("IDUser"))) < 1 Then Exit While
-                    TBarMgr.Tools(WELTEVIK.mPerson_New).SharedProps.Visible = WELTEVIK_TRUE
+                    TBarMgr.Tools(mPerson_New).SharedProps.Visible = WELTEVIK_TRUE
                     Exit While
                 End While
                 DR.Close()
                 ' If New is still hidden, the connection is closed and "No Rights" shown, but the
                 ' load goes on and still binds the combos and grid below.
-                If TBarMgr.Tools(WELTEVIK.mPerson_New).SharedProps.Visible = WELTEVIK_FALSE Then
+                If TBarMgr.Tools(mPerson_New).SharedProps.Visible = WELTEVIK_FALSE Then
                     ConDB.Close()
                     Dim Msg1 = MessageBox.Show("No Rights")
                 End If
@@ -134,14 +138,14 @@ Partial Public Class FrmSM
             Case 0
                 PClear()
             Case 1
-                PSave("")
+                Pembayaran("")
             Case 2
-                PSave("Delete")
+                Pembayaran("Delete")
             Case 3
                 ' DirectCast throws if this form's MDI parent is not a FrmMain.
                 Dim FrmSMPrint As New FrmSMPrint, F As FrmMain = DirectCast(Me.MdiParent, FrmMain)
                 FrmSMPrint.strcons = TBoxCons.Text
-                FrmSMPrint.intfprint = WELTEVIK.FLogIn
+                FrmSMPrint.intfprint = Ps_ap11
                 FrmSMPrint.MdiParent = F
                 FrmSMPrint.Show()
             Case 4
@@ -154,8 +158,8 @@ Partial Public Class FrmSM
     ''' returns to the number box.
     ''' </summary>
     Public Sub PClear()
-        TBarMgr.Tools(WELTEVIK.mPerson_Save).SharedProps.Enabled = WELTEVIK_TRUE
-        TBarMgr.Tools(WELTEVIK.mPerson_Cancel).SharedProps.Enabled = WELTEVIK_TRUE
+        TBarMgr.Tools(mPerson_Save).SharedProps.Enabled = WELTEVIK_TRUE
+        TBarMgr.Tools(mPerson_Cancel).SharedProps.Enabled = WELTEVIK_TRUE
         ErrProv.Clear()
         BolAddGrid = WELTEVIK_FALSE
         DTSM.Rows.Clear()

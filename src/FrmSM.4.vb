@@ -2,7 +2,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSM
     Inherits System.Windows.Forms.Form
 
-    Dim FN As WELTEVIK
+    Dim FN As New WELTEVIK
+    Dim CDbt As String = "tbsm", CDbtJAL As String = "tbsmdetail"
     Dim Mounting As Boolean
 
     Dim CmpKonek As MySqlConnection
@@ -19,9 +20,9 @@ Partial Public Class FrmSM
     Public Function FTampil1(ByVal strtrno As String) As Object
         ' The Baru and Ubah tools are turned off here and are not turned back on in this method.
         TBarMgr.Tools("Baru").SharedProps.Enabled = False
-        TBarMgr.Tools("Ubah").SharedProps.Enabled = False
+        TBarMgr.Tools("Simpan").SharedProps.Enabled = False
         Cursor = Cursors.WaitCursor
-        CmpKonek = FN.F_con(CPas, CUs, CDbs, CSer)
+        CmpKonek = FN.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         SQLstring = "Select * from " & CDbt & " where notrs = @notrs and cab = @cab"
         ' Starts empty so that, when no header row is found, the delete check further down sees no
         ' krmok value.
@@ -32,7 +33,7 @@ Partial Public Class FrmSM
             CmpKonek.Open()
             CmdSQL = New MySqlCommand(SQLstring, CmpKonek)
             CmdSQL.Parameters.AddWithValue("@notrs", strtrno)
-            CmdSQL.Parameters.AddWithValue("@cab", CKdCab)
+            CmdSQL.Parameters.AddWithValue("@cab", KodeCabang)
             DBReader = CmdSQL.ExecuteReader
             Do While DBReader.Read
                 ReadSeq = True
@@ -52,9 +53,9 @@ Partial Public Class FrmSM
                 CBoJenis.Text = XNPG
                 ' Only the first matching location sets the combo text. When no code matches,
                 ' CboLokasi keeps its previous text.
-                Dim SQ() As DataRow = DTLokasi.Select("abj='" & XLOK & "'", "abj")
+                Dim SQ() As DataRow = DTLokasi.Select("TloC='" & XLOK & "'", "TloC")
                 For Each Rows In SQ
-                    CboLokasi.Text = Rows("nlk")
+                    CboLokasi.Text = Rows("TloN")
                     Exit For
                 Next
 
@@ -68,7 +69,7 @@ Partial Public Class FrmSM
                 SQLstring = "Select * from " & CDbtJAL & " where notrs = @notrs and cab = @cab"
                 CmdSQL = New MySqlCommand(SQLstring, CmpKonek)
                 CmdSQL.Parameters.AddWithValue("@notrs", strtrno)
-                CmdSQL.Parameters.AddWithValue("@cab", CKdCab)
+                CmdSQL.Parameters.AddWithValue("@cab", KodeCabang)
                 DBReader = CmdSQL.ExecuteReader
                 DTSM.Rows.Clear()
                 Dim rowcount = 0
@@ -119,7 +120,7 @@ Partial Public Class FrmSM
 
             ' Row selectors are shown only when krmok is non-empty and CLevel is 1. The same
             ' condition turns on Hapus.
-            If XKRM <> "" And CLevel = 1 Then
+            If XKRM <> "" And Ps_ap11 = 1 Then
                 TBarMgr.Tools("Hapus").SharedProps.Enabled = True
                 GridSM.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
             Else

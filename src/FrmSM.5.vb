@@ -1,7 +1,7 @@
 Partial Class FrmSM
     Inherits System.Windows.Forms.Form
 
-    Dim cc As WELTEVIK
+    Dim cc As New WELTEVIK
     Dim conn As MySql.Data.MySqlClient.MySqlConnection
     Dim sql As String
     Dim cmd As MySql.Data.MySqlClient.MySqlCommand
@@ -12,7 +12,7 @@ Partial Class FrmSM
     ''' </summary>
     Public Function FTampilProduk(ByVal stritem As String, ByVal strjns As String) As String
         Me.Cursor = Cursors.WaitCursor
-        conn = cc.F_con(pub.server, pub.user, pub.pass, pub.db)
+        conn = cc.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Sqls = ""
 
         If strjns = "Barang" Then

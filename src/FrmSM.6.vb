@@ -11,6 +11,10 @@ Imports WELTEVIK.A.ModGlobal
 Partial Public Class FrmSM
     Inherits System.Windows.Forms.Form
 
+    Dim cKet, cTtp, cTrn, cTrOff, cTlk, cKdrTlk, cOutlet, cItmOut, cKrm, cUser1, cUser2, cUser3, cMenuURL, cWs, cJab, cCr As String
+    Dim GnWhere As String = ""
+    Dim GstsPilih As Boolean
+
     ''' <summary>
     ''' Opens a browser for the transaction type in myvar1 and returns the number the user
     ''' picked. If nothing is picked, it returns the start number in myvar2 as passed in. All
@@ -75,7 +79,7 @@ Partial Public Class FrmSM
 
                     ' Each branch builds its own connection from the module-level settings.
                     ' Fill opens a closed connection itself and closes it again afterwards.
-                    sCn = F_con(MyCn, MyUid, MyPwd, MyDb)
+                    sCn = Clsr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                     ' GnWhere is appended right after the table name, so here it must be empty
                     ' or start with its own WHERE. In the branches that already have a WHERE
@@ -153,7 +157,7 @@ Partial Public Class FrmSM
 
                 Dim aPrw As New FrmBrowse
 
-                sCn = F_con(MyCn, MyUid, MyPwd, MyDb)
+                sCn = Clsr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 ' Only stock records with both type fields equal to SUK are listed.
                 cSqlA = "SELECT * FROM tbhstk where cTtp='SUK' AND ctlk='SUK' " & GnWhere
@@ -197,7 +201,7 @@ Partial Public Class FrmSM
                 If LCase(myvar1) = "mr" Then
                     cWs = "Master MR"
 
-                    Dim aFMR As New FrmSrcMR1_4
+                    Dim aFMR As New FrmBrowse
 
                     aFMR.ShowDialog()
                     ' This branch reads its result from cCr, not cTrn.
@@ -215,7 +219,7 @@ Partial Public Class FrmSM
                 ' Records must carry INITSK in all three kind fields as well as type IZ.
                 cSqlA = "SELECT * FROM tbhstk where cTtp='IZ' AND cTlk='INITSK' AND cKdrTtp='INITSK' AND cKdrtlk='INITSK'" & GnWhere
 
-                sCn = F_con(MyCn, MyUid, MyPwd, MyDb)
+                sCn = Clsr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 dta = New MySqlDataAdapter(cSqlA, sCn)
                 cCol = New System.Data.DataColumn
                 dba = dta.Fill(dt, "Hasil")
@@ -262,7 +266,7 @@ Partial Public Class FrmSM
                 cJab = "KONV"
 
                 Dim aTkv As New FrmBrowse
-                sCn = F_con(MyCn, MyUid, MyPwd, MyDb)
+                sCn = Clsr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 ' Whatever GnWhere holds lands between the cStb test and the ctrn test, so for
                 ' this type it can only add further conditions.
@@ -310,7 +314,7 @@ Partial Public Class FrmSM
                 cWs = "Stock Soft Lens"
                 cJab = "SO"
                 Dim aFsst As New FrmBrowse
-                sCn = F_con(MyCn, MyUid, MyPwd, MyDb)
+                sCn = Clsr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 cSqlA = "SELECT * FROM tbhstks where cStb='" & "'" & GnWhere
                 dta = New MySqlDataAdapter(cSqlA, sCn)
@@ -363,7 +367,7 @@ Partial Public Class FrmSM
                 cWs = "SAY"
                 cJab = "SALES"
                 Dim aFrw As New FrmBrowse
-                sCn = F_con(MyCn, MyUid, MyPwd, MyDb)
+                sCn = Clsr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 cSqlA = "SELECT * FROM tbhtks where cStb='" & "'" & GnWhere
                 dta = New MySqlDataAdapter(cSqlA, sCn)
                 cCol = New System.Data.DataColumn
@@ -408,7 +412,7 @@ Partial Public Class FrmSM
                 cTtp = "TKN"
 
                 Dim aTkn As New FrmBrowse
-                sCn = F_con(MyCn, MyUid, MyPwd, MyDb)
+                sCn = Clsr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 ' Unlike tkm, this branch sets only cTtp. The other type globals stay empty
                 ' from the reset above.
@@ -458,7 +462,7 @@ Partial Public Class FrmSM
                 cWs = "tkm" : cJab = "sales"
 
                 Dim aTkm As New FrmBrowse
-                sCn = F_con(MyCn, MyUid, MyPwd, MyDb)
+                sCn = Clsr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 cSqlA = "SELECT * FROM tbhstk where cTtp='" & "TKM" & "'" & GnWhere
                 dta = New MySqlDataAdapter(cSqlA, sCn)
@@ -506,7 +510,7 @@ Partial Public Class FrmSM
                 End If
             Case Is = "sppm"
                 Dim aFsst As New FrmBrowse
-                sCn = F_con(MyCn, MyUid, MyPwd, MyDb)
+                sCn = Clsr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                 ' No space separates the table name from GnWhere, so GnWhere must start with a
                 ' space or be empty for this statement to parse.

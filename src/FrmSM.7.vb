@@ -4,6 +4,12 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSM
     Inherits Form
 
+    Dim MsgReq As String = "Masukkan Jenis Transaksi", M_Auto As Integer = 1, cNoAuto As String = "", adNew As String = ""
+    Dim strSQL As String, FormatTgl As String = "yyyy-MM-dd", sFormatAngka As String = "#,##0.00", DT01 As New DataTable
+    Dim con_AWAL As Integer = 0, KDMODULE As String = "SM", KET_PENERIMAAN As String = "penerimaan", KEY_HEADER As String = "", FieldT02 As String = ""
+    Dim dTglBukti, dTglLama As Date, cKetLama As String = ""
+    Dim Con1 As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+
     Private Sub Pembayaran(ByVal cOpt As String)
         Me.Cursor = Cursors.WaitCursor
 

@@ -4,6 +4,10 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSM
     Inherits System.Windows.Forms.Form
 
+    Dim pPeriod As String = Periode_, pTrasPenj As String = "tbsmbahan", sQty As String = "#,##0.00", ctglnol As String = ""
+    Dim cekBaru As Boolean = True, mNoPenjualan As String = "", mTglTransaksi As Date, mNmProduk, mNoBukti, mCharge As String
+    Dim mBahanQty, mBahanHarga As Decimal, dtLok As New DataTable, kon As New WELTEVIK, cntop As MySqlConnection, cm As MySqlCommand
+
     Sub PSavedBaris(ByVal intbaris As Integer)
         Me.Cursor = Cursors.WaitCursor
         Dim CekData As Boolean = False
@@ -279,7 +283,7 @@ Partial Public Class FrmSM
                         End If
                     End If
                     If komd <> "" Then
-                        cntop = kon.F_con(pHost, pUser, pPass, pDb)
+                        cntop = kon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                         Try
                             cntop.Open()
                             cm = New MySqlCommand(komd, cntop)
@@ -355,7 +359,7 @@ Partial Public Class FrmSM
                             Exit For
                         Next
                         If Not ccc Then
-                            Me.TBarMgr.Tools("TBSimpan").SharedProps.Enabled = False
+                            Me.TBarMgr.Tools("Simpan").SharedProps.Enabled = False
                         End If
                     End If
 

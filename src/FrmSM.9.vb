@@ -19,7 +19,7 @@ Partial Public Class FrmSM
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo.Text.Trim <> "" Then
-                If FTampil1(TBoxNo.Text) = True Then
+                If FTampil1(TBoxNo.Text) = False Then
                     ErrProv.SetError(TBoxNo, "Nomor tidak valid")
                     PClear()
                     TBoxNo.Focus()
@@ -28,7 +28,7 @@ Partial Public Class FrmSM
             Else
                 ' With a blank number in edit mode, level 2 users lose the save tool. This is the
                 ' same rights rule the other fields apply.
-                If UserLevel = 2 And FStatusEdit Then
+                If Ps_ap11 = 2 And FStatusEdit Then
                     TBarMgr.Tools(1).SharedProps.Enabled = False
                 End If
             End If
@@ -51,12 +51,12 @@ Partial Public Class FrmSM
                 ' day counts as unchanged and leaves the save tool alone.
                 If DtpTgl.Value.ToString("dd/MM/yyyy") <> TglX.ToString("dd/MM/yyyy") Then
                     If FStatusEdit = True Then
-                        If UserLevel = 2 Then
+                        If Ps_ap11 = 2 Then
                             TBarMgr.Tools(1).SharedProps.Enabled = False
                             Exit Sub
                         End If
                     Else
-                        If UserGroup = 2 And FCrBKB <> "System" Then
+                        If Ps_ID10 = "2" And FCrBKB <> "System" Then
                             TBarMgr.Tools(1).SharedProps.Enabled = False
                             Exit Sub
                         End If
@@ -73,11 +73,11 @@ Partial Public Class FrmSM
             ' is "System".
             If CBoJenis.Text <> CJnsBrg Then
                 If FStatusEdit = True Then
-                    If UserLevel = 2 Then
+                    If Ps_ap11 = 2 Then
                         TBarMgr.Tools(1).SharedProps.Enabled = False
                     End If
                 Else
-                    If UserGroup = 2 And FCrBKB <> "System" Then
+                    If Ps_ID10 = "2" And FCrBKB <> "System" Then
                         TBarMgr.Tools(1).SharedProps.Enabled = False
                     End If
                 End If
@@ -131,12 +131,12 @@ Partial Public Class FrmSM
         End If
         If CBoJenis.Text <> CJnsBrg Then
             If FStatusEdit = True Then
-                If UserLevel = 2 Then
+                If Ps_ap11 = 2 Then
                     TBarMgr.Tools(1).SharedProps.Enabled = False
                     Exit Sub
                 End If
             Else
-                If UserGroup = 2 And FCrBKB <> "System" Then
+                If Ps_ID10 = "2" And FCrBKB <> "System" Then
                     TBarMgr.Tools(1).SharedProps.Enabled = False
                     Exit Sub
                 End If
@@ -151,7 +151,7 @@ Partial Public Class FrmSM
         If e.KeyCode = Keys.Enter Then
             ' The account lookup runs only in edit mode with a non-empty account. A failed lookup
             ' clears the form and keeps focus on the account box.
-            If TBoxSPK.Text.Trim <> "" And FStatusEdit Then
+            If TBoxSPK.Text.Trim <> "" Then
                 If FTampilSPK(TBoxSPK.Text) = False Then
                     ErrProv.SetError(TBoxSPK, "Akun tidak ditemukan")
                     PClear()
@@ -161,7 +161,7 @@ Partial Public Class FrmSM
             Else
                 ' This is the one path in this form that turns the save tool back on, and only for
                 ' UserLevel 1 in edit mode.
-                If UserLevel = 1 And FStatusEdit Then
+                If Ps_ap11 = 1 And FStatusEdit Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
             End If
@@ -182,12 +182,12 @@ Partial Public Class FrmSM
     Private Sub CboLokasi_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboLokasi.TabIndexChanged
         If CboLokasi.Text <> CLok Then
             If FStatusEdit = True Then
-                If UserLevel = 2 Then
+                If Ps_ap11 = 2 Then
                     TBarMgr.Tools(1).SharedProps.Enabled = False
                     Exit Sub
                 End If
             Else
-                If UserGroup = 2 And FCrBKB <> "System" Then
+                If Ps_ID10 = "2" And FCrBKB <> "System" Then
                     TBarMgr.Tools(1).SharedProps.Enabled = False
                     Exit Sub
                 End If
@@ -202,12 +202,12 @@ Partial Public Class FrmSM
             Case Else
                 If CboLokasi.Text <> CLok Then
                     If FStatusEdit = True Then
-                        If UserLevel = 2 Then
+                        If Ps_ap11 = 2 Then
                             TBarMgr.Tools(1).SharedProps.Enabled = False
                             Exit Sub
                         End If
                     Else
-                        If UserGroup = 2 And FCrBKB <> "System" Then
+                        If Ps_ID10 = "2" And FCrBKB <> "System" Then
                             TBarMgr.Tools(1).SharedProps.Enabled = False
                             Exit Sub
                         End If
@@ -237,12 +237,12 @@ Partial Public Class FrmSM
             Case Else
                 If TBoxKet.Text <> CMemo Then
                     If FStatusEdit = True Then
-                        If UserLevel = 2 Then
+                        If Ps_ap11 = 2 Then
                             TBarMgr.Tools(1).SharedProps.Enabled = False
                             Exit Sub
                         End If
                     Else
-                        If UserGroup = 2 And FCrBKB <> "System" Then
+                        If Ps_ID10 = "2" And FCrBKB <> "System" Then
                             TBarMgr.Tools(1).SharedProps.Enabled = False
                             Exit Sub
                         End If

@@ -38,12 +38,12 @@ Public Class FrmSMPrint
 
     Private Sub TBoxNo1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo1.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo1.Text = BrwWELTEVIK.FBrw("TGLKRM", TBoxNo1.Text)
+            TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("TGLKRM", TBoxNo1.Text)
         End If
     End Sub
     Private Sub TBoxNo1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo1.KeyUp
         If e.KeyCode = Keys.F9 Then
-            TBoxNo1.Text = BrwWELTEVIK.FBrw("TGLKRM", TBoxNo1.Text)
+            TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("TGLKRM", TBoxNo1.Text)
         End If
         If e.KeyCode = Keys.Enter Then
             ' An empty box skips the check and moves on, which leaves the range unbounded.
@@ -65,12 +65,12 @@ Public Class FrmSMPrint
     End Sub
     Private Sub TBoxNo2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo2.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo2.Text = BrwWELTEVIK.FBrw("TGLKRM", TBoxNo2.Text)
+            TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("TGLKRM", TBoxNo2.Text)
         End If
     End Sub
     Private Sub TBoxNo2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo2.KeyUp
         If e.KeyCode = Keys.F9 Then
-            TBoxNo2.Text = BrwWELTEVIK.FBrw("TGLKRM", TBoxNo2.Text)
+            TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("TGLKRM", TBoxNo2.Text)
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo2.Text.Trim <> "" Then
@@ -89,10 +89,10 @@ Public Class FrmSMPrint
     Private Function CekTanggal(ByVal XTgl As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
         Dim MyCon = New MySqlConnection
-        MyCon = F_Tra.F_con(SrvName, UsrName, Pswd, DBName)
+        MyCon = F_Tra.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim sSql As String : Dim Jm As Integer = 0
         CekTanggal = False
-        sSql = "SELECT * FROM " & DBData & ".TGLKRM Where TGL=@Tgl ; "
+        sSql = "SELECT * FROM " & SvrDB_ & ".TGLKRM Where TGL=@Tgl ; "
         Try
             MyCon.Open()
             Dim MyReader As MySqlDataReader
@@ -130,17 +130,17 @@ Public Class FrmSMPrint
         Me.Cursor = Cursors.WaitCursor
         Dim Sql As String = ""
         Dim st As String
-        MyCon = F_Tra.F_con(SrvName, UsrName, Pswd, DBName)
+        MyCon = F_Tra.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             MyCon.Open()
             ' If either box is empty, every SM_T row is loaded. Both parameters are still added
             ' but go unused.
             If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
                 Sql = "SELECT * "
-                Sql = Sql & "FROM " & DBData & ".SM_T ORDER BY TGL;"
+                Sql = Sql & "FROM " & SvrDB_ & ".SM_T ORDER BY TGL;"
             Else
                 Sql = "SELECT * "
-                Sql = Sql & "FROM " & DBData & ".SM_T WHERE TGL BETWEEN @Tgl1 AND @Tgl2 ORDER BY TGL;"
+                Sql = Sql & "FROM " & SvrDB_ & ".SM_T WHERE TGL BETWEEN @Tgl1 AND @Tgl2 ORDER BY TGL;"
             End If
             Dim MyReader As MySqlDataReader
             Dim MyCmd As New MySqlCommand(Sql, MyCon)
@@ -185,7 +185,7 @@ Public Class FrmSMPrint
         Dim RptFrmSMTPrint As New RptFrmSMPrint
         ' The date parts are padded but the time parts are not, so 9:05:03 gives "953", while
         ' month 3 and day 5 give "0305".
-        Dim Jdl As String = "KARTU PERSEDIAAN - " & CompName.ToUpper.Trim & ", " & Now.Year _
+        Dim Jdl As String = "KARTU PERSEDIAAN - " & Ps_comID.ToUpper.Trim & ", " & Now.Year _
                        & Microsoft.VisualBasic.Right("00" & Now.Month, 2) _
                        & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & ", " _
                        & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds

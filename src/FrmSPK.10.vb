@@ -9,12 +9,12 @@ Partial Public Class FrmSPK
         Dim dr As MySqlDataReader
         FTampilProd = IIf(1 = 0, True, False)
 
-        conn = dbc.F_con(Ipadd, DbName, DbUser, DbPswd)
+        conn = clWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
 
             conn.Open()
 
-            StrSql = "SELECT * FROM " & DbCatalog & ".dbo.Product WHERE ID LIKE @prod"
+            StrSql = "SELECT * FROM " & SvrDB_ & ".dbo.Product WHERE ID LIKE @prod"
             MyCmd = New MySqlCommand(StrSql, conn)
             MyCmd.Parameters.AddWithValue("@prod", strprod)
             dr = MyCmd.ExecuteReader
@@ -38,9 +38,9 @@ Partial Public Class FrmSPK
 
             'Bom 1
             StrSql = "SELECT mc.*, mc1.mcname, box.BoxCode, box.BoxName "
-            StrSql = StrSql & "FROM " & DbCatalog & ".dbo.Mc mc "
-            StrSql = StrSql & "LEFT JOIN " & DbCatalog & ".dbo.MaterialConBom mc1 ON mc.McCode=mc1.mccode "
-            StrSql = StrSql & "LEFT JOIN " & DbCatalog & ".dbo.box box ON mc1.mccode=box.BoxCode "
+            StrSql = StrSql & "FROM " & SvrDB_ & ".dbo.Mc mc "
+            StrSql = StrSql & "LEFT JOIN " & SvrDB_ & ".dbo.MaterialConBom mc1 ON mc.McCode=mc1.mccode "
+            StrSql = StrSql & "LEFT JOIN " & SvrDB_ & ".dbo.box box ON mc1.mccode=box.BoxCode "
             StrSql = StrSql & "WHERE mc.ProdCbm LIKE @prodcode"
             MyCmd = New MySqlCommand(StrSql, conn)
             MyCmd.Parameters.AddWithValue("@prodcode", TBoxProduct.Text)
@@ -77,8 +77,8 @@ Partial Public Class FrmSPK
             ' The volume is rounded to 2 decimals. For example, 30*20*40*1*1 = 24000, and
             ' 24000/1000000 = 0.024, which gives 0.02.
             StrSql = "SELECT ROUND(((Heigth*Width*Length*BoxJpb*Scale)/1000000),2) as boxvol "
-            StrSql = StrSql & "FROM " & DbCatalog & ".dbo.Mc mc "
-            StrSql = StrSql & "LEFT JOIN " & DbCatalog & ".dbo.box box ON mc.McCode=box.BoxCode "
+            StrSql = StrSql & "FROM " & SvrDB_ & ".dbo.Mc mc "
+            StrSql = StrSql & "LEFT JOIN " & SvrDB_ & ".dbo.box box ON mc.McCode=box.BoxCode "
             StrSql = StrSql & "WHERE mc.ProdCbm LIKE @prodcode"
             MyCmd = New MySqlCommand(StrSql, conn)
             MyCmd.Parameters.AddWithValue("@prodcode", TBoxProduct.Text)

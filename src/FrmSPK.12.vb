@@ -15,7 +15,7 @@ Imports MySql.Data
 Partial Public Class FrmSPK
     Inherits System.Windows.Forms.Form
 
-    Private c67c8a199cc18d781150e69619d08de9d As WELTEVIK
+    Private c67c8a199cc18d781150e69619d08de9d As New WELTEVIK
     Private cfdd4d8c179e2625484d75852d5fab24e As Boolean
     Private c2410580ef1b5b08058a1f803172b0b89 As String
     Private c6ba953b7d424d84a9918b843fdc87fa7 As MySqlCommand

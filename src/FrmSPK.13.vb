@@ -29,13 +29,13 @@ Partial Public Class FrmSPK
         If e.Cell.DataChanged = True Then
             If GrdBahan.ActiveRow.Cells("Terima_Barang").Value = False Then
                 ' Only ADM in mode "UT" turns save on; otherwise the button is left as it was.
-                If StatDB = "ADM" And modestatus = "UT" Then
+                If Ps_ID10 = "ADM" And modestatus = "UT" Then
                     TBarMgr.Tools(cmdsave).SharedProps.Enabled = True
                 Else
                 End If
 
             Else
-                If StatDB = "ADM" And modestatus = "UT" Then
+                If Ps_ID10 = "ADM" And modestatus = "UT" Then
                     ' A material already marked received gets its mark cleared again.
                     GrdBahan.ActiveRow.Cells("Terima_Barang").Value = False
                     TBarMgr.Tools(cmdsave).SharedProps.Enabled = True

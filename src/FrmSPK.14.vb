@@ -256,14 +256,14 @@ Partial Public Class FrmSPK
                             ' Update is enabled only outside "Edit" status, and only with the
                             ' matching permission flag.
                             If evuser = 1 And sStatus <> "Edit" Then
-                                TBarMgr.Tools.Item("Update").SharedProps.Enabled = True
+                                TBarMgr.Tools.Item("Tsave").SharedProps.Enabled = True
                             End If
                         Else
                             If evinput = 1 And sStatus <> "Edit" Then
                                 ' Clearing Row makes this row pass the empty-Row test above on
                                 ' later F3 edits, where only evuser is checked.
                                 GrdBahan.ActiveRow.Cells("Row").Value = ""
-                                TBarMgr.Tools.Item("Update").SharedProps.Enabled = True
+                                TBarMgr.Tools.Item("Tsave").SharedProps.Enabled = True
                             End If
                         End If
                     End If

@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSPK
     Inherits System.Windows.Forms.Form
 
-    Dim KonSQL As WELTEVIK
+    Dim KonSQL As New WELTEVIK
     Dim VSQL As String
     Dim VcmdS As MySqlCommand
     Dim TFSave As String
@@ -48,12 +48,12 @@ Partial Public Class FrmSPK
 
             If GrdBahan.ActiveRow.DataChanged Then
                 If GrdBahan.ActiveRow.Cells(cIcItem).Value = 0 Then
-                    If MyUserType = 1 And TFSave <> "Edit" Then
+                    If Ps_ap11 = 1 And TFSave <> "Edit" Then
                         TBarMgr.Tools(cSave).SharedProps.Enabled = True
                     End If
                 Else
                     ' For a level-2 user outside Edit mode, a nonzero item code is reset to 0.
-                    If MyUserLevel = 2 And TFSave <> "Edit" Then
+                    If Ps_ap11 = 2 And TFSave <> "Edit" Then
                         GrdBahan.ActiveRow.Cells(cIcItem).Value = 0
                         TBarMgr.Tools(cSave).SharedProps.Enabled = True
                     End If
@@ -104,11 +104,11 @@ Partial Public Class FrmSPK
             Dim NoItem As Integer = CInt(GrdBahanUlang.ActiveRow.Cells(cItemNo).Value)
             Dim CnComm As MySqlConnection = New MySqlConnection
 
-            CnComm = KonSQL.F_con(ServerName, UserName, Password, DBtrans)
+            CnComm = KonSQL.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 CnComm.Open()
 
-                VSQL = "delete from " & DBmaster & ".vbom_dtl where mo_number = " & CStr(CNo) & " and item_no = " & CStr(NoItem) & " and mo_date < '2008-10-20'"
+                VSQL = "delete from " & SvrDB_ & ".vbom_dtl where mo_number = " & CStr(CNo) & " and item_no = " & CStr(NoItem) & " and mo_date < '2008-10-20'"
                 VcmdS = New MySqlCommand(VSQL, CnComm)
                 Dim cuRR As Integer = VcmdS.ExecuteNonQuery()
 
@@ -129,13 +129,13 @@ Partial Public Class FrmSPK
 
         If e.Cell.DataChanged Then
             If GrdBahanUlang.ActiveRow.Cells(cItemNo).Value = 0 Then
-                If MyUserType = 1 And TFSave <> "Edit" Then
+                If Ps_ap11 = 1 And TFSave <> "Edit" Then
                     TBarMgr.Tools(cSave).SharedProps.Enabled = True
                     Exit Sub
                 End If
             Else
                 ' For a level-2 user outside Edit mode, a nonzero item number is forced to 1.
-                If MyUserLevel = 2 And TFSave <> "Edit" Then
+                If Ps_ap11 = 2 And TFSave <> "Edit" Then
                     GrdBahanUlang.ActiveRow.Cells(cItemNo).Value = 1
                     TBarMgr.Tools(cSave).SharedProps.Enabled = True
                 End If

@@ -255,13 +255,13 @@ Partial Public Class FrmSPK
                     ' cell 1 also needs ProdukDt of 0, and it is then reset to 0.
                     If GrdBahanUlang.ActiveRow.DataChanged Then
                         If GrdBahanUlang.ActiveRow.Cells(1).Value = 0 Then
-                            If NotaDt = 0 And Cmd <> "NEW" Then
-                                TBarMgr.Tools("tbSimpan").SharedProps.Enabled = True
+                            If NotaDt = 0 And modestatus <> "NEW" Then
+                                TBarMgr.Tools("Tsave").SharedProps.Enabled = True
                             End If
                         Else
-                            If ProdukDt = 0 And Cmd <> "NEW" Then
+                            If ProdukDt = 0 And modestatus <> "NEW" Then
                                 GrdBahanUlang.ActiveRow.Cells(1).Value = 0
-                                TBarMgr.Tools("tbSimpan").SharedProps.Enabled = True
+                                TBarMgr.Tools("Tsave").SharedProps.Enabled = True
 
                             End If
                         End If

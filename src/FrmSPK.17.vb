@@ -66,7 +66,7 @@ Partial Public Class FrmSPK
                     ' In Edit mode the changed row gets Nomor 0, so FNoUrut1 then returns 1 while
                     ' that row exists.
                     GrdBahanUlang.ActiveRow.Cells("Nomor").Value = 0
-                    TBarMgr.Tools("TBtnEdit").SharedProps.Enabled = True
+                    TBarMgr.Tools("Tsave").SharedProps.Enabled = True
                 End If
             End If
 

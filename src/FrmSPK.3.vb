@@ -4,7 +4,7 @@ Partial Public Class FrmSPK
     ''' <summary>
     ''' Must be assigned before the form gets focus.
     ''' </summary>
-    Dim _user As WELTEVIKUser
+    Dim _user As New WELTEVIKUser
 
     ''' <summary>
     ''' Activated fires each time the form becomes active, so the cursor returns to the order number
@@ -17,16 +17,16 @@ Partial Public Class FrmSPK
     Private Sub FrmAfter_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
         ' Runs before the toolbar checks so they read rights loaded for this form and record
         ' status, refreshed each time focus returns.
-        _user.F_frmrights(trans_no, trans_recidx)
+        _user.F_frmrights(Ps_Group, Me.Name)
 
         ' Only a flag value of exactly 1 enables a command; 0 or any other value disables it.
-        TBarMgr.Tools(menutrans_pestana).SharedProps.Enabled = IIf((trans_canprint = 1), True, False)
+        TBarMgr.Tools(menutrans_pestana).SharedProps.Enabled = IIf((RightsVar.Kview), True, False)
         ' Received records use the cancel-received right for the status command; any other status
         ' uses the manual-close right instead.
         If trans_recidx = statreceived Then
-            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = IIf((trans_cancancelreceived = 1), True, False)
+            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = IIf((RightsVar.Kpost), True, False)
         Else
-            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = IIf((trans_canmanualclosed = 1), True, False)
+            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = IIf((RightsVar.Kedit), True, False)
         End If
     End Sub
 

@@ -7,7 +7,7 @@ Partial Public Class FrmSPK
     Inherits System.Windows.Forms.Form
 
     Private Sub FrmSPK_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call F_frmrights(otority, Me)
+        Call clWELTEVIKUsr.F_frmrights(Ps_Group, Me.Name)
         TBarMgr.Tools.Item("Tdel").SharedProps.Enabled = False
         ' Unlike the user check further down, this comparison is case-sensitive, and only the
         ' exact value "ADMIN" enables printing.
@@ -17,9 +17,9 @@ Partial Public Class FrmSPK
 
         p_FSPK = True
         formlevel = "SPK"
-        kodecab = F_formcode(namacab)
+        kodecab = clWELTEVIKTra.F_formcode(KodeCabang)
         TBoxCons.Text = kodecab
-        TBoxCons1.Text = F_formcode("00")
+        TBoxCons1.Text = clWELTEVIKTra.F_formcode("00")
 
         ErrProv.Clear()
         pilkode = "" : pil_pic = ""
@@ -38,7 +38,7 @@ Partial Public Class FrmSPK
         DtBom.Columns.Add("kode")
         DtBom.Columns.Add("ukuran")
 
-        conk = F_con(sv, us, ps, db)
+        conk = clWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             conk.Open()
@@ -69,7 +69,7 @@ Partial Public Class FrmSPK
 
             ' Runs when TBoxmcf has text, or when the user is neither "admin" nor has the head
             ' title "kepala bagian". Both checks ignore case and surrounding spaces.
-            If TBoxmcf.Text.Trim <> "" Or (luser.ToLower.Trim <> "admin" And namahead.ToLower.Trim <> "kepala bagian") = True Then
+            If TBoxmcf.Text.Trim <> "" Or (Ps_User.ToLower.Trim <> "admin" And namahead.ToLower.Trim <> "kepala bagian") = True Then
                 ' The WHERE test on notif.stsaktif drops products with no notif row, so this left
                 ' join keeps only products with an active notification. Newest notifications come
                 ' first.
@@ -115,7 +115,7 @@ Partial Public Class FrmSPK
                 ' and access level.
                 Dim fc As FrmMain = Me.MdiParent
                 fFSOPrint.strcons = TBoxCons.Text
-                fFSOPrint.intfprint = otority
+                fFSOPrint.intfprint = Ps_ap11
                 fFSOPrint.MdiParent = fc
                 fFSOPrint.Show()
             Case 4 'Close

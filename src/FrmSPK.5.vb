@@ -1,15 +1,15 @@
 Partial Public Class FrmSPK
     Inherits System.Windows.Forms.Form
 
-    Dim f_WELTEVIK As WELTEVIK
+    Dim f_WELTEVIK As New WELTEVIK
     Dim conn As MySql.Data.MySqlClient.MySqlConnection
     Dim strsql As String
     Dim kode_bhn As String
     Dim nama_bhn As String
 
-    Public Function FTampilProduk(ByVal stritem As String, ByVal strjns As String) As String
+    Public Function FTampilProduk(ByVal stritem As String, Optional ByVal strjns As String = "Semua") As String
         Cursor = Cursors.WaitCursor
-        conn = f_WELTEVIK.F_con("localhost", "root", "", "TCXdb")
+        conn = f_WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Cleared first so that a lookup that finds no row or fails keeps no values from an
         ' earlier call.
         kode_bhn = "" : nama_bhn = ""

@@ -43,7 +43,7 @@ Partial Public Class FrmSPK
                 Dim CN As New MySqlConnection
                 Dim da As MySqlDataAdapter, sc As DataColumn
                 ' Fill opens the connection if it is closed and closes it again afterwards.
-                CN = F_con(servername, username, password, Catalog)
+                CN = clWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 str = "SELECT Doyok,Subject FROM Salespesan WHERE BahasaCd=@bhs Order By doyok"
                 da = New MySqlDataAdapter(str, CN)
                 da.SelectCommand.Parameters.AddWithValue("@bhs", STREDITOR)
@@ -82,6 +82,7 @@ Partial Public Class FrmSPK
                     End If
 
                     Dim di As Windows.Forms.DialogResult = frm.ShowDialog()
+                    strBrw = frm.Nilai_Balik1
                     If strBrw <> "" Then
                         myvar2 = strBrw
                     End If
@@ -98,7 +99,7 @@ Partial Public Class FrmSPK
                 Dim frm As New FrmBrowse
                 Dim CN As New MySqlConnection
                 Dim da As MySqlDataAdapter, sc As DataColumn
-                CN = F_con(servername, username, password, Catalog)
+                CN = clWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 str = "SELECT KodeProd,Produk,BImg,SubCd,Flag,Stok,TglKirim,Gudang,BahasaCd"
                 str = str & " FROM Produk WHERE BahasaCd=@bhs"
                 ' Every SELECT in the UNION must give nine columns, so the master tables pad with
@@ -155,6 +156,7 @@ Partial Public Class FrmSPK
                         Next
                     End If
                     Dim di As Windows.Forms.DialogResult = frm.ShowDialog()
+                    strBrw = frm.Nilai_Balik1
                     If strBrw <> "" Then
                         myvar2 = strBrw
                         ' strBrw1_paksa is set True before the dialog opens, so the order fields
@@ -187,7 +189,7 @@ Partial Public Class FrmSPK
                 Dim frm As New FrmBrowse
                 Dim CN As New MySqlConnection
                 Dim da As MySqlDataAdapter, sc As DataColumn
-                CN = F_con(servername, username, password, Catalog)
+                CN = clWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 str = "SELECT DISTINCT KodeProd,Produk,BImg,SubCd,Flag,Stok,TglKirim,Gudang,BahasaCd"
                 str = str & " FROM Produk WHERE BahasaCd=@bhs"
                 ' In MySQL a plain UNION removes duplicates from everything to its left, so the
@@ -239,6 +241,7 @@ Partial Public Class FrmSPK
                         Next
                     End If
                     Dim di As Windows.Forms.DialogResult = frm.ShowDialog()
+                    strBrw = frm.Nilai_Balik1
                     If strBrw <> "" Then
                         ' kdprod only returns the chosen code; unlike eddprod it fills no order
                         ' fields.
@@ -252,7 +255,7 @@ Partial Public Class FrmSPK
                 strBrw1_kol4 = "id"
 
                 Dim frm As New FrmBrowse, CN As New MySqlConnection
-                CN = F_con(servername, username, password, Catalog)
+                CN = clWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' Lists only workers marked ST='A' in listkaryawan for the active row's Subcd, in
                 ' the editor language, sorted by name.
                 str = "Select IdKaryawan, Nama, Subject, Barcode, Subcd from karyawan where BahasaCd=@bhs and IdKaryawan in (select IdKaryawan from listkaryawan where ST='A' and Subcd=@subcd)"
@@ -310,6 +313,7 @@ Partial Public Class FrmSPK
                     End If
 
                     Dim di As Windows.Forms.DialogResult = .ShowDialog()
+                    strBrw = frm.Nilai_Balik1
                     ' This branch does not set strBrw1_paksa, so the pick is returned only when
                     ' the flag is already False from before.
                     If strBrw <> "" And strBrw1_paksa = False Then

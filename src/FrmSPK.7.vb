@@ -8,12 +8,12 @@ Partial Public Class FrmSPK
     ''' leaves both off.
     ''' </summary>
     Public Function FTampil1(ByVal strtrno As String)
-        TBarMgr.Tools("BtnBarSimpan").SharedProps.Enabled = False
-        TBarMgr.Tools("BtnBarHapus").SharedProps.Enabled = False
+        TBarMgr.Tools("Tsave").SharedProps.Enabled = False
+        TBarMgr.Tools("Tdel").SharedProps.Enabled = False
 
         Me.Cursor = Cursors.WaitCursor
 
-        con = F_con(UId, UPwd, UServ, UDb)
+        con = clWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         sqlstring = "select *,(Select NoMco from tbl_mco Where TrNo = tbl_spk.NOMC_Spk) as NoMC_Spk from tbl_spk Where TrNo = @TrNo order by TrNo"
         ' Cleared before the lookup so that the save check below fails when no header row is read.
         StrStatUbahBahan = ""
@@ -281,7 +281,7 @@ Partial Public Class FrmSPK
             ' Save and row selection are allowed only when UbahBahan is non-empty and
             ' tampil_chkRevSPK is 0. Delete stays disabled on every path.
             If StrStatUbahBahan <> "" And tampil_chkRevSPK = 0 Then
-                TBarMgr.Tools("BtnBarSimpan").SharedProps.Enabled = True
+                TBarMgr.Tools("Tsave").SharedProps.Enabled = True
                 GrdBahan.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
                 GrdBahanUlang.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
             Else

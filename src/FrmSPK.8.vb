@@ -17,7 +17,7 @@ Partial Public Class FrmSPK
 
         Dim Trn As New WELTEVIKTra
         Dim sNo As Integer
-        If Trn.F_Period(DtpTgl.Value) <> GSBLN Then
+        If Trn.F_Period(DtpTgl.Value) <> Periode_ Then
             MessageBox.Show("Tidak dapat Simpan/Ganti Data, Karena Sudah Beda Periode dengan Tgl: " & Me.DtpTgl.Value.ToString("dd-MM-yyyy") & " Closing Tgl: " & GSTGL)
             Me.Cursor = Cursors.Default
             Exit Sub
@@ -113,9 +113,9 @@ Partial Public Class FrmSPK
                     If RBtnJ1.Checked = True Then
                         Select Case cbokdAvl.ToLower
                             Case "ready stok"
-                                sSQL &= "Update TPAvl Set KdUser='" & GSUser & "',KdPC='" & GSKomputer & "',ADAAVAL=" & TBoxJlh.Value & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And NoRef=" & NoAvl & ";"
+                                sSQL &= "Update TPAvl Set KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "',ADAAVAL=" & TBoxJlh.Value & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And NoRef=" & NoAvl & ";"
                             Case "stok pameran"
-                                sSQL &= "Update TPPameran Set KdUser='" & GSUser & "',KdPC='" & GSKomputer & "',JN_ADAAVAL=" & TBoxJlh.Value & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And No_AVL=" & NoAvl & " And NoRef=" & NoRefAvl & ";"
+                                sSQL &= "Update TPPameran Set KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "',JN_ADAAVAL=" & TBoxJlh.Value & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And No_AVL=" & NoAvl & " And NoRef=" & NoRefAvl & ";"
                         End Select
                     End If
 
@@ -126,7 +126,7 @@ Partial Public Class FrmSPK
                     Dim sSQLINS, Sda, Penganut As String
                     If NBaru = True Then
                         sSQL = "INSERT INTO TPOrd1(KdUser,KdPC,KdCab,NoBukti,Tgl,Jenis,JmCO,Kirim,Produk,JmOrd,Stok,CO,Stdu,Ukuran,NoMC,Penghijauan,TujuanAkhir,KdTujuan,UJ1,UP,UP1,JP,JP1,SF,SFJ,Produk1,Cruise,Proses,Ket,Avl,No_AVL,NoRef,K_Design,K_Film,K_Pisau)"
-                        sSQL &= " Values('" & GSUser & "','" & GSKomputer & "','" & KodeSPK & "'," & sNo & ",'" & DtpTgl.Value.ToString("yyyy-MM-dd") & "','" & Jen & "'," & nCO & ",'" & DtpKirim.Value.ToString("yyyy-MM-dd") & "','" & MySqlHelper.EscapeString(TBoxProduct.Text) & "'," & TBoxJlh.Value & "," &
+                        sSQL &= " Values('" & Ps_User & "','" & GSKomputer & "','" & KodeSPK & "'," & sNo & ",'" & DtpTgl.Value.ToString("yyyy-MM-dd") & "','" & Jen & "'," & nCO & ",'" & DtpKirim.Value.ToString("yyyy-MM-dd") & "','" & MySqlHelper.EscapeString(TBoxProduct.Text) & "'," & TBoxJlh.Value & "," &
                                 TBoxStok.Value & "," & TboxJlhCO.Value & ",'" & MySqlHelper.EscapeString(TBoxStdu.Text) & "','" & MySqlHelper.EscapeString(TBoxUkuran.Text) & "','" & MySqlHelper.EscapeString(TBoxNoMC.Text) & "','" & xPeng & "','" & MySqlHelper.EscapeString(cPel) & "'," & nKode & ",'" &
                                 MySqlHelper.EscapeString(TBoxUJ1.Text) & "','" & MySqlHelper.EscapeString(TBoxUP.Text) & "','" & MySqlHelper.EscapeString(TBoxUP1.Text) & "','" & MySqlHelper.EscapeString(TBoxJP.Text) & "','" & MySqlHelper.EscapeString(TBoxJP1.Text) & "','" & MySqlHelper.EscapeString(TBoxSF.Text) & "','" & MySqlHelper.EscapeString(TBoxSFJ.Text) & "','" &
                                 MySqlHelper.EscapeString(TBoxProduk1.Text) & "','" & MySqlHelper.EscapeString(TBoxCruise.Text) & "','" & MySqlHelper.EscapeString(TboxProses.Text) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & MySqlHelper.EscapeString(cbokdAvl) & "'," & NoAvl & "," & NoRefAvl & ",'" &
@@ -135,9 +135,9 @@ Partial Public Class FrmSPK
                         If RBtnJ1.Checked Then
                             Select Case cbokdAvl.ToLower
                                 Case "ready stok"
-                                    sSQL &= "Update TPAvl Set KdUser='" & GSUser & "',KdPC='" & GSKomputer & "',ADAAVAL=ADAAVAL-" & TBoxJlh.Value & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And NoRef=" & NoAvl & ";"
+                                    sSQL &= "Update TPAvl Set KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "',ADAAVAL=ADAAVAL-" & TBoxJlh.Value & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And NoRef=" & NoAvl & ";"
                                 Case "stok pameran"
-                                    sSQL &= "Update TPPameran Set KdUser='" & GSUser & "',KdPC='" & GSKomputer & "',JN_ADAAVAL=JN_ADAAVAL-" & TBoxJlh.Value & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And No_AVL=" & NoAvl & " And NoRef=" & NoRefAvl & ";"
+                                    sSQL &= "Update TPPameran Set KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "',JN_ADAAVAL=JN_ADAAVAL-" & TBoxJlh.Value & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And No_AVL=" & NoAvl & " And NoRef=" & NoRefAvl & ";"
                             End Select
                         End If
 
@@ -209,15 +209,15 @@ Partial Public Class FrmSPK
                         End If
 
                         If sSQL.Trim <> "" Then
-                            sSQL = "KdUser='" & GSUser & "',KdPC='" & GSKomputer & "'," & sSQL
+                            sSQL = "KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "'," & sSQL
                             sSQL = "Update TPOrd1 Set " & sSQL & " WHERE KdCab='" & KodeSPK & "' AND NoBukti=" & sNo & ";"
 
                             If RBtnJ1.Checked And TBoxJlh.Value <> cJml Then
                                 Select Case cbokdAvl.ToLower
                                     Case "ready stok"
-                                        sSQL &= "Update TPAvl Set KdUser='" & GSUser & "',KdPC='" & GSKomputer & "',ADAAVAL=ADAAVAL-" & (TBoxJlh.Value - cJml) & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And NoRef=" & NoAvl & ";"
+                                        sSQL &= "Update TPAvl Set KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "',ADAAVAL=ADAAVAL-" & (TBoxJlh.Value - cJml) & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And NoRef=" & NoAvl & ";"
                                     Case "stok pameran"
-                                        sSQL &= "Update TPPameran Set KdUser='" & GSUser & "',KdPC='" & GSKomputer & "',JN_ADAAVAL=JN_ADAAVAL-" & (TBoxJlh.Value - cJml) & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And No_AVL=" & NoAvl & " And NoRef=" & NoRefAvl & ";"
+                                        sSQL &= "Update TPPameran Set KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "',JN_ADAAVAL=JN_ADAAVAL-" & (TBoxJlh.Value - cJml) & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & nCO & " And No_AVL=" & NoAvl & " And NoRef=" & NoRefAvl & ";"
                                 End Select
                             End If
                         End If
@@ -243,13 +243,13 @@ Partial Public Class FrmSPK
                             sSQL = ""
                             If nStatus = 2 And cNilai > 0 Then
                                 If sSQLINS = "" Then
-                                    sSQLINS = " Values('" & GSUser & "','" & GSKomputer & "','" & KodeSPK & "'," & sNo & ",'" & MySqlHelper.EscapeString(sKode) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
+                                    sSQLINS = " Values('" & Ps_User & "','" & GSKomputer & "','" & KodeSPK & "'," & sNo & ",'" & MySqlHelper.EscapeString(sKode) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
                                 Else
-                                    sSQLINS = sSQLINS & ",('" & GSUser & "','" & GSKomputer & "','" & KodeSPK & "'," & sNo & ",'" & MySqlHelper.EscapeString(sKode) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
+                                    sSQLINS = sSQLINS & ",('" & Ps_User & "','" & GSKomputer & "','" & KodeSPK & "'," & sNo & ",'" & MySqlHelper.EscapeString(sKode) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
                                 End If
                             ElseIf nOpname = 0 Then
                                 If cNilai > 0 Then
-                                    sSQL = "KdUser='" & GSUser & "',KdPC='" & GSKomputer & "',NilBarang='" & cNilai & "'"
+                                    sSQL = "KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "',NilBarang='" & cNilai & "'"
                                     sSQL = "Update TPPros Set " & sSQL & " WHERE KdCab='" & KodeSPK & "' And NoBukti=" & sNo & " And KdBarang='" & MySqlHelper.EscapeString(sKode) & "'"
                                 Else
                                     sSQL = "DELETE FROM TPPros WHERE KdCab='" & KodeSPK & "' And NoBukti=" & sNo & " And KdBarang='" & MySqlHelper.EscapeString(sKode) & "'"
@@ -286,12 +286,12 @@ Partial Public Class FrmSPK
                             sSQL = ""
                             If nStatus = 2 Then
                                 If sSQLINS = "" Then
-                                    sSQLINS = " Values('" & GSUser & "','" & GSKomputer & "','" & KodeSPK & "','" & sNo & "','" & MySqlHelper.EscapeString(sKode) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
+                                    sSQLINS = " Values('" & Ps_User & "','" & GSKomputer & "','" & KodeSPK & "','" & sNo & "','" & MySqlHelper.EscapeString(sKode) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
                                 Else
-                                    sSQLINS = sSQLINS & ",('" & GSUser & "','" & GSKomputer & "','" & KodeSPK & "','" & sNo & "','" & MySqlHelper.EscapeString(sKode) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
+                                    sSQLINS = sSQLINS & ",('" & Ps_User & "','" & GSKomputer & "','" & KodeSPK & "','" & sNo & "','" & MySqlHelper.EscapeString(sKode) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
                                 End If
                             ElseIf nOpname = 0 Then
-                                sSQL = "KdUser='" & GSUser & "',KdPC='" & GSKomputer & "',NilBarang='" & cNilai & "'"
+                                sSQL = "KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "',NilBarang='" & cNilai & "'"
                                 sSQL = "Update TPBrg Set " & sSQL & " WHERE KdCab='" & KodeSPK & "' AND NoBukti=" & sNo & " And KdBarang='" & MySqlHelper.EscapeString(Convert.ToString(r.Cells(c_kdBhn).Value)) & "'"
 
                                 If Sda = "" Then
@@ -327,12 +327,12 @@ Partial Public Class FrmSPK
                             sSQL = ""
                             If nStatus = 2 Then
                                 If sSQLINS = "" Then
-                                    sSQLINS = " Values('" & GSUser & "','" & GSKomputer & "','" & KodeSPK & "','" & sNo & "','" & MySqlHelper.EscapeString(sKode) & "','" & MySqlHelper.EscapeString(vJnsUlg) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
+                                    sSQLINS = " Values('" & Ps_User & "','" & GSKomputer & "','" & KodeSPK & "','" & sNo & "','" & MySqlHelper.EscapeString(sKode) & "','" & MySqlHelper.EscapeString(vJnsUlg) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
                                 Else
-                                    sSQLINS = sSQLINS & ",('" & GSUser & "','" & GSKomputer & "','" & KodeSPK & "','" & sNo & "','" & MySqlHelper.EscapeString(sKode) & "','" & MySqlHelper.EscapeString(vJnsUlg) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
+                                    sSQLINS = sSQLINS & ",('" & Ps_User & "','" & GSKomputer & "','" & KodeSPK & "','" & sNo & "','" & MySqlHelper.EscapeString(sKode) & "','" & MySqlHelper.EscapeString(vJnsUlg) & "'," & cNilai & ",'" & MySqlHelper.EscapeString(sNama) & "'," & r.Cells(c_kdUkur).Value & ")"
                                 End If
                             ElseIf nOpname = 0 Then
-                                sSQL = "KdUser='" & GSUser & "',KdPC='" & GSKomputer & "',NilBarang='" & cNilai & "',JnUlg='" & MySqlHelper.EscapeString(vJnsUlg) & "'"
+                                sSQL = "KdUser='" & Ps_User & "',KdPC='" & GSKomputer & "',NilBarang='" & cNilai & "',JnUlg='" & MySqlHelper.EscapeString(vJnsUlg) & "'"
                                 sSQL = "Update TPBrgU Set " & sSQL & " WHERE KdCab='" & KodeSPK & "' AND NoBukti=" & sNo & " And KdBarang='" & MySqlHelper.EscapeString(Convert.ToString(r.Cells(c_kdUlg).Value)) & "'"
 
                                 If Sda = "" Then

@@ -14,7 +14,7 @@ Partial Public Class FrmSPK
     ''' </summary>
     Public Function FTampilCO(ByVal strtrno As String)
         Me.Cursor = Cursors.WaitCursor
-        MyConn = cn.F_con(MyCon.server, MyCon.login, MyCon.password, MyCon.db)
+        MyConn = clWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim MyReader As MySqlDataReader
         Dim Valid = False
         Try
@@ -36,7 +36,7 @@ Partial Public Class FrmSPK
             End If
             StrSql = StrSql & ");"
             MyCommand = New MySqlCommand(StrSql, MyConn)
-            MyCommand.Parameters.AddWithValue("@gud", MyCon.gud)
+            MyCommand.Parameters.AddWithValue("@gud", gud)
             MyCommand.Parameters.AddWithValue("@trno", strtrno)
             MyCommand.Parameters.AddWithValue("@kdbrg", TBoxProduct.Text)
             MyReader = MyCommand.ExecuteReader
@@ -74,7 +74,7 @@ Partial Public Class FrmSPK
             StrSql = StrSql & "("
             StrSql = StrSql & "@gud, @kdbrg);"
             MyCommand = New MySqlCommand(StrSql, MyConn)
-            MyCommand.Parameters.AddWithValue("@gud", MyCon.gud)
+            MyCommand.Parameters.AddWithValue("@gud", gud)
             MyCommand.Parameters.AddWithValue("@kdbrg", TBoxProduct.Text)
             MyReader = MyCommand.ExecuteReader
             Do While MyReader.Read
@@ -96,7 +96,7 @@ Partial Public Class FrmSPK
                 StrSql = "CALL Sp_stok_barang_F_PT(@gud, "
                 StrSql = StrSql & "@kdbrg" & ");"
                 MyCommand = New MySqlCommand(StrSql, MyConn)
-                MyCommand.Parameters.AddWithValue("@gud", MyCon.gud)
+                MyCommand.Parameters.AddWithValue("@gud", gud)
                 MyCommand.Parameters.AddWithValue("@kdbrg", TBoxProduct.Text)
                 MyReader = MyCommand.ExecuteReader
                 Do While MyReader.Read

@@ -16,7 +16,7 @@ Public Class FrmSPKClose
             If vcol = "nospk" Then Exit Sub
             Dim CnLocal As New MySqlConnection
             Dim CMD As New MySqlCommand
-            CnLocal = WELTEVIK.F_con(Gconfig.DbStr1, Gconfig.host, Gconfig.user, Gconfig.pass)
+            CnLocal = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 CnLocal.Open()
                 ' The grid column key doubles as the spk_h column name, so the header renames in
@@ -29,10 +29,10 @@ Public Class FrmSPKClose
                            " WHERE Nospk=@NoSpk"
 
                 CMD = New MySqlCommand(StrSQL, CnLocal)
-                CMD.Parameters.AddWithValue("@UpdBy", Gconfig.glInitial)
+                CMD.Parameters.AddWithValue("@UpdBy", Ps_User)
                 ' The server's date is used, not the local clock, so the stamp agrees across
                 ' workstations.
-                CMD.Parameters.AddWithValue("@UpdDate", Gconfig.Date_to_str(Gconfig.fGetServerDate))
+                CMD.Parameters.AddWithValue("@UpdDate", Now)
                 ' The order number comes from the first cell of the active row, so NoSpk must stay
                 ' first in the SELECT.
                 CMD.Parameters.AddWithValue("@NoSpk", Me.DtGrid.ActiveRow.Cells(0).Text.Trim)
@@ -49,10 +49,10 @@ Public Class FrmSPKClose
         Try
             Dim ds As New DataSet
             Dim CnLocal As New MySqlConnection
-            CnLocal = WELTEVIK.F_con(Gconfig.DbStr1, Gconfig.host, Gconfig.user, Gconfig.pass)
+            CnLocal = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             ' Only the 500 newest orders by Tanggal are loaded. The LEFT JOIN keeps orders with no
             ' matching supplier, and Nama is null for them.
-            StrSQL = "SELECT NoSpk,Nama,Tanggal,QtyTerima as 'SPK (Kg)',Close FROM " & Gconfig.DbStr & ".spk_h LEFT JOIN " & Gconfig.DbMaster & ".rawat_suplier ON spk_h.Idsup=rawat_suplier.Id ORDER BY Tanggal DESC limit 500"
+            StrSQL = "SELECT NoSpk,Nama,Tanggal,QtyTerima as 'SPK (Kg)',Close FROM " & SvrDB_ & ".spk_h LEFT JOIN " & SvrDB_ & ".rawat_suplier ON spk_h.Idsup=rawat_suplier.Id ORDER BY Tanggal DESC limit 500"
             Dim da As New MySqlDataAdapter(StrSQL, CnLocal) : Dim HeaderCol As New DataColumn
             Dim recCnt As Integer = da.Fill(ds, "Alerts")
 

@@ -52,13 +52,13 @@ Public Class FrmSPKPrint
     Private Sub TBoxNo1_MouseDown(sender As Object, e As MouseEventArgs) Handles TBoxNo1.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' A right-click opens the Co_No browse, starting from the current text.
-            TBoxNo1.Text = FBrw("Co_No", TBoxNo1.Text)
+            TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("Co_No", TBoxNo1.Text)
         End If
 
     End Sub
     Private Sub TBoxNo1_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxNo1.KeyUp
         If e.KeyCode = Keys.F1 Then
-            TBoxNo1.Text = FBrw("Co_No", TBoxNo1.Text)
+            TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("Co_No", TBoxNo1.Text)
         End If
         ' Enter checks a non-empty number against spk_produksi. A blank box moves on without a
         ' check, which later makes the preview unfiltered.
@@ -82,13 +82,13 @@ Public Class FrmSPKPrint
     End Sub
     Private Sub TBoxno2_MouseDown(sender As Object, e As MouseEventArgs) Handles TBoxNo2.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo2.Text = FBrw("Co_No", TBoxNo2.Text)
+            TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("Co_No", TBoxNo2.Text)
         End If
 
     End Sub
     Private Sub TBoxNo2_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxNo2.KeyUp
         If e.KeyCode = Keys.F1 Then
-            TBoxNo2.Text = FBrw("Co_No", TBoxNo2.Text)
+            TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("Co_No", TBoxNo2.Text)
         End If
         If e.KeyCode = Keys.Enter Then
             ' The end number gets the same existence check as the start number, and on success
@@ -115,9 +115,9 @@ Public Class FrmSPKPrint
         Me.Cursor = Cursors.WaitCursor
         Dim Mysql As New MySql.Data.MySqlClient.MySqlConnection
         Dim MyData As MySql.Data.MySqlClient.MySqlDataReader
-        Mysql = ClsFunc.F_Con(Host, User, MyPwd, FieldDB)
+        Mysql = ClsFunc.F_Con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim sqlSelect As String = ""
-        sqlSelect = "SELECT  spk_produksi.Co_No FROM " & FieldDB & ".spk_produksi WHERE spk_produksi.Co_No=@Notemp"
+        sqlSelect = "SELECT  spk_produksi.Co_No FROM " & SvrDB_ & ".spk_produksi WHERE spk_produksi.Co_No=@Notemp"
         Dim intresult As Integer = 0
         F_CekNo = False
         Try
@@ -171,16 +171,16 @@ Public Class FrmSPKPrint
 
         ' The open is inside the Try so a failed connection is reported by the Catch instead of
         ' escaping.
-        Mysql = ClsFunc.F_Con(Host, User, MyPwd, FieldDB)
+        Mysql = ClsFunc.F_Con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Mysql.Open()
             ' If either box is blank, every query below reads the whole table without a range
             ' filter. This rule is repeated before each query and must stay the same in all of
             ' them, or the tables would cover different sets of orders.
             If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
-                sqlselect = "SELECT spk_produksitemp.Co_No as SPKNo,spk_produksitemp.Pro_Name as hasil FROM " & FieldDB & ".spk_produksitemp "
+                sqlselect = "SELECT spk_produksitemp.Co_No as SPKNo,spk_produksitemp.Pro_Name as hasil FROM " & SvrDB_ & ".spk_produksitemp "
             Else
-                sqlselect = "SELECT spk_produksitemp.Co_No as SPKNo,spk_produksitemp.Pro_Name as hasil FROM " & FieldDB & ".spk_produksitemp where spk_produksitemp.Co_No between @No1 and @No2"
+                sqlselect = "SELECT spk_produksitemp.Co_No as SPKNo,spk_produksitemp.Pro_Name as hasil FROM " & SvrDB_ & ".spk_produksitemp where spk_produksitemp.Co_No between @No1 and @No2"
             End If
 
 
@@ -300,9 +300,9 @@ Public Class FrmSPKPrint
             If DSProduksi1.Tables("SPK_TEMP").Rows.Count > 0 Then
 
                 If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
-                    sqlselect = "SELECT spk_produksitempsub.Co_No,spk_produksitempsub.No,spk_produksitempsub.ProCode as SubProCode,spk_produksitempsub.ProName as SubNamaProduk ,spk_produksitempsub.Qty as SubQty,spk_produksitempsub.Unit as SubUnitProduk,spk_produksitempsub.Itm_Mat_Code as SubItemCode,spk_produksitempsub.Itm_Mat_Name as SubItemName,spk_produksitempsub.ToMat as SubToMat,spk_produksitempsub.Unit_Mat as SubToUnit FROM " & FieldDB & ".spk_produksitempsub"
+                    sqlselect = "SELECT spk_produksitempsub.Co_No,spk_produksitempsub.No,spk_produksitempsub.ProCode as SubProCode,spk_produksitempsub.ProName as SubNamaProduk ,spk_produksitempsub.Qty as SubQty,spk_produksitempsub.Unit as SubUnitProduk,spk_produksitempsub.Itm_Mat_Code as SubItemCode,spk_produksitempsub.Itm_Mat_Name as SubItemName,spk_produksitempsub.ToMat as SubToMat,spk_produksitempsub.Unit_Mat as SubToUnit FROM " & SvrDB_ & ".spk_produksitempsub"
                 Else
-                    sqlselect = "SELECT spk_produksitempsub.Co_No,spk_produksitempsub.No,spk_produksitempsub.ProCode as SubProCode,spk_produksitempsub.ProName as SubNamaProduk ,spk_produksitempsub.Qty as SubQty,spk_produksitempsub.Unit as SubUnitProduk,spk_produksitempsub.Itm_Mat_Code as SubItemCode,spk_produksitempsub.Itm_Mat_Name as SubItemName,spk_produksitempsub.ToMat as SubToMat,spk_produksitempsub.Unit_Mat as SubToUnit FROM " & FieldDB & ".spk_produksitempsub where Co_No between @No1 and @No2"
+                    sqlselect = "SELECT spk_produksitempsub.Co_No,spk_produksitempsub.No,spk_produksitempsub.ProCode as SubProCode,spk_produksitempsub.ProName as SubNamaProduk ,spk_produksitempsub.Qty as SubQty,spk_produksitempsub.Unit as SubUnitProduk,spk_produksitempsub.Itm_Mat_Code as SubItemCode,spk_produksitempsub.Itm_Mat_Name as SubItemName,spk_produksitempsub.ToMat as SubToMat,spk_produksitempsub.Unit_Mat as SubToUnit FROM " & SvrDB_ & ".spk_produksitempsub where Co_No between @No1 and @No2"
                 End If
 
                 MyData = F_Cmd(sqlselect, Mysql).ExecuteReader
@@ -340,10 +340,10 @@ Public Class FrmSPKPrint
                 If Not ChkBoxKosong.Checked Then
                     If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
                         sqlselect = "Select spk_produksitempSubMat.Co_No,spk_produksitempSubMat.Mat_Code,spk_produksitempSubMat.Mat_Name,spk_produksitempSubMat.Qty as SubMatQty" _
-                        & " From " & FieldDB & ".spk_produksitempSubMat"
+                        & " From " & SvrDB_ & ".spk_produksitempSubMat"
                     Else
                         sqlselect = "Select spk_produksitempSubMat.Co_No,spk_produksitempSubMat.Mat_Code,spk_produksitempSubMat.Mat_Name,spk_produksitempSubMat.Qty as SubMatQty" _
-                        & " From " & FieldDB & ".spk_produksitempSubMat Where  spk_produksitempsubmat.Co_No between @No1 and @No2"
+                        & " From " & SvrDB_ & ".spk_produksitempSubMat Where  spk_produksitempsubmat.Co_No between @No1 and @No2"
                     End If
                     MyData = F_Cmd(sqlselect, Mysql).ExecuteReader
                     ' The order number is reset before each reader loop so that no earlier value
@@ -508,9 +508,9 @@ Public Class FrmSPKPrint
                     MyData.Close()
 
                     If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
-                        sqlselect = "Select spk_produksiTempsub.co_no,spk_produksiTempsub.No,spk_produksiTempsub.ProCode,spk_produksiTempsub.ProName,spk_produksiTempsub.Qty as subQty,spk_produksiTempsub.Unit,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.Toitem as SubToitem,spk_produksiTempMat.UnitItem as SubUnititem From " & FieldDB & ".spk_produksiTempsub Join " & FieldDB & ".spk_produksiTempMat ON spk_produksiTempMat.No_Sub=spk_produksiTempSub.No and spk_produksiTempMat.Co_No=spk_produksiTempSub.Co_No"
+                        sqlselect = "Select spk_produksiTempsub.co_no,spk_produksiTempsub.No,spk_produksiTempsub.ProCode,spk_produksiTempsub.ProName,spk_produksiTempsub.Qty as subQty,spk_produksiTempsub.Unit,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.Toitem as SubToitem,spk_produksiTempMat.UnitItem as SubUnititem From " & SvrDB_ & ".spk_produksiTempsub Join " & SvrDB_ & ".spk_produksiTempMat ON spk_produksiTempMat.No_Sub=spk_produksiTempSub.No and spk_produksiTempMat.Co_No=spk_produksiTempSub.Co_No"
                     Else
-                        sqlselect = "Select spk_produksiTempsub.co_no,spk_produksiTempsub.No,spk_produksiTempsub.ProCode,spk_produksiTempsub.ProName,spk_produksiTempsub.Qty as subQty,spk_produksiTempsub.Unit,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.Toitem as SubToitem,spk_produksiTempMat.UnitItem as SubUnititem From " & FieldDB & ".spk_produksiTempsub Join " & FieldDB & ".spk_produksiTempMat ON spk_produksiTempMat.No_Sub=spk_produksiTempSub.No and spk_produksiTempMat.Co_No=spk_produksiTempSub.Co_No Where spk_produksiTempsub.Co_No between @No1 and @No2"
+                        sqlselect = "Select spk_produksiTempsub.co_no,spk_produksiTempsub.No,spk_produksiTempsub.ProCode,spk_produksiTempsub.ProName,spk_produksiTempsub.Qty as subQty,spk_produksiTempsub.Unit,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.Toitem as SubToitem,spk_produksiTempMat.UnitItem as SubUnititem From " & SvrDB_ & ".spk_produksiTempsub Join " & SvrDB_ & ".spk_produksiTempMat ON spk_produksiTempMat.No_Sub=spk_produksiTempSub.No and spk_produksiTempMat.Co_No=spk_produksiTempSub.Co_No Where spk_produksiTempsub.Co_No between @No1 and @No2"
                     End If
 
                     MyData = F_Cmd(sqlselect, Mysql).ExecuteReader
@@ -552,10 +552,10 @@ Public Class FrmSPKPrint
 
                     If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
                         sqlselect = "Select spk_produksitemp.co_no,spk_produksitemp.No,spk_produksitemp.Pro_Code,spk_produksitemp.Pro_Name Unit,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.ToItem,spk_produksiTempMat.UnitItem " _
-                            & "From " & FieldDB & ".spk_produksiTempMat Join " & FieldDB & ".spk_produksitemp ON spk_produksiTempMat.Co_No=spk_produksiTemp.Co_No"
+                            & "From " & SvrDB_ & ".spk_produksiTempMat Join " & SvrDB_ & ".spk_produksitemp ON spk_produksiTempMat.Co_No=spk_produksiTemp.Co_No"
                     Else
                         sqlselect = "Select spk_produksitemp.co_no,spk_produksitemp.No,spk_produksitemp.Pro_Code,spk_produksitemp.Pro_Name Unit,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.ToItem,spk_produksiTempMat.UnitItem " _
-                            & "From " & FieldDB & ".spk_produksiTempMat Join " & FieldDB & ".spk_produksitemp ON spk_produksiTempMat.Co_No=spk_produksiTemp.Co_No " _
+                            & "From " & SvrDB_ & ".spk_produksiTempMat Join " & SvrDB_ & ".spk_produksitemp ON spk_produksiTempMat.Co_No=spk_produksiTemp.Co_No " _
                             & "Where spk_produksitemp.Co_No between @No1 and @No2"
                     End If
 

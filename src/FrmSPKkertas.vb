@@ -35,14 +35,14 @@ Public Class FrmSPKkertas
         Dim sta, persen As Decimal
         Cursor = Cursors.WaitCursor
         NmProduk = ""
-        Con = F.F_con(Public_HostName, Pub_Database, Pub_User, Pub_Password)
+        Con = F.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Con.Open()
             Str = "SELECT nmproduk FROM mproduk"
             Str = Str & " where kode=@kode" & " and kdcabang=@cabang"
             Cmd = New MySqlCommand(Str, Con)
             Cmd.Parameters.AddWithValue("@kode", strprod)
-            Cmd.Parameters.AddWithValue("@cabang", Pub_Cabang)
+            Cmd.Parameters.AddWithValue("@cabang", KodeCabang)
             Rd = Cmd.ExecuteReader
             DtStok.Rows.Clear()
             While Rd.Read
@@ -65,7 +65,7 @@ Public Class FrmSPKkertas
             Str = "SELECT * FROM mproduk where kode=@kode" & " and kdcabang=@cabang"
             Cmd = New MySqlCommand(Str, Con)
             Cmd.Parameters.AddWithValue("@kode", strprod)
-            Cmd.Parameters.AddWithValue("@cabang", Pub_Cabang)
+            Cmd.Parameters.AddWithValue("@cabang", KodeCabang)
             Rd = Cmd.ExecuteReader
             While Rd.Read
                 sta = IIf(IsDBNull(Rd.Item("stok")) = True, 0, Rd.Item("stok"))

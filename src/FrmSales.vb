@@ -482,6 +482,4 @@ Public Class FrmSales
     Private Function cn(ByVal n As Integer) As String
         Return My.Resources.ResourceManager.GetString("cn" & n)
     End Function
-
 End Class
-

@@ -10,7 +10,6 @@ Public Class FrmSalesPrint
     ' The invoice whose lines are printed; the opener sets it.
     Public Invno As String = ""
 
-
     Private Sub FrmSalesPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 

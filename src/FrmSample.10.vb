@@ -21,6 +21,8 @@ Partial Public Class FrmSample
     Private MintITEMCODEX4 As Integer
     Private MintITEMCODEX5 As Integer
     Private MintITEMCODEX6 As Integer
+    ' The code a user or group must hold to save, and the command meaning no data loaded.
+    Private gstrCD As String = "", mNoDataCheck As String = ""
 
     ''' <summary>
     ''' Enter moves focus along the flute chain. Any other key re-runs the same change check as the
@@ -45,17 +47,17 @@ Partial Public Class FrmSample
                     ' Add mode tests the group code alone. Edit mode tests the user code and the
                     ' current command instead.
                     If MblnAddState Then
-                        If PubGroupCode = gstrCD Then
+                        If Ps_ID10 = gstrCD Then
                             ' SharedProps applies to every instance of the BtnSave tool in the
                             ' toolbars manager, so all copies of the button change together.
-                            TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         Else
                             ' Leaves Save as it was. Nothing follows this If block, so leaving
                             ' here has the same effect as skipping the branch.
                             Exit Sub
                         End If
-                    ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                        TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                    ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                        TBarMgr.Tools("PO").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -73,13 +75,13 @@ Partial Public Class FrmSample
         End If
         If intItemCode <> MintITEMCODEX1 Then
             If MblnAddState Then
-                If PubGroupCode = gstrCD Then
-                    TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                If Ps_ID10 = gstrCD Then
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 Else
                     Exit Sub
                 End If
-            ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+            ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                TBarMgr.Tools("PO").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -96,13 +98,13 @@ Partial Public Class FrmSample
                 End If
                 If intItemCode <> MintITEMCODEX2 Then
                     If MblnAddState Then
-                        If PubGroupCode = gstrCD Then
-                            TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                        If Ps_ID10 = gstrCD Then
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         Else
                             Exit Sub
                         End If
-                    ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                        TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                    ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                        TBarMgr.Tools("PO").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -116,13 +118,13 @@ Partial Public Class FrmSample
         End If
         If intItemCode <> MintITEMCODEX2 Then
             If MblnAddState Then
-                If PubGroupCode = gstrCD Then
-                    TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                If Ps_ID10 = gstrCD Then
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 Else
                     Exit Sub
                 End If
-            ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+            ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                TBarMgr.Tools("PO").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -139,13 +141,13 @@ Partial Public Class FrmSample
                 End If
                 If intItemCode <> MintITEMCODEX3 Then
                     If MblnAddState Then
-                        If PubGroupCode = gstrCD Then
-                            TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                        If Ps_ID10 = gstrCD Then
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         Else
                             Exit Sub
                         End If
-                    ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                        TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                    ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                        TBarMgr.Tools("PO").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -159,13 +161,13 @@ Partial Public Class FrmSample
         End If
         If intItemCode <> MintITEMCODEX3 Then
             If MblnAddState Then
-                If PubGroupCode = gstrCD Then
-                    TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                If Ps_ID10 = gstrCD Then
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 Else
                     Exit Sub
                 End If
-            ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+            ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                TBarMgr.Tools("PO").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -182,13 +184,13 @@ Partial Public Class FrmSample
                 End If
                 If intItemCode <> MintITEMCODEX4 Then
                     If MblnAddState Then
-                        If PubGroupCode = gstrCD Then
-                            TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                        If Ps_ID10 = gstrCD Then
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         Else
                             Exit Sub
                         End If
-                    ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                        TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                    ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                        TBarMgr.Tools("PO").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -202,13 +204,13 @@ Partial Public Class FrmSample
         End If
         If intItemCode <> MintITEMCODEX4 Then
             If MblnAddState Then
-                If PubGroupCode = gstrCD Then
-                    TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                If Ps_ID10 = gstrCD Then
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 Else
                     Exit Sub
                 End If
-            ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+            ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                TBarMgr.Tools("PO").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -225,13 +227,13 @@ Partial Public Class FrmSample
                 End If
                 If intItemCode <> MintITEMCODEX5 Then
                     If MblnAddState Then
-                        If PubGroupCode = gstrCD Then
-                            TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                        If Ps_ID10 = gstrCD Then
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         Else
                             Exit Sub
                         End If
-                    ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                        TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                    ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                        TBarMgr.Tools("PO").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -245,13 +247,13 @@ Partial Public Class FrmSample
         End If
         If intItemCode <> MintITEMCODEX5 Then
             If MblnAddState Then
-                If PubGroupCode = gstrCD Then
-                    TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                If Ps_ID10 = gstrCD Then
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 Else
                     Exit Sub
                 End If
-            ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+            ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                TBarMgr.Tools("PO").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -269,13 +271,13 @@ Partial Public Class FrmSample
                 End If
                 If intItemCode <> MintITEMCODEX6 Then
                     If MblnAddState Then
-                        If PubGroupCode = gstrCD Then
-                            TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                        If Ps_ID10 = gstrCD Then
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         Else
                             Exit Sub
                         End If
-                    ElseIf PubUserCode = gstrCD And MstrCommand <> mNoDataCheck Then
-                        TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
+                    ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                        TBarMgr.Tools("PO").SharedProps.Enabled = True
                     End If
                 End If
         End Select

@@ -7,6 +7,9 @@ Partial Public Class FrmSample
 
 	Private bPross6 As Boolean
     Private StrGblLvlLokasi6 As String
+    ' The user's level and access, and the levels and edit mark that lock the command.
+    Private StrGblLvlUser As String = "", StrGblLvlAkses As String = "", StrGblLvlEdit As String = "EDIT"
+    Private Const LvlHansip As String = "HANSIP", LvlSales As String = "SALES"
 	Private Prevflute6 As Integer
 	Private PrevJ1 As Integer
     Private PrevJ2 As Integer
@@ -35,10 +38,10 @@ Partial Public Class FrmSample
                 If StrGblLvlUser = LvlHansip Then
                     ' The tool is looked up by this key string, which must match the key the tool
                     ' has in the toolbar manager.
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
 		End If
 	End Sub
@@ -60,10 +63,10 @@ Partial Public Class FrmSample
 		If bCekChange <> PrevJ1 Then
 			If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
 		End If
 	End Sub
@@ -80,10 +83,10 @@ Partial Public Class FrmSample
 		If bCekChange <> PrevJ1 Then
 			If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
 		End If
 	End Sub
@@ -101,10 +104,10 @@ Partial Public Class FrmSample
 		If bCekChange <> PrevJ2 Then
 			If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
 		End If
 	End Sub
@@ -117,10 +120,10 @@ Partial Public Class FrmSample
 		If bCekChange <> PrevJ2 Then
 			If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
 		End If
 	End Sub
@@ -138,10 +141,10 @@ Partial Public Class FrmSample
 		If bCekChange <> PrevJ3 Then
 			If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
 		End If
 	End Sub
@@ -154,10 +157,10 @@ Partial Public Class FrmSample
 		If bCekChange <> PrevJ3 Then
 			If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
 		End If
 	End Sub
@@ -175,10 +178,10 @@ Partial Public Class FrmSample
 		If bCekChange <> PrevJ4 Then
 			If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
 		End If
 	End Sub
@@ -191,10 +194,10 @@ Partial Public Class FrmSample
         If bCekChange <> PrevJ4 Then
             If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
         End If
 	End Sub
@@ -213,10 +216,10 @@ Partial Public Class FrmSample
 		If bCekChange <> PrevJ5 Then
 			If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
 		End If
 	End Sub
@@ -229,10 +232,10 @@ Partial Public Class FrmSample
         If bCekChange <> PrevJ5 Then
             If bPross6 Then
                 If StrGblLvlUser = LvlHansip Then
-                    TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("MnBar_HapusGambar").SharedProps.Enabled = False
+                TBarMgr.Tools("PO").SharedProps.Enabled = False
             End If
         End If
 	End Sub

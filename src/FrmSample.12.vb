@@ -19,6 +19,29 @@ Partial Public Class FrmSample
     Private originalWarna As String
     Private originalMasalah As String
     Private originalKeterangan As String
+    ' The add and edit rights (RightsVar) and their allowed mark.
+    Private Class ModAccess
+        Public Shared ReadOnly Property AddRight As String
+            Get
+                Return If(RightsVar.Kadd, "Y", "N")
+            End Get
+        End Property
+        Public Shared ReadOnly Property EditRight As String
+            Get
+                Return If(RightsVar.Kedit, "Y", "N")
+            End Get
+        End Property
+    End Class
+    Private Class AccessConst
+        Public Const AddAllowed As String = "Y", EditAllowed As String = "Y"
+    End Class
+    ' Hidden lookup: the record status is named only by number. It is read by name from the
+    ' program's resources, the way My.Resources does; none is shipped here, so it reads as Nothing.
+    Private Class StringStore
+        Public Shared Function GetText(ByVal nomor As Integer) As String
+            Return My.Resources.ResourceManager.GetString("StringStore" & nomor)
+        End Function
+    End Class
 
     ''' <summary>
     ''' Enter moves focus in the fixed order Warna, Kelengkapan, Masalah, Peraturan, Keterangan; any
@@ -40,13 +63,13 @@ Partial Public Class FrmSample
                         ' The stored right is upper-cased before comparing, so its case does not
                         ' matter.
                         If ModAccess.AddRight.ToUpper = AccessConst.AddAllowed Then
-                            TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         ' Saving an existing record also requires that its status differs from
                         ' StringStore.GetText(27802); VB And evaluates both sides every time.
                         If ModAccess.EditRight.ToUpper = AccessConst.EditAllowed And recordStatus <> StringStore.GetText(27802) Then
-                            TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -62,11 +85,11 @@ Partial Public Class FrmSample
                 If TBoxWarna.Text <> originalWarna Then
                     If addMode = True Then
                         If ModAccess.AddRight.ToUpper = AccessConst.AddAllowed Then
-                            TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If ModAccess.EditRight.ToUpper = AccessConst.EditAllowed And recordStatus <> StringStore.GetText(27802) Then
-                            TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -82,11 +105,11 @@ Partial Public Class FrmSample
                 If TboxMasalah.Text <> originalMasalah Then
                     If addMode = True Then
                         If ModAccess.AddRight.ToUpper = AccessConst.AddAllowed Then
-                            TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If ModAccess.EditRight.ToUpper = AccessConst.EditAllowed And recordStatus <> StringStore.GetText(27802) Then
-                            TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -102,11 +125,11 @@ Partial Public Class FrmSample
                 If TBoxKeterangan.Text <> originalKeterangan Then
                     If addMode = True Then
                         If ModAccess.AddRight.ToUpper = AccessConst.AddAllowed Then
-                            TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If ModAccess.EditRight.ToUpper = AccessConst.EditAllowed And recordStatus <> StringStore.GetText(27802) Then
-                            TBarMgr.Tools("Save").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If

@@ -6,15 +6,15 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmSample
     Inherits System.Windows.Forms.Form
 
-    Private VarMgr As WELTEVIK
-    Private UserMgr As WELTEVIKUser
+    Private VarMgr As New WELTEVIK
+    Private UserMgr As New WELTEVIKUser
 
     Private flgfullakses As Boolean
 
     Dim m_varconn As MySqlConnection
     Dim strtrans As String
     Dim cmdsql As MySqlCommand
-    Dim dtcustomer As DataTable
+    Dim dtcustomer As New DataTable
 
     Dim masterproduk As String
     Dim master1 As String
@@ -61,11 +61,11 @@ Partial Public Class FrmSample
     Private Sub Form_GotFocus(ByVal sender As Object, _
     ByVal e As System.EventArgs) Handles Me.GotFocus
         ' The same rights setup runs in Load. Keep both copies in step.
-        UserMgr.F_frmrights(strfrmname, "tambahan")
+        UserMgr.F_frmrights(Ps_ID10, "tambahan")
         ' Tools(3) (print) is always enabled. Tools(2) (search by form code) is enabled only for
         ' intuserlogin = 1.
         Me.TBarMgr.Tools(3).SharedProps.Enabled = CBool(1)
-        If intuserlogin = 1 Then                                                'untuk superuser
+        If Ps_ap11 = 1 Then                                                'untuk superuser
             Me.TBarMgr.Tools(2).SharedProps.Enabled = CBool(1)
         Else
             Me.TBarMgr.Tools(2).SharedProps.Enabled = CBool(0)
@@ -77,9 +77,9 @@ Partial Public Class FrmSample
     Private Sub FrmMasterM_Load(ByVal sender As Object, _
     ByVal e As System.EventArgs) Handles MyBase.Load
 
-        UserMgr.F_frmrights(strfrmname, "tambahan")
+        UserMgr.F_frmrights(Ps_ID10, "tambahan")
         Me.TBarMgr.Tools(3).SharedProps.Enabled = CBool(1)
-        If intuserlogin = 1 Then                                                'untuk superuser
+        If Ps_ap11 = 1 Then                                                'untuk superuser
             Me.TBarMgr.Tools(2).SharedProps.Enabled = CBool(1)
         Else
             Me.TBarMgr.Tools(2).SharedProps.Enabled = CBool(0)
@@ -100,15 +100,17 @@ Partial Public Class FrmSample
         rowproduk = New DataColumn
         rowcustomer.Caption = "kode_customer"
         rowproduk.Caption = "Customer"
+        rowcustomer.ColumnName = "kode"
+        rowproduk.ColumnName = "nama"
         ' The name column is added first and the code column second. Rows are filled by index 0
         ' and 1, and the widths below assume the same order.
         Me.dtcustomer.Columns.Add(rowproduk)
         Me.dtcustomer.Columns.Add(rowcustomer)
 
-        Me.m_varconn = VarMgr.F_con(strkeluarnamahost, strkeluarnamadatabase, strkeluaruser, strkeluarpassword)
+        Me.m_varconn = VarMgr.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Me.m_varconn.Open()
-            strsql = "SELECT * FROM " & strdbcustomer & ".tcustomerdetail"
+            strsql = "SELECT * FROM " & SvrDB_ & ".tcustomerdetail"
             Me.cmdsql = New MySqlCommand(strsql, Me.m_varconn)
             Dim readersql As MySqlDataReader = Me.cmdsql.ExecuteReader()
             Do While readersql.Read()
@@ -121,8 +123,8 @@ Partial Public Class FrmSample
             readersql.Close()
             ' Option Compare Text makes this comparison case-insensitive, so lowercasing the value
             ' still lets "pas" match "PAS". Or evaluates both sides.
-            If struserlogin.Trim = "" Or _
-                intuserplantdefault.ToLower.Trim <> "PAS" Then
+            If Ps_User.Trim = "" Or _
+                KodeCabang.ToLower.Trim <> "PAS" Then
                 strsql = "SELECT * FROM tuserplant"
                 Me.cmdsql = New MySqlCommand(strsql, Me.m_varconn)
                 readersql = Me.cmdsql.ExecuteReader()
@@ -213,15 +215,15 @@ Partial Public Class FrmSample
             Case Is = 0
                 PClear()
             Case Is = 1
-                PCari("")
+                FTampil1(TBoxNo.Text)
             Case Is = 2
-                PCari("Formcode")
+                FTampil1(TBoxNo.Text)
             Case Is = 3
                 Dim frmcetaksampel As New FrmSamplePrint
                 Dim frmp As FrmMain = CType(Me.MdiParent, FrmMain)
                 ' The print form receives the current form code and the user's login level.
                 frmcetaksampel.strcons = Me.TBoxCons.Text
-                frmcetaksampel.intfprint = intuserlogin
+                frmcetaksampel.intfprint = Ps_ap11
                 frmcetaksampel.MdiParent = frmp
                 frmcetaksampel.Show()
             Case Is = 4

@@ -121,8 +121,8 @@ Partial Public Class FrmSample
 
         ' SharedProps applies to every instance of the tool on all toolbars and menus. No order is
         ' loaded after clearing.
-        TBarMgr.Tools("BtnDel").SharedProps.Enabled = False
-        TBarMgr.Tools("BtnPrn").SharedProps.Enabled = False
+        TBarMgr.Tools("TbUpdate").SharedProps.Enabled = False
+        TBarMgr.Tools("TbPrint").SharedProps.Enabled = False
         Merge = False
         ' Done last so the field resets above cannot move focus away. Focus returns False if the
         ' box cannot take focus yet.

@@ -6,12 +6,19 @@ Imports System.Runtime.InteropServices
 Partial Public Class FrmSample
     Inherits System.Windows.Forms.Form
 
+    ' The order's connection, command and query (procedure, table and level), what the load
+    ' leaves (mode, number, fields, each box's 0/1 and the "ticked" value) and the last update.
+    Dim Con As MySqlConnection, CmdS As MySqlCommand, s As String, NmTabel As String = "pg_pemesanan_sample", sL As String = "0"
+    Dim cmd As String, flagp As Boolean, TransNmr As String, vTgl, vTglDel As Date
+    Dim vCusKode, vJenis, vKeterangan, vProduk, vMaterial, vUkuran, vProses, vJumlah, vWarna, vMasalah, vPeraturan, vKelengkapan As String
+    Dim x As Integer, vNoWarn As Integer = 0, vYaWarn As Integer = 1, vLastUpdate As Integer
+
     Function FTampil1(ByVal strtrno As String) As Object
-        TBarMgr.Tools("BtnBaru").SharedProps.Enabled = False
-        TBarMgr.Tools("BtnUbah").SharedProps.Enabled = True
+        TBarMgr.Tools("PO").SharedProps.Enabled = False
+        TBarMgr.Tools("TbUpdate").SharedProps.Enabled = True
         Cursor = Cursors.WaitCursor
-        Con = F_con(DB, UID, PWD, Port)
-        s = "call selectSPK " + strtrno + ",'" + NmTabel + "'," + sL
+        Con = ObjWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+        s = "call selectSPK(" + strtrno + ",'" + NmTabel + "'," + sL + ")"
         cmd = ""
         Dim dr As MySqlDataReader
         Dim fB As Boolean = True
@@ -106,7 +113,7 @@ Partial Public Class FrmSample
                 If x = vYaWarn Then ChkBoxD8.Checked = True Else ChkBoxD8.Checked = False
 
                 If vCusKode.Trim <> "" Then
-                    For Each R As DataRow In DtCus.Rows
+                    For Each R As DataRow In dtcustomer.Rows
                         If R.Item("kode").ToString.Trim = vCusKode.Trim() Then
                             CboCus.Text = R.Item("nama")
                             Exit For
@@ -123,7 +130,7 @@ Partial Public Class FrmSample
         Con.Close()
         If fB = True Then
             If (cmd <> "Ubah") And (vLastUpdate = 1) Then
-                TBarMgr.Tools("BtnUbah").SharedProps.Enabled = False
+                TBarMgr.Tools("TbUpdate").SharedProps.Enabled = False
             End If
         End If
         Cursor = Cursors.Default

@@ -2,7 +2,10 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSample
     Inherits System.Windows.Forms.Form
 
-    Dim m_koneksi As WELTEVIK
+    Dim m_koneksi As New WELTEVIK
+    ' What the browse dialogs leave.
+    Dim mstritem, mstrListitem, mstrListIDitem, mstrListJmlitem, mstrIDitem, mstrsatuan, mstrNamaitem, mstrHargasat, mstrKategory, mstrkdkategory, mstrTgl, mstr1, mstr2, mstr3, mstr4 As String
+    Dim mbolOK As Boolean
     Dim cn_local As MySqlConnection
     Dim m_strSQL As String
     Dim m_sqlcmd As MySqlCommand
@@ -14,7 +17,7 @@ Partial Public Class FrmSample
     Public Function FTampilProduk(ByVal stritem As String) As String
 
         Me.Cursor = Cursors.WaitCursor
-        cn_local = Me.m_koneksi.F_con(mstrIPSvrLocal, mstrUIDSvrLocal, mstrPWDSvrLocal, mstrTbName)
+        cn_local = Me.m_koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Me.m_strSQL = "select m_satuan from m_item " & _
         "where KD_item = @kditem and m_siteid = @siteid "
         Dim datarow As MySqlDataReader
@@ -24,7 +27,7 @@ Partial Public Class FrmSample
             cn_local.Open()
             Me.m_sqlcmd = New MySqlCommand(Me.m_strSQL, cn_local)
             Me.m_sqlcmd.Parameters.AddWithValue("@kditem", stritem)
-            Me.m_sqlcmd.Parameters.AddWithValue("@siteid", mstrSiteID)
+            Me.m_sqlcmd.Parameters.AddWithValue("@siteid", SvrDB_)
             datarow = Me.m_sqlcmd.ExecuteReader
             ' If several rows match, the last one read wins.
             Do While datarow.Read
@@ -78,8 +81,8 @@ Partial Public Class FrmSample
                 mstrKategory = "aktiva"
                 Dim Fbrowse As New FrmBrowse
                 Dim cnstr As New MySqlConnection
-                cnstr = Me.m_koneksi.F_con(mstrIPSvrLocal, mstrUIDSvrLocal, mstrPWDSvrLocal, mstrTbName)
-                strSQL = "select ucase(m_produk.KD_Produk) as KD_Produk, m_produk.NmProduk from " & mstrSiteID & ".m_produk "
+                cnstr = Me.m_koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+                strSQL = "select ucase(m_produk.KD_Produk) as KD_Produk, m_produk.NmProduk from " & SvrDB_ & ".m_produk "
                 Dim sdaAR As New MySqlDataAdapter(strSQL, cnstr)
                 Dim dcolProduk As New DataColumn
                 Dim iRow As Integer = sdaAR.Fill(myds, "m_produk")

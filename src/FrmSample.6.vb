@@ -8,12 +8,22 @@ Partial Public Class FrmSample
     ''' the input checks. Any other value inserts a new order when DBox1 is set, or writes the
     ''' changed detail fields of an existing one.
     ''' </summary>
+    ' The save's text and connection, the new order's state, the computer's name and the values
+    ' loaded last, which an edit is compared with.
+    Dim kriteria As String, Cn As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+    Dim DBox1 As Boolean = True, NoOrderTxt As String = "", GKomputer As String = Environment.MachineName
+    Dim TglOrderLama, TglKirimLama As Date
+    Dim KodeProdukLama, ProdukLama, MaterialLama, UkuranLama, ProsesLama, WarnaLama, KelengkapanLama, MasalahLama, PeraturanLama, KeteranganLama, JlhLama As String
+    Dim Far1Lama, Far2Lama, Far3Lama, Far4Lama, Far5Lama, Far6Lama, J1Lama, J2Lama, J3Lama, J4Lama, J5Lama, T1Lama, T2Lama As Integer
+    Dim D1Lama, D2Lama, D3Lama, D4Lama, D5Lama, D6Lama, D7Lama, D8Lama As Integer
+
     Private Sub Save(ByVal y As String)
         Me.Cursor = Cursors.WaitCursor
         Dim cekField As Boolean = 0
+        Dim Cmd As MySql.Data.MySqlClient.MySqlCommand
         ' Any result from F_Period other than "OK" stops the save before validation, so nothing is
         ' written for dates outside the open period.
-        If F_Period(DtpTgl.Value) <> "OK" Then
+        If ObjTra.F_Period(DtpTgl.Value) <> "OK" Then
             MessageBox.Show("Tanggal yang dimasukkan diluar periode yang diautentikasi, Tanggal " & DtpTgl.Value.ToString("dd-MMMM") & ".")
             Return
         End If
@@ -44,7 +54,7 @@ Partial Public Class FrmSample
             kodePro = ""
             ' The customer code comes from column 0 of the first row whose column 1 matches the
             ' trimmed combo text. With no match kodePro stays empty and is still saved.
-            For Each row As DataRow In Pelanggangan.Rows
+            For Each row As DataRow In dtcustomer.Rows
                 If row(1).ToString.Trim = CboCus.Text.Trim Then
                     kodePro = row(0)
                     Exit For
@@ -168,7 +178,7 @@ Partial Public Class FrmSample
                 If DBox1 Then
                     ' A new order takes its number from F_Generate. A result of 0 means no number
                     ' could be produced, and the save stops.
-                    NoOrd = F_Generate(GCabID, GCompanyID)
+                    NoOrd = ObjTra.F_Generate(KodeCabang, Ps_comID)
                     If NoOrd = 0 Then
                         Dim DR As DialogResult = MessageBox.Show("Tidak dapat meng-generate nomor order")
                         Return
@@ -182,7 +192,7 @@ Partial Public Class FrmSample
                 If y = "Update" Then
                     ' Update mode only resets the header status to 'Belum' for this branch and
                     ' order number. None of the edited fields are written in this branch.
-                    kriteria = "update pg_pemesanan_sample set status='Belum' where kode_cabang='" & GCabID & "' and nomor_order='" & NoOrd & "'"
+                    kriteria = "update pg_pemesanan_sample set status='Belum' where kode_cabang='" & KodeCabang & "' and nomor_order='" & NoOrd & "'"
                     Cmd = New MySql.Data.MySqlClient.MySqlCommand(kriteria, Cn)
                     Dim qrHeaderDB As Integer = Cmd.ExecuteNonQuery
                 Else
@@ -193,7 +203,7 @@ Partial Public Class FrmSample
                         ' the other flags. Free text goes through EscapeString, and dates are
                         ' already in yyyy-MM-dd form.
                         kriteria = "CALL `pg_pemesanan_sample_simpan`("
-                        kriteria = kriteria & "'" & GUser & "', '" & GKomputer & "','" & GCabID & "','" & NoOrd & "','" & tgl & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "','" & MySqlHelper.EscapeString(kodePro) & "','" & MySqlHelper.EscapeString(TBoxProduk.Text) & "','" & MySqlHelper.EscapeString(TBoxMaterial.Text) & "','" & MySqlHelper.EscapeString(TBoxUkuran.Text) & "','" & MySqlHelper.EscapeString(CBoxProses.Text) & "'," & far1 & "," & far2 & "," & far3 & "," & far4 & "," & far5 & "," & far6 & "," & J1 & "," & J2 & "," & J3 & "," & J4 & "," & J5 & ",'" & MySqlHelper.EscapeString(TBoxWarna.Text) & "','" & MySqlHelper.EscapeString(TBoxKelengkapan.Text) & "','" & MySqlHelper.EscapeString(TboxMasalah.Text) & "','" & MySqlHelper.EscapeString(TboxPeraturan.Text) & "','" & MySqlHelper.EscapeString(TBoxKeterangan.Text) & "','" & kirim & "','" & MySqlHelper.EscapeString(TBoxJlh.Text) & "'," & T1 & "," & T2 & "," & D1 & "," & D2 & "," & D3 & "," & D4 & "," & D5 & "," & D6 & "," & D7 & "," & D8 & ");"
+                        kriteria = kriteria & "'" & Ps_ID & "', '" & GKomputer & "','" & KodeCabang & "','" & NoOrd & "','" & tgl & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "','" & MySqlHelper.EscapeString(kodePro) & "','" & MySqlHelper.EscapeString(TBoxProduk.Text) & "','" & MySqlHelper.EscapeString(TBoxMaterial.Text) & "','" & MySqlHelper.EscapeString(TBoxUkuran.Text) & "','" & MySqlHelper.EscapeString(CBoxProses.Text) & "'," & far1 & "," & far2 & "," & far3 & "," & far4 & "," & far5 & "," & far6 & "," & J1 & "," & J2 & "," & J3 & "," & J4 & "," & J5 & ",'" & MySqlHelper.EscapeString(TBoxWarna.Text) & "','" & MySqlHelper.EscapeString(TBoxKelengkapan.Text) & "','" & MySqlHelper.EscapeString(TboxMasalah.Text) & "','" & MySqlHelper.EscapeString(TboxPeraturan.Text) & "','" & MySqlHelper.EscapeString(TBoxKeterangan.Text) & "','" & kirim & "','" & MySqlHelper.EscapeString(TBoxJlh.Text) & "'," & T1 & "," & T2 & "," & D1 & "," & D2 & "," & D3 & "," & D4 & "," & D5 & "," & D6 & "," & D7 & "," & D8 & ");"
                     Else
                         ' Only the date part is compared, so a different time of day alone does
                         ' not count as a changed order date.
@@ -453,10 +463,10 @@ Partial Public Class FrmSample
                         ' The audit columns are added only when at least one field changed.
                         ' Otherwise kriteria stays empty and no statement is sent.
                         If kriteria.Trim <> "" Then
-                            kriteria = " user_ubah='" & GUser & "', komputer_ubah='" & GKomputer & "'," & kriteria
+                            kriteria = " user_ubah='" & Ps_ID & "', komputer_ubah='" & GKomputer & "'," & kriteria
                             ' The edits go to the detail table, keyed by branch and order number,
                             ' not to the header table used in Update mode.
-                            kriteria = "update pg_pemesanan_detail_sample set" & kriteria & " where kode_cabang='" & GCabID & "' and nomor_order='" & NoOrd & "'"
+                            kriteria = "update pg_pemesanan_detail_sample set" & kriteria & " where kode_cabang='" & KodeCabang & "' and nomor_order='" & NoOrd & "'"
                         End If
                     End If
                     If kriteria <> "" Then

@@ -18,6 +18,8 @@ Partial Public Class FrmSample
     Dim Tgl2 As Date
     Dim Jmlr1 As Integer
     Dim Jmlr2 As Integer
+    ' The toolbar's and the record's state (none set: no mode).
+    Dim evTool As String = "", evStatus As String = ""
 
     Private Sub TBoxNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
         If e.KeyCode = Keys.F3 Then
@@ -38,7 +40,7 @@ Partial Public Class FrmSample
                 End If
             ElseIf evTool = "New" And CekSimpan = True Then
                 '!: Pencegahan Baris Baru Sebelum Save
-                TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                TBarMgr.Tools("PO").SharedProps.Enabled = True
             End If
             ' Enter reaches here for a blank number or for one that passed the check.
             DtpTgl.Focus()
@@ -65,11 +67,11 @@ Partial Public Class FrmSample
                     '!: Pencegahan Baris Baru sebelum Save
                     If CekSimpan = True Then
                         If evTool = "New" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If evStatus = "Edit" And NoBukti <> "" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -85,11 +87,11 @@ Partial Public Class FrmSample
                     '!: Pencegahan Baris Baru Sebelum Save
                     If CekSimpan = True Then
                         If evTool = "New" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If evStatus = "Edit" And NoBukti <> "" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -105,11 +107,11 @@ Partial Public Class FrmSample
                     '!: Pencegahan Baris Baru Sebelum Save
                     If CekSimpan = True Then
                         If evTool = "New" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If evStatus = "Edit" And NoBukti <> "" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -125,11 +127,11 @@ Partial Public Class FrmSample
                     '!: Pencegahan Baris Baru Sebelum Save
                     If CekSimpan = True Then
                         If evTool = "New" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If evStatus = "Edit" And NoBukti <> "" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -145,11 +147,11 @@ Partial Public Class FrmSample
             '!: Pencegahan Baris Baru Sebelum Save
             If CekSimpan = True Then
                 If evTool = "New" Then
-                    TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             Else
                 If evStatus = "Edit" And NoBukti <> "" Then
-                    TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -166,11 +168,11 @@ Partial Public Class FrmSample
                     '!: Pencegahan Baris Baru Sebelum Save
                     If CekSimpan = True Then
                         If evTool = "New" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If evStatus = "Edit" And NoBukti <> "" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -190,11 +192,11 @@ Partial Public Class FrmSample
                     '!: Pencegahan Baris Baru Sebelum Save
                     If CekSimpan = True Then
                         If evTool = "New" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If evStatus = "Edit" And NoBukti <> "" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -212,11 +214,11 @@ Partial Public Class FrmSample
             '!: Pencegahan Baris Baru Sebelum Save
             If CekSimpan = True Then
                 If evTool = "New" Then
-                    TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             Else
                 If evStatus = "Edit" And NoBukti <> "" Then
-                    TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -234,11 +236,11 @@ Partial Public Class FrmSample
                     '!: Pencegahan Baris Baru Sebelum Save
                     If CekSimpan = True Then
                         If evTool = "New" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If evStatus = "Edit" And NoBukti <> "" Then
-                            TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -252,11 +254,11 @@ Partial Public Class FrmSample
             '!: Pencegahan Baris Baru Sebelum Save
             If CekSimpan = True Then
                 If evTool = "New" Then
-                    TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             Else
                 If evStatus = "Edit" And NoBukti <> "" Then
-                    TBarMgr.Tools(CInt(66)).SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             End If
         End If

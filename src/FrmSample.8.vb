@@ -28,6 +28,17 @@ Partial Public Class FrmSample
     Private iDimensi3 As Integer
     Private iBerat1 As Integer
     Private iBerat2 As Integer
+    ' The add and edit rights, as 1 or 0.
+    Private ReadOnly Property iHakTambah As Integer
+        Get
+            Return If(RightsVar.Kadd, 1, 0)
+        End Get
+    End Property
+    Private ReadOnly Property iHakUbah As Integer
+        Get
+            Return If(RightsVar.Kedit, 1, 0)
+        End Get
+    End Property
 
 #End Region
 
@@ -76,14 +87,14 @@ Partial Public Class FrmSample
                     ' the posting status is not checked.
                     If bBaru = True Then
                         If iHakTambah = 1 Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         ' Save is enabled for an existing record only with edit rights and a
                         ' status other than "POSTING"; for example, iHakUbah = 1 with sStatus =
                         ' "POSTING" leaves the button as it was.
                         If iHakUbah = 1 And sStatus <> "POSTING" Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -104,11 +115,11 @@ Partial Public Class FrmSample
                 If iTemp <> iDimensi1 Then
                     If bBaru = True Then
                         If iHakTambah = 1 Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If iHakUbah = 1 And sStatus <> "POSTING" Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -122,11 +133,11 @@ Partial Public Class FrmSample
         If iTemp <> iDimensi1 Then
             If bBaru = True Then
                 If iHakTambah = 1 Then
-                    TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             Else
                 If iHakUbah = 1 And sStatus <> "POSTING" Then
-                    TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -142,11 +153,11 @@ Partial Public Class FrmSample
                 If iTemp <> iDimensi2 Then
                     If bBaru = True Then
                         If iHakTambah = 1 Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If iHakUbah = 1 And sStatus <> "POSTING" Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -160,11 +171,11 @@ Partial Public Class FrmSample
         If iTemp <> iDimensi2 Then
             If bBaru = True Then
                 If iHakTambah = 1 Then
-                    TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             Else
                 If iHakUbah = 1 And sStatus <> "POSTING" Then
-                    TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -180,11 +191,11 @@ Partial Public Class FrmSample
                 If iTemp <> iDimensi3 Then
                     If bBaru = True Then
                         If iHakTambah = 1 Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If iHakUbah = 1 And sStatus <> "POSTING" Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -197,11 +208,11 @@ Partial Public Class FrmSample
         If iTemp <> iDimensi3 Then
             If bBaru = True Then
                 If iHakTambah = 1 Then
-                    TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             Else
                 If iHakUbah = 1 And sStatus <> "POSTING" Then
-                    TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -218,11 +229,11 @@ Partial Public Class FrmSample
                 If iTemp <> iBerat1 Then
                     If bBaru = True Then
                         If iHakTambah = 1 Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If iHakUbah = 1 And sStatus <> "POSTING" Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If
@@ -235,11 +246,11 @@ Partial Public Class FrmSample
         If iTemp <> iBerat1 Then
             If bBaru = True Then
                 If iHakTambah = 1 Then
-                    TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             Else
                 If iHakUbah = 1 And sStatus <> "POSTING" Then
-                    TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
             End If
         End If
@@ -256,11 +267,11 @@ Partial Public Class FrmSample
                 If iTemp <> iBerat2 Then
                     If bBaru = True Then
                         If iHakTambah = 1 Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     Else
                         If iHakUbah = 1 And sStatus <> "POSTING" Then
-                            TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = True
+                            TBarMgr.Tools("PO").SharedProps.Enabled = True
                         End If
                     End If
                 End If

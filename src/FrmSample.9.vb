@@ -16,6 +16,8 @@ Partial Public Class FrmSample
     ''' value always counts as a change.
     ''' </summary>
     Dim mintD4, mintD5, mintD6, mintD7, mintD8 As Integer
+    ' The printer kinds that lock the lookup (none set).
+    Dim gintJenisPrinter, gintJenisPrinterSatu As Integer
 
     ''' <summary>
     ''' ChkBoxD5 is checked on Click only. ChkBoxD6 to ChkBoxD8 are checked on both Click and KeyUp.
@@ -27,13 +29,13 @@ Partial Public Class FrmSample
         If intCek <> mintD5 Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 ' A simple process set to "White Ink 40" never disables the button here, whatever
                 ' the printer flag says.
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If
@@ -59,11 +61,11 @@ Partial Public Class FrmSample
         If intCek <> mintD6 Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If
@@ -76,11 +78,11 @@ Partial Public Class FrmSample
         If intCek <> mintD6 Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If
@@ -99,11 +101,11 @@ Partial Public Class FrmSample
         If intCek <> mintD7 Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If
@@ -116,11 +118,11 @@ Partial Public Class FrmSample
         If intCek <> mintD7 Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If
@@ -139,11 +141,11 @@ Partial Public Class FrmSample
         If intCek <> mintD8 Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If
@@ -156,11 +158,11 @@ Partial Public Class FrmSample
         If intCek <> mintD8 Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If
@@ -209,11 +211,11 @@ Partial Public Class FrmSample
         If TBoxMaterial.Text <> mstrMaterial Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If
@@ -231,11 +233,11 @@ Partial Public Class FrmSample
         If TBoxUkuran.Text <> mstrUkuran Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If
@@ -252,11 +254,11 @@ Partial Public Class FrmSample
         If CBoxProses.Text <> mstrProses Then
             If mbolProsesKompleks = True Then
                 If gintJenisPrinter = 1 Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             Else
                 If gintJenisPrinterSatu = 1 And mstrProsesSatu <> "White Ink 40" Then
-                    TBarMgr.Tools("BtnInvenLookup").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = False
                 End If
             End If
         End If

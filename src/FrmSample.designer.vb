@@ -158,27 +158,27 @@ Partial Class FrmSample
         UltraToolbar1.NonInheritedTools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool8, ButtonTool9, ButtonTool10, ButtonTool11, ButtonTool12})
         UltraToolbar1.Text = "TbA"
         Me.TBarMgr.Toolbars.AddRange(New Infragistics.Win.UltraWinToolbars.UltraToolbar() {UltraToolbar1})
-        Appearance2.Image = My.Resources.GbrAssets.gbrnew
+        Appearance2.Image = My.Resources.gbrnew
         BtnSave.SharedPropsInternal.AppearancesSmall.Appearance = Appearance2
         BtnSave.SharedPropsInternal.Caption = "PO"
         BtnSave.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlN
         BtnSave.SharedPropsInternal.ToolTipText = "Simpan Transaksi Master (Ctrl+N)"
-        Appearance7.Image = My.Resources.GbrAssets.gbrsave
+        Appearance7.Image = My.Resources.gbrsave
         BtnDel.SharedPropsInternal.AppearancesSmall.Appearance = Appearance7
         BtnDel.SharedPropsInternal.Caption = "TbUpdate"
         BtnDel.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlD
         BtnDel.SharedPropsInternal.ToolTipText = "Hapus Transaksi Fresh Market"
-        Appearance5.Image = My.Resources.GbrAssets.gbrdelete
+        Appearance5.Image = My.Resources.gbrdelete
         BtnPrint.SharedPropsInternal.AppearancesSmall.Appearance = Appearance5
         BtnPrint.SharedPropsInternal.Caption = "TbDelete"
         BtnPrint.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlP
         BtnPrint.SharedPropsInternal.ToolTipText = "Cetak Data Fresh Market"
-        Appearance3.Image = My.Resources.GbrAssets.gbrPrint
+        Appearance3.Image = My.Resources.gbrPrint
         BtnExit.SharedPropsInternal.AppearancesSmall.Appearance = Appearance3
         BtnExit.SharedPropsInternal.Caption = "TbPrint"
         BtnExit.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlE
         BtnExit.SharedPropsInternal.ToolTipText = "Export ke Excel (Ctrl+E)"
-        Appearance4.Image = My.Resources.GbrAssets.gbrexit
+        Appearance4.Image = My.Resources.gbrexit
         ButtonTool13.SharedPropsInternal.AppearancesSmall.Appearance = Appearance4
         ButtonTool13.SharedPropsInternal.Caption = "TbExit"
         ButtonTool13.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlX

@@ -95,13 +95,13 @@ Public Class FrmSamplePrint
         Dim MyMySQLConn As New MySql.Data.MySqlClient.MySqlConnection
 
         'Memasukkan database dari function Ckonek ke variable MyMySQLConn saat fungsi dipanggil
-        MyMySQLConn = Ckonek.F_con(ServerName, DatabaseName, DbUserId, DbPassword)
+        MyMySQLConn = Ckonek.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim strSQL As String
         Dim intID As Integer = 0
         Dim m_blcek As Boolean = False
 
-        strSQL = "Select * from " & SchemaName & ".Sample_Print_H Where No_Faktur=@No_Faktur"
+        strSQL = "Select * from " & SvrDB_ & ".Sample_Print_H Where No_Faktur=@No_Faktur"
 
         Try
             MyMySQLConn.Open()
@@ -149,7 +149,7 @@ Public Class FrmSamplePrint
         Dim Strsql As String = ""
 
         'Memasukkan database dari function Ckonek ke variable MyMySQLConn saat fungsi dipanggil
-        MyMySQLConn = Ckonek.F_con(ServerName, DatabaseName, DbUserId, DbPassword)
+        MyMySQLConn = Ckonek.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Try
             MyMySQLConn.Open()
@@ -165,7 +165,7 @@ Public Class FrmSamplePrint
                          "Jn.Dis4,Jn.Dis5,Jn.Dis6," & _
                          "St.Jenis_Brg,St.Jumlah,St.Jml_Cetak," & _
                          "St.Nama_Gmbr,St.Consignee,St.Deskripsi " & _
-                         "From " & SchemaName & ".Sample_Print_T St " & _
+                         "From " & SvrDB_ & ".Sample_Print_T St " & _
                          "Inner Join Sample_Print_H Jn on Jn.No_Faktur = St.No_Faktur"
             Else
                 Strsql = "Select Jn.No_Faktur,Jn.Tgl,Jn.No_Surat_Jalan," & _
@@ -176,7 +176,7 @@ Public Class FrmSamplePrint
                          "Jn.Dis4,Jn.Dis5,Jn.Dis6," & _
                          "St.Jenis_Brg,St.Jumlah,St.Jml_Cetak," & _
                          "St.Nama_Gmbr,St.Consignee,St.Deskripsi " & _
-                         "From " & SchemaName & ".Sample_Print_T St " & _
+                         "From " & SvrDB_ & ".Sample_Print_T St " & _
                          "Inner Join Sample_Print_H Jn on Jn.No_Faktur = St.No_Faktur " & _
                          "Where Jn.No_Faktur between @No_Faktur1 and @No_Faktur2"
             End If
@@ -263,7 +263,7 @@ Public Class FrmSamplePrint
         Dim Rpt1 As New RptFrmSamplePrint
         ' The date part is zero-padded to yyyyMMdd, but the hour, minute and second are not. For
         ' example, 9:05:07 prints as "957".
-        Dim Ttgl1 As String = "TANGGAL : " & LoginUser.ToUpper.Trim & ", " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & ", " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        Dim Ttgl1 As String = "TANGGAL : " & Ps_User.ToUpper.Trim & ", " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & ", " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
         Rpt1.SetDataSource(DSProduksi1)
         Rpt1.SetParameterValue("Tgl", Ttgl1)
         Rpt1.SetParameterValue("parameter", strcons)

@@ -14,15 +14,15 @@ Partial Public Class FrmSupplier
         ' This runs on every focus, not once at load, so the buttons are set again whenever the
         ' user comes back to the form. The form caption is the argument passed, so changing Text
         ' changes what is looked up.
-        Call F_frmrights(Me.Text, FLSERVER)
+        Call FungsiUser.F_frmrights(Ps_Group, Me.Text)
         'read & write right 
-        TBarMgr.Tools(btnnew).SharedProps.Enabled = can_write
+        TBarMgr.Tools("TBNew").SharedProps.Enabled = RightsVar.Kadd
         ' Delete needs both enable_btn to be exactly the string "1" and can_write. Any other
         ' value, including an empty string, disables it.
-        If (enable_btn = "1") Then
-            TBarMgr.Tools(UBtnDelete).SharedProps.Enabled = can_write
+        If (RightsVar.Kdel) Then
+            TBarMgr.Tools("TBDelete").SharedProps.Enabled = RightsVar.Kadd
         Else
-            TBarMgr.Tools(UBtnDelete).SharedProps.Enabled = False
+            TBarMgr.Tools("TBDelete").SharedProps.Enabled = False
         End If
 
     End Sub

@@ -1,22 +1,26 @@
 Partial Public Class FrmSupplier
     Inherits System.Windows.Forms.Form
 
-    Dim Clsf As WELTEVIK
-    Dim FSKPGUser As WELTEVIKUser
+    Dim Clsf As New WELTEVIK
+    Dim FSKPGUser As New WELTEVIKUser
+    ' The group value and save flag the stand-in numbers below are compared with, and the part of
+    ' the supplier list's table name (0001CM<CusKode>01SupD).
+    Dim UsrGrp, BtnSave As Integer
+    Dim CusKode As String = ""
     Dim Removerow As Boolean
     Dim CKodeSup, CNamaSup, CAddrSup, CPersonSup, CCitySup, CPosSup, CTlpSup, CFaxSup As String
     Dim CWebSup, CEmailSup, CCountrySup As String
 
     Private Sub FrmSupplier_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' Rights are loaded before the toolbar states below are set.
-        FSKPGUser.F_frmrights(User, 87167)
+        FSKPGUser.F_frmrights(Ps_Group, 87167)
         ' CBool turns any nonzero integer into True, so each CBool(...) in this form enables its
         ' control.
-        Me.TBarMgr.Tools("BtnINew").SharedProps.Enabled = CBool(179)
+        Me.TBarMgr.Tools("TBNew").SharedProps.Enabled = CBool(179)
         If UsrGrp = 171 Then
-            Me.TBarMgr.Tools("BtnIDlt").SharedProps.Enabled = CBool(179)
+            Me.TBarMgr.Tools("TBDelete").SharedProps.Enabled = CBool(179)
         Else
-            Me.TBarMgr.Tools("BtnIDlt").SharedProps.Enabled = CBool(171)
+            Me.TBarMgr.Tools("TBDelete").SharedProps.Enabled = CBool(171)
         End If
 
         Removerow = CBool(171)
@@ -63,8 +67,8 @@ Partial Public Class FrmSupplier
     End Sub
 
     Sub Pclear()
-        Me.TBarMgr.Tools("BtnIDlt").SharedProps.Enabled = CBool(171)
-        Me.TBarMgr.Tools("BtnIPrint").SharedProps.Enabled = CBool(179)
+        Me.TBarMgr.Tools("TBDelete").SharedProps.Enabled = CBool(171)
+        Me.TBarMgr.Tools("TBPrint").SharedProps.Enabled = CBool(179)
 
         Me.ErrProv.Clear()
         Removerow = CBool(179)
@@ -124,8 +128,8 @@ Partial Public Class FrmSupplier
 
         Me.TBoxKode.Enabled = CBool(179)
         Removerow = CBool(171)
-        Me.TBarMgr.Tools("BtnIDlt").SharedProps.Enabled = CBool(179)
-        Me.TBarMgr.Tools("BtnIPrint").SharedProps.Enabled = CBool(171)
+        Me.TBarMgr.Tools("TBDelete").SharedProps.Enabled = CBool(179)
+        Me.TBarMgr.Tools("TBPrint").SharedProps.Enabled = CBool(171)
 
         Me.ErrProv.Clear()
         Me.TBoxKode.Text = ""
@@ -136,7 +140,7 @@ Partial Public Class FrmSupplier
     Sub Ptampil()
         Me.Cursor = Cursors.WaitCursor
         Dim ConX As New MySql.Data.MySqlClient.MySqlConnection
-        ConX = Clsf.F_con(Svr, DB, Uid, Pass)
+        ConX = Clsf.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Rows are cleared before the query runs, so a failed load leaves the grid empty, not
         ' stale.
         DTSup.Rows.Clear()

@@ -4,12 +4,18 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSupplier
     Inherits System.Windows.Forms.Form
 
+    ' The company (kodept), user and date the save stamps on a supplier; the code last picked.
+    Dim kodept As String = Ps_comID
+    Dim system1 As String = Ps_User
+    Dim tglsystem As String = Format(Now, "yyyy-MM-dd")
+    Dim kodeTerpilih As String
+
     ''' <summary>
     ''' Saves the supplier in the given mode. New records get a generated code, edits send only the
     ''' fields that changed, and the mode checked at 56 runs a single statement keyed on code and
     ''' kodept.
     ''' </summary>
-    Private Sub Simpan(mode As String)
+    Private Sub pdeler(mode As String)
         Dim SP As String
 
         Cursor = Cursors.WaitCursor
@@ -17,7 +23,7 @@ Partial Public Class FrmSupplier
         Dim ada As Boolean = False
         ' VB evaluates "Text.Trim <> "" = False" left to right, so this is true when the code is
         ' blank. The check is skipped for new records because their code is generated at 52.
-        If TBoxKode.Text.Trim <> "" = False And baru = False Then
+        If TBoxKode.Text.Trim <> "" = False And VisInputData = True Then
             ErrProv.SetError(TBoxKode, Bahasa.cbe55709bfe1130adde3c11a816f56017(145033))
             ada = True
         End If
@@ -29,7 +35,7 @@ Partial Public Class FrmSupplier
 
         ' Stops before opening a connection when validation failed. New records never reach the
         ' statement at 56, because it needs an existing code.
-        If ada = True Or (baru = True And mode = Bahasa.cbe55709bfe1130adde3c11a816f56017(27482)) Then
+        If ada = True Or (VisInputData = False And mode = Bahasa.cbe55709bfe1130adde3c11a816f56017(27482)) Then
             Cursor = Cursors.Default
             Exit Sub
 
@@ -38,7 +44,7 @@ Partial Public Class FrmSupplier
         Dim con = New MySqlConnection
         Dim cmd As New MySqlCommand
 
-        con = F_con(dbhost, dbuser, dbpass, dbname)
+        con = Clsf.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         SP = ""
         Try
@@ -49,8 +55,8 @@ Partial Public Class FrmSupplier
             Dim angka As Integer
             ' Generation runs only after the connection opens, and it overwrites anything typed in
             ' TBoxKode.
-            If baru = True Then
-                angka = F_Generate(kodept, Bahasa.cbe55709bfe1130adde3c11a816f56017(145123))
+            If VisInputData = False Then
+                angka = FungsiTra.F_Generate(kodept, Bahasa.cbe55709bfe1130adde3c11a816f56017(145123))
                 ' A zero from F_Generate is treated as failure, so nothing is saved.
                 If angka = 0 Then
                     MessageBox.Show(Bahasa.cbe55709bfe1130adde3c11a816f56017(145130))
@@ -75,7 +81,7 @@ Partial Public Class FrmSupplier
 
 
             Else
-                If baru = True Then
+                If VisInputData = False Then
                     ' The values are concatenated in a fixed sequence: system1, tglsystem, kodept,
                     ' code, name, address, city, postal code, phone, fax, web, email, contact
                     ' person, country. The statement text around them must list its columns in
@@ -85,7 +91,7 @@ Partial Public Class FrmSupplier
                     ' Each field is compared with its *Lama value and added only if it differs.
                     ' The first changed field opens the clause list, and later ones use the
                     ' continuation fragment.
-                    If TBoxNama.Text <> namaLama Then
+                    If TBoxNama.Text <> NmSpplr Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(141405) + MySqlHelper.EscapeString(TBoxNama.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -94,7 +100,7 @@ Partial Public Class FrmSupplier
                         End If
                     End If
 
-                    If TBoxPerson.Text <> personLama Then
+                    If TBoxPerson.Text <> fpersonBeforeEdit Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(141705) + MySqlHelper.EscapeString(TBoxPerson.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -104,7 +110,7 @@ Partial Public Class FrmSupplier
                     End If
 
 
-                    If TBoxalamat.Text <> alamatLama Then
+                    If TBoxalamat.Text <> Almt Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(141441) + MySqlHelper.EscapeString(TBoxalamat.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -113,7 +119,7 @@ Partial Public Class FrmSupplier
                         End If
                     End If
 
-                    If TBoxKota.Text <> kotaLama Then
+                    If TBoxKota.Text <> Kota Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(141477) + MySqlHelper.EscapeString(TBoxKota.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -122,7 +128,7 @@ Partial Public Class FrmSupplier
                         End If
                     End If
 
-                    If TBoxPos.Text <> posLama Then
+                    If TBoxPos.Text <> KdPos Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(141513) + MySqlHelper.EscapeString(TBoxPos.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -131,7 +137,7 @@ Partial Public Class FrmSupplier
                         End If
                     End If
 
-                    If TBoxTlp.Text <> tlpLama Then
+                    If TBoxTlp.Text <> Tlpn Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(141545) + MySqlHelper.EscapeString(TBoxTlp.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -140,7 +146,7 @@ Partial Public Class FrmSupplier
                         End If
                     End If
 
-                    If TBoxFax.Text <> faxLama Then
+                    If TBoxFax.Text <> Fax Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(141585) + MySqlHelper.EscapeString(TBoxFax.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -149,7 +155,7 @@ Partial Public Class FrmSupplier
                         End If
                     End If
 
-                    If TBoxWeb.Text <> webLama Then
+                    If TBoxWeb.Text <> WebSpplr Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(141617) + MySqlHelper.EscapeString(TBoxWeb.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -158,7 +164,7 @@ Partial Public Class FrmSupplier
                         End If
                     End If
 
-                    If TBoxEmail.Text <> emailLama Then
+                    If TBoxEmail.Text <> Email Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(141665) + MySqlHelper.EscapeString(TBoxEmail.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -167,7 +173,7 @@ Partial Public Class FrmSupplier
                         End If
                     End If
 
-                    If TBoxNegara.Text <> negaraLama Then
+                    If TBoxNegara.Text <> Country Then
                         If SP.Trim <> "" = False Then
                             SP = Bahasa.cbe55709bfe1130adde3c11a816f56017(145594) + MySqlHelper.EscapeString(TBoxNegara.Text) & Bahasa.cbe55709bfe1130adde3c11a816f56017(2759)
                         Else
@@ -224,9 +230,9 @@ Partial Public Class FrmSupplier
     Private Sub GridSupplier_AfterRowActivate(sender As Object, e As EventArgs) Handles GridSupplier.AfterRowActivate
         ' The first cell holds the supplier code used as the lookup key. Rows whose first cell is
         ' empty do not load anything.
-        If GridSupplier.ActiveRow.Cells(0).Text <> "" Then
+        If GridSupplier.ActiveRow.Cells(1).Text <> "" Then
 
-            ptampil2(GridSupplier.ActiveRow.Cells(0).Text)
+            ptampil2(GridSupplier.ActiveRow.Cells(1).Text)
         End If
     End Sub
 End Class

@@ -3,14 +3,28 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSupplier
     Inherits System.Windows.Forms.Form
 
-    Private KonknGen As WELTEVIK
+    Private KonknGen As New WELTEVIK
     Dim VisInputData As Boolean
     Dim NPWPEd, NmSpplr, Almt, Kota, KdPos, Tlpn, Fax, WebSpplr, Email, Country As String
     Dim tgl As DateTime
 
+    ' The designer's tools (TBNew, TBSave, TBDelete) and the flag values ptampil2 and the box
+    ' handlers set and compare; the supplier table's name parts (<master>supplier<ContrlDta>).
+    Private Class ngTxtbok
+        Public Const Add As String = "TBNew"
+        Public Const Edit As String = "TBDelete"
+        Public Const Save As String = "TBSave"
+        Public Const drow As Boolean = True
+        Public Const PlaceOrd As Boolean = True
+    End Class
+    Private Class ngTBL
+        Public Const master As String = ""
+        Public Const ContrlDta As String = ""
+    End Class
+
     Public Sub ptampil2(ByVal strkey As String)
         Dim MyConn As New MySqlConnection
-        MyConn = KonknGen.F_con(ngTBL.Host, ngTBL.User, ngTBL.Pwd, ngTBL.Port)
+        MyConn = KonknGen.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' These are set before the query, so they apply even when no row is found or the query
         ' fails.
         TBarMgr.Tools(ngTxtbok.Add).SharedProps.Enabled = ngTxtbok.drow
@@ -64,7 +78,7 @@ Partial Public Class FrmSupplier
                 ' Set only when at least one row was read. This marks the form as holding a loaded
                 ' record, which the edit-mode checks rely on.
                 VisInputData = ngTxtbok.drow
-                If CaraInput = ngTxtbok.PlaceOrd Then
+                If RightsVar.Kadd = ngTxtbok.PlaceOrd Then
                     TBarMgr.Tools(ngTxtbok.Add).SharedProps.Enabled = ngTxtbok.drow
                 End If
 
@@ -110,11 +124,11 @@ Partial Public Class FrmSupplier
             Case Else
                 If DtpTgl.Value <> tgl Then
                     If VisInputData Then
-                        If CaraInputEdit = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kedit = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     Else
-                        If CaraInputBaru = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kadd = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     End If
@@ -126,11 +140,11 @@ Partial Public Class FrmSupplier
         ' Unlike the KeyUp handler, this compares against the date part of tgl only.
         If DtpTgl.Value <> tgl.Date Then
             If VisInputData Then
-                If CaraInputEdit = ngTxtbok.PlaceOrd Then
+                If RightsVar.Kedit = ngTxtbok.PlaceOrd Then
                     TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                 End If
             Else
-                If CaraInputBaru = ngTxtbok.PlaceOrd Then
+                If RightsVar.Kadd = ngTxtbok.PlaceOrd Then
                     TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                 End If
             End If
@@ -150,11 +164,11 @@ Partial Public Class FrmSupplier
                     ' A loaded record is gated by CaraInputEdit; otherwise the form counts as new
                     ' input and is gated by CaraInputBaru.
                     If VisInputData Then
-                        If CaraInputEdit = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kedit = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     Else
-                        If CaraInputBaru = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kadd = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     End If
@@ -173,11 +187,11 @@ Partial Public Class FrmSupplier
             Case Else
                 If TBoxalamat.Text <> Almt Then
                     If VisInputData Then
-                        If CaraInputEdit = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kedit = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     Else
-                        If CaraInputBaru = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kadd = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     End If
@@ -196,11 +210,11 @@ Partial Public Class FrmSupplier
             Case Else
                 If TBoxKota.Text <> Kota Then
                     If VisInputData Then
-                        If CaraInputEdit = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kedit = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     Else
-                        If CaraInputBaru = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kadd = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     End If
@@ -219,11 +233,11 @@ Partial Public Class FrmSupplier
             Case Else
                 If TBoxPos.Text <> KdPos Then
                     If VisInputData Then
-                        If CaraInputEdit = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kedit = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     Else
-                        If CaraInputBaru = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kadd = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     End If
@@ -242,11 +256,11 @@ Partial Public Class FrmSupplier
             Case Else
                 If TBoxTlp.Text <> Tlpn Then
                     If VisInputData Then
-                        If CaraInputEdit = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kedit = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     Else
-                        If CaraInputBaru = ngTxtbok.PlaceOrd Then
+                        If RightsVar.Kadd = ngTxtbok.PlaceOrd Then
                             TBarMgr.Tools(ngTxtbok.Save).SharedProps.Enabled = ngTxtbok.drow
                         End If
                     End If

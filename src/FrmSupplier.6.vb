@@ -33,16 +33,16 @@ Partial Public Class FrmSupplier
             Case Else
                 ' These handlers only ever switch Save on, never off, so typing the old text back
                 ' leaves it enabled.
-                If TBoxFax.Text <> ffaxBeforeEdit Then
-                    If IsNew Then
+                If TBoxFax.Text <> Fax Then
+                    If Not VisInputData Then
                         ' A right counts as granted only when its flag is exactly 1. Any other
                         ' value leaves Save as it was.
-                        If AppState.AddAccess = 1 Then
-                            TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                        If RightsVar.Kadd Then
+                            TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                             Return
                         End If
-                    ElseIf AppState.EditAccess = 1 Then
-                        TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                    ElseIf RightsVar.Kedit Then
+                        TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -59,13 +59,13 @@ Partial Public Class FrmSupplier
                 TBoxFax.Focus()
             Case Else
                 If TBoxPerson.Text <> fpersonBeforeEdit Then
-                    If IsNew Then
-                        If AppState.AddAccess = 1 Then
-                            TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                    If Not VisInputData Then
+                        If RightsVar.Kadd Then
+                            TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                             Return
                         End If
-                    ElseIf AppState.EditAccess = 1 Then
-                        TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                    ElseIf RightsVar.Kedit Then
+                        TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -78,14 +78,14 @@ Partial Public Class FrmSupplier
             Case Keys.Down
                 TBoxPerson.Focus()
             Case Else
-                If TBoxPerson.Text <> fpersonBeforeEdit Then
-                    If IsNew Then
-                        If AppState.AddAccess = 1 Then
-                            TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                If TBoxNegara.Text <> Country Then
+                    If Not VisInputData Then
+                        If RightsVar.Kadd Then
+                            TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                             Return
                         End If
-                    ElseIf AppState.EditAccess = 1 Then
-                        TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                    ElseIf RightsVar.Kedit Then
+                        TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -101,14 +101,14 @@ Partial Public Class FrmSupplier
             Case Keys.Down
                 TBoxNegara.Focus()
             Case Else
-                If TBoxWeb.Text <> fwebBeforeEdit Then
-                    If IsNew Then
-                        If AppState.AddAccess = 1 Then
-                            TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                If TBoxWeb.Text <> WebSpplr Then
+                    If Not VisInputData Then
+                        If RightsVar.Kadd Then
+                            TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                             Return
                         End If
-                    ElseIf AppState.EditAccess = 1 Then
-                        TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                    ElseIf RightsVar.Kedit Then
+                        TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -124,14 +124,14 @@ Partial Public Class FrmSupplier
             Case Keys.Down
                 TBoxWeb.Focus()
             Case Else
-                If TBoxEmail.Text <> femailBeforeEdit Then
-                    If IsNew Then
-                        If AppState.AddAccess = 1 Then
-                            TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                If TBoxEmail.Text <> Email Then
+                    If Not VisInputData Then
+                        If RightsVar.Kadd Then
+                            TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                             Return
                         End If
-                    ElseIf AppState.EditAccess = 1 Then
-                        TBarMgr.Tools(aSave).SharedProps.Enabled = True
+                    ElseIf RightsVar.Kedit Then
+                        TBarMgr.Tools("TBSave").SharedProps.Enabled = True
                     End If
                 End If
         End Select

@@ -92,7 +92,6 @@ Public Class FrmSupplierPrint
         ' Only user level "001" may print or export; other levels can view only. This is set again
         ' on every preview.
         If Ps_ID10 = "001" Then
-
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
         Else

@@ -131,27 +131,27 @@ Partial Class FrmTT
         UltraToolbar1.NonInheritedTools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {ButtonTool1, ButtonTool2, ButtonTool3, ButtonTool4, ButtonTool5})
         UltraToolbar1.Text = "TBar"
         Me.TBarMgr.Toolbars.AddRange(New Infragistics.Win.UltraWinToolbars.UltraToolbar() {UltraToolbar1})
-        Appearance6.Image = Global.WELTEVIK.My.Resources.DBGlobal.gbrnew
+        Appearance6.Image = Global.WELTEVIK.My.Resources.gbrnew
         ButtonTool6.SharedPropsInternal.AppearancesSmall.Appearance = Appearance6
         ButtonTool6.SharedPropsInternal.Caption = "BtnBaru"
         ButtonTool6.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlB
         ButtonTool6.SharedPropsInternal.ToolTipText = "Masukan Data Baru (Ctrl+B)"
-        Appearance7.Image = Global.WELTEVIK.My.Resources.DBGlobal.gbrsave
+        Appearance7.Image = Global.WELTEVIK.My.Resources.gbrsave
         ButtonTool7.SharedPropsInternal.AppearancesSmall.Appearance = Appearance7
         ButtonTool7.SharedPropsInternal.Caption = "BtnSimpan"
         ButtonTool7.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlS
         ButtonTool7.SharedPropsInternal.ToolTipText = "Simpan Data (Ctrl+S)"
-        Appearance8.Image = Global.WELTEVIK.My.Resources.DBGlobal.gbrdelete
+        Appearance8.Image = Global.WELTEVIK.My.Resources.gbrdelete
         ButtonTool8.SharedPropsInternal.AppearancesSmall.Appearance = Appearance8
         ButtonTool8.SharedPropsInternal.Caption = "BtnDel"
         ButtonTool8.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlH
         ButtonTool8.SharedPropsInternal.ToolTipText = "Hapus Data (Ctrl+H)"
-        Appearance9.Image = Global.WELTEVIK.My.Resources.DBGlobal.gbrPrint
+        Appearance9.Image = Global.WELTEVIK.My.Resources.gbrPrint
         ButtonTool9.SharedPropsInternal.AppearancesSmall.Appearance = Appearance9
         ButtonTool9.SharedPropsInternal.Caption = "BtnPrint"
         ButtonTool9.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlP
         ButtonTool9.SharedPropsInternal.ToolTipText = "Print Data (Ctrl+P)"
-        Appearance10.Image = Global.WELTEVIK.My.Resources.DBGlobal.gbrexit
+        Appearance10.Image = Global.WELTEVIK.My.Resources.gbrexit
         ButtonTool10.SharedPropsInternal.AppearancesSmall.Appearance = Appearance10
         ButtonTool10.SharedPropsInternal.Caption = "BtnExit"
         ButtonTool10.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlE

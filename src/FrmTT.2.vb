@@ -12,23 +12,25 @@ Imports Infragistics.Win.UltraWinEditors
 Partial Public Class FrmTT
     Inherits System.Windows.Forms.Form
 
-    Dim UsrCode As WELTEVIKUser
+    Dim UsrCode As New WELTEVIKUser
+    ' The user a loaded receipt belongs to (none loaded: nobody).
+    Dim uname As String = ""
 
     ''' <summary>
     ''' Button states are recomputed every time the form gets focus, so they always reflect the
     ''' current values of c_user, kdkd1 and kdkd3 rather than those at load time.
     ''' </summary>
     Private Sub FrmPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        UsrCode.F_frmrights(c_user, kdkd2)
+        UsrCode.F_frmrights(Ps_ID10, Me.Name)
 
         ' "BtnSave" and "BtnDelete" must match the tool keys defined on TBarMgr.
-        TBarMgr.Tools("BtnSave").SharedProps.Enabled = kdkd1
+        TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = RightsVar.Kadd
         ' When c_user equals uname, delete follows the same flag as save (kdkd1); otherwise it
         ' follows kdkd3.
-        If c_user = uname Then
-            TBarMgr.Tools("BtnDelete").SharedProps.Enabled = kdkd1
+        If Ps_User = uname Then
+            TBarMgr.Tools("BtnDel").SharedProps.Enabled = RightsVar.Kadd
         Else
-            TBarMgr.Tools("BtnDelete").SharedProps.Enabled = kdkd3
+            TBarMgr.Tools("BtnDel").SharedProps.Enabled = RightsVar.Kdel
         End If
     End Sub
 

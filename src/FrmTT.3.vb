@@ -2,8 +2,20 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmTT
     Inherits System.Windows.Forms.Form
 
-    Dim WELTEVIK As WELTEVIK
-    Dim WELTEVIKUser As WELTEVIKUser
+    Dim WELTEVIK As New WELTEVIK
+    Dim WELTEVIKUser As New WELTEVIKUser
+    ' On/off of the tools, the number box's tip, the customer columns (the combo's and ms_cus's),
+    ' the pieces of the customer query, the supervisor level, the messages, the delete mode and
+    ' the browse keys.
+    Const TFControlADD As Boolean = True, TFControlSave As Boolean = True, TFControlPrint As Boolean = True
+    Const TFPlsComNo As String = "Tekan F1 untuk mencari nomor", TFKosong As String = ""
+    Const TFPL As String = "NmCus", TFField As String = "KdCus", TFCusName As String = "NmCus", TFCusNo As String = "KdCus"
+    Const TFCusnm As String = "cus_nama", TFCust As String = "cus_kode", TFVIEWCOST As String = "BtnSimpan"
+    Const TFSlct As String = "SELECT * FROM ", TFTable As String = ".", TFWhere As String = " WHERE ", TFActive0 As String = "nonaktif=0", VBLEVELSPV As Integer = 2
+    Const VBCTCENZOR As String = "User tidak mempunyai hak transaksi...", TFErn As String = "Terjadi Kesalahan : "
+    Const VBC1 As String = "Apakah betul data transaksi ini akan dihapus ?", VBC3 As String = "Message", VBC4 As String = "Ubah"
+    Const TFtranno As String = "tt", TFTranno0 As String = "tt"
+    Dim strbrwno, str1, str2, str3, str4, str5, str6, str7, str8, str9, str10, str11, str12, str13, str14, str15 As String
     Dim kondisi As Boolean
     Dim strSelect, namadoc As String
     Dim cmddb As MySql.Data.MySqlClient.MySqlCommand
@@ -11,14 +23,14 @@ Partial Public Class FrmTT
     Private mydate As Date
 
     Private Sub FrmPO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        WELTEVIKUser.F_frmrights(usergroupid, Me)
+        WELTEVIKUser.F_frmrights(Ps_ID10, Me.Name)
         ''untuk toolbar
-        TBarMgr.Tools(TFControlADD).SharedProps.Enabled = TFControlADD
-        TBarMgr.Tools(TFControlSave).SharedProps.Enabled = TFControlSave
-        If intfprint = TFControlADD Then
-            TBarMgr.Tools(TFControlPrint).SharedProps.Enabled = TFControlPrint
+        TBarMgr.Tools("BtnBaru").SharedProps.Enabled = TFControlADD
+        TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = TFControlSave
+        If Ps_ap11 = TFControlADD Then
+            TBarMgr.Tools("BtnPrint").SharedProps.Enabled = TFControlPrint
         Else
-            TBarMgr.Tools(TFControlPrint).SharedProps.Enabled = TFControlADD
+            TBarMgr.Tools("BtnPrint").SharedProps.Enabled = TFControlADD
         End If
         ''untuk tips pada toolbar
         TTips.SetToolTip(TBoxNo, TFPlsComNo)
@@ -37,10 +49,10 @@ Partial Public Class FrmTT
         dtcus.Columns.Add(dctk)
         dtcus.Columns.Add(dccus)
         Dim cnalamatm As New MySql.Data.MySqlClient.MySqlConnection
-        cnalamatm = WELTEVIK.F_con(HHost, HPORT, HUid, HPW)
+        cnalamatm = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             cnalamatm.Open()
-            strSelect = TFSlct & koneksi_db2 & TFTable & "ms_cus" & TFWhere & TFActive0
+            strSelect = TFSlct & SvrDB_ & TFTable & "ms_cus" & TFWhere & TFActive0
             cmddb = New MySql.Data.MySqlClient.MySqlCommand(strSelect, cnalamatm)
             Dim da4 As MySql.Data.MySqlClient.MySqlDataReader = cmddb.ExecuteReader
             Do While da4.Read()
@@ -54,10 +66,10 @@ Partial Public Class FrmTT
             da4.Close()
             ' The supervisor check runs only for a non-blank user. With no user, the cost tool
             ' keeps its designer visibility and no message appears.
-            If HUser.Trim <> "" Then
+            If Ps_ID.Trim <> "" Then
                 strSelect = TFSlct & "userlevel" & TFWhere & "userid=@userid and levelid=" & VBLEVELSPV
                 cmddb = New MySql.Data.MySqlClient.MySqlCommand(strSelect, cnalamatm)
-                cmddb.Parameters.AddWithValue("@userid", HUser)
+                cmddb.Parameters.AddWithValue("@userid", Ps_ID)
                 da4 = cmddb.ExecuteReader
                 Do While da4.Read()
                     ' The query already filters on VBLEVELSPV, so only the first matching row is
@@ -103,20 +115,20 @@ Partial Public Class FrmTT
             Case 0
                 Pclear()
             Case 1
-                Pnew("")
+                Psimpan("")
             Case 2
                 Dim confirm As Int32
                 ' No is the default button, so pressing Enter does not save.
                 confirm = MessageBox.Show(VBC1, VBC3, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                 If confirm = DialogResult.Yes Then
-                    Pnew(VBC4)
+                    Psimpan(VBC4)
                 End If
             Case 3
                 Dim pBukti As FrmTTPrint = New FrmTTPrint
                 ' The print form opens as a child of this form's MDI parent.
                 Dim f As FrmMain = MdiParent
                 pBukti.strcons = TBoxCons.Text
-                pBukti.intfprint = intfprint
+                pBukti.intfprint = Ps_ap11
                 pBukti.MdiParent = f
                 pBukti.Show()
             Case 4
@@ -125,8 +137,8 @@ Partial Public Class FrmTT
     End Sub
 
     Public Sub Pclear()
-        TBarMgr.Tools(TFControlADD).SharedProps.Enabled = TFControlADD
-        TBarMgr.Tools(TFControlSave).SharedProps.Enabled = TFControlADD
+        TBarMgr.Tools("BtnBaru").SharedProps.Enabled = TFControlADD
+        TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = TFControlADD
         ErrProv.Clear()
         kondisi = TFControlADD
         TBoxNo.Text = ""

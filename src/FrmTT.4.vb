@@ -3,7 +3,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmTT
     Inherits System.Windows.Forms.Form
 
-    Dim Clsutama As WELTEVIK
+    Dim Clsutama As New WELTEVIK
+    ' The receipts' table.
+    Const TNTRx As String = "tandaterima"
     Dim MyConnection As MySqlConnection
     Dim Cmd As MySqlCommand
     Dim StrSql As String
@@ -18,10 +20,10 @@ Partial Public Class FrmTT
     ''' sales invoices that still have an unpaid balance.
     ''' </summary>
     Public Function FTampil0(ByVal strtrno As String)
-        TBarMgr.Tools("Tambah").SharedProps.Enabled = True
-        TBarMgr.Tools("Ubah").SharedProps.Enabled = True
+        TBarMgr.Tools("BtnBaru").SharedProps.Enabled = True
+        TBarMgr.Tools("BtnDel").SharedProps.Enabled = True
         Me.Cursor = Cursors.WaitCursor
-        MyConnection = Clsutama.F_con(VSvrNm, VDbs, vuser, vpassword)
+        MyConnection = Clsutama.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         StrSql = "SELECT TrNo, TrTgl, RefCus, RefSls FROM " & TNTRx & " WHERE TrNo = @TrNo"
         ' Reset so that a number with no matching row leaves AddOrEdit empty, and the Ubah check
         ' further down does not pass.
@@ -135,8 +137,8 @@ Partial Public Class FrmTT
         MyConnection.Close()
 
         If varumum = True Then
-            If AddOrEdit <> "" And vLevelSistem = 1 Then
-                TBarMgr.Tools("Ubah").SharedProps.Enabled = True
+            If AddOrEdit <> "" And Ps_ap11 = 1 Then
+                TBarMgr.Tools("BtnDel").SharedProps.Enabled = True
             End If
         End If
         ' Reached even after a caught error, so the cursor is always restored.

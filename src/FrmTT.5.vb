@@ -2,7 +2,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmTT
     Inherits Form
 
-    Private c67c8a199cc18d781150e69619d08de9d As WELTEVIK
+    Private c67c8a199cc18d781150e69619d08de9d As New WELTEVIK
+    ' A piece of the open invoices' query.
+    Dim gSqlPart As String = ""
 
     Private c843c693983e78a2e1683c91941889327 As MySqlConnection
     Private c2410580ef1b5b08058a1f803172b0b89 As String
@@ -17,7 +19,7 @@ Partial Public Class FrmTT
         TBarMgr.Tools(K0000).SharedProps.Enabled = K0001
         TBarMgr.Tools(K0002).SharedProps.Enabled = K0003
         Me.Cursor = Cursors.WaitCursor
-        c843c693983e78a2e1683c91941889327 = c67c8a199cc18d781150e69619d08de9d.F_con(gserver, guser, gpwd, gdb)
+        c843c693983e78a2e1683c91941889327 = c67c8a199cc18d781150e69619d08de9d.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         cee5045afb4c700f9c756edba263988ef = ""
 
         Dim KRD As MySqlDataReader
@@ -74,7 +76,7 @@ Partial Public Class FrmTT
         Me.Cursor = Cursors.Default
         ' The tool is re-enabled only when at least one row was added and the user has the
         ' matching role.
-        If kRecCount And gUserrole = K0045 Then
+        If kRecCount And Ps_ap11 = K0045 Then
             TBarMgr.Tools(K0046).SharedProps.Enabled = K0047
         End If
         Return kRecCount

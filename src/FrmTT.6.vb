@@ -3,6 +3,17 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class FrmTT
     Inherits System.Windows.Forms.Form
 
+    ' The open period's answer, the messages, the customer picked, the new receipt's state, the
+    ' connection and command, the date format, the number's prefix and length, the tables and the
+    ' values loaded last, which an edit is compared with.
+    Const RegEx As String = "", Peg As String = "Tanggal ", NonAktif As String = " diluar periode yang aktif", Pl As String = "Pilih customer terlebih dahulu"
+    Const TglSal As String = "Pengisian Periode Transaksi Tidak Sesuai", PindahTgl As String = "Nomor transaksi gagal dibuat"
+    Const NoSukses As String = " No. ", Berhasil As String = " telah dihapus", tersimpan As String = " telah disimpan", Gagal As String = "Gagal Simpan Data, "
+    Const BlnThn As String = "yyyy-MM-dd", Tprefix As String = "TT", Panjang As String = "5", Ta As String = "tandaterima", TfTt As String = "tt"
+    Dim Idcus As String, Baru As Boolean = True, NoAwal As String = ""
+    Dim cm As MySqlCommand, Sql As String, kon As MySqlConnection, Konek As New WELTEVIK
+    Dim TglAwal As Date, Dari As String = ""
+
     Private Sub Psimpan(ByVal st As String)
         Me.Cursor = Cursors.WaitCursor
         Dim salah As Boolean = False
@@ -31,7 +42,7 @@ Partial Public Class FrmTT
 
         If Not salah Then
             cm = New MySqlCommand(Sql, kon)
-            kon = CType(Konek.F_con(Lingkungan, Ukode, Uname, Usandi), MySqlConnection)
+            kon = CType(Konek.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
             Sql = ""
             Dim Idd As Integer
             Dim no As String

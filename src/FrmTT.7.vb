@@ -2,7 +2,11 @@ Partial Public Class FrmTT
     Inherits System.Windows.Forms.Form
 
     Private StatComp As Boolean
-    Private Dt0 As DataTable
+    Private Dt0 As New DataTable
+    ' The browse key, FTampil0's answer for a number not found and its message, the save tool,
+    ' and the levels that lock saving.
+    Const CSlct As String = "tt", PMode As Boolean = False, CWrng0 As String = "No tidak ada", CTlSv As String = "BtnSimpan"
+    Const U2 As Integer = 2, U3 As Integer = 3
     Private Eskalasi As String
     Private ValCBo As String
     Private Jamx0 As String
@@ -23,7 +27,7 @@ Partial Public Class FrmTT
                     TBoxNo.Focus()
                     Exit Sub
                 End If
-            ElseIf UCU = U3 And StatComp Then
+            ElseIf Ps_ap11 = U3 And StatComp Then
                 TBarMgr.Tools(CTlSv).SharedProps.Enabled = False
             End If
             DtpTgl.Focus()
@@ -52,11 +56,11 @@ Partial Public Class FrmTT
             ' With StatComp set, only U3 locks save. Without it, only U2 locks, and only when
             ' Eskalasi > U3.
             If StatComp Then
-                If UCU = U3 Then
+                If Ps_ap11 = U3 Then
                     TBarMgr.Tools(CTlSv).SharedProps.Enabled = False
                     Exit Sub
                 End If
-            ElseIf UCU = U2 And Eskalasi > U3 Then
+            ElseIf Ps_ap11 = U2 And Eskalasi > U3 Then
                 TBarMgr.Tools(CTlSv).SharedProps.Enabled = False
             End If
         End If
@@ -78,7 +82,7 @@ Partial Public Class FrmTT
                 Next
                 If Cek.Trim <> "" Then
                     ' The reload uses column 2 of the combo's active row, not the Dt0 row.
-                    If Not FTampil1(CboCus.ActiveRow.Cells(2).Value) Then
+                    If Not FTampil1(CboCus.ActiveRow.Cells(0).Value) Then
                         Pclear()
                         CboCus.Focus()
                         Exit Sub
@@ -97,17 +101,17 @@ Partial Public Class FrmTT
                 For i As Integer = 0 To CboCus.Rows.Count - 1
                     If CboCus.Text.Trim = CboCus.Rows(i).Cells(0).Value.ToString.Trim Then
 
-                        If ValCBo = CboCus.Rows(i).Cells(2).Value Then
+                        If ValCBo = CboCus.Rows(i).Cells(0).Value Then
                             Exit For
                         Else
-                            If Not ((UCU = U3 And StatComp) Or (UCU = U2 And StatComp = False And Eskalasi > U2)) Then
+                            If Not ((Ps_ap11 = U3 And StatComp) Or (Ps_ap11 = U2 And StatComp = False And Eskalasi > U2)) Then
                                 Exit For
                             Else
                                 ' Save is locked before the reload is tried. A failed reload also
                                 ' clears the form.
                                 TBarMgr.Tools(CTlSv).SharedProps.Enabled = False
                                 If StatComp Then
-                                    If Not FTampil1(CboCus.Rows(i).Cells(2).Value) Then
+                                    If Not FTampil1(CboCus.Rows(i).Cells(0).Value) Then
                                         Pclear()
                                         CboCus.Focus()
                                         Exit Sub
@@ -134,15 +138,15 @@ Partial Public Class FrmTT
             For i As Integer = 0 To CboCus.Rows.Count - 1
                 If CboCus.Text.Trim = CboCus.Rows(i).Cells(0).Value.ToString.Trim Then
 
-                    If ValCBo = CboCus.Rows(i).Cells(2).Value Then
+                    If ValCBo = CboCus.Rows(i).Cells(0).Value Then
                         Exit For
                     Else
-                        If Not ((UCU = U3 And StatComp) Or (UCU = U2 And StatComp = False And Eskalasi > U2)) Then
+                        If Not ((Ps_ap11 = U3 And StatComp) Or (Ps_ap11 = U2 And StatComp = False And Eskalasi > U2)) Then
                             Exit For
                         Else
                             TBarMgr.Tools(CTlSv).SharedProps.Enabled = False
                             If StatComp Then
-                                If Not FTampil1(CboCus.Rows(i).Cells(2).Value) Then
+                                If Not FTampil1(CboCus.Rows(i).Cells(0).Value) Then
                                     Pclear()
                                     CboCus.Focus()
                                     Exit Sub
@@ -176,11 +180,11 @@ Partial Public Class FrmTT
             ' Exact comparison with no trimming, so added spaces count as a change.
             If TBoxDari.Text <> Jamx0 Then
                 If StatComp Then
-                    If UCU = U3 Then
+                    If Ps_ap11 = U3 Then
                         TBarMgr.Tools(CTlSv).SharedProps.Enabled = False
                         Exit Sub
                     End If
-                ElseIf UCU = U2 And Eskalasi > U3 Then
+                ElseIf Ps_ap11 = U2 And Eskalasi > U3 Then
                     TBarMgr.Tools(CTlSv).SharedProps.Enabled = False
                 End If
             End If
@@ -193,12 +197,12 @@ Partial Public Class FrmTT
             ' A zero in column 2 locks save for U3 when Eskalasi > U3. Otherwise, for U2, column 3
             ' is reset to zero and save is locked.
             If GridFak.ActiveRow.Cells(2).Value = 0 Then
-                If UCU = U3 And Eskalasi > U3 Then
+                If Ps_ap11 = U3 And Eskalasi > U3 Then
                     ' These handlers only ever disable save. None of them re-enables it.
                     TBarMgr.Tools(CTlSv).SharedProps.Enabled = False
                     Exit Sub
                 End If
-            ElseIf UCU = U2 And Eskalasi > U3 Then
+            ElseIf Ps_ap11 = U2 And Eskalasi > U3 Then
                 GridFak.ActiveRow.Cells(3).Value = 0
                 TBarMgr.Tools(CTlSv).SharedProps.Enabled = False
             End If

@@ -1,7 +1,9 @@
 Partial Public Class FrmTTPO
     Inherits System.Windows.Forms.Form
 
-    Dim ClsUser As WELTEVIKUser
+    Dim ClsUser As New WELTEVIKUser
+    ' The New and Delete tools, and two values the Delete check compares.
+    Dim bt_new1 As String = "Baru", bt_new2 As String = "Hapus", Clsq As String = "", ads As String = ""
 
     ''' <summary>
     ''' Runs every time the window comes forward, so the cursor returns to the number field even if
@@ -19,14 +21,14 @@ Partial Public Class FrmTTPO
         ' Mid is 1-based, so this drops the first four characters of the form name. A length past
         ' the end just returns the rest, so a 7-character name yields characters 5 to 7. A name
         ' shorter than 5 characters yields an empty string.
-        ClsUser.F_frmrights(Mid(Me.Name, 5, Me.Name.Length), ClsWELTEVIK.Jari_2.dsnull)
+        ClsUser.F_frmrights(Ps_Group, Me.Name)
         ' Enabled unless colnew equals tdk. This is read only after the rights call above.
-        Me.TBarMgr.Tools(bt_new1).SharedProps.Enabled = colnew <> tdk
+        Me.TBarMgr.Tools(bt_new1).SharedProps.Enabled = Kadd
 
         If Clsq = ads Then
-            Me.TBarMgr.Tools(bt_new2).SharedProps.Enabled = colnew <> tdk
+            Me.TBarMgr.Tools(bt_new2).SharedProps.Enabled = Kdel
         Else
-            Me.TBarMgr.Tools(bt_new2).SharedProps.Enabled = colnew <> tdk
+            Me.TBarMgr.Tools(bt_new2).SharedProps.Enabled = Kdel
         End If
     End Sub
 

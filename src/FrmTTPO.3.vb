@@ -2,13 +2,16 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmTTPO
     Inherits System.Windows.Forms.Form
 
-    Dim DKP As WELTEVIK
-    Dim objuser As WELTEVIKUser
+    Dim DKP As New WELTEVIK
+    Dim objuser As New WELTEVIKUser
+    ' No extra supplier condition; what the browse dialog leaves behind.
+    Dim mstrkondisi As String = ""
+    Dim mstrpa1, mstrpa2, mstrpa3, mstrpa4, mstrpa5, mstrpa6, mstrpa7, mstrpa8, mstrpa9, mstrpa10, mstrpa11, mstrpa12, mstrpa13, mstrpa14, mstrpa15 As String
     Dim pudian As Boolean
     Dim m_SQL As String
     Dim msg As String
     Dim MSQLCmd As MySqlCommand
-    Dim DTSup As DataTable
+    Dim DTSup As New DataTable
     Dim mstrnmr, mstrtgl, mstrsup, mstrnmrfak As String
     Dim mdtetgl As Date
 
@@ -17,14 +20,14 @@ System.EventArgs) Handles MyBase.Load
         Dim ITfakcari, ITfaknota As DataColumn
         Dim myrow As DataRow
 
-        objuser.F_frmrights(userid, "FrmTTPO")
+        objuser.F_frmrights(Ps_Group, "FrmTTPO")
         TBarMgr.Tools(1).SharedProps.Enabled = True
         TBarMgr.Tools(2).SharedProps.Enabled = False
 
-        If menucabang = 1 Then
-            TBarMgr.Tools(5).SharedProps.Enabled = True
+        If Ps_ap11 = 1 Then
+            TBarMgr.Tools(3).SharedProps.Enabled = True
         Else
-            TBarMgr.Tools(5).SharedProps.Enabled = False
+            TBarMgr.Tools(3).SharedProps.Enabled = False
         End If
 
         TTips.SetToolTip(TBoxNo, "Double klik untuk cari nomor PO")
@@ -47,7 +50,7 @@ System.EventArgs) Handles MyBase.Load
 
 
         Dim mycon As New MySqlConnection
-        mycon = DKP.F_con(servertujuan, usermaster, passwordmaster, dbmaster)
+        mycon = DKP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
 
             mycon.Open()
@@ -67,7 +70,7 @@ System.EventArgs) Handles MyBase.Load
             Loop
             rd.Close()
             ' The branch check runs only when mstrcabang is blank.
-            If mstrcabang.Trim() = "" Then
+            If KodeCabang.Trim() = "" Then
                 m_SQL = "select * from `m-cabang`"
                 MSQLCmd = New MySqlCommand(m_SQL, mycon)
                 rd = MSQLCmd.ExecuteReader
@@ -75,14 +78,14 @@ System.EventArgs) Handles MyBase.Load
                 ' tool 6 as it was.
                 Do While rd.Read
                     If CInt(IIf(IsDBNull(rd("cabkode")) = True, CInt(0), rd("cabkode"))) >= 1 Then
-                        TBarMgr.Tools(6).SharedProps.Visible = True
+                        TBarMgr.Tools(2).SharedProps.Visible = True
                     End If
                     Exit Do
                 Loop
                 rd.Close()
                 ' Tool 6 is made visible only in the loop above, so this message appears when the
                 ' first branch row did not do so.
-                If TBarMgr.Tools(6).SharedProps.Visible = False Then
+                If TBarMgr.Tools(2).SharedProps.Visible = False Then
                     mycon.Close()
                     MessageBox.Show("Master Cabang Tidak Ada Cabang Utama")
                 End If
@@ -110,17 +113,17 @@ System.EventArgs) Handles MyBase.Load
             Case 0
                 Pclear()
             Case 1
-                Psave((""))
+                BtnSave_Click((""))
             Case 2
                 Dim msgboxanswer As DialogResult
                 msgboxanswer = MessageBox.Show("Anda yakin menghapus data ini?", "Konfirmasi", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                 ' Psave with "D" deletes; No is the default button, so pressing Enter cancels.
-                If msgboxanswer = vbYes Then Psave(("D"))
+                If msgboxanswer = vbYes Then BtnSave_Click(("D3"))
             Case 3
                 Dim frprint As New FrmTTPOPrint
                 Dim MDI As FrmMain = CType(Me.MdiParent, FrmMain)
                 frprint.strcons = TBoxCons.Text
-                frprint.intfprint = menucabang
+                frprint.intfprint = Ps_ap11
                 frprint.MdiParent = MDI
                 frprint.Show()
             Case 4

@@ -6,7 +6,9 @@ Imports System.Data.OleDb
 Partial Public Class FrmTTPO
     Inherits System.Windows.Forms.Form
 
-    Dim BL As WELTEVIK
+    Dim BL As New WELTEVIK
+    ' The location of the documents, and whether it is exempt from PPh (0: no).
+    Dim KdLokasi As String = "", LokNonPPH As Integer
     Dim StatusLimit As Boolean
     Dim SQLstring As String
     Dim cmdmy As MySqlCommand
@@ -20,16 +22,16 @@ Partial Public Class FrmTTPO
     Public Function FTampil0(ByVal strtrno As String) As Object
         ' Save and edit stay disabled while loading; edit is re-enabled only by the check after
         ' the connection closes.
-        TBarMgr.Tools(Trim("SimpanSJ")).SharedProps.Enabled = False
-        TBarMgr.Tools(Trim("EditSJ")).SharedProps.Enabled = False
+        TBarMgr.Tools(Trim("Simpan")).SharedProps.Enabled = False
+        TBarMgr.Tools(Trim("Simpan")).SharedProps.Enabled = False
         Cursor = Cursors.WaitCursor
-        cn = BL.F_con(ConDB, UserName, Password, ConServer)
+        cn = BL.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         SQLstring = "SELECT b.DivisiKode,a.kodepembayaran,a.TotalTagihan,a.notransaksi,a.SupplierKode,d.SupplierNama,a.TglSP,a.Tgl,a.Keterangan " +
                     "FROM pembayaranhutang a inner JOIN divisi b on a.DivisiKode=b.DivisiKode " +
                     "Inner Join Supplier d on d.SupplierKode=a.SupplierKode Where a.LokasiKode=@Lokasi and a.NoTransaksi=@NoTransaksi"
         Al = ""
         Dim DR As MySqlDataReader
-        Dim stsedit As Boolean = True
+        Dim stsedit As Boolean = False
         ' Clear the grid first so that reloading a document replaces its lines instead of
         ' appending to them.
         DTFak.Rows.Clear()
@@ -133,7 +135,7 @@ Partial Public Class FrmTTPO
         If stsedit = True Then
             ' Editing is offered only when the division code is not "GT" and LokNonPPH is 0.
             If (Al <> "GT" And LokNonPPH = 0) Then
-                TBarMgr.Tools(Trim("EditSJ")).SharedProps.Enabled = True
+                TBarMgr.Tools(Trim("Simpan")).SharedProps.Enabled = True
             End If
         End If
         Cursor = Cursors.Default

@@ -16,7 +16,8 @@ Partial Public Class FrmTTPO
     Inherits System.Windows.Forms.Form
 
 #Region "Deklarasi"
-    Private TM As WELTEVIK
+    Private TM As New WELTEVIK
+    Dim FLagInsertEdit As Integer
     Private DCSum As MySqlConnection
     Dim dscSum As String
     Dim dacSum As MySqlCommand
@@ -28,10 +29,10 @@ Partial Public Class FrmTTPO
 #Region "Sub-Sub & Function"
     Public Function FTampil1(ByVal strsup As String) As Boolean
         ' Both buttons start disabled, so an empty result or a failed query leaves them off.
-        TBarMgr.Tools("TBEdit").SharedProps.Enabled = False
-        TBarMgr.Tools("TBDelete").SharedProps.Enabled = False
+        TBarMgr.Tools("Simpan").SharedProps.Enabled = False
+        TBarMgr.Tools("Hapus").SharedProps.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        DCSum = TM.F_con(gServer, gDatabase, gUser, gPassword)
+        DCSum = TM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         cno = ""
         FTampil1 = False
         Dim DRCsum As MySqlDataReader
@@ -107,7 +108,7 @@ Partial Public Class FrmTTPO
 
         ' Edit becomes available only when rows were loaded and no entry is in progress.
         If FTampil1 = True And FLagInsertEdit = 0 Then
-            TBarMgr.Tools("TBEdit").SharedProps.Enabled = True
+            TBarMgr.Tools("Simpan").SharedProps.Enabled = True
         End If
     End Function
 

@@ -10,6 +10,23 @@ Partial Public Class FrmTTPO
     ''' cSele "D3" unlocks a saved order and releases its requests. Any other value saves the header
     ''' and lines and locks the chosen requests.
     ''' </summary>
+    ' The document kind of the orders and the time stamp written with them.
+    Private Class Cv
+        Friend Shared TPO As String = ""
+        Friend Shared ReadOnly Property DateNow As String
+            Get
+                Return Now.ToString("yyyy-MM-dd HH:mm:ss")
+            End Get
+        End Property
+    End Class
+    ' The save's connection, command and text; the new-document flag with the number kept, the
+    ' number's warehouse, the supplier, and the values as last saved.
+    Dim con As MySqlConnection
+    Dim CmdSql As MySqlCommand
+    Dim Sqlstr As String = ""
+    Dim NEW_DOK As Boolean = True, No_Rev1 As String = "", WH As String = "", SupKode As String
+    Dim LastTgl As Date, LastDari As String
+
     Private Sub BtnSave_Click(ByVal cSele As String)
         Me.Cursor = Cursors.WaitCursor
         Dim CY As Boolean = False
@@ -48,8 +65,8 @@ Partial Public Class FrmTTPO
 
 
 
+            con = DKP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             CmdSql = New MySqlCommand(Sqlstr, con)
-            con = mod_weltevikTra.F_con(Cv.Host, Cv.User, Cv.Pass, Cv.Database)
             Sqlstr = ""
 
             Dim tgl As String
@@ -88,7 +105,7 @@ Partial Public Class FrmTTPO
                         ' Only rows with a po3_noid above zero are released by the unlock.
                         If row.Cells("po3_noid").Value > 0 Then
                             Dim PName As String = "@noid" & NoidPars.Count
-                            Sqlstr = Sqlstr & "Update pp3_tra set pp3_update = '" & Cv.UserName & "', pp3_locked = 0 where pp3_jenis = '" & Cv.TPO & "' and pp3_noid = " & PName & ";" & _
+                            Sqlstr = Sqlstr & "Update pp3_tra set pp3_update = '" & Ps_User & "', pp3_locked = 0 where pp3_jenis = '" & Cv.TPO & "' and pp3_noid = " & PName & ";" & _
                                 vbCrLf
                             NoidPars.Add(New MySqlParameter(PName, row.Cells("po3_noid").Value))
                         End If
@@ -102,7 +119,7 @@ Partial Public Class FrmTTPO
                     Sqlstr = ""
                     If NEW_DOK Then
                         Sqlstr = "Insert Into po3_tra(po3_update, po3_dateu, po3_jenis, po3_nomor, po3_tgl, po3_ket, po3_sup) VALUES"
-                        Sqlstr = Sqlstr & "('" & Cv.UserName & "','" & Cv.DateNow & "','" & Cv.TPO & "','" & NNo & "','" & tgl & "','" & _
+                        Sqlstr = Sqlstr & "('" & Ps_User & "','" & Cv.DateNow & "','" & Cv.TPO & "','" & NNo & "','" & tgl & "','" & _
                             MySqlHelper.EscapeString(TBoxDari.Text) & "',@supkode)"
 
                     Else
@@ -125,7 +142,7 @@ Partial Public Class FrmTTPO
 
                         ' If nothing changed, Sqlstr stays empty and no header update runs.
                         If Sqlstr.Trim <> "" Then
-                            Sqlstr = "po3_update = '" & Cv.UserName & "', po3_dateu = '" & Cv.DateNow & "', " & Sqlstr
+                            Sqlstr = "po3_update = '" & Ps_User & "', po3_dateu = '" & Cv.DateNow & "', " & Sqlstr
                             Sqlstr = "Update po3_tra set " & Sqlstr & _
                             " where po3_jenis = '" & Cv.TPO & "' and po3_nomor = " & NNo
                         End If
@@ -174,20 +191,20 @@ Partial Public Class FrmTTPO
                                 ' The first tuple has no leading comma and later ones do, so all
                                 ' new lines go into one multi-row INSERT.
                                 If SqlLogU = "" Then
-                                    SqlLogU = "('" & Cv.UserName & "','" & Cv.DateNow & "','" & Cv.TPO & "'," & NNo & "," & Jml & ",'" & pp3_noid & "','" & _
+                                    SqlLogU = "('" & Ps_User & "','" & Cv.DateNow & "','" & Cv.TPO & "'," & NNo & "," & Jml & ",'" & pp3_noid & "','" & _
                                         pp3_tgl.ToString("yyyy-MM-dd") & "'," & LineParName & ",'" & _
                                         MySqlHelper.EscapeString(row1.Cells("Ket").Text) & "','" & MySqlHelper.EscapeString(row1.Cells("Lokasi").Text) & "')"
-                                    SqlDelPp3 = SqlDelPp3 & "Update pp3_tra set pp3_update = '" & Cv.UserName & "', pp3_locked = 1, pp3_putno = " & NNo & _
+                                    SqlDelPp3 = SqlDelPp3 & "Update pp3_tra set pp3_update = '" & Ps_User & "', pp3_locked = 1, pp3_putno = " & NNo & _
                                         " where pp3_jenis = '" & Cv.TPO & "' and pp3_noid = " & pp3_noid & ";" & vbCrLf
                                 Else
-                                    SqlLogU = SqlLogU & ",('" & Cv.UserName & "','" & Cv.DateNow & "','" & Cv.TPO & "'," & NNo & "," & Jml & ",'" & pp3_noid & "','" & _
+                                    SqlLogU = SqlLogU & ",('" & Ps_User & "','" & Cv.DateNow & "','" & Cv.TPO & "'," & NNo & "," & Jml & ",'" & pp3_noid & "','" & _
                                         pp3_tgl.ToString("yyyy-MM-dd") & "'," & LineParName & ",'" & _
                                         MySqlHelper.EscapeString(row1.Cells("Ket").Text) & "','" & MySqlHelper.EscapeString(row1.Cells("Lokasi").Text) & "')"
-                                    SqlDelPp3 = SqlDelPp3 & "Update pp3_tra set pp3_update = '" & Cv.UserName & "', pp3_locked = 1, pp3_putno = " & NNo & _
+                                    SqlDelPp3 = SqlDelPp3 & "Update pp3_tra set pp3_update = '" & Ps_User & "', pp3_locked = 1, pp3_putno = " & NNo & _
                                         " where pp3_jenis = '" & Cv.TPO & "' and pp3_noid = " & pp3_noid & ";" & vbCrLf
                                 End If
                             ElseIf Act = 1 And row1.Cells("Lunasd").Value = 1 Then
-                                Sqlstr = "Update po3_trad set po3_update = '" & Cv.UserName & "', po3_dateu = '" & Cv.DateNow & "', po3_ket = '" & _
+                                Sqlstr = "Update po3_trad set po3_update = '" & Ps_User & "', po3_dateu = '" & Cv.DateNow & "', po3_ket = '" & _
                                     MySqlHelper.EscapeString(row1.Cells("Ket").Text) & "', po3_lokasi = '" & MySqlHelper.EscapeString(row1.Cells("Lokasi").Text) & _
                                     "' where po3_jenis = '" & Cv.TPO & "' and po3_nomor = " & NNo & " and po3_noid = " & Lunas & ";" & vbCrLf
                                 If SqlLogInsert = "" Then
@@ -197,7 +214,7 @@ Partial Public Class FrmTTPO
                                 End If
                             ElseIf Act = 1 And row1.Cells("Lunasd").Value = 0 Then
                                 Sqlstr = "Delete from po3_trad where po3_jenis = '" & Cv.TPO & "' and po3_nomor = " & NNo & " and po3_noid = " & Lunas & ";" & vbCrLf
-                                SqlDelPp3 = SqlDelPp3 & "Update pp3_tra set pp3_update = '" & Cv.UserName & "', pp3_locked = 0 where pp3_jenis = '" & Cv.TPO & _
+                                SqlDelPp3 = SqlDelPp3 & "Update pp3_tra set pp3_update = '" & Ps_User & "', pp3_locked = 0 where pp3_jenis = '" & Cv.TPO & _
                                     "' and pp3_noid = " & pp3_noid & ";" & vbCrLf
                                 If SqlLogInsert = "" Then
                                     SqlLogInsert = Sqlstr

@@ -14,6 +14,15 @@ Partial Public Class FrmTTPO
     Dim _KodeBrg As String
     Dim _KodeSup As String
     Dim _TglPO As Date
+    ' The browse key (and its message), the user levels, the edit gates and the default cell value.
+    Private Class Tables
+        Friend Shared PO As String = "PO"
+    End Class
+    Private Class UserLevel
+        Friend Const Staf As Integer = 0, Admin As Integer = 1, Owner As Integer = 2
+    End Class
+    Dim _GowControl As Boolean, _PD_POTgl As Boolean, _PD_POHrga As Boolean, _PD_POKlrDt As Boolean, Xcc As Boolean
+    Dim ColDef As String = ""
 
     Private Sub TBoxNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
         If e.KeyCode = Keys.F3 Then TBoxNo.Text = FBrw(Tables.PO, TBoxNo.Text)
@@ -30,7 +39,7 @@ Partial Public Class FrmTTPO
                     Exit Sub
                 End If
             ElseIf _GowControl = True And _AdtDetRec = False Then
-                TBarMgr.Tools(CStr("BtnBayar")).SharedProps.Enabled = True
+                TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
             End If
             DtpTgl.Focus()
         End If
@@ -52,9 +61,9 @@ Partial Public Class FrmTTPO
                 ' different time of day also counts as a change.
                 If DtpTgl.Value.ToString <> _TglPO.ToString Then
                     If _AdtDetRec = False Then
-                        If _GowControl = True Then TBarMgr.Tools(CStr("BtnBayar")).SharedProps.Enabled = True
+                        If _GowControl = True Then TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                     ElseIf _PD_POTgl = Xcc Then
-                        TBarMgr.Tools(CStr("BtnSimpan")).SharedProps.Enabled = True
+                        TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -95,8 +104,8 @@ Partial Public Class FrmTTPO
                                 ' And binds tighter than Or. Admin passes whatever _AdtDetRec is,
                                 ' but Staf and Owner pass only when it is False. So only Admin
                                 ' reaches the FTampil1 call below.
-                                If _Priv = UserLevel.Staf And _AdtDetRec = False Or _Priv = UserLevel.Admin Or _Priv = UserLevel.Owner And _AdtDetRec = False Then
-                                    TBarMgr.Tools(CStr("BtnSimpan")).SharedProps.Enabled = True
+                                If Ps_ap11 = UserLevel.Staf And _AdtDetRec = False Or Ps_ap11 = UserLevel.Admin Or Ps_ap11 = UserLevel.Owner And _AdtDetRec = False Then
+                                    TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                                     If _AdtDetRec = True Then
                                         If FTampil1(CStr(CboSup.Rows(I).Cells(0).Value)) = False Then
                                             Pclear()
@@ -128,8 +137,8 @@ Partial Public Class FrmTTPO
             For I As Integer = 0 To CboSup.Rows.Count - 1
                 If CboSup.Text.Trim = CboSup.Rows(I).Cells(1).Value.ToString.Trim Then
                     If _KodeSup <> CType(CboSup.Rows(I).Cells(0).Value, String) Then
-                        If _Priv = UserLevel.Staf And _AdtDetRec = False Or _Priv = UserLevel.Admin Or _Priv = UserLevel.Owner And _AdtDetRec = False Then
-                            TBarMgr.Tools(CStr("BtnSimpan")).SharedProps.Enabled = True
+                        If Ps_ap11 = UserLevel.Staf And _AdtDetRec = False Or Ps_ap11 = UserLevel.Admin Or Ps_ap11 = UserLevel.Owner And _AdtDetRec = False Then
+                            TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                             If _AdtDetRec = True Then
                                 If FTampil1(CStr(CboSup.Rows(I).Cells(0).Value)) = False Then
                                     Pclear()
@@ -164,9 +173,9 @@ Partial Public Class FrmTTPO
                 ' The text is compared untrimmed, so added spaces count as a change.
                 If TBoxDari.Text <> _KodeBrg Then
                     If _AdtDetRec = False Then
-                        If _GowControl = True Then TBarMgr.Tools(CStr("BtnSimpan")).SharedProps.Enabled = True
+                        If _GowControl = True Then TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                     ElseIf _PD_POHrga = Xcc Then
-                        TBarMgr.Tools(CStr("BtnSimpan")).SharedProps.Enabled = True
+                        TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -179,16 +188,16 @@ Partial Public Class FrmTTPO
             ' This literal reads the same whether the culture puts the day or the month first.
             If GridFak.ActiveRow.Cells(8).Value <> CDate("01-01-1990") Then
                 If _AdtDetRec = False Then
-                    If _GowControl = True Then TBarMgr.Tools(CStr("BtnBayar")).SharedProps.Enabled = True
+                    If _GowControl = True Then TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                 ElseIf _PD_POKlrDt = Xcc Then
-                    TBarMgr.Tools(CStr("BtnSimpan")).SharedProps.Enabled = True
+                    TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                 End If
             ElseIf GridFak.ActiveRow.Cells(8).Value = CDate("01-01-1990") Then
                 If _AdtDetRec = False Then
-                    If _GowControl = True Then TBarMgr.Tools(CStr("BtnBayar")).SharedProps.Enabled = True
+                    If _GowControl = True Then TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                 ElseIf _PD_POKlrDt = Xcc Then
                     GridFak.ActiveRow.Cells(8).Value = ColDef
-                    TBarMgr.Tools(CStr("BtnSimpan")).SharedProps.Enabled = True
+                    TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
                 End If
             End If
         End If

@@ -106,13 +106,13 @@ Public Class FrmTTPOPrint
     Private Function FCek_TT(ByVal cekTT As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
         Dim scon As New MySqlConnection
-        scon = cn.F_con(Var.cDbName, Var.cSvName, Var.cUsName, Var.cPass)
+        scon = cn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim sQl As String
         Dim hasil As Boolean = False
         Dim jmlData As Integer = 0
         sQl = "Select Count(*) As JmlData From " & _
-              Var.cDbTra & ".tran_header " & _
+              SvrDB_ & ".tran_header " & _
               "Where TT_PO_Import=@TTNo"
         Try
             scon.Open()
@@ -153,7 +153,7 @@ Public Class FrmTTPOPrint
         Dim scon As New MySqlConnection
         Me.Cursor = Cursors.WaitCursor
         Dim sQl As String = ""
-        scon = cn.F_con(Var.cDbName, Var.cSvName, Var.cUsName, Var.cPass)
+        scon = cn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim sNamaPer As String = cnTra.F_formcode("00001")
         Dim rptDs As New DSBeli
         Dim dataRow As DataRow
@@ -164,12 +164,12 @@ Public Class FrmTTPOPrint
             If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
                 sQl = "SELECT TTP_No As No_TT,LEFT(TTP_Tanggal,10) AS Tgl_TT,Currency,kurs," & _
                       "Jumlah,Keterangan,Departemen,Jmlh_Acc_Dr,Jmlh_Acc_Cr "
-                sQl = sQl & "FROM " & Var.cDbTra & ".tran_tt_import " & _
+                sQl = sQl & "FROM " & SvrDB_ & ".tran_tt_import " & _
                       "ORDER BY TTP_No ASC;"
             Else
                 sQl = "SELECT TTP_No As No_TT,LEFT(TTP_Tanggal,10) AS Tgl_TT,Currency,kurs," & _
                       "Jumlah,Keterangan,Departemen,Jmlh_Acc_Dr,Jmlh_Acc_Cr "
-                sQl = sQl & "FROM " & Var.cDbTra & ".tran_tt_import " & _
+                sQl = sQl & "FROM " & SvrDB_ & ".tran_tt_import " & _
                       "WHERE TTP_No>=@TTNo1 AND " & _
                       "TTP_No<=@TTNo2 " & _
                       "ORDER BY TTP_No ASC;"
@@ -186,7 +186,7 @@ Public Class FrmTTPOPrint
                 ' Values are placed by position, so this order must match the column order of the
                 ' View_TTImport table. Null text fields become "", and a null Departemen becomes
                 ' 0.
-                dataRow(0) = IIf(IsDBNull(dtrd("TTP")), "", dtrd("TTP"))
+                dataRow(0) = IIf(IsDBNull(dtrd("No_TT")), "", dtrd("No_TT"))
                 dataRow(1) = dtrd("Tgl_TT")
                 dataRow(2) = IIf(IsDBNull(dtrd("Currency")), "", dtrd("Currency"))
                 dataRow(3) = IIf(IsDBNull(dtrd("Kurs")), "", dtrd("Kurs"))
@@ -207,7 +207,7 @@ Public Class FrmTTPOPrint
         Dim rptDoc As New RptFrmTTPOPrint
         ' The date is zero-padded (month 3 becomes "03"), but the time parts are not, so 9:07:03
         ' gives "973".
-        Dim namaReport As String = "DAFTAR TRANSAKSI " & Var.cComp1.ToUpper.Trim & _
+        Dim namaReport As String = "DAFTAR TRANSAKSI " & Ps_comID.ToUpper.Trim & _
                                    " tanggal. " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & _
                                    " tanggal. " & Now.TimeOfDay.Hours & _
                                    Now.TimeOfDay.Minutes & _

@@ -112,7 +112,7 @@ Public Class FrmTTPrint
     Private Function ValidCode(code As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
         Dim cn As New MySql.Data.MySqlClient.MySqlConnection
-        cn = FC.F_con(Get_active.Server_Name, Get_active.UserID, Get_active.pass, Get_active.DBase)
+        cn = FC.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim SQL As String
         Dim id As Integer = 0
         Dim retval As Boolean = False
@@ -125,7 +125,7 @@ Public Class FrmTTPrint
         Try
             cn.Open()
             Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(SQL, cn)
-            cmd.Parameters.AddWithValue("@cid", Get_active.CID)
+            cmd.Parameters.AddWithValue("@cid", KodeCabang)
             cmd.Parameters.AddWithValue("@code", code)
             Dim dr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
             Do While dr.Read()
@@ -161,7 +161,7 @@ Public Class FrmTTPrint
         Me.Cursor = Cursors.WaitCursor
 
         Dim SQL As String = ""
-        cn = FC.F_con(Get_active.Server_Name, Get_active.UserID, Get_active.pass, Get_active.DBase)
+        cn = FC.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim FTName As String = "Transaksi"
         Dim DSFC As String = FCT.F_formcode(FTName)
@@ -193,7 +193,7 @@ Public Class FrmTTPrint
             End If
 
             Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(SQL, cn)
-            cmd.Parameters.AddWithValue("@cid", Get_active.CID)
+            cmd.Parameters.AddWithValue("@cid", KodeCabang)
             cmd.Parameters.AddWithValue("@no1", TBoxNo1.Text)
             cmd.Parameters.AddWithValue("@no2", TBoxNo2.Text)
             Dim dred As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
@@ -247,7 +247,7 @@ Public Class FrmTTPrint
             End If
 
             cmd = New MySql.Data.MySqlClient.MySqlCommand(SQL, cn)
-            cmd.Parameters.AddWithValue("@cid", Get_active.CID)
+            cmd.Parameters.AddWithValue("@cid", KodeCabang)
             cmd.Parameters.AddWithValue("@no1", TBoxNo1.Text)
             cmd.Parameters.AddWithValue("@no2", TBoxNo2.Text)
             dred = cmd.ExecuteReader
@@ -277,7 +277,7 @@ Public Class FrmTTPrint
         Dim RptD As New RptFrmTTPrint
         ' Hours, minutes and seconds are not zero-padded, so 9:05:07 gives "957".
         Dim Rp_FC As String = "" &
-            "F." & Get_active.Perush.ToUpper.Trim & " " &
+            "F." & Ps_comID.ToUpper.Trim & " " &
             Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " " &
             Now.TimeOfDay.Hours &
             Now.TimeOfDay.Minutes &

@@ -44,16 +44,20 @@ Public Module Harness
     Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If f.GetType.Name = "MessageBoxForm" Then
-                Dim texts = f.Controls.Cast(Of Control).Select(Function(c) c.Text).Where(Function(s) s <> "")
+                ' Mono's message box draws its text: it is in the form's own string fields.
+                Dim texts = f.GetType.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                    .Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f)))
                 Messages.Add(f.Text & ": " & String.Join(" ", texts))
-                f.Close()
+                ' A question is answered Yes, as a user who asked for the action would.
+                Dim yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
             End If
         Next
     End Sub
 
     ''' <summary>Points the program's settings at the test database and logs in through FrmLogin.</summary>
     Public Function Login(Optional ByVal user As String = "admin", Optional ByVal pass As String = "admin") As Boolean
-        Dim cfg As New WELTEVIK.WELTEVIK
+        Dim cfg As New Global.WELTEVIK.WELTEVIK
         cfg.F_setting01(My_Key1, "Server", "127.0.0.1", True)
         cfg.F_setting01(My_Key1, "Port", "3306", True)
         cfg.F_setting01(My_Key1, "User", "weltevik", True)

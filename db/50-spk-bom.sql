@@ -1,0 +1,814 @@
+-- Work orders (FrmSPK, FrmSPKClose, FrmSPKkertas, FrmSPKPrint) and bills of materials (FrmBOM,
+-- FrmBOMPrint): the tables, columns and procedures their code names.
+
+
+-- FrmSPK Load: the branch's form codes, the products of the material lists and their notices.
+
+CREATE TABLE IF NOT EXISTS formcode (
+  kodek VARCHAR(30),
+  cab VARCHAR(30),
+  `form` VARCHAR(30)
+);
+
+ALTER TABLE formcode
+  ADD COLUMN IF NOT EXISTS kodek VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS cab VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS `form` VARCHAR(30);
+
+-- product: FrmSPK's material products (kode ...) and FrmBOM's product sheet (ProdCode ... TBoxPLayer).
+
+CREATE TABLE IF NOT EXISTS product (
+  kode VARCHAR(30)
+);
+
+ALTER TABLE product
+  ADD COLUMN IF NOT EXISTS kode VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS cat VARCHAR(50),
+  ADD COLUMN IF NOT EXISTS nama VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS diskontinyu VARCHAR(1) DEFAULT 'N',
+  ADD COLUMN IF NOT EXISTS ProdCode VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS ProdName VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS ProdType VARCHAR(50),
+  ADD COLUMN IF NOT EXISTS MCInitial VARCHAR(50),
+  ADD COLUMN IF NOT EXISTS Std_Unit VARCHAR(20),
+  ADD COLUMN IF NOT EXISTS CstCtr_Code VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS Cus_Addr_Code VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS CBoAddrChk VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS Tgl DATETIME,
+  ADD COLUMN IF NOT EXISTS PBoxHead1Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead2Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead3Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead4Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead5Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead6Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead7Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead8Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead9Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead10Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PBoxHead11Chk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PDimensi VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS PDimensiChk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PCruise VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS PCruiseChk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PUp VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS PUpChk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PKertas VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS PKertasChk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PProses VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS PProsesChk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PUPotong VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS PUPotongChk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PSerat VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS PSeratChk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PPlano VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS PPlanoChk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PPotong VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS PPotongChk INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS OfsouwFilm VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS OffsouwMesin VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS ChkBoxOv8 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxOv9 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS OverComming VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS ChkBoxP1 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxP2 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxP3 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS TBoxPP VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS ChkBoxPE INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS TBoxPPE VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS ChkBoxLF1 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxLF2 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxLF3 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxLF4 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxLF5 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS TboxLF VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS ChkBoxLS1 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxLS2 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxLS3 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxLS4 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxLS5 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS TBoxLS VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS TboxLSF VARCHAR(255),
+  ADD COLUMN IF NOT EXISTS TboxLSheet VARCHAR(255),
+  ADD COLUMN IF NOT EXISTS TboxLDuplex VARCHAR(255),
+  ADD COLUMN IF NOT EXISTS TBoxPPond VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS TBoxPpisau VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS ChkBoxPL1 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxPL2 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxPL3 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxPL4 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS TBoxPL VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS ChkBoxPB1 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxPB2 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxPB3 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxPB4 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ChkBoxPB5 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS TBoxPJumlah VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS TBoxPLayer TEXT;
+
+CREATE TABLE IF NOT EXISTS notif (
+  id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  kodeb VARCHAR(30),
+  stsaktif VARCHAR(1) DEFAULT 'Y'
+);
+
+-- FTampilProduk: a material's current dealer price.
+
+CREATE TABLE IF NOT EXISTS stock (
+  id_bhn INT,
+  kode_bhn VARCHAR(30),
+  jenis VARCHAR(30),
+  datev DATE,
+  dater DATE,
+  hrg_dealer DECIMAL(18,2) DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS det_sadr (
+  id_bhn INT,
+  kode_bhn VARCHAR(30)
+);
+
+-- FBrw's lists.
+
+CREATE TABLE IF NOT EXISTS Salespesan (
+  Doyok VARCHAR(30),
+  Subject VARCHAR(100),
+  BahasaCd VARCHAR(5)
+);
+
+CREATE TABLE IF NOT EXISTS produk (
+  KodeProd VARCHAR(30)
+);
+
+ALTER TABLE produk
+  ADD COLUMN IF NOT EXISTS KodeProd VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS Produk VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS BImg VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS SubCd VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS Flag VARCHAR(5),
+  ADD COLUMN IF NOT EXISTS Stok DECIMAL(18,2) DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS TglKirim DATETIME,
+  ADD COLUMN IF NOT EXISTS Gudang VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS BahasaCd VARCHAR(5);
+
+CREATE TABLE IF NOT EXISTS MasterIdProduk (
+  ProdCd VARCHAR(30),
+  SubjectProd VARCHAR(100),
+  BahasaCd VARCHAR(5)
+);
+
+CREATE TABLE IF NOT EXISTS MasterEnProduk (
+  ProdCd VARCHAR(30),
+  SubjectProd VARCHAR(100),
+  BahasaCd VARCHAR(5)
+);
+
+CREATE TABLE IF NOT EXISTS karyawan (
+  IdKaryawan INT,
+  Nama VARCHAR(100),
+  Subject VARCHAR(100),
+  Barcode VARCHAR(30),
+  Subcd VARCHAR(30),
+  BahasaCd VARCHAR(5)
+);
+
+CREATE TABLE IF NOT EXISTS listkaryawan (
+  IdKaryawan INT,
+  ST VARCHAR(1),
+  Subcd VARCHAR(30)
+);
+
+-- FTampil1: a work order, its steps, materials, products, machine codes and designs. The
+-- Cetak/St_/Appr columns are read with GetDecimal, so they hold no NULL.
+
+CREATE TABLE IF NOT EXISTS tbl_spk (
+  TrNo VARCHAR(30) NOT NULL,
+  NOMC_Spk VARCHAR(30),
+  TGGLTRX DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  BuMC VARCHAR(10),
+  Bu VARCHAR(30),
+  DtBat DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  NO_KD VARCHAR(30),
+  NA_KD VARCHAR(100),
+  TI_KD VARCHAR(50),
+  Size DECIMAL(18,2) NOT NULL DEFAULT 0,
+  Stdu VARCHAR(20),
+  Judul VARCHAR(50),
+  Ukuran VARCHAR(50),
+  Qty DECIMAL(18,2) NOT NULL DEFAULT 0,
+  Bu_Ukuran DECIMAL(18,2) NOT NULL DEFAULT 0,
+  NoCp VARCHAR(100),
+  Al_Cp VARCHAR(200),
+  NoJ1 VARCHAR(30),
+  NoPro VARCHAR(30),
+  NoPro1 VARCHAR(30),
+  NoProJ VARCHAR(30),
+  NoProJ1 VARCHAR(30),
+  NO_BH VARCHAR(30),
+  NO_Pro1 VARCHAR(100),
+  NO_APPROVEDX VARCHAR(30),
+  IdSPK VARCHAR(30),
+  N_File VARCHAR(100),
+  N_FileJ VARCHAR(100),
+  KET VARCHAR(200),
+  UbahBahan VARCHAR(10),
+  PolaDipake VARCHAR(50),
+  MinStockDipakai DECIMAL(18,2) NOT NULL DEFAULT 0,
+  MinStockTdkDipakai DECIMAL(18,2) NOT NULL DEFAULT 0,
+  BuDesign VARCHAR(50),
+  BuFilm VARCHAR(50),
+  BuPisau VARCHAR(50),
+  Cetak1 DECIMAL(18,2) NOT NULL DEFAULT 0,
+  Cetak2 DECIMAL(18,2) NOT NULL DEFAULT 0,
+  Cetak3 DECIMAL(18,2) NOT NULL DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS tbl_mco (
+  TrNo VARCHAR(30) NOT NULL,
+  NoMco VARCHAR(30)
+);
+
+CREATE TABLE IF NOT EXISTS tbl_spk_Bom (
+  TrnoSpk VARCHAR(30),
+  Trno VARCHAR(30),
+  MCO VARCHAR(30),
+  NO_KD VARCHAR(30),
+  NA_KD VARCHAR(100),
+  St_Pjg DECIMAL(18,2) NOT NULL DEFAULT 0,
+  St_Lbr DECIMAL(18,2) NOT NULL DEFAULT 0,
+  Stdu VARCHAR(20),
+  Sel INT DEFAULT 0,
+  Appr DECIMAL(18,2) NOT NULL DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS tbl_spk_prod (
+  TrnoSPK VARCHAR(30),
+  Trno VARCHAR(30),
+  TrnoMco VARCHAR(30),
+  NO_KD VARCHAR(30),
+  NA_KD VARCHAR(100),
+  St_Pjg DECIMAL(18,2) NOT NULL DEFAULT 0,
+  Cetak2 DECIMAL(18,2) NOT NULL DEFAULT 0,
+  Sel INT DEFAULT 0,
+  Stdu VARCHAR(20)
+);
+
+CREATE TABLE IF NOT EXISTS tbl_design (
+  KD_D VARCHAR(30),
+  KD_F VARCHAR(30),
+  NA_TR VARCHAR(30),
+  NO_TR VARCHAR(30),
+  Stdu VARCHAR(20),
+  QRCode VARCHAR(50),
+  TGGLTRX DATETIME,
+  St_Pjg DECIMAL(18,2) DEFAULT 0
+);
+
+-- ProsesData (the save, no caller).
+
+CREATE TABLE IF NOT EXISTS TPOrd1 (
+  KdUser VARCHAR(30),
+  KdPC VARCHAR(50),
+  KdCab VARCHAR(30),
+  NoBukti INT,
+  Tgl DATE,
+  Jenis VARCHAR(20),
+  JmCO INT DEFAULT 0,
+  Kirim DATE,
+  Produk VARCHAR(100),
+  JmOrd DECIMAL(18,2) DEFAULT 0,
+  Stok DECIMAL(18,2) DEFAULT 0,
+  CO DECIMAL(18,2) DEFAULT 0,
+  Stdu VARCHAR(20),
+  Ukuran VARCHAR(50),
+  NoMC VARCHAR(30),
+  Penghijauan VARCHAR(30),
+  TujuanAkhir VARCHAR(100),
+  KdTujuan INT DEFAULT 0,
+  UJ1 VARCHAR(30),
+  UP VARCHAR(30),
+  UP1 VARCHAR(30),
+  JP VARCHAR(30),
+  JP1 VARCHAR(30),
+  SF VARCHAR(100),
+  SFJ VARCHAR(100),
+  Produk1 VARCHAR(100),
+  Cruise VARCHAR(30),
+  Proses VARCHAR(30),
+  Ket VARCHAR(200),
+  Avl VARCHAR(30),
+  No_AVL INT DEFAULT 0,
+  NoRef INT DEFAULT 0,
+  K_Design VARCHAR(50),
+  K_Film VARCHAR(50),
+  K_Pisau VARCHAR(50),
+  Status VARCHAR(5),
+  Nama VARCHAR(30)
+);
+
+CREATE TABLE IF NOT EXISTS TPBrg (
+  KdUser VARCHAR(30),
+  KdPC VARCHAR(50),
+  KdCab VARCHAR(30),
+  NoBukti INT,
+  KdBarang VARCHAR(30),
+  JnUlg VARCHAR(30),
+  NilBarang DECIMAL(18,2) DEFAULT 0,
+  Nama_Produk VARCHAR(100),
+  KDUkur INT DEFAULT 0,
+  Status VARCHAR(5),
+  Nama VARCHAR(30),
+  PRIMARY KEY (KdCab, NoBukti, KdBarang)
+);
+
+CREATE TABLE IF NOT EXISTS TPPros (
+  KdUser VARCHAR(30),
+  KdPC VARCHAR(50),
+  KdCab VARCHAR(30),
+  NoBukti INT,
+  KdBarang VARCHAR(30),
+  JnUlg VARCHAR(30),
+  NilBarang DECIMAL(18,2) DEFAULT 0,
+  Nama_Produk VARCHAR(100),
+  KDUkur INT DEFAULT 0,
+  Status VARCHAR(5),
+  Nama VARCHAR(30),
+  PRIMARY KEY (KdCab, NoBukti, KdBarang)
+);
+
+CREATE TABLE IF NOT EXISTS TPBrgU (
+  KdUser VARCHAR(30),
+  KdPC VARCHAR(50),
+  KdCab VARCHAR(30),
+  NoBukti INT,
+  KdBarang VARCHAR(30),
+  JnUlg VARCHAR(30),
+  NilBarang DECIMAL(18,2) DEFAULT 0,
+  Nama_Produk VARCHAR(100),
+  KDUkur INT DEFAULT 0,
+  Status VARCHAR(5),
+  Nama VARCHAR(30),
+  PRIMARY KEY (KdCab, NoBukti, KdBarang)
+);
+
+CREATE TABLE IF NOT EXISTS TPAvl (
+  KdUser VARCHAR(30),
+  KdPC VARCHAR(50),
+  KdCab VARCHAR(30),
+  NoBukti INT,
+  NoRef INT,
+  ADAAVAL DECIMAL(18,2) DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS TPPameran (
+  KdUser VARCHAR(30),
+  KdPC VARCHAR(50),
+  KdCab VARCHAR(30),
+  NoBukti INT,
+  No_AVL INT,
+  NoRef INT,
+  JN_ADAAVAL DECIMAL(18,2) DEFAULT 0
+);
+
+-- GrdBahanUlang's row delete.
+
+CREATE TABLE IF NOT EXISTS vbom_dtl (
+  mo_number INT,
+  item_no INT,
+  mo_date DATE
+);
+
+-- FrmSPKClose: the work orders to close and their suppliers.
+
+CREATE TABLE IF NOT EXISTS spk_h (
+  NoSpk VARCHAR(30) NOT NULL PRIMARY KEY,
+  Tanggal DATETIME,
+  QtyTerima DECIMAL(18,2) DEFAULT 0,
+  Close TINYINT(1) NOT NULL DEFAULT 0,
+  Idsup INT,
+  UpdBy VARCHAR(30),
+  UpdDate DATETIME
+);
+
+CREATE TABLE IF NOT EXISTS rawat_suplier (
+  Id INT NOT NULL PRIMARY KEY,
+  Nama VARCHAR(100)
+);
+
+-- FrmSPKkertas: a paper product's stock rows.
+
+CREATE TABLE IF NOT EXISTS mproduk (
+  kode VARCHAR(30)
+);
+
+ALTER TABLE mproduk
+  ADD COLUMN IF NOT EXISTS kode VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS nmproduk VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS kdcabang VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS stok DECIMAL(18,2) DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ttanggal DATETIME,
+  ADD COLUMN IF NOT EXISTS tbukti VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS ket VARCHAR(200),
+  ADD COLUMN IF NOT EXISTS keterangan VARCHAR(200),
+  ADD COLUMN IF NOT EXISTS Hpok DECIMAL(18,2) DEFAULT 0;
+
+-- FrmSPKPrint: the printed work orders, their sub products and materials.
+
+CREATE TABLE IF NOT EXISTS spk_produksi (
+  Co_No INT NOT NULL PRIMARY KEY
+);
+
+CREATE TABLE IF NOT EXISTS spk_produksitemp (
+  Co_No INT NOT NULL,
+  No INT DEFAULT 0,
+  No_SO VARCHAR(30),
+  No_PO VARCHAR(30),
+  No_SPK VARCHAR(30),
+  No_Historybom VARCHAR(30),
+  Tanggal DATETIME,
+  Nama_Customer VARCHAR(100),
+  Pro_Code VARCHAR(30),
+  Pro_Name VARCHAR(100),
+  Co_Status VARCHAR(5),
+  BS_No VARCHAR(30),
+  LebarBahan VARCHAR(30),
+  PjgBahan VARCHAR(30),
+  Qty VARCHAR(30),
+  RevisiJmlLapisan VARCHAR(10),
+  Warna VARCHAR(50),
+  Warna2 VARCHAR(50),
+  Warna3 VARCHAR(50),
+  GantungBahan VARCHAR(5),
+  QtyBahan VARCHAR(30),
+  NamaBahan VARCHAR(100),
+  HasilBahan VARCHAR(100),
+  FurBahan VARCHAR(100),
+  Cat_Pesanan VARCHAR(200),
+  PJGBahanproduksi VARCHAR(30),
+  OpsiBahan VARCHAR(100)
+);
+
+CREATE TABLE IF NOT EXISTS spk_produksitempsub (
+  Co_No INT NOT NULL,
+  No INT DEFAULT 0,
+  ProCode VARCHAR(30),
+  ProName VARCHAR(100),
+  Qty DECIMAL(18,2) DEFAULT 0,
+  Unit VARCHAR(20),
+  Itm_Mat_Code VARCHAR(30),
+  Itm_Mat_Name VARCHAR(100),
+  ToMat VARCHAR(30),
+  Unit_Mat VARCHAR(20)
+);
+
+CREATE TABLE IF NOT EXISTS spk_produksitempSubMat (
+  Co_No INT NOT NULL,
+  Mat_Code VARCHAR(30),
+  Mat_Name VARCHAR(100),
+  Qty DECIMAL(18,2) DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS spk_produksiTempMat (
+  Co_No INT NOT NULL,
+  No_Sub INT DEFAULT 0,
+  Itm_Mat_Code VARCHAR(30),
+  Itm_Mat_Name VARCHAR(100),
+  Toitem VARCHAR(30),
+  UnitItem VARCHAR(20)
+);
+
+-- FrmBOM: a product's offset rows, paper names, accounts, the customer's addresses, the saved
+-- sheet (Data_LB1 is inserted without a column list, so its columns stand in that order) and its
+-- materials (Data_LB2), and the department tables a deleted offset row writes back to.
+
+CREATE TABLE IF NOT EXISTS `offset` (
+  ProdCode VARCHAR(30),
+  ProdName VARCHAR(100),
+  ProdType VARCHAR(50),
+  Std_Unit VARCHAR(20),
+  PaBoxHead VARCHAR(100),
+  SeqNo INT DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS item (
+  ITM_ID VARCHAR(30)
+);
+
+ALTER TABLE item
+  ADD COLUMN IF NOT EXISTS ITM_ID VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS ITM_PRD_N VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS ITM_CMP VARCHAR(30);
+
+CREATE TABLE IF NOT EXISTS acc_mast (
+  acc_id VARCHAR(30),
+  acc_nam VARCHAR(100),
+  add1 VARCHAR(100),
+  add2 VARCHAR(100),
+  add3 VARCHAR(100),
+  add4 VARCHAR(100),
+  acc_end INT DEFAULT 0,
+  group_id VARCHAR(5)
+);
+
+CREATE TABLE IF NOT EXISTS tbleft (
+  UID INT,
+  TBCode VARCHAR(30),
+  TBName VARCHAR(200)
+);
+
+CREATE TABLE IF NOT EXISTS Data_LB1 (
+  Kode_Comp VARCHAR(10),
+  Kode_Cabang VARCHAR(30),
+  Kode_Cust VARCHAR(30),
+  Kode_Produk VARCHAR(30),
+  No_MC VARCHAR(50),
+  Tanggal DATE,
+  Sales VARCHAR(30),
+  Kode_Customer VARCHAR(30),
+  Baris INT DEFAULT 0,
+  Chk_1 INT DEFAULT 0,
+  Chk_2 INT DEFAULT 0,
+  Chk_3 INT DEFAULT 0,
+  Chk_4 INT DEFAULT 0,
+  Chk_5 INT DEFAULT 0,
+  Chk_6 INT DEFAULT 0,
+  Chk_7 INT DEFAULT 0,
+  Chk_8 INT DEFAULT 0,
+  Chk_9 INT DEFAULT 0,
+  Chk_10 INT DEFAULT 0,
+  Chk_11 INT DEFAULT 0,
+  pdimensi VARCHAR(100),
+  pcruise VARCHAR(100),
+  pup VARCHAR(100),
+  pKertas VARCHAR(100),
+  pProses VARCHAR(100),
+  pUPotong VARCHAR(100),
+  pSerat VARCHAR(100),
+  pPlano VARCHAR(100),
+  pPotong VARCHAR(100),
+  Finishing_OW1 INT DEFAULT 0,
+  Finishing_OW2 INT DEFAULT 0,
+  OFilm VARCHAR(100),
+  OMesin VARCHAR(100),
+  Finishing_Ov1 INT DEFAULT 0,
+  Finishing_Ov2 INT DEFAULT 0,
+  Finishing_Ov3 INT DEFAULT 0,
+  Finishing_Ov4 INT DEFAULT 0,
+  Finishing_Ov5 INT DEFAULT 0,
+  Finishing_Ov6 INT DEFAULT 0,
+  Finishing_Ov7 INT DEFAULT 0,
+  Finishing_Ov8 INT DEFAULT 0,
+  Finishing_Ov9 INT DEFAULT 0,
+  OVL VARCHAR(100),
+  Finishing_OvP1 INT DEFAULT 0,
+  Finishing_OvP2 INT DEFAULT 0,
+  Finishing_OvP3 INT DEFAULT 0,
+  PP VARCHAR(100),
+  Finishing_OvPE INT DEFAULT 0,
+  PPE VARCHAR(100),
+  Finishing_OvLF1 INT DEFAULT 0,
+  Finishing_OvLF2 INT DEFAULT 0,
+  Finishing_OvLF3 INT DEFAULT 0,
+  Finishing_OvLF4 INT DEFAULT 0,
+  Finishing_OvLF5 INT DEFAULT 0,
+  LF VARCHAR(100),
+  Finishing_OvLS1 INT DEFAULT 0,
+  Finishing_OvLS2 INT DEFAULT 0,
+  Finishing_OvLS3 INT DEFAULT 0,
+  Finishing_OvLS4 INT DEFAULT 0,
+  Finishing_OvLS5 INT DEFAULT 0,
+  LS VARCHAR(100),
+  Finishing_LD1 INT DEFAULT 0,
+  LSF VARCHAR(255),
+  LSheet VARCHAR(255),
+  LDuplex VARCHAR(255),
+  PPond VARCHAR(100),
+  PPisau VARCHAR(100),
+  Finishing_PL1 INT DEFAULT 0,
+  Finishing_PL2 INT DEFAULT 0,
+  Finishing_PL3 INT DEFAULT 0,
+  Finishing_PL4 INT DEFAULT 0,
+  PL VARCHAR(100),
+  Finishing_PB1 INT DEFAULT 0,
+  Finishing_PB2 INT DEFAULT 0,
+  Finishing_PB3 INT DEFAULT 0,
+  Finishing_PB4 INT DEFAULT 0,
+  Finishing_PB5 INT DEFAULT 0,
+  PJumlah VARCHAR(100),
+  PLayer TEXT
+);
+
+CREATE TABLE IF NOT EXISTS Data_LB2 (
+  Kode_Comp VARCHAR(10),
+  Kode_Cabang VARCHAR(30),
+  Kode_Cust VARCHAR(30),
+  Kode_Produk VARCHAR(30),
+  Kode_Bahan VARCHAR(30),
+  Jumlah DECIMAL(18,2) DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS TblDeptProdL1 (
+  CusBOM VARCHAR(30),
+  YMech VARCHAR(10),
+  Flag VARCHAR(1)
+);
+
+CREATE TABLE IF NOT EXISTS TblDeptProdL2 (
+  CusBOM VARCHAR(30),
+  YMech VARCHAR(10),
+  Flag VARCHAR(1)
+);
+
+CREATE TABLE IF NOT EXISTS TblDeptProdL3 (
+  CusBOM VARCHAR(30),
+  YMech VARCHAR(10),
+  Flag VARCHAR(1)
+);
+
+CREATE TABLE IF NOT EXISTS TblDeptProdL4 (
+  CusBOM VARCHAR(30),
+  YMech VARCHAR(10),
+  Flag VARCHAR(1)
+);
+
+CREATE TABLE IF NOT EXISTS TblDeptProdL5 (
+  CusBOM VARCHAR(30),
+  YMech VARCHAR(10),
+  Flag VARCHAR(1)
+);
+
+CREATE TABLE IF NOT EXISTS TblDeptProdL6 (
+  CusBOM VARCHAR(30),
+  YMech VARCHAR(10),
+  Flag VARCHAR(1)
+);
+
+CREATE TABLE IF NOT EXISTS TblDeptProdL7 (
+  CusBOM VARCHAR(30),
+  YMech VARCHAR(10),
+  Flag VARCHAR(1)
+);
+
+CREATE TABLE IF NOT EXISTS TblDeptProdL8 (
+  CusBOM VARCHAR(30),
+  YMech VARCHAR(10),
+  Flag VARCHAR(1)
+);
+
+CREATE TABLE IF NOT EXISTS TblDeptProdL9 (
+  CusBOM VARCHAR(30),
+  YMech VARCHAR(10),
+  Flag VARCHAR(1)
+);
+
+-- FrmBOMPrint: the products with a BOM sheet, its lines and their material names.
+
+CREATE TABLE IF NOT EXISTS trBOMInJualH (
+  KdProduk VARCHAR(30),
+  NamaProduk VARCHAR(100)
+);
+
+CREATE TABLE IF NOT EXISTS trBOMInJualD (
+  Noo INT DEFAULT 0,
+  TglTrans DATETIME,
+  KdProduk VARCHAR(30),
+  NamaProduk VARCHAR(100),
+  Qty DECIMAL(18,2) DEFAULT 0,
+  Totneed VARCHAR(10),
+  Stock VARCHAR(10),
+  JumOrder VARCHAR(10),
+  JumOrderStck VARCHAR(10),
+  Perlu VARCHAR(10),
+  kQty VARCHAR(10),
+  Salah VARCHAR(10),
+  kSatuan VARCHAR(10),
+  kSerialNo VARCHAR(10),
+  kMerk VARCHAR(10),
+  kType VARCHAR(10),
+  kModel VARCHAR(10),
+  kDimensi VARCHAR(10),
+  kColor VARCHAR(10),
+  kProduksi VARCHAR(10),
+  kKuantitas VARCHAR(10),
+  kKeterangan VARCHAR(10),
+  Qty1 DECIMAL(18,2) DEFAULT 0,
+  Satuan1 VARCHAR(20),
+  SerialNo1 VARCHAR(20),
+  Merk1 VARCHAR(20),
+  Type1 VARCHAR(20),
+  Model1 VARCHAR(20),
+  Dimensi1 VARCHAR(20),
+  Color1 VARCHAR(20),
+  Produksi1 VARCHAR(20),
+  Kuantitas1 VARCHAR(20),
+  Keterangan1 TEXT,
+  Price1 DECIMAL(18,2) DEFAULT 0,
+  Qty2 DECIMAL(18,2) DEFAULT 0,
+  Satuan2 VARCHAR(20),
+  SerialNo2 VARCHAR(20),
+  Merk2 VARCHAR(20),
+  Type2 VARCHAR(20),
+  Model2 VARCHAR(20),
+  Dimensi2 VARCHAR(20),
+  Color2 VARCHAR(20),
+  Produksi2 VARCHAR(20),
+  Kuantitas2 VARCHAR(20),
+  Keterangan2 TEXT,
+  Price2 DECIMAL(18,2) DEFAULT 0,
+  Qty3 DECIMAL(18,2) DEFAULT 0,
+  Satuan3 VARCHAR(20),
+  SerialNo3 VARCHAR(20),
+  Merk3 VARCHAR(20),
+  Type3 VARCHAR(20),
+  Model3 VARCHAR(20),
+  Dimensi3 VARCHAR(20),
+  Color3 VARCHAR(20),
+  Produksi3 VARCHAR(20),
+  Kuantitas3 VARCHAR(20),
+  Keterangan3 TEXT,
+  Price3 DECIMAL(18,2) DEFAULT 0,
+  Qty4 DECIMAL(18,2) DEFAULT 0,
+  Satuan4 VARCHAR(20),
+  SerialNo4 VARCHAR(20),
+  Merk4 VARCHAR(20),
+  Type4 VARCHAR(20),
+  Model4 VARCHAR(20),
+  Dimensi4 VARCHAR(20),
+  Color4 VARCHAR(20),
+  Produksi4 VARCHAR(20),
+  Kuantitas4 VARCHAR(20),
+  Keterangan4 TEXT,
+  Price4 DECIMAL(18,2) DEFAULT 0,
+  Qty5 DECIMAL(18,2) DEFAULT 0,
+  Satuan5 VARCHAR(20),
+  SerialNo5 VARCHAR(20),
+  Merk5 VARCHAR(20),
+  Type5 VARCHAR(20),
+  Model5 VARCHAR(20),
+  Dimensi5 VARCHAR(20),
+  Color5 VARCHAR(20),
+  Produksi5 VARCHAR(20),
+  Kuantitas5 VARCHAR(20),
+  Keterangan5 TEXT,
+  Price5 DECIMAL(18,2) DEFAULT 0,
+  ADDQty2 DECIMAL(18,2) DEFAULT 0,
+  ADDSatuan2 VARCHAR(20),
+  ADDSerialNo2 VARCHAR(50),
+  ADDMerk2 VARCHAR(50),
+  ADDType2 VARCHAR(50),
+  ADDModel2 VARCHAR(50),
+  ADDDimensi2 VARCHAR(50),
+  ADDColor2 VARCHAR(50),
+  ADDProduksi2 VARCHAR(50),
+  ADDKuantitas2 VARCHAR(50),
+  ADDKeterangan2 TEXT,
+  ADDPrice2 DECIMAL(18,2) DEFAULT 0,
+  Exist VARCHAR(10),
+  Status VARCHAR(10),
+  KdBarang1 VARCHAR(30),
+  KdBarang2 VARCHAR(30),
+  KdBarang3 VARCHAR(30),
+  KdBarang4 VARCHAR(30),
+  KdBarang5 VARCHAR(30),
+  Materials1 VARCHAR(30)
+);
+
+CREATE TABLE IF NOT EXISTS mstbahan (
+  kdbahan VARCHAR(30),
+  bahanbaku VARCHAR(100)
+);
+
+CREATE TABLE IF NOT EXISTS MstMat1 (
+  KdMat1 VARCHAR(30),
+  MatNama1 VARCHAR(100)
+);
+
+
+-- FTampilCO's procedures: a customer order (CO number p_trno) as FTampil1 shows a stored work order
+-- of that CO (tbl_spk.Bu), its product's sizes and the product's stock in the warehouse p_gud.
+DROP PROCEDURE IF EXISTS Sp_Stok_CO_F_PT;
+DROP PROCEDURE IF EXISTS Sp_spk_Edit_F_PT;
+DROP PROCEDURE IF EXISTS Sp_spk_detailproduct_F_PT;
+DROP PROCEDURE IF EXISTS Sp_stok_barang_F_PT;
+DELIMITER //
+CREATE PROCEDURE Sp_Stok_CO_F_PT(IN p_gud VARCHAR(30), IN p_trno VARCHAR(30))
+BEGIN
+  SELECT Bu AS no_co, NO_KD AS kd_brg, Qty AS qty, DtBat AS Tgl_delivery, N_File AS no_sfk, Stdu AS par4,
+         TI_KD AS par8, 0 AS no, 0 AS no_order, '' AS user_app, NoCp AS nm_plg, Al_Cp AS par21, 0 AS flow
+    FROM tbl_spk WHERE Bu = p_trno ORDER BY TrNo;
+END //
+CREATE PROCEDURE Sp_spk_Edit_F_PT(IN p_gud VARCHAR(30), IN p_trno VARCHAR(30))
+BEGIN
+  SELECT * FROM tbl_spk WHERE Bu = p_trno ORDER BY TrNo;
+END //
+CREATE PROCEDURE Sp_spk_detailproduct_F_PT(IN p_gud VARCHAR(30), IN p_kdbrg VARCHAR(30))
+BEGIN
+  SELECT (SELECT NoMco FROM tbl_mco WHERE tbl_mco.TrNo = s.NOMC_Spk) AS nomc, s.Ukuran AS ukuran,
+         s.NoPro AS panjang, s.NoPro1 AS lebar, s.NO_BH AS tinggi, s.NO_Pro1 AS nm_brg,
+         s.NO_APPROVEDX AS cruise, s.IdSPK AS proses, s.N_File AS no_sfk, s.NoProJ1 AS no_fpk
+    FROM tbl_spk s WHERE s.NO_KD = p_kdbrg ORDER BY s.TGGLTRX DESC;
+END //
+CREATE PROCEDURE Sp_stok_barang_F_PT(IN p_gud VARCHAR(30), IN p_kdbrg VARCHAR(30))
+BEGIN
+  SELECT SUM(stok) AS qty FROM mproduk WHERE kode = p_kdbrg AND kdcabang = p_gud;
+END //
+DELIMITER ;

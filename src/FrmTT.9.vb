@@ -1,0 +1,47 @@
+' Hidden lookups: FTampil1 names its tool keys, flags, SQL pieces, column keys, numbers and
+' message only by number (K0000-K0047). They are read by name from the program's resources, the
+' way My.Resources does; none of them is shipped here, so each reads as Nothing.
+Partial Public Class FrmTT
+    Private Shared Function KLookup(ByVal name As String) As Object
+        Return My.Resources.ResourceManager.GetObject(name)
+    End Function
+
+    Private Shared ReadOnly Property K0000 As Object = KLookup("K0000")
+    Private Shared ReadOnly Property K0001 As Object = KLookup("K0001")
+    Private Shared ReadOnly Property K0002 As Object = KLookup("K0002")
+    Private Shared ReadOnly Property K0003 As Object = KLookup("K0003")
+    Private Shared ReadOnly Property K0004 As Object = KLookup("K0004")
+    Private Shared ReadOnly Property K0005 As Object = KLookup("K0005")
+    Private Shared ReadOnly Property K0006 As Object = KLookup("K0006")
+    Private Shared ReadOnly Property K0007 As Object = KLookup("K0007")
+    Private Shared ReadOnly Property K0008 As Object = KLookup("K0008")
+    Private Shared ReadOnly Property K0009 As Object = KLookup("K0009")
+    Private Shared ReadOnly Property K0012 As Object = KLookup("K0012")
+    Private Shared ReadOnly Property K0014 As Object = KLookup("K0014")
+    Private Shared ReadOnly Property K0015 As Object = KLookup("K0015")
+    Private Shared ReadOnly Property K0017 As Object = KLookup("K0017")
+    Private Shared ReadOnly Property K0018 As Object = KLookup("K0018")
+    Private Shared ReadOnly Property K0020 As Object = KLookup("K0020")
+    Private Shared ReadOnly Property K0021 As Object = KLookup("K0021")
+    Private Shared ReadOnly Property K0022 As Object = KLookup("K0022")
+    Private Shared ReadOnly Property K0023 As Object = KLookup("K0023")
+    Private Shared ReadOnly Property K0025 As Object = KLookup("K0025")
+    Private Shared ReadOnly Property K0027 As Object = KLookup("K0027")
+    Private Shared ReadOnly Property K0028 As Object = KLookup("K0028")
+    Private Shared ReadOnly Property K0029 As Object = KLookup("K0029")
+    Private Shared ReadOnly Property K0030 As Object = KLookup("K0030")
+    Private Shared ReadOnly Property K0032 As Object = KLookup("K0032")
+    Private Shared ReadOnly Property K0033 As Object = KLookup("K0033")
+    Private Shared ReadOnly Property K0034 As Object = KLookup("K0034")
+    Private Shared ReadOnly Property K0035 As Object = KLookup("K0035")
+    Private Shared ReadOnly Property K0036 As Object = KLookup("K0036")
+    Private Shared ReadOnly Property K0037 As Object = KLookup("K0037")
+    Private Shared ReadOnly Property K0038 As Object = KLookup("K0038")
+    Private Shared ReadOnly Property K0039 As Object = KLookup("K0039")
+    Private Shared ReadOnly Property K0040 As Object = KLookup("K0040")
+    Private Shared ReadOnly Property K0043 As Object = KLookup("K0043")
+    Private Shared ReadOnly Property K0044 As Object = KLookup("K0044")
+    Private Shared ReadOnly Property K0045 As Object = KLookup("K0045")
+    Private Shared ReadOnly Property K0046 As Object = KLookup("K0046")
+    Private Shared ReadOnly Property K0047 As Object = KLookup("K0047")
+End Class

@@ -1,0 +1,348 @@
+Imports Infragistics.Win.UltraWinGrid
+Imports Infragistics.Win.UltraWinToolbars
+
+''' <summary>
+''' The admin forms driven as the program opens them after login: users, groups, the change of
+''' password, the company, the branches, the backup and the closing.
+''' </summary>
+Public Class AdminTests
+
+    ''' <summary>Clicks the toolbar tool at this position (ToolClick goes by index in these forms), as a user can: enabled only.</summary>
+    Private Shared Sub Tool(ByVal mgr As UltraToolbarsManager, ByVal index As Integer)
+        Dim item = mgr.Toolbars(0).Tools(index).ToolStripItem
+        Assert.True(item.Enabled, "tool " & index & " is disabled")
+        item.PerformClick()
+    End Sub
+
+    Private Shared Sub KeyUp(ByVal box As Control, ByVal key As Keys)
+        Dim m = GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        m.Invoke(box, New Object() {New KeyEventArgs(key)})
+    End Sub
+
+    Private Shared Function RowOf(ByVal grid As UltraGrid, ByVal cell As Object, ByVal text As String) As UltraGridRow
+        Return grid.Rows.Cast(Of UltraGridRow).First(Function(r) r.Cells(cell).Text = text)
+    End Function
+
+    Private Shared answer As String = ""
+    Private Shared answerTimer As System.Windows.Forms.Timer
+
+    ''' <summary>Answers the message boxes with the button of this text, until set back to "".</summary>
+    Private Shared Sub AnswerWith(ByVal text As String)
+        answer = text
+        If answerTimer IsNot Nothing Then Exit Sub
+        answerTimer = New System.Windows.Forms.Timer With {.Interval = 10, .Enabled = True}
+        AddHandler answerTimer.Tick,
+            Sub()
+                If answer = "" Then Exit Sub
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                    If f.GetType.Name <> "MessageBoxForm" Then Continue For
+                    Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
+                    If b Is Nothing Then Continue For
+                    Dim fld = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                    If fld IsNot Nothing Then Messages.Add(f.Text & ": " & CStr(fld.GetValue(f)))
+                    b.PerformClick()
+                Next
+            End Sub
+    End Sub
+
+    <Fact>
+    Public Sub UserNewIsSavedListedAndEncrypted()
+        Assert.True(Login())
+        Sql("DELETE FROM `user` WHERE usrid = @p0", "tuser1")
+        Dim listed As Boolean
+        Run(Sub()
+                Dim frm As New FrmUser
+                frm.Show()
+                frm.BtnUNew.PerformClick()
+                frm.TBoxUserid.Text = "tuser1"
+                frm.TBoxName.Text = "Test User"
+                frm.TBoxPass.Text = "secret"
+                Tool(frm.TBarMgr, 1)
+                ' The grid's second and third columns hold the id and the name (the designer's captions).
+                listed = frm.DTUser.Rows.Cast(Of DataRow).Any(Function(r) r(1).ToString = "TUSER1" AndAlso r(2).ToString = "Test User")
+                frm.Close()
+            End Sub)
+        Assert.Contains(Messages, Function(m) m.Contains("Test User Tersimpan"))
+        Assert.True(listed)
+        Dim passw As String = CStr(Sql("SELECT passw FROM `user` WHERE usrid = @p0", "tuser1"))
+        Assert.NotEqual("secret", passw)
+        Assert.Equal("secret", New Global.WELTEVIK.WELTEVIK().DecryptText(passw))
+    End Sub
+
+    <Fact>
+    Public Sub UserEditAndDeleteReachMariaDB()
+        Assert.True(Login())
+        Dim w As New Global.WELTEVIK.WELTEVIK
+        Sql("DELETE FROM `user` WHERE usrid = @p0", "tuser2")
+        Sql("INSERT INTO `user` (usrid, usrname, passw) VALUES (@p0, 'Second User', @p1)", "tuser2", w.EncryptText("pw"))
+        Run(Sub()
+                Dim frm As New FrmUser
+                frm.Show()
+                RowOf(frm.GridUser, 1, "TUSER2").Activate()
+                frm.TBoxName.Text = "Renamed User"
+                Tool(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal("Renamed User", Sql("SELECT usrname FROM `user` WHERE usrid = @p0", "tuser2"))
+        Run(Sub()
+                AnswerWith("OK")
+                Dim frm As New FrmUser
+                frm.Show()
+                RowOf(frm.GridUser, 1, "TUSER2").Activate()
+                Tool(frm.TBarMgr, 2)
+                answer = ""
+                frm.Close()
+            End Sub)
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM `user` WHERE usrid = @p0", "tuser2"))
+        Assert.Contains(Messages, Function(m) m.Contains("Renamed User Terhapus"))
+    End Sub
+
+    <Fact>
+    Public Sub UserEmptyNameIsMarkedAndNotSaved()
+        Assert.True(Login())
+        Sql("DELETE FROM `user` WHERE usrid = @p0", "tuser3")
+        Dim mark As String = ""
+        Run(Sub()
+                Dim frm As New FrmUser
+                frm.Show()
+                frm.BtnUNew.PerformClick()
+                frm.TBoxUserid.Text = "tuser3"
+                Tool(frm.TBarMgr, 1)
+                mark = frm.ErrProv.GetError(frm.TBoxName)
+                frm.Close()
+            End Sub)
+        Assert.Equal("Tidak boleh kosong", mark)
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM `user` WHERE usrid = @p0", "tuser3"))
+    End Sub
+
+    <Fact>
+    Public Sub LoginChangeOfPasswordLetsTheNextLoginIn()
+        Dim w As New Global.WELTEVIK.WELTEVIK
+        Sql("DELETE FROM `user` WHERE usrid = @p0", "tuser4")
+        Sql("INSERT INTO `user` (usrid, usrname, passw, lvl) VALUES (@p0, 'Fourth', @p1, 0)", "tuser4", w.EncryptText("old"))
+        Assert.True(Login("tuser4", "old"))
+        Dim wrong As String = "", unequal As String = ""
+        Run(Sub()
+                Dim frm As New FrmLoginC
+                frm.LblUser.Text = Ps_User
+                frm.Show()
+                frm.TBoxOPass.Text = "bad"
+                KeyUp(frm.TBoxOPass, Keys.Enter)
+                wrong = frm.ErrProv.GetError(frm.TBoxOPass)
+                frm.TBoxOPass.Text = "old"
+                KeyUp(frm.TBoxOPass, Keys.Enter)
+                frm.TBoxNPass.Text = "new1"
+                KeyUp(frm.TBoxNPass, Keys.Enter)
+                frm.TBoxCPass.Text = "new2"
+                KeyUp(frm.TBoxCPass, Keys.Enter)
+                unequal = frm.ErrProv.GetError(frm.TBoxCPass)
+                frm.TBoxCPass.Text = "new1"
+                KeyUp(frm.TBoxCPass, Keys.Enter)
+                frm.BtnOk.PerformClick()
+            End Sub)
+        Assert.Equal(" wrong password....!", wrong)
+        Assert.Equal(" not matching pass 1 and pass 2....!", unequal)
+        Assert.False(Login("tuser4", "old"))
+        Assert.True(Login("tuser4", "new1"))
+    End Sub
+
+    <Fact>
+    Public Sub CompanyPhoneIsSavedAndShownOnReopen()
+        Assert.True(Login())
+        Sql("UPDATE Company SET GZN = 'PT Test', Phone = '111' WHERE ID = 1")
+        Dim shown As String = ""
+        Run(Sub()
+                Dim frm As New FrmCompany
+                frm.Show()
+                shown = frm.TBoxNama.Text
+                frm.TBoxTlp.Text = "555-1234"
+                KeyUp(frm.TBoxTlp, Keys.D4)
+                Tool(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal("PT Test", shown)
+        Assert.Contains(Messages, Function(m) m.Contains("PT Test saved successfully"))
+        Assert.Equal("555-1234", Sql("SELECT Phone FROM Company WHERE ID = 1"))
+        Run(Sub()
+                Dim frm As New FrmCompany
+                frm.Show()
+                shown = frm.TBoxTlp.Text
+                frm.Close()
+            End Sub)
+        Assert.Equal("555-1234", shown)
+    End Sub
+
+    <Fact>
+    Public Sub CompanyEmptyNameIsMarked()
+        Assert.True(Login())
+        Dim mark As String = ""
+        Run(Sub()
+                Dim frm As New FrmCompany
+                frm.Show()
+                frm.TBoxNama.Text = ""
+                KeyUp(frm.TBoxNama, Keys.Back)
+                Tool(frm.TBarMgr, 1)
+                mark = frm.ErrProv.GetError(frm.TBoxNama)
+                frm.Close()
+            End Sub)
+        Assert.Equal("Company name must be filled", mark)
+    End Sub
+
+    <Fact>
+    Public Sub BranchNewIsSavedAsRekanan()
+        Assert.True(Login())
+        Sql("DELETE FROM rekanan WHERE kode = @p0", "TB01")
+        Run(Sub()
+                Dim frm As New FrmCab
+                frm.Show()
+                frm.BtnUNew.PerformClick()
+                frm.TBoxKode.Text = "TB01"
+                frm.TBoxNama.Text = "Cabang Test"
+                frm.TBoxKota.Text = "Bandung"
+                Tool(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal("Cabang Test", Sql("SELECT nama FROM rekanan WHERE kode = @p0", "TB01"))
+        Assert.Equal("Bandung", Sql("SELECT kota FROM rekanan WHERE kode = @p0", "TB01"))
+    End Sub
+
+    <Fact>
+    Public Sub BranchEmptyNameIsMarkedAndNotSaved()
+        Assert.True(Login())
+        Sql("DELETE FROM rekanan WHERE kode = @p0", "TB02")
+        Dim mark As String = ""
+        Run(Sub()
+                Dim frm As New FrmCab
+                frm.Show()
+                frm.BtnUNew.PerformClick()
+                frm.TBoxKode.Text = "TB02"
+                Tool(frm.TBarMgr, 1)
+                mark = frm.ErrProv.GetError(frm.TBoxNama)
+                frm.Close()
+            End Sub)
+        Assert.Equal("Tidak boleh kosong", mark)
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM rekanan WHERE kode = @p0", "TB02"))
+    End Sub
+
+    <Fact>
+    Public Sub GroupSavedShowsWithItsBranchesOnReload()
+        Assert.True(Login())
+        Sql("DELETE FROM `groups` WHERE gname = @p0", "TG1")
+        Sql("DELETE FROM mgroup WHERE X1Grup = @p0", "TG1")
+        Sql("DELETE FROM t_group_pri WHERE gp_group = @p0", "TG1")
+        Sql("INSERT IGNORE INTO rekanan (kode, nama) VALUES ('TB09', 'Cabang Sembilan')")
+        Dim listed As Boolean, ticked As String = ""
+        Run(Sub()
+                Dim frm As New FrmGroup
+                frm.Show()
+                frm.BtnGNew.PerformClick()
+                frm.TBoxGGroup.Text = "TG1"
+                frm.TBoxGnm.Text = "Test Group"
+                Tool(frm.TBarMgr, 1)
+                listed = frm.DTGroup.Select("Group = 'TG1'").Length = 1
+                RowOf(frm.GridGroup, 0, "TG1").Activate()
+                frm.TabSCtl.ActiveTab = frm.TabSCtl.Tabs("3")
+                RowOf(frm.GridBra, "ndetil", "TB09").Cells("gp_check").Value = 1
+                Tool(frm.TBarMgr, 1)
+                frm.TabSCtl.ActiveTab = frm.TabSCtl.Tabs("1")
+                RowOf(frm.GridGroup, 0, "TG1").Activate()
+                frm.TabSCtl.ActiveTab = frm.TabSCtl.Tabs("3")
+                ticked = frm.DtBranch.Select("ndetil = 'TB09'")(0)("acheck").ToString
+                frm.Close()
+            End Sub)
+        Assert.True(listed)
+        Assert.Equal("Test Group", Sql("SELECT X3Name FROM mgroup WHERE X1Grup = @p0", "TG1"))
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM t_group_pri WHERE gp_group = @p0 AND gp_bra = @p1", "TG1", "TB09"))
+        Assert.Equal("Yes", ticked)
+    End Sub
+
+    <Fact>
+    Public Sub BackupEmptyOrMissingFolderGetsItsText()
+        Assert.True(Login())
+        Dim empty As String = "", missing As String = ""
+        Run(Sub()
+                Dim frm As New FrmBackupRestore
+                frm.Show()
+                frm.TBoxLokasi.Text = ""
+                frm.BtnOk.PerformClick()
+                empty = frm.ErrProv.GetError(frm.TBoxLokasi)
+                frm.TBoxLokasi.Text = "/tmp/admin-no-such-folder"
+                frm.BtnOk.PerformClick()
+                missing = frm.ErrProv.GetError(frm.TBoxLokasi)
+                frm.Close()
+            End Sub)
+        Assert.Equal("Wajib Pilih/Masukkan Lokasi Backup", empty)
+        Assert.Equal("Folder Tersebut tidak ada, Pilih kembali Lokasi Backup", missing)
+    End Sub
+
+    <Fact>
+    Public Sub BackupWritesTheTablesAndRowsAsSqlText()
+        Assert.True(Login())
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath, "admin-backup-test")
+        IO.Directory.CreateDirectory(folder)
+        ' The program writes its SQL text into the File folder beside where it runs.
+        Dim fileDir As String = IO.Path.Combine(Environment.CurrentDirectory, "File")
+        IO.Directory.CreateDirectory(fileDir)
+        Dim sf As String = IO.Path.Combine(fileDir, "AllWELTEVIK_" & Now.ToString("ddMMyyyy") & ".sql")
+        If IO.File.Exists(sf) Then IO.File.Delete(sf)
+        Run(Sub()
+                Dim frm As New FrmBackupRestore
+                frm.Show()
+                frm.TBoxLokasi.Text = folder
+                frm.BtnOk.PerformClick()
+                frm.Close()
+            End Sub)
+        Assert.Contains(Messages, Function(m) m.Contains("SELESAI, Backup Database : "))
+        Dim text As String = IO.File.ReadAllText(sf)
+        Assert.Contains("CREATE TABLE `user`", text)
+        Assert.Contains("INSERT INTO `user`", text)
+        Assert.Contains("'admin'", text)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingListsThePeriodAndAsksForTheFolder()
+        Assert.True(Login())
+        Dim periods As Integer, tip As String = ""
+        Run(Sub()
+                Dim frm As New FrmClosing
+                frm.Show()
+                periods = frm.DtPeriod.Rows.Count
+                frm.CboPeriode.ActiveRow = frm.CboPeriode.Rows(0)
+                frm.TBoxLokasi.Text = ""
+                frm.BtnOk.PerformClick()
+                tip = frm.TTips.GetToolTip(frm.TBoxLokasi)
+                frm.Close()
+            End Sub)
+        Assert.True(periods >= 1)
+        Assert.Equal("Lokasi Tidak Boleh Kosong", tip)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingRunWritesTheDetailAndTheOpeningStock()
+        Assert.True(Login())
+        Dim nextYear As Integer = Now.Year + 1
+        Sql("DELETE FROM tb_saldo WHERE IDProduk = 'TP1'")
+        Sql("DELETE FROM tb_closing_detail WHERE IDProduk = 'TP1'")
+        Sql("INSERT INTO tb_saldo (IDProduk, StockAwal, Lokasi, Tahun, Bulan, Periode, TglAkhir) VALUES ('TP1', 5, @p0, @p1, 1, @p2, @p3)",
+            KodeCabang, nextYear, nextYear * 100 + 1, New Date(nextYear, 1, 31))
+        Sql("DELETE FROM tbdetildo WHERE AcuanDcmNo = 'TA1'")
+        Sql("INSERT INTO tbdetildo (DocNo, Dtdocdate, AcuanDcmNo, GdgCode, BrgCode, BrgLocation, DtlDOQty, DtlDiskon) VALUES (CONCAT('DO-', @p0, '-1'), '2000-01-01', 'TA1', 'TG', 'TB', 'TL', 7, '0')", KodeCabang)
+        Sql("INSERT IGNORE INTO tbmasterbarang2 (BrgDocNo, BrgType) VALUES ('TB', 'T')")
+        Sql("DELETE FROM tbhistoribarang WHERE BrgCode = 'TA1'")
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath, "admin-closing-test")
+        IO.Directory.CreateDirectory(folder)
+        Run(Sub()
+                Dim frm As New FrmClosing
+                frm.Show()
+                frm.CboPeriode.ActiveRow = frm.CboPeriode.Rows(0)
+                frm.TBoxLokasi.Text = folder
+                frm.BtnOk.PerformClick()
+                frm.Close()
+            End Sub)
+        ' The export it hands to the outside tool stays beside the program when that tool can't run.
+        Dim detail As String = IO.Path.Combine(Application.StartupPath, Ps_Server & "KC01" & Now.ToString("ddMMyyyy") & "tb_closing_detail000.txt")
+        If IO.File.Exists(detail) Then IO.File.Delete(detail)
+        Assert.Equal(5D, CDec(Sql("SELECT StockAwal FROM tb_closing_detail WHERE IDProduk = 'TP1'")))
+        Assert.Equal(7D, CDec(Sql("SELECT HisQty FROM tbhistoribarang WHERE BrgCode = 'TA1' AND HisCode = 'ADJ'")))
+    End Sub
+End Class

@@ -1,0 +1,401 @@
+Imports Infragistics.Win.UltraWinToolbars
+
+''' <summary>
+''' The invoice forms driven as the program opens them after login: the sales invoice (FrmFaktur), its
+''' payment (FrmPerlunasanFaktur), the receipt (FrmTT), the sample order (FrmSample) and their print
+''' forms.
+''' </summary>
+Public Class InvoiceTests
+
+    ''' <summary>Clicks the toolbar tool with this key.</summary>
+    Private Shared Sub Tool(ByVal mgr As UltraToolbarsManager, ByVal key As String)
+        mgr.ToolStripItem(key).PerformClick()
+    End Sub
+
+    Private Shared Sub KeyUp(ByVal box As Control, ByVal key As Keys)
+        Dim m = box.GetType.GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        m.Invoke(box, New Object() {New KeyEventArgs(key)})
+    End Sub
+
+    ''' <summary>Opens the form as a child of the shown main window, as FrmMain's menu does.</summary>
+    Private Shared Function Open(Of T As {Form, New})(ByVal main As FrmMain) As T
+        Dim frm As New T
+        frm.MdiParent = main
+        frm.Show()
+        Return frm
+    End Function
+
+    Private Shared Function ReportTable(ByVal viewer As CrystalDecisions.Windows.Forms.CrystalReportViewer, ByVal name As String) As DataTable
+        Dim rpt = CType(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        Return CType(rpt.DataSource, DataSet).Tables(name)
+    End Function
+
+    ' ---- FrmFaktur ---------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub InvoiceLoadListsTheBranches()
+        Assert.True(Login())
+        Sql("DELETE FROM kpgcabang")
+        Sql("INSERT INTO kpgcabang (kdcabang, nmcabang, stp) VALUES ('01', 'Pusat', 1), ('02', 'Cabang Dua', 1)")
+        Dim rows As Integer
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmFaktur)(main)
+                rows = frm.CboCus.Rows.Count
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal(2, rows)
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceSaveWithAnEmptyGridIsRefused()
+        Assert.True(Login())
+        Sql("DELETE FROM ks01")
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmFaktur)(main)
+                Tool(frm.TBarMgr, "CmdUbah")
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Contains(Messages, Function(m) m.Contains("Data barang belum diisi"))
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM ks01")))
+    End Sub
+
+    <Fact>
+    Public Sub InvoicePrintToolOpensThePrintFormWithTheFormCode()
+        Assert.True(Login())
+        Dim opened As Boolean
+        Dim cons As String = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmFaktur)(main)
+                frm.TBoxCons.Text = "FJ"
+                Tool(frm.TBarMgr, "CmdPrint")
+                Dim prn = main.MdiChildren.OfType(Of FrmFakturPrint).FirstOrDefault
+                opened = prn IsNot Nothing
+                If opened Then cons = prn.strcons : prn.Close()
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.True(opened)
+        Assert.Equal("FJ", cons)
+    End Sub
+
+    ' ---- FrmPerlunasanFaktur -----------------------------------------------------------------------
+
+    <Fact>
+    Public Sub PaymentLoadListsOnlyTheCustomersOwing()
+        Assert.True(Login())
+        Sql("DELETE FROM th_jualso")
+        Sql("DELETE FROM customer WHERE cus_code IN ('PC1', 'PC2')")
+        Sql("INSERT INTO customer (cus_code, cus_name) VALUES ('PC1', 'PT Satu'), ('PC2', 'PT Dua')")
+        Sql("INSERT INTO th_jualso (Jso_no, Jso_custcode, Jso_balance, Jso_paydate) VALUES ('SO1', 'PC1', 100, '2020-01-01'), ('SO2', 'PC2', 0, '2020-01-01')")
+        Dim names As New List(Of String)
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmPerlunasanFaktur)(main)
+                For i As Integer = 0 To frm.CboCus.Rows.Count - 1
+                    names.Add(frm.CboCus.Rows(i).Cells("nama").Text)
+                Next
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal({"PT Satu"}, names.ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub PaymentSaveWithoutAmountAsksForIt()
+        Assert.True(Login())
+        Sql("DELETE FROM bukakecb")
+        Dim errBayar As String = ""
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmPerlunasanFaktur)(main)
+                Tool(frm.TbarM, "BtnSave")
+                errBayar = frm.ErrProv.GetError(frm.CEdtBayar)
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Masukan Jumlah Pembayaran", errBayar)
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM bukakecb")))
+    End Sub
+
+    <Fact>
+    Public Sub PaymentDeleteIsOffUntilAPaymentIsLoaded()
+        Assert.True(Login())
+        Sql("DELETE FROM bukakecb")
+        Sql("INSERT INTO bukakecb (Kode, Nomor, Jumlah, Coret) VALUES ('BK', 1, 50, 'N')")
+        Dim enabled As Boolean = True
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmPerlunasanFaktur)(main)
+                enabled = frm.TbarM.ToolStripItem("BtnDel").Enabled
+                Tool(frm.TbarM, "BtnDel")
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.False(enabled)
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("akan dihapus"))
+        Assert.Equal("N", CStr(Sql("SELECT Coret FROM bukakecb WHERE Kode = 'BK' AND Nomor = 1")))
+    End Sub
+
+    ' ---- FrmTT -------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub ReceiptLoadListsTheActiveCustomers()
+        Assert.True(Login())
+        Sql("DELETE FROM ms_cus")
+        Sql("INSERT INTO ms_cus (cus_kode, cus_nama, nonaktif) VALUES ('M1', 'Toko Satu', 0), ('M2', 'Toko Dua', 1)")
+        Dim codes As New List(Of String)
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmTT)(main)
+                For i As Integer = 0 To frm.CboCus.Rows.Count - 1
+                    codes.Add(frm.CboCus.Rows(i).Cells("KdCus").Text)
+                Next
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal({"M1"}, codes.ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptSaveWithoutCustomerIsRefused()
+        Assert.True(Login())
+        Dim errCus As String = ""
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmTT)(main)
+                Tool(frm.TBarMgr, "BtnSimpan")
+                errCus = frm.ErrProv.GetError(frm.CboCus)
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Pilih customer terlebih dahulu", errCus)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptDeleteAsksFirst()
+        Assert.True(Login())
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmTT)(main)
+                Tool(frm.TBarMgr, "BtnDel")
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Contains(Messages, Function(m) m.Contains("Apakah betul data transaksi ini akan dihapus ?"))
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptPickingACustomerByTypingDoesNotFail()
+        Assert.True(Login())
+        Sql("DELETE FROM ms_cus")
+        Sql("INSERT INTO ms_cus (cus_kode, cus_nama, nonaktif) VALUES ('M1', 'Toko Satu', 0)")
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmTT)(main)
+                frm.CboCus.Text = "M1"
+                KeyUp(frm.CboCus, Keys.A)
+                KeyUp(frm.CboCus, Keys.Enter)
+                frm.Close()
+                main.Close()
+            End Sub)
+    End Sub
+
+    ' ---- FrmSample ---------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub SampleLoadListsTheCustomers()
+        Assert.True(Login())
+        Sql("DELETE FROM tcustomerdetail")
+        Sql("INSERT INTO tcustomerdetail (cuskode, cusname) VALUES ('T1', 'Pelanggan Satu'), ('T2', 'Pelanggan Dua')")
+        Dim rows As Integer
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmSample)(main)
+                rows = frm.CboCus.Rows.Count
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal(2, rows)
+    End Sub
+
+    <Fact>
+    Public Sub SampleUnknownProductCodeIsRefused()
+        Assert.True(Login())
+        Sql("DELETE FROM m_item")
+        Dim produk As String = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmSample)(main)
+                frm.TBoxProduk.Text = "ZZ9"
+                KeyUp(frm.TBoxProduk, Keys.Enter)
+                produk = frm.TBoxProduk.Text
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Contains(Messages, Function(m) m.Contains("Kode Tidak Terdapat Dalam Database"))
+        Assert.Equal("", produk)
+    End Sub
+
+    <Fact>
+    Public Sub SampleKnownProductShowsItsUnitAtThisSite()
+        Assert.True(Login())
+        Sql("DELETE FROM m_item")
+        Sql("INSERT INTO m_item (KD_item, m_siteid, m_satuan) VALUES ('I1', 'weltevik', 'PCS'), ('I1', 'lain', 'BOX')")
+        Dim nama As String = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmSample)(main)
+                frm.TBoxProduk.Text = "I1"
+                KeyUp(frm.TBoxProduk, Keys.Enter)
+                nama = frm.TBoxProdukNama.Text
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("PCS", nama)
+    End Sub
+
+    ' ---- print forms -------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub InvoicePrintRefusesAnUnknownNumberAndPreviewsTheRange()
+        Assert.True(Login())
+        Sql("DELETE FROM tx_jual")
+        Sql("DELETE FROM ms_customer WHERE kd_customer = 'C1'")
+        Sql("DELETE FROM ms_karyawan WHERE kd_karyawan = 'K1'")
+        Sql("DELETE FROM ms_jasa_kirim WHERE kd_jsk = 'J1'")
+        Sql("INSERT INTO ms_customer VALUES ('C1', 'PT Satu', 'Jl A')")
+        Sql("INSERT INTO ms_karyawan VALUES ('K1', 'Budi')")
+        Sql("INSERT INTO ms_jasa_kirim VALUES ('J1', 'JNE', 'Darat')")
+        Sql("INSERT INTO tx_jual (tx_data, tx_tanggal, nu_hari, nu_jmh, kd_cs, kd_ks, kd_jsk, kd_brg) VALUES ('00001', '2024-01-05', 1250, 1000, 'C1', 'K1', 'J1', 'B1'), ('00002', '2024-01-06', 500, 2000, 'C1', 'K1', 'J1', 'B1')")
+        Dim errNo As String = ""
+        Dim tbl As DataTable = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmFakturPrint)(main)
+                frm.TBoxNo1.Text = "00009"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                errNo = frm.ErrProv.GetError(frm.TBoxNo1)
+                frm.TBoxNo1.Text = "00001"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                frm.TBoxNo2.Text = "00002"
+                KeyUp(frm.TBoxNo2, Keys.Enter)
+                frm.BtnPreview.PerformClick()
+                tbl = ReportTable(frm.CRptV, "Tbl_Print1")
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Nomor Tidak Terdaftar!", errNo)
+        Assert.Equal(2, tbl.Rows.Count)
+        Assert.Equal("PT Satu", tbl.Rows(0)("ckp"))
+        Assert.Equal("Satu Ribu Dua Ratus Lima Puluh Rupiah/01/1250", tbl.Rows(0)("keterangan"))
+        Assert.Equal("Lima Ratus Rupiah", tbl.Rows(1)("singkatan"))
+    End Sub
+
+    <Fact>
+    Public Sub PaymentPrintRefusesAnUnknownNumberAndPreviewsTheRange()
+        Assert.True(Login())
+        Sql("DELETE FROM trnpenjualan")
+        Sql("DELETE FROM mstrans WHERE ftrans = 'T1'")
+        Sql("DELETE FROM mscustomer WHERE fcustomer = 'C1'")
+        Sql("INSERT INTO mstrans VALUES ('T1', 'Kaos', 'PCS')")
+        Sql("INSERT INTO mscustomer (Kode, Nama, fcustomer, fnamac, falamat, fkota) VALUES ('C1', 'PT Satu', 'C1', 'PT Satu', 'Jl A', 'Bandung')")
+        Sql("INSERT INTO trnpenjualan VALUES ('FJ-00000001', 'PKP1', 100, 'ket', 'f', 'det1', 'T1', 'C1'), ('FJ-00000002', 'PKP1', 200, 'ket', 'f', 'det2', 'T1', 'C1'), ('FJ-00000003', 'PKP1', 300, 'ket', 'f', 'det3', 'T1', 'C1')")
+        Dim errNo As String = ""
+        Dim tbl As DataTable = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmPerlunasanFakturPrint)(main)
+                frm.TBoxNo1.Text = "FJ-00000009"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                errNo = frm.ErrProv.GetError(frm.TBoxNo1)
+                frm.TBoxNo1.Text = "FJ-00000001"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                frm.TBoxNo2.Text = "FJ-00000002"
+                KeyUp(frm.TBoxNo2, Keys.Enter)
+                frm.BtnPreview.PerformClick()
+                tbl = ReportTable(frm.CRptV, "TableFPJ")
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("No Faktur Tidak ada, Coba Lagi!", errNo)
+        Assert.Equal(2, tbl.Rows.Count)
+        Assert.Equal("PT Satu", tbl.Rows(1)("fnamac"))
+        Assert.Equal(200D, CDec(tbl.Rows(1)("nilai")))
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptPrintRefusesAnUnknownNumberAndPreviewsIt()
+        Assert.True(Login())
+        Sql("DELETE FROM kpgjual")
+        Sql("DELETE FROM kpgjualdet")
+        Sql("DELETE FROM ttds")
+        Sql("INSERT INTO kpgjual (KodeCabang, nofaktur, no_kwitansijadi, No_TandaTerima, BuktiTransfer, Pemb_Nama, Total, NoBrg, Qty) VALUES ('01', 'F1', '0000000001', '0000000001', '0', 'Andi', 150, 3, 1), ('02', 'F2', '0000000002', '0000000002', '0', 'Lain', 10, 1, 1)")
+        Sql("INSERT INTO kpgjualdet VALUES ('01', 'F1', 'D1', 'Kaos', 2, 1, 1, 0)")
+        Sql("INSERT INTO ttds VALUES ('F1', 'AWB1')")
+        Dim errNo As String = ""
+        Dim tbl As DataTable = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmTTPrint)(main)
+                frm.TBoxNo1.Text = "0000000002"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                errNo = frm.ErrProv.GetError(frm.TBoxNo1)
+                frm.TBoxNo1.Text = "0000000001"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                frm.BtnPreview.PerformClick()
+                tbl = ReportTable(frm.CRptV, "Transaksi")
+                frm.Close()
+                main.Close()
+            End Sub)
+        ' Receipt 2 belongs to another branch, so this branch doesn't find it.
+        Assert.Equal("No TT Tidak Ditemukan...!", errNo)
+        Assert.Equal(1, tbl.Rows.Count)
+        Assert.Equal("Andi", tbl.Rows(0)("Pemb_Nama"))
+        Assert.Equal(2D, CDec(tbl.Rows(0)("TotalQty")))
+    End Sub
+
+    <Fact>
+    Public Sub SamplePrintRefusesAnUnknownNumber()
+        Assert.True(Login())
+        Sql("DELETE FROM sample_print_h")
+        Sql("INSERT INTO sample_print_h (No_Faktur, Tgl, Curr) VALUES ('0000101', '2024-01-01', 'IDR')")
+        Dim errNo As String = ""
+        Dim no2 As String = ""
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = Open(Of FrmSamplePrint)(main)
+                frm.TBoxNo1.Text = "0000999"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                errNo = frm.ErrProv.GetError(frm.TBoxNo1)
+                frm.TBoxNo1.Text = "0000101"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                no2 = frm.TBoxNo2.Text
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Tidak Ada No Faktur Tersebut", errNo)
+        Assert.Equal("0000101", no2)
+    End Sub
+End Class

@@ -1,0 +1,524 @@
+Imports Infragistics.Win.UltraWinToolbars
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' The master-data forms (customers, suppliers, products, units, prices, sets, locations,
+''' salespersons) and their print forms, driven as the program opens them after login.
+''' </summary>
+Public Class MastersTests
+
+    ''' <summary>Clicks the toolbar tool at this position (ToolClick goes by index in these forms).</summary>
+    Private Shared Sub Tool(ByVal mgr As UltraToolbarsManager, ByVal index As Integer)
+        mgr.Toolbars(0).Tools(index).ToolStripItem.PerformClick()
+    End Sub
+
+    ''' <summary>Clicks a button as the user does, also when it sits on a tab page not shown.</summary>
+    Private Shared Sub Click(ByVal btn As Control)
+        Dim m = btn.GetType.GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        m.Invoke(btn, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub KeyUp(ByVal box As Control, ByVal key As Keys)
+        Dim m = box.GetType.GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        m.Invoke(box, New Object() {New KeyEventArgs(key)})
+    End Sub
+
+    ''' <summary>The rows of one table of the report the viewer shows, and one of its parameters.</summary>
+    Private Shared Function ReportTable(ByVal viewer As Object, ByVal table As String) As DataTable
+        Return CType(CType(viewer.ReportSource, ReportDocument).DataSource, DataSet).Tables(table)
+    End Function
+
+    Private Shared Function ReportParameter(ByVal viewer As Object, ByVal name As String) As String
+        Return CStr(CType(viewer.ReportSource, ReportDocument).ParameterValues(name))
+    End Function
+
+    ' ---- FrmSales ------------------------------------------------------------------------------
+
+    Private Shared Sub SeedSales()
+        Sql("DELETE FROM sls WHERE scd LIKE 'TS%'")
+        Sql("INSERT INTO sls (scomp, scd, snm, salmt1, stlp, sts, ssts, drem) VALUES ('1', 'TS01', 'Budi', 'Jl. Mawar 1', '0811', '2024-01-15', 'Y', 'lama')")
+        Sql("INSERT INTO sls (scomp, scd, snm, salmt1, stlp, sts, ssts) VALUES ('1', 'TS02', 'Sari', 'Jl. Melati 2', '0812', '2024-02-01', 'N')")
+        Sql("INSERT INTO sls (scomp, scd, snm, sts) VALUES ('2', 'TS03', 'Lain', '2024-03-01')")
+    End Sub
+
+    Private Shared Function SalesRow(ByVal frm As FrmSales, ByVal code As String) As Infragistics.Win.UltraWinGrid.UltraGridRow
+        Return frm.Gridsls.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) r.Cells(1).Text = code)
+    End Function
+
+    <Fact>
+    Public Sub SalesLoadListsTheCompanysSalespersons()
+        Assert.True(Login())
+        SeedSales()
+        Dim codes As New List(Of String)
+        Dim status As New Dictionary(Of String, String)
+        Run(Sub()
+                Dim frm As New FrmSales
+                frm.Show()
+                For Each r As DataRow In frm.DTSls.Rows
+                    codes.Add(r(1).ToString)
+                    status(r(1).ToString) = r(6).ToString
+                Next
+                frm.Close()
+            End Sub)
+        Assert.Contains("TS01", codes)
+        Assert.Contains("TS02", codes)
+        Assert.DoesNotContain("TS03", codes)
+        Assert.Equal("1", status("TS01"))
+        Assert.Equal("0", status("TS02"))
+    End Sub
+
+    <Fact>
+    Public Sub SalesRowActivateFillsTheBoxesAndLocksTheCode()
+        Assert.True(Login())
+        SeedSales()
+        Dim nama, alamat, tlp, remark, kode, err As String
+        Dim tgl As Date
+        Run(Sub()
+                Dim frm As New FrmSales
+                frm.Show()
+                SalesRow(frm, "TS01").Activate()
+                nama = frm.TBoxNama.Text
+                alamat = frm.TBoxalamat.Text
+                tlp = frm.TBoxTlp.Text
+                remark = frm.TBoxrem.Text
+                tgl = frm.DtpTgl.Value
+                ' A loaded code typed over is put back.
+                frm.TBoxKode.Text = "TS99"
+                kode = frm.TBoxKode.Text
+                err = frm.ErrProv.GetError(frm.TBoxKode)
+                frm.Close()
+            End Sub)
+        Assert.Equal("Budi", nama)
+        Assert.Equal("Jl. Mawar 1", alamat)
+        Assert.Equal("0811", tlp)
+        Assert.Equal("lama", remark)
+        Assert.Equal(New Date(2024, 1, 15), tgl.Date)
+        Assert.Equal("TS01", kode)
+    End Sub
+
+    <Fact>
+    Public Sub SalesDeleteRemovesTheLoadedSalesperson()
+        Assert.True(Login())
+        SeedSales()
+        Dim listed As Boolean
+        Run(Sub()
+                Dim frm As New FrmSales
+                frm.Show()
+                SalesRow(frm, "TS02").Activate()
+                Tool(frm.TBarMgr, 2)
+                listed = frm.DTSls.Rows.Cast(Of DataRow).Any(Function(r) r(1).ToString = "TS02")
+                frm.Close()
+            End Sub)
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM sls WHERE scomp = '1' AND scd = 'TS02'")))
+        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM sls WHERE scomp = '1' AND scd = 'TS01'")))
+        Assert.False(listed)
+    End Sub
+
+    <Fact>
+    Public Sub SalesDeleteWithNothingLoadedDeletesNothing()
+        Assert.True(Login())
+        SeedSales()
+        Run(Sub()
+                Dim frm As New FrmSales
+                frm.Show()
+                ' A typed code that was never loaded: the delete stops before the database.
+                frm.TBoxKode.Text = "TS01"
+                frm.TBoxNama.Text = "Budi"
+                frm.TBarMgr.Tools(2).SharedProps.Enabled = True
+                Tool(frm.TBarMgr, 2)
+                frm.Close()
+            End Sub)
+        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM sls WHERE scomp = '1' AND scd = 'TS01'")))
+    End Sub
+
+    <Fact>
+    Public Sub SalesPrintPreviewShowsTheInvoiceLines()
+        Assert.True(Login())
+        Sql("DELETE FROM invoicedetail WHERE InvNo IN ('TINV1', 'TINV2')")
+        Sql("INSERT INTO invoicedetail (InvNo, Descript, qty, price, Discount, Total, Remarks) VALUES ('TINV1', 'Kursi', 2, 50000, 0, 100000, 'ok')")
+        Sql("INSERT INTO invoicedetail (InvNo, Descript, qty, price, Discount, Total) VALUES ('TINV1', 'Meja', 1, 200000, 10000, 190000)")
+        Sql("INSERT INTO invoicedetail (InvNo, Descript, qty, price, Discount, Total) VALUES ('TINV2', 'Lemari', 1, 1, 0, 1)")
+        Dim lines As New List(Of String)
+        Dim title As String = Nothing
+        Run(Sub()
+                Dim frm As New FrmSalesPrint
+                frm.Show()
+                frm.Invno = "TINV1"
+                frm.BtnPreview.PerformClick()
+                For Each r As DataRow In ReportTable(frm.CRptV, "invoicedetail").Rows
+                    lines.Add(r("Descript").ToString)
+                Next
+                title = ReportParameter(frm.CRptV, "parmTitle")
+                frm.Close()
+            End Sub)
+        Assert.Equal(New String() {"Kursi", "Meja"}, lines.OrderBy(Function(s) s).ToArray)
+        Assert.StartsWith("WELTEVIK - Sales Invoice - 1 - ", title)
+    End Sub
+
+    ' ---- FrmLokasiPrint ------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub LokasiPrintPreviewShowsTheCompanysLocations()
+        Assert.True(Login())
+        Sql("DELETE FROM m_lokasi WHERE cKode LIKE 'TL%'")
+        Sql("INSERT INTO m_lokasi (cKode, cKet, Company) VALUES ('TL1', 'Gudang', '1'), ('TL2', NULL, '1'), ('TL3', 'Lain', '2')")
+        Dim rows As New Dictionary(Of String, String)
+        Dim kriteria As String = Nothing
+        Run(Sub()
+                Dim frm As New FrmLokasiPrint
+                frm.Show()
+                frm.BtnPreview.PerformClick()
+                For Each r As DataRow In ReportTable(frm.CRptV, "TblFreport").Rows
+                    rows(r("cKode").ToString) = r("cKeterangan").ToString
+                Next
+                kriteria = ReportParameter(frm.CRptV, "xKriteria")
+                frm.Close()
+            End Sub)
+        Assert.Equal("Gudang", rows("TL1"))
+        Assert.Equal("", rows("TL2"))
+        Assert.False(rows.ContainsKey("TL3"))
+        Assert.StartsWith("KRITERIA : - 1 - ", kriteria)
+    End Sub
+
+    ' ---- FrmSupplier ---------------------------------------------------------------------------
+
+    Private Shared Sub SeedSupplier()
+        Sql("DELETE FROM supplier WHERE Npwp LIKE 'TSP%'")
+        Sql("INSERT INTO supplier (Npwp, NamaSupplier, Alamat, Kota, kodepos, NoTelephone, Fax, WebSupplier, Email, PersonInCharge, Country) " &
+            "VALUES ('TSP1', 'PT Sumber', 'Jl. Raya 5', 'Bandung', '40111', '022-1', '022-2', 'sumber.id', 'a@sumber.id', 'Andi', 'Indonesia')")
+        Sql("INSERT INTO supplier (Npwp, NamaSupplier) VALUES ('TSP2', 'CV Abadi')")
+    End Sub
+
+    <Fact>
+    Public Sub SupplierLoadListsAndRowActivateFillsTheBoxes()
+        Assert.True(Login())
+        SeedSupplier()
+        Dim listed As Boolean
+        Dim nama, kota, person, negara As String
+        Run(Sub()
+                Dim frm As New FrmSupplier
+                frm.Show()
+                listed = frm.DTSup.Rows.Cast(Of DataRow).Any(Function(r) r(1).ToString = "TSP2" AndAlso r(2).ToString = "CV Abadi")
+                Dim row = frm.GridSupplier.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) r.Cells(1).Text = "TSP1")
+                row.Activate()
+                nama = frm.TBoxNama.Text
+                kota = frm.TBoxKota.Text
+                person = frm.TBoxPerson.Text
+                negara = frm.TBoxNegara.Text
+                frm.Close()
+            End Sub)
+        Assert.True(listed)
+        Assert.Equal("PT Sumber", nama)
+        Assert.Equal("Bandung", kota)
+        Assert.Equal("Andi", person)
+        Assert.Equal("Indonesia", negara)
+    End Sub
+
+    <Fact>
+    Public Sub SupplierCodeEnterFillsTheBoxesAndTheLoadedCodeStays()
+        Assert.True(Login())
+        SeedSupplier()
+        Dim nama, email, kode, err As String
+        Run(Sub()
+                Dim frm As New FrmSupplier
+                frm.Show()
+                frm.TBoxKode.Text = "TSP1"
+                KeyUp(frm.TBoxKode, Keys.Enter)
+                nama = frm.TBoxNama.Text
+                email = frm.TBoxEmail.Text
+                frm.TBoxKode.Text = "TSPX"
+                kode = frm.TBoxKode.Text
+                err = frm.ErrProv.GetError(frm.TBoxKode)
+                frm.Close()
+            End Sub)
+        Assert.Equal("PT Sumber", nama)
+        Assert.Equal("a@sumber.id", email)
+        Assert.Equal("TSP1", kode)
+        Assert.Equal("DATA DENGAN KODE ITEM YANG SAMA SUDAH PERNAH DISIMPAN", err)
+    End Sub
+
+    <Fact>
+    Public Sub SupplierPrintPreviewShowsSuppliersWithTheirResponsibleParty()
+        Assert.True(Login())
+        Sql("DELETE FROM sup1 WHERE PtgCode LIKE 'TPG%'")
+        Sql("DELETE FROM ptgsup WHERE Kode LIKE 'TPG%'")
+        Sql("INSERT INTO ptgsup (Kode, Uraian1) VALUES ('TPG1', 'Rudi')")
+        Sql("INSERT INTO sup1 (Uraian, Alamat, PtgCode) VALUES ('PT Sumber', 'Jl. Raya 5', 'TPG1'), ('Tanpa PJ', 'x', 'TPG9')")
+        Dim ptg As New Dictionary(Of String, String)
+        Dim param As String = Nothing
+        Run(Sub()
+                Dim frm As New FrmSupplierPrint
+                frm.Show()
+                frm.BtnPreview.PerformClick()
+                For Each r As DataRow In ReportTable(frm.CRptV, "Mastertable").Rows
+                    ptg(r("Uraian").ToString) = r("Ptg").ToString
+                Next
+                param = ReportParameter(frm.CRptV, "ParamText")
+                frm.Close()
+            End Sub)
+        Assert.Equal("Rudi", ptg("PT Sumber"))
+        Assert.False(ptg.ContainsKey("Tanpa PJ"))
+        Assert.StartsWith("Tahun " & Now.Year & ",", param)
+    End Sub
+
+    ' ---- FrmCust -------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub CustCodeEnterFillsTheBoxesAndNewClearsThem()
+        Assert.True(Login())
+        Sql("DELETE FROM atcust WHERE custid LIKE 'TC%'")
+        Sql("INSERT INTO atcust (custid, compid, custname, custaddr, custcity, custtilp, contpers, custnpwp, head_TOP, KenaBerikat) " &
+            "VALUES ('TC1', '1', 'Toko Maju', 'Jl. Pasar 3', 'Solo', '0271', 'Joko', '01.234', 30, 1)")
+        Dim nama, kota, person, npwp, afterUnknown, afterNew As String
+        Dim top As Decimal
+        Dim berikat As Boolean
+        Run(Sub()
+                Dim frm As New FrmCust
+                frm.Show()
+                frm.TBoxKode.Text = "TC1"
+                KeyUp(frm.TBoxKode, Keys.Enter)
+                nama = frm.TBoxNama.Text
+                kota = frm.TBoxKota.Text
+                person = frm.TBoxPerson.Text
+                npwp = frm.TBoxNPWP.Text
+                top = frm.NUDTOP.Value
+                berikat = frm.ChkBoxBerikat.Checked
+                Click(frm.BtnUNew)
+                afterNew = frm.TBoxNama.Text & frm.TBoxKota.Text & frm.TBoxKode.Text
+                frm.TBoxKode.Text = "TC-NONE"
+                KeyUp(frm.TBoxKode, Keys.Enter)
+                afterUnknown = frm.TBoxNama.Text & frm.TBoxKota.Text
+                frm.Close()
+            End Sub)
+        Assert.Equal("Toko Maju", nama)
+        Assert.Equal("Solo", kota)
+        Assert.Equal("Joko", person)
+        Assert.Equal("01.234", npwp)
+        Assert.Equal(30D, top)
+        Assert.True(berikat)
+        Assert.Equal("", afterNew)
+        Assert.Equal("", afterUnknown)
+    End Sub
+
+    <Fact>
+    Public Sub CustPrintPreviewShowsTodaysRepairOrders()
+        Assert.True(Login())
+        Sql("DELETE FROM tr_order_repair WHERE noso LIKE 'TSO%'")
+        Sql("INSERT INTO tr_order_repair (noso, nopo, kdsup, nmitem, tgl_estimate) VALUES ('TSO1', 'PO1', 'S1', 'Pompa', NOW()), ('TSO2', 'PO2', 'S1', 'Kipas', NOW() - INTERVAL 3 DAY)")
+        Dim orders As New List(Of String)
+        Dim title As String = Nothing
+        Run(Sub()
+                Dim frm As New FrmCustPrint
+                frm.Show()
+                frm.BtnPreview.PerformClick()
+                For Each r As DataRow In ReportTable(frm.CRptV, "tr_order_repair").Rows
+                    orders.Add(r("noso").ToString)
+                Next
+                title = ReportParameter(frm.CRptV, "Title")
+                frm.Close()
+            End Sub)
+        Assert.Contains("TSO1", orders)
+        Assert.DoesNotContain("TSO2", orders)
+        Assert.Contains(Now.ToString("yyyyMMdd"), title)
+    End Sub
+
+    ' ---- FrmProdukUnit and the product print forms --------------------------------------------
+
+    Private Shared Sub SeedProduk()
+        Sql("DELETE FROM produk WHERE NoProduk LIKE 'TP%' OR code LIKE 'TP%'")
+        Sql("DELETE FROM produk_unit WHERE NoProduk LIKE 'TP%'")
+        Sql("INSERT INTO produk (NoProduk, Nama, Spec, Unit, KodePT) VALUES ('TP1', 'Baut', 'M8', 'PCS', '1'), ('TP2', 'Mur', 'M8', 'PCS', '1')")
+        Sql("INSERT INTO produk (NoProduk, Nama, KodePT, Ystatus) VALUES ('TP3', 'Lama', '1', 'NON')")
+        Sql("INSERT INTO produk_unit (KodePT, NoProduk, NoUrut, Unit, Faktor) VALUES ('1', 'TP1', 1, 'BOX', 12)")
+    End Sub
+
+    <Fact>
+    Public Sub ProdukUnitLoadListsActiveProductsWithTheirUnits()
+        Assert.True(Login())
+        SeedProduk()
+        Dim produk As New List(Of String)
+        Dim units As New List(Of String)
+        Run(Sub()
+                Dim frm As New FrmProdukUnit
+                frm.Show()
+                For Each r As DataRow In frm.DTProduk.Rows
+                    produk.Add(r("NoProduk").ToString)
+                Next
+                For Each r As DataRow In frm.DtUnit.Rows
+                    units.Add(r("NoProduk").ToString & "/" & r("Unit").ToString)
+                Next
+                frm.Close()
+            End Sub)
+        Assert.Contains("TP1", produk)
+        Assert.Contains("TP2", produk)
+        Assert.DoesNotContain("TP3", produk)
+        Assert.Contains("TP1/BOX", units)
+    End Sub
+
+    <Fact>
+    Public Sub ProdukUnitNewUnitIsSavedAndAZeroFactorIsRefused()
+        Assert.True(Login())
+        SeedProduk()
+        Dim err As String = Nothing
+        Run(Sub()
+                Dim frm As New FrmProdukUnit
+                frm.Show()
+                frm.GridProduk.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) r.Cells("NoProduk").Text = "TP2").Activate()
+                Click(frm.BtnPNew)
+                frm.TBoxUnit.Text = "DUS"
+                KeyUp(frm.TBoxUnit, Keys.S)
+                frm.TBoxFaktor.Value = 0
+                Tool(frm.TBarMgr, 1)
+                err = frm.ErrProv.GetError(frm.TBoxUnit)
+                frm.TBoxUnit.Text = "DUS"
+                frm.TBoxFaktor.Value = 24
+                KeyUp(frm.TBoxFaktor, Keys.D4)
+                Tool(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal("Faktor Harus Diisi!", err)
+        Assert.Equal(24D, CDec(Sql("SELECT Faktor FROM produk_unit WHERE KodePT = '1' AND NoProduk = 'TP2' AND Unit = 'DUS'")))
+        Assert.Equal(1, CInt(Sql("SELECT NoUrut FROM produk_unit WHERE KodePT = '1' AND NoProduk = 'TP2' AND Unit = 'DUS'")))
+    End Sub
+
+    <Fact>
+    Public Sub ProdukPrintPreviewShowsTheBranchsProducts()
+        Assert.True(Login())
+        SeedProduk()
+        Sql("DELETE FROM planform_data WHERE code = 'TPF'")
+        Sql("INSERT INTO planform_data (code, name) VALUES ('TPF', 'Rak A')")
+        Sql("INSERT INTO produk (code, planform_code, store_code, active_st, deleted_st) VALUES ('TPA', 'TPF', '01', 1, 0), ('TPB', 'TPF', '01', 0, 1), ('TPC', 'TPF', '99', 1, 0)")
+        Dim rows As New Dictionary(Of String, String)
+        Run(Sub()
+                Dim frm As New FrmProdukPrint
+                frm.Show()
+                frm.BtnPreview.PerformClick()
+                For Each r As DataRow In ReportTable(frm.CRptV, "Produk").Rows
+                    rows(r("Active_st").ToString) = r("Catatan").ToString & "|" & r("Distributor").ToString & "|" & r("Confirmed").ToString
+                Next
+                frm.Close()
+            End Sub)
+        Assert.Equal("Rak A|Active|Confirmed", rows("TPA"))
+        Assert.Equal("Rak A|Non Active|Unconfirmed", rows("TPB"))
+        Assert.False(rows.ContainsKey("TPC"))
+    End Sub
+
+    <Fact>
+    Public Sub ProdukUnitPrintPreviewShowsThePriceList()
+        Assert.True(Login())
+        Sql("DELETE FROM tbm_produk WHERE vcProdukNm LIKE 'TBM%'")
+        Sql("INSERT INTO tbm_produk (vcProdukNm, vnHarga1, vnHarga2, vnHarga3, chVal) VALUES ('TBM1', 1000, 900, 800, 'IDR'), ('TBM2', 5, 4, 3, NULL)")
+        Dim rows As New Dictionary(Of String, String)
+        Run(Sub()
+                Dim frm As New FrmProdukUnitPrint
+                frm.Show()
+                frm.BtnPreview.PerformClick()
+                For Each r As DataRow In ReportTable(frm.CRptV, "Ds_FrmProdukUnitPrint").Rows
+                    rows(r("vcProdukNm").ToString) = r("chVal").ToString
+                Next
+                frm.Close()
+            End Sub)
+        Assert.Equal("IDR", rows("TBM1"))
+        Assert.Equal("Harga", rows("TBM2"))
+    End Sub
+
+    ' ---- FrmProdukPrice, FrmProdukSet and their print forms -------------------------------------
+
+    <Fact>
+    Public Sub ProdukPriceRowActivateShowsTheTiersAndADeletedTierLeaves()
+        Assert.True(Login())
+        Sql("DELETE FROM tbl_produk_harga WHERE fNote LIKE 'TH%'")
+        Sql("DELETE FROM HargaProduk WHERE Kd_Produk LIKE 'TH%'")
+        Sql("INSERT INTO tbl_produk_harga (fVersi, fNote, CoID) VALUES ('Harga Baut', 'TH1', '1')")
+        ' The tier grid keys its rows by a running number (its first column); the tiers carry it.
+        Sql("INSERT INTO HargaProduk (Kd_Produk, IdHarga, Qty, Uraian, Satuan, Harga) VALUES ('TH1', 47371, 1, '10', NULL, 1500), ('TH1', 47372, 10, '20', NULL, 1400)")
+        Dim tiers As New List(Of String)
+        Run(Sub()
+                Dim frm As New FrmProdukPrice
+                frm.Show()
+                frm.GridProduk.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) r.Cells("Kode").Text = "TH1").Activate()
+                For Each r As DataRow In frm.DtHarga.Rows
+                    tiers.Add(CDec(r("iPrice")).ToString("0") & "@" & CDec(r("DTo")).ToString("0"))
+                Next
+                frm.GrdHarga.Rows(0).Activate()
+                frm.GrdHarga.ActiveRow.Delete()
+                frm.Close()
+            End Sub)
+        Assert.Equal(New String() {"1@1500", "10@1400"}, tiers.ToArray)
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM HargaProduk WHERE Kd_Produk = 'TH1' AND IdHarga = 47371")))
+        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM HargaProduk WHERE Kd_Produk = 'TH1' AND IdHarga = 47372")))
+    End Sub
+
+    <Fact>
+    Public Sub ProdukSetToolNewListsTheSets()
+        Assert.True(Login())
+        Sql("DELETE FROM itemset WHERE ItemSetNum LIKE 'TS%'")
+        Sql("INSERT INTO itemset (ItemSetNum, RefItemNum, Quantity) VALUES ('TSET1', 'R1', 2), ('TSET2', 'R2', 5)")
+        Dim sets As New List(Of String)
+        Run(Sub()
+                Dim frm As New FrmProdukSet
+                frm.Show()
+                Tool(frm.TBarMgr, 0)
+                For Each r As DataRow In frm.DtSet.Rows
+                    sets.Add(r(3).ToString)
+                Next
+                frm.Close()
+            End Sub)
+        Assert.Contains("TSET1", sets)
+        Assert.Contains("TSET2", sets)
+    End Sub
+
+    <Fact>
+    Public Sub ProdukSetPrintPreviewShowsTheCompanysSets()
+        Assert.True(Login())
+        Sql("DELETE FROM ms_mstr WHERE set_no LIKE 'TMS%'")
+        Sql("INSERT INTO ms_mstr (comp_cd, set_no, prod_cd, prod_nm, qty, satuan) VALUES ('1', 'TMS1', 'P1', 'Baut', 4, 'PCS'), ('1', 'TMS2', 'P2', 'Mur', NULL, 'PCS'), ('2', 'TMS3', 'P3', 'Lain', 1, 'PCS')")
+        Dim rows As New Dictionary(Of String, String)
+        Dim file As String = Nothing
+        Run(Sub()
+                Dim frm As New FrmProdukSetPrint
+                frm.Show()
+                frm.BtnPreview.PerformClick()
+                For Each r As DataRow In ReportTable(frm.CRptV, "Rpt_GetAllRpTData").Rows
+                    rows(r("set_no").ToString) = r("prod_nm").ToString & "|" & CDec(r("qty")).ToString("0")
+                Next
+                file = ReportParameter(frm.CRptV, "FileOuts")
+                frm.Close()
+            End Sub)
+        Assert.Equal("Baut|4", rows("TMS1"))
+        Assert.Equal("Mur|0", rows("TMS2"))
+        Assert.False(rows.ContainsKey("TMS3"))
+        Assert.StartsWith("Produk_SET_1_", file)
+    End Sub
+    ' ---- every master form opens, and its tool 3 shows its print form ---------------------------
+
+    <Fact>
+    Public Sub EachMasterFormOpensAndItsPrintToolShowsItsReport()
+        Assert.True(Login())
+        Dim shown As New List(Of String)
+        Run(Sub()
+                Dim forms As New List(Of Tuple(Of Form, UltraToolbarsManager, String))
+                Dim f1 As New FrmCust : forms.Add(Tuple.Create(Of Form, UltraToolbarsManager, String)(f1, f1.TBarM, "FrmCustPrint"))
+                Dim f2 As New FrmSupplier : forms.Add(Tuple.Create(Of Form, UltraToolbarsManager, String)(f2, f2.TBarMgr, "FrmSupplierPrint"))
+                Dim f3 As New FrmProduk : forms.Add(Tuple.Create(Of Form, UltraToolbarsManager, String)(f3, f3.TBarMgr, "FrmProdukPrint"))
+                Dim f4 As New FrmProdukUnit : forms.Add(Tuple.Create(Of Form, UltraToolbarsManager, String)(f4, f4.TBarMgr, "FrmProdukUnitPrint"))
+                Dim f5 As New FrmProdukPrice : forms.Add(Tuple.Create(Of Form, UltraToolbarsManager, String)(f5, f5.TBarMgr, "FrmProdukPricePrint"))
+                Dim f6 As New FrmProdukSet : forms.Add(Tuple.Create(Of Form, UltraToolbarsManager, String)(f6, f6.TBarMgr, "FrmProdukSetPrint"))
+                Dim f7 As New FrmLokasi : forms.Add(Tuple.Create(Of Form, UltraToolbarsManager, String)(f7, f7.TBarM, "FrmLokasiPrint"))
+                Dim f8 As New FrmSales : forms.Add(Tuple.Create(Of Form, UltraToolbarsManager, String)(f8, f8.TBarMgr, "FrmSalesPrint"))
+                For Each t In forms
+                    t.Item1.Show()
+                    Tool(t.Item2, 3)
+                    Dim prt = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = t.Item3)
+                    If prt IsNot Nothing Then
+                        shown.Add(t.Item3)
+                        prt.Close()
+                    End If
+                    ' Tool 4 closes the form.
+                    Tool(t.Item2, 4)
+                    If Not t.Item1.IsDisposed AndAlso t.Item1.Visible Then shown.Add(t.Item1.Name & " stayed open")
+                Next
+            End Sub)
+        Assert.Equal(New String() {"FrmCustPrint", "FrmSupplierPrint", "FrmProdukPrint", "FrmProdukUnitPrint", "FrmProdukPricePrint", "FrmProdukSetPrint", "FrmLokasiPrint", "FrmSalesPrint"}, shown.ToArray)
+    End Sub
+End Class

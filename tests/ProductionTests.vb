@@ -1,0 +1,363 @@
+Imports System.Reflection
+Imports Infragistics.Win.UltraWinToolbars
+
+''' <summary>
+''' The production slice through its own forms: FrmSM (supply material), FrmPH (production results),
+''' FrmKeluar (goods out) and their print forms, opened as FrmMain opens them.
+''' </summary>
+Public Class ProductionTests
+    Private Shared main As FrmMain
+
+    Public Sub New()
+        Assert.True(Login())
+    End Sub
+
+    ' ---------------------------------------------------------------- helpers
+
+    ''' <summary>Opens the form as an MDI child of FrmMain, as FrmMain.2's toolbar does.</summary>
+    Private Shared Function Open(Of T As {Form, New})() As T
+        If main Is Nothing OrElse main.IsDisposed Then
+            main = New FrmMain
+            main.lfrmlogin = False
+            main.Show()
+        End If
+        Dim frm As New T
+        frm.MdiParent = main
+        frm.Show()
+        Return frm
+    End Function
+
+    ''' <summary>A field or WithEvents control of the form, private ones included.</summary>
+    Private Shared Function Member(ByVal obj As Object, ByVal name As String) As Object
+        Dim t As Type = obj.GetType
+        Const f As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
+        Dim p = t.GetProperty(name, f)
+        If p IsNot Nothing Then Return p.GetValue(obj, Nothing)
+        Return t.GetField(name, f).GetValue(obj)
+    End Function
+
+    ''' <summary>Releases a key on the control, as typing would.</summary>
+    Private Shared Sub KeyUp(ByVal ctl As Control, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {New KeyEventArgs(key)})
+    End Sub
+
+    ''' <summary>Clicks the toolbar tool with this key.</summary>
+    Private Shared Sub Tool(ByVal frm As Form, ByVal key As String)
+        Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
+        mgr.ToolStripItem(key).PerformClick()
+    End Sub
+
+    ' ---------------------------------------------------------------- FrmSM
+
+    <Fact>
+    Public Sub SupplyMaterialOpensWithItsToolsAndLoadListsTheServiceTypes()
+        Sql("DELETE FROM jenisservis")
+        Sql("INSERT INTO jenisservis (NamaJenisServis) VALUES ('Potong'), ('Jahit')")
+        Run(Sub()
+                Dim frm = Open(Of FrmSM)()
+                Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
+                Assert.Equal(5, mgr.Tools.Count)
+                Dim lokasi As DataTable = frm.CboLokasi.DataSource
+                Assert.Equal(New String() {"Jahit", "Potong"}, lokasi.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TloN"))).OrderBy(Function(x) x).ToArray)
+                Assert.Same(frm.DSSM, frm.GridSM.DataSource)
+                Assert.True(frm.DTSM.Columns.Contains("KodeJs"))
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplyMaterialNumberEnterLoadsTheDocumentAndItsLines()
+        Sql("DELETE FROM tbsm WHERE notrs='SM-T1'")
+        Sql("DELETE FROM tbsmdetail WHERE notrs='SM-T1'")
+        Sql("INSERT INTO tbsm (notrs, cab, tgl, norangka, lokasi, nomesin, keterangan, krmok) VALUES ('SM-T1', @p0, '2024-05-02', 'SPK', '', '7', 'untuk SPK 7', '')", KodeCabang)
+        Sql("INSERT INTO tbsmdetail (notrs, cab, kd_brg, nm_brg, qty, hrg, subtot) VALUES ('SM-T1', @p0, 'B1', 'Benang', 2, 500, 1000), ('SM-T1', @p0, 'K1', 'Kain', 3, 100, 300)", KodeCabang)
+        Run(Sub()
+                Dim frm = Open(Of FrmSM)()
+                frm.TBoxNo.Text = "SM-T1"
+                KeyUp(frm.TBoxNo, Keys.Enter)
+                Assert.Equal(2, frm.DTSM.Rows.Count)
+                Assert.Equal("Kain", frm.DTSM.Rows(1)("nm_brg"))
+                Assert.Equal("untuk SPK 7", frm.TBoxKet.Text)
+                Assert.Equal(New Date(2024, 5, 2), frm.DtpTgl.Value.Date)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplyMaterialUnknownNumberClearsTheForm()
+        Run(Sub()
+                Dim frm = Open(Of FrmSM)()
+                frm.DTSM.Rows.Add(frm.DTSM.NewRow)
+                frm.TBoxNo.Text = "SM-NONE"
+                KeyUp(frm.TBoxNo, Keys.Enter)
+                Assert.Equal("", frm.TBoxNo.Text)
+                Assert.Equal(0, frm.DTSM.Rows.Count)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplyMaterialSaveIsRefusedOutsideTheActivePeriod()
+        Run(Sub()
+                Dim frm = Open(Of FrmSM)()
+                Tool(frm, "Simpan")
+                Assert.Contains(Messages, Function(m) m.Contains("diluar periode aktif"))
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplyMaterialLineSaveIsRefusedOutsideTheActivePeriod()
+        Dim before = Sql("SELECT COUNT(*) FROM tbsmbahan")
+        Run(Sub()
+                Dim frm = Open(Of FrmSM)()
+                frm.CBoJenis.Text = "SPK"
+                frm.CboLokasi.Text = "Potong"
+                Dim r = frm.DTSM.NewRow
+                r("idbarang") = "1" : r("nabar") = "1" : r("Kode") = "B1" : r("Qty") = "2"
+                frm.DTSM.Rows.Add(r)
+                frm.GridSM.Rows(0).Cells("idsatuan").Activate()
+                KeyUp(frm.GridSM, Keys.Enter)
+                Assert.Contains(Messages, Function(m) m.Contains("diluar periode aktif tidak bisa disimpan"))
+                frm.Close()
+            End Sub)
+        Assert.Equal(before, Sql("SELECT COUNT(*) FROM tbsmbahan"))
+    End Sub
+
+    <Fact>
+    Public Sub SupplyMaterialSpkEnterChecksTheWorkOrder()
+        Sql("DELETE FROM masterspk WHERE trno IN ('SPK-1', 'SPK-X')")
+        Sql("INSERT INTO masterspk (trno, nmperusahaan, trtgl, custom) VALUES ('SPK-1', @p0, '2024-06-01', 'PT A')", Ps_comID)
+        Run(Sub()
+                Dim frm = Open(Of FrmSM)()
+                frm.TBoxSPK.Text = "SPK-1"
+                KeyUp(frm.TBoxSPK, Keys.Enter)
+                Assert.Equal("SPK-1", frm.TBoxSPK.Text)
+                frm.TBoxKet.Text = "catatan"
+                frm.TBoxSPK.Text = "SPK-X"
+                KeyUp(frm.TBoxSPK, Keys.Enter)
+                Assert.Equal("", frm.TBoxSPK.Text)
+                Assert.Equal("", frm.TBoxKet.Text)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplyMaterialPrintToolOpensThePrintForm()
+        Run(Sub()
+                Dim frm = Open(Of FrmSM)()
+                Tool(frm, "Cetak")
+                Dim prt = main.MdiChildren.OfType(Of FrmSMPrint).Single
+                Assert.Equal(frm.TBoxCons.Text, prt.strcons)
+                Assert.Equal(Ps_ap11, prt.intfprint)
+                prt.Close()
+                frm.Close()
+            End Sub)
+    End Sub
+
+    ' ---------------------------------------------------------------- FrmSMPrint
+
+    <Fact>
+    Public Sub SupplyMaterialPrintRejectsAnUnknownDate()
+        Sql("DELETE FROM TGLKRM WHERE TGL=20991231")
+        Run(Sub()
+                Dim frm = Open(Of FrmSMPrint)()
+                frm.TBoxNo1.Text = "20991231"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                Assert.Equal("* Wajib diisi / Dengan Nilai Yang ada di Database", frm.ErrProv.GetError(frm.TBoxNo1))
+                Assert.Equal("", frm.TBoxNo1.Text)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplyMaterialPrintPreviewShowsTheRowsOfTheDateRange()
+        Sql("DELETE FROM SM_T WHERE TGL BETWEEN 20240601 AND 20240630")
+        Sql("DELETE FROM TGLKRM WHERE TGL IN (20240601, 20240602)")
+        Sql("INSERT INTO TGLKRM (TGL) VALUES (20240601), (20240602)")
+        Sql("INSERT INTO SM_T (TGL, TGLKRM, FR1, BPB, NOPO, NMPO, KODEBRG, NAMABRG, UNIT, ZAT2) VALUES " &
+            "(20240601, '2024-06-01', 'A', '11', 'PO1', 'Kain', 'K1', 'Kain', 5, 0), (20240602, '2024-06-02', 'B', '12', 'PO2', 'Benang', 'B1', 'Benang', 7, 0)")
+        Run(Sub()
+                Dim frm = Open(Of FrmSMPrint)()
+                frm.strcons = "SM"
+                frm.TBoxNo1.Text = "20240601"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                Assert.Equal("20240601", frm.TBoxNo2.Text)
+                frm.TBoxNo2.Text = "20240602"
+                frm.BtnPreview.PerformClick()
+                Assert.Equal(2, frm.CRptV.ShownTables.First(Function(t) t.TableName = "DSADM").Rows.Count)
+                Assert.Equal("PO2 / Benang", frm.DSproduksi1.Tables("DSADM").Rows(1)("NOPO"))
+                Assert.Equal("SM", frm.CRptV.ShownParameters("Prs"))
+                frm.Close()
+            End Sub)
+    End Sub
+
+    ' ---------------------------------------------------------------- FrmPH
+
+    <Fact>
+    Public Sub ProductionResultLoadFillsTheCombos()
+        Sql("DELETE FROM JNS_PROSESH")
+        Sql("DELETE FROM KANEE")
+        Sql("INSERT INTO JNS_PROSESH (cst_code, cst_name) VALUES ('P1', 'Potong'), ('P2', 'Jahit')")
+        Sql("INSERT INTO KANEE (cst_code, cst_name) VALUES ('0', 'Tidak dipakai'), ('1', 'Budi'), ('2', 'Sari')")
+        Run(Sub()
+                Dim frm = Open(Of FrmPH)()
+                Assert.Equal(2, CType(frm.CBoLok1.DataSource, DataTable).Rows.Count)
+                Assert.Equal(2, CType(frm.CBoLok2.DataSource, DataTable).Rows.Count)
+                Assert.Equal("Sari", CType(frm.CBoMesin.DataSource, DataTable).Rows(1)(0))
+                Assert.Equal("2", CType(frm.CBoOperator.DataSource, DataTable).Rows(1)(0))
+                Assert.DoesNotContain(Messages, Function(m) m.Contains("Akses tidak diizinkan"))
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProductionResultLineSaveIsRefusedWhileThePeriodIsLocked()
+        Dim before = Sql("SELECT COUNT(*) FROM ph")
+        Run(Sub()
+                Dim frm = Open(Of FrmPH)()
+                Dim r = frm.DTPH.NewRow
+                r("NOPH") = "1" : r("NOSPK") = "K1"
+                frm.DTPH.Rows.Add(r)
+                frm.GridPH.Rows(0).Cells(1).Activate()
+                KeyUp(frm.GridPH, Keys.F5)
+                Assert.Contains(Messages, Function(m) m.Contains("Periode transaksi masih terkunci"))
+                frm.Close()
+            End Sub)
+        Assert.Equal(before, Sql("SELECT COUNT(*) FROM ph"))
+    End Sub
+
+    ' ---------------------------------------------------------------- FrmPHPrint
+
+    <Fact>
+    Public Sub ProductionResultPrintPreviewShowsTheReceipts()
+        Sql("DELETE FROM FPenerimaanLg WHERE No_Terima IN ('1001', '1002')")
+        Sql("INSERT INTO FPenerimaanLg (No_Terima, Tgl_Terima, NmBrg, Berat) VALUES ('1001', '2024-06-01', 'Emas', 1.5), ('1002', '2024-06-02', 'Perak', 2)")
+        Run(Sub()
+                Dim frm = Open(Of FrmPHPrint)()
+                frm.strcons = "PH"
+                frm.TBoxNo1.Text = "1001"
+                frm.TBoxNo2.Text = "1002"
+                frm.BtnPreview.PerformClick()
+                Assert.Equal(2, frm.CRptV.ShownTables.First(Function(t) t.TableName = "FPenerimaanLg").Rows.Count)
+                Assert.Equal("Perak", frm.DSproduksi1.Tables("FPenerimaanLg").Rows(1)("NmBrg"))
+                Assert.Equal("PH", frm.CRptV.ShownParameters("strtotal"))
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProductionResultPrintRejectsAnUnknownProcessNumber()
+        Run(Sub()
+                Dim frm = Open(Of FrmPHPrint)()
+                frm.strpes = "Nomor tidak ada"
+                frm.TBoxNo1.Text = "999999"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                Assert.Equal("Nomor tidak ada", frm.ErrProv.GetError(frm.TBoxNo1))
+                Assert.Equal("", frm.TBoxNo1.Text)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    ' ---------------------------------------------------------------- FrmKeluar
+
+    <Fact>
+    Public Sub GoodsOutOpensAndLoadFillsTheDestinations()
+        Sql("DELETE FROM mp_eksternal")
+        Sql("INSERT INTO mp_eksternal (e_id, Ke) VALUES ('1', 'Gudang Utama'), ('2', 'Cabang')")
+        Run(Sub()
+                Dim frm = Open(Of FrmKeluar)()
+                Dim ke As DataTable = frm.CboKe.DataSource
+                Assert.Equal(New String() {"Cabang", "Gudang Utama"}, ke.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(1))).OrderBy(Function(x) x).ToArray)
+                Assert.True(frm.DTKeluar.Columns.Contains("nm_id"))
+                Assert.Equal(5, frm.TBarMgr.Tools.Count)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GoodsOutSaveStopsAtThePeriodCheck()
+        Run(Sub()
+                Dim frm = Open(Of FrmKeluar)()
+                Tool(frm, "save")
+                Assert.Contains(Messages, Function(m) m.Contains("Invalid Period"))
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GoodsOutPrintButtonOpensThePrintForm()
+        Run(Sub()
+                Dim frm = Open(Of FrmKeluar)()
+                Tool(frm, "print")
+                Dim prt = main.MdiChildren.OfType(Of FrmKeluarPrint).Single
+                Assert.Equal(frm.TBoxCons.Text, prt.strcons)
+                prt.Close()
+                frm.Close()
+            End Sub)
+    End Sub
+
+    ' ---------------------------------------------------------------- FrmKeluarPrint
+
+    Private Shared Sub SeedGoodsOut()
+        Sql("DELETE FROM barangkeluark WHERE idkeluark IN (901, 902)")
+        Sql("DELETE FROM barangkeluar WHERE idkeluar IN (901, 902)")
+        Sql("INSERT INTO barangkeluar (idkeluar) VALUES (901), (902)")
+        Sql("INSERT IGNORE INTO barang (idbarang, namabarang, idsatuani, hargabel, hargala) VALUES ('BR1', 'Kain', 1, 100, 150)")
+        Sql("INSERT IGNORE INTO satuanitem (idsatuani, kodei, namasi) VALUES (1, 'M', 'Meter')")
+        Sql("INSERT IGNORE INTO barangmasuk (idbarangm, tanggalm, idsup) VALUES (1, '2024-06-01', 'S1')")
+        Sql("DELETE FROM supplier WHERE idsup='S1'")
+        Sql("INSERT INTO supplier (idsup, namasup) VALUES ('S1', 'PT Kain')")
+        Sql("INSERT IGNORE INTO barangtrans (idbarangt, tanggalt, idsupir, idsupirkirim) VALUES (1, '2024-06-03', 'Joko', 1)")
+        Sql("INSERT IGNORE INTO supirkirim (idsupirkirim) VALUES (1)")
+        Sql("INSERT INTO barangkeluark (idkeluark, idbarang, idbarangm, idbarangt, idbarangk, hargasatuank, jumlahk, ketk) VALUES " &
+            "(901, 'BR1', 1, 1, 11, 150, 2, 'a'), (902, 'BR1', 1, 1, 12, 150, 3, 'b')")
+    End Sub
+
+    <Fact>
+    Public Sub GoodsOutPrintRejectsAnUnknownNumber()
+        Run(Sub()
+                Dim frm = Open(Of FrmKeluarPrint)()
+                frm.TBoxNo1.Text = "999999"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                Assert.Equal("Maaf Kode Transaksi Tidak Dikenal", frm.ErrProv.GetError(frm.TBoxNo1))
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GoodsOutPrintPreviewShowsTheGoodsOutReport()
+        SeedGoodsOut()
+        Run(Sub()
+                Dim frm = Open(Of FrmKeluarPrint)()
+                frm.TBoxNo1.Text = "901"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                Assert.StartsWith("901", frm.TBoxNo2.Text)
+                frm.TBoxNo2.Text = "902"
+                frm.RBtn1.Checked = True
+                frm.BtnPreview.PerformClick()
+                Assert.IsType(Of RptFrmKeluarPrint)(frm.CRptV.ReportSource)
+                Assert.True(frm.DSWH1.Tables("V_Laporan").Rows.Count >= 2)
+                Assert.True(frm.CRptV.ShownRowCount(0) >= 2)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GoodsOutPrintPreviewShowsTheDeliveryNote()
+        SeedGoodsOut()
+        Run(Sub()
+                Dim frm = Open(Of FrmKeluarPrint)()
+                frm.TBoxNo1.Text = "901"
+                frm.TBoxNo2.Text = "902"
+                frm.RBtn2.Checked = True
+                frm.BtnPreview.PerformClick()
+                Assert.IsType(Of RptFrmSJGudangPrint)(frm.CRptV.ReportSource)
+                Dim rows = frm.DSJual1.Tables("V_Laporan").Rows
+                Assert.True(rows.Count >= 2)
+                Assert.StartsWith("1 / ", CStr(rows(0)("pemb")))
+                Assert.EndsWith(" / Joko", CStr(rows(0)("pemb")))
+                frm.Close()
+            End Sub)
+    End Sub
+End Class

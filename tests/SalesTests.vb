@@ -1,0 +1,250 @@
+Imports Infragistics.Win.UltraWinToolbars
+
+''' <summary>
+''' The sales forms driven as the program opens them after login: the customer order (FrmCO), its
+''' C.O.A locks (FrmCOClose) and print (FrmCOPrint), the delivery note (FrmSJ) and its print
+''' (FrmSJPrint).
+''' </summary>
+Public Class SalesTests
+
+    ''' <summary>Clicks the toolbar tool with this key.</summary>
+    Private Shared Sub Tool(ByVal mgr As UltraToolbarsManager, ByVal key As String)
+        mgr.ToolStripItem(key).PerformClick()
+    End Sub
+
+    Private Shared Sub KeyUp(ByVal box As Control, ByVal key As Keys)
+        Dim m = box.GetType.GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        m.Invoke(box, New Object() {New KeyEventArgs(key)})
+    End Sub
+
+    ''' <summary>Opens the form as a child of the main window, as FrmMain's menu does.</summary>
+    Private Shared Function Open(Of T As {Form, New})(ByVal main As FrmMain) As T
+        If Not main.Visible Then main.Show()
+        Dim frm As New T
+        frm.MdiParent = main
+        frm.Show()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub OrderSaveWithoutCustomerWritesNothing()
+        Assert.True(Login())
+        Sql("DELETE FROM t_sales")
+        Dim errCus As String = ""
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmCO)(main)
+                frm.TBoxKet.Text = "catatan"
+                KeyUp(frm.TBoxKet, Keys.N)
+                Tool(frm.TBarMgr, "Save")
+                errCus = frm.ErrProv.GetError(frm.CboCus)
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Contains("Customer", errCus)
+        Assert.Contains(Messages, Function(m) m.Contains("Produk masih kosong"))
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM t_sales")))
+    End Sub
+
+    <Fact>
+    Public Sub OrderGridEnterMovesAlongTheRow()
+        Assert.True(Login())
+        Dim before, after As Integer
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmCO)(main)
+                frm.DTCO.Rows.Add(frm.DTCO.NewRow)
+                frm.GrdCO.Rows(0).Cells(1).Activate()
+                before = frm.GrdCO.ActiveCell.Column.Index
+                KeyUp(frm.GrdCO, Keys.Enter)
+                after = frm.GrdCO.ActiveCell.Column.Index
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal(1, before)
+        Assert.Equal(2, after)
+    End Sub
+
+    <Fact>
+    Public Sub OrderOpensTheCoaLocks()
+        Assert.True(Login())
+        Sql("DELETE FROM tbl_coa")
+        Sql("INSERT INTO tbl_coa (id_coa, nm_coa, `close`) VALUES ('C01', 'Kas', 0)")
+        Sql("INSERT INTO tbl_coa (id_coa, nm_coa, `close`) VALUES ('C02', 'Bank', 1)")
+        Dim shown As Integer
+        Dim lockColumn As Boolean
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmCO)(main)
+                frm.BtnCLose.PerformClick()
+                Dim coa = Application.OpenForms.OfType(Of FrmCOClose).First
+                For i As Integer = 1 To 20
+                    If coa.DtGrid.Rows.Count > 0 Then Exit For
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(50)
+                Next
+                shown = coa.DtGrid.Rows.Count
+                lockColumn = CType(coa.DtGrid.DataSource, DataSet).Tables("tbl_coa").Columns.Contains("Lock C.O.A")
+                coa.Close()
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal(2, shown)
+        Assert.True(lockColumn)
+    End Sub
+
+    <Fact>
+    Public Sub OrderPrintPreviewShowsTheVerificationForms()
+        Assert.True(Login())
+        Sql("DELETE FROM tr_coout1")
+        Sql("INSERT INTO tr_coout1 (CoCd, Cnt, TglVerf, BNo_Verf, BCust, BName, Qty_Sat, HrgSat, Remark) VALUES (5, 1, 20240115, 'V5', 'CUST', 'PT A', 2, 10, '[ N/A')")
+        Sql("INSERT INTO tr_coout1 (CoCd, Cnt, TglVerf, BNo_Verf, BCust, BName, Qty_Sat, HrgSat, Remark) VALUES (6, 1, 20240116, 'V6', 'CUST', 'PT B', 3, 10, 'x')")
+        Dim rows As Integer
+        Dim total As Decimal
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmCOPrint)(main)
+                frm.TBoxNo1.Text = "5"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                frm.TBoxNo2.Text = "6"
+                KeyUp(frm.TBoxNo2, Keys.Enter)
+                frm.BtnPreview.PerformClick()
+                Dim ds = CType(CType(frm.CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSource, DataSet)
+                rows = ds.Tables("mCOut1").Rows.Count
+                total = CDec(ds.Tables("mCOut1").Rows(1)("TnkFCif"))
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal(2, rows)
+        Assert.Equal(30D, total)
+    End Sub
+
+    <Fact>
+    Public Sub NoteUnknownNumberClearsTheForm()
+        Assert.True(Login())
+        Sql("DELETE FROM tr_sj WHERE sj_no = '999'")
+        Dim no As String = "x"
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmSJ)(main)
+                frm.TBoxNo.Text = "999"
+                KeyUp(frm.TBoxNo, Keys.Enter)
+                no = frm.TBoxNo.Text
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.DoesNotContain("999", no)
+    End Sub
+
+    <Fact>
+    Public Sub NoteSaveWithoutAddressWritesNothing()
+        Assert.True(Login())
+        Sql("DELETE FROM tsj")
+        Dim errAddr As String = ""
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmSJ)(main)
+                frm.TBoxCO.Text = "7"
+                frm.TBoxPlat.Text = "B 1234 CD"
+                Tool(frm.TBarMgr, "SAVE")
+                errAddr = frm.ErrProv.GetError(frm.CboAddr)
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Contains(Messages, Function(m) m.Contains("periode aktif"))
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM tsj")))
+    End Sub
+
+    <Fact>
+    Public Sub NotePrintRefusesAnUnknownDepartment()
+        Assert.True(Login())
+        Sql("DELETE FROM mdept")
+        Sql("INSERT INTO mdept (cdept, ndept) VALUES ('34', 1)")
+        Dim errUnknown As String = "", errKnown As String = "x"
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmSJPrint)(main)
+                frm.TBoxNo1.Text = "12"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                errUnknown = frm.ErrProv.GetError(frm.TBoxNo1)
+                frm.ErrProv.Clear()
+                frm.TBoxNo1.Text = "34"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                errKnown = frm.ErrProv.GetError(frm.TBoxNo1)
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Nomor Departement Belum Terdaftar!!", errUnknown)
+        Assert.Equal("", errKnown)
+    End Sub
+
+    <Fact>
+    Public Sub NotePrintPreviewShowsTheNotesInBothReports()
+        Assert.True(Login())
+        Sql("DELETE FROM fajual01a")
+        Sql("DELETE FROM fajual01c")
+        Sql("INSERT INTO fajual01a (JualNo, JualNo1, JualNo2, TRStat, JualDate, Kepada, BrgNm, QtyNt, Src1) VALUES ('1', 'A1', 'B1', 2, '2024-01-15', 'PT A', 'Kertas', 4, 'S')")
+        Dim intRows, extRows As Integer
+        Dim intReport, extReport As String
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmSJPrint)(main)
+                frm.RBtn1.Checked = True
+                frm.BtnPreview.PerformClick()
+                intReport = frm.CRptV.ReportSource.GetType.Name
+                intRows = CType(CType(frm.CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSource, DataSet).Tables("NmTrans").Rows.Count
+                frm.RBtn2.Checked = True
+                frm.BtnPreview.PerformClick()
+                extReport = frm.CRptV.ReportSource.GetType.Name
+                extRows = CType(CType(frm.CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSource, DataSet).Tables("NmTrans").Rows.Count
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("RptFrmSJPrint", intReport)
+        Assert.Equal("RptFrmPLPrint", extReport)
+        Assert.True(intRows >= 1)
+        Assert.True(extRows >= 1)
+    End Sub
+
+    <Fact>
+    Public Sub OrderVatIsElevenPercentFromAprilTwentyTwentyTwo()
+        Assert.True(Login())
+        Dim ppnNew, ppnOld, bayarNew As Decimal
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmCO)(main)
+                frm.RBtn3.Checked = True
+                frm.DtpTgl.Value = New Date(2022, 4, 1)
+                frm.CEdtTotal.Value = 1000000D
+                ppnNew = frm.CEdtPPN.Value
+                bayarNew = frm.CEdtBayar.Value
+                frm.DtpTgl.Value = New Date(2022, 3, 31)
+                ppnOld = frm.CEdtPPN.Value
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal(110000D, ppnNew)
+        Assert.Equal(1110000D, bayarNew)
+        Assert.Equal(100000D, ppnOld)
+    End Sub
+
+    <Fact>
+    Public Sub OrderPrintRefusesAnUnknownFormNumber()
+        Assert.True(Login())
+        Sql("DELETE FROM tr_coout1")
+        Dim err As String = ""
+        Dim no As String = "x"
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = Open(Of FrmCOPrint)(main)
+                frm.TBoxNo1.Text = "9"
+                KeyUp(frm.TBoxNo1, Keys.Enter)
+                err = frm.ErrProv.GetError(frm.TBoxNo1)
+                no = frm.TBoxNo1.Text.Trim
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Pilih NoForm Lain !", err)
+        Assert.Equal("", no)
+    End Sub
+End Class

@@ -1,0 +1,358 @@
+Imports System.Reflection
+Imports Infragistics.Win.UltraWinToolbars
+
+''' <summary>
+''' Work orders (FrmSPK, FrmSPKClose, FrmSPKkertas, FrmSPKPrint) and bills of materials (FrmBOM,
+''' FrmBOMPrint) through their own forms, opened as FrmMain opens them.
+''' </summary>
+Public Class SpkBomTests
+    Private Shared main As FrmMain
+
+    Public Sub New()
+        Assert.True(Login())
+    End Sub
+
+    ' ---------------------------------------------------------------- helpers
+
+    ''' <summary>Opens the form as an MDI child of FrmMain, as FrmMain.2's toolbar does.</summary>
+    Private Shared Function Open(Of T As {Form, New})() As T
+        If main Is Nothing OrElse main.IsDisposed Then
+            main = New FrmMain
+            main.lfrmlogin = False
+            main.Show()
+        End If
+        Dim frm As New T
+        frm.MdiParent = main
+        frm.Show()
+        Return frm
+    End Function
+
+    ''' <summary>A field or WithEvents control of the form, private ones included.</summary>
+    Private Shared Function Member(ByVal obj As Object, ByVal name As String) As Object
+        Const f As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
+        Dim t As Type = obj.GetType
+        Dim p = t.GetProperty(name, f)
+        If p IsNot Nothing Then Return p.GetValue(obj, Nothing)
+        Return t.GetField(name, f).GetValue(obj)
+    End Function
+
+    ''' <summary>Releases a key on the control, as typing would.</summary>
+    Private Shared Sub KeyUp(ByVal ctl As Control, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {New KeyEventArgs(key)})
+    End Sub
+
+    ''' <summary>Clicks the toolbar tool with this key.</summary>
+    Private Shared Sub Tool(ByVal frm As Form, ByVal key As String)
+        Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
+        mgr.ToolStripItem(key).PerformClick()
+    End Sub
+
+    Private Shared Function Said(ByVal text As String) As Boolean
+        Return Messages.Any(Function(m) m.Contains(text))
+    End Function
+
+    Private Shared Function Child(Of T As Form)() As T
+        Return main.MdiChildren.OfType(Of T).Last
+    End Function
+
+    ' ---------------------------------------------------------------- FrmSPK
+
+    <Fact>
+    Public Sub WorkOrderOpensWithItsToolsAndTheElevenSteps()
+        Run(Sub()
+                Dim frm = Open(Of FrmSPK)()
+                Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
+                Assert.Equal(New String() {"TBtnBaru", "Trefresh", "Tcari", "Tprint", "Tclose", "Tsave", "Tdel"}, mgr.Toolbars(0).Tools.Cast(Of ToolBase).Select(Function(t) t.Key).ToArray)
+                Assert.False(mgr.Tools("Tsave").SharedProps.Enabled)
+                Assert.True(mgr.Tools("Tprint").SharedProps.Enabled)
+                Dim steps As DataTable = Member(frm, "DTProses")
+                Assert.Equal(11, steps.Rows.Count)
+                Assert.Equal("1 WFT SCREEN", steps.Rows(0)("proses"))
+                Assert.Equal("11 PACKING", steps.Rows(10)("proses"))
+                Tool(frm, "Tclose")
+                Assert.True(frm.IsDisposed)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderNumberEnterShowsTheStoredOrderAndItsMaterials()
+        Sql("DELETE FROM tbl_spk WHERE TrNo IN ('771', '772')")
+        Sql("DELETE FROM tbl_spk_Bom WHERE TrnoSpk='771'")
+        Sql("DELETE FROM tbl_mco WHERE TrNo='M771'")
+        Sql("INSERT INTO tbl_mco (TrNo, NoMco) VALUES ('M771', 'MC-9')")
+        Sql("INSERT INTO tbl_spk (TrNo, NOMC_Spk, TGGLTRX, BuMC, Bu, DtBat, NO_KD, NA_KD, TI_KD, Size, Stdu, Judul, Ukuran, Qty, NoCp, KET, UbahBahan, BuDesign) " &
+            "VALUES ('771', 'M771', '2024-03-04', 'J2', 'CO-5', '2024-03-20', 'P-1', 'Kotak', 'Box', 12.5, 'PCS', 'Produk Jadi', '10x20', 300, 'Toko A', 'cepat', 'Y', 'D1')")
+        Sql("INSERT INTO tbl_spk_Bom (TrnoSpk, Trno, NO_KD, NA_KD, St_Pjg, St_Lbr, Stdu, Sel, Appr) VALUES ('771', '1', 'K-1', 'Kertas', 70, 100, 'LBR', 1, 0)")
+        Run(Sub()
+                Dim frm = Open(Of FrmSPK)()
+                frm.TBoxNo.Text = "771"
+                KeyUp(frm.TBoxNo, Keys.Enter)
+                Assert.Equal("P-1", frm.TBoxProduct.Text)
+                Assert.Equal("Kotak", frm.TBoxNama.Text)
+                Assert.Equal("CO-5", frm.TBoxCO.Text)
+                Assert.Equal("Toko A", frm.TboxPelanggan.Text)
+                Assert.True(frm.RBtnJ2.Checked)
+                Assert.True(frm.RBtn2.Checked)
+                Assert.Equal(New Date(2024, 3, 20), frm.DtpKirim.Value.Date)
+                Assert.Equal(1, frm.DtBom.Rows.Count)
+                Assert.Equal("K-1", frm.DtBom.Rows(0)("Nama"))
+                Assert.Equal("PCS", frm.DTProses.Rows(4)("Hasil"))
+                Assert.True(CType(Member(frm, "TBarMgr"), UltraToolbarsManager).Tools("Tsave").SharedProps.Enabled)
+
+                ' An unknown number clears the form again (the error mark is cleared with it).
+                frm.TBoxNo.Text = "772"
+                KeyUp(frm.TBoxNo, Keys.Enter)
+                Assert.Equal("", frm.TBoxNo.Text)
+                Assert.Equal("", frm.TBoxProduct.Text)
+                Assert.Equal(0, frm.DtBom.Rows.Count)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderComputesTheSheetCountFromTheTwoSizes()
+        Run(Sub()
+                Dim frm = Open(Of FrmSPK)()
+                frm.TBoxUP1.Text = "5"
+                frm.TBoxUJ1.Text = "12"
+                KeyUp(frm.TBoxUJ1, Keys.D2)
+                Assert.Equal("60", frm.TBoxJP.Text)
+                frm.TBoxUJ1.Text = "x"
+                KeyUp(frm.TBoxUJ1, Keys.X)
+                Assert.Equal("", frm.TBoxJP.Text)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PaperCheckWithoutAProductIsRefusedAndWithOneOpensThePaperStock()
+        Sql("DELETE FROM mproduk WHERE kode='KRT-1'")
+        Run(Sub()
+                Dim frm = Open(Of FrmSPK)()
+                frm.BtnCek.PerformClick()
+                Assert.True(Said("Produk belum dipilih"))
+                frm.TBoxProduk1.Text = "KRT-1"
+                frm.TBoxNama1.Text = "Kertas Art"
+                frm.BtnCek.PerformClick()
+                Dim paper = Child(Of FrmSPKkertas)()
+                Assert.Equal("KRT-1-Kertas Art", paper.TboxProduk.Text)
+                Assert.Equal(0, paper.DtStok.Rows.Count)
+                paper.Close()
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PaperStockOfAStoredProductStopsAtTheColumnsItsQueryLeavesOut()
+        ' PStok selects only nmproduk but reads ttanggal, stok...: the first row ends in "Error.".
+        Sql("DELETE FROM mproduk WHERE kode='KRT-2'")
+        Sql("INSERT INTO mproduk (kode, nmproduk, kdcabang, stok) VALUES ('KRT-2', 'Duplex', @p0, 40)", KodeCabang)
+        Run(Sub()
+                Dim paper As New FrmSPKkertas
+                paper.strprod = "KRT-2"
+                paper.MdiParent = Open(Of FrmSPK)().MdiParent
+                paper.Show()
+                Application.DoEvents()
+                Assert.True(Said("Error."))
+                Assert.Equal(0, paper.DtStok.Rows.Count)
+                paper.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CloseListShowsTheNewestOrdersAndTickingCloseStoresIt()
+        Sql("DELETE FROM spk_h WHERE NoSpk IN ('S-1', 'S-2')")
+        Sql("DELETE FROM rawat_suplier WHERE Id=71")
+        Sql("INSERT INTO rawat_suplier (Id, Nama) VALUES (71, 'Pabrik Kertas')")
+        Sql("INSERT INTO spk_h (NoSpk, Tanggal, QtyTerima, Close, Idsup) VALUES ('S-1', '2099-01-02', 50, 0, 71), ('S-2', '2099-01-01', 20, 0, NULL)")
+        Run(Sub()
+                Dim frm = Open(Of FrmSPK)()
+                frm.BtnCLose.PerformClick()
+                Dim closing = Child(Of FrmSPKClose)()
+                Application.DoEvents()
+                ' The column settings after the binding name columns 5 and 6 of a 5-column list.
+                Assert.True(Said("Error :"))
+                Assert.Equal("S-1", closing.DtGrid.Rows(0).Cells(0).Text)
+                Assert.Equal("Pabrik Kertas", closing.DtGrid.Rows(0).Cells(1).Text)
+                ' Ticking the box: the cell becomes True and the grid reports the change. (Under Mono the
+                ' stand-in grid doesn't see a checkbox cell as changed while it is edited, so the change
+                ' is made as the grid makes it and the grid's CellChange handler is called.)
+                Dim row = closing.DtGrid.Rows(0)
+                row.Activate()
+                row.Cells("Close").Value = True
+                closing.GetType.GetMethod("DtGrid_CellChange", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(closing, New Object() {closing.DtGrid, New Infragistics.Win.UltraWinGrid.CellEventArgs(row.Cells("Close"))})
+                Assert.True(CBool(Sql("SELECT Close FROM spk_h WHERE NoSpk='S-1'")))
+                Assert.Equal(Ps_User, Sql("SELECT UpdBy FROM spk_h WHERE NoSpk='S-1'"))
+                Assert.False(CBool(Sql("SELECT Close FROM spk_h WHERE NoSpk='S-2'")))
+                closing.Close()
+            End Sub)
+    End Sub
+
+    ' ---------------------------------------------------------------- FrmSPKPrint
+
+    <Fact>
+    Public Sub PrintNumberCheckRefusesAnOrderNotInTheProductionList()
+        Sql("DELETE FROM spk_produksi WHERE Co_No=882")
+        Run(Sub()
+                Dim frm = Open(Of FrmSPK)()
+                Tool(frm, "Tprint")
+                Dim prn = Child(Of FrmSPKPrint)()
+                prn.TBoxNo1.Text = "A-882/01/24"
+                KeyUp(prn.TBoxNo1, Keys.Enter)
+                Assert.Equal("Not Found.", prn.ErrProv.GetError(prn.TBoxNo1))
+                Assert.Equal(0, prn.TBoxNo1.MaskedTextProvider.AssignedEditPositionCount)
+                prn.Close()
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewShowsTheReportWithTheBranchCodeOrTheBlankForm()
+        Run(Sub()
+                Dim frm = Open(Of FrmSPK)()
+                frm.TBoxCons.Text = "K1"
+                Tool(frm, "Tprint")
+                Dim prn = Child(Of FrmSPKPrint)()
+                prn.TBoxNo1.Text = "A-001/01/24"
+                prn.TBoxNo2.Text = "A-999/12/24"
+                prn.BtnPreview.PerformClick()
+                Dim rpt = CType(prn.CRptV.ReportSource, RptFrmSPKPrintNew)
+                Assert.Equal("K1", rpt.ParameterValues("DispCons"))
+                Assert.StartsWith("WH. ", CStr(rpt.ParameterValues("Cby")))
+                Assert.Same(prn.DSProduksi1, rpt.DataSource)
+                prn.ChkBoxKosong.Checked = True
+                prn.BtnPreview.PerformClick()
+                Dim blank = CType(prn.CRptV.ReportSource, RptFrmSPKPrintNew2)
+                Assert.Equal("K1", blank.ParameterValues("DispCons"))
+                Assert.Equal("-", blank.ParameterValues("formprintout"))
+                prn.Close()
+                frm.Close()
+            End Sub)
+    End Sub
+
+    ' ---------------------------------------------------------------- FrmBOM
+
+    <Fact>
+    Public Sub BomOpensWithItsToolsThoughItsHiddenLoadFindsNothing()
+        Run(Sub()
+                Dim frm = Open(Of FrmBOM)()
+                Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
+                Assert.Equal(New String() {"BtnNew", "BtnSave", "cmdSave", "BtnPrint", "BtnClose", "Tool_Delete"}, mgr.Toolbars(0).Tools.Cast(Of ToolBase).Select(Function(t) t.Key).ToArray)
+                Assert.Null(frm.CboCus.DataSource)
+                Tool(frm, "BtnClose")
+                Assert.True(frm.IsDisposed)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BomProductEnterShowsTheProductItsPaperAndOffsets()
+        Sql("DELETE FROM product WHERE ProdCode='BP-1'")
+        Sql("DELETE FROM `offset` WHERE ProdCode='BP-1'")
+        Sql("DELETE FROM item WHERE ITM_ID='KRT-9'")
+        Sql("INSERT INTO product (ProdCode, ProdName, ProdType, Std_Unit, MCInitial, Tgl, PKertas, PBoxHead3Chk, TBoxPP) VALUES ('BP-1', 'Dus Mie', 'Box', 'PCS', 'MC-1', '2024-02-03', 'KRT-9', 1, 'pp')")
+        Sql("INSERT INTO `offset` (ProdCode, PaBoxHead, SeqNo) VALUES ('BP-1', 'Tinta', 1), ('BP-1', 'Plat', 0)")
+        Sql("INSERT INTO item (itemno, ITM_ID, ITM_PRD_N, ITM_CMP) VALUES ('KRT-9', 'KRT-9', 'Kertas Duplex', @p0)", Ps_comID)
+        Run(Sub()
+                Dim frm = Open(Of FrmBOM)()
+                frm.TBoxProduk.Text = "BP-1"
+                KeyUp(frm.TBoxProduk, Keys.Enter)
+                Assert.Equal("Dus Mie", frm.TBoxNama.Text)
+                Assert.Equal("MC-1", frm.TBoxNoMC.Text)
+                Assert.Equal(New Date(2024, 2, 3), frm.DtpTgl.Value.Date)
+                Assert.Equal("KRT-9", frm.TboxPKertas.Text)
+                Assert.Equal("Kertas Duplex", frm.TboxPKertasNm.Text)
+                Assert.True(frm.ChkBox3.Checked)
+                Assert.Equal("pp", frm.TBoxPP.Text)
+                Assert.Equal(New String() {"Tinta", "Plat"}, frm.DtOffset.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray)
+
+                ' An unknown product clears the box.
+                frm.TBoxProduk.Text = "BP-X"
+                KeyUp(frm.TBoxProduk, Keys.Enter)
+                Assert.Equal("", frm.TBoxProduk.Text)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BomSaveWithoutAProductIsRefused()
+        Run(Sub()
+                Dim frm = Open(Of FrmBOM)()
+                Tool(frm, "BtnSave")
+                Assert.Equal("Kode Barang Belum Diisi..!!", frm.ErrProv.GetError(frm.TBoxProduk))
+                Assert.Equal("Nama Belum Diisi..!!", frm.ErrProv.GetError(frm.TBoxNama))
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BomSaveUpdatesTheSheetAndItsMaterials()
+        Sql("DELETE FROM product WHERE ProdCode='BP-2'")
+        Sql("DELETE FROM `offset` WHERE ProdCode='BP-2'")
+        Sql("DELETE FROM Data_LB1 WHERE Kode_Produk='BP-2'")
+        Sql("DELETE FROM Data_LB2 WHERE Kode_Produk='BP-2'")
+        Sql("INSERT INTO product (ProdCode, ProdName, Tgl) VALUES ('BP-2', 'Dus Susu', '2024-02-03')")
+        Sql("INSERT INTO `offset` (ProdCode, PaBoxHead, SeqNo) VALUES ('BP-2', 'Tinta', 1), ('BP-2', 'Plat', 0)")
+        Sql("INSERT INTO Data_LB1 (Kode_Comp, Kode_Cabang, Kode_Cust, Kode_Produk, No_MC, Chk_2) VALUES (@p0, @p1, '0', 'BP-2', 'lama', 0)", Ps_comID, KodeCabang)
+        Sql("INSERT INTO Data_LB2 (Kode_Comp, Kode_Cabang, Kode_Cust, Kode_Produk, Kode_Bahan, Jumlah) VALUES (@p0, @p1, '0', 'BP-2', 'Plat', 0)", Ps_comID, KodeCabang)
+        Run(Sub()
+                Dim frm = Open(Of FrmBOM)()
+                frm.TBoxProduk.Text = "BP-2"
+                KeyUp(frm.TBoxProduk, Keys.Enter)
+                frm.TBoxNoMC.Text = "MC-77"
+                frm.ChkBox2.Checked = True
+                frm.TBoxPP.Text = "glossy"
+                Tool(frm, "BtnSave")
+                Assert.True(Said("BP-2 Telah Terupdate...!"))
+                Assert.Equal("", frm.TBoxProduk.Text)
+            End Sub)
+        Assert.Equal("MC-77", Sql("SELECT No_MC FROM Data_LB1 WHERE Kode_Produk='BP-2'"))
+        Assert.Equal(1, CInt(Sql("SELECT Chk_2 FROM Data_LB1 WHERE Kode_Produk='BP-2'")))
+        Assert.Equal("glossy", Sql("SELECT PP FROM Data_LB1 WHERE Kode_Produk='BP-2'"))
+        ' The ticked offset row is added, the unticked one deleted.
+        Assert.Equal("Tinta", Sql("SELECT GROUP_CONCAT(Kode_Bahan) FROM Data_LB2 WHERE Kode_Produk='BP-2'"))
+    End Sub
+
+    ' ---------------------------------------------------------------- FrmBOMPrint
+
+    <Fact>
+    Public Sub Scratch()
+        Run(Sub()
+                Dim p = Open(Of FrmBOMPrint)()
+                Console.WriteLine("opened " & p.IsMdiChild)
+                p.Close()
+                Dim frm = Open(Of FrmBOM)()
+                Console.WriteLine("bom parent " & (frm.MdiParent Is main) & " mdichild=" & frm.IsMdiChild)
+                Dim q As New FrmBOMPrint
+                q.MdiParent = main
+                Console.WriteLine("q ok")
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BomPrintListsTheProductsAndPreviewsTheChosenOne()
+        Sql("DELETE FROM trBOMInJualH WHERE KdProduk='BR-1'")
+        Sql("DELETE FROM trBOMInJualD WHERE KdProduk='BR-1'")
+        Sql("DELETE FROM mstbahan WHERE kdbahan='KB-1'")
+        Sql("INSERT INTO trBOMInJualH (KdProduk, NamaProduk) VALUES ('BR-1', 'Karton')")
+        Sql("INSERT INTO mstbahan (kdbahan, bahanbaku) VALUES ('KB-1', 'Kertas Kraft')")
+        Sql("INSERT INTO trBOMInJualD (Noo, TglTrans, KdProduk, NamaProduk, Qty, Totneed, KdBarang1) VALUES (1, '2024-04-05', 'BR-1', 'Karton', 7, 'True', 'KB-1')")
+        Run(Sub()
+                Dim frm = Open(Of FrmBOM)()
+                Tool(frm, "BtnPrint")
+                Dim prn = Child(Of FrmBOMPrint)()
+                Dim list As DataTable = prn.CBoProduk.DataSource
+                Assert.Contains("BR-1", list.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+                prn.BtnPreview.PerformClick()
+                Assert.True(Said("Pilih dulu Nama Produk"))
+                prn.CBoProduk.Text = "BR-1"
+                prn.BtnPreview.PerformClick()
+                Dim rpt = CType(prn.CRptV.ReportSource, RptFrmBOMPrint)
+                Dim aset As DataTable = CType(rpt.DataSource, DataSet).Tables("Aset")
+                Assert.Equal(1, aset.Rows.Count)
+                Assert.Equal("Kertas Kraft", aset.Rows(0)("BahanBaku"))
+                Assert.Equal("X ", aset.Rows(0)("Totneed"))
+                prn.Close()
+                frm.Close()
+            End Sub)
+    End Sub
+End Class
