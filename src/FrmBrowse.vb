@@ -185,6 +185,22 @@ Public Class FrmBrowse
                 sqlstr = "SELECT DISTINCT no_kwitansijadi FROM kpgjual WHERE KodeCabang=@cid ORDER BY no_kwitansijadi DESC"
             Case "no_faktur"
                 sqlstr = "SELECT DISTINCT No_Faktur FROM Sample_Print_H ORDER BY No_Faktur DESC"
+            Case "bno_verf"
+                sqlstr = "SELECT DISTINCT CoCd FROM tr_coout1 ORDER BY CoCd DESC"
+            Case "cdept"
+                sqlstr = "SELECT cdept, ndept FROM mdept ORDER BY cdept"
+            Case "tx_data"
+                sqlstr = "SELECT DISTINCT tx_data FROM tx_jual ORDER BY tx_data DESC"
+            Case "tglkrm"
+                sqlstr = "SELECT DISTINCT TGL FROM TGLKRM ORDER BY TGL DESC"
+            Case "no_terima"
+                sqlstr = "SELECT DISTINCT No_Terima FROM FPenerimaanLg ORDER BY No_Terima DESC"
+            Case "txt_pono"
+                sqlstr = "SELECT DISTINCT txt_pono FROM tblpo ORDER BY txt_pono DESC"
+            Case "idsup"
+                sqlstr = "SELECT DISTINCT IDSup FROM tblPerlunasanPOTransaksi ORDER BY IDSup"
+            Case "reqfmnoid"
+                sqlstr = "SELECT DISTINCT reqfmnoID FROM masreqfrm ORDER BY reqfmnoID DESC"
             Case Else
                 Return myvar2
         End Select

@@ -188,6 +188,46 @@ Public Class SpkBomTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub MaterialProductEnterNamesItFromItsCurrentStockOrClearsAnUnknownCode()
+        Sql("DELETE FROM stock WHERE kode_bhn='BH-5'")
+        Sql("DELETE FROM det_sadr WHERE kode_bhn='BH-5'")
+        Sql("INSERT INTO det_sadr (id_bhn, kode_bhn) VALUES (55, 'BH-5')")
+        Sql("INSERT INTO stock (id_bhn, kode_bhn, jenis, datev, dater, hrg_dealer) VALUES (55, 'BH-5', 'Pelajar', CURDATE() - INTERVAL 1 DAY, CURDATE() + INTERVAL 1 DAY, 900)")
+        Run(Sub()
+                Dim frm = Open(Of FrmSPK)()
+                frm.TBoxProduk1.Text = "BH-5"
+                KeyUp(frm.TBoxProduk1, Keys.Enter)
+                Assert.Equal("BH-5", frm.TBoxNama1.Text)
+                frm.TBoxProduk1.Text = "BH-X"
+                KeyUp(frm.TBoxProduk1, Keys.Enter)
+                Assert.Equal("", frm.TBoxProduk1.Text)
+                Assert.Equal("", frm.TBoxNama1.Text)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReuseRowDeleteRemovesTheOrdersOldBomLine()
+        Sql("DELETE FROM vbom_dtl WHERE mo_number=773")
+        Sql("INSERT INTO vbom_dtl (mo_number, item_no, mo_date) VALUES (773, 1, '2008-01-05'), (773, 2, '2008-01-05'), (773, 1, '2009-01-05')")
+        Run(Sub()
+                Dim frm = Open(Of FrmSPK)()
+                frm.TBoxNo.Text = "773"
+                Dim r As DataRow = frm.DtProd.NewRow
+                r("KODE") = "B-1"
+                r("NAMA") = "Benang"
+                r("Nomor") = 1
+                frm.DtProd.Rows.Add(r)
+                frm.GrdBahanUlang.Rows(0).Activate()
+                frm.GrdBahanUlang.Rows(0).Delete()
+                Assert.True(Said("Hapus detail item Benang berhasil dihapus"))
+                frm.Close()
+            End Sub)
+        Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM vbom_dtl WHERE mo_number=773")))
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM vbom_dtl WHERE mo_number=773 AND item_no=1 AND mo_date < '2008-10-20'")))
+    End Sub
+
     ' ---------------------------------------------------------------- FrmSPKPrint
 
     <Fact>
@@ -313,20 +353,6 @@ Public Class SpkBomTests
     End Sub
 
     ' ---------------------------------------------------------------- FrmBOMPrint
-
-    <Fact>
-    Public Sub Scratch()
-        Run(Sub()
-                Dim p = Open(Of FrmBOMPrint)()
-                Console.WriteLine("opened " & p.IsMdiChild)
-                p.Close()
-                Dim frm = Open(Of FrmBOM)()
-                Console.WriteLine("bom parent " & (frm.MdiParent Is main) & " mdichild=" & frm.IsMdiChild)
-                Dim q As New FrmBOMPrint
-                q.MdiParent = main
-                Console.WriteLine("q ok")
-            End Sub)
-    End Sub
 
     <Fact>
     Public Sub BomPrintListsTheProductsAndPreviewsTheChosenOne()
