@@ -195,6 +195,8 @@ Public Class FrmBrowse
                 sqlstr = "SELECT DISTINCT TGL FROM TGLKRM ORDER BY TGL DESC"
             Case "no_terima"
                 sqlstr = "SELECT DISTINCT No_Terima FROM FPenerimaanLg ORDER BY No_Terima DESC"
+            Case "co_no"
+                sqlstr = "SELECT DISTINCT Co_No FROM spk_produksi ORDER BY Co_No DESC"
             Case "txt_pono"
                 sqlstr = "SELECT DISTINCT txt_pono FROM tblpo ORDER BY txt_pono DESC"
             Case "idsup"

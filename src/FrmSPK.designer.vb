@@ -348,12 +348,12 @@ Partial Class FrmSPK
         Me.RBtn2.Size = New System.Drawing.Size(100, 22)
         Me.RBtn2.Name = "RBtn2"
         Me.GroupBox1.Controls.Add(Me.RBtn2)
-        Me.GroupBox1.Location = New System.Drawing.Point(10, 240)
+        Me.GroupBox1.Location = New System.Drawing.Point(10, 256)
         Me.GroupBox1.Size = New System.Drawing.Size(240, 45)
         Me.GroupBox1.Name = "GroupBox1"
         Me.Gbox1.Controls.Add(Me.GroupBox1)
         Me.Gbox1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Gbox1.Size = New System.Drawing.Size(880, 295)
+        Me.Gbox1.Size = New System.Drawing.Size(880, 310)
         Me.Gbox1.Name = "Gbox1"
         '
         'DSBom: the grids' tables, with the columns the code reads and writes

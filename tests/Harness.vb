@@ -48,8 +48,9 @@ Public Module Harness
                 Dim texts = f.GetType.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
                     .Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f)))
                 Messages.Add(f.Text & ": " & String.Join(" ", texts))
-                ' A question is answered Yes, as a user who asked for the action would.
+                ' A question is answered Yes (or OK), as a user who asked for the action would.
                 Dim yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                If yes Is Nothing Then yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK")
                 If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
             End If
         Next
