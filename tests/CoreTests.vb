@@ -15,3 +15,25 @@ Public Class CoreTests
         Assert.Contains(Messages, Function(m) m.Contains("Wrong user or password"))
     End Sub
 End Class
+
+Public Class MainMenuTests
+    <Fact>
+    Public Sub AdminSeesEveryToolAndAToolOpensItsFormAsAChildWindow()
+        Assert.True(Login())
+        Dim allVisible As Boolean, child As Form = Nothing, closed As Boolean
+        Run(Sub()
+                Dim main As New FrmMain With {.lfrmlogin = False}
+                main.Show()
+                main.PVFMenu()
+                main.PVTMenu()
+                allVisible = Enumerable.Range(0, main.TBarM.Tools.Count).All(Function(i) main.TBarM.Tools(i).SharedProps.Visible)
+                main.TBarM.ToolStripItem("MSPL").PerformClick()
+                child = main.MdiChildren.FirstOrDefault
+                main.TBarM.ToolStripItem("MSHP2").PerformClick()
+                closed = main.IsDisposed
+            End Sub)
+        Assert.True(allVisible)
+        Assert.IsType(Of FrmCust)(child)
+        Assert.True(closed)
+    End Sub
+End Class

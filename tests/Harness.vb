@@ -21,6 +21,8 @@ Public Module Harness
                                       Dim h = uiForm.Handle
                                       Dim t As New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
                                       AddHandler t.Tick, AddressOf CloseMessageBoxes
+                                      ' An error the code lets through is kept, and the window goes on, as the program's does.
+                                      AddHandler Application.ThreadException, Sub(o, ex) Messages.Add("Error: " & ex.Exception.Message)
                                       ready.Set()
                                       Application.Run()
                                   End Sub)
