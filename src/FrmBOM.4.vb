@@ -97,9 +97,6 @@ Partial Public Class FrmBOM
         ' Rights are applied before the explicit Enabled settings below. For the tools set below,
         ' those later lines decide the final state.
         cbc1ceee36a8bec120dbeeaacd7578097.F_frmrights(Ps_Group, Me.Name.ToString)
-        ' The hidden lookup FTT finds nothing here, so the lines below stop at the first tool key; an
-        ' error left out of Load breaks the MDI parent for the next form under Mono, so it ends here.
-        Try
         TBarMgr.Tools(c67c8a199cc18d781150e69619d08de9d.FTT(1).ToString).SharedProps.Enabled = c67c8a199cc18d781150e69619d08de9d.FTT(2)
         ' The user group picks which one of the two tools gets its Enabled state set. The other
         ' one keeps whatever state it already had.
@@ -293,8 +290,6 @@ Partial Public Class FrmBOM
         ' During Load the form is not visible yet, and Focus returns False without moving focus in
         ' that case. That is why the Shown handler asks for focus again.
         TBoxProduk.Focus()
-        Catch ex As Exception
-        End Try
 
     End Sub
 
