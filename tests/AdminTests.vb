@@ -1,27 +1,8 @@
-Imports Infragistics.Win.UltraWinGrid
-Imports Infragistics.Win.UltraWinToolbars
-
 ''' <summary>
 ''' The admin forms driven as the program opens them after login: users, groups, the change of
 ''' password, the company, the branches, the backup and the closing.
 ''' </summary>
 Public Class AdminTests
-
-    ''' <summary>Clicks the toolbar tool at this position (ToolClick goes by index in these forms), as a user can: enabled only.</summary>
-    Private Shared Sub Tool(ByVal mgr As UltraToolbarsManager, ByVal index As Integer)
-        Dim item = mgr.Toolbars(0).Tools(index).ToolStripItem
-        Assert.True(item.Enabled, "tool " & index & " is disabled")
-        item.PerformClick()
-    End Sub
-
-    Private Shared Sub KeyUp(ByVal box As Control, ByVal key As Keys)
-        Dim m = GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        m.Invoke(box, New Object() {New KeyEventArgs(key)})
-    End Sub
-
-    Private Shared Function RowOf(ByVal grid As UltraGrid, ByVal cell As Object, ByVal text As String) As UltraGridRow
-        Return grid.Rows.Cast(Of UltraGridRow).First(Function(r) r.Cells(cell).Text = text)
-    End Function
 
     Private Shared answer As String = ""
     Private Shared answerTimer As System.Windows.Forms.Timer
@@ -57,7 +38,7 @@ Public Class AdminTests
                 frm.TBoxUserid.Text = "tuser1"
                 frm.TBoxName.Text = "Test User"
                 frm.TBoxPass.Text = "secret"
-                Tool(frm.TBarMgr, 1)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 ' The grid's second and third columns hold the id and the name (the designer's captions).
                 listed = frm.DTUser.Rows.Cast(Of DataRow).Any(Function(r) r(1).ToString = "TUSER1" AndAlso r(2).ToString = "Test User")
                 frm.Close()
@@ -78,9 +59,9 @@ Public Class AdminTests
         Run(Sub()
                 Dim frm As New FrmUser
                 frm.Show()
-                RowOf(frm.GridUser, 1, "TUSER2").Activate()
+                FindGridRow(frm.GridUser, 1, "TUSER2").Activate()
                 frm.TBoxName.Text = "Renamed User"
-                Tool(frm.TBarMgr, 1)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
         Assert.Equal("Renamed User", Sql("SELECT usrname FROM `user` WHERE usrid = @p0", "tuser2"))
@@ -88,8 +69,8 @@ Public Class AdminTests
                 AnswerWith("OK")
                 Dim frm As New FrmUser
                 frm.Show()
-                RowOf(frm.GridUser, 1, "TUSER2").Activate()
-                Tool(frm.TBarMgr, 2)
+                FindGridRow(frm.GridUser, 1, "TUSER2").Activate()
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 2)
                 answer = ""
                 frm.Close()
             End Sub)
@@ -107,7 +88,7 @@ Public Class AdminTests
                 frm.Show()
                 frm.BtnUNew.PerformClick()
                 frm.TBoxUserid.Text = "tuser3"
-                Tool(frm.TBarMgr, 1)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 mark = frm.ErrProv.GetError(frm.TBoxName)
                 frm.Close()
             End Sub)
@@ -127,17 +108,17 @@ Public Class AdminTests
                 frm.LblUser.Text = Ps_User
                 frm.Show()
                 frm.TBoxOPass.Text = "bad"
-                KeyUp(frm.TBoxOPass, Keys.Enter)
+                RaiseKeyUp(frm.TBoxOPass, Keys.Enter)
                 wrong = frm.ErrProv.GetError(frm.TBoxOPass)
                 frm.TBoxOPass.Text = "old"
-                KeyUp(frm.TBoxOPass, Keys.Enter)
+                RaiseKeyUp(frm.TBoxOPass, Keys.Enter)
                 frm.TBoxNPass.Text = "new1"
-                KeyUp(frm.TBoxNPass, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNPass, Keys.Enter)
                 frm.TBoxCPass.Text = "new2"
-                KeyUp(frm.TBoxCPass, Keys.Enter)
+                RaiseKeyUp(frm.TBoxCPass, Keys.Enter)
                 unequal = frm.ErrProv.GetError(frm.TBoxCPass)
                 frm.TBoxCPass.Text = "new1"
-                KeyUp(frm.TBoxCPass, Keys.Enter)
+                RaiseKeyUp(frm.TBoxCPass, Keys.Enter)
                 frm.BtnOk.PerformClick()
             End Sub)
         Assert.Equal(" wrong password....!", wrong)
@@ -156,8 +137,8 @@ Public Class AdminTests
                 frm.Show()
                 shown = frm.TBoxNama.Text
                 frm.TBoxTlp.Text = "555-1234"
-                KeyUp(frm.TBoxTlp, Keys.D4)
-                Tool(frm.TBarMgr, 1)
+                RaiseKeyUp(frm.TBoxTlp, Keys.D4)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
         Assert.Equal("PT Test", shown)
@@ -180,8 +161,8 @@ Public Class AdminTests
                 Dim frm As New FrmCompany
                 frm.Show()
                 frm.TBoxNama.Text = ""
-                KeyUp(frm.TBoxNama, Keys.Back)
-                Tool(frm.TBarMgr, 1)
+                RaiseKeyUp(frm.TBoxNama, Keys.Back)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 mark = frm.ErrProv.GetError(frm.TBoxNama)
                 frm.Close()
             End Sub)
@@ -199,7 +180,7 @@ Public Class AdminTests
                 frm.TBoxKode.Text = "TB01"
                 frm.TBoxNama.Text = "Cabang Test"
                 frm.TBoxKota.Text = "Bandung"
-                Tool(frm.TBarMgr, 1)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
         Assert.Equal("Cabang Test", Sql("SELECT nama FROM rekanan WHERE kode = @p0", "TB01"))
@@ -216,7 +197,7 @@ Public Class AdminTests
                 frm.Show()
                 frm.BtnUNew.PerformClick()
                 frm.TBoxKode.Text = "TB02"
-                Tool(frm.TBarMgr, 1)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 mark = frm.ErrProv.GetError(frm.TBoxNama)
                 frm.Close()
             End Sub)
@@ -238,14 +219,14 @@ Public Class AdminTests
                 frm.BtnGNew.PerformClick()
                 frm.TBoxGGroup.Text = "TG1"
                 frm.TBoxGnm.Text = "Test Group"
-                Tool(frm.TBarMgr, 1)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 listed = frm.DTGroup.Select("Group = 'TG1'").Length = 1
-                RowOf(frm.GridGroup, 0, "TG1").Activate()
+                FindGridRow(frm.GridGroup, 0, "TG1").Activate()
                 frm.TabSCtl.ActiveTab = frm.TabSCtl.Tabs("3")
-                RowOf(frm.GridBra, "ndetil", "TB09").Cells("gp_check").Value = 1
-                Tool(frm.TBarMgr, 1)
+                FindGridRow(frm.GridBra, "ndetil", "TB09").Cells("gp_check").Value = 1
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.TabSCtl.ActiveTab = frm.TabSCtl.Tabs("1")
-                RowOf(frm.GridGroup, 0, "TG1").Activate()
+                FindGridRow(frm.GridGroup, 0, "TG1").Activate()
                 frm.TabSCtl.ActiveTab = frm.TabSCtl.Tabs("3")
                 ticked = frm.DtBranch.Select("ndetil = 'TB09'")(0)("acheck").ToString
                 frm.Close()

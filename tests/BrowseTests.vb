@@ -1,10 +1,7 @@
-Imports System.Reflection
-
 Public Class BrowseTests
     ' FrmBrowse's handlers are the form's own (Private): the grid key a user presses reaches them so.
     Private Shared Sub Press(ByVal frm As FrmBrowse, ByVal key As Keys)
-        frm.GetType.GetMethod("DtGrid_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic) _
-            .Invoke(frm, New Object() {frm.DtGrid, New KeyEventArgs(key)})
+        InvokePrivateMethod(frm, "DtGrid_KeyDown", frm.DtGrid, New KeyEventArgs(key))
     End Sub
 
     Private Shared Function Filled() As FrmBrowse
@@ -69,8 +66,7 @@ Public Class BrowseTests
                                             Press(b, Keys.Enter)
                                         End Sub
                 answer.Start()
-                frm.GetType.GetMethod("TBoxNo1_MouseDown", BindingFlags.Instance Or BindingFlags.NonPublic) _
-                    .Invoke(frm, New Object() {frm.TBoxNo1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)})
+                InvokePrivateMethod(frm, "TBoxNo1_MouseDown", frm.TBoxNo1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
                 box = frm.TBoxNo1.Text
                 main.Close()
             End Sub)

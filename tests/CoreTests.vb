@@ -27,9 +27,9 @@ Public Class MainMenuTests
                 main.PVFMenu()
                 main.PVTMenu()
                 allVisible = Enumerable.Range(0, main.TBarM.Tools.Count).All(Function(i) main.TBarM.Tools(i).SharedProps.Visible)
-                main.TBarM.ToolStripItem("MSPL").PerformClick()
+                ClickToolbarTool(main.TBarM, "MSPL")
                 child = main.MdiChildren.FirstOrDefault
-                main.TBarM.ToolStripItem("MSHP2").PerformClick()
+                ClickToolbarTool(main.TBarM, "MSHP2")
                 closed = main.IsDisposed
             End Sub)
         Assert.True(allVisible)

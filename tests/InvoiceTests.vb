@@ -1,34 +1,9 @@
-Imports Infragistics.Win.UltraWinToolbars
-
 ''' <summary>
 ''' The invoice forms driven as the program opens them after login: the sales invoice (FrmFaktur), its
 ''' payment (FrmPerlunasanFaktur), the receipt (FrmTT), the sample order (FrmSample) and their print
 ''' forms.
 ''' </summary>
 Public Class InvoiceTests
-
-    ''' <summary>Clicks the toolbar tool with this key.</summary>
-    Private Shared Sub Tool(ByVal mgr As UltraToolbarsManager, ByVal key As String)
-        mgr.ToolStripItem(key).PerformClick()
-    End Sub
-
-    Private Shared Sub KeyUp(ByVal box As Control, ByVal key As Keys)
-        Dim m = box.GetType.GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        m.Invoke(box, New Object() {New KeyEventArgs(key)})
-    End Sub
-
-    ''' <summary>Opens the form as a child of the shown main window, as FrmMain's menu does.</summary>
-    Private Shared Function Open(Of T As {Form, New})(ByVal main As FrmMain) As T
-        Dim frm As New T
-        frm.MdiParent = main
-        frm.Show()
-        Return frm
-    End Function
-
-    Private Shared Function ReportTable(ByVal viewer As CrystalDecisions.Windows.Forms.CrystalReportViewer, ByVal name As String) As DataTable
-        Dim rpt = CType(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        Return CType(rpt.DataSource, DataSet).Tables(name)
-    End Function
 
     ' ---- FrmFaktur ---------------------------------------------------------------------------------
 
@@ -41,7 +16,7 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmFaktur)(main)
+                Dim frm = OpenMdiChild(Of FrmFaktur)(main)
                 rows = frm.CboCus.Rows.Count
                 frm.Close()
                 main.Close()
@@ -56,8 +31,8 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmFaktur)(main)
-                Tool(frm.TBarMgr, "CmdUbah")
+                Dim frm = OpenMdiChild(Of FrmFaktur)(main)
+                ClickToolbarTool(frm.TBarMgr, "CmdUbah")
                 frm.Close()
                 main.Close()
             End Sub)
@@ -73,9 +48,9 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmFaktur)(main)
+                Dim frm = OpenMdiChild(Of FrmFaktur)(main)
                 frm.TBoxCons.Text = "FJ"
-                Tool(frm.TBarMgr, "CmdPrint")
+                ClickToolbarTool(frm.TBarMgr, "CmdPrint")
                 Dim prn = main.MdiChildren.OfType(Of FrmFakturPrint).FirstOrDefault
                 opened = prn IsNot Nothing
                 If opened Then cons = prn.strcons : prn.Close()
@@ -99,7 +74,7 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmPerlunasanFaktur)(main)
+                Dim frm = OpenMdiChild(Of FrmPerlunasanFaktur)(main)
                 For i As Integer = 0 To frm.CboCus.Rows.Count - 1
                     names.Add(frm.CboCus.Rows(i).Cells("nama").Text)
                 Next
@@ -117,8 +92,8 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmPerlunasanFaktur)(main)
-                Tool(frm.TbarM, "BtnSave")
+                Dim frm = OpenMdiChild(Of FrmPerlunasanFaktur)(main)
+                ClickToolbarTool(frm.TbarM, "BtnSave")
                 errBayar = frm.ErrProv.GetError(frm.CEdtBayar)
                 frm.Close()
                 main.Close()
@@ -136,9 +111,9 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmPerlunasanFaktur)(main)
+                Dim frm = OpenMdiChild(Of FrmPerlunasanFaktur)(main)
                 enabled = frm.TbarM.ToolStripItem("BtnDel").Enabled
-                Tool(frm.TbarM, "BtnDel")
+                ClickToolbarTool(frm.TbarM, "BtnDel")
                 frm.Close()
                 main.Close()
             End Sub)
@@ -158,7 +133,7 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmTT)(main)
+                Dim frm = OpenMdiChild(Of FrmTT)(main)
                 For i As Integer = 0 To frm.CboCus.Rows.Count - 1
                     codes.Add(frm.CboCus.Rows(i).Cells("KdCus").Text)
                 Next
@@ -175,8 +150,8 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmTT)(main)
-                Tool(frm.TBarMgr, "BtnSimpan")
+                Dim frm = OpenMdiChild(Of FrmTT)(main)
+                ClickToolbarTool(frm.TBarMgr, "BtnSimpan")
                 errCus = frm.ErrProv.GetError(frm.CboCus)
                 frm.Close()
                 main.Close()
@@ -190,8 +165,8 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmTT)(main)
-                Tool(frm.TBarMgr, "BtnDel")
+                Dim frm = OpenMdiChild(Of FrmTT)(main)
+                ClickToolbarTool(frm.TBarMgr, "BtnDel")
                 frm.Close()
                 main.Close()
             End Sub)
@@ -206,10 +181,10 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmTT)(main)
+                Dim frm = OpenMdiChild(Of FrmTT)(main)
                 frm.CboCus.Text = "M1"
-                KeyUp(frm.CboCus, Keys.A)
-                KeyUp(frm.CboCus, Keys.Enter)
+                RaiseKeyUp(frm.CboCus, Keys.A)
+                RaiseKeyUp(frm.CboCus, Keys.Enter)
                 frm.Close()
                 main.Close()
             End Sub)
@@ -226,7 +201,7 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmSample)(main)
+                Dim frm = OpenMdiChild(Of FrmSample)(main)
                 rows = frm.CboCus.Rows.Count
                 frm.Close()
                 main.Close()
@@ -242,9 +217,9 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmSample)(main)
+                Dim frm = OpenMdiChild(Of FrmSample)(main)
                 frm.TBoxProduk.Text = "ZZ9"
-                KeyUp(frm.TBoxProduk, Keys.Enter)
+                RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
                 produk = frm.TBoxProduk.Text
                 frm.Close()
                 main.Close()
@@ -262,9 +237,9 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmSample)(main)
+                Dim frm = OpenMdiChild(Of FrmSample)(main)
                 frm.TBoxProduk.Text = "I1"
-                KeyUp(frm.TBoxProduk, Keys.Enter)
+                RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
                 nama = frm.TBoxProdukNama.Text
                 frm.Close()
                 main.Close()
@@ -290,14 +265,14 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmFakturPrint)(main)
+                Dim frm = OpenMdiChild(Of FrmFakturPrint)(main)
                 frm.TBoxNo1.Text = "00009"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 errNo = frm.ErrProv.GetError(frm.TBoxNo1)
                 frm.TBoxNo1.Text = "00001"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 frm.TBoxNo2.Text = "00002"
-                KeyUp(frm.TBoxNo2, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
                 frm.BtnPreview.PerformClick()
                 tbl = ReportTable(frm.CRptV, "Tbl_Print1")
                 frm.Close()
@@ -324,14 +299,14 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmPerlunasanFakturPrint)(main)
+                Dim frm = OpenMdiChild(Of FrmPerlunasanFakturPrint)(main)
                 frm.TBoxNo1.Text = "FJ-00000009"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 errNo = frm.ErrProv.GetError(frm.TBoxNo1)
                 frm.TBoxNo1.Text = "FJ-00000001"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 frm.TBoxNo2.Text = "FJ-00000002"
-                KeyUp(frm.TBoxNo2, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
                 frm.BtnPreview.PerformClick()
                 tbl = ReportTable(frm.CRptV, "TableFPJ")
                 frm.Close()
@@ -357,12 +332,12 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmTTPrint)(main)
+                Dim frm = OpenMdiChild(Of FrmTTPrint)(main)
                 frm.TBoxNo1.Text = "0000000002"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 errNo = frm.ErrProv.GetError(frm.TBoxNo1)
                 frm.TBoxNo1.Text = "0000000001"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 frm.BtnPreview.PerformClick()
                 tbl = ReportTable(frm.CRptV, "Transaksi")
                 frm.Close()
@@ -385,12 +360,12 @@ Public Class InvoiceTests
         Run(Sub()
                 Dim main As New FrmMain
                 main.Show()
-                Dim frm = Open(Of FrmSamplePrint)(main)
+                Dim frm = OpenMdiChild(Of FrmSamplePrint)(main)
                 frm.TBoxNo1.Text = "0000999"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 errNo = frm.ErrProv.GetError(frm.TBoxNo1)
                 frm.TBoxNo1.Text = "0000101"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 no2 = frm.TBoxNo2.Text
                 frm.Close()
                 main.Close()

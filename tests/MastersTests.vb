@@ -1,5 +1,4 @@
 Imports Infragistics.Win.UltraWinToolbars
-Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
 ''' The master-data forms (customers, suppliers, products, units, prices, sets, locations,
@@ -7,29 +6,15 @@ Imports CrystalDecisions.CrystalReports.Engine
 ''' </summary>
 Public Class MastersTests
 
-    ''' <summary>Clicks the toolbar tool at this position (ToolClick goes by index in these forms).</summary>
-    Private Shared Sub Tool(ByVal mgr As UltraToolbarsManager, ByVal index As Integer)
-        mgr.Toolbars(0).Tools(index).ToolStripItem.PerformClick()
-    End Sub
-
     ''' <summary>Clicks a button as the user does, also when it sits on a tab page not shown.</summary>
     Private Shared Sub Click(ByVal btn As Control)
         Dim m = btn.GetType.GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         m.Invoke(btn, New Object() {EventArgs.Empty})
     End Sub
 
-    Private Shared Sub KeyUp(ByVal box As Control, ByVal key As Keys)
-        Dim m = box.GetType.GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        m.Invoke(box, New Object() {New KeyEventArgs(key)})
-    End Sub
-
-    ''' <summary>The rows of one table of the report the viewer shows, and one of its parameters.</summary>
-    Private Shared Function ReportTable(ByVal viewer As Object, ByVal table As String) As DataTable
-        Return CType(CType(viewer.ReportSource, ReportDocument).DataSource, DataSet).Tables(table)
-    End Function
-
-    Private Shared Function ReportParameter(ByVal viewer As Object, ByVal name As String) As String
-        Return CStr(CType(viewer.ReportSource, ReportDocument).ParameterValues(name))
+    ''' <summary>One parameter of the report the viewer shows.</summary>
+    Private Shared Function ReportParameter(ByVal viewer As CrystalDecisions.Windows.Forms.CrystalReportViewer, ByVal name As String) As String
+        Return CStr(ReportDocumentOf(viewer).ParameterValues(name))
     End Function
 
     ' ---- FrmSales ------------------------------------------------------------------------------
@@ -40,10 +25,6 @@ Public Class MastersTests
         Sql("INSERT INTO sls (scomp, scd, snm, salmt1, stlp, sts, ssts) VALUES ('1', 'TS02', 'Sari', 'Jl. Melati 2', '0812', '2024-02-01', 'N')")
         Sql("INSERT INTO sls (scomp, scd, snm, sts) VALUES ('2', 'TS03', 'Lain', '2024-03-01')")
     End Sub
-
-    Private Shared Function SalesRow(ByVal frm As FrmSales, ByVal code As String) As Infragistics.Win.UltraWinGrid.UltraGridRow
-        Return frm.Gridsls.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) r.Cells(1).Text = code)
-    End Function
 
     <Fact>
     Public Sub SalesLoadListsTheCompanysSalespersons()
@@ -76,7 +57,7 @@ Public Class MastersTests
         Run(Sub()
                 Dim frm As New FrmSales
                 frm.Show()
-                SalesRow(frm, "TS01").Activate()
+                FindGridRow(frm.Gridsls, 1, "TS01").Activate()
                 nama = frm.TBoxNama.Text
                 alamat = frm.TBoxalamat.Text
                 tlp = frm.TBoxTlp.Text
@@ -104,8 +85,8 @@ Public Class MastersTests
         Run(Sub()
                 Dim frm As New FrmSales
                 frm.Show()
-                SalesRow(frm, "TS02").Activate()
-                Tool(frm.TBarMgr, 2)
+                FindGridRow(frm.Gridsls, 1, "TS02").Activate()
+                ClickFirstToolbarToolAt(frm.TBarMgr, 2)
                 listed = frm.DTSls.Rows.Cast(Of DataRow).Any(Function(r) r(1).ToString = "TS02")
                 frm.Close()
             End Sub)
@@ -125,7 +106,7 @@ Public Class MastersTests
                 frm.TBoxKode.Text = "TS01"
                 frm.TBoxNama.Text = "Budi"
                 frm.TBarMgr.Tools(2).SharedProps.Enabled = True
-                Tool(frm.TBarMgr, 2)
+                ClickFirstToolbarToolAt(frm.TBarMgr, 2)
                 frm.Close()
             End Sub)
         Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM sls WHERE scomp = '1' AND scd = 'TS01'")))
@@ -199,7 +180,7 @@ Public Class MastersTests
                 Dim frm As New FrmSupplier
                 frm.Show()
                 listed = frm.DTSup.Rows.Cast(Of DataRow).Any(Function(r) r(1).ToString = "TSP2" AndAlso r(2).ToString = "CV Abadi")
-                Dim row = frm.GridSupplier.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) r.Cells(1).Text = "TSP1")
+                Dim row = FindGridRow(frm.GridSupplier, 1, "TSP1")
                 row.Activate()
                 nama = frm.TBoxNama.Text
                 kota = frm.TBoxKota.Text
@@ -223,7 +204,7 @@ Public Class MastersTests
                 Dim frm As New FrmSupplier
                 frm.Show()
                 frm.TBoxKode.Text = "TSP1"
-                KeyUp(frm.TBoxKode, Keys.Enter)
+                RaiseKeyUp(frm.TBoxKode, Keys.Enter)
                 nama = frm.TBoxNama.Text
                 email = frm.TBoxEmail.Text
                 frm.TBoxKode.Text = "TSPX"
@@ -276,7 +257,7 @@ Public Class MastersTests
                 Dim frm As New FrmCust
                 frm.Show()
                 frm.TBoxKode.Text = "TC1"
-                KeyUp(frm.TBoxKode, Keys.Enter)
+                RaiseKeyUp(frm.TBoxKode, Keys.Enter)
                 nama = frm.TBoxNama.Text
                 kota = frm.TBoxKota.Text
                 person = frm.TBoxPerson.Text
@@ -286,7 +267,7 @@ Public Class MastersTests
                 Click(frm.BtnUNew)
                 afterNew = frm.TBoxNama.Text & frm.TBoxKota.Text & frm.TBoxKode.Text
                 frm.TBoxKode.Text = "TC-NONE"
-                KeyUp(frm.TBoxKode, Keys.Enter)
+                RaiseKeyUp(frm.TBoxKode, Keys.Enter)
                 afterUnknown = frm.TBoxNama.Text & frm.TBoxKota.Text
                 frm.Close()
             End Sub)
@@ -363,17 +344,17 @@ Public Class MastersTests
         Run(Sub()
                 Dim frm As New FrmProdukUnit
                 frm.Show()
-                frm.GridProduk.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) r.Cells("NoProduk").Text = "TP2").Activate()
+                FindGridRow(frm.GridProduk, "NoProduk", "TP2").Activate()
                 Click(frm.BtnPNew)
                 frm.TBoxUnit.Text = "DUS"
-                KeyUp(frm.TBoxUnit, Keys.S)
+                RaiseKeyUp(frm.TBoxUnit, Keys.S)
                 frm.TBoxFaktor.Value = 0
-                Tool(frm.TBarMgr, 1)
+                ClickFirstToolbarToolAt(frm.TBarMgr, 1)
                 err = frm.ErrProv.GetError(frm.TBoxUnit)
                 frm.TBoxUnit.Text = "DUS"
                 frm.TBoxFaktor.Value = 24
-                KeyUp(frm.TBoxFaktor, Keys.D4)
-                Tool(frm.TBarMgr, 1)
+                RaiseKeyUp(frm.TBoxFaktor, Keys.D4)
+                ClickFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
         Assert.Equal("Faktor Harus Diisi!", err)
@@ -436,7 +417,7 @@ Public Class MastersTests
         Run(Sub()
                 Dim frm As New FrmProdukPrice
                 frm.Show()
-                frm.GridProduk.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) r.Cells("Kode").Text = "TH1").Activate()
+                FindGridRow(frm.GridProduk, "Kode", "TH1").Activate()
                 For Each r As DataRow In frm.DtHarga.Rows
                     tiers.Add(CDec(r("iPrice")).ToString("0") & "@" & CDec(r("DTo")).ToString("0"))
                 Next
@@ -458,7 +439,7 @@ Public Class MastersTests
         Run(Sub()
                 Dim frm As New FrmProdukSet
                 frm.Show()
-                Tool(frm.TBarMgr, 0)
+                ClickFirstToolbarToolAt(frm.TBarMgr, 0)
                 For Each r As DataRow In frm.DtSet.Rows
                     sets.Add(r(3).ToString)
                 Next
@@ -508,14 +489,14 @@ Public Class MastersTests
                 Dim f8 As New FrmSales : forms.Add(Tuple.Create(Of Form, UltraToolbarsManager, String)(f8, f8.TBarMgr, "FrmSalesPrint"))
                 For Each t In forms
                     t.Item1.Show()
-                    Tool(t.Item2, 3)
+                    ClickFirstToolbarToolAt(t.Item2, 3)
                     Dim prt = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = t.Item3)
                     If prt IsNot Nothing Then
                         shown.Add(t.Item3)
                         prt.Close()
                     End If
                     ' Tool 4 closes the form.
-                    Tool(t.Item2, 4)
+                    ClickFirstToolbarToolAt(t.Item2, 4)
                     If Not t.Item1.IsDisposed AndAlso t.Item1.Visible Then shown.Add(t.Item1.Name & " stayed open")
                 Next
             End Sub)

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Infragistics.Win.UltraWinToolbars
 
 ''' <summary>
@@ -12,41 +11,6 @@ Public Class ProductionTests
         Assert.True(Login())
     End Sub
 
-    ' ---------------------------------------------------------------- helpers
-
-    ''' <summary>Opens the form as an MDI child of FrmMain, as FrmMain.2's toolbar does.</summary>
-    Private Shared Function Open(Of T As {Form, New})() As T
-        If main Is Nothing OrElse main.IsDisposed Then
-            main = New FrmMain
-            main.lfrmlogin = False
-            main.Show()
-        End If
-        Dim frm As New T
-        frm.MdiParent = main
-        frm.Show()
-        Return frm
-    End Function
-
-    ''' <summary>A field or WithEvents control of the form, private ones included.</summary>
-    Private Shared Function Member(ByVal obj As Object, ByVal name As String) As Object
-        Dim t As Type = obj.GetType
-        Const f As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
-        Dim p = t.GetProperty(name, f)
-        If p IsNot Nothing Then Return p.GetValue(obj, Nothing)
-        Return t.GetField(name, f).GetValue(obj)
-    End Function
-
-    ''' <summary>Releases a key on the control, as typing would.</summary>
-    Private Shared Sub KeyUp(ByVal ctl As Control, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {New KeyEventArgs(key)})
-    End Sub
-
-    ''' <summary>Clicks the toolbar tool with this key.</summary>
-    Private Shared Sub Tool(ByVal frm As Form, ByVal key As String)
-        Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
-        mgr.ToolStripItem(key).PerformClick()
-    End Sub
-
     ' ---------------------------------------------------------------- FrmSM
 
     <Fact>
@@ -54,8 +18,8 @@ Public Class ProductionTests
         Sql("DELETE FROM jenisservis")
         Sql("INSERT INTO jenisservis (NamaJenisServis) VALUES ('Potong'), ('Jahit')")
         Run(Sub()
-                Dim frm = Open(Of FrmSM)()
-                Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
+                Dim frm = OpenMdiChild(Of FrmSM)(main)
+                Dim mgr As UltraToolbarsManager = ReadMemberByReflection(frm, "TBarMgr")
                 Assert.Equal(5, mgr.Tools.Count)
                 Dim lokasi As DataTable = frm.CboLokasi.DataSource
                 Assert.Equal(New String() {"Jahit", "Potong"}, lokasi.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TloN"))).OrderBy(Function(x) x).ToArray)
@@ -72,9 +36,9 @@ Public Class ProductionTests
         Sql("INSERT INTO tbsm (notrs, cab, tgl, norangka, lokasi, nomesin, keterangan, krmok) VALUES ('SM-T1', @p0, '2024-05-02', 'SPK', '', '7', 'untuk SPK 7', '')", KodeCabang)
         Sql("INSERT INTO tbsmdetail (notrs, cab, kd_brg, nm_brg, qty, hrg, subtot) VALUES ('SM-T1', @p0, 'B1', 'Benang', 2, 500, 1000), ('SM-T1', @p0, 'K1', 'Kain', 3, 100, 300)", KodeCabang)
         Run(Sub()
-                Dim frm = Open(Of FrmSM)()
+                Dim frm = OpenMdiChild(Of FrmSM)(main)
                 frm.TBoxNo.Text = "SM-T1"
-                KeyUp(frm.TBoxNo, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 Assert.Equal(2, frm.DTSM.Rows.Count)
                 Assert.Equal("Kain", frm.DTSM.Rows(1)("nm_brg"))
                 Assert.Equal("untuk SPK 7", frm.TBoxKet.Text)
@@ -86,10 +50,10 @@ Public Class ProductionTests
     <Fact>
     Public Sub SupplyMaterialUnknownNumberClearsTheForm()
         Run(Sub()
-                Dim frm = Open(Of FrmSM)()
+                Dim frm = OpenMdiChild(Of FrmSM)(main)
                 frm.DTSM.Rows.Add(frm.DTSM.NewRow)
                 frm.TBoxNo.Text = "SM-NONE"
-                KeyUp(frm.TBoxNo, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 Assert.Equal("", frm.TBoxNo.Text)
                 Assert.Equal(0, frm.DTSM.Rows.Count)
                 frm.Close()
@@ -99,8 +63,8 @@ Public Class ProductionTests
     <Fact>
     Public Sub SupplyMaterialSaveIsRefusedOutsideTheActivePeriod()
         Run(Sub()
-                Dim frm = Open(Of FrmSM)()
-                Tool(frm, "Simpan")
+                Dim frm = OpenMdiChild(Of FrmSM)(main)
+                ClickToolbarTool(frm, "Simpan")
                 Assert.Contains(Messages, Function(m) m.Contains("diluar periode aktif"))
                 frm.Close()
             End Sub)
@@ -110,14 +74,14 @@ Public Class ProductionTests
     Public Sub SupplyMaterialLineSaveIsRefusedOutsideTheActivePeriod()
         Dim before = Sql("SELECT COUNT(*) FROM tbsmbahan")
         Run(Sub()
-                Dim frm = Open(Of FrmSM)()
+                Dim frm = OpenMdiChild(Of FrmSM)(main)
                 frm.CBoJenis.Text = "SPK"
                 frm.CboLokasi.Text = "Potong"
                 Dim r = frm.DTSM.NewRow
                 r("idbarang") = "1" : r("nabar") = "1" : r("Kode") = "B1" : r("Qty") = "2"
                 frm.DTSM.Rows.Add(r)
                 frm.GridSM.Rows(0).Cells("idsatuan").Activate()
-                KeyUp(frm.GridSM, Keys.Enter)
+                RaiseKeyUp(frm.GridSM, Keys.Enter)
                 Assert.Contains(Messages, Function(m) m.Contains("diluar periode aktif tidak bisa disimpan"))
                 frm.Close()
             End Sub)
@@ -129,13 +93,13 @@ Public Class ProductionTests
         Sql("DELETE FROM masterspk WHERE trno IN ('SPK-1', 'SPK-X')")
         Sql("INSERT INTO masterspk (trno, nmperusahaan, trtgl, custom) VALUES ('SPK-1', @p0, '2024-06-01', 'PT A')", Ps_comID)
         Run(Sub()
-                Dim frm = Open(Of FrmSM)()
+                Dim frm = OpenMdiChild(Of FrmSM)(main)
                 frm.TBoxSPK.Text = "SPK-1"
-                KeyUp(frm.TBoxSPK, Keys.Enter)
+                RaiseKeyUp(frm.TBoxSPK, Keys.Enter)
                 Assert.Equal("SPK-1", frm.TBoxSPK.Text)
                 frm.TBoxKet.Text = "catatan"
                 frm.TBoxSPK.Text = "SPK-X"
-                KeyUp(frm.TBoxSPK, Keys.Enter)
+                RaiseKeyUp(frm.TBoxSPK, Keys.Enter)
                 Assert.Equal("", frm.TBoxSPK.Text)
                 Assert.Equal("", frm.TBoxKet.Text)
                 frm.Close()
@@ -145,8 +109,8 @@ Public Class ProductionTests
     <Fact>
     Public Sub SupplyMaterialPrintToolOpensThePrintForm()
         Run(Sub()
-                Dim frm = Open(Of FrmSM)()
-                Tool(frm, "Cetak")
+                Dim frm = OpenMdiChild(Of FrmSM)(main)
+                ClickToolbarTool(frm, "Cetak")
                 Dim prt = main.MdiChildren.OfType(Of FrmSMPrint).Single
                 Assert.Equal(frm.TBoxCons.Text, prt.strcons)
                 Assert.Equal(Ps_ap11, prt.intfprint)
@@ -161,9 +125,9 @@ Public Class ProductionTests
     Public Sub SupplyMaterialPrintRejectsAnUnknownDate()
         Sql("DELETE FROM TGLKRM WHERE TGL=20991231")
         Run(Sub()
-                Dim frm = Open(Of FrmSMPrint)()
+                Dim frm = OpenMdiChild(Of FrmSMPrint)(main)
                 frm.TBoxNo1.Text = "20991231"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("* Wajib diisi / Dengan Nilai Yang ada di Database", frm.ErrProv.GetError(frm.TBoxNo1))
                 Assert.Equal("", frm.TBoxNo1.Text)
                 frm.Close()
@@ -178,10 +142,10 @@ Public Class ProductionTests
         Sql("INSERT INTO SM_T (TGL, TGLKRM, FR1, BPB, NOPO, NMPO, KODEBRG, NAMABRG, UNIT, ZAT2) VALUES " &
             "(20240601, '2024-06-01', 'A', '11', 'PO1', 'Kain', 'K1', 'Kain', 5, 0), (20240602, '2024-06-02', 'B', '12', 'PO2', 'Benang', 'B1', 'Benang', 7, 0)")
         Run(Sub()
-                Dim frm = Open(Of FrmSMPrint)()
+                Dim frm = OpenMdiChild(Of FrmSMPrint)(main)
                 frm.strcons = "SM"
                 frm.TBoxNo1.Text = "20240601"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("20240601", frm.TBoxNo2.Text)
                 frm.TBoxNo2.Text = "20240602"
                 frm.BtnPreview.PerformClick()
@@ -201,7 +165,7 @@ Public Class ProductionTests
         Sql("INSERT INTO JNS_PROSESH (cst_code, cst_name) VALUES ('P1', 'Potong'), ('P2', 'Jahit')")
         Sql("INSERT INTO KANEE (cst_code, cst_name) VALUES ('0', 'Tidak dipakai'), ('1', 'Budi'), ('2', 'Sari')")
         Run(Sub()
-                Dim frm = Open(Of FrmPH)()
+                Dim frm = OpenMdiChild(Of FrmPH)(main)
                 Assert.Equal(2, CType(frm.CBoLok1.DataSource, DataTable).Rows.Count)
                 Assert.Equal(2, CType(frm.CBoLok2.DataSource, DataTable).Rows.Count)
                 Assert.Equal("Sari", CType(frm.CBoMesin.DataSource, DataTable).Rows(1)(0))
@@ -215,12 +179,12 @@ Public Class ProductionTests
     Public Sub ProductionResultLineSaveIsRefusedWhileThePeriodIsLocked()
         Dim before = Sql("SELECT COUNT(*) FROM ph")
         Run(Sub()
-                Dim frm = Open(Of FrmPH)()
+                Dim frm = OpenMdiChild(Of FrmPH)(main)
                 Dim r = frm.DTPH.NewRow
                 r("NOPH") = "1" : r("NOSPK") = "K1"
                 frm.DTPH.Rows.Add(r)
                 frm.GridPH.Rows(0).Cells(1).Activate()
-                KeyUp(frm.GridPH, Keys.F5)
+                RaiseKeyUp(frm.GridPH, Keys.F5)
                 Assert.Contains(Messages, Function(m) m.Contains("Periode transaksi masih terkunci"))
                 frm.Close()
             End Sub)
@@ -234,7 +198,7 @@ Public Class ProductionTests
         Sql("DELETE FROM FPenerimaanLg WHERE No_Terima IN ('1001', '1002')")
         Sql("INSERT INTO FPenerimaanLg (No_Terima, Tgl_Terima, NmBrg, Berat) VALUES ('1001', '2024-06-01', 'Emas', 1.5), ('1002', '2024-06-02', 'Perak', 2)")
         Run(Sub()
-                Dim frm = Open(Of FrmPHPrint)()
+                Dim frm = OpenMdiChild(Of FrmPHPrint)(main)
                 frm.strcons = "PH"
                 frm.TBoxNo1.Text = "1001"
                 frm.TBoxNo2.Text = "1002"
@@ -249,10 +213,10 @@ Public Class ProductionTests
     <Fact>
     Public Sub ProductionResultPrintRejectsAnUnknownProcessNumber()
         Run(Sub()
-                Dim frm = Open(Of FrmPHPrint)()
+                Dim frm = OpenMdiChild(Of FrmPHPrint)(main)
                 frm.strpes = "Nomor tidak ada"
                 frm.TBoxNo1.Text = "999999"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("Nomor tidak ada", frm.ErrProv.GetError(frm.TBoxNo1))
                 Assert.Equal("", frm.TBoxNo1.Text)
                 frm.Close()
@@ -266,7 +230,7 @@ Public Class ProductionTests
         Sql("DELETE FROM mp_eksternal")
         Sql("INSERT INTO mp_eksternal (e_id, Ke) VALUES ('1', 'Gudang Utama'), ('2', 'Cabang')")
         Run(Sub()
-                Dim frm = Open(Of FrmKeluar)()
+                Dim frm = OpenMdiChild(Of FrmKeluar)(main)
                 Dim ke As DataTable = frm.CboKe.DataSource
                 Assert.Equal(New String() {"Cabang", "Gudang Utama"}, ke.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(1))).OrderBy(Function(x) x).ToArray)
                 Assert.True(frm.DTKeluar.Columns.Contains("nm_id"))
@@ -278,8 +242,8 @@ Public Class ProductionTests
     <Fact>
     Public Sub GoodsOutSaveStopsAtThePeriodCheck()
         Run(Sub()
-                Dim frm = Open(Of FrmKeluar)()
-                Tool(frm, "save")
+                Dim frm = OpenMdiChild(Of FrmKeluar)(main)
+                ClickToolbarTool(frm, "save")
                 Assert.Contains(Messages, Function(m) m.Contains("Invalid Period"))
                 frm.Close()
             End Sub)
@@ -288,8 +252,8 @@ Public Class ProductionTests
     <Fact>
     Public Sub GoodsOutPrintButtonOpensThePrintForm()
         Run(Sub()
-                Dim frm = Open(Of FrmKeluar)()
-                Tool(frm, "print")
+                Dim frm = OpenMdiChild(Of FrmKeluar)(main)
+                ClickToolbarTool(frm, "print")
                 Dim prt = main.MdiChildren.OfType(Of FrmKeluarPrint).Single
                 Assert.Equal(frm.TBoxCons.Text, prt.strcons)
                 prt.Close()
@@ -317,9 +281,9 @@ Public Class ProductionTests
     <Fact>
     Public Sub GoodsOutPrintRejectsAnUnknownNumber()
         Run(Sub()
-                Dim frm = Open(Of FrmKeluarPrint)()
+                Dim frm = OpenMdiChild(Of FrmKeluarPrint)(main)
                 frm.TBoxNo1.Text = "999999"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("Maaf Kode Transaksi Tidak Dikenal", frm.ErrProv.GetError(frm.TBoxNo1))
                 frm.Close()
             End Sub)
@@ -329,9 +293,9 @@ Public Class ProductionTests
     Public Sub GoodsOutPrintPreviewShowsTheGoodsOutReport()
         SeedGoodsOut()
         Run(Sub()
-                Dim frm = Open(Of FrmKeluarPrint)()
+                Dim frm = OpenMdiChild(Of FrmKeluarPrint)(main)
                 frm.TBoxNo1.Text = "901"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.StartsWith("901", frm.TBoxNo2.Text)
                 frm.TBoxNo2.Text = "902"
                 frm.RBtn1.Checked = True
@@ -347,7 +311,7 @@ Public Class ProductionTests
     Public Sub GoodsOutPrintPreviewShowsTheDeliveryNote()
         SeedGoodsOut()
         Run(Sub()
-                Dim frm = Open(Of FrmKeluarPrint)()
+                Dim frm = OpenMdiChild(Of FrmKeluarPrint)(main)
                 frm.TBoxNo1.Text = "901"
                 frm.TBoxNo2.Text = "902"
                 frm.RBtn2.Checked = True

@@ -1,5 +1,3 @@
-Imports System.Reflection
-Imports Infragistics.Win.UltraWinToolbars
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
@@ -15,41 +13,6 @@ Public Class PurchasingTests
 
     ' ---------------------------------------------------------------- helpers
 
-    ''' <summary>Opens the form as an MDI child of FrmMain, as FrmMain.2's toolbar does.</summary>
-    Private Shared Function Open(Of T As {Form, New})() As T
-        If main Is Nothing OrElse main.IsDisposed Then
-            main = New FrmMain
-            main.lfrmlogin = False
-            main.Show()
-        End If
-        Dim frm As New T
-        frm.MdiParent = main
-        frm.Show()
-        Return frm
-    End Function
-
-    ''' <summary>A field or WithEvents control of the form, private ones included.</summary>
-    Private Shared Function Member(ByVal obj As Object, ByVal name As String) As Object
-        Dim t As Type = obj.GetType
-        Const f As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
-        Dim p = t.GetProperty(name, f)
-        If p IsNot Nothing Then Return p.GetValue(obj, Nothing)
-        Return t.GetField(name, f).GetValue(obj)
-    End Function
-
-    ''' <summary>Releases a key on the control, as typing would.</summary>
-    Private Shared Sub KeyUp(ByVal ctl As Control, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {New KeyEventArgs(key)})
-    End Sub
-
-    ''' <summary>Clicks the toolbar tool at this position (the forms act on the tool's index).</summary>
-    Private Shared Sub Tool(ByVal frm As Form, ByVal index As Integer)
-        Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
-        Dim item As ToolStripItem = mgr.Tools(index).ToolStripItem
-        If item Is Nothing Then item = mgr.ToolStrip.Items(index)
-        item.PerformClick()
-    End Sub
-
     ''' <summary>The text of a masked box without its mask's literals and prompts.</summary>
     Private Shared Function Typed(ByVal box As MaskedTextBox) As String
         Dim keep = box.TextMaskFormat
@@ -57,10 +20,6 @@ Public Class PurchasingTests
         Dim t = box.Text
         box.TextMaskFormat = keep
         Return t.Trim
-    End Function
-
-    Private Shared Function Said(ByVal text As String) As Boolean
-        Return Messages.Any(Function(m) m.Contains(text))
     End Function
 
     Private Shared Function Count(ByVal table As String) As Long
@@ -73,11 +32,11 @@ Public Class PurchasingTests
     Public Sub PurchaseOrderSaveWithoutSupplierWritesNothing()
         Dim before As Long = Count("po")
         Run(Sub()
-                Dim frm = Open(Of FrmPO)()
+                Dim frm = OpenMdiChild(Of FrmPO)(main)
                 frm.CBoSup.Text = ""
-                Tool(frm, 1)
+                ClickManagerToolAt(frm, 1)
                 ' The period check (hidden procedure) comes first; past it, the supplier is required.
-                Assert.True(Said("Periode transaksi berbeda") OrElse frm.ErrProv.GetError(frm.CBoSup) = "Tentukan Supplier", String.Join(" | ", Messages))
+                Assert.True(AnyMessageContains("Periode transaksi berbeda") OrElse frm.ErrProv.GetError(frm.CBoSup) = "Tentukan Supplier", String.Join(" | ", Messages))
                 frm.Close()
             End Sub)
         Assert.Equal(before, Count("po"))
@@ -87,10 +46,10 @@ Public Class PurchasingTests
     Public Sub PurchaseOrderUnknownNumberClearsTheForm()
         Sql("DELETE FROM trpo1 WHERE no_proo='99999-9999-999999'")
         Run(Sub()
-                Dim frm = Open(Of FrmPO)()
+                Dim frm = OpenMdiChild(Of FrmPO)(main)
                 frm.TBoxNo.Text = "99999-9999-999999"
                 frm.TBoxKet.Text = "sisa"
-                KeyUp(frm.TBoxNo, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 Assert.Equal("", Typed(frm.TBoxNo))
                 Assert.Equal("", frm.TBoxKet.Text)
                 frm.Close()
@@ -100,7 +59,7 @@ Public Class PurchasingTests
     <Fact>
     Public Sub PurchaseOrderCloseButtonOpensTheOutstandingList()
         Run(Sub()
-                Dim frm = Open(Of FrmPO)()
+                Dim frm = OpenMdiChild(Of FrmPO)(main)
                 frm.BtnCLose.PerformClick()
                 Assert.Contains(main.MdiChildren, Function(f) TypeOf f Is FrmPOClose)
                 For Each f In main.MdiChildren.Where(Function(c) TypeOf c Is FrmPOClose).ToList
@@ -119,7 +78,7 @@ Public Class PurchasingTests
         Sql("INSERT INTO master_customer (customer_id, nm_customer_short) VALUES ('TC1', 'Toko Satu')")
         Sql("INSERT INTO t_po_supply_temp (selesai, no_order, tgl_order, id_area, kode_client, flag_outstanding) VALUES (0, 'TPC1', NOW(), @p0, 'TC1', 1), (0, 'TPC2', NOW() - INTERVAL 2 YEAR, @p0, 'TC1', 1)", KodeCabang)
         Run(Sub()
-                Dim frm = Open(Of FrmPOClose)()
+                Dim frm = OpenMdiChild(Of FrmPOClose)(main)
                 Dim rows = frm.DtGrid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).ToList
                 Assert.Equal(New String() {"TPC1"}, rows.Select(Function(r) r.Cells(1).Text).Where(Function(t) t.StartsWith("TPC")).ToArray)
                 ' Ticking the order: its isorder cell becomes True and the grid reports the change. (Under
@@ -128,7 +87,7 @@ Public Class PurchasingTests
                 Dim row = rows.First(Function(r) r.Cells(1).Text = "TPC1")
                 row.Activate()
                 row.Cells("isorder").Value = "True"
-                frm.GetType.GetMethod("DtGrid_CellChange", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, New Object() {frm.DtGrid, New Infragistics.Win.UltraWinGrid.CellEventArgs(row.Cells("isorder"))})
+                InvokePrivateMethod(frm, "DtGrid_CellChange", frm.DtGrid, New Infragistics.Win.UltraWinGrid.CellEventArgs(row.Cells("isorder")))
                 frm.Close()
             End Sub)
         Assert.Equal(1, CInt(Sql("SELECT selesai FROM t_po_supply_temp WHERE no_order='TPC1'")))
@@ -142,13 +101,13 @@ Public Class PurchasingTests
         Sql("DELETE FROM tblpo WHERE txt_pono LIKE '99-%'")
         Sql("INSERT INTO tblpo (txt_pono, txt_sppcno, txt_supid, txt_supshortname, txt_poqty, txt_price, txt_sppcamount, txt_poid, txt_podono) VALUES ('99-00901', 'S1', 'SUP1', 'Sumber', 2, 1000, 3, 901, 60), ('99-00902', 'S2', 'SUP2', 'Jaya', 1, 500, 1, 902, 60)")
         Run(Sub()
-                Dim frm = Open(Of FrmPOPrint)()
+                Dim frm = OpenMdiChild(Of FrmPOPrint)(main)
                 frm.TBoxNo1.Text = "99-99999"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("", Typed(frm.TBoxNo1))
                 Assert.StartsWith("Tidak temukan No. dalam Riwayat!", frm.ErrProv.GetError(frm.TBoxNo1))
                 frm.TBoxNo1.Text = "99-00901"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("99-00901", frm.TBoxNo2.Text)
                 frm.TBoxNo2.Text = "99-00902"
                 frm.BtnPreview.PerformClick()
@@ -170,15 +129,15 @@ Public Class PurchasingTests
         Sql("INSERT INTO por_master (tr_no, tr_date, crn, so_at) VALUES (@p0, '2024-05-02', 'S1', 'TRANSFER')", nopo)
         Sql("INSERT INTO por_det (tr_no, `NO`, pr_id, amount, qty, disc, nm, unit, wh_id, urut) VALUES (@p0, 1, 'B1', 2000, 2, 5, 'Benang', 'PCS', '1', 1), (@p0, 2, 'K1', 900, 3, 5, 'Kain', 'M', '1', 2)", nopo)
         Run(Sub()
-                Dim frm = Open(Of FrmPOR)()
+                Dim frm = OpenMdiChild(Of FrmPOR)(main)
                 frm.TBoxNopo.Text = nopo
-                KeyUp(frm.TBoxNopo, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNopo, Keys.Enter)
                 Assert.Equal(2, frm.DTPO.Rows.Count)
                 Assert.Equal(New String() {"B1", "K1"}, frm.DTPO.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(1))).ToArray)
                 Assert.True(frm.RBtn2.Checked)
                 Assert.Equal(5D, frm.CEdtDisc.Value)
                 frm.TBoxNopo.Text = "P/ORD/TS/999/05/2024"
-                KeyUp(frm.TBoxNopo, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNopo, Keys.Enter)
                 Assert.Equal("", Typed(frm.TBoxNopo))
                 Assert.Equal(0, frm.DTPO.Rows.Count)
                 frm.Close()
@@ -189,10 +148,10 @@ Public Class PurchasingTests
     Public Sub PurchaseSaveWithoutPoNumberWritesNothing()
         Dim before As Long = Count("beli")
         Run(Sub()
-                Dim frm = Open(Of FrmPOR)()
+                Dim frm = OpenMdiChild(Of FrmPOR)(main)
                 frm.TBoxNopo.Text = ""
-                Tool(frm, 1)
-                Assert.True(Said("Tanggal tidak dalam periode aktif") OrElse frm.ErrProv.GetError(frm.TBoxNopo) = "No. Pembelian kosong!", String.Join(" | ", Messages))
+                ClickManagerToolAt(frm, 1)
+                Assert.True(AnyMessageContains("Tanggal tidak dalam periode aktif") OrElse frm.ErrProv.GetError(frm.TBoxNopo) = "No. Pembelian kosong!", String.Join(" | ", Messages))
                 frm.Close()
             End Sub)
         Assert.Equal(before, Count("beli"))
@@ -202,11 +161,11 @@ Public Class PurchasingTests
     Public Sub PurchasePrintToolOpensThePrintWhichRefusesAnUnknownNumber()
         Sql("DELETE FROM po_r WHERE trnomor='PR-NONE'")
         Run(Sub()
-                Dim frm = Open(Of FrmPOR)()
-                Tool(frm, 3)
-                Dim prn = main.MdiChildren.OfType(Of FrmPORPrint).Last
+                Dim frm = OpenMdiChild(Of FrmPOR)(main)
+                ClickManagerToolAt(frm, 3)
+                Dim prn = NewestMdiChild(Of FrmPORPrint)(main)
                 prn.TBoxNo1.Text = "PR-NONE"
-                KeyUp(prn.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(prn.TBoxNo1, Keys.Enter)
                 Assert.Equal("", prn.TBoxNo1.Text)
                 Assert.Equal("Tidak Ada Nomor Pembelian Tsb.", prn.ErrProv.GetError(prn.TBoxNo1))
                 prn.Close()
@@ -221,9 +180,9 @@ Public Class PurchasingTests
         Sql("DELETE FROM tblPerlunasanPOTransaksi WHERE IDSup LIKE 'TSP-%'")
         Sql("INSERT INTO tblPerlunasanPOTransaksi (IDSup, Tanggal, IDBHN, Satuan, Harga, QtyKG, QtyRoll, NmBhn) VALUES ('TSP-TEX/AA/BB/CC/DDA', '2024-05-02', 'B1', 'KG', 1000, 2, 1, 'Benang'), ('TSP-TEX/AA/BB/CC/DDB', '2024-05-03', 'K1', 'M', 500, 1, 1, 'Kain')")
         Run(Sub()
-                Dim frm = Open(Of FrmPerlunasanPOPrint)()
+                Dim frm = OpenMdiChild(Of FrmPerlunasanPOPrint)(main)
                 frm.TBoxNo1.Text = "TSP-TEX/ZZ/ZZ/ZZ/ZZZ"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("", Typed(frm.TBoxNo1).Replace("TEX", ""))
                 frm.TBoxNo1.Text = "TSP-TEX/AA/BB/CC/DDA"
                 frm.TBoxNo2.Text = "TSP-TEX/AA/BB/CC/DDB"
@@ -241,10 +200,10 @@ Public Class PurchasingTests
     Public Sub ReceiptDocumentSaveWithoutSupplierWritesNothing()
         Dim before As Long = Count("po3_tra")
         Run(Sub()
-                Dim frm = Open(Of FrmTTPO)()
+                Dim frm = OpenMdiChild(Of FrmTTPO)(main)
                 frm.CboSup.Text = ""
-                Tool(frm, 1)
-                Assert.True(Said("Periode Sudah Ditutup") OrElse frm.ErrProv.GetError(frm.CboSup) = "Pilih Supplier", String.Join(" | ", Messages))
+                ClickManagerToolAt(frm, 1)
+                Assert.True(AnyMessageContains("Periode Sudah Ditutup") OrElse frm.ErrProv.GetError(frm.CboSup) = "Pilih Supplier", String.Join(" | ", Messages))
                 frm.Close()
             End Sub)
         Assert.Equal(before, Count("po3_tra"))
@@ -253,13 +212,13 @@ Public Class PurchasingTests
     <Fact>
     Public Sub ReceiptDocumentUnknownNumberClearsTheForm()
         Run(Sub()
-                Dim frm = Open(Of FrmTTPO)()
+                Dim frm = OpenMdiChild(Of FrmTTPO)(main)
                 ' The number box's mask ("nn/nnnn/YYYY") is literals only: what Enter looks up is that text.
                 Dim nomor As String = frm.TBoxNo.Text
                 Sql("DELETE FROM pembayaranhutang WHERE NoTransaksi=@p0", nomor)
                 frm.TBoxDari.Text = "x"
                 frm.DTFak.Rows.Add(frm.DTFak.NewRow)
-                KeyUp(frm.TBoxNo, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 Assert.Equal("1", frm.TBoxDari.Text)
                 Assert.Equal(0, frm.DTFak.Rows.Count)
                 frm.Close()
@@ -273,12 +232,12 @@ Public Class PurchasingTests
         Sql("INSERT INTO tran_header (TT_PO_Import) VALUES ('98-0001')")
         Sql("INSERT INTO tran_tt_import (TTP_No, TTP_Tanggal, Currency, kurs, Jumlah, Keterangan, Departemen) VALUES ('98-0001', '2024-05-02', 'USD', 15000, 10, 'impor', 'GDG')")
         Run(Sub()
-                Dim frm = Open(Of FrmTTPOPrint)()
+                Dim frm = OpenMdiChild(Of FrmTTPOPrint)(main)
                 frm.TBoxNo1.Text = "98-0009"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("", Typed(frm.TBoxNo1))
                 frm.TBoxNo1.Text = "98-0001"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("98-0001", frm.TBoxNo2.Text)
                 frm.BtnPreview.PerformClick()
                 Dim rpt As ReportDocument = frm.CRptV.ReportSource
@@ -295,10 +254,10 @@ Public Class PurchasingTests
     Public Sub GoodsReceiptSaveWithoutKindWritesNothing()
         Dim before As Long = Count("tmsk")
         Run(Sub()
-                Dim frm = Open(Of FrmMsk)()
+                Dim frm = OpenMdiChild(Of FrmMsk)(main)
                 frm.CBoJenis.Text = ""
-                Tool(frm, 1)
-                Assert.True(Said("telah ditutup") OrElse frm.ErrProv.GetError(frm.CBoJenis) = "Harus Diisi", String.Join(" | ", Messages))
+                ClickManagerToolAt(frm, 1)
+                Assert.True(AnyMessageContains("telah ditutup") OrElse frm.ErrProv.GetError(frm.CBoJenis) = "Harus Diisi", String.Join(" | ", Messages))
                 frm.Close()
             End Sub)
         Assert.Equal(before, Count("tmsk"))
@@ -308,9 +267,9 @@ Public Class PurchasingTests
     Public Sub StockOpnameWithoutAnOpenPeriodIsRefused()
         Sql("DELETE FROM periode_transaksi")
         Run(Sub()
-                Dim frm = Open(Of FrmMsk)()
+                Dim frm = OpenMdiChild(Of FrmMsk)(main)
                 frm.Btnstok.PerformClick()
-                Assert.True(Said("belum siap untuk STOP OPNAME"), String.Join(" | ", Messages))
+                Assert.True(AnyMessageContains("belum siap untuk STOP OPNAME"), String.Join(" | ", Messages))
                 frm.Close()
             End Sub)
     End Sub
@@ -326,9 +285,9 @@ Public Class PurchasingTests
         Sql("INSERT INTO fstsatuan VALUES ('TU1', 'KG')")
         Sql("INSERT INTO masreqfrm (reqfmnoID, reqfrmtgl, barnama, reqfmjml, reqhrgbeli, reqfrmharga, suppokode, reqfrmbarkat, reqfrmsatkode, Keterangan) VALUES ('RQ-TS0000001', '2024-05-02', 'Benang', 3, 100, 120, 'TS1', 'TK1', 'TU1', 'y')")
         Run(Sub()
-                Dim frm = Open(Of FrmMskPrint)()
+                Dim frm = OpenMdiChild(Of FrmMskPrint)(main)
                 frm.TBoxNo1.Text = "RQ-TS0000001"
-                KeyUp(frm.TBoxNo1, Keys.F3)
+                RaiseKeyUp(frm.TBoxNo1, Keys.F3)
                 Assert.Equal("kode sudah di pakai...", frm.ErrProv.GetError(frm.TBoxNo1))
                 Assert.Equal("", Typed(frm.TBoxNo1))
                 ' The preview lists the requests of the range that are marked for printing (Keterangan y).

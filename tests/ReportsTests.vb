@@ -43,32 +43,15 @@ Public Class ReportsTests
             "DELETE FROM prod_upload WHERE pro_sub_code LIKE 'T6%'; DELETE FROM pro_base_sub WHERE pro_sub_code LIKE 'T6%'")
     End Sub
 
-    ''' <summary>Opens the form as an MDI child of the main window, the way FrmMain's tools do.</summary>
+    ''' <summary>Opens the form as an MDI child of the main window, the way FrmMain's tools do, on the UI thread.</summary>
     Private Shared Function Open(Of T As {Form, New})() As T
         Dim f As T = Nothing
-        Run(Sub()
-                If main Is Nothing OrElse main.IsDisposed Then
-                    main = New FrmMain
-                    main.lfrmlogin = False
-                    main.Show()
-                End If
-                f = New T
-                f.MdiParent = main
-                f.Show()
-            End Sub)
+        Run(Sub() f = OpenMdiChild(Of T)(main))
         Return f
     End Function
 
-    Private Shared Function Rpt(ByVal v As CrystalReportViewer) As ReportDocument
-        Return CType(v.ReportSource, ReportDocument)
-    End Function
-
-    Private Shared Function Tabel(ByVal v As CrystalReportViewer, ByVal nama As String) As DataTable
-        Return CType(Rpt(v).DataSource, DataSet).Tables(nama)
-    End Function
-
     Private Shared Function Baris(ByVal v As CrystalReportViewer, ByVal nama As String, ByVal kolom As String, ByVal nilai As String) As DataRow()
-        Return Tabel(v, nama).Rows.Cast(Of DataRow).Where(Function(r) Convert.ToString(r(kolom)).Contains(nilai)).ToArray
+        Return ReportTable(v, nama).Rows.Cast(Of DataRow).Where(Function(r) Convert.ToString(r(kolom)).Contains(nilai)).ToArray
     End Function
 
     ' ------------------------------------------------------------------ purchasing
@@ -84,7 +67,7 @@ Public Class ReportsTests
                 f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
                 f.CBoSup.Text = "T6S1"
                 f.BtnPreview.PerformClick()
-                Dim rows = Tabel(f.CRptV, "DTLapPembelian").Rows.Cast(Of DataRow).ToList
+                Dim rows = ReportTable(f.CRptV, "DTLapPembelian").Rows.Cast(Of DataRow).ToList
                 Assert.Equal(2, rows.Count)
                 Dim a = rows.First(Function(r) r("Kdbrg") = "I1")
                 Assert.Equal(45000D, CDec(a("Jml")))
@@ -92,7 +75,7 @@ Public Class ReportsTests
                 Assert.Equal(40500D, CDec(a("Dpp")))
                 ' A line without discount still gets its amount (JmlDisc 0).
                 Assert.Equal(2000D, CDec(rows.First(Function(r) r("Kdbrg") = "I2")("Jml")))
-                Assert.Equal("T6S1", Rpt(f.CRptV).ParameterValues("Judul"))
+                Assert.Equal("T6S1", ReportDocumentOf(f.CRptV).ParameterValues("Judul"))
             End Sub)
     End Sub
 
@@ -121,12 +104,12 @@ Public Class ReportsTests
                 f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
                 f.CBoSup.Text = "T6S1"
                 f.BtnPreview.PerformClick()
-                Assert.Equal(2, Tabel(f.CRptV, "T1").Rows.Count)
+                Assert.Equal(2, ReportTable(f.CRptV, "T1").Rows.Count)
                 f.RBtn2.PerformClick()
                 Assert.False(f.Dtp2.Visible)
                 f.Dtp1.Value = #3/5/2024#
                 f.BtnPreview.PerformClick()
-                Dim r = Tabel(f.CRptV, "T1").Rows.Cast(Of DataRow).Single
+                Dim r = ReportTable(f.CRptV, "T1").Rows.Cast(Of DataRow).Single
                 Assert.Equal(900D, CDec(r("HPP")))
                 Assert.Equal(3000D, CDec(r("TOTAL")))
                 Assert.Equal(500D, CDec(r("BAYAR")))
@@ -145,18 +128,18 @@ Public Class ReportsTests
                 f.Dtp1.Value = #12/31/2014#
                 f.CBoSup.Text = "Hutang Enam"
                 f.BtnPreview.PerformClick()
-                Dim h = Tabel(f.CRptV, "DSPembelian")
+                Dim h = ReportTable(f.CRptV, "DSPembelian")
                 Assert.Equal(2, h.Rows.Count)
                 f.ChkOutstanding.Checked = True
                 f.BtnPreview.PerformClick()
                 Assert.IsType(Of RptFrmLapHutangPrint1)(f.CRptV.ReportSource)
-                Dim o = Tabel(f.CRptV, "DSPembelian").Rows.Cast(Of DataRow).Where(Function(r) r.RowState <> DataRowState.Deleted).ToList
+                Dim o = ReportTable(f.CRptV, "DSPembelian").Rows.Cast(Of DataRow).Where(Function(r) r.RowState <> DataRowState.Deleted).ToList
                 Assert.Equal("9601", o.Single()("PCode"))
                 Assert.Equal(700D, CDec(o.Single()("PTotal")))
                 f.RBtn2.Checked = True
                 Assert.False(f.ChkOutstanding.Visible)
                 f.BtnPreview.PerformClick()
-                Dim p = Tabel(f.CRptV, "DSPenjualan")
+                Dim p = ReportTable(f.CRptV, "DSPenjualan")
                 Assert.Equal("T6RC", p.Select("PCode = '9601'")(0)("PTotal"))
                 Assert.Equal(2, p.Rows.Count)
             End Sub)
@@ -241,7 +224,7 @@ Public Class ReportsTests
                 Assert.Equal(Math.Round(1 / 1.1, 6), Math.Round(CDbl(r("BAmount")), 6))
                 f.CBoCus.Text = "Cust Piutang"
                 f.BtnPreview.PerformClick()
-                Assert.Equal(1, Tabel(f.CRptV, "TDS").Rows.Count)
+                Assert.Equal(1, ReportTable(f.CRptV, "TDS").Rows.Count)
                 Assert.IsType(Of RptFrmLapPiutang)(f.CRptV.ReportSource)
             End Sub)
     End Sub
@@ -256,7 +239,7 @@ Public Class ReportsTests
                 f.CBoCus.Text = "Cust Piutang"
                 f.BtnPreview.PerformClick()
                 Assert.IsType(Of RptFrmLapPerlunasan)(f.CRptV.ReportSource)
-                Dim r = Tabel(f.CRptV, "TDS").Rows.Cast(Of DataRow).Single
+                Dim r = ReportTable(f.CRptV, "TDS").Rows.Cast(Of DataRow).Single
                 Assert.Equal(400D, CDec(r("BALANCE")))
                 Assert.Equal("-Lunas", r("SREF"))
                 f.Dtp1.Value = #4/1/2024#
@@ -286,7 +269,7 @@ Public Class ReportsTests
                 f.RBtnJ2.Checked = True
                 f.BtnPreview.PerformClick()
                 Assert.IsType(Of RptARAging4)(f.CRptV.ReportSource)
-                Assert.Equal("T6A2", Tabel(f.CRptV, "rptCustomer").Rows.Cast(Of DataRow).Single()("fn_pelanggan"))
+                Assert.Equal("T6A2", ReportTable(f.CRptV, "rptCustomer").Rows.Cast(Of DataRow).Single()("fn_pelanggan"))
             End Sub)
     End Sub
 
@@ -316,10 +299,10 @@ Public Class ReportsTests
         Run(Sub()
                 f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
                 f.BtnPreview.PerformClick()
-                Assert.Equal(8D, CDec(Tabel(f.CRptV, "tbl_data").Rows(0)("Jumlah")))
+                Assert.Equal(8D, CDec(ReportTable(f.CRptV, "tbl_data").Rows(0)("Jumlah")))
                 f.ChkBoxOutstanding.Checked = True
                 f.BtnPreview.PerformClick()
-                Assert.Equal(5D, CDec(Tabel(f.CRptV, "tbl_data").Rows(0)("Jumlah")))
+                Assert.Equal(5D, CDec(ReportTable(f.CRptV, "tbl_data").Rows(0)("Jumlah")))
             End Sub)
     End Sub
 
@@ -384,7 +367,7 @@ Public Class ReportsTests
                 Dim r = Baris(f.CRptV, "DtLapFrmProduksi", "Urur", "96").Single
                 Assert.Equal("DYEING", r(9))
                 Assert.Equal(4D, CDec(r(10)))
-                Assert.Equal("PER BULAN : " & #3/31/2024#.ToString("dd/MMMM/yyyy"), Rpt(f.CRptV).ParameterValues("JdlLap2"))
+                Assert.Equal("PER BULAN : " & #3/31/2024#.ToString("dd/MMMM/yyyy"), ReportDocumentOf(f.CRptV).ParameterValues("JdlLap2"))
             End Sub)
     End Sub
 

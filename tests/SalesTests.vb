@@ -1,30 +1,9 @@
-Imports Infragistics.Win.UltraWinToolbars
-
 ''' <summary>
 ''' The sales forms driven as the program opens them after login: the customer order (FrmCO), its
 ''' C.O.A locks (FrmCOClose) and print (FrmCOPrint), the delivery note (FrmSJ) and its print
 ''' (FrmSJPrint).
 ''' </summary>
 Public Class SalesTests
-
-    ''' <summary>Clicks the toolbar tool with this key.</summary>
-    Private Shared Sub Tool(ByVal mgr As UltraToolbarsManager, ByVal key As String)
-        mgr.ToolStripItem(key).PerformClick()
-    End Sub
-
-    Private Shared Sub KeyUp(ByVal box As Control, ByVal key As Keys)
-        Dim m = box.GetType.GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        m.Invoke(box, New Object() {New KeyEventArgs(key)})
-    End Sub
-
-    ''' <summary>Opens the form as a child of the main window, as FrmMain's menu does.</summary>
-    Private Shared Function Open(Of T As {Form, New})(ByVal main As FrmMain) As T
-        If Not main.Visible Then main.Show()
-        Dim frm As New T
-        frm.MdiParent = main
-        frm.Show()
-        Return frm
-    End Function
 
     <Fact>
     Public Sub OrderSaveWithoutCustomerWritesNothing()
@@ -33,10 +12,10 @@ Public Class SalesTests
         Dim errCus As String = ""
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmCO)(main)
+                Dim frm = OpenMdiChild(Of FrmCO)(main)
                 frm.TBoxKet.Text = "catatan"
-                KeyUp(frm.TBoxKet, Keys.N)
-                Tool(frm.TBarMgr, "Save")
+                RaiseKeyUp(frm.TBoxKet, Keys.N)
+                ClickToolbarTool(frm.TBarMgr, "Save")
                 errCus = frm.ErrProv.GetError(frm.CboCus)
                 frm.Close()
                 main.Close()
@@ -52,11 +31,11 @@ Public Class SalesTests
         Dim before, after As Integer
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmCO)(main)
+                Dim frm = OpenMdiChild(Of FrmCO)(main)
                 frm.DTCO.Rows.Add(frm.DTCO.NewRow)
                 frm.GrdCO.Rows(0).Cells(1).Activate()
                 before = frm.GrdCO.ActiveCell.Column.Index
-                KeyUp(frm.GrdCO, Keys.Enter)
+                RaiseKeyUp(frm.GrdCO, Keys.Enter)
                 after = frm.GrdCO.ActiveCell.Column.Index
                 frm.Close()
                 main.Close()
@@ -75,7 +54,7 @@ Public Class SalesTests
         Dim lockColumn As Boolean
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmCO)(main)
+                Dim frm = OpenMdiChild(Of FrmCO)(main)
                 frm.BtnCLose.PerformClick()
                 Dim coa = Application.OpenForms.OfType(Of FrmCOClose).First
                 For i As Integer = 1 To 20
@@ -103,15 +82,15 @@ Public Class SalesTests
         Dim total As Decimal
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmCOPrint)(main)
+                Dim frm = OpenMdiChild(Of FrmCOPrint)(main)
                 frm.TBoxNo1.Text = "5"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 frm.TBoxNo2.Text = "6"
-                KeyUp(frm.TBoxNo2, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
                 frm.BtnPreview.PerformClick()
-                Dim ds = CType(CType(frm.CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSource, DataSet)
-                rows = ds.Tables("mCOut1").Rows.Count
-                total = CDec(ds.Tables("mCOut1").Rows(1)("TnkFCif"))
+                Dim tbl = ReportTable(frm.CRptV, "mCOut1")
+                rows = tbl.Rows.Count
+                total = CDec(tbl.Rows(1)("TnkFCif"))
                 frm.Close()
                 main.Close()
             End Sub)
@@ -126,9 +105,9 @@ Public Class SalesTests
         Dim no As String = "x"
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmSJ)(main)
+                Dim frm = OpenMdiChild(Of FrmSJ)(main)
                 frm.TBoxNo.Text = "999"
-                KeyUp(frm.TBoxNo, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 no = frm.TBoxNo.Text
                 frm.Close()
                 main.Close()
@@ -143,10 +122,10 @@ Public Class SalesTests
         Dim errAddr As String = ""
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmSJ)(main)
+                Dim frm = OpenMdiChild(Of FrmSJ)(main)
                 frm.TBoxCO.Text = "7"
                 frm.TBoxPlat.Text = "B 1234 CD"
-                Tool(frm.TBarMgr, "SAVE")
+                ClickToolbarTool(frm.TBarMgr, "SAVE")
                 errAddr = frm.ErrProv.GetError(frm.CboAddr)
                 frm.Close()
                 main.Close()
@@ -163,13 +142,13 @@ Public Class SalesTests
         Dim errUnknown As String = "", errKnown As String = "x"
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmSJPrint)(main)
+                Dim frm = OpenMdiChild(Of FrmSJPrint)(main)
                 frm.TBoxNo1.Text = "12"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 errUnknown = frm.ErrProv.GetError(frm.TBoxNo1)
                 frm.ErrProv.Clear()
                 frm.TBoxNo1.Text = "34"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 errKnown = frm.ErrProv.GetError(frm.TBoxNo1)
                 frm.Close()
                 main.Close()
@@ -188,15 +167,15 @@ Public Class SalesTests
         Dim intReport, extReport As String
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmSJPrint)(main)
+                Dim frm = OpenMdiChild(Of FrmSJPrint)(main)
                 frm.RBtn1.Checked = True
                 frm.BtnPreview.PerformClick()
                 intReport = frm.CRptV.ReportSource.GetType.Name
-                intRows = CType(CType(frm.CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSource, DataSet).Tables("NmTrans").Rows.Count
+                intRows = ReportTable(frm.CRptV, "NmTrans").Rows.Count
                 frm.RBtn2.Checked = True
                 frm.BtnPreview.PerformClick()
                 extReport = frm.CRptV.ReportSource.GetType.Name
-                extRows = CType(CType(frm.CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSource, DataSet).Tables("NmTrans").Rows.Count
+                extRows = ReportTable(frm.CRptV, "NmTrans").Rows.Count
                 frm.Close()
                 main.Close()
             End Sub)
@@ -212,7 +191,7 @@ Public Class SalesTests
         Dim ppnNew, ppnOld, bayarNew As Decimal
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmCO)(main)
+                Dim frm = OpenMdiChild(Of FrmCO)(main)
                 frm.RBtn3.Checked = True
                 frm.DtpTgl.Value = New Date(2022, 4, 1)
                 frm.CEdtTotal.Value = 1000000D
@@ -236,9 +215,9 @@ Public Class SalesTests
         Dim no As String = "x"
         Run(Sub()
                 Dim main As New FrmMain
-                Dim frm = Open(Of FrmCOPrint)(main)
+                Dim frm = OpenMdiChild(Of FrmCOPrint)(main)
                 frm.TBoxNo1.Text = "9"
-                KeyUp(frm.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 err = frm.ErrProv.GetError(frm.TBoxNo1)
                 no = frm.TBoxNo1.Text.Trim
                 frm.Close()

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Infragistics.Win.UltraWinToolbars
 
 ''' <summary>
@@ -12,64 +11,21 @@ Public Class SpkBomTests
         Assert.True(Login())
     End Sub
 
-    ' ---------------------------------------------------------------- helpers
-
-    ''' <summary>Opens the form as an MDI child of FrmMain, as FrmMain.2's toolbar does.</summary>
-    Private Shared Function Open(Of T As {Form, New})() As T
-        If main Is Nothing OrElse main.IsDisposed Then
-            main = New FrmMain
-            main.lfrmlogin = False
-            main.Show()
-        End If
-        Dim frm As New T
-        frm.MdiParent = main
-        frm.Show()
-        Return frm
-    End Function
-
-    ''' <summary>A field or WithEvents control of the form, private ones included.</summary>
-    Private Shared Function Member(ByVal obj As Object, ByVal name As String) As Object
-        Const f As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
-        Dim t As Type = obj.GetType
-        Dim p = t.GetProperty(name, f)
-        If p IsNot Nothing Then Return p.GetValue(obj, Nothing)
-        Return t.GetField(name, f).GetValue(obj)
-    End Function
-
-    ''' <summary>Releases a key on the control, as typing would.</summary>
-    Private Shared Sub KeyUp(ByVal ctl As Control, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {New KeyEventArgs(key)})
-    End Sub
-
-    ''' <summary>Clicks the toolbar tool with this key.</summary>
-    Private Shared Sub Tool(ByVal frm As Form, ByVal key As String)
-        Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
-        mgr.ToolStripItem(key).PerformClick()
-    End Sub
-
-    Private Shared Function Said(ByVal text As String) As Boolean
-        Return Messages.Any(Function(m) m.Contains(text))
-    End Function
-
-    Private Shared Function Child(Of T As Form)() As T
-        Return main.MdiChildren.OfType(Of T).Last
-    End Function
-
     ' ---------------------------------------------------------------- FrmSPK
 
     <Fact>
     Public Sub WorkOrderOpensWithItsToolsAndTheElevenSteps()
         Run(Sub()
-                Dim frm = Open(Of FrmSPK)()
-                Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
+                Dim mgr As UltraToolbarsManager = ReadMemberByReflection(frm, "TBarMgr")
                 Assert.Equal(New String() {"TBtnBaru", "Trefresh", "Tcari", "Tprint", "Tclose", "Tsave", "Tdel"}, mgr.Toolbars(0).Tools.Cast(Of ToolBase).Select(Function(t) t.Key).ToArray)
                 Assert.False(mgr.Tools("Tsave").SharedProps.Enabled)
                 Assert.True(mgr.Tools("Tprint").SharedProps.Enabled)
-                Dim steps As DataTable = Member(frm, "DTProses")
+                Dim steps As DataTable = ReadMemberByReflection(frm, "DTProses")
                 Assert.Equal(11, steps.Rows.Count)
                 Assert.Equal("1 WFT SCREEN", steps.Rows(0)("proses"))
                 Assert.Equal("11 PACKING", steps.Rows(10)("proses"))
-                Tool(frm, "Tclose")
+                ClickToolbarTool(frm, "Tclose")
                 Assert.True(frm.IsDisposed)
             End Sub)
     End Sub
@@ -84,9 +40,9 @@ Public Class SpkBomTests
             "VALUES ('771', 'M771', '2024-03-04', 'J2', 'CO-5', '2024-03-20', 'P-1', 'Kotak', 'Box', 12.5, 'PCS', 'Produk Jadi', '10x20', 300, 'Toko A', 'cepat', 'Y', 'D1')")
         Sql("INSERT INTO tbl_spk_Bom (TrnoSpk, Trno, NO_KD, NA_KD, St_Pjg, St_Lbr, Stdu, Sel, Appr) VALUES ('771', '1', 'K-1', 'Kertas', 70, 100, 'LBR', 1, 0)")
         Run(Sub()
-                Dim frm = Open(Of FrmSPK)()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
                 frm.TBoxNo.Text = "771"
-                KeyUp(frm.TBoxNo, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 Assert.Equal("P-1", frm.TBoxProduct.Text)
                 Assert.Equal("Kotak", frm.TBoxNama.Text)
                 Assert.Equal("CO-5", frm.TBoxCO.Text)
@@ -97,11 +53,11 @@ Public Class SpkBomTests
                 Assert.Equal(1, frm.DtBom.Rows.Count)
                 Assert.Equal("K-1", frm.DtBom.Rows(0)("Nama"))
                 Assert.Equal("PCS", frm.DTProses.Rows(4)("Hasil"))
-                Assert.True(CType(Member(frm, "TBarMgr"), UltraToolbarsManager).Tools("Tsave").SharedProps.Enabled)
+                Assert.True(CType(ReadMemberByReflection(frm, "TBarMgr"), UltraToolbarsManager).Tools("Tsave").SharedProps.Enabled)
 
                 ' An unknown number clears the form again (the error mark is cleared with it).
                 frm.TBoxNo.Text = "772"
-                KeyUp(frm.TBoxNo, Keys.Enter)
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 Assert.Equal("", frm.TBoxNo.Text)
                 Assert.Equal("", frm.TBoxProduct.Text)
                 Assert.Equal(0, frm.DtBom.Rows.Count)
@@ -112,13 +68,13 @@ Public Class SpkBomTests
     <Fact>
     Public Sub WorkOrderComputesTheSheetCountFromTheTwoSizes()
         Run(Sub()
-                Dim frm = Open(Of FrmSPK)()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
                 frm.TBoxUP1.Text = "5"
                 frm.TBoxUJ1.Text = "12"
-                KeyUp(frm.TBoxUJ1, Keys.D2)
+                RaiseKeyUp(frm.TBoxUJ1, Keys.D2)
                 Assert.Equal("60", frm.TBoxJP.Text)
                 frm.TBoxUJ1.Text = "x"
-                KeyUp(frm.TBoxUJ1, Keys.X)
+                RaiseKeyUp(frm.TBoxUJ1, Keys.X)
                 Assert.Equal("", frm.TBoxJP.Text)
                 frm.Close()
             End Sub)
@@ -128,13 +84,13 @@ Public Class SpkBomTests
     Public Sub PaperCheckWithoutAProductIsRefusedAndWithOneOpensThePaperStock()
         Sql("DELETE FROM mproduk WHERE kode='KRT-1'")
         Run(Sub()
-                Dim frm = Open(Of FrmSPK)()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
                 frm.BtnCek.PerformClick()
-                Assert.True(Said("Produk belum dipilih"))
+                Assert.True(AnyMessageContains("Produk belum dipilih"))
                 frm.TBoxProduk1.Text = "KRT-1"
                 frm.TBoxNama1.Text = "Kertas Art"
                 frm.BtnCek.PerformClick()
-                Dim paper = Child(Of FrmSPKkertas)()
+                Dim paper = NewestMdiChild(Of FrmSPKkertas)(main)
                 Assert.Equal("KRT-1-Kertas Art", paper.TboxProduk.Text)
                 Assert.Equal(0, paper.DtStok.Rows.Count)
                 paper.Close()
@@ -150,10 +106,10 @@ Public Class SpkBomTests
         Run(Sub()
                 Dim paper As New FrmSPKkertas
                 paper.strprod = "KRT-2"
-                paper.MdiParent = Open(Of FrmSPK)().MdiParent
+                paper.MdiParent = OpenMdiChild(Of FrmSPK)(main).MdiParent
                 paper.Show()
                 Application.DoEvents()
-                Assert.True(Said("Error."))
+                Assert.True(AnyMessageContains("Error."))
                 Assert.Equal(0, paper.DtStok.Rows.Count)
                 paper.Close()
             End Sub)
@@ -166,12 +122,12 @@ Public Class SpkBomTests
         Sql("INSERT INTO rawat_suplier (Id, Nama) VALUES (71, 'Pabrik Kertas')")
         Sql("INSERT INTO spk_h (NoSpk, Tanggal, QtyTerima, Close, Idsup) VALUES ('S-1', '2099-01-02', 50, 0, 71), ('S-2', '2099-01-01', 20, 0, NULL)")
         Run(Sub()
-                Dim frm = Open(Of FrmSPK)()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
                 frm.BtnCLose.PerformClick()
-                Dim closing = Child(Of FrmSPKClose)()
+                Dim closing = NewestMdiChild(Of FrmSPKClose)(main)
                 Application.DoEvents()
                 ' The column settings after the binding name columns 5 and 6 of a 5-column list.
-                Assert.True(Said("Error :"))
+                Assert.True(AnyMessageContains("Error :"))
                 Assert.Equal("S-1", closing.DtGrid.Rows(0).Cells(0).Text)
                 Assert.Equal("Pabrik Kertas", closing.DtGrid.Rows(0).Cells(1).Text)
                 ' Ticking the box: the cell becomes True and the grid reports the change. (Under Mono the
@@ -180,7 +136,7 @@ Public Class SpkBomTests
                 Dim row = closing.DtGrid.Rows(0)
                 row.Activate()
                 row.Cells("Close").Value = True
-                closing.GetType.GetMethod("DtGrid_CellChange", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(closing, New Object() {closing.DtGrid, New Infragistics.Win.UltraWinGrid.CellEventArgs(row.Cells("Close"))})
+                InvokePrivateMethod(closing, "DtGrid_CellChange", closing.DtGrid, New Infragistics.Win.UltraWinGrid.CellEventArgs(row.Cells("Close")))
                 Assert.True(CBool(Sql("SELECT Close FROM spk_h WHERE NoSpk='S-1'")))
                 Assert.Equal(Ps_User, Sql("SELECT UpdBy FROM spk_h WHERE NoSpk='S-1'"))
                 Assert.False(CBool(Sql("SELECT Close FROM spk_h WHERE NoSpk='S-2'")))
@@ -195,12 +151,12 @@ Public Class SpkBomTests
         Sql("INSERT INTO det_sadr (id_bhn, kode_bhn) VALUES (55, 'BH-5')")
         Sql("INSERT INTO stock (id_bhn, kode_bhn, jenis, datev, dater, hrg_dealer) VALUES (55, 'BH-5', 'Pelajar', CURDATE() - INTERVAL 1 DAY, CURDATE() + INTERVAL 1 DAY, 900)")
         Run(Sub()
-                Dim frm = Open(Of FrmSPK)()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
                 frm.TBoxProduk1.Text = "BH-5"
-                KeyUp(frm.TBoxProduk1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxProduk1, Keys.Enter)
                 Assert.Equal("BH-5", frm.TBoxNama1.Text)
                 frm.TBoxProduk1.Text = "BH-X"
-                KeyUp(frm.TBoxProduk1, Keys.Enter)
+                RaiseKeyUp(frm.TBoxProduk1, Keys.Enter)
                 Assert.Equal("", frm.TBoxProduk1.Text)
                 Assert.Equal("", frm.TBoxNama1.Text)
                 frm.Close()
@@ -212,7 +168,7 @@ Public Class SpkBomTests
         Sql("DELETE FROM vbom_dtl WHERE mo_number=773")
         Sql("INSERT INTO vbom_dtl (mo_number, item_no, mo_date) VALUES (773, 1, '2008-01-05'), (773, 2, '2008-01-05'), (773, 1, '2009-01-05')")
         Run(Sub()
-                Dim frm = Open(Of FrmSPK)()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
                 frm.TBoxNo.Text = "773"
                 Dim r As DataRow = frm.DtProd.NewRow
                 r("KODE") = "B-1"
@@ -221,7 +177,7 @@ Public Class SpkBomTests
                 frm.DtProd.Rows.Add(r)
                 frm.GrdBahanUlang.Rows(0).Activate()
                 frm.GrdBahanUlang.Rows(0).Delete()
-                Assert.True(Said("Hapus detail item Benang berhasil dihapus"))
+                Assert.True(AnyMessageContains("Hapus detail item Benang berhasil dihapus"))
                 frm.Close()
             End Sub)
         Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM vbom_dtl WHERE mo_number=773")))
@@ -234,11 +190,11 @@ Public Class SpkBomTests
     Public Sub PrintNumberCheckRefusesAnOrderNotInTheProductionList()
         Sql("DELETE FROM spk_produksi WHERE Co_No=882")
         Run(Sub()
-                Dim frm = Open(Of FrmSPK)()
-                Tool(frm, "Tprint")
-                Dim prn = Child(Of FrmSPKPrint)()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
+                ClickToolbarTool(frm, "Tprint")
+                Dim prn = NewestMdiChild(Of FrmSPKPrint)(main)
                 prn.TBoxNo1.Text = "A-882/01/24"
-                KeyUp(prn.TBoxNo1, Keys.Enter)
+                RaiseKeyUp(prn.TBoxNo1, Keys.Enter)
                 Assert.Equal("Not Found.", prn.ErrProv.GetError(prn.TBoxNo1))
                 Assert.Equal(0, prn.TBoxNo1.MaskedTextProvider.AssignedEditPositionCount)
                 prn.Close()
@@ -249,10 +205,10 @@ Public Class SpkBomTests
     <Fact>
     Public Sub PrintPreviewShowsTheReportWithTheBranchCodeOrTheBlankForm()
         Run(Sub()
-                Dim frm = Open(Of FrmSPK)()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
                 frm.TBoxCons.Text = "K1"
-                Tool(frm, "Tprint")
-                Dim prn = Child(Of FrmSPKPrint)()
+                ClickToolbarTool(frm, "Tprint")
+                Dim prn = NewestMdiChild(Of FrmSPKPrint)(main)
                 prn.TBoxNo1.Text = "A-001/01/24"
                 prn.TBoxNo2.Text = "A-999/12/24"
                 prn.BtnPreview.PerformClick()
@@ -275,11 +231,11 @@ Public Class SpkBomTests
     <Fact>
     Public Sub BomOpensWithItsToolsThoughItsHiddenLoadFindsNothing()
         Run(Sub()
-                Dim frm = Open(Of FrmBOM)()
-                Dim mgr As UltraToolbarsManager = Member(frm, "TBarMgr")
+                Dim frm = OpenMdiChild(Of FrmBOM)(main)
+                Dim mgr As UltraToolbarsManager = ReadMemberByReflection(frm, "TBarMgr")
                 Assert.Equal(New String() {"BtnNew", "BtnSave", "cmdSave", "BtnPrint", "BtnClose", "Tool_Delete"}, mgr.Toolbars(0).Tools.Cast(Of ToolBase).Select(Function(t) t.Key).ToArray)
                 Assert.Null(frm.CboCus.DataSource)
-                Tool(frm, "BtnClose")
+                ClickToolbarTool(frm, "BtnClose")
                 Assert.True(frm.IsDisposed)
             End Sub)
     End Sub
@@ -293,9 +249,9 @@ Public Class SpkBomTests
         Sql("INSERT INTO `offset` (ProdCode, PaBoxHead, SeqNo) VALUES ('BP-1', 'Tinta', 1), ('BP-1', 'Plat', 0)")
         Sql("INSERT INTO item (itemno, ITM_ID, ITM_PRD_N, ITM_CMP) VALUES ('KRT-9', 'KRT-9', 'Kertas Duplex', @p0)", Ps_comID)
         Run(Sub()
-                Dim frm = Open(Of FrmBOM)()
+                Dim frm = OpenMdiChild(Of FrmBOM)(main)
                 frm.TBoxProduk.Text = "BP-1"
-                KeyUp(frm.TBoxProduk, Keys.Enter)
+                RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
                 Assert.Equal("Dus Mie", frm.TBoxNama.Text)
                 Assert.Equal("MC-1", frm.TBoxNoMC.Text)
                 Assert.Equal(New Date(2024, 2, 3), frm.DtpTgl.Value.Date)
@@ -307,7 +263,7 @@ Public Class SpkBomTests
 
                 ' An unknown product clears the box.
                 frm.TBoxProduk.Text = "BP-X"
-                KeyUp(frm.TBoxProduk, Keys.Enter)
+                RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
                 Assert.Equal("", frm.TBoxProduk.Text)
                 frm.Close()
             End Sub)
@@ -316,8 +272,8 @@ Public Class SpkBomTests
     <Fact>
     Public Sub BomSaveWithoutAProductIsRefused()
         Run(Sub()
-                Dim frm = Open(Of FrmBOM)()
-                Tool(frm, "BtnSave")
+                Dim frm = OpenMdiChild(Of FrmBOM)(main)
+                ClickToolbarTool(frm, "BtnSave")
                 Assert.Equal("Kode Barang Belum Diisi..!!", frm.ErrProv.GetError(frm.TBoxProduk))
                 Assert.Equal("Nama Belum Diisi..!!", frm.ErrProv.GetError(frm.TBoxNama))
                 frm.Close()
@@ -335,14 +291,14 @@ Public Class SpkBomTests
         Sql("INSERT INTO Data_LB1 (Kode_Comp, Kode_Cabang, Kode_Cust, Kode_Produk, No_MC, Chk_2) VALUES (@p0, @p1, '0', 'BP-2', 'lama', 0)", Ps_comID, KodeCabang)
         Sql("INSERT INTO Data_LB2 (Kode_Comp, Kode_Cabang, Kode_Cust, Kode_Produk, Kode_Bahan, Jumlah) VALUES (@p0, @p1, '0', 'BP-2', 'Plat', 0)", Ps_comID, KodeCabang)
         Run(Sub()
-                Dim frm = Open(Of FrmBOM)()
+                Dim frm = OpenMdiChild(Of FrmBOM)(main)
                 frm.TBoxProduk.Text = "BP-2"
-                KeyUp(frm.TBoxProduk, Keys.Enter)
+                RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
                 frm.TBoxNoMC.Text = "MC-77"
                 frm.ChkBox2.Checked = True
                 frm.TBoxPP.Text = "glossy"
-                Tool(frm, "BtnSave")
-                Assert.True(Said("BP-2 Telah Terupdate...!"))
+                ClickToolbarTool(frm, "BtnSave")
+                Assert.True(AnyMessageContains("BP-2 Telah Terupdate...!"))
                 Assert.Equal("", frm.TBoxProduk.Text)
             End Sub)
         Assert.Equal("MC-77", Sql("SELECT No_MC FROM Data_LB1 WHERE Kode_Produk='BP-2'"))
@@ -363,13 +319,13 @@ Public Class SpkBomTests
         Sql("INSERT INTO mstbahan (kdbahan, bahanbaku) VALUES ('KB-1', 'Kertas Kraft')")
         Sql("INSERT INTO trBOMInJualD (Noo, TglTrans, KdProduk, NamaProduk, Qty, Totneed, KdBarang1) VALUES (1, '2024-04-05', 'BR-1', 'Karton', 7, 'True', 'KB-1')")
         Run(Sub()
-                Dim frm = Open(Of FrmBOM)()
-                Tool(frm, "BtnPrint")
-                Dim prn = Child(Of FrmBOMPrint)()
+                Dim frm = OpenMdiChild(Of FrmBOM)(main)
+                ClickToolbarTool(frm, "BtnPrint")
+                Dim prn = NewestMdiChild(Of FrmBOMPrint)(main)
                 Dim list As DataTable = prn.CBoProduk.DataSource
                 Assert.Contains("BR-1", list.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
                 prn.BtnPreview.PerformClick()
-                Assert.True(Said("Pilih dulu Nama Produk"))
+                Assert.True(AnyMessageContains("Pilih dulu Nama Produk"))
                 prn.CBoProduk.Text = "BR-1"
                 prn.BtnPreview.PerformClick()
                 Dim rpt = CType(prn.CRptV.ReportSource, RptFrmBOMPrint)
