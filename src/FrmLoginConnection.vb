@@ -58,8 +58,6 @@ Public Class FrmLoginConnection
         F_WELTEVIK.F_setting01(My.Settings.Key1, My.Settings.Key4, TBoxUser.Text.Trim, True)
         F_WELTEVIK.F_setting01(My.Settings.Key1, My.Settings.Key7, F_WELTEVIK.EncryptText(TBoxPass.Text), True)
         F_WELTEVIK.F_setting01(My.Settings.Key1, My.Settings.Key6, TBoxDB.Text.Trim, True)
-        Ps_Server = TBoxServer.Text.Trim.ToLower
-        Ps_PORT = TBoxPort.Text.Trim
         DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -41,6 +41,7 @@ Public Class WELTEVIK
             Dim strline As String = lines(i).Trim
             If strline.StartsWith("[") AndAlso strline.EndsWith("]") Then
                 strcur = strline.Substring(1, strline.Length - 2)
+                If String.Equals(strcur, strsection, StringComparison.OrdinalIgnoreCase) Then iend = i + 1
             ElseIf String.Equals(strcur, strsection, StringComparison.OrdinalIgnoreCase) AndAlso strline.Contains("=") Then
                 iend = i + 1
                 If String.Equals(strline.Split("="c)(0).Trim, strkey, StringComparison.OrdinalIgnoreCase) Then
@@ -49,8 +50,6 @@ Public Class WELTEVIK
                     File.WriteAllLines(strfile, lines)
                     Return strvalue
                 End If
-            ElseIf String.Equals(strcur, strsection, StringComparison.OrdinalIgnoreCase) AndAlso iend < 0 Then
-                iend = i + 1
             End If
         Next
         If Not blnwrite Then Return strvalue

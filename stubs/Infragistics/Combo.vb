@@ -47,7 +47,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
             Set(value As Object)
                 _dataSource = value
-                BindWhenInitialized(value)
+                DesignerBinding.WhenInitialized(value, AddressOf Bind)
                 Bind()
             End Set
         End Property
@@ -129,21 +129,6 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim keep = MyBase.SelectedIndex
             MyBase.OnBindingContextChanged(e)
             If keep = -1 AndAlso MyBase.SelectedIndex <> -1 Then MyBase.SelectedIndex = -1
-        End Sub
-
-        ' A designer's DataSet gets its tables, and each table its columns, at their own EndInit, after
-        ' the combo's: bind again then.
-        Private Sub BindWhenInitialized(source As Object)
-            Dim init = TryCast(source, ISupportInitializeNotification)
-            If init Is Nothing OrElse init.IsInitialized Then Return
-            AddHandler init.Initialized, Sub()
-                                             Bind()
-                                             Dim ds = TryCast(source, DataSet)
-                                             If ds Is Nothing Then Return
-                                             For Each t As DataTable In ds.Tables
-                                                 BindWhenInitialized(t)
-                                             Next
-                                         End Sub
         End Sub
 
         Private Sub Bind()

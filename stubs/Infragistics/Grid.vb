@@ -104,7 +104,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
             Set(value As Object)
                 _dataSource = value
-                BindWhenInitialized(value)
+                DesignerBinding.WhenInitialized(value, AddressOf Bind)
                 Bind()
             End Set
         End Property
@@ -118,21 +118,6 @@ Namespace Infragistics.Win.UltraWinGrid
                 Bind()
             End Set
         End Property
-
-        ' A designer's DataSet gets its tables, and each table its columns, at their own EndInit, after
-        ' the grid's: bind again then.
-        Private Sub BindWhenInitialized(source As Object)
-            Dim init = TryCast(source, ISupportInitializeNotification)
-            If init Is Nothing OrElse init.IsInitialized Then Return
-            AddHandler init.Initialized, Sub()
-                                             Bind()
-                                             Dim ds = TryCast(source, DataSet)
-                                             If ds Is Nothing Then Return
-                                             For Each t As DataTable In ds.Tables
-                                                 BindWhenInitialized(t)
-                                             Next
-                                         End Sub
-        End Sub
 
         Private Sub Bind()
             _binding += 1
@@ -729,4 +714,22 @@ Namespace Infragistics.Win.UltraWinGrid
         End Function
     End Class
 
+    ''' <summary>
+    ''' A designer's DataSet gets its tables, and each table its columns, at their own EndInit, after the
+    ''' grid's or combo's: the control binds again then.
+    ''' </summary>
+    Friend Module DesignerBinding
+        Friend Sub WhenInitialized(source As Object, bind As Action)
+            Dim init = TryCast(source, ISupportInitializeNotification)
+            If init Is Nothing OrElse init.IsInitialized Then Return
+            AddHandler init.Initialized, Sub()
+                                             bind()
+                                             Dim ds = TryCast(source, DataSet)
+                                             If ds Is Nothing Then Return
+                                             For Each t As DataTable In ds.Tables
+                                                 WhenInitialized(t, bind)
+                                             Next
+                                         End Sub
+        End Sub
+    End Module
 End Namespace
