@@ -17,29 +17,29 @@ Partial Public Class FrmProduk
         ' A value of 0 converts to False; any failed required-field check below sets it to True.
         Dim e As Boolean = 0
         Dim set_ As Integer = Aktif
-        If TBoxPProduct.Text.Trim = "" And ms <> Baru Then
+        If TBoxPProduct.Text.Trim = "" Then
             ErrProv.SetError(TBoxPProduct, "Nama Debitor Belum Boleh Kosong..!!")
             TBoxPProduct.Focus()
             e = 1
         End If
-        If TBoxPNama.Text.Trim = "" And ms <> Baru Then
+        If TBoxPNama.Text.Trim = "" Then
             ErrProv.SetError(TBoxPNama, "Nama Barang Belum Boleh Kosong..!!")
             TBoxPNama.Focus()
             e = 1
         End If
-        If CBoxPKat.Text.Trim = "" And ms <> Baru Then
+        If CBoxPKat.Text.Trim = "" Then
             ErrProv.SetError(CBoxPKat, "Kategori Produk Belum Boleh Kosong..!!")
             CBoxPKat.Focus()
             e = 1
         End If
-        If TBoxPStdu.Text.Trim = "" And ms <> Baru Then
+        If TBoxPStdu.Text.Trim = "" Then
             ErrProv.SetError(TBoxPStdu, "Stuan Belum Boleh Kosong..!!")
             TBoxPStdu.Focus()
             e = 1
         End If
         ' And binds tighter than Or, so this stops on any failed check, or when edit mode is on
         ' while adding a new product.
-        If e Or edit And ms = Baru Then Me.Cursor = Cursors.Default : Exit Sub
+        If e Or edit And Baru Then Me.Cursor = Cursors.Default : Exit Sub
         If CBoxSet.Checked = True Then
             set_ = Setengah
         End If
@@ -65,7 +65,7 @@ Partial Public Class FrmProduk
         If CBoxPPN.Text.ToUpper = "PAJAK" Then pn = Pajak Else pn = Non_Pajak
         Try
             MyCon.Open()
-            If ms = Baru Then
+            If Baru Then
                 query = "insert into tbproduk_price (" & _
                   "no_produk,nama,kategori,stuan,tipe,min_stok,setengah_jadi,aktif,PPN)" & _
                   "VALUES (" & _
@@ -161,7 +161,7 @@ Partial Public Class FrmProduk
             End If
 
             Sts = ""
-            If ms = Baru Then
+            If Baru Then
                 MessageBox.Show(TBoxPProduct.Text & " Baru Berhasil Disimpan")
             Else
                 MessageBox.Show(TBoxPProduct.Text & " Berhasil Di Edit")

@@ -59,8 +59,9 @@ Partial Public Class FrmProduk
                 End If
 
                 ' While UpdatePrd is True, TBoxProduct_TextChanged locks the code box to
-                ' kd_barang_1.
+                ' kd_barang_1; a loaded product is no new one, so its save updates it.
                 UpdatePrd = True
+                Baru = False
 
                 If Ps_ap11 = 1 Then
                     TBarMgr.Tools("Simpan").SharedProps.Enabled = True
