@@ -39,9 +39,8 @@ Partial Public Class FrmProduk
                 queri = "INSERT INTO ref_jenis_produk (`JNS_PROD_NAMA`) "
                 queri = queri & "VALUES ( @nama)"
                 NCm = New MySqlCommand(queri, NCn)
-                ' The insert takes its name from sidjenis, not from the text box. If sidjenis is
-                ' Nothing, Trim throws, and the Catch reports it.
-                NCm.Parameters.AddWithValue("@nama", sidjenis.Trim)
+                ' The insert takes its name from the text box, trimmed.
+                NCm.Parameters.AddWithValue("@nama", TBoxKKategori.Text.Trim)
                 Dim nRowAffected As Integer = NCm.ExecuteNonQuery()
             Else
                 If Flagdet_Jenis = True Then
@@ -107,9 +106,9 @@ Partial Public Class FrmProduk
                 queri = "INSERT INTO ref_kategori_produk (`PROD_JNS_PROD_ID`,`PROD_KTGR_NAMA`) "
                 queri = queri & "VALUES (@jenis, @nama)"
                 NCm = New MySqlCommand(queri, NCn)
-                ' The insert uses the stored dkategori and dtipe, not the controls.
-                NCm.Parameters.AddWithValue("@jenis", dkategori)
-                NCm.Parameters.AddWithValue("@nama", dtipe.Trim)
+                ' The insert takes the category and the trimmed type from the controls.
+                NCm.Parameters.AddWithValue("@jenis", CBoxTKategori.Text)
+                NCm.Parameters.AddWithValue("@nama", TBoxTTipe.Text.Trim)
                 Dim nRowAffected As Integer = NCm.ExecuteNonQuery()
             Else
                 If Flagdet_Jenis = True Then
