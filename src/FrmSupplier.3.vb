@@ -72,6 +72,7 @@ Partial Public Class FrmSupplier
 
         Me.ErrProv.Clear()
         Removerow = CBool(179)
+        VisInputData = False
         Me.TBoxKode.Text = ""
         Me.TBoxNama.Text = ""
         Me.TBoxalamat.Text = ""
@@ -102,6 +103,7 @@ Partial Public Class FrmSupplier
 
 
     Private Sub BtnUNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnUNew.Click
+        VisInputData = False
         Me.TBoxKode.Text = ""
         Me.TBoxNama.Text = ""
         Me.TBoxalamat.Text = ""
