@@ -219,6 +219,30 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub SupplierNewAfterALoadedSupplierGivesEmptyBoxes()
+        Assert.True(Login())
+        SeedSupplier()
+        Dim afterTool, afterButton, err As String
+        Run(Sub()
+                Dim frm As New FrmSupplier
+                frm.Show()
+                frm.TBoxKode.Text = "TSP1"
+                RaiseKeyUp(frm.TBoxKode, Keys.Enter)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 0)
+                afterTool = frm.TBoxKode.Text & frm.TBoxNama.Text & frm.TBoxKota.Text & frm.TBoxEmail.Text
+                frm.TBoxKode.Text = "TSP1"
+                RaiseKeyUp(frm.TBoxKode, Keys.Enter)
+                Click(frm.BtnUNew)
+                afterButton = frm.TBoxKode.Text & frm.TBoxNama.Text & frm.TBoxKota.Text & frm.TBoxEmail.Text
+                err = frm.ErrProv.GetError(frm.TBoxKode)
+                frm.Close()
+            End Sub)
+        Assert.Equal("", afterTool)
+        Assert.Equal("", afterButton)
+        Assert.Equal("", err)
+    End Sub
+
+    <Fact>
     Public Sub SupplierPrintPreviewShowsSuppliersWithTheirResponsibleParty()
         Assert.True(Login())
         Sql("DELETE FROM sup1 WHERE PtgCode LIKE 'TPG%'")
@@ -301,6 +325,71 @@ Public Class MastersTests
         Assert.Contains("TSO1", orders)
         Assert.DoesNotContain("TSO2", orders)
         Assert.Contains(Now.ToString("yyyyMMdd"), title)
+    End Sub
+
+    ' ---- FrmProduk -----------------------------------------------------------------------------
+
+    ''' <summary>Fills the product tab as the user types it.</summary>
+    Private Shared Sub IsiProduk(ByVal frm As FrmProduk, ByVal kode As String, ByVal nama As String)
+        frm.TBoxPProduct.Text = kode
+        frm.TBoxPNama.Text = nama
+        RaiseKeyUp(frm.TBoxPNama, Keys.A)
+        frm.CBoxPKat.Text = "T33 Besi"
+        frm.TBoxPStdu.Text = "PCS"
+        frm.CBoxPPN.Text = "PAJAK"
+    End Sub
+
+    <Fact>
+    Public Sub ProdukSaveInsertsNewProductsUpdatesALoadedOneAndMarksAnEmptyName()
+        Assert.True(Login())
+        Sql("DELETE FROM tbproduk_price WHERE no_produk LIKE 'T33%'")
+        Dim err As String = Nothing
+        Run(Sub()
+                Dim frm As New FrmProduk
+                frm.Show()
+                Click(frm.BtnPNew)
+                IsiProduk(frm, "T33A", "Baut")
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                IsiProduk(frm, "T33B", "Mur")
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                Click(frm.BtnPNew)
+                IsiProduk(frm, "T33C", "")
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                err = frm.ErrProv.GetError(frm.TBoxPNama)
+                ' The list is read through a hidden lookup: the saved product is put in it as its load would.
+                frm.DTProduk.Rows.Add("T33A", "Baut", "", "T33 Besi", 0, "PCS", "", 0, 0, "PAJAK")
+                FindGridRow(frm.GridProduk, "KodeProduk", "T33A").Activate()
+                frm.TBoxPNama.Text = "Baut Baja"
+                RaiseKeyUp(frm.TBoxPNama, Keys.A)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal("Nama Barang Belum Boleh Kosong..!!", err)
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM tbproduk_price WHERE no_produk = 'T33C'")))
+        Assert.Equal("Mur|T33 Besi|PCS|1", CStr(Sql("SELECT CONCAT_WS('|', nama, kategori, stuan, PPN) FROM tbproduk_price WHERE no_produk = 'T33B'")))
+        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM tbproduk_price WHERE no_produk = 'T33A'")))
+        Assert.Equal("Baut Baja", CStr(Sql("SELECT nama FROM tbproduk_price WHERE no_produk = 'T33A'")))
+    End Sub
+
+    <Fact>
+    Public Sub ProdukKategoriAndTipeSavesWriteTheirTables()
+        Assert.True(Login())
+        Sql("DELETE FROM ref_jenis_produk WHERE JNS_PROD_NAMA LIKE 'T33%'")
+        Sql("DELETE FROM ref_kategori_produk WHERE PROD_KTGR_NAMA LIKE 'T33%'")
+        Run(Sub()
+                Dim frm As New FrmProduk
+                frm.Show()
+                frm.TabCtrl.ActiveTab = frm.TabCtrl.Tabs("Kategori")
+                frm.TBoxKKategori.Text = "T33 Besi"
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                frm.TabCtrl.ActiveTab = frm.TabCtrl.Tabs("Tipe")
+                frm.CBoxTKategori.Text = "T33 Besi"
+                frm.TBoxTTipe.Text = "T33 M8 "
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM ref_jenis_produk WHERE JNS_PROD_NAMA = 'T33 Besi'")))
+        Assert.Equal("T33 Besi", CStr(Sql("SELECT PROD_JNS_PROD_ID FROM ref_kategori_produk WHERE PROD_KTGR_NAMA = 'T33 M8'")))
     End Sub
 
     ' ---- FrmProdukUnit and the product print forms --------------------------------------------
