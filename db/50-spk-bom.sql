@@ -178,7 +178,8 @@ CREATE TABLE IF NOT EXISTS listkaryawan (
 );
 
 -- FTampil1: a work order, its steps, materials, products, machine codes and designs. The
--- Cetak/St_/Appr columns are read with GetDecimal, so they hold no NULL.
+-- Cetak/St_/Appr columns are read with GetDecimal, so they hold no NULL. Cetak1 is also compared
+-- with tbl_mco.TrNo, so it holds that number as text ('0' for none).
 
 CREATE TABLE IF NOT EXISTS tbl_spk (
   TrNo VARCHAR(30) NOT NULL,
@@ -217,7 +218,7 @@ CREATE TABLE IF NOT EXISTS tbl_spk (
   BuDesign VARCHAR(50),
   BuFilm VARCHAR(50),
   BuPisau VARCHAR(50),
-  Cetak1 DECIMAL(18,2) NOT NULL DEFAULT 0,
+  Cetak1 VARCHAR(30) NOT NULL DEFAULT '0',
   Cetak2 DECIMAL(18,2) NOT NULL DEFAULT 0,
   Cetak3 DECIMAL(18,2) NOT NULL DEFAULT 0
 );
@@ -411,14 +412,15 @@ ALTER TABLE mproduk
   ADD COLUMN IF NOT EXISTS keterangan VARCHAR(200),
   ADD COLUMN IF NOT EXISTS Hpok DECIMAL(18,2) DEFAULT 0;
 
--- FrmSPKPrint: the printed work orders, their sub products and materials.
+-- FrmSPKPrint: the printed work orders, their sub products and materials. Co_No is the order
+-- number as the masked boxes show it (L-000/00/00) and is compared with their text.
 
 CREATE TABLE IF NOT EXISTS spk_produksi (
-  Co_No INT NOT NULL PRIMARY KEY
+  Co_No VARCHAR(30) NOT NULL PRIMARY KEY
 );
 
 CREATE TABLE IF NOT EXISTS spk_produksitemp (
-  Co_No INT NOT NULL,
+  Co_No VARCHAR(30) NOT NULL,
   No INT DEFAULT 0,
   No_SO VARCHAR(30),
   No_PO VARCHAR(30),
@@ -448,7 +450,7 @@ CREATE TABLE IF NOT EXISTS spk_produksitemp (
 );
 
 CREATE TABLE IF NOT EXISTS spk_produksitempsub (
-  Co_No INT NOT NULL,
+  Co_No VARCHAR(30) NOT NULL,
   No INT DEFAULT 0,
   ProCode VARCHAR(30),
   ProName VARCHAR(100),
@@ -461,14 +463,14 @@ CREATE TABLE IF NOT EXISTS spk_produksitempsub (
 );
 
 CREATE TABLE IF NOT EXISTS spk_produksitempSubMat (
-  Co_No INT NOT NULL,
+  Co_No VARCHAR(30) NOT NULL,
   Mat_Code VARCHAR(30),
   Mat_Name VARCHAR(100),
   Qty DECIMAL(18,2) DEFAULT 0
 );
 
 CREATE TABLE IF NOT EXISTS spk_produksiTempMat (
-  Co_No INT NOT NULL,
+  Co_No VARCHAR(30) NOT NULL,
   No_Sub INT DEFAULT 0,
   Itm_Mat_Code VARCHAR(30),
   Itm_Mat_Name VARCHAR(100),

@@ -120,6 +120,8 @@ Partial Public Class FrmSPK
                 fFSOPrint.Show()
             Case 4 'Close
                 Me.Close()
+            Case 5 ' Save
+                Call ProsesData("")
         End Select
     End Sub
 

@@ -106,10 +106,9 @@ Public Class FrmSPKPrint
 
     End Sub
     ''' <summary>
-    ''' Returns True only when spk_produksi holds this Co_No and the stored value converts to an
-    ''' Integer above zero. NULL or zero counts as not found. A database error is shown in a message
-    ''' box and gives False. The preview itself reads spk_produksitemp, so a number that passes this
-    ''' check can still print nothing.
+    ''' Returns True only when spk_produksi holds this Co_No (text, as the masked box shows it). A
+    ''' database error is shown in a message box and gives False. The preview itself reads
+    ''' spk_produksitemp, so a number that passes this check can still print nothing.
     ''' </summary>
     Private Function F_CekNo(ByVal Notemp As String) As Boolean
         Me.Cursor = Cursors.WaitCursor
@@ -118,7 +117,7 @@ Public Class FrmSPKPrint
         Mysql = ClsFunc.F_Con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim sqlSelect As String = ""
         sqlSelect = "SELECT  spk_produksi.Co_No FROM " & SvrDB_ & ".spk_produksi WHERE spk_produksi.Co_No=@Notemp"
-        Dim intresult As Integer = 0
+        Dim intresult As String = ""
         F_CekNo = False
         Try
             Mysql.Open()
@@ -126,7 +125,7 @@ Public Class FrmSPKPrint
             Cmd.Parameters.AddWithValue("@Notemp", Notemp)
             MyData = Cmd.ExecuteReader
             Do While MyData.Read
-                intresult = IIf(IsDBNull(MyData("Co_No")), 0, MyData("Co_No"))
+                intresult = IIf(IsDBNull(MyData("Co_No")), "", MyData("Co_No"))
             Loop
             MyData.Close()
 
@@ -135,7 +134,7 @@ Public Class FrmSPKPrint
         End Try
         ' The connection is closed outside the Try, so it is also closed after an error.
         Mysql.Close()
-        If intresult > 0 Then F_CekNo = True
+        If intresult <> "" Then F_CekNo = True
         Me.Cursor = Cursors.Default
     End Function
     Private Function F_Cmd(ByVal strSql As String, ByVal Con As MySqlConnection) As MySqlCommand
@@ -178,9 +177,9 @@ Public Class FrmSPKPrint
             ' filter. This rule is repeated before each query and must stay the same in all of
             ' them, or the tables would cover different sets of orders.
             If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
-                sqlselect = "SELECT spk_produksitemp.Co_No as SPKNo,spk_produksitemp.Pro_Name as hasil FROM " & SvrDB_ & ".spk_produksitemp "
+                sqlselect = "SELECT spk_produksitemp.*,spk_produksitemp.Co_No as SPKNo,spk_produksitemp.Pro_Name as hasil FROM " & SvrDB_ & ".spk_produksitemp "
             Else
-                sqlselect = "SELECT spk_produksitemp.Co_No as SPKNo,spk_produksitemp.Pro_Name as hasil FROM " & SvrDB_ & ".spk_produksitemp where spk_produksitemp.Co_No between @No1 and @No2"
+                sqlselect = "SELECT spk_produksitemp.*,spk_produksitemp.Co_No as SPKNo,spk_produksitemp.Pro_Name as hasil FROM " & SvrDB_ & ".spk_produksitemp where spk_produksitemp.Co_No between @No1 and @No2"
             End If
 
 

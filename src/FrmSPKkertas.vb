@@ -38,7 +38,7 @@ Public Class FrmSPKkertas
         Con = F.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Con.Open()
-            Str = "SELECT nmproduk FROM mproduk"
+            Str = "SELECT nmproduk, ttanggal, tbukti, ket, keterangan, stok, Hpok FROM mproduk"
             Str = Str & " where kode=@kode" & " and kdcabang=@cabang"
             Cmd = New MySqlCommand(Str, Con)
             Cmd.Parameters.AddWithValue("@kode", strprod)

@@ -66,6 +66,39 @@ Public Class SpkBomTests
     End Sub
 
     <Fact>
+    Public Sub WorkOrderSaveReachesItsPeriodCheck()
+        Sql("DELETE FROM tbl_spk WHERE TrNo='T36-1'")
+        Sql("INSERT INTO tbl_spk (TrNo, NO_KD, NA_KD, Qty, UbahBahan) VALUES ('T36-1', 'P-36', 'Dus', 10, 'Y')")
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
+                frm.TBoxNo.Text = "T36-1"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                ClickEnabledFirstToolbarToolAt(CType(ReadMemberByReflection(frm, "TBarMgr"), UltraToolbarsManager), 5)
+                ' ProsesData's period check (hidden F_Period) stops the save.
+                Assert.True(AnyMessageContains("Tidak dapat Simpan/Ganti Data, Karena Sudah Beda Periode"))
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderWithTwoMachineCodesLoadsItsMaterials()
+        Sql("DELETE FROM tbl_spk WHERE TrNo='T36-2'")
+        Sql("DELETE FROM tbl_spk_Bom WHERE TrnoSpk='T36-2'")
+        Sql("DELETE FROM tbl_mco WHERE TrNo IN ('T36-A', 'T36-B')")
+        Sql("INSERT INTO tbl_mco (TrNo, NoMco) VALUES ('T36-A', 'MC-A'), ('T36-B', 'MC-B')")
+        Sql("INSERT INTO tbl_spk (TrNo, NOMC_Spk, NO_KD, UbahBahan) VALUES ('T36-2', 'T36-B', 'P-36', 'Y')")
+        Sql("INSERT INTO tbl_spk_Bom (TrnoSpk, Trno, MCO, NO_KD) VALUES ('T36-2', '1', 'T36-A', 'K-1'), ('T36-2', '2', 'T36-B', 'K-2')")
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
+                frm.TBoxNo.Text = "T36-2"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                Assert.False(AnyMessageContains("Subquery"), String.Join(" | ", Messages))
+                Assert.Equal(New String() {"K-1", "K-2"}, frm.DtBom.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Nama"))).ToArray)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub WorkOrderComputesTheSheetCountFromTheTwoSizes()
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmSPK)(main)
@@ -99,19 +132,23 @@ Public Class SpkBomTests
     End Sub
 
     <Fact>
-    Public Sub PaperStockOfAStoredProductStopsAtTheColumnsItsQueryLeavesOut()
-        ' PStok selects only nmproduk but reads ttanggal, stok...: the first row ends in "Error.".
-        Sql("DELETE FROM mproduk WHERE kode='KRT-2'")
-        Sql("INSERT INTO mproduk (kode, nmproduk, kdcabang, stok) VALUES ('KRT-2', 'Duplex', @p0, 40)", KodeCabang)
+    Public Sub PaperCheckListsTheProductsStockRows()
+        Sql("DELETE FROM mproduk WHERE kode='T36-K'")
+        Sql("INSERT INTO mproduk (kode, nmproduk, kdcabang, stok, ttanggal, tbukti, ket, keterangan, Hpok) VALUES " &
+            "('T36-K', 'Duplex', @p0, 40, '2024-05-01', 'B-1', 'masuk', '1', 5), ('T36-K', 'Duplex', @p0, 10, '2024-05-02', 'B-2', 'masuk', '2', 6)", KodeCabang)
         Run(Sub()
-                Dim paper As New FrmSPKkertas
-                paper.strprod = "KRT-2"
-                paper.MdiParent = OpenMdiChild(Of FrmSPK)(main).MdiParent
-                paper.Show()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
+                frm.TBoxProduk1.Text = "T36-K"
+                frm.TBoxNama1.Text = "Duplex"
+                frm.BtnCek.PerformClick()
+                Dim paper = NewestMdiChild(Of FrmSPKkertas)(main)
                 Application.DoEvents()
-                Assert.True(AnyMessageContains("Error."))
-                Assert.Equal(0, paper.DtStok.Rows.Count)
+                Assert.False(AnyMessageContains("Error."), String.Join(" | ", Messages))
+                Assert.Equal(New String() {"B-1", "B-2"}, paper.DtStok.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("nota"))).ToArray)
+                Assert.Equal(New Date(2024, 5, 1), CDate(paper.DtStok.Rows(0)("tgl")))
+                Assert.Equal("masuk", paper.DtStok.Rows(0)("keterangan"))
                 paper.Close()
+                frm.Close()
             End Sub)
     End Sub
 
@@ -188,7 +225,7 @@ Public Class SpkBomTests
 
     <Fact>
     Public Sub PrintNumberCheckRefusesAnOrderNotInTheProductionList()
-        Sql("DELETE FROM spk_produksi WHERE Co_No=882")
+        Sql("DELETE FROM spk_produksi WHERE Co_No='A-882/01/24'")
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmSPK)(main)
                 ClickToolbarTool(frm, "Tprint")
@@ -221,6 +258,34 @@ Public Class SpkBomTests
                 Dim blank = CType(prn.CRptV.ReportSource, RptFrmSPKPrintNew2)
                 Assert.Equal("K1", blank.ParameterValues("DispCons"))
                 Assert.Equal("-", blank.ParameterValues("formprintout"))
+                prn.Close()
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintOfATypedRangePreviewsTheOrdersInIt()
+        Sql("DELETE FROM spk_produksi WHERE Co_No LIKE 'T-87_/01/24'")
+        Sql("DELETE FROM spk_produksitemp WHERE Co_No LIKE 'T-87_/01/24'")
+        Sql("INSERT INTO spk_produksi (Co_No) VALUES ('T-871/01/24'), ('T-872/01/24'), ('T-873/01/24')")
+        Sql("INSERT INTO spk_produksitemp (Co_No, No_SO, Tanggal, Pro_Name) VALUES ('T-871/01/24', 'SO-1', '2024-01-05', 'Dus A'), " &
+            "('T-872/01/24', 'SO-2', '2024-01-06', 'Dus B'), ('T-873/01/24', 'SO-3', '2024-01-07', 'Dus C')")
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
+                ClickToolbarTool(frm, "Tprint")
+                Dim prn = NewestMdiChild(Of FrmSPKPrint)(main)
+                prn.TBoxNo1.Text = "T-871/01/24"
+                RaiseKeyUp(prn.TBoxNo1, Keys.Enter)
+                Assert.Equal("T-871/01/24", prn.TBoxNo2.Text)
+                prn.TBoxNo2.Text = "T-872/01/24"
+                RaiseKeyUp(prn.TBoxNo2, Keys.Enter)
+                Assert.Equal("", prn.ErrProv.GetError(prn.TBoxNo2))
+                prn.BtnPreview.PerformClick()
+                Assert.False(AnyMessageContains("Error Message"), String.Join(" | ", Messages))
+                Dim rows = ReportTable(prn.CRptV, "SPK_TEMP").Rows.Cast(Of DataRow)
+                Assert.Equal(New String() {"T-871/01/24", "T-872/01/24"}, rows.Select(Function(r) CStr(r("Co_No"))).ToArray)
+                Assert.Equal(New String() {"SO-1", "SO-2"}, rows.Select(Function(r) CStr(r("No_SO"))).ToArray)
+                Assert.Equal("06/01/2024", rows(1)("Tanggal"))
                 prn.Close()
                 frm.Close()
             End Sub)
