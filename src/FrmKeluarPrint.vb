@@ -175,11 +175,7 @@ Public Class FrmKeluarPrint
             Else
                 st = "Select barangmasuk.idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
                 "FROM barangkeluark,barang,barangkeluar,barangmasuk,supplier,satuanitem where barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangm=barangmasuk.idbarangm and barangmasuk.idsup=supplier.idsup and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar between @no1 and @no2"
-                st = st + " union all Select barangmasuk.idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
-            "FROM barangkeluark,barang,barangkeluar,barangmasuk,supplier,satuanitem where barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangm=barangmasuk.idbarangm and barangmasuk.idsup=supplier.idsup and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar=@no2" & _
-            " union all Select barangmasuk.idbarangm,tanggalm,namasup,idkeluark,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp " & _
-            "FROM barangkeluark,barang,barangkeluar,barangmasuk,supplier,satuanitem where barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangm=barangmasuk.idbarangm and barangmasuk.idsup=supplier.idsup and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar=@no1" & _
-            " order by tanggalm asc"
+                st = st + " order by tanggalm asc"
             End If
             Dim cmd As New MySqlCommand(st, conn)
             cmd.Parameters.AddWithValue("@no1", TBoxNo1.Text)
@@ -253,11 +249,7 @@ Public Class FrmKeluarPrint
             Else
                 st = "Select barangtrans.idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp " & _
                 "FROM barangkeluark,barang,barangkeluar,barangtrans,supirkirim,satuanitem where barangtrans.idsupirkirim=supirkirim.idsupirkirim and barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangt=barangtrans.idbarangt and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar between @no1 and @no2"
-                st = st + " union all Select barangtrans.idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
-          "FROM barangkeluark,barang,barangkeluar,barangtrans,supirkirim,satuanitem where barangtrans.idsupirkirim=supirkirim.idsupirkirim and barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangt=barangtrans.idbarangt and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar=@no2" & _
-            " union all Select barangtrans.idbarangt,tanggalt,idsupir,idbarangk,barang.idbarang,namabarang,hargasatuank,jumlahk,barangkeluark.ketk,hargabel,hargala,kodei,namasi,'' as keteranganp  " & _
-            "FROM barangkeluark,barang,barangkeluar,barangtrans,supirkirim,satuanitem where barangtrans.idsupirkirim=supirkirim.idsupirkirim and barangkeluark.idkeluark=barangkeluar.idkeluar and barangkeluark.idbarang=barang.idbarang and barangkeluark.idbarangt=barangtrans.idbarangt and barang.idsatuani=satuanitem.idsatuani and barangkeluar.idkeluar=@no1" & _
-            " order by tanggalt asc"
+                st = st + " order by tanggalt asc"
             End If
             Dim cmd As New MySqlCommand(st, conn)
             cmd.Parameters.AddWithValue("@no1", TBoxNo1.Text)

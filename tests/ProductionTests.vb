@@ -301,8 +301,9 @@ Public Class ProductionTests
                 frm.RBtn1.Checked = True
                 frm.BtnPreview.PerformClick()
                 Assert.IsType(Of RptFrmKeluarPrint)(frm.CRptV.ReportSource)
-                Assert.True(frm.DSWH1.Tables("V_Laporan").Rows.Count >= 2)
-                Assert.True(frm.CRptV.ShownRowCount(0) >= 2)
+                ' One row per line: 901 and 902 have one line each.
+                Assert.Equal(2, frm.DSWH1.Tables("V_Laporan").Rows.Count)
+                Assert.Equal(2, frm.CRptV.ShownRowCount(0))
                 frm.Close()
             End Sub)
     End Sub
@@ -318,7 +319,7 @@ Public Class ProductionTests
                 frm.BtnPreview.PerformClick()
                 Assert.IsType(Of RptFrmSJGudangPrint)(frm.CRptV.ReportSource)
                 Dim rows = frm.DSJual1.Tables("V_Laporan").Rows
-                Assert.True(rows.Count >= 2)
+                Assert.Equal(2, rows.Count)
                 Assert.StartsWith("1 / ", CStr(rows(0)("pemb")))
                 Assert.EndsWith(" / Joko", CStr(rows(0)("pemb")))
                 frm.Close()
