@@ -125,23 +125,23 @@ Public Class FrmLapPenjualanPrint
         Try
             CN.Open()
             If NC.Trim = "" Then
-                strSQL = "Select distinct SD.No,IfNull(F_Cust,'') F_Cust,Tgl,IfNull(Kd_B,'') Kd_B,IfNull(Merk,'') Merk," + _
-                "sum(SDD.QPC) QPC,sum(SDD.QDOS) QDOS,sum(sdd.SAT) Sat,VC,M_modal,L_satuan,Ukuran,sdd.No_Faktur,"
+                strSQL = "Select distinct SD.No,IfNull(SD.F_Cust,'') F_Cust,Tgl,IfNull(SD.Kd_B,'') Kd_B,IfNull(Merk,'') Merk," + _
+                "sum(SDD.QPC) QPC,sum(SDD.QDOS) QDOS,sum(sdd.SAT) Sat,VC,M_modal,L_satuan,Ukuran,sdd.No_Faktur,VO,HJ,Kode,"
                 strSQL += "sum(Sub_Tot) Sub_Tot "
                 strSQL = strSQL + _
-                "from .[SalesD] SD inner join .[SalesDD] SDD on (SD.[No]=SDD.[No] and SD.[Kd_B]=SDD.[Kd_B] and SD.[f_Cust]=SDD.[f_Cust]) " + _
-                "inner join .[SalesM] SM on SD.[VC]=SM.[No_VC] " + _
-                "left join .[cust] c on sd.f_cust=c.kd_c " + strAPO + _
+                "from .SalesD SD inner join .SalesDD SDD on (SD.No=SDD.No and SD.Kd_B=SDD.Kd_B and SD.f_Cust=SDD.f_Cust) " + _
+                "inner join .SalesM SM on SD.VC=SM.No_VC " + _
+                "left join .cust c on sd.f_cust=c.kd_c " + strAPO + _
                 "where Tgl Between @d1 and @d2 "
                 strSQL += "group by SD.No,F_Cust,Tgl,Kd_B,Merk,VC,M_modal,L_satuan,Ukuran order by SD.No"
             Else
-                strSQL = "Select distinct SD.No,IfNull(F_Cust,'') F_Cust,Tgl,IfNull(Kd_B,'') Kd_B,IfNull(Merk,'') Merk," + _
-                "sum(SDD.QPC) QPC,sum(SDD.QDOS) QDOS,sum(sdd.SAT) Sat,VC,M_modal,L_satuan,Ukuran,sdd.No_Faktur,"
+                strSQL = "Select distinct SD.No,IfNull(SD.F_Cust,'') F_Cust,Tgl,IfNull(SD.Kd_B,'') Kd_B,IfNull(Merk,'') Merk," + _
+                "sum(SDD.QPC) QPC,sum(SDD.QDOS) QDOS,sum(sdd.SAT) Sat,VC,M_modal,L_satuan,Ukuran,sdd.No_Faktur,VO,HJ,Kode,"
                 strSQL += "sum(Sub_Tot) Sub_Tot "
                 strSQL = strSQL + _
-                "from .[SalesD] SD inner join .[SalesDD] SDD on (SD.[No]=SDD.[No] and SD.[Kd_B]=SDD.[Kd_B] and SD.[f_Cust]=SDD.[f_Cust]) " + _
-                "inner join .[SalesM] SM on SD.[VC]=SM.[No_VC] " + _
-                "left join .[cust] c on sd.f_cust=c.kd_c " + strAPO + _
+                "from .SalesD SD inner join .SalesDD SDD on (SD.No=SDD.No and SD.Kd_B=SDD.Kd_B and SD.f_Cust=SDD.f_Cust) " + _
+                "inner join .SalesM SM on SD.VC=SM.No_VC " + _
+                "left join .cust c on sd.f_cust=c.kd_c " + strAPO + _
                 "where Tgl Between @d1 and @d2 and VC=@vc "
                 strSQL += "group by SD.No,F_Cust,Tgl,Kd_B,Merk,VC,M_modal,L_satuan,Ukuran order by SD.No"
             End If
@@ -274,24 +274,24 @@ Public Class FrmLapPenjualanPrint
         Try
             CN.Open()
             If NC.Trim = "" Then
-                strSQL = "Select distinct SD.No,IfNull(F_Cust,'') F_Cust,Tgl,IfNull(Kd_B,'') Kd_B,IfNull(Merk,'') Merk," + _
-                "sum(SDD.QPC) QPC,sum(SDD.QDOS) QDOS,sum(sdd.SAT) Sat,VC,M_modal,L_satuan,Ukuran,sdd.No_Faktur,"
+                strSQL = "Select distinct SD.No,IfNull(SD.F_Cust,'') F_Cust,Tgl,IfNull(SD.Kd_B,'') Kd_B,IfNull(Merk,'') Merk," + _
+                "sum(SDD.QPC) QPC,sum(SDD.QDOS) QDOS,sum(sdd.SAT) Sat,VC,M_modal,L_satuan,Ukuran,sdd.No_Faktur,VO,HJ,Kode,"
                 strSQL += "sum(Sub_Tot) Sub_Tot "
                 strSQL = strSQL + _
-                "from .[SalesD] SD inner join .[SalesDD] SDD on (SD.[No]=SDD.[No] and SD.[Kd_B]=SDD.[Kd_B] and SD.[f_Cust]=SDD.[f_Cust]) " + _
-                "inner join .[SalesM] SM on SD.[VC]=SM.[No_VC] " + _
-                "left join .[cust] c on sd.f_cust=c.kd_c " + strAPO + _
+                "from .SalesD SD inner join .SalesDD SDD on (SD.No=SDD.No and SD.Kd_B=SDD.Kd_B and SD.f_Cust=SDD.f_Cust) " + _
+                "inner join .SalesM SM on SD.VC=SM.No_VC " + _
+                "left join .cust c on sd.f_cust=c.kd_c " + strAPO + _
                 "where Tgl Between @d1 and @d1 "
                 strSQL += "group by SD.No,F_Cust,Tgl,Kd_B,Merk,VC,M_modal,L_satuan,Ukuran " + _
                 "order by SD.No"
             Else
-                strSQL = "Select distinct SD.No,IfNull(F_Cust,'') F_Cust,Tgl,IfNull(Kd_B,'') Kd_B,IfNull(Merk,'') Merk," + _
-                "sum(SDD.QPC) QPC,sum(SDD.QDOS) QDOS,sum(sdd.SAT) Sat,VC,M_modal,L_satuan,Ukuran,sdd.No_Faktur,"
+                strSQL = "Select distinct SD.No,IfNull(SD.F_Cust,'') F_Cust,Tgl,IfNull(SD.Kd_B,'') Kd_B,IfNull(Merk,'') Merk," + _
+                "sum(SDD.QPC) QPC,sum(SDD.QDOS) QDOS,sum(sdd.SAT) Sat,VC,M_modal,L_satuan,Ukuran,sdd.No_Faktur,VO,HJ,Kode,"
                 strSQL += "sum(Sub_Tot) Sub_Tot "
                 strSQL = strSQL + _
-                "from .[SalesD] SD inner join .[SalesDD] SDD on (SD.[No]=SDD.[No] and SD.[Kd_B]=SDD.[Kd_B] and SD.[f_Cust]=SDD.[f_Cust]) " + _
-                "inner join .[SalesM] SM on SD.[VC]=SM.[No_VC] " + _
-                "left join .[cust] c on sd.f_cust=c.kd_c " + strAPO + _
+                "from .SalesD SD inner join .SalesDD SDD on (SD.No=SDD.No and SD.Kd_B=SDD.Kd_B and SD.f_Cust=SDD.f_Cust) " + _
+                "inner join .SalesM SM on SD.VC=SM.No_VC " + _
+                "left join .cust c on sd.f_cust=c.kd_c " + strAPO + _
                 "where Tgl Between @d1 and @d1 and VC=@vc "
                 strSQL += "group by SD.No,F_Cust,Tgl,Kd_B,Merk,VC,M_modal,L_satuan,Ukuran " + _
                 "order by SD.No"
