@@ -194,6 +194,21 @@ CREATE TABLE IF NOT EXISTS mstcus (Kode VARCHAR(20));
 ALTER TABLE mstcus
   ADD COLUMN IF NOT EXISTS Kode VARCHAR(20), ADD COLUMN IF NOT EXISTS Nama VARCHAR(50),
   ADD COLUMN IF NOT EXISTS idstatus VARCHAR(20);
+-- FrmLapSJPrint's Rptpenjualan: the delivery-note lines (tr_sj, tr_sjdt) of the period with the customer's
+-- name; mode 1 takes every customer, 2 the customer p_kode. The form code, the branch and the last argument
+-- are taken as the call gives them (no column here holds them). KRNum is the base of the discount KRP (%).
+-- The call with no customer pads the code and the last argument ('', 0): MariaDB has no optional ones.
+DROP PROCEDURE IF EXISTS Rptpenjualan;
+CREATE PROCEDURE Rptpenjualan(IN p_frm VARCHAR(30), IN p_divisi VARCHAR(30), IN p_tgl1 DATE, IN p_tgl2 DATE,
+                              IN p_mode INT, IN p_kode VARCHAR(30), IN p_x INT)
+  SELECT h.sj_no AS Nota, h.sj_date AS TGl, h.sj_cusid AS IDKons, c.Kode AS KodeK, c.Nama AS NamaK,
+         h.sj_addr AS Alamat, 100.00 AS KRNum, h.sj_descp AS Ket, d.sjd_amount AS Tot, d.sjd_itemid_a AS Kdbr,
+         d.sjd_item AS Nmbr, d.sjd_qty AS HJqty, d.sjd_price AS HJ, d.sjd_discprc AS KRP, d.it_unit AS Sat,
+         d.sjd_unit_stuffing1 AS Bykrw
+  FROM tr_sj h INNER JOIN tr_sjdt d ON d.sjd_doc = h.sj_no AND d.sjd_comp = h.sj_comp
+  LEFT JOIN mstcus c ON c.Kode = h.sj_cusid
+  WHERE DATE(h.sj_date) BETWEEN p_tgl1 AND p_tgl2 AND (p_mode = 1 OR h.sj_cusid = p_kode)
+  ORDER BY h.sj_no, d.sjd_row;
 
 -- ================================================================ receivables (issue 28)
 -- FrmLapPiutangPrint: customers per company, receivable entries, matchings and their heads.

@@ -130,22 +130,22 @@ Public Class FrmLapSJPrint
         DS = New DSLapPenjualan
         Try
             Msqlcon.Open()
-            ' With no customer the call passes the literal 1 and no code. With one customer it
-            ' passes 2, the code and 0.
+            ' With no customer the call passes the literal 1, no code ('') and 0. With one customer
+            ' it passes 2, the code and 0.
             If (C39.Trim = "") Then
-                SSQL = "Rptpenjualan @Frm"
+                SSQL = "CALL Rptpenjualan(@Frm"
                 SSQL = SSQL & ", @Divisi"
                 SSQL = SSQL & ",@Tgl1"
                 SSQL = SSQL & ",@Tgl2"
-                SSQL = SSQL & ",1"
+                SSQL = SSQL & ",1,'',0)"
             Else
-                SSQL = "Rptpenjualan @Frm"
+                SSQL = "CALL Rptpenjualan(@Frm"
                 SSQL = SSQL & ", @Divisi"
                 SSQL = SSQL & ",@Tgl1"
                 SSQL = SSQL & ",@Tgl2"
                 SSQL = SSQL & ",2"
                 SSQL = SSQL & ",@Kode"
-                SSQL = SSQL & ",0"
+                SSQL = SSQL & ",0)"
             End If
 
             Cmd = New MySqlCommand(SSQL, Msqlcon)

@@ -40,7 +40,9 @@ Public Class ReportsTests
             "DELETE FROM tbl_kartu_proses_produksi_pot WHERE kode_barang LIKE 'T6%'; DELETE FROM tbl_mesin WHERE kode_mesin = 96;" &
             "DELETE FROM tbl_lokasi_gudang WHERE kode_lokasi LIKE 'T6%'; DELETE FROM invenkonversi WHERE produkid = 96;" &
             "DELETE FROM dproduk WHERE produkid = 96; DELETE FROM tblapproduksi WHERE Ur = 96;" &
-            "DELETE FROM prod_upload WHERE pro_sub_code LIKE 'T6%'; DELETE FROM pro_base_sub WHERE pro_sub_code LIKE 'T6%'")
+            "DELETE FROM prod_upload WHERE pro_sub_code LIKE 'T6%'; DELETE FROM pro_base_sub WHERE pro_sub_code LIKE 'T6%';" &
+            "DELETE FROM salesm WHERE No_VC LIKE 'T36L%'; DELETE FROM salesd WHERE No LIKE 'T36L%'; DELETE FROM salesdd WHERE No LIKE 'T36L%';" &
+            "DELETE FROM mstcus WHERE Kode LIKE 'T36L%'; DELETE FROM tr_sj WHERE sj_no LIKE 'T36L%'; DELETE FROM tr_sjdt WHERE sjd_doc LIKE 'T36L%'")
     End Sub
 
     ''' <summary>Opens the form as an MDI child of the main window, the way FrmMain's tools do, on the UI thread.</summary>
@@ -197,6 +199,57 @@ Public Class ReportsTests
                 f.CBoxPrice.Checked = True
                 f.BtnPreview.PerformClick()
                 Assert.IsType(Of RptFrmLapCOPrint1A)(f.CRptV.ReportSource)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PenjualanDetilAndRekapShowTheSalesLines()
+        Sql("INSERT INTO salesm (Nama, No_VC) VALUES ('T36 Voucher', 'T36LV');" &
+            "INSERT INTO salesd (No, F_Cust, Tgl, Kd_B, Merk, VC, M_modal, HJ, Kode) VALUES " &
+            "('T36LN1', 'T36LC', '2024-03-05', 'T36LB1', 'Merk A', 'T36LV', 'T', 1000, 'K1'), ('T36LN2', 'T36LC', '2024-03-06', 'T36LB2', 'Merk B', 'T36LV', '', 2000, 'K2');" &
+            "INSERT INTO salesdd (No, Kd_B, f_Cust, QPC, QDOS, No_Faktur) VALUES " &
+            "('T36LN1', 'T36LB1', 'T36LC', 2, 0, 'F1'), ('T36LN1', 'T36LB1', 'T36LC', 1, 0, 'F1'), ('T36LN2', 'T36LB2', 'T36LC', 1, 36, 'F2')")
+        Dim f = Open(Of FrmLapPenjualanPrint)()
+        Run(Sub()
+                f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
+                f.BtnPreview.PerformClick()
+                Assert.IsType(Of RptFrmLapPenjualan)(f.CRptV.ReportSource)
+                Dim a = Baris(f.CRptV, "TDSLapPenjualan", "No", "T36LN1").Single
+                Assert.Equal(3D, CDec(a("QPC")))
+                Assert.Equal(3000D, CDec(a("Netto")))
+                Assert.Equal("K1", a("Kode"))
+                ' 36 QDOS make one QPC from 2014-03-11 on.
+                Dim b = Baris(f.CRptV, "TDSLapPenjualan", "No", "T36LN2").Single
+                Assert.Equal(2D, CDec(b("QPC")))
+                Assert.Equal(4000D, CDec(b("Netto")))
+                f.RBtn2.Checked = True
+                f.Dtp1.Value = #3/5/2024#
+                f.BtnPreview.PerformClick()
+                Assert.IsType(Of RptFrmLapPenjualanO)(f.CRptV.ReportSource)
+                Assert.Equal(1, Baris(f.CRptV, "TDSLapPenjualan", "No", "T36L").Length)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SJListsTheDeliveryNoteLinesOfAllOrOneCustomer()
+        Sql("INSERT INTO mstcus (Kode, Nama, idstatus) VALUES ('T36LC', 'Cust SJ', '1');" &
+            "INSERT INTO tr_sj (sj_no, sj_comp, sj_date, sj_cusid, sj_addr, sj_descp) VALUES ('T36LS1', '1', '2024-03-05 10:00', 'T36LC', 'Jl. A', 'Kirim'), ('T36LS2', '1', '2024-03-06', 'T36LX', 'Jl. B', '');" &
+            "INSERT INTO tr_sjdt (sjd_doc, sjd_comp, sjd_row, sjd_itemid_a, sjd_item, it_unit, sjd_qty, sjd_price, sjd_amount, sjd_discprc) VALUES " &
+            "('T36LS1', '1', 1, 'B1', 'Barang 1', 'PCS', 3, 100, 300, 10), ('T36LS1', '1', 2, 'B2', 'Barang 2', 'PCS', 1, 50, 50, 0), ('T36LS2', '1', 1, 'B1', 'Barang 1', 'PCS', 1, 100, 100, 0)")
+        Dim f = Open(Of FrmLapSJPrint)()
+        Run(Sub()
+                f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
+                f.BtnPreview.PerformClick()
+                Assert.Equal(3, Baris(f.CRptV, "DtTable", "Nota", "T36LS").Length)
+                ' 3 x 100 gross, the price less 10 %.
+                Dim r = Baris(f.CRptV, "DtTable", "Nota", "T36LS1").First(Function(x) x("Kdbr") = "B1")
+                Assert.Equal("Cust SJ", r("NamaK"))
+                Assert.Equal(300D, CDec(r(34)))
+                Assert.Equal(90D, CDec(r("HJ")))
+                f.CBoCus.Text = "T36LC"
+                f.BtnPreview.PerformClick()
+                Assert.Equal(2, Baris(f.CRptV, "DtTable", "Nota", "T36LS1").Length)
+                Assert.Equal(2, ReportTable(f.CRptV, "DtTable").Rows.Count)
             End Sub)
     End Sub
 
