@@ -123,8 +123,8 @@ Partial Public Class FrmSJ
                     Dr2(3) = IIf(IsDBNull(dr("Unit")) = True, "", dr("Unit"))
                     Dr2(4) = IIf(IsDBNull(dr.GetDecimal("Qty")) = True, 0, dr.GetDecimal("Qty"))
                     Dr2(5) = IIf(IsDBNull(dr.GetDecimal("Price")) = True, 0, dr.GetDecimal("Price"))
-                    Dr2(6) = IIf(IsDBNull(dr("Remark")) = True, "", dr("Remark"))
-                    Dr2(7) = IIf(IsDBNull(dr("BatchNo")) = True, "", dr("BatchNo"))
+                    Dr2(6) = IIf(IsDBNull(dr("Remark")) = True, 0, dr("Remark"))
+                    Dr2(7) = IIf(IsDBNull(dr("BatchNo")) = True, 0, dr("BatchNo"))
                     Dr2(8) = Dr2(7)
                     Dr2(9) = Dr2(7)
                     Dr2(10) = Dr2(7)
@@ -134,14 +134,14 @@ Partial Public Class FrmSJ
                     Dr2(14) = 0
                     Dr2(15) = 0
                     Dr2(16) = IIf(IsDBNull(dr.GetDecimal("TaxAmount")) = True, 0, dr.GetDecimal("TaxAmount"))
-                    Dr2(17) = IIf(IsDBNull(dr("Taxcode")) = True, "", dr("Taxcode"))
+                    Dr2(17) = IIf(IsDBNull(dr("Taxcode")) = True, 0, dr("Taxcode"))
                     Dr2(18) = Dr2(17)
                     Dr2(19) = IIf(IsDBNull(dr("sjd_discprc")) = True, 0, dr("sjd_discprc"))
                     Dr2(20) = IIf(IsDBNull(dr("sjd_discamount")) = True, 0, dr("sjd_discamount"))
                     Dr2(21) = IIf(IsDBNull(dr("sjd_invqty")) = True, 0, dr("sjd_invqty"))
-                    Dr2(22) = IIf(IsDBNull(dr("Expired")) = True, "", dr("Expired"))
-                    Dr2(23) = IIf(IsDBNull(dr("TaxPrc")) = True, "", dr("TaxPrc"))
-                    Dr2(24) = IIf(IsDBNull(dr("Amount")) = True, "", dr("Amount"))
+                    Dr2(22) = IIf(IsDBNull(dr("Expired")) = True, 0, dr("Expired"))
+                    Dr2(23) = IIf(IsDBNull(dr("TaxPrc")) = True, 0, dr("TaxPrc"))
+                    Dr2(24) = IIf(IsDBNull(dr("Amount")) = True, 0, dr("Amount"))
                     Dr2(25) = IIf(IsDBNull(dr("sjd_remark")) = True, "", dr("sjd_remark"))
                     Dr2(26) = IIf(IsDBNull(dr("sjd_volume")) = True, "", dr("sjd_volume"))
                     Dr2(27) = Dr2(22)
@@ -179,8 +179,8 @@ Partial Public Class FrmSJ
                     itemid = IIf(IsDBNull(dr("ItemID")) = True, "", dr("ItemID"))
                     qtysj = IIf(IsDBNull(dr.GetDecimal("Qty")) = True, 0, dr.GetDecimal("Qty"))
                     jumdtlsj = IIf(IsDBNull(dr("No")) = True, 0, dr("No"))
-                    ' This filter needs DTSJ to have columns named sjd_itemid_a and sjd_row.
-                    Dim drarr() As DataRow = DTSJ.Select("sjd_itemid_a='" & itemid & "' and sjd_row=" & CStr(jumdtlsj), "sjd_row")
+                    ' DTSJ holds the item in column 1 (TANGGAL) and sjd_row in column 13 (LOG_EDIT).
+                    Dim drarr() As DataRow = DTSJ.Select("TANGGAL='" & itemid & "' and LOG_EDIT=" & CStr(jumdtlsj), "LOG_EDIT")
                     For Each DRK As DataRow In drarr
                         ' Only the first matching line is updated. Columns 28 and 29 lose the
                         ' copies made above and get the total quantity and its value at unit

@@ -226,4 +226,32 @@ Public Class SalesTests
         Assert.Equal("Pilih NoForm Lain !", err)
         Assert.Equal("", no)
     End Sub
+
+    <Fact>
+    Public Sub NoteLoadsWithItsLines()
+        Assert.True(Login())
+        Sql("DELETE FROM tr_sj WHERE sj_no = '@@@-@@@@@@/351' OR sj_cocd = 'T35CO'")
+        Sql("DELETE FROM tr_sjdt WHERE sjd_doc = '@@@-@@@@@@/351' OR sjd_itemid_a LIKE 'T35%'")
+        Sql("INSERT INTO tr_sj (sj_no, sj_comp, sj_date, sj_cusid, sj_cocd, sj_status) VALUES ('@@@-@@@@@@/351', '1', '2024-01-15', 'T35C', 'T35CO', 'OPEN')")
+        Sql("INSERT INTO tr_sjdt (sjd_doc, sjd_comp, sjd_row, sjd_itemid_a, sjd_item, sjd_qty, sjd_price, sjd_price_satuan) VALUES ('@@@-@@@@@@/351', '1', 1, 'T35A', 'Kertas', 4, 2500, 2500)")
+        Sql("INSERT INTO tr_sjdt (sjd_doc, sjd_comp, sjd_row, sjd_itemid_a, sjd_item, sjd_qty, sjd_price, sjd_price_satuan) VALUES ('@@@-@@@@@@/351', '1', 2, 'T35B', 'Karton', 6, 1000, 1000)")
+        Dim lines As Integer
+        Dim item As String = ""
+        Dim delivered As Decimal
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = OpenMdiChild(Of FrmSJ)(main)
+                frm.TBoxNo.Text = "351"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                lines = frm.GridSJ.Rows.Count
+                item = frm.DTSJ.Rows(1)(1).ToString
+                delivered = CDec(frm.DTSJ.Rows(1)(28))
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.False(AnyMessageContains("Error Select Data"))
+        Assert.Equal(2, lines)
+        Assert.Equal("T35B", item)
+        Assert.Equal(6D, delivered)
+    End Sub
 End Class
