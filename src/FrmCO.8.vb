@@ -126,7 +126,7 @@ Partial Public Class FrmCO
             VKdSales = "0"
             ' Single quotes are doubled because DataTable.Select filters use quoted string
             ' literals.
-            Dim filt As String = "Nama_Pt = '" & CboAddr.Text.Trim.Replace("'", "''") & "'"
+            Dim filt As String = "NamaCab = '" & CboAddr.Text.Trim.Replace("'", "''") & "'"
             For Each Dr In DTAddr.Select(filt, "")
                 ' Only the first matching address row is used; a missing or non-numeric value
                 ' becomes "0".

@@ -254,4 +254,28 @@ Public Class SalesTests
         Assert.Equal("T35B", item)
         Assert.Equal(6D, delivered)
     End Sub
+
+    <Fact>
+    Public Sub OrderSavePassesTheAddressAndStopsAtTheProductCheck()
+        Assert.True(Login())
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = OpenMdiChild(Of FrmCO)(main)
+                frm.CBoSales.Text = "Budi"
+                ' Typed, the customer's ValueChanged fails on the row the empty hidden list doesn't give;
+                ' posted, that error doesn't stop the test, as it doesn't stop the window.
+                frm.BeginInvoke(Sub() frm.CboCus.Text = "PT T35")
+                Application.DoEvents()
+                frm.CboAddr.Text = "Cabang T35"
+                frm.RBtn3.Checked = True
+                frm.CEdtTotal.Value = 1000D
+                frm.DTCO.Rows.Add(frm.DTCO.NewRow)
+                frm.GrdCO.Rows(0).Cells(1).Value = "T35P"
+                ClickToolbarTool(frm.TBarMgr, "Save")
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.False(AnyMessageContains("Cannot find column"))
+        Assert.True(AnyMessageContains("Produk [ T35P ], tidak ada"))
+    End Sub
 End Class
