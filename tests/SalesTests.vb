@@ -241,6 +241,7 @@ Public Class SalesTests
         Run(Sub()
                 Dim main As New FrmMain
                 Dim frm = OpenMdiChild(Of FrmSJ)(main)
+                ' TBoxNo's mask "@@@-@@@@@@/000" keeps its literals: the number read is "@@@-@@@@@@/351".
                 frm.TBoxNo.Text = "351"
                 RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 lines = frm.GridSJ.Rows.Count
