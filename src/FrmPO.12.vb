@@ -63,41 +63,22 @@ Partial Public Class FrmPO
         GrdPO.UpdateData()
         Try
             Select Case strbaris
-                Case "Qty"
-                    ' Example: Qty 10 at Price 25,000 gives Total 250,000; Disc 2 then gives DiscA
-                    ' 5,000 and GTotal 245,000.
-                    GrdPO.ActiveRow.Cells("Total").Value = GrdPO.ActiveRow.Cells("Qty").Value * GrdPO.ActiveRow.Cells("Price").Value
-                    If GrdPO.ActiveRow.Cells("Total").Value > 0 And GrdPO.ActiveRow.Cells("Disc").Value > 0 Then
-                        GrdPO.ActiveRow.Cells("DiscA").Value = GrdPO.ActiveRow.Cells("Total").Value * (GrdPO.ActiveRow.Cells("Disc").Value / 100)
-                    Else
-                        GrdPO.ActiveRow.Cells("DiscA").Value = CDec(0)
-                    End If
-                Case "Price"
-                    GrdPO.ActiveRow.Cells("Total").Value = GrdPO.ActiveRow.Cells("Qty").Value * GrdPO.ActiveRow.Cells("Price").Value
-                    If GrdPO.ActiveRow.Cells("Total").Value > 0 And GrdPO.ActiveRow.Cells("Disc").Value > 0 Then
-                        GrdPO.ActiveRow.Cells("DiscA").Value = GrdPO.ActiveRow.Cells("Total").Value * (GrdPO.ActiveRow.Cells("Disc").Value / 100)
-                    Else
-                        GrdPO.ActiveRow.Cells("DiscA").Value = CDec(0)
-                    End If
-                Case "Disc"
-                    GrdPO.ActiveRow.Cells("DiscA").Value = GrdPO.ActiveRow.Cells("Total").Value * (GrdPO.ActiveRow.Cells("Disc").Value / 100)
-                Case "DiscA"
-                    If GrdPO.ActiveRow.Cells("Total").Value > 0 Then
-                        GrdPO.ActiveRow.Cells("Disc").Value = GrdPO.ActiveRow.Cells("DiscA").Value / GrdPO.ActiveRow.Cells("Total").Value * 100
-                    Else
-                        GrdPO.ActiveRow.Cells("Disc").Value = 0
-                    End If
+                Case "Jumlah"
+                    ' Example: Jumlah 10 at Harga 25,000 gives Total 250,000.
+                    GrdPO.ActiveRow.Cells("Total").Value = GrdPO.ActiveRow.Cells("Jumlah").Value * GrdPO.ActiveRow.Cells("Harga").Value
+                Case "Harga"
+                    GrdPO.ActiveRow.Cells("Total").Value = GrdPO.ActiveRow.Cells("Jumlah").Value * GrdPO.ActiveRow.Cells("Harga").Value
             End Select
-            GrdPO.ActiveRow.Cells("GTotal").Value = GrdPO.ActiveRow.Cells("Total").Value - GrdPO.ActiveRow.Cells("DiscA").Value
+            GrdPO.ActiveRow.Cells("GTotal").Value = GrdPO.ActiveRow.Cells("Total").Value
 
         Catch ex As Exception
 
         End Try
         ' The order total is rebuilt from every row's net amount even if the active row's
-        ' calculation above failed. Rows with an empty ID_Item are skipped.
+        ' calculation above failed. Rows with an empty KodeItem are skipped.
         Dim Total As Decimal
         For Each ro As Infragistics.Win.UltraWinGrid.UltraGridRow In GrdPO.Rows
-            If ro.Cells("ID_Item").Value <> "" Then
+            If ro.Cells("KodeItem").Value <> "" Then
                 Total += ro.Cells("GTotal").Value
             End If
         Next

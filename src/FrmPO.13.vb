@@ -17,39 +17,30 @@ Partial Public Class FrmPO
         ' Stop when the cell's value has not changed, so nothing below enables saving or triggers
         ' a price lookup.
         If e.Cell.DataChanged = False Then Exit Sub
-        If GrdPO.ActiveRow.Cells("ChietKhau").Value = 0 Then
-            If InPo = True And strEditStatus <> "Add" Then
-                TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
-            End If
-        ElseIf InPoEdit = True And strEditStatus <> "Add" Then
-            GrdPO.ActiveRow.Cells("ChietKhau").Value = 0
+        If InPo = True And strEditStatus <> "Add" Then
             TBarMgr.Tools("BtAktif").SharedProps.Enabled = True
         End If
 
         Select Case e.Cell.Column.Index
             ' A change to either the item code or the quantity repeats the price lookup for the
             ' row's item.
-            Case GrdPO.ActiveRow.Cells("MaVT").Column.Index, GrdPO.ActiveRow.Cells("SoLuong").Column.Index
-                PUnit(GrdPO.ActiveRow.Cells("MaVT").Text.Trim)
+            Case GrdPO.ActiveRow.Cells("KodeItem").Column.Index, GrdPO.ActiveRow.Cells("Jumlah").Column.Index
+                PUnit(GrdPO.ActiveRow.Cells("KodeItem").Text.Trim)
                 Try
                     ' Only the first row of dtgiavl supplies the price, and an empty result keeps
                     ' the current price.
                     If dtgiavl.Rows.Count > 0 Then
-                        GrdPO.ActiveRow.Cells("Dongia").Value = dtgiavl.Rows(0)("Dongia")
+                        GrdPO.ActiveRow.Cells("Harga").Value = dtgiavl.Rows(0)("Dongia")
                     End If
                 Catch ex As Exception
 
                 End Try
 
-            Case GrdPO.ActiveRow.Cells("ThanhTien").Column.Index
+            Case GrdPO.ActiveRow.Cells("Total").Column.Index
                 ' phitung1 receives the name of the changed column.
-                phitung1("ThanhTien")
-            Case GrdPO.ActiveRow.Cells("ChietKhau").Column.Index
-                phitung1("ChietKhau")
-            Case GrdPO.ActiveRow.Cells("TienVAT").Column.Index
-                phitung1("TienVAT")
-            Case GrdPO.ActiveRow.Cells("Dongia").Column.Index
-                phitung1("Dongia")
+                phitung1("Total")
+            Case GrdPO.ActiveRow.Cells("Harga").Column.Index
+                phitung1("Harga")
         End Select
     End Sub
 #End Region

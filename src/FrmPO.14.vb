@@ -20,15 +20,14 @@ Partial Public Class FrmPO
             If IsNothing(GrdPO.ActiveCell) And GrdPO.Rows.Count = 0 Then
                 Dim myRow As DataRow
                 myRow = DTPO.NewRow
-                myRow("NamaBarang") = ""
-                myRow("Qty") = 0
-                myRow("NoUrut") = 0
+                myRow("NamaItem") = ""
+                myRow("Jumlah") = 0
                 DTPO.Rows.Add(myRow)
                 GrdPO.Refresh()
                 ' The grid row is found by the DataTable position, so this relies on grid rows
                 ' matching DTPO rows one-to-one in order, with no sorting or filtering.
                 GrdPO.Rows(DTPO.Rows.Count - 1).Activate()
-                GrdPO.ActiveRow.Cells("Jenis").Activate()
+                GrdPO.ActiveRow.Cells("KodeItem").Activate()
                 ' SendKeys queues the keystroke to the focused control, so it reaches whichever
                 ' cell is active when processed. Activation must come before the send.
                 SendKeys.Send("{F4}")
@@ -206,11 +205,6 @@ Partial Public Class FrmPO
                                 If GrdPO.ActiveRow.Index = GrdPO.Rows.Count - 1 Then
                                     Dim myRow As DataRow
                                     myRow = DTPO.NewRow
-                                    myRow("NoUrut") = GrdPO.ActiveRow.Cells("NoUrut").Value + 1
-                                    myRow("NoUrut") = FNoUrut()
-                                    ' New lines after the first start with Bonus 0. The very first
-                                    ' seeded line sets NamaBarang, Qty and NoUrut instead.
-                                    myRow("Bonus") = 0
                                     DTPO.Rows.Add(myRow)
                                     GrdPO.Refresh()
                                     GrdPO.Rows(DTPO.Rows.Count - 1).Activate()
@@ -233,9 +227,6 @@ Partial Public Class FrmPO
                     If GrdPO.ActiveRow.Index = GrdPO.Rows.Count - 1 Then
                         Dim myRow As DataRow
                         myRow = DTPO.NewRow
-                        myRow("NoUrut") = GrdPO.ActiveRow.Cells("NoUrut").Value + 1
-                        myRow("NoUrut") = FNoUrut()
-                        myRow("Bonus") = 0
                         DTPO.Rows.Add(myRow)
                         GrdPO.Refresh()
                         Dim kek As Boolean = GrdPO.Rows(DTPO.Rows.Count - 1).Activate()
