@@ -50,17 +50,18 @@ Partial Public Class FrmPO
                 oke0Baru = False
                 blok1 = "MATERIAL"
                 NoBukti = strtrno
-                tgl = IIf(IsDBNull(RdStok.GetDateTime(3)), Now, RdStok.GetDateTime(3))
-                tgldel = IIf(IsDBNull(RdStok.GetDateTime(4)), Now, RdStok.GetDateTime(4))
-                SUP = IIf(IsDBNull(RdStok(5)), "", RdStok(5))
-                SPK = IIf(IsDBNull(RdStok(22)), "", RdStok(22))
-                Addr = IIf(IsDBNull(RdStok(20)), "", RdStok(20))
-                Ket = IIf(IsDBNull(RdStok(11)), "", RdStok(11))
-                Purpose = IIf(IsDBNull(RdStok(12)), "", RdStok(12))
-                Jenis = IIf(IsDBNull(RdStok(19)), "", RdStok(19))
-                sLama = IIf(IsDBNull(RdStok.GetInt16(21)), 0, RdStok.GetInt16(21))
-                nPers1 = IIf(IsDBNull(RdStok.GetDecimal(25)), 0, RdStok.GetDecimal(25))
-                nPers2 = IIf(IsDBNull(RdStok.GetDecimal(26)), 0, RdStok.GetDecimal(26))
+                ' The query returns tgl, tgl_delivery, no_proo, sup, pembayaran, purpose; what it
+                ' doesn't return reads as a null would; the term box (NUDLama) keeps its value.
+                tgl = IIf(IsDBNull(RdStok(0)), Now, RdStok(0))
+                tgldel = IIf(IsDBNull(RdStok(1)), Now, RdStok(1))
+                SUP = IIf(IsDBNull(RdStok(3)), "", RdStok(3))
+                SPK = ""
+                Addr = ""
+                Ket = ""
+                Purpose = IIf(IsDBNull(RdStok(5)), "", RdStok(5))
+                Jenis = ""
+                nPers1 = 0
+                nPers2 = 0
 
                 ' A purpose matching none of the three constants leaves every option
                 ' unchecked.
@@ -81,7 +82,6 @@ Partial Public Class FrmPO
                 Me.DtpDel.Value = tgldel
                 Me.CBoSup.Text = ""
                 CBoJenis.Text = Jenis
-                NUDLama.Value = sLama
 
                 TBoxSPK.Text = SPK
 
@@ -105,9 +105,9 @@ Partial Public Class FrmPO
                     Next
                 End If
 
-                ' This overwrites "MATERIAL" with the stored value, or "" when it is null. The
-                ' last row read decides the supervisor lock below.
-                blok1 = IIf(IsDBNull(RdStok(17)), "", RdStok(17))
+                ' This overwrites "MATERIAL" with "", as a null block would (the query returns
+                ' none). The last row read decides the supervisor lock below.
+                blok1 = ""
             End While
             RdStok.Close()
 
@@ -133,15 +133,10 @@ Partial Public Class FrmPO
                     newRow(0) = no
                     newRow(1) = IIf(IsDBNull(RdStok(1)), "", RdStok(1))
                     newRow(2) = IIf(IsDBNull(RdStok(2)), "", RdStok(2))
-                    newRow(3) = IIf(IsDBNull(RdStok.GetDecimal(23)), 0, RdStok.GetDecimal(23))
-                    newRow(4) = IIf(IsDBNull(RdStok(24)), "", RdStok(24))
-                    newRow(5) = IIf(IsDBNull(RdStok(17)), 0, RdStok(17))
+                    ' Columns 3-5, 7, 8 and 10 keep their defaults: the query doesn't return them.
                     ' Line amount is column 3 times column 5, e.g. 4 × 2,500 = 10,000.
                     newRow(6) = newRow(3) * newRow(5)
-                    newRow(7) = IIf(IsDBNull(RdStok.GetDecimal(25)), 0, RdStok.GetDecimal(25))
-                    newRow(8) = IIf(IsDBNull(RdStok.GetDecimal(26)), 0, RdStok.GetDecimal(26))
                     newRow(9) = newRow(6) - newRow(8)
-                    newRow(10) = IIf(IsDBNull(RdStok.GetDecimal(27)), 0, RdStok.GetDecimal(27))
                     DTPO.Rows.Add(newRow)
                     ' The total adds column 10, not the net amount in column 9.
                     TOT = TOT + newRow(10)
