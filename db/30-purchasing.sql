@@ -539,7 +539,9 @@ CREATE TABLE IF NOT EXISTS pembayaranhutangfaktur (
   Tgl DATETIME,
   NColiX DECIMAL(18,4) DEFAULT 0,
   Berat DECIMAL(18,4) DEFAULT 0,
-  Ket1 VARCHAR(100)
+  Ket1 VARCHAR(100),
+  NoUrut INT DEFAULT 0,
+  Ket DECIMAL(18,0) DEFAULT 0
 );
 -- The purchases and premiums of a supplier at a location: here every payment of theirs, at no
 -- premium.

@@ -60,16 +60,16 @@ Partial Public Class FrmTTPO
                 Dim rowsdt() As DataRow
                 ' Single quotes are doubled so the DataTable filter expression stays valid. If
                 ' several rows match, the last supplier name wins.
-                rowsdt = DTSup.Select("SupplierKode='" + KdSup.Replace("'", "''") + "'", "")
+                rowsdt = DTSup.Select("ITNoFak='" + KdSup.Replace("'", "''") + "'", "")
                 Dim r As DataRow
                 For Each r In rowsdt
-                    CboSup.Text = r("SupplierNama")
+                    CboSup.Text = r("ITNo")
                 Next
                 Al = IIf(IsDBNull(DR("Divisikode")) = True, "", DR("Divisikode"))
             End While
             DR.Close()
             Dim blTra As New WELTEVIKTra
-            SQLstring = "select  NoTransaksi,NoFaktur,Tgl,NColiX,Berat,Ket1 " +
+            SQLstring = "select  NoTransaksi,NoFaktur,Tgl,NColiX,Berat,Ket1,NoUrut,Ket " +
                         "FROM pembayaranhutangfaktur " +
                         "where NoTransaksi=@NoTransaksi and LokasiKode=@Lokasi"
             cmdmy = New MySqlCommand(SQLstring, cn)
