@@ -546,7 +546,7 @@ Partial Class FrmTTPO
         Me.TBoxNo.ForeColor = System.Drawing.Color.DarkGreen
         Me.TBoxNo.Location = New System.Drawing.Point(333, 29)
         Me.TBoxNo.Margin = New System.Windows.Forms.Padding(5)
-        Me.TBoxNo.Mask = "nn/nnnn/YYYY"
+        Me.TBoxNo.Mask = "00/0000/0000"
         Me.TBoxNo.Name = "TBoxNo"
         Me.TBoxNo.Size = New System.Drawing.Size(73, 18)
         Me.TBoxNo.TabIndex = 2
