@@ -69,6 +69,50 @@ Public Class PurchasingTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PurchaseOrderTakesTwoTypedLinesAndShowsTheirTotal()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmPO)(main)
+                ' Enter on the empty grid starts the first line; Down on the last line adds the next. Each cell is
+                ' typed as the grid sets it, and the grid's CellChange handler is called (Mono, as for FrmPOClose).
+                Dim ketik = Sub(kode As String, jumlah As Decimal, harga As Decimal)
+                                Dim row = frm.GrdPO.ActiveRow
+                                For Each kv In {New KeyValuePair(Of String, Object)("KodeItem", kode), New KeyValuePair(Of String, Object)("Jumlah", jumlah), New KeyValuePair(Of String, Object)("Harga", harga)}
+                                    row.Cells(kv.Key).Value = kv.Value
+                                    InvokePrivateMethod(frm, "GrdPO_CellChange", frm.GrdPO, New Infragistics.Win.UltraWinGrid.CellEventArgs(row.Cells(kv.Key)))
+                                Next
+                            End Sub
+                RaiseKeyUp(frm.GrdPO, Keys.Enter)
+                Assert.Equal(1, frm.DTPO.Rows.Count)
+                ketik("B1", 2, 1000)
+                RaiseKeyUp(frm.GrdPO, Keys.Down)
+                Assert.Equal(2, frm.DTPO.Rows.Count)
+                ketik("K1", 3, 500)
+                Assert.Equal(New Decimal() {2000, 1500}, frm.DTPO.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Total"))).ToArray)
+                Assert.Equal(3500D, frm.CEdtTotal.Value)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderNumberInTrpo1LoadsItsDatesPurposeAndLines()
+        Const nopo As String = "34034-0001-000001"
+        Sql("DELETE FROM trpo1 WHERE no_proo=@p0", nopo)
+        Sql("INSERT INTO trpo1 (tgl, tgl_delivery, no_proo, sup, pembayaran, purpose, kid, compo) VALUES ('2024-05-02', '2024-05-09', @p0, 'S1', '30', 'Transfer', 'B1', 'x'), ('2024-05-02', '2024-05-09', @p0, 'S1', '30', 'Transfer', 'K1', 'y')", nopo)
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmPO)(main)
+                frm.TBoxNo.Text = nopo
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                Assert.False(AnyMessageContains("Display Error"), String.Join(" | ", Messages))
+                Assert.Equal(nopo, frm.TBoxNo.Text)
+                Assert.Equal(New Date(2024, 5, 2), frm.DtpTgl.Value.Date)
+                Assert.Equal(New Date(2024, 5, 9), frm.DtpDel.Value.Date)
+                Assert.True(frm.RBtn2.Checked)
+                Assert.Equal(2, frm.DTPO.Rows.Count)
+                frm.Close()
+            End Sub)
+    End Sub
+
     ' ---------------------------------------------------------------- FrmPOClose
 
     <Fact>
@@ -211,18 +255,48 @@ Public Class PurchasingTests
 
     <Fact>
     Public Sub ReceiptDocumentUnknownNumberClearsTheForm()
+        Const nomor As String = "98/3499/2024"
+        Sql("DELETE FROM pembayaranhutang WHERE NoTransaksi=@p0", nomor)
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmTTPO)(main)
-                ' The number box's mask ("nn/nnnn/YYYY") is literals only: what Enter looks up is that text.
-                Dim nomor As String = frm.TBoxNo.Text
-                Sql("DELETE FROM pembayaranhutang WHERE NoTransaksi=@p0", nomor)
+                ' The number box takes the digits of a number (mask "00/0000/0000").
+                frm.TBoxNo.Text = nomor
+                Assert.Equal(nomor, frm.TBoxNo.Text)
                 frm.TBoxDari.Text = "x"
                 frm.DTFak.Rows.Add(frm.DTFak.NewRow)
                 RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 Assert.Equal("1", frm.TBoxDari.Text)
                 Assert.Equal(0, frm.DTFak.Rows.Count)
+                Assert.Equal("", Typed(frm.TBoxNo))
                 frm.Close()
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptDocumentNumberLoadsItsSupplierAndNote()
+        Const nomor As String = "98/3401/2024"
+        Sql("DELETE FROM pembayaranhutang WHERE NoTransaksi=@p0", nomor)
+        Sql("DELETE FROM `m-supplier` WHERE supkode='TS34'")
+        Sql("INSERT INTO `m-supplier` (supkode, supinisial, supaktif) VALUES ('TS34', 'SUMBER34', 'Y')")
+        Sql("INSERT INTO supplier (SupplierKode, SupplierNama) VALUES ('TS34', 'Sumber')")
+        Sql("INSERT INTO divisi (DivisiKode) VALUES ('D34')")
+        Sql("INSERT INTO pembayaranhutang (NoTransaksi, LokasiKode, DivisiKode, SupplierKode, Tgl, Keterangan, TotalTagihan) VALUES (@p0, '', 'D34', 'TS34', '2024-05-02', 'gudang', 1000)", nomor)
+        Try
+            Run(Sub()
+                    Dim frm = OpenMdiChild(Of FrmTTPO)(main)
+                    frm.TBoxNo.Text = nomor
+                    RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                    Assert.Equal("SUMBER34", frm.CboSup.Text)
+                    Assert.Equal("gudang", frm.TBoxDari.Text)
+                    Assert.Equal(New Date(2024, 5, 2), frm.DtpTgl.Value.Date)
+                    Assert.False(AnyMessageContains("GTRA-Error"), String.Join(" | ", Messages))
+                    frm.Close()
+                End Sub)
+        Finally
+            ' supplier and divisi are shared with other forms' lists: the rows go again.
+            Sql("DELETE FROM supplier WHERE SupplierKode='TS34'")
+            Sql("DELETE FROM divisi WHERE DivisiKode='D34'")
+        End Try
     End Sub
 
     <Fact>
