@@ -81,13 +81,10 @@ Partial Public Class FrmTTPO
             While DR.Read
                 NoUrut = NoUrut + 1
                 Dim BarisBaru = DTFak.NewRow
-                BarisBaru("NoUrut") = NoUrut
-                BarisBaru("NoFaktur") = IIf(IsDBNull(DR("NoFaktur")) = True, "", DR("NoFaktur"))
+                BarisBaru("Nomor") = NoUrut
+                BarisBaru("Kode_Ref") = IIf(IsDBNull(DR("NoFaktur")) = True, "", DR("NoFaktur"))
                 BarisBaru("Tgl") = DR("Tgl")
-                BarisBaru("NColix") = IIf(IsDBNull(DR.GetDecimal("NColix")) = True, 0, DR.GetDecimal("NColix"))
-                BarisBaru("Berat") = 0
-                BarisBaru("NoDetail") = IIf(IsDBNull(DR.GetInt32("NoUrut")) = True, 0, DR.GetInt32("NoUrut"))
-                BarisBaru("Ukuran") = IIf(IsDBNull(DR("Ket1")) = True, "", DR("Ket1"))
+                BarisBaru("Jumlah") = IIf(IsDBNull(DR.GetDecimal("NColix")) = True, 0, DR.GetDecimal("NColix"))
                 BarisBaru("Ket") = IIf(IsDBNull(DR("Ket")) = True, "", DR("Ket"))
                 DTFak.Rows.Add(BarisBaru)
                 stsedit = True
@@ -114,14 +111,12 @@ Partial Public Class FrmTTPO
                     ' first premium row gets NoUrut 4.
                     NoUrut = NoUrut + 1
                     Dim Baris2 As DataRow = DTFak.NewRow
-                    Baris2("NoUrut") = NoUrut
-                    ' For premium rows, the NoFaktur column holds UrutanKe instead of an invoice
+                    Baris2("Nomor") = NoUrut
+                    ' For premium rows, the Kode_Ref column holds UrutanKe instead of an invoice
                     ' number.
-                    Baris2("NoFaktur") = IIf(IsDBNull(DR.GetInt32("UrutanKe")) = True, 0, DR.GetInt32("UrutanKe"))
+                    Baris2("Kode_Ref") = IIf(IsDBNull(DR.GetInt32("UrutanKe")) = True, 0, DR.GetInt32("UrutanKe"))
                     Baris2("Tgl") = DR.GetDateTime("tgl")
-                    Baris2("NColix") = Premi
-                    Baris2("Berat") = 0
-                    Baris2("NoDetail") = FNoUrut()
+                    Baris2("Jumlah") = Premi
                     DTFak.Rows.Add(Baris2)
                 End If
             End While

@@ -273,7 +273,7 @@ Public Class PurchasingTests
     End Sub
 
     <Fact>
-    Public Sub ReceiptDocumentNumberLoadsItsSupplierAndNote()
+    Public Sub ReceiptDocumentNumberLoadsItsSupplierNoteAndInvoices()
         Const nomor As String = "98/3401/2024"
         Sql("DELETE FROM pembayaranhutang WHERE NoTransaksi=@p0", nomor)
         Sql("DELETE FROM `m-supplier` WHERE supkode='TS34'")
@@ -281,6 +281,8 @@ Public Class PurchasingTests
         Sql("INSERT INTO supplier (SupplierKode, SupplierNama) VALUES ('TS34', 'Sumber')")
         Sql("INSERT INTO divisi (DivisiKode) VALUES ('D34')")
         Sql("INSERT INTO pembayaranhutang (NoTransaksi, LokasiKode, DivisiKode, SupplierKode, Tgl, Keterangan, TotalTagihan) VALUES (@p0, '', 'D34', 'TS34', '2024-05-02', 'gudang', 1000)", nomor)
+        Sql("DELETE FROM pembayaranhutangfaktur WHERE NoTransaksi=@p0", nomor)
+        Sql("INSERT INTO pembayaranhutangfaktur (NoTransaksi, LokasiKode, NoFaktur, Tgl, NColiX) VALUES (@p0, '', 'F341', '2024-05-01', 600), (@p0, '', 'F342', '2024-05-02', 400)", nomor)
         Try
             Run(Sub()
                     Dim frm = OpenMdiChild(Of FrmTTPO)(main)
@@ -290,6 +292,8 @@ Public Class PurchasingTests
                     Assert.Equal("gudang", frm.TBoxDari.Text)
                     Assert.Equal(New Date(2024, 5, 2), frm.DtpTgl.Value.Date)
                     Assert.False(AnyMessageContains("GTRA-Error"), String.Join(" | ", Messages))
+                    ' Its invoices fill the grid, one line each.
+                    Assert.Equal({"F341", "F342"}, frm.DTFak.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kode_Ref"))))
                     frm.Close()
                 End Sub)
         Finally
