@@ -68,7 +68,7 @@ Partial Public Class FrmFaktur
             vcNoGen = xRds(j).Item(HInfo.k_faktur)
             Exit For
         Next
-        If vbBaru = True And (TBoxNo.Text.Trim <> vcNo.Trim) Then
+        If vbBaru = True And (TBoxNo.MaskedTextProvider.ToString(False, False).Trim <> vcNo.Trim) Then
             ErrProv.SetError(DtpTgl, HPeriod.F_NoFak)
             ADA = True
         End If

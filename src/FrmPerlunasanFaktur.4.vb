@@ -40,7 +40,7 @@ Partial Public Class FrmPerlunasanFaktur
         TbarM.Tools(1).SharedProps.Enabled = False
 
         Dim DR As MySqlDataReader
-        Dim BolOK As Boolean = True
+        Dim BolOK As Boolean = False
 
         Me.Cursor = Cursors.WaitCursor
         con = cn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
@@ -80,7 +80,7 @@ Partial Public Class FrmPerlunasanFaktur
                 CEdtBayar.Value = dNilai
                 TBoxRem.Text = cRem
                 ' When several rows match, the last one sets the customer text.
-                For Each dr1 As DataRow In DtSX.Select("" & FKM0.NoFaktur & "='" & sCus & "'", "")
+                For Each dr1 As DataRow In DtCus.Select("kode='" & sCus & "'", "")
                     CboCus.Text = dr1(FKM0.Urut)
                 Next
                 sOrd = IIf(IsDBNull(DR(FK1.SKode)), "", DR(FK1.SKode))

@@ -38,7 +38,7 @@ Partial Public Class FrmPerlunasanFaktur
             End If
         End If
 
-        If tambah = True And TBoxNo.Text.Trim <> tjuas.Trim Then
+        If tambah = True And TBoxNo.MaskedTextProvider.ToString(False, False).Trim <> tjuas.Trim Then
             ErrProv.SetError(DTPTgl, "Pengisian Periode Transaksi Tidak Sesuai")
             yes_simpan = False
         End If

@@ -14,9 +14,9 @@ Partial Public Class FrmPerlunasanFaktur
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo.Text.Trim <> "" Then
-                ' A True result means the number was not found: the form is cleared and focus
+                ' A False result means the number was not found: the form is cleared and focus
                 ' stays here, so the date picker is not reached.
-                If FTampil0(TBoxNo.Text) = True Then
+                If FTampil0(TBoxNo.Text) = False Then
                     ErrProv.SetError(TBoxNo, "No tidak ada")
                     Pclear()
                     TBoxNo.Focus()

@@ -24,12 +24,12 @@ Partial Public Class FrmTT
         TBarMgr.Tools("BtnDel").SharedProps.Enabled = True
         Me.Cursor = Cursors.WaitCursor
         MyConnection = Clsutama.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-        StrSql = "SELECT TrNo, TrTgl, RefCus, RefSls FROM " & TNTRx & " WHERE TrNo = @TrNo"
+        StrSql = "SELECT TrNo, TrTgl, RefCus, RefSls, RefInfo1 FROM " & TNTRx & " WHERE TrNo = @TrNo"
         ' Reset so that a number with no matching row leaves AddOrEdit empty, and the Ubah check
         ' further down does not pass.
         AddOrEdit = ""
         Dim MyReader As MySqlDataReader
-        Dim varumum As Boolean = True
+        Dim varumum As Boolean = False
         ' Cleared first so rows from an earlier call do not pile up in the grid.
         DTFak.Rows.Clear()
         Try
@@ -45,7 +45,7 @@ Partial Public Class FrmTT
                 VUpdate = True
                 AddOrEdit = ""
                 VDTNo = strtrno
-                VDTTgl = IIf(IsDBNull(MyReader.GetDateTime(4)) = True, Now, MyReader.GetDateTime(4))
+                VDTTgl = IIf(IsDBNull(MyReader.GetDateTime(1)) = True, Now, MyReader.GetDateTime(1))
                 VDTCus = IIf(IsDBNull(MyReader.Item("RefCus")) = True, "", MyReader.Item("RefCus"))
                 VDTSal = IIf(IsDBNull(MyReader.Item("RefSls")) = True, "", MyReader.Item("RefSls"))
                 TBoxNo.Text = strtrno
@@ -64,7 +64,7 @@ Partial Public Class FrmTT
             MyReader.Close()
 
             Dim ClsFaktur As New WELTEVIKTra
-            StrSql = "SELECT TrNo, Nomor, Jumlah FROM " & TNTRx & " WHERE TrNoRef <> @TrNo" & _
+            StrSql = "SELECT TrNo, Nomor, Jumlah FROM " & TNTRx & " WHERE TrNoRef = @TrNo" & _
             " ORDER BY TrItem"
             Cmd = New MySqlCommand(StrSql, MyConnection)
             Cmd.CommandTimeout = 0
@@ -78,12 +78,9 @@ Partial Public Class FrmTT
                 Dim DR As DataRow = DTFak.NewRow
                 DR.Item(0) = i
                 DR.Item(1) = IIf(IsDBNull(MyReader.Item("Nomor")) = True, "", MyReader.Item("Nomor"))
-                DR.Item(2) = MyReader.Item("Jumlah")
-                DR.Item(3) = IIf(IsDBNull(MyReader.GetDecimal(10)) = True, 0, MyReader.GetDecimal(10))
+                DR.Item(3) = MyReader.Item("Jumlah")
                 ' Column 4 marks the row kind: 1 for item rows, 3 for invoice rows.
                 DR.Item(4) = 1
-                DR.Item(5) = IIf(IsDBNull(MyReader.GetInt32(6)) = True, 0, MyReader.GetInt32(6))
-                DR.Item(6) = IIf(IsDBNull(MyReader.Item("Lucky")) = True, "", MyReader.Item("Lucky"))
                 DTFak.Rows.Add(DR)
                 varumum = True
             End While

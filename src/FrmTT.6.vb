@@ -35,7 +35,7 @@ Partial Public Class FrmTT
             End If
         End If
 
-        If Baru = True And TBoxNo.Text.Trim() <> NoAwal.Trim() Then
+        If Baru = True And TBoxNo.MaskedTextProvider.ToString(False, False).Trim() <> NoAwal.Trim() Then
             ErrProv.SetError(DtpTgl, TglSal)
             salah = True
         End If

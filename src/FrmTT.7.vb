@@ -22,8 +22,8 @@ Partial Public Class FrmTT
                 ' When FTampil0 returns PMode, the form is cleared and focus stays here, so the
                 ' date is never reached.
                 If FTampil0(TBoxNo.Text) = PMode Then
-                    ErrProv.SetError(TBoxNo, CWrng0)
                     Pclear()
+                    ErrProv.SetError(TBoxNo, CWrng0)
                     TBoxNo.Focus()
                     Exit Sub
                 End If

@@ -103,6 +103,57 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub NewDocumentSavesWithACustomerPassTheNumberCheckUpToTheCounter()
+        Assert.True(Login())
+        Sql("DELETE FROM bukakecb")
+        Sql("DELETE FROM th_jualso")
+        Sql("DELETE FROM customer WHERE cus_code = 'PC1'")
+        Sql("INSERT INTO customer (cus_code, cus_name) VALUES ('PC1', 'PT Satu')")
+        Sql("INSERT INTO th_jualso (Jso_no, Jso_custcode, Jso_balance, Jso_paydate) VALUES ('SO1', 'PC1', 100, '2020-01-01')")
+        Sql("DELETE FROM ms_cus WHERE cus_kode = 'M35'")
+        Sql("INSERT INTO ms_cus (cus_kode, cus_nama, nonaktif) VALUES ('M35', 'Toko 35', 0)")
+        Sql("DELETE FROM kpgcabang")
+        Sql("INSERT INTO kpgcabang (kdcabang, nmcabang, stp) VALUES ('01', 'Pusat', 1)")
+        Dim errPay As String = "x", errTT As String = "x", errFak As String = "x"
+        Dim msgPay As Boolean, msgTT As Boolean, msgFak As Boolean
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim pay = OpenMdiChild(Of FrmPerlunasanFaktur)(main)
+                pay.CboCus.ActiveRow = pay.CboCus.Rows(0)
+                pay.CEdtBayar.Value = 500
+                ClickToolbarTool(pay.TbarM, "BtnSave")
+                errPay = pay.ErrProv.GetError(pay.DTPTgl)
+                ' The new payment's number comes from the hidden counter (F_Generate), which gives 0 here.
+                msgPay = AnyMessageContains("Tidak Terkoneksi ke Server, Transaksi Gagal Disimpan")
+                pay.Close()
+                Dim tt = OpenMdiChild(Of FrmTT)(main)
+                tt.CboCus.ActiveRow = tt.CboCus.Rows(0)
+                ClickToolbarTool(tt.TBarMgr, "BtnSimpan")
+                errTT = tt.ErrProv.GetError(tt.DtpTgl)
+                msgTT = AnyMessageContains("Nomor transaksi gagal dibuat")
+                tt.Close()
+                Messages.Clear()
+                Dim fak = OpenMdiChild(Of FrmFaktur)(main)
+                fak.CboCus.ActiveRow = fak.CboCus.Rows(0)
+                fak.CEdtBayar.Value = 500
+                ClickToolbarTool(fak.TBarMgr, "CmdUbah")
+                errFak = fak.ErrProv.GetError(fak.DtpTgl)
+                ' Its grid is filled only by the customer's delivery notes (bacafaktur_new).
+                msgFak = AnyMessageContains("Data barang belum diisi")
+                fak.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("", errPay)
+        Assert.True(msgPay)
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM bukakecb")))
+        Assert.Equal("", errTT)
+        Assert.True(msgTT)
+        Assert.Equal("", errFak)
+        Assert.True(msgFak)
+    End Sub
+
+    <Fact>
     Public Sub PaymentDeleteIsOffUntilAPaymentIsLoaded()
         Assert.True(Login())
         Sql("DELETE FROM bukakecb")
@@ -120,6 +171,43 @@ Public Class InvoiceTests
         Assert.False(enabled)
         Assert.DoesNotContain(Messages, Function(m) m.Contains("akan dihapus"))
         Assert.Equal("N", CStr(Sql("SELECT Coret FROM bukakecb WHERE Kode = 'BK' AND Nomor = 1")))
+    End Sub
+
+    <Fact>
+    Public Sub PaymentLoadsWithItsLinesAndClearsOnAnUnknownNumber()
+        Assert.True(Login())
+        Sql("DELETE FROM bukakecb")
+        Sql("DELETE FROM bukakecbdtl")
+        Sql("DELETE FROM th_jualso")
+        Sql("DELETE FROM customer WHERE cus_code = 'PC1'")
+        Sql("INSERT INTO customer (cus_code, cus_name) VALUES ('PC1', 'PT Satu')")
+        Sql("INSERT INTO th_jualso (Jso_no, Jso_custcode, Jso_balance, Jso_paydate) VALUES ('SO1', 'PC1', 100, '2020-01-01')")
+        Sql("INSERT INTO bukakecb (Kode, Nomor, Tgl, Jumlah, Keterangan, Customer) VALUES ('BK', 3501, '2024-02-03', 350, 'Lunas 35', 'PC1')")
+        Sql("INSERT INTO bukakecbdtl (Kode, Nomor, Jumlah, NomorNota) VALUES ('BK', 3501, 100, 11), ('BK', 3501, 250, 12)")
+        Dim ket As String = "", cus As String = "", ketAfter As String = "x"
+        Dim lines As Decimal() = Nothing
+        Dim rowsAfter As Integer = -1
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmPerlunasanFaktur)(main)
+                frm.TBoxNo.Text = "3501"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                ket = frm.TBoxRem.Text
+                cus = frm.CboCus.Text
+                lines = frm.DtAr.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Jumlah"))).ToArray
+                frm.TBoxNo.Text = "3509"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                ketAfter = frm.TBoxRem.Text
+                rowsAfter = frm.DtAr.Rows.Count
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Lunas 35", ket)
+        Assert.Equal("PT Satu", cus)
+        Assert.Equal({100D, 250D}, lines)
+        Assert.Equal("", ketAfter)
+        Assert.Equal(0, rowsAfter)
     End Sub
 
     ' ---- FrmTT -------------------------------------------------------------------------------------
@@ -188,6 +276,43 @@ Public Class InvoiceTests
                 frm.Close()
                 main.Close()
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptLoadsWithItsLinesAndMarksAnUnknownNumber()
+        Assert.True(Login())
+        Sql("DELETE FROM tandaterima")
+        Sql("DELETE FROM ms_cus WHERE cus_kode = 'M35'")
+        Sql("INSERT INTO ms_cus (cus_kode, cus_nama, nonaktif) VALUES ('M35', 'Toko 35', 0)")
+        Sql("INSERT INTO tandaterima (TrNo, TrTgl, RefCus, RefSls, RefInfo1) VALUES ('TT35-00001-01-00001', '2024-02-03', 'Andi', 'M35', 'X')")
+        Sql("INSERT INTO tandaterima (TrNo, TrNoRef, TrItem, Nomor, Jumlah) VALUES ('TT35-L1', 'TT35-00001-01-00001', 1, 'F1', 100), ('TT35-L2', 'TT35-00001-01-00001', 2, 'F2', 250)")
+        Dim dari As String = "", cus As String = "", errNo As String = ""
+        Dim tgl As Date
+        Dim lines As String() = Nothing
+        Dim rowsAfter As Integer = -1
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmTT)(main)
+                frm.TBoxNo.Text = "TT35-00001-01-00001"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                dari = frm.TBoxDari.Text
+                cus = frm.CboCus.Text
+                tgl = frm.DtpTgl.Value.Date
+                lines = frm.DTFak.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("CusNama")) & "=" & CDec(r("FakNilai"))).ToArray
+                frm.TBoxNo.Text = "TT35-00009-01-00001"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                errNo = frm.ErrProv.GetError(frm.TBoxNo)
+                rowsAfter = frm.DTFak.Rows.Count
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Andi", dari)
+        Assert.Equal("M35", cus)
+        Assert.Equal(#2/3/2024#, tgl)
+        Assert.Equal({"F1=100.00", "F2=250.00"}, lines)
+        Assert.Equal("No tidak ada", errNo)
+        Assert.Equal(0, rowsAfter)
     End Sub
 
     ' ---- FrmSample ---------------------------------------------------------------------------------
