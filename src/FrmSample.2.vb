@@ -208,14 +208,14 @@ Partial Public Class FrmSample
                                 Handles TBarMgr.ToolClick
 
         Dim ToolKey As Integer
-        ' Actions are chosen by tool position: 0 clear, 1 search, 2 search by form code, 3 print,
+        ' Actions are chosen by tool position: 0 clear, 1 save, 2 search by form code, 3 print,
         ' 4 close. Reordering the toolbar changes which action runs.
         ToolKey = e.Tool.Index
         Select Case ToolKey
             Case Is = 0
                 PClear()
             Case Is = 1
-                FTampil1(TBoxNo.Text)
+                Save("")
             Case Is = 2
                 FTampil1(TBoxNo.Text)
             Case Is = 3

@@ -372,6 +372,22 @@ Public Class InvoiceTests
         Assert.Equal("PCS", nama)
     End Sub
 
+    <Fact>
+    Public Sub SampleSaveToolRunsTheSaveUpToThePeriodCheck()
+        Assert.True(Login())
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmSample)(main)
+                ClickManagerToolAt(frm, 1)
+                frm.Close()
+                main.Close()
+            End Sub)
+        ' The open period comes from the hidden F_Period, which answers nothing here, so the save stops.
+        Assert.True(AnyMessageContains("Tanggal yang dimasukkan diluar periode yang diautentikasi"))
+        Assert.False(AnyMessageContains("SQL syntax"))
+    End Sub
+
     ' ---- print forms -------------------------------------------------------------------------------
 
     <Fact>
