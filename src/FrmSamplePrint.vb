@@ -164,7 +164,9 @@ Public Class FrmSamplePrint
                          "Jn.Dis1,Jn.Dis2,Jn.Dis3," & _
                          "Jn.Dis4,Jn.Dis5,Jn.Dis6," & _
                          "St.Jenis_Brg,St.Jumlah,St.Jml_Cetak," & _
-                         "St.Nama_Gmbr,St.Consignee,St.Deskripsi " & _
+                         "St.Nama_Gmbr,St.Consignee,St.Deskripsi," & _
+                         "St.Nm1,St.Nm2,St.Nm3,St.Nm4,St.Nm5,St.Nm6,St.Nm7,St.Nm10,St.Nm11,St.Nm12,St.Nm13," & _
+                         "St.Nm17,St.Nm18,St.Nm19,St.Nm20,St.Nm21,St.Nm22,St.Nm23,St.Nm24,St.Nm25,St.Nm26 " & _
                          "From " & SvrDB_ & ".Sample_Print_T St " & _
                          "Inner Join Sample_Print_H Jn on Jn.No_Faktur = St.No_Faktur"
             Else
@@ -175,7 +177,9 @@ Public Class FrmSamplePrint
                          "Jn.Dis1,Jn.Dis2,Jn.Dis3," & _
                          "Jn.Dis4,Jn.Dis5,Jn.Dis6," & _
                          "St.Jenis_Brg,St.Jumlah,St.Jml_Cetak," & _
-                         "St.Nama_Gmbr,St.Consignee,St.Deskripsi " & _
+                         "St.Nama_Gmbr,St.Consignee,St.Deskripsi," & _
+                         "St.Nm1,St.Nm2,St.Nm3,St.Nm4,St.Nm5,St.Nm6,St.Nm7,St.Nm10,St.Nm11,St.Nm12,St.Nm13," & _
+                         "St.Nm17,St.Nm18,St.Nm19,St.Nm20,St.Nm21,St.Nm22,St.Nm23,St.Nm24,St.Nm25,St.Nm26 " & _
                          "From " & SvrDB_ & ".Sample_Print_T St " & _
                          "Inner Join Sample_Print_H Jn on Jn.No_Faktur = St.No_Faktur " & _
                          "Where Jn.No_Faktur between @No_Faktur1 and @No_Faktur2"

@@ -514,4 +514,32 @@ Public Class InvoiceTests
         Assert.Equal("Tidak Ada No Faktur Tersebut", errNo)
         Assert.Equal("0000101", no2)
     End Sub
+
+    <Fact>
+    Public Sub SamplePrintPreviewsTwoSamples()
+        Assert.True(Login())
+        Sql("DELETE FROM sample_print_h")
+        Sql("DELETE FROM sample_print_t")
+        Sql("INSERT INTO sample_print_h (No_Faktur, Tgl, Curr, Nama_Persh) VALUES ('0000101', '2024-01-01', 'IDR', 'PT Satu'), ('0000102', '2024-01-02', 'IDR', 'PT Dua'), ('0000103', '2024-01-03', 'IDR', 'PT Tiga')")
+        Sql("INSERT INTO sample_print_t (No_Faktur, Jenis_Brg, Nama_Gmbr, Nm1, Nm26) VALUES ('0000101', 'Kaos', 'G1', 3, 7), ('0000102', 'Topi', 'G2', 4, 8), ('0000103', 'Tas', 'G3', 5, 9)")
+        Dim tbl As DataTable = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmSamplePrint)(main)
+                frm.TBoxNo1.Text = "0000101"
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
+                frm.TBoxNo2.Text = "0000102"
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
+                frm.BtnPreview.PerformClick()
+                tbl = ReportTable(frm.CRptV, "Sample_Print")
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("Error Message"))
+        Assert.Equal(2, tbl.Rows.Count)
+        Assert.Equal("PT Dua", tbl.Rows(1)("Nama_Persh"))
+        Assert.Equal("4", CStr(tbl.Rows(1)("Nm1")))
+        Assert.Equal("8", CStr(tbl.Rows(1)("Nm26")))
+    End Sub
 End Class
