@@ -81,6 +81,7 @@ Partial Public Class FrmProduk
         TBarMgr.Tools(c_delete).SharedProps.Enabled = False
         ErrProv.Clear()
         Baru = True
+        UpdatePrd = False
 
         TBoxPProduct.Text = ""
         TBoxPNama.Text = ""
@@ -116,6 +117,7 @@ Partial Public Class FrmProduk
     ''' </summary>
     Private Sub BtnPNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPNew.Click
         Baru = True
+        UpdatePrd = False
         TBoxPStdu.Text = ""
         TBoxPNama.Text = ""
         CBoxPTipe.Text = ""

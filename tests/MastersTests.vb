@@ -343,7 +343,7 @@ Public Class MastersTests
     Public Sub ProdukSaveInsertsNewProductsUpdatesALoadedOneAndMarksAnEmptyName()
         Assert.True(Login())
         Sql("DELETE FROM tbproduk_price WHERE no_produk LIKE 'T33%'")
-        Dim err As String = Nothing
+        Dim err As String = Nothing, kodeBaru As String = Nothing
         Run(Sub()
                 Dim frm As New FrmProduk
                 frm.Show()
@@ -362,8 +362,12 @@ Public Class MastersTests
                 frm.TBoxPNama.Text = "Baut Baja"
                 RaiseKeyUp(frm.TBoxPNama, Keys.A)
                 ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                ' After the edit's save, New gives an empty code box again.
+                Click(frm.BtnPNew)
+                kodeBaru = frm.TBoxPProduct.Text
                 frm.Close()
             End Sub)
+        Assert.Equal("", kodeBaru)
         Assert.Equal("Nama Barang Belum Boleh Kosong..!!", err)
         Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM tbproduk_price WHERE no_produk = 'T33C'")))
         Assert.Equal("Mur|T33 Besi|PCS|1", CStr(Sql("SELECT CONCAT_WS('|', nama, kategori, stuan, PPN) FROM tbproduk_price WHERE no_produk = 'T33B'")))
