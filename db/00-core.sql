@@ -7,7 +7,7 @@ CREATE TABLE IF NOT EXISTS `user` (
   idst VARCHAR(30),
   stname VARCHAR(100),
   lvl INT DEFAULT 0,
-  shutdown INT DEFAULT 0,
+  shutdown INT DEFAULT 5,
   usrbuat VARCHAR(30),
   tgldibuat DATETIME,
   grp VARCHAR(30)

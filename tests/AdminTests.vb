@@ -64,6 +64,8 @@ Public Class AdminTests
                 ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
+        ' The pick puts the user's shutdown (the table's default) into its box without an error box.
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("sql err"))
         Assert.Equal("Renamed User", Sql("SELECT usrname FROM `user` WHERE usrid = @p0", "tuser2"))
         Run(Sub()
                 AnswerWith("OK")
