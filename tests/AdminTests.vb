@@ -263,18 +263,24 @@ Public Class AdminTests
         Assert.True(Login())
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath, "admin-backup-test")
         IO.Directory.CreateDirectory(folder)
-        ' The program writes its SQL text into the File folder beside where it runs.
-        Dim fileDir As String = IO.Path.Combine(Environment.CurrentDirectory, "File")
-        IO.Directory.CreateDirectory(fileDir)
-        Dim sf As String = IO.Path.Combine(fileDir, "AllWELTEVIK_" & Now.ToString("ddMMyyyy") & ".sql")
+        ' The program runs from its build output (as start.sh runs it) and writes its SQL text into the
+        ' File folder shipped there.
+        Dim bin As String = IO.Path.GetDirectoryName(GetType(FrmBackupRestore).Assembly.Location)
+        Dim sf As String = IO.Path.Combine(bin, "File", "AllWELTEVIK_" & Now.ToString("ddMMyyyy") & ".sql")
         If IO.File.Exists(sf) Then IO.File.Delete(sf)
-        Run(Sub()
-                Dim frm As New FrmBackupRestore
-                frm.Show()
-                frm.TBoxLokasi.Text = folder
-                frm.BtnOk.PerformClick()
-                frm.Close()
-            End Sub)
+        Dim here As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = bin
+        Try
+            Run(Sub()
+                    Dim frm As New FrmBackupRestore
+                    frm.Show()
+                    frm.TBoxLokasi.Text = folder
+                    frm.BtnOk.PerformClick()
+                    frm.Close()
+                End Sub)
+        Finally
+            Environment.CurrentDirectory = here
+        End Try
         Assert.Contains(Messages, Function(m) m.Contains("SELESAI, Backup Database : "))
         Dim text As String = IO.File.ReadAllText(sf)
         Assert.Contains("CREATE TABLE `user`", text)
