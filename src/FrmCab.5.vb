@@ -28,30 +28,30 @@ Partial Public Class FrmCab
 #Region "Event Control"
 
     Private Sub GridStore_AfterRowActivate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridStore.AfterRowActivate
-        If Not GridStore.ActiveRow.Cells("Nama Sbu").Text = "" Then
+        If Not GridStore.ActiveRow.Cells("Branch").Text = "" Then
             Select Case TabCtrl.ActiveTab.Key
                 Case PBAddr
                     Dim sparsi As String
-                    sparsi = GridStore.ActiveRow.Cells("KODE").Text
+                    sparsi = GridStore.ActiveRow.Cells("CbgInit").Text
                     TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = True
                     TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = True
-                    KODE = GridStore.ActiveRow.Cells("KODE").Text
-                    TBoxNama.Text = GridStore.ActiveRow.Cells("Nama Sbu").Text
+                    KODE = GridStore.ActiveRow.Cells("CbgInit").Text
+                    TBoxNama.Text = GridStore.ActiveRow.Cells("Branch").Text
                     TBoxKode.Text = KODE
                     seabut = TBoxNama.Text
-                    TGLDIB = GridStore.ActiveRow.Cells("TGLDIB").Value
-                    KACAB = GridStore.ActiveRow.Cells("Nama Cabang").Text
-                    NPWP = GridStore.ActiveRow.Cells("Nomor NPWP").Text
-                    NOFPKP = GridStore.ActiveRow.Cells("Nomor PKP").Text
-                    TGLFPKP = GridStore.ActiveRow.Cells("Tanggal PKP").Value
+                    TGLDIB = GridStore.ActiveRow.Cells("CbgCreateDt").Value
+                    KACAB = GridStore.ActiveRow.Cells("CbgPKP").Text
+                    NPWP = GridStore.ActiveRow.Cells("CbgNPWP").Text
+                    NOFPKP = GridStore.ActiveRow.Cells("Region").Text
+                    TGLFPKP = GridStore.ActiveRow.Cells("CbgTgl").Value
                     ALAMAT = GridStore.ActiveRow.Cells("Alamat").Text
                     KOTA = GridStore.ActiveRow.Cells("KOTA").Text
-                    KODEPOS = GridStore.ActiveRow.Cells("Kode Pos").Text
-                    PHONE = GridStore.ActiveRow.Cells("No. Telp").Text
-                    FAX = GridStore.ActiveRow.Cells("No. Faxs").Text
-                    WEBSITE = GridStore.ActiveRow.Cells("WEBSITE").Text
-                    EMAIL = GridStore.ActiveRow.Cells("EMAIL").Text
-                    MEMO = GridStore.ActiveRow.Cells("KETERANGAN").Text
+                    KODEPOS = GridStore.ActiveRow.Cells("CbgPosKota").Text
+                    PHONE = GridStore.ActiveRow.Cells("CbgClosing").Text
+                    FAX = GridStore.ActiveRow.Cells("Fax").Text
+                    WEBSITE = GridStore.ActiveRow.Cells("CbgPaper").Text
+                    EMAIL = GridStore.ActiveRow.Cells("e-mail").Text
+                    MEMO = GridStore.ActiveRow.Cells("CbgRem").Text
                     DTPtgl.Value = TGLDIB
                     TBoxKacab.Text = KACAB
                     TBoxNpwp.Text = NPWP
@@ -74,7 +74,7 @@ Partial Public Class FrmCab
                     Else
                     End If
                 Case PBSubSbu
-                    PtampilAddr(GridStore.ActiveRow.Cells("KODE").Text)
+                    PtampilAddr(GridStore.ActiveRow.Cells("CbgInit").Text)
             End Select
         End If
     End Sub
@@ -99,7 +99,7 @@ Partial Public Class FrmCab
             Dim hapus As Integer
             Dim conhps As New MySqlConnection
             Dim wot As String
-            wot = GridStore.ActiveRow.Cells("KODE").Text
+            wot = GridStore.ActiveRow.Cells("CbgInit").Text
             hapus = GridAddr.ActiveRow.Cells("Index").Value
 
             conhps = Kpgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)

@@ -190,6 +190,31 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub BranchPickedInTheListIsShownAndSaved()
+        Assert.True(Login())
+        Sql("DELETE FROM rekanan WHERE kode = @p0", "TB03")
+        Sql("INSERT INTO rekanan (kode, nama, id_cab, kota) VALUES (@p0, 'Cabang Tiga', 'KD3', 'Solo')", "TB03")
+        Dim kode As String = "", kacab As String = "", kota As String = ""
+        Run(Sub()
+                Dim frm As New FrmCab
+                frm.Show()
+                ' The branch list's SQL is hidden: the row goes into the list as Ptampil puts a read one.
+                frm.DTBra.Rows.Add(2, "TB03", "Cabang Tiga", "KD3", "", "", Now.Date, "", "Solo", "", "", "", "", "", "", Now.Date)
+                frm.GridStore.Rows(0).Activate()
+                kode = frm.TBoxKode.Text
+                kacab = frm.TBoxKacab.Text
+                kota = frm.TBoxKota.Text
+                frm.TBoxNama.Text = "Cabang Tiga Baru"
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal("TB03", kode)
+        Assert.Equal("KD3", kacab)
+        Assert.Equal("Solo", kota)
+        Assert.Equal("Cabang Tiga Baru", Sql("SELECT nama FROM rekanan WHERE kode = @p0", "TB03"))
+    End Sub
+
+    <Fact>
     Public Sub BranchEmptyNameIsMarkedAndNotSaved()
         Assert.True(Login())
         Sql("DELETE FROM rekanan WHERE kode = @p0", "TB02")
