@@ -64,6 +64,8 @@ Public Class AdminTests
                 ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
+        ' The pick puts the user's shutdown (the table's default) into its box without an error box.
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("sql err"))
         Assert.Equal("Renamed User", Sql("SELECT usrname FROM `user` WHERE usrid = @p0", "tuser2"))
         Run(Sub()
                 AnswerWith("OK")
@@ -188,6 +190,31 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub BranchPickedInTheListIsShownAndSaved()
+        Assert.True(Login())
+        Sql("DELETE FROM rekanan WHERE kode = @p0", "TB03")
+        Sql("INSERT INTO rekanan (kode, nama, id_cab, kota) VALUES (@p0, 'Cabang Tiga', 'KD3', 'Solo')", "TB03")
+        Dim kode As String = "", kacab As String = "", kota As String = ""
+        Run(Sub()
+                Dim frm As New FrmCab
+                frm.Show()
+                ' The branch list's SQL is hidden: the row goes into the list as Ptampil puts a read one.
+                frm.DTBra.Rows.Add(2, "TB03", "Cabang Tiga", "KD3", "", "", Now.Date, "", "Solo", "", "", "", "", "", "", Now.Date)
+                frm.GridStore.Rows(0).Activate()
+                kode = frm.TBoxKode.Text
+                kacab = frm.TBoxKacab.Text
+                kota = frm.TBoxKota.Text
+                frm.TBoxNama.Text = "Cabang Tiga Baru"
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal("TB03", kode)
+        Assert.Equal("KD3", kacab)
+        Assert.Equal("Solo", kota)
+        Assert.Equal("Cabang Tiga Baru", Sql("SELECT nama FROM rekanan WHERE kode = @p0", "TB03"))
+    End Sub
+
+    <Fact>
     Public Sub BranchEmptyNameIsMarkedAndNotSaved()
         Assert.True(Login())
         Sql("DELETE FROM rekanan WHERE kode = @p0", "TB02")
@@ -261,18 +288,24 @@ Public Class AdminTests
         Assert.True(Login())
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath, "admin-backup-test")
         IO.Directory.CreateDirectory(folder)
-        ' The program writes its SQL text into the File folder beside where it runs.
-        Dim fileDir As String = IO.Path.Combine(Environment.CurrentDirectory, "File")
-        IO.Directory.CreateDirectory(fileDir)
-        Dim sf As String = IO.Path.Combine(fileDir, "AllWELTEVIK_" & Now.ToString("ddMMyyyy") & ".sql")
+        ' The program runs from its build output (as start.sh runs it) and writes its SQL text into the
+        ' File folder shipped there.
+        Dim bin As String = IO.Path.GetDirectoryName(GetType(FrmBackupRestore).Assembly.Location)
+        Dim sf As String = IO.Path.Combine(bin, "File", "AllWELTEVIK_" & Now.ToString("ddMMyyyy") & ".sql")
         If IO.File.Exists(sf) Then IO.File.Delete(sf)
-        Run(Sub()
-                Dim frm As New FrmBackupRestore
-                frm.Show()
-                frm.TBoxLokasi.Text = folder
-                frm.BtnOk.PerformClick()
-                frm.Close()
-            End Sub)
+        Dim here As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = bin
+        Try
+            Run(Sub()
+                    Dim frm As New FrmBackupRestore
+                    frm.Show()
+                    frm.TBoxLokasi.Text = folder
+                    frm.BtnOk.PerformClick()
+                    frm.Close()
+                End Sub)
+        Finally
+            Environment.CurrentDirectory = here
+        End Try
         Assert.Contains(Messages, Function(m) m.Contains("SELESAI, Backup Database : "))
         Dim text As String = IO.File.ReadAllText(sf)
         Assert.Contains("CREATE TABLE `user`", text)
