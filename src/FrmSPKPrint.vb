@@ -290,6 +290,9 @@ Public Class FrmSPKPrint
 
                 rowitem("Mtr_Bahan") = IIf(IsDBNull(MyData("PJGBahanproduksi")), "", MyData("PJGBahanproduksi"))
                 rowitem("Opsi_Bahan") = IIf(IsDBNull(MyData("OpsiBahan")), "", MyData("OpsiBahan"))
+                rowitem("NAMA") = rowitem("Co_No")
+                rowitem("Sub_Material") = ""
+                rowitem("HasilBahan") = IIf(IsDBNull(MyData("HasilBahan")), "", MyData("HasilBahan"))
 
                 DSProduksi1.Tables("SPK_TEMP").Rows.Add(rowitem)
             Loop
@@ -299,20 +302,20 @@ Public Class FrmSPKPrint
             If DSProduksi1.Tables("SPK_TEMP").Rows.Count > 0 Then
 
                 If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
-                    sqlselect = "SELECT spk_produksitempsub.Co_No,spk_produksitempsub.No,spk_produksitempsub.ProCode as SubProCode,spk_produksitempsub.ProName as SubNamaProduk ,spk_produksitempsub.Qty as SubQty,spk_produksitempsub.Unit as SubUnitProduk,spk_produksitempsub.Itm_Mat_Code as SubItemCode,spk_produksitempsub.Itm_Mat_Name as SubItemName,spk_produksitempsub.ToMat as SubToMat,spk_produksitempsub.Unit_Mat as SubToUnit FROM " & SvrDB_ & ".spk_produksitempsub"
+                    sqlselect = "SELECT spk_produksitempsub.Co_No,spk_produksitempsub.No,spk_produksitempsub.No_SO,spk_produksitempsub.ProCode as SubProCode,spk_produksitempsub.ProName as SubNamaProduk ,spk_produksitempsub.Qty as SubQty,spk_produksitempsub.Unit as SubUnitProduk,spk_produksitempsub.Itm_Mat_Code as SubItemCode,spk_produksitempsub.Itm_Mat_Name as SubItemName,spk_produksitempsub.ToMat as SubToMat,spk_produksitempsub.Unit_Mat as SubToUnit FROM " & SvrDB_ & ".spk_produksitempsub"
                 Else
-                    sqlselect = "SELECT spk_produksitempsub.Co_No,spk_produksitempsub.No,spk_produksitempsub.ProCode as SubProCode,spk_produksitempsub.ProName as SubNamaProduk ,spk_produksitempsub.Qty as SubQty,spk_produksitempsub.Unit as SubUnitProduk,spk_produksitempsub.Itm_Mat_Code as SubItemCode,spk_produksitempsub.Itm_Mat_Name as SubItemName,spk_produksitempsub.ToMat as SubToMat,spk_produksitempsub.Unit_Mat as SubToUnit FROM " & SvrDB_ & ".spk_produksitempsub where Co_No between @No1 and @No2"
+                    sqlselect = "SELECT spk_produksitempsub.Co_No,spk_produksitempsub.No,spk_produksitempsub.No_SO,spk_produksitempsub.ProCode as SubProCode,spk_produksitempsub.ProName as SubNamaProduk ,spk_produksitempsub.Qty as SubQty,spk_produksitempsub.Unit as SubUnitProduk,spk_produksitempsub.Itm_Mat_Code as SubItemCode,spk_produksitempsub.Itm_Mat_Name as SubItemName,spk_produksitempsub.ToMat as SubToMat,spk_produksitempsub.Unit_Mat as SubToUnit FROM " & SvrDB_ & ".spk_produksitempsub where Co_No between @No1 and @No2"
                 End If
 
                 MyData = F_Cmd(sqlselect, Mysql).ExecuteReader
-                Dim intII As Integer
+                Dim intII As String
                 Dim strSubPCode As String
                 Do While MyData.Read
                     intII = IIf(IsDBNull(MyData("Co_No")), 0, MyData("Co_No"))
                     strSubPCode = IIf(IsDBNull(MyData("SubProCode")), "", MyData("SubProCode"))
                     ' Sub rows whose Co_No has no row in SPK_TEMP match nothing and are dropped. A
                     ' NULL Co_No is looked up as 0.
-                    Dim RowP() As DataRow = DSProduksi1.Tables("SPK_TEMP").Select("Co_No= " & intII, "")
+                    Dim RowP() As DataRow = DSProduksi1.Tables("SPK_TEMP").Select("Co_No= '" & intII & "'", "")
                     ' Only the first SPK_TEMP row for this order is touched, because both branches
                     ' leave the loop. When an order has several sub rows, each one overwrites
                     ' No_PO and Unit_name, so the last sub row read wins. Sub_PCode is overwritten
@@ -351,7 +354,7 @@ Public Class FrmSPKPrint
                     Do While MyData.Read
                         intII = IIf(IsDBNull(MyData("Co_No")), 0, MyData("Co_No"))
                         Dim strItemCode As String = IIf(IsDBNull(MyData("Mat_Code")), "", MyData("Mat_Code"))
-                        Dim RowL() As DataRow = DSProduksi1.Tables("SPK_TEMP").Select("Co_No= " & intII, "")
+                        Dim RowL() As DataRow = DSProduksi1.Tables("SPK_TEMP").Select("Co_No= '" & intII & "'", "")
                         For intZ As Integer = 0 To RowL.Length - 1
                             Dim Rowd As DataRow = RowL(intZ)
                             ' Each recognised material code appends its label, a comma and the
@@ -523,8 +526,8 @@ Public Class FrmSPKPrint
                         Dim strSubQty As Integer = IIf(IsDBNull(MyData("SubQty")), 0, MyData("SubQty"))
                         Dim strSubUnit As Integer = IIf(IsDBNull(MyData("Unit")), 0, MyData("Unit"))
                         Dim strItemCode As String = IIf(IsDBNull(MyData("Itm_Mat_Code")), "", MyData("Itm_Mat_Code"))
-                        Dim strToItem As String = IIf(IsDBNull(MyData("ToItem")), "", MyData("ToItem"))
-                        Dim strUnitItem As String = IIf(IsDBNull(MyData("UnitItem")), "", MyData("UnitItem"))
+                        Dim strToItem As String = IIf(IsDBNull(MyData("SubToitem")), "", MyData("SubToitem"))
+                        Dim strUnitItem As String = IIf(IsDBNull(MyData("SubUnititem")), "", MyData("SubUnititem"))
 
                         ' Rows are picked by matching their NAMA column against the order number
                         ' as text, with no wildcard, so only an exact text match counts. The
@@ -550,10 +553,10 @@ Public Class FrmSPKPrint
                     MyData.Close()
 
                     If TBoxNo1.Text.Trim = "" Or TBoxNo2.Text.Trim = "" Then
-                        sqlselect = "Select spk_produksitemp.co_no,spk_produksitemp.No,spk_produksitemp.Pro_Code,spk_produksitemp.Pro_Name Unit,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.ToItem,spk_produksiTempMat.UnitItem " _
+                        sqlselect = "Select spk_produksitemp.co_no,spk_produksitemp.No,spk_produksitemp.Pro_Code,spk_produksitemp.Pro_Name Unit,spk_produksitemp.Tanggal,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.ToItem,spk_produksiTempMat.UnitItem " _
                             & "From " & SvrDB_ & ".spk_produksiTempMat Join " & SvrDB_ & ".spk_produksitemp ON spk_produksiTempMat.Co_No=spk_produksiTemp.Co_No"
                     Else
-                        sqlselect = "Select spk_produksitemp.co_no,spk_produksitemp.No,spk_produksitemp.Pro_Code,spk_produksitemp.Pro_Name Unit,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.ToItem,spk_produksiTempMat.UnitItem " _
+                        sqlselect = "Select spk_produksitemp.co_no,spk_produksitemp.No,spk_produksitemp.Pro_Code,spk_produksitemp.Pro_Name Unit,spk_produksitemp.Tanggal,spk_produksiTempMat.Itm_Mat_Code,spk_produksiTempMat.Itm_Mat_Name,spk_produksiTempMat.ToItem,spk_produksiTempMat.UnitItem " _
                             & "From " & SvrDB_ & ".spk_produksiTempMat Join " & SvrDB_ & ".spk_produksitemp ON spk_produksiTempMat.Co_No=spk_produksiTemp.Co_No " _
                             & "Where spk_produksitemp.Co_No between @No1 and @No2"
                     End If
@@ -577,7 +580,7 @@ Public Class FrmSPKPrint
 
                         End Try
 
-                        Dim RowD() As DataRow = DSProduksi1.Tables("SPK_TEMP").Select("Co_No= " & intII, "")
+                        Dim RowD() As DataRow = DSProduksi1.Tables("SPK_TEMP").Select("Co_No= '" & intII & "'", "")
                         For intZ As Integer = 0 To RowD.Length - 1
                             Dim Rowe As DataRow = RowD(intZ)
                             ' Rows are dispatched first by material name and then by item code.
