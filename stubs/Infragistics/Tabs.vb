@@ -87,7 +87,8 @@ Namespace Infragistics.Win.UltraWinTabControl
             Dim pc = tab.TabPage
             If pc Is Nothing OrElse tab.Page Is Nothing OrElse pc.Parent Is tab.Page Then Return
             If pc.Parent IsNot Nothing AndAlso pc.Parent IsNot Me Then Return
-            pc.Dock = WF.DockStyle.Fill
+            ' At its designer size: docked while the new TabPage is still unsized, its anchored controls would drift.
+            pc.Location = Drawing.Point.Empty
             tab.Page.Controls.Add(pc)
             pc.Visible = True
         End Sub
