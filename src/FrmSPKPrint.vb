@@ -520,11 +520,11 @@ Public Class FrmSPKPrint
                     Do While MyData.Read
                         intII = IIf(IsDBNull(MyData("Co_No")), 0, MyData("Co_No"))
                         Dim strSubNo As String = IIf(IsDBNull(MyData("ProCode")), "", MyData("ProCode"))
-                        ' SubQty and Unit are converted to Integer. A non-numeric value throws,
-                        ' which the outer Catch reports, and the remaining queries for this
-                        ' preview are then skipped.
+                        ' SubQty is converted to Integer and Unit is read as text. A non-numeric
+                        ' SubQty throws, which the outer Catch reports, and the remaining queries
+                        ' for this preview are then skipped.
                         Dim strSubQty As Integer = IIf(IsDBNull(MyData("SubQty")), 0, MyData("SubQty"))
-                        Dim strSubUnit As Integer = IIf(IsDBNull(MyData("Unit")), 0, MyData("Unit"))
+                        Dim strSubUnit As String = IIf(IsDBNull(MyData("Unit")), "", MyData("Unit"))
                         Dim strItemCode As String = IIf(IsDBNull(MyData("Itm_Mat_Code")), "", MyData("Itm_Mat_Code"))
                         Dim strToItem As String = IIf(IsDBNull(MyData("SubToitem")), "", MyData("SubToitem"))
                         Dim strUnitItem As String = IIf(IsDBNull(MyData("SubUnititem")), "", MyData("SubUnititem"))
