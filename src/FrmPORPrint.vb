@@ -233,14 +233,14 @@ Public Class FrmPORPrint
                 BarisBaru(22) = IIf(IsDBNull(Dr1.GetDecimal("pur2jumlah")), 0, Dr1.GetDecimal("pur2jumlah")) 'pur2jumlah
                 BarisBaru(24) = IIf(IsDBNull(Dr1.Item("pur2sisahari")), "", Dr1.Item("pur2sisahari"))
                 BarisBaru(25) = IIf(IsDBNull(Dr1.GetDecimal("brgjmlstok")), 0, Dr1.GetDecimal("brgjmlstok")) 'stok
-                BarisBaru(26) = BarisBaru(231) * BarisBaru(22)
                 BarisBaru(27) = IIf(IsDBNull(Dr1.GetDecimal("pur2hrgsatuan")), 0, Dr1.GetDecimal("pur2hrgsatuan")) 'hrgsatuan
+                BarisBaru(26) = BarisBaru(27) * BarisBaru(22)
                 BarisBaru(29) = IIf(IsDBNull(Dr1.GetDecimal("pur2hargaM")), 0, Dr1.GetDecimal("pur2hargaM")) 'hrgM
                 BarisBaru(31) = IIf(IsDBNull(Dr1.GetDecimal("pur2disc1")), 0, Dr1.GetDecimal("pur2disc1")) 'disc1
                 BarisBaru(32) = IIf(IsDBNull(Dr1.GetDecimal("pur2disc2")), 0, Dr1.GetDecimal("pur2disc2")) 'disc2
                 BarisBaru(33) = IIf(IsDBNull(Dr1.GetDecimal("brgsatuan")), 0, Dr1.GetDecimal("brgsatuan")) 'brgsatuan
                 BarisBaru(237) = f_codecurr & IIf(IsDBNull(Dr1.GetDecimal("trkd2nilai")), "", Dr1.GetDecimal("trkd2nilai")) 'trkd2nilai
-                nomor = IIf(IsDBNull(Dr1("c226")), 0, Dr1("c226"))
+                nomor = IIf(IsDBNull(Dr1("trkd2nilai")), 0, Dr1("trkd2nilai"))
                 ' The words are recomputed only when the value changes from the previous row, so
                 ' consecutive equal values reuse the text. nomor2 starts at 0, so leading rows
                 ' whose value is 0 get an empty string.

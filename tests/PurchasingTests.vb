@@ -217,6 +217,42 @@ Public Class PurchasingTests
             End Sub)
     End Sub
 
+    ' ---------------------------------------------------------------- FrmPORPrint
+
+    <Fact>
+    Public Sub PurchaseRequestPrintPreviewsTheLinesOfTwoNumbers()
+        Const hapus As String = "DELETE FROM po_rd2 WHERE pur2porr IN ('PR-40B-1', 'PR-40B-2'); DELETE FROM po_r WHERE trnomor IN ('PR-40B-1', 'PR-40B-2');" &
+            "DELETE FROM brg WHERE ID_brg IN (940401, 940402); DELETE FROM sup WHERE supkode='SUP-40B'"
+        Sql(hapus)
+        Sql("INSERT INTO sup (supkode, supnama) VALUES ('SUP-40B', 'Toko Kertas');" &
+            "INSERT INTO brg (ID_brg, brgkode, brgnama) VALUES (940401, 'BRG-40B-1', 'Kertas HVS'), (940402, 'BRG-40B-2', 'Tinta Hitam');" &
+            "INSERT INTO po_r (trnomor, trtanggal, pursupnomor, trkd2nilai) VALUES ('PR-40B-1', '2024-05-02', 'SUP-40B', 3750), ('PR-40B-2', '2024-05-03', 'SUP-40B', 5000);" &
+            "INSERT INTO po_rd2 (pur2porr, pur2brgkode, pur2jumlah, pur2hrgsatuan) VALUES ('PR-40B-1', 'BRG-40B-1', 2, 1500), ('PR-40B-1', 'BRG-40B-2', 3, 250), ('PR-40B-2', 'BRG-40B-1', 4, 1250)")
+        Try
+            Run(Sub()
+                    Dim frm = OpenMdiChild(Of FrmPOR)(main)
+                    ClickManagerToolAt(frm, 3)
+                    Dim prn = NewestMdiChild(Of FrmPORPrint)(main)
+                    prn.TBoxNo1.Text = "PR-40B-1"
+                    RaiseKeyUp(prn.TBoxNo1, Keys.Enter)
+                    prn.TBoxNo2.Text = "PR-40B-2"
+                    RaiseKeyUp(prn.TBoxNo2, Keys.Enter)
+                    prn.BtnPreview.PerformClick()
+                    Dim rows = ReportTable(prn.CRptV, "cerdetP").Rows.Cast(Of DataRow).ToList
+                    Assert.Equal(New String() {"PR-40B-1", "PR-40B-1", "PR-40B-2"}, rows.Select(Function(r) CStr(r(226))).ToArray)
+                    ' The line amount is quantity times unit price; the request's amount is printed and spelled out.
+                    Assert.Equal(New Decimal() {3000, 750, 5000}, rows.Select(Function(r) CDec(r(26))).ToArray)
+                    Assert.Equal(New Decimal() {3750, 3750, 5000}, rows.Select(Function(r) CDec(r(237))).ToArray)
+                    Assert.Equal(New Long() {3750, 3750, 5000}, rows.Select(Function(r) CLng(r(241))).ToArray)
+                    Assert.Equal("Tiga Ribu Tujuh Ratus Lima Puluh Rupiah", CStr(rows(0)(240)))
+                    prn.Close()
+                    frm.Close()
+                End Sub)
+        Finally
+            Sql(hapus)
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- FrmPerlunasanPOPrint
 
     <Fact>
