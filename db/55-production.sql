@@ -62,7 +62,7 @@ CREATE TABLE IF NOT EXISTS tbsmbahan (
   Periode VARCHAR(10),
   NoTrm VARCHAR(30) DEFAULT '-'
 );
--- FTampilProduk (its queries quote the names SQL-Server style: [04a_m_item], [05a_m_sales]).
+-- FTampilProduk (an item by code, or by name for "nabar"; a service for "Jasa").
 CREATE TABLE IF NOT EXISTS `04a_m_item` (
   sm_itemcode VARCHAR(30) NOT NULL PRIMARY KEY,
   sm_itemdesc VARCHAR(100),

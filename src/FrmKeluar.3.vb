@@ -4,7 +4,7 @@ Partial Public Class FrmKeluar
     Inherits System.Windows.Forms.Form
 
     Dim AddB As String = "save", AddD As String = "delete", asesor As String = "asesor", mutasi As String = "mutasi", Fbacahdata As Boolean, FormCaption As String = ""
-    Dim Ntrno, path, cket, cno1, KokB As String, Tgllalu As Date, Ds2, Ds8, Ds9 As New DataTable, Ufull As Boolean
+    Dim Ntrno As String, path As String = "", cket, cno1, KokB As String, Tgllalu As Date, Ds2, Ds8, Ds9 As New DataTable, Ufull As Boolean
 
     ''' <summary>
     ''' Returns True when no header row matches the number; the posted lines are then loaded from
@@ -23,7 +23,7 @@ Partial Public Class FrmKeluar
 
         Me.Cursor = Cursors.WaitCursor
         con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-        strsql = "Select " & asesor & ",INPUTUSER,tgl_trkeluar,koreksi,ket,no1,jkeluar,no2,trno,[path],keke,ke1 from " & mutasi & " where trno=@trno"
+        strsql = "Select " & asesor & ",INPUTUSER,tgl_trkeluar,koreksi,ket,no1,jkeluar,no2,trno,`path`,keke,ke1 from " & mutasi & " where trno=@trno"
 
         Dim dr As MySqlDataReader
         ' Only a matching header row clears this flag; it picks the branch below and is the return
@@ -87,7 +87,7 @@ Partial Public Class FrmKeluar
             Loop
             dr.Close()
             If Fbaru = True Then
-                strsql = "Select " & asesor & ",INPUTUSER,tgl_trkeluar,koreksi,ket,no1,jkeluar,no2,trno,[path],keke,ke1 from " & mutasi + "_ok where trno=@trno"
+                strsql = "Select " & asesor & ",INPUTUSER,tgl_trkeluar,koreksi,ket,no1,jkeluar,no2,trno,`path`,keke,ke1 from " & mutasi + "_ok where trno=@trno"
                 cmd = New MySqlCommand(strsql, con)
                 cmd.Parameters.AddWithValue("@trno", strtrno)
                 dr = cmd.ExecuteReader
@@ -122,10 +122,10 @@ Partial Public Class FrmKeluar
 
                 If path.ToLower = "pembelian" Or path.ToLower.ToLower = "pengadaan" Then
                     If path.ToLower = "pembelian" Then
-                        strsql = "Select " & asesor & ",INPUTUSER,tgl_trkeluar,koreksi,ket,no1,jkeluar,no2,trno,[path],keke,ke1 from " & mutasi + "_ok where trno=@trno"
+                        strsql = "Select " & asesor & ",INPUTUSER,tgl_trkeluar,koreksi,ket,no1,jkeluar,no2,trno,`path`,keke,ke1 from " & mutasi + "_ok where trno=@trno"
                     End If
                     If path.ToLower = "pengadaan" Then
-                        strsql = "Select " & asesor & ",INPUTUSER,tgl_trkeluar,koreksi,ket,no1,jkeluar,no2,trno,[path],keke,ke1 from " & mutasi + "_ok where trno=@trno"
+                        strsql = "Select " & asesor & ",INPUTUSER,tgl_trkeluar,koreksi,ket,no1,jkeluar,no2,trno,`path`,keke,ke1 from " & mutasi + "_ok where trno=@trno"
                     End If
                     cmd = New MySqlCommand(strsql, con)
                     ' Source lines are read by no1, not by this document's number.

@@ -7,20 +7,20 @@ Partial Class FrmSM
     Dim cmd As MySql.Data.MySqlClient.MySqlCommand
     Dim Sqls As String
     ''' <summary>
-    ''' strjns picks the table: "Barang" reads items and "Jasa" reads services. The matched
-    ''' description is left in Sqls.
+    ''' strjns picks the table: "Jasa" reads services, any other kind reads items (by name for
+    ''' "nabar", else by code). The matched description is returned and left in Sqls.
     ''' </summary>
     Public Function FTampilProduk(ByVal stritem As String, ByVal strjns As String) As String
         Me.Cursor = Cursors.WaitCursor
         conn = cc.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Sqls = ""
 
-        If strjns = "Barang" Then
-            sql = "select sm_itemcode as Itemcode, sm_itemdesc as Description from [04a_m_item] where sm_itemcode=@stritem"
+        If strjns <> "Jasa" Then
+            sql = "select sm_itemcode as Itemcode, sm_itemdesc as Description from `04a_m_item` where " & IIf(strjns = "nabar", "sm_itemdesc", "sm_itemcode") & "=@stritem"
         End If
 
         If strjns = "Jasa" Then
-            sql = "select sl_code as Itemcode, sl_type as Description from [05a_m_sales] where sl_code=@stritem"
+            sql = "select sl_code as Itemcode, sl_type as Description from `05a_m_sales` where sl_code=@stritem"
         End If
 
         Dim r As MySql.Data.MySqlClient.MySqlDataReader
@@ -34,7 +34,7 @@ Partial Class FrmSM
             ' When several rows match, the last row read wins. With no match, both values stay
             ' empty strings.
             While r.Read
-                vConst = IIf(IsDBNull(r("Remarks")) = True, "", r("Remarks"))
+                vConst = IIf(IsDBNull(r("Description")) = True, "", r("Description"))
                 Sqls = IIf(IsDBNull(r("Description")) = True, "", r("Description"))
             End While
             r.Close()

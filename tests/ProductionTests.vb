@@ -119,6 +119,29 @@ Public Class ProductionTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SupplyMaterialItemCodeTypedIntoALineFillsItsName()
+        Sql("DELETE FROM `04a_m_item` WHERE sm_itemcode='SMB41'")
+        Sql("INSERT INTO `04a_m_item` (sm_itemcode, sm_itemdesc) VALUES ('SMB41', 'Kain Uji 41')")
+        Try
+            Run(Sub()
+                    Dim frm = OpenMdiChild(Of FrmSM)(main)
+                    ' Opening shows the hidden lookups' boxes (README); nothing after that may.
+                    Dim opened = Messages.Count
+                    ' Enter on the empty grid starts a line with its item code cell active.
+                    RaiseKeyUp(frm.GridSM, Keys.Enter)
+                    frm.GridSM.ActiveCell.Value = "SMB41"
+                    RaiseKeyUp(frm.GridSM, Keys.Enter)
+                    Assert.Empty(Messages.Skip(opened))
+                    Assert.Equal("SMB41", frm.DTSM.Rows(0)("idbarang"))
+                    Assert.Equal("Kain Uji 41", frm.DTSM.Rows(0)("nabar"))
+                    frm.Close()
+                End Sub)
+        Finally
+            Sql("DELETE FROM `04a_m_item` WHERE sm_itemcode='SMB41'")
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- FrmSMPrint
 
     <Fact>
@@ -259,6 +282,34 @@ Public Class ProductionTests
                 prt.Close()
                 frm.Close()
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GoodsOutNumberF4LoadsTheDocumentAndAnUnknownNumberClearsTheForm()
+        Sql("DELETE FROM mutasi WHERE trno IN ('KLT41A', 'KLT41X')")
+        Sql("INSERT INTO mutasi (trno, asesor, INPUTUSER, tgl_trkeluar, ket, no1, no2, `path`) VALUES ('KLT41A', 'adm', 'adm', '2024-07-03', 'keluar uji', 'PO41', 'SJ41', 'paket')")
+        Try
+            Run(Sub()
+                    Dim frm = OpenMdiChild(Of FrmKeluar)(main)
+                    ' Opening shows the hidden lookups' boxes (README); nothing after that may.
+                    Dim opened = Messages.Count
+                    frm.TBoxNo.Text = "KLT41X"
+                    RaiseKeyUp(frm.TBoxNo, Keys.F4)
+                    Assert.Empty(Messages.Skip(opened))
+                    Assert.Equal("", frm.TBoxNo.Text)
+                    frm.TBoxNo.Text = "KLT41A"
+                    RaiseKeyUp(frm.TBoxNo, Keys.F4)
+                    Assert.Empty(Messages.Skip(opened))
+                    Assert.Equal("KLT41A", frm.TBoxNo.Text)
+                    Assert.Equal(New Date(2024, 7, 3), frm.DtpTgl.Value.Date)
+                    Assert.Equal("keluar uji", frm.TBoxKet.Text)
+                    Assert.Equal("PO41", frm.TBoxNo1.Text)
+                    Assert.Equal("SJ41", frm.TBoxPO.Text)
+                    frm.Close()
+                End Sub)
+        Finally
+            Sql("DELETE FROM mutasi WHERE trno='KLT41A'")
+        End Try
     End Sub
 
     ' ---------------------------------------------------------------- FrmKeluarPrint
