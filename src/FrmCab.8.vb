@@ -91,7 +91,7 @@ Partial Public Class FrmCab
     Private Sub TabCtrl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabCtrl.Click
 
         Select Case TabCtrl.ActiveTab.Key
-            Case "First"
+            Case "addr"
                 ' This needs an active row in GridStore, and cell positions are fixed by index.
                 Dim strKode As String = GridStore.ActiveRow.Cells(0).Text
                 TBarMgr.Tools("BttnZoom").SharedProps.Enabled = True
@@ -141,7 +141,7 @@ Partial Public Class FrmCab
                     TBarMgr.Tools("BttnAddT").SharedProps.Enabled = True
                     Exit Sub
                 End If
-            Case "Second"
+            Case "deliv"
                 PtampilAddr(GridStore.ActiveRow.Cells(0).Text)
         End Select
     End Sub

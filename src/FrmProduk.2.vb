@@ -45,6 +45,7 @@ Partial Public Class FrmProduk
         namaleft = "" : namaleft2 = "" : namaleft3 = "" : stringright = "" : childtext = "" : produk_id = new_id(116706)
         detailid1 = "" : detailid2 = "" : detailid3 = "" : Detailidtop = ""
         ErrProv.Clear()
+        Baru = True
         PRefresh()
         RefreshKat()
     End Sub

@@ -232,6 +232,37 @@ Public Class AdminTests
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM rekanan WHERE kode = @p0", "TB02"))
     End Sub
 
+    ''' <summary>Clicks the tab as a user does: the left button goes down and up on its header.</summary>
+    Private Shared Sub ClickTab(ByVal tabs As Infragistics.Win.UltraWinTabControl.UltraTabControl, ByVal key As String)
+        Dim tc As TabControl = tabs.TabControl
+        Dim r = tc.GetTabRect(tabs.Tabs.ToList.FindIndex(Function(t) t.Key = key))
+        Dim at As New IntPtr((r.Y + r.Height \ 2) << 16 Or (r.X + r.Width \ 2))
+        Dim wndProc = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        wndProc.Invoke(tc, New Object() {Message.Create(tc.Handle, &H201, New IntPtr(1), at)})
+        wndProc.Invoke(tc, New Object() {Message.Create(tc.Handle, &H202, IntPtr.Zero, at)})
+    End Sub
+
+    <Fact>
+    Public Sub BranchTabClickOnlySwitchesThePage()
+        Assert.True(Login())
+        Dim main As FrmMain = Nothing
+        Dim shown As New List(Of String), open As Boolean, errors As New List(Of String)
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmCab)(main)
+                Dim before As Integer = Messages.Count
+                ClickTab(frm.TabCtrl, "Second")
+                shown.Add(frm.TabCtrl.ActiveTab.Key)
+                ClickTab(frm.TabCtrl, "First")
+                shown.Add(frm.TabCtrl.ActiveTab.Key)
+                open = Not frm.IsDisposed AndAlso main.MdiChildren.Contains(frm)
+                errors.AddRange(Messages.Skip(before))
+                main.Close()
+            End Sub)
+        Assert.Equal(New String() {"Second", "First"}, shown)
+        Assert.True(open)
+        Assert.Empty(errors)
+    End Sub
+
     <Fact>
     Public Sub GroupSavedShowsWithItsBranchesOnReload()
         Assert.True(Login())

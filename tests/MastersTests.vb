@@ -376,6 +376,23 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub ProdukFirstProductTypedIntoAFreshFormIsSaved()
+        Assert.True(Login())
+        Sql("DELETE FROM tbproduk_price WHERE no_produk = @p0", "T39P")
+        Dim main As FrmMain = Nothing, typable As Boolean
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmProduk)(main)
+                typable = New Control() {frm.TBoxPProduct, frm.TBoxPNama, frm.CBoxPKat, frm.TBoxPStdu, frm.CBoxPPN}.All(Function(c) c.Enabled)
+                IsiProduk(frm, "T39P", "Paku")
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                main.Close()
+            End Sub)
+        Assert.True(typable)
+        Assert.Contains(Messages, Function(m) m.Contains("T39P Baru Berhasil Disimpan"))
+        Assert.Equal("Paku|T33 Besi|PCS|1", CStr(Sql("SELECT CONCAT_WS('|', nama, kategori, stuan, PPN) FROM tbproduk_price WHERE no_produk = @p0", "T39P")))
+    End Sub
+
+    <Fact>
     Public Sub ProdukKategoriAndTipeSavesWriteTheirTables()
         Assert.True(Login())
         Sql("DELETE FROM ref_jenis_produk WHERE JNS_PROD_NAMA LIKE 'T33%'")
