@@ -103,8 +103,8 @@ Partial Public Class FrmTT
                 Vinfo1 = IIf(IsDBNull(MyReader.Item("RefInfo1")) = True, "", MyReader.Item("RefInfo1"))
                 ' A null RefInfo2 becomes "0", which never equals "C".
                 Dim Vinfo2 As String = IIf(IsDBNull(MyReader.Item("RefInfo2")) = True, 0, MyReader.Item("RefInfo2"))
-                Vbayar = IIf(IsDBNull(MyReader.GetDecimal(11)) = True, 0, MyReader.GetDecimal(11))
-                vjumlah = IIf(IsDBNull(MyReader.GetDecimal(10)) = True, 0, MyReader.GetDecimal(10))
+                Vbayar = IIf(IsDBNull(MyReader.Item("Add2")) = True, 0, MyReader.Item("Add2"))
+                vjumlah = IIf(IsDBNull(MyReader.Item("Add1")) = True, 0, MyReader.Item("Add1"))
                 ' For these codes the stored amount is divided by 1.1 before payments are
                 ' subtracted, e.g. 1100 becomes 1000, and after 400 paid, 600 is shown.
                 If Vinfo2 = "C" And (Vinfo1 = "M" Or Vinfo1 = "S") Then
@@ -116,8 +116,8 @@ Partial Public Class FrmTT
                     i += 1
                     Dim DR As DataRow = DTFak.NewRow
                     DR.Item(0) = i
-                    DR.Item(1) = IIf(IsDBNull(MyReader.GetInt32(7)) = True, 0, MyReader.GetInt32(7))
-                    DR.Item(2) = MyReader.GetDateTime(4)
+                    DR.Item(1) = IIf(IsDBNull(MyReader.Item("TrNo")) = True, 0, MyReader.Item("TrNo"))
+                    DR.Item(2) = MyReader.Item("TrTgl")
                     DR.Item(3) = vjumlah
                     DR.Item(4) = 3
                     DR.Item(5) = FNoUrut()

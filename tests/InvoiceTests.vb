@@ -315,6 +315,35 @@ Public Class InvoiceTests
         Assert.Equal(0, rowsAfter)
     End Sub
 
+    <Fact>
+    Public Sub ReceiptListsTheCustomersOpenInvoice()
+        Assert.True(Login())
+        Sql("DELETE FROM tandaterima WHERE TrNo IN ('T40C-00001-01-00001', 'FJ40C-1')")
+        Sql("DELETE FROM ms_cus WHERE cus_kode = 'M40C'")
+        Sql("INSERT INTO ms_cus (cus_kode, cus_nama, nonaktif) VALUES ('M40C', 'Toko 40C', 0)")
+        Sql("INSERT INTO tandaterima (TrNo, TrTgl, RefCus, RefSls, RefInfo1) VALUES ('T40C-00001-01-00001', '2024-03-04', 'Budi', 'M40C', 'X')")
+        ' The open invoice: amount Add1, paid Add2; Add3 fills the grid's FakPPh, a number.
+        Sql("INSERT INTO tandaterima (TrNo, TrTgl, TrTipe, TrNo1, Add1, Add2, Add3) VALUES ('FJ40C-1', '2024-03-01', 'SALES', 'M40C', 1000, 400, '0')")
+        Dim lines As String() = Nothing
+        Dim loadMessages As String() = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmTT)(main)
+                Dim before As Integer = Messages.Count
+                frm.TBoxNo.Text = "T40C-00001-01-00001"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                lines = frm.DTFak.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("CusNama")) & "|" & CDate(r("FakNo")).ToString("yyyy-MM-dd") & "|" & CDec(r("FakNilai"))).ToArray
+                loadMessages = Messages.Skip(before).ToArray
+                frm.Close()
+                main.Close()
+            End Sub)
+        Sql("DELETE FROM tandaterima WHERE TrNo IN ('T40C-00001-01-00001', 'FJ40C-1')")
+        Sql("DELETE FROM ms_cus WHERE cus_kode = 'M40C'")
+        Assert.Equal({"FJ40C-1|2024-03-01|600.00"}, lines)
+        Assert.Empty(loadMessages)
+    End Sub
+
     ' ---- FrmSample ---------------------------------------------------------------------------------
 
     <Fact>
