@@ -88,18 +88,18 @@ L1:
     End Sub
 
     ''' <summary>
-    ''' Next line number: the highest NOMOR in DTFak plus one, e.g. 1, 2, 5 gives 6; an empty grid
-    ''' gives 1.
+    ''' Next line number: the highest line number (CusKode, column 0) in DTFak plus one, e.g. 1, 2,
+    ''' 5 gives 6; an empty grid gives 1.
     ''' </summary>
     Function FNoUrut() As Integer
         Dim resUrut As Integer = 0
         If Me.GridFak.Rows.Count > 0 Then
 
 
-            ' Sorted descending, so the first row holds the highest NOMOR.
-            Dim rowus As DataRow() = Me.DTFak.Select("", "NOMOR DESC ")
+            ' Sorted descending, so the first row holds the highest line number.
+            Dim rowus As DataRow() = Me.DTFak.Select("", "CusKode DESC ")
             For Each dr As DataRow In rowus
-                resUrut = dr("NOMOR")
+                resUrut = dr("CusKode")
                 Exit For
             Next
         End If

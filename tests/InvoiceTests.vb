@@ -318,12 +318,13 @@ Public Class InvoiceTests
     <Fact>
     Public Sub ReceiptListsTheCustomersOpenInvoice()
         Assert.True(Login())
-        Sql("DELETE FROM tandaterima WHERE TrNo IN ('T40C-00001-01-00001', 'FJ40C-1')")
+        Sql("DELETE FROM tandaterima WHERE TrNo IN ('T40C-00001-01-00001', 'T40C-L1', 'FJ40C-1', 'FJ40C-2')")
         Sql("DELETE FROM ms_cus WHERE cus_kode = 'M40C'")
         Sql("INSERT INTO ms_cus (cus_kode, cus_nama, nonaktif) VALUES ('M40C', 'Toko 40C', 0)")
         Sql("INSERT INTO tandaterima (TrNo, TrTgl, RefCus, RefSls, RefInfo1) VALUES ('T40C-00001-01-00001', '2024-03-04', 'Budi', 'M40C', 'X')")
-        ' The open invoice: amount Add1, paid Add2; Add3 fills the grid's FakPPh, a number.
-        Sql("INSERT INTO tandaterima (TrNo, TrTgl, TrTipe, TrNo1, Add1, Add2, Add3) VALUES ('FJ40C-1', '2024-03-01', 'SALES', 'M40C', 1000, 400, '0')")
+        Sql("INSERT INTO tandaterima (TrNo, TrNoRef, Nomor, Jumlah, TrItem) VALUES ('T40C-L1', 'T40C-00001-01-00001', 'F1', 100, 1)")
+        ' The open invoices: amount Add1, paid Add2; listed after the receipt's line, each numbered by FNoUrut.
+        Sql("INSERT INTO tandaterima (TrNo, TrTgl, TrTipe, TrNo1, Add1, Add2) VALUES ('FJ40C-1', '2024-03-01', 'SALES', 'M40C', 1000, 400), ('FJ40C-2', '2024-02-01', 'SALES', 'M40C', 500, 0)")
         Dim lines As String() = Nothing
         Dim loadMessages As String() = Nothing
         Run(Sub()
@@ -333,14 +334,14 @@ Public Class InvoiceTests
                 Dim before As Integer = Messages.Count
                 frm.TBoxNo.Text = "T40C-00001-01-00001"
                 RaiseKeyUp(frm.TBoxNo, Keys.Enter)
-                lines = frm.DTFak.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("CusNama")) & "|" & CDate(r("FakNo")).ToString("yyyy-MM-dd") & "|" & CDec(r("FakNilai"))).ToArray
+                lines = frm.DTFak.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("CusNama")) & "|" & If(IsDBNull(r("FakNo")), "", CDate(r("FakNo")).ToString("yyyy-MM-dd")) & "|" & CDec(r("FakNilai"))).ToArray
                 loadMessages = Messages.Skip(before).ToArray
                 frm.Close()
                 main.Close()
             End Sub)
-        Sql("DELETE FROM tandaterima WHERE TrNo IN ('T40C-00001-01-00001', 'FJ40C-1')")
+        Sql("DELETE FROM tandaterima WHERE TrNo IN ('T40C-00001-01-00001', 'T40C-L1', 'FJ40C-1', 'FJ40C-2')")
         Sql("DELETE FROM ms_cus WHERE cus_kode = 'M40C'")
-        Assert.Equal({"FJ40C-1|2024-03-01|600.00"}, lines)
+        Assert.Equal({"F1||100.00", "FJ40C-1|2024-03-01|600.00", "FJ40C-2|2024-02-01|500.00"}, lines)
         Assert.Empty(loadMessages)
     End Sub
 
