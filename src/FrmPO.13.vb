@@ -35,6 +35,7 @@ Partial Public Class FrmPO
                 Catch ex As Exception
 
                 End Try
+                If e.Cell.Column.Index = GrdPO.ActiveRow.Cells("Jumlah").Column.Index Then phitung1("Jumlah")
 
             Case GrdPO.ActiveRow.Cells("Total").Column.Index
                 ' phitung1 receives the name of the changed column.

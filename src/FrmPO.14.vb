@@ -45,25 +45,25 @@ Partial Public Class FrmPO
                     ' Cases are matched against the lower-cased column key, so every case label
                     ' must be lower case.
                     Select Case GrdPO.ActiveCell.Column.ToString.ToLower
-                        Case "namabarang"
-                            GrdPO.ActiveRow.Cells("Qty").Activate()
+                        Case "namaitem"
+                            GrdPO.ActiveRow.Cells("Jumlah").Activate()
                             SendKeys.Send("{F4}")
-                        Case "productcode"
+                        Case "kodeitem"
                             Dim xx As Boolean
                             Dim xxx As Integer
                             Dim ffh As String
                             Dim fffh As String
                             Dim cariOrilo As String
                             If GrdPO.ActiveCell.Text.Trim <> "" Then
-                                ffh = GrdPO.ActiveRow.Cells("productcode").Text
+                                ffh = CStr(GrdPO.ActiveRow.Index + 1)
                                 xx = False
-                                fffh = GrdPO.ActiveRow.Cells("Jenis").Text
+                                fffh = GrdPO.ActiveRow.Cells("KodeItem").Text
 
                                 ' Takes the first row whose 1-based number differs from ffh and
-                                ' whose Jenis equals this row's Jenis. ffh is then reused to hold
+                                ' whose KodeItem equals this row's. ffh is then reused to hold
                                 ' that row number for the message.
                                 For xxx = 0 To GrdPO.Rows.Count - 1
-                                    If CStr(xxx + 1) <> ffh And fffh = GrdPO.Rows(xxx).Cells("Jenis").Text Then
+                                    If CStr(xxx + 1) <> ffh And fffh = GrdPO.Rows(xxx).Cells("KodeItem").Text Then
                                         xx = True
                                         ffh = CStr(xxx + 1)
                                         Exit For
@@ -73,8 +73,7 @@ Partial Public Class FrmPO
                                     ' On a duplicate the item fields are cleared and focus stays
                                     ' here, so nothing is looked up or saved.
                                     GrdPO.ActiveCell.Value = ""
-                                    GrdPO.ActiveRow.Cells("ProductID").Value = ""
-                                    GrdPO.ActiveRow.Cells("NamaBarang").Value = ""
+                                    GrdPO.ActiveRow.Cells("NamaItem").Value = ""
 
                                     Dim kek As DialogResult = MessageBox.Show("Barang sudah ada pada nomor " & ffh)
 
@@ -83,108 +82,45 @@ Partial Public Class FrmPO
                                 End If
 
                                 ' An empty or whitespace-only result counts as an unknown product.
-                                ' Otherwise the result becomes the ProductID.
+                                ' Otherwise the line goes on to NamaItem.
                                 cariOrilo = FTampilProduk(GrdPO.ActiveCell.Text, "Satuan1")
                                 If cariOrilo.Trim = "" Then
                                     Dim kek As DialogResult = MessageBox.Show("Barang tidak ada")
                                     GrdPO.ActiveCell.Value = ""
-                                    GrdPO.ActiveRow.Cells("ProductID").Value = ""
-                                    GrdPO.ActiveRow.Cells("NamaBarang").Value = ""
+                                    GrdPO.ActiveRow.Cells("NamaItem").Value = ""
                                     Exit Select
                                 End If
-                                GrdPO.ActiveRow.Cells("ProductID").Value = cariOrilo
-                                GrdPO.ActiveRow.Cells("NamaBarang").Activate()
+                                GrdPO.ActiveRow.Cells("NamaItem").Activate()
                                 SendKeys.Send("{F4}")
                             Else
-                                GrdPO.ActiveRow.Cells("ProductID").Value = ""
-                                GrdPO.ActiveRow.Cells("NamaBarang").Value = ""
-                                GrdPO.ActiveRow.Cells("ProductID").Activate()
+                                GrdPO.ActiveRow.Cells("NamaItem").Value = ""
+                                GrdPO.ActiveRow.Cells("NamaItem").Activate()
                                 SendKeys.Send("{F4}")
                             End If
-                        Case "productid"
-                            Dim xx As Boolean
-                            Dim xxx As Integer
-                            Dim ffh As String
-                            Dim fffh As String
-                            Dim cariOrilo As String
-                            If GrdPO.ActiveCell.Text.Trim <> "" Then
-                                ffh = GrdPO.ActiveRow.Cells("productcode").Text
-                                xx = False
-                                fffh = GrdPO.ActiveRow.Cells("Jenis").Text
-
-                                For xxx = 0 To GrdPO.Rows.Count - 1
-                                    If CStr(xxx + 1) <> ffh And fffh = GrdPO.Rows(xxx).Cells("Jenis").Text Then
-                                        xx = True
-                                        ffh = CStr(xxx + 1)
-                                        Exit For
-                                    End If
-                                Next
-                                If xx = True Then
-                                    GrdPO.ActiveCell.Value = ""
-                                    GrdPO.ActiveRow.Cells("ProductCode").Value = ""
-                                    GrdPO.ActiveRow.Cells("NamaBarang").Value = ""
-
-                                    Dim kek As DialogResult = MessageBox.Show("Barang sudah ada pada nomor " & ffh)
-
-                                    Exit Select
-
-                                End If
-
-                                ' Same lookup keyed by ProductID with "Nama". The result fills
-                                ' NamaBarang instead of ProductID.
-                                cariOrilo = FTampilProduk(GrdPO.ActiveCell.Text, "Nama")
-                                If cariOrilo.Trim = "" Then
-                                    MessageBox.Show("Barang tidak ada")
-                                    GrdPO.ActiveCell.Value = ""
-                                    GrdPO.ActiveRow.Cells("ProductCode").Value = ""
-                                    GrdPO.ActiveRow.Cells("NamaBarang").Value = ""
-                                    Exit Select
-                                End If
-                                GrdPO.ActiveRow.Cells("NamaBarang").Value = cariOrilo
-                                Dim he As Boolean = GrdPO.ActiveRow.Cells("Qty").Activate
-                                SendKeys.Send("{F4}")
-                                Exit Select
-                            Else
-                                GrdPO.ActiveRow.Cells("Qty").Value = ""
-                                GrdPO.ActiveRow.Cells("Unit1_ID").Value = ""
-                                Dim he As Boolean = GrdPO.ActiveRow.Cells("Qty").Activate
-                                SendKeys.Send("{F4}")
-                                Exit Select
-                            End If
-                        Case "qty"
-                            Dim he As Boolean = GrdPO.ActiveRow.Cells("Unit1_ID").Activate
+                        Case "jumlah"
+                            Dim he As Boolean = GrdPO.ActiveRow.Cells("Unit").Activate
                             SendKeys.Send("{F4}")
                             ' Recalculation runs only while the unit is still 0 or vbBlank, so a
                             ' unit already chosen is not recomputed. It runs after focus has moved
                             ' on.
-                            If GrdPO.ActiveRow.Cells("Unit1_ID").Value = 0 Or GrdPO.ActiveRow.Cells("Unit1_ID").Value = vbBlank Then
+                            If GrdPO.ActiveRow.Cells("Unit").Text = "0" Or GrdPO.ActiveRow.Cells("Unit").Text = vbBlank Then
                                 phitung1("Unit1_AW")
                             End If
                             Exit Select
-                        Case "unit1_id"
-                            Dim he As Boolean = GrdPO.ActiveRow.Cells("HrgBeli").Activate
+                        Case "unit"
+                            Dim he As Boolean = GrdPO.ActiveRow.Cells("Harga").Activate
                             SendKeys.Send("{F4}")
                             Exit Select
-                        Case "hrgbeli"
-                            Dim he As Boolean = GrdPO.ActiveRow.Cells("Potongan").Activate
-                            SendKeys.Send("{F4}")
-                            If GrdPO.ActiveRow.Cells("HrgBeli").Value = 0 Or GrdPO.ActiveRow.Cells("HrgBeli").Value = vbBlank Then
-                                phitung1("Unit1_AW")
-                            End If
-                            Exit Select
-                        Case "potongan"
-                            GrdPO.ActiveRow.Cells("JumPotongan").Activate()
-                            SendKeys.Send("{F4}")
-                        Case "jumpotongan"
+                        Case "harga"
                             Dim he As Boolean = GrdPO.ActiveRow.Cells("Total").Activate
                             SendKeys.Send("{F4}")
-                            If GrdPO.ActiveRow.Cells("JumPotongan").Value = 0 Or GrdPO.ActiveRow.Cells("JumPotongan").Value = vbBlank Then
-                                phitung1("JumPotongan")
+                            If GrdPO.ActiveRow.Cells("Harga").Text = "0" Or GrdPO.ActiveRow.Cells("Harga").Text = vbBlank Then
+                                phitung1("Unit1_AW")
                             End If
-
+                            Exit Select
                         Case "total", "keterangan"
                             If GrdPO.ActiveCell.Column.ToString.ToLower = "total" Then
-                                If GrdPO.ActiveRow.Cells("Total").Value = 0 Or GrdPO.ActiveRow.Cells("Total").Value = vbBlank Then
+                                If GrdPO.ActiveRow.Cells("Total").Text = "0" Or GrdPO.ActiveRow.Cells("Total").Text = vbBlank Then
                                     phitung1("Total")
                                 End If
                             End If

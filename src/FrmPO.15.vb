@@ -14,14 +14,13 @@ Partial Public Class FrmPO
     Private Sub GrdPO_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles GrdPO.MouseClick
         If GrdPO.Rows.Count = 0 Then
             Dim drdt As DataRow = DTPO.NewRow
-            drdt("ITEMGroup") = ""
-            drdt("ITEMNo") = ""
-            drdt("PartNo") = ""
+            drdt("NamaItem") = ""
+            drdt("Jumlah") = 0
             DTPO.Rows.Add(drdt)
             GrdPO.Refresh()
             GrdPO.Rows(0).Activate()
-            GrdPO.ActiveRow.Cells("ITEMNO").Activate()
-            ' Tab is sent after the ITEMNO cell is activated.
+            GrdPO.ActiveRow.Cells("KodeItem").Activate()
+            ' Tab is sent after the KodeItem cell is activated.
             SendKeys.Send(vbTab)
         End If
     End Sub

@@ -130,10 +130,9 @@ Partial Public Class FrmPO
                     no = no + 1
                     Dim newRow As DataRow
                     newRow = DTPO.NewRow
-                    newRow(0) = no
-                    newRow(1) = IIf(IsDBNull(RdStok(1)), "", RdStok(1))
-                    newRow(2) = IIf(IsDBNull(RdStok(2)), "", RdStok(2))
-                    ' Columns 3-5, 7, 8 and 10 keep their defaults: the query doesn't return them.
+                    newRow(0) = IIf(IsDBNull(RdStok(3)), "", RdStok(3))
+                    newRow(1) = IIf(IsDBNull(RdStok(4)), "", RdStok(4))
+                    ' Columns 2-5, 7, 8 and 10 keep their defaults: the query doesn't return them.
                     ' Line amount is column 3 times column 5, e.g. 4 × 2,500 = 10,000.
                     newRow(6) = newRow(3) * newRow(5)
                     newRow(9) = newRow(6) - newRow(8)

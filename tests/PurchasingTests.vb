@@ -113,6 +113,81 @@ Public Class PurchasingTests
             End Sub)
     End Sub
 
+    ''' <summary>Types a value into the active line's cell as the grid sets it, and calls the grid's CellChange handler.</summary>
+    Private Shared Sub TypePoCell(ByVal frm As FrmPO, ByVal key As String, ByVal value As Object)
+        Dim cell = frm.GrdPO.ActiveRow.Cells(key)
+        cell.Value = value
+        InvokePrivateMethod(frm, "GrdPO_CellChange", frm.GrdPO, New Infragistics.Win.UltraWinGrid.CellEventArgs(cell))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderLoadedFromTrpo1ShowsItsItemCodesAndNames()
+        Const nopo As String = "40040-0001-000001"
+        Sql("DELETE FROM trpo1 WHERE no_proo=@p0", nopo)
+        Sql("INSERT INTO trpo1 (tgl, tgl_delivery, no_proo, sup, pembayaran, purpose, kid, compo) VALUES ('2024-06-03', '2024-06-10', @p0, 'S1', '30', 'Tunai', 'BRG-71', 'Kertas HVS'), ('2024-06-03', '2024-06-10', @p0, 'S1', '30', 'Tunai', 'BRG-72', 'Tinta Hitam')", nopo)
+        Try
+            Run(Sub()
+                    Dim frm = OpenMdiChild(Of FrmPO)(main)
+                    frm.TBoxNo.Text = nopo
+                    RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                    Dim lines = frm.DTPO.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KodeItem")) & " / " & CStr(r("NamaItem"))).OrderBy(Function(t) t).ToArray
+                    Assert.Equal(New String() {"BRG-71 / Kertas HVS", "BRG-72 / Tinta Hitam"}, lines)
+                    frm.Close()
+                End Sub)
+        Finally
+            Sql("DELETE FROM trpo1 WHERE no_proo=@p0", nopo)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderQuantityChangeUpdatesTheLineAndOrderTotals()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmPO)(main)
+                RaiseKeyUp(frm.GrdPO, Keys.Enter)
+                TypePoCell(frm, "KodeItem", "BRG-71")
+                TypePoCell(frm, "Jumlah", 2D)
+                TypePoCell(frm, "Harga", 1000D)
+                Assert.Equal(2000D, CDec(frm.DTPO.Rows(0)("Total")))
+                ' The quantity changed after the price: 5 x 1,000.
+                TypePoCell(frm, "Jumlah", 5D)
+                Assert.Equal(5000D, CDec(frm.DTPO.Rows(0)("Total")))
+                Assert.Equal(5000D, frm.CEdtTotal.Value)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderGridClickStartsALineTabMovesAlongItAndARepeatedItemIsRefused()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmPO)(main)
+                Dim grid = frm.GrdPO
+                ' A click on the empty grid starts the first line, as Enter does.
+                GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                    .Invoke(grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 20, 30, 0)})
+                Assert.Equal(1, frm.DTPO.Rows.Count)
+                Assert.Equal(0D, CDec(frm.DTPO.Rows(0)("Jumlah")))
+                TypePoCell(frm, "KodeItem", "BRG-71")
+                TypePoCell(frm, "NamaItem", "Kertas HVS")
+                grid.ActiveRow.Cells("NamaItem").Activate()
+                For Each nextKey In {"Jumlah", "Unit", "Harga", "Total"}
+                    RaiseKeyUp(grid, Keys.Tab)
+                    Assert.Equal(nextKey, grid.ActiveCell.Column.Key)
+                Next
+                ' Tab on Total finishes the line (its save stops at the hidden period check) and starts the next.
+                RaiseKeyUp(grid, Keys.Tab)
+                Assert.Equal(2, frm.DTPO.Rows.Count)
+                Assert.Equal(1, grid.ActiveRow.Index)
+                TypePoCell(frm, "KodeItem", "BRG-71")
+                grid.ActiveRow.Cells("KodeItem").Activate()
+                RaiseKeyUp(grid, Keys.Tab)
+                Assert.True(AnyMessageContains("Barang sudah ada pada nomor 1"), String.Join(" | ", Messages))
+                Assert.Equal("", CStr(frm.DTPO.Rows(1)("KodeItem")))
+                Assert.Equal("BRG-71", CStr(frm.DTPO.Rows(0)("KodeItem")))
+                Assert.DoesNotContain(Messages, Function(m) m.StartsWith("Error:"))
+                frm.Close()
+            End Sub)
+    End Sub
+
     ' ---------------------------------------------------------------- FrmPOClose
 
     <Fact>
