@@ -5,13 +5,14 @@ Partial Public Class FrmPO
     Dim CLS As New WELTEVIK
     Dim QUERY As String
     ''' <summary>
-    ''' Returns the item code matched for stritem in the current branch, or an empty string when
-    ''' nothing matches or the query fails.
+    ''' Returns the item code matched for stritem in the current branch (from the kit names for
+    ''' "Item KIT", else from the item groups), or an empty string when nothing matches or the
+    ''' query fails.
     ''' </summary>
     Public Function FTampilProduk(stritem As String, strjns As String) As String
         Me.Cursor = Cursors.WaitCursor
         CONN = CLS.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-        If strjns = "Unit" Then
+        If strjns <> "Item KIT" Then
             QUERY = "select a.KODE,a.nama,a.MATUANG,a.KONVERSI  from mstitembrg_group  a left join (SELECT kode_item,matuang AS piece FROM mstitembrg_satuan WHERE konversi = 1) b on a.kode_item = b.kode_item where a.KODE = @kode" & " AND a.KD_CABANG = @cabang"
         End If
         If strjns = "Item KIT" Then
@@ -29,7 +30,7 @@ Partial Public Class FrmPO
 
             ' Each row overwrites NUM, so the code from the last row read is returned.
             While dr.Read
-                NUM = IIf(IsDBNull(dr.Item("KD_ITEM_NAMA")) = True, "", dr.Item("KD_ITEM_NAMA"))
+                NUM = IIf(IsDBNull(dr.Item(0)) = True, "", dr.Item(0))
 
             End While
             dr.Close()

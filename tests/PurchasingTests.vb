@@ -158,6 +158,8 @@ Public Class PurchasingTests
 
     <Fact>
     Public Sub PurchaseOrderGridClickStartsALineTabMovesAlongItAndARepeatedItemIsRefused()
+        Sql("DELETE FROM mstitembrg_group WHERE KODE='BRG-71'")
+        Sql("INSERT INTO mstitembrg_group (KODE, nama, MATUANG, KD_CABANG) VALUES ('BRG-71', 'Kertas HVS', 'RIM', @p0)", KodeCabang)
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmPO)(main)
                 Dim grid = frm.GrdPO
@@ -168,8 +170,9 @@ Public Class PurchasingTests
                 Assert.Equal(0D, CDec(frm.DTPO.Rows(0)("Jumlah")))
                 TypePoCell(frm, "KodeItem", "BRG-71")
                 TypePoCell(frm, "NamaItem", "Kertas HVS")
-                grid.ActiveRow.Cells("NamaItem").Activate()
-                For Each nextKey In {"Jumlah", "Unit", "Harga", "Total"}
+                ' Tab on a known item code moves on to its name.
+                grid.ActiveRow.Cells("KodeItem").Activate()
+                For Each nextKey In {"NamaItem", "Jumlah", "Unit", "Harga", "Total"}
                     RaiseKeyUp(grid, Keys.Tab)
                     Assert.Equal(nextKey, grid.ActiveCell.Column.Key)
                 Next
@@ -186,6 +189,7 @@ Public Class PurchasingTests
                 Assert.DoesNotContain(Messages, Function(m) m.StartsWith("Error:"))
                 frm.Close()
             End Sub)
+        Sql("DELETE FROM mstitembrg_group WHERE KODE='BRG-71'")
     End Sub
 
     ' ---------------------------------------------------------------- FrmPOClose
