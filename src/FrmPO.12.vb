@@ -78,7 +78,7 @@ Partial Public Class FrmPO
         ' calculation above failed. Rows with an empty KodeItem are skipped.
         Dim Total As Decimal
         For Each ro As Infragistics.Win.UltraWinGrid.UltraGridRow In GrdPO.Rows
-            If ro.Cells("KodeItem").Value <> "" Then
+            If ro.Cells("KodeItem").Text <> "" Then
                 Total += ro.Cells("GTotal").Value
             End If
         Next

@@ -152,6 +152,11 @@ Public Class PurchasingTests
                 TypePoCell(frm, "Jumlah", 5D)
                 Assert.Equal(5000D, CDec(frm.DTPO.Rows(0)("Total")))
                 Assert.Equal(5000D, frm.CEdtTotal.Value)
+                ' A quantity on a further line (Down adds it) with no item yet leaves the order total as it is.
+                RaiseKeyUp(frm.GrdPO, Keys.Down)
+                TypePoCell(frm, "Jumlah", 3D)
+                Assert.Equal(2, frm.DTPO.Rows.Count)
+                Assert.Equal(5000D, frm.CEdtTotal.Value)
                 frm.Close()
             End Sub)
     End Sub
