@@ -44,7 +44,7 @@ Namespace Infragistics.Win.UltraWinGrid
             _layout = New UltraGridLayout(Me)
             _rows = New RowsCollection(Me)
             _selected = New Selected(Me)
-            _dgv = New WF.DataGridView()
+            _dgv = New InnerGrid() With {.Owner = Me}
             _dgv.Dock = WF.DockStyle.Fill
             _dgv.AllowUserToAddRows = False
             _dgv.AllowUserToDeleteRows = False
@@ -653,6 +653,29 @@ Namespace Infragistics.Win.UltraWinGrid
                 _dgv.Focus()
             End If
         End Sub
+
+        ''' <summary>
+        ''' The DataGridView, except that Tab stays on the cell for the form's key handlers (they move along
+        ''' a line themselves on KeyUp) unless the layout's TabNavigation is NextCell.
+        ''' </summary>
+        Private Class InnerGrid
+            Inherits WF.DataGridView
+            Friend Owner As UltraGridBase
+
+            Private Function LeavesTab(keyCode As WF.Keys) As Boolean
+                Return keyCode = WF.Keys.Tab AndAlso Owner.DisplayLayout.TabNavigation <> TabNavigation.NextCell
+            End Function
+
+            Protected Overrides Function ProcessDialogKey(keyData As WF.Keys) As Boolean
+                If LeavesTab(keyData And WF.Keys.KeyCode) Then Return True
+                Return MyBase.ProcessDialogKey(keyData)
+            End Function
+
+            Protected Overrides Function ProcessDataGridViewKey(e As WF.KeyEventArgs) As Boolean
+                If LeavesTab(e.KeyCode) Then Return True
+                Return MyBase.ProcessDataGridViewKey(e)
+            End Function
+        End Class
     End Class
 
     ''' <summary>The grid control of the forms.</summary>

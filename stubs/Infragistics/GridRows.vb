@@ -401,6 +401,8 @@ Namespace Infragistics.Win.UltraWinGrid
             Get
                 If _changed Then Return True
                 If IsBeingEdited AndAlso _row.Grid.DataGridView.IsCurrentCellDirty Then Return True
+                ' Mono's DataGridView doesn't mark the cell dirty while it is typed in: the typed text tells.
+                If IsBeingEdited AndAlso Not Object.Equals(DgvCell.EditedFormattedValue, DgvCell.FormattedValue) Then Return True
                 Dim name As String = Nothing
                 Dim dr = BoundRow(name)
                 If dr IsNot Nothing AndAlso dr.HasVersion(DataRowVersion.Proposed) AndAlso dr.HasVersion(DataRowVersion.Current) Then
