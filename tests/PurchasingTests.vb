@@ -113,11 +113,18 @@ Public Class PurchasingTests
             End Sub)
     End Sub
 
-    ''' <summary>Types a value into the active line's cell as the grid sets it, and calls the grid's CellChange handler.</summary>
+    ''' <summary>Types a value into the active line's cell as a user does: the cell opens for editing and its text is typed.</summary>
     Private Shared Sub TypePoCell(ByVal frm As FrmPO, ByVal key As String, ByVal value As Object)
-        Dim cell = frm.GrdPO.ActiveRow.Cells(key)
-        cell.Value = value
-        InvokePrivateMethod(frm, "GrdPO_CellChange", frm.GrdPO, New Infragistics.Win.UltraWinGrid.CellEventArgs(cell))
+        frm.GrdPO.ActiveRow.Cells(key).Activate()
+        frm.GrdPO.DataGridView.BeginEdit(True)
+        frm.GrdPO.DataGridView.EditingControl.Text = CStr(value)
+    End Sub
+
+    ''' <summary>Presses a key in the grid as the keyboard does: key-down and key-up messages to the cell being typed in, else to the grid.</summary>
+    Private Shared Sub PressPoKey(ByVal frm As FrmPO, ByVal key As Keys)
+        Dim target As Control = If(frm.GrdPO.DataGridView.EditingControl, frm.GrdPO.DataGridView)
+        target.WindowTarget.OnMessage(Message.Create(target.Handle, &H100, New IntPtr(key), IntPtr.Zero))
+        target.WindowTarget.OnMessage(Message.Create(target.Handle, &H101, New IntPtr(key), IntPtr.Zero))
     End Sub
 
     <Fact>
@@ -178,16 +185,16 @@ Public Class PurchasingTests
                 ' Tab on a known item code moves on to its name.
                 grid.ActiveRow.Cells("KodeItem").Activate()
                 For Each nextKey In {"NamaItem", "Jumlah", "Unit", "Harga", "Total"}
-                    RaiseKeyUp(grid, Keys.Tab)
+                    PressPoKey(frm, Keys.Tab)
                     Assert.Equal(nextKey, grid.ActiveCell.Column.Key)
                 Next
                 ' Tab on Total finishes the line (its save stops at the hidden period check) and starts the next.
-                RaiseKeyUp(grid, Keys.Tab)
+                PressPoKey(frm, Keys.Tab)
                 Assert.Equal(2, frm.DTPO.Rows.Count)
                 Assert.Equal(1, grid.ActiveRow.Index)
                 TypePoCell(frm, "KodeItem", "BRG-71")
                 grid.ActiveRow.Cells("KodeItem").Activate()
-                RaiseKeyUp(grid, Keys.Tab)
+                PressPoKey(frm, Keys.Tab)
                 Assert.True(AnyMessageContains("Barang sudah ada pada nomor 1"), String.Join(" | ", Messages))
                 Assert.Equal("", CStr(frm.DTPO.Rows(1)("KodeItem")))
                 Assert.Equal("BRG-71", CStr(frm.DTPO.Rows(0)("KodeItem")))
