@@ -273,7 +273,8 @@ Public Class SpkBomTests
         Sql("DELETE FROM spk_produksitempsub WHERE Co_No LIKE 'T-87_/01/24'")
         Sql("DELETE FROM spk_produksitempSubMat WHERE Co_No LIKE 'T-87_/01/24'")
         Sql("DELETE FROM spk_produksiTempMat WHERE Co_No LIKE 'T-87_/01/24'")
-        Sql("INSERT INTO spk_produksitempsub (Co_No, No, No_SO, ProCode, Qty) VALUES ('T-871/01/24', 1, 'SOS-1', 'SP-1', 2), ('T-873/01/24', 1, 'SOS-3', 'SP-3', 4)")
+        ' Units are text, as the SPK save writes them.
+        Sql("INSERT INTO spk_produksitempsub (Co_No, No, No_SO, ProCode, Qty, Unit) VALUES ('T-871/01/24', 1, 'SOS-1', 'SP-1', 2, 'PCS'), ('T-873/01/24', 1, 'SOS-3', 'SP-3', 4, 'PCS')")
         Sql("INSERT INTO spk_produksitempSubMat (Co_No, Mat_Code, Qty) VALUES ('T-871/01/24', 'MX', 1)")
         Sql("INSERT INTO spk_produksiTempMat (Co_No, No_Sub, Itm_Mat_Code, Itm_Mat_Name, Toitem, UnitItem) VALUES ('T-871/01/24', 1, 'SM', 'Busa', '3', 'M'), " &
             "('T-871/01/24', 0, 'KF', 'Kaen Face', '1', 'M'), ('T-872/01/24', 0, 'AL', 'OpsiBahan', '5', 'PCS'), ('T-873/01/24', 1, 'SM', 'Busa', '9', 'M')")
@@ -297,37 +298,6 @@ Public Class SpkBomTests
                 Assert.Equal(New String() {"SP-1", ""}, rows.Select(Function(r) CStr(r("Sub_PCode"))).ToArray)
                 Assert.Equal(New String() {"SP-1 - 2 M3", ""}, rows.Select(Function(r) r("Sub_Material").ToString).ToArray)
                 Assert.Equal(New String() {"05/01/2024 KF - 1 M", ""}, rows.Select(Function(r) r("Kaen_Face").ToString).ToArray)
-                Assert.Equal(New String() {"", "AL - 5 PCS"}, rows.Select(Function(r) r("AL").ToString).ToArray)
-                prn.Close()
-                frm.Close()
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub PrintOfATypedRangeWithATextUnitPreviewsItsSubProductsAndMaterials()
-        Sql("DELETE FROM spk_produksi WHERE Co_No LIKE 'T-41_/02/24'")
-        Sql("DELETE FROM spk_produksitemp WHERE Co_No LIKE 'T-41_/02/24'")
-        Sql("INSERT INTO spk_produksi (Co_No) VALUES ('T-411/02/24'), ('T-412/02/24')")
-        Sql("INSERT INTO spk_produksitemp (Co_No, No_SO, Tanggal, Pro_Name) VALUES ('T-411/02/24', 'SO-41', '2024-02-05', 'Tas A'), " &
-            "('T-412/02/24', 'SO-42', '2024-02-06', 'Tas B')")
-        Sql("DELETE FROM spk_produksitempsub WHERE Co_No LIKE 'T-41_/02/24'")
-        Sql("DELETE FROM spk_produksiTempMat WHERE Co_No LIKE 'T-41_/02/24'")
-        Sql("INSERT INTO spk_produksitempsub (Co_No, No, No_SO, ProCode, Qty, Unit) VALUES ('T-411/02/24', 1, 'SOS-41', 'SP-41', 2, 'PCS'), ('T-412/02/24', 1, 'SOS-42', 'SP-42', 6, 'PCS')")
-        Sql("INSERT INTO spk_produksiTempMat (Co_No, No_Sub, Itm_Mat_Code, Itm_Mat_Name, Toitem, UnitItem) VALUES ('T-411/02/24', 1, 'SM', 'Busa', '3', 'M'), " &
-            "('T-411/02/24', 0, 'KF', 'Kaen Face', '1', 'M'), ('T-412/02/24', 1, 'SM', 'Busa', '7', 'M'), ('T-412/02/24', 0, 'AL', 'OpsiBahan', '5', 'PCS')")
-        Run(Sub()
-                Dim frm = OpenMdiChild(Of FrmSPK)(main)
-                ClickToolbarTool(frm, "Tprint")
-                Dim prn = NewestMdiChild(Of FrmSPKPrint)(main)
-                prn.TBoxNo1.Text = "T-411/02/24"
-                prn.TBoxNo2.Text = "T-412/02/24"
-                prn.BtnPreview.PerformClick()
-                Assert.False(AnyMessageContains("Error Message"), String.Join(" | ", Messages))
-                Dim rows = ReportTable(prn.CRptV, "SPK_TEMP").Rows.Cast(Of DataRow)
-                Assert.Equal(New String() {"T-411/02/24", "T-412/02/24"}, rows.Select(Function(r) CStr(r("Co_No"))).ToArray)
-                Assert.Equal(New String() {"PCS", "PCS"}, rows.Select(Function(r) CStr(r("Unit_name"))).ToArray)
-                Assert.Equal(New String() {"SP-41 - 2 M3", "SP-42 - 6 M7"}, rows.Select(Function(r) r("Sub_Material").ToString).ToArray)
-                Assert.Equal(New String() {"05/02/2024 KF - 1 M", ""}, rows.Select(Function(r) r("Kaen_Face").ToString).ToArray)
                 Assert.Equal(New String() {"", "AL - 5 PCS"}, rows.Select(Function(r) r("AL").ToString).ToArray)
                 prn.Close()
                 frm.Close()
