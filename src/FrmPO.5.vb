@@ -123,11 +123,9 @@ Partial Public Class FrmPO
                 ' The grid table is cleared so lines from an earlier order do not accumulate.
                 DTPO.Rows.Clear()
 
-                Dim no As Integer
                 Dim TOT As Decimal
                 Dim nPPN As Decimal
                 While RdStok.Read
-                    no = no + 1
                     Dim newRow As DataRow
                     newRow = DTPO.NewRow
                     newRow(0) = IIf(IsDBNull(RdStok(3)), "", RdStok(3))
