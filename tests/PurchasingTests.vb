@@ -113,18 +113,22 @@ Public Class PurchasingTests
             End Sub)
     End Sub
 
-    ''' <summary>Types a value into the active line's cell as a user does: the cell opens for editing and its text is typed.</summary>
+    ''' <summary>Types a value into the active line's cell as a user does: the cell opens for editing with its text selected, then each character is a key.</summary>
     Private Shared Sub TypePoCell(ByVal frm As FrmPO, ByVal key As String, ByVal value As Object)
         frm.GrdPO.ActiveRow.Cells(key).Activate()
         frm.GrdPO.DataGridView.BeginEdit(True)
-        frm.GrdPO.DataGridView.EditingControl.Text = CStr(value)
+        For Each ch As Char In CStr(value)
+            PressPoKey(frm, If(Char.IsLetterOrDigit(ch), CType(AscW(Char.ToUpper(ch)), Keys), Keys.OemMinus), ch)
+        Next
     End Sub
 
-    ''' <summary>Presses a key in the grid as the keyboard does: key-down and key-up messages to the cell being typed in, else to the grid.</summary>
-    Private Shared Sub PressPoKey(ByVal frm As FrmPO, ByVal key As Keys)
-        Dim target As Control = If(frm.GrdPO.DataGridView.EditingControl, frm.GrdPO.DataGridView)
-        target.WindowTarget.OnMessage(Message.Create(target.Handle, &H100, New IntPtr(key), IntPtr.Zero))
-        target.WindowTarget.OnMessage(Message.Create(target.Handle, &H101, New IntPtr(key), IntPtr.Zero))
+    ''' <summary>Presses a key in the grid as the keyboard does: key-down, the character it types (if any) and key-up messages to the cell being typed in, else to the grid.</summary>
+    Private Shared Sub PressPoKey(ByVal frm As FrmPO, ByVal key As Keys, Optional ByVal ch As Char = Nothing)
+        For Each m In {&H100, &H102, &H101}
+            If m = &H102 AndAlso ch = Nothing Then Continue For
+            Dim target As Control = If(frm.GrdPO.DataGridView.EditingControl, frm.GrdPO.DataGridView)
+            target.WindowTarget.OnMessage(Message.Create(target.Handle, m, New IntPtr(If(m = &H102, AscW(ch), key)), IntPtr.Zero))
+        Next
     End Sub
 
     <Fact>
@@ -152,18 +156,18 @@ Public Class PurchasingTests
                 Dim frm = OpenMdiChild(Of FrmPO)(main)
                 RaiseKeyUp(frm.GrdPO, Keys.Enter)
                 TypePoCell(frm, "KodeItem", "BRG-71")
-                TypePoCell(frm, "Jumlah", 2D)
-                TypePoCell(frm, "Harga", 1000D)
-                Assert.Equal(2000D, CDec(frm.DTPO.Rows(0)("Total")))
-                ' The quantity changed after the price: 5 x 1,000.
-                TypePoCell(frm, "Jumlah", 5D)
-                Assert.Equal(5000D, CDec(frm.DTPO.Rows(0)("Total")))
-                Assert.Equal(5000D, frm.CEdtTotal.Value)
+                TypePoCell(frm, "Jumlah", 12D)
+                TypePoCell(frm, "Harga", 2500D)
+                Assert.Equal(30000D, CDec(frm.DTPO.Rows(0)("Total")))
+                ' The quantity typed over after the price: 15 x 2,500.
+                TypePoCell(frm, "Jumlah", 15D)
+                Assert.Equal(37500D, CDec(frm.DTPO.Rows(0)("Total")))
+                Assert.Equal(37500D, frm.CEdtTotal.Value)
                 ' A quantity on a further line (Down adds it) with no item yet leaves the order total as it is.
                 RaiseKeyUp(frm.GrdPO, Keys.Down)
                 TypePoCell(frm, "Jumlah", 3D)
                 Assert.Equal(2, frm.DTPO.Rows.Count)
-                Assert.Equal(5000D, frm.CEdtTotal.Value)
+                Assert.Equal(37500D, frm.CEdtTotal.Value)
                 frm.Close()
             End Sub)
     End Sub

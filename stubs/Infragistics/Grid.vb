@@ -192,9 +192,9 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Property UpdateMode As UpdateMode = UpdateMode.Default
         Public Property UseOsThemes As DefaultableBoolean = DefaultableBoolean.Default
 
-        ''' <summary>Ends the edit of the current cell and row, so the values reach the data source.</summary>
+        ''' <summary>Commits the current cell's typed text and ends the row's edit, so the values reach the data source; the cell being typed in stays in edit mode.</summary>
         Public Sub UpdateData()
-            If _dgv.IsCurrentCellInEditMode Then _dgv.EndEdit()
+            If _dgv.IsCurrentCellInEditMode Then _dgv.CommitEdit(WF.DataGridViewDataErrorContexts.Commit)
             For Each r In _rowCache.Values
                 r.ClearChanged()
             Next
