@@ -227,10 +227,9 @@ Partial Public Class FrmSM
 
                                     Dim R As DataRow
                                     R = DTSM.NewRow
-                                    ' Under late binding, the last row's cell 1 value plus one
-                                    ' gives the new idbarang. For example, 5 or "5" gives 6.
-                                    R("idbarang") = GridSM.ActiveRow.Cells(1).Value + 1
-                                    R("nabar") = FNoUrut()
+                                    ' The new line starts as the empty grid's first line does.
+                                    R("idbarang") = 0
+                                    R("nabar") = 0
                                     R("jmlbrg") = 0
                                     DTSM.Rows.Add(R)
 
@@ -254,8 +253,8 @@ Partial Public Class FrmSM
 
                         Dim R As DataRow
                         R = DTSM.NewRow
-                        R("idbarang") = GridSM.ActiveRow.Cells(1).Value + 1
-                        R("nabar") = FNoUrut()
+                        R("idbarang") = 0
+                        R("nabar") = 0
                         R("jmlbrg") = 0
                         DTSM.Rows.Add(R)
 
@@ -319,7 +318,7 @@ Partial Public Class FrmSM
                     If GridSM.ActiveRow.DataChanged = True Then
                         ' A zero in cell 1 disables tool 112 under vtipeharga. Any other value
                         ' disables it under vaksescabang and also zeroes cell 18.
-                        If GridSM.ActiveRow.Cells(1).Value = 0 Then
+                        If GridSM.ActiveRow.Cells(1).Text = "0" Then
                             If vtipeharga = aksesYa And cek <> "BARANG" Then
                                 TBarMgr.Tools(1).SharedProps.Enabled = False
                             End If
