@@ -158,6 +158,20 @@ Public Module Harness
             .Invoke(ctl, New Object() {New KeyEventArgs(key)})
     End Sub
 
+    ''' <summary>Types into a grid as the keyboard does: each key (a Keys value, or every character of a text) sends key-down,
+    ''' character (for a text) and key-up messages to the cell being typed in, else to the grid.</summary>
+    Public Sub PressGridKeys(ByVal grid As UltraGrid, ParamArray presses() As Object)
+        For Each k In presses
+            For Each c In If(TypeOf k Is String, CStr(k).ToCharArray.Select(Function(ch) CObj(ch)), {k})
+                Dim target As Control = If(grid.DataGridView.EditingControl, grid.DataGridView)
+                Dim vk As New IntPtr(If(Not TypeOf c Is Char, CInt(c), If(Char.IsLetterOrDigit(CChar(c)), AscW(Char.ToUpper(CChar(c))), Keys.OemMinus)))
+                target.WindowTarget.OnMessage(Message.Create(target.Handle, &H100, vk, IntPtr.Zero))
+                If TypeOf c Is Char Then target.WindowTarget.OnMessage(Message.Create(target.Handle, &H102, New IntPtr(AscW(CChar(c))), IntPtr.Zero))
+                target.WindowTarget.OnMessage(Message.Create(target.Handle, &H101, vk, IntPtr.Zero))
+            Next
+        Next
+    End Sub
+
     ''' <summary>Calls a private method of the object by name, such as a form's own event handler.</summary>
     Public Function InvokePrivateMethod(ByVal obj As Object, ByVal name As String, ParamArray args() As Object) As Object
         Return obj.GetType.GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(obj, args)

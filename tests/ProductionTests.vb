@@ -154,13 +154,13 @@ Public Class ProductionTests
                     Dim opened = Messages.Count
                     ' Enter starts the first line, its typed item code and Enter fill the name; the F2 the form then
                     ' sends (SendKeys finds no active window here) is pressed.
-                    PressSmKeys(frm, Keys.Enter, "SMB44A", Keys.Enter, Keys.F2)
+                    PressGridKeys(frm.GridSM, Keys.Enter, "SMB44A", Keys.Enter, Keys.F2)
                     Assert.Equal("Kain Uji 44", frm.DTSM.Rows(0)("nabar"))
                     ' Down on the last line adds the next line, and a second item typed into it fills its name.
-                    PressSmKeys(frm, Keys.Down)
+                    PressGridKeys(frm.GridSM, Keys.Down)
                     Assert.Equal(2, frm.DTSM.Rows.Count)
                     Assert.Equal(1, frm.GridSM.ActiveRow.Index)
-                    PressSmKeys(frm, "SMB44B", Keys.Enter, Keys.F2)
+                    PressGridKeys(frm.GridSM, "SMB44B", Keys.Enter, Keys.F2)
                     Assert.Equal("Benang Uji 44", frm.DTSM.Rows(1)("nabar"))
                     Assert.Equal("SMB44A", frm.DTSM.Rows(0)("idbarang"))
                     Assert.Empty(Messages.Skip(opened))
@@ -169,19 +169,6 @@ Public Class ProductionTests
         Finally
             Sql("DELETE FROM `04a_m_item` WHERE sm_itemcode IN ('SMB44A', 'SMB44B')")
         End Try
-    End Sub
-
-    ''' <summary>Types into FrmSM's grid as the keyboard does: each key's key-down, character (for a text) and key-up messages go to the cell being typed in, else to the grid.</summary>
-    Private Shared Sub PressSmKeys(ByVal frm As FrmSM, ParamArray keys() As Object)
-        For Each k In keys
-            For Each c In If(TypeOf k Is String, CStr(k).ToCharArray.Select(Function(ch) CObj(ch)), {k})
-                Dim target As Control = If(frm.GridSM.DataGridView.EditingControl, frm.GridSM.DataGridView)
-                Dim vk As New IntPtr(If(TypeOf c Is Char, AscW(Char.ToUpper(CChar(c))), CInt(c)))
-                target.WindowTarget.OnMessage(Message.Create(target.Handle, &H100, vk, IntPtr.Zero))
-                If TypeOf c Is Char Then target.WindowTarget.OnMessage(Message.Create(target.Handle, &H102, New IntPtr(AscW(CChar(c))), IntPtr.Zero))
-                target.WindowTarget.OnMessage(Message.Create(target.Handle, &H101, vk, IntPtr.Zero))
-            Next
-        Next
     End Sub
 
     ' ---------------------------------------------------------------- FrmSMPrint

@@ -117,18 +117,7 @@ Public Class PurchasingTests
     Private Shared Sub TypePoCell(ByVal frm As FrmPO, ByVal key As String, ByVal value As Object)
         frm.GrdPO.ActiveRow.Cells(key).Activate()
         frm.GrdPO.DataGridView.BeginEdit(True)
-        For Each ch As Char In CStr(value)
-            PressPoKey(frm, If(Char.IsLetterOrDigit(ch), CType(AscW(Char.ToUpper(ch)), Keys), Keys.OemMinus), ch)
-        Next
-    End Sub
-
-    ''' <summary>Presses a key in the grid as the keyboard does: key-down, the character it types (if any) and key-up messages to the cell being typed in, else to the grid.</summary>
-    Private Shared Sub PressPoKey(ByVal frm As FrmPO, ByVal key As Keys, Optional ByVal ch As Char = Nothing)
-        For Each m In {&H100, &H102, &H101}
-            If m = &H102 AndAlso ch = Nothing Then Continue For
-            Dim target As Control = If(frm.GrdPO.DataGridView.EditingControl, frm.GrdPO.DataGridView)
-            target.WindowTarget.OnMessage(Message.Create(target.Handle, m, New IntPtr(If(m = &H102, AscW(ch), key)), IntPtr.Zero))
-        Next
+        PressGridKeys(frm.GrdPO, CStr(value))
     End Sub
 
     <Fact>
@@ -189,16 +178,16 @@ Public Class PurchasingTests
                 ' Tab on a known item code moves on to its name.
                 grid.ActiveRow.Cells("KodeItem").Activate()
                 For Each nextKey In {"NamaItem", "Jumlah", "Unit", "Harga", "Total"}
-                    PressPoKey(frm, Keys.Tab)
+                    PressGridKeys(frm.GrdPO, Keys.Tab)
                     Assert.Equal(nextKey, grid.ActiveCell.Column.Key)
                 Next
                 ' Tab on Total finishes the line (its save stops at the hidden period check) and starts the next.
-                PressPoKey(frm, Keys.Tab)
+                PressGridKeys(frm.GrdPO, Keys.Tab)
                 Assert.Equal(2, frm.DTPO.Rows.Count)
                 Assert.Equal(1, grid.ActiveRow.Index)
                 TypePoCell(frm, "KodeItem", "BRG-71")
                 grid.ActiveRow.Cells("KodeItem").Activate()
-                PressPoKey(frm, Keys.Tab)
+                PressGridKeys(frm.GrdPO, Keys.Tab)
                 Assert.True(AnyMessageContains("Barang sudah ada pada nomor 1"), String.Join(" | ", Messages))
                 Assert.Equal("", CStr(frm.DTPO.Rows(1)("KodeItem")))
                 Assert.Equal("BRG-71", CStr(frm.DTPO.Rows(0)("KodeItem")))
