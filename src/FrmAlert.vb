@@ -36,9 +36,9 @@ Public Class FrmAlert
             Do While dr.Read
                 stok1 = IIf(IsDBNull(dr("fisik")), 0, dr("fisik"))
                 stok2 = IIf(IsDBNull(dr("stokminimal")), 0, dr("stokminimal"))
-                ' Strictly greater: stock equal to the minimum is not listed. Fisik 12 and minimum
-                ' 10 give Selisih 2.
-                If stok1 > stok2 Then
+                ' Strictly less: stock equal to the minimum is not listed. Fisik 8 and minimum
+                ' 10 give Selisih -2.
+                If stok1 < stok2 Then
                     iRow = iRow + 1
                     Dim dta As DataRow = DtStok.NewRow
                     ' No counts only the listed materials, not all materials read.
