@@ -84,9 +84,9 @@ Partial Public Class FrmBOM
     End Sub
     Private Sub GrdOffsetW_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles GrdOffsetW.KeyUp
 
-        ' KeyData includes modifier keys, so only plain Down or Enter match here. Without an
-        ' active cell, a first row is added only when the grid is empty.
-        If e.KeyData = Keys.Down Or e.KeyData = Keys.Enter Or IsNothing(GrdOffsetW.ActiveCell) Then
+        ' Without an active cell no key is handled below, and a first row is added only when the
+        ' grid is empty.
+        If IsNothing(GrdOffsetW.ActiveCell) Then
             If IsNothing(GrdOffsetW.ActiveCell) And GrdOffsetW.Rows.Count = 0 Then
                 Dim xTabel As DataRow = DtOffset.NewRow
                 xTabel("Item") = ""
