@@ -143,7 +143,8 @@ Partial Public Class FrmBOM
             Case Else
                 ' OldCodeAddr is an Integer, so this compares the combo's text numerically rather
                 ' than as a string.
-                If CboAddr.Text <> OldCodeAddr Then
+                Dim addrVal As Double
+                If Not Double.TryParse(CboAddr.Text, addrVal) OrElse addrVal <> OldCodeAddr Then
                     If FlagUpdate = True Then
                         If FrmMenu.NavType = "A" Then
                             TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
