@@ -143,7 +143,7 @@ Partial Public Class FrmBOM
 
         Dim SqlConnection As New MySqlConnection
         SqlConnection = c67c8a199cc18d781150e69619d08de9d.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-        ' If anything in this block throws, the catch ends it quietly. The tables then keep only
+        ' If anything in this block throws, the catch ends it and shows the error message. The tables then keep only
         ' the rows added so far, and the form still opens with partly filled or empty lists.
         Try
             SqlConnection.Open()
@@ -184,7 +184,7 @@ Partial Public Class FrmBOM
             End While
             ad01.Close()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
         ' Closing here, after the Try, runs both after a normal load and after a caught exception.
         SqlConnection.Close()
