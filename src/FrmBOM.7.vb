@@ -44,9 +44,10 @@ Partial Public Class FrmBOM
 
             drSEC.Close()
         Catch ER_PAddr As Exception
+            MessageBox.Show(ER_PAddr.Message)
         End Try
         ' Placed after the Try so the connection closes even when the query throws, since the
-        ' Catch swallows the error.
+        ' Catch shows the error and goes on.
         cn.Close()
     End Sub
 
