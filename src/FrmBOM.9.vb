@@ -246,9 +246,9 @@ Partial Public Class FrmBOM
         ' is empty.
         If GrdOffsetW.Rows.Count > 0 Then
             Dim RowOff() As DataRow
-            ' The rows are sorted ascending and only the first is read, so NoUrut takes the lowest
+            ' The rows are sorted descending and only the first is read, so NoUrut takes the highest
             ' Urutan.
-            RowOff = DtOffset.Select("", "Urutan ASC")
+            RowOff = DtOffset.Select("", "Urutan DESC")
             For I = 0 To RowOff.Length - 1
                 NoUrut = RowOff(I)("Urutan")
                 Exit For
