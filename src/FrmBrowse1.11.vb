@@ -79,7 +79,7 @@ Partial Public Class FrmBrowse1
             ' return_price, 4 netprice. Changing the query's column list shifts every index used
             ' below.
             DtGrid.DisplayLayout.Bands(0).Columns(3).CellAppearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
-            DtGrid.DisplayLayout.Bands(0).Columns(5).CellAppearance.ForeColor = Color.DarkGreen
+            DtGrid.DisplayLayout.Bands(0).Columns(4).CellAppearance.ForeColor = Color.DarkGreen
 
             ' With "#,##.00", 1234.5 shows as 1,234.50.
             DtGrid.DisplayLayout.Bands(0).Columns(4).Format = "#,##.00"
@@ -197,7 +197,8 @@ Partial Public Class FrmBrowse1
             ' Quantities are shown without decimals, so 1234 shows as 1,234.
             DtGrid.DisplayLayout.Bands(0).Columns(5).Format = "#,##"
             DtGrid.DisplayLayout.Bands(0).Columns(7).Format = "#,##.00"
-            DtGrid.DisplayLayout.Bands(0).Columns(8).Format = "#,##.00"
+            DtGrid.DisplayLayout.Bands(0).Columns(8).Format = "#,##"
+            DtGrid.DisplayLayout.Bands(0).Columns(9).Format = "#,##.00"
             DtGrid.DisplayLayout.Bands(0).Columns(10).Format = "#,##.00"
 
             DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 50
