@@ -98,8 +98,8 @@ Partial Public Class FrmBrowse1
             ' below.
             Me.DtGrid.DisplayLayout.Bands(0).Columns(0).CellAppearance.FontData.Bold = 1
             Me.DtGrid.DisplayLayout.Bands(0).Columns(5).CellAppearance.ForeColor = Color.DarkGreen
-            Me.DtGrid.DisplayLayout.Bands(0).Columns(3).Format = "DD MMM yy"
-            Me.DtGrid.DisplayLayout.Bands(0).Columns(4).Format = "DD MMM yy"
+            Me.DtGrid.DisplayLayout.Bands(0).Columns(1).Format = "dd MMM yy"
+            Me.DtGrid.DisplayLayout.Bands(0).Columns(4).Format = ""
             Me.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 90
             Me.DtGrid.DisplayLayout.Bands(0).Columns(3).MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeLiterals
             Me.DtGrid.DisplayLayout.Bands(0).Columns(4).Width = 80
