@@ -18,7 +18,7 @@ Inherits System.Windows.Forms.Form
                     PviewSrn()
                 Case "Sin"
                     PviewSin()
-                Case "CO"
+                Case "CO", "co"
                     PviewCO()
                 ' "Pby" loads PviewSJ and "PAH" loads PviewFAB. Keep these pairings in step with
                 ' the date handler's list.
@@ -62,7 +62,7 @@ Inherits System.Windows.Forms.Form
                 PviewSrn()
             Case "Sin"
                 PviewSin()
-            Case "CO"
+            Case "CO", "co"
                 PviewCO()
             Case "Pby"
                 PviewSJ()
