@@ -75,8 +75,8 @@ Partial Public Class FrmBrowse1
             Do While dtr.Read = True
                 Dim RowSales As DataRow
                 RowSales = Dt3.NewRow
-                RowSales(0) = IIf(IsDBNull(dtr!Sales_Name), "", dtr!Sales_Name)
-                RowSales(1) = IIf(IsDBNull(dtr!Sales_ID), "", dtr!Sales_ID)
+                RowSales(0) = IIf(IsDBNull(dtr!Cust_Nama), "", dtr!Cust_Nama)
+                RowSales(1) = IIf(IsDBNull(dtr!Cust_Kode), "", dtr!Cust_Kode)
                 Dt3.Rows.Add(RowSales)
             Loop
             dtr.Close()
