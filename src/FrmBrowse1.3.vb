@@ -70,7 +70,7 @@ Partial Public Class FrmBrowse1
             Dim dtrk As MySqlDataReader
             Try
                 sc1.Open()
-                SQLa = "SELECT rj.kd_rek_1, rj.kd_rek_2, rj.sd_bln_ini - rj.bln_ini AS s_d_bln_Lalu" _
+                SQLa = "SELECT rj.kd_rek_1, rj.kd_rek_2, rj.kd_rek_3, rj.sd_bln_ini - rj.bln_ini AS s_d_bln_Lalu" _
                        & ", rj.sd_bln_ini  " _
                        & " FROM trhju rh INNER JOIN " _
                        & " trdju rj ON rh.kd_pemda = rj.kd_pemda AND rh.kd_unit = rj.kd_unit AND" _
@@ -84,13 +84,13 @@ Partial Public Class FrmBrowse1
                     dtarow(2) = IIf(IsDBNull(dtrk("kd_rek_3")), "", dtrk("kd_rek_3"))
                     dtarow(3) = IIf(IsDBNull(dtrk("sd_bln_ini")), 0, dtrk("sd_bln_ini"))
                     dtarow(4) = 0
-                    dtarow(5) = dtarow(5)
+                    dtarow(5) = IIf(IsDBNull(dtrk("s_d_bln_Lalu")), 0, dtrk("s_d_bln_Lalu"))
                     dta.Rows.Add(dtarow)
                 End While
 
                 dtrk.Close()
 
-                SQLa = "SELECT rj.kd_rek_1, rj.kd_rek_2, rj.bln_ini  "
+                SQLa = "SELECT rj.kd_rek_1, rj.kd_rek_2, rj.kd_rek_3, rj.bln_ini, rj.sd_bln_ini  "
                 SQLa = SQLa & " FROM trhju rh INNER JOIN " _
                 & " trdju rj ON rh.kd_pemda = rj.kd_pemda AND rh.kd_unit = rj.kd_unit AND" _
                 & " rh.tahun = rj.tahun AND rh.bulan = rj.bulan " & KdUnit & "'"
@@ -106,7 +106,7 @@ Partial Public Class FrmBrowse1
 
                     If nilai1 < nilai2 Then
                         Dim dtarow() As DataRow = dta.Select("kd_rek_1='" & t1.Trim & "' " _
-                                                             & "and kd_rek_2='" & t2.Trim & "'")
+                                                             & "and kd_rek_3='" & t2.Trim & "'")
                         For X As Integer = 0 To dtarow.Length - 1
                             dtarow(X)(3) = nilai1
                             dtarow(X)(4) = nilai2 - nilai1
@@ -114,7 +114,7 @@ Partial Public Class FrmBrowse1
                         Next
                     Else
                         Dim dtarow() As DataRow = dta.Select("kd_rek_1='" & t1.Trim & "' " _
-                                                             & "and kd_rek_2='" & t2.Trim & "'")
+                                                             & "and kd_rek_3='" & t2.Trim & "'")
                         For X As Integer = 0 To dtarow.Length - 1
                             dtarow(X).Delete()
                             Exit For
@@ -123,6 +123,7 @@ Partial Public Class FrmBrowse1
                 End While
                 dtrk.Close()
             Catch ex As Exception
+                MessageBox.Show("pviewminus," + ex.Message)
             End Try
             sc1.Close()
             DtGrid.Text = " pdf "
