@@ -48,8 +48,8 @@ Partial Public Class FrmBrowse1
             Column = New DataColumn
 
             CMD.Fill(DS, "SPCO")
-            ' Headers are renamed in place; CIndex tracks the position of the current column so
-            ' each rename hits that column.
+            ' Headers are set as column captions; CIndex tracks the position of the current column so
+            ' each caption lands on that column.
             For Each Column In DS.Tables("SPCO").Columns
                 colHead = Column.ColumnName
                 ColName = Column.ColumnName
@@ -70,23 +70,26 @@ Partial Public Class FrmBrowse1
 
                 End Select
 
-                DS.Tables("SPCO").Columns(CIndex).ColumnName = colHead
+                DS.Tables("SPCO").Columns(CIndex).Caption = colHead
                 CIndex += 1
             Next
 
             DtGrid.Text = "Sales Branches & Personals"
             DtGrid.DataSource = DS
             DtGrid.DataMember = "SPCO"
+            For Each Column In DS.Tables("SPCO").Columns
+                DtGrid.DisplayLayout.Bands(0).Columns(Column.ColumnName).Header.Caption = Column.Caption
+            Next
             Me.Name = "Sales Analysis"
 
             ' Runs after binding, so the grid rows exist; each Gross3Value cell is overwritten
             ' with a text label.
             For Each DR In DtGrid.Rows
-                Select Case DR.Cells("Gross3Value").Value
+                Select Case GET_DOUBLE(DR.Cells("Gross3Value").Value)
                     Case 0 : DR.Cells("Gross3Value").Value = ""
-                    Case GET_DOUBLE(DR.Cells("Gross3Value").Value < 0)
+                    Case Is < 0
                         DR.Cells("Gross3Value").Value = "LOSS"
-                    Case GET_DOUBLE(DR.Cells("Gross3Value").Value > 0)
+                    Case Is > 0
                         DR.Cells("Gross3Value").Value = "PROFIT"
                 End Select
             Next
