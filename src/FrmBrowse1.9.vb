@@ -8,7 +8,7 @@ Partial Public Class FrmBrowse1
     Public Sub PviewSJ()
         Try
             Dim DsVw As New DataSet
-            Dim n, c As Short
+            Dim n As Integer, c As Short
             Dim CnVw As New MySqlConnection
             CnVw = Myfk.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim Cmd As String
@@ -66,7 +66,7 @@ Partial Public Class FrmBrowse1
             ' The invoice table takes the same Bulan_Angka suffix, so only invoices in that
             ' monthly table are matched. The left join gives one row per delivery item, with
             ' all-NULL invoice columns where none matches.
-            Cmd = "select pbm_faktur.* from " + "brg_surat_jalan" + "" + Trim(Bulan_Angka) + " left join pbm_faktur" + Trim(Bulan_Angka) + " ON pbm_faktur" + Trim(Bulan_Angka) + ".ID=brg_surat_jalan" + Trim(Bulan_Angka) + ".NoFaktur where brg_surat_jalan" + Trim(Bulan_Angka) + ".soft_del1<>'*' and brg_surat_jalan" + Trim(Bulan_Angka) + ".soft_del11<>'*' and (brg_surat_jalan" + Trim(Bulan_Angka) + ".tgl BETWEEN '" + Ram1 + "' and '" + Ram + "')"
+            Cmd = "select pbm_faktur" + Trim(Bulan_Angka) + ".* from " + "brg_surat_jalan" + "" + Trim(Bulan_Angka) + " left join pbm_faktur" + Trim(Bulan_Angka) + " ON pbm_faktur" + Trim(Bulan_Angka) + ".ID=brg_surat_jalan" + Trim(Bulan_Angka) + ".NoFaktur where brg_surat_jalan" + Trim(Bulan_Angka) + ".soft_del1<>'*' and brg_surat_jalan" + Trim(Bulan_Angka) + ".soft_del11<>'*' and (brg_surat_jalan" + Trim(Bulan_Angka) + ".tgl BETWEEN '" + Ram1 + "' and '" + Ram + "')"
             Dim DaVw As New MySqlDataAdapter(Cmd, CnVw)
             Dim myColmn As New DataColumn
             n = DaVw.Fill(DsVw, "TbJ")
