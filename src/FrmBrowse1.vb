@@ -7,7 +7,7 @@ Partial Public Class FrmBrowse1
     ''' </summary>
     Private Sub FrmBrowse1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If Not IsNothing(DtGrid) Then
-            If DtGrid.Rows.Count > 1 Then
+            If DtGrid.Rows.Count > 0 Then
                 DtGrid.Rows(0).Activated = True
                 DtGrid.Focus()
             End If
