@@ -93,7 +93,8 @@ Partial Public Class FrmCO
             Cursor = Cursors.Default
             Exit Sub
         End If
-        Dim XX = Integer.Parse(TBoxNo.Text)
+        Dim XX As Integer = 0
+        Integer.TryParse(TBoxNo.Text, XX)
         ' Zero means no number was assigned, so nothing is saved.
         If XX = 0 Then
             ErrProv.SetError(DtpTgl, MsgMaster(MsgId.NoAut))
@@ -170,7 +171,7 @@ Partial Public Class FrmCO
                                     "," & SqlPar(myrow.Cells(GJK.Dest).Text) &
                                     ")"
                         End If
-                    ElseIf XIsi = Zind.LWR Then
+                    ElseIf XZind = Zind.LWR Then
                         StrSql = " Set Kontrak=" & SqlPar(CrKontrak) &
                                 ",NoMaster=" & SqlPar(NoMaster) &
                                 ",LWR=" & SqlPar(TgL) &
