@@ -188,7 +188,7 @@ Partial Public Class FrmCO
             ' The customer's default duration is read only when the text is non-empty and
             ' Diskon_Lama is numeric. For example, 30 sets the duration to 30, while a blank or
             ' non-numeric cell leaves it unchanged.
-            If CboCus.Text <> "" Then
+            If CboCus.Text <> "" AndAlso CboCus.ActiveRow IsNot Nothing Then
 
                 If IsNumeric(CboCus.ActiveRow.Cells("Diskon_Lama").Value) Then
 
@@ -212,7 +212,7 @@ Partial Public Class FrmCO
                         TBarMgr.Tools("Save").SharedProps.Enabled = True
                     End If
 
-                    If CboCus.Text <> "" Then
+                    If CboCus.Text <> "" AndAlso CboCus.ActiveRow IsNot Nothing Then
 
                         If IsNumeric(CboCus.ActiveRow.Cells("Diskon_Lama").Value) Then
 
