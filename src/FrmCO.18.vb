@@ -47,7 +47,7 @@ Partial Public Class FrmCO
                 ' one to one, with no sorting or filtering.
                 GrdJadwal.Rows(DtJadwal.Rows.Count - 1).Activate()
                 GrdJadwal.ActiveRow.Cells(0).Activate()
-                SendKeys.Send(Chr(Keys.F2))
+                SendKeys.Send("{F2}")
             End If
             Exit Sub
         Else
