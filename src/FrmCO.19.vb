@@ -74,8 +74,8 @@ Partial Public Class FrmCO
                 sqlcmd.Parameters.AddWithValue("@pc", CStr(NamePC))
                 NReader = sqlcmd.ExecuteReader()
                 While NReader.Read
-                    M_BRCPH = IIf(IsDBNull(NReader.GetDecimal("cTotal")), 0, NReader.GetDecimal("cTotal"))
-                    Dim M_DiskPeMBli As Decimal = IIf(IsDBNull(NReader.GetDecimal("cDisc")), 0, NReader.GetDecimal("cDisc"))
+                    M_BRCPH = IIf(IsDBNull(NReader("cTotal")), 0, NReader("cTotal"))
+                    Dim M_DiskPeMBli As Decimal = IIf(IsDBNull(NReader("cDisc")), 0, NReader("cDisc"))
                     ' Each line adds its total less its own discount, e.g. 100000 - 5000 = 95000.
                     Dim N_Diskon2 As Decimal = M_BRCPH - M_DiskPeMBli
                     M_Total += N_Diskon2
@@ -101,9 +101,9 @@ Partial Public Class FrmCO
                     If DtpTgl.Value.ToString("yyyyMMdd") >= M_PPNDATE Then
                         ' VAT is taken on the discounted total, before the down payment is
                         ' deducted.
-                        M_PPN = CDbl(M_Total) * (10 / 100)
-                    Else
                         M_PPN = CDbl(M_Total) * (11 / 100)
+                    Else
+                        M_PPN = CDbl(M_Total) * (10 / 100)
                     End If
                     CEdtPPN.Value = M_PPN
                     M_BRCPH = M_BRCPH + M_PPN
