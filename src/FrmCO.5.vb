@@ -69,20 +69,20 @@ Partial Public Class FrmCO
                 IsEdit = True
                 StrDeletedBy = ""
                 StrNoTransAktif = strtrno
-                DtmTglMasuk = IIf(IsDBNull(Reader.GetDateTime("tgl_masuk")), Now, Reader.GetDateTime("tgl_masuk"))
+                DtmTglMasuk = IIf(IsDBNull(Reader.Item("tgl_masuk")), Now, Reader.Item("tgl_masuk"))
                 StrKet = IIf(IsDBNull(Reader.Item("ket")), "", Reader.Item("ket"))
                 StrPO = IIf(IsDBNull(Reader.Item("po")), "", Reader.Item("po"))
-                DtmDeadline = IIf(IsDBNull(Reader.GetDateTime("tgl_deadline")), Now, Reader.GetDateTime("tgl_deadline"))
+                DtmDeadline = IIf(IsDBNull(Reader.Item("tgl_deadline")), Now, Reader.Item("tgl_deadline"))
                 StrIdCus = IIf(IsDBNull(Reader.Item("id_cus")), "", Reader.Item("id_cus"))
                 StrIdSales = IIf(IsDBNull(Reader.Item("id_sales")), "", Reader.Item("id_sales"))
                 StrKeterangan = IIf(IsDBNull(Reader.Item("keterangan")), "", Reader.Item("keterangan"))
                 StrSttj = IIf(IsDBNull(Reader.Item("sttj")), "", Reader.Item("sttj"))
                 StrJenis = IIf(IsDBNull(Reader.Item("jenis")), "", Reader.Item("jenis"))
 
-                IntLama = IIf(IsDBNull(Reader.GetInt16("lama")), 0, Reader.GetInt16("lama"))
-                DecDP = IIf(IsDBNull(Reader.GetDecimal("dp")), 0, Reader.GetDecimal("dp"))
-                DecDisc = IIf(IsDBNull(Reader.GetDecimal("Disc")), 0, Reader.GetDecimal("Disc"))
-                DecDiscAdd = IIf(IsDBNull(Reader.GetDecimal("disc_add")), 0, Reader.GetDecimal("disc_add"))
+                IntLama = IIf(IsDBNull(Reader.Item("lama")), 0, Reader.Item("lama"))
+                DecDP = IIf(IsDBNull(Reader.Item("dp")), 0, Reader.Item("dp"))
+                DecDisc = IIf(IsDBNull(Reader.Item("Disc")), 0, Reader.Item("Disc"))
+                DecDiscAdd = IIf(IsDBNull(Reader.Item("disc_add")), 0, Reader.Item("disc_add"))
 
                 StrIdCabang = IIf(IsDBNull(Reader.Item("id_cabang")), 0, Reader.Item("id_cabang"))
 
@@ -162,21 +162,21 @@ Partial Public Class FrmCO
                     row.Item("no") = no
                     row.Item("no_brg") = IIf(IsDBNull(Reader.Item("no_brg")), "", Reader.Item("no_brg"))
                     row.Item("nm_brg") = IIf(IsDBNull(Reader.Item("nm_brg")), "", Reader.Item("nm_brg"))
-                    row.Item("pcs") = IIf(IsDBNull(Reader.GetDecimal("pcs")), 0, Reader.GetDecimal("pcs"))
+                    row.Item("pcs") = IIf(IsDBNull(Reader.Item("pcs")), 0, Reader.Item("pcs"))
                     row.Item("isi") = IIf(IsDBNull(Reader.Item("isi")), "", Reader.Item("isi"))
-                    row.Item("jml") = IIf(IsDBNull(Reader.GetDecimal("jml")), 0, Reader.GetDecimal("jml"))
+                    row.Item("jml") = IIf(IsDBNull(Reader.Item("jml")), 0, Reader.Item("jml"))
                     row.Item("unit") = IIf(IsDBNull(Reader.Item("unit")), "", Reader.Item("unit"))
                     row.Item("qty") = row.Item("jml") * row.Item("pcs")
-                    row.Item("harga") = IIf(IsDBNull(Reader.GetDecimal("harga")), 0, Reader.GetDecimal("harga"))
-                    row.Item("disc") = IIf(IsDBNull(Reader.GetDecimal("disc")), 0, Reader.GetDecimal("disc"))
-                    row.Item("disc_add") = IIf(IsDBNull(Reader.GetDecimal("disc_add")), 0, Reader.GetDecimal("disc_add"))
+                    row.Item("harga") = IIf(IsDBNull(Reader.Item("harga")), 0, Reader.Item("harga"))
+                    row.Item("disc") = IIf(IsDBNull(Reader.Item("disc")), 0, Reader.Item("disc"))
+                    row.Item("disc_add") = IIf(IsDBNull(Reader.Item("disc_add")), 0, Reader.Item("disc_add"))
                     row.Item("total") = row.Item("qty") * row.Item("harga")
-                    row.Item("nett") = IIf(IsDBNull(Reader.GetDecimal("nett")), 0, Reader.GetDecimal("nett"))
+                    row.Item("nett") = IIf(IsDBNull(Reader.Item("nett")), 0, Reader.Item("nett"))
                     ' Line discount is gross minus the stored nett. Example: jml 2 x pcs 12 = qty
                     ' 24; 24 x harga 5,000 = 120,000; nett 108,000 leaves s_disc 12,000.
                     row.Item("s_disc") = row.Item("total") - row.Item("nett")
-                    row.Item("d_disc") = IIf(IsDBNull(Reader.GetDecimal("Subtot_Disc")), 0, Reader.GetDecimal("Subtot_Disc"))
-                    row.Item("d_disc_add") = IIf(IsDBNull(Reader.GetDecimal("Subtot_DAdd")), 0, Reader.GetDecimal("Subtot_DAdd"))
+                    row.Item("d_disc") = IIf(IsDBNull(Reader.Item("Subtot_Disc")), 0, Reader.Item("Subtot_Disc"))
+                    row.Item("d_disc_add") = IIf(IsDBNull(Reader.Item("Subtot_DAdd")), 0, Reader.Item("Subtot_DAdd"))
                     row.Item("keterangan") = row.Item("keterangan")
                     row.Item("catatan") = row.Item("catatan")
                     DTCO.Rows.Add(row)
