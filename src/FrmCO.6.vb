@@ -14,7 +14,7 @@ Partial Public Class FrmCO
         C2 = DB2.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim rd As MySqlDataReader
         Dim pesan As String = ""
-        Dim tampil As Boolean = True
+        Dim tampil As Boolean = False
         Try
             C2.Open()
             ' A Nothing order number is escaped as an empty string.
@@ -58,7 +58,7 @@ Partial Public Class FrmCO
         C2.Close()
         Me.Cursor = Cursors.Default
         If tampil = True Then
-            ' PUnit gets the last row's S0064 value, or "" when nothing was read. It runs after
+            ' PUnit gets the last row's S0064 value and is called only when a row was read. It runs after
             ' the connection is closed.
             PUnit(pesan)
         End If
