@@ -29,6 +29,7 @@ Partial Public Class FrmCO
                 Dim browse1 = New FrmBrowse1
                 browse1.strtransaksi = "jns_agg"
                 Dim hasil2 = browse1.ShowDialog
+                browse1.Dispose()
                 ' This branch reads hf.cSelect, while the others read hf.CID.
                 If hf.cSelect <> "" Then myvar2 = hf.cSelect
             Case "fjt"
@@ -86,6 +87,7 @@ Partial Public Class FrmCO
                     Next
                 End If
                 Dim hasil = browse.ShowDialog()
+                browse.Dispose()
                 If hf.CID <> "" Then myvar2 = hf.CID
             Case "skpd"
                 ' This is set after the reset above, so the dialog sees "KP" instead of an empty
@@ -124,6 +126,7 @@ Partial Public Class FrmCO
                     Next
                 End If
                 Dim hasil = browse.ShowDialog
+                browse.Dispose()
                 If hf.CID <> "" Then myvar2 = hf.CID
             Case "rek"
                 ' This is set after the reset, so the dialog sees "A".
@@ -137,7 +140,7 @@ Partial Public Class FrmCO
                     "FROM rek5 WHERE ccetak='A' Union " & _
                     "SELECT Concat(cKel,cJns,cObj,cRinc,cSub) 'Kode Rekening', nmsub 'Uraian' " & _
                     "FROM rek6 WHERE ckunci='0' " & _
-                    "ORDER BY concat(cKel,cJns,cObj,cRinc,cSub)"
+                    "ORDER BY `Kode Rekening`"
                 Dim sqlDA As New MySqlDataAdapter(sSQL, sAmbilConn)
                 Dim sDc As New DataColumn
                 baris = sqlDA.Fill(ds, "dsMaster")
@@ -169,6 +172,7 @@ Partial Public Class FrmCO
                     Next
                 End If
                 Dim hasil = browse.ShowDialog
+                browse.Dispose()
                 ' A code is returned only when the dialog set both hf.CID and hf.bcancel.
                 ' Otherwise myvar2 comes back unchanged.
                 If (hf.CID <> "" And hf.bcancel = True) Then
@@ -217,6 +221,7 @@ Partial Public Class FrmCO
                     Next
                 End If
                 Dim hasil = browse.ShowDialog
+                browse.Dispose()
                 If (hf.CID <> "" And hf.bcancel = True) Then
                     myvar2 = hf.CID
                 End If
@@ -256,6 +261,7 @@ Partial Public Class FrmCO
                     Next
                 End If
                 Dim hasil = browse.ShowDialog
+                browse.Dispose()
                 If (hf.CID <> "" And hf.bcancel = True) Then
                     myvar2 = hf.CID
                 End If
@@ -297,6 +303,7 @@ Partial Public Class FrmCO
                     Next
                 End If
                 Dim hasil = browse.ShowDialog
+                browse.Dispose()
                 If (hf.CID <> "" And hf.bcancel = True) Then
                     myvar2 = hf.CID
                 End If
