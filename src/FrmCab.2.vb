@@ -20,7 +20,7 @@ Partial Public Class FrmCab
         Me.Cursor = Cursors.WaitCursor
         Con = Fungsiku.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         StrSql = FungsiPrimer.KonfigurasiMulti("T016")
-        Dim hitung As Integer = 1
+        Dim hitung As Integer = 0
         Dim Row As Integer = 0
         ' The table is cleared before the connection opens, so a failed load leaves the grid
         ' empty, not stale.
