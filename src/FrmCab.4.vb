@@ -33,9 +33,10 @@ Partial Public Class FrmCab
 
             conb.Open()
             If strstat = "Add" Then
-                strUpdate = "Update CUSTOMER SET INACTIVE = @inactive"
+                strUpdate = "Update CUSTOMER SET INACTIVE = @inactive WHERE KD_CUST = @kdcust"
                 cmd = New MySqlCommand(strUpdate, conb)
                 cmd.Parameters.AddWithValue("@inactive", TBoxKode.Text)
+                cmd.Parameters.AddWithValue("@kdcust", Crow_Addr)
                 Dim intResult As Int32 = cmd.ExecuteNonQuery()
 
 
