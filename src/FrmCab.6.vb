@@ -37,11 +37,10 @@ Partial Public Class FrmCab
                                 info = False
                                 Dim nilaimasuk As String = GridAddr.ActiveRow.Cells(2).Text
                                 ' Scans every row for the same trimmed Cells(2) text as the active
-                                ' row. The row whose 1-based position equals the active row's
-                                ' Cells(1) text is skipped. Example: if Cells(1) is "2" and row 1
+                                ' row. The active row itself is skipped. Example: if another row 1
                                 ' holds the same value, the message names 1.
                                 For j As Integer = 0 To GridAddr.Rows.Count - 1
-                                    If CStr(j + 1) <> a And nilaimasuk = GridAddr.Rows(j).Cells(2).Text.Trim Then
+                                    If j <> GridAddr.ActiveRow.Index And nilaimasuk = GridAddr.Rows(j).Cells(2).Text.Trim Then
                                         info = True
                                         ' Holds the position of the first match for the message.
                                         a = CStr(j + 1)
