@@ -22,7 +22,7 @@ Partial Public Class FrmCab
         If GridAddr.Rows.Count > 0 Then
             ' Only the first row of this sort on btjdStac is read; its column 0 is the base
             ' number.
-            Dim rowJum() As DataRow = DtAddr.Select("", "btjdStac")
+            Dim rowJum() As DataRow = DtAddr.Select("", "btjdStac DESC")
             For i As Integer = 0 To rowJum.Length - 1
                 intKode = CInt(rowJum(i).Item(0))
                 Exit For
