@@ -70,9 +70,9 @@ Partial Public Class FrmCab
                         Ptampil()
                     Case "Second"
                         PsaveAddr("")
-                        ' The address list reloads using the Kode of the active address row, so
-                        ' this needs an active row in GridAddr.
-                        PtampilAddr(GridAddr.ActiveRow.Cells("Kode").Text)
+                        ' The address list reloads using the Kode of the active address row, or
+                        ' the branch code box when GridAddr has no active row.
+                        PtampilAddr(If(GridAddr.ActiveRow IsNot Nothing, GridAddr.ActiveRow.Cells("Kode").Text, TBoxKode.Text))
                 End Select
             Case 2
                 Select Case TabCtrl.ActiveTab.Key
@@ -81,7 +81,7 @@ Partial Public Class FrmCab
                         Ptampil()
                     Case "Second"
                         PsaveAddr("Edit")
-                        PtampilAddr(GridAddr.ActiveRow.Cells("Kode").Text)
+                        PtampilAddr(If(GridAddr.ActiveRow IsNot Nothing, GridAddr.ActiveRow.Cells("Kode").Text, TBoxKode.Text))
                 End Select
             Case 4
                 Close()
