@@ -188,6 +188,7 @@ Partial Public Class FrmClosing
                 End If
                 If NoPeriode = CboPeriode.ActiveRow.Cells("Periode").Value And NoJenis = CboPeriode.ActiveRow.Cells("Kode").Value Then
                     NewRec = True
+                    Exit Do
                 End If
             Loop
             ReadPeriod.Close()
