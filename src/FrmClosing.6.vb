@@ -8,8 +8,8 @@ Partial Public Class FrmClosing
 
     ''' <summary>
     ''' Writes every row of every base table in strdtbsnm as INSERT text into strlokasi &amp;
-    ''' strdtbsnm &amp; "\100vault_Restore.txt", and always returns True. Errors after the file is
-    ''' opened are swallowed, so a partial file can remain.
+    ''' strdtbsnm &amp; "\100vault_Restore.txt", and returns True. An error after the file is
+    ''' opened makes it return False, and a partial file can remain.
     ''' </summary>
     Function FTransferData(ByVal strlokasi As String, ByVal strdtbsnm As String) As Boolean
         Dim i As Integer
@@ -50,6 +50,7 @@ Partial Public Class FrmClosing
         ' This is opened outside the Try, so a missing folder throws to the caller before any data
         ' is read.
         Dim sw As System.IO.StreamWriter = New System.IO.StreamWriter(strFileName)
+        Dim berhasil As Boolean = True
         Try
             Dim str As String
             Dim strtbl As String
@@ -142,19 +143,18 @@ Partial Public Class FrmClosing
                                 hal = hal + 1
 
                                 sw.Write("INSERT INTO " & strtbl.Trim & " (" & str & ") VALUES (" & strisiData & ");")
+                                sw.Write(vbTab)
                                 ketkolom = False
-                            End If
-
-                            If strisiData.Trim <> "" Then
+                            ElseIf strisiData.Trim <> "" Then
 
                                 hal = hal + 1
 
                                 If hal >= 1000 Then
-                                    sw.Write("INSERT INTO " & strtbl.Trim & " (" & str & ") VALUES " & strisiData & ";")
+                                    sw.Write("INSERT INTO " & strtbl.Trim & " (" & str & ") VALUES (" & strisiData & ");")
                                     sw.Write(vbTab)
                                 Else
-                                    sw.Write("INSERT INTO " & strtbl.Trim & " (" & str & ") VALUES " & strisiData & " ,")
-
+                                    sw.Write("INSERT INTO " & strtbl.Trim & " (" & str & ") VALUES (" & strisiData & ");")
+                                    sw.Write(vbTab)
                                 End If
 
                             End If
@@ -178,37 +178,36 @@ Partial Public Class FrmClosing
                             Dim tanda As String
                             tanda = ""
                             Try
-                                ' Any failure to read or convert a field falls through to the
-                                ' Catch, and NULL is written.
+                                ' A failure on a database null falls through to the Catch, and
+                                ' NULL is written; any other failure is passed on.
                                 Select Case dtrd.GetFieldType(i).Name.ToString.ToLower.Trim
                                     Case "datetime"
 
-                                        dtper.Value = dtrd(i)
+                                        Dim dtv As DateTime = dtrd(i)
 
                                         ' Parts are not zero padded, so month 3 and day 5 become
                                         ' "-3-5".
-                                        tanda = "'" & dtper.Value.Year & "-" & dtper.Value.Month & "-" & dtper.Value.Day & " " & dtper.Value.Hour & ":" & dtper.Value.Minute & ":" & dtper.Value.Second & "'"
+                                        tanda = "'" & dtv.Year & "-" & dtv.Month & "-" & dtv.Day & " " & dtv.Hour & ":" & dtv.Minute & ":" & dtv.Second & "'"
 
                                     Case "string"
-                                        tanda = (IIf(IsDBNull(dtrd(i)), "NULL", dtrd(i).ToString.Trim))
-                                        ' Text that trims to NULL is written unquoted, the same as
-                                        ' a database null.
-                                        If tanda.Trim = "NULL" Then
+                                        tanda = (IIf(IsDBNull(dtrd(i)), "NULL", dtrd(i).ToString))
+                                        ' A database null is written unquoted as NULL.
+                                        If IsDBNull(dtrd(i)) Then
 
                                         Else
                                             ' Backslashes are doubled for MySQL string syntax,
-                                            ' then quotes are doubled. Text is trimmed first, so
-                                            ' edge spaces are lost.
+                                            ' then quotes are doubled.
                                             tanda = tanda.Replace("\", "\\")
                                             tanda = tanda.Replace("'", "''")
                                             tanda = "'" & tanda & "'"
                                         End If
                                     Case Else
-                                        ' Other types are written unquoted through their default
-                                        ' string form.
-                                        tanda = (IIf(IsDBNull(dtrd(i)), "NULL", dtrd(i)))
+                                        ' Other types are written unquoted through their
+                                        ' invariant-culture string form.
+                                        tanda = (IIf(IsDBNull(dtrd(i)), "NULL", Convert.ToString(dtrd(i), System.Globalization.CultureInfo.InvariantCulture)))
                                 End Select
                             Catch ex As Exception
+                                If Not dtrd.IsDBNull(i) Then Throw
                                 tanda = "NULL"
                             End Try
                             If strisiData = "" Then
@@ -251,7 +250,7 @@ Partial Public Class FrmClosing
             End With
 
         Catch ex As Exception
-
+            berhasil = False
         End Try
 
         con.Close()
@@ -261,7 +260,7 @@ Partial Public Class FrmClosing
 
         Me.Cursor = Cursors.Default
 
-        Return True
+        Return berhasil
     End Function
 
     Private Sub Btnbrowse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btnbrowse.Click
