@@ -14,11 +14,13 @@ Partial Public Class FrmClosing
                 System.IO.File.Delete(strFlUpdate)
             Catch ex As Exception
                 Dim dx As DialogResult = MessageBox.Show("Upload Transfer Trigger Error " & ex.Message)
+                Return False
             End Try
 
 
         End If
 
+        Dim blnSukses As Boolean = True
         Dim SConn As New MySqlConnection
         SConn = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim fs As New StreamWriter(strFlUpdate)
@@ -44,8 +46,8 @@ Partial Public Class FrmClosing
 
                 Dim strvalue As String = "insert into triggers_(TRIGGER,TABEL,called,aan,statement) values( " & _
                                             SqlLiteral(plfName) & ", " & SqlLiteral(ptabel) & ", " & _
-                                            SqlLiteral(pnama) & ", " & SqlLiteral(pejaan) & ", " & _
-                                            SqlLiteral(peraan) & ");"
+                                            SqlLiteral(pnama) & ", " & SqlLiteral(peraan) & ", " & _
+                                            SqlLiteral(pejaan) & ");"
 
 
                 ' Rows with an empty STATEMENT are left out of the script.
@@ -57,6 +59,8 @@ Partial Public Class FrmClosing
             End While
             mydata5.Close()
         Catch ex As Exception
+            blnSukses = False
+            MessageBox.Show("Upload Transfer Trigger Error " & ex.Message)
         End Try
         SConn.Close()
 
@@ -64,7 +68,7 @@ Partial Public Class FrmClosing
         fs.Dispose()
         Me.Cursor = Cursors.Default
 
-        Return True
+        Return blnSukses
     End Function
 
     Private Shared Function SqlLiteral(ByVal value As String) As String
@@ -78,6 +82,7 @@ Partial Public Class FrmClosing
         Me.Cursor = Cursors.WaitCursor
         Dim myConn As New MySqlConnection
         Dim CMyClose As New WELTEVIK
+        Dim blnSukses As Boolean = True
 
         ' Allow User Variables lets script @variables pass through instead of being read as
         ' command parameters.
@@ -118,8 +123,9 @@ Partial Public Class FrmClosing
                             myConn.Open()
 
                         Catch ex As Exception
-                            ' If the new database cannot be opened, reading stops and only the
-                            ' text already buffered is tried.
+                            ' If the new database cannot be opened, reading stops and the
+                            ' script is reported as failed.
+                            blnSukses = False
                             Exit Do
                         End Try
 
@@ -138,6 +144,8 @@ Partial Public Class FrmClosing
                             myCommand.CommandTimeout = 0
                             Dim n As Integer = myCommand.ExecuteNonQuery()
                         Catch ex As Exception
+                            blnSukses = False
+                            Exit Do
                         End Try
 
                         RTBoxSql.Text = ""
@@ -151,21 +159,23 @@ Partial Public Class FrmClosing
 
             Loop
             ' Lines after the last flush point run here as a final batch.
-            If RTBoxSql.Text.Trim <> "" Then
+            If blnSukses And RTBoxSql.Text.Trim <> "" Then
                 Try
                     Dim myCommand As New MySqlCommand(RTBoxSql.Text, myConn)
                     myCommand.CommandTimeout = 0
                     Dim n As Integer = myCommand.ExecuteNonQuery()
                 Catch ex As Exception
+                    blnSukses = False
                 End Try
             End If
             objReader.Close()
         Catch ex As Exception
+            blnSukses = False
         End Try
 
         'Selesai Update Koreksi.
         myConn.Close()
         Me.Cursor = Cursors.Default
-        Return True
+        Return blnSukses
     End Function
 End Class
