@@ -78,7 +78,13 @@ Public Class FrmCompany
         Dim CMD As New MySql.Data.MySqlClient.MySqlCommand
 
         Me.Cursor = Cursors.WaitCursor
-        If TBoxNama.Text.Trim = "" Then ErrProv.SetError(TBoxNama, "Company name must be filled")
+        If TBoxNama.Text.Trim = "" Then
+            ErrProv.SetError(TBoxNama, "Company name must be filled")
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        Else
+            ErrProv.SetError(TBoxNama, "")
+        End If
 
         con = P.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Sqlstr = ""
@@ -203,6 +209,18 @@ Public Class FrmCompany
                 CMD.Connection = con
                 CMD.CommandText = Sqlstr
                 Dim intSave As Integer = CMD.ExecuteNonQuery()
+                TNama = TBoxNama.Text
+                Ttgl = DTPtgl.Value
+                TNpwp = TBoxNpwp.Text
+                TNPKP = TBoxPKP.Text
+                Tpkp = DTPpkp.Value
+                Talamat = TBoxalamat.Text
+                TKota = TBoxKota.Text
+                TPos = TBoxPos.Text
+                Ttlp = TBoxTlp.Text
+                TFax = TBoxFax.Text
+                TWeb = TBoxWeb.Text
+                TEmail = TBoxEmail.Text
             End If
 
             ' This line runs whether or not an UPDATE was executed, so the message also appears
@@ -271,6 +289,7 @@ Public Class FrmCompany
                 TEmail = TBoxEmail.Text
             End While
             dtreader.Close()
+            Me.TBarMgr.Tools(1).SharedProps.Enabled = False
         Catch ex As Exception
             MessageBox.Show("Failed to load data : " & ex.Message)
         End Try
@@ -314,7 +333,7 @@ Public Class FrmCompany
     ''' see.
     ''' </summary>
     Private Sub DTPtgl_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DTPtgl.ValueChanged
-        If DTPtgl.Value <> Ttgl.Date Then
+        If DTPtgl.Value.Date <> Ttgl.Date Then
             If Boobaru = True Then
                 If RightsVar.Kadd Then
                     Me.TBarMgr.Tools(1).SharedProps.Enabled = True
