@@ -9,7 +9,7 @@ Partial Public Class FrmCust
     Private strAddrLama As String
     Private Sub GridAddr_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridAddr.KeyUp
         ' Validasi KeyUP Pada Grid Address =======================================
-        If e.KeyData = Keys.Down Or e.KeyData = Keys.Right Or IsNothing(GridAddr.ActiveCell) Then
+        If IsNothing(GridAddr.ActiveCell) Then
             ' Saat Activecell bernilai nothing akan dicoba create new row
             If IsNothing(GridAddr.ActiveCell) And GridAddr.Rows.Count = 0 Then
                 ' This seeds the first address row only when the grid is empty and no cell is
@@ -38,13 +38,13 @@ Partial Public Class FrmCust
                     Dim sdup As Boolean = False
                     Dim szNama As String = GridAddr.ActiveRow.Cells("SAREA").Text
                     Dim idxADDTL As Integer
-                    ' The scan starts at index 1, so row 0 is never compared against the typed
+                    ' The scan compares every row except the active one against the typed
                     ' area name.
-                    For idxADDTL = 1 To GridAddr.Rows.Count - 1
+                    For idxADDTL = 0 To GridAddr.Rows.Count - 1
                         ' The number shown for a duplicate is the row index plus the numeric value
                         ' of the code. For example, code "3" matching at row 2 reports 5.
                         ' Non-numeric text counts as 0.
-                        If (idxADDTL + Val(SKode)).ToString <> SKode Then
+                        If idxADDTL <> GridAddr.ActiveRow.Index Then
                             If GridAddr.Rows(idxADDTL).Cells("SAREA").Text.Trim = szNama Then
                                 sdup = True
                                 SKode = (idxADDTL + Val(SKode)).ToString
@@ -78,7 +78,7 @@ Partial Public Class FrmCust
                     ' Area Jatuh Tempo
                     Dim openact As Boolean = GridAddr.ActiveRow.Cells("sjatuhtempo").Activate
                     SendKeys.Send("{enter}")
-                Case "sCreditLimit"
+                Case "screditlimit"
                     ' Area Credit Limit
                     Dim openact As Boolean = GridAddr.ActiveRow.Cells("sCreditLimit").Activate
                     SendKeys.Send("{enter}")
@@ -90,11 +90,11 @@ Partial Public Class FrmCust
                     ' Area Biaya Potong
                     Dim openact As Boolean = GridAddr.ActiveRow.Cells("sbiayapotong").Activate
                     SendKeys.Send("{enter}")
-                Case "sCustomerContactName"
+                Case "scustomercontactname"
                     ' Area Customer Contact Name
                     Dim OpenAct As Boolean = GridAddr.ActiveRow.Cells("sCustomerContactName").Activate
                     SendKeys.Send("{enter}")
-                Case "scustomerContactTel"
+                Case "scustomercontacttel"
                     ' Area CustomerContact Tel
                     Dim OpenAct As Boolean = GridAddr.ActiveRow.Cells("sCustomerContactTel").Activate
                     SendKeys.Send("{enter}")
@@ -114,9 +114,9 @@ Partial Public Class FrmCust
                     ElseIf GridAddr.ActiveRow.Index = GridAddr.Rows.Count - 1 Then
                         'add new row
                         Dim RowBaru As DataRow = DtAddr.NewRow
-                        ' The current row's IIDADDR must hold a number, because the new code is
-                        ' that value plus one. For example, 3 gives 4.
-                        RowBaru("IIDADDR") = GridAddr.ActiveRow.Cells("IIDADDR").Value + 1
+                        ' The new code is the current row's IIDADDR read as a number plus one.
+                        ' For example, 3 gives 4.
+                        RowBaru("IIDADDR") = Val(GridAddr.ActiveRow.Cells("IIDADDR").Text) + 1
                         RowBaru("SAREA") = ""
                         RowBaru("NNOURUT") = FNoUrut()
                         DtAddr.Rows.Add(RowBaru)
@@ -135,9 +135,8 @@ Partial Public Class FrmCust
             If GridAddr.ActiveRow.Index = GridAddr.Rows.Count - 1 Then
                 ' Create New Row
                 Dim RowBaru As DataRow = DtAddr.NewRow
-                ' As with Down, the new code is the current IIDADDR plus one, so that cell must be
-                ' numeric.
-                RowBaru("IIDADDR") = GridAddr.ActiveRow.Cells("IIDADDR").Value + 1
+                ' As with Down, the new code is the current IIDADDR read as a number plus one.
+                RowBaru("IIDADDR") = Val(GridAddr.ActiveRow.Cells("IIDADDR").Text) + 1
                 RowBaru("SAREA") = ""
                 RowBaru("NNOURUT") = FNoUrut()
                 DtAddr.Rows.Add(RowBaru)
@@ -168,6 +167,7 @@ Partial Public Class FrmCust
 
     Private Sub TabCtrl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabCtrl.Click
         Dim SKey As String
+        If IsNothing(GrdCus.ActiveRow) Then Exit Sub
         SKey = TabCtrl.ActiveTab.Key
         If SKey = "New" Then
             ' Both tabs load data for the customer in GrdCus's active row, so a row must be active
