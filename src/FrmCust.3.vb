@@ -47,9 +47,9 @@ Partial Public Class FrmCust
                     Ptampil()
                 ElseIf tkey = CStr(msgnum(81598)) Then
                     PsaveAddr("")
-                    ' Reloading the addresses reads a cell of GridAddr's active row, so a row must
-                    ' be active at this point.
-                    PtampilAddr(GridAddr.ActiveRow.Cells(msgnum(81606)).Text)
+                    ' Reloading the addresses reads a cell of GridAddr's active row, so it only
+                    ' happens when a row is active.
+                    If GridAddr.ActiveRow IsNot Nothing Then PtampilAddr(GridAddr.ActiveRow.Cells(msgnum(81606)).Text)
                 End If
             Case 2
                 tkey = TabCtrl.ActiveTab.Key
