@@ -24,8 +24,8 @@ Partial Public Class FrmCust
             Dim cmdquery As New MySqlCommand(SQLstr, con)
             cmdquery.Parameters.AddWithValue("@kodenasabah", strkey)
             Dim DbRead As MySqlDataReader = cmdquery.ExecuteReader
-            ' Old rows are cleared only after the query runs, so a failed open or query leaves the
-            ' previous customer's addresses on screen.
+            ' Old rows are cleared after the query runs, and again if the open or query fails, so
+            ' the previous customer's addresses never stay on screen.
             DtAddr.Rows.Clear()
             Dim pitung = 0
             While DbRead.Read
@@ -50,6 +50,7 @@ Partial Public Class FrmCust
             End While
             DbRead.Close()
         Catch ex As Exception
+            DtAddr.Rows.Clear()
             Dim pes As DialogResult = MessageBox.Show("Error : " & ex.Message)
         End Try
 
