@@ -57,6 +57,8 @@ Partial Public Class FrmCust
                 Dim kdpel As Integer = WELTEVIKTra.F_Generate(KodeCabang, "MCustomer")
                 If kdpel = 0 Then
                     Dim msg As DialogResult = MessageBox.Show("Kode belum dipilih!")
+                    sqlCon.Close()
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
                 ' Right(..., 18) keeps the last 18 characters, so only codes longer than that
