@@ -264,8 +264,8 @@ Partial Public Class FrmCust
                     Dim MysqlConn As New MySqlConnection()
                     Dim MySqlCmd As New MySqlCommand
                     MysqlConn = Db.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-                    ' Errors from opening or updating are caught and dropped, so the Close below
-                    ' runs on both paths.
+                    ' Errors from opening or updating are caught and shown to the user, so the
+                    ' Close below runs on both paths.
                     Try
                         MysqlConn.Open()
 
@@ -273,12 +273,13 @@ Partial Public Class FrmCust
                         ' other value writes 1, so a value of 5 is stored as 1. Only the customer
                         ' key goes in as a parameter, read from the first cell of the active row.
                         qry = "UPDATE " & tbl_cust & " SET " & _
-                              "" & f_Sales & "= " & CStr(If(e.Cell.Value = 0, 0, 1)) & "" & _
+                              "" & f_Sales & "= " & CStr(If(If(e.Cell.IsInEditMode, e.Cell.EditorResolved.Value, e.Cell.Value) = 0, 0, 1)) & "" & _
                               " WHERE " & f_Cust & "=@cust"
                         Dim MySqlComn As New MySqlCommand(qry, MysqlConn)
                         MySqlComn.Parameters.AddWithValue("@cust", GrdCus.ActiveRow.Cells(0).Text)
                         Dim i As Integer = MySqlComn.ExecuteNonQuery
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
                     ' Runs whether the update succeeded or not.
