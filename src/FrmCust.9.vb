@@ -32,6 +32,7 @@ Partial Public Class FrmCust
 
                     Catch ex As Exception
                         MessageBox.Show(ID_LNG(2316) & ex.Message)
+                        e.Cancel = True
                     End Try
 
                     oCon.Close()
