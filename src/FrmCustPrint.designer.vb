@@ -64,6 +64,7 @@ Partial Class FrmCustPrint
         '
         'Btnexit
         '
+        Me.Btnexit.Anchor = System.Windows.Forms.AnchorStyles.Bottom
         Me.Btnexit.ForeColor = System.Drawing.Color.DarkOliveGreen
         Me.Btnexit.Location = New System.Drawing.Point(76, -67)
         Me.Btnexit.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
@@ -75,6 +76,7 @@ Partial Class FrmCustPrint
         '
         'BtnPreview
         '
+        Me.BtnPreview.Anchor = System.Windows.Forms.AnchorStyles.Bottom
         Me.BtnPreview.ForeColor = System.Drawing.Color.DarkOliveGreen
         Me.BtnPreview.Location = New System.Drawing.Point(411, -67)
         Me.BtnPreview.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
