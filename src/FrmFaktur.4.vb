@@ -39,13 +39,13 @@ Partial Public Class FrmFaktur
                 swibaru = CBool(N(175390))
                 KdTrm = S(27802)
                 kode = strtrno
-                strTgl = IIf(IsDBNull(MyData.GetDateTime(S(4152))) = True, Now, MyData.GetDateTime(S(4152)))
+                strTgl = IIf(IsDBNull(MyData.Item(S(4152))) = True, Now, MyData.Item(S(4152)))
                 strKs = IIf(IsDBNull(MyData.Item(S(106340))) = True, "", MyData.Item(S(106340)))
                 strket = IIf(IsDBNull(MyData.Item(S(5511))) = True, "", MyData.Item(S(5511)))
                 strBayar = IIf(IsDBNull(MyData.Item(S(4178))) = True, "", MyData.Item(S(4178)))
                 strDue = IIf(IsDBNull(MyData.Item(S(4195))) = True, "", MyData.Item(S(4195)))
-                disca = IIf(IsDBNull(MyData.GetDecimal(S(54679))) = True, N(175394), MyData.GetDecimal(S(54679)))
-                ppnmana = IIf(IsDBNull(MyData.GetDecimal(S(100846))) = True, N(175398), MyData.GetDecimal(S(100846)))
+                disca = IIf(IsDBNull(MyData.Item(S(54679))) = True, N(175394), MyData.Item(S(54679)))
+                ppnmana = IIf(IsDBNull(MyData.Item(S(100846))) = True, N(175398), MyData.Item(S(100846)))
                 saring = IIf(IsDBNull(MyData.Item(S(106325))) = True, N(175402), MyData.Item(S(106325)))
                 ppnmanas = saring
 
@@ -89,7 +89,7 @@ Partial Public Class FrmFaktur
                         dr("QtySO") = IIf(IsDBNull(MyData.Item(S(108262))) = True, N(175518), MyData.Item(S(108262)))
 
                         dr("Qtys") = dr("Qty")
-                        dr("Subtotal") = dr("Qty") + dr("Disc")
+                        dr("Subtotal") = dr("Qty") * dr("Disc")
                         DTFak.Rows.Add(dr)
                         Total += dr("Subtotal")
                     End While
@@ -104,7 +104,10 @@ Partial Public Class FrmFaktur
                         drc = DTFak.Select(S(226068) & noid & S(2759), S(2387))
 
                         For i As Integer = N(175578) To drc.Length - 1
+                            Total -= drc(i)("Subtotal")
                             drc(i)("Disc") = hrg
+                            drc(i)("Subtotal") = drc(i)("Qty") * drc(i)("Disc")
+                            Total += drc(i)("Subtotal")
                             Exit For
                         Next
                     End While
@@ -143,6 +146,7 @@ Partial Public Class FrmFaktur
 
         Catch ex As Exception
 
+            swiload = False
             MessageBox.Show(S(29149) + ex.Message.ToString)
         End Try
         scon.Close()
