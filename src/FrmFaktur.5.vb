@@ -54,7 +54,7 @@ Partial Public Class FrmFaktur
                 DRow(0) = hitung
                 DRow(1) = IIf(IsDBNull(DaReader("nolink")), "", DaReader("nolink"))
                 DRow(2) = DaReader("Tanggal")
-                DRow(3) = IIf(IsDBNull(DaReader.GetDecimal("Netto")), 0, DaReader.GetDecimal("Netto"))
+                DRow(3) = IIf(IsDBNull(DaReader("Netto")), 0, DaReader("Netto"))
                 DRow(4) = 0
                 DRow(5) = IIf(IsDBNull(DaReader("DPP")), 0, DaReader("DPP"))
                 DRow(6) = IIf(IsDBNull(DaReader("S/N")), "", DaReader("S/N"))
@@ -71,7 +71,7 @@ Partial Public Class FrmFaktur
 
                 strTglRtr = IIf(IsDBNull(DaReader("Tgl_Retur")), "", DaReader("Tgl_Retur"))
                 strKode = IIf(IsDBNull(DaReader("KodeS")), "", DaReader("KodeS"))
-                tempDec = IIf(IsDBNull(DaReader.GetDecimal("dOrder")), 0, DaReader.GetDecimal("dOrder"))
+                tempDec = IIf(IsDBNull(DaReader("dOrder")), 0, DaReader("dOrder"))
                 DRow(11) = IIf(IsDBNull(DaReader("PPN")), 0, DaReader("PPN"))
                 ' Column 12 starts as a copy of the PPN amount in column 11.
                 DRow(12) = DRow(11)
@@ -188,9 +188,9 @@ Partial Public Class FrmFaktur
                 FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(2).CellAppearance.ForeColor = Color.DarkGreen
                 FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(2).Width = 300
                 FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(7).Width = 300
-                FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(7).MaskClipMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeLiterals
-                FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(7).MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeLiterals
-                FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(7).MaskInput = "+99 999 999 99999"
+                FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(5).MaskClipMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeLiterals
+                FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(5).MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeLiterals
+                FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(5).MaskInput = "+99 999 999 99999"
 
                 If myvar2.Trim <> "" Then
                     For Each row As Infragistics.Win.UltraWinGrid.UltraGridRow In FBrowse.DtGrid.Rows()
