@@ -58,6 +58,7 @@ Partial Public Class FrmFaktur
         Dim viNo As Integer
         If CClass.F_Period(DtpTgl.Value) <> HPeriod.F_Get Then
             Dim DR As DialogResult = MessageBox.Show(HPeriod.F_LGet & DtpTgl.Value.ToString & HPeriod.F_LInfo)
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
         vcNoGen = ""
@@ -92,6 +93,7 @@ Partial Public Class FrmFaktur
             End If
         End If
         If ADA = True And tJenis <> HOp.Ubah Then
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -113,6 +115,8 @@ Partial Public Class FrmFaktur
 
                 If viNo = 0 Then
                     Dim DR As DialogResult = MessageBox.Show(HInfo.a_NoError)
+                    CNn.Close()
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
             Else
@@ -161,7 +165,7 @@ Partial Public Class FrmFaktur
                     HChr & MySqlHelper.EscapeString(Me.TBoxKet.Text) & HChr2 & "," &
                     HChr & MySqlHelper.EscapeString(Convert.ToString(vcKdCus)) & HChr2 & "," &
                     HChr & MySqlHelper.EscapeString(Convert.ToString(vcNmCus)) & HChr2 & "," &
-                    vcDiscZ & "," & vcDiscA & "," & vcByr & "," & viKons & ")"
+                    vcDiscZ.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & vcDiscA.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & vcByr.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & viKons & ")"
                 Else
                     If DtpTgl.Value.ToString(HF3) <> visimpanTgl.ToString(HF3) Then
                         If vcSq.Trim = "" Then
@@ -326,6 +330,11 @@ Partial Public Class FrmFaktur
                                 Else
                                     vcTgl2 = vcTgl2 & " " & vcSq
                                 End If
+                                vcStok = vcStok &
+                                HQu.Ubah_Awal & "st13 SET uidubah=" & HChr & HKn.User & HChr2 & ",tglubah=" & HChr & HKn.Tgl & HChr2 &
+                                ",qty=qty-" & (baris.Cells("qty").Value - baris.Cells("qtylama").Value) &
+                                " WHERE kode=" & HChr & HKn.Kode & HChr2 & " AND s0=" & HChr &
+                                MySqlHelper.EscapeString(Convert.ToString(baris.Cells("idbrg").Value)) & HChr2 & ";"
                                 vcStok = vcStok &
                                 HQu.Ubah_Awal & "st14 SET uidubah=" & HChr & HKn.User & HChr2 & ",tglubah=" & HChr & HKn.Tgl & HChr2 &
                                 ",qty=qty-" & (baris.Cells("qty").Value - baris.Cells("qtylama").Value) &
