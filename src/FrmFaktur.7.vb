@@ -92,6 +92,7 @@ Partial Public Class FrmFaktur
                 phitung1()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
     End Sub
