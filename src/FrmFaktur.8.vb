@@ -73,7 +73,7 @@ Partial Public Class FrmFaktur
             ' Only type T divides the total by a factor. The test at the tax step must stay
             ' identical so both steps use the same factor.
             If msJenTrans = "T" Then
-                If DtpTgl.Value.ToString("dddd") >= "Monday" Then
+                If DtpTgl.Value.DayOfWeek >= DayOfWeek.Monday Then
                     CEdtTotal.Value = CDec(ldblTotal / sabtu)
                 Else
                     CEdtTotal.Value = CDec(ldblTotal / senin)
@@ -96,7 +96,7 @@ Partial Public Class FrmFaktur
             CEdtPPN.Value = 0
             CEdtPPNB.Value = 0
             If msJenTrans = "T" Then
-                If DtpTgl.Value.ToString("dddd") >= "Monday" Then
+                If DtpTgl.Value.DayOfWeek >= DayOfWeek.Monday Then
                     CEdtPPN.Value = CDec(CEdtGTotal.Value * sabtu)
                 Else
                     CEdtPPN.Value = CDec(CEdtGTotal.Value * senin)
@@ -181,8 +181,8 @@ Partial Public Class FrmFaktur
         If CboCus.Rows.Count > 7 Then
             Dim dRow() As DataRow
             dRow = msdtb_SH.Select("IdCustomer = '" & CboCus.Text.Replace("'", "''") & "'", "NamaSalesP ASC")
-            ' There is no Exit For here. Every match is processed, so miIdSalesP ends as the last
-            ' row's value unless FTampilSJ returns True first.
+            ' Only the first matching row is considered, as on the Enter path, so miIdSalesP
+            ' takes the alphabetically first NamaSalesP.
             For Each row As DataRow In dRow
                 If msKdSatuan <> row("IdSalesP") Then
                     If (mGTipeAskes = KlmpkTipeAskes.KDO And mstate) Or (mGTipeUnit = KlmpkTipeAskes.KDO And mstate = False And msKdNmBrg <> "") Then
@@ -197,6 +197,7 @@ Partial Public Class FrmFaktur
                         End If
                     End If
                 End If
+                Exit For
             Next
         End If
         ' Focus moves on even when no row matched.
