@@ -182,6 +182,9 @@ Public Class FrmFakturPrint
         ErrProv.SetError(TBoxNo1, "")
         ErrProv.SetError(TBoxNo2, "")
 
+        ' The table is cleared so repeated previews do not pile up rows.
+        Me.DSJual1.Tables("Tbl_Print1").Clear()
+
         Try
             mysqlconn.Open()
 
@@ -211,10 +214,6 @@ Public Class FrmFakturPrint
             myCmd.Parameters.AddWithValue("@no2", Me.TBoxNo2.Text.Trim)
             Dim myData2 As MySql.Data.MySqlClient.MySqlDataReader
             myData2 = myCmd.ExecuteReader
-            ' The table is cleared so repeated previews do not pile up rows. The clear comes after
-            ' ExecuteReader, so if the query throws, the previous rows stay and are still bound at
-            ' SetDataSource.
-            Me.DSJual1.Tables("Tbl_Print1").Clear()
 
             Dim ttgw As Date
             Dim typ, trp, trk, stridws As String
@@ -256,20 +255,19 @@ Public Class FrmFakturPrint
                 dr("permintaan") = IIf(IsDBNull(myData2("nm_karyawan")) = True, "", myData2("nm_karyawan"))
                 dr("hal") = IIf(IsDBNull(myData2("id")) = True, "", myData2("id"))
 
-                ' IIf evaluates both arms, so GetDecimal runs even for a NULL column and throws.
-                ' The same holds for every GetDecimal read below, so nu_ppn, nu_jmh, nu_hari,
-                ' nu_up, nu_up_hari and both discount columns must not be NULL.
-                dr("pokok") = IIf(IsDBNull(myData2.GetDecimal("nu_ppn")) = True, 0, myData2.GetDecimal("nu_ppn"))
+                ' If evaluates only the chosen arm, so GetDecimal runs only for a column that is
+                ' not NULL, and a NULL column gives 0.
+                dr("pokok") = If(IsDBNull(myData2("nu_ppn")), 0D, myData2.GetDecimal("nu_ppn"))
                 dr("total") = IIf(IsDBNull(myData2("nm_jsk_1")) = True, "", myData2("nm_jsk_1"))
-                dr("grand_total") = IIf(IsDBNull(myData2.GetDecimal("nu_jmh")) = True, 0, myData2.GetDecimal("nu_jmh"))
+                dr("grand_total") = If(IsDBNull(myData2("nu_jmh")), 0D, myData2.GetDecimal("nu_jmh"))
                 dr("over_hrd") = IIf(IsDBNull(myData2("nm_jsk_2")) = True, "", myData2("nm_jsk_2"))
-                dr("harga") = IIf(IsDBNull(myData2.GetDecimal("nu_hari")) = True, 0, myData2.GetDecimal("nu_hari"))
-                dr("diskon_ty") = IIf(IsDBNull(myData2.GetDecimal("nu_up")) = True, 0, myData2.GetDecimal("nu_up"))
+                dr("harga") = If(IsDBNull(myData2("nu_hari")), 0D, myData2.GetDecimal("nu_hari"))
+                dr("diskon_ty") = If(IsDBNull(myData2("nu_up")), 0D, myData2.GetDecimal("nu_up"))
 
-                dr("dh_harga") = IIf(IsDBNull(myData2.GetDecimal("nu_up_hari")) = True, 0, myData2.GetDecimal("nu_up_hari"))
-                dr("discons") = IIf(IsDBNull(myData2.GetDecimal("nu_diskon_min")) = True, 0, myData2.GetDecimal("nu_diskon_min"))
-                dr("ma_pokoun") = IIf(IsDBNull(myData2.GetDecimal("nu_diskon_plus")) = True, 0, myData2.GetDecimal("nu_diskon_plus"))
-                dr("diskon_p") = IIf(IsDBNull(myData2.GetDecimal("nu_jmh")) = True, 0, myData2.GetDecimal("nu_jmh"))
+                dr("dh_harga") = If(IsDBNull(myData2("nu_up_hari")), 0D, myData2.GetDecimal("nu_up_hari"))
+                dr("discons") = If(IsDBNull(myData2("nu_diskon_min")), 0D, myData2.GetDecimal("nu_diskon_min"))
+                dr("ma_pokoun") = If(IsDBNull(myData2("nu_diskon_plus")), 0D, myData2.GetDecimal("nu_diskon_plus"))
+                dr("diskon_p") = If(IsDBNull(myData2("nu_jmh")), 0D, myData2.GetDecimal("nu_jmh"))
                 dr("naget") = IIf(IsDBNull(myData2("nu_jmh")) = True, 0, myData2("nu_jmh"))
                 dr("diskon_totaly") = 0
                 dr("diskon_pp") = 0
@@ -282,9 +280,8 @@ Public Class FrmFakturPrint
                 dr("nomor_inden") = IIf(IsDBNull(myData2("tx_data")) = True, "", myData2("tx_data"))
                 dr("belum_bayar") = IIf(IsDBNull(myData2("nu_up_hari")) = True, 0, myData2("nu_up_hari"))
 
-                ' This keeps one row per invoice number. An empty number leaves the filter
-                ' expression without a value, which throws.
-                If Me.DSJual1.Tables("Tbl_Print1").Select("nomor_inden= " & dr("nomor_inden").ToString.Trim).Length = 0 Then
+                ' This keeps one row per invoice number, compared as text.
+                If Me.DSJual1.Tables("Tbl_Print1").Select("nomor_inden= '" & dr("nomor_inden").ToString.Trim.Replace("'", "''") & "'").Length = 0 Then
                     DSJual1.Tables("Tbl_Print1").Rows.Add(dr)
                 End If
             End While
@@ -377,7 +374,12 @@ Public Class FrmFakturPrint
         ClssRptSup.SetParameterValue("sskota", sskota)
 
         CRptV.Visible = True
+        Dim oldRpt As RptFrmFakturPrint = TryCast(CRptV.ReportSource, RptFrmFakturPrint)
         CRptV.ReportSource = ClssRptSup
+        If oldRpt IsNot Nothing Then
+            oldRpt.Close()
+            oldRpt.Dispose()
+        End If
 
         ' Print and export appear only when intfprint is 0. Any other value hides both.
         If intfprint = 0 Then
@@ -492,7 +494,7 @@ Public Class FrmFakturPrint
                         ElseIf Tingkat2 = 2 Or Tingkat2 = 4 Or Tingkat2 = 5 Or Tingkat2 = 6 Or Tingkat2 = 7 Or Val(Pecahan) = 1 Then
                             mRatusan = mRatusan & "Satu "
                         Else
-                            mRatusan = mRatusan & "Se"
+                            mRatusan = mRatusan & "Satu "
                         End If
                     Case 0
                     Case Else
