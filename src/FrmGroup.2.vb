@@ -19,7 +19,7 @@ Partial Public Class FrmGroup
     ''' Rights are re-read every time the form regains focus, so this button follows the current
     ''' rights without reopening the form.
     ''' </summary>
-    Private Sub FrmGroup_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
+    Private Sub FrmGroup_GotFocus(sender As Object, e As EventArgs) Handles Me.Activated
 #Enable Warning IDE1006 ' Naming Styles
         Fsub.F_frmrights(Ps_ID10, Name)
         ' The same PRght3 flag drives both Enabled and Visible, so the button is hidden whenever
