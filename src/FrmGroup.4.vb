@@ -19,6 +19,7 @@ Partial Public Class FrmGroup
                 ' matching text and does not flag it.
                 GName = GridGroup.ActiveRow.Cells(0).Text
                 TBoxGGroup.Text = GridGroup.ActiveRow.Cells(0).Text
+                GGroup = GridGroup.ActiveRow.Cells(1).Text
                 TBoxGnm.Text = GridGroup.ActiveRow.Cells(1).Text
                 GAccrights = CInt(GridGroup.ActiveRow.Cells(2).Value)
                 ChkBoxGAccess.Checked = False
