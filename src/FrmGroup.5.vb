@@ -65,7 +65,7 @@ Partial Public Class FrmGroup
                     Q = "INSERT INTO groups(gname_notapprove,gnm_notapprove,gaccess_notapprove,gname,gnm,gaccess,gname_approvedflag) VALUES("
                     Q = Q + "@grp,@gnm," + ga.ToString + ",@grp,@gnm," + ga.ToString + ",'1'" + ")"
                     Q = Q + "; Update `col_groups` SET `c_groupid`=@grp "
-                    Q = Q + "where c_groupid=@grp "
+                    Q = Q + "where c_groupid_notapprove=@grp "
                 Else
                     ' Only fields that differ from the loaded gnm and gacc are written. If none
                     ' differ, no command runs but the success message still shows.
