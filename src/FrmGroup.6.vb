@@ -14,7 +14,7 @@ Partial Public Class FrmGroup
         Try
             con.Open()
             If proses = StringPool.Get(27482) Then
-                sql = StringPool.Get(184593) & GridGroup.ActiveRow.Cells(NumberPool.Get(131126)).Text.Trim() & StringPool.Get(2759)
+                sql = StringPool.Get(184593) & MySqlHelper.EscapeString(GridGroup.ActiveRow.Cells(NumberPool.Get(131126)).Text.Trim()) & StringPool.Get(2759)
                 Dim hasil As Integer = New MySqlCommand(sql, con).ExecuteNonQuery()
             Else
                 sqlUbah = ""
