@@ -132,7 +132,7 @@ Partial Public Class FrmGroup
             If e.Cell.Column.Index = 5 And e.Cell.Text = Kode.FlagYes Then
                 Dim Siji As Boolean = True
                 For Each N As UltraGridRow In Me.GridBra.Rows
-                    If N.Cells(5).Value = False Then
+                    If N.Index <> e.Cell.Row.Index AndAlso N.Cells(5).Value <> False Then
                         Siji = False
                         Exit For
                     End If
