@@ -50,9 +50,6 @@ Partial Public Class FrmKeluar
                         surat_po = Integer.Parse(TBoxPO.Text)
                         Squery = Squery + " UPDATE tbPODt SET tgl_ubah=@tgl, user_ubah=@user, lokasi='rak', jml_keluar=jml_keluar-@jml WHERE kode=@kode and id_surat=@surat_po and no_po=@no_po"
                     End If
-                    ' Reached only if the text-box parses succeeded. A parse failure goes to Catch
-                    ' with isUpd still False, so StokUpd is skipped.
-                    isUpd = True
                     cmd = New MySqlCommand(Squery, cnT)
                     cmd.Parameters.AddWithValue("@kode", KodeCabang)
                     cmd.Parameters.AddWithValue("@id_surat", id_surat)
@@ -65,8 +62,12 @@ Partial Public Class FrmKeluar
                     cmd.Parameters.AddWithValue("@surat_po", surat_po)
                     cmd.Parameters.AddWithValue("@no_po", GridKeluar.ActiveRow.Cells(19).Text)
                     Dim kcom = cmd.ExecuteNonQuery
+                    ' Reached only if the parses and the command succeeded. A failure goes to Catch
+                    ' with isUpd still False, so StokUpd is skipped.
+                    isUpd = True
                 Catch ex As Exception
                     MessageBox.Show("System Error: " & ex.Message)
+                    e.Cancel = 1
                 End Try
                 cnT.Close()
                 If isUpd Then
