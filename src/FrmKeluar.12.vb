@@ -55,14 +55,14 @@ Partial Public Class FrmKeluar
             Case "fvchnama"
               Dim NilSave As String
               If GridKeluar.ActiveCell.Text.Trim <> "" Then
-                NilSave = GridKeluar.ActiveRow.Cells(2).Text
+                NilSave = CStr(GridKeluar.ActiveRow.Index + 1)
                 Dim BolSave As Boolean = 0
                 Dim klsBro As String = GridKeluar.ActiveRow.Cells(1).Text
                 Dim nTmp As String = GridKeluar.ActiveRow.Cells(3).Text
                 ' Looks for another row with the same values in columns 1, 2 and 3. Row numbers
                 ' are 1-based: grid index 3 is reported as row 4.
-                For i As Integer = 1 To GridKeluar.Rows.Count - 1
-                  If CStr(i + 1) <> NilSave And klsBro = GridKeluar.Rows(i).Cells(3).Text.Trim And GridKeluar.ActiveRow.Cells(2).Text.Trim = GridKeluar.Rows(i).Cells(2).Text.Trim And nTmp = GridKeluar.Rows(i).Cells(2).Text Then
+                For i As Integer = 0 To GridKeluar.Rows.Count - 1
+                  If CStr(i + 1) <> NilSave And klsBro = GridKeluar.Rows(i).Cells(1).Text.Trim And GridKeluar.ActiveRow.Cells(2).Text.Trim = GridKeluar.Rows(i).Cells(2).Text.Trim And nTmp = GridKeluar.Rows(i).Cells(3).Text Then
                     BolSave = True
                     NilSave = i + 1
                     Exit For
@@ -214,7 +214,7 @@ Partial Public Class FrmKeluar
                 If GridKeluar.ActiveRow.Index = GridKeluar.Rows.Count - 1 Then
                   If CBoJenis.Text.ToLower <> "retur pembelian" And CBoJenis.Text.ToLower <> "return" Then
                     Dim baris As DataRow = DTKeluar.NewRow
-                    baris("fistatus") = GridKeluar.ActiveRow.Cells(30).Value + 1
+                    baris("fistatus") = "BELUMLUNAS"
                     baris("fvchnama") = FNoUrut()
                     baris("fistok") = 0
                     DTKeluar.Rows.Add(baris)
@@ -237,7 +237,7 @@ Partial Public Class FrmKeluar
           If GridKeluar.ActiveRow.Index = GridKeluar.Rows.Count - 1 Then
             If CBoJenis.Text.ToLower <> "retur pembelian" And CBoJenis.Text.ToLower <> "return" Then
               Dim baris As DataRow = DTKeluar.NewRow()
-              baris("fistatus") = GridKeluar.ActiveRow.Cells(30).Value + 1
+              baris("fistatus") = "BELUMLUNAS"
               baris("fvchnama") = FNoUrut()
               baris("fistok") = 0
               DTKeluar.Rows.Add(baris)
