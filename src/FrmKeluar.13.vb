@@ -26,7 +26,7 @@ Partial Public Class FrmKeluar
 
         End If
     End Sub
-    Private Sub GridKeluar_BeforeExitEditMode(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles CMnProduk.Opening
+    Private Sub GridKeluar_BeforeExitEditMode(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles GridKeluar.BeforeExitEditMode
         Try
             Dim NKolom As Integer
             NKolom = GridKeluar.ActiveCell.Column.Index
@@ -123,7 +123,7 @@ Partial Public Class FrmKeluar
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 End Class
