@@ -71,7 +71,7 @@ Partial Public Class FrmKeluar
 
                 If (Jenis.ToLower = "retur pembelian" Or Jenis.ToLower = "tukar barang") = GridKeluar.ActiveRow.Cells.Item("qty_v").Value = True Or (Jenis.ToLower = "retur pembelian" Or Jenis.ToLower = "tukar barang") = GridKeluar.ActiveRow.Cells.Item("terima_v").Value = True Then
                     If GridKeluar.ActiveRow.Cells.Item("qty").Value > GridKeluar.ActiveRow.Cells.Item("qtyx").Value Then
-                        GridKeluar.ActiveRow.Cells.Item("qty").Value = GridKeluar.ActiveRow.Cells.Item("qty").Value + GridKeluar.ActiveRow.Cells.Item("qty_v").Value
+                        GridKeluar.ActiveRow.Cells.Item("qty").Value = GridKeluar.ActiveRow.Cells.Item("qty").Value - GridKeluar.ActiveRow.Cells.Item("qty_v").Value
                         GridKeluar.ActiveRow.Cells.Item("stok").Value = GridKeluar.ActiveRow.Cells.Item("qtystk").Value / GridKeluar.ActiveRow.Cells.Item("qty").Value
                         Dim Alert = MessageBox.Show("Qty Item kode " & GridKeluar.ActiveRow.Cells.Item("kode_item").Value & " Lebih besar daripada kuantitas pada transaksi pembelian, penarikan otomatis mengurangi tambahan qty, penarikan bisa maksimal " & Format(qty, "#,##,###"))
                     End If
@@ -86,7 +86,7 @@ Partial Public Class FrmKeluar
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show("error= " + ex.Message)
         End Try
         ' Runs after any exception too, so the grid repaints whatever cells were changed before
         ' it.
