@@ -36,7 +36,7 @@ Partial Public Class FrmKeluar
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Error : " + ex.Message.ToString)
         End Try
     End Sub
 
@@ -91,7 +91,7 @@ Partial Public Class FrmKeluar
                 DRw1("keno") = intUrut
                 DRw1("No.PO") = IIf(IsDBNull(DR("kepel")) = True, "", DR("kepel"))
                 DRw1("kdbarang") = IIf(IsDBNull(DR("kobar")) = True, "", DR("kobar"))
-                DRw1("banyak") = IIf(IsDBNull(DR.GetDecimal("banyak")) = True, 0, DR.GetDecimal("banyak"))
+                DRw1("banyak") = IIf(IsDBNull(DR("banyak")) = True, 0, DR("banyak"))
                 DRw1("unit") = IIf(IsDBNull(DR("unit")) = True, "", DR("unit"))
                 DRw1("keterangan") = IIf(IsDBNull(DR("keket")) = True, "", DR("keket"))
                 DRw1("faktor") = IIf(IsDBNull(DR("faktor")) = True, 0, DR("faktor"))
