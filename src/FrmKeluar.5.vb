@@ -100,6 +100,8 @@ FilluserRelated1:
                 ' A code is taken only when the dialog set SearchCode and also set BrowseDipilih.
                 ' And evaluates both sides.
                 If SearchCode <> "" And BrowseDipilih = True Then myvar2 = SearchCode
+                disp.Dispose()
+                ds.Dispose()
             Case "belanjaall"
                 Status = "0"
                 NolDokumen = "1"
