@@ -22,6 +22,7 @@ Partial Public Class FrmKeluar
         Dim nohead As Integer
         Dim blnhsl As Boolean
         Cursor = Cursors.WaitCursor
+        Try
         Dim blnTampil As Boolean = False
         ' Commits the pending cell edit so the values read below are the ones the user typed.
         GridKeluar.UpdateData()
@@ -81,19 +82,19 @@ Partial Public Class FrmKeluar
             Select Case CBoKe1.Text.Trim.ToLower
                 Case "master"
                     pil = cTbM
-                    For Each dr As DataRow In DTCustom.Select(cField_Upper & " like '%" & CboKe.Text.Trim & "%'", "")
+                    For Each dr As DataRow In DTCustom.Select(cField_Upper & " like '%" & CboKe.Text.Trim.Replace("'", "''") & "%'", "")
                         fil = dr.Item(cca_Field)
                         Exit For
                     Next
                 Case "masteristri"
                     pil = cTbMistri
-                    For Each dr As DataRow In DTCustomMisteri.Select(cField_Upper & " like '%" & CboKe.Text.Trim & "%'", "")
+                    For Each dr As DataRow In DTCustomMisteri.Select(cField_Upper & " like '%" & CboKe.Text.Trim.Replace("'", "''") & "%'", "")
                         fil = dr.Item(cca_Field)
                         Exit For
                     Next
                 Case "mastersetor"
                     pil = cTbSetor
-                    For Each dr As DataRow In DTCustomSetor.Select(cField_Upper & " like '%" & CboKe.Text.Trim & "%'", "")
+                    For Each dr As DataRow In DTCustomSetor.Select(cField_Upper & " like '%" & CboKe.Text.Trim.Replace("'", "''") & "%'", "")
                         fil = dr.Item(cca_Field)
                         Exit For
                     Next
@@ -361,7 +362,7 @@ Partial Public Class FrmKeluar
                 End If
                 ' These copies are the saved snapshot that the change checks compare against on
                 ' the next save of this row.
-                GridKeluar.Rows(intbaris).Cells(cGridNoFoc).Value = 0
+                GridKeluar.Rows(intbaris).Cells(cGridNoFoc).Value = nofoC
                 GridKeluar.Rows(intbaris).Cells(cGridNoFocStr).Value = 0
                 GridKeluar.Rows(intbaris).Cells(cGridFocKe).Value = GridKeluar.Rows(intbaris).Cells(cGridWRK).Text
                 GridKeluar.Rows(intbaris).Cells(cGridFocDr).Value = GridKeluar.Rows(intbaris).Cells(cGridBrg).Text
@@ -384,7 +385,9 @@ Partial Public Class FrmKeluar
                 End If
             End If
         End If
-        Cursor = Cursors.Default
+        Finally
+            Cursor = Cursors.Default
+        End Try
     End Sub
 
 End Class
