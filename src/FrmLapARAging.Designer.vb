@@ -201,7 +201,7 @@ Partial Class FrmLapARAging
         Appearance17.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.Btnexit.Appearance = Appearance17
         Me.Btnexit.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Btnexit.Location = New System.Drawing.Point(251, 157)
+        Me.Btnexit.Location = New System.Drawing.Point(251, 85)
         Me.Btnexit.Margin = New System.Windows.Forms.Padding(4)
         Me.Btnexit.Name = "Btnexit"
         Me.Btnexit.Size = New System.Drawing.Size(105, 28)
@@ -213,7 +213,7 @@ Partial Class FrmLapARAging
         Appearance18.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.BtnPreview.Appearance = Appearance18
         Me.BtnPreview.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BtnPreview.Location = New System.Drawing.Point(138, 157)
+        Me.BtnPreview.Location = New System.Drawing.Point(138, 85)
         Me.BtnPreview.Margin = New System.Windows.Forms.Padding(4)
         Me.BtnPreview.Name = "BtnPreview"
         Me.BtnPreview.Size = New System.Drawing.Size(105, 28)
