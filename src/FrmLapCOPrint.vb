@@ -81,9 +81,9 @@ Public Class FrmLapCOPrint
         Dim strTanggal2 As String = Dtp1.Value.ToString("yyyy/MM/dd")
         Dim strTanggal3 As String = Dtp2.Value.ToString("yyyy/MM/dd")
         ' Both dates are formatted year first, with zero-padded month and day, so comparing the
-        ' strings gives the same order as comparing the dates. The check also runs in single-date
-        ' mode, where Dtp2 is hidden.
-        If strTanggal2 > strTanggal3 Then
+        ' strings gives the same order as comparing the dates. The check runs only in period
+        ' mode, because Dtp2 is hidden in single-date mode.
+        If RBtn1.Checked AndAlso strTanggal2 > strTanggal3 Then
             ErrProv.SetError(Dtp1, "Tanggal 1 tidak boleh lebih besar dari tanggal 2")
             Dtp1.Focus()
             Exit Sub
@@ -96,7 +96,7 @@ Public Class FrmLapCOPrint
         Dim saya As Date
         ' With an empty combo the report covers all customers in the group. Otherwise it uses the
         ' def column of the selected row.
-        If CBoCus.Text.Trim <> "" Then
+        If CBoCus.Text.Trim <> "" AndAlso CBoCus.ActiveRow IsNot Nothing Then
             Cutomer = CBoCus.ActiveRow.Cells(0).Text.Trim
         End If
         Conn = Kons.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
@@ -108,7 +108,7 @@ Public Class FrmLapCOPrint
 
             If Cutomer.Trim = "" Then
 
-                SQL = "SELECT t.trid,t.trnumb AS noref,t.trdate,c.name,t.custaddress,t.value4,i.cdscode,i.qty,t.cost,i.discval1,t.paytype,t.payamount,t.discval1 "
+                SQL = "SELECT t.trid,t.trnumb AS noref,t.trdate,c.name,t.custaddress,t.value4,i.cdscode,i.qty,t.cost,i.discval1,t.paytype,t.payamount,t.discval1,i.instockval "
                 SQL += "FROM transaksiitem AS i, chartofaccount As c, transaksi AS t "
                 ' RIGHT(custid, LENGTH-3) drops the first three characters of custid before
                 ' matching chartofaccount.def. For example, an 8-character custid is matched on
@@ -132,7 +132,7 @@ Public Class FrmLapCOPrint
                 ' trdesc '02'. Only lines whose trnumb has a matching CashIn row are returned. The
                 ' transaction discount is aliased to tdiscval1 so that discval1 below means the
                 ' item discount.
-                SQL = "SELECT D.*,CashIn.payamount FROM (SELECT t.trid,t.trnumb AS noref,t.trdate,c.name,t.custaddress,t.value4,i.cdscode,i.qty,t.cost,i.discval1,t.paytype,t.payamount,t.discval1 AS tdiscval1,i.instockval "
+                SQL = "SELECT D.*,CashIn.payamount FROM (SELECT t.trid,t.trnumb AS noref,t.trdate,c.name,t.custaddress,t.value4,i.cdscode,i.qty,t.cost,i.discval1,t.paytype,t.payamount AS tpayamount,t.discval1 AS tdiscval1,i.instockval "
                 SQL += "FROM transaksiitem AS i, chartofaccount As c, transaksi AS t "
                 SQL += "WHERE i.trid= t.trid AND RIGHT(t.custid,LENGTH(t.custid)-3) = c.def "
                 SQL += "AND t.groups = @grp AND RIGHT(t.custid,LENGTH(t.custid)-3) = @cust AND ("
@@ -143,7 +143,7 @@ Public Class FrmLapCOPrint
                 If RBtn2.Checked Then
                     SQL += "t.trdate LIKE @tgllike) "
                 End If
-                SQL += "GROUP BY t.trid ORDER BY t.trnumb ) AS D, "
+                SQL += "ORDER BY t.trnumb ) AS D, "
                 SQL += "(SELECT tc.trnumb,tc.payamount "
                 SQL += "FROM transaksi tc WHERE tc.trdesc='02' and RIGHT(tc.custid,LENGTH(tc.custid)-3) = @cust AND ("
                 If RBtn1.Checked Then
@@ -188,7 +188,7 @@ Public Class FrmLapCOPrint
                 drow("sisa") = rsData2.GetDecimal("qty")
                 drow("tm") = IIf(IsDBNull(rsData2("paytype")), "", rsData2("paytype"))
                 drow("trid") = rsData2.GetDecimal("trid")
-                drow("instockval") = rsData2("qty")
+                drow("instockval") = IIf(IsDBNull(rsData2("instockval")), 0, rsData2("instockval"))
 
                 drow("payamount") = rsData2.GetDecimal("payamount")
                 If drow("instockval") > 0 Then
@@ -200,7 +200,7 @@ Public Class FrmLapCOPrint
                 End If
 
                 drow("nm_brg") = ""
-                drow("cost") = rsData2("cost")
+                drow("cost") = IIf(IsDBNull(rsData2("cost")), "0", rsData2("cost"))
 
                 If IIf(drow("sisa") > 0, drow("instockval"), 0) - drow("sisa") > 0 Then
                     drow("sold") = IIf(drow("sisa") > 0, drow("instockval"), 0) - drow("sisa")
