@@ -45,7 +45,7 @@ Public Class FrmLapHutangPrint
         V_CConn = KP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             V_CConn.Open()
-            Dim V_CStr As String = "SELECT PCode , PName FROM MSupplier " & XPlant & "  Order By Pcode & Pname"
+            Dim V_CStr As String = "SELECT PCode , PName FROM MSupplier " & XPlant & "  Order By Pcode , Pname"
             V_CRd = New MySqlCommand(V_CStr, V_CConn).ExecuteReader
             While V_CRd.Read
 
