@@ -73,7 +73,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
                 r_baru("nama_pemasok") = IIf(IsDBNull(dr("nama_lokasi")), "", dr("nama_lokasi"))
                 ' The kategori column of TABEL2 carries the item's unit, not the card category.
                 r_baru("kategori") = IIf(IsDBNull(dr("satuan_dasar")), "", dr("satuan_dasar"))
-                r_baru("berat") = IIf(IsDBNull(dr.GetDecimal("hslBom")), 0, dr.GetDecimal("hslBom"))
+                r_baru("berat") = IIf(IsDBNull(dr("hslBom")), 0, dr("hslBom"))
                 ' Every row the report builds is marked CLOSE.
                 r_baru("flag") = "CLOSE"
                 r_baru("no_label") = IIf(IsDBNull(dr("no_label")), "", dr("no_label"))
@@ -128,7 +128,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
                     blnFound = False
                     ' cari data 
 
-                    Rows = dsLap.Tables("TABEL2").Select("KODE_NOTRANS = '" & KdNoTrans.Replace("'", "''") & "' and kategori='" & CBoxKategori.Text.Replace("'", "''") & "'", "")
+                    Rows = dsLap.Tables("TABEL2").Select("KODE_NOTRANS = '" & KdNoTrans.Replace("'", "''") & "'", "")
                     ' Only the first row that matches receives the quantity. Exit For stops any
                     ' further rows from being credited.
                     For Each baris_row In Rows
@@ -198,7 +198,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
                     blnFound = False
                     ' cari data 
 
-                    Rows = dsLap.Tables("TABEL2").Select("KODE_NOTRANS = '" & KdNoTrans.Replace("'", "''") & "' and kategori='" & CBoxKategori.Text.Replace("'", "''") & "'", "")
+                    Rows = dsLap.Tables("TABEL2").Select("KODE_NOTRANS = '" & KdNoTrans.Replace("'", "''") & "'", "")
                     For Each baris_row In Rows
                         my_row = baris_row
                         my_row.Item("berat") += IIf(IsDBNull(dr.GetDecimal("hslBom")), 0, dr.GetDecimal("hslBom"))
