@@ -100,13 +100,13 @@ Partial Public Class FrmLapPemakaianMaterialPrint
             End While
             dr.Close()
 
-            sSqlLokasi = "select kodecabang, namacabang from cabang"
+            sSqlLokasi = "SELECT DISTINCT KODEKATEGORI FROM TIPEMATERIAL"
             cmd = New MySqlCommand(sSqlLokasi, cn)
 
             dr = cmd.ExecuteReader()
             While dr.Read()
                 Dim dr2 As DataRow = mTabelKategori.NewRow
-                dr2(0) = IIf(IsDBNull(dr("namacabang")), "", dr("namacabang"))
+                dr2(0) = IIf(IsDBNull(dr("KODEKATEGORI")), "", dr("KODEKATEGORI"))
                 mTabelKategori.Rows.Add(dr2)
             End While
             dr.Close()
@@ -178,7 +178,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
 
 
     Private Sub BtnPreview_Click(sender As System.Object, e As System.EventArgs) Handles BtnPreview.Click
-        If Dtp1.Value.ToString("dd/MM/yyyy") > Dtp2.Value.ToString("dd/MM/yyyy") Then
+        If Dtp1.Value.Date > Dtp2.Value.Date Then
             Me.ErrProv.SetError(Me.Dtp1, "Periksa Tanggal Awal")
             Dim _FC As Boolean = Me.Dtp1.Focus
         Else
