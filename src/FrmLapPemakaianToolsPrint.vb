@@ -119,7 +119,7 @@ Public Class FrmLapPemakaianToolsPrint
         Dim formcodepnl As String = ClsTra.F_formcode("Lap.Pemakaian Tools Print")
 
         Dim CLID As String = ""
-        If Me.CBoProduk.Text.Trim <> "" Then CLID = Me.CBoProduk.ActiveRow.Cells("ID").Text.Trim
+        If Me.CBoProduk.Text.Trim <> "" AndAlso Me.CBoProduk.ActiveRow IsNot Nothing Then CLID = Me.CBoProduk.ActiveRow.Cells("ID").Text.Trim
 
         Dscrpnl1 = New DSLapProduksi
 
@@ -129,8 +129,8 @@ Public Class FrmLapPemakaianToolsPrint
             Strsqlpnl = ""
 
             ' The quantity column takes add2wohid when it is non-zero and falls back to qty only
-            ' when add2wohid is 0.
-            Strsqlpnl = "select draja.lastinvhaudate,dproduk.produkcode,draja.mesinprodid,draja.produkid,Case when draja.add2wohid=0 then draja.qty else draja.add2wohid end as qty,dfinishgood.noklise,dbom.codeid,dfinishgood.percepan,dmesin.mesincode, dbom.revbomcode,dmesin.mesinname,draja.captureid,dfinishgood.mikron as mic,draja.lastinvcode,"
+            ' when add2wohid is 0, summed per product.
+            Strsqlpnl = "select draja.lastinvhaudate,dproduk.produkcode,draja.mesinprodid,draja.produkid,Sum(Case when draja.add2wohid=0 then draja.qty else draja.add2wohid end) as qty,dfinishgood.noklise,dbom.codeid,dfinishgood.percepan,dmesin.mesincode, dbom.revbomcode,dmesin.mesinname,draja.captureid,dfinishgood.mikron as mic,draja.lastinvcode,"
             Strsqlpnl += " draja.targetfiniginputdate,dproduk.produkname,dclass.class,dclass.codeid as cid,draja.UOMId from invenkonversi draja"
             Strsqlpnl += " left join dproduk on draja.produkid=dproduk.produkid"
             Strsqlpnl += " left join dfinishgood on dproduk.finishgoodcode=dfinishgood.finishgoodcode"
@@ -140,12 +140,14 @@ Public Class FrmLapPemakaianToolsPrint
             ' Both ends are inclusive. The range is passed as yyyy-MM-dd strings, matching the
             ' format used in the check above.
             Strsqlpnl += " WHERE draja.lastinvcode LIKE '%MAP%' AND draja.lastinvhaudate >= @Tgl1 AND draja.lastinvhaudate <= @Tgl2"
+            If CLID <> "" Then Strsqlpnl += " AND dproduk.classid = @CLID"
             ' Rows are grouped by product name, so the report gets one row per product name.
             Strsqlpnl += " Group by dproduk.produkname order by dproduk.produkcode asc"
 
             Cmd = New MySqlCommand(Strsqlpnl, Conpnl)
             Cmd.Parameters.AddWithValue("@Tgl1", Format(Me.Dtp1.Value, "yyyy-MM-dd"))
             Cmd.Parameters.AddWithValue("@Tgl2", Format(Me.Dtp2.Value, "yyyy-MM-dd"))
+            If CLID <> "" Then Cmd.Parameters.AddWithValue("@CLID", CLID)
             Readerpnl = Cmd.ExecuteReader
             Dscrpnl1.Tables("tbl_FrmLapProduksi1").Clear()
             While Readerpnl.Read = True
@@ -160,7 +162,7 @@ Public Class FrmLapPemakaianToolsPrint
                 DRrow("VMesinName") = IIf(IsDBNull(Readerpnl("mesinname")), "", Readerpnl("mesinname"))
                 DRrow("VDate") = IIf(IsDBNull(Readerpnl("lastinvhaudate")), "", Readerpnl("lastinvhaudate"))
                 DRrow("VDate2") = IIf(IsDBNull(Readerpnl("lastinvcode")), "", Readerpnl("lastinvcode"))
-                DRrow("VQty") = IIf(IsDBNull(Readerpnl.GetDecimal("qty")), 0, Readerpnl.GetDecimal("qty"))
+                DRrow("VQty") = IIf(IsDBNull(Readerpnl("qty")), 0, Readerpnl("qty"))
                 DRrow("VMic1") = IIf(IsDBNull(Readerpnl("mic")), "", Readerpnl("mic"))
                 ' The form code from F_formcode is prefixed to the class name with a hyphen. A
                 ' null class still leaves the prefix and the hyphen.
