@@ -163,10 +163,10 @@ Partial Class FrmLapPembelianPrint
         Me.CBoSup.DisplayLayout.ScrollBounds = Infragistics.Win.UltraWinGrid.ScrollBounds.ScrollToFill
         Me.CBoSup.DisplayLayout.ScrollStyle = Infragistics.Win.UltraWinGrid.ScrollStyle.Immediate
         Me.CBoSup.DisplayLayout.ViewStyleBand = Infragistics.Win.UltraWinGrid.ViewStyleBand.OutlookGroupBy
-        Me.CBoSup.Location = New System.Drawing.Point(488, 17)
+        Me.CBoSup.Location = New System.Drawing.Point(375, 17)
         Me.CBoSup.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.CBoSup.Name = "CBoSup"
-        Me.CBoSup.Size = New System.Drawing.Size(239, 23)
+        Me.CBoSup.Size = New System.Drawing.Size(168, 23)
         Me.CBoSup.TabIndex = 5
         '
         'Label2
