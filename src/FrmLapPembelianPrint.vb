@@ -97,7 +97,7 @@ Public Class FrmLapPembelianPrint
         GsC = ""
         ' The supplier code comes from column 0 (Kode) of the active combo row, and only when the
         ' combo shows text.
-        If CBoSup.Text.Trim <> "" Then
+        If CBoSup.Text.Trim <> "" AndAlso CBoSup.ActiveRow IsNot Nothing Then
             GsC = CBoSup.ActiveRow.Cells(0).Text.Trim
         End If
 
@@ -143,10 +143,10 @@ Public Class FrmLapPembelianPrint
                 D_row.Item("Stn") = IIf(IsDBNull(Mrd.Item("uom")) = True, 0, Mrd.Item("uom"))
                 D_row.Item("KdSup") = IIf(IsDBNull(Mrd.Item("ERPNo")) = True, "", Mrd.Item("ERPNo"))
                 D_row.Item("NoDok") = IIf(IsDBNull(Mrd.Item("STPDocNo")) = True, "", Mrd.Item("STPDocNo"))
-                D_row.Item("Qty") = IIf(IsDBNull(Mrd.GetDecimal("qty")) = True, 0, Mrd.GetDecimal("qty"))
+                D_row.Item("Qty") = IIf(IsDBNull(Mrd.Item("qty")) = True, 0, Mrd.Item("qty"))
                 D_row.Item("Ket") = IIf(IsDBNull(Mrd.Item("STPDocRemark1")) = True, "", Mrd.Item("STPDocRemark1"))
                 D_row.Item("Disc") = IIf(IsDBNull(Mrd.Item("itmdisc")) = True, 0, Mrd.Item("itmdisc"))
-                D_row.Item("FQty") = IIf(IsDBNull(Mrd.GetDecimal("qty2")) = True, 0, Mrd.GetDecimal("qty2"))
+                D_row.Item("FQty") = IIf(IsDBNull(Mrd.Item("qty2")) = True, 0, Mrd.Item("qty2"))
                 ' Only KILO rows get FQty rescaled, with the factor picked by the document date.
                 ' For example, qty2 2000 gives 2 on or after the cutoff and 2500 before it.
                 If D_row!Stn = "KILO" Then
@@ -158,8 +158,8 @@ Public Class FrmLapPembelianPrint
                         D_row!FQty = D_row!FQty * 1.25
                     End If
                 End If
-                D_row.Item("Hrg") = IIf(IsDBNull(Mrd.GetDecimal("itmprice")) = True, 0, Mrd.GetDecimal("itmprice"))
-                D_row.Item("Ppn") = IIf(IsDBNull(Mrd.GetDecimal("itmppn")) = True, 0, Mrd.GetDecimal("itmppn"))
+                D_row.Item("Hrg") = IIf(IsDBNull(Mrd.Item("itmprice")) = True, 0, Mrd.Item("itmprice"))
+                D_row.Item("Ppn") = IIf(IsDBNull(Mrd.Item("itmppn")) = True, 0, Mrd.Item("itmppn"))
                 ' TypTrs combines the form code for "LapKartuStok" with the document code.
                 D_row.Item("TypTrs") = Fstr & " " & D_row!Kd
                 D_row.Item("Nota") = IIf(IsDBNull(Mrd.Item("referenceno")) = True, "", Mrd.Item("referenceno"))
