@@ -94,7 +94,7 @@ Public Class FrmLapPengeluaranMaterialPrint
         Dim SQL As String = ""
         CONN = CN.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim LokX As String = ""
-        If CBoLok.Text.Trim <> "" Then
+        If CBoLok.Text.Trim <> "" AndAlso CBoLok.ActiveRow IsNot Nothing Then
             ' The location is taken from the selected row's code cell, not from the displayed
             ' text.
             LokX = CBoLok.ActiveRow.Cells(0).Text.Trim
