@@ -98,9 +98,8 @@ Public Class FrmLapPenjualanPrint
         Dim ds As DSLapPenjualan
 
         ' The dates are compared as yyyy-MM-dd strings, so the time of day is ignored. This check
-        ' runs before the Rekap branch, so a hidden Dtp2 that is earlier than Dtp1 still blocks
-        ' the summary.
-        If Dtp1.Value.ToString("yyyy-MM-dd") > Dtp2.Value.ToString("yyyy-MM-dd") Then
+        ' is skipped for Rekap, which uses only Dtp1 while Dtp2 is hidden.
+        If Not RBtn2.Checked AndAlso Dtp1.Value.ToString("yyyy-MM-dd") > Dtp2.Value.ToString("yyyy-MM-dd") Then
             ErrProv.SetError(Dtp1, "Tanggal Awal harus sama dengan Tanggal Akhir...Cek!!!")
             Dtp1.Focus()
             Exit Sub
@@ -115,10 +114,10 @@ Public Class FrmLapPenjualanPrint
         strD1 = TR.F_formcode("102")
         strD2 = TR.F_formcode("109")
         NC = ""
-        ' A customer filter applies only when the combo has text and an active row. Column 0
-        ' (Nama) decides whether to filter, but the query filters on column 1 (No_VC).
-        If CBoCus.Text.Trim <> "" AndAlso CBoCus.ActiveRow IsNot Nothing Then
-            NC = CBoCus.ActiveRow.Cells(0).Text.Trim
+        ' A customer filter applies only when the combo has an active row. Column 1 (No_VC)
+        ' decides whether to filter, and the query filters on it as well.
+        If CBoCus.ActiveRow IsNot Nothing Then
+            NC = CBoCus.ActiveRow.Cells(1).Text.Trim
         End If
         CN = CK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ds = New DSLapPenjualan
@@ -163,8 +162,8 @@ Public Class FrmLapPenjualanPrint
                 row("Kd_Cust") = IIf(IsDBNull(MyData("F_Cust")), "", MyData("F_Cust"))
                 row("Kd_Brg") = IIf(IsDBNull(MyData("Kd_B")), "", MyData("Kd_B"))
                 row("Merk") = IIf(IsDBNull(MyData("Merk")), "", MyData("Merk"))
-                row("QPC") = IIf(IsDBNull(MyData.GetDecimal("QPC")), 0, MyData.GetDecimal("QPC"))
-                row("QDOS") = IIf(IsDBNull(MyData.GetDecimal("QDOS")), 0, MyData.GetDecimal("QDOS"))
+                row("QPC") = IIf(IsDBNull(MyData("QPC")), 0, MyData("QPC"))
+                row("QDOS") = IIf(IsDBNull(MyData("QDOS")), 0, MyData("QDOS"))
                 row("Sat") = IIf(IsDBNull(MyData("Sat")), "", MyData("Sat"))
                 V = IIf(IsDBNull(MyData("VO")), "", MyData("VO"))
                 row("HJ") = IIf(IsDBNull(MyData.GetDecimal("HJ")), 0, MyData.GetDecimal("HJ"))
@@ -190,7 +189,7 @@ Public Class FrmLapPenjualanPrint
                         row("QDOS") = 0
                     End If
                 End If
-                row("Disc") = IIf(IsDBNull(MyData.GetDecimal("Sub_Tot")), 0, MyData.GetDecimal("Sub_Tot"))
+                row("Disc") = IIf(IsDBNull(MyData("Sub_Tot")), 0, MyData("Sub_Tot"))
                 ' Netto uses QPC after the conversion above, so this line must stay below it.
                 row("Netto") = row("QPC") * row("HJ")
 
@@ -266,8 +265,8 @@ Public Class FrmLapPenjualanPrint
         strD1 = TR.F_formcode("102")
         strD2 = TR.F_formcode("109")
         NC = ""
-        If CBoCus.Text.Trim <> "" AndAlso CBoCus.ActiveRow IsNot Nothing Then
-            NC = CBoCus.ActiveRow.Cells(0).Text.Trim
+        If CBoCus.ActiveRow IsNot Nothing Then
+            NC = CBoCus.ActiveRow.Cells(1).Text.Trim
         End If
         CN = CK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ds = New DSLapPenjualan
@@ -313,8 +312,8 @@ Public Class FrmLapPenjualanPrint
                 row("Kd_Cust") = IIf(IsDBNull(MyData("F_Cust")), "", MyData("F_Cust"))
                 row("Kd_Brg") = IIf(IsDBNull(MyData("Kd_B")), "", MyData("Kd_B"))
                 row("Merk") = IIf(IsDBNull(MyData("Merk")), "", MyData("Merk"))
-                row("QPC") = IIf(IsDBNull(MyData.GetDecimal("QPC")), 0, MyData.GetDecimal("QPC"))
-                row("QDOS") = IIf(IsDBNull(MyData.GetDecimal("QDOS")), 0, MyData.GetDecimal("QDOS"))
+                row("QPC") = IIf(IsDBNull(MyData("QPC")), 0, MyData("QPC"))
+                row("QDOS") = IIf(IsDBNull(MyData("QDOS")), 0, MyData("QDOS"))
                 row("Sat") = IIf(IsDBNull(MyData("Sat")), "", MyData("Sat"))
                 V = IIf(IsDBNull(MyData("VO")), "", MyData("VO"))
                 row("HJ") = IIf(IsDBNull(MyData.GetDecimal("HJ")), 0, MyData.GetDecimal("HJ"))
@@ -334,7 +333,7 @@ Public Class FrmLapPenjualanPrint
                         row("QDOS") = 0
                     End If
                 End If
-                row("Disc") = IIf(IsDBNull(MyData.GetDecimal("Sub_Tot")), 0, MyData.GetDecimal("Sub_Tot"))
+                row("Disc") = IIf(IsDBNull(MyData("Sub_Tot")), 0, MyData("Sub_Tot"))
                 row("Netto") = row("QPC") * row("HJ")
 
                 Dim dVal As Decimal = 0
@@ -368,7 +367,7 @@ Public Class FrmLapPenjualanPrint
         Rpt.SetParameterValue("App", strAP)
         Rpt.SetParameterValue("Periode", Dtp1.Value.ToString("dd-MMM-yyyy") + _
                                         " s/d " + _
-                                        Dtp2.Value.ToString("dd-MMM-yyyy"))
+                                        Dtp1.Value.ToString("dd-MMM-yyyy"))
         Rpt.SetParameterValue("Header", TR.F_formcode("109"))
 
         CRptV.Visible = True
