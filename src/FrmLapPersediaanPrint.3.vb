@@ -80,8 +80,8 @@ Partial Public Class FrmLapPersediaanPrint
             myCmd = New MySqlCommand(SQL, myConn)
             dr1 = myCmd.ExecuteReader
             Do While dr1.Read
-                _bulan = IIf(IsDBNull(dr1.GetInt16(Proses.FIELD_20)), 0, dr1.GetInt16(Proses.FIELD_20))
-                _tahun = IIf(IsDBNull(dr1.GetInt16(Proses.FIELD_21)), 0, dr1.GetInt16(Proses.FIELD_21))
+                _bulan = If(IsDBNull(dr1(Proses.FIELD_20)), 0, dr1.GetInt16(Proses.FIELD_20))
+                _tahun = If(IsDBNull(dr1(Proses.FIELD_21)), 0, dr1.GetInt16(Proses.FIELD_21))
                 Dim row As DataRow : row = DT_Period.NewRow
                 ' Each month takes three characters of Label.SUB_11, so month 1 reads characters
                 ' 1-3 and month 4 reads characters 10-12. A month outside 1-12 gives a start below
