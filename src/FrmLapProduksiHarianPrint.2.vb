@@ -96,10 +96,10 @@ Partial Public Class FrmLapProduksiHarianPrint
                 End If
             End If
             Dim CmdR As MySqlCommand = New MySqlCommand(Sql, Cn)
-            ' The bounds are sent as date text in yyyy-MM-dd form, while the Periode caption below
-            ' shows them as dd-MM-yyyy.
+            ' The bounds are sent as date text in yyyy-MM-dd form, the end bound carrying the last
+            ' second of its day, while the Periode caption below shows them as dd-MM-yyyy.
             CmdR.Parameters.AddWithValue("@Tgl1", Format(Dtp1.Value, "yyyy-MM-dd"))
-            CmdR.Parameters.AddWithValue("@Tgl2", Format(Dtp2.Value, "yyyy-MM-dd"))
+            CmdR.Parameters.AddWithValue("@Tgl2", Format(Dtp2.Value, "yyyy-MM-dd") & " 23:59:59")
             ' Both optional parameters are always added, whether or not the SQL text references
             ' them.
             CmdR.Parameters.AddWithValue("@Proses", CboProses.Text)
