@@ -34,7 +34,7 @@ Partial Public Class FrmLapProduksiHarianPrint
 
             Do While oDataReader.Read
                 Dim dr As DataRow = ds.Tables(ITBuat).NewRow
-                dr(HR0001) = IIf(IsDBNull(oDataReader.Item(HCHARACTERISTICSNAME)), "", oDataReader.Item(HCHARACTERISTICSNAME))
+                dr(HR0001) = IIf(IsDBNull(oDataReader.Item(HCHARACTERISTICSNAME)), A0, oDataReader.Item(HCHARACTERISTICSNAME))
                 If dr(HR0001) > A0 Then
                     dr(HR0001k) = creditt & ":" & dr(HR0001)
                 Else : dr(HR0001k) = dr(HR0001)
