@@ -52,7 +52,7 @@ Partial Public Class FrmLapProduksiHarianPrint
                 Dim dR = ds.Tables("TMP").NewRow
                 dR("Lokasi") = IIf(IsDBNull(_IDR("Lokasi")), "", _IDR("Lokasi"))
                 ' Only a location that compares greater than zero gets the form code prefix.
-                If dR("Lokasi") > 0 Then
+                If IsNumeric(dR("Lokasi")) AndAlso dR("Lokasi") > 0 Then
                     dR("CPro1") = f_code & " ; " & dR("Lokasi")
                 Else
                     dR("CPro1") = dR("Lokasi")
