@@ -89,13 +89,14 @@ Public Class FrmLapSPKPrint
 
     Dim YBMMM As String
     YBMMM = Dtp1.Value.ToString("yyyyMM")
-    ' Compares year and month only, so a start date after the end date in the same month is not
-    ' rejected. For example, 202404 against 202403 is rejected, but 15/03 to 10/03 is not.
-    If YBMMM.CompareTo(Dtp2.Value.ToString("yyyyMM")) > 0 Then
+    ' Compares the whole dates, so a start date after the end date is rejected, also in the same
+    ' month. For example, 202404 against 202403 is rejected, and so is 15/03 to 10/03.
+    If YBMMM.CompareTo(Dtp2.Value.ToString("yyyyMM")) > 0 OrElse Dtp1.Value.Date > Dtp2.Value.Date Then
       ErrProv.SetError(Dtp1, ErrMsg01)
       Dtp1.Focus()
       Exit Sub
     End If
+    ErrProv.SetError(Dtp1, "")
 
     PPakai()
 
