@@ -74,6 +74,7 @@ Public Class FrmLapSupplyMaterialPrint
                     ' shown on their own.
                     sql += " and posting = 'No'"
                 End If
+                sql += " group by det_pdp_tanggal, mtjsupplymaterialhead.kode_pdp, hasilproduksi.jenis_barang, mtjsupplymaterialdetail.idmtjki, rollingid, mtjsupplymaterialdetail.hasilproduksi_number, item_id, item_name, satuan, mtjsupplymaterialhead.pdptrno, mtjsupplymaterialdetail.lokasi_penyimpanan, mtjsupplymaterialdetail.sup_pdpd_dayname, shiftproduksi.shiftprodid, shiftproduksi.shiftprodname, posting, staff, trid"
 
                 Dim cmdsup As New MySqlCommand(sql, CNerr)
                 cmdsup.Parameters.AddWithValue("@lokasi", KodeCabang)
