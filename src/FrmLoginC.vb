@@ -159,7 +159,11 @@ Public Class FrmLoginC
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            myConn.Close()
+            myConn.Dispose()
+            Cursor = Cursors.Default
+            MessageBox.Show("error " & ex.Message, "NOTICE", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         End Try
 
         myConn.Close()
