@@ -219,7 +219,7 @@ Partial Public Class FrmLokasi
             Dim DreadEmp As MySqlDataReader
             DreadEmp = Cmdemp.ExecuteReader
             ' The list is cleared only once the reader is open, so a failed query leaves the
-            ' previous names in place, and the error is dropped without a message.
+            ' previous names in place.
             LBoxOperator.Items.Clear()
             Dim Operatortmp As String
             Do While DreadEmp.Read
@@ -230,6 +230,7 @@ Partial Public Class FrmLokasi
             Loop
             DreadEmp.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message.ToString)
         End Try
         Conopr.Close()
     End Sub
@@ -256,6 +257,7 @@ Partial Public Class FrmLokasi
             Loop
             DreadMsn.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message.ToString)
         End Try
         Conmachine.Close()
 
