@@ -41,10 +41,10 @@ Partial Public Class FrmMain
 
                     myConnection.Close()
                 End If
-                ' Each tick takes 5 off the count. Starting from 900, a tick that begins at 10
-                ' leaves 5 and the application exits.
+                ' Each tick takes 5 off the count. Starting from 900, a tick that begins at 5
+                ' leaves 0 and the application exits.
                 LoginVariables.ClickCount = LoginVariables.ClickCount - 5
-                If LoginVariables.ClickCount <= 5 Then
+                If LoginVariables.ClickCount < 5 Then
                     Application.Exit()
                 End If
 
