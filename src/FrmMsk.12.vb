@@ -202,7 +202,7 @@ Partial Public Class FrmMsk
                                         DTMasuk.Rows.Add(br)
                                         GridMasuk.Refresh()
                                         GridMasuk.Rows(DTMasuk.Rows.Count - 1).Activate()
-                                        GridMasuk.ActiveRow.Cells(1).Activate()
+                                        GridMasuk.ActiveRow.Cells(0).Activate()
                                         SendKeys.Send(SendTab)
                                         SendKeys.Send(SendTab)
                                         SendKeys.Send(SendTab)
@@ -338,8 +338,8 @@ Partial Public Class FrmMsk
                     If GridMasuk.ActiveCell.Column.Index = 0 Or GridMasuk.ActiveCell.Column.Index = 1 Then
                         ' PUnit runs before the dtbnamabrg reads below.
                         PUnit(GridMasuk.ActiveRow.Cells(1).Text)
-                        ' Any error while filling the name is dropped, and the totals and stock
-                        ' check below still run.
+                        ' Any error while filling the name is shown, the name and code cells are
+                        ' cleared, and the totals and stock check below are skipped.
                         Try
                             ' A blank code falls back to the first dtbnamabrg row for both name
                             ' and code.
@@ -372,6 +372,10 @@ Partial Public Class FrmMsk
 
                             End If
                         Catch ex As Exception
+                            Dim X As DialogResult = MessageBox.Show(ex.Message)
+                            GridMasuk.ActiveRow.Cells(2).Value = ""
+                            GridMasuk.ActiveRow.Cells(3).Value = ""
+                            Exit Sub
 
                         End Try
                         ' The totals are recomputed before the stock check, after the name cells
