@@ -34,17 +34,17 @@ Partial Public Class FrmMsk
                                 GridMasuk.ActiveRow.Cells("lot_no").Value = GridMasuk.ActiveRow.Cells("lot_no_").Text
                                 Dim res As DialogResult = MessageBox.Show("stok hanya tersisa " + Format(mStok, "###,###,###"))
                             End If
-                            If GridMasuk.ActiveRow.Cells("prd_nm").Text <> GridMasuk.ActiveRow.Cells("kd_prd_").Text Then
-                                GridMasuk.ActiveRow.Cells("prd_nm").Value = GridMasuk.ActiveRow.Cells("kd_prd_").Text
+                            If GridMasuk.ActiveRow.Cells("kd_prd").Text <> GridMasuk.ActiveRow.Cells("kd_prd_").Text Then
+                                GridMasuk.ActiveRow.Cells("kd_prd").Value = GridMasuk.ActiveRow.Cells("kd_prd_").Text
                                 MessageBox.Show("stok hanya tersisa " + Format(mStok, "###,###,###"))
                             End If
                             If GridMasuk.ActiveRow.Cells("expire_").Value <> GridMasuk.ActiveRow.Cells("expire").Value Then
-                                GridMasuk.ActiveRow.Cells("expire_").Value = GridMasuk.ActiveRow.Cells("expire").Value
+                                GridMasuk.ActiveRow.Cells("expire").Value = GridMasuk.ActiveRow.Cells("expire_").Value
                                 MessageBox.Show("stok hanya tersisa " + Format(mStok, "###,###,###"))
                             End If
                         End If
                     End If
-                    If GridMasuk.ActiveRow.Cells("ttl").Value < GridMasuk.ActiveRow.Cells("ttl_").Value Then
+                    If GridMasuk.ActiveRow.Cells("ttl").Value > GridMasuk.ActiveRow.Cells("ttl_").Value Then
                         mStok = WELTEVIKTra.F_stok(GridMasuk.ActiveRow.Cells("prd_cd").Text, GridMasuk.ActiveRow.Cells("lot_no").Text, GridMasuk.ActiveRow.Cells("expire").Text, mstok2, GridMasuk.ActiveRow.Cells("ttl").Value)
                         If GridMasuk.ActiveRow.Cells("ttl").Value - GridMasuk.ActiveRow.Cells("ttl_").Value > mStok Then
                             GridMasuk.ActiveRow.Cells("ttl").Value = GridMasuk.ActiveRow.Cells("ttl").Value - mStok
@@ -70,12 +70,13 @@ Partial Public Class FrmMsk
             cmd.Parameters.AddWithValue("@prd_cd", strprod)
             Dim reader As MySqlDataReader
             reader = cmd.ExecuteReader
+            If Tb1.Columns.Count = 0 Then Tb1.Columns.Add("st_cd") : Tb1.Columns.Add("lctn_nm")
             ' Cleared first so the table holds only rows from this read.
             Tb1.Rows.Clear()
             While reader.Read
                 Dim tRow As DataRow = Tb1.NewRow
-                tRow("st_cd") = IIf(IsDBNull(reader("st_cd")), "", reader("st_cd"))
-                tRow("lctn_nm") = IIf(IsDBNull(reader("lctn_nm")), "-Pilihan-", reader("lctn_nm"))
+                tRow("st_cd") = IIf(IsDBNull(reader("unt_cd")), "", reader("unt_cd"))
+                tRow("lctn_nm") = IIf(IsDBNull(reader("unit_nm")), "-Pilihan-", reader("unit_nm"))
                 Tb1.Rows.Add(tRow)
             End While
             reader.Close()
