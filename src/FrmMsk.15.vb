@@ -60,15 +60,15 @@ Partial Public Class FrmMsk
                 Trow.Item("KODE") = jmldat
                 Trow.Item("NODASAR") = IIf(IsDBNull(reader.Item("TRNo")) = True, "", reader.Item("TRNo"))
                 Trow.Item("DARI") = IIf(IsDBNull(reader.Item("MohonBeliDriDept")) = True, "", reader.Item("MohonBeliDriDept"))
-                Trow.Item("JUMLAH") = IIf(IsDBNull(reader.GetDecimal("Qtysisa")) = True, 0, reader.GetDecimal("Qtysisa"))
+                Trow.Item("JUMLAH") = IIf(IsDBNull(reader.Item("Qtysisa")) = True, 0, reader.Item("Qtysisa"))
                 Trow.Item("NAMA") = IIf(IsDBNull(reader.Item("KodeSPK")) = True, "", reader.Item("KodeSPK"))
                 ' When PayType is null, KODEBRG falls back to "001".
                 Trow.Item("KODEBRG") = IIf(IsDBNull(reader.Item("PayType")) = True, "001", reader.Item("PayType"))
                 Trow.Item("DATA") = ""
 
-                Dim HrgSudahDiscount As Decimal = IIf(IsDBNull(reader.GetDecimal("Harga")) = True, 0, reader.GetDecimal("Harga"))
-                Dim d1 As Decimal = IIf(IsDBNull(reader.GetDecimal("HrgDisc1")) = True, 0, reader.GetDecimal("HrgDisc1"))
-                Dim d2 As Decimal = IIf(IsDBNull(reader.GetDecimal("HrgDisc2")) = True, 0, reader.GetDecimal("HrgDisc2"))
+                Dim HrgSudahDiscount As Decimal = IIf(IsDBNull(reader.Item("Harga")) = True, 0, reader.Item("Harga"))
+                Dim d1 As Decimal = IIf(IsDBNull(reader.Item("HrgDisc1")) = True, 0, reader.Item("HrgDisc1"))
+                Dim d2 As Decimal = IIf(IsDBNull(reader.Item("HrgDisc2")) = True, 0, reader.Item("HrgDisc2"))
                 Dim Matauang As String = IIf(IsDBNull(reader.Item("MataUang")) = True, "", reader.Item("MataUang"))
 
                 ' A zero price skips both discounts and the currency conversion. The discounts
@@ -97,7 +97,7 @@ Partial Public Class FrmMsk
                 Trow.Item("HARGA") = HrgSudahDiscount
 
                 If strSPK.Trim = "" Then
-                    strSPK = IIf(IsDBNull(reader.Item("DariDept")) = True, "", reader.Item("DariDept"))
+                    strSPK = IIf(IsDBNull(reader.Item("MohonBeliDriDept")) = True, "", reader.Item("MohonBeliDriDept"))
                 End If
                 ' TBoxSPK was cleared at the start, so it keeps the first non-empty KodeSPK of
                 ' this load.
@@ -198,6 +198,9 @@ Partial Public Class FrmMsk
                 End While
                 reader.Close()
             Catch ex As Exception
+                MessageBox.Show("Error saat mengambil data PERIODE_TRANSAKSI !!! " & ex.Message.ToString)
+                cnn2.Close()
+                Exit Sub
             End Try
             cnn2.Close()
             If siapStokOP = False Then
