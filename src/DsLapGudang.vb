@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Warehouse report DataSet (plain): the tables FrmClosing and the warehouse reports fill. Tbl_103
-''' is the table FrmMsk names through its Tbl_103 value; its Jumlah starts at 0, since FrmMsk adds
-''' to it without writing it first.
+''' is the table FrmMsk names through its Tbl_103 value; its Jumlah starts at 0 (FrmMsk sets it on a
+''' new row and adds to it on a repeated one).
 ''' </summary>
 Public Class DsLapGudang
     Inherits DataSet

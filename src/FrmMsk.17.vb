@@ -72,7 +72,7 @@ Partial Public Class FrmMsk
             Dim STOK_awal As Boolean
             Dim SQTY_AWAL As Decimal
             ' Each reader row is merged into Tbl_103 on four keys: the document number (No_SRD),
-            ' the item code (MAK), the name compared against NoBarcode, and the symbol (No_SR).
+            ' the item code (MAK), the name compared against NoSigma, and the symbol (No_SR).
             ' Null text columns become empty strings, and a null sum becomes 0.
             While objRd.Read
                 por_nomor = IIf(IsDBNull(objRd("reinvnmb")), "", objRd("reinvnmb"))
@@ -88,7 +88,7 @@ Partial Public Class FrmMsk
                     ' The keys are placed inside single quotes in a DataTable filter expression.
                     ' No_SRD and MAK are trimmed here, while the name and the symbol are compared
                     ' as read.
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                       " AND [No_SR]='" & kode_bpb & "'", "")
                     ' Only the first matching row is updated. Exit For leaves any further matches
                     ' unchanged.
@@ -104,8 +104,7 @@ Partial Public Class FrmMsk
                     Next
 
                     ' No row with these keys exists yet, so one is added. Its quantity goes into
-                    ' NoBarcode, QTYAWAL, QTYAKHIR and Total. Jumlah is not set here, so it keeps
-                    ' the column's default.
+                    ' NoBarcode, QTYAWAL, QTYAKHIR, Total and Jumlah.
                     If STOK_awal = False Then
                         Dim nd As DataRow
                         nd = dt.Tables(Tbl_103).NewRow()
@@ -114,6 +113,7 @@ Partial Public Class FrmMsk
                         ' from a group with another date adds to Jumlah but leaves this date as it
                         ' is.
                         nd("tglrtr") = objRd("reinvdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd("nameABREV")
@@ -163,7 +163,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd1.GetDecimal("QTY_AWAL")), 0, objRd1.GetDecimal("QTY_AWAL"))
@@ -177,6 +177,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd1("reinvdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd1("nameABREV")
@@ -198,7 +199,7 @@ Partial Public Class FrmMsk
 
             Str = "select TRINVOICEM.reinvdt,TRITEMM.reinvnmb,MBARANG.reffnmio, SUM(TRITEMM.reinviqt*MFSAT.reonvunt*MFSAT.reonvqty) AS QTY_AWAL,MSUPPLIER.nameABREV, " & _
                         "TRINVOICEM.reinvsyb FROM TRINVOICEM INNER JOIN TRITEMM ON TRINVOICEM.reinvkey = TRITEMM.reinvkey INNER JOIN MBARANG ON TRITEMM.reinvitm = MBARANG.reitmnmb " & _
-                        "INNER JOIN MSUPPLIER ON TRINVOICEM.reinvspl = MSUPPLIER.refmnumb INNER JOIN MFSAT ON TRITEMM.reinvsat = MFSAT.reonvkey WHERE LEFT(reinvkey,1)='$' AND " & _
+                        "INNER JOIN MSUPPLIER ON TRINVOICEM.reinvspl = MSUPPLIER.refmnumb INNER JOIN MFSAT ON TRITEMM.reinvsat = MFSAT.reonvkey WHERE LEFT(TRINVOICEM.reinvkey,1)='$' AND " & _
                         " (left(TRINVOICEM.reinvnmb,2)<>'BT' and left(TRINVOICEM.reinvnmb,2)<>'TU' and " & _
                         " left(TRINVOICEM.reinvnmb,2)<>'LT') AND TRINVOICEM.reinvidt <= @dtfrom AND mBARANG.reffnmio=@loc GROUP BY TRINVOICEM.reinvdt,TRITEMM.reinvnmb, " & _
                         "TRINVOICEM.reinvsyb, MBARANG.reffnmio, MSUPPLIER.nameABREV ORDER BY TRINVOICEM.reinvnmb DESC"
@@ -225,7 +226,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd2.GetDecimal("QTY_AWAL")), 0, objRd2.GetDecimal("QTY_AWAL"))
@@ -238,6 +239,7 @@ Partial Public Class FrmMsk
                         Dim nd As DataRow
                         nd = dt.Tables(Tbl_103).NewRow()
                         nd("tglrtr") = objRd2("reinvdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd2("nameABREV")
@@ -284,7 +286,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd3.GetDecimal("QTY_AWAL")), 0, objRd3.GetDecimal("QTY_AWAL"))
@@ -298,6 +300,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd3("reinvdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd3("nameABREV")
@@ -344,7 +347,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd4.GetDecimal("QTY_AWAL")), 0, objRd4.GetDecimal("QTY_AWAL"))
@@ -358,6 +361,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd4("rerempdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd4("nameABREV")
@@ -379,15 +383,14 @@ Partial Public Class FrmMsk
 
             Str = "select t2.rereqdt,t2.rerenmbr,MBARANG.reffnmio,SUM(TRRETREQD.rereqty*MFSAT.reonvunt*MFSAT.reonvqty) as QTY_AWAL, " & _
                  "MLOKASI.reoutnam,'DIST' as RESyb FROM TRRETREQD INNER JOIN MFSAT ON TRRETREQD.rereunit = MFSAT.reonvkey INNER JOIN " & _
-                 "(select * from TRRETREQJ where rereqdt=@dtfrom) t2 inner join MLOKASI on t2.rerewhto = MLOKASI.reoutloc ON TRRETREQD.rerekkey = t2.rerekkey " & _
+                 "(select * from TRRETREQJ where rereqdt<=@dtfrom) t2 inner join MLOKASI on t2.rerewhto = MLOKASI.reoutloc ON TRRETREQD.rerekkey = t2.rerekkey " & _
                  "INNER JOIN MBARANG ON TRRETREQD.reqditem = MBARANG.reitmnmb WHERE MBARANG.reffnmio=@loc and t2.rerekjns<>'KB' GROUP BY t2.rereqdt, " & _
                  "t2.rerenmbr,MBARANG.reffnmio,MLOKASI.reoutnam ORDER BY t2.rerenmbr desc"
 
 
 
-            ' Distribution returns are read here. The date test in the derived table t2 is
-            ' equality with @dtfrom, not "on or before" as in the other sources, so only returns
-            ' dated on exactly that day are counted. Headers of type 'KB' are excluded. The symbol
+            ' Distribution returns are read here. The derived table t2 takes returns dated on or
+            ' before @dtfrom, as in the other sources. Headers of type 'KB' are excluded. The symbol
             ' is the literal 'DIST', so every row from this source has No_SR = 'DIST'. The
             ' location name from MLOKASI takes the place of the supplier name.
             Dim Cmd5 As New MySqlCommand(Str, cn)
@@ -409,7 +412,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd5.GetDecimal("QTY_AWAL")), 0, objRd5.GetDecimal("QTY_AWAL"))
@@ -423,6 +426,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd5("rereqdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         ' For this source, nameABREV holds the MLOKASI location name.
@@ -471,7 +475,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd6.GetDecimal("QTY_AWAL")), 0, objRd6.GetDecimal("QTY_AWAL"))
@@ -485,6 +489,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd6("reinvdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd6("nameABREV")
@@ -531,7 +536,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd7.GetDecimal("QTY_AWAL")), 0, objRd7.GetDecimal("QTY_AWAL"))
@@ -545,6 +550,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd7("reinvdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd7("nameABREV")
@@ -590,7 +596,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd8.GetDecimal("QTY_AWAL")), 0, objRd8.GetDecimal("QTY_AWAL"))
@@ -604,6 +610,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd8("reinvdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd8("nameABREV")
@@ -622,7 +629,7 @@ Partial Public Class FrmMsk
             objRd8.Close()
 
             'Pemakaian Medik
-            Str = "select TRHUSEM.rusedat,TRITMUSEM.ruseitm,MBARANG.reffnmio, SUM(TRITMUSEM.rusekwn*MFSAT.reonvunt*MFSAT.reonvqty) AS QTY_AWAL " & _
+            Str = "select TRHUSEM.rusedat,TRHUSEM.ruseknm,TRITMUSEM.ruseitm,MBARANG.reffnmio, SUM(TRITMUSEM.rusekwn*MFSAT.reonvunt*MFSAT.reonvqty) AS QTY_AWAL " & _
                         "FROM TRHUSEM INNER JOIN TRITMUSEM ON " & _
                         "TRHUSEM.ruseknm = TRITMUSEM.ruseknm INNER JOIN MBARANG ON TRITMUSEM.ruseitm = MBARANG.reitmnmb " & _
                         " INNER JOIN MFSAT ON TRITMUSEM.ruseunt = MFSAT.reonvkey WHERE LEFT(TRHUSEM.ruseknm,1) <> '#' AND " & _
@@ -653,7 +660,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd10.GetDecimal("QTY_AWAL")), 0, objRd10.GetDecimal("QTY_AWAL"))
@@ -667,6 +674,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd10("rusedat")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         ' For usage rows, nameABREV holds the document key ruseknm, while NoSigma
@@ -688,7 +696,7 @@ Partial Public Class FrmMsk
 
 
             'Pemakaian Penunjang
-            Str = "select TRHUSEM.rusedat,TRITMUSEM.ruseitm,MBARANG.reffnmio, SUM(TRITMUSEM.rusekwn*MFSAT.reonvunt*MFSAT.reonvqty) AS QTY_AWAL " & _
+            Str = "select TRHUSEM.rusedat,TRHUSEM.ruseknm,TRITMUSEM.ruseitm,MBARANG.reffnmio, SUM(TRITMUSEM.rusekwn*MFSAT.reonvunt*MFSAT.reonvqty) AS QTY_AWAL " & _
                         "FROM TRHUSEM INNER JOIN TRITMUSEM ON " & _
                         "TRHUSEM.ruseknm = TRITMUSEM.ruseknm INNER JOIN MBARANG ON TRITMUSEM.ruseitm = MBARANG.reitmnmb" & _
                         " INNER JOIN MFSAT ON TRITMUSEM.ruseunt = MFSAT.reonvkey WHERE LEFT(TRHUSEM.ruseknm,1) <> '#' AND " & _
@@ -718,7 +726,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd11.GetDecimal("QTY_AWAL")), 0, objRd11.GetDecimal("QTY_AWAL"))
@@ -732,6 +740,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd11("rusedat")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd11("ruseknm")
@@ -751,7 +760,7 @@ Partial Public Class FrmMsk
 
 
             'Pemakaian perawatan
-            Str = "select TRHUSR.rusedat,TRITEMR.ruseitm,MBARANG.reffnmio, SUM(TRITEMR.rusekwn*MFSAT.reonvunt*MFSAT.reonvqty) AS QTY_AWAL" & _
+            Str = "select TRHUSR.rusedat,TRHUSR.ruseknm,TRITEMR.ruseitm,MBARANG.reffnmio, SUM(TRITEMR.rusekwn*MFSAT.reonvunt*MFSAT.reonvqty) AS QTY_AWAL" & _
                         " FROM TRHUSR INNER JOIN TRITEMR ON " & _
                         "TRHUSR.ruseknm = TRITEMR.ruseknm INNER JOIN MBARANG ON TRITEMR.ruseitm = MBARANG.reitmnmb " & _
                         " INNER JOIN MFSAT ON TRITEMR.ruseunt = MFSAT.reonvkey WHERE LEFT(TRHUSR.ruseknm,1) <> '#' AND " & _
@@ -780,7 +789,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd12.GetDecimal("QTY_AWAL")), 0, objRd12.GetDecimal("QTY_AWAL"))
@@ -794,6 +803,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd12("rusedat")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd12("ruseknm")
@@ -813,7 +823,7 @@ Partial Public Class FrmMsk
 
 
             'Mutasi Retur Pemakaian
-            Str = "select TRMTRRJURN.rerejdat,TRMTRRJURD.rerejitm,MBARANG.reffnmio, SUM(TRMTRRJURD.rerejkwn*MFSAT.reonvunt*MFSAT.reonvqty) " & _
+            Str = "select TRMTRRJURN.rerejdat,TRMTRRJURN.rerejknm,TRMTRRJURD.rerejitm,MBARANG.reffnmio, SUM(TRMTRRJURD.rerejkwn*MFSAT.reonvunt*MFSAT.reonvqty) " & _
                         "AS QTY_AWAL FROM TRMTRRJURN INNER JOIN TRMTRRJURD ON " & _
                         "TRMTRRJURN.rerejknm = TRMTRRJURD.rerejknm INNER JOIN MBARANG ON TRMTRRJURD.rerejitm = MBARANG.reitmnmb " & _
                         " INNER JOIN MFSAT ON TRMTRRJURD.rerejunt = MFSAT.reonvkey WHERE LEFT(TRMTRRJURN.rerejknm,1) <> '#' AND " & _
@@ -842,7 +852,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd13.GetDecimal("QTY_AWAL")), 0, objRd13.GetDecimal("QTY_AWAL"))
@@ -856,6 +866,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd13("rerejdat")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd13("rerejknm")
@@ -877,7 +888,7 @@ Partial Public Class FrmMsk
 
             'pengeluaran distribusi
             Str = "select TRINVOICEK.reoutdt,TRITEMK.reoutitm,MBARANG.reffnmio, SUM(TRITEMK.reoutiqt*MFSAT.reonvunt*MFSAT.reonvqty) " & _
-                        "AS QTY_AWAL,TRINVOICEK.reoutknm " & _
+                        "AS QTY_AWAL,TRINVOICEK.reoutknm,TRINVOICEK.reoutvno " & _
                         "FROM TRINVOICEK INNER JOIN TRITEMK ON " & _
                         "TRINVOICEK.reoutkey = TRITEMK.reoutkey INNER JOIN MBARANG ON TRITEMK.reoutitm = MBARANG.reitmnmb " & _
                         " INNER JOIN MFSAT ON TRITEMK.reoutsat = MFSAT.reonvkey WHERE LEFT(TRINVOICEK.reoutvno,1) <> '#' AND " & _
@@ -907,7 +918,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd14.GetDecimal("QTY_AWAL")), 0, objRd14.GetDecimal("QTY_AWAL"))
@@ -921,6 +932,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd14("reoutdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         ' For issue rows, nameABREV holds reoutknm.
@@ -942,7 +954,7 @@ Partial Public Class FrmMsk
 
             'pengeluaran sumbangan
             Str = "select TRINVOICEM.reoutdt,TRITEMM.reoutitm,MBARANG.reffnmio, SUM(TRITEMM.reoutiqt*MFSAT.reonvunt*MFSAT.reonvqty) " & _
-                        "AS QTY_AWAL,TRINVOICEM.reoutknm " & _
+                        "AS QTY_AWAL,TRINVOICEM.reoutknm,TRINVOICEM.reoutvno " & _
                         "FROM TRINVOICEM INNER JOIN TRITEMM ON " & _
                         "TRINVOICEM.reoutkey = TRITEMM.reoutkey INNER JOIN MBARANG ON TRITEMM.reoutitm = MBARANG.reitmnmb " & _
                         " INNER JOIN MFSAT ON TRITEMM.reoutsat = MFSAT.reonvkey WHERE LEFT(TRINVOICEM.reoutvno,1) <> '#' AND TRINVOICEM.reoutidt <= @dtfrom AND " & _
@@ -970,7 +982,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd15.GetDecimal("QTY_AWAL")), 0, objRd15.GetDecimal("QTY_AWAL"))
@@ -984,6 +996,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd15("reoutdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd15("reoutknm")
@@ -1003,7 +1016,7 @@ Partial Public Class FrmMsk
 
             'Pengeluaran Permintaan Barang Reguler
             Str = "select TRINVOICEB.reoutdt,TRITEMB.reoutitm,MBARANG.reffnmio, SUM(TRITEMB.reoutiqt*MFSAT.reonvunt*MFSAT.reonvqty) " & _
-                        "AS QTY_AWAL,TRINVOICEB.reoutknm " & _
+                        "AS QTY_AWAL,TRINVOICEB.reoutknm,TRINVOICEB.reoutvno " & _
                         "FROM TRINVOICEB INNER JOIN TRITEMB ON " & _
                         "TRINVOICEB.reoutkey = TRITEMB.reoutkey INNER JOIN MBARANG ON TRITEMB.reoutitm = MBARANG.reitmnmb " & _
                         " INNER JOIN MFSAT ON TRITEMB.reoutsat = MFSAT.reonvkey WHERE TRINVOICEB.reoutidt <= @dtfrom AND " & _
@@ -1031,7 +1044,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd16.GetDecimal("QTY_AWAL")), 0, objRd16.GetDecimal("QTY_AWAL"))
@@ -1045,6 +1058,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd16("reoutdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd16("reoutknm")
@@ -1064,7 +1078,7 @@ Partial Public Class FrmMsk
 
             'pengeluaran bantuan pusat
             Str = "select TRINVOICENP.reoutdt,TRITEMNP.reoutitm,MBARANG.reffnmio, SUM(TRITEMNP.reoutiqt*MFSAT.reonvunt*MFSAT.reonvqty) " & _
-                        "AS QTY_AWAL,TRINVOICENP.reoutknm " & _
+                        "AS QTY_AWAL,TRINVOICENP.reoutknm,TRINVOICENP.reoutvno " & _
                         "FROM TRINVOICENP INNER JOIN TRITEMNP ON " & _
                         "TRINVOICENP.reoutkey = TRITEMNP.reoutkey INNER JOIN MBARANG ON TRITEMNP.reoutitm = MBARANG.reitmnmb " & _
                         " INNER JOIN MFSAT ON TRITEMNP.reoutsat = MFSAT.reonvkey WHERE LEFT(TRINVOICENP.reoutvno,1) <> '#' AND TRINVOICENP.reoutidt <= @dtfrom AND " & _
@@ -1092,7 +1106,7 @@ Partial Public Class FrmMsk
                 With dt.Tables(Tbl_103)
 
                     Dim view_det_PO1() As DataRow
-                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoBarcode]='" & por_asal & "'" & _
+                    view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
                         view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd17.GetDecimal("QTY_AWAL")), 0, objRd17.GetDecimal("QTY_AWAL"))
@@ -1106,6 +1120,7 @@ Partial Public Class FrmMsk
                         nd = dt.Tables(Tbl_103).NewRow()
 
                         nd("tglrtr") = objRd17("reoutdt")
+                        nd("Jumlah") = SQTY_AWAL
                         nd("No_SRD") = por_nomor
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd17("reoutknm")
@@ -1187,10 +1202,12 @@ Partial Public Class FrmMsk
                             ' cleared below, so the batch's rows are not retried and later batches
                             ' continue.
                             Try
-                                Dim cmdstoc_hp As New MySqlCommand(v2_update_hp.Text, cn)
-                                cmdstoc_hp.CommandTimeout = 0
+                                If v2_update_hp.Text.Trim <> "" Then
+                                    Dim cmdstoc_hp As New MySqlCommand(v2_update_hp.Text, cn)
+                                    cmdstoc_hp.CommandTimeout = 0
 
-                                Dim hasil_stockhp As Integer = cmdstoc_hp.ExecuteNonQuery
+                                    Dim hasil_stockhp As Integer = cmdstoc_hp.ExecuteNonQuery
+                                End If
 
                                 Dim cmdstoc2_hp As New MySqlCommand(v_update_hp.Text, cn)
                                 cmdstoc2_hp.CommandTimeout = 0
@@ -1212,10 +1229,12 @@ Partial Public Class FrmMsk
             ' ignored.
             If v_update_hp.Text.Trim <> "" Then
                 Try
-                    Dim cmdstoc_hp As New MySqlCommand(v2_update_hp.Text, cn)
-                    cmdstoc_hp.CommandTimeout = 0
+                    If v2_update_hp.Text.Trim <> "" Then
+                        Dim cmdstoc_hp As New MySqlCommand(v2_update_hp.Text, cn)
+                        cmdstoc_hp.CommandTimeout = 0
 
-                    Dim hasil_stockhp As Integer = cmdstoc_hp.ExecuteNonQuery
+                        Dim hasil_stockhp As Integer = cmdstoc_hp.ExecuteNonQuery
+                    End If
 
                     Dim cmdstoc2_hp As New MySqlCommand(v_update_hp.Text, cn)
                     cmdstoc2_hp.CommandTimeout = 0
