@@ -136,7 +136,7 @@ Partial Public Class FrmMsk
                     baris(3) = IIf(IsDBNull(rd("KodeBarang")) = True, "", rd("KodeBarang"))
                     baris(1) = IIf(IsDBNull(rd("KodeBarangLain")) = True, "", rd("KodeBarangLain"))
                     baris(2) = IIf(IsDBNull(rd("NamaBarang")) = True, "", rd("NamaBarang"))
-                    baris(7) = rd.GetDecimal("QtyRetur")
+                    baris(7) = If(IsDBNull(rd("QtyRetur")), 0D, rd.GetDecimal("QtyRetur"))
                     baris(4) = IIf(IsDBNull(rd("QtyTerima")) = True, 0, rd.GetDecimal("QtyTerima"))
                     baris(5) = IIf(IsDBNull(rd("SatTerima")) = True, "", rd("SatTerima"))
                     baris(6) = IIf(IsDBNull(rd("KodeLokasi1")) = True, "", rd("KodeLokasi1"))
@@ -155,11 +155,11 @@ Partial Public Class FrmMsk
                 ' Only stock and other receipts have their prices refreshed from the summed
                 ' xRP of tMSK.
                 If CBoJenis.Text.ToLower = "masuk stok" Or CBoJenis.Text.ToLower = "masuk lain" Then
-                    strsql = "Select A.*,tADSP.NoTransaksi As NoSPK,B.NoTransaksi As NoPO,D.NamaSupp,B.NoTransaksi As NoSJ" _
+                    strsql = "Select A.*,tADSP.NoTransaksi As NoSPK,tPO.NoTransaksi As NoPO,D.NamaSupp,tPO.NoTransaksi As NoSJ" _
                          + " from " _
                          + "(select NoTransaksi,KodeSPK,Tanggal,NoPO,KodeSupp,NoSuratJalan,sum(xRP) As xRP,sum(xHarga) As xHarga from tMSK where tMSK.NoTransaksi=@NoPO and tmsk.NoUrut=@NoUrut group by NoTransaksi,KodeSPK,Tanggal," _
-                         + "NoPO,KodeSupp,NoSuratJalan) as A left join (tADSP inner join tSPK on tSPK.NoTransaksi=tADSP.NoTransaksi left join tSO on tSO.NoSO=tSPK.NoSO inner join tPO on tPO.NoTransaksi=A.NoPO)" _
-                         + " ON (A.NoTransaksi=tADSP.NoTransaksiMTRL)" _
+                         + "NoPO,KodeSupp,NoSuratJalan) as A left join (tADSP inner join tSPK on tSPK.NoTransaksi=tADSP.NoTransaksi left join tSO on tSO.NoSO=tSPK.NoSO inner join tPO on 1=1)" _
+                         + " ON (A.NoTransaksi=tADSP.NoTransaksiMTRL and tPO.NoTransaksi=A.NoPO)" _
                          + " left join tSupp D on D.KodeSupp=tPO.KodeSupp order by A.NoTransaksi"
                     cmd = New MySqlCommand(strsql, con)
                     cmd.Parameters.AddWithValue("@NoPO", noPO)
@@ -167,7 +167,7 @@ Partial Public Class FrmMsk
                     rd = cmd.ExecuteReader
                     While rd.Read()
                         Dim strbrg As String = IIf(IsDBNull(rd("NamaSupp")) = True, "", rd("NamaSupp"))
-                        Dim xRptotal As Decimal = IIf(IsDBNull(rd.GetDecimal("xRP")) = True, 0, rd.GetDecimal("xRP"))
+                        Dim xRptotal As Decimal = If(IsDBNull(rd("xRP")), 0D, rd.GetDecimal("xRP"))
                         ' Only the first grid row whose item name equals NamaSupp is updated.
                         ' Column 9 becomes xRP times Qty Terima, e.g. 3 x 5 = 15.
                         For Each rwData In DTMasuk.Rows
