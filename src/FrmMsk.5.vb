@@ -84,6 +84,7 @@ Partial Public Class FrmMsk
 
                 f.ShowDialog()
                 If Not Rsmst = "" Then myvar2 = Rsmst
+                f.Dispose()
 
             ' Builds the same query, renames and layout as "jamo".
             Case "tglo"
@@ -141,7 +142,7 @@ Partial Public Class FrmMsk
                 cnn = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 ' EscapeString escapes quotes in the typed box text before it goes inside the
                 ' quoted literal, so a quote in the text cannot end the argument early.
-                s = "view_data03('" & cb_Cash & "','" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TBoxNo1.Text.Trim) & "','')"
+                s = "call view_data03('" & cb_Cash & "','" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TBoxNo1.Text.Trim) & "','')"
                 Dim dadapter As New MySql.Data.MySqlClient.MySqlDataAdapter(s, cnn)
                 Dim da As New DataColumn()
                 dadapter.Fill(ds, "Table")
@@ -219,7 +220,7 @@ Partial Public Class FrmMsk
                 Dim f As New FrmBrowse
                 Dim cnn As New MySql.Data.MySqlClient.MySqlConnection
                 cnn = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-                s = "view_data021('" & cb_Cash & "','" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TBoxNo1.Text.Trim) & "','')"
+                s = "call view_data021('" & cb_Cash & "','" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TBoxNo1.Text.Trim) & "','')"
                 Dim dadapter As New MySql.Data.MySqlClient.MySqlDataAdapter(s, cnn)
                 Dim da As New DataColumn()
                 Dim yAdptr As Integer = dadapter.Fill(ds, "Table")
