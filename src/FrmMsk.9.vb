@@ -22,10 +22,10 @@ Partial Public Class FrmMsk
     End Function
 
     Private Sub TBoxSj_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxSj.KeyUp
-        ' Enter moves focus to CboLokasi. The chain continues CBoDari1, CBoDari, CboLokasi,
+        ' Enter moves focus to CBoDari1. The chain continues CBoDari, CboLokasi,
         ' TBoxKet, then the grid.
         If e.KeyCode = Keys.Enter Then
-            CboLokasi.Focus()
+            CBoDari1.Focus()
         ElseIf TBoxSj.Text <> ST_kode Then
             ' For a loaded record, Hapus alone enables the button. For a new entry, Tambah and
             ' CheckApp(ID_Trs) are both required. The button is only ever enabled here, never
