@@ -281,7 +281,9 @@ Partial Class FrmMsk
         '
         'GridMasuk
         '
-        Me.GridMasuk.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.GridMasuk.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.GridMasuk.ContextMenuStrip = Me.CMnProduk
         Me.GridMasuk.DataMember = "TblItemMasuk"
         Me.GridMasuk.DataSource = Me.DSMasuk
