@@ -60,8 +60,8 @@ Public Class FrmMskPrint
             If TBoxNo1.Text.Trim <> "" Then
                 ' F3 checks the number and, when the check passes, copies it into TBoxNo2 so the
                 ' range covers a single number.
-                If CekNo1(TBoxNo1.Text) = False Then
-                    ErrProv.SetError(TBoxNo1, "kode sudah di pakai...")
+                If CekNo1(TBoxNo1.Text) = True Then
+                    ErrProv.SetError(TBoxNo1, "kode tidak ditemukan...")
                     TBoxNo1.Text = ""
                     TBoxNo1.Focus()
                     Exit Sub
@@ -228,14 +228,17 @@ Public Class FrmMskPrint
                 BN.Item(8) = IIf(IsDBNull(Ds.Item("reqfrmhrgakh")) = True, "", Ds.Item("reqfrmhrgakh"))
                 BN.Item(9) = IIf(IsDBNull(Ds.Item("barmaksto")) = True, "", Ds.Item("barmaksto"))
                 BN.Item(10) = IIf(IsDBNull(Ds.Item("supnama")) = True, "", Ds.Item("supnama"))
-                BN.Item(11) = IIf(IsDBNull(Ds.GetDecimal("reqhrgbeli")) = True, 0, Ds.GetDecimal("reqhrgbeli"))
+                BN.Item(11) = IIf(IsDBNull(Ds.Item("reqhrgbeli")) = True, 0, Ds.Item("reqhrgbeli"))
                 BN.Item(12) = IIf(IsDBNull(Ds.Item("barsatkode")) = True, "", Ds.Item("barsatkode"))
-                BN.Item(13) = IIf(IsDBNull(Ds.GetDecimal("reqfrmharga")) = True, 0, Ds.GetDecimal("reqfrmharga"))
+                BN.Item(13) = IIf(IsDBNull(Ds.Item("reqfrmharga")) = True, 0, Ds.Item("reqfrmharga"))
                 BN.Item(14) = IIf(IsDBNull(Ds.Item("reqketerangan")) = True, "", Ds.Item("reqketerangan"))
                 DSWH1.Tables("DatReq").Rows.Add(BN)
             Loop : Ds.Close()
         Catch ex As Exception
             Dim ResError As DialogResult = MessageBox.Show("Error : " & ex.Message)
+            cn.Close()
+            Me.Cursor = Cursors.Default
+            Exit Sub
         End Try
         cn.Close()
         Dim Rptdok As RptFrmMasukPrint = New RptFrmMasukPrint
@@ -247,9 +250,14 @@ Public Class FrmMskPrint
         Rptdok.SetDataSource(DSWH1)
         Rptdok.SetParameterValue("NmPT", tTeksPer)
         Rptdok.SetParameterValue("KodeCfg", strcons)
-        ' The report is still bound and shown after a query error, using whatever rows DatReq
-        ' holds at that point.
+        ' The report is bound and shown using the rows DatReq holds at that point.
         CRptV.Visible = True
+        If TypeOf CRptV.ReportSource Is RptFrmMasukPrint Then
+            Dim RptLama As RptFrmMasukPrint = CType(CRptV.ReportSource, RptFrmMasukPrint)
+            CRptV.ReportSource = Nothing
+            RptLama.Close()
+            RptLama.Dispose()
+        End If
         CRptV.ReportSource = Rptdok
         ' Print and export stay available only when intfprint is exactly 1.
         If intfprint = 1 Then
