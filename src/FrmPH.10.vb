@@ -217,7 +217,7 @@ Partial Public Class FrmPH
                 Call P_total("D")
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         End If
