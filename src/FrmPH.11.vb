@@ -86,9 +86,11 @@ Partial Public Class FrmPH
                         sCom.Parameters.AddWithValue("@Seri", GridPH.ActiveRow.Cells("Seri").Text)
                         ' A single ExecuteNonQuery runs every batched statement.
                         Dim nRowAffected1 As Integer = sCom.ExecuteNonQuery
+                        KKReal = True
                     Catch ex As Exception
                         Dim HH2 As New DialogResult
                         HH2 = MessageBox.Show("KONEKSI DATABASE SERVER BERMASALAH : " + ex.Message)
+                        e.Cancel = True
                     End Try
                     ' This runs whether or not the Try failed.
                     ConH.Close()
