@@ -88,7 +88,7 @@ Partial Public Class FrmPH
                e.Cell.Column.Index = GridPH.ActiveRow.Cells("Berat").Column.Index Or _
                e.Cell.Column.Index = GridPH.ActiveRow.Cells("Kadar").Column.Index Or _
                e.Cell.Column.Index = GridPH.ActiveRow.Cells("Nama").Column.Index Or _
-               e.Cell.Column.Index = GridPH.ActiveRow.Cells("Berat").Column.Index Then
+               e.Cell.Column.Index = GridPH.ActiveRow.Cells("Beratmm").Column.Index Then
                 PValStok()
             End If
 
