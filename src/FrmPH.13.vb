@@ -82,8 +82,8 @@ Partial Public Class FrmPH
                         qty = GridPH.ActiveRow.Cells(4).Value
                         Jum = GridPH.Rows.Count - 1
                         For RowI = 0 To Jum
-                            If lID <> (RowI) And KD = GridPH.Rows(RowI).Cells(1).Text.Trim And _
-                            GridPH.ActiveRow.Cells(1).Text.Trim = GridPH.Rows(RowI).Cells(1).Text.Trim And _
+                            If lID <> (RowI) AndAlso KD = GridPH.Rows(RowI).Cells(1).Text.Trim AndAlso _
+                            GridPH.ActiveRow.Cells(1).Text.Trim = GridPH.Rows(RowI).Cells(1).Text.Trim AndAlso _
                             qty = GridPH.Rows(RowI).Cells(4).Value Then
                                 kt = False
                                 ' lID is replaced by the matching row index, so the message names
