@@ -126,7 +126,7 @@ Partial Public Class FrmPH
             ' Only Case Else exists, so every transaction type takes the same path.
             Select Case CBoJenis.Text
                 Case Else
-                    If GridPH.ActiveRow.Cells(4).Value = 0 Then
+                    If GridPH.ActiveRow.Cells(10).Value = 0 Then
                         FVR = stok.F_stok(GridPH.ActiveRow.Cells(3).Text, GridPH.ActiveRow.Cells(2).Text, GridPH.ActiveRow.Cells(6).Text, cSatuan, GridPH.ActiveRow.Cells(4).Value)
                         If GridPH.ActiveRow.Cells(4).Value > FVR Then
                             GridPH.ActiveRow.Cells(4).Value = FVR
@@ -140,7 +140,7 @@ Partial Public Class FrmPH
                         If GridPH.ActiveRow.Cells(4).Value > GridPH.ActiveRow.Cells(7).Value Then
                             FVR = stok.F_stok(GridPH.ActiveRow.Cells(3).Text, GridPH.ActiveRow.Cells(2).Text, GridPH.ActiveRow.Cells(6).Text, cSatuan, GridPH.ActiveRow.Cells(4).Value)
                             If GridPH.ActiveRow.Cells(4).Value - GridPH.ActiveRow.Cells(7).Value > FVR Then
-                                GridPH.ActiveRow.Cells(4).Value = GridPH.ActiveRow.Cells(4).Value - FVR
+                                GridPH.ActiveRow.Cells(4).Value = GridPH.ActiveRow.Cells(7).Value + FVR
                                 GridPH.ActiveRow.Cells(5).Value = GridPH.ActiveRow.Cells(9).Value / GridPH.ActiveRow.Cells(4).Value
                                 Dim hapus As DialogResult = MessageBox.Show("Stok Hanya Terdapat : " + Format(GridPH.ActiveRow.Cells(4).Value, "#,##0.#0"))
                             End If
