@@ -91,7 +91,7 @@ Partial Public Class FrmPH
             ' MySQL Connector/NET allows only one open reader per connection, so this reader must
             ' be closed before the next command runs on conn.
             myReader.Close()
-            If Flag = True Then
+            If Flag = False Then
                 Xsql = "Select * From " + mDBPrefix + DBName(3) + " Where NoTrans = @NoTrans " + sSQL + " order by No"
                 rs = New MySqlCommand(Xsql, conn)
                 rs.Parameters.AddWithValue("@NoTrans", strtrno)
