@@ -162,7 +162,8 @@ CREATE TABLE IF NOT EXISTS msitem (
   kditem VARCHAR(30),
   kode VARCHAR(30),
   kdcust VARCHAR(30),
-  nama VARCHAR(100)
+  nama VARCHAR(100),
+  cmd VARCHAR(100)
 );
 -- FBrw: purchases and their relations.
 CREATE TABLE IF NOT EXISTS relasi (Kode_Relasi VARCHAR(30) NOT NULL PRIMARY KEY, Nama_Relasi VARCHAR(100), Alamat VARCHAR(200));

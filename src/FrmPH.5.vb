@@ -24,10 +24,10 @@ Partial Public Class FrmPH
         fncmd = ""
         ' "" matches on kditem and "C" on kode; any other value leaves sSQL unchanged.
         If strjns = "" Then
-            sSQL = "SELECT nama FROM msitem where kditem=@stritem and kdcust=@kdcust limit 1"
+            sSQL = "SELECT nama, cmd FROM msitem where kditem=@stritem and kdcust=@kdcust limit 1"
         End If
         If strjns = "C" Then
-            sSQL = "SELECT nama FROM msitem where kode=@stritem and kdcust=@kdcust limit 1"
+            sSQL = "SELECT nama, cmd FROM msitem where kode=@stritem and kdcust=@kdcust limit 1"
         End If
         Dim Rd As MySqlDataReader
         Dim namanya As String = ""
