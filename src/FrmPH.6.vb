@@ -32,6 +32,7 @@ Partial Public Class FrmPH
                 Dim dx As New FrmBrowse1
                 dx.strtransaksi = "Buktikas"
                 Dim hasil As DialogResult = dx.ShowDialog()
+                dx.Dispose()
                 ' This branch checks only Kode, not Pilih, so any code the picker leaves in Kode
                 ' is taken.
                 If FrmBrowse.Kode <> "" Then
@@ -106,6 +107,7 @@ Partial Public Class FrmPH
                 End If
 
                 d.ShowDialog()
+                d.Dispose()
                 ' Pilih must also be true. A non-empty Kode on its own does not count as a choice.
                 ' And evaluates both operands.
                 If FrmBrowse.Kode <> "" And FrmBrowse.Pilih = True Then
@@ -160,6 +162,7 @@ Partial Public Class FrmPH
                 End If
 
                 d.ShowDialog()
+                d.Dispose()
                 If FrmBrowse.Kode <> "" And FrmBrowse.Pilih = True Then
                     myvar2 = FrmBrowse.Kode
                 End If
@@ -239,6 +242,7 @@ Partial Public Class FrmPH
                 End If
 
                 Dim hasil As DialogResult = d.ShowDialog()
+                d.Dispose()
                 ' Besides the code, this picker's Nama is copied into CboProses.
                 If FrmBrowse.Kode <> "" And FrmBrowse.Pilih = True Then
                     myvar2 = FrmBrowse.Kode
@@ -322,6 +326,7 @@ Partial Public Class FrmPH
                 End If
 
                 hasil = d.ShowDialog()
+                d.Dispose()
                 If FrmBrowse.Kode <> "" And FrmBrowse.Pilih = True Then
                     myvar2 = FrmBrowse.Kode
                 End If
@@ -381,6 +386,7 @@ Partial Public Class FrmPH
                 End If
 
                 Dim hasil As DialogResult = d.ShowDialog()
+                d.Dispose()
 
             Case Else
         End Select
