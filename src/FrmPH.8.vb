@@ -8,6 +8,7 @@ Partial Public Class FrmPH
 
     Sub PSavedBaris(ByVal intbaris As Integer)
         Me.Cursor = Cursors.WaitCursor
+        Try
         Dim er As Boolean = False
         GridPH.UpdateData()
         Dim th, Jns, Prd_Name As String
@@ -101,7 +102,7 @@ Partial Public Class FrmPH
                     If GridPH.Rows(intbaris).Cells(8).Value > GridPH.Rows(intbaris).Cells(9).Value Then
                         stk = opt.F_stok(GridPH.Rows(intbaris).Cells(2).Text, GridPH.Rows(intbaris).Cells(3).Text, GridPH.Rows(intbaris).Cells(7).Text, Prd_Name, GridPH.Rows(intbaris).Cells(10).Value)
                         If GridPH.Rows(intbaris).Cells(8).Value - GridPH.Rows(intbaris).Cells(9).Value > stk Then
-                            MessageBox.Show("Tidak dapat menyimpan Transaksi produksi ini, Item :" & GridPH.Rows(intbaris).Cells(5).Text.Trim & " Pengeluaran melampaui Total Stok yang tersedia, sisa : " & Format(GridPH.Rows(intbaris).Cells(8).Value + stk, "#,##0"))
+                            MessageBox.Show("Tidak dapat menyimpan Transaksi produksi ini, Item :" & GridPH.Rows(intbaris).Cells(5).Text.Trim & " Pengeluaran melampaui Total Stok yang tersedia, sisa : " & Format(GridPH.Rows(intbaris).Cells(9).Value + stk, "#,##0"))
                             Exit Sub
                         End If
                     End If
@@ -252,7 +253,7 @@ Partial Public Class FrmPH
                 If GridPH.Rows(intbaris).Cells(0).Value = 1 Then
                     opt.StokUpd(KodeCabang, Prd_Name, GridPH.Rows(intbaris).Cells(2).Text, GridPH.Rows(intbaris).Cells(3).Text, GridPH.Rows(intbaris).Cells(7).Text, GridPH.Rows(intbaris).Cells(8).Value, -GridPH.Rows(intbaris).Cells(8).Value)
                 ElseIf GridPH.Rows(intbaris).Cells(0).Value = 2 Then
-                    opt.StokUpd(KodeCabang, Prd_Name, GridPH.Rows(intbaris).Cells(2).Text, GridPH.Rows(intbaris).Cells(3).Text, GridPH.Rows(intbaris).Cells(7).Text, GridPH.Rows(intbaris).Cells(8).Value, GridPH.Rows(intbaris).Cells(8).Value)
+                    opt.StokUpd(KodeCabang, Prd_Name, GridPH.Rows(intbaris).Cells(11).Text, GridPH.Rows(intbaris).Cells(12).Text, GridPH.Rows(intbaris).Cells(14).Text, GridPH.Rows(intbaris).Cells(9).Value, GridPH.Rows(intbaris).Cells(9).Value)
                     opt.StokUpd(KodeCabang, Prd_Name, GridPH.Rows(intbaris).Cells(2).Text, GridPH.Rows(intbaris).Cells(3).Text, GridPH.Rows(intbaris).Cells(7).Text, GridPH.Rows(intbaris).Cells(8).Value, -GridPH.Rows(intbaris).Cells(8).Value)
                 End If
                 If AllowEdit Then
@@ -262,7 +263,7 @@ Partial Public Class FrmPH
                 Else
                     If iBGS <> TBoxBagus.Value Then
                         If CboProses.Text.ToLower = "pengiriman" And pembuat_name <> "" And TBoxProduct.Text <> "" Then
-                            opt.StokUpd(KodeCabang, pembuat_name, TBoxProduct.Text, TBoxColli.Text, TBoxStdu.Text, 0, iBGS - TBoxBagus.Value)
+                            opt.StokUpd(KodeCabang, pembuat_name, TBoxProduct.Text, TBoxColli.Text, TBoxStdu.Text, 0, TBoxBagus.Value - iBGS)
                         End If
                     End If
                 End If
@@ -311,6 +312,9 @@ Partial Public Class FrmPH
             End If
             Me.Cursor = Cursors.Default
         End If
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
 End Class
