@@ -140,14 +140,14 @@ Partial Public Class FrmPH
                 TBoxCons1.Visible = True
                 TboxSPK.Visible = True
                 CboProses.Enabled = True
-                TboxSPK.Focus()
+                If e.KeyCode = Keys.Enter Then TboxSPK.Focus()
             Case Else
                 CboProses.Enabled = True
                 Label3.Visible = False
                 TBoxCons1.Visible = False
                 TboxSPK.Visible = False
                 TboxSPK.Enabled = False
-                CboProses.Focus()
+                If e.KeyCode = Keys.Enter Then CboProses.Focus()
         End Select
 
         Select Case e.KeyCode
