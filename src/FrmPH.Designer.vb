@@ -1377,7 +1377,7 @@ Partial Class FrmPH
         Me.TBoxNo.ForeColor = System.Drawing.Color.DarkGreen
         Me.TBoxNo.Location = New System.Drawing.Point(47, -7)
         Me.TBoxNo.Margin = New System.Windows.Forms.Padding(4)
-        Me.TBoxNo.Mask = "nn-nn-nn-nn-nn"
+        Me.TBoxNo.Mask = "99-99-99-99-99"
         Me.TBoxNo.Name = "TBoxNo"
         Me.TBoxNo.Size = New System.Drawing.Size(167, 22)
         Me.TBoxNo.TabIndex = 1
