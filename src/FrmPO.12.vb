@@ -96,6 +96,7 @@ Partial Public Class FrmPO
             ' deleted from the database.
             If Tr.F_Period(DtpTgl.Value) <> Periode_ And Tr.F_Period(DtpTgl.Value) <> "0" Then
                 Dim pesan As DialogResult = MessageBox.Show("Maaf.. " & DtpTgl.Value & " telah menjadi history.")
+                e.Cancel = True
             Else
                 Dim pesan As DialogResult = MessageBox.Show("Yakin Akan Menghapus Order ID " & GrdPO.ActiveRow.Cells("ID_Item").Value & " ?", KONFIRMASI, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If pesan = Windows.Forms.DialogResult.No Then
@@ -111,8 +112,8 @@ Partial Public Class FrmPO
                     IdPO = TBoxNo.Text
                     IdItem = GrdPO.ActiveRow.Cells("ID_Item").Value
                     Konek = KK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-                    ' ar becomes true once the connection opens, so the header save and message
-                    ' below still run when the DELETE raises.
+                    ' ar stays true only when the DELETE completes, so the header save and message
+                    ' below are skipped when it raises.
                     Dim ar As Boolean = False
                     Try
                         Konek.Open()
@@ -126,6 +127,7 @@ Partial Public Class FrmPO
                         Kmd.Parameters.AddWithValue("@IdItem", IdItem.ToString())
                         Dim Kr As Integer = Kmd.ExecuteNonQuery
                     Catch myerror As Exception
+                        ar = False
                         Dim pesan1 As DialogResult = MessageBox.Show("Maaf.. " + myerror.Message)
                     End Try
                     Konek.Close()
