@@ -54,7 +54,7 @@ Partial Public Class FrmPO
                 Dim fb As New FrmBrowse
                 Dim vcon As New MySqlConnection
                 vcon = clsWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-                strsql = "SELECT DATE_ALL,PO_PELANGGAN,PO_PELANGGAN FROM " & c_po & _
+                strsql = "SELECT PO_TERKIRIM,DATE_ALL,PO_PELANGGAN FROM " & c_po & _
                              " WHERE PO_TERKIRIM Like @cari"
                 Dim da As New MySqlDataAdapter(strsql, vcon)
                 ' An empty vstr3 gives the pattern "%%", which lists every row whose PO_TERKIRIM
