@@ -37,6 +37,7 @@ Public Class FrmPOClose
                     cmd2.Parameters.AddWithValue("@no_order", DtGrid.ActiveRow.Cells(1).Text.Trim)
                     cmd2.ExecuteNonQuery()
                 Catch ex As Exception
+                    MessageBox.Show("EROR Update PO Closing : " & ex.Message)
                 End Try
                 ' This sits outside the Try so the connection is closed whether or not the update
                 ' succeeded.
@@ -99,7 +100,7 @@ Public Class FrmPOClose
                         Head = "NILAI"
                     Case "status_pembayaran"
                         Head = "STATUS PEMBEAYARAN"
-                    Case "Ket_Status"
+                    Case "ket_status"
                         Head = "KETERANGAN"
                 End Select
                 ds.Tables("qry").Columns(idx).ColumnName = Head
