@@ -189,13 +189,13 @@ Public Class FrmPOPrint
                 drow.Item(1) = reader.Item("txt_sppcno")
                 drow.Item(2) = IIf(IsDBNull(reader.Item("txt_pocusno")), "", reader.Item("txt_pocusno"))
                 intppn = IIf(IsDBNull(reader.Item("txt_ppnst")), 0, reader.Item("txt_ppnst"))
+                drow.Item(4) = IIf(IsDBNull(reader.Item("txt_potgl")), "", reader.Item("txt_potgl"))
                 If CStr(drow.Item(4).ToString.Trim) = "22-02-2010" And intppn > 0 Then
                     drow.Item(5) = CStr(intppn) & "%"
                 Else
                     drow.Item(5) = ""
                 End If
                 drow.Item(3) = reader.Item("date_pocust")
-                drow.Item(4) = IIf(IsDBNull(reader.Item("txt_potgl")), "", reader.Item("txt_potgl"))
                 strpono = IIf(IsDBNull(reader.Item("CONCAT")), "", reader.Item("CONCAT"))
                 strtglpo = IIf(IsDBNull(reader.Item("txt_podate")), "", reader.Item("txt_podate"))
                 strtgljtp = IIf(IsDBNull(reader.Item("txt_pojtpdate")), "", reader.Item("txt_pojtpdate"))
@@ -206,16 +206,16 @@ Public Class FrmPOPrint
                 drow.Item(7) = IIf(IsDBNull(reader.Item("txt_supid")), "", reader.Item("txt_supid"))
                 drow.Item(8) = IIf(IsDBNull(reader.Item("txt_supshortname")), "", reader.Item("txt_supshortname"))
                 drow.Item(9) = IIf(IsDBNull(reader.Item("txt_supshortname2")), "", reader.Item("txt_supshortname2"))
-                drow.Item(13) = IIf(IsDBNull(reader.GetDecimal("txt_sppcamount")), 0, reader.GetDecimal("txt_sppcamount"))
+                drow.Item(13) = IIf(IsDBNull(reader.Item("txt_sppcamount")), 0, reader.Item("txt_sppcamount"))
                 drow.Item(14) = IIf(IsDBNull(reader.Item("txt_sppcbsn")), "", reader.Item("txt_sppcbsn"))
-                drow.Item(15) = IIf(IsDBNull(reader.GetDecimal("txt_poqty")), 0, reader.GetDecimal("txt_poqty"))
+                drow.Item(15) = IIf(IsDBNull(reader.Item("txt_poqty")), 0, reader.Item("txt_poqty"))
                 ' Column 17 is column 13 times column 15. Example: 2.5 × 4 = 10.
                 drow.Item(17) = drow.Item(13) * drow.Item(15)
-                drow.Item(18) = IIf(IsDBNull(reader.GetDecimal("txt_price")), 0, reader.GetDecimal("txt_price"))
-                drow.Item(19) = IIf(IsDBNull(reader.GetDecimal("txt_itemamount")), 0, reader.GetDecimal("txt_itemamount"))
-                drow.Item(20) = IIf(IsDBNull(reader.GetDecimal("txt_pokgwd")), 0, reader.GetDecimal("txt_pokgwd"))
-                drow.Item(21) = IIf(IsDBNull(reader.GetDecimal("txt_kgwd4")), 0, reader.GetDecimal("txt_kgwd4"))
-                drow.Item(22) = IIf(IsDBNull(reader.GetDecimal("txt_k")), 0, reader.GetDecimal("txt_k"))
+                drow.Item(18) = IIf(IsDBNull(reader.Item("txt_price")), 0, reader.Item("txt_price"))
+                drow.Item(19) = IIf(IsDBNull(reader.Item("txt_itemamount")), 0, reader.Item("txt_itemamount"))
+                drow.Item(20) = IIf(IsDBNull(reader.Item("txt_pokgwd")), 0, reader.Item("txt_pokgwd"))
+                drow.Item(21) = IIf(IsDBNull(reader.Item("txt_kgwd4")), 0, reader.Item("txt_kgwd4"))
+                drow.Item(22) = IIf(IsDBNull(reader.Item("txt_k")), 0, reader.Item("txt_k"))
                 longpoid = IIf(IsDBNull(reader.Item("txt_poid")), 0, reader.Item("txt_poid"))
                 ' The words are recomputed only when txt_poid differs from the previous row.
                 ' Consecutive rows with the same id reuse the text.
@@ -230,15 +230,15 @@ Public Class FrmPOPrint
             Loop
             reader.Close()
             ' Pads each order's detail lines with filler rows so the printed form gets a fixed
-            ' block of lines. This runs once per row of the second query, so an order with several
-            ' rows is padded once for each.
+            ' block of lines. This runs once per row of the second query, which returns one row
+            ' per order with its last detail number.
             If ds.Tables("tblPO").Rows.Count > 0 Then
                 If Me.TBoxNo1.Text.Trim = "" Or Me.TBoxNo2.Text.Trim = "" Then
-                    sqlstr = "SELECT txt_pono, txt_podono "
-                    sqlstr = sqlstr & " FROM " & TblPO & " ORDER BY txt_pono"
+                    sqlstr = "SELECT txt_pono, MAX(txt_podono) AS txt_podono "
+                    sqlstr = sqlstr & " FROM " & TblPO & " GROUP BY txt_pono ORDER BY txt_pono"
                 Else
-                    sqlstr = "SELECT txt_pono, txt_podono "
-                    sqlstr = sqlstr & " FROM " & TblPO & " WHERE txt_pono BETWEEN @pono1 AND @pono2 ORDER BY txt_pono, txt_podono"
+                    sqlstr = "SELECT txt_pono, MAX(txt_podono) AS txt_podono "
+                    sqlstr = sqlstr & " FROM " & TblPO & " WHERE txt_pono BETWEEN @pono1 AND @pono2 GROUP BY txt_pono ORDER BY txt_pono"
                 End If
                 Dim cmd2 As New MySqlCommand(sqlstr, mycon)
                 cmd2.Parameters.AddWithValue("@pono1", Me.TBoxNo1.Text)
@@ -282,12 +282,12 @@ Public Class FrmPOPrint
                             ElseIf intdetno <= 50 Then
                                 Exit Do
                             Else
-                                ' Above 50, k is intdetno Mod 50 and rows run from k+1 to 100.
-                                ' Example: 63 gives k = 13 and 87 filler rows.
-                                Dim k As Integer = intdetno Mod 50
+                                ' Above 50, k is intdetno - 50 and rows run from intdetno+1 to 100.
+                                ' Example: 63 gives k = 13 and 37 filler rows.
+                                Dim k As Integer = intdetno - 50
                                 If k < 50 Then
                                     Dim ii As Integer
-                                    For ii = k + 1 To 100
+                                    For ii = intdetno + 1 To 100
                                         Dim rowdr As DataRow = ds.Tables("tblPO").NewRow
                                         rowdr.Item(15) = intpono
                                         rowdr.Item(16) = .Item(16)
@@ -309,7 +309,7 @@ Public Class FrmPOPrint
                                     Exit Do
                                 ElseIf k < 100 Then
                                     Dim ii As Integer
-                                    For ii = k + 1 To 150
+                                    For ii = intdetno + 1 To 150
                                         Dim rowdr As DataRow = ds.Tables("tblPO").NewRow
                                         rowdr.Item(15) = intpono
                                         rowdr.Item(16) = .Item(16)
@@ -346,11 +346,11 @@ Public Class FrmPOPrint
         mycon.Close()
         Dim rpt As New RptFrmPOPrint
         Dim pliterangan As String
-        ' Month and day are zero-padded to two digits, but hours, minutes and seconds are not. For
-        ' example, 9:05:07 becomes 957.
+        ' Month, day, hours, minutes and seconds are zero-padded to two digits. For
+        ' example, 9:05:07 becomes 090507.
         pliterangan = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & _
                       Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & _
-                      " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+                      " " & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Seconds, 2)
         rpt.SetDataSource(ds)
         rpt.SetParameterValue("txtHeader", pliterangan)
         rpt.SetParameterValue("txt2", strcons)
