@@ -46,7 +46,7 @@ Partial Public Class FrmPOR
                 While RD.Read
                     Dim Qty As Decimal = IIf(IsDBNull(RD("qty")), 0, RD("qty"))
                     Dim Hrg As Decimal = IIf(IsDBNull(RD("harga")), 0, RD("harga"))
-                    Dim Total As Decimal = Qty - Hrg
+                    Dim Total As Decimal = Qty * Hrg
                     TotPotongan = TotPotongan + Total
                 End While
                 RD.Close()
