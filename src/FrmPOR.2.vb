@@ -54,7 +54,9 @@ Partial Public Class FrmPOR
         headercheck = False
         frmcode = "4004"
         DCDtas.Caption = ("Rights")
+        DCDtas.ColumnName = "namalevel"
         DCDta.Caption = ("Level")
+        DCDta.ColumnName = "idlevel"
         dta.Columns.Add(DCDta)
         dta.Columns.Add(DCDtas)
         cnMySQL = Cons.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
@@ -109,6 +111,7 @@ Partial Public Class FrmPOR
                 If TBarMgr.Tools(KDHaps).SharedProps.Visible = False Then
                     cnMySQL.Close()
                     MessageBox.Show("Not Authorize to open this window.")
+                    Me.Close()
                 End If
             End If
         Catch ex As Exception
