@@ -45,7 +45,7 @@ Partial Public Class FrmPOR
 
                 LRekap = "Belum"
                 _PorNo = strtrno
-                _Tgl = IIf(IsDBNull(Rd.GetDateTime(10)), Now, Rd.GetDateTime(10))
+                _Tgl = If(Rd.IsDBNull(10), Now, Rd.GetDateTime(10))
                 _Nopo = IIf(IsDBNull(Rd("pod_po")), "", Rd("pod_po"))
                 '***********************
                 'TBoxSup
@@ -53,8 +53,8 @@ Partial Public Class FrmPOR
                 _Ket = IIf(IsDBNull(Rd("por_ket")), "", Rd("por_ket"))
                 _Post = IIf(IsDBNull(Rd("pod_postax")), "", Rd("pod_postax"))
 
-                _PostHrg = IIf(IsDBNull(Rd.GetDecimal(52)), 0, Rd.GetDecimal(52))
-                _PostQty = IIf(IsDBNull(Rd.GetDecimal(63)), 0, Rd.GetDecimal(63))
+                _PostHrg = If(Rd.IsDBNull(52), 0D, Rd.GetDecimal(52))
+                _PostQty = If(Rd.IsDBNull(63), 0D, Rd.GetDecimal(63))
 
                 Select Case _Post
                     Case "01"
@@ -102,17 +102,17 @@ Partial Public Class FrmPOR
                     DR(0) = i
                     DR(1) = IIf(IsDBNull(Rd("pod_itno")), "", Rd("pod_itno"))
                     DR(2) = IIf(IsDBNull(Rd("itm_name")), "", Rd("itm_name"))
-                    DR(3) = IIf(IsDBNull(Rd.GetDecimal(41)), 0, Rd.GetDecimal(41))
+                    DR(3) = If(Rd.IsDBNull(41), 0D, Rd.GetDecimal(41))
                     DR(4) = IIf(IsDBNull(Rd("itm_unit")), "", Rd("itm_unit"))
                     DR(5) = IIf(IsDBNull(Rd("pod_hrg")), 0, Rd("pod_hrg"))
                     ' Gross line amount, e.g. 3 x 20,000 = 60,000.
                     DR(6) = DR(3) * DR(5)
-                    DR(7) = IIf(IsDBNull(Rd.GetDecimal(52)), 0, Rd.GetDecimal(52))
-                    DR(8) = IIf(IsDBNull(Rd.GetDecimal(63)), 0, Rd.GetDecimal(63))
+                    DR(7) = If(Rd.IsDBNull(52), 0D, Rd.GetDecimal(52))
+                    DR(8) = If(Rd.IsDBNull(63), 0D, Rd.GetDecimal(63))
                     ' Net line amount, e.g. 60,000 - 5,000 = 55,000; this net value is what TAmnt
                     ' sums.
                     DR(9) = DR(6) - DR(7)
-                    DR(10) = IIf(IsDBNull(Rd.GetDecimal(24)), 0, Rd.GetDecimal(24))
+                    DR(10) = If(Rd.IsDBNull(24), 0D, Rd.GetDecimal(24))
                     ' Keeps the net amount unless a matching line from the document numbered _Nopo
                     ' overwrites it below.
                     DR(11) = DR(9)
@@ -158,10 +158,10 @@ Partial Public Class FrmPOR
 
                 While Rd.Read
                     val2 = IIf(IsDBNull(Rd("pod_itno")), "", Rd("pod_itno"))
-                    val3 = IIf(IsDBNull(Rd.GetDecimal(41)), 0, Rd.GetDecimal(41))
-                    val4 = IIf(IsDBNull(Rd.GetDecimal(24)), 0, Rd.GetDecimal(24))
+                    val3 = If(Rd.IsDBNull(41), 0D, Rd.GetDecimal(41))
+                    val4 = If(Rd.IsDBNull(24), 0D, Rd.GetDecimal(24))
                     For Each DR As DataRow In DTPO.Rows
-                        If DR(2).ToString.Replace("'", "").Trim = val2.Trim And CDbl(DR(8).ToString.Trim) = val4 Then
+                        If DR(1).ToString.Replace("'", "").Trim = val2.Trim And CDbl(DR(10).ToString.Trim) = val4 Then
                             DR(11) = val3
                             Exit For
                         End If
