@@ -52,7 +52,7 @@ Partial Public Class FrmPOR
                 ' Column 15 falls in the POR_det half of the join, since the first ten columns
                 ' come from POR_master. It is reread on every joined row, so the last detail row's
                 ' value wins.
-                GTotal = IIf(IsDBNull(rd.GetDecimal(15)), 0, rd.GetDecimal(15))
+                GTotal = IIf(IsDBNull(rd(15)), 0, rd(15))
                 Tgl = IIf(IsDBNull(rd("tr_date")), Now, rd("tr_date"))
                 Dim dataRow As DataRow
                 Select Case rbMode
@@ -112,6 +112,7 @@ Partial Public Class FrmPOR
                 CEdtBayar.Value = 0
             End If
         Catch ex As Exception
+            _Ok = False
             MessageBox.Show("Can't Load Insert Data." + ex.Message.ToString)
         End Try
         ' The connection is closed after a load error too.
@@ -158,6 +159,7 @@ Partial Public Class FrmPOR
                 Dim frm As New FrmBrowse1
                 frm.strtransaksi = "crn"
                 Dim dlg As DialogResult = frm.ShowDialog()
+                frm.Dispose()
                 ' The dialog result is ignored. If nothing was picked, myvar2 comes back
                 ' unchanged.
                 If GlobVar.TampilNoTR <> "" Then
@@ -167,6 +169,7 @@ Partial Public Class FrmPOR
                 Dim frm As New FrmBrowse1
                 frm.strtransaksi = "price"
                 Dim dlg As DialogResult = frm.ShowDialog()
+                frm.Dispose()
                 If GlobVar.TampilNoTR <> "" Then
                     myvar2 = GlobVar.TampilNoTR
                 End If
