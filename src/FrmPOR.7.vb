@@ -175,7 +175,7 @@ Partial Public Class FrmPOR
         End Try
         For Each baris In GrdPO.Rows
             ' Rows with an empty cell 1 are left out of the total.
-            If baris.Cells(1).Value <> "" Then sum = sum + baris.Cells(8).Value
+            If baris.Cells(1).Value <> "" Then sum = sum + baris.Cells(6).Value
         Next
         ' Setting the total raises ValueChanged, which recomputes the discount, tax and amount to
         ' pay.
