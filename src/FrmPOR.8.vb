@@ -56,6 +56,9 @@ Partial Public Class FrmPOR
                 Dim reader_rt As Integer = cmd.ExecuteNonQuery
             Catch ex As Exception
                 MessageBox.Show("Gagal menyambung ke Database " + ex.Message)
+                e.Cancel = True
+                conn.Close()
+                Exit Sub
             End Try
             conn.Close()
 
