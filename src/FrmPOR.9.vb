@@ -19,7 +19,7 @@ Partial Public Class FrmPOR
 
             Select Case e.KeyCode
                 Case 13, 39
-                    Select Case GrdPO.ActiveCell.Column.ToString.ToLower
+                    Select Case GrdPO.ActiveCell.Column.ToString
                         Case "Nama Item"
                             Dim x As Boolean = GrdPO.ActiveRow.Cells("Namaitem").Activate
                             SendKeys.Send("{F2}")
@@ -39,7 +39,7 @@ Partial Public Class FrmPOR
                             Dim x As Boolean = GrdPO.ActiveRow.Cells("qtypcs").Activate
                             SendKeys.Send("{F2}")
                         Case "Harga"
-                            If GrdPO.ActiveRow.Cells("Namaitem").Value = "" Or GrdPO.ActiveRow.Cells("namaitem").Value Is DBNull.Value Then
+                            If GrdPO.ActiveRow.Cells("namaitem").Value Is DBNull.Value OrElse GrdPO.ActiveRow.Cells("Namaitem").Value = "" Then
                                 Phitung1("Item")
                             End If
 
