@@ -48,6 +48,7 @@ Partial Public Class FrmPerlunasanFaktur
 
         SQL = "select * from " & TFK1 & " where " & FKM0.NoFaktur & "=@NoFaktur"
         sOrd = ""
+        sCus = ""
 
         ' Clearing before the query means a failed load leaves an empty list, not the previous
         ' record's lines.
@@ -66,8 +67,8 @@ Partial Public Class FrmPerlunasanFaktur
                 BBaru = False
                 sOrd = ""
                 sNo = strtrno
-                dTgl = IIf(IsDBNull(DR.GetDateTime(FK1.Tgl)), Now(), DR.GetDateTime(FK1.Tgl))
-                dNilai = IIf(IsDBNull(DR.GetDecimal(FK1.Kurs)), 1, DR.GetDecimal(FK1.Kurs))
+                dTgl = If(IsDBNull(DR(FK1.Tgl)), Now(), DR.GetDateTime(FK1.Tgl))
+                dNilai = If(IsDBNull(DR(FK1.Kurs)), 1D, DR.GetDecimal(FK1.Kurs))
 
                 cRem = IIf(IsDBNull(DR(FK1.Rm2)), "", DR(FK1.Rm2))
                 sCus = IIf(IsDBNull(DR(FK1.[Rem])), "", DR(FK1.[Rem]))
@@ -120,8 +121,8 @@ Partial Public Class FrmPerlunasanFaktur
 
             SQL = "select * from " & TFK1 & " where " & FK1.NoFaktur & "=@NoFaktur"
             cmd = New MySqlCommand(SQL, con)
-            ' sCus comes from the last header row read. It is a form field and is not reset here,
-            ' so with no header row it keeps the value from an earlier load.
+            ' sCus comes from the last header row read. It is reset at the start of the load,
+            ' so with no header row it is empty.
             cmd.Parameters.AddWithValue("@NoFaktur", sCus)
             cmd.CommandTimeout = CmdTimeOut
             DR = cmd.ExecuteReader
@@ -196,6 +197,7 @@ Partial Public Class FrmPerlunasanFaktur
             CEdtTotal.Value = dTPAy
 
         Catch Ex As Exception
+            BolOK = False
             MessageBox.Show("Kesalahan membentuk tabel cabang" & vbNewLine & Ex.Message.ToString)
         End Try
 
