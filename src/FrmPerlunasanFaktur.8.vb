@@ -12,7 +12,7 @@ Partial Public Class FrmPerlunasanFaktur
 
     ''' <summary>
     ''' Handles the cell button: caps the payment at the remaining balance, sets bSelected, then
-    ''' recalculates totals. Any exception is swallowed, so values already written stay as they are.
+    ''' recalculates totals. Any exception is shown in a message box; values already written stay as they are.
     ''' </summary>
     Private Sub GrdAR_ClickCellButton(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GrdAR.ClickCellButton
         Try
@@ -51,6 +51,7 @@ Partial Public Class FrmPerlunasanFaktur
                 phitung1()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -122,22 +123,22 @@ Partial Public Class FrmPerlunasanFaktur
         GrdAR.UpdateData()
         Try
             If GrdAR.ActiveRow.Cells("selected").Value = False Then
-                If GrdAR.ActiveRow.Cells("sisa").Value > GrdAR.ActiveRow.Cells("bayar").Value Then
+                If GrdAR.ActiveRow.Cells("bayar").Value > GrdAR.ActiveRow.Cells("nilai").Value Then
                     GrdAR.ActiveRow.Cells("sisa").Value = GrdAR.ActiveRow.Cells("nilai").Value
                     GrdAR.ActiveRow.Cells("bayar").Value = 0
                     Dim mbx = MessageBox.Show("Bayar Lebih besar daripada Sisa Tagihan Tidak Boleh Kurang dari Rp.0.00 " & GrdAR.ActiveRow.Cells("sisa").Value & " ?" & GrdAR.ActiveRow.Cells("nilai").Value)
                 Else
                     ' An exact payment clears the balance. For example, sisa 500 and bayar 500
                     ' give sisa 0.
-                    GrdAR.ActiveRow.Cells("sisa").Value = GrdAR.ActiveRow.Cells("sisa").Value - GrdAR.ActiveRow.Cells("bayar").Value
+                    GrdAR.ActiveRow.Cells("sisa").Value = GrdAR.ActiveRow.Cells("nilai").Value - GrdAR.ActiveRow.Cells("bayar").Value
                 End If
             ElseIf GrdAR.ActiveRow.Cells("selected").Value = True Then
-                If GrdAR.ActiveRow.Cells("sisa").Value > GrdAR.ActiveRow.Cells("bayar").Value Then
+                If GrdAR.ActiveRow.Cells("bayar").Value > GrdAR.ActiveRow.Cells("nilai").Value Then
                     GrdAR.ActiveRow.Cells("sisa").Value = GrdAR.ActiveRow.Cells("nilai").Value
                     GrdAR.ActiveRow.Cells("bayar").Value = 0
                     Dim mbx = MessageBox.Show("Bayar Lebih besar daripada Sisa Tagihan Tidak Boleh Kurang dari Rp.0.00 " & GrdAR.ActiveRow.Cells("sisa").Value & " ?" & GrdAR.ActiveRow.Cells("nilai").Value)
                 Else
-                    GrdAR.ActiveRow.Cells("sisa").Value = GrdAR.ActiveRow.Cells("sisa").Value - GrdAR.ActiveRow.Cells("bayar").Value
+                    GrdAR.ActiveRow.Cells("sisa").Value = GrdAR.ActiveRow.Cells("nilai").Value - GrdAR.ActiveRow.Cells("bayar").Value
                 End If
             End If
 
