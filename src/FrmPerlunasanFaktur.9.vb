@@ -8,9 +8,9 @@ Partial Public Class FrmPerlunasanFaktur
         Dim Hasil As Integer = 1
         ' With no grid rows the result is 1 + 1.
         If GrdAR.Rows.Count > 0 Then
-            ' An empty filter selects every row, sorted ascending by NoUrut; the loop exits after
+            ' An empty filter selects every row, sorted descending by NoUrut; the loop exits after
             ' reading the first one.
-            Dim dr() As DataRow = DtAr.Select("", "NoUrut")
+            Dim dr() As DataRow = DtAr.Select("", "NoUrut DESC")
             For i As Integer = 0 To dr.Length - 1
                 Hasil = CInt(dr(i)("NoUrut"))
                 Exit For
