@@ -58,7 +58,7 @@ Partial Public Class FrmPerlunasanPO
             MyCmd.Open()
 
             'Isi Combobox PO yang Outstanding
-            StrSqlCon = "eXEC pnARoutstanding_browse" & Chr(32) & "'" & "PO" & "'"
+            StrSqlCon = "CALL pnARoutstanding_browse(" & "'" & "PO" & "'" & ")"
 
             MySqlcmd = New MySqlCommand(StrSqlCon, MyCmd)
 
@@ -76,7 +76,7 @@ Partial Public Class FrmPerlunasanPO
 
             ' The closed-payment check runs only when no PO number was passed in through nopo.
             If WELTEVIKVarGlobal.nopo.Trim = "" Then
-                StrSqlCon = "exec pnDtPO_browse"
+                StrSqlCon = "CALL pnDtPO_browse()"
                 MySqlcmd = New MySqlCommand(StrSqlCon, MyCmd)
 
                 MyAdapter = MySqlcmd.ExecuteReader
