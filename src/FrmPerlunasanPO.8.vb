@@ -96,6 +96,8 @@ Partial Public Class FrmPerlunasanPO
                 Else : Exit Sub
                 End If
             Case Keys.Right
+                ' Right is left to the grid, which moves to the next cell in the same row.
+                Exit Sub
                 Dim indexcol As Integer = GrdAR.ActiveCell.Column.Index
                 If GrdAR.ActiveRow.Index < GrdAR.Rows.Count - 1 Then
                     GrdAR.Rows(GrdAR.ActiveRow.Index + 1).Activate()
@@ -121,6 +123,7 @@ Partial Public Class FrmPerlunasanPO
                         Dim ng = GrdAR.Rows(GrdAR.ActiveRow.Index - 1).Activate
                         Dim ag = GrdAR.ActiveRow.Cells("bmata").Activate()
                         SendKeys.Send("{up}")
+                        Exit Sub
                     Else : Exit Sub
                     End If
                 ElseIf nmcol = "rllapini" Then
@@ -182,7 +185,7 @@ Partial Public Class FrmPerlunasanPO
             CEdtTotal.Value = ttl
             CEdtBayar.Value = ttl1
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
