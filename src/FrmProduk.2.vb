@@ -83,6 +83,7 @@ Partial Public Class FrmProduk
             End While
             rs.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         cn.Close()
     End Sub
@@ -106,6 +107,7 @@ Partial Public Class FrmProduk
             End While
             rs.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         cn.Close()
     End Sub
@@ -134,7 +136,7 @@ Partial Public Class FrmProduk
         Try
             cn.Open()
             Dim sql As String, cmd As MySqlCommand, rs As MySqlDataReader, str As String
-            sql = something(170785) + strcat + something(151158)
+            sql = something(170785) + EscapeSql(strcat) + something(151158)
             cmd = New MySqlCommand(sql, cn)
             rs = cmd.ExecuteReader
             While rs.Read
@@ -143,6 +145,7 @@ Partial Public Class FrmProduk
             End While
             rs.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         cn.Close()
     End Sub
