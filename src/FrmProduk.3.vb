@@ -48,7 +48,7 @@ Partial Public Class FrmProduk
                         SaveKat(" Delete='1'")
                         RefreshKat()
                     Case "Tipe"
-                        SaveTipe("")
+                        SaveTipe(" Delete='1'")
                         RefreshTipe()
                 End Select
             Case 3  'tool Print
