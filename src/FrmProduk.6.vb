@@ -93,17 +93,18 @@ Partial Public Class FrmProduk
                             & "keterangan = @lain WHERE id_produk = @id"
 
                         Dim cmd = New MySqlCommand(Qupdate, Conn)
-                        cmd.Parameters.AddWithValue("@nilai", CStr(If(e.Cell.Value = 1, 1, 0)))
+                        cmd.Parameters.AddWithValue("@nilai", e.Cell.Text)
                         ' The UPDATE sets both columns, so the other column's current grid value
                         ' is sent with it. Appending "" sends that value as a string.
                         cmd.Parameters.AddWithValue("@lain", GridProduk.ActiveRow.Cells("keterangan").Value & "")
                         cmd.Parameters.AddWithValue("@id", selIdP)
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
 
                     ' Close runs after the Try block, so it happens whether the update succeeded
-                    ' or its exception was swallowed.
+                    ' or its exception was shown.
                     Conn.Close()
 
                 Case "keterangan"
@@ -117,13 +118,14 @@ Partial Public Class FrmProduk
                             & "nama_produk = @lain WHERE id_produk = @id"
 
                         Dim cmd = New MySqlCommand(Qupdate, Conn)
-                        cmd.Parameters.AddWithValue("@nilai", CStr(If(e.Cell.Value = 1, 1, 0)))
+                        cmd.Parameters.AddWithValue("@nilai", e.Cell.Text)
                         ' The UPDATE sets both columns, so the current name from the grid is sent
                         ' with it.
                         cmd.Parameters.AddWithValue("@lain", GridProduk.ActiveRow.Cells("nama_produk").Value & "")
                         cmd.Parameters.AddWithValue("@id", selIdP)
                         Dim simpan_1 As Integer = cmd.ExecuteNonQuery()
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                     Conn.Close()
 
