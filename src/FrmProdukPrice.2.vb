@@ -100,6 +100,7 @@ Partial Public Class FrmProdukPrice
             End While
             dr.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         cn.Close()
     End Sub
