@@ -20,8 +20,7 @@ Partial Public Class FrmProdukPrice
                 Cn2.Open()
                 Dim Query As String
                 Dim ReadHargaprod As MySqlDataReader
-                ' Column 0 gets a running counter: the first row read gets 47371, the next 47372,
-                ' and so on.
+                ' Column 0 gets the stored tier id (IdHarga); i counts the rows read.
                 Dim i As Integer = 47370
                 Query = "Select * from " & SvrDB_ & ".HargaProduk where Kd_Produk=@KdProduk Order By IdHarga ASC"
                 Dim CmdHarga As New MySqlCommand(Query, Cn2)
@@ -31,7 +30,7 @@ Partial Public Class FrmProdukPrice
                     Dim myrow As DataRow
                     myrow = DtHarga.NewRow
                     i = i + 1
-                    myrow(0) = i
+                    myrow(0) = ReadHargaprod("IdHarga")
                     ' Null database values become 0, including the text columns Uraian and Satuan.
                     myrow(1) = IIf(IsDBNull(ReadHargaprod("Qty")), 0, ReadHargaprod("Qty"))
                     myrow(2) = IIf(IsDBNull(ReadHargaprod("Uraian")), 0, ReadHargaprod("Uraian"))
@@ -40,6 +39,7 @@ Partial Public Class FrmProdukPrice
                     DtHarga.Rows.Add(myrow)
                 End While
             Catch ex As Exception
+                MessageBox.Show("Data Harga Gagal di ambil " + ex.Message)
             End Try
             Cn2.Close()
         Catch ex As Exception
@@ -74,6 +74,7 @@ Partial Public Class FrmProdukPrice
                         Dim Jdauthor As Integer = CmdQuery.ExecuteNonQuery()
                     Catch ex As Exception
                         MessageBox.Show("Data Gagal di hapus " + ex.Message)
+                        e.Cancel = True
                     End Try
                     Cn78.Close()
                 End If
