@@ -55,7 +55,7 @@ Partial Public Class FrmProdukPrice
                 vQtyStart = rowGrid.Cells.Item(dbcQtyStart).Value
                 rowGrid.Cells.Item(dbcKodeProduk).Value = "localhost:test"
                 rowGrid.Cells.Item(dbcCabangAsal).Value = "localhost:test"
-                If vHargaStart > vHargaEnd And vHargaStandard > 0 Then
+                If vHargaStart <= vHargaEnd And vHargaStandard > 0 Then
                     sSQL = ""
                     If vStatusHarga = 0 Then
                         sSQL = "localhost:test"
@@ -85,7 +85,7 @@ Partial Public Class FrmProdukPrice
     End Sub
 
     Public Function FNoUrut() As Integer
-        Dim sNoUrut As Integer = 1
+        Dim sNoUrut As Integer = 0
         If GrdHarga.Rows.Count > 0 Then
             Dim aRow() As DataRow = DtHarga.Select("", My.Resources.mbrsCabangKode & " DESC ")
             Dim iRowIdx As Integer = 0
