@@ -112,7 +112,7 @@ Partial Public Class FrmProdukSet
                         ComSQL.Parameters.AddWithValue("@UserID", Ps_ID)
                         ComSQL.Parameters.AddWithValue("@Tanggal", Now)
                         ComSQL.Parameters.AddWithValue("@CabangID", KodeCabang)
-                        ComSQL.Parameters.AddWithValue("@ProdukSetID", GrdProduk.ActiveRow.Cells("ProdukItemID").Text)
+                        ComSQL.Parameters.AddWithValue("@ProdukSetID", GrdProduk.ActiveRow.Cells("ProdukSetID").Text)
                         ComSQL.Parameters.AddRange(Param.ToArray)
                         Dim iii As Integer = ComSQL.ExecuteNonQuery
                     End If
