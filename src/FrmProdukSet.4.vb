@@ -17,8 +17,8 @@ Partial Public Class FrmProdukSet
         Dim CONDB As New MySqlConnection
         CONDB = Koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
-        ' Both tables are emptied before the connection opens, so if a query throws, the exception
-        ' is swallowed and the tables stay empty or partly filled.
+        ' Both tables are emptied before the connection opens, so if a query throws, the error
+        ' is shown and the tables stay empty or partly filled.
         DtSetDet.Rows.Clear()
         DtSet.Rows.Clear()
         Try
@@ -70,6 +70,7 @@ Partial Public Class FrmProdukSet
             rd.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ' This runs after the Try block, so the connection is closed even when an exception was
         ' caught.
@@ -140,6 +141,7 @@ Partial Public Class FrmProdukSet
                     Next
                 End If
                 Dim statls As DialogResult = objfrm.ShowDialog
+                objfrm.Dispose()
                 ' A non-empty ItemNo after the dialog replaces the typed text. Otherwise, the text
                 ' passed in is returned unchanged.
                 If ItemNo <> "" Then
@@ -190,6 +192,7 @@ Partial Public Class FrmProdukSet
                     Next
                 End If
                 Dim statls As DialogResult = objfrm.ShowDialog
+                objfrm.Dispose()
                 If ItemNo <> "" Then
                     myvar2 = ItemNo
                 End If
