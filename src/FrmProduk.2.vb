@@ -126,6 +126,7 @@ Partial Public Class FrmProduk
             End While
             rs.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         cn.Close()
     End Sub
