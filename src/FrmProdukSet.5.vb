@@ -32,7 +32,7 @@ Partial Public Class FrmProdukSet
             CmdSel.Parameters.AddWithValue("@kode", GrdProduk.ActiveRow.Cells(1).Text)
             rdr = CmdSel.ExecuteReader()
             ' Rows are cleared only after the query has run. If opening or reading throws, the
-            ' empty catch leaves the previous product's items on screen.
+            ' error is shown and the previous product's items stay on screen.
             DtProduk.Rows.Clear()
             While rdr.Read()
                 i = i + 1
@@ -48,6 +48,7 @@ Partial Public Class FrmProdukSet
             End While
             rdr.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ConD1.Close()
     End Sub
