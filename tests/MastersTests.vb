@@ -413,6 +413,24 @@ Public Class MastersTests
         Assert.Equal("T33 Besi", CStr(Sql("SELECT PROD_JNS_PROD_ID FROM ref_kategori_produk WHERE PROD_KTGR_NAMA = 'T33 M8'")))
     End Sub
 
+    <Fact>
+    Public Sub ProdukTipeDeleteAddsNoType()
+        Assert.True(Login())
+        Sql("DELETE FROM ref_kategori_produk WHERE PROD_JNS_PROD_ID = 'T47B'")
+        Sql("INSERT INTO ref_kategori_produk (PROD_JNS_PROD_ID, PROD_KTGR_NAMA) VALUES ('T47B', 'M10')")
+        Run(Sub()
+                Dim frm As New FrmProduk
+                frm.Show()
+                frm.TabCtrl.ActiveTab = frm.TabCtrl.Tabs("Tipe")
+                ' The type list is read through a hidden lookup: the stored type is put in it as its load would.
+                frm.LBoxTipe.Items.Add("T47B M10")
+                frm.LBoxTipe.SelectedIndex = 0
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 2)
+                frm.Close()
+            End Sub)
+        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM ref_kategori_produk WHERE PROD_JNS_PROD_ID = 'T47B'")))
+    End Sub
+
     ' ---- FrmProdukUnit and the product print forms --------------------------------------------
 
     Private Shared Sub SeedProduk()
@@ -521,7 +539,7 @@ Public Class MastersTests
         Sql("DELETE FROM tbl_produk_harga WHERE fNote LIKE 'TH%'")
         Sql("DELETE FROM HargaProduk WHERE Kd_Produk LIKE 'TH%'")
         Sql("INSERT INTO tbl_produk_harga (fVersi, fNote, CoID) VALUES ('Harga Baut', 'TH1', '1')")
-        ' The tier grid keys its rows by a running number (its first column); the tiers carry it.
+        ' The tier grid keys its rows by the stored tier id (its first column).
         Sql("INSERT INTO HargaProduk (Kd_Produk, IdHarga, Qty, Uraian, Satuan, Harga) VALUES ('TH1', 47371, 1, '10', NULL, 1500), ('TH1', 47372, 10, '20', NULL, 1400)")
         Dim tiers As New List(Of String)
         Run(Sub()
@@ -538,6 +556,24 @@ Public Class MastersTests
         Assert.Equal(New String() {"1@1500", "10@1400"}, tiers.ToArray)
         Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM HargaProduk WHERE Kd_Produk = 'TH1' AND IdHarga = 47371")))
         Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM HargaProduk WHERE Kd_Produk = 'TH1' AND IdHarga = 47372")))
+    End Sub
+
+    <Fact>
+    Public Sub ProdukPriceDeletedTierIsTheStoredTierOfItsRow()
+        Assert.True(Login())
+        Sql("DELETE FROM tbl_produk_harga WHERE fNote = 'TH2'")
+        Sql("DELETE FROM HargaProduk WHERE Kd_Produk = 'TH2'")
+        Sql("INSERT INTO tbl_produk_harga (fVersi, fNote, CoID) VALUES ('Harga Mur', 'TH2', '1')")
+        Sql("INSERT INTO HargaProduk (Kd_Produk, IdHarga, Qty, Uraian, Satuan, Harga) VALUES ('TH2', 1, 1, '10', NULL, 700), ('TH2', 2, 10, '20', NULL, 650)")
+        Run(Sub()
+                Dim frm As New FrmProdukPrice
+                frm.Show()
+                FindGridRow(frm.GridProduk, "Kode", "TH2").Activate()
+                frm.GrdHarga.Rows(0).Activate()
+                frm.GrdHarga.ActiveRow.Delete()
+                frm.Close()
+            End Sub)
+        Assert.Equal("2", CStr(Sql("SELECT GROUP_CONCAT(IdHarga) FROM HargaProduk WHERE Kd_Produk = 'TH2'")))
     End Sub
 
     <Fact>
