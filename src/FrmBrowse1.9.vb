@@ -56,7 +56,7 @@ Partial Public Class FrmBrowse1
     Public Sub PviewFak()
         Try
             Dim DsVw As New DataSet
-            Dim n, c As Short
+            Dim n As Integer, c As Short
             Dim CnVw As New MySqlConnection
             CnVw = Myfk.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Dim Cmd As String
