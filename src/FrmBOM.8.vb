@@ -409,6 +409,7 @@ Partial Public Class FrmBOM
                 Dr1.Close()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         ' This sits outside the Try and runs after an exception too, because the Catch lets
         ' execution continue.
