@@ -386,6 +386,16 @@ Public Class SpkBomTests
         Assert.Equal("Tinta", Sql("SELECT GROUP_CONCAT(Kode_Bahan) FROM Data_LB2 WHERE Kode_Produk='BP-2'"))
     End Sub
 
+    <Fact>
+    Public Sub BomKeyInAnEmptyAddressRaisesNoError()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmBOM)(main)
+                frm.CboAddr.Text = ""
+                RaiseKeyUp(frm.CboAddr, Keys.Back)
+                frm.Close()
+            End Sub)
+    End Sub
+
     ' ---------------------------------------------------------------- FrmBOMPrint
 
     <Fact>
