@@ -78,9 +78,9 @@ Partial Public Class FrmSPK
     Public Function FNoUrut1() As Integer
         FNoUrut1 = 0
         If GrdBahanUlang.Rows.Count > 0 Then
-            ' Takes the smallest Nomor, not the largest, and adds one: for Nomor values 3, 5 and 7
-            ' it returns 4. With an empty grid it returns 1.
-            For Each baris As DataRow In DtProd.Select("", "Nomor ASC")
+            ' Takes the largest Nomor and adds one: for Nomor values 3, 5 and 7 it returns 8.
+            ' With an empty grid it returns 1.
+            For Each baris As DataRow In DtProd.Select("", "Nomor DESC")
                 FNoUrut1 = baris("Nomor")
                 Exit For
             Next
