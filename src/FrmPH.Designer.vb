@@ -1294,7 +1294,7 @@ Partial Class FrmPH
         Me.TboxSPK.ForeColor = System.Drawing.Color.DarkGreen
         Me.TboxSPK.Location = New System.Drawing.Point(267, 65)
         Me.TboxSPK.Margin = New System.Windows.Forms.Padding(4)
-        Me.TboxSPK.Mask = "nn-nn-nn-nn-nn"
+        Me.TboxSPK.Mask = "99-99-99-99-99"
         Me.TboxSPK.Name = "TboxSPK"
         Me.TboxSPK.Size = New System.Drawing.Size(31, 22)
         Me.TboxSPK.TabIndex = 45
