@@ -148,8 +148,8 @@ Partial Public Class FrmPH
                         qty = GridPH.ActiveRow.Cells(5).Value
                         Jum = GridPH.Rows.Count - 1
                         For RowI = 0 To Jum
-                            If lID <> (RowI) And KD = GridPH.Rows(RowI).Cells(2).Text.Trim And _
-                            GridPH.ActiveRow.Cells(2).Text.Trim = GridPH.Rows(RowI).Cells(2).Text.Trim And _
+                            If lID <> (RowI) AndAlso KD = GridPH.Rows(RowI).Cells(2).Text.Trim AndAlso _
+                            GridPH.ActiveRow.Cells(2).Text.Trim = GridPH.Rows(RowI).Cells(2).Text.Trim AndAlso _
                             qty = GridPH.Rows(RowI).Cells(5).Value Then
                                 kt = False
                                 lID = (RowI)
