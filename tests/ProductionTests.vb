@@ -243,6 +243,36 @@ Public Class ProductionTests
         Assert.Equal(before, Sql("SELECT COUNT(*) FROM ph"))
     End Sub
 
+    <Fact>
+    Public Sub ProductionResultTypedKindKeepsTheFocusUntilEnter()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmPH)(main)
+                ' A kind is typed key by key: the focus stays until Enter, which moves on to the process.
+                frm.CBoJenis.Focus()
+                frm.CBoJenis.Text = "P"
+                RaiseKeyUp(frm.CBoJenis, Keys.P)
+                Assert.True(frm.CBoJenis.Focused)
+                frm.CBoJenis.Text = "Produksi"
+                RaiseKeyUp(frm.CBoJenis, Keys.Enter)
+                Assert.True(frm.CboProses.Focused)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProductionResultNumberBoxTakesATypedNumber()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmPH)(main)
+                ' Each digit is typed as the keyboard sends it (a character message to the box).
+                frm.TBoxNo.Focus()
+                For Each c In "2406010001"
+                    frm.TBoxNo.WindowTarget.OnMessage(Message.Create(frm.TBoxNo.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero))
+                Next
+                Assert.Equal("24-06-01-00-01", frm.TBoxNo.Text)
+                frm.Close()
+            End Sub)
+    End Sub
+
     ' ---------------------------------------------------------------- FrmPHPrint
 
     <Fact>
