@@ -10,6 +10,7 @@ Partial Public Class FrmSM
 
     Sub PSavedBaris(ByVal intbaris As Integer)
         Me.Cursor = Cursors.WaitCursor
+        Try
         Dim CekData As Boolean = False
         Dim CekData1 As Boolean = False
         ' Pending cell edits are committed to the data source first, so the checks below read
@@ -368,6 +369,9 @@ Partial Public Class FrmSM
 
             Me.Cursor = Cursors.Default
         End If
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
 End Class
