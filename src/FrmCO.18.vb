@@ -65,20 +65,20 @@ Partial Public Class FrmCO
                 Select Case (GrdJadwal.ActiveCell.Column.ToString.ToLower)
                     Case "keterangan"
                         GrdJadwal.ActiveRow.Cells(1).Activate()
-                        SendKeys.Send(Chr(Keys.F2))
+                        SendKeys.Send("{F2}")
                     Case "jam_masuk"
                         GrdJadwal.ActiveRow.Cells(2).Activate()
-                        SendKeys.Send(Chr(Keys.F2))
+                        SendKeys.Send("{F2}")
                     Case "jam_tolerir"
                         GrdJadwal.ActiveRow.Cells(3).Activate()
-                        SendKeys.Send(Chr(Keys.F2))
+                        SendKeys.Send("{F2}")
                     Case "jam_pulang"
                         Dim x As Integer = GrdJadwal.ActiveCell.Column.Index
                         If GrdJadwal.ActiveRow.Index < GrdJadwal.Rows.Count - 1 Then
                             GrdJadwal.Rows(GrdJadwal.ActiveRow.Index + 1).Activate()
                             GrdJadwal.ActiveRow.Cells(0).Activate()
-                            SendKeys.Send(Chr(Keys.F2))
-                            SendKeys.Send(Chr(Keys.F2))
+                            SendKeys.Send("{F2}")
+                            SendKeys.Send("{F2}")
                         ElseIf GrdJadwal.ActiveRow.Index = GrdJadwal.Rows.Count - 1 Then
                             Dim dr As DataRow
                             dr = DtJadwal.NewRow
@@ -93,9 +93,9 @@ Partial Public Class FrmCO
                             GrdJadwal.Refresh()
                             GrdJadwal.Rows(DtJadwal.Rows.Count - 1).Activate()
                             GrdJadwal.ActiveRow.Cells(0).Activate()
-                            SendKeys.Send(Chr(Keys.F2))
-                            SendKeys.Send(Chr(Keys.F2))
-                            SendKeys.Send(Chr(Keys.F2))
+                            SendKeys.Send("{F2}")
+                            SendKeys.Send("{F2}")
+                            SendKeys.Send("{F2}")
                         End If
                 End Select
             Case (Keys.Down)
@@ -112,11 +112,11 @@ Partial Public Class FrmCO
                     GrdJadwal.Rows(DtJadwal.Rows.Count - 1).Activate()
                     ' The new row opens in the same column the cursor was in.
                     GrdJadwal.ActiveRow.Cells(x).Activate()
-                    SendKeys.Send(Chr(Keys.F2))
+                    SendKeys.Send("{F2}")
                 ElseIf GrdJadwal.ActiveRow.Index < GrdJadwal.Rows.Count - 1 Then
                     GrdJadwal.Rows(GrdJadwal.ActiveRow.Index + 1).Activate()
                     GrdJadwal.ActiveRow.Cells(x).Activate()
-                    SendKeys.Send(Chr(Keys.F2))
+                    SendKeys.Send("{F2}")
                 End If
             Case (Keys.Up)
                 Dim x As Integer = GrdJadwal.ActiveCell.Column.Index
@@ -124,7 +124,7 @@ Partial Public Class FrmCO
                 If GrdJadwal.ActiveRow.Index > 0 Then
                     GrdJadwal.Rows(GrdJadwal.ActiveRow.Index - 1).Activate()
                     GrdJadwal.ActiveRow.Cells(x).Activate()
-                    SendKeys.Send(Chr(Keys.F2))
+                    SendKeys.Send("{F2}")
                 End If
         End Select
     End Sub
