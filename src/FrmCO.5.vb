@@ -204,8 +204,8 @@ Partial Public Class FrmCO
                     Dim row As DataRow = DtJadwal.NewRow
                     row.Item("no") = no
                     row.Item("ket") = Reader.Item("ket")
-                    row.Item("pcs") = IIf(IsDBNull(Reader.GetDecimal("pcs")), 0, Reader.GetDecimal("pcs"))
-                    row.Item("qty") = IIf(IsDBNull(Reader.GetDecimal("qty")), 0, Reader.GetDecimal("qty"))
+                    row.Item("pcs") = IIf(IsDBNull(Reader.Item("pcs")), 0, Reader.Item("pcs"))
+                    row.Item("qty") = IIf(IsDBNull(Reader.Item("qty")), 0, Reader.Item("qty"))
                     row.Item("nm_user") = IIf(IsDBNull(Reader.Item("nm_user")), "", Reader.Item("nm_user"))
 
 
