@@ -321,7 +321,7 @@ Public Class FrmCompany
             Case Keys.Back
                 TBoxNama.Focus()
             Case Else
-                If DTPtgl.Value <> Ttgl.Date Then
+                If DTPtgl.Value.Date <> Ttgl.Date Then
                     If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
@@ -383,7 +383,7 @@ Public Class FrmCompany
             Case Keys.Back
                 TBoxPKP.Focus()
             Case Else
-                If DTPpkp.Value <> Tpkp.Date Then
+                If DTPpkp.Value.Date <> Tpkp.Date Then
                     If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If
@@ -391,7 +391,7 @@ Public Class FrmCompany
         End Select
     End Sub
     Private Sub DTPpkp_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DTPpkp.ValueChanged
-        If DTPpkp.Value <> Tpkp.Date Then
+        If DTPpkp.Value.Date <> Tpkp.Date Then
             If Boobaru = True Then
                 If RightsVar.Kadd Then
                     Me.TBarMgr.Tools(1).SharedProps.Enabled = True
