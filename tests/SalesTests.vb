@@ -279,4 +279,52 @@ Public Class SalesTests
         Assert.False(AnyMessageContains("Cannot find column"))
         Assert.True(AnyMessageContains("Produk [ T35P ], tidak ada"))
     End Sub
+
+    <Fact>
+    Public Sub OrderCustomerTypedOutsideTheListRaisesNoError()
+        Assert.True(Login())
+        Dim shown As String = ""
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = OpenMdiChild(Of FrmCO)(main)
+                frm.CboCus.Text = "PT T47"
+                RaiseKeyUp(frm.CboCus, Keys.T)
+                shown = frm.CboCus.Text
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("PT T47", shown)
+        Assert.False(AnyMessageContains("Error:"))
+    End Sub
+
+    <Fact>
+    Public Sub OrderWithEmptyAmountsLoadsItsLines()
+        Assert.True(Login())
+        Dim tahun As String = Now.ToString("yyyy")
+        Sql("DELETE FROM titip_order WHERE no_trans = 'T47'")
+        Sql("DELETE FROM titip_order_dtl WHERE no_trans = 'T47'")
+        Sql("DELETE FROM titip_order_jadwal WHERE no_trans = 'T47'")
+        Sql("INSERT IGNORE INTO brg (ID_brg, no_brg, nm_brg) VALUES (4701, 'B47', 'Kertas 47')")
+        Sql("INSERT INTO titip_order (no_trans, tahun, tgl_masuk, tgl_deadline, lama, dp, Disc, disc_add) VALUES ('T47', @p0, '2024-01-15', '2024-01-31', NULL, NULL, NULL, NULL)", tahun)
+        Sql("INSERT INTO titip_order_dtl (no_trans, tahun, ID_brg, pcs, jml, harga, disc, disc_add, Subtot_Disc, Subtot_DAdd, nett) VALUES ('T47', @p0, 4701, 12, 2, 5000, NULL, NULL, NULL, NULL, NULL)", tahun)
+        Sql("INSERT INTO titip_order_jadwal (no_trans, tahun, ket, pcs, qty) VALUES ('T47', @p0, 'Kirim', NULL, NULL)", tahun)
+        Dim lines, schedule As Integer
+        Dim qty As Decimal
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = OpenMdiChild(Of FrmCO)(main)
+                frm.TBoxNo.Text = "T47"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                lines = frm.DTCO.Rows.Count
+                schedule = frm.DtJadwal.Rows.Count
+                If lines > 0 Then qty = CDec(frm.DTCO.Rows(0)("qty"))
+                frm.Close()
+                main.Close()
+            End Sub)
+        ' The branch address lookup after the lines (pAddr, hidden) still ends in its own error box.
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("Data is Null"))
+        Assert.Equal(1, lines)
+        Assert.Equal(1, schedule)
+        Assert.Equal(24D, qty)
+    End Sub
 End Class
