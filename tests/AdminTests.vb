@@ -172,6 +172,24 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub CompanyValueSetBackAfterASaveIsSavedToo()
+        Assert.True(Login())
+        Sql("UPDATE Company SET GZN = 'PT Test', Phone = '111' WHERE ID = 1")
+        Run(Sub()
+                Dim frm As New FrmCompany
+                frm.Show()
+                frm.TBoxTlp.Text = "555"
+                RaiseKeyUp(frm.TBoxTlp, Keys.D5)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                frm.TBoxTlp.Text = "111"
+                RaiseKeyUp(frm.TBoxTlp, Keys.D1)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal("111", Sql("SELECT Phone FROM Company WHERE ID = 1"))
+    End Sub
+
+    <Fact>
     Public Sub BranchNewIsSavedAsRekanan()
         Assert.True(Login())
         Sql("DELETE FROM rekanan WHERE kode = @p0", "TB01")
