@@ -23,6 +23,7 @@ Partial Public Class FrmMsk
                 ' The dialog is modal. Rsmst is read only after it closes, and a blank Rsmst keeps
                 ' the typed text.
                 Dim f As New FrmBrowse1 : f.strtransaksi = "sysdate()" : f.ShowDialog() : If Not Rsmst = "" Then myvar2 = Rsmst
+                f.Dispose()
 
             Case "jamo"
                 Rskd = "Skd662aw" : Rsnm = "Nama Barang"
@@ -134,6 +135,7 @@ Partial Public Class FrmMsk
 
                 f.ShowDialog()
                 If Not Rsmst = "" Then myvar2 = Rsmst
+                f.Dispose()
 
             Case "nmbhn"
                 Rskd = "Skd662aw" : Rsnm = "Nama Barang" : Rsnm1 = "Kode" : Rsnm2 = "Nama" : Rsnm3 = "Stock"
@@ -213,6 +215,7 @@ Partial Public Class FrmMsk
                         GridMasuk.ActiveRow.Cells(4).Value = GridMasuk.ActiveRow.Cells(7).Value / GridMasuk.ActiveRow.Cells(6).Value
                     End If
                 End If
+                f.Dispose()
 
             ' Same browse and row fill as "nmbhn", but the rows come from view_data021.
             Case "nmbhn1"
@@ -284,6 +287,7 @@ Partial Public Class FrmMsk
                         GridMasuk.ActiveRow.Cells(4).Value = GridMasuk.ActiveRow.Cells(7).Value / GridMasuk.ActiveRow.Cells(6).Value
                     End If
                 End If
+                f.Dispose()
 
             ' Doctor lookup. No Rskd/Rsnm labels are set here, so they stay blank from the reset
             ' above.
@@ -334,6 +338,7 @@ Partial Public Class FrmMsk
 
                 f.ShowDialog()
                 If Not Rsmst = "" Then myvar2 = Rsmst
+                f.Dispose()
 
         End Select
         ' Returns either the picked code or the caller's original text.
