@@ -87,8 +87,8 @@ Public Class FrmMskPrint
         End If
         If e.KeyCode = Keys.F3 Then
             If TBoxNo2.Text.Trim <> "" Then
-                If CekNo1(TBoxNo2.Text) = False Then
-                    ErrProv.SetError(TBoxNo2, "kode sudah di pakai...")
+                If CekNo1(TBoxNo2.Text) = True Then
+                    ErrProv.SetError(TBoxNo2, "kode tidak ditemukan...")
                     TBoxNo2.Text = ""
                     TBoxNo2.Focus()
                     Exit Sub
