@@ -473,6 +473,20 @@ Public Class PurchasingTests
     End Sub
 
     <Fact>
+    Public Sub StockOpnameOfAnOpenPeriodRunsThroughEverySource()
+        Sql("DELETE FROM periode_transaksi")
+        Sql("INSERT INTO periode_transaksi (PeriodeAwal, PeriodeAkhir) VALUES ('2024-01-01', '2024-01-31')")
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmMsk)(main)
+                frm.Btnstok.PerformClick()
+                Assert.False(AnyMessageContains("Error Message"), String.Join(" | ", Messages))
+                Assert.True(AnyMessageContains("selesai"), String.Join(" | ", Messages))
+                frm.Close()
+            End Sub)
+        Sql("DELETE FROM periode_transaksi")
+    End Sub
+
+    <Fact>
     Public Sub GoodsRequestPrintRejectsAnUnknownNumberAndPreviewsTheRequests()
         Sql("DELETE FROM masreqfrm WHERE reqfmnoID LIKE 'RQ-%'")
         Sql("DELETE FROM fstsupplier WHERE supkode='TS1'")
