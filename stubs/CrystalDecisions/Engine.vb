@@ -55,6 +55,10 @@ Namespace CrystalDecisions.CrystalReports.Engine
             _parameters(index).Value = val
         End Sub
 
+        ''' <summary>Closes the report; the stand-in holds no print job or file to release.</summary>
+        Public Overridable Sub Close()
+        End Sub
+
         ''' <summary>Sections by position; any position gives a Section.</summary>
         Public ReadOnly Property ReportDefinition() As ReportDefinition
             Get
