@@ -423,6 +423,32 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
+        ''' <summary>True while the cell is being typed in.</summary>
+        Public ReadOnly Property IsInEditMode As Boolean
+            Get
+                Return IsBeingEdited
+            End Get
+        End Property
+
+        ''' <summary>The cell's editor: its Value is what is typed so far, read as the column's type.</summary>
+        Public ReadOnly Property EditorResolved As EmbeddableEditorBase
+            Get
+                Return New EmbeddableEditorBase(Me)
+            End Get
+        End Property
+
+        Friend ReadOnly Property EditedValue As Object
+            Get
+                If Not IsBeingEdited Then Return Value
+                Dim c = DgvCell
+                Try
+                    Return c.ParseFormattedValue(c.EditedFormattedValue, c.InheritedStyle, Nothing, Nothing)
+                Catch ex As Exception
+                    Return c.EditedFormattedValue
+                End Try
+            End Get
+        End Property
+
         Friend Sub ClearChanged()
             _changed = False
             _original = Nothing
@@ -483,6 +509,25 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         Public ReadOnly Property Row As UltraGridRow
+    End Class
+
+End Namespace
+
+Namespace Infragistics.Win
+
+    ''' <summary>The editor of a grid cell (UltraGridCell.EditorResolved).</summary>
+    Public Class EmbeddableEditorBase
+        Private ReadOnly _cell As UltraWinGrid.UltraGridCell
+
+        Friend Sub New(cell As UltraWinGrid.UltraGridCell)
+            _cell = cell
+        End Sub
+
+        Public ReadOnly Property Value As Object
+            Get
+                Return _cell.EditedValue
+            End Get
+        End Property
     End Class
 
 End Namespace
