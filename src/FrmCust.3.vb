@@ -60,7 +60,7 @@ Partial Public Class FrmCust
                     Ptampil()
                 ElseIf tkey = CStr(msgnum(81618)) Then
                     PsaveAddr(msgstr(27482))
-                    PtampilAddr(GridAddr.ActiveRow.Cells(msgnum(81626)).Text)
+                    If GridAddr.ActiveRow IsNot Nothing Then PtampilAddr(GridAddr.ActiveRow.Cells(msgnum(81626)).Text)
                 End If
             Case 3
                 Dim frm As New FrmCustPrint
