@@ -78,7 +78,7 @@ Partial Public Class FrmFaktur
                         dr("No") = intNo
                         dr("Nama") = IIf(IsDBNull(MyData.Item(S(109671))) = True, N(175458), MyData.Item(S(109671)))
                         dr("Qty") = MyData.Item(S(210398))
-                        dr("Disc") = IIf(IsDBNull(MyData.GetDecimal(S(10117))) = True, N(175470), MyData.GetDecimal(S(10117)))
+                        dr("Disc") = IIf(IsDBNull(MyData.Item(S(10117))) = True, N(175470), MyData.Item(S(10117)))
                         dr("Uom") = N(175478)
                         dr("QtyDO") = IIf(IsDBNull(MyData.Item(S(10773))) = True, N(175486), MyData.Item(S(10773)))
                         dr("Kdbrg") = IIf(IsDBNull(MyData.Item(S(108251))) = True, "", MyData.Item(S(108251)))
