@@ -176,23 +176,23 @@ Partial Public Class FrmFaktur
                     End If
                     If CEdtDisc.Value <> visimpanCD Then
                         If vcSq.Trim = "" Then
-                            vcSq = HQB & "diskon=" & HChr & CEdtDisc.Value & HChr2
+                            vcSq = HQB & "diskon=" & HChr & CEdtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & HChr2
                         Else
-                            vcSq = vcSq & "," & HQB & "diskon=" & HChr & CEdtDisc.Value & HChr2
+                            vcSq = vcSq & "," & HQB & "diskon=" & HChr & CEdtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & HChr2
                         End If
                     End If
                     If CEdtDiscA.Value <> visimpanCdA Then
                         If vcSq.Trim = "" Then
-                            vcSq = HQB & "diskona=" & HChr & CEdtDiscA.Value & HChr2
+                            vcSq = HQB & "diskona=" & HChr & CEdtDiscA.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & HChr2
                         Else
-                            vcSq = vcSq & "," & HQB & "diskona=" & HChr & CEdtDiscA.Value & HChr2
+                            vcSq = vcSq & "," & HQB & "diskona=" & HChr & CEdtDiscA.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & HChr2
                         End If
                     End If
                     If vcByr <> visimpanByr Then
                         If vcSq.Trim = "" Then
-                            vcSq = HQB & "rph=" & HChr & vcByr & HChr2
+                            vcSq = HQB & "rph=" & HChr & vcByr.ToString(System.Globalization.CultureInfo.InvariantCulture) & HChr2
                         Else
-                            vcSq = vcSq & "," & HQB & "rph=" & HChr & vcByr & HChr2
+                            vcSq = vcSq & "," & HQB & "rph=" & HChr & vcByr.ToString(System.Globalization.CultureInfo.InvariantCulture) & HChr2
                         End If
                     End If
 
