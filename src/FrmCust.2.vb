@@ -25,7 +25,7 @@ Partial Public Class FrmCust
         TBoxKode.Focus()
     End Sub
 
-    Private Sub FrmCust_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub FrmCust_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Rights are applied again on every focus, so the toolbar follows changes made while the
         ' form stays open.
         cUser.F_frmrights(Ps_Group, Name)
