@@ -314,6 +314,25 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub GroupNewLinksItsPendingColumnGroups()
+        Assert.True(Login())
+        Sql("DELETE FROM `groups` WHERE gname = @p0", "TG2")
+        Sql("DELETE FROM mgroup WHERE X1Grup = @p0", "TG2")
+        Sql("DELETE FROM col_groups WHERE c_groupid_notapprove = @p0", "TG2")
+        Sql("INSERT INTO col_groups (c_groupid, c_groupid_notapprove) VALUES (NULL, @p0)", "TG2")
+        Run(Sub()
+                Dim frm As New FrmGroup
+                frm.Show()
+                frm.BtnGNew.PerformClick()
+                frm.TBoxGGroup.Text = "TG2"
+                frm.TBoxGnm.Text = "Test Group Dua"
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                frm.Close()
+            End Sub)
+        Assert.Equal("TG2", Sql("SELECT c_groupid FROM col_groups WHERE c_groupid_notapprove = @p0", "TG2"))
+    End Sub
+
+    <Fact>
     Public Sub BackupEmptyOrMissingFolderGetsItsText()
         Assert.True(Login())
         Dim empty As String = "", missing As String = ""

@@ -457,6 +457,17 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub InvoicePrintSpellsTwentyOneMillion()
+        Dim words As String = ""
+        Run(Sub()
+                Dim frm As New FrmFakturPrint
+                words = frm.KonvertInd(21000000D)
+                frm.Dispose()
+            End Sub)
+        Assert.Equal("Dua Puluh Satu Juta Rupiah", words)
+    End Sub
+
+    <Fact>
     Public Sub PaymentPrintRefusesAnUnknownNumberAndPreviewsTheRange()
         Assert.True(Login())
         Sql("DELETE FROM trnpenjualan")

@@ -306,6 +306,21 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub CustTabClickWithNoCustomerChosenDoesNotFail()
+        Assert.True(Login())
+        Dim tab As String = ""
+        Run(Sub()
+                Dim frm As New FrmCust
+                frm.Show()
+                frm.TabCtrl.ActiveTab = frm.TabCtrl.Tabs("Detil")
+                Click(frm.TabCtrl)
+                tab = frm.TabCtrl.ActiveTab.Key
+                frm.Close()
+            End Sub)
+        Assert.Equal("Detil", tab)
+    End Sub
+
+    <Fact>
     Public Sub CustPrintPreviewShowsTodaysRepairOrders()
         Assert.True(Login())
         Sql("DELETE FROM tr_order_repair WHERE noso LIKE 'TSO%'")
@@ -325,6 +340,26 @@ Public Class MastersTests
         Assert.Contains("TSO1", orders)
         Assert.DoesNotContain("TSO2", orders)
         Assert.Contains(Now.ToString("yyyyMMdd"), title)
+    End Sub
+
+    <Fact>
+    Public Sub CustPrintExpandedPanelShowsItsButtons()
+        Assert.True(Login())
+        Dim box, preview, quit As Drawing.Rectangle
+        Run(Sub()
+                Dim frm As New FrmCustPrint
+                frm.Show()
+                ' The label expands the panel ("^"); under Mono the panel starts a pixel taller, so the first click
+                ' folds it.
+                Click(frm.LblMin)
+                If frm.LblMin.Text <> "^" Then Click(frm.LblMin)
+                box = frm.UltraGroupBox1.ClientRectangle
+                preview = frm.BtnPreview.Bounds
+                quit = frm.Btnexit.Bounds
+                frm.Close()
+            End Sub)
+        Assert.True(box.Contains(preview), preview.ToString)
+        Assert.True(box.Contains(quit), quit.ToString)
     End Sub
 
     ' ---- FrmProduk -----------------------------------------------------------------------------
