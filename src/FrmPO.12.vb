@@ -128,6 +128,7 @@ Partial Public Class FrmPO
                         Dim Kr As Integer = Kmd.ExecuteNonQuery
                     Catch myerror As Exception
                         ar = False
+                        e.Cancel = True
                         Dim pesan1 As DialogResult = MessageBox.Show("Maaf.. " + myerror.Message)
                     End Try
                     Konek.Close()
