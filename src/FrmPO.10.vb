@@ -64,7 +64,7 @@ Partial Public Class FrmPO
                 ' columns changes which fields are read here.
                 FXp = FRS_po.GetInt32(29)
                 FTypeDisc = IIf(IsDBNull(FRS_po(30)), "", FRS_po(30))
-                jdisc = IIf(IsDBNull(FRS_po.GetDecimal(34)), 0, FRS_po.GetDecimal(34))
+                jdisc = IIf(IsDBNull(FRS_po(34)), 0, FRS_po(34))
             Loop
             FRS_po.Close()
 
@@ -81,8 +81,8 @@ Partial Public Class FrmPO
                 Do While FRS_po.Read()
                     ' Per line, the amount at position 23 minus the line discount at position 48
                     ' gives the net line value.
-                    Dim jttl As Decimal = IIf(IsDBNull(FRS_po.GetDecimal(23)), 0, FRS_po.GetDecimal(23))
-                    Dim jdis As Decimal = IIf(IsDBNull(FRS_po.GetDecimal(48)), 0, FRS_po.GetDecimal(48))
+                    Dim jttl As Decimal = IIf(IsDBNull(FRS_po(23)), 0, FRS_po(23))
+                    Dim jdis As Decimal = IIf(IsDBNull(FRS_po(48)), 0, FRS_po(48))
                     Dim jbers As Decimal = jttl - jdis
                     jbrutto = jbrutto + jbers
                 Loop
