@@ -91,14 +91,14 @@ Partial Public Class FrmPOR
                     baris(2) = IIf(IsDBNull(rd("nm")), "", rd("nm"))
                     ' These positional indexes follow POR_det's column order and shift if the
                     ' table's columns change.
-                    baris(3) = IIf(IsDBNull(rd.GetDecimal(4)), 0, rd.GetDecimal(4))
+                    baris(3) = IIf(IsDBNull(rd(4)), 0, rd(4))
                     baris(4) = IIf(IsDBNull(rd("unit")), "", rd("unit"))
                     baris(5) = IIf(IsDBNull(rd("wh_id")), 0, rd("wh_id"))
                     baris(6) = 0
-                    baris(7) = IIf(IsDBNull(rd.GetDecimal(3)), 0, rd.GetDecimal(3))
+                    baris(7) = IIf(IsDBNull(rd(3)), 0, rd(3))
                     baris(8) = 0
                     baris(9) = 0
-                    baris(10) = IIf(IsDBNull(rd.GetDecimal(16)), 0, rd.GetDecimal(16))
+                    baris(10) = IIf(IsDBNull(rd(16)), 0, rd(16))
                     baris(11) = 1
                     DTPO.Rows.Add(baris)
                     SubTotal += baris(7)
