@@ -108,9 +108,9 @@ Partial Public Class FrmPerlunasanFaktur
                 row(TP.NoFaktur) = IIf(IsDBNull(DR(FK2.Faktur)), "", DR(FK2.Faktur))
                 row(TP.Pel) = DR(FK2.[Rem])
                 row(TP.JmlOriginal_Pelunasan) = 0
-                row(TP.Nilai) = IIf(IsDBNull(DR.GetDecimal(FK1.Kurs)), 1, DR.GetDecimal(FK1.Kurs))
+                row(TP.Nilai) = If(IsDBNull(DR(FK1.Kurs)), 1D, DR.GetDecimal(FK1.Kurs))
                 row(TP.JmlAsli) = row(TP.Nilai)
-                row(TP.JnsNilai) = IIf(IsDBNull(DR.GetInt32(FK2.JnsNilai)), 0, DR.GetInt32(FK2.JnsNilai))
+                row(TP.JnsNilai) = If(IsDBNull(DR(FK2.JnsNilai)), 0, DR.GetInt32(FK2.JnsNilai))
                 row(TP.Urut) = row(TP.No)
                 DtAr.Rows.Add(row)
                 BolOK = True
@@ -132,13 +132,13 @@ Partial Public Class FrmPerlunasanFaktur
                 cno = IIf(IsDBNull(DR(FK1.ACNo)), "", DR(FK1.ACNo))
                 CT = IIf(IsDBNull(DR(FK1.JnsPy)), 0, DR(FK1.JnsPy))
 
-                dKodeID = IIf(IsDBNull(DR.GetInt32(FK2.No)), 0, DR.GetInt32(FK2.No))
+                dKodeID = If(IsDBNull(DR(FK2.No)), 0, DR.GetInt32(FK2.No))
 
                 Dim dReturJual As Decimal = 0
                 Dim dBayar As Decimal = 0
                 Dim dJml As Decimal = 0
-                dReturJual = IIf(IsDBNull(DR.GetDecimal(FK2.Total)), 0, DR.GetDecimal(FK2.Total))
-                dBayar = IIf(IsDBNull(DR.GetDecimal(FK2.JmlOriginal_Pelunasan)), 0, DR.GetDecimal(FK2.JmlOriginal_Pelunasan))
+                dReturJual = If(IsDBNull(DR(FK2.Total)), 0D, DR.GetDecimal(FK2.Total))
+                dBayar = If(IsDBNull(DR(FK2.JmlOriginal_Pelunasan)), 0D, DR.GetDecimal(FK2.JmlOriginal_Pelunasan))
 
 
                 'quick hack temporary belum urus kurs
