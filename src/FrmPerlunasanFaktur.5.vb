@@ -69,8 +69,8 @@ Partial Public Class FrmPerlunasanFaktur
                 row("Kode_Pot") = IIf(IsDBNull(drd.Item("kd_pot")) = True, 0, drd.Item("kd_pot"))
                 row("TGL_FAKTUR") = drd.GetDateTime("tgl")
 
-                totalitem = IIf(IsDBNull(drd.GetDecimal("gross")) = True, 0, drd.GetDecimal("gross"))
-                TotBesarDisk = IIf(IsDBNull(drd.GetDecimal("disc_tot")) = True, 0, drd.GetDecimal("disc_tot"))
+                totalitem = IIf(IsDBNull(drd.Item("gross")) = True, 0, drd.Item("gross"))
+                TotBesarDisk = IIf(IsDBNull(drd.Item("disc_tot")) = True, 0, drd.Item("disc_tot"))
 
                 ' Returns and cash entries of type G carry the 10% tax inside gross, so it is
                 ' taken out before the discount: gross 110,000 becomes 100,000, and a disc_tot of
