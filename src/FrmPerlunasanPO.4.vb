@@ -42,8 +42,8 @@ Partial Public Class FrmPerlunasanPO
                 Status = "MODIFY"
 
                 Nomor = strtrno
-                Tanggal = IIf(IsDBNull(DR.GetDateTime(4)), Now, DR.GetDateTime(4))
-                Bayar = IIf(IsDBNull(DR.GetDecimal(10)), 0, DR.GetDecimal(10))
+                Tanggal = IIf(IsDBNull(DR.Item(4)), Now, DR.Item(4))
+                Bayar = IIf(IsDBNull(DR.Item(10)), 0, DR.Item(10))
                 [Rem] = IIf(IsDBNull(DR.Item(11)), "", DR.Item(11))
                 Sup = IIf(IsDBNull(DR.Item(17)), "", DR.Item(17))
 
@@ -81,11 +81,11 @@ Partial Public Class FrmPerlunasanPO
                     ROw.Item(1) = IIf(IsDBNull(DR.Item(26)), "", DR.Item(26))
                     ROw.Item(3) = DR.Item(23)
                     ROw.Item(4) = 0
-                    ROw.Item(5) = IIf(IsDBNull(DR.GetDecimal(25)), 0, DR.GetDecimal(25))
+                    ROw.Item(5) = IIf(IsDBNull(DR.Item(25)), 0, DR.Item(25))
                     ' Columns 6 and 8 start at the paid amount; column 6 later grows by any
                     ' outstanding quantity for the same item.
                     ROw.Item(6) = ROw.Item(5)
-                    ROw.Item(7) = IIf(IsDBNull(DR.GetInt32(19)), 0, DR.GetInt32(19))
+                    ROw.Item(7) = IIf(IsDBNull(DR.Item(19)), 0, DR.Item(19))
                     ROw.Item(8) = ROw.Item(6)
                     ROw.Item(9) = DR.Item(28)
                     ROw.Item(10) = IIf(IsDBNull(DR.Item(21)), "", DR.Item(21))
@@ -109,9 +109,9 @@ Partial Public Class FrmPerlunasanPO
             DR = Cmd.ExecuteReader
 
             While DR.Read
-                iditem = IIf(IsDBNull(DR.GetInt32(10)), 0, DR.GetInt32(10))
-                lunas = IIf(IsDBNull(DR.GetDecimal(23)), 0, DR.GetDecimal(23))
-                qty = IIf(IsDBNull(DR.GetDecimal(7)), 0, DR.GetDecimal(7))
+                iditem = IIf(IsDBNull(DR.Item(10)), 0, DR.Item(10))
+                lunas = IIf(IsDBNull(DR.Item(23)), 0, DR.Item(23))
+                qty = IIf(IsDBNull(DR.Item(7)), 0, DR.Item(7))
                 tempo = IIf(IsDBNull(DR.Item(30)), 0, DR.Item(30))
 
                 ' Only lines with more ordered than already settled count; qty 10 with lunas 4
