@@ -45,6 +45,7 @@ Partial Public Class FrmPO
             Case "no"
                 Dim fb As New FrmBrowse1 With {.strtransaksi = c_po}
                 fb.ShowDialog()
+                fb.Dispose()
                 If vNoTrans <> "" Then
                     myvar2 = vNoTrans
                 End If
@@ -97,6 +98,7 @@ Partial Public Class FrmPO
                 End If
 
                 Dim d As DialogResult = fb.ShowDialog()
+                fb.Dispose()
 
                 ' Only a non-empty vNoTrans replaces myvar2, so closing the dialog without a pick
                 ' returns the caller's value unchanged.
@@ -147,6 +149,7 @@ Partial Public Class FrmPO
                 End If
 
                 fb.ShowDialog()
+                fb.Dispose()
                 If vNoTrans <> "" Then
                     myvar2 = vNoTrans
                 End If
@@ -196,6 +199,7 @@ Partial Public Class FrmPO
                 fb.DtGrid.DisplayLayout.Bands(0).Columns(4).MaskInput = "nnnnnnnnnnnnnnn"
                 fb.DtGrid.DisplayLayout.Bands(0).Columns(4).Width = 1
                 fb.ShowDialog()
+                fb.Dispose()
 
         End Select
         Return myvar2
