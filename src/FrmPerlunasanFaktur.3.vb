@@ -197,6 +197,7 @@ Partial Public Class FrmPerlunasanFaktur
                 vbro.strtransaksi = "BINV"
                 Dim myResult As DialogResult
                 myResult = vbro.ShowDialog()
+                vbro.Dispose()
                 ' If nothing was picked, strno stays empty and the passed transaction number is
                 ' returned.
                 If strno <> "" Then myvar2 = strno
