@@ -211,6 +211,7 @@ Partial Public Class FrmPerlunasanPO
                 frmbrw = New FrmBrowse1
                 frmbrw.strtransaksi = "pnPOBayar_browse"
                 frmbrw.ShowDialog()
+                frmbrw.Dispose()
                 If WELTEVIKVarGlobal.formkode <> "" Then
                     myvar2 = WELTEVIKVarGlobal.formkode
                 End If
