@@ -163,6 +163,7 @@ Partial Public Class FrmPO
                 cDT = CEdtBayar.Value
             End If
         Catch ex As Exception
+            oke1 = False
             MessageBox.Show("Display Error : " & ex.Message.ToString)
         End Try
         ' This sits after the Try, so it also runs when a query fails.
