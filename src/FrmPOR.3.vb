@@ -171,6 +171,7 @@ Partial Public Class FrmPOR
 
             End If
         Catch ex As Exception
+            vAda = False
             MessageBox.Show("Error -. " & ex.Message.ToString)
 
         End Try
