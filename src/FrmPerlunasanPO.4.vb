@@ -162,6 +162,7 @@ Partial Public Class FrmPerlunasanPO
             CEdtBayar.Value = TotBayar
             CEdtTotal.Value = Total
         Catch ex As Exception
+            FStatus = False
             MessageBox.Show("Tampil Data Gagal, Informasi Detail: " & ex.Message.ToString)
         End Try
         ' Closing outside the Try still runs after a failed load.
