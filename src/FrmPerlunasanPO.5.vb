@@ -101,6 +101,7 @@ ORDER BY tdate"
             CEdtTotal.Value = Total_AR
             CEdtBayar.Value = Total_BayarPO
         Catch ex As Exception
+            isi = False
             MessageBox.Show("Gagal menampilkan data oustanding AR" & ex.Message.ToString)
         End Try
         CnPO.Close()
