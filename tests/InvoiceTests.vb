@@ -210,6 +210,29 @@ Public Class InvoiceTests
         Assert.Equal(0, rowsAfter)
     End Sub
 
+    <Fact>
+    Public Sub PaymentWithoutADateLoads()
+        Assert.True(Login())
+        Sql("DELETE FROM bukakecb")
+        Sql("DELETE FROM bukakecbdtl")
+        Sql("INSERT INTO bukakecb (Kode, Nomor, Tgl, Jumlah, Keterangan, Customer) VALUES ('BK', 3601, NULL, 360, 'Lunas 36', 'PC1')")
+        Sql("INSERT INTO bukakecbdtl (Kode, Nomor, Jumlah, NomorNota) VALUES ('BK', 3601, 360, 13)")
+        Dim ket As String = "", rows As Integer = -1
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmPerlunasanFaktur)(main)
+                frm.TBoxNo.Text = "3601"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                ket = frm.TBoxRem.Text
+                rows = frm.DtAr.Rows.Count
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Lunas 36", ket)
+        Assert.Equal(1, rows)
+    End Sub
+
     ' ---- FrmTT -------------------------------------------------------------------------------------
 
     <Fact>

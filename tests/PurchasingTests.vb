@@ -247,6 +247,23 @@ Public Class PurchasingTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PoPrintPreviewKeepsAnOrderWithoutAPrice()
+        Sql("DELETE FROM tblpo WHERE txt_pono LIKE '99-%'")
+        Sql("INSERT INTO tblpo (txt_pono, txt_sppcno, txt_supid, txt_poqty, txt_price, txt_poid, txt_podono) VALUES ('99-00911', 'S1', 'SUP1', 2, NULL, 911, 1)")
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmPOPrint)(main)
+                frm.TBoxNo1.Text = "99-00911"
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
+                frm.BtnPreview.PerformClick()
+                Dim rpt As ReportDocument = frm.CRptV.ReportSource
+                Dim t As DataTable = rpt.DataSourceTables.First(Function(x) x.TableName = "tblPO")
+                Assert.Equal("99-00911", CStr(t.Rows(0)(0)))
+                Assert.Equal(0, CInt(t.Rows(0)(18)))
+                frm.Close()
+            End Sub)
+    End Sub
+
     ' ---------------------------------------------------------------- FrmPOR
 
     <Fact>
