@@ -290,6 +290,21 @@ Public Class PurchasingTests
     End Sub
 
     <Fact>
+    Public Sub PurchaseFormOpensForAUserWithASignatureLevel()
+        Sql("DELETE FROM signature WHERE sid=@p0", Ps_ID)
+        Sql("INSERT INTO signature (sid, idlevel, namalevel) VALUES (@p0, 1, 'Manager')", Ps_ID)
+        Try
+            Run(Sub()
+                    Dim frm = OpenMdiChild(Of FrmPOR)(main)
+                    Assert.DoesNotContain(Messages, Function(m) m.Contains("Error"))
+                    frm.Close()
+                End Sub)
+        Finally
+            Sql("DELETE FROM signature WHERE sid=@p0", Ps_ID)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PurchaseSaveWithoutPoNumberWritesNothing()
         Dim before As Long = Count("beli")
         Run(Sub()
