@@ -84,8 +84,8 @@ Partial Public Class FrmSM
                     ' The ukuran column is filled from the line's lokasi field.
                     Tbrs("ukuran") = IIf(IsDBNull(DBReader("lokasi")), "", DBReader("lokasi"))
                     Tbrs("kremark") = IIf(IsDBNull(DBReader("kremark")), "", DBReader("kremark"))
-                    Tbrs("qty") = IIf(IsDBNull(DBReader.GetDecimal("qty")), 0, DBReader.GetDecimal("qty"))
-                    Tbrs("hrg") = IIf(IsDBNull(DBReader.GetDecimal("hrg")), 0, DBReader.GetDecimal("hrg"))
+                    Tbrs("qty") = IIf(IsDBNull(DBReader("qty")), 0, DBReader("qty"))
+                    Tbrs("hrg") = IIf(IsDBNull(DBReader("hrg")), 0, DBReader("hrg"))
                     Tbrs("subtot") = IIf(IsDBNull(DBReader("subtot")), "", DBReader("subtot"))
                     Tbrs("user") = IIf(IsDBNull(DBReader("user")), "", DBReader("user"))
                     Tbrs("hrg_nt") = Tbrs("hrg")
@@ -97,8 +97,8 @@ Partial Public Class FrmSM
                     Tbrs("disc3") = Tbrs("disc")
                     Tbrs("dc1") = 0
                     Tbrs("dc2") = 0
-                    Tbrs("ppnrp") = IIf(IsDBNull(DBReader.GetDecimal("ppnrp")), 0, DBReader.GetDecimal("ppnrp"))
-                    Tbrs("discrp") = IIf(IsDBNull(DBReader.GetDecimal("discrp")), 0, DBReader.GetDecimal("discrp"))
+                    Tbrs("ppnrp") = IIf(IsDBNull(DBReader("ppnrp")), 0, DBReader("ppnrp"))
+                    Tbrs("discrp") = IIf(IsDBNull(DBReader("discrp")), 0, DBReader("discrp"))
                     Tbrs("dc") = IIf(IsDBNull(DBReader("dc")), 0, DBReader("dc"))
                     Tbrs("dcrp1") = Tbrs("discrp")
                     DTSM.Rows.Add(Tbrs)
