@@ -167,10 +167,10 @@ Public Class FrmSMPrint
                 MyRow("KODESUPP") = IIf(IsDBNull(MyReader("KODESUPP")), "", MyReader("KODESUPP"))
                 MyRow("KODEBRG") = IIf(IsDBNull(MyReader("KODEBRG")), "", MyReader("KODEBRG"))
                 MyRow("NAMABRG") = IIf(IsDBNull(MyReader("NAMABRG")), "", MyReader("NAMABRG"))
-                MyRow("UNIT") = IIf(IsDBNull(MyReader.GetDecimal("UNIT")), 0, MyReader.GetDecimal("UNIT"))
+                MyRow("UNIT") = IIf(IsDBNull(MyReader("UNIT")), 0, MyReader("UNIT"))
 
                 MyRow("SATUAN") = IIf(IsDBNull(MyReader("SATUAN")), "", MyReader("SATUAN"))
-                MyRow("ZAT2") = IIf(IsDBNull(MyReader.GetDecimal("ZAT2")), 0, MyReader.GetDecimal("ZAT2"))
+                MyRow("ZAT2") = IIf(IsDBNull(MyReader("ZAT2")), 0, MyReader("ZAT2"))
                 MyRow("NOBRG") = IIf(IsDBNull(MyReader("NOBRG")), "", MyReader("NOBRG"))
                 MyRow("KET") = IIf(IsDBNull(MyReader("KET")), "", MyReader("KET"))
                 MyRow("TGLIN") = IIf(IsDBNull(MyReader("TGLIN")), "", MyReader("TGLIN"))
