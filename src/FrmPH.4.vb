@@ -106,8 +106,8 @@ Partial Public Class FrmPH
                     DtRow("Barang") = IIf(IsDBNull(myReader("Barang")) = True, "", myReader("Barang"))
                     DtRow("Mesin") = IIf(IsDBNull(myReader("Mesin")) = True, "", myReader("Mesin"))
                     DtRow("Colli") = IIf(IsDBNull(myReader("Colli")) = True, "", myReader("Colli"))
-                    DtRow("Jumlah") = IIf(IsDBNull(myReader.GetDecimal("Total")) = True, 0, myReader.GetDecimal("Total"))
-                    DtRow("Jumlah_b") = IIf(IsDBNull(myReader.GetDecimal("Jumlah")) = True, 0, myReader.GetDecimal("Jumlah"))
+                    DtRow("Jumlah") = IIf(IsDBNull(myReader("Total")) = True, 0, myReader("Total"))
+                    DtRow("Jumlah_b") = IIf(IsDBNull(myReader("Jumlah")) = True, 0, myReader("Jumlah"))
                     DtRow("Reject") = IIf(IsDBNull(myReader("Reject")) = True, "", myReader("Reject"))
                     DtRow("Satuan") = IIf(IsDBNull(myReader("Satuan")) = True, "", myReader("Satuan"))
                     ' These indexes follow DTPH's column order, so adding or reordering its
@@ -120,8 +120,8 @@ Partial Public Class FrmPH
                     DtRow(13) = DtRow(19)
                     DtRow(18) = 0
                     DtRow(19) = 0
-                    DtRow(20) = IIf(IsDBNull(myReader.GetDecimal("Stoptime")) = True, 0, myReader.GetDecimal("Stoptime"))
-                    DtRow(21) = IIf(IsDBNull(myReader.GetDecimal("Cuci_Mesin")) = True, 0, myReader.GetDecimal("Cuci_Mesin"))
+                    DtRow(20) = IIf(IsDBNull(myReader("Stoptime")) = True, 0, myReader("Stoptime"))
+                    DtRow(21) = IIf(IsDBNull(myReader("Cuci_Mesin")) = True, 0, myReader("Cuci_Mesin"))
                     DtRow(22) = IIf(IsDBNull(myReader("Proses")) = True, 0, myReader("Proses"))
                     DtRow(23) = DtRow(22)
                     DTPH.Rows.Add(DtRow)
