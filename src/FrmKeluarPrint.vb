@@ -194,13 +194,13 @@ Public Class FrmKeluarPrint
                 row("keter") = IIf(IsDBNull(rdr("keteranganp")) = True, "", rdr("keteranganp"))
                 row("Pemb") = IIf(IsDBNull(rdr("hargabel")) = True, "", rdr("hargabel"))
                 row("satuan") = IIf(IsDBNull(rdr("namasi")) = True, "", rdr("namasi"))
-                ' GetDecimal is used for price and quantity so that hj and jml receive numbers,
+                ' Price and quantity fall back to 0 so that hj and jml receive numbers,
                 ' while the other columns fall back to "".
-                row("hj") = IIf(IsDBNull(rdr.GetDecimal("hargala")), 0, rdr.GetDecimal("hargala"))
+                row("hj") = IIf(IsDBNull(rdr("hargala")), 0, rdr("hargala"))
                 row("sup") = IIf(IsDBNull(rdr("namasup")) = True, "", rdr("namasup"))
                 row("kdpemb") = IIf(IsDBNull(rdr("idbarangm")) = True, "", rdr("idbarangm"))
                 row("tgl") = IIf(IsDBNull(rdr("ketk")) = True, "", rdr("ketk"))
-                row("jml") = IIf(IsDBNull(rdr.GetDecimal("jumlahk")), 0, rdr.GetDecimal("jumlahk"))
+                row("jml") = IIf(IsDBNull(rdr("jumlahk")), 0, rdr("jumlahk"))
                 row("harga") = IIf(IsDBNull(rdr("hargasatuank")) = True, "", rdr("hargasatuank"))
                 DSWH1.Tables("V_Laporan").Rows.Add(row)
             End While
@@ -275,11 +275,11 @@ Public Class FrmKeluarPrint
                 ' null field becomes an empty segment, and the separators stay.
                 row("pemb") = nopol & " / " & hp & " / " & supir
                 row("satuan") = IIf(IsDBNull(rdr("namasi")) = True, "", rdr("namasi"))
-                row("hj") = IIf(IsDBNull(rdr.GetDecimal("hargala")), 0, rdr.GetDecimal("hargala"))
+                row("hj") = IIf(IsDBNull(rdr("hargala")), 0, rdr("hargala"))
                 row("s1") = ""
                 row("kdpemb") = IIf(IsDBNull(rdr("idbarangk")) = True, "", rdr("idbarangk"))
                 row("tgl") = IIf(IsDBNull(rdr("ketk")) = True, "", rdr("ketk"))
-                row("jml") = IIf(IsDBNull(rdr.GetDecimal("jumlahk")), 0, rdr.GetDecimal("jumlahk"))
+                row("jml") = IIf(IsDBNull(rdr("jumlahk")), 0, rdr("jumlahk"))
                 row("harga") = IIf(IsDBNull(rdr("hargasatuank")) = True, "", rdr("hargasatuank"))
                 ' si falls back to 0, while satuan and the other text columns fall back to "".
                 row("si") = IIf(IsDBNull(rdr("kodei")), 0, rdr("kodei"))
