@@ -30,6 +30,9 @@ Namespace Infragistics.Win.UltraWinGrid
         Private _inCurrentCellChanged As Boolean
         Private ReadOnly _valueListMenu As New WF.ContextMenuStrip()
         Private _valueListCell As UltraGridCell
+        Private _exitingEdit As Boolean
+        Private _keepCell As UltraGridCell
+        Private _keepValue As Object
 
         Public Event CellChange As EventHandler(Of CellEventArgs)
         Public Event AfterCellListCloseUp As EventHandler(Of CellEventArgs)
@@ -39,6 +42,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Event AfterCellActivate As EventHandler
         Public Event InitializeRow As EventHandler(Of InitializeRowEventArgs)
         Public Event DoubleClickRow As EventHandler(Of DoubleClickRowEventArgs)
+        Public Event BeforeExitEditMode As EventHandler(Of CancelEventArgs)
 
         Public Sub New()
             _layout = New UltraGridLayout(Me)
@@ -72,6 +76,8 @@ Namespace Infragistics.Win.UltraWinGrid
             AddHandler _dgv.CellFormatting, AddressOf OnDgvCellFormatting
             AddHandler _dgv.CellParsing, AddressOf OnDgvCellParsing
             AddHandler _dgv.CellValueChanged, AddressOf OnDgvCellValueChanged
+            AddHandler _dgv.CellValidating, AddressOf OnDgvCellValidating
+            AddHandler _dgv.CellEndEdit, AddressOf OnDgvCellEndEdit
             AddHandler _dgv.KeyDown, AddressOf OnDgvKeyDown
             AddHandler _dgv.KeyUp, Sub(s, e) OnKeyUp(e)
             AddHandler _dgv.KeyPress, Sub(s, e) OnKeyPress(e)
@@ -593,6 +599,46 @@ Namespace Infragistics.Win.UltraWinGrid
 
         ''' <summary>True while the grid itself corrects a committed value (no further edit ending then).</summary>
         Friend Property InValueChanged As Boolean
+
+        ''' <summary>Raises BeforeExitEditMode when the cell being typed in is about to leave edit mode (another
+        ''' cell made current, EndEdit); Cancel keeps the cell in edit mode with its text.</summary>
+        Private Sub OnDgvCellValidating(sender As Object, e As WF.DataGridViewCellValidatingEventArgs)
+            If _exitingEdit OrElse Not _dgv.IsCurrentCellInEditMode Then Return
+            Dim args As New CancelEventArgs()
+            _exitingEdit = True
+            Try
+                RaiseEvent BeforeExitEditMode(Me, args)
+            Finally
+                _exitingEdit = False
+            End Try
+            e.Cancel = args.Cancel
+            If e.Cancel Then _keepCell = Nothing
+        End Sub
+
+        ''' <summary>True while BeforeExitEditMode runs: a value given then to the cell being left is kept
+        ''' for it, where the DataGridView would write the typed text over it on leaving edit mode.</summary>
+        Friend ReadOnly Property ExitingEdit As Boolean
+            Get
+                Return _exitingEdit
+            End Get
+        End Property
+
+        Friend Sub KeepAfterEdit(cell As UltraGridCell, value As Object)
+            _keepCell = cell
+            _keepValue = value
+        End Sub
+
+        Private Sub OnDgvCellEndEdit(sender As Object, e As WF.DataGridViewCellEventArgs)
+            Dim cell = _keepCell
+            If cell Is Nothing Then Return
+            _keepCell = Nothing
+            InValueChanged = True
+            Try
+                cell.Value = _keepValue
+            Finally
+                InValueChanged = False
+            End Try
+        End Sub
 
         ''' <summary>The drop-down of the active cell's value list (its items are the list's rows).</summary>
         Public ReadOnly Property ValueListMenu As WF.ContextMenuStrip

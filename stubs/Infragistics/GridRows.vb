@@ -344,7 +344,11 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
             Set(value As Object)
                 If value Is Nothing Then value = DBNull.Value
-                If IsBeingEdited AndAlso Not _row.Grid.InValueChanged Then _row.Grid.DataGridView.EndEdit()
+                If IsBeingEdited AndAlso _row.Grid.ExitingEdit Then
+                    _row.Grid.KeepAfterEdit(Me, value)
+                ElseIf IsBeingEdited AndAlso Not _row.Grid.InValueChanged Then
+                    _row.Grid.DataGridView.EndEdit()
+                End If
                 Dim old = Me.Value
                 If Not _changed AndAlso Not Object.Equals(old, value) Then
                     _original = old
