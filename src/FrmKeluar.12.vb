@@ -115,12 +115,12 @@ Partial Public Class FrmKeluar
             Case "nama"
               Dim NilSave As String
               If GridKeluar.ActiveCell.Text.Trim <> "" Then
-                NilSave = GridKeluar.ActiveRow.Cells(7).Text
+                NilSave = CStr(GridKeluar.ActiveRow.Index + 1)
                 Dim BolSave As Boolean = 0
                 Dim klsBro As String = GridKeluar.ActiveRow.Cells(1).Text
                 Dim nTmp As String = GridKeluar.ActiveRow.Cells(3).Text
-                For i As Integer = 1 To GridKeluar.Rows.Count - 1
-                  If CStr(i + 1) <> NilSave And klsBro = GridKeluar.Rows(i).Cells(3).Text.Trim And GridKeluar.ActiveRow.Cells(2).Text.Trim = GridKeluar.Rows(i).Cells(2).Text.Trim And nTmp = GridKeluar.Rows(i).Cells(2).Text Then
+                For i As Integer = 0 To GridKeluar.Rows.Count - 1
+                  If CStr(i + 1) <> NilSave And klsBro = GridKeluar.Rows(i).Cells(1).Text.Trim And GridKeluar.ActiveRow.Cells(2).Text.Trim = GridKeluar.Rows(i).Cells(2).Text.Trim And nTmp = GridKeluar.Rows(i).Cells(3).Text Then
                     BolSave = True
                     NilSave = i + 1
                     Exit For
