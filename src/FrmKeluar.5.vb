@@ -41,6 +41,7 @@ TryAgain:
                 ' This case uses FrmBrowse1 and checks only SearchCode, not BrowseDipilih as the
                 ' other cases do.
                 If SearchCode <> "" Then myvar2 = SearchCode
+                disp.Dispose()
                 GoTo tutupbrw1
             Case "belanja"
                 Status = "0"
@@ -148,6 +149,7 @@ FilluserRelated2:
                 End If
                 disp.ShowDialog()
                 If SearchCode <> "" And BrowseDipilih = True Then myvar2 = SearchCode
+                disp.Dispose()
                 GoTo tutupbrw1
             Case "barang"
                 Status = "0"
@@ -232,6 +234,7 @@ FilluserRelated3:
                         GridKeluar.ActiveRow.Cells("Pcs").Value = GridKeluar.ActiveRow.Cells("Stock_Bahan").Value / GridKeluar.ActiveRow.Cells("Satuan_std").Value
                     End If
                 End If
+                disp.Dispose()
                 GoTo tutupbrw1
             Case "barangall"
                 Status = "0"
@@ -306,6 +309,7 @@ FilluserRelated4:
                         GridKeluar.ActiveRow.Cells("Pcs").Value = GridKeluar.ActiveRow.Cells("Stock_Bahan").Value / GridKeluar.ActiveRow.Cells("Satuan_std").Value
                     End If
                 End If
+                disp.Dispose()
                 GoTo tutupbrw1
             ' Lists stock ordered by warehouse and then by stock, both descending.
             Case "bukabln"
@@ -362,6 +366,7 @@ FilluserRelated5:
                     myvar2 = SearchCode
                     TBoxPO.Text = CBarang
                 End If
+                disp.Dispose()
                 GoTo tutupbrw1
             ' Both keys list POs for the item in the active GridKeluar row. "po" keeps only rows
             ' with statustransaksi 0 and sorts newest first. "pobarang" keeps every status and
@@ -447,6 +452,7 @@ FilluserRelated6:
                 End If
                 disp.ShowDialog()
                 If SearchCode <> "" And BrowseDipilih = True Then myvar2 = SearchCode
+                disp.Dispose()
                 GoTo tutupbrw1
             ' Lists all POs still at statustransaksi 0 across all items, newest PO number first.
             ' The inner join drops POs whose supplier has no match in tbsupplier.
@@ -514,9 +520,11 @@ FilluserRelated7:
                 ' No selection is read back after this dialog, so the function returns myvar2 as
                 ' it was passed in.
                 disp.ShowDialog()
+                disp.Dispose()
                 GoTo tutupbrw1
         End Select
 tutupbrw1:
+        ds.Dispose()
         ' Returns either the code the user confirmed or the text passed in.
         FBrw = myvar2
     End Function
