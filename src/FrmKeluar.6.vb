@@ -24,6 +24,7 @@ Partial Public Class FrmKeluar
     End Class
     Private Sub subSimpan(ByVal fStatus As String)
         Me.Cursor = Cursors.WaitCursor
+        Try
         Dim intValid As Boolean = CInt(enumValid.Valid)
         GridKeluar.UpdateData()
         Dim strTgl, fkdBrg, fJenis, fTabel, fPeriod As String
@@ -354,6 +355,9 @@ Partial Public Class FrmKeluar
             Me.Cursor = Cursors.Default
             PClear()
         End If
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Shared Function EscapeCell(ByVal value As Object) As String
