@@ -99,10 +99,10 @@ Partial Public Class FrmKeluar
                     userrow("nmr") = IIf(IsDBNull(dr.Item("nmr")), "", dr.Item("nmr"))
                     userrow("kdbrg") = IIf(IsDBNull(dr.Item("kdbrg")), "", dr.Item("kdbrg"))
                     userrow("nmbrg") = IIf(IsDBNull(dr.Item("nmbrg")), "", dr.Item("nmbrg"))
-                    userrow("qty") = IIf(IsDBNull(dr.GetDecimal("qty")), 0, dr.GetDecimal("qty"))
+                    userrow("qty") = IIf(IsDBNull(dr.Item("qty")), 0, dr.Item("qty"))
                     userrow("harga") = IIf(IsDBNull(dr.GetDecimal("harga")), 0, dr.GetDecimal("harga"))
                     userrow("nmsat") = IIf(IsDBNull(dr.Item("nmsat")), "", dr.Item("nmsat"))
-                    userrow("qout") = IIf(IsDBNull(dr.GetDecimal("qty")), 0, dr.GetDecimal("qty"))
+                    userrow("qout") = IIf(IsDBNull(dr.Item("qty")), 0, dr.Item("qty"))
                     ' Working quantities start as copies of qty; qty1 and qty0 may be replaced by
                     ' the matching below.
                     userrow("qxout") = userrow("qty")
@@ -134,7 +134,7 @@ Partial Public Class FrmKeluar
                     Do While dr.Read
                         Dim kdbrg As String = IIf(IsDBNull(dr.Item("nmr")), "", dr.Item("nmr"))
                         Dim nmbrg As String = IIf(IsDBNull(dr.Item("nmbrg")), "", dr.Item("nmbrg"))
-                        Dim qty3 As Decimal = IIf(IsDBNull(dr.GetDecimal("qty")), 0, dr.GetDecimal("qty"))
+                        Dim qty3 As Decimal = IIf(IsDBNull(dr.Item("qty")), 0, dr.Item("qty"))
                         ' The value is converted to Integer, so a fractional harga_r is rounded.
                         Dim harga As Integer = IIf(IsDBNull(dr.Item("harga_r")), 0, dr.Item("harga_r"))
 
