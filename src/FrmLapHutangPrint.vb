@@ -122,7 +122,7 @@ Public Class FrmLapHutangPrint
         V_CConn = KP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim Xsup As String = ""
-        If CBoSup.Text.Trim <> "" Then
+        If CBoSup.Text.Trim <> "" AndAlso CBoSup.ActiveRow IsNot Nothing Then
             ' The filter uses the code from the active row's second column, not the displayed
             ' text.
             Xsup = CBoSup.ActiveRow.Cells(1).Text.Trim
@@ -271,7 +271,7 @@ Public Class FrmLapHutangPrint
         V_CConn = KP.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         Dim Xsup As String = ""
-        If CBoSup.Text.Trim <> "" Then
+        If CBoSup.Text.Trim <> "" AndAlso CBoSup.ActiveRow IsNot Nothing Then
             Xsup = CBoSup.ActiveRow.Cells(1).Text.Trim
         End If
 
@@ -424,7 +424,7 @@ Public Class FrmLapHutangPrint
 
         Dim xsup As String = ""
         xsup = ""
-        If CBoSup.Text.Trim <> "" Then
+        If CBoSup.Text.Trim <> "" AndAlso CBoSup.ActiveRow IsNot Nothing Then
             xsup = CBoSup.ActiveRow.Cells(1).Text.Trim
         End If
 
