@@ -107,7 +107,7 @@ Public Class FrmLapOutSPembelianPrint
 
         ' An empty combo text means all suppliers. Otherwise the code comes from column 0 (KD_Sup)
         ' of the active row.
-        If CBoSup.Text.Trim <> "" Then
+        If CBoSup.Text.Trim <> "" AndAlso CBoSup.ActiveRow IsNot Nothing Then
             Kd_Sup = CBoSup.ActiveRow.Cells(0).Text.Trim
         End If
 
