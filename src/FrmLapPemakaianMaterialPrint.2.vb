@@ -21,7 +21,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
         MyConG = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
         sMesinCode = ""
-        If CBoLok.Text.Trim <> "" Then
+        If CBoLok.Text.Trim <> "" AndAlso CBoLok.ActiveRow IsNot Nothing Then
             sMesinCode = CBoLok.ActiveRow.Cells("K").Text.Trim
         End If
 

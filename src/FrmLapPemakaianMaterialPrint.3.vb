@@ -14,7 +14,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
 
 
         cn = Con.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-        If Not CBoLok.Text.Trim = "" Then
+        If Not CBoLok.Text.Trim = "" AndAlso CBoLok.ActiveRow IsNot Nothing Then
             Dim sLok As String = CBoLok.ActiveRow.Cells(CCNamaLokasi).Text.Trim
         End If
         Dim dsLap As New DSLapProduksi
