@@ -106,7 +106,7 @@ Public Class FrmLapPiutangPrint
         Dim XCus As String = ""
         ' The code comes from the Code column (index 1) of the active row, and only when the combo
         ' shows some text.
-        If CBoCus.Text.Trim <> "" Then
+        If CBoCus.Text.Trim <> "" AndAlso CBoCus.ActiveRow IsNot Nothing Then
             XCus = CBoCus.ActiveRow.Cells(1).Text.Trim
         End If
         Dim dscnw As New DSLapPenjualan
@@ -204,7 +204,7 @@ Public Class FrmLapPiutangPrint
         C2cls = C0ClsFun.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim XMatchingNo As String = ""
         Dim XCus As String = ""
-        If CBoCus.Text.Trim <> "" Then
+        If CBoCus.Text.Trim <> "" AndAlso CBoCus.ActiveRow IsNot Nothing Then
             XCus = CBoCus.ActiveRow.Cells(1).Text.Trim
         End If
         Dim dscnw As New DSLapPenjualan
