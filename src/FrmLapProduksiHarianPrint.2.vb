@@ -18,7 +18,7 @@ Partial Public Class FrmLapProduksiHarianPrint
 
         Dim FltLokasiID As String = ""
         ' The location filter uses the lok_id cell of the active row, not the displayed text.
-        If CBoLok.Text.Trim <> "" Then FltLokasiID = CBoLok.ActiveRow.Cells("lok_id").Text.Trim
+        If CBoLok.Text.Trim <> "" AndAlso CBoLok.ActiveRow IsNot Nothing Then FltLokasiID = CBoLok.ActiveRow.Cells("lok_id").Text.Trim
         Dim DSR As New DSLapProduksi
         Dim DR As MySqlDataReader
 

@@ -16,7 +16,7 @@ Partial Public Class FrmLapProduksiHarianPrint
         Dim debitt As String = ClsTra.F_formcode(SaCore)
 
         MysqlConn = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-        If Not CBoLok.Text.Trim = "" Then
+        If Not CBoLok.Text.Trim = "" AndAlso CBoLok.ActiveRow IsNot Nothing Then
             Dim lokstr As String = CBoLok.ActiveRow.Cells(C_LokasiCORE).Text.Trim
         End If
         Dim ds As New DSLapProduksi
