@@ -81,7 +81,7 @@ Public Class FrmLapReturPembelianPrint
         Dim Strq2 As String = ""
         Dim Kd As String = ""
 
-        If CBoSup.Text.Trim <> "" Then
+        If CBoSup.Text.Trim <> "" AndAlso CBoSup.ActiveRow IsNot Nothing Then
             Kd = CBoSup.ActiveRow.Cells(0).Text.Trim
         End If
 
