@@ -122,7 +122,7 @@ Public Class FrmLapSJPrint
         ' Empty combo text means all customers. Otherwise cell 0 of the active row is the Kode
         ' column loaded in Load.
         If CBoCus.Text.Trim = "" Then
-        Else
+        ElseIf CBoCus.ActiveRow IsNot Nothing Then
             C39 = CBoCus.ActiveRow.Cells(0).Text.Trim
         End If
 
