@@ -135,7 +135,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
                         my_row = baris_row
                         ' Accumulates into the existing total. For example, berat 12.5 plus a pass
                         ' total of 3 gives 15.5.
-                        my_row.Item("berat") += IIf(IsDBNull(dr.GetDecimal("hslBom")), 0, dr.GetDecimal("hslBom"))
+                        my_row.Item("berat") += IIf(IsDBNull(dr("hslBom")), 0, dr("hslBom"))
 
                         blnFound = True
                         Exit For
@@ -152,7 +152,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
                         r_baru("nama_notrans") = dr("nm_brg")
                         r_baru("nama_pemasok") = IIf(IsDBNull(dr("nama_lokasi")), "", dr("nama_lokasi"))
                         r_baru("kategori") = dr("satuan")
-                        r_baru("berat") = IIf(IsDBNull(dr.GetDecimal("hslBom")), 0, dr.GetDecimal("hslBom"))
+                        r_baru("berat") = IIf(IsDBNull(dr("hslBom")), 0, dr("hslBom"))
                         r_baru("flag") = "CLOSE"
                         r_baru("no_label") = IIf(IsDBNull(dr("no_label")), "", dr("no_label"))
 
@@ -201,7 +201,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
                     Rows = dsLap.Tables("TABEL2").Select("KODE_NOTRANS = '" & KdNoTrans.Replace("'", "''") & "'", "")
                     For Each baris_row In Rows
                         my_row = baris_row
-                        my_row.Item("berat") += IIf(IsDBNull(dr.GetDecimal("hslBom")), 0, dr.GetDecimal("hslBom"))
+                        my_row.Item("berat") += IIf(IsDBNull(dr("hslBom")), 0, dr("hslBom"))
 
                         blnFound = True
                         Exit For
@@ -216,7 +216,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
                         r_baru("nama_notrans") = dr("nm_brg")
                         r_baru("nama_pemasok") = IIf(IsDBNull(dr("nama_lokasi")), "", dr("nama_lokasi"))
                         r_baru("kategori") = dr("satuan")
-                        r_baru("berat") = IIf(IsDBNull(dr.GetDecimal("hslBom")), 0, dr.GetDecimal("hslBom"))
+                        r_baru("berat") = IIf(IsDBNull(dr("hslBom")), 0, dr("hslBom"))
                         r_baru("flag") = "CLOSE"
                         r_baru("no_label") = IIf(IsDBNull(dr("no_label")), "", dr("no_label"))
 
