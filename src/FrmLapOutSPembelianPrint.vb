@@ -88,9 +88,9 @@ Public Class FrmLapOutSPembelianPrint
     Private Sub BtnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPreview.Click
 
         ' The dates are compared as "yyyy-MM-dd" strings, whose text order matches date order, so
-        ' "2014-01-05" > "2013-12-31" holds. The check also runs in single-date mode, where Dtp2
-        ' is hidden.
-        If Dtp1.Value.ToString("yyyy-MM-dd") > Dtp2.Value.ToString("yyyy-MM-dd") Then
+        ' "2014-01-05" > "2013-12-31" holds. The check runs only in period mode, because Dtp2 is
+        ' hidden in single-date mode.
+        If RBtn1.Checked AndAlso Dtp1.Value.ToString("yyyy-MM-dd") > Dtp2.Value.ToString("yyyy-MM-dd") Then
             Me.ErrProv.SetError(Dtp1, "Tanggal Pertama tdk boleh lebih besar")
             Dtp1.Focus()
             Exit Sub
