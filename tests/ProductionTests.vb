@@ -371,6 +371,25 @@ Public Class ProductionTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub GoodsOutLineRecomputesItsBaseQuantityWhenTheTypedCellIsLeft()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmKeluar)(main)
+                ' A line in a unit other than its base unit: 3 DUS of 12 PCS.
+                Dim r = frm.DTKeluar.NewRow
+                r(4) = 0 : r(7) = 0 : r(10) = 0
+                r("banyak") = 3 : r("faktor") = 12 : r("unit") = "DUS" : r("unitasli") = "PCS"
+                frm.DTKeluar.Rows.Add(r)
+                frm.GridKeluar.Rows(0).Cells(7).Activate()
+                frm.GridKeluar.DataGridView.BeginEdit(True)
+                PressGridKeys(frm.GridKeluar, "5")
+                frm.GridKeluar.Rows(0).Cells(8).Activate()
+                Assert.Equal("5", r(7).ToString)
+                Assert.Equal(0.25D, CDec(r("banyakasli")))
+                frm.Close()
+            End Sub)
+    End Sub
+
     ' ---------------------------------------------------------------- FrmKeluarPrint
 
     Private Shared Sub SeedGoodsOut()

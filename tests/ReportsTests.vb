@@ -82,6 +82,34 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub PembelianListsALineWithoutQuantityAndTheDocumentsAfterIt()
+        Sql("INSERT INTO trseftop (STPICD, PrshCd, STPDocDate, ERPNo, STPDocNo, referenceno) VALUES ('T6P0', '1', '2024-03-04', 'T6S1', 'D0', 'N0'), ('T6P1', '1', '2024-03-05', 'T6S1', 'D1', 'N1');" &
+            "INSERT INTO trseftopd (STPICD, itmcd, itmdsc, uom, qty, qty2, itmdisc, itmprice, itmppn) VALUES ('T6P0', 'I0', 'Barang Nol', 'PCS', NULL, NULL, 0, 1000, 0), ('T6P1', 'I1', 'Barang A', 'PCS', 2, 0, 0, 1000, 0)")
+        Dim f = Open(Of FrmLapPembelianPrint)()
+        Run(Sub()
+                f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
+                f.BtnPreview.PerformClick()
+                Dim rows = ReportTable(f.CRptV, "DTLapPembelian").Rows.Cast(Of DataRow).ToList
+                Assert.Equal(0D, CDec(rows.Single(Function(r) r("Kd") = "T6P0")("Qty")))
+                Assert.Equal(2000D, CDec(rows.Single(Function(r) r("Kd") = "T6P1")("Jml")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PembelianWithASupplierTextMatchingNoRowListsEverySupplier()
+        Sql("INSERT INTO trseftop (STPICD, PrshCd, STPDocDate, ERPNo, STPDocNo, referenceno) VALUES ('T6P1', '1', '2024-03-05', 'T6S1', 'D1', 'N1');" &
+            "INSERT INTO trseftopd (STPICD, itmcd, itmdsc, uom, qty, qty2, itmdisc, itmprice, itmppn) VALUES ('T6P1', 'I1', 'Barang A', 'PCS', 2, 0, 0, 1000, 0)")
+        Dim f = Open(Of FrmLapPembelianPrint)()
+        Run(Sub()
+                f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
+                f.CBoSup.Text = "T6 tidak ada"
+                f.BtnPreview.PerformClick()
+                Assert.Single(Baris(f.CRptV, "DTLapPembelian", "Kd", "T6P1"))
+                Assert.Equal(Cursors.Default, f.Cursor)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PembelianRefusesAStartDateAfterTheEndDate()
         Dim f = Open(Of FrmLapPembelianPrint)()
         Run(Sub()
@@ -227,6 +255,23 @@ Public Class ReportsTests
                 f.BtnPreview.PerformClick()
                 Assert.IsType(Of RptFrmLapPenjualanO)(f.CRptV.ReportSource)
                 Assert.Equal(1, Baris(f.CRptV, "TDSLapPenjualan", "No", "T36L").Length)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PenjualanRekapTakesADayAfterTheHiddenEndDate()
+        Sql("INSERT INTO salesm (Nama, No_VC) VALUES ('T36 Voucher', 'T36LV');" &
+            "INSERT INTO salesd (No, F_Cust, Tgl, Kd_B, Merk, VC, M_modal, HJ, Kode) VALUES ('T36LN1', 'T36LC', '2024-03-05', 'T36LB1', 'Merk A', 'T36LV', 'T', 1000, 'K1');" &
+            "INSERT INTO salesdd (No, Kd_B, f_Cust, QPC, QDOS, No_Faktur) VALUES ('T36LN1', 'T36LB1', 'T36LC', 2, 0, 'F1')")
+        Dim f = Open(Of FrmLapPenjualanPrint)()
+        Run(Sub()
+                f.Dtp2.Value = #3/1/2024#
+                f.RBtn2.Checked = True
+                f.Dtp1.Value = #3/5/2024#
+                f.BtnPreview.PerformClick()
+                Assert.Equal("", f.ErrProv.GetError(f.Dtp1))
+                Assert.Single(Baris(f.CRptV, "TDSLapPenjualan", "No", "T36LN1"))
+                Assert.Equal("05-Mar-2024 s/d 05-Mar-2024", ReportDocumentOf(f.CRptV).ParameterValues("Periode"))
             End Sub)
     End Sub
 
