@@ -397,10 +397,10 @@ Public Class ReportsTests
         Run(Sub()
                 f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
                 f.BtnPreview.PerformClick()
-                Assert.Equal(8D, CDec(ReportTable(f.CRptV, "tbl_data").Rows(0)("Jumlah")))
+                Assert.Equal({3D, 5D}, ReportTable(f.CRptV, "tbl_data").Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Jumlah"))).OrderBy(Function(x) x).ToArray)
                 f.ChkBoxOutstanding.Checked = True
                 f.BtnPreview.PerformClick()
-                Assert.Equal(5D, CDec(ReportTable(f.CRptV, "tbl_data").Rows(0)("Jumlah")))
+                Assert.Equal(5D, CDec(ReportTable(f.CRptV, "tbl_data").Rows.Cast(Of DataRow).Single()("Jumlah")))
             End Sub)
     End Sub
 
