@@ -241,8 +241,8 @@ Partial Public Class FrmClosing
             Do While ReadPeriod.Read
                 Dim oRow As DataRow
                 oRow = DtPeriod.NewRow
-                oRow(0) = IIf(IsDBNull(ReadPeriod.GetInt32("Periode")) = True, 0, ReadPeriod.GetInt32("Periode"))
-                oRow(1) = IIf(IsDBNull(ReadPeriod.GetInt32("Jenis_Closing")) = True, 0, ReadPeriod.GetInt32("Jenis_Closing"))
+                oRow(0) = IIf(IsDBNull(ReadPeriod("Periode")) = True, 0, ReadPeriod("Periode"))
+                oRow(1) = IIf(IsDBNull(ReadPeriod("Jenis_Closing")) = True, 0, ReadPeriod("Jenis_Closing"))
                 tgl_awal = ReadPeriod("AwalPeriode")
                 tgl_akhir = ReadPeriod("AkhirPeriode")
                 oRow(2) = tgl_awal.Date
