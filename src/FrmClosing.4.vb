@@ -90,7 +90,7 @@ Partial Public Class FrmClosing
                 ' Rows are only added when no match exists, so there is at most one row per key,
                 ' and Exit For stops at that row.
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     ' SaldoAwal is recomputed after every addition, so it stays current without a
                     ' final pass. Example: Qty1 4 + 6 = 10 and Qty2 -3 with Qty3 0 gives SaldoAwal
                     ' 7.
@@ -107,7 +107,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgType") = KolNama2
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
-                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty2") = 0
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
@@ -138,7 +138,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -150,7 +150,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
@@ -175,7 +175,7 @@ Partial Public Class FrmClosing
                 KolQty1 = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                 BolDtGet = 0
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -187,7 +187,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgType") = KolNama2
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
-                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty2") = 0
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
@@ -213,7 +213,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -225,7 +225,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
@@ -252,7 +252,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -264,7 +264,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgType") = KolNama2
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
-                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty2") = 0
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
@@ -290,7 +290,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -302,7 +302,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
@@ -327,7 +327,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -339,7 +339,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgType") = KolNama2
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
-                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty2") = 0
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
@@ -365,7 +365,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -377,7 +377,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
@@ -407,7 +407,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -419,7 +419,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgType") = KolNama2
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
-                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty2") = 0
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
@@ -448,7 +448,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -460,7 +460,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
@@ -487,7 +487,7 @@ Partial Public Class FrmClosing
                 ' Every row in the table was created with StatusData 'AWAL', so the extra filter
                 ' term matches the same rows as the filters in sections 1 to 10.
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "' AND StatusData = 'AWAL'", "")
-                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -499,7 +499,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgType") = KolNama2
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
-                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty2") = 0
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
@@ -525,7 +525,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "' AND StatusData = 'AWAL'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -537,7 +537,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
@@ -562,7 +562,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "' AND StatusData = 'AWAL'", "")
-                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -574,7 +574,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgType") = KolNama2
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
-                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty2") = 0
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
@@ -600,7 +600,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "' AND StatusData = 'AWAL'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -612,7 +612,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
@@ -637,7 +637,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "' AND StatusData = 'AWAL'", "")
-                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -649,7 +649,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgType") = KolNama2
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
-                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty2") = 0
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
@@ -675,7 +675,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "' AND StatusData = 'AWAL'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -687,7 +687,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
@@ -715,7 +715,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "' AND StatusData = 'AWAL'", "")
-                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty1") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -727,7 +727,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgType") = KolNama2
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
-                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty1") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty2") = 0
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
@@ -755,7 +755,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "' AND StatusData = 'AWAL'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -767,7 +767,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
@@ -794,7 +794,7 @@ Partial Public Class FrmClosing
                 BolDtGet = 0
 
                 For Each dtRow In CrReport.Tables("DtLaporanGudang").Select("GdgCode = '" & KolGdg.Trim & "' AND BrgType='" & KolNama2.Trim & "' AND BrgCode ='" & KolBrg & "' AND BrgLocation = '" & KolNama & "' AND StatusData = 'AWAL'", "")
-                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow("Qty2") += IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow("SaldoAwal") = dtRow("Qty1") + dtRow("Qty2") - dtRow("Qty3")
                     BolDtGet = 1
                     Exit For
@@ -806,7 +806,7 @@ Partial Public Class FrmClosing
                     dtRow2("BrgCode") = KolBrg
                     dtRow2("BrgLocation") = KolNama
                     dtRow2("Qty1") = 0
-                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.GetDecimal("Qty")) = True, 0, SqCmd2.GetDecimal("Qty"))
+                    dtRow2("Qty2") = IIf(IsDBNull(SqCmd2.Item("Qty")) = True, 0, SqCmd2.Item("Qty"))
                     dtRow2("Qty3") = 0
                     dtRow2("SaldoAwal") = dtRow2("Qty1") + dtRow2("Qty2") - dtRow2("Qty3")
                     dtRow2("StatusData") = "AWAL"
