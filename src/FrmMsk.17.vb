@@ -93,7 +93,7 @@ Partial Public Class FrmMsk
                     ' Only the first matching row is updated. Exit For leaves any further matches
                     ' unchanged.
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd.GetDecimal("QTY_AWAL")), 0, objRd.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd("QTY_AWAL")), 0, objRd("QTY_AWAL"))
                         ' QTYAKHIR is recomputed from the running Jumlah. A row created by this
                         ' code holds the same first quantity in QTYAWAL and in Total, so those two
                         ' cancel. With QTYAWAL = Total = 36 and Jumlah = 20 after this add,
@@ -118,7 +118,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd("nameABREV")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd.GetDecimal("QTY_AWAL")), 0, objRd.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd("QTY_AWAL")), 0, objRd("QTY_AWAL"))
                         ' QTYAWAL copies the value just placed in NoBarcode, so both hold the
                         ' summed quantity.
                         nd("QTYAWAL") = nd("NoBarcode")
@@ -166,7 +166,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd1.GetDecimal("QTY_AWAL")), 0, objRd1.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd1("QTY_AWAL")), 0, objRd1("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -182,7 +182,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd1("nameABREV")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd1.GetDecimal("QTY_AWAL")), 0, objRd1.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd1("QTY_AWAL")), 0, objRd1("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd1("reinvsyb")
@@ -229,7 +229,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd2.GetDecimal("QTY_AWAL")), 0, objRd2.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd2("QTY_AWAL")), 0, objRd2("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -244,7 +244,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd2("nameABREV")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd2.GetDecimal("QTY_AWAL")), 0, objRd2.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd2("QTY_AWAL")), 0, objRd2("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd2("reinvsyb")
@@ -289,7 +289,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd3.GetDecimal("QTY_AWAL")), 0, objRd3.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd3("QTY_AWAL")), 0, objRd3("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -305,7 +305,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd3("nameABREV")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd3.GetDecimal("QTY_AWAL")), 0, objRd3.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd3("QTY_AWAL")), 0, objRd3("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd3("reinvsyb")
@@ -350,7 +350,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd4.GetDecimal("QTY_AWAL")), 0, objRd4.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd4("QTY_AWAL")), 0, objRd4("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -366,7 +366,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd4("nameABREV")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd4.GetDecimal("QTY_AWAL")), 0, objRd4.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd4("QTY_AWAL")), 0, objRd4("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd4("rereksyb")
@@ -415,7 +415,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd5.GetDecimal("QTY_AWAL")), 0, objRd5.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd5("QTY_AWAL")), 0, objRd5("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -432,7 +432,7 @@ Partial Public Class FrmMsk
                         ' For this source, nameABREV holds the MLOKASI location name.
                         nd("nameABREV") = objRd5("reoutnam")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd5.GetDecimal("QTY_AWAL")), 0, objRd5.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd5("QTY_AWAL")), 0, objRd5("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd5("RESYb")
@@ -478,7 +478,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd6.GetDecimal("QTY_AWAL")), 0, objRd6.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd6("QTY_AWAL")), 0, objRd6("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -494,7 +494,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd6("nameABREV")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd6.GetDecimal("QTY_AWAL")), 0, objRd6.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd6("QTY_AWAL")), 0, objRd6("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd6("reinvsyb")
@@ -539,7 +539,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd7.GetDecimal("QTY_AWAL")), 0, objRd7.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd7("QTY_AWAL")), 0, objRd7("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -555,7 +555,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd7("nameABREV")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd7.GetDecimal("QTY_AWAL")), 0, objRd7.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd7("QTY_AWAL")), 0, objRd7("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd7("reinvsyb")
@@ -599,7 +599,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd8.GetDecimal("QTY_AWAL")), 0, objRd8.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd8("QTY_AWAL")), 0, objRd8("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -615,7 +615,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd8("nameABREV")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd8.GetDecimal("QTY_AWAL")), 0, objRd8.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd8("QTY_AWAL")), 0, objRd8("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd8("reinvsyb")
@@ -663,7 +663,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd10.GetDecimal("QTY_AWAL")), 0, objRd10.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd10("QTY_AWAL")), 0, objRd10("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -681,7 +681,7 @@ Partial Public Class FrmMsk
                         ' holds the item code.
                         nd("nameABREV") = objRd10("ruseknm")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd10.GetDecimal("QTY_AWAL")), 0, objRd10.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd10("QTY_AWAL")), 0, objRd10("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd10("reffnmio")
@@ -729,7 +729,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd11.GetDecimal("QTY_AWAL")), 0, objRd11.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd11("QTY_AWAL")), 0, objRd11("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -745,7 +745,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd11("ruseknm")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd11.GetDecimal("QTY_AWAL")), 0, objRd11.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd11("QTY_AWAL")), 0, objRd11("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd11("reffnmio")
@@ -792,7 +792,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd12.GetDecimal("QTY_AWAL")), 0, objRd12.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd12("QTY_AWAL")), 0, objRd12("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -808,7 +808,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd12("ruseknm")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd12.GetDecimal("QTY_AWAL")), 0, objRd12.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd12("QTY_AWAL")), 0, objRd12("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd12("reffnmio")
@@ -855,7 +855,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd13.GetDecimal("QTY_AWAL")), 0, objRd13.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd13("QTY_AWAL")), 0, objRd13("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -871,7 +871,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd13("rerejknm")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd13.GetDecimal("QTY_AWAL")), 0, objRd13.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd13("QTY_AWAL")), 0, objRd13("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd13("reffnmio")
@@ -921,7 +921,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd14.GetDecimal("QTY_AWAL")), 0, objRd14.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd14("QTY_AWAL")), 0, objRd14("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -938,7 +938,7 @@ Partial Public Class FrmMsk
                         ' For issue rows, nameABREV holds reoutknm.
                         nd("nameABREV") = objRd14("reoutknm")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd14.GetDecimal("QTY_AWAL")), 0, objRd14.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd14("QTY_AWAL")), 0, objRd14("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd14("reoutvno")
@@ -985,7 +985,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd15.GetDecimal("QTY_AWAL")), 0, objRd15.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd15("QTY_AWAL")), 0, objRd15("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -1001,7 +1001,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd15("reoutknm")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd15.GetDecimal("QTY_AWAL")), 0, objRd15.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd15("QTY_AWAL")), 0, objRd15("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd15("reoutvno")
@@ -1047,7 +1047,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd16.GetDecimal("QTY_AWAL")), 0, objRd16.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd16("QTY_AWAL")), 0, objRd16("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -1063,7 +1063,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd16("reoutknm")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd16.GetDecimal("QTY_AWAL")), 0, objRd16.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd16("QTY_AWAL")), 0, objRd16("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd16("reoutvno")
@@ -1109,7 +1109,7 @@ Partial Public Class FrmMsk
                     view_det_PO1 = .Select("[No_SRD]='" & por_nomor.Trim & "' AND [MAK]='" & por_nomor2.Trim & "' AND [NoSigma]='" & por_asal.Replace("'", "''") & "'" & _
                                          " AND [No_SR]='" & kode_bpb & "'", "")
                     For x = 0 To view_det_PO1.Length - 1
-                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd17.GetDecimal("QTY_AWAL")), 0, objRd17.GetDecimal("QTY_AWAL"))
+                        view_det_PO1(x).Item("Jumlah") += IIf(IsDBNull(objRd17("QTY_AWAL")), 0, objRd17("QTY_AWAL"))
                         view_det_PO1(x).Item("QTYAKHIR") = view_det_PO1(x).Item("Jumlah") + view_det_PO1(x).Item("QTYAWAL") - view_det_PO1(x).Item("Total")
                         STOK_awal = True
                         Exit For
@@ -1125,7 +1125,7 @@ Partial Public Class FrmMsk
                         nd("NoSigma") = por_asal
                         nd("nameABREV") = objRd17("reoutknm")
                         nd("MAK") = por_nomor2
-                        nd("NoBarcode") = IIf(IsDBNull(objRd17.GetDecimal("QTY_AWAL")), 0, objRd17.GetDecimal("QTY_AWAL"))
+                        nd("NoBarcode") = IIf(IsDBNull(objRd17("QTY_AWAL")), 0, objRd17("QTY_AWAL"))
                         nd("QTYAWAL") = nd("NoBarcode")
                         nd("QTYAKHIR") = SQTY_AWAL
                         nd("No_SR") = objRd17("reoutvno")
