@@ -427,4 +427,21 @@ Public Class AdminTests
         Assert.Equal(5D, CDec(Sql("SELECT StockAwal FROM tb_closing_detail WHERE IDProduk = 'TP1'")))
         Assert.Equal(7D, CDec(Sql("SELECT HisQty FROM tbhistoribarang WHERE BrgCode = 'TA1' AND HisCode = 'ADJ'")))
     End Sub
+
+    <Fact>
+    Public Sub ClosingOpeningStockTakesALineWithoutQuantityAsZero()
+        Assert.True(Login())
+        Sql("DELETE FROM tbdetildo WHERE AcuanDcmNo IN ('TA2', 'TA3')")
+        Sql("INSERT INTO tbdetildo (DocNo, Dtdocdate, AcuanDcmNo, GdgCode, BrgCode, BrgLocation, DtlDOQty, DtlDiskon) VALUES (CONCAT('DO-', @p0, '-2'), '2000-01-01', 'TA2', 'TG', 'TB', 'TL', NULL, '0'), (CONCAT('DO-', @p0, '-3'), '2000-01-01', 'TA3', 'TG', 'TB', 'TL', 3, '0')", KodeCabang)
+        Sql("INSERT IGNORE INTO tbmasterbarang2 (BrgDocNo, BrgType) VALUES ('TB', 'T')")
+        Run(Sub()
+                Dim frm As New FrmClosing
+                frm.Show()
+                frm.Chk_Saldo_Awal("2000-01-02", "2000-01-02", New Date(1990, 1, 1))
+                frm.Close()
+            End Sub)
+        Sql("DELETE FROM tbdetildo WHERE AcuanDcmNo IN ('TA2', 'TA3')")
+        Assert.False(AnyMessageContains("Con Database Failed"), String.Join(" | ", Messages))
+        Assert.Equal(3D, CDec(Sql("SELECT HisQty FROM tbhistoribarang WHERE BrgCode = 'TA3' AND HisCode = 'ADJ' AND HisDate = '1990-01-01'")))
+    End Sub
 End Class
