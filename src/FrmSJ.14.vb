@@ -65,9 +65,9 @@ Partial Public Class FrmSJ
                         xID = IIf(IsDBNull(Dat("NID")), "", Dat("NID"))
                         param = IIf(IsDBNull(Dat("NKode")), "", Dat("NKode"))
                         ket = IIf(IsDBNull(Dat("Ket")), "", Dat("Ket"))
-                        Debet = IIf(IsDBNull(Dat.GetDecimal("NQty")), 0, Dat.GetDecimal("NQty"))
+                        Debet = IIf(IsDBNull(Dat("NQty")), 0, Dat("NQty"))
                         Kredit = IIf(IsDBNull(Dat("NSatuan")), "", Dat("NSatuan"))
-                        Kredit2 = IIf(IsDBNull(Dat.GetDecimal("NHargaJ")), 0, Dat.GetDecimal("NHargaJ"))
+                        Kredit2 = IIf(IsDBNull(Dat("NHargaJ")), 0, Dat("NHargaJ"))
                         IdBrg = IIf(IsDBNull(Dat("NPoint")), "", Dat("NPoint"))
                         MTra.StokUpd(KodeCabang, IdBrg, param, ket, Kredit, Kredit2, Debet)
                         ' Count is read before this row's three parameters are added, so each row
