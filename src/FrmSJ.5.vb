@@ -121,8 +121,8 @@ Partial Public Class FrmSJ
                     Dr2(1) = IIf(IsDBNull(dr("itemid")) = True, "", dr("itemid"))
                     Dr2(2) = IIf(IsDBNull(dr("itemname")) = True, "", dr("itemname"))
                     Dr2(3) = IIf(IsDBNull(dr("Unit")) = True, "", dr("Unit"))
-                    Dr2(4) = IIf(IsDBNull(dr.GetDecimal("Qty")) = True, 0, dr.GetDecimal("Qty"))
-                    Dr2(5) = IIf(IsDBNull(dr.GetDecimal("Price")) = True, 0, dr.GetDecimal("Price"))
+                    Dr2(4) = IIf(IsDBNull(dr("Qty")) = True, 0, dr("Qty"))
+                    Dr2(5) = IIf(IsDBNull(dr("Price")) = True, 0, dr("Price"))
                     Dr2(6) = IIf(IsDBNull(dr("Remark")) = True, 0, dr("Remark"))
                     Dr2(7) = IIf(IsDBNull(dr("BatchNo")) = True, 0, dr("BatchNo"))
                     Dr2(8) = Dr2(7)
@@ -133,7 +133,7 @@ Partial Public Class FrmSJ
                     Dr2(13) = IIf(IsDBNull(dr.GetDecimal("No")) = True, 0, dr.GetDecimal("No"))
                     Dr2(14) = 0
                     Dr2(15) = 0
-                    Dr2(16) = IIf(IsDBNull(dr.GetDecimal("TaxAmount")) = True, 0, dr.GetDecimal("TaxAmount"))
+                    Dr2(16) = IIf(IsDBNull(dr("TaxAmount")) = True, 0, dr("TaxAmount"))
                     Dr2(17) = IIf(IsDBNull(dr("Taxcode")) = True, 0, dr("Taxcode"))
                     Dr2(18) = Dr2(17)
                     Dr2(19) = IIf(IsDBNull(dr("sjd_discprc")) = True, 0, dr("sjd_discprc"))
@@ -153,7 +153,7 @@ Partial Public Class FrmSJ
                     Dr2(33) = Dr2(32)
                     Dr2(34) = IIf(IsDBNull(dr("sjd_price_total")) = True, 0, dr("sjd_price_total"))
                     Dr2(35) = Dr2(34)
-                    Dr2(36) = IIf(IsDBNull(dr.GetDecimal("sjd_price_satuan")) = True, 0, dr.GetDecimal("sjd_price_satuan"))
+                    Dr2(36) = IIf(IsDBNull(dr("sjd_price_satuan")) = True, 0, dr("sjd_price_satuan"))
 
                     DTSJ.Rows.Add(Dr2)
                 Loop
@@ -177,7 +177,7 @@ Partial Public Class FrmSJ
                 Do While dr.Read
 
                     itemid = IIf(IsDBNull(dr("ItemID")) = True, "", dr("ItemID"))
-                    qtysj = IIf(IsDBNull(dr.GetDecimal("Qty")) = True, 0, dr.GetDecimal("Qty"))
+                    qtysj = IIf(IsDBNull(dr("Qty")) = True, 0, dr("Qty"))
                     jumdtlsj = IIf(IsDBNull(dr("No")) = True, 0, dr("No"))
                     ' DTSJ holds the item in column 1 (TANGGAL) and sjd_row in column 13 (LOG_EDIT).
                     Dim drarr() As DataRow = DTSJ.Select("TANGGAL='" & itemid & "' and LOG_EDIT=" & CStr(jumdtlsj), "LOG_EDIT")
