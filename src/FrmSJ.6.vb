@@ -55,7 +55,7 @@ Partial Public Class FrmSJ
                 dr0 = cmd.ExecuteReader
 
                 Do While dr0.Read
-                    Dim MJBQTY As Decimal = IIf(IsDBNull(dr0.GetDecimal("MJBQTY")), 0, dr0.GetDecimal("MJBQTY"))
+                    Dim MJBQTY As Decimal = IIf(IsDBNull(dr0("MJBQTY")), 0, dr0("MJBQTY"))
                     MJBREPLACEDISC = IIf(IsDBNull(dr0("MJBDISCOUNT")), 0, dr0("MJBDISCOUNT"))
                     Dim MJBPPN As Decimal = IIf(IsDBNull(dr0("MJBPPN")), 0, dr0("MJBPPN"))
                     MPLPRICERETASLI = IIf(IsDBNull(dr0("MPLPRICERETASLI")), 0, dr0("MPLPRICERETASLI"))
