@@ -52,7 +52,7 @@ Partial Public Class FrmSJSet
                 drow("BRG_NAMA") = IIf(IsDBNull(dr("BRG_NAMA")) = True, "", dr("BRG_NAMA"))
                 drow("TRX_NO") = IIf(IsDBNull(dr("TRX_NO")) = True, "", dr("TRX_NO"))
                 drow("JUMLAH") = IIf(IsDBNull(dr.GetDecimal("JUMLAH")) = True, 0, dr.GetDecimal("JUMLAH"))
-                drow("Jumlah_Hrg") = IIf(IsDBNull(dr.GetDecimal("Jumlah_Hrg")) = True, 0, dr.GetDecimal("Jumlah_Hrg"))
+                drow("Jumlah_Hrg") = IIf(IsDBNull(dr("Jumlah_Hrg")) = True, 0, dr("Jumlah_Hrg"))
                 drow("DiskonJual") = IIf(IsDBNull(dr("DiskonJual")) = True, "", dr("DiskonJual"))
                 drow("KET") = IIf(IsDBNull(dr("KET")) = True, "", dr("KET"))
                 drow("JumlahBayar") = drow("Jumlah_Hrg")
