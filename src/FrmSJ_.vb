@@ -61,26 +61,26 @@ Partial Public Class FrmSJ
                 R("No") = ctr
                 R("JnSJ") = IIf(IsDBNull(Rdr_("JnSJ")), "", Rdr_("JnSJ"))
                 R("Jenis Harga") = IIf(IsDBNull(Rdr_("NMECO")), "", Rdr_("NMECO"))
-                R("Qty") = IIf(IsDBNull(Rdr_.GetDecimal("Qty")) = True, 0, Rdr_.GetDecimal("Qty"))
+                R("Qty") = IIf(IsDBNull(Rdr_("Qty")) = True, 0, Rdr_("Qty"))
                 R("CusTrNo") = IIf(IsDBNull(Rdr_("CusTrNo")), "", Rdr_("CusTrNo"))
                 R("Nama Kemasan") = IIf(IsDBNull(Rdr_("NMSTL")), "", Rdr_("NMSTL"))
                 R("PPN") = 0
-                decDisTot = IIf(IsDBNull(Rdr_.GetDecimal("DiscP")) = True, 0, Rdr_.GetDecimal("DiscP"))
-                R("Harga") = IIf(IsDBNull(Rdr_.GetDecimal("HrgTot")) = True, 0, Rdr_.GetDecimal("HrgTot"))
+                decDisTot = IIf(IsDBNull(Rdr_("DiscP")) = True, 0, Rdr_("DiscP"))
+                R("Harga") = IIf(IsDBNull(Rdr_("HrgTot")) = True, 0, Rdr_("HrgTot"))
                 ' %Diskon is only set when both values are above zero, which also avoids dividing
                 ' by zero. For example, Harga 200 and DiscP 10 give 20.
                 If decDisTot > 0 And R("Harga") > 0 Then
                     R("%Diskon") = R("Harga") / decDisTot
                 End If
-                R("Pdiskon") = IIf(IsDBNull(Rdr_.GetDecimal("HrgTotSJ")) = True, 0, Rdr_.GetDecimal("HrgTotSJ"))
-                R("PPNP") = IIf(IsDBNull(Rdr_.GetDecimal("PPNP")) = True, 0, Rdr_.GetDecimal("PPNP"))
+                R("Pdiskon") = IIf(IsDBNull(Rdr_("HrgTotSJ")) = True, 0, Rdr_("HrgTotSJ"))
+                R("PPNP") = IIf(IsDBNull(Rdr_("PPNP")) = True, 0, Rdr_("PPNP"))
                 R("Addr") = IIf(IsDBNull(Rdr_("Addr")) = True, 0, Rdr_("Addr"))
                 R("No Urut") = ctr
                 strAddr = IIf(IsDBNull(Rdr_("AddrName")) = True, "", Rdr_("AddrName"))
                 ' These are header columns repeated on every item row, so the values from the last
                 ' row are the ones kept.
-                decTot = IIf(IsDBNull(Rdr_.GetDecimal("HrgTotSJ")) = True, 0, Rdr_.GetDecimal("HrgTotSJ"))
-                decDisc = IIf(IsDBNull(Rdr_.GetDecimal("DiscP")) = True, 0, Rdr_.GetDecimal("DiscP"))
+                decTot = IIf(IsDBNull(Rdr_("HrgTotSJ")) = True, 0, Rdr_("HrgTotSJ"))
+                decDisc = IIf(IsDBNull(Rdr_("DiscP")) = True, 0, Rdr_("DiscP"))
                 ' Takes the address name and location from the first row whose name is not blank.
                 If strNmAddr.Trim = "" Then
                     strNmAddr = IIf(IsDBNull(Rdr_("AddrName")) = True, "", Rdr_("AddrName"))
