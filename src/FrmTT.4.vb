@@ -45,7 +45,7 @@ Partial Public Class FrmTT
                 VUpdate = True
                 AddOrEdit = ""
                 VDTNo = strtrno
-                VDTTgl = IIf(IsDBNull(MyReader.GetDateTime(1)) = True, Now, MyReader.GetDateTime(1))
+                VDTTgl = IIf(IsDBNull(MyReader.Item(1)) = True, Now, MyReader.Item(1))
                 VDTCus = IIf(IsDBNull(MyReader.Item("RefCus")) = True, "", MyReader.Item("RefCus"))
                 VDTSal = IIf(IsDBNull(MyReader.Item("RefSls")) = True, "", MyReader.Item("RefSls"))
                 TBoxNo.Text = strtrno
