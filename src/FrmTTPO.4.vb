@@ -50,7 +50,7 @@ Partial Public Class FrmTTPO
                 ' holds the last row's division code, or stays empty if no header matched.
                 Al = "GT"
                 NoTran = strtrno
-                CetakTgl = IIf(IsDBNull(DR.GetDateTime("tgl")) = True, Now, DR.GetDateTime("tgl"))
+                CetakTgl = IIf(IsDBNull(DR("tgl")) = True, Now, DR("tgl"))
                 Ket = IIf(IsDBNull(DR("Keterangan")) = True, "", DR("Keterangan"))
                 KdSup = IIf(IsDBNull(DR("SupplierKode")) = True, "", DR("SupplierKode"))
 
@@ -84,7 +84,7 @@ Partial Public Class FrmTTPO
                 BarisBaru("Nomor") = NoUrut
                 BarisBaru("Kode_Ref") = IIf(IsDBNull(DR("NoFaktur")) = True, "", DR("NoFaktur"))
                 BarisBaru("Tgl") = DR("Tgl")
-                BarisBaru("Jumlah") = IIf(IsDBNull(DR.GetDecimal("NColix")) = True, 0, DR.GetDecimal("NColix"))
+                BarisBaru("Jumlah") = IIf(IsDBNull(DR("NColix")) = True, 0, DR("NColix"))
                 BarisBaru("Ket") = IIf(IsDBNull(DR("Ket")) = True, "", DR("Ket"))
                 DTFak.Rows.Add(BarisBaru)
                 stsedit = True
@@ -100,7 +100,7 @@ Partial Public Class FrmTTPO
             DR = cmdmy.ExecuteReader
             While DR.Read()
 
-                Dim BeliH As Decimal = IIf(IsDBNull(DR.GetDecimal("BeliH")) = True, 0, DR.GetDecimal("BeliH"))
+                Dim BeliH As Decimal = IIf(IsDBNull(DR("BeliH")) = True, 0, DR("BeliH"))
                 Dim Premi As Decimal = IIf(IsDBNull(DR.GetDecimal("Premi")) = True, 0, DR.GetDecimal("Premi"))
 
                 ' A premium row is added only when Premi exceeds BeliH, and it carries the
