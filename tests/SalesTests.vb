@@ -257,6 +257,30 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub NoteLoadsALineWithEmptyAmounts()
+        Assert.True(Login())
+        Sql("DELETE FROM tr_sj WHERE sj_no = '@@@-@@@@@@/352' OR sj_cocd = 'T47CO'")
+        Sql("DELETE FROM tr_sjdt WHERE sjd_doc = '@@@-@@@@@@/352'")
+        Sql("INSERT INTO tr_sj (sj_no, sj_comp, sj_date, sj_cusid, sj_cocd, sj_status) VALUES ('@@@-@@@@@@/352', '1', '2024-01-15', 'T47C', 'T47CO', 'OPEN')")
+        Sql("INSERT INTO tr_sjdt (sjd_doc, sjd_comp, sjd_row, sjd_itemid_a, sjd_item, sjd_qty, sjd_price, sjd_price_satuan) VALUES ('@@@-@@@@@@/352', '1', 1, 'T47A', 'Kertas', NULL, NULL, NULL)")
+        Dim lines As Integer
+        Dim qty As Decimal = -1
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = OpenMdiChild(Of FrmSJ)(main)
+                frm.TBoxNo.Text = "352"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                lines = frm.GridSJ.Rows.Count
+                If lines > 0 Then qty = CDec(frm.DTSJ.Rows(0)(4))
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.False(AnyMessageContains("Error Select Data"))
+        Assert.Equal(1, lines)
+        Assert.Equal(0D, qty)
+    End Sub
+
+    <Fact>
     Public Sub OrderSavePassesTheAddressAndStopsAtTheProductCheck()
         Assert.True(Login())
         Run(Sub()
