@@ -16,7 +16,7 @@ Partial Public Class FrmCO
         TBoxNo.Select()
     End Sub
 
-    Private Sub FrmCO_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
+    Private Sub FrmCO_GotFocus(sender As Object, e As EventArgs) Handles Me.Activated
         ' Rights are re-applied on every focus gain, not once at load, so switching back to this
         ' form picks up the current main-menu state.
         cUser.F_frmrights(Ps_Group, Me.Name)
