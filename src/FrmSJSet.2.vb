@@ -11,7 +11,7 @@ Partial Public Class FrmSJSet
         TBoxQtySJ.Focus()
     End Sub
 
-    Private Sub FrmSJSet_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub FrmSJSet_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ClsUser.F_frmrights(Ps_Group, Me.Name)
     End Sub
     Private Sub FrmSJSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
