@@ -224,6 +224,7 @@ Public Class FrmLapCOPrint
         'Preview Laporan
         Dim Par As String
         Dim Par2 As String
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         ' The checkbox selects the report family. RBtn1 selects the period layout (the "A"
         ' reports) and RBtn2 the single-date layout.
         If CBoxPrice.Checked = False Then
@@ -322,6 +323,7 @@ Public Class FrmLapCOPrint
                 End If
             End If
         End If
+        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
         ' This is reached after a query error too, because the Catch only shows a message.
         Me.Cursor = Cursors.Default
     End Sub
