@@ -248,7 +248,9 @@ Public Class FrmLapHutangPrint
         ReportData.SetParameterValue("Sup", _xyn)
 
         CRptV.Visible = True
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         CRptV.ReportSource = ReportData
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
 
         ' Print and export are offered only when Pub_Hakakses is "SYSTEM". Every other value hides
         ' both buttons.
@@ -400,7 +402,9 @@ Public Class FrmLapHutangPrint
         ReportData.SetParameterValue("Sup", _xyn)
 
         CRptV.Visible = True
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         CRptV.ReportSource = ReportData
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
 
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
@@ -517,7 +521,9 @@ Public Class FrmLapHutangPrint
         ReportData.SetParameterValue("Periode", _Xper)
 
         CRptV.Visible = True
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         CRptV.ReportSource = ReportData
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
 
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
