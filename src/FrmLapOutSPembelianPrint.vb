@@ -229,6 +229,7 @@ Public Class FrmLapOutSPembelianPrint
         End Try
         Sqlconn.Close()
         Dim Periode, w As String
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         ' CBoxPrice is visible only for UserLevel 1, so other users always get the second report.
         If CBoxPrice.Checked = True Then
             Dim VRpt As New RptFrmLapOutSPembelianPrint1
@@ -276,6 +277,7 @@ Public Class FrmLapOutSPembelianPrint
                 CRptV.ShowExportButton = False
             End If
         End If
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
