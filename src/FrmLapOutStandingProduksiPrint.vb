@@ -87,12 +87,14 @@ Public Class FrmLapOutStandingProduksiPrint
     Private Sub BtnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPreview.Click
         ' Radio buttons in one container are mutually exclusive, so only one of the two builders
         ' runs.
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         If RBtn1.Checked Or RBtn2.Checked Then
             Call Pout()
         End If
         If RBtn3.Checked Then
             Call PPros()
         End If
+        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
     End Sub
     Sub Pout()
         Dim Cn As New MySqlConnection
