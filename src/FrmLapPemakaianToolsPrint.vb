@@ -197,7 +197,9 @@ Public Class FrmLapPemakaianToolsPrint
 
         CRptV.Visible = True
 
+        Dim OldRpt As RptFrmLapPemakaianToolsPrint = TryCast(Me.CRptV.ReportSource, RptFrmLapPemakaianToolsPrint)
         Me.CRptV.ReportSource = Rptds
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
 
         ' Only a user logged in exactly as "ADMINISTRATOR" gets print and export. This is set
         ' again on every preview.
