@@ -215,7 +215,9 @@ Public Class FrmLapPembelianPrint
         Rpt1.SetParameterValue("Tgl", GSTan)
         Rpt1.SetParameterValue("Judul", GsTtl)
         CRptV.Visible = True
+        Dim OldRpt As RptFrmLapPembelianPrint = TryCast(CRptV.ReportSource, RptFrmLapPembelianPrint)
         CRptV.ReportSource = Rpt1
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
 
         ' Print and export buttons appear only for user type 48. They are reset on every preview,
         ' so an earlier state never carries over.
