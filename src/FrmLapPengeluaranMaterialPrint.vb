@@ -159,6 +159,7 @@ Public Class FrmLapPengeluaranMaterialPrint
         ' them.
         CONN.Close()
 
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         If RBtn1.Checked = True Then
             Dim report As New RptFrmLapPengeluaranMaterialPrint1
             ' Month and day are zero-padded (7 becomes "07"), but the time parts are not: 09:05:07
@@ -202,6 +203,7 @@ Public Class FrmLapPengeluaranMaterialPrint
                 CRptV.ShowExportButton = False
             End If
         End If
+        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
