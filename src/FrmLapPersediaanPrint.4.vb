@@ -17,6 +17,7 @@ Partial Public Class FrmLapPersediaanPrint
         ' This must run before any report is bound, because every branch takes its rows from
         ' DsLapPersediaan.
         PTampil()
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         ' Layout 1 uses RptFrmLapPersediaanPrint2 without prices and RptFrmLapPersediaanPrint2aa
         ' with prices.
         If RBtn1.Checked = True Then
@@ -208,6 +209,7 @@ Partial Public Class FrmLapPersediaanPrint
                 End If
             End If
         End If
+        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
         Cursor = Cursors.Default
     End Sub
 
