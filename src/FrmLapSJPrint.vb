@@ -206,6 +206,7 @@ Public Class FrmLapSJPrint
 
         ' A checked box selects RptFrmLapSJ1 and an unchecked one RptFrmLapSJ. Both get the same
         ' data and parameters.
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         If Not CBoxPrice.Checked Then
             Rpt = New RptFrmLapSJ
 
@@ -246,6 +247,7 @@ Public Class FrmLapSJPrint
                 CRptV.ShowExportButton = False
             End If
         End If
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
