@@ -120,6 +120,7 @@ Public Class FrmLapSupplyMaterialPrint
 
             ' Both layouts use the same dataset and the same parameters. Only the report class
             ' differs, and the radio buttons allow just one of them.
+            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             If RBtn1.Checked Then
                 Dim RptFrmLapObat As New RptFrmLapSupplyMaterialPrint1
                 ' Month and day are padded to two digits (3 becomes 03), but hours, minutes and
@@ -170,6 +171,7 @@ Public Class FrmLapSupplyMaterialPrint
                 End If
 
             End If
+            If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
 
             Me.Cursor = Cursors.Default
         End If
