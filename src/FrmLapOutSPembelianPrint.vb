@@ -192,12 +192,12 @@ Public Class FrmLapOutSPembelianPrint
                 ' characters or fewer still end in "...".
                 r("BRGB") = Strings.Left(r("BRGNM"), 15) & "..." & Mid(r("BRGNM"), 16, 15)
                 r("UNIT") = IIf(IsDBNull(Sqldr("Nm_Unit")), "", Sqldr("Nm_Unit"))
-                r("QTY") = IIf(IsDBNull(Sqldr.GetDecimal("QTY")), 0, Sqldr.GetDecimal("QTY"))
+                r("QTY") = IIf(IsDBNull(Sqldr("QTY")), 0, Sqldr("QTY"))
                 ' HPP is the unit price less the discount amount, so 10000 with Diskon 500 gives
                 ' 9500. TOTAL comes from the query as QTY*Hrg_Beli and does not subtract the
                 ' discount.
-                r("HPP") = IIf(IsDBNull(Sqldr.GetDecimal("Hrg_Beli")), 0, Sqldr.GetDecimal("Hrg_Beli")) - IIf(IsDBNull(Sqldr.GetDecimal("Diskon")), 0, Sqldr.GetDecimal("Diskon"))
-                r("TOTAL") = IIf(IsDBNull(Sqldr.GetDecimal("Total")), 0, Sqldr.GetDecimal("Total"))
+                r("HPP") = IIf(IsDBNull(Sqldr("Hrg_Beli")), 0, Sqldr("Hrg_Beli")) - IIf(IsDBNull(Sqldr("Diskon")), 0, Sqldr("Diskon"))
+                r("TOTAL") = IIf(IsDBNull(Sqldr("Total")), 0, Sqldr("Total"))
                 r("VOID") = IIf(IsDBNull(Sqldr("Kd_Pnrm")), "", Sqldr("Kd_Pnrm"))
                 ' Lines with no payment come out of the LEFT JOIN as DBNull, and BAYAR keeps that
                 ' DBNull rather than 0.
