@@ -218,9 +218,9 @@ Public Class FrmLapPemasukkanPrint
                 Dnew("Activities") = (IIf(IsDBNull(dr.Item("Ket")) = True, "", dr.Item("Ket")))
                 Dnew("reff2") = (IIf(IsDBNull(dr.Item("Supir")) = True, "", dr.Item("Supir")))
                 Dnew("Nomor") = (IIf(IsDBNull(dr.Item("Rak")) = True, "", dr.Item("Rak")))
-                Dnew("nominal") = (IIf(IsDBNull(dr.GetDecimal("Harga")) = True, 0, dr.GetDecimal("Harga")))
+                Dnew("nominal") = (IIf(IsDBNull(dr.Item("Harga")) = True, 0, dr.Item("Harga")))
                 Dnew("ExpDate") = (IIf(IsDBNull(dr.Item("Exp")) = True, "", dr.Item("Exp")))
-                Dnew("nominal3") = (IIf(IsDBNull(dr.GetDecimal("Disc")) = True, 0, dr.GetDecimal("Disc")))
+                Dnew("nominal3") = (IIf(IsDBNull(dr.Item("Disc")) = True, 0, dr.Item("Disc")))
                 Dnew("Print") = (IIf(IsDBNull(dr.Item("Print")) = True, "", dr.Item("Print")))
                 dst.Tables("DT_LapGeneral").Rows.Add(Dnew)
 
@@ -348,12 +348,12 @@ Public Class FrmLapPemasukkanPrint
                 Dnew("Activities") = (IIf(IsDBNull(dr.Item("Ket")) = True, "", dr.Item("Ket")))
                 Dnew("reff2") = (IIf(IsDBNull(dr.Item("Supir")) = True, "", dr.Item("Supir")))
                 Dnew("Nomor") = (IIf(IsDBNull(dr.Item("Rak")) = True, "", dr.Item("Rak")))
-                Dnew("nominal") = (IIf(IsDBNull(dr.GetDecimal("Harga")) = True, 0, dr.GetDecimal("Harga")))
+                Dnew("nominal") = (IIf(IsDBNull(dr.Item("Harga")) = True, 0, dr.Item("Harga")))
                 Dnew("ExpDate") = (IIf(IsDBNull(dr.Item("Exp")) = True, "", dr.Item("Exp")))
-                Dnew("nominal3") = (IIf(IsDBNull(dr.GetDecimal("Disc")) = True, 0, dr.GetDecimal("Disc")))
+                Dnew("nominal3") = (IIf(IsDBNull(dr.Item("Disc")) = True, 0, dr.Item("Disc")))
                 Dnew("Print") = (IIf(IsDBNull(dr.Item("Print")) = True, "", dr.Item("Print")))
-                Dnew("nominal4") = (IIf(IsDBNull(dr.GetDecimal("TotDisc")) = True, 0, dr.GetDecimal("TotDisc")))
-                Dnew("amount3") = (IIf(IsDBNull(dr.GetDecimal("DisPersen")) = True, 0, dr.GetDecimal("DisPersen")))
+                Dnew("nominal4") = (IIf(IsDBNull(dr.Item("TotDisc")) = True, 0, dr.Item("TotDisc")))
+                Dnew("amount3") = (IIf(IsDBNull(dr.Item("DisPersen")) = True, 0, dr.Item("DisPersen")))
                 Dnew("IdPrint") = (IIf(IsDBNull(dr.Item("IdPrint")) = True, "", dr.Item("IdPrint")))
 
                 ' Example: Harga 11000 and Receive 2 give 22000.
