@@ -345,7 +345,7 @@ Public Class FrmLapPengeluaranPrint
                 BaRisDT.Item("Kode_Produk_Jadi") = IIf(IsDBNull(SdRd.Item("Kode_Produk")), "", SdRd.Item("Kode_Produk"))
                 BaRisDT.Item("Qty_Produk") = SdRd.GetDecimal("Qty_Produk")
                 BaRisDT.Item("Qty_S_D") = IIf(IsDBNull(SdRd.Item("Qty_S_D")), 0, SdRd.Item("Qty_S_D"))
-                BaRisDT.Item("Qty_P_SD") = IIf(IsDBNull(SdRd.GetDecimal("Qty_P_SD")), 0, SdRd.GetDecimal("Qty_P_SD"))
+                BaRisDT.Item("Qty_P_SD") = IIf(IsDBNull(SdRd.Item("Qty_P_SD")), 0, SdRd.Item("Qty_P_SD"))
                 BaRisDT.Item("Saldo_Akhir") = IIf(IsDBNull(SdRd.Item("Saldo_Akhir")), 0, SdRd.Item("Saldo_Akhir"))
                 BaRisDT.Item("Harga") = BaRisDT.Item("Qty") * BaRisDT.Item("Saldo_Akhir")
                 If BaRisDT.Item("Harga") > 0 Then
