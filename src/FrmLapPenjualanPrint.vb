@@ -166,7 +166,7 @@ Public Class FrmLapPenjualanPrint
                 row("QDOS") = IIf(IsDBNull(MyData("QDOS")), 0, MyData("QDOS"))
                 row("Sat") = IIf(IsDBNull(MyData("Sat")), "", MyData("Sat"))
                 V = IIf(IsDBNull(MyData("VO")), "", MyData("VO"))
-                row("HJ") = IIf(IsDBNull(MyData.GetDecimal("HJ")), 0, MyData.GetDecimal("HJ"))
+                row("HJ") = IIf(IsDBNull(MyData("HJ")), 0, MyData("HJ"))
                 row("Nota") = IIf(IsDBNull(MyData("No_Faktur")), "", MyData("No_Faktur"))
 
                 If Mdl <> "T" Then
@@ -318,7 +318,7 @@ Public Class FrmLapPenjualanPrint
                 row("QDOS") = IIf(IsDBNull(MyData("QDOS")), 0, MyData("QDOS"))
                 row("Sat") = IIf(IsDBNull(MyData("Sat")), "", MyData("Sat"))
                 V = IIf(IsDBNull(MyData("VO")), "", MyData("VO"))
-                row("HJ") = IIf(IsDBNull(MyData.GetDecimal("HJ")), 0, MyData.GetDecimal("HJ"))
+                row("HJ") = IIf(IsDBNull(MyData("HJ")), 0, MyData("HJ"))
                 row("Nota") = IIf(IsDBNull(MyData("No_Faktur")), "", MyData("No_Faktur"))
 
                 If Mdl <> "T" Then
