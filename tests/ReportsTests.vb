@@ -259,6 +259,19 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub PenjualanListsASaleWithoutPriceAtZero()
+        Sql("INSERT INTO salesm (Nama, No_VC) VALUES ('T36 Voucher', 'T36LV');" &
+            "INSERT INTO salesd (No, F_Cust, Tgl, Kd_B, Merk, VC, M_modal, HJ, Kode) VALUES ('T36LN1', 'T36LC', '2024-03-05', 'T36LB1', 'Merk A', 'T36LV', 'T', NULL, 'K1');" &
+            "INSERT INTO salesdd (No, Kd_B, f_Cust, QPC, QDOS, No_Faktur) VALUES ('T36LN1', 'T36LB1', 'T36LC', 2, 0, 'F1')")
+        Dim f = Open(Of FrmLapPenjualanPrint)()
+        Run(Sub()
+                f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
+                f.BtnPreview.PerformClick()
+                Assert.Equal(0D, CDec(Baris(f.CRptV, "TDSLapPenjualan", "No", "T36LN1").Single()("HJ")))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PenjualanRekapTakesADayAfterTheHiddenEndDate()
         Sql("INSERT INTO salesm (Nama, No_VC) VALUES ('T36 Voucher', 'T36LV');" &
             "INSERT INTO salesd (No, F_Cust, Tgl, Kd_B, Merk, VC, M_modal, HJ, Kode) VALUES ('T36LN1', 'T36LC', '2024-03-05', 'T36LB1', 'Merk A', 'T36LV', 'T', 1000, 'K1');" &
