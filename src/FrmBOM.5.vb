@@ -81,6 +81,7 @@ Partial Public Class FrmBOM
                     Next
                 End If
                 frmBrw.ShowDialog()
+                frmBrw.Dispose()
                 ' The pick is taken only when an id was set and S_is_enter is True. Any other
                 ' close of the dialog leaves myvar2 as passed in.
                 If modVar.S_acc_id <> "" And modVar.S_is_enter = True Then
@@ -129,6 +130,7 @@ Partial Public Class FrmBOM
                     Next
                 End If
                 frmBrw.ShowDialog()
+                frmBrw.Dispose()
                 If modVar.S_acc_id <> "" And modVar.S_is_enter = True Then
                     myvar2 = modVar.S_acc_id
                     Exit Select
@@ -173,6 +175,7 @@ Partial Public Class FrmBOM
                     Next
                 End If
                 frmBrw.ShowDialog()
+                frmBrw.Dispose()
                 If modVar.S_acc_id <> "" And modVar.S_is_enter = True Then
                     myvar2 = modVar.S_acc_id
                 End If
