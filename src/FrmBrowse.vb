@@ -225,6 +225,7 @@ Public Class FrmBrowse
             End If
             disp.ShowDialog()
             If disp.FlagBrowse = False And disp.Nilai_Balik1 <> "" Then myvar2 = disp.Nilai_Balik1
+            disp.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
