@@ -142,6 +142,7 @@ Partial Public Class FrmFaktur
                 Dim myDaftar = New FrmBrowse1 With {.strtransaksi = "fakturpenjualan"}
                 Dim dr As DialogResult
                 dr = myDaftar.ShowDialog()
+                myDaftar.Dispose()
                 If KONSTAN.mycari <> "" Then
                     myvar2 = KONSTAN.mycari
                 End If
@@ -205,6 +206,7 @@ Partial Public Class FrmFaktur
                 End If
                 Dim dr As DialogResult
                 dr = FBrowse.ShowDialog()
+                FBrowse.Dispose()
                 If KONSTAN.mycari <> "" Then
                     myvar2 = KONSTAN.mycari
                 End If
