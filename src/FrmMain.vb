@@ -34,6 +34,7 @@ Partial Public Class FrmMain
             Dim FS As New FrmFlash
             FS.TopMost = True
             Dim rfs As DialogResult = FS.ShowDialog
+            FS.Dispose()
             ' Server and port are read again after the splash. They are lowercased only when a
             ' value exists.
             Ps_Server = F_WELTEVIK.F_setting01(My.Settings.Key1, My.Settings.Key2, "", False)
@@ -46,11 +47,13 @@ Partial Public Class FrmMain
                 Dim rrr As DialogResult
                 Dim FCL As New FrmLoginConnection
                 rrr = FCL.ShowDialog
+                FCL.Dispose()
             End If
 
 
             Dim frmlogin As New FrmLogin
             Dim rFLI As DialogResult = frmlogin.ShowDialog
+            frmlogin.Dispose()
 
             ' An empty Ps_ID after the login dialog means no user was signed in.
             If Ps_ID = "" Then
