@@ -230,6 +230,7 @@ Partial Public Class FrmMain
                 Dim frm As New FrmLoginC
                 frm.LblUser.Text = Ps_User
                 frm.ShowDialog()
+                frm.Dispose()
             Case "MSHP2"
                 Me.Close()
         End Select
