@@ -51,6 +51,7 @@ Partial Public Class FrmSJ
                 Dim frm As New FrmBrowse1
                 frm.strtransaksi = "Confirm Order"
                 Dim hasil = frm.ShowDialog
+                frm.Dispose()
 
                 ' Only strreturn1 is read back from FrmBrowse1.
                 If strreturn1 <> "" Then
@@ -136,6 +137,7 @@ Partial Public Class FrmSJ
                 End If
 
                 Dim hasil = frm.ShowDialog
+                frm.Dispose()
 
                 ' A dialog closed without a choice leaves strreturn1 empty, so myvar2 is returned
                 ' unchanged.
@@ -207,6 +209,7 @@ Partial Public Class FrmSJ
                     Next
                 End If
                 Dim hasilf = frm.ShowDialog
+                frm.Dispose()
 
                 If strreturn1 <> "" Then
                     myvar2 = strreturn1
@@ -263,6 +266,7 @@ Partial Public Class FrmSJ
                     Next
                 End If
                 Dim hasil = frm.ShowDialog
+                frm.Dispose()
 
                 If strreturn1 <> "" Then
                     myvar2 = strreturn1
@@ -348,6 +352,7 @@ Partial Public Class FrmSJ
                     Next
                 End If
                 Dim hasil = frm.ShowDialog
+                frm.Dispose()
 
                 ' Here the choice is also dropped while bcancel is True, so a cancelled dialog
                 ' returns myvar2 unchanged even if strreturn1 was filled.
@@ -416,6 +421,7 @@ Partial Public Class FrmSJ
                 ' This branch never copies strreturn1 into myvar2, so the caller receives the
                 ' value it passed in.
                 Dim hasil = frm.ShowDialog
+                frm.Dispose()
         End Select
         Return myvar2
 
