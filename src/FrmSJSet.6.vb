@@ -120,6 +120,7 @@ Partial Public Class FrmSJSet
             ' ShowDialog blocks until the browse form closes, so vxKode is read only after the
             ' user is done.
             Dim diagresult As DialogResult = scr.ShowDialog
+            scr.Dispose()
             ' vxKode was cleared at the start of this call, so a non-empty value means a code was
             ' set while the dialog was open. Otherwise the typed text is kept.
             If vxKode <> "" Then
@@ -186,6 +187,7 @@ Partial Public Class FrmSJSet
                 Loop
             End If
             scr.ShowDialog()
+            scr.Dispose()
             If vxKode <> "" Then
                 myvar2 = vxKode
             End If
@@ -245,6 +247,7 @@ Partial Public Class FrmSJSet
                 Loop
             End If
             scr.ShowDialog()
+            scr.Dispose()
             If vxKode <> "" Then
                 myvar2 = vxKode
             End If
