@@ -62,6 +62,7 @@ Partial Public Class FrmSM
                     Dim FFC As New FrmBrowse1
                     FFC.strtransaksi = "FC"
                     FFC.ShowDialog()
+                    FFC.Dispose()
 
                     ' With nothing picked, the caller's start number is returned as given.
                     If cTrn <> "" Then
@@ -137,6 +138,7 @@ Partial Public Class FrmSM
                     ' ShowDialog blocks until the browser closes, so cTrn is read only after
                     ' the user has finished.
                     Dim esoa As DialogResult = aFSO.ShowDialog
+                    aFSO.Dispose()
 
                     ' Only this branch also requires GstsPilih to be True. Every other branch
                     ' returns cTrn whenever it is non-empty.
@@ -193,6 +195,7 @@ Partial Public Class FrmSM
                     Next
                 End If
                 Dim esoa As DialogResult = aPrw.ShowDialog
+                aPrw.Dispose()
 
                 If cTrn <> "" Then
                     myvar2 = cTrn
@@ -204,6 +207,7 @@ Partial Public Class FrmSM
                     Dim aFMR As New FrmBrowse
 
                     aFMR.ShowDialog()
+                    aFMR.Dispose()
                     ' This branch reads its result from cCr, not cTrn.
                     If cCr <> "" Then
                         myvar2 = cCr
@@ -253,6 +257,7 @@ Partial Public Class FrmSM
                 End If
 
                 Dim esoa As DialogResult = aIZ.ShowDialog
+                aIZ.Dispose()
 
                 If cTrn <> "" Then
 
@@ -305,6 +310,7 @@ Partial Public Class FrmSM
                     Next
                 End If
                 aTkv.ShowDialog()
+                aTkv.Dispose()
 
                 If cTrn <> "" Then
 
@@ -356,6 +362,7 @@ Partial Public Class FrmSM
                 End If
 
                 aFsst.ShowDialog()
+                aFsst.Dispose()
 
                 If cTrn <> "" Then
 
@@ -402,6 +409,7 @@ Partial Public Class FrmSM
                 End If
 
                 Dim esoa As DialogResult = aFrw.ShowDialog
+                aFrw.Dispose()
 
                 If cTrn <> "" Then
 
@@ -451,6 +459,7 @@ Partial Public Class FrmSM
                     Next
                 End If
                 aTkn.ShowDialog()
+                aTkn.Dispose()
 
                 If cTrn <> "" Then
 
@@ -502,6 +511,7 @@ Partial Public Class FrmSM
                     Next
                 End If
                 Dim esoa As DialogResult = aTkm.ShowDialog
+                aTkm.Dispose()
 
                 If cTrn <> "" Then
 
@@ -547,6 +557,7 @@ Partial Public Class FrmSM
                     Next
                 End If
                 aFsst.ShowDialog()
+                aFsst.Dispose()
         End Select
 
         ' This is either the picked number or the start number as passed in.
