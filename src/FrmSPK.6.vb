@@ -34,6 +34,7 @@ Partial Public Class FrmSPK
                 With frm
                     .strtransaksi = "EdSart"
                     Dim di As Windows.Forms.DialogResult = .ShowDialog()
+                    .Dispose()
                     If strBrw <> "" Then myvar2 = strBrw
                 End With
             Case "eddoyk"
@@ -83,6 +84,7 @@ Partial Public Class FrmSPK
 
                     Dim di As Windows.Forms.DialogResult = frm.ShowDialog()
                     strBrw = frm.Nilai_Balik1
+                    frm.Dispose()
                     If strBrw <> "" Then
                         myvar2 = strBrw
                     End If
@@ -157,6 +159,7 @@ Partial Public Class FrmSPK
                     End If
                     Dim di As Windows.Forms.DialogResult = frm.ShowDialog()
                     strBrw = frm.Nilai_Balik1
+                    frm.Dispose()
                     If strBrw <> "" Then
                         myvar2 = strBrw
                         ' strBrw1_paksa is set True before the dialog opens, so the order fields
@@ -242,6 +245,7 @@ Partial Public Class FrmSPK
                     End If
                     Dim di As Windows.Forms.DialogResult = frm.ShowDialog()
                     strBrw = frm.Nilai_Balik1
+                    frm.Dispose()
                     If strBrw <> "" Then
                         ' kdprod only returns the chosen code; unlike eddprod it fills no order
                         ' fields.
@@ -314,6 +318,7 @@ Partial Public Class FrmSPK
 
                     Dim di As Windows.Forms.DialogResult = .ShowDialog()
                     strBrw = frm.Nilai_Balik1
+                    frm.Dispose()
                     ' This branch does not set strBrw1_paksa, so the pick is returned only when
                     ' the flag is already False from before.
                     If strBrw <> "" And strBrw1_paksa = False Then
