@@ -74,6 +74,7 @@ Partial Public Class FrmSample
                 Dim Fbrowse As New FrmBrowse1
                 Fbrowse.strtransaksi = "m_itemx"
                 Dim hasil As DialogResult = Fbrowse.ShowDialog()
+                Fbrowse.Dispose()
                 If mstritem <> "" Then
                     myvar2 = mstritem
                 End If
@@ -126,6 +127,7 @@ Partial Public Class FrmSample
                 End If
 
                 Dim hasil As DialogResult = Fbrowse.ShowDialog
+                Fbrowse.Dispose()
                 ' Asset picks also need mbolOK, unlike item picks.
                 If mstritem <> "" And mbolOK = True Then
                     myvar2 = mstritem
