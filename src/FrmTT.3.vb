@@ -184,6 +184,7 @@ Partial Public Class FrmTT
             xNew.strTransaksi = TFTranno0
             Dim dr As DialogResult
             dr = xNew.ShowDialog()
+            xNew.Dispose()
             ' The dialog result is ignored. If nothing was picked, myvar2 comes back unchanged.
             If strbrwno <> "" Then
                 myvar2 = strbrwno
