@@ -181,6 +181,7 @@ System.EventArgs) Handles MyBase.Load
                 Dim FrBw As New FrmBrowse1
                 FrBw.strtransaksi = "PO"
                 FrBw.ShowDialog()
+                FrBw.Dispose()
                 If mstrpa1 <> "" Then myvar2 = mstrpa1
             Case Else
 
