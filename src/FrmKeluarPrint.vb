@@ -221,7 +221,9 @@ Public Class FrmKeluarPrint
         RptLaporan.SetParameterValue("Judul", Fstring)
         RptLaporan.SetParameterValue("Kondisi", strcons)
         CRptV.Visible = True
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         CRptV.ReportSource = RptLaporan
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
         ' Only intfprint = 1 shows the print and export buttons; any other value hides them.
         If intfprint = 1 Then
             CRptV.ShowPrintButton = True
@@ -296,7 +298,9 @@ Public Class FrmKeluarPrint
         RptLaporan.SetParameterValue("Judul", Fstring)
         RptLaporan.SetParameterValue("Kondisi", strcons)
         CRptV.Visible = True
+        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         CRptV.ReportSource = RptLaporan
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
         If intfprint = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
