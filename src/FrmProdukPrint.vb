@@ -96,7 +96,9 @@ Public Class FrmProdukPrint
             MyRpt.SetParameterValue("Templating", myTamplating)
 
             CRptV.Visible = True
+            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             CRptV.ReportSource = MyRpt
+            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
 
             ' Print and export buttons are shown only when the login user name is exactly this
             ' value. Every other user can view the report but cannot print or export it.
@@ -116,7 +118,9 @@ Public Class FrmProdukPrint
             MyRpt.SetParameterValue("Templating", myTamplating)
 
             CRptV.Visible = True
+            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             CRptV.ReportSource = MyRpt
+            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
             If FrmLogin.TxtUser.Text = "PENGGUNA1" Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
@@ -133,7 +137,9 @@ Public Class FrmProdukPrint
             MyRpt.SetParameterValue("Templating", myTamplating)
 
             CRptV.Visible = True
+            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             CRptV.ReportSource = MyRpt
+            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
             If FrmLogin.TxtUser.Text = "PENGGUNA1" Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
