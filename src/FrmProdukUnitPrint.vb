@@ -77,7 +77,9 @@ Public Class FrmProdukUnitPrint
         ' The name must match the parameter defined in the report.
         Rpts.SetParameterValue("TitlePrint", StrTitle)
         CRptV.Visible = True
+        Dim OldRpt As RptFrmProdukUnitPrint1 = TryCast(CRptV.ReportSource, RptFrmProdukUnitPrint1)
         CRptV.ReportSource = Rpts
+        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
         ' Only the exact group name "Administrator" gets print and export, checked again on each
         ' preview.
         If Ps_Group = "Administrator" Then
