@@ -379,7 +379,9 @@ Partial Public Class FrmSJPrint
             RptSJPrint.SetParameterValue(pcons, strcons)
 
             CRptV.Visible = True
+            Dim OldRpt As ReportDocument = TryCast(CRptV.ReportSource, ReportDocument)
             CRptV.ReportSource = RptSJPrint
+            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
             ' When intfprint = 1, delivery notes may be printed and exported.
             If intfprint = 1 Then
                 CRptV.ShowPrintButton = True
@@ -405,7 +407,9 @@ Partial Public Class FrmSJPrint
             RptSJPrint.SetParameterValue(pcons, strcons)
 
             CRptV.Visible = True
+            Dim OldRpt As ReportDocument = TryCast(CRptV.ReportSource, ReportDocument)
             CRptV.ReportSource = RptSJPrint
+            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
             If intfprint = 1 Then
                 ' The packing list never shows the print button; intfprint only controls export.
                 CRptV.ShowPrintButton = False
