@@ -685,7 +685,9 @@ Public Class FrmSPKPrint
             rptTotal.SetParameterValue("Cby", strTgl)
             rptTotal.SetParameterValue("DispCons", strcons)
             CRptV.Visible = True
+            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             CRptV.ReportSource = rptTotal
+            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
             If intfprint = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
@@ -705,7 +707,9 @@ Public Class FrmSPKPrint
             rptTotal2.SetParameterValue("formprintout", strTemp2 & "-")
 
             CRptV.Visible = True
+            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             CRptV.ReportSource = rptTotal2
+            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
             If intfprint = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
