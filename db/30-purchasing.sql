@@ -334,7 +334,7 @@ CREATE TABLE IF NOT EXISTS barangjadi (
 
 -- FrmPORPrint --------------------------------------------------------------------------------------
 -- Purchase order requests and their lines, with suppliers, goods, companies, departments, sections,
--- machines, staff and orders. brgsatuan is read as a number (GetDecimal).
+-- machines, staff and orders. brgsatuan is read as a number.
 CREATE TABLE IF NOT EXISTS po_r (
   trnomor VARCHAR(20),
   trtanggal DATETIME,

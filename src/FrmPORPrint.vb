@@ -230,16 +230,16 @@ Public Class FrmPORPrint
                 BarisBaru(230) = IIf(IsDBNull(Dr1.Item("prsnama")), "", Dr1.Item("prsnama"))
                 BarisBaru(231) = IIf(IsDBNull(Dr1.Item("pttnama")), "", Dr1.Item("pttnama"))
                 BarisBaru(232) = IIf(IsDBNull(Dr1.Item("pbrnama")), "", Dr1.Item("pbrnama"))
-                BarisBaru(22) = IIf(IsDBNull(Dr1.GetDecimal("pur2jumlah")), 0, Dr1.GetDecimal("pur2jumlah")) 'pur2jumlah
+                BarisBaru(22) = IIf(IsDBNull(Dr1.Item("pur2jumlah")), 0, Dr1.Item("pur2jumlah")) 'pur2jumlah
                 BarisBaru(24) = IIf(IsDBNull(Dr1.Item("pur2sisahari")), "", Dr1.Item("pur2sisahari"))
-                BarisBaru(25) = IIf(IsDBNull(Dr1.GetDecimal("brgjmlstok")), 0, Dr1.GetDecimal("brgjmlstok")) 'stok
-                BarisBaru(27) = IIf(IsDBNull(Dr1.GetDecimal("pur2hrgsatuan")), 0, Dr1.GetDecimal("pur2hrgsatuan")) 'hrgsatuan
+                BarisBaru(25) = IIf(IsDBNull(Dr1.Item("brgjmlstok")), 0, Dr1.Item("brgjmlstok")) 'stok
+                BarisBaru(27) = IIf(IsDBNull(Dr1.Item("pur2hrgsatuan")), 0, Dr1.Item("pur2hrgsatuan")) 'hrgsatuan
                 BarisBaru(26) = BarisBaru(27) * BarisBaru(22)
-                BarisBaru(29) = IIf(IsDBNull(Dr1.GetDecimal("pur2hargaM")), 0, Dr1.GetDecimal("pur2hargaM")) 'hrgM
-                BarisBaru(31) = IIf(IsDBNull(Dr1.GetDecimal("pur2disc1")), 0, Dr1.GetDecimal("pur2disc1")) 'disc1
-                BarisBaru(32) = IIf(IsDBNull(Dr1.GetDecimal("pur2disc2")), 0, Dr1.GetDecimal("pur2disc2")) 'disc2
-                BarisBaru(33) = IIf(IsDBNull(Dr1.GetDecimal("brgsatuan")), 0, Dr1.GetDecimal("brgsatuan")) 'brgsatuan
-                BarisBaru(237) = f_codecurr & IIf(IsDBNull(Dr1.GetDecimal("trkd2nilai")), "", Dr1.GetDecimal("trkd2nilai")) 'trkd2nilai
+                BarisBaru(29) = IIf(IsDBNull(Dr1.Item("pur2hargaM")), 0, Dr1.Item("pur2hargaM")) 'hrgM
+                BarisBaru(31) = IIf(IsDBNull(Dr1.Item("pur2disc1")), 0, Dr1.Item("pur2disc1")) 'disc1
+                BarisBaru(32) = IIf(IsDBNull(Dr1.Item("pur2disc2")), 0, Dr1.Item("pur2disc2")) 'disc2
+                BarisBaru(33) = IIf(IsDBNull(Dr1.Item("brgsatuan")), 0, Dr1.Item("brgsatuan")) 'brgsatuan
+                BarisBaru(237) = f_codecurr & IIf(IsDBNull(Dr1.Item("trkd2nilai")), "", Dr1.Item("trkd2nilai")) 'trkd2nilai
                 nomor = IIf(IsDBNull(Dr1("trkd2nilai")), 0, Dr1("trkd2nilai"))
                 ' The words are recomputed only when the value changes from the previous row, so
                 ' consecutive equal values reuse the text. nomor2 starts at 0, so leading rows
