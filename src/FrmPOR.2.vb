@@ -24,7 +24,7 @@ Partial Public Class FrmPOR
         TBoxNo.Select()
     End Sub
 
-    Private Sub FrmPOR_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub FrmPOR_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Usr.F_frmrights(Ps_Group, Me.Name)
         TBarMgr.Tools(KClear).SharedProps.Enabled = TBarMgr.Tools(KClear).SharedProps.Enabled
         If KGL = Ps_ap11 Then
