@@ -369,6 +369,33 @@ Public Class PurchasingTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PurchaseRequestPrintListsALineWithoutPriceAndTheLineAfterIt()
+        Const hapus As String = "DELETE FROM po_rd2 WHERE pur2porr='PR-47N'; DELETE FROM po_r WHERE trnomor='PR-47N';" &
+            "DELETE FROM brg WHERE ID_brg IN (947401, 947402); DELETE FROM sup WHERE supkode='SUP-47N'"
+        Sql(hapus)
+        Sql("INSERT INTO sup (supkode, supnama) VALUES ('SUP-47N', 'Toko Kertas');" &
+            "INSERT INTO brg (ID_brg, brgkode, brgnama) VALUES (947401, 'BRG-47N-1', 'Kertas HVS'), (947402, 'BRG-47N-2', 'Tinta Hitam');" &
+            "INSERT INTO po_r (trnomor, trtanggal, pursupnomor, trkd2nilai) VALUES ('PR-47N', '2024-05-02', 'SUP-47N', 750);" &
+            "INSERT INTO po_rd2 (pur2porr, pur2brgkode, pur2jumlah, pur2hrgsatuan) VALUES ('PR-47N', 'BRG-47N-1', 2, NULL), ('PR-47N', 'BRG-47N-2', 3, 250)")
+        Try
+            Run(Sub()
+                    Dim frm = OpenMdiChild(Of FrmPOR)(main)
+                    ClickManagerToolAt(frm, 3)
+                    Dim prn = NewestMdiChild(Of FrmPORPrint)(main)
+                    prn.TBoxNo1.Text = "PR-47N"
+                    RaiseKeyUp(prn.TBoxNo1, Keys.Enter)
+                    prn.BtnPreview.PerformClick()
+                    Dim rows = ReportTable(prn.CRptV, "cerdetP").Rows.Cast(Of DataRow).ToList
+                    Assert.Equal(New Decimal() {0, 750}, rows.Select(Function(r) CDec(r(26))).ToArray)
+                    prn.Close()
+                    frm.Close()
+                End Sub)
+        Finally
+            Sql(hapus)
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- FrmPerlunasanPOPrint
 
     <Fact>
