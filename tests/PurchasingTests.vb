@@ -555,6 +555,7 @@ Public Class PurchasingTests
         Sql("INSERT INTO fstkatbarang VALUES ('TK1', 'Bahan')")
         Sql("INSERT INTO fstsatuan VALUES ('TU1', 'KG')")
         Sql("INSERT INTO masreqfrm (reqfmnoID, reqfrmtgl, barnama, reqfmjml, reqhrgbeli, reqfrmharga, suppokode, reqfrmbarkat, reqfrmsatkode, Keterangan) VALUES ('RQ-TS0000001', '2024-05-02', 'Benang', 3, 100, 120, 'TS1', 'TK1', 'TU1', 'y')")
+        Sql("INSERT INTO masreqfrm (reqfmnoID, reqfrmtgl, barnama, reqfmjml, reqhrgbeli, reqfrmharga, suppokode, reqfrmbarkat, reqfrmsatkode, Keterangan) VALUES ('RQ-TS0000002', '2024-05-02', 'Kain', 2, NULL, NULL, 'TS1', 'TK1', 'TU1', 'y')")
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmMskPrint)(main)
                 frm.TBoxNo1.Text = "RQ-TS0000009"
@@ -566,35 +567,15 @@ Public Class PurchasingTests
                 RaiseKeyUp(frm.TBoxNo1, Keys.F3)
                 Assert.Equal("", frm.ErrProv.GetError(frm.TBoxNo1))
                 Assert.Equal("RQ-TS0000001", frm.TBoxNo2.Text)
-                ' The preview lists the requests of the range that are marked for printing (Keterangan y).
+                ' The preview lists the requests of the range that are marked for printing (Keterangan y);
+                ' a request without prices shows them as 0.
                 frm.TBoxNo1.Text = "RQ-TS0000001"
-                frm.TBoxNo2.Text = "RQ-TS0000001"
+                frm.TBoxNo2.Text = "RQ-TS0000002"
                 frm.BtnPreview.PerformClick()
                 Dim rpt As ReportDocument = frm.CRptV.ReportSource
                 Dim t As DataTable = rpt.DataSourceTables.First(Function(x) x.TableName = "DatReq")
                 Assert.True(t.Rows.Cast(Of DataRow).Any(Function(r) CStr(r(0)) = "RQ-TS0000001" AndAlso CStr(r(10)) = "Sumber"), String.Join(" | ", Messages))
-                frm.Close()
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub GoodsRequestPrintPreviewsARequestWithoutPrices()
-        Sql("DELETE FROM masreqfrm WHERE reqfmnoID LIKE 'RQ-TN%'")
-        Sql("DELETE FROM fstsupplier WHERE supkode='TS1'")
-        Sql("DELETE FROM fstkatbarang WHERE barkode='TK1'")
-        Sql("DELETE FROM fstsatuan WHERE satkode='TU1'")
-        Sql("INSERT INTO fstsupplier VALUES ('TS1', 'Sumber')")
-        Sql("INSERT INTO fstkatbarang VALUES ('TK1', 'Bahan')")
-        Sql("INSERT INTO fstsatuan VALUES ('TU1', 'KG')")
-        Sql("INSERT INTO masreqfrm (reqfmnoID, reqfrmtgl, barnama, reqfmjml, reqhrgbeli, reqfrmharga, suppokode, reqfrmbarkat, reqfrmsatkode, Keterangan) VALUES ('RQ-TN0000001', '2024-05-02', 'Kain', 2, NULL, NULL, 'TS1', 'TK1', 'TU1', 'y')")
-        Run(Sub()
-                Dim frm = OpenMdiChild(Of FrmMskPrint)(main)
-                frm.TBoxNo1.Text = "RQ-TN0000001"
-                frm.TBoxNo2.Text = "RQ-TN0000001"
-                frm.BtnPreview.PerformClick()
-                Dim rpt As ReportDocument = frm.CRptV.ReportSource
-                Dim t As DataTable = rpt.DataSourceTables.First(Function(x) x.TableName = "DatReq")
-                Dim row As DataRow = t.Rows.Cast(Of DataRow).Single(Function(r) CStr(r(0)) = "RQ-TN0000001")
+                Dim row As DataRow = t.Rows.Cast(Of DataRow).Single(Function(r) CStr(r(0)) = "RQ-TS0000002")
                 Assert.Equal(0D, CDec(row(11)))
                 Assert.Equal(0D, CDec(row(13)))
                 frm.Close()
