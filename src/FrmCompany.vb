@@ -209,18 +209,7 @@ Public Class FrmCompany
                 CMD.Connection = con
                 CMD.CommandText = Sqlstr
                 Dim intSave As Integer = CMD.ExecuteNonQuery()
-                TNama = TBoxNama.Text
-                Ttgl = DTPtgl.Value
-                TNpwp = TBoxNpwp.Text
-                TNPKP = TBoxPKP.Text
-                Tpkp = DTPpkp.Value
-                Talamat = TBoxalamat.Text
-                TKota = TBoxKota.Text
-                TPos = TBoxPos.Text
-                Ttlp = TBoxTlp.Text
-                TFax = TBoxFax.Text
-                TWeb = TBoxWeb.Text
-                TEmail = TBoxEmail.Text
+                Call psalin()
             End If
 
             ' This line runs whether or not an UPDATE was executed, so the message also appears
@@ -275,18 +264,7 @@ Public Class FrmCompany
 
                 ' The copies are taken from the boxes after NULLs were replaced, so they match
                 ' what the user sees rather than the raw column values.
-                TNama = TBoxNama.Text
-                Ttgl = DTPtgl.Value
-                TNpwp = TBoxNpwp.Text
-                TNPKP = TBoxPKP.Text
-                Tpkp = DTPpkp.Value
-                Talamat = TBoxalamat.Text
-                TKota = TBoxKota.Text
-                TPos = TBoxPos.Text
-                Ttlp = TBoxTlp.Text
-                TFax = TBoxFax.Text
-                TWeb = TBoxWeb.Text
-                TEmail = TBoxEmail.Text
+                Call psalin()
             End While
             dtreader.Close()
             Me.TBarMgr.Tools(1).SharedProps.Enabled = False
@@ -295,6 +273,22 @@ Public Class FrmCompany
         End Try
         con.Close()
         con.Dispose()
+    End Sub
+
+    ''' <summary>Keeps a copy of what the boxes show, which the change handlers compare with.</summary>
+    Private Sub psalin()
+        TNama = TBoxNama.Text
+        Ttgl = DTPtgl.Value
+        TNpwp = TBoxNpwp.Text
+        TNPKP = TBoxPKP.Text
+        Tpkp = DTPpkp.Value
+        Talamat = TBoxalamat.Text
+        TKota = TBoxKota.Text
+        TPos = TBoxPos.Text
+        Ttlp = TBoxTlp.Text
+        TFax = TBoxFax.Text
+        TWeb = TBoxWeb.Text
+        TEmail = TBoxEmail.Text
     End Sub
 
     ''' <summary>
