@@ -297,9 +297,7 @@ Public Class FrmBOMPrint
             ' The "User" parameter must exist in RptFrmBOMPrint, or this call fails.
             objRpt.SetParameterValue("User", stET)
             CRptV.Visible = True
-            Dim OldRpt As RptFrmBOMPrint = TryCast(CRptV.ReportSource, RptFrmBOMPrint)
-            CRptV.ReportSource = objRpt
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, objRpt)
             ' Print and export buttons follow the server setting on every preview, so the viewer
             ' never keeps them from an earlier state.
             If SNServer = True Then

@@ -249,9 +249,7 @@ Public Class FrmCOPrint
         CJul.SetParameterValue("TNOW&SMUA", TNowSmua)
         CJul.SetParameterValue("CONS", strcons)
         CRptV.Visible = True
-        Dim OldRpt As RptFrmCOPrint = TryCast(CRptV.ReportSource, RptFrmCOPrint)
-        CRptV.ReportSource = CJul
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, CJul)
         ' Print and export appear only when intfprint is exactly 1; the default 0 hides them.
         If intfprint = 1 Then
             CRptV.ShowPrintButton = True

@@ -83,9 +83,7 @@ Public Class FrmCustPrint
         Call RptSO.SetDataSource(DSMaster)
         Call RptSO.SetParameterValue("Title", Title)
         CRptV.Visible = True
-        Dim OldRpt As RptFrmCustPrint = TryCast(CRptV.ReportSource, RptFrmCustPrint)
-        CRptV.ReportSource = RptSO
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, RptSO)
 
         ' Print and export are shown only when the server name is exactly "localhost". Any other
         ' name hides them, even one that points at the same machine.

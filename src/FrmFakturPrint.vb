@@ -374,12 +374,7 @@ Public Class FrmFakturPrint
         ClssRptSup.SetParameterValue("sskota", sskota)
 
         CRptV.Visible = True
-        Dim oldRpt As RptFrmFakturPrint = TryCast(CRptV.ReportSource, RptFrmFakturPrint)
-        CRptV.ReportSource = ClssRptSup
-        If oldRpt IsNot Nothing Then
-            oldRpt.Close()
-            oldRpt.Dispose()
-        End If
+        SetReportSource(CRptV, ClssRptSup)
 
         ' Print and export appear only when intfprint is 0. Any other value hides both.
         If intfprint = 0 Then

@@ -221,9 +221,7 @@ Public Class FrmKeluarPrint
         RptLaporan.SetParameterValue("Judul", Fstring)
         RptLaporan.SetParameterValue("Kondisi", strcons)
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = RptLaporan
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, RptLaporan)
         ' Only intfprint = 1 shows the print and export buttons; any other value hides them.
         If intfprint = 1 Then
             CRptV.ShowPrintButton = True
@@ -298,9 +296,7 @@ Public Class FrmKeluarPrint
         RptLaporan.SetParameterValue("Judul", Fstring)
         RptLaporan.SetParameterValue("Kondisi", strcons)
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = RptLaporan
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, RptLaporan)
         If intfprint = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True

@@ -179,7 +179,6 @@ Public Class FrmLapARAging
 
     Private Sub BtnPreview_Click(sender As Object, e As EventArgs) Handles BtnPreview.Click
         Call PInvoice()
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         If RBtnJ1.Checked = True Then
             Dim rptARA As New RptARAging2
             Dim cpny As String = "PT. CONTOH SEJAHTERA - Kasir Pro"
@@ -192,8 +191,7 @@ Public Class FrmLapARAging
             rptARA.SetDataSource(dSet)
             rptARA.SetParameterValue("FName", NmFile)
             CRptV.Visible = True
-            CRptV.ReportSource = rptARA
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, rptARA)
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
@@ -215,8 +213,7 @@ Public Class FrmLapARAging
             rptARA.SetDataSource(dSet)
             rptARA.SetParameterValue("FName", NmFile)
             CRptV.Visible = True
-            CRptV.ReportSource = rptARA
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, rptARA)
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True

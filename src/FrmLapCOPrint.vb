@@ -224,7 +224,6 @@ Public Class FrmLapCOPrint
         'Preview Laporan
         Dim Par As String
         Dim Par2 As String
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         ' The checkbox selects the report family. RBtn1 selects the period layout (the "A"
         ' reports) and RBtn2 the single-date layout.
         If CBoxPrice.Checked = False Then
@@ -244,7 +243,7 @@ Public Class FrmLapCOPrint
                 rp.SetParameterValue("Par", Par)
                 rp.SetParameterValue("Par2", Par2)
                 CRptV.Visible = True
-                CRptV.ReportSource = rp
+                SetReportSource(CRptV, rp)
                 ' Print and export buttons appear only when TouchScreen is 1.
                 If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
@@ -267,7 +266,7 @@ Public Class FrmLapCOPrint
                 rp.SetParameterValue("Par", Par)
                 rp.SetParameterValue("Par2", Par2)
                 CRptV.Visible = True
-                CRptV.ReportSource = rp
+                SetReportSource(CRptV, rp)
                 If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
@@ -291,7 +290,7 @@ Public Class FrmLapCOPrint
                 rp.SetParameterValue("Par", Par)
                 rp.SetParameterValue("Par2", Par2)
                 CRptV.Visible = True
-                CRptV.ReportSource = rp
+                SetReportSource(CRptV, rp)
                 If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
@@ -313,7 +312,7 @@ Public Class FrmLapCOPrint
                 rp.SetParameterValue("Par", Par)
                 rp.SetParameterValue("Par2", Par2)
                 CRptV.Visible = True
-                CRptV.ReportSource = rp
+                SetReportSource(CRptV, rp)
                 If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
@@ -323,7 +322,6 @@ Public Class FrmLapCOPrint
                 End If
             End If
         End If
-        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
         ' This is reached after a query error too, because the Catch only shows a message.
         Me.Cursor = Cursors.Default
     End Sub

@@ -248,9 +248,7 @@ Public Class FrmLapHutangPrint
         ReportData.SetParameterValue("Sup", _xyn)
 
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = ReportData
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, ReportData)
 
         ' Print and export are offered only when Pub_Hakakses is "SYSTEM". Every other value hides
         ' both buttons.
@@ -402,9 +400,7 @@ Public Class FrmLapHutangPrint
         ReportData.SetParameterValue("Sup", _xyn)
 
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = ReportData
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, ReportData)
 
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
@@ -521,9 +517,7 @@ Public Class FrmLapHutangPrint
         ReportData.SetParameterValue("Periode", _Xper)
 
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = ReportData
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, ReportData)
 
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True

@@ -229,7 +229,6 @@ Public Class FrmLapOutSPembelianPrint
         End Try
         Sqlconn.Close()
         Dim Periode, w As String
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         ' CBoxPrice is visible only for UserLevel 1, so other users always get the second report.
         If CBoxPrice.Checked = True Then
             Dim VRpt As New RptFrmLapOutSPembelianPrint1
@@ -245,7 +244,7 @@ Public Class FrmLapOutSPembelianPrint
             VRpt.SetParameterValue("vPer", Periode)
             VRpt.SetParameterValue("Per", w)
             CRptV.Visible = True
-            CRptV.ReportSource = VRpt
+            SetReportSource(CRptV, VRpt)
             ' Only UserGroup 1 gets the print and export buttons.
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
@@ -268,7 +267,7 @@ Public Class FrmLapOutSPembelianPrint
             VRpt.SetParameterValue("vPer", Periode)
             VRpt.SetParameterValue("Per", w)
             CRptV.Visible = True
-            CRptV.ReportSource = VRpt
+            SetReportSource(CRptV, VRpt)
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
@@ -277,7 +276,6 @@ Public Class FrmLapOutSPembelianPrint
                 CRptV.ShowExportButton = False
             End If
         End If
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 

@@ -87,14 +87,12 @@ Public Class FrmLapOutStandingProduksiPrint
     Private Sub BtnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPreview.Click
         ' Radio buttons in one container are mutually exclusive, so only one of the two builders
         ' runs.
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         If RBtn1.Checked Or RBtn2.Checked Then
             Call Pout()
         End If
         If RBtn3.Checked Then
             Call PPros()
         End If
-        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
     End Sub
     Sub Pout()
         Dim Cn As New MySqlConnection
@@ -284,7 +282,7 @@ Public Class FrmLapOutStandingProduksiPrint
         RptN.SetParameterValue("JdlLap1", StrSk)
         RptN.SetParameterValue("JdlLap2", CPilih)
         CRptV.Visible = True
-        CRptV.ReportSource = RptN
+        SetReportSource(CRptV, RptN)
 
         ' Print and export appear only when HakCetak is exactly 1. The setting is reapplied on
         ' every preview.
@@ -409,7 +407,7 @@ Public Class FrmLapOutStandingProduksiPrint
         ' The report receives the production form code as its Filter parameter.
         RptN.SetParameterValue("Filter", Formcode)
         CRptV.Visible = True
-        CRptV.ReportSource = RptN
+        SetReportSource(CRptV, RptN)
 
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True

@@ -200,7 +200,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
             R.SetParameterValue("AlamatPT", ClsTra.F_formcode("AlamatPT"))
 
             CRptV.Visible = True
-            CRptV.ReportSource = R
+            SetReportSource(CRptV, R)
 
             ' Only users with code ADMINISTRATOR get the print and export buttons. Everyone else
             ' can only view the report.
@@ -234,7 +234,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
             R.SetParameterValue("AlamatPT", ClsTra.F_formcode("AlamatPT"))
 
             CRptV.Visible = True
-            CRptV.ReportSource = R
+            SetReportSource(CRptV, R)
 
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True

@@ -251,7 +251,7 @@ Partial Public Class FrmLapPemakaianMaterialPrint
         rptS.SetParameterValue("FormCode", ClsTra.F_formcode("MDI_PRD_LAP_PEM_DETAIL"))
         '====================================================================================
         CRptV.Visible = True
-        CRptV.ReportSource = rptS
+        SetReportSource(CRptV, rptS)
 
         ' Both branches enable print and export, so every user level gets both buttons.
         If Ps_ap11 = 1 Then

@@ -184,14 +184,12 @@ Partial Public Class FrmLapPemakaianMaterialPrint
         Else
             ' The first two options share the usage report and the third gives the bill of
             ' materials; with none checked, nothing is previewed.
-            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             If RBtn1.Checked = True Or RBtn2.Checked = True Then
                 PPakai()
             End If
             If RBtn3.Checked = True Then
                 PBom()
             End If
-            If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
 
         End If
     End Sub

@@ -197,9 +197,7 @@ Public Class FrmLapPemakaianToolsPrint
 
         CRptV.Visible = True
 
-        Dim OldRpt As RptFrmLapPemakaianToolsPrint = TryCast(Me.CRptV.ReportSource, RptFrmLapPemakaianToolsPrint)
-        Me.CRptV.ReportSource = Rptds
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(Me.CRptV, Rptds)
 
         ' Only a user logged in exactly as "ADMINISTRATOR" gets print and export. This is set
         ' again on every preview.

@@ -247,9 +247,7 @@ Public Class FrmLapPemasukkanPrint
         Rpt.SetParameterValue("ForCode", alTran.F_formcode("GSI"))
 
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = Rpt
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, Rpt)
         ' Print and export buttons appear only when sREPPRINT is 1.
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
@@ -405,9 +403,7 @@ Public Class FrmLapPemasukkanPrint
         Rpt.SetParameterValue("ForCode", alTran.F_formcode("GSI"))
 
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = Rpt
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, Rpt)
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True

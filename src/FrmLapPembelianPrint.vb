@@ -215,9 +215,7 @@ Public Class FrmLapPembelianPrint
         Rpt1.SetParameterValue("Tgl", GSTan)
         Rpt1.SetParameterValue("Judul", GsTtl)
         CRptV.Visible = True
-        Dim OldRpt As RptFrmLapPembelianPrint = TryCast(CRptV.ReportSource, RptFrmLapPembelianPrint)
-        CRptV.ReportSource = Rpt1
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, Rpt1)
 
         ' Print and export buttons appear only for user type 48. They are reset on every preview,
         ' so an earlier state never carries over.

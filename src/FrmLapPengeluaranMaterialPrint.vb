@@ -159,7 +159,6 @@ Public Class FrmLapPengeluaranMaterialPrint
         ' them.
         CONN.Close()
 
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         If RBtn1.Checked = True Then
             Dim report As New RptFrmLapPengeluaranMaterialPrint1
             ' Month and day are zero-padded (7 becomes "07"), but the time parts are not: 09:05:07
@@ -172,7 +171,7 @@ Public Class FrmLapPengeluaranMaterialPrint
             report.SetParameterValue("fmcode", TR.F_formcode("Lap Kerja BRT"))
             report.SetParameterValue("ncode", TR.F_formcode("Laporan Aktivitas"))
             CRptV.Visible = True
-            CRptV.ReportSource = report
+            SetReportSource(CRptV, report)
             ' Print and export appear only when the role is exactly "Admin". The comparison is
             ' case-sensitive.
             If Ps_ap11 = 1 Then
@@ -194,7 +193,7 @@ Public Class FrmLapPengeluaranMaterialPrint
             report.SetParameterValue("fmcode", TR.F_formcode("Lap Kerja BRT"))
             report.SetParameterValue("ncode", TR.F_formcode("Laporan Aktivitas"))
             CRptV.Visible = True
-            CRptV.ReportSource = report
+            SetReportSource(CRptV, report)
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
@@ -203,7 +202,6 @@ Public Class FrmLapPengeluaranMaterialPrint
                 CRptV.ShowExportButton = False
             End If
         End If
-        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub

@@ -236,9 +236,7 @@ Public Class FrmLapPengeluaranPrint
         CetakPO.SetParameterValue("KodeForm", AK.F_formcode("Laporan Pengeluaran Gudang"))
         CRptV.Visible = True
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = CetakPO
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, CetakPO)
 
         ' Only user level "0" gets the print and export buttons. The flags are set again on every
         ' preview.
@@ -372,9 +370,7 @@ Public Class FrmLapPengeluaranPrint
         CetakPO.SetParameterValue("KodeForm", AK.F_formcode("Laporan Penerimaan Gudang"))
         CRptV.Visible = True
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = CetakPO
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, CetakPO)
 
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True

@@ -240,9 +240,7 @@ Public Class FrmLapPenjualanPrint
         Rpt.SetParameterValue("Header", TR.F_formcode("66"))
 
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = Rpt
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, Rpt)
         ' Print and export are shown only when LValue is 1; any other value hides both.
         If Ps_ap11 = 1 Then
             Me.CRptV.ShowPrintButton = True
@@ -373,9 +371,7 @@ Public Class FrmLapPenjualanPrint
         Rpt.SetParameterValue("Header", TR.F_formcode("109"))
 
         CRptV.Visible = True
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        CRptV.ReportSource = Rpt
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, Rpt)
         If Ps_ap11 = 1 Then
             Me.CRptV.ShowPrintButton = True
             Me.CRptV.ShowExportButton = True

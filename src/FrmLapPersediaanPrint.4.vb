@@ -17,7 +17,6 @@ Partial Public Class FrmLapPersediaanPrint
         ' This must run before any report is bound, because every branch takes its rows from
         ' DsLapPersediaan.
         PTampil()
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         ' Layout 1 uses RptFrmLapPersediaanPrint2 without prices and RptFrmLapPersediaanPrint2aa
         ' with prices.
         If RBtn1.Checked = True Then
@@ -51,7 +50,7 @@ Partial Public Class FrmLapPersediaanPrint
                 cr.SetParameterValue("User", userss)
                 cr.SetParameterValue("Periode", myPeriod)
                 CRptV.Visible = 1
-                CRptV.ReportSource = cr
+                SetReportSource(CRptV, cr)
                 If My.Application.Info.Version.ToString = "9.7.5.6" Then
                     CRptV.ShowPrintButton = 1
                     CRptV.ShowExportButton = 1
@@ -79,7 +78,7 @@ Partial Public Class FrmLapPersediaanPrint
                 cr.SetParameterValue("User", userss)
                 cr.SetParameterValue("Periode", myPeriod)
                 CRptV.Visible = 1
-                CRptV.ReportSource = cr
+                SetReportSource(CRptV, cr)
                 If My.Application.Info.Version.ToString = "9.7.5.6" Then
                     CRptV.ShowPrintButton = 1
                     CRptV.ShowExportButton = 1
@@ -111,7 +110,7 @@ Partial Public Class FrmLapPersediaanPrint
                 cr.SetParameterValue("User", userss)
                 cr.SetParameterValue("Periode", myPeriod)
                 CRptV.Visible = 1
-                CRptV.ReportSource = cr
+                SetReportSource(CRptV, cr)
                 If My.Application.Info.Version.ToString = "9.7.5.6" Then
                     CRptV.ShowPrintButton = 1
                     CRptV.ShowExportButton = 1
@@ -139,7 +138,7 @@ Partial Public Class FrmLapPersediaanPrint
                 cr.SetParameterValue("User", userss)
                 cr.SetParameterValue("Periode", myPeriod)
                 CRptV.Visible = 1
-                CRptV.ReportSource = cr
+                SetReportSource(CRptV, cr)
                 If My.Application.Info.Version.ToString = "9.7.5.6" Then
                     CRptV.ShowPrintButton = 1
                     CRptV.ShowExportButton = 1
@@ -171,7 +170,7 @@ Partial Public Class FrmLapPersediaanPrint
                 cr.SetParameterValue("User", userss)
                 cr.SetParameterValue("Periode", myPeriod)
                 CRptV.Visible = 1
-                CRptV.ReportSource = cr
+                SetReportSource(CRptV, cr)
                 If My.Application.Info.Version.ToString = "9.7.5.6" Then
                     CRptV.ShowPrintButton = 1
                     CRptV.ShowExportButton = 1
@@ -199,7 +198,7 @@ Partial Public Class FrmLapPersediaanPrint
                 cr.SetParameterValue("User", userss)
                 cr.SetParameterValue("Periode", myPeriod)
                 CRptV.Visible = 1
-                CRptV.ReportSource = cr
+                SetReportSource(CRptV, cr)
                 If My.Application.Info.Version.ToString = "9.7.5.6" Then
                     CRptV.ShowPrintButton = 1
                     CRptV.ShowExportButton = 1
@@ -209,7 +208,6 @@ Partial Public Class FrmLapPersediaanPrint
                 End If
             End If
         End If
-        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
         Cursor = Cursors.Default
     End Sub
 

@@ -84,14 +84,12 @@ Public Class FrmLapPiutangPrint
 
     Private Sub BtnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPreview.Click
         ' The two radio buttons share one container, so only one report runs per click.
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         If RBtn1.Checked Then
             PLapPiutang()
         End If
         If RBtn2.Checked Then
             PPerlunasan()
         End If
-        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
     End Sub
     Sub PLapPiutang()
         ' Both dates are compared as yyyy-MM-dd strings, which drops the time of day. A range that
@@ -184,7 +182,7 @@ Public Class FrmLapPiutangPrint
         objectRptw.SetParameterValue("P_user", FileNmw)
         objectRptw.SetParameterValue("pperiode", pperiodw)
         CRptV.Visible = True
-        CRptV.ReportSource = objectRptw
+        SetReportSource(CRptV, objectRptw)
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
@@ -257,7 +255,7 @@ Public Class FrmLapPiutangPrint
         objectRptw.SetParameterValue("P_user", FileNmw)
         objectRptw.SetParameterValue("pperiode", pperiodw)
         CRptV.Visible = True
-        CRptV.ReportSource = objectRptw
+        SetReportSource(CRptV, objectRptw)
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True

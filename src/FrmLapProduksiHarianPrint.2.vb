@@ -154,7 +154,7 @@ Partial Public Class FrmLapProduksiHarianPrint
             CType(Ckr0, ReportDocument).SetParameterValue("View", ClsTra.F_formcode("__FORMCODE__.ReportingPROD"))
             CType(Ckr0, ReportDocument).SetParameterValue("UserID", ClsTra.F_formcode("__FORMCODE__.UsrID"))
             CRptV.Visible = True
-            CRptV.ReportSource = Ckr0
+            SetReportSource(CRptV, Ckr0)
             ' Only administrators get print and export. For everyone else, both buttons are hidden
             ' on each load.
             If Ps_ap11 = 1 Then
@@ -174,7 +174,7 @@ Partial Public Class FrmLapProduksiHarianPrint
             CType(Ckr0, ReportDocument).SetParameterValue("Judul", Pn1)
             CType(Ckr0, ReportDocument).SetParameterValue("Periode", Pn2)
             CRptV.Visible = True
-            CRptV.ReportSource = Ckr0
+            SetReportSource(CRptV, Ckr0)
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True

@@ -162,7 +162,7 @@ Partial Public Class FrmLapProduksiHarianPrint
         crpt.SetParameterValue(Rcap01, ReportName)
         crpt.SetParameterValue(Rcap02, SqlStr)
         CRptV.Visible = True
-        CRptV.ReportSource = crpt
+        SetReportSource(CRptV, crpt)
         ' Both branches show the print and export buttons.
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True

@@ -129,7 +129,7 @@ Partial Public Class FrmLapProduksiHarianPrint
             rptP.SetParameterValue("namapt", judul)
             rptP.SetParameterValue("periode", per)
             CRptV.Visible = True
-            CRptV.ReportSource = rptP
+            SetReportSource(CRptV, rptP)
             ' Print and export appear only when MStatLPrint is exactly 1.
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
@@ -150,7 +150,7 @@ Partial Public Class FrmLapProduksiHarianPrint
             rptP.SetParameterValue("namapt", judul)
             rptP.SetParameterValue("periode", per)
             CRptV.Visible = True
-            CRptV.ReportSource = rptP
+            SetReportSource(CRptV, rptP)
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True

@@ -169,7 +169,6 @@ Partial Public Class FrmLapProduksiHarianPrint
         End If
 
         ' If no option is checked, nothing opens.
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         If RBtn1.Checked = True Or RBtn2.Checked = True Then
             Call PPH1()
         End If
@@ -181,7 +180,6 @@ Partial Public Class FrmLapProduksiHarianPrint
         If RBtn4.Checked = True Or RBtn5.Checked = True Then
             Call PPH3()
         End If
-        If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
 
     End Sub
 End Class

@@ -169,9 +169,7 @@ Public Class FrmLapReturPembelianPrint
         RptLapHBP.SetParameterValue("Perk", Perk)
 
         Me.CRptV.Visible = True
-        Dim OldRpt As RptFrmLapReturPembelianPrint = TryCast(Me.CRptV.ReportSource, RptFrmLapReturPembelianPrint)
-        Me.CRptV.ReportSource = RptLapHBP
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(Me.CRptV, RptLapHBP)
         If SystemInformation.UserName = "admin" Then
             Me.CRptV.ShowPrintButton = True
             Me.CRptV.ShowExportButton = True

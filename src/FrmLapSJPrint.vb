@@ -206,7 +206,6 @@ Public Class FrmLapSJPrint
 
         ' A checked box selects RptFrmLapSJ1 and an unchecked one RptFrmLapSJ. Both get the same
         ' data and parameters.
-        Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         If Not CBoxPrice.Checked Then
             Rpt = New RptFrmLapSJ
 
@@ -218,7 +217,7 @@ Public Class FrmLapSJPrint
             Rpt.SetParameterValue("Tanggal", tgl)
             Rpt.SetParameterValue("Pers", ClsFr.F_formcode("ALLPRSH"))
             Me.CRptV.Visible = True
-            CRptV.ReportSource = Rpt
+            SetReportSource(CRptV, Rpt)
             ' Only level SP gets the print and export buttons. Every other level can only view.
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
@@ -238,7 +237,7 @@ Public Class FrmLapSJPrint
             Rpt1.SetParameterValue("Tanggal", tgl)
             Rpt1.SetParameterValue("Pers", ClsFr.F_formcode("ALLPRSH"))
             Me.CRptV.Visible = True
-            CRptV.ReportSource = Rpt1
+            SetReportSource(CRptV, Rpt1)
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
@@ -247,7 +246,6 @@ Public Class FrmLapSJPrint
                 CRptV.ShowExportButton = False
             End If
         End If
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub

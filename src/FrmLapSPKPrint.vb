@@ -215,9 +215,7 @@ Public Class FrmLapSPKPrint
     'View Laporan
     '----------------------------------------------------------------------------------------------
     CRptV.Visible = True
-    Dim OldRpt As RptFrmLapSPKPrint1 = TryCast(CRptV.ReportSource, RptFrmLapSPKPrint1)
-    CRptV.ReportSource = RptProjemen
-    If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+    SetReportSource(CRptV, RptProjemen)
     ' Only login group 9999 gets the print and export buttons. This is reset on every refresh.
     If Ps_ap11 = 1 Then
       CRptV.ShowPrintButton = True

@@ -120,7 +120,6 @@ Public Class FrmLapSupplyMaterialPrint
 
             ' Both layouts use the same dataset and the same parameters. Only the report class
             ' differs, and the radio buttons allow just one of them.
-            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             If RBtn1.Checked Then
                 Dim RptFrmLapObat As New RptFrmLapSupplyMaterialPrint1
                 ' Month and day are padded to two digits (3 becomes 03), but hours, minutes and
@@ -136,7 +135,7 @@ Public Class FrmLapSupplyMaterialPrint
                 RptFrmLapObat.SetParameterValue("UserName", WELTEVIKTra.F_formcode("WELTEVIKUser"))
 
                 CRptV.Visible = True
-                CRptV.ReportSource = RptFrmLapObat
+                SetReportSource(CRptV, RptFrmLapObat)
                 ' Only level 1 gets print and export. The buttons are set again on every preview,
                 ' so a hidden button stays hidden for other levels.
                 If Ps_ap11 = 1 Then
@@ -161,7 +160,7 @@ Public Class FrmLapSupplyMaterialPrint
                 RptFrmLapObat.SetParameterValue("UserName", WELTEVIKTra.F_formcode("WELTEVIKUser"))
 
                 CRptV.Visible = True
-                CRptV.ReportSource = RptFrmLapObat
+                SetReportSource(CRptV, RptFrmLapObat)
                 If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True
@@ -171,7 +170,6 @@ Public Class FrmLapSupplyMaterialPrint
                 End If
 
             End If
-            If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRptV.ReportSource Then OldRpt.Close() : OldRpt.Dispose()
 
             Me.Cursor = Cursors.Default
         End If

@@ -71,9 +71,7 @@ Public Class FrmLokasiPrint
         rpt.SetDataSource(ds)
         rpt.SetParameterValue("xKriteria", xKriteria)
         CRptV.Visible = True
-        Dim OldRpt As RptFrmLokasiPrint = TryCast(CRptV.ReportSource, RptFrmLokasiPrint)
-        CRptV.ReportSource = rpt
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, rpt)
         ' Only the exact value "ADMINISTRATOR" shows print and export; any other level hides both.
         If Ps_Group = "ADMINISTRATOR" Then
             CRptV.ShowPrintButton = True

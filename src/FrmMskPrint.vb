@@ -252,13 +252,7 @@ Public Class FrmMskPrint
         Rptdok.SetParameterValue("KodeCfg", strcons)
         ' The report is bound and shown using the rows DatReq holds at that point.
         CRptV.Visible = True
-        If TypeOf CRptV.ReportSource Is RptFrmMasukPrint Then
-            Dim RptLama As RptFrmMasukPrint = CType(CRptV.ReportSource, RptFrmMasukPrint)
-            CRptV.ReportSource = Nothing
-            RptLama.Close()
-            RptLama.Dispose()
-        End If
-        CRptV.ReportSource = Rptdok
+        SetReportSource(CRptV, Rptdok)
         ' Print and export stay available only when intfprint is exactly 1.
         If intfprint = 1 Then
             CRptV.ShowPrintButton = True

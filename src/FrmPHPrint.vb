@@ -215,9 +215,7 @@ Public Class FrmPHPrint
             RptFrmPHPrint.SetParameterValue("Pr1", strX)
             RptFrmPHPrint.SetParameterValue("strtotal", strcons)
             CRptV.Visible = True
-            Dim OldRpt As RptFrmPHPrint = TryCast(CRptV.ReportSource, RptFrmPHPrint)
-            CRptV.ReportSource = RptFrmPHPrint
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, RptFrmPHPrint)
             If intfprint = 2 Then
                 CRptV.ShowPrintButton = False
                 CRptV.ShowExportButton = False

@@ -344,7 +344,6 @@ Public Class FrmPOPrint
         ' This runs after the Catch as well, so the report is built from whatever rows were loaded
         ' before an error.
         mycon.Close()
-        Dim OldRpt As RptFrmPOPrint = TryCast(Me.CRptV.ReportSource, RptFrmPOPrint)
         Dim rpt As New RptFrmPOPrint
         Dim pliterangan As String
         ' Month, day, hours, minutes and seconds are zero-padded to two digits. For
@@ -356,8 +355,7 @@ Public Class FrmPOPrint
         rpt.SetParameterValue("txtHeader", pliterangan)
         rpt.SetParameterValue("txt2", strcons)
         Me.CRptV.Visible = True
-        Me.CRptV.ReportSource = rpt
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(Me.CRptV, rpt)
         ' Only the value 1 enables printing and export. Any other value, including the default 0,
         ' hides both buttons.
         If intfprint = 1 Then

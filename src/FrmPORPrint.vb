@@ -269,9 +269,7 @@ Public Class FrmPORPrint
         rptku1.SetParameterValue("crsnama", strcons)
 
         CRptV.Visible = True
-        Dim OldRpt As RptFrmPORPrint = TryCast(CRptV.ReportSource, RptFrmPORPrint)
-        CRptV.ReportSource = rptku1
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, rptku1)
         ' The caller sets intfprint: 0 shows the print and export buttons, any other value hides
         ' them.
         If intfprint = 0 Then

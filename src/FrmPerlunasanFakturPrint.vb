@@ -238,9 +238,7 @@ Public Class FrmPerlunasanFakturPrint
         rptj.SetParameterValue("CONS", strcons)
         rptj.SetParameterValue("STRFORMCODE", strformcode)
         CRptV.Visible = True
-        Dim OldRpt As RptFrmPerlunasanFakturPrint = TryCast(CRptV.ReportSource, RptFrmPerlunasanFakturPrint)
-        CRptV.ReportSource = rptj
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, rptj)
 
         ' Only intfprint = 1, set by the caller, shows print and export. Any other value,
         ' including the default 0, hides them.

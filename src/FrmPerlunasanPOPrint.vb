@@ -187,7 +187,6 @@ Public Class FrmPerlunasanPOPrint
         ' were read before the failure.
         Conn.Close()
 
-        Dim OldRpt As RptFrmPerlunasanPOPrint = TryCast(Me.CRptV.ReportSource, RptFrmPerlunasanPOPrint)
         Rpt = New RptFrmPerlunasanPOPrint
         ' The date part is built as yyyyMMdd: Right("0" & 3, 2) gives "03" and Right("0" & 12, 2)
         ' gives "12". Hour, minute and second are not padded. Each field ends with "|".
@@ -197,8 +196,7 @@ Public Class FrmPerlunasanPOPrint
         Rpt.SetParameterValue("StPrint", StPrint)
         Rpt.SetParameterValue("Cons", strcons)
         Me.CRptV.Visible = True
-        Me.CRptV.ReportSource = Rpt
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(Me.CRptV, Rpt)
         ' Print and export appear only when intfprint is exactly 1. Any other value, including the
         ' default 0, hides both buttons.
         If intfprint = 1 Then

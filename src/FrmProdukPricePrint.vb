@@ -106,7 +106,7 @@ Public Class FrmProdukPricePrint
             Report.SetDataSource(DS)
             Report.SetParameterValue("LoginStr", LoginStr)
             CRptV.Visible = CBool(121106)
-            SetReportSource(Report)
+            SetReportSource(CRptV, Report)
             ' RTag controls the print and export buttons. Every layout branch sets both buttons,
             ' so rights from an earlier preview never carry over.
             If RTag = 121110 Then
@@ -127,7 +127,7 @@ Public Class FrmProdukPricePrint
             Report2.SetDataSource(DS)
             Report2.SetParameterValue("LoginStr", LoginStr)
             CRptV.Visible = CBool(121182)
-            SetReportSource(Report2)
+            SetReportSource(CRptV, Report2)
             If RTag = 121186 Then
                 CRptV.ShowPrintButton = CBool(121190)
                 CRptV.ShowExportButton = CBool(121194)
@@ -145,7 +145,7 @@ Public Class FrmProdukPricePrint
             Report3.SetDataSource(DS)
             Report3.SetParameterValue("LoginStr", LoginStr)
             CRptV.Visible = CBool(121258)
-            SetReportSource(Report3)
+            SetReportSource(CRptV, Report3)
             If RTag = 121262 Then
                 CRptV.ShowPrintButton = CBool(121266)
                 CRptV.ShowExportButton = CBool(121270)
@@ -155,12 +155,6 @@ Public Class FrmProdukPricePrint
             End If
         End If
         Me.Cursor = Cursors.Default
-    End Sub
-
-    Private Sub SetReportSource(ByVal NewReport As Object)
-        Dim OldReport As IDisposable = TryCast(CRptV.ReportSource, IDisposable)
-        CRptV.ReportSource = NewReport
-        If OldReport IsNot Nothing AndAlso OldReport IsNot NewReport Then OldReport.Dispose()
     End Sub
 
     Private Sub Btnexit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Btnexit.Click

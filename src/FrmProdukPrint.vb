@@ -96,9 +96,7 @@ Public Class FrmProdukPrint
             MyRpt.SetParameterValue("Templating", myTamplating)
 
             CRptV.Visible = True
-            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CRptV.ReportSource = MyRpt
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, MyRpt)
 
             ' Print and export buttons are shown only when the login user name is exactly this
             ' value. Every other user can view the report but cannot print or export it.
@@ -118,9 +116,7 @@ Public Class FrmProdukPrint
             MyRpt.SetParameterValue("Templating", myTamplating)
 
             CRptV.Visible = True
-            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CRptV.ReportSource = MyRpt
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, MyRpt)
             If FrmLogin.TxtUser.Text = "PENGGUNA1" Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
@@ -137,9 +133,7 @@ Public Class FrmProdukPrint
             MyRpt.SetParameterValue("Templating", myTamplating)
 
             CRptV.Visible = True
-            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CRptV.ReportSource = MyRpt
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, MyRpt)
             If FrmLogin.TxtUser.Text = "PENGGUNA1" Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True

@@ -81,9 +81,7 @@ Public Class FrmProdukSetPrint
         rpt.SetDataSource(ds)
         rpt.SetParameterValue("FileOuts", FileOuts)
         CRptV.Visible = True
-        Dim OldRpt As RptFrmProdukSetPrint1 = TryCast(CRptV.ReportSource, RptFrmProdukSetPrint1)
-        CRptV.ReportSource = rpt
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, rpt)
         ' Only level 1 gets the print and export buttons; every other level can only view.
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True

@@ -77,9 +77,7 @@ Public Class FrmProdukUnitPrint
         ' The name must match the parameter defined in the report.
         Rpts.SetParameterValue("TitlePrint", StrTitle)
         CRptV.Visible = True
-        Dim OldRpt As RptFrmProdukUnitPrint1 = TryCast(CRptV.ReportSource, RptFrmProdukUnitPrint1)
-        CRptV.ReportSource = Rpts
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, Rpts)
         ' Only the exact group name "Administrator" gets print and export, checked again on each
         ' preview.
         If Ps_Group = "Administrator" Then

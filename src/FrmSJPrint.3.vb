@@ -379,9 +379,7 @@ Partial Public Class FrmSJPrint
             RptSJPrint.SetParameterValue(pcons, strcons)
 
             CRptV.Visible = True
-            Dim OldRpt As ReportDocument = TryCast(CRptV.ReportSource, ReportDocument)
-            CRptV.ReportSource = RptSJPrint
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, RptSJPrint)
             ' When intfprint = 1, delivery notes may be printed and exported.
             If intfprint = 1 Then
                 CRptV.ShowPrintButton = True
@@ -407,9 +405,7 @@ Partial Public Class FrmSJPrint
             RptSJPrint.SetParameterValue(pcons, strcons)
 
             CRptV.Visible = True
-            Dim OldRpt As ReportDocument = TryCast(CRptV.ReportSource, ReportDocument)
-            CRptV.ReportSource = RptSJPrint
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, RptSJPrint)
             If intfprint = 1 Then
                 ' The packing list never shows the print button; intfprint only controls export.
                 CRptV.ShowPrintButton = False

@@ -193,9 +193,7 @@ Public Class FrmSMPrint
         RptFrmSMTPrint.SetParameterValue("Jdl", Jdl)
         RptFrmSMTPrint.SetParameterValue("Prs", strcons)
         CRptV.Visible = True
-        Dim OldRpt As RptFrmSMPrint = TryCast(CRptV.ReportSource, RptFrmSMPrint)
-        CRptV.ReportSource = RptFrmSMTPrint
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, RptFrmSMTPrint)
         ' Only a value of exactly 1 enables printing and export.
         If intfprint = 1 Then
             CRptV.ShowPrintButton = True

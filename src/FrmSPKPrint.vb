@@ -685,9 +685,7 @@ Public Class FrmSPKPrint
             rptTotal.SetParameterValue("Cby", strTgl)
             rptTotal.SetParameterValue("DispCons", strcons)
             CRptV.Visible = True
-            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CRptV.ReportSource = rptTotal
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, rptTotal)
             If intfprint = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True
@@ -707,9 +705,7 @@ Public Class FrmSPKPrint
             rptTotal2.SetParameterValue("formprintout", strTemp2 & "-")
 
             CRptV.Visible = True
-            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRptV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CRptV.ReportSource = rptTotal2
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, rptTotal2)
             If intfprint = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True

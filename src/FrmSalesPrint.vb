@@ -76,9 +76,7 @@ Public Class FrmSalesPrint
         rptPrint.SetParameterValue("parmTitle", xTitle)
 
         CRptV.Visible = True
-        Dim OldRpt As RptFrmSalesPrint = TryCast(CRptV.ReportSource, RptFrmSalesPrint)
-        CRptV.ReportSource = rptPrint
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, rptPrint)
         ' Both branches set the buttons, so each preview reapplies the current user's level.
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True

@@ -273,9 +273,7 @@ Public Class FrmSamplePrint
         Rpt1.SetParameterValue("parameter", strcons)
 
         CRptV.Visible = True
-        Dim OldRpt As RptFrmSamplePrint = TryCast(CRptV.ReportSource, RptFrmSamplePrint)
-        CRptV.ReportSource = Rpt1
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, Rpt1)
         ' Only a value of exactly 1 shows the Print and Export buttons. Any other value, including
         ' the default 0, hides them.
         If intfprint = 1 Then

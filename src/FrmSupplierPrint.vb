@@ -88,9 +88,7 @@ Public Class FrmSupplierPrint
         rptdoc.SetParameterValue("ParamText", PName)
         '====================================================
         CRptV.Visible = True
-        Dim OldRpt As RptFrmSupplierPrint = TryCast(CRptV.ReportSource, RptFrmSupplierPrint)
-        CRptV.ReportSource = rptdoc
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, rptdoc)
         ' Only user level "001" may print or export; other levels can view only. This is set again
         ' on every preview.
         If Ps_ID10 = "001" Then

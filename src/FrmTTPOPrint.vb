@@ -219,9 +219,7 @@ Public Class FrmTTPOPrint
         rptDoc.SetParameterValue("1", sNamaPer)
 
         CRptV.Visible = True
-        Dim OldRpt As RptFrmTTPOPrint = TryCast(CRptV.ReportSource, RptFrmTTPOPrint)
-        CRptV.ReportSource = rptDoc
-        If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+        SetReportSource(CRptV, rptDoc)
         ' Only the value 1 shows the print and export buttons, and any other value hides them.
         If intfprint = 1 Then
             CRptV.ShowPrintButton = True

@@ -289,9 +289,7 @@ Public Class FrmTTPrint
             .SetParameterValue("Line", strcons)
             .SetParameterValue("Formcode", DSFC)
             CRptV.Visible = True
-            Dim OldRpt As RptFrmTTPrint = TryCast(CRptV.ReportSource, RptFrmTTPrint)
-            CRptV.ReportSource = RptD
-            If OldRpt IsNot Nothing Then OldRpt.Close() : OldRpt.Dispose()
+            SetReportSource(CRptV, RptD)
 
             ' Only intfprint 3 exposes print and export. Every other value hides both.
             If intfprint = 3 Then

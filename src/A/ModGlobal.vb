@@ -72,6 +72,13 @@ Module ModGlobal
     Public F_UserRIGHTGROUP As String = "grp"
     Public F_UserRIGHTMODULE As String = "module"
     Public F_DBEerror As String = "Database error : "
+
+    ''' <summary>Shows a report in a preview and closes and disposes the report it replaces.</summary>
+    Public Sub SetReportSource(ByVal viewer As CrystalDecisions.Windows.Forms.CrystalReportViewer, ByVal NewReport As Object)
+        Dim OldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        viewer.ReportSource = NewReport
+        If OldReport IsNot Nothing AndAlso OldReport IsNot NewReport Then OldReport.Close() : OldReport.Dispose()
+    End Sub
 End Module
 
 ' Rights of the form last asked for through WELTEVIKUser.F_frmrights.
