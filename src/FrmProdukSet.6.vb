@@ -27,7 +27,8 @@ Partial Public Class FrmProdukSet
             If IsNothing(GrdItem.ActiveCell) And GrdItem.Rows.Count = 0 Then
                 Dim r As DataRow
                 r = DtProduk.NewRow
-                r.Item(1) = 0
+                r.Item(0) = 0
+                r(1) = FNoUrut()
                 r(6) = 0
                 DtProduk.Rows.Add(r)
                 GrdItem.Refresh()
@@ -43,8 +44,8 @@ Partial Public Class FrmProdukSet
             ' The outer If already handles a missing active cell, so ActiveCell is never Nothing
             ' in this branch. The cast below requires the form to be shown as an MDI child of
             ' FrmMain.
-            If GrdItem.ActiveCell.Column.Index = 4 Or GrdItem.ActiveCell.Column.Index = 5 Then
-                ' The F4 hint appears only for columns 4 and 5 and is cleared for every other
+            If GrdItem.ActiveCell.Column.Index = 0 Or GrdItem.ActiveCell.Column.Index = 1 Then
+                ' The F4 hint appears only for columns 0 and 1 and is cleared for every other
                 ' column.
                 CType(Me.MdiParent, FrmMain).StBar.Panels(4).Text = "tekan F4 untuk menampilkan data"
             Else
