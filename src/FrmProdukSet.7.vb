@@ -81,6 +81,7 @@ Partial Public Class FrmProdukSet
                 End If
             End If
         Catch ex As Exception
+            Dim result2 As DialogResult = MessageBox.Show("Gagal Call Data Produk..!!" & ex.Message.ToString())
         End Try
     End Sub
 
