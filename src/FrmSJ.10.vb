@@ -144,7 +144,6 @@ Partial Public Class FrmSJ
     Public Function PSavedAuto() As Boolean
         Dim i As Integer
         Dim ii As Integer
-        Me.Cursor = Cursors.WaitCursor
 
         Dim Gagal As Boolean = False
         Dim Cetak As Boolean = False
@@ -189,7 +188,7 @@ Partial Public Class FrmSJ
                         Exit For
                     End If
                 Next
-                If ada Then
+                If Not ada Then
                     Dim xx = MessageBox.Show(E9)
                     Gagal = True
                 End If
@@ -265,12 +264,15 @@ Partial Public Class FrmSJ
                     End If
                 End If
             Next
+            Me.Cursor = Cursors.WaitCursor
             Try
                 Con.Open()
                 If dg Then
                     i = Trl.F_Generate(KdTrans, GenCode)
                     If i = 0 Then
                         Dim xy = MessageBox.Show(A10)
+                        Con.Close()
+                        Me.Cursor = Cursors.Default
                         Return False
                     End If
                 Else
@@ -466,6 +468,9 @@ Partial Public Class FrmSJ
 
             Catch ex As Exception
                 Dim ss = MessageBox.Show(Z0 & ex.Message.ToString)
+                Con.Close()
+                Me.Cursor = Cursors.Default
+                Return False
             End Try
             Con.Close()
             Me.Cursor = Cursors.Default
