@@ -116,6 +116,7 @@ Partial Public Class FrmSJ
                 P_total("row")
                 GridSJ.Focus()
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "SURAT JALAN", MessageBoxButtons.OK, MessageBoxIcon.Error)
   
             End Try
         End If
