@@ -81,9 +81,9 @@ Partial Public Class FrmSJ
                                     MessageBox.Show("Sudah Input Barang Yg Sama berada pada baris " & MyID)
                                 Else
                                     Dim nmBrg As String
-                                    ' Cells(11) must convert to Integer here. An empty result
-                                    ' means the code was not found.
-                                    nmBrg = FTampilProdukCO(GridSJ.ActiveCell.Text, "kode_baru", CType(GridSJ.ActiveRow.Cells(11).Value, Integer))
+                                    ' Cells(11) is passed as an Integer, with an empty unit taken
+                                    ' as 0. An empty result means the code was not found.
+                                    nmBrg = FTampilProdukCO(GridSJ.ActiveCell.Text, "kode_baru", If(IsDBNull(GridSJ.ActiveRow.Cells(11).Value) OrElse Trim(CStr(GridSJ.ActiveRow.Cells(11).Value)) = "", 0, CType(GridSJ.ActiveRow.Cells(11).Value, Integer)))
                                     If nmBrg.Trim = "" Then
                                         Dim ds As DialogResult = MessageBox.Show("Kode Barang Tidak Ada")
                                         GridSJ.ActiveCell.Value = ""
@@ -103,7 +103,7 @@ Partial Public Class FrmSJ
                                         If GridSJ.ActiveRow.Cells(3).Value = 0 Then
                                             GridSJ.ActiveRow.Cells(4).Value = mHjual
                                         End If
-                                        PTampilCO_harga(GridSJ.ActiveRow.Cells(1).Text, CType(GridSJ.ActiveRow.Cells(11).Value, Integer))
+                                        PTampilCO_harga(GridSJ.ActiveRow.Cells(1).Text, If(IsDBNull(GridSJ.ActiveRow.Cells(11).Value) OrElse Trim(CStr(GridSJ.ActiveRow.Cells(11).Value)) = "", 0, CType(GridSJ.ActiveRow.Cells(11).Value, Integer)))
                                         Dim bC As Boolean = GridSJ.ActiveRow.Cells(3).Activate
                                         SendKeys.Send("{F2}")
                                     End If
@@ -409,6 +409,7 @@ Partial Public Class FrmSJ
                                         ' cannot break the DataTable filter expression. Matches
                                         ' are ordered by "total" and only the first is used.
                                         For Each row As DataRow In myTB1.Select("kelas_bhrg='" & GridSJ.ActiveRow.Cells(18).Text.Trim.Replace("'", "''") & "'", "total")
+                                            GridSJ.ActiveRow.Cells(15).Value = row.Item(0)
                                             GridSJ.ActiveRow.Cells(14).Value = row.Item(1)
                                             bnLan = True
                                             Exit For
