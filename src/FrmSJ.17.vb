@@ -35,7 +35,7 @@ Partial Public Class FrmSJ
                         ' a number.
                         If Not IsNumeric(NO_BALLE) Then NO_BALLE = "0"
                         GridSJ.ActiveRow.Cells("NO_BALle").Value = NO_BALLE
-                        PTampilCO_harga(GridSJ.ActiveCell.Text, GridSJ.ActiveRow.Cells("idBrg").Value)
+                        PTampilCO_harga(Kode_brg, GridSJ.ActiveRow.Cells("idBrg").Value)
                     End If
                 Case 3
                     GridSJ.ActiveCell.Value = FBrw("SJB", GridSJ.ActiveCell.Text)
