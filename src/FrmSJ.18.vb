@@ -37,7 +37,7 @@ Partial Public Class FrmSJ
                 If GridSJ.ActiveRow.Cells("Qty1").Value > GridSJ.ActiveRow.Cells("Qty2").Value And GridSJ.ActiveRow.Cells("Gudang").Value = "" Then
                     StokApp = dbg.F_stok(GridSJ.ActiveRow.Cells("No_SO").Value, GridSJ.ActiveRow.Cells("Kode").Text, GridSJ.ActiveRow.Cells("Item").Text, GridSJ.ActiveRow.Cells("Gudang").Text, GridSJ.ActiveRow.Cells("Qty1").Value)
                     If GridSJ.ActiveRow.Cells("Qty1").Value - GridSJ.ActiveRow.Cells("Qty2").Value > StokApp Then
-                        GridSJ.ActiveRow.Cells("Qty1").Value += StokApp
+                        GridSJ.ActiveRow.Cells("Qty1").Value = GridSJ.ActiveRow.Cells("Qty2").Value + StokApp
                         GridSJ.ActiveRow.Cells("Qty2").Value = GridSJ.ActiveRow.Cells("Qty1").Value / GridSJ.ActiveRow.Cells("Isi").Value
                         Dim hasil = MessageBox.Show("Stok yang tersedia " + Format(GridSJ.ActiveRow.Cells("Qty1").Value, "###,###.##"))
                     End If
@@ -122,7 +122,7 @@ Partial Public Class FrmSJ
         ' A total of zero skips the overall discount and tax.
         If DiskonPot2 > 0 Then
             If DiskonPot > 0 Then
-                StrStok = DiskonPot2 * (StrStok / 100)
+                StrStok = DiskonPot2 * (DiskonPot / 100)
                 DiskonPot2 -= StrStok
             End If
             ' Only "I" adds tax. Any other value leaves the total untaxed.
