@@ -32,9 +32,9 @@ Partial Public Class FrmSJ
 
             Dim dblTotaldijual As Decimal = 0.0
             While sdr.Read
-                dblTotaldijual = IIf(IsDBNull(sdr.GetDecimal(0)) = True, 0, sdr.GetDecimal(0))
-                GridSJ.ActiveRow.Cells("co_panen").Value = IIf(IsDBNull(sdr.GetDecimal(1)) = True, 0, sdr.GetDecimal(1))
-                GridSJ.ActiveRow.Cells("co_periode").Value = IIf(IsDBNull(sdr.GetDecimal(2)) = True, 0, sdr.GetDecimal(2))
+                dblTotaldijual = If(sdr.IsDBNull(0), 0, sdr.GetDecimal(0))
+                GridSJ.ActiveRow.Cells("co_panen").Value = If(sdr.IsDBNull(1), 0, sdr.GetDecimal(1))
+                GridSJ.ActiveRow.Cells("co_periode").Value = If(sdr.IsDBNull(2), 0, sdr.GetDecimal(2))
                 GridSJ.ActiveRow.Cells("hrg_rata_rata").Value = IIf(IsDBNull(sdr.GetDecimal(3)) = True, 0, sdr.GetDecimal(3))
 
                 If dblTotaldijual > 0 And GridSJ.ActiveRow.Cells("liter").Value > 0 Then
@@ -53,6 +53,7 @@ Partial Public Class FrmSJ
         End Try
         ' Runs after the Catch, so the connection is closed on error too.
         cn.Close()
+        Cursor = Cursors.Default
     End Sub
 
     Function FNoUrut() As Integer
