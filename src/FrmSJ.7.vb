@@ -40,7 +40,7 @@ Partial Public Class FrmSJ
                     " and tdetail.statbrg = 1 and tdetail.statco = 1" & _
                     " and (tdetail.qtyso - tdetail.qtyco > 0)" & _
                     " and tdetail.satuan <> @satuan" & _
-                    " and left(mstbarang.item," & Integer.Parse(TBoxCO.Text) & _
+                    " and left(mstbarang.item," & intlnco & ") = ''" & _
                     " order by item"
             Else
                 ' intlnco is a prefix length. For example, with intlnco 2 and TBoxCO "12", the
@@ -71,13 +71,14 @@ Partial Public Class FrmSJ
                     " tgudang.gudang," & _
                     " tgudang.idgudang" & _
                     " from mstbarang" & _
+                    " inner join tdetail on tdetail.iditem = mstbarang.iditem" & _
                     " inner join tgudang on tgudang.kod = left(mstbarang.item,2)" & _
                     " where" & _
                     " mstbarang.item like @stritem" & _
                     " and tdetail.statbrg = 1 and tdetail.statco = 1" & _
                     " and (tdetail.qtyso - tdetail.qtyco > 0)" & _
                     " and tdetail.satuan <> @satuan" & _
-                    " and left(mstbarang.item," & Integer.Parse(TBoxCO.Text) & _
+                    " and left(mstbarang.item," & intlnco & ") = ''" & _
                     " order by item"
             Else
                 pvar_stringSQL = "select" & _
@@ -86,6 +87,7 @@ Partial Public Class FrmSJ
                     " tgudang.gudang," & _
                     " tgudang.idgudang" & _
                     " from mstbarang" & _
+                    " inner join tdetail on tdetail.iditem = mstbarang.iditem" & _
                     " inner join tgudang on tgudang.kod = left(mstbarang.item,2)" & _
                     " where" & _
                     " mstbarang.item like @stritem" & _
