@@ -117,10 +117,10 @@ Partial Public Class FrmSJ
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 500
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(2).Width = 300
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(4).MaskDisplayMode = MaskMode.IncludeBoth
-                frm.DtGrid.DisplayLayout.Bands(0).Columns(6).Width = 500
+                If frm.DtGrid.DisplayLayout.Bands(0).Columns.Count > 6 Then frm.DtGrid.DisplayLayout.Bands(0).Columns(6).Width = 500
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(4).MaskInput = ""
-                frm.DtGrid.DisplayLayout.Bands(0).Columns(6).Hidden = True
-                frm.DtGrid.DisplayLayout.Bands(0).Columns(7).Hidden = True
+                If frm.DtGrid.DisplayLayout.Bands(0).Columns.Count > 6 Then frm.DtGrid.DisplayLayout.Bands(0).Columns(6).Hidden = True
+                If frm.DtGrid.DisplayLayout.Bands(0).Columns.Count > 7 Then frm.DtGrid.DisplayLayout.Bands(0).Columns(7).Hidden = True
 
                 Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
                 ' Pre-select the first row whose first cell starts with the trimmed myvar2,
@@ -194,10 +194,10 @@ Partial Public Class FrmSJ
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 500
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(2).Width = 300
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(4).MaskDisplayMode = MaskMode.IncludeBoth
-                frm.DtGrid.DisplayLayout.Bands(0).Columns(6).Width = 300
+                If frm.DtGrid.DisplayLayout.Bands(0).Columns.Count > 6 Then frm.DtGrid.DisplayLayout.Bands(0).Columns(6).Width = 300
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(4).MaskInput = ""
-                frm.DtGrid.DisplayLayout.Bands(0).Columns(6).Hidden = True
-                frm.DtGrid.DisplayLayout.Bands(0).Columns(7).Hidden = True
+                If frm.DtGrid.DisplayLayout.Bands(0).Columns.Count > 6 Then frm.DtGrid.DisplayLayout.Bands(0).Columns(6).Hidden = True
+                If frm.DtGrid.DisplayLayout.Bands(0).Columns.Count > 7 Then frm.DtGrid.DisplayLayout.Bands(0).Columns(7).Hidden = True
 
                 Dim rowf As Infragistics.Win.UltraWinGrid.UltraGridRow
                 If myvar2.Trim <> "" Then
