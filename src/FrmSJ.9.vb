@@ -35,7 +35,7 @@ Partial Public Class FrmSJ
         'validasi data
         If KBT.F_Period(DtpTgl.Value) <> "OK" Then
             MessageBox.Show("Tgl nota harus pada periode aktif! Periode aktif: " + DtpTgl.Value.ToString("MMMM yyyy") + ")")
-            Exit Sub
+            GoTo Kbwh
         End If
 
         If TBoxCO.Text.Trim = "" Then
@@ -103,7 +103,7 @@ Partial Public Class FrmSJ
             If row0.Cells("colDO_Id").Value <> "" Then
                 If FTampilProduk(row0.Cells("colNama").Value, "ProSTR").Trim = "" Then
                     Dim msgRes As DialogResult = MessageBox.Show("Produk : " + row0.Cells("colNama").Text + " Tidak dapat terbaca! harus dibatalkan")
-                    Exit Sub
+                    GoTo Kbwh
                 End If
 
                 If row0.Cells("JBid").Value = 77 Then
@@ -115,7 +115,7 @@ Partial Public Class FrmSJ
 
                     MessageBox.Show("Produk : " + row0.Cells("colNama").Text +
                                     " Khusus untuk produk ini (Paling Berharga SO) tidak dapat menggunakan skema pemakaian bahan! harus dibuat manual")
-                    Exit Sub
+                    GoTo Kbwh
                 End If
 
                 If row0.Cells("SATBANTU").Value = 2 Then
@@ -135,19 +135,19 @@ Partial Public Class FrmSJ
                                     Dim msgRes As DialogResult =
                                         MessageBox.Show("Produk : " + row0.Cells("ProBahan").Text.Trim + " Tidak Tersedia stok(" +
                                                         Format(Qty, "#,##"))
-                                    Exit Sub
+                                    GoTo Kbwh
                                 End If
                                 If row0.Cells("ProBahan").Text <> row0.Cells("Pro").Text Then
                                     Dim msgRes As DialogResult =
                                         MessageBox.Show("Bahan : " + row0.Cells("ProBahan").Text.Trim + " Tidak Tersedia stok(" +
                                                         Format(Qty, "#,##"))
-                                    Exit Sub
+                                    GoTo Kbwh
                                 End If
                                 If row0.Cells("ISBBahan").Text <> row0.Cells("ISB").Text Then
                                     Dim msgRes As DialogResult =
                                         MessageBox.Show("Bahan Bantu : " + row0.Cells("ISBBahan").Text.Trim + " Tidak Tersedia stok(" +
                                                         Format(Qty, "#,##"))
-                                    Exit Sub
+                                    GoTo Kbwh
                                 End If
                             End If
                         End If
@@ -161,7 +161,7 @@ Partial Public Class FrmSJ
                                 Dim msgRes As DialogResult =
                                     MessageBox.Show("Stok Produk : " + row0.Cells("Pro").Text.Trim + " Tidak Tersedia stok(" +
                                                     Format(row0.Cells("TQTY_ALL").Value + Qty, "#,##"))
-                                Exit Sub
+                                GoTo Kbwh
                             End If
                         End If
                     End If
@@ -174,7 +174,7 @@ Partial Public Class FrmSJ
                         Dim msgRes As DialogResult =
                             MessageBox.Show("Stok Produk : " + row0.Cells("Pro").Text.Trim + " Tidak Tersedia stok(" +
                                             Format(Qty, "#,##"))
-                        Exit Sub
+                        GoTo Kbwh
                     End If
                 End If
             End If
@@ -185,7 +185,7 @@ Partial Public Class FrmSJ
                 i += 1
                 If i > MaxPO Then
                     MessageBox.Show("Banyaknya PO tidak dapat diproses dengan user login, hubungi administrator(1)")
-                    Exit Sub
+                    GoTo Kbwh
                 End If
             End If
         Next
@@ -196,7 +196,8 @@ Partial Public Class FrmSJ
                 Lastno = KBT.F_Generate(KodeCabang, KdGdg)
                 If Lastno = 0 Then
                     Dim msgRes As DialogResult = MessageBox.Show("Gagal update no urut!")
-                    Exit Sub
+                    CN.Close()
+                    GoTo Kbwh
                 End If
             Else
                 Lastno = Integer.Parse(TBoxNo.Text)
@@ -218,9 +219,9 @@ Partial Public Class FrmSJ
                     TDOid = CStr(IIf(IsDBNull(Rd("DO_Id")), "", Rd("DO_Id")))
                     TPNG_ID = CStr(IIf(IsDBNull(Rd("PNG_Id")), "", Rd("PNG_Id")))
                     TPRO_ID = CStr(IIf(IsDBNull(Rd("Pro_Id")), "", Rd("Pro_Id")))
-                    TQTY_ALL = CDec(IIf(IsDBNull(Rd.GetDecimal("QtyAll")), 0, Rd.GetDecimal("QtyAll")))
+                    TQTY_ALL = CDec(IIf(IsDBNull(Rd("QtyAll")), 0, Rd("QtyAll")))
                     TJB_ID = CStr(IIf(IsDBNull(Rd("JB_Id")), "", Rd("JB_Id")))
-                    SatBahan = CDec(IIf(IsDBNull(Rd.GetDecimal("SatBahan")), 0, Rd.GetDecimal("SatBahan")))
+                    SatBahan = CDec(IIf(IsDBNull(Rd("SatBahan")), 0, Rd("SatBahan")))
                     Kd = CStr(IIf(IsDBNull(Rd("Kd")), "", Rd("Kd")))
                     'update stok
                     KBT.StokUpd(KodeCabang, Kd, TPNG_ID, TPRO_ID, TJB_ID, SatBahan, TQTY_ALL)
@@ -419,6 +420,8 @@ Partial Public Class FrmSJ
             End If
         Catch ex As Exception
             Dim msgRes As DialogResult = MessageBox.Show("Simpan data error! " & vbCr & ex.Message.ToString)
+            CN.Close()
+            GoTo Kbwh
         End Try
         CN.Close()
 
@@ -430,6 +433,7 @@ Partial Public Class FrmSJ
 
         PClear()
 Kbwh:
+        Me.Cursor = Cursors.Default
     End Sub
 #End Region
 End Class
