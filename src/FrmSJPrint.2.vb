@@ -59,6 +59,7 @@ Partial Public Class FrmSJPrint
                     TBoxNo1.Focus()
                     Exit Sub
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     ' A valid start code is copied to the end code, so the default range is a
                     ' single department.
                     TBoxNo2.Text = TBoxNo1.Text
