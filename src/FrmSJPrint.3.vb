@@ -207,7 +207,7 @@ Partial Public Class FrmSJPrint
                                 Next
                                 Exit For
                             ElseIf (len1 > 25) Then
-                                len2 = len1 Mod 25
+                                len2 = ((len1 - 2) Mod 24) + 1
                                 If len2 < 24 Then
                                     For Y = len1 + 1 To len1 + (24 - len2)
                                         dr = .Tables(NmTrans).NewRow
@@ -243,10 +243,10 @@ Partial Public Class FrmSJPrint
                     drMyA.Close()
 
                     If TBoxNo1.Text.Trim <> "" Or TBoxNo2.Text.Trim <> "" Then
-                        ' This query filters on f.JualNo2 in both modes, unlike the header and
-                        ' line queries, which use JualNo1 when RBtn2 is checked.
+                        ' Like the header and line queries, this query filters on JualNo1 when
+                        ' RBtn2 is checked.
                         strsql = "Select a.JualNo, a.SubTtl From " & FAjual & NumForm & "a a, " & FAjual & NumForm & "d f Where a.JualNo=f.FkJualNo and " & _
-                            "f.JualNo2 between @No1 and @No2 and " & _
+                            IIf(RBtn2.Checked, "f.JualNo1", "f.JualNo2") & " between @No1 and @No2 and " & _
                             "a.TrStat=2 Order By f.JualNo2"
                     Else
                         strsql = "Select a.JualNo, a.SubTtl From " & FAjual & NumForm & "a a, " & FAjual & NumForm & "d f Where a.JualNo=f.FkJualNo and " & _
