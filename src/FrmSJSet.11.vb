@@ -23,7 +23,7 @@ Partial Public Class FrmSJSet
                 ' The added row is the last one in DTSJ, so its grid index is Count - 1.
                 GridSJ.Rows(DTSJ.Rows.Count - 1).Activate()
                 GridSJ.ActiveRow.Cells(6).Activate()
-                SendKeys.Send("PANAH KANAN")
+                SendKeys.Send("{RIGHT}")
             End If
             Exit Sub
         Else
@@ -42,7 +42,7 @@ Partial Public Class FrmSJSet
                 Select Case GridSJ.ActiveCell.Column.ToString.ToLower
                     Case "brgurecid"
                         GridSJ.ActiveRow.Cells(3).Activate()
-                        SendKeys.Send("PANAH KANAN")
+                        SendKeys.Send("{RIGHT}")
                     Case "brg_kdtk"
                         Dim Kode As String
                         Dim pilih As Boolean
@@ -94,7 +94,7 @@ Partial Public Class FrmSJSet
                                 GridSJ.ActiveRow.Cells(9).Value = strstat
                                 GridSJ.ActiveRow.Cells(3).Value = strstdux
                                 GridSJ.ActiveRow.Cells(10).Activate()
-                                SendKeys.Send("PANAH KANAN")
+                                SendKeys.Send("{RIGHT}")
                             End If
                         Else
                             GridSJ.ActiveRow.Cells(5).Value = ""
@@ -103,7 +103,7 @@ Partial Public Class FrmSJSet
                             GridSJ.ActiveRow.Cells(8).Value = ""
                             GridSJ.ActiveRow.Cells(10).Value = 0
                             GridSJ.ActiveRow.Cells(6).Activate()
-                            SendKeys.Send("PANAH KANAN")
+                            SendKeys.Send("{RIGHT}")
                         End If
                     Case "brg_kdgd"
                         Dim Kode As String
@@ -147,7 +147,7 @@ Partial Public Class FrmSJSet
                             GridSJ.ActiveRow.Cells(9).Value = strstat
                             GridSJ.ActiveRow.Cells(3).Value = strstdux
                             GridSJ.ActiveRow.Cells(10).Activate()
-                            SendKeys.Send("PANAH KANAN")
+                            SendKeys.Send("{RIGHT}")
                         Else
                             GridSJ.ActiveRow.Cells(5).Value = ""
                             GridSJ.ActiveRow.Cells(6).Value = ""
@@ -155,7 +155,7 @@ Partial Public Class FrmSJSet
                             GridSJ.ActiveRow.Cells(8).Value = ""
                             GridSJ.ActiveRow.Cells(10).Value = 0
                             GridSJ.ActiveRow.Cells(7).Activate()
-                            SendKeys.Send("PANAH KANAN")
+                            SendKeys.Send("{RIGHT}")
                         End If
                     Case "brg_kode"
                         Dim Kode As String, Ket As String, Ket2 As String
@@ -170,7 +170,7 @@ Partial Public Class FrmSJSet
                                 End If
                             Next
                             GridSJ.ActiveRow.Cells(10).Activate()
-                            SendKeys.Send("PANAH KANAN")
+                            SendKeys.Send("{RIGHT}")
                         Else
                             ' An empty code clears only columns 5, 6 and 10. Columns 7 and 8 are
                             ' kept.
@@ -178,17 +178,17 @@ Partial Public Class FrmSJSet
                             GridSJ.ActiveRow.Cells(6).Value = ""
                             GridSJ.ActiveRow.Cells(10).Value = 0
                             GridSJ.ActiveRow.Cells(8).Activate()
-                            SendKeys.Send("PANAH KANAN")
+                            SendKeys.Send("{RIGHT}")
                         End If
                     Case "brgqty"
                         GridSJ.ActiveRow.Cells(4).Activate()
-                        SendKeys.Send("PANAH KANAN")
+                        SendKeys.Send("{RIGHT}")
                     Case "brg_sat"
                         GridSJ.ActiveRow.Cells(5).Activate()
-                        SendKeys.Send("PANAH KANAN")
+                        SendKeys.Send("{RIGHT}")
                     Case "brg_nosn"
                         GridSJ.ActiveRow.Cells(11).Activate()
-                        SendKeys.Send("PANAH KANAN")
+                        SendKeys.Send("{RIGHT}")
                     Case "brg_exp"
                         ' The row is saved before the cursor leaves its last entry column.
                         PSavedBaris(GridSJ.ActiveRow.Index)
@@ -198,9 +198,9 @@ Partial Public Class FrmSJSet
                         If GridSJ.ActiveRow.Index < GridSJ.Rows.Count - 1 Then
                             GridSJ.Rows(GridSJ.ActiveRow.Index + 1).Activate()
                             GridSJ.ActiveRow.Cells(col).Activate()
-                            SendKeys.Send("PANAH KANAN")
-                            SendKeys.Send("PANAH KANAN")
-                            SendKeys.Send("PANAH KANAN")
+                            SendKeys.Send("{RIGHT}")
+                            SendKeys.Send("{RIGHT}")
+                            SendKeys.Send("{RIGHT}")
                         ElseIf GridSJ.ActiveRow.Index = GridSJ.Rows.Count - 1 Then
                             Dim Nrw As DataRow = DTSJ.NewRow
                             ' The new row's number is one above column 0 of the current row. A
@@ -213,9 +213,9 @@ Partial Public Class FrmSJSet
                             GridSJ.Refresh()
                             GridSJ.Rows(DTSJ.Rows.Count - 1).Activate()
                             GridSJ.ActiveRow.Cells(col).Activate()
-                            SendKeys.Send("PANAH KANAN")
-                            SendKeys.Send("PANAH KANAN")
-                            SendKeys.Send("PANAH KANAN")
+                            SendKeys.Send("{RIGHT}")
+                            SendKeys.Send("{RIGHT}")
+                            SendKeys.Send("{RIGHT}")
                         End If
                 End Select
             ' Right arrow moves down one row in the same column. On the last row it first appends
@@ -232,11 +232,11 @@ Partial Public Class FrmSJSet
                     GridSJ.Refresh()
                     GridSJ.Rows(DTSJ.Rows.Count - 1).Activate()
                     GridSJ.ActiveRow.Cells(col).Activate()
-                    SendKeys.Send("PANAH KANAN")
+                    SendKeys.Send("{RIGHT}")
                 ElseIf GridSJ.ActiveRow.Index < GridSJ.Rows.Count - 1 Then
                     GridSJ.Rows(GridSJ.ActiveRow.Index + 1).Activate()
                     GridSJ.ActiveRow.Cells(col).Activate()
-                    SendKeys.Send("PANAH KANAN")
+                    SendKeys.Send("{RIGHT}")
                 End If
             Case Keys.Left
                 Dim col As Integer = Me.GridSJ.ActiveCell.Column.Index
@@ -244,7 +244,7 @@ Partial Public Class FrmSJSet
                 If GridSJ.ActiveRow.Index > 0 Then
                     GridSJ.Rows(GridSJ.ActiveRow.Index - 1).Activate()
                     GridSJ.ActiveRow.Cells(col).Activate()
-                    SendKeys.Send("PANAH KANAN")
+                    SendKeys.Send("{RIGHT}")
                 End If
                 Exit Sub
             Case Keys.F2
