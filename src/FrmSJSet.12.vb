@@ -97,6 +97,7 @@ Partial Public Class FrmSJSet
                                 ' satuan_con and only the first is used.
                                 For Each dr As DataRow In DTSatuan.Select("satuan_nama" & "=" & "'" & GridSJ.ActiveRow.Cells(6).Text.Trim.Replace("'", "''") & "'", "satuan_con")
                                     GridSJ.ActiveRow.Cells(14).Value = dr(1)
+                                    GridSJ.ActiveRow.Cells(13).Value = dr(2)
                                     tanda = True
                                     Exit For
                                 Next
