@@ -54,7 +54,7 @@ Partial Public Class FrmSJSet
         Conn = Utils.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Conn.Open()
-            StrSql = "SELECT MLPX.MATNR,MLPX.UMREZ,MLPX.UMREN,MA.OTHER_UNIT " _
+            StrSql = "SELECT MLPX.MATNR,MLPX.MEINH,MLPX.UMREZ,MLPX.UMREN,MA.OTHER_UNIT " _
                 & "FROM " & SvrDB_ & ".marm MLPX LEFT JOIN mara ma ON MLPX.MATNR=MA.MATNR " _
                 & "WHERE MLPX.MATNR =@strprod;"
             CmDb = New MySqlCommand(StrSql, Conn)
@@ -105,7 +105,7 @@ Partial Public Class FrmSJSet
     ''' Returns the NO of the row with the highest KEYITEM, plus one.
     ''' </summary>
     Public Function FNoUrut() As Integer
-        Dim Intx As Integer = 1
+        Dim Intx As Integer = 0
         If GridSJ.Rows.Count > 0 Then
             Dim RowCount As DataRow() = DTSJ.Select("", "KEYITEM DESC")
             For I As Integer = 0 To RowCount.Length - 1
