@@ -72,6 +72,7 @@ Partial Public Class FrmSJSet
                     dr2(4) = 0
                     dr2(5) = 0
                     dr2(6) = IIf(IsDBNull(dr.Item("Satuan")), "", dr.Item("Satuan"))
+                    dr2(8) = intlnsj
                     dr2(7) = dr2(8)
                     dr2(2) = FNoUrut()
                     dr2(3) = 0
