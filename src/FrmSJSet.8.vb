@@ -17,6 +17,7 @@ Partial Public Class FrmSJSet
     ''' </summary>
     Public Sub PSavedBaris(ByVal intbaris As Integer)
         Me.Cursor = Cursors.WaitCursor
+        Try
         Dim BolRunPro As Boolean = False
         ' UpdateData commits pending cell edits to the bound data, so the values read below match
         ' what was typed.
@@ -38,11 +39,11 @@ Partial Public Class FrmSJSet
                     Exit Sub
                 Else
                     If GridSJ.Rows(intbaris).Cells("IN_OUT").Value = "OUT" Then
-                        If GridSJ.Rows(intbaris).Cells("Qty").Value = "OUT" Then
-                            If GridSJ.Rows(intbaris).Cells("Qty").Text > GridSJ.Rows(intbaris).Cells("Stok").Text Or GridSJ.Rows(intbaris).Cells("Qty").Text > GridSJ.Rows(intbaris).Cells("StdQ").Text Or GridSJ.Rows(intbaris).Cells("StdQ").Text > GridSJ.Rows(intbaris).Cells("Stok").Text Or GridSJ.Rows(intbaris).Cells("Qty").Value <> GridSJ.Rows(intbaris).Cells("Qty").Value Then
+                        If GridSJ.Rows(intbaris).Cells("IN_OUT").Value = "OUT" Then
+                            If GridSJ.Rows(intbaris).Cells("Qty").Value > GridSJ.Rows(intbaris).Cells("Stok").Value Or GridSJ.Rows(intbaris).Cells("Qty").Value > GridSJ.Rows(intbaris).Cells("StdQ").Value Or GridSJ.Rows(intbaris).Cells("StdQ").Value > GridSJ.Rows(intbaris).Cells("Stok").Value Or GridSJ.Rows(intbaris).Cells("Qty").Value <> GridSJ.Rows(intbaris).Cells("Qty").Value Then
                                 Dim Stk As Decimal = ClsTra.F_stok(GridSJ.Rows(intbaris).Cells("KodeProduk").Text, GridSJ.Rows(intbaris).Cells("JnsStok").Text, GridSJ.Rows(intbaris).Cells("Gdg").Text, GridSJ.Rows(intbaris).Cells("SN").Text, GridSJ.Rows(intbaris).Cells("Qty").Value)
                                 If GridSJ.Rows(intbaris).Cells("Qty").Value > Stk Then
-                                    If GridSJ.Rows(intbaris).Cells("Qty").Text > GridSJ.Rows(intbaris).Cells("Stok").Text Or GridSJ.Rows(intbaris).Cells("Qty").Value <> GridSJ.Rows(intbaris).Cells("Qty").Value Then
+                                    If GridSJ.Rows(intbaris).Cells("Qty").Value > GridSJ.Rows(intbaris).Cells("Stok").Value Or GridSJ.Rows(intbaris).Cells("Qty").Value <> GridSJ.Rows(intbaris).Cells("Qty").Value Then
                                         MessageBox.Show("Pada Baris ke " & GridSJ.Rows(intbaris).Cells("KodeProduk").Text.Trim & " Terdapat Stok " & Format(Stk, "#,##0.00"))
                                         Exit Sub
                                     End If
@@ -126,7 +127,7 @@ Partial Public Class FrmSJSet
                     koneksi.Open()
                     ' Both insert texts are joined with ";" and sent as one command, so every
                     ' statement shares the parameter set bound below.
-                    cmd = New MySqlCommand(TraKodeN1 & ";" & Spembahan, koneksi)
+                    cmd = New MySqlCommand(TraKodeN1 & ";" & Spembahan & "; COMMIT", koneksi)
                     cmd.Parameters.AddWithValue("@KodeCab", CStr(KodeCabang))
                     cmd.Parameters.AddWithValue("@UserID", CStr(Ps_ID))
                     cmd.Parameters.AddWithValue("@TrNo", CStr(ClsFrmPa.iNoTrans))
@@ -160,13 +161,13 @@ Partial Public Class FrmSJSet
                 koneksi.Close()
             End If
             If TraKodeN1 <> "" And bolok Then
-                ' When SN is 0, stock is changed by minus Qty. When snTuj is 1, StokUpd runs twice
-                ' with the same warehouse and serial arguments, first with plus Qty and then with
-                ' minus Qty.
+                ' When SN is 0, stock is changed by minus Qty. When snTuj is 1, StokUpd runs twice,
+                ' first with plus Qty for the destination warehouse and serial, and then with
+                ' minus Qty for the source warehouse and serial.
                 If CekSN3 = 0 Then
                     ClsTra.StokUpd(ClsFrmPa.iNoTrans, GridSJ.Rows(intbaris).Cells("KodeProduk").Text, GridSJ.Rows(intbaris).Cells("JnsStok").Text, GridSJ.Rows(intbaris).Cells("Gdg").Text, GridSJ.Rows(intbaris).Cells("SN").Text, GridSJ.Rows(intbaris).Cells("Qty").Value, -GridSJ.Rows(intbaris).Cells("Qty").Value)
                 ElseIf CekSN4 = 1 Then
-                    ClsTra.StokUpd(ClsFrmPa.iNoTrans, GridSJ.Rows(intbaris).Cells("KodeProduk").Text, GridSJ.Rows(intbaris).Cells("JnsStok").Text, GridSJ.Rows(intbaris).Cells("Gdg").Text, GridSJ.Rows(intbaris).Cells("SN").Text, GridSJ.Rows(intbaris).Cells("Qty").Value, GridSJ.Rows(intbaris).Cells("Qty").Value)
+                    ClsTra.StokUpd(ClsFrmPa.iNoTrans, GridSJ.Rows(intbaris).Cells("KodeProduk").Text, GridSJ.Rows(intbaris).Cells("JnsStok").Text, GridSJ.Rows(intbaris).Cells("GdgTuj").Text, GridSJ.Rows(intbaris).Cells("snTuj").Text, GridSJ.Rows(intbaris).Cells("Qty").Value, GridSJ.Rows(intbaris).Cells("Qty").Value)
                     ClsTra.StokUpd(ClsFrmPa.iNoTrans, GridSJ.Rows(intbaris).Cells("KodeProduk").Text, GridSJ.Rows(intbaris).Cells("JnsStok").Text, GridSJ.Rows(intbaris).Cells("Gdg").Text, GridSJ.Rows(intbaris).Cells("SN").Text, GridSJ.Rows(intbaris).Cells("Qty").Value, -GridSJ.Rows(intbaris).Cells("Qty").Value)
                 End If
                 boobaru = True
@@ -206,7 +207,9 @@ Partial Public Class FrmSJSet
                     TBarMgr.Tools("BtnPosting").SharedProps.Enabled = True
                 End If
             End If
-            Me.Cursor = Cursors.Default
         End If
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 End Class
