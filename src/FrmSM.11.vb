@@ -71,6 +71,8 @@ Partial Public Class FrmSM
                             ' any Kode matched.
                             While i < dr.Length
                                 Dim rsd As DataRow = dr(i)
+                                GridSM.ActiveRow.Cells("Kode").Value = rsd("Kode")
+                                GridSM.ActiveRow.Cells("NmStok").Value = rsd("NmStok")
                                 kurs = True
                                 Exit While
                             End While
