@@ -9,7 +9,7 @@ Partial Public Class FrmSM
         ' Any key with no active cell lands here, and this branch always exits, so the Else
         ' part below can rely on ActiveCell being set. Modifier combinations are tested on
         ' KeyData, while the Select below uses KeyCode and ignores modifiers.
-        If e.KeyData = Keys.ControlKey + Keys.Enter Or e.KeyData = Keys.ControlKey + Keys.Down Or IsNothing(GridSM.ActiveCell) Then
+        If e.KeyData = Keys.Control + Keys.Enter Or e.KeyData = Keys.Control + Keys.Down Or IsNothing(GridSM.ActiveCell) Then
             ' An empty grid is seeded with a zeroed row so the user has a cell to type into.
             If IsNothing(GridSM.ActiveCell) And GridSM.Rows.Count = 0 Then
                 Dim R As DataRow
@@ -183,7 +183,7 @@ Partial Public Class FrmSM
                                 xIdOld = GridSM.ActiveRow.Cells(4).Text
 
                                 For i As Integer = 0 To GridSM.Rows.Count - 1
-                                    If CType(i + 1, String) <> xNb And xBrwKode = GridSM.Rows(i).Cells(5).Value _
+                                    If CType(i + 1, String) <> xNb And xBrwKode = GridSM.Rows(i).Cells(5).Text.Trim _
                                     And GridSM.ActiveRow.Cells(1).Text.Trim = GridSM.Rows(i).Cells(1).Text.Trim _
                                     And xIdOld = GridSM.Rows(i).Cells(4).Text Then
                                         xNb = CType(i + 1, String)
