@@ -33,6 +33,8 @@ Partial Public Class FrmSM
     ''' BahanNama, BrwNama, BahanEdit, SatNama, SatId), read right after FBrw returns.
     ''' </summary>
     Private Sub CMnProduk_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles CMnProduk.Opening
+        ' A right click with no active cell has nothing to look up.
+        If IsNothing(GridSM.ActiveCell) Then Exit Sub
         Try
             Select Case GridSM.ActiveCell.Column.Index
                 Case 1
@@ -61,7 +63,8 @@ Partial Public Class FrmSM
             End Select
             If GridSM.ActiveRow.DataChanged Then
                 ' A changed row with an existing BahanId is tagged "Baru" and the Ubah tool is
-                ' disabled. PValStok only caps volume on rows carrying that tag.
+                ' disabled. PValStok caps volume on tagged rows and on saved rows raised above
+                ' their original volume.
                 If GridSM.ActiveRow.Cells("BahanId").Value = "" Then
                     If oBtn = 1 And Kunci <> "WELTEVIK08#11" Then
                         TBarMgr.Tools(NUbah).SharedProps.Enabled = True
@@ -109,7 +112,7 @@ Partial Public Class FrmSM
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Sub PValStok()
@@ -126,24 +129,30 @@ Partial Public Class FrmSM
                 ' For example, Volume 50 with 30 in stock sets Volume to 30 and reports 30
                 ' remaining.
                 If GridSM.ActiveRow.Cells("Volume").Value > Sisa Then
+                    Dim VolLama As Decimal = CDec(GridSM.ActiveRow.Cells("Volume").Value)
                     GridSM.ActiveRow.Cells("Volume").Value = Sisa
-                    GridSM.ActiveRow.Cells("TotalRp").Value = GridSM.ActiveRow.Cells("TotalRp").Value / GridSM.ActiveRow.Cells("Volume").Value
+                    If VolLama <> 0 Then
+                        GridSM.ActiveRow.Cells("TotalRp").Value = GridSM.ActiveRow.Cells("TotalRp").Value / VolLama * Sisa
+                    End If
                     ' Format "###0" shows the remaining stock as a whole number.
                     Dim dr As DialogResult = MessageBox.Show("Stok masih ada yaitu  = " & Format(Sisa, "###0"))
                 End If
                 'Kembali Cek pengambilan barang sebanyak Barang Permintaan ditambah barang yang dikembalikan
-            ElseIf GridSM.ActiveRow.Cells("BahanId").Value = "Baru" Then
+            ElseIf GridSM.ActiveRow.Cells("BahanId").Text <> "" Then
                 If GridSM.ActiveRow.Cells("Volume").Value > GridSM.ActiveRow.Cells("VolOri").Value Then
                     Sisa = Val.F_stok(CStr(GridSM.ActiveRow.Cells("BahanKode").Value), GridSM.ActiveRow.Cells("TglSM").Text, GridSM.ActiveRow.Cells("PeriodeId").Text, GridSM.ActiveRow.Cells("GdgId").Text, CDec(GridSM.ActiveRow.Cells("Volume").Value))
                     If GridSM.ActiveRow.Cells("Volume").Value - GridSM.ActiveRow.Cells("VolOri").Value > Sisa Then
-                        GridSM.ActiveRow.Cells("Volume").Value = GridSM.ActiveRow.Cells("VolOri").Value - Sisa
-                        GridSM.ActiveRow.Cells("TotalRp").Value = GridSM.ActiveRow.Cells("TotalRp").Value / GridSM.ActiveRow.Cells("Volume").Value
+                        Dim VolLama As Decimal = CDec(GridSM.ActiveRow.Cells("Volume").Value)
+                        GridSM.ActiveRow.Cells("Volume").Value = GridSM.ActiveRow.Cells("VolOri").Value + Sisa
+                        If VolLama <> 0 Then
+                            GridSM.ActiveRow.Cells("TotalRp").Value = GridSM.ActiveRow.Cells("TotalRp").Value / VolLama * GridSM.ActiveRow.Cells("Volume").Value
+                        End If
                         Dim dr As DialogResult = MessageBox.Show("Stok masih ada yaitu  = " & Format(GridSM.ActiveRow.Cells("Volume").Value, "###0"))
                     End If
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         ' The grid is refreshed even when the stock check failed.
         GridSM.Refresh()
