@@ -61,6 +61,8 @@ Partial Public Class FrmSM
             End If
 
         Catch ex As Exception
+            If GridSM.ActiveRow IsNot Nothing Then GridSM.ActiveRow.Cells("Konv").Value = DBNull.Value
+            MessageBox.Show("Terjadi Kesalahan pada Saat Menghitung Konversi. " & ex.Message)
         End Try
     End Sub
 
