@@ -23,6 +23,7 @@ Partial Public Class FrmSM
 
         If cls.F_Period(Me.DtpTgl.Value) <> Me.Label_PERIODE.Text Then
             MessageBox.Show("Transaksi tgl " + Me.DtpTgl.Value.ToString("dd MMMM yyyy") + " diluar periode aktif")
+            Me.Cursor = Cursors.Default
             Return
         End If
 
@@ -62,7 +63,7 @@ Partial Public Class FrmSM
             End If
         End If
 
-        If Not (iCounter = True And cOpt <> adNew) Then
+        If Not iCounter Then
             varSPK = 0
             Try
                 varSPK = Integer.Parse(Me.TBoxSPK.Text)
@@ -84,6 +85,7 @@ Partial Public Class FrmSM
                 If row1.Cells("column0").Value <> "" Then
                     If FTampilProduk(row1.Cells("Column1").Text, "").Trim = "" Then
                         MessageBox.Show("Produk Belum di inputkan " + row1.Cells("Column1").Text + "")
+                        Me.Cursor = Cursors.Default
                         Return
                     End If
                     If row1.Cells("KOLOM_HIDDEN").Value = con_AWAL Then
@@ -94,14 +96,17 @@ Partial Public Class FrmSM
                                 If row1.Cells("Column11").Value > dblP Then
                                     If row1.Cells("Column3").Text <> row1.Cells("Column5").Text Or row1.Cells("Column7").Value <> row1.Cells("Column9").Value Then
                                         MessageBox.Show("Stock tdk cukup untuk " + row1.Cells("Column1").Text.Trim + " Qty = " + Format(dblP, sFormatAngka))
+                                        Me.Cursor = Cursors.Default
                                         Return
                                     End If
                                     If row1.Cells("Column3").Text <> row1.Cells("Column5").Text Then
                                         MessageBox.Show("Stock tdk cukup untuk " + row1.Cells("Column1").Text.Trim + " Qty = " + Format(dblP, sFormatAngka))
+                                        Me.Cursor = Cursors.Default
                                         Return
                                     End If
                                     If row1.Cells("Column5").Text <> row1.Cells("Column7").Text Then
                                         MessageBox.Show("Stock tdk cukup untuk " + row1.Cells("Column1").Text.Trim + " Qty = " + Format(dblP, sFormatAngka))
+                                        Me.Cursor = Cursors.Default
                                         Return
                                     End If
                                 End If
@@ -110,7 +115,8 @@ Partial Public Class FrmSM
                                 dblP = cls.F_stok(row1.Cells("Column2").Text, row1.Cells("Column6").Text, row1.Cells("column0").Text, row1.Cells("Column4").Text, row1.Cells("Column9").Value)
 
                                 If (row1.Cells("Column9").Value - row1.Cells("Column11").Value) > dblP Then
-                                    MessageBox.Show("Stock tdk cukup untuk " + row1.Cells("Column1").Text.Trim + " Qty = " + Format(row1.Cells("Column9").Value + dblP, sFormatAngka))
+                                    MessageBox.Show("Stock tdk cukup untuk " + row1.Cells("Column1").Text.Trim + " Qty = " + Format(row1.Cells("Column11").Value + dblP, sFormatAngka))
+                                    Me.Cursor = Cursors.Default
                                     Return
                                 End If
                             End If
@@ -119,6 +125,7 @@ Partial Public Class FrmSM
                         dblP = cls.F_stok(row1.Cells("Column2").Text, row1.Cells("Column6").Text, row1.Cells("column0").Text, row1.Cells("Column4").Text, row1.Cells("Column9").Value)
                         If row1.Cells("Column9").Value > dblP Then
                             MessageBox.Show("Stock tdk cukup untuk " + row1.Cells("Column1").Text.Trim + " Qty = " + Format(dblP, sFormatAngka))
+                            Me.Cursor = Cursors.Default
                             Return
                         End If
                     End If
@@ -133,6 +140,7 @@ Partial Public Class FrmSM
                     If varMax = 0 Then
                         MessageBox.Show("Nomor Bukti Kosong")
                         Con1.Close()
+                        Me.Cursor = Cursors.Default
                         Return
                     End If
                 Else
@@ -277,6 +285,7 @@ Partial Public Class FrmSM
             Me.Cursor = Cursors.Default
             PClear()
         End If
+        Me.Cursor = Cursors.Default
     End Sub
 
 End Class
