@@ -176,10 +176,10 @@ Partial Public Class FrmSM
     End Sub
 
     ''' <summary>
-    ''' TabIndexChanged is raised when the TabIndex property changes, not when focus moves by the
-    ''' Tab key.
+    ''' Leave is raised when focus moves away from the location box, by the Tab key or
+    ''' otherwise.
     ''' </summary>
-    Private Sub CboLokasi_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboLokasi.TabIndexChanged
+    Private Sub CboLokasi_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboLokasi.Leave
         If CboLokasi.Text <> CLok Then
             If FStatusEdit = True Then
                 If Ps_ap11 = 2 Then
