@@ -211,16 +211,19 @@ Partial Public Class FrmSPK
             End If
             ' A positive value in cell 2 always keeps the row. Only rows with zero or less there
             ' can be removed.
-            If GrdBahan.ActiveRow.Cells.Item(2).Value > 0 Then
-                e.Cancel = True  'Batal Dulu ahh
-                Dim infoResult As DialogResult = _
-                    MessageBox.Show(A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(53355) & GrdBahan.ActiveRow.Cells(1).Text & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(296783), _
-                    A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(53417))
-                Exit Sub
-            Else
+            For Each row As UltraGridRow In e.Rows
+                If row.Cells.Item(2).Value > 0 Then
+                    e.Cancel = True  'Batal Dulu ahh
+                    Dim infoResult As DialogResult = _
+                        MessageBox.Show(A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(53355) & row.Cells(1).Text & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(296783), _
+                        A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(53417))
+                    Exit Sub
+                End If
+            Next
+            For Each row As UltraGridRow In e.Rows
                 ' When cell 3 is not zero, the row leaves the grid without any database statement.
                 ' The database delete runs only when it is zero.
-                If GrdBahan.ActiveRow.Cells.Item(3).Value = 0 Then
+                If row.Cells.Item(3).Value = 0 Then
                     Dim Cek As Integer
                     Dim Jn As Integer
                     Dim Conn As New MySqlConnection
@@ -230,7 +233,7 @@ Partial Public Class FrmSPK
                     Cek = Int32.Parse(TBoxNo.Text)
                     ' Jn holds the cell 2 value, already known to be zero or less here, e.g. 0 for
                     ' an unused line.
-                    Jn = GrdBahan.ActiveRow.Cells.Item(2).Value
+                    Jn = row.Cells.Item(2).Value
                     Conn = c67c8a199cc18d781150e69619d08de9d.F_con(A.c12ff561f890d95a9067769bec9cede66.ca8cebc9256a0f7d5c71b8b48fae2687c, _
                                A.c12ff561f890d95a9067769bec9cede66.c6de97ebeba6045863b9a2e2da7792eec, _
                                A.c12ff561f890d95a9067769bec9cede66.c885c3a0429f884f85cecdb3f81426855, _
@@ -242,18 +245,19 @@ Partial Public Class FrmSPK
                         Dim dr As Integer
                         dr = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteNonQuery()
                     Catch ex As Exception
+                        e.Cancel = True
                         Dim errorResult As DialogResult = _
                             MessageBox.Show(A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(2316) & ex.Message)
                     End Try
                     Conn.Close()
-                    ' This is reached after the statement runs and also after a failure message.
-                    ' The tool and the closing message do not depend on the delete's outcome.
+                    If e.Cancel Then Exit Sub
+                    ' This is reached only after the statement runs.
                     TBarMgr.Tools.Item(A.c2c7cb5e59cd594d7633cec20bafaec17.cd0e51ab3771e33db816f21d20ea8fceb(250962)).SharedProps.Enabled = True
                     Dim doneResult As DialogResult = _
-                        MessageBox.Show(A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(53355) & GrdBahan.ActiveRow.Cells(1).Text & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(53368), _
+                        MessageBox.Show(A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(53355) & row.Cells(1).Text & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(53368), _
                         A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(53417))
                 End If
-            End If
+            Next
         End If
     End Sub
 
