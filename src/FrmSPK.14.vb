@@ -54,12 +54,12 @@ Partial Public Class FrmSPK
                                 sIn = GrdBahan.ActiveRow.Cells("I_Kode").Text
                                 For i = 0 To GrdBahan.Rows.Count - 1
                                     ' A match needs the entered code to equal another row's
-                                    ' trimmed code. Rows are told apart by comparing the 1-based
-                                    ' position i+1 with the active row's "no" text, so No must
-                                    ' equal row position. For example, if the active row has No
+                                    ' trimmed code. Rows are told apart by grid index and by
+                                    ' comparing the 1-based position i+1 with the active row's
+                                    ' "no" text. For example, if the active row has No
                                     ' "3" and row index 0 holds the same code, the message shows
                                     ' "Lanjutan baris :1".
-                                    If CStr(i + 1) <> sNo And sIn = GrdBahan.Rows(i).Cells("I_Kode").Text.Trim And GrdBahan.ActiveRow.Cells("I_Kode").Text.Trim() = GrdBahan.Rows(i).Cells("I_Kode").Text.Trim() Then
+                                    If i <> GrdBahan.ActiveRow.Index And CStr(i + 1) <> sNo And sIn = GrdBahan.Rows(i).Cells("I_Kode").Text.Trim And GrdBahan.ActiveRow.Cells("I_Kode").Text.Trim() = GrdBahan.Rows(i).Cells("I_Kode").Text.Trim() Then
                                         dProc = 1
                                         sNo = CStr(i + 1)
                                         Exit For
@@ -178,7 +178,7 @@ Partial Public Class FrmSPK
                                 ' \\ Copy Baris habis Update
                                 Dim DRows As DataRow
                                 DRows = DtBom.NewRow
-                                DRows.Item("No") = GrdBahan.ActiveRow.Cells("No").Value + 1
+                                DRows.Item("No") = If(IsNumeric(GrdBahan.ActiveRow.Cells("No").Value), GrdBahan.ActiveRow.Cells("No").Value + 1, GrdBahan.ActiveRow.Index + 2)
                                 DRows.Item("I_Kode") = ""
                                 DRows.Item("I_Name") = ""
                                 DRows.Item("Row") = FNoUrut()
@@ -203,7 +203,7 @@ Partial Public Class FrmSPK
                         ' \\ Copy Baris habis Update
                         Dim DRows As DataRow
                         DRows = DtBom.NewRow
-                        DRows.Item("No") = GrdBahan.ActiveRow.Cells("No").Value + 1
+                        DRows.Item("No") = If(IsNumeric(GrdBahan.ActiveRow.Cells("No").Value), GrdBahan.ActiveRow.Cells("No").Value + 1, GrdBahan.ActiveRow.Index + 2)
                         DRows.Item("I_Kode") = ""
                         DRows.Item("I_Name") = ""
                         DRows.Item("Row") = FNoUrut()
