@@ -68,12 +68,12 @@ Partial Public Class FrmSPK
 
         If GrdBahan.Rows.Count > 0 Then
             Dim drArr As DataRow()
-            ' Sorting by cItemNo with no direction is ascending, so only the first row in that
-            ' order is read. An empty grid skips the loop and returns 1.
-            drArr = DtBom.Select("", cItemNo)
+            ' The highest number in DtBom's Row column, the column the result goes into, is read
+            ' (DtBom has no cItemNo column); a row without a number there, such as the first empty
+            ' row, is passed over. An empty grid skips the loop and returns 1.
+            drArr = DtBom.Select("")
             For i As Integer = 0 To drArr.Length - 1
-                A = CInt(drArr(i).Item(cItemNo))
-                Exit For
+                If IsNumeric(drArr(i).Item("Row")) AndAlso CInt(drArr(i).Item("Row")) > A Then A = CInt(drArr(i).Item("Row"))
             Next
         End If
         A = A + 1
@@ -81,7 +81,7 @@ Partial Public Class FrmSPK
     End Function
 
     Private Sub GrdBahanUlang_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GrdBahanUlang.BeforeRowsDeleted
-        e.DisplayPromptMsg = True
+        e.DisplayPromptMsg = False
         ' Rows of HRD data, or any row while the form is in Edit mode, can never be deleted; the
         ' cancel comes before any prompt.
         If AFD = cDataHRD Or TFSave = "Edit" Then
@@ -114,9 +114,11 @@ Partial Public Class FrmSPK
 
             Catch ex As Exception
                 MessageBox.Show(Caption & _ER_save_DB & ex.Message)
+                e.Cancel = True
+                CnComm.Close()
+                Exit Sub
             End Try
-            ' The connection is closed whether or not the delete succeeded. The Save button is
-            ' enabled either way.
+            ' Reached only when the delete succeeded: a failure cancels the delete above.
             CnComm.Close()
             TBarMgr.Tools(cSave).SharedProps.Enabled = True
 
