@@ -46,7 +46,7 @@ Partial Public Class FrmSPK
                         Case "kode"
                             If GrdBahanUlang.ActiveCell.Text.Trim <> "" Then
                                 Dim bb, NilKode As String
-                                bb = GrdBahanUlang.ActiveRow.Cells("KODE").Text
+                                bb = CStr(GrdBahanUlang.ActiveRow.Index + 1)
                                 Dim KodeInput As Boolean = 0
                                 NilKode = GrdBahanUlang.ActiveRow.Cells("KODE").Text
                                 ' A row counts as a duplicate only when both its code and its name
@@ -100,7 +100,7 @@ Partial Public Class FrmSPK
                         Case "nama"
                             If GrdBahanUlang.ActiveCell.Text.Trim <> "" Then
                                 Dim bb, NilNama As String
-                                bb = GrdBahanUlang.ActiveRow.Cells("NAMA").Text
+                                bb = CStr(GrdBahanUlang.ActiveRow.Index + 1)
                                 Dim NamaInput As Boolean = 0
                                 NilNama = GrdBahanUlang.ActiveRow.Cells("NAMA").Text
                                 For cc As Integer = 0 To GrdBahanUlang.Rows.Count - 1
