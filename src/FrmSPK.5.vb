@@ -17,7 +17,7 @@ Partial Public Class FrmSPK
             strsql = "SELECT * FROM stock where curdate() between datev and dater and id_bhn = (Select id_bhn from det_sadr WHERE kode_bhn=@kode_bhn) and jenis = 'Pelajar'"
         End If
         If strjns = "Semua" Then
-            strsql = "SELECT * FROM stock where curdate() between datev and dater and id_bhn = (Select id_bhn from det_sadr WHERE kode_bhn=@kode_bhn) and jenis = 'Pelajar'"
+            strsql = "SELECT * FROM stock where curdate() between datev and dater and id_bhn = (Select id_bhn from det_sadr WHERE kode_bhn=@kode_bhn)"
         End If
 
         Dim dtrdrd As MySql.Data.MySqlClient.MySqlDataReader
