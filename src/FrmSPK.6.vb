@@ -55,7 +55,7 @@ Partial Public Class FrmSPK
                     nmkolom = sc.ColumnName
                     tenaga = sc.ColumnName
                     Select Case tenaga
-                        Case "doyok" : nmkolom = "Kode"
+                        Case "Doyok" : nmkolom = "Kode"
                         Case "Flag" : nmkolom = "F"
                         Case "Subject" : nmkolom = "Keterangan"
                     End Select
@@ -68,7 +68,7 @@ Partial Public Class FrmSPK
                     frm.DtGrid.DataMember = "Browse"
                     frm.Name = "Browse"
                     frm.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 50
-                    frm.DtGrid.DisplayLayout.Bands(0).Columns(2).Width = 360
+                    frm.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 360
                     Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
                     ' Activates the first row, in query order, whose code starts with the typed
                     ' text, ignoring case and surrounding spaces; "ab" activates a row coded
