@@ -169,9 +169,9 @@ Partial Public Class FrmSPK
                     ' Names in the fixed step list are unique, so at most one row matches. Exit
                     ' For stops after the first match.
                     For j = 0 To row.Length - 1
-                        row(j)("_cetak1") = IIf(IsDBNull(rs.GetDecimal("Cetak1")), 0, rs.GetDecimal("Cetak1"))
-                        row(j)("_cetak2") = IIf(IsDBNull(rs.GetDecimal("Cetak2")), 0, rs.GetDecimal("Cetak2"))
-                        row(j)("_cetak3") = IIf(IsDBNull(rs.GetDecimal("Cetak3")), 0, rs.GetDecimal("Cetak3"))
+                        row(j)("_cetak1") = If(IsDBNull(rs.Item("Cetak1")), 0D, rs.GetDecimal("Cetak1"))
+                        row(j)("_cetak2") = If(IsDBNull(rs.Item("Cetak2")), 0D, rs.GetDecimal("Cetak2"))
+                        row(j)("_cetak3") = If(IsDBNull(rs.Item("Cetak3")), 0D, rs.GetDecimal("Cetak3"))
                         row(j)("Hasil") = IIf(IsDBNull(rs.Item("Stdu")), "", rs.Item("Stdu"))
                         row(j)("jml1") = 4
                         row(j)("jml2") = 4
@@ -194,14 +194,14 @@ Partial Public Class FrmSPK
                     r("ID") = x1
                     r("Nama") = IIf(IsDBNull(rs.Item("NO_KD")), "", rs.Item("NO_KD"))
                     r("Tipe") = IIf(IsDBNull(rs.Item("NA_KD")), "", rs.Item("NA_KD"))
-                    r("Panjang") = IIf(IsDBNull(rs.GetDecimal("St_Pjg")), 0, rs.GetDecimal("St_Pjg"))
-                    r("Lebar") = IIf(IsDBNull(rs.GetDecimal("St_Lbr")), 0, rs.GetDecimal("St_Lbr"))
+                    r("Panjang") = If(IsDBNull(rs.Item("St_Pjg")), 0D, rs.GetDecimal("St_Pjg"))
+                    r("Lebar") = If(IsDBNull(rs.Item("St_Lbr")), 0D, rs.GetDecimal("St_Lbr"))
                     r("Stdu") = IIf(IsDBNull(rs.Item("Stdu")), "", rs.Item("Stdu"))
                     ' Qty and Satuan are fixed here and not read from the database.
                     r("Qty") = 1
                     r("Satuan") = 0
                     r("Selected") = IIf(IsDBNull(rs.Item("Sel")), 0, rs.Item("Sel"))
-                    r("Approved") = IIf(IsDBNull(rs.GetDecimal("Appr")), 0, rs.GetDecimal("Appr"))
+                    r("Approved") = If(IsDBNull(rs.Item("Appr")), 0D, rs.GetDecimal("Appr"))
                     DtBom.Rows.Add(r)
                 Loop
                 rs.Close()
@@ -234,14 +234,16 @@ Partial Public Class FrmSPK
 
                 ' Design rows are filtered by the order's Bu, its product code and the pattern
                 ' type: PBB for Packaging and PBBK for Packaging Bentuk Khusus.
+                sqlstring = ""
                 If StatusPolaDipake = "Packaging" Then
-                    sqlstring = "select KD_D as Desainer,KD_F as Operator from tbl_design where NA_TR = @NaTr and NO_TR = @NoTr and Stdu = 'PBB'"
+                    sqlstring = "select *,KD_D as Desainer,KD_F as Operator from tbl_design where NA_TR = @NaTr and NO_TR = @NoTr and Stdu = 'PBB'"
                 End If
                 If StatusPolaDipake = "Packaging Bentuk Khusus" Then
-                    sqlstring = "select KD_D as Desainer,KD_F as Operator " &
+                    sqlstring = "select *,KD_D as Desainer,KD_F as Operator " &
                         "from tbl_design " &
                         "where NA_TR = @NaTr and NO_TR = @NoTr and Stdu = 'PBBK'"
                 End If
+                If sqlstring <> "" Then
                 cmd = New MySqlCommand(sqlstring, con)
                 cmd.Parameters.AddWithValue("@TrNo", strtrno)
                 cmd.Parameters.AddWithValue("@NaTr", tampil_sbu)
@@ -260,6 +262,7 @@ Partial Public Class FrmSPK
                     DtSJ.Rows.Add(r)
                 Loop
                 rs.Close()
+                End If
 
 
             End If
