@@ -49,7 +49,7 @@ Partial Public Class FrmSPK
                 TBoxJlh.Value = IIf(IsDBNull(MyReader!qty) = True, 0, MyReader!qty)
                 ' The work order quantity starts equal to the order quantity.
                 TboxJlhCO.Value = IIf(IsDBNull(MyReader!qty) = True, 0, MyReader!qty)
-                DtpKirim.Value = MyReader!Tgl_delivery
+                If Not IsDBNull(MyReader!Tgl_delivery) Then DtpKirim.Value = MyReader!Tgl_delivery
                 nosfk = IIf(IsDBNull(MyReader!no_sfk) = True, "", MyReader!no_sfk)
                 TBoxStdu.Text = IIf(IsDBNull(MyReader!par4) = True, "", MyReader!par4)
                 TBoxTipe.Text = IIf(IsDBNull(MyReader!par8) = True, "", MyReader!par8)
