@@ -13,14 +13,14 @@ Public Class FrmSPKClose
     Private Sub DtGrid_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles DtGrid.CellChange
         If e.Cell.DataChanged Then
             Dim vcol As String = e.Cell.Column.Key.ToLower
-            If vcol = "nospk" Then Exit Sub
+            If vcol <> "close" Then Exit Sub
             Dim CnLocal As New MySqlConnection
             Dim CMD As New MySqlCommand
             CnLocal = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 CnLocal.Open()
-                ' The grid column key doubles as the spk_h column name, so the header renames in
-                ' the Shown handler decide which column is written. A checkbox showing "True" is
+                ' The grid column key doubles as the spk_h column name; only the Close column
+                ' reaches this point, so it is the one written. A checkbox showing "True" is
                 ' stored as 1; any other text is stored as 0.
                 StrSQL = "Update spk_h SET " & e.Cell.Column.Key & "=" &
                            IIf(e.Cell.Text = "True", 1, 0) & "," &
@@ -37,8 +37,8 @@ Public Class FrmSPKClose
                 ' first in the SELECT.
                 CMD.Parameters.AddWithValue("@NoSpk", Me.DtGrid.ActiveRow.Cells(0).Text.Trim)
                 Dim affectedRows As Integer = CMD.ExecuteNonQuery()
-            Catch
-
+            Catch ex As Exception
+                MessageBox.Show("Error : " & ex.Message)
             End Try
             ' This runs whether or not the update failed, so the connection is always released.
             CnLocal.Close() : CnLocal.Dispose()
@@ -81,13 +81,17 @@ Public Class FrmSPKClose
             Me.DtGrid.DisplayLayout.Bands(0).Columns(2).Width = 120
             Me.DtGrid.DisplayLayout.Bands(0).Columns(3).Width = 120
 
-            Me.DtGrid.DisplayLayout.Bands(0).Columns(5).MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeBoth
-            Me.DtGrid.DisplayLayout.Bands(0).Columns(5).Width = 120
-            Me.DtGrid.DisplayLayout.Bands(0).Columns(5).MaskInput = "{LOC}-nnn,nnn.nn"
+            If Me.DtGrid.DisplayLayout.Bands(0).Columns.Count > 5 Then
+                Me.DtGrid.DisplayLayout.Bands(0).Columns(5).MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeBoth
+                Me.DtGrid.DisplayLayout.Bands(0).Columns(5).Width = 120
+                Me.DtGrid.DisplayLayout.Bands(0).Columns(5).MaskInput = "{LOC}-nnn,nnn.nn"
+            End If
 
-            Me.DtGrid.DisplayLayout.Bands(0).Columns(6).MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeBoth
-            Me.DtGrid.DisplayLayout.Bands(0).Columns(6).Width = 120
-            Me.DtGrid.DisplayLayout.Bands(0).Columns(6).MaskInput = "{LOC}-nnn,nnn.nn"
+            If Me.DtGrid.DisplayLayout.Bands(0).Columns.Count > 6 Then
+                Me.DtGrid.DisplayLayout.Bands(0).Columns(6).MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeBoth
+                Me.DtGrid.DisplayLayout.Bands(0).Columns(6).Width = 120
+                Me.DtGrid.DisplayLayout.Bands(0).Columns(6).MaskInput = "{LOC}-nnn,nnn.nn"
+            End If
 
         Catch ex As Exception
             MessageBox.Show("Error : " & ex.Message)
