@@ -72,7 +72,7 @@ Partial Class FrmSPKkertas
         '
         'GridTagihan
         '
-        Me.GridTagihan.Anchor = CType((((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.GridTagihan.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right) _
             Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
         Me.GridTagihan.DataMember = "DtStok"
@@ -231,7 +231,7 @@ Partial Class FrmSPKkertas
         '
         'DataColumn8
         '
-        Me.DataColumn8.Caption = "DtStok"
+        Me.DataColumn8.Caption = "Saldo"
         Me.DataColumn8.ColumnName = "saldo"
         Me.DataColumn8.DataType = GetType(Decimal)
         Me.DataColumn8.DefaultValue = New Decimal(New Integer() {0, 0, 0, 0})
