@@ -79,7 +79,7 @@ Public Class FrmSPKkertas
                     row("saldoall") = sta
                     If row("kredit") > row("saldo") Then
                         persen = row("kredit") - row("saldo")
-                        If persen > sta Then
+                        If persen <= sta Then
                             row("saldo") = persen
                             sta = sta - persen
                             row("debet") = 0
@@ -89,6 +89,7 @@ Public Class FrmSPKkertas
                             row("kredit") = row("kredit") - row("saldo")
                         End If
                     Else
+                        persen = 0
                         sta = sta - persen
                         row("debet") = 0
                     End If
