@@ -99,9 +99,9 @@ Public Class FrmSales
                 r(3) = IIf(IsDBNull(dtreader.Item("salmt1")) = True, "", dtreader.Item("salmt1"))
                 r(4) = IIf(IsDBNull(dtreader.Item("stlp")) = True, "", dtreader.Item("stlp"))
                 r(5) = dtreader.Item("sts")
-                ' Status is 1 unless ssts reads "N"; a NULL ssts is first replaced by cn(161).
+                ' Status is 1 unless ssts reads "N" or "0"; a NULL ssts is first replaced by cn(161).
                 r(6) = 1
-                If Ssts = "N" Then
+                If Ssts = "N" OrElse Ssts = "0" Then
                     r(6) = 0
                 End If
                 DTSls.Rows.Add(r)
@@ -470,7 +470,8 @@ Public Class FrmSales
                         Cmd.Parameters.AddWithValue("@scomp", Ps_comID)
                         Dim ExeS As Integer = Cmd.ExecuteNonQuery
                     Catch ex As Exception
-
+                        e.Cell.CancelUpdate()
+                        MessageBox.Show(cn(75) & ex.Message.ToString)
                     End Try
                     Conn.Close()
             End Select
