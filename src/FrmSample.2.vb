@@ -139,11 +139,13 @@ Partial Public Class FrmSample
                     Exit Do
                 Loop
                 readersql.Close()
-                ' Tools(1) still hidden means no branch access. The message is shown, but loading
-                ' continues.
+                ' Tools(1) still hidden means no branch access. The message is shown and the form
+                ' closes.
                 If Me.TBarMgr.Tools(1).SharedProps.Visible = CBool(0) Then
                     Me.m_varconn.Close()
                     MessageBox.Show("Anda tidak berhak atas menu ini." & Chr(13) & "Hubungi administrator untuk memberi hak akses.")
+                    Me.Close()
+                    Exit Sub
                 End If
             End If
         Catch ex As Exception
