@@ -25,6 +25,7 @@ Partial Public Class FrmSample
         ' written for dates outside the open period.
         If ObjTra.F_Period(DtpTgl.Value) <> "OK" Then
             MessageBox.Show("Tanggal yang dimasukkan diluar periode yang diautentikasi, Tanggal " & DtpTgl.Value.ToString("dd-MMMM") & ".")
+            Me.Cursor = Cursors.Default
             Return
         End If
         '------Validasi Input 1------'
@@ -33,7 +34,7 @@ Partial Public Class FrmSample
             cekField = True
         End If
         If TBoxProduk.Text.Trim = "" Or TBoxProdukNama.Text.Trim = "" Then
-            ErrProv.SetError(CboCus, "Produk tidak boleh kosong")
+            ErrProv.SetError(TBoxProduk, "Produk tidak boleh kosong")
             cekField = True
         End If
         ' When DBox1 is set, a number in TBoxNo that differs from NoOrderTxt is treated as already
@@ -181,6 +182,8 @@ Partial Public Class FrmSample
                     NoOrd = ObjTra.F_Generate(KodeCabang, Ps_comID)
                     If NoOrd = 0 Then
                         Dim DR As DialogResult = MessageBox.Show("Tidak dapat meng-generate nomor order")
+                        Cn.Close()
+                        Me.Cursor = Cursors.Default
                         Return
                     End If
                 Else
@@ -491,6 +494,8 @@ Partial Public Class FrmSample
             Me.Cursor = Cursors.Default
             ' The form is cleared after a successful save and after a reported error alike.
             PClear()
+        Else
+            Me.Cursor = Cursors.Default
         End If
     End Sub
 
