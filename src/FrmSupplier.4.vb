@@ -60,6 +60,8 @@ Partial Public Class FrmSupplier
                 ' A zero from F_Generate is treated as failure, so nothing is saved.
                 If angka = 0 Then
                     MessageBox.Show(Bahasa.cbe55709bfe1130adde3c11a816f56017(145130))
+                    con.Close()
+                    Cursor = Cursors.Default
                     Exit Sub
                 End If
                 ' Right keeps the last five characters of the prefix plus the number, so 42 gives
@@ -215,12 +217,15 @@ Partial Public Class FrmSupplier
         Catch ex As Exception
 
             Dim dr = MessageBox.Show(Bahasa.cbe55709bfe1130adde3c11a816f56017(29149) + ex.Message.ToString())
+            con.Close()
+            Cursor = Cursors.Default
+            Exit Sub
 
         End Try
 
         con.Close()
         Cursor = Cursors.Default
-        ' This runs after the Try block as well, so the form is cleared even when saving failed.
+        ' This runs only after the Try block completes, so the form keeps its input when saving failed.
         Pclear()
 
 
