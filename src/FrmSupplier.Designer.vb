@@ -210,7 +210,7 @@ Partial Class FrmSupplier
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Font = New System.Drawing.Font("Times New Roman", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.Color.SlateBlue
-        Me.Label5.Location = New System.Drawing.Point(193, 31)
+        Me.Label5.Location = New System.Drawing.Point(366, 23)
         Me.Label5.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(70, 17)
@@ -221,7 +221,7 @@ Partial Class FrmSupplier
         '
         Me.DtpTgl.CustomFormat = "dd MMMM yyyy"
         Me.DtpTgl.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpTgl.Location = New System.Drawing.Point(272, 28)
+        Me.DtpTgl.Location = New System.Drawing.Point(440, 21)
         Me.DtpTgl.Margin = New System.Windows.Forms.Padding(4)
         Me.DtpTgl.Name = "DtpTgl"
         Me.DtpTgl.Size = New System.Drawing.Size(166, 22)
