@@ -17,10 +17,10 @@ Partial Public Class FrmTT
     Dim uname As String = ""
 
     ''' <summary>
-    ''' Button states are recomputed every time the form gets focus, so they always reflect the
+    ''' Button states are recomputed every time the form is activated or gets focus, so they always reflect the
     ''' current values of c_user, kdkd1 and kdkd3 rather than those at load time.
     ''' </summary>
-    Private Sub FrmPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub FrmPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.Activated
         UsrCode.F_frmrights(Ps_ID10, Me.Name)
 
         ' "BtnSave" and "BtnDelete" must match the tool keys defined on TBarMgr.
