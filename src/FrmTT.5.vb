@@ -43,7 +43,7 @@ Partial Public Class FrmTT
                 Dim STAT As String = IIf(IsDBNull(KRD.Item(K0012)), K0014, KRD.Item(K0012))
                 Dim NV As Decimal = IIf(IsDBNull(KRD.Item(K0015)), K0017, KRD.Item(K0015))
                 Dim BYR As Decimal = IIf(IsDBNull(KRD.Item(K0018)), K0020, KRD.Item(K0018))
-                If STAT <> K0021 And (KB <> K0022 Or KB <> K0023) Then
+                If STAT <> K0021 And (KB <> K0022 And KB <> K0023) Then
                     NV = CDec(CDbl(NV) / K0025)
                 End If
                 ' BYR now holds the outstanding balance: an adjusted amount of 1000 with 400 paid
