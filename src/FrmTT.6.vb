@@ -54,6 +54,8 @@ Partial Public Class FrmTT
                     Idd = Tra.F_Generate(Tprefix, Panjang)
                     If Idd = 0 Then
                         MessageBox.Show(PindahTgl)
+                        kon.Close()
+                        Me.Cursor = Cursors.Default
                         Return
                     End If
                 Else
@@ -124,7 +126,7 @@ Partial Public Class FrmTT
                         bj = r.Cells(8).Value
                         ms = r.Cells(7).Value
                         idjb = r.Cells(9).Value
-                        If nf > 0 And bj = 0 Or ms = 0 Then
+                        If nf > 0 And (bj = 0 Or ms = 0) Then
                             Sql = ""
                             If bj = 0 And r.Cells(10).Value = 1 Then
                                 If dn = "" Then
@@ -164,6 +166,9 @@ Partial Public Class FrmTT
 
             Catch ex As Exception
                 Dim dre As DialogResult = MessageBox.Show(Gagal & ex.Message.ToString)
+                kon.Close()
+                Me.Cursor = Cursors.Default
+                Return
             End Try
             kon.Close()
             Me.Cursor = Cursors.Default
