@@ -81,6 +81,8 @@ Partial Public Class FrmTTPO
                     If NNo = 0 Then
                         Dim CapV As DialogResult
                         CapV = MessageBox.Show("Nomor Tidak Boleh Nol")
+                        con.Close()
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                 Else
@@ -259,6 +261,7 @@ Partial Public Class FrmTTPO
             Me.Cursor = Cursors.Default
             Pclear()
         End If
+        Me.Cursor = Cursors.Default
     End Sub
 
 End Class
