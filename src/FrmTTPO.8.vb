@@ -24,6 +24,7 @@ AktifGrid:
                 Select Case GridFak.ActiveCell.Column.ToString.ToLower
                     Case "tandai" : GoTo AktifGrid1
                     Case "sisa" : GoTo AktifGrid1
+                    Case "bayar" : If GridFak.ActiveRow.Index > 0 Then GridFak.Rows(GridFak.ActiveRow.Index - 1).Activate() : GridFak.ActiveRow.Cells("tandai").Activate() : SendKeys.Send("{ENTER}") : Exit Sub
                     Case Else : Exit Sub
                 End Select
 AktifGrid1:
