@@ -147,10 +147,10 @@ Public Class FrmTTPrint
     End Function
 
     Private Sub BtnPreview_Click(sender As Object, e As EventArgs) Handles BtnPreview.Click
-        ' This is a string comparison, which follows numeric order only for equal-length numbers.
-        ' An empty TBoxNo2 fails whenever TBoxNo1 has text, but an empty TBoxNo1 always passes and
+        ' Both boxes are compared as numbers, and an empty box counts as zero.
+        ' An empty TBoxNo2 fails whenever TBoxNo1 holds a nonzero number, but an empty TBoxNo1 always passes and
         ' falls through to the whole-branch query.
-        If Not TBoxNo2.Text.Trim >= TBoxNo1.Text Then
+        If Not Val(TBoxNo2.Text.Trim) >= Val(TBoxNo1.Text.Trim) Then
             ErrProv.SetError(TBoxNo1, strpes)
             Dim b As Boolean
             b = TBoxNo1.Focus
@@ -182,14 +182,13 @@ Public Class FrmTTPrint
             Else
                 SQL = "SELECT A.No_TandaTerima,A.BuktiTransfer,A.Pemb_Nama,SUM(A.Total) AS Total," &
                     "A.Pemb_Kota,A.Pemb_Telepone,A.NoBrg,A.Qty "
-                ' In MySQL, + between these columns adds them as numbers, so each bound is
-                ' compared with the sum of No_TandaTerima and BuktiTransfer, not with the receipt
-                ' number alone.
+                ' Each bound is compared with the receipt number alone, as a number (+ 0), so
+                ' numbers of different lengths keep their order.
                 SQL = SQL &
                     "FROM kpgjual A " &
                     "WHERE A.KodeCabang=@cid AND " &
-                    "(A.No_TandaTerima + A.BuktiTransfer >= @no1 AND " &
-                    " A.No_TandaTerima + A.BuktiTransfer <= @no2) GROUP BY A.No_TandaTerima;"
+                    "(A.No_TandaTerima + 0 >= @no1 AND " &
+                    " A.No_TandaTerima + 0 <= @no2) GROUP BY A.No_TandaTerima;"
             End If
 
             Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(SQL, cn)
@@ -241,8 +240,8 @@ Public Class FrmTTPrint
                             "JOIN kpgjualdet dt ON dt.nofaktur = m.nofaktur AND dt.KodeCabang=m.KodeCabang " &
                             "JOIN ttds mt ON mt.nottds = m.nofaktur " &
                             "WHERE m.KodeCabang=@cid AND " &
-                            "(m.No_TandaTerima + m.BuktiTransfer >= @no1 AND " &
-                            "m.No_TandaTerima + m.BuktiTransfer <= @no2) " &
+                            "(m.No_TandaTerima + 0 >= @no1 AND " &
+                            "m.No_TandaTerima + 0 <= @no2) " &
                             "GROUP BY m.No_TandaTerima, NoBrg;"
             End If
 
@@ -253,6 +252,7 @@ Public Class FrmTTPrint
             dred = cmd.ExecuteReader
 
             Do While dred.Read
+                If IsDBNull(dred!No_TandaTerima) OrElse IsDBNull(dred!NoBrg) Then Continue Do
                 Nofaktur = IIf(IsDBNull(dred!No_TandaTerima) = True, "", dred!No_TandaTerima)
                 NoBrg = IIf(IsDBNull(dred!NoBrg) = True, "", dred!NoBrg)
                 ' Both keys are Integer, so the filter compares them as unquoted numbers against
