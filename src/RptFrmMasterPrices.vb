@@ -13,7 +13,7 @@ Public Class RptFrmSPKPrint
 
     Public Overrides Property ResourceName() As String
         Get
-            ' This is the resource name used to load the report. It must match FullResourceName
+            ' This is the resource name used to load the report. It must match the file name in FullResourceName
             ' and the embedded .rpt. Assigned values are dropped.
             Return "RptFrmMasterPrices.rpt"
         End Get
@@ -33,7 +33,7 @@ Public Class RptFrmSPKPrint
 
     Public Overrides Property FullResourceName() As String
         Get
-            Return "RptFrmMasterPrices.rpt"
+            Return GetType(RptFrmSPKPrint).Namespace & ".RptFrmMasterPrices.rpt"
         End Get
         Set(ByVal value As String)
             'do nothing
