@@ -16,6 +16,7 @@ Public Class WELTEVIKUser
 
         Dim cmd As MySqlCommand
         Dim dtpr As MySqlDataReader
+        Dim nrows As Integer = 0
         Try
             Dim SQL As String
             SQL = "Select * from " & F_UserRIGHT & " where " & F_UserRIGHTGROUP & "=@group and " & F_UserRIGHTMODULE & "=@module"
@@ -26,6 +27,7 @@ Public Class WELTEVIKUser
 
             dtpr = cmd.ExecuteReader()
             While dtpr.Read
+                nrows = nrows + 1
                 If dtpr.Item("ADD") = 1 Then
                     RightsVar.Kadd = 1
                 End If
@@ -48,7 +50,8 @@ Public Class WELTEVIKUser
         End Try
         con.Close()
 
-        If (RightsVar.Kview = 0) Or (RightsVar.Kadmin = 1) Then
+        ' A group with no rights row for the module keeps every right (the admin's group has none).
+        If (nrows = 0) Or (RightsVar.Kadmin = 1) Then
             RightsVar.Kadd = True
             RightsVar.Kdel = True
             RightsVar.Kedit = True
