@@ -427,6 +427,13 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
+        ''' <summary>Cancels the cell's change: what is typed is dropped and the value before the change comes back.</summary>
+        Public Sub CancelUpdate()
+            If IsBeingEdited Then _row.Grid.DataGridView.CancelEdit()
+            If DataChanged Then Value = OriginalValue
+            ClearChanged()
+        End Sub
+
         ''' <summary>True while the cell is being typed in.</summary>
         Public ReadOnly Property IsInEditMode As Boolean
             Get
