@@ -20,7 +20,7 @@ Public Class FrmSupplierPrint
         If UltraGroupBox1.Height = 37 Then
             UltraGroupBox1.Height = 119
             LblMin.Text = "_"
-            CRptV.DockPadding.Top = 3
+            CRptV.DockPadding.Top = 119
         Else
             LblMin.Text = "Hide the tool bar"
             UltraGroupBox1.Height = 37
