@@ -73,9 +73,11 @@ Module ModGlobal
     Public F_UserRIGHTMODULE As String = "module"
     Public F_DBEerror As String = "Database error : "
 
-    ''' <summary>Shows a report in a preview and closes and disposes the report it replaces.</summary>
+    ''' <summary>Shows a report in a preview and closes and disposes the report it replaces, and the last one
+    ''' when the preview's form closes.</summary>
     Public Sub SetReportSource(ByVal viewer As CrystalDecisions.Windows.Forms.CrystalReportViewer, ByVal NewReport As Object)
         Dim OldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If viewer.ReportSource Is Nothing AndAlso NewReport IsNot Nothing Then AddHandler viewer.Disposed, Sub() SetReportSource(viewer, Nothing)
         viewer.ReportSource = NewReport
         If OldReport IsNot Nothing AndAlso OldReport IsNot NewReport Then OldReport.Close() : OldReport.Dispose()
     End Sub
