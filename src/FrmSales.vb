@@ -380,11 +380,13 @@ Public Class FrmSales
             End If
         Catch ex As Exception
             MessageBox.Show(cn(75) & ex.Message.ToString)
+            Conn.Close()
+            Me.Cursor = Cursors.Default
+            Exit Sub
         End Try
         Conn.Close()
         Me.Cursor = Cursors.Default
-        ' Pclear runs whether the statement succeeded or failed, resetting the fields and
-        ' reloading the grid.
+        ' Pclear runs only after the statement succeeded, so a failed save keeps the typed fields.
         Pclear()
     End Sub
 
