@@ -113,6 +113,26 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub SalesStatusTheGridCellSavedAsZeroReloadsAsOff()
+        Assert.True(Login())
+        SeedSales()
+        ' The grid's status cell stores 1 or 0 (Gridsls_CellChange).
+        Sql("INSERT INTO sls (scomp, scd, snm, sts, ssts) VALUES ('1', 'TS04', 'Dewi', '2024-04-01', '0')")
+        Sql("INSERT INTO sls (scomp, scd, snm, sts, ssts) VALUES ('1', 'TS05', 'Eka', '2024-04-02', '1')")
+        Dim status As New Dictionary(Of String, String)
+        Run(Sub()
+                Dim frm As New FrmSales
+                frm.Show()
+                For Each r As DataRow In frm.DTSls.Rows
+                    status(r(1).ToString) = r(6).ToString
+                Next
+                frm.Close()
+            End Sub)
+        Assert.Equal("0", status("TS04"))
+        Assert.Equal("1", status("TS05"))
+    End Sub
+
+    <Fact>
     Public Sub SalesPrintPreviewShowsTheInvoiceLines()
         Assert.True(Login())
         Sql("DELETE FROM invoicedetail WHERE InvNo IN ('TINV1', 'TINV2')")
@@ -240,6 +260,30 @@ Public Class MastersTests
         Assert.Equal("", afterTool)
         Assert.Equal("", afterButton)
         Assert.Equal("", err)
+    End Sub
+
+    <Fact>
+    Public Sub SupplierGroupWithNoRightsOnSupplierGetsNoNewOrDelete()
+        Dim w As New Global.WELTEVIK.WELTEVIK
+        Sql("DELETE FROM `user` WHERE usrid = @p0", "tuser49")
+        Sql("INSERT INTO `user` (usrid, usrname, passw, lvl, grp) VALUES (@p0, 'Gudang', @p1, 0, 'TG49')", "tuser49", w.EncryptText("pw49"))
+        Sql("INSERT IGNORE INTO mgroup (X1Grup, X3Name, X4Endis) VALUES ('TG49', 'Gudang T49', 1)")
+        ' The group's rights row for the Supplier form grants nothing.
+        Sql("DELETE FROM user_rights WHERE grp = 'Gudang T49'")
+        Sql("INSERT INTO user_rights (grp, module, `ADD`, DEL, EDIT, POST, `VIEW`) VALUES ('Gudang T49', 'Supplier', 0, 0, 0, 0, 0)")
+        Assert.True(Login("tuser49", "pw49"))
+        Dim newOn, deleteOn As Boolean
+        Run(Sub()
+                Dim frm As New FrmSupplier
+                frm.Show()
+                ' What the form does each time it is activated.
+                InvokePrivateMethod(frm, "FrmSupplier_GotFocus", frm, EventArgs.Empty)
+                newOn = frm.TBarMgr.Tools("TBNew").SharedProps.Enabled
+                deleteOn = frm.TBarMgr.Tools("TBDelete").SharedProps.Enabled
+                frm.Close()
+            End Sub)
+        Assert.False(newOn)
+        Assert.False(deleteOn)
     End Sub
 
     <Fact>
