@@ -158,6 +158,7 @@ Partial Public Class FrmSJ
             Catch ex As Exception
                 ' No transaction is used, so statements that already ran stay applied.
                 Dim Msg = MessageBox.Show("Error : " & ex.Message)
+                e.Cancel = True
             End Try
 
             Cnn.Close()
