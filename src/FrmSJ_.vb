@@ -113,7 +113,7 @@ Partial Public Class FrmSJ
                 strJnSJ = IIf(IsDBNull(Rdr_("JnSJ")), "", Rdr_("JnSJ"))
                 strCusTrNo = IIf(IsDBNull(Rdr_("CusTrNo")), "", Rdr_("CusTrNo"))
                 decDsc = IIf(IsDBNull(Rdr_("DiscP")), 0, Rdr_("DiscP"))
-                Dis = IIf(IsDBNull(Rdr_("Addr")), 0, Rdr_("Addr"))
+                Dis = IIf(IsDBNull(Rdr_("Addr")) OrElse Rdr_("Addr").ToString = "", 0, Rdr_("Addr"))
                 ' Addr is compared as a number here. The PPNP loaded by the first query is
                 ' overwritten, for example DiscP 0.1 and Pdiskon 500 give 50.
                 For Each rdisc As DataRow In DTSJ.Select("JnSJ = '" + strJnSJ.Trim + "' and CusTrNo = '" + strCusTrNo.Trim + "' and Addr = " + CStr(Dis), "No Urut")
