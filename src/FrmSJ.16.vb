@@ -150,7 +150,7 @@ Partial Public Class FrmSJ
                                     Dim kd_brg As String
                                     ' The name lookup returns the code. An empty result means no
                                     ' match.
-                                    kd_brg = FTampilProdukCO(GridSJ.ActiveCell.Text, "nama_brg", CType(GridSJ.ActiveRow.Cells(11).Value, Integer))
+                                    kd_brg = FTampilProdukCO(GridSJ.ActiveCell.Text, "nama_brg", If(IsDBNull(GridSJ.ActiveRow.Cells(11).Value) OrElse Trim(CStr(GridSJ.ActiveRow.Cells(11).Value)) = "", 0, CType(GridSJ.ActiveRow.Cells(11).Value, Integer)))
                                     If kd_brg.Trim = "" Then
                                         Dim ds As DialogResult = MessageBox.Show("Kode Barang Tidak Ada")
                                         GridSJ.ActiveCell.Value = ""
@@ -167,7 +167,7 @@ Partial Public Class FrmSJ
                                         If GridSJ.ActiveRow.Cells(3).Value = 0 Then
                                             GridSJ.ActiveRow.Cells(4).Value = mHjual
                                         End If
-                                        PTampilCO_harga(kd_brg, CType(GridSJ.ActiveRow.Cells(11).Value, Integer))
+                                        PTampilCO_harga(kd_brg, If(IsDBNull(GridSJ.ActiveRow.Cells(11).Value) OrElse Trim(CStr(GridSJ.ActiveRow.Cells(11).Value)) = "", 0, CType(GridSJ.ActiveRow.Cells(11).Value, Integer)))
                                         Dim bC As Boolean = GridSJ.ActiveRow.Cells(3).Activate
                                         SendKeys.Send("{F2}")
                                     End If
