@@ -32,7 +32,6 @@ Partial Public Class FrmSJ
     ''' values. Any failed check exits before the database is touched.
     ''' </summary>
     Public Sub PSavedBaris(ByVal intbaris As Integer)
-        Cursor = Cursors.WaitCursor
         Dim blnError As Boolean = False
         GridSJ.UpdateData()
         Dim objTra As New WELTEVIKTra
@@ -282,6 +281,7 @@ Partial Public Class FrmSJ
                 ' This is appended whenever any statement was built, so every successful save
                 ' also sets stssj on the whole order.
                 stringsql = stringsql & "UPDATE tbl_co SET stssj = 1 WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & inthost & ";"
+                Cursor = Cursors.WaitCursor
                 MySqlKonersi = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     MySqlKonersi.Open()
