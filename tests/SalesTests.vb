@@ -281,6 +281,24 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub NoteSaveOutsideThePeriodGivesTheCursorBack()
+        Assert.True(Login())
+        Dim cursor As Cursor = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = OpenMdiChild(Of FrmSJ)(main)
+                frm.TBoxCO.Text = "7"
+                frm.TBoxPlat.Text = "B 1234 CD"
+                ClickToolbarTool(frm.TBarMgr, "SAVE")
+                cursor = frm.Cursor
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Contains(Messages, Function(m) m.Contains("periode aktif"))
+        Assert.Same(Cursors.Default, cursor)
+    End Sub
+
+    <Fact>
     Public Sub OrderSavePassesTheAddressAndStopsAtTheProductCheck()
         Assert.True(Login())
         Run(Sub()
