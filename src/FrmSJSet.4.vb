@@ -102,7 +102,7 @@ Partial Public Class FrmSJSet
                     ' Scales only when the standard factor is above zero. A zero or negative
                     ' factor leaves the quantity unchanged.
                     If TBoxStdQSJ.Value > 0 Then
-                        dr1("JUMLAH") = dr1("JUMLAH") * TBoxStdQSJ.Value
+                        dr1("JUMLAH") = dr1("JumlahAwal") * TBoxStdQSJ.Value
                         dr1("BKL_SISA") = dr1("BKL_SISA")
                     End If
                     Exit For
