@@ -11,7 +11,7 @@ Partial Public Class FrmSJSet
 
     ' What the lookup dialogs hand back, and the part (bagian) filter of the product list.
     Dim vxKode, vxNama, vxSat, vxHrgAvg, vxStdQty, vxStdKet, vxStdNeto, vxSet, vxKode2, vxNama2, vxSat2, vxKode3, vxNama3, vxJnsSJ, vxScan As String
-    Dim vbProK As String = ""
+    Dim vbProK As String = "Kelompok"
     Friend WithEvents cbusebagian As New System.Windows.Forms.CheckBox
     Friend WithEvents TBoxBagian As New System.Windows.Forms.TextBox
 
@@ -85,7 +85,7 @@ Partial Public Class FrmSJSet
                         IsField = "Kode"
                     Case "Nama"
                         IsField = "Deskripsi"
-                    Case "Group" 'Kelompok Produk
+                    Case "Kel" 'Kelompok Produk
                         IsField = vbProK
                     Case Else
                         IsField = "Satuan"
@@ -102,7 +102,7 @@ Partial Public Class FrmSJSet
             scr.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 200 'Master Produk (Kolom Kode)
             scr.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 400 'Master Produk (Kolom Deskripsi)
             scr.DtGrid.DisplayLayout.Bands(0).Columns(2).Width = 200 'Master Produk (Kolom Kelompok)
-            scr.DtGrid.DisplayLayout.Bands(0).Columns(3).Width = 100 'Master Produk (Kolom Satuan)
+            If scr.DtGrid.DisplayLayout.Bands(0).Columns.Count > 3 Then scr.DtGrid.DisplayLayout.Bands(0).Columns(3).Width = 100 'Master Produk (Kolom Satuan)
 
             ' This is a prefix match that ignores case and surrounding spaces. Typed " ab1 "
             ' becomes "ab1" and matches code "AB123", since the first 3 characters of "ab123" are
