@@ -81,9 +81,9 @@ Partial Public Class FrmSJSet
                 IsField = dtc.ColumnName
                 IsField2 = dtc.ColumnName
                 Select Case IsField2
-                    Case "Kode"
+                    Case "kode"
                         IsField = "Kode"
-                    Case "Nama"
+                    Case "nama"
                         IsField = "Deskripsi"
                     Case "Kel" 'Kelompok Produk
                         IsField = vbProK
@@ -157,9 +157,9 @@ Partial Public Class FrmSJSet
                 IsField = dtc.ColumnName
                 IsField2 = dtc.ColumnName
                 Select Case IsField2
-                    Case "Kode"
+                    Case "kode"
                         IsField = "Kode"
-                    Case "Nama"
+                    Case "nama"
                         IsField = "Deskripsi"
                     Case Else
                         IsField = "Satuan"
