@@ -85,6 +85,8 @@ Partial Public Class FrmSJPrint
                     TBoxNo2.Text = ""
                     TBoxNo2.Focus()
                     Exit Sub
+                Else
+                    ErrProv.SetError(TBoxNo2, "")
                 End If
             End If
             BtnPreview.Focus()
