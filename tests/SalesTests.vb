@@ -186,6 +186,61 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub NotePrintPadsALongNoteToWholePages()
+        Assert.True(Login())
+        Sql("DELETE FROM fajual01a WHERE JualNo1 = 'P49'")
+        Sql("DELETE FROM fajual01c WHERE JualNo = 'P49'")
+        For i As Integer = 1 To 49
+            Sql("INSERT INTO fajual01a (JualNo, JualNo1, JualNo2, TRStat, JualDate, Kepada, BrgNm, QtyNt, Src1) VALUES (@p0, 'P49', 'P49', 2, '2024-02-01', 'PT P', 'Kertas', 1, 'S')", "P49-" & i)
+        Next
+        Sql("INSERT INTO fajual01c (JualNo, SrNo, BrgNm, QtyNt, Src1) VALUES ('P49', 1, 'Kertas', 1, 'S')")
+        Dim rows As Integer
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = OpenMdiChild(Of FrmSJPrint)(main)
+                frm.RBtn1.Checked = True
+                frm.BtnPreview.PerformClick()
+                rows = ReportTable(frm.CRptV, "NmTrans").Select("JualNo1 = 'P49'").Length
+                frm.Close()
+                main.Close()
+            End Sub)
+        Sql("DELETE FROM fajual01a WHERE JualNo1 = 'P49'")
+        Sql("DELETE FROM fajual01c WHERE JualNo = 'P49'")
+        ' 49 lines fill three pages of 24 rows: 23 padding rows, not 24.
+        Assert.Equal(72, rows)
+    End Sub
+
+    <Fact>
+    Public Sub NotePrintClearsTheMarkOnceAKnownDepartmentIsTyped()
+        Assert.True(Login())
+        Sql("DELETE FROM mdept WHERE cdept IN ('12', '34')")
+        Sql("INSERT INTO mdept (cdept, ndept) VALUES ('34', 1)")
+        Dim err1Unknown As String = "", err1Known As String = "x", err2Unknown As String = "", err2Known As String = "x"
+        Run(Sub()
+                Dim main As New FrmMain
+                Dim frm = OpenMdiChild(Of FrmSJPrint)(main)
+                frm.TBoxNo1.Text = "12"
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
+                err1Unknown = frm.ErrProv.GetError(frm.TBoxNo1)
+                frm.TBoxNo1.Text = "34"
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
+                err1Known = frm.ErrProv.GetError(frm.TBoxNo1)
+                frm.TBoxNo2.Text = "12"
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
+                err2Unknown = frm.ErrProv.GetError(frm.TBoxNo2)
+                frm.TBoxNo2.Text = "34"
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
+                err2Known = frm.ErrProv.GetError(frm.TBoxNo2)
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("Nomor Departement Belum Terdaftar!!", err1Unknown)
+        Assert.Equal("", err1Known)
+        Assert.Equal("Nomor Departement Belum Terdaftar!!", err2Unknown)
+        Assert.Equal("", err2Known)
+    End Sub
+
+    <Fact>
     Public Sub OrderVatIsElevenPercentFromAprilTwentyTwentyTwo()
         Assert.True(Login())
         Dim ppnNew, ppnOld, bayarNew As Decimal
