@@ -350,7 +350,7 @@ Partial Public Class FrmSM
                 aFsst.DtGrid.DisplayLayout.Bands(0).Columns("No.Transaksi").Width = 150
                 aFsst.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeLiterals
                 aFsst.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").Width = 130
-                aFsst.DtGrid.DisplayLayout.Bands(0).Columns("No.Transaksi").MaskInput = "dd/mm/yyyy"
+                aFsst.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").MaskInput = "dd/mm/yyyy"
 
                 If myvar2.Trim <> "" Then
                     For Each aRow As UltraGridRow In aFsst.DtGrid.Rows
@@ -448,7 +448,7 @@ Partial Public Class FrmSM
 
                 aTkn.DtGrid.DisplayLayout.Bands(0).Columns("No.Transaksi").Width = 150
                 aTkn.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").Width = 130
-                aTkn.DtGrid.DisplayLayout.Bands(0).Columns("No.Transaksi").MaskInput = "dd/mm/yyyy"
+                aTkn.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").MaskInput = "dd/mm/yyyy"
 
                 If myvar2.Trim <> "" Then
                     For Each aRow As UltraGridRow In aTkn.DtGrid.Rows
@@ -558,6 +558,10 @@ Partial Public Class FrmSM
                 End If
                 aFsst.ShowDialog()
                 aFsst.Dispose()
+
+                If cTrn <> "" Then
+                    myvar2 = cTrn
+                End If
         End Select
 
         ' This is either the picked number or the start number as passed in.
