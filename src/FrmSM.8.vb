@@ -170,6 +170,7 @@ Partial Public Class FrmSM
                         komd1 += ", Satuan=@Satuan"
                         komd1 += ", Gudang=@Gudang"
                         komd1 += ", Qty=@Qty"
+                        komd1 += ", Charge=@Charge, NoBatch=@NoBatch, TglED=@TglED, Periode=@Periode"
                     Else
                         ' Dates are compared as formatted day strings, so a change in time of
                         ' day alone does not rewrite Tgl.
@@ -206,7 +207,7 @@ Partial Public Class FrmSM
                         prm("@NoBuktiO") = "" & GridSM.Rows(intbaris).Cells("NoBuktiO").Value
                         komd2 = "update " & pTrasPenj & " Set "
 
-                        komd2 += "TglED=@TglEDO"
+                        komd2 += "TglED=@TglED"
                         komd2 += " where NoFak=@NoFak AND NoBukti=@NoBuktiO"
                     Else
                         If GridSM.Rows(intbaris).Cells("TglED").Value = ctglnol Then
