@@ -171,6 +171,34 @@ Public Class ProductionTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SupplyMaterialSaveRefusedOutsideThePeriodPutsTheCursorBack()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmSM)(main)
+                ClickToolbarTool(frm, "Simpan")
+                Assert.Contains(Messages, Function(m) m.Contains("diluar periode aktif"))
+                Assert.Equal(Cursors.Default, frm.Cursor)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplyMaterialNewSaveWithoutALocationStopsAtTheMarkedBox()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmSM)(main)
+                ' The label takes the period the hidden F_Period gives here (""), so the save passes the period check.
+                frm.Label_PERIODE.Text = ""
+                frm.CBoJenis.Text = "SPK"
+                frm.CboLokasi.Text = ""
+                Dim opened = Messages.Count
+                ClickToolbarTool(frm, "Simpan")
+                Assert.Equal("Masukkan Lokasi Transaksi", frm.ErrProv.GetError(frm.CboLokasi))
+                ' The save stops there: it never asks for a document number.
+                Assert.DoesNotContain(Messages.Skip(opened), Function(m) m.Contains("Nomor Bukti Kosong"))
+                frm.Close()
+            End Sub)
+    End Sub
+
     ' ---------------------------------------------------------------- FrmSMPrint
 
     <Fact>
