@@ -92,39 +92,46 @@ Partial Public Class FrmSPK
         If dlResult = Windows.Forms.DialogResult.No Then
             e.Cancel = True
             Exit Sub
-        ElseIf GrdBahanUlang.ActiveRow.Cells(cItemNo).Value > 1 Then
-            e.Cancel = True
-
-            Dim Hasil As DialogResult = MessageBox.Show(Msg_Hapus & "detail item " & GrdBahanUlang.ActiveRow.Cells(cItem).Text & _Masih_digunakan_oleh_bom_detail, Caption)
-            Exit Sub
-        ElseIf GrdBahanUlang.ActiveRow.Cells(cItemNo).Value = 1 Then
-            ' This runs outside the Try, so a mask text that is not a number throws before any
-            ' connection is made.
-            Dim CNo As Integer = Integer.Parse(TBoxNo.Text)
-            Dim NoItem As Integer = CInt(GrdBahanUlang.ActiveRow.Cells(cItemNo).Value)
-            Dim CnComm As MySqlConnection = New MySqlConnection
-
-            CnComm = KonSQL.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-            Try
-                CnComm.Open()
-
-                VSQL = "delete from " & SvrDB_ & ".vbom_dtl where mo_number = " & CStr(CNo) & " and item_no = " & CStr(NoItem) & " and mo_date < '2008-10-20'"
-                VcmdS = New MySqlCommand(VSQL, CnComm)
-                Dim cuRR As Integer = VcmdS.ExecuteNonQuery()
-
-            Catch ex As Exception
-                MessageBox.Show(Caption & _ER_save_DB & ex.Message)
-                e.Cancel = True
-                CnComm.Close()
-                Exit Sub
-            End Try
-            ' Reached only when the delete succeeded: a failure cancels the delete above.
-            CnComm.Close()
-            TBarMgr.Tools(cSave).SharedProps.Enabled = True
-
-            Dim Hasil As DialogResult = MessageBox.Show(Msg_Hapus & "detail item " & GrdBahanUlang.ActiveRow.Cells(cItem).Text & " berhasil dihapus", Caption)
-            Exit Sub
         End If
+        ' Every row being deleted is checked, not only the active one; then each one numbered 1 is
+        ' deleted from the database.
+        For Each row As Infragistics.Win.UltraWinGrid.UltraGridRow In e.Rows
+            If row.Cells(cItemNo).Value > 1 Then
+                e.Cancel = True
+
+                Dim Hasil As DialogResult = MessageBox.Show(Msg_Hapus & "detail item " & row.Cells(cItem).Text & _Masih_digunakan_oleh_bom_detail, Caption)
+                Exit Sub
+            End If
+        Next
+        For Each row As Infragistics.Win.UltraWinGrid.UltraGridRow In e.Rows
+            If row.Cells(cItemNo).Value = 1 Then
+                ' This runs outside the Try, so a mask text that is not a number throws before any
+                ' connection is made.
+                Dim CNo As Integer = Integer.Parse(TBoxNo.Text)
+                Dim NoItem As Integer = CInt(row.Cells(cItemNo).Value)
+                Dim CnComm As MySqlConnection = New MySqlConnection
+
+                CnComm = KonSQL.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+                Try
+                    CnComm.Open()
+
+                    VSQL = "delete from " & SvrDB_ & ".vbom_dtl where mo_number = " & CStr(CNo) & " and item_no = " & CStr(NoItem) & " and mo_date < '2008-10-20'"
+                    VcmdS = New MySqlCommand(VSQL, CnComm)
+                    Dim cuRR As Integer = VcmdS.ExecuteNonQuery()
+
+                Catch ex As Exception
+                    MessageBox.Show(Caption & _ER_save_DB & ex.Message)
+                    e.Cancel = True
+                    CnComm.Close()
+                    Exit Sub
+                End Try
+                ' Reached only when the delete succeeded: a failure cancels the delete above.
+                CnComm.Close()
+                TBarMgr.Tools(cSave).SharedProps.Enabled = True
+
+                Dim Hasil As DialogResult = MessageBox.Show(Msg_Hapus & "detail item " & row.Cells(cItem).Text & " berhasil dihapus", Caption)
+            End If
+        Next
     End Sub
 
     Private Sub GrdBahanUlang_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GrdBahanUlang.CellChange
