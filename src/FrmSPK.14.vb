@@ -119,7 +119,7 @@ Partial Public Class FrmSPK
                                 dProc = 0
                                 sIn = GrdBahan.ActiveRow.Cells("I_Name").Text
                                 For i = 0 To GrdBahan.Rows.Count - 1
-                                    If CStr(i + 1) <> sNo And sIn = GrdBahan.Rows(i).Cells("I_Name").Text.Trim And GrdBahan.ActiveRow.Cells("I_Name").Text.Trim() = GrdBahan.Rows(i).Cells("I_Name").Text.Trim() Then
+                                    If i <> GrdBahan.ActiveRow.Index And CStr(i + 1) <> sNo And sIn = GrdBahan.Rows(i).Cells("I_Name").Text.Trim And GrdBahan.ActiveRow.Cells("I_Name").Text.Trim() = GrdBahan.Rows(i).Cells("I_Name").Text.Trim() Then
                                         dProc = 1
                                         sNo = CStr(i + 1)
                                         Exit For
