@@ -203,7 +203,7 @@ Partial Public Class FrmSPK
                     ' F4 behaves like Down, except that on the last row it appends a new row.
                     If GrdBahanUlang.ActiveRow.Index = GrdBahanUlang.Rows.Count - 1 Then
                         Dim NewProd As DataRow = DtProd.NewRow
-                        NewProd("NO") = GrdBahanUlang.ActiveRow.Cells(0).Value + 1
+                        NewProd("NO") = If(IsNumeric(GrdBahanUlang.ActiveRow.Cells(0).Value), GrdBahanUlang.ActiveRow.Cells(0).Value + 1, GrdBahanUlang.ActiveRow.Index + 2)
                         NewProd("TANGGAL") = FNoUrut1()
                         NewProd("KODE") = ""
                         NewProd("NAMA") = ""
