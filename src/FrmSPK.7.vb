@@ -221,9 +221,9 @@ Partial Public Class FrmSPK
                     r("Nama") = IIf(IsDBNull(rs.Item("NO_KD")), "", rs.Item("NO_KD"))
                     r("Tipe") = IIf(IsDBNull(rs.Item("NA_KD")), "", rs.Item("NA_KD"))
                     r("MCO") = IIf(IsDBNull(rs.Item("No_MCO")), "", rs.Item("No_MCO"))
-                    r("Size") = IIf(IsDBNull(rs.GetDecimal("St_Pjg")), 0, rs.GetDecimal("St_Pjg"))
+                    r("Size") = If(IsDBNull(rs.Item("St_Pjg")), 0D, rs.GetDecimal("St_Pjg"))
                     ' Product quantity comes from the Cetak2 column.
-                    r("Qty") = IIf(IsDBNull(rs.GetDecimal("Cetak2")), 0, rs.GetDecimal("Cetak2"))
+                    r("Qty") = If(IsDBNull(rs.Item("Cetak2")), 0D, rs.GetDecimal("Cetak2"))
                     r("Selected") = IIf(IsDBNull(rs.Item("Sel")), 0, rs.Item("Sel"))
                     r("Satuan") = 0
                     r("Approved") = 0
