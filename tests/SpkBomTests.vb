@@ -163,8 +163,8 @@ Public Class SpkBomTests
                 frm.BtnCLose.PerformClick()
                 Dim closing = NewestMdiChild(Of FrmSPKClose)(main)
                 Application.DoEvents()
-                ' The column settings after the binding name columns 5 and 6 of a 5-column list.
-                Assert.True(AnyMessageContains("Error :"))
+                ' The settings of columns 5 and 6 are passed over on this 5-column list: no error box.
+                Assert.False(AnyMessageContains("Error :"), String.Join(" | ", Messages))
                 Assert.Equal("S-1", closing.DtGrid.Rows(0).Cells(0).Text)
                 Assert.Equal("Pabrik Kertas", closing.DtGrid.Rows(0).Cells(1).Text)
                 ' Ticking the box: the cell becomes True and the grid reports the change. (Under Mono the
