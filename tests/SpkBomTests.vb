@@ -153,6 +153,25 @@ Public Class SpkBomTests
     End Sub
 
     <Fact>
+    Public Sub PaperCheckGivesEachStockRowItsShareOfTheStock()
+        Sql("DELETE FROM mproduk WHERE kode='T49-K'")
+        Sql("INSERT INTO mproduk (kode, nmproduk, kdcabang, stok, ttanggal, tbukti, ket, keterangan, Hpok) VALUES " &
+            "('T49-K', 'Duplex', @p0, 40, '2024-05-01', 'B-1', 'masuk', '1', 5), ('T49-K', 'Duplex', @p0, 10, '2024-05-02', 'B-2', 'masuk', '2', 6)", KodeCabang)
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
+                frm.TBoxProduk1.Text = "T49-K"
+                frm.TBoxNama1.Text = "Duplex"
+                frm.BtnCek.PerformClick()
+                Dim paper = NewestMdiChild(Of FrmSPKkertas)(main)
+                Application.DoEvents()
+                ' The first stock row's 40 goes to the rows from the last: B-2 takes its 10, B-1 the 30 left.
+                Assert.Equal(New Decimal() {30D, 10D}, paper.DtStok.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("saldo"))).ToArray)
+                paper.Close()
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CloseListShowsTheNewestOrdersAndTickingCloseStoresIt()
         Sql("DELETE FROM spk_h WHERE NoSpk IN ('S-1', 'S-2')")
         Sql("DELETE FROM rawat_suplier WHERE Id=71")
@@ -219,6 +238,41 @@ Public Class SpkBomTests
             End Sub)
         Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM vbom_dtl WHERE mo_number=773")))
         Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM vbom_dtl WHERE mo_number=773 AND item_no=1 AND mo_date < '2008-10-20'")))
+    End Sub
+
+    <Fact>
+    Public Sub MaterialDownOnTheLastRowAddsTheNextNumberedRow()
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
+                ' A key on the empty grid adds its first row (No "None"), then Down adds the rows after it.
+                RaiseKeyUp(frm.GrdBahan, Keys.F2)
+                For n = 0 To 1
+                    frm.GrdBahan.Rows(n).Activate()
+                    frm.GrdBahan.ActiveRow.Cells("I_Kode").Activate()
+                    RaiseKeyUp(frm.GrdBahan, Keys.Down)
+                Next
+                Assert.Equal(New String() {"None", "2", "3"}, frm.DtBom.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("No"))).ToArray)
+                Assert.Equal(New String() {"", "1", "2"}, frm.DtBom.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Row"))).ToArray)
+                frm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PackagingOrderLoadsItsDesignRows()
+        Sql("DELETE FROM tbl_spk WHERE TrNo='T49-1'")
+        Sql("DELETE FROM tbl_design WHERE NO_TR='P-49'")
+        Sql("INSERT INTO tbl_spk (TrNo, Bu, NO_KD, UbahBahan, PolaDipake) VALUES ('T49-1', 'CO-49', 'P-49', 'Y', 'Packaging')")
+        Sql("INSERT INTO tbl_design (KD_D, KD_F, NA_TR, NO_TR, Stdu, QRCode, TGGLTRX, St_Pjg) VALUES ('D1', 'F1', 'CO-49', 'P-49', 'PBB', 'QR-49', '2024-06-01', 7)")
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmSPK)(main)
+                frm.TBoxNo.Text = "T49-1"
+                RaiseKeyUp(frm.TBoxNo, Keys.Enter)
+                Assert.False(AnyMessageContains("Error ="), String.Join(" | ", Messages))
+                Assert.Equal(1, frm.DtSJ.Rows.Count)
+                Assert.Equal("QR-49", frm.DtSJ.Rows(0)("No_Trans"))
+                Assert.Equal("PBB", frm.DtSJ.Rows(0)("Keterangan"))
+                frm.Close()
+            End Sub)
     End Sub
 
     ' ---------------------------------------------------------------- FrmSPKPrint
