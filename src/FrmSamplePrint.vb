@@ -58,6 +58,7 @@ Public Class FrmSamplePrint
                     TBoxNo1.Text = "" : TBoxNo1.Focus()
                     Exit Sub
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     ' Copying a valid first number into the second box makes the range one invoice
                     ' unless the user changes it.
                     TBoxNo2.Text = TBoxNo1.Text
