@@ -81,6 +81,8 @@ Public Class FrmSamplePrint
                     ErrProv.SetError(TBoxNo2, "Tidak Ada No Faktur Tersebut")
                     TBoxNo2.Text = "" : TBoxNo2.Focus()
                     Exit Sub
+                Else
+                    ErrProv.SetError(TBoxNo2, "")
                 End If
             End If
             BtnPreview.Focus()
