@@ -69,6 +69,7 @@ Public Class FrmTTPrint
                     TBoxNo1.Focus()
                     Exit Sub
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     TBoxNo2.Text = TBoxNo1.Text
                 End If
             End If
@@ -96,6 +97,8 @@ Public Class FrmTTPrint
                     TBoxNo2.Text = ""
                     TBoxNo2.Focus()
                     Exit Sub
+                Else
+                    ErrProv.SetError(TBoxNo2, "")
                 End If
             End If
 
