@@ -441,6 +441,24 @@ Public Class InvoiceTests
         Assert.False(AnyMessageContains("SQL syntax"))
     End Sub
 
+    <Fact>
+    Public Sub SampleSaveStoppedByThePeriodCheckGivesBackTheCursor()
+        Assert.True(Login())
+        Dim cur As Cursor = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmSample)(main)
+                ClickManagerToolAt(frm, 1)
+                cur = frm.Cursor
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.True(AnyMessageContains("Tanggal yang dimasukkan diluar periode yang diautentikasi"))
+        ' The save sets the wait cursor first; stopping at the period check must put it back.
+        Assert.Equal(Cursors.Default, cur)
+    End Sub
+
     ' ---- print forms -------------------------------------------------------------------------------
 
     <Fact>
@@ -553,6 +571,61 @@ Public Class InvoiceTests
         Assert.Equal(1, tbl.Rows.Count)
         Assert.Equal("Andi", tbl.Rows(0)("Pemb_Nama"))
         Assert.Equal(2D, CDec(tbl.Rows(0)("TotalQty")))
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptPrintPreviewsARangeFromAOneDigitToATwoDigitNumber()
+        Assert.True(Login())
+        Sql("DELETE FROM kpgjual")
+        Sql("DELETE FROM kpgjualdet")
+        Sql("DELETE FROM ttds")
+        ' Receipt 10 has a transfer proof number, which has nothing to do with the receipt's number.
+        Sql("INSERT INTO kpgjual (KodeCabang, nofaktur, no_kwitansijadi, No_TandaTerima, BuktiTransfer, Pemb_Nama, Total, NoBrg, Qty) VALUES ('01', 'F9', '9', '9', '0', 'Andi', 150, 3, 1), ('01', 'F10', '10', '10', '2024', 'Budi', 10, 1, 1), ('01', 'F11', '11', '11', '0', 'Citra', 20, 1, 1)")
+        Dim err1 As String = ""
+        Dim tbl As DataTable = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmTTPrint)(main)
+                frm.TBoxNo1.Text = "9"
+                frm.TBoxNo2.Text = "10"
+                frm.BtnPreview.PerformClick()
+                err1 = frm.ErrProv.GetError(frm.TBoxNo1)
+                If frm.CRptV.ReportSource IsNot Nothing Then tbl = ReportTable(frm.CRptV, "Transaksi")
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.Equal("", err1)
+        Assert.NotNull(tbl)
+        Assert.Equal({"Andi", "Budi"}, tbl.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Pemb_Nama"))).OrderBy(Function(n) n).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptPrintSumsTheQuantitiesPastALineWithoutADimension()
+        Assert.True(Login())
+        Sql("DELETE FROM kpgjual")
+        Sql("DELETE FROM kpgjualdet")
+        Sql("DELETE FROM ttds")
+        Sql("INSERT INTO kpgjual (KodeCabang, nofaktur, no_kwitansijadi, No_TandaTerima, BuktiTransfer, Pemb_Nama, Total, NoBrg, Qty) VALUES ('01', 'F1', '0000000001', '0000000001', '0', 'Andi', 150, 3, 1), ('01', 'F2', '0000000002', '0000000002', '0', 'Budi', 10, 3, 1)")
+        ' Receipt 1's line has no diameter; receipt 2's line is whole.
+        Sql("INSERT INTO kpgjualdet VALUES ('01', 'F1', 'D1', 'Kaos', 5, NULL, 1, 0), ('01', 'F2', 'D2', 'Topi', 2, 1, 1, 0)")
+        Sql("INSERT INTO ttds VALUES ('F1', 'AWB1'), ('F2', 'AWB2')")
+        Dim tbl As DataTable = Nothing
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmTTPrint)(main)
+                frm.TBoxNo1.Text = "0000000001"
+                frm.TBoxNo2.Text = "0000000002"
+                frm.BtnPreview.PerformClick()
+                If frm.CRptV.ReportSource IsNot Nothing Then tbl = ReportTable(frm.CRptV, "Transaksi")
+                frm.Close()
+                main.Close()
+            End Sub)
+        Assert.False(AnyMessageContains("Error "))
+        Assert.NotNull(tbl)
+        Dim budi = tbl.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("Pemb_Nama")) = "Budi")
+        Assert.Equal(2D, CDec(budi("TotalQty")))
     End Sub
 
     <Fact>
