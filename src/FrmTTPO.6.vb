@@ -253,10 +253,12 @@ Partial Public Class FrmTTPO
                 End If
             Catch myerror As Exception
                 MessageBox.Show("There is an Error " & myerror.Message.ToString)
-
+                con.Close()
+                Me.Cursor = Cursors.Default
+                Exit Sub
             End Try
 
-            ' Runs after success or a caught error, so the form is cleared either way.
+            ' Runs after success only; a caught error leaves the form as typed.
             con.Close()
             Me.Cursor = Cursors.Default
             Pclear()
