@@ -368,6 +368,35 @@ Public Class InvoiceTests
         Assert.Empty(loadMessages)
     End Sub
 
+    <Fact>
+    Public Sub ReceiptSaveStoppedAtTheCounterClosesItsConnectionAndRestoresTheCursor()
+        Assert.True(Login())
+        Sql("DELETE FROM ms_cus WHERE cus_kode = 'M49T'")
+        Sql("INSERT INTO ms_cus (cus_kode, cus_nama, nonaktif) VALUES ('M49T', 'Toko 49', 0)")
+        Dim counterMsg As Boolean
+        Dim cursor As Cursor = Nothing
+        Dim state As ConnectionState = ConnectionState.Open
+        Run(Sub()
+                Dim main As New FrmMain
+                main.Show()
+                Dim frm = OpenMdiChild(Of FrmTT)(main)
+                For i As Integer = 0 To frm.CboCus.Rows.Count - 1
+                    If frm.CboCus.Rows(i).Cells("KdCus").Text = "M49T" Then frm.CboCus.ActiveRow = frm.CboCus.Rows(i)
+                Next
+                ' The new receipt's number comes from the hidden counter (F_Generate), which gives 0 here.
+                ClickToolbarTool(frm.TBarMgr, "BtnSimpan")
+                counterMsg = AnyMessageContains("Nomor transaksi gagal dibuat")
+                cursor = frm.Cursor
+                state = CType(ReadMemberByReflection(frm, "kon"), MySql.Data.MySqlClient.MySqlConnection).State
+                frm.Close()
+                main.Close()
+            End Sub)
+        Sql("DELETE FROM ms_cus WHERE cus_kode = 'M49T'")
+        Assert.True(counterMsg)
+        Assert.Equal(Cursors.Default, cursor)
+        Assert.Equal(ConnectionState.Closed, state)
+    End Sub
+
     ' ---- FrmSample ---------------------------------------------------------------------------------
 
     <Fact>
