@@ -54,7 +54,7 @@ Partial Public Class FrmProdukSet
     End Sub
 
     Private Sub GrdItem_BeforeRowsDeleted(sender As Object, e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GrdItem.BeforeRowsDeleted
-        e.DisplayPromptMsg = 1
+        e.DisplayPromptMsg = False
         ' When F.BtnSave is 0, the delete is cancelled before any confirmation is shown.
         If Not RightsVar.Kdel Then
             e.Cancel = 1
@@ -68,7 +68,8 @@ Partial Public Class FrmProdukSet
         End If
         ' Only rows whose first cell is non-zero are deleted in the database; a zero value means
         ' the row exists only in the grid, so it is just removed there.
-        If GrdItem.ActiveRow.Cells(0).Value <> 0 Then
+        For Each DelRow As Infragistics.Win.UltraWinGrid.UltraGridRow In e.Rows
+        If DelRow.Cells(0).Value <> 0 Then
             Dim ConD1 As New MySqlConnection
             ConD1 = WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
@@ -76,15 +77,17 @@ Partial Public Class FrmProdukSet
                 SQL = "DELETE FROM " & F.ItemProduksi & " where " & D.Bh_Kode & "=@kode and " & D.ItemProduksi_KodeItem & "=@item"
                 Cmd = New MySqlCommand(SQL, ConD1)
                 Cmd.Parameters.AddWithValue("@kode", GrdProduk.ActiveRow.Cells(1).Text)
-                Cmd.Parameters.AddWithValue("@item", GrdItem.ActiveRow.Cells(1).Value)
+                Cmd.Parameters.AddWithValue("@item", DelRow.Cells(1).Value)
                 Cmd.ExecuteNonQuery()
             Catch ex As Exception
+                e.Cancel = True
                 MessageBox.Show(Teks.Ambil(2316) & ex.Message)
             End Try
             ConD1.Close()
             ' This tool is enabled even when the delete failed and showed an error.
             TBarMgr.Tools(Angka.Ambil(123978)).SharedProps.Enabled = 1
         End If
+        Next
         PRefresh()
     End Sub
 
