@@ -71,8 +71,8 @@ Public Class FrmProdukUnitPrint
         CnDb.Close()
         Dim Rpts As New RptFrmProdukUnitPrint1
         ' Month and day are padded to two digits, so 3 becomes "03". Hour, minute and second are
-        ' appended unpadded, so 9:05:07 gives "957".
-        Dim StrTitle As String = "TITLE PRINT" + CStr(Now.Year) + Microsoft.VisualBasic.Right("0" + CStr(Now.Month), 2) + Microsoft.VisualBasic.Right("0" + CStr(Now.Day), 2) + "TITLE TIME" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
+        ' padded the same way, so 9:05:07 gives "090507".
+        Dim StrTitle As String = "TITLE PRINT" + CStr(Now.Year) + Microsoft.VisualBasic.Right("0" + CStr(Now.Month), 2) + Microsoft.VisualBasic.Right("0" + CStr(Now.Day), 2) + "TITLE TIME" + Microsoft.VisualBasic.Right("0" + CStr(Now.TimeOfDay.Hours), 2) + Microsoft.VisualBasic.Right("0" + CStr(Now.TimeOfDay.Minutes), 2) + Microsoft.VisualBasic.Right("0" + CStr(Now.TimeOfDay.Seconds), 2)
         Rpts.SetDataSource(DsReports)
         ' The name must match the parameter defined in the report.
         Rpts.SetParameterValue("TitlePrint", StrTitle)
