@@ -15,6 +15,7 @@ Partial Public Class FrmProdukSet
     Private Sub GrdItem_MouseClick(sender As Object, e As MouseEventArgs) Handles GrdItem.MouseClick
         If GrdItem.Rows.Count = 0 Then
             Dim dr As DataRow = DtProduk.NewRow()
+            dr("Kode_Item_Set") = 0
             dr("Urutan") = 1
             dr("Id_Jenis") = 0
             DtProduk.Rows.Add(dr)
