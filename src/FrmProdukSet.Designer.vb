@@ -157,7 +157,7 @@ Partial Class FrmProdukSet
         Appearance4.Image = My.Resources.Resources.gbrdelete
         ButtonTool8.SharedPropsInternal.AppearancesSmall.Appearance = Appearance4
         ButtonTool8.SharedPropsInternal.Caption = "Hapus"
-        ButtonTool8.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlP
+        ButtonTool8.SharedPropsInternal.Shortcut = System.Windows.Forms.Shortcut.CtrlD
         ButtonTool8.SharedPropsInternal.ToolTipText = "Kode Rekening"
         Appearance5.Image = My.Resources.Resources.gbrPrint
         ButtonTool9.SharedPropsInternal.AppearancesSmall.Appearance = Appearance5
