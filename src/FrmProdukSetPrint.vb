@@ -74,9 +74,9 @@ Public Class FrmProdukSetPrint
         Dim rpt As New RptFrmProdukSetPrint1
 
         Dim FileOuts As String
-        ' Month and day are zero-padded to two digits; hours, minutes and seconds are not, so
-        ' 9:05:03 gives "953".
-        FileOuts = "Produk_SET_" & Ps_comID.ToUpper().Trim() & "_" & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "_" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        ' Month, day, hours, minutes and seconds are zero-padded to two digits, so 9:05:03 gives
+        ' "090503".
+        FileOuts = "Produk_SET_" & Ps_comID.ToUpper().Trim() & "_" & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "_" & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Seconds, 2)
 
         rpt.SetDataSource(ds)
         rpt.SetParameterValue("FileOuts", FileOuts)
