@@ -570,6 +570,26 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub ProdukUnitCtrlSSavesTheTypedUnit()
+        Assert.True(Login())
+        SeedProduk()
+        Run(Sub()
+                Dim frm As New FrmProdukUnit
+                frm.Show()
+                FindGridRow(frm.GridProduk, "NoProduk", "TP2").Activate()
+                frm.TBoxUnit.Text = "KRT"
+                RaiseKeyUp(frm.TBoxUnit, Keys.T)
+                frm.TBoxFaktor.Value = 6
+                RaiseKeyUp(frm.TBoxFaktor, Keys.D6)
+                ' Ctrl+S, the save keys, as the form sees them before its boxes do.
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                    .Invoke(frm, New Object() {New KeyEventArgs(Keys.Control Or Keys.S)})
+                frm.Close()
+            End Sub)
+        Assert.Equal(6D, CDec(Sql("SELECT Faktor FROM produk_unit WHERE KodePT = '1' AND NoProduk = 'TP2' AND Unit = 'KRT'")))
+    End Sub
+
+    <Fact>
     Public Sub ProdukPrintPreviewShowsTheBranchsProducts()
         Assert.True(Login())
         SeedProduk()
@@ -672,6 +692,55 @@ Public Class MastersTests
             End Sub)
         Assert.Contains("TSET1", sets)
         Assert.Contains("TSET2", sets)
+    End Sub
+
+    <Fact>
+    Public Sub ProdukSetItemDeleteAsksOnce()
+        Assert.True(Login())
+        Sql("DELETE FROM itemset WHERE ItemSetNum LIKE 'TS%'")
+        Sql("INSERT INTO itemset (ItemSetNum, RefItemNum, Quantity) VALUES ('TSET3', 'R3', 47)")
+        Sql("DELETE FROM itemproduksi WHERE bh_kode = '47.00'")
+        Sql("INSERT INTO itemproduksi (bh_kode, kodeitem, item, qty, uom) VALUES ('47.00', 'K1', 'Baut', 2, 'PCS')")
+        Dim left As Integer = -1
+        Dim asked As New List(Of String)
+        Run(Sub()
+                Dim frm As New FrmProdukSet
+                frm.Show()
+                ClickFirstToolbarToolAt(frm.TBarMgr, 0)
+                FindGridRow(frm.GrdProduk, 3, "TSET3").Activate()
+                frm.GrdItem.Rows(0).Activate()
+                ' The form asks itself (OK) before it deletes; the grid's own prompt stays off.
+                frm.GrdItem.ActiveRow.Delete()
+                left = frm.GrdItem.Rows.Count
+                asked.AddRange(Messages)
+                frm.Close()
+            End Sub)
+        Assert.Equal(0, left)
+        Assert.Equal(1, asked.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ProdukSetRowStartedInTheEmptyItemGridCanBeDeleted()
+        Assert.True(Login())
+        Dim left As New List(Of Integer)
+        Run(Sub()
+                For Each byClick As Boolean In {False, True}
+                    Dim frm As New FrmProdukSet
+                    frm.Show()
+                    ' A key (or a click) in the empty item grid starts its first row, which is then deleted.
+                    If byClick Then
+                        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                            .Invoke(frm.GrdItem, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                    Else
+                        RaiseKeyUp(frm.GrdItem, Keys.Down)
+                    End If
+                    frm.GrdItem.Rows(0).Activate()
+                    frm.GrdItem.ActiveRow.Delete()
+                    left.Add(frm.GrdItem.Rows.Count)
+                    frm.Close()
+                Next
+            End Sub)
+        Assert.Equal(New Integer() {0, 0}, left.ToArray)
     End Sub
 
     <Fact>
