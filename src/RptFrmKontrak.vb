@@ -33,7 +33,7 @@ Public Class RptFrmSPKPrintNew
 
     Public Overrides Property FullResourceName() As String
         Get
-            Return "RptFrmKontrak.rpt"
+            Return GetType(RptFrmSPKPrintNew).Namespace & ".RptFrmKontrak.rpt"
         End Get
         Set(ByVal value As String)
             'do nothing

@@ -33,7 +33,7 @@ Public Class RptFrmSPKPrintNew1
 
     Public Overrides Property FullResourceName() As String
         Get
-            Return "TrialRptForm.rpt"
+            Return GetType(RptFrmSPKPrintNew1).Namespace & ".TrialRptForm.rpt"
         End Get
         Set(ByVal value As String)
             'do nothing
