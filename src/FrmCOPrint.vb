@@ -63,6 +63,7 @@ Public Class FrmCOPrint
                     Me.TBoxNo1.Focus()
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo1, "")
                 ' Copies the start number into the end box so a single form is the default range.
                 ' A blank start skips the check and only moves focus.
                 Me.TBoxNo2.Text = Me.TBoxNo1.Text
@@ -89,6 +90,7 @@ Public Class FrmCOPrint
                     TBoxNo2.Focus()
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo2, "")
             End If
             Me.BtnPreview.Focus()
         End If
