@@ -68,6 +68,7 @@ Public Class FrmKeluarPrint
                     Dim b = TBoxNo1.Focus()
                     Exit Sub
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     ' A valid start code is copied into the end box, so pressing Enter through
                     ' both boxes previews a single code.
                     TBoxNo2.Text = TBoxNo1.Text
@@ -99,6 +100,7 @@ Public Class FrmKeluarPrint
                     Dim b As Boolean = TBoxNo2.Focus()
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo2, "")
             End If
             BtnPreview.Focus()
         End If
