@@ -66,6 +66,7 @@ Public Class FrmMskPrint
                     TBoxNo1.Focus()
                     Exit Sub
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     ' Only TBoxNo1 fills the other box; F3 on TBoxNo2 moves on to BtnPreview
                     ' instead.
                     TBoxNo2.Text = TBoxNo1.Text
@@ -93,6 +94,7 @@ Public Class FrmMskPrint
                     TBoxNo2.Focus()
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo2, "")
             End If
             BtnPreview.Focus()
         End If
