@@ -70,6 +70,7 @@ Public Class FrmPHPrint
                     TBoxNo1.Focus()
                     Exit Sub
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     TBoxNo2.Text = TBoxNo1.Text
                 End If
             End If
@@ -95,6 +96,7 @@ Public Class FrmPHPrint
                     TBoxNo2.Focus()
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo2, "")
             End If
             BtnPreview.Focus()
         End If
