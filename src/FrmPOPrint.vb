@@ -77,6 +77,7 @@ Public Class FrmPOPrint
                     Dim bFocus As Boolean = Me.TBoxNo1.Focus
                     Exit Sub
                 Else
+                    Me.ErrProv.SetError(Me.TBoxNo1, "")
                     Me.TBoxNo2.Text = Me.TBoxNo1.Text
                 End If
             End If
@@ -101,6 +102,7 @@ Public Class FrmPOPrint
                     Dim abc As Boolean = Me.TBoxNo2.Focus
                     Exit Sub
                 End If
+                Me.ErrProv.SetError(Me.TBoxNo2, "")
             End If
             Me.BtnPreview.Focus()
         End If
