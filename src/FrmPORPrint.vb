@@ -72,6 +72,7 @@ Public Class FrmPORPrint
                     TBoxNo1.Focus()
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo1, "")
                 TBoxNo2.Text = TBoxNo1.Text
             End If
             TBoxNo2.Focus()
@@ -100,6 +101,7 @@ Public Class FrmPORPrint
                     TBoxNo2.Focus()
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo2, "")
             End If
             BtnPreview.Focus()
         End If
