@@ -66,6 +66,7 @@ Public Class FrmPerlunasanFakturPrint
                     ok_ = TBoxNo1.Focus
                     Exit Sub
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     ' Copying a valid first number into the second box makes a single-invoice
                     ' range the default.
                     TBoxNo2.Text = TBoxNo1.Text
@@ -95,6 +96,7 @@ Public Class FrmPerlunasanFakturPrint
                     ok_ = TBoxNo2.Focus
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo2, "")
             End If
             BtnPreview.Focus()
         End If
