@@ -67,6 +67,7 @@ Public Class FrmPerlunasanPOPrint
                     ErrProv.SetError(Me.TBoxNo1, Pesan(StandardMsg.kodesalah))
                     TBoxNo1.Text = "" : TBoxNo1.Focus() : Exit Sub
                 Else
+                    ErrProv.SetError(Me.TBoxNo1, "")
                     TBoxNo2.Text = TBoxNo1.Text
                 End If
             End If
@@ -87,6 +88,7 @@ Public Class FrmPerlunasanPOPrint
                     ErrProv.SetError(Me.TBoxNo2, Pesan(StandardMsg.kodesalah))
                     TBoxNo2.Text = "" : TBoxNo2.Focus() : Exit Sub
                 End If
+                ErrProv.SetError(Me.TBoxNo2, "")
             End If
             Me.BtnPreview.Focus()
         End If
