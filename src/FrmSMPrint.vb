@@ -54,6 +54,7 @@ Public Class FrmSMPrint
                     Dim bl As Boolean = TBoxNo1.Focus()
                     Return
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     ' A valid start date is copied into the end box, so the range defaults to a
                     ' single day.
                     TBoxNo2.Text = TBoxNo1.Text
@@ -80,6 +81,7 @@ Public Class FrmSMPrint
                     Dim bl As Boolean = TBoxNo2.Focus()
                     Return
                 End If
+                ErrProv.SetError(TBoxNo2, "")
             End If
             Dim bo As Boolean = BtnPreview.Focus()
         End If
