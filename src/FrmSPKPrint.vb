@@ -70,6 +70,7 @@ Public Class FrmSPKPrint
                     TBoxNo1.Focus()
                     Exit Sub
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     ' A found start number is copied into the end box, so pressing Enter twice
                     ' previews a single order.
                     TBoxNo2.Text = TBoxNo1.Text
@@ -100,6 +101,7 @@ Public Class FrmSPKPrint
                     TBoxNo2.Focus()
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo2, "")
             End If
             BtnPreview.Focus()
         End If
