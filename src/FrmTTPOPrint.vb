@@ -71,6 +71,7 @@ Public Class FrmTTPOPrint
                     bh = TBoxNo1.Focus
                     Exit Sub
                 Else
+                    ErrProv.SetError(TBoxNo1, "")
                     ' A valid start number is copied to the end box, so the default range is that
                     ' single record.
                     TBoxNo2.Text = TBoxNo1.Text
@@ -99,6 +100,7 @@ Public Class FrmTTPOPrint
                     bh = TBoxNo2.Focus
                     Exit Sub
                 End If
+                ErrProv.SetError(TBoxNo2, "")
             End If
             bh = BtnPreview.Focus
         End If
