@@ -290,9 +290,9 @@ Public Class FrmBOMPrint
             MySqlConn.Close()
             objRpt = New RptFrmBOMPrint
             ' The stamp is the user name in upper case, then the date as year plus two-digit month
-            ' and day. The time follows as unpadded hours, minutes and seconds, so 09:05:07 is
-            ' written as 957.
-            stET = "Print :" & Ps_Name.ToUpper().Trim & "-" & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "-" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            ' and day. The time follows as two-digit hours, minutes and seconds, so 09:05:07 is
+            ' written as 090507.
+            stET = "Print :" & Ps_Name.ToUpper().Trim & "-" & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & "-" & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Seconds, 2)
             objRpt.SetDataSource(StrDataset)
             ' The "User" parameter must exist in RptFrmBOMPrint, or this call fails.
             objRpt.SetParameterValue("User", stET)
