@@ -236,15 +236,15 @@ Public Class FrmCOPrint
         TCon.Close()
         Dim CJul As New RptFrmCOPrint
         Dim TNowSmua As String
-        ' The date is zero-padded to yyyyMMdd but the time parts are not, so 9:05:07 prints as
-        ' "957".
+        ' The date is zero-padded to yyyyMMdd and the time parts too, so 9:05:07 prints as
+        ' "090507".
         TNowSmua = "TNOW&SMUA=" & "CO Data Per: " & Ps_comID.ToUpper.Trim _
         & " Pada Tanggal : " & Now.Year _
         & Strings.Right("0" & Now.Month, 2) _
         & Strings.Right("0" & Now.Day, 2) _
-        & " Pada Tanggal : " & Now.TimeOfDay.Hours _
-        & Now.TimeOfDay.Minutes _
-        & Now.TimeOfDay.Seconds
+        & " Pada Tanggal : " & Strings.Right("0" & Now.TimeOfDay.Hours, 2) _
+        & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) _
+        & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
         ' Bind the data only after DSJual1 is filled. The parameter names must match the ones
         ' defined in RptFrmCOPrint.
         CJul.SetDataSource(DSJual1)
