@@ -362,9 +362,9 @@ Public Class FrmFakturPrint
             MessageBox.Show(err_load & myerror.Message)
         End Try
         mysqlconn.Close()
-        ' Hours, minutes and seconds are not zero-padded, so 9:05:03 gives "953". Month and day
+        ' Hours, minutes and seconds are zero-padded, so 9:05:03 gives "090503". Month and day
         ' are padded to two digits.
-        tSJ = strskl & " Periode " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        tSJ = strskl & " Periode " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
 
         ' The data source is bound even when the read failed, so the report shows whatever rows
         ' the table holds.
