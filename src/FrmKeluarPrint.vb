@@ -214,9 +214,9 @@ Public Class FrmKeluarPrint
         ' point.
         conn.Close()
         Dim RptLaporan As New RptFrmKeluarPrint
-        ' Title text. Month and day are padded to two digits (month 3 becomes "03"), but hours,
-        ' minutes and seconds are not, so 9:05:07 becomes "957".
-        Dim Fstring As String = "Rpt.BarangKeluar/" + Ps_comID.ToUpper.Trim + "/" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "/" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        ' Title text. Month and day are padded to two digits (month 3 becomes "03"), and so are hours,
+        ' minutes and seconds, so 9:05:07 becomes "090507".
+        Dim Fstring As String = "Rpt.BarangKeluar/" + Ps_comID.ToUpper.Trim + "/" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "/" & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
         ' The data source is set before the parameters, and the report is assigned to the viewer
         ' only after both are set.
         RptLaporan.SetDataSource(DSWH1)
@@ -293,7 +293,7 @@ Public Class FrmKeluarPrint
         End Try
         conn.Close()
         Dim RptLaporan As New RptFrmSJGudangPrint
-        Dim Fstring As String = "Rpt.BarangKeluar/" + Ps_comID.ToUpper.Trim + "/" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "/" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        Dim Fstring As String = "Rpt.BarangKeluar/" + Ps_comID.ToUpper.Trim + "/" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "/" & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
         RptLaporan.SetDataSource(DSJual1)
         RptLaporan.SetParameterValue("Judul", Fstring)
         RptLaporan.SetParameterValue("Kondisi", strcons)
