@@ -226,16 +226,16 @@ Public Class FrmLapHutangPrint
             _xyn = CBoSup.Text
         End If
 
-        ' Right(..., 2) does not pad, so single-digit parts stay one character. Day 5, month 3 and
-        ' 9:07:03 give "53", the year, then "973". The result varies in length.
+        ' Right(("" & ...), 2) does not pad, so a single-digit day or month stays one character. Day 5,
+        ' month 3 and 9:07:03 give "53", the year, then "090703". The result varies in length.
         _XYear = Microsoft.VisualBasic.Strings.Right(("" & Now.Year), 4)
 
         _XMonth = Microsoft.VisualBasic.Strings.Right(("" & Now.Month), 2)
         _XDay = Microsoft.VisualBasic.Strings.Right(("" & Now.Day), 2)
 
-        _XHour = "" & Now.TimeOfDay.Hours
-        _XMinute = "" & Now.TimeOfDay.Minutes
-        _XSecond = "" & Now.TimeOfDay.Seconds
+        _XHour = Microsoft.VisualBasic.Strings.Right(("0" & Now.TimeOfDay.Hours), 2)
+        _XMinute = Microsoft.VisualBasic.Strings.Right(("0" & Now.TimeOfDay.Minutes), 2)
+        _XSecond = Microsoft.VisualBasic.Strings.Right(("0" & Now.TimeOfDay.Seconds), 2)
 
         _xfil = _XDay & _XMonth & _XYear & _XHour & _XMinute & _XSecond
 
@@ -386,9 +386,9 @@ Public Class FrmLapHutangPrint
         _XMonth = Microsoft.VisualBasic.Strings.Right(("" & Now.Month), 2)
         _XDay = Microsoft.VisualBasic.Strings.Right(("" & Now.Day), 2)
 
-        _XHour = "" & Now.TimeOfDay.Hours
-        _XMinute = "" & Now.TimeOfDay.Minutes
-        _XSecond = "" & Now.TimeOfDay.Seconds
+        _XHour = Microsoft.VisualBasic.Strings.Right(("0" & Now.TimeOfDay.Hours), 2)
+        _XMinute = Microsoft.VisualBasic.Strings.Right(("0" & Now.TimeOfDay.Minutes), 2)
+        _XSecond = Microsoft.VisualBasic.Strings.Right(("0" & Now.TimeOfDay.Seconds), 2)
 
         _xfil = _XDay & _XMonth & _XYear & _XHour & _XMinute & _XSecond
 
@@ -503,9 +503,9 @@ Public Class FrmLapHutangPrint
         _XMonth = Microsoft.VisualBasic.Strings.Right(("" & Now.Month), 2)
         _XDay = Microsoft.VisualBasic.Strings.Right(("" & Now.Day), 2)
 
-        _XHour = "" & Now.TimeOfDay.Hours
-        _XMinute = "" & Now.TimeOfDay.Minutes
-        _XSecond = "" & Now.TimeOfDay.Seconds
+        _XHour = Microsoft.VisualBasic.Strings.Right(("0" & Now.TimeOfDay.Hours), 2)
+        _XMinute = Microsoft.VisualBasic.Strings.Right(("0" & Now.TimeOfDay.Minutes), 2)
+        _XSecond = Microsoft.VisualBasic.Strings.Right(("0" & Now.TimeOfDay.Seconds), 2)
 
         _xfil = _XDay & _XMonth & _XYear & _XHour & _XMinute & _XSecond
 
