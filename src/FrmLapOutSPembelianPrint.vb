@@ -232,9 +232,9 @@ Public Class FrmLapOutSPembelianPrint
         ' CBoxPrice is visible only for UserLevel 1, so other users always get the second report.
         If CBoxPrice.Checked = True Then
             Dim VRpt As New RptFrmLapOutSPembelianPrint1
-            ' The time parts are not zero-padded, so 09:05:07 prints as "957".
+            ' The time parts are zero-padded, so 09:05:07 prints as "090507".
             Periode = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) &
-            " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            " " & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
             w = Dtp1.Value.ToString("dd-MM-yyyy") & " s/d " & Dtp2.Value.ToString("dd-MM-yyyy")
             ' In single-date mode the period label is " s/d " followed by Dtp1 alone.
             If RBtn2.Checked = True Then
@@ -257,7 +257,7 @@ Public Class FrmLapOutSPembelianPrint
             Dim VRpt As New RptFrmLapOutSPembelianPrint
             Periode = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) &
               Strings.Right("0" & Now.Day, 2) &
-              " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+              " " & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
 
             w = Dtp1.Value.ToString("dd-MM-yyyy") & " s/d " & Dtp2.Value.ToString("dd-MM-yyyy")
             If RBtn2.Checked = True Then
