@@ -265,9 +265,9 @@ Public Class FrmLapOutStandingProduksiPrint
         '---Crystal Report
         Dim RptN As New RptLapFrmOutStandingProduksiPrint
         Dim StrSk As String = ""
-        ' The date parts are zero-padded but the time parts are not. For example, 9:05:03 prints
-        ' as "953".
-        StrSk = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        ' The date parts are zero-padded and so are the time parts. For example, 9:05:03 prints
+        ' as "090503".
+        StrSk = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
 
         Dim CPilih As String = ""
         If RBtn1.Checked = True Then
@@ -391,7 +391,7 @@ Public Class FrmLapOutStandingProduksiPrint
         Dim RptN As New RptLapFrmOutStandingProduksiPrint1
         Dim StrSk As String = ""
         Dim CPilih As String = ""
-        StrSk = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        StrSk = "Dicetak Oleh : " & Ps_User.ToUpper.Trim & " " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
 
         CPilih = ""
         If RBtn1.Checked = True Then
