@@ -235,8 +235,8 @@ Public Class FrmLapPemasukkanPrint
 
         Dim Rpt As New RptFrmLapPemasukanPrint
 
-        ' Date parts are padded to two digits, but time parts are not: 09:05:07 renders as "957".
-        StrHeader = "Report Generate " & Ps_comID.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        ' Date and time parts are padded to two digits: 09:05:07 renders as "090507".
+        StrHeader = "Report Generate " & Ps_comID.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Seconds, 2)
 
         strPeriode = Dtp1.Value.ToString("dd-MMM-yyyy") & " S/D " & Dtp2.Value.ToString("dd-MMM-yyyy")
 
@@ -393,7 +393,7 @@ Public Class FrmLapPemasukkanPrint
         ' nominal4, amount3, IdPrint, Subtot and logo.
         Dim Rpt As New RptFrmLapPemasukanPrint1
 
-        StrHeader = "Report Generate " & Ps_comID.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        StrHeader = "Report Generate " & Ps_comID.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " " & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Seconds, 2)
 
         strPeriode = Dtp1.Value.ToString("dd-MMM-yyyy") & " S/D " & Dtp2.Value.ToString("dd-MMM-yyyy")
 
