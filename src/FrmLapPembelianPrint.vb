@@ -206,8 +206,8 @@ Public Class FrmLapPembelianPrint
             GsTtl = CBoSup.Text
         End If
 
-        ' Month and day are padded to two digits; hours, minutes and seconds are not.
-        GsLok = "FRM PEMBELIAN_" & Ps_comID.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "_" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        ' Month and day are padded to two digits, and so are hours, minutes and seconds.
+        GsLok = "FRM PEMBELIAN_" & Ps_comID.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "_" & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
         Dim GSTan As String
         GSTan = Dtp1.Value.ToString("dd-MM-yyyy") & " s.d. - " & Dtp2.Value.ToString("dd-MM-yyyy")
         Rpt1.SetDataSource(RptDs)
