@@ -161,9 +161,9 @@ Public Class FrmLapPengeluaranMaterialPrint
 
         If RBtn1.Checked = True Then
             Dim report As New RptFrmLapPengeluaranMaterialPrint1
-            ' Month and day are zero-padded (7 becomes "07"), but the time parts are not: 09:05:07
-            ' gives "957".
-            Dim xPCode As String = KodeCabang.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Strings.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            ' Month and day are zero-padded (7 becomes "07"), and so are the time parts: 09:05:07
+            ' gives "090507".
+            Dim xPCode As String = KodeCabang.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Strings.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.Day, 2) & " " & Microsoft.VisualBasic.Strings.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.TimeOfDay.Seconds, 2)
             Dim xPeriod As String = Dtp1.Value.ToString("dd/MM/yyyy") & " - " & Dtp2.Value.ToString("dd/MM/yyyy")
             report.SetDataSource(DS)
             report.SetParameterValue("PCode", xPCode)
@@ -185,7 +185,7 @@ Public Class FrmLapPengeluaranMaterialPrint
 
         If RBtn2.Checked = True Then
             Dim report As New RptFrmLapPengeluaranMaterialPrint2
-            Dim xPCode As String = KodeCabang.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Strings.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim xPCode As String = KodeCabang.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Strings.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.Day, 2) & " " & Microsoft.VisualBasic.Strings.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Strings.Right("00" & Now.TimeOfDay.Seconds, 2)
             Dim xPeriod As String = Dtp1.Value.ToString("dd/MM/yyyy") & " - " & Dtp2.Value.ToString("dd/MM/yyyy")
             report.SetDataSource(DS)
             report.SetParameterValue("PCode", xPCode)
