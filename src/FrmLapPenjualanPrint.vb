@@ -222,15 +222,15 @@ Public Class FrmLapPenjualanPrint
 
         CN.Close()
         Dim Rpt As New RptFrmLapPenjualan
-        ' The hour, minute and second are appended without zero padding. For example, 09:05:07
-        ' adds "957", so this part has no fixed width.
+        ' The hour, minute and second are appended zero-padded. For example, 09:05:07
+        ' adds "090507", so this part has a fixed width.
         strAP = "Penjualan" + Ps_User.ToUpper.Trim + "" + _
                 Now.Year.ToString + _
                 Microsoft.VisualBasic.Right("0" + Now.Month.ToString, 2) + _
                 Microsoft.VisualBasic.Right("0" + Now.Day.ToString, 2) + "" + _
-                Now.TimeOfDay.Hours.ToString + _
-                Now.TimeOfDay.Minutes.ToString + _
-                Now.TimeOfDay.Seconds.ToString
+                Microsoft.VisualBasic.Right("0" + Now.TimeOfDay.Hours.ToString, 2) + _
+                Microsoft.VisualBasic.Right("0" + Now.TimeOfDay.Minutes.ToString, 2) + _
+                Microsoft.VisualBasic.Right("0" + Now.TimeOfDay.Seconds.ToString, 2)
 
         Rpt.SetDataSource(ds)
         Rpt.SetParameterValue("App", strAP)
@@ -359,9 +359,9 @@ Public Class FrmLapPenjualanPrint
                 Now.Year.ToString + _
                 Microsoft.VisualBasic.Right("0" + Now.Month.ToString, 2) + _
                 Microsoft.VisualBasic.Right("0" + Now.Day.ToString, 2) + "" + _
-                Now.TimeOfDay.Hours.ToString + _
-                Now.TimeOfDay.Minutes.ToString + _
-                Now.TimeOfDay.Seconds.ToString
+                Microsoft.VisualBasic.Right("0" + Now.TimeOfDay.Hours.ToString, 2) + _
+                Microsoft.VisualBasic.Right("0" + Now.TimeOfDay.Minutes.ToString, 2) + _
+                Microsoft.VisualBasic.Right("0" + Now.TimeOfDay.Seconds.ToString, 2)
 
         Rpt.SetDataSource(ds)
         Rpt.SetParameterValue("App", strAP)
