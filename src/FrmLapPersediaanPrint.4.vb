@@ -25,8 +25,8 @@ Partial Public Class FrmLapPersediaanPrint
             If CBoxPrice.Checked = False Then
                 Dim cr As New RptFrmLapPersediaanPrint2
                 ' The User parameter joins three parts, each after a run of 150 spaces: the
-                ' upper-cased user name, the date as yyyyMMdd, and the time as H, M and S without
-                ' padding. For example, 9:05:04 becomes "954", so the time part has no fixed
+                ' upper-cased user name, the date as yyyyMMdd, and the time as HH, MM and SS padded
+                ' to two digits. For example, 9:05:04 becomes "090504", so the time part has a fixed
                 ' width.
                 Dim user As String() = New String(9) {}
                 user(0) = "".PadRight(150, " ")
@@ -40,9 +40,9 @@ Partial Public Class FrmLapPersediaanPrint
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
                 user(5) = Microsoft.VisualBasic.Right("0" & Now.Day, 2)
                 user(6) = "".PadRight(150, " ")
-                user(7) = Now.TimeOfDay.Hours
-                user(8) = Now.TimeOfDay.Minutes
-                user(9) = Now.TimeOfDay.Seconds
+                user(7) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2)
+                user(8) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2)
+                user(9) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
                 Dim userss As String = Join(user, "")
                 ' The period prints as two yyyy-MM-dd dates joined by " sampai ".
                 Dim myPeriod As String = Dtp1.Value.ToString("yyyy-MM-dd") + " sampai " + Dtp2.Value.ToString("yyyy-MM-dd")
@@ -69,9 +69,9 @@ Partial Public Class FrmLapPersediaanPrint
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
                 user(5) = Microsoft.VisualBasic.Right("0" & Now.Day, 2)
                 user(6) = "".PadRight(150, " ")
-                user(7) = Now.TimeOfDay.Hours
-                user(8) = Now.TimeOfDay.Minutes
-                user(9) = Now.TimeOfDay.Seconds
+                user(7) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2)
+                user(8) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2)
+                user(9) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
                 Dim userss As String = Join(user, "")
                 Dim myPeriod As String = Dtp1.Value.ToString("yyyy-MM-dd") + " sampai " + Dtp2.Value.ToString("yyyy-MM-dd")
                 cr.SetDataSource(DsLapPersediaan)
@@ -101,9 +101,9 @@ Partial Public Class FrmLapPersediaanPrint
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
                 user(5) = Microsoft.VisualBasic.Right("0" & Now.Day, 2)
                 user(6) = "".PadRight(150, " ")
-                user(7) = Now.TimeOfDay.Hours
-                user(8) = Now.TimeOfDay.Minutes
-                user(9) = Now.TimeOfDay.Seconds
+                user(7) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2)
+                user(8) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2)
+                user(9) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
                 Dim userss As String = Join(user, "")
                 Dim myPeriod As String = Dtp1.Value.ToString("yyyy-MM-dd") + " sampai " + Dtp2.Value.ToString("yyyy-MM-dd")
                 cr.SetDataSource(DsLapPersediaan)
@@ -129,9 +129,9 @@ Partial Public Class FrmLapPersediaanPrint
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
                 user(5) = Microsoft.VisualBasic.Right("0" & Now.Day, 2)
                 user(6) = "".PadRight(150, " ")
-                user(7) = Now.TimeOfDay.Hours
-                user(8) = Now.TimeOfDay.Minutes
-                user(9) = Now.TimeOfDay.Seconds
+                user(7) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2)
+                user(8) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2)
+                user(9) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
                 Dim userss As String = Join(user, "")
                 Dim myPeriod As String = Dtp1.Value.ToString("yyyy-MM-dd") + " sampai " + Dtp2.Value.ToString("yyyy-MM-dd")
                 cr.SetDataSource(DsLapPersediaan)
@@ -161,9 +161,9 @@ Partial Public Class FrmLapPersediaanPrint
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
                 user(5) = Microsoft.VisualBasic.Right("0" & Now.Day, 2)
                 user(6) = "".PadRight(150, " ")
-                user(7) = Now.TimeOfDay.Hours
-                user(8) = Now.TimeOfDay.Minutes
-                user(9) = Now.TimeOfDay.Seconds
+                user(7) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2)
+                user(8) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2)
+                user(9) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
                 Dim userss As String = Join(user, "")
                 Dim myPeriod As String = Dtp1.Value.ToString("yyyy-MM-dd") + " sampai " + Dtp2.Value.ToString("yyyy-MM-dd")
                 cr.SetDataSource(DsLapPersediaan)
@@ -189,9 +189,9 @@ Partial Public Class FrmLapPersediaanPrint
                 user(4) = Microsoft.VisualBasic.Right("0" & Now.Month, 2)
                 user(5) = Microsoft.VisualBasic.Right("0" & Now.Day, 2)
                 user(6) = "".PadRight(150, " ")
-                user(7) = Now.TimeOfDay.Hours
-                user(8) = Now.TimeOfDay.Minutes
-                user(9) = Now.TimeOfDay.Seconds
+                user(7) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2)
+                user(8) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2)
+                user(9) = Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
                 Dim userss As String = Join(user, "")
                 Dim myPeriod As String = Dtp1.Value.ToString("yyyy-MM-dd") + " sampai " + Dtp2.Value.ToString("yyyy-MM-dd")
                 cr.SetDataSource(DsLapPersediaan)
