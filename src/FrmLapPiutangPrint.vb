@@ -174,9 +174,9 @@ Public Class FrmLapPiutangPrint
         C2cls.Close()
         '------------ report object
         Dim objectRptw As New RptFrmLapPiutang
-        ' Hours, minutes and seconds are not zero-padded, so 9:05:07 gives the suffix "957".
+        ' Hours, minutes and seconds are zero-padded, so 9:05:07 gives the suffix "090507".
         Dim FileNmw As String = "P" & Ps_User.ToUpper.Trim & "_" & Strings.Right("0" & Now.Year, 4) & Strings.Right("00" & Now.Month, 2) & Strings.Right("00" & Now.Day, 2) & "_" _
-                                & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+                                & Strings.Right("00" & Now.TimeOfDay.Hours, 2) & Strings.Right("00" & Now.TimeOfDay.Minutes, 2) & Strings.Right("00" & Now.TimeOfDay.Seconds, 2)
         Dim pperiodw As String = "Periode " & Dtp1.Value.ToString("dd/MMM/yyyy") & " s.d. " & Dtp2.Value.ToString("dd/MMM/yyyy")
         objectRptw.SetDataSource(dscnw)
         objectRptw.SetParameterValue("P_user", FileNmw)
@@ -249,7 +249,7 @@ Public Class FrmLapPiutangPrint
         '------------ report object
         Dim objectRptw As New RptFrmLapPerlunasan
         Dim FileNmw As String = "P" & Ps_User.ToUpper.Trim & "_" & Strings.Right("0" & Now.Year, 4) & Strings.Right("00" & Now.Month, 2) & Strings.Right("00" & Now.Day, 2) & "_" _
-                                & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+                                & Strings.Right("00" & Now.TimeOfDay.Hours, 2) & Strings.Right("00" & Now.TimeOfDay.Minutes, 2) & Strings.Right("00" & Now.TimeOfDay.Seconds, 2)
         Dim pperiodw As String = "Periode " & Dtp1.Value.ToString("dd/MMM/yyyy") & " s.d. " & Dtp2.Value.ToString("dd/MMM/yyyy")
         objectRptw.SetDataSource(dscnw)
         objectRptw.SetParameterValue("P_user", FileNmw)
