@@ -149,12 +149,12 @@ Partial Public Class FrmLapProduksiHarianPrint
         MysqlConn.Close()
 
         Dim crpt As New RptLapFrmPHPrint3
-        ' Month and day are left-padded with Tol to two characters. The time parts are not padded,
-        ' so 9:05:07 becomes "957".
+        ' Month and day are left-padded with Tol to two characters. The time parts are padded with
+        ' "0", so 9:05:07 becomes "090507".
         ReportName = RptJudul & Ps_comID.ToUpper.Trim & " - " & Now.Year & _
             Microsoft.VisualBasic.Right(Tol & Now.Month, 2) & _
             Microsoft.VisualBasic.Right(Tol & Now.Day, 2) & _
-            " - " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            " - " & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
         ' SqlStr is reused here for the date-range caption.
         SqlStr = Dtp1.Value.ToString(Format) + " s.d " + Dtp2.Value.ToString(Format)
 
