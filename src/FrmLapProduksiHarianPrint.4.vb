@@ -121,8 +121,8 @@ Partial Public Class FrmLapProduksiHarianPrint
         ' shown.
         If RBtn4.Checked = True Then
             Dim rptP As New RptLapFrmPHPrint4
-            ' The time parts are not zero-padded, so 09:05:07 appears as "957".
-            Dim judul As String = "Kode Produk" & " ; " & Ps_User.ToUpper.Trim & "," & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "," & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            ' The time parts are zero-padded, so 09:05:07 appears as "090507".
+            Dim judul As String = "Kode Produk" & " ; " & Ps_User.ToUpper.Trim & "," & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "," & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
             Dim per As String = Dtp1.Value.ToString("dd MMM yyyy") & " - " & Dtp2.Value.ToString("dd MMM yyyy")
 
             rptP.SetDataSource(ds)
@@ -143,7 +143,7 @@ Partial Public Class FrmLapProduksiHarianPrint
         End If
         If RBtn5.Checked = True Then
             Dim rptP As New RptLapFrmPHPrint5
-            Dim judul As String = "Kode Produk" & " ; " & Ps_User.ToUpper.Trim & "," & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "," & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim judul As String = "Kode Produk" & " ; " & Ps_User.ToUpper.Trim & "," & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & "," & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
             Dim per As String = Dtp1.Value.ToString("dd MMM yyyy") & " - " & Dtp2.Value.ToString("dd MMM yyyy")
 
             rptP.SetDataSource(ds)
