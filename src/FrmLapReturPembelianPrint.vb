@@ -161,7 +161,7 @@ Public Class FrmLapReturPembelianPrint
             Perk = CBoSup.Text
         End If
 
-        Dim LPrint As String = "RPRTL" + Ps_User.ToUpper.Trim + Now.Year.ToString + Strings.Right("00" & Now.Month.ToString, 2) + Strings.Right("00" & Now.Day.ToString, 2) + Now.TimeOfDay.Hours.ToString + Now.TimeOfDay.Minutes.ToString + Now.TimeOfDay.Seconds.ToString
+        Dim LPrint As String = "RPRTL" + Ps_User.ToUpper.Trim + Now.Year.ToString + Strings.Right("00" & Now.Month.ToString, 2) + Strings.Right("00" & Now.Day.ToString, 2) + Strings.Right("00" & Now.TimeOfDay.Hours.ToString, 2) + Strings.Right("00" & Now.TimeOfDay.Minutes.ToString, 2) + Strings.Right("00" & Now.TimeOfDay.Seconds.ToString, 2)
         Per = Dtp1.Value.ToString("dd-MMMM-yyyy") & " Sampai " & Dtp2.Value.ToString("dd-MMMM-yyyy")
         RptLapHBP.SetDataSource(DSLapHBP)
         RptLapHBP.SetParameterValue("prints", LPrint)
