@@ -209,7 +209,7 @@ Public Class FrmLapSJPrint
         If Not CBoxPrice.Checked Then
             Rpt = New RptFrmLapSJ
 
-            Dim Nom As String = "REPORT_WELTEVIK_BIP_" & Ps_comID.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("" & Now.Month, 2) & Microsoft.VisualBasic.Right("" & Now.Day, 2) & "" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim Nom As String = "REPORT_WELTEVIK_BIP_" & Ps_comID.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("" & Now.Month, 2) & Microsoft.VisualBasic.Right("" & Now.Day, 2) & "" & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
             Dim tgl As String
             tgl = Dtp1.Value.ToString("dd.MMMM.yyyy") & " s/d " & Dtp2.Value.ToString("dd.MMMM.yyyy")
             Rpt.SetDataSource(DS)
@@ -229,7 +229,7 @@ Public Class FrmLapSJPrint
         Else
             Rpt1 = New RptFrmLapSJ1
 
-            Dim Nom As String = "REPORT_WELTEVIK_BIP_" & Ps_comID.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("" & Now.Month, 2) & Microsoft.VisualBasic.Right("" & Now.Day, 2) & "" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim Nom As String = "REPORT_WELTEVIK_BIP_" & Ps_comID.ToUpper.Trim & "_" & Now.Year & Microsoft.VisualBasic.Right("" & Now.Month, 2) & Microsoft.VisualBasic.Right("" & Now.Day, 2) & "" & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
             Dim tgl As String
             tgl = Dtp1.Value.ToString("dd.MMMM.yyyy") & " s/d " & Dtp2.Value.ToString("dd.MMMM.yyyy")
             Rpt1.SetDataSource(DS)
