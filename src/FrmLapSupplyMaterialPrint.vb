@@ -122,9 +122,9 @@ Public Class FrmLapSupplyMaterialPrint
             ' differs, and the radio buttons allow just one of them.
             If RBtn1.Checked Then
                 Dim RptFrmLapObat As New RptFrmLapSupplyMaterialPrint1
-                ' Month and day are padded to two digits (3 becomes 03), but hours, minutes and
-                ' seconds are not, so 9:05:07 is written as 957.
-                Dim NamaPT As String = "PT. " & Ps_comID.ToUpper.Trim & "-" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "-" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+                ' Month and day are padded to two digits (3 becomes 03), and so are hours, minutes and
+                ' seconds, so 9:05:07 is written as 090507.
+                Dim NamaPT As String = "PT. " & Ps_comID.ToUpper.Trim & "-" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "-" & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
                 Dim TglCetak As String = Me.Dtp1.Value.ToString("dd/MM/yyyy") + " - " + Me.Dtp2.Value.ToString("dd/MM/yyyy")
 
 
@@ -149,7 +149,7 @@ Public Class FrmLapSupplyMaterialPrint
 
             If RBtn2.Checked Then
                 Dim RptFrmLapObat As New RptFrmLapSupplyMaterialPrint2
-                Dim NamaPT As String = "PT. " & Ps_comID.ToUpper.Trim & "-" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "-" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+                Dim NamaPT As String = "PT. " & Ps_comID.ToUpper.Trim & "-" & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & "-" & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
                 Dim TglCetak As String = Me.Dtp1.Value.ToString("dd/MM/yyyy") + " - " + Me.Dtp2.Value.ToString("dd/MM/yyyy")
 
 
