@@ -244,11 +244,11 @@ Public Class FrmMskPrint
         End Try
         cn.Close()
         Dim Rptdok As RptFrmMasukPrint = New RptFrmMasukPrint
-        ' The date part is zero-padded to yyyyMMdd, but hours, minutes and seconds are not. For
-        ' example, 09:05:07 on 3 March 2024 gives "20240303 | 957".
+        ' The date part is zero-padded to yyyyMMdd, and hours, minutes and seconds to two digits. For
+        ' example, 09:05:07 on 3 March 2024 gives "20240303 | 090507".
         Dim tTeksPer As String = "DAFTAR PENERIMAAN BARANG MASUK | " &
             Ps_comID.ToUpper.Trim & " | " & Now.Year & Microsoft.VisualBasic.Right("00" & (Now.Month), 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & " | " & _
-        Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Seconds, 2)
         Rptdok.SetDataSource(DSWH1)
         Rptdok.SetParameterValue("NmPT", tTeksPer)
         Rptdok.SetParameterValue("KodeCfg", strcons)
