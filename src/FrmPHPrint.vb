@@ -211,8 +211,8 @@ Public Class FrmPHPrint
             ' The report is built even after a load error, using whatever rows were read.
             Cn.Close()
             Dim RptFrmPHPrint As New RptFrmPHPrint
-            ' Hours, minutes and seconds are not zero-padded, so 9:05:07 becomes "957".
-            Dim strX As String = "PERIODE TANGGAL : " & Periode_.ToUpper.Trim & " s/d " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " s/d " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            ' Hours, minutes and seconds are zero-padded, so 9:05:07 becomes "090507".
+            Dim strX As String = "PERIODE TANGGAL : " & Periode_.ToUpper.Trim & " s/d " & Now.Year & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " s/d " & Strings.Right("0" & Now.TimeOfDay.Hours, 2) & Strings.Right("0" & Now.TimeOfDay.Minutes, 2) & Strings.Right("0" & Now.TimeOfDay.Seconds, 2)
             RptFrmPHPrint.SetDataSource(DSproduksi1)
             RptFrmPHPrint.SetParameterValue("Pr1", strX)
             RptFrmPHPrint.SetParameterValue("strtotal", strcons)
