@@ -264,8 +264,8 @@ Public Class FrmPORPrint
         Cn2.Close()
 
         rptku1 = New RptFrmPORPrint
-        ' Month and day are zero-padded but the time parts are not, e.g. 7:05:09 prints as "759".
-        Dim strUser As String = "Dicetak tgl " & Ps_User.ToUpper.Trim & " (" & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " (" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        ' Month and day are zero-padded and so are the time parts, e.g. 7:05:09 prints as "070509".
+        Dim strUser As String = "Dicetak tgl " & Ps_User.ToUpper.Trim & " (" & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " (" & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
         rptku1.SetDataSource(rds1)
         rptku1.SetParameterValue("strUser", strUser)
         rptku1.SetParameterValue("crsnama", strcons)
