@@ -232,9 +232,9 @@ Public Class FrmPerlunasanFakturPrint
         con.Close()
         Dim rptj As New RptFrmPerlunasanFakturPrint
         Dim strtglcetak As String
-        ' The date comes out as yyyyMMdd with zero padding. The time parts are not padded, so
-        ' 9:05:03 gives "953".
-        strtglcetak = "Tgl Cetak : " & Ps_User.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        ' The date comes out as yyyyMMdd with zero padding. The time parts are padded too, so
+        ' 9:05:03 gives "090503".
+        strtglcetak = "Tgl Cetak : " & Ps_User.ToUpper.Trim & " " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " " & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
         rptj.SetDataSource(ds)
         rptj.SetParameterValue("DTGLCETAK", strtglcetak)
         rptj.SetParameterValue("CONS", strcons)
