@@ -100,9 +100,9 @@ Public Class FrmProdukPricePrint
             Dim Report As New RptFrmProdukPricePrint1
             Dim LoginStr As String
 
-            ' Hours, minutes and seconds are joined without padding, so 9:05:07 becomes "957" and
-            ' the time part can be ambiguous. Each part also reads Now separately.
-            LoginStr = "Print User :" + Ps_User.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121078) + Strings.Right("0" + CStr(Now.Day), 121086) + " @" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
+            ' Hours, minutes and seconds are padded to two digits, so 9:05:07 becomes "090507".
+            ' Each part also reads Now separately.
+            LoginStr = "Print User :" + Ps_User.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121078) + Strings.Right("0" + CStr(Now.Day), 121086) + " @" + Strings.Right("0" + CStr(Now.TimeOfDay.Hours), 2) + Strings.Right("0" + CStr(Now.TimeOfDay.Minutes), 2) + Strings.Right("0" + CStr(Now.TimeOfDay.Seconds), 2)
             Report.SetDataSource(DS)
             Report.SetParameterValue("LoginStr", LoginStr)
             CRptV.Visible = CBool(121106)
@@ -123,7 +123,7 @@ Public Class FrmProdukPricePrint
             Dim Report2 As New RptFrmProdukPricePrint2
             Dim LoginStr As String
 
-            LoginStr = "Print User :" + Ps_User.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121154) + Strings.Right("0" + CStr(Now.Day), 121162) + " @" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
+            LoginStr = "Print User :" + Ps_User.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121154) + Strings.Right("0" + CStr(Now.Day), 121162) + " @" + Strings.Right("0" + CStr(Now.TimeOfDay.Hours), 2) + Strings.Right("0" + CStr(Now.TimeOfDay.Minutes), 2) + Strings.Right("0" + CStr(Now.TimeOfDay.Seconds), 2)
             Report2.SetDataSource(DS)
             Report2.SetParameterValue("LoginStr", LoginStr)
             CRptV.Visible = CBool(121182)
@@ -141,7 +141,7 @@ Public Class FrmProdukPricePrint
             Dim Report3 As New RptFrmProdukPricePrint3
             Dim LoginStr As String
 
-            LoginStr = "Print User :" + Ps_User.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121230) + Strings.Right("0" + CStr(Now.Day), 121238) + " @" + CStr(Now.TimeOfDay.Hours) + CStr(Now.TimeOfDay.Minutes) + CStr(Now.TimeOfDay.Seconds)
+            LoginStr = "Print User :" + Ps_User.ToUpper().Trim() + " @" + CStr(Now.Year) + Strings.Right("0" + CStr(Now.Month), 121230) + Strings.Right("0" + CStr(Now.Day), 121238) + " @" + Strings.Right("0" + CStr(Now.TimeOfDay.Hours), 2) + Strings.Right("0" + CStr(Now.TimeOfDay.Minutes), 2) + Strings.Right("0" + CStr(Now.TimeOfDay.Seconds), 2)
             Report3.SetDataSource(DS)
             Report3.SetParameterValue("LoginStr", LoginStr)
             CRptV.Visible = CBool(121258)
