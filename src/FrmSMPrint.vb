@@ -185,12 +185,12 @@ Public Class FrmSMPrint
         End Try
         MyCon.Close()
         Dim RptFrmSMTPrint As New RptFrmSMPrint
-        ' The date parts are padded but the time parts are not, so 9:05:03 gives "953", while
+        ' The date and time parts are padded, so 9:05:03 gives "090503", and
         ' month 3 and day 5 give "0305".
         Dim Jdl As String = "KARTU PERSEDIAAN - " & Ps_comID.ToUpper.Trim & ", " & Now.Year _
                        & Microsoft.VisualBasic.Right("00" & Now.Month, 2) _
                        & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & ", " _
-                       & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+                       & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Seconds, 2)
         RptFrmSMTPrint.SetDataSource(DSproduksi1)
         RptFrmSMTPrint.SetParameterValue("Jdl", Jdl)
         RptFrmSMTPrint.SetParameterValue("Prs", strcons)
