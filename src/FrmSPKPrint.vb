@@ -680,9 +680,9 @@ Public Class FrmSPKPrint
         ' additionally receives the DEF_FORMPRINTOUT code with a trailing "-".
         If Not ChkBoxKosong.Checked Then
             Dim rptTotal As New RptFrmSPKPrintNew
-            ' The Cby stamp pads month and day to two digits but not hours, minutes or seconds, so
-            ' 09:05:07 prints as 957 and the time part has no fixed width.
-            Dim strTgl As String = "WH. " + ClsRes.ClsNmPerush.ToUpper.Trim & ", " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & ", " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            ' The Cby stamp pads month and day to two digits and hours, minutes and seconds too, so
+            ' 09:05:07 prints as 090507 and the time part has a fixed width.
+            Dim strTgl As String = "WH. " + ClsRes.ClsNmPerush.ToUpper.Trim & ", " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & ", " & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
             rptTotal.SetDataSource(DSProduksi1)
             rptTotal.SetParameterValue("Cby", strTgl)
             rptTotal.SetParameterValue("DispCons", strcons)
@@ -699,7 +699,7 @@ Public Class FrmSPKPrint
         If ChkBoxKosong.Checked = True Then
             Dim rptTotal2 As New RptFrmSPKPrintNew2
 
-            Dim strTgl As String = "WH. " + ClsRes.ClsNmPerush.ToUpper.Trim & ", " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & ", " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+            Dim strTgl As String = "WH. " + ClsRes.ClsNmPerush.ToUpper.Trim & ", " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & ", " & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
 
             rptTotal2.SetDataSource(DSProduksi1)
             rptTotal2.SetParameterValue("Cby", strTgl)
