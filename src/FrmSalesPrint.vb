@@ -68,9 +68,9 @@ Public Class FrmSalesPrint
         Dim rptPrint As New RptFrmSalesPrint
 
         ' Month and day are zero-padded (month 3, day 7 gives 0307); hours, minutes and seconds
-        ' are not.
+        ' are too (9:05:07 gives 090507).
         xTitle = "WELTEVIK - Sales Invoice - " & Ps_comID.ToUpper.Trim & " - " & _
-                            Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " - " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+                            Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " - " & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
 
         rptPrint.SetDataSource(dsReport)
         rptPrint.SetParameterValue("parmTitle", xTitle)
