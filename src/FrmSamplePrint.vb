@@ -268,9 +268,9 @@ Public Class FrmSamplePrint
 
         MyMySQLConn.Close()  'Menutup Koneksi yang kita buat
         Dim Rpt1 As New RptFrmSamplePrint
-        ' The date part is zero-padded to yyyyMMdd, but the hour, minute and second are not. For
-        ' example, 9:05:07 prints as "957".
-        Dim Ttgl1 As String = "TANGGAL : " & Ps_User.ToUpper.Trim & ", " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & ", " & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & Now.TimeOfDay.Seconds
+        ' The date part is zero-padded to yyyyMMdd, and the hour, minute and second to two digits.
+        ' For example, 9:05:07 prints as "090507".
+        Dim Ttgl1 As String = "TANGGAL : " & Ps_User.ToUpper.Trim & ", " & Now.Year & Microsoft.VisualBasic.Right("00" & Now.Month, 2) & Microsoft.VisualBasic.Right("00" & Now.Day, 2) & ", " & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Hours, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Minutes, 2) & Microsoft.VisualBasic.Right("00" & Now.TimeOfDay.Seconds, 2)
         Rpt1.SetDataSource(DSProduksi1)
         Rpt1.SetParameterValue("Tgl", Ttgl1)
         Rpt1.SetParameterValue("parameter", strcons)
