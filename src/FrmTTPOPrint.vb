@@ -207,13 +207,13 @@ Public Class FrmTTPOPrint
         scon.Close()
 
         Dim rptDoc As New RptFrmTTPOPrint
-        ' The date is zero-padded (month 3 becomes "03"), but the time parts are not, so 9:07:03
-        ' gives "973".
+        ' The date is zero-padded (month 3 becomes "03"), and so are the time parts, so 9:07:03
+        ' gives "090703".
         Dim namaReport As String = "DAFTAR TRANSAKSI " & Ps_comID.ToUpper.Trim & _
                                    " tanggal. " & Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & _
-                                   " tanggal. " & Now.TimeOfDay.Hours & _
-                                   Now.TimeOfDay.Minutes & _
-                                   Now.TimeOfDay.Seconds
+                                   " tanggal. " & Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) & _
+                                   Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) & _
+                                   Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
         rptDoc.SetDataSource(rptDs)
         ' These names must match the parameter fields defined in RptFrmTTPOPrint.
         rptDoc.SetParameterValue("P_Tgl", namaReport)
