@@ -278,13 +278,13 @@ Public Class FrmTTPrint
         cn.Close()
 
         Dim RptD As New RptFrmTTPrint
-        ' Hours, minutes and seconds are not zero-padded, so 9:05:07 gives "957".
+        ' Hours, minutes and seconds are zero-padded, so 9:05:07 gives "090507".
         Dim Rp_FC As String = "" &
             "F." & Ps_comID.ToUpper.Trim & " " &
             Now.Year & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & " " &
-            Now.TimeOfDay.Hours &
-            Now.TimeOfDay.Minutes &
-            Now.TimeOfDay.Seconds
+            Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Hours, 2) &
+            Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Minutes, 2) &
+            Microsoft.VisualBasic.Right("0" & Now.TimeOfDay.Seconds, 2)
 
         With RptD
             .SetDataSource(DSJual)
