@@ -237,7 +237,14 @@ Public Class PurchasingTests
                 frm.TBoxNo1.Text = "99-00901"
                 RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("99-00901", frm.TBoxNo2.Text)
+                ' A known number clears the mark an unknown one left, in either box.
+                Assert.Equal("", frm.ErrProv.GetError(frm.TBoxNo1))
+                frm.TBoxNo2.Text = "99-99999"
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
+                Assert.NotEqual("", frm.ErrProv.GetError(frm.TBoxNo2))
                 frm.TBoxNo2.Text = "99-00902"
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
+                Assert.Equal("", frm.ErrProv.GetError(frm.TBoxNo2))
                 frm.BtnPreview.PerformClick()
                 Dim rpt As ReportDocument = frm.CRptV.ReportSource
                 Assert.IsType(Of RptFrmPOPrint)(rpt)
@@ -260,28 +267,6 @@ Public Class PurchasingTests
                 Dim t As DataTable = rpt.DataSourceTables.First(Function(x) x.TableName = "tblPO")
                 Assert.Equal("99-00911", CStr(t.Rows(0)(0)))
                 Assert.Equal(0, CInt(t.Rows(0)(18)))
-                frm.Close()
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub PoPrintValidNumberAfterAnUnknownOneClearsTheMarker()
-        Sql("DELETE FROM tblpo WHERE txt_pono LIKE '99-%'")
-        Sql("INSERT INTO tblpo (txt_pono, txt_sppcno, txt_supid, txt_poqty, txt_price, txt_poid, txt_podono) VALUES ('99-00921', 'S1', 'SUP1', 2, 1000, 921, 1)")
-        Run(Sub()
-                Dim frm = OpenMdiChild(Of FrmPOPrint)(main)
-                frm.TBoxNo1.Text = "99-99999"
-                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
-                Assert.NotEqual("", frm.ErrProv.GetError(frm.TBoxNo1))
-                frm.TBoxNo1.Text = "99-00921"
-                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
-                Assert.Equal("", frm.ErrProv.GetError(frm.TBoxNo1))
-                frm.TBoxNo2.Text = "99-99999"
-                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
-                Assert.NotEqual("", frm.ErrProv.GetError(frm.TBoxNo2))
-                frm.TBoxNo2.Text = "99-00921"
-                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
-                Assert.Equal("", frm.ErrProv.GetError(frm.TBoxNo2))
                 frm.Close()
             End Sub)
     End Sub

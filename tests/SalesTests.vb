@@ -139,22 +139,30 @@ Public Class SalesTests
         Assert.True(Login())
         Sql("DELETE FROM mdept")
         Sql("INSERT INTO mdept (cdept, ndept) VALUES ('34', 1)")
-        Dim errUnknown As String = "", errKnown As String = "x"
+        Dim errUnknown As String = "", errKnown As String = "x", err2Unknown As String = "", err2Known As String = "x"
         Run(Sub()
                 Dim main As New FrmMain
                 Dim frm = OpenMdiChild(Of FrmSJPrint)(main)
                 frm.TBoxNo1.Text = "12"
                 RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 errUnknown = frm.ErrProv.GetError(frm.TBoxNo1)
-                frm.ErrProv.Clear()
+                ' A known department typed after it clears the box's mark.
                 frm.TBoxNo1.Text = "34"
                 RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 errKnown = frm.ErrProv.GetError(frm.TBoxNo1)
+                frm.TBoxNo2.Text = "12"
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
+                err2Unknown = frm.ErrProv.GetError(frm.TBoxNo2)
+                frm.TBoxNo2.Text = "34"
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
+                err2Known = frm.ErrProv.GetError(frm.TBoxNo2)
                 frm.Close()
                 main.Close()
             End Sub)
         Assert.Equal("Nomor Departement Belum Terdaftar!!", errUnknown)
         Assert.Equal("", errKnown)
+        Assert.Equal("Nomor Departement Belum Terdaftar!!", err2Unknown)
+        Assert.Equal("", err2Known)
     End Sub
 
     <Fact>
@@ -208,36 +216,6 @@ Public Class SalesTests
         Sql("DELETE FROM fajual01c WHERE JualNo = 'P49'")
         ' 49 lines fill three pages of 24 rows: 23 padding rows, not 24.
         Assert.Equal(72, rows)
-    End Sub
-
-    <Fact>
-    Public Sub NotePrintClearsTheMarkOnceAKnownDepartmentIsTyped()
-        Assert.True(Login())
-        Sql("DELETE FROM mdept WHERE cdept IN ('12', '34')")
-        Sql("INSERT INTO mdept (cdept, ndept) VALUES ('34', 1)")
-        Dim err1Unknown As String = "", err1Known As String = "x", err2Unknown As String = "", err2Known As String = "x"
-        Run(Sub()
-                Dim main As New FrmMain
-                Dim frm = OpenMdiChild(Of FrmSJPrint)(main)
-                frm.TBoxNo1.Text = "12"
-                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
-                err1Unknown = frm.ErrProv.GetError(frm.TBoxNo1)
-                frm.TBoxNo1.Text = "34"
-                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
-                err1Known = frm.ErrProv.GetError(frm.TBoxNo1)
-                frm.TBoxNo2.Text = "12"
-                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
-                err2Unknown = frm.ErrProv.GetError(frm.TBoxNo2)
-                frm.TBoxNo2.Text = "34"
-                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
-                err2Known = frm.ErrProv.GetError(frm.TBoxNo2)
-                frm.Close()
-                main.Close()
-            End Sub)
-        Assert.Equal("Nomor Departement Belum Terdaftar!!", err1Unknown)
-        Assert.Equal("", err1Known)
-        Assert.Equal("Nomor Departement Belum Terdaftar!!", err2Unknown)
-        Assert.Equal("", err2Known)
     End Sub
 
     <Fact>
