@@ -66,6 +66,8 @@ Public Class ProductionTests
                 Dim frm = OpenMdiChild(Of FrmSM)(main)
                 ClickToolbarTool(frm, "Simpan")
                 Assert.Contains(Messages, Function(m) m.Contains("diluar periode aktif"))
+                ' The refused save gives the cursor back.
+                Assert.Equal(Cursors.Default, frm.Cursor)
                 frm.Close()
             End Sub)
     End Sub
@@ -169,17 +171,6 @@ Public Class ProductionTests
         Finally
             Sql("DELETE FROM `04a_m_item` WHERE sm_itemcode IN ('SMB44A', 'SMB44B')")
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub SupplyMaterialSaveRefusedOutsideThePeriodPutsTheCursorBack()
-        Run(Sub()
-                Dim frm = OpenMdiChild(Of FrmSM)(main)
-                ClickToolbarTool(frm, "Simpan")
-                Assert.Contains(Messages, Function(m) m.Contains("diluar periode aktif"))
-                Assert.Equal(Cursors.Default, frm.Cursor)
-                frm.Close()
-            End Sub)
     End Sub
 
     <Fact>

@@ -120,6 +120,7 @@ Public Class SalesTests
         Assert.True(Login())
         Sql("DELETE FROM tsj")
         Dim errAddr As String = ""
+        Dim cursor As Cursor = Nothing
         Run(Sub()
                 Dim main As New FrmMain
                 Dim frm = OpenMdiChild(Of FrmSJ)(main)
@@ -127,11 +128,14 @@ Public Class SalesTests
                 frm.TBoxPlat.Text = "B 1234 CD"
                 ClickToolbarTool(frm.TBarMgr, "SAVE")
                 errAddr = frm.ErrProv.GetError(frm.CboAddr)
+                cursor = frm.Cursor
                 frm.Close()
                 main.Close()
             End Sub)
         Assert.Contains(Messages, Function(m) m.Contains("periode aktif"))
         Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM tsj")))
+        ' The refused save gives the cursor back.
+        Assert.Same(Cursors.Default, cursor)
     End Sub
 
     <Fact>
@@ -311,24 +315,6 @@ Public Class SalesTests
         Assert.False(AnyMessageContains("Error Select Data"))
         Assert.Equal(1, lines)
         Assert.Equal(0D, qty)
-    End Sub
-
-    <Fact>
-    Public Sub NoteSaveOutsideThePeriodGivesTheCursorBack()
-        Assert.True(Login())
-        Dim cursor As Cursor = Nothing
-        Run(Sub()
-                Dim main As New FrmMain
-                Dim frm = OpenMdiChild(Of FrmSJ)(main)
-                frm.TBoxCO.Text = "7"
-                frm.TBoxPlat.Text = "B 1234 CD"
-                ClickToolbarTool(frm.TBarMgr, "SAVE")
-                cursor = frm.Cursor
-                frm.Close()
-                main.Close()
-            End Sub)
-        Assert.Contains(Messages, Function(m) m.Contains("periode aktif"))
-        Assert.Same(Cursors.Default, cursor)
     End Sub
 
     <Fact>

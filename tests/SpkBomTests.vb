@@ -147,23 +147,6 @@ Public Class SpkBomTests
                 Assert.Equal(New String() {"B-1", "B-2"}, paper.DtStok.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("nota"))).ToArray)
                 Assert.Equal(New Date(2024, 5, 1), CDate(paper.DtStok.Rows(0)("tgl")))
                 Assert.Equal("masuk", paper.DtStok.Rows(0)("keterangan"))
-                paper.Close()
-                frm.Close()
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub PaperCheckGivesEachStockRowItsShareOfTheStock()
-        Sql("DELETE FROM mproduk WHERE kode='T49-K'")
-        Sql("INSERT INTO mproduk (kode, nmproduk, kdcabang, stok, ttanggal, tbukti, ket, keterangan, Hpok) VALUES " &
-            "('T49-K', 'Duplex', @p0, 40, '2024-05-01', 'B-1', 'masuk', '1', 5), ('T49-K', 'Duplex', @p0, 10, '2024-05-02', 'B-2', 'masuk', '2', 6)", KodeCabang)
-        Run(Sub()
-                Dim frm = OpenMdiChild(Of FrmSPK)(main)
-                frm.TBoxProduk1.Text = "T49-K"
-                frm.TBoxNama1.Text = "Duplex"
-                frm.BtnCek.PerformClick()
-                Dim paper = NewestMdiChild(Of FrmSPKkertas)(main)
-                Application.DoEvents()
                 ' The first stock row's 40 goes to the rows from the last: B-2 takes its 10, B-1 the 30 left.
                 Assert.Equal(New Decimal() {30D, 10D}, paper.DtStok.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("saldo"))).ToArray)
                 paper.Close()
