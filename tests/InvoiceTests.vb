@@ -457,22 +457,6 @@ Public Class InvoiceTests
     <Fact>
     Public Sub SampleSaveToolRunsTheSaveUpToThePeriodCheck()
         Assert.True(Login())
-        Run(Sub()
-                Dim main As New FrmMain
-                main.Show()
-                Dim frm = OpenMdiChild(Of FrmSample)(main)
-                ClickManagerToolAt(frm, 1)
-                frm.Close()
-                main.Close()
-            End Sub)
-        ' The open period comes from the hidden F_Period, which answers nothing here, so the save stops.
-        Assert.True(AnyMessageContains("Tanggal yang dimasukkan diluar periode yang diautentikasi"))
-        Assert.False(AnyMessageContains("SQL syntax"))
-    End Sub
-
-    <Fact>
-    Public Sub SampleSaveStoppedByThePeriodCheckGivesBackTheCursor()
-        Assert.True(Login())
         Dim cur As Cursor = Nothing
         Run(Sub()
                 Dim main As New FrmMain
@@ -483,8 +467,10 @@ Public Class InvoiceTests
                 frm.Close()
                 main.Close()
             End Sub)
+        ' The open period comes from the hidden F_Period, which answers nothing here, so the save stops.
         Assert.True(AnyMessageContains("Tanggal yang dimasukkan diluar periode yang diautentikasi"))
-        ' The save sets the wait cursor first; stopping at the period check must put it back.
+        Assert.False(AnyMessageContains("SQL syntax"))
+        ' The save sets the wait cursor first; stopping at the period check puts it back.
         Assert.Equal(Cursors.Default, cur)
     End Sub
 
