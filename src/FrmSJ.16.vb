@@ -81,9 +81,9 @@ Partial Public Class FrmSJ
                                     MessageBox.Show("Sudah Input Barang Yg Sama berada pada baris " & MyID)
                                 Else
                                     Dim nmBrg As String
-                                    ' Cells(11) is passed as an Integer, with an empty unit taken
-                                    ' as 0. An empty result means the code was not found.
-                                    nmBrg = FTampilProdukCO(GridSJ.ActiveCell.Text, "kode_baru", If(IsDBNull(GridSJ.ActiveRow.Cells(11).Value) OrElse Trim(CStr(GridSJ.ActiveRow.Cells(11).Value)) = "", 0, CType(GridSJ.ActiveRow.Cells(11).Value, Integer)))
+                                    ' Cells(11) is passed as an Integer (FSatuanBaris). An empty
+                                    ' result means the code was not found.
+                                    nmBrg = FTampilProdukCO(GridSJ.ActiveCell.Text, "kode_baru", FSatuanBaris())
                                     If nmBrg.Trim = "" Then
                                         Dim ds As DialogResult = MessageBox.Show("Kode Barang Tidak Ada")
                                         GridSJ.ActiveCell.Value = ""
@@ -103,7 +103,7 @@ Partial Public Class FrmSJ
                                         If GridSJ.ActiveRow.Cells(3).Value = 0 Then
                                             GridSJ.ActiveRow.Cells(4).Value = mHjual
                                         End If
-                                        PTampilCO_harga(GridSJ.ActiveRow.Cells(1).Text, If(IsDBNull(GridSJ.ActiveRow.Cells(11).Value) OrElse Trim(CStr(GridSJ.ActiveRow.Cells(11).Value)) = "", 0, CType(GridSJ.ActiveRow.Cells(11).Value, Integer)))
+                                        PTampilCO_harga(GridSJ.ActiveRow.Cells(1).Text, FSatuanBaris())
                                         Dim bC As Boolean = GridSJ.ActiveRow.Cells(3).Activate
                                         SendKeys.Send("{F2}")
                                     End If
@@ -150,7 +150,7 @@ Partial Public Class FrmSJ
                                     Dim kd_brg As String
                                     ' The name lookup returns the code. An empty result means no
                                     ' match.
-                                    kd_brg = FTampilProdukCO(GridSJ.ActiveCell.Text, "nama_brg", If(IsDBNull(GridSJ.ActiveRow.Cells(11).Value) OrElse Trim(CStr(GridSJ.ActiveRow.Cells(11).Value)) = "", 0, CType(GridSJ.ActiveRow.Cells(11).Value, Integer)))
+                                    kd_brg = FTampilProdukCO(GridSJ.ActiveCell.Text, "nama_brg", FSatuanBaris())
                                     If kd_brg.Trim = "" Then
                                         Dim ds As DialogResult = MessageBox.Show("Kode Barang Tidak Ada")
                                         GridSJ.ActiveCell.Value = ""
@@ -167,7 +167,7 @@ Partial Public Class FrmSJ
                                         If GridSJ.ActiveRow.Cells(3).Value = 0 Then
                                             GridSJ.ActiveRow.Cells(4).Value = mHjual
                                         End If
-                                        PTampilCO_harga(kd_brg, If(IsDBNull(GridSJ.ActiveRow.Cells(11).Value) OrElse Trim(CStr(GridSJ.ActiveRow.Cells(11).Value)) = "", 0, CType(GridSJ.ActiveRow.Cells(11).Value, Integer)))
+                                        PTampilCO_harga(kd_brg, FSatuanBaris())
                                         Dim bC As Boolean = GridSJ.ActiveRow.Cells(3).Activate
                                         SendKeys.Send("{F2}")
                                     End If
@@ -440,4 +440,10 @@ Partial Public Class FrmSJ
             End Select
         End If
     End Sub
+
+    ' The active row's unit, Cells(11), as the Integer the product lookups take; an empty unit is 0.
+    Private Function FSatuanBaris() As Integer
+        Dim v As Object = GridSJ.ActiveRow.Cells(11).Value
+        Return If(IsDBNull(v) OrElse Trim(CStr(v)) = "", 0, CType(v, Integer))
+    End Function
 End Class
