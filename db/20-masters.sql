@@ -1,6 +1,6 @@
--- WELTEVIK master data (slice s2): customers, suppliers, products and their units, prices and sets,
+-- WELTEVIK master data: customers, suppliers, products and their units, prices and sets,
 -- locations and salespersons, with the tables their print forms read. Columns are the ones the code
--- names; a table another slice may also create gets its columns through ADD COLUMN IF NOT EXISTS.
+-- names; a table another file may also create gets its columns through ADD COLUMN IF NOT EXISTS.
 
 -- FrmSales: salespersons per company (scomp).
 CREATE TABLE IF NOT EXISTS sls (

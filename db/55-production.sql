@@ -1,6 +1,6 @@
--- WELTEVIK production slice: supply material (FrmSM, FrmSMPrint), production results (FrmPH, FrmPHPrint),
+-- WELTEVIK production: supply material (FrmSM, FrmSMPrint), production results (FrmPH, FrmPHPrint),
 -- goods out (FrmKeluar, FrmKeluarPrint). Tables with the columns the forms' code names; a table another
--- slice may also create gets its columns through ADD COLUMN IF NOT EXISTS.
+-- file may also create gets its columns through ADD COLUMN IF NOT EXISTS.
 
 -- ---------------------------------------------------------------- FrmSM (supply material)
 -- Load: service types (CboLokasi, KodeJs) and the service-location rights row.

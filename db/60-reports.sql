@@ -1,8 +1,8 @@
--- WELTEVIK report forms (slice s6, FrmLap*Print and FrmLapARAging): the tables, views and routines
+-- WELTEVIK report forms (FrmLap*Print and FrmLapARAging): the tables, views and routines
 -- their previews read that no earlier file creates, and the columns they read of tables that do.
 -- Read-only reports: nothing here is written by the program.
 
--- ================================================================ purchasing (issue 26)
+-- ================================================================ purchasing
 -- One supplier table for three forms: Pembelian (Kode, Nama, Prsh), ReturPembelian (KdSup, NSup),
 -- Hutang (PCode, PName).
 CREATE TABLE IF NOT EXISTS msupplier (Kode VARCHAR(20));
@@ -103,7 +103,7 @@ CREATE TABLE IF NOT EXISTS pot (Invoice VARCHAR(20));
 ALTER TABLE pot
   ADD COLUMN IF NOT EXISTS Invoice VARCHAR(20), ADD COLUMN IF NOT EXISTS Date DATETIME;
 
--- ================================================================ stock and sales (issue 27)
+-- ================================================================ stock and sales
 -- FrmLapPengeluaranPrint: products per warehouse, warehouse issues and sales lines.
 CREATE TABLE IF NOT EXISTS t_dpj_po (Kode_Produk VARCHAR(20));
 ALTER TABLE t_dpj_po
@@ -210,7 +210,7 @@ CREATE PROCEDURE Rptpenjualan(IN p_frm VARCHAR(30), IN p_divisi VARCHAR(30), IN 
   WHERE DATE(h.sj_date) BETWEEN p_tgl1 AND p_tgl2 AND (p_mode = 1 OR h.sj_cusid = p_kode)
   ORDER BY h.sj_no, d.sjd_row;
 
--- ================================================================ receivables (issue 28)
+-- ================================================================ receivables
 -- FrmLapPiutangPrint: customers per company, receivable entries, matchings and their heads.
 CREATE TABLE IF NOT EXISTS csar (NAME VARCHAR(50));
 ALTER TABLE csar
@@ -272,7 +272,7 @@ CREATE PROCEDURE PROC_RPT_ARAGING_KONS(IN p_tgl1 DATE, IN p_tgl2 DATE, IN p_user
     AND (IFNULL(p_pelanggan, '') = '' OR p.fn_pelanggan_ID = p_pelanggan)
   GROUP BY p.fn_pelanggan_ID, p.fn_pelanggan_name;
 
--- ================================================================ production (issue 29)
+-- ================================================================ production
 -- FrmLapSPKPrint: work orders and their lines.
 CREATE TABLE IF NOT EXISTS produksi_header (kode VARCHAR(20));
 ALTER TABLE produksi_header

@@ -1,7 +1,7 @@
 Imports Infragistics.Win.UltraWinToolbars
 
 ''' <summary>
-''' The production slice through its own forms: FrmSM (supply material), FrmPH (production results),
+''' Production through its own forms: FrmSM (supply material), FrmPH (production results),
 ''' FrmKeluar (goods out) and their print forms, opened as FrmMain opens them.
 ''' </summary>
 Public Class ProductionTests

@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' The purchasing slice through its own forms: FrmPO, FrmPOClose, FrmPOR, FrmTTPO, FrmMsk and their print
+''' Purchasing through its own forms: FrmPO, FrmPOClose, FrmPOR, FrmTTPO, FrmMsk and their print
 ''' forms, opened as FrmMain opens them.
 ''' </summary>
 Public Class PurchasingTests
