@@ -27,7 +27,7 @@ Partial Public Class FrmLokasi
         Dim scmd, Panjang As String
         Dim Koneksi As New MySqlConnection
         Dim exe As New MySqlCommand
-        Koneksi = CType(conn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
+        Koneksi = conn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         scmd = ""
         Dim Kategori As String = CBoxPKat.Text.Trim.ToLower
         ' Single-letter categories map to fixed three-digit type codes, for example "L" gives
