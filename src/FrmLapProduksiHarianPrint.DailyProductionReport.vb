@@ -148,11 +148,11 @@ Partial Public Class FrmLapProduksiHarianPrint
             Dim Pn1 = Ps_comID.ToUpper.Trim & "" & Chr(10) & "LAPORAN PRODUKSI HARIAN" & Chr(10) & "Tanggal " & Format(Now.Year) & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
             Dim Pn2 = Dtp1.Value.ToString("dd-MM-yyyy") & " s/d " & Dtp2.Value.ToString("dd-MM-yyyy")
             Ckr0.SetDataSource(DSR)
-            CType(Ckr0, ReportDocument).SetParameterValue("Judul", Pn1)
-            CType(Ckr0, ReportDocument).SetParameterValue("Periode", Pn2)
+            Ckr0.SetParameterValue("Judul", Pn1)
+            Ckr0.SetParameterValue("Periode", Pn2)
             ' Only layout 1 receives View and UserID. Layout 2 is given just Judul and Periode.
-            CType(Ckr0, ReportDocument).SetParameterValue("View", ClsTra.F_formcode("__FORMCODE__.ReportingPROD"))
-            CType(Ckr0, ReportDocument).SetParameterValue("UserID", ClsTra.F_formcode("__FORMCODE__.UsrID"))
+            Ckr0.SetParameterValue("View", ClsTra.F_formcode("__FORMCODE__.ReportingPROD"))
+            Ckr0.SetParameterValue("UserID", ClsTra.F_formcode("__FORMCODE__.UsrID"))
             CRptV.Visible = True
             SetReportSource(CRptV, Ckr0)
             ' Only administrators get print and export. For everyone else, both buttons are hidden
@@ -171,8 +171,8 @@ Partial Public Class FrmLapProduksiHarianPrint
             Dim Pn1 = Ps_comID.ToUpper.Trim & "" & Chr(10) & "LAPORAN PRODUKSI HARIAN" & Chr(10) & "Tanggal " & Format(Now.Year) & Strings.Right("0" & Now.Month, 2) & Strings.Right("0" & Now.Day, 2) & " " & Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds
             Dim Pn2 = Dtp1.Value.ToString("dd-MM-yyyy") & " s/d " & Dtp2.Value.ToString("dd-MM-yyyy")
             Ckr0.SetDataSource(DSR)
-            CType(Ckr0, ReportDocument).SetParameterValue("Judul", Pn1)
-            CType(Ckr0, ReportDocument).SetParameterValue("Periode", Pn2)
+            Ckr0.SetParameterValue("Judul", Pn1)
+            Ckr0.SetParameterValue("Periode", Pn2)
             CRptV.Visible = True
             SetReportSource(CRptV, Ckr0)
             If Ps_ap11 = 1 Then
