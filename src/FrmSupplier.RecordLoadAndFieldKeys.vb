@@ -92,7 +92,7 @@ Partial Public Class FrmSupplier
         MyConn.Close()
     End Sub
 
-    Private Sub cmbekor_kode_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxKode.KeyUp
+    Private Sub TBoxKode_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxKode.KeyUp
         If e.KeyCode = Keys.Enter Then
             ' Enter loads the supplier for the typed code, then moves to the name field.
             ptampil2(TBoxKode.Text)
@@ -100,7 +100,7 @@ Partial Public Class FrmSupplier
         End If
     End Sub
 
-    Private Sub NpwpTb_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBoxKode.TextChanged
+    Private Sub TBoxKode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBoxKode.TextChanged
         ' Once a record is loaded, the code box is held to NPWPEd. Assigning NPWPEd back raises
         ' TextChanged again, but the text then matches, so the handler does not loop.
         If VisInputData = ngTxtbok.drow And TBoxKode.Text <> NPWPEd Then
@@ -110,7 +110,7 @@ Partial Public Class FrmSupplier
         End If
     End Sub
 
-    Private Sub Dtp1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DtpTgl.KeyUp
+    Private Sub DtpTgl_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DtpTgl.KeyUp
         Select Case e.KeyCode
             Case Keys.Enter
                 TBoxNama.Focus()
@@ -136,7 +136,7 @@ Partial Public Class FrmSupplier
         End Select
     End Sub
 
-    Private Sub Dtp1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpTgl.ValueChanged
+    Private Sub DtpTgl_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpTgl.ValueChanged
         ' Unlike the KeyUp handler, this compares against the date part of tgl only.
         If DtpTgl.Value <> tgl.Date Then
             If VisInputData Then
@@ -151,7 +151,7 @@ Partial Public Class FrmSupplier
         End If
     End Sub
 
-    Private Sub TBoxNma_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNama.KeyUp
+    Private Sub TBoxNama_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNama.KeyUp
         Select Case e.KeyCode
             Case Keys.Enter
                 TBoxalamat.Focus()
