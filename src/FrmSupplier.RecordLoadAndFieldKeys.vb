@@ -12,7 +12,7 @@ Partial Public Class FrmSupplier
     ' handlers set and compare; the supplier table's name parts (<master>supplier<ContrlDta>).
     Private Class ngTxtbok
         Public Const Add As String = "TBNew"
-        Public Const Edit As String = "TBDelete"
+        Public Const Delete As String = "TBDelete"
         Public Const Save As String = "TBSave"
         Public Const drow As Boolean = True
         Public Const PlaceOrd As Boolean = True
@@ -28,7 +28,7 @@ Partial Public Class FrmSupplier
         ' These are set before the query, so they apply even when no row is found or the query
         ' fails.
         TBarMgr.Tools(ngTxtbok.Add).SharedProps.Enabled = ngTxtbok.drow
-        TBarMgr.Tools(ngTxtbok.Edit).SharedProps.Enabled = ngTxtbok.drow
+        TBarMgr.Tools(ngTxtbok.Delete).SharedProps.Enabled = ngTxtbok.drow
         TBoxKode.Enabled = ngTxtbok.drow
 
         Try
