@@ -12,8 +12,8 @@ Partial Public Class FrmSupplier
 
     ''' <summary>
     ''' Saves the supplier in the given mode. New records get a generated code, edits send only the
-    ''' fields that changed, and the mode checked at 56 runs a single statement keyed on code and
-    ''' kodept.
+    ''' fields that changed, and the mode compared with text 27482 runs a single statement keyed on
+    ''' code and kodept.
     ''' </summary>
     Private Sub pdeler(mode As String)
         Dim SP As String
@@ -22,7 +22,7 @@ Partial Public Class FrmSupplier
 
         Dim ada As Boolean = False
         ' VB evaluates "Text.Trim <> "" = False" left to right, so this is true when the code is
-        ' blank. The check is skipped for new records because their code is generated at 52.
+        ' blank. The check is skipped for new records because their code is generated below.
         If TBoxKode.Text.Trim <> "" = False And VisInputData = True Then
             ErrProv.SetError(TBoxKode, Bahasa.cbe55709bfe1130adde3c11a816f56017(145033))
             ada = True
@@ -34,7 +34,7 @@ Partial Public Class FrmSupplier
         End If
 
         ' Stops before opening a connection when validation failed. New records never reach the
-        ' statement at 56, because it needs an existing code.
+        ' single statement of mode 27482, because it needs an existing code.
         If ada = True Or (VisInputData = False And mode = Bahasa.cbe55709bfe1130adde3c11a816f56017(27482)) Then
             Cursor = Cursors.Default
             Exit Sub
