@@ -7,8 +7,7 @@ Partial Public Class FrmBrowse1
     ''' </summary>
     Private Sub DtpFrom_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DtpFrom.KeyDown
         Select Case e.KeyCode
-            ' 13 is Keys.Enter.
-            Case 13
+            Case Keys.Enter
                 Select Case strtransaksi
                     Case "PrrMaya"
                         PviewPO()
@@ -49,8 +48,7 @@ Partial Public Class FrmBrowse1
                     DtGrid.Rows(0).Activated = True
                     DtGrid.Focus()
                 End If
-            ' 27 is Keys.Escape.
-            Case 27
+            Case Keys.Escape
                 Me.Close()
         End Select
     End Sub
@@ -60,7 +58,7 @@ Partial Public Class FrmBrowse1
     ''' </summary>
     Private Sub DtpTo_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DtpTo.KeyDown
         Select Case e.KeyCode
-            Case 13
+            Case Keys.Enter
                 Select Case strtransaksi
                     Case "PrrMaya"
                         PviewPO()
@@ -100,7 +98,7 @@ Partial Public Class FrmBrowse1
                     DtGrid.Rows(0).Activated = True
                     DtGrid.Focus()
                 End If
-            Case 27
+            Case Keys.Escape
                 Me.Close()
         End Select
     End Sub
