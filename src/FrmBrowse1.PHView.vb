@@ -28,7 +28,7 @@ Partial Public Class FrmBrowse1
             Dim dtmapconn As MySqlDataAdapter
             Dim strSQL As String
 
-            tdbcon = CType(ConnHelper.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
+            tdbcon = ConnHelper.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
             Dim a As String
             ' Both dates are sent as yyyy-MM-dd text, and BETWEEN includes both ends of the range.
