@@ -96,7 +96,7 @@ Partial Public Class FrmBrowse1
             ' Grid columns are addressed by index in SELECT order (0 no_wo, 1 tgl, 2 no_spk, 3
             ' jam_mulai, 4 jam_selesai, 5 unit), so reordering the SELECT shifts every setting
             ' below.
-            Me.DtGrid.DisplayLayout.Bands(0).Columns(0).CellAppearance.FontData.Bold = 1
+            Me.DtGrid.DisplayLayout.Bands(0).Columns(0).CellAppearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
             Me.DtGrid.DisplayLayout.Bands(0).Columns(5).CellAppearance.ForeColor = Color.DarkGreen
             Me.DtGrid.DisplayLayout.Bands(0).Columns(1).Format = "dd MMM yy"
             Me.DtGrid.DisplayLayout.Bands(0).Columns(4).Format = ""

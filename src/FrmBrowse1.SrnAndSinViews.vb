@@ -97,7 +97,7 @@ FROM
             ' Columns are addressed by position, which follows the SELECT list order, because the
             ' renaming above changed their names. Adding or moving a selected field shifts which
             ' column gets the highlight, the date format and the widths.
-            DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.FontData.Bold = 2
+            DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.False
             DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.ForeColor = Color.DarkGreen
             DtGrid.DisplayLayout.Bands(0).Columns(0).Format = "dd/MM/yyyy"
 
@@ -190,7 +190,7 @@ FROM
 
             Me.Name = "Browse Data Price Confirm Lead Social"
 
-            DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.FontData.Bold = 2
+            DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.False
             DtGrid.DisplayLayout.Bands(0).Columns(7).CellAppearance.ForeColor = Color.DarkGreen
             DtGrid.DisplayLayout.Bands(0).Columns(0).Format = "dd/MM/yyyy"
 
