@@ -188,7 +188,7 @@ Partial Public Class FrmPOR
         dcdisc = Decimal.Zero
         TotB = Decimal.Zero
         strnopo = ""
-        GrdPO.DisplayLayout.Bands(0).Override.RowSelectors = 0
+        GrdPO.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.Default
         headercheck = False
         TBoxNo.Focus()
     End Sub
