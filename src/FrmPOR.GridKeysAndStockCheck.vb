@@ -12,13 +12,13 @@ Partial Public Class FrmPOR
     Inherits System.Windows.Forms.Form
 
     Private Sub GrdPO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GrdPO.KeyUp
-        ' Only Enter (13) and Right (39) act here, because KeyCode drops modifiers while KeyData
-        ' keeps them. Cases 40 and 38 fire only when Down or Up is pressed with a modifier.
+        ' Only Enter and Right act here, because KeyCode drops modifiers while KeyData keeps
+        ' them. The Down and Up cases fire only when Down or Up is pressed with a modifier.
         If e.KeyData <> Keys.Up And e.KeyData <> Keys.Down Then
             If IsNothing(GrdPO.ActiveCell) Then Exit Sub
 
             Select Case e.KeyCode
-                Case 13, 39
+                Case Keys.Enter, Keys.Right
                     Select Case GrdPO.ActiveCell.Column.ToString
                         Case "Nama Item"
                             Dim x As Boolean = GrdPO.ActiveRow.Cells("Namaitem").Activate
@@ -65,7 +65,7 @@ Partial Public Class FrmPOR
                             Exit Sub
                     End Select
 
-                Case 40
+                Case Keys.Down
                     Dim kolom As Integer = GrdPO.ActiveCell.Column.Index
                     If GrdPO.ActiveRow.Index <> GrdPO.Rows.Count - 1 AndAlso GrdPO.ActiveRow.Index < GrdPO.Rows.Count - 1 Then
                         Dim x As Boolean = GrdPO.Rows(GrdPO.ActiveRow.Index + 1).Activate
@@ -73,7 +73,7 @@ Partial Public Class FrmPOR
                         SendKeys.Send("{F2}")
                     End If
 
-                Case 38
+                Case Keys.Up
                     Dim kolom As Integer = GrdPO.ActiveCell.Column.Index
                     ' The first row has no row above it, so nothing moves.
                     If GrdPO.ActiveRow.Index > 0 Then
