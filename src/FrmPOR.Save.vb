@@ -94,23 +94,23 @@ Partial Public Class FrmPOR
             Next
             Try
                 CKon.Open()
-                Dim rp_tdisc As Integer
+                Dim nomor As Integer
                 If cek_baru Then
-                    rp_tdisc = objtra.F_Generate(sPrefix, cPeriod)
-                    If rp_tdisc = 0 Then
+                    nomor = objtra.F_Generate(sPrefix, cPeriod)
+                    If nomor = 0 Then
                         MessageBox.Show("Nomor pembelian belum aktif!")
                         CKon.Close()
                         Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                 Else
-                    rp_tdisc = Integer.Parse(TBoxNo.Text)
+                    nomor = Integer.Parse(TBoxNo.Text)
                 End If
                 nopo = Integer.Parse(TBoxNopo.Text)
                 nQ = ""
                 If status = "Batal" Then
-                    nQ = "Update beli set status='Batal' where prefix='" & sPrefix & "' and nomor=" & rp_tdisc & ";"
-                    nQ = nQ & "Update detbeli2 set status='Batal' where prefix='" & sPrefix & "' and nomor=" & rp_tdisc & ";"
+                    nQ = "Update beli set status='Batal' where prefix='" & sPrefix & "' and nomor=" & nomor & ";"
+                    nQ = nQ & "Update detbeli2 set status='Batal' where prefix='" & sPrefix & "' and nomor=" & nomor & ";"
                     nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima-" & Bayar & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
                     CCmd = New MySqlCommand(nQ, CKon)
                     Dim t1 As Integer = CCmd.ExecuteNonQuery
@@ -130,7 +130,7 @@ Partial Public Class FrmPOR
                     nQ = ""
                     If cek_baru Then
                         nQ = "Insert into beli(u_entry,komputer,prefix,nomor,no_po,tanggal,sup_id,alamat,lokasi,disc,disc_p,bayar) values "
-                        nQ = nQ & "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "'," & rp_tdisc & "," & nopo & ",'" & tgl & "','" & supid & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & loc & "'," & Pdisc & "," & Pdisc_a & "," & Bayar & ");"
+                        nQ = nQ & "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "'," & nomor & "," & nopo & ",'" & tgl & "','" & supid & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & loc & "'," & Pdisc & "," & Pdisc_a & "," & Bayar & ");"
                         nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima+" & Bayar & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
                     Else
                         'cek perubahan master
@@ -191,7 +191,7 @@ Partial Public Class FrmPOR
 
                         If nQ.Trim <> "" Then
                             nQ = "u_edit='" & Ps_User & "',komputer='" & sKomputer & "'," & nQ
-                            nQ = "Update beli set " & nQ & " where prefix='" & sPrefix & "' and nomor=" & rp_tdisc & ";"
+                            nQ = "Update beli set " & nQ & " where prefix='" & sPrefix & "' and nomor=" & nomor & ";"
                             If Bayar <> cBayar Then
                                 nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima+" & (Bayar - cBayar) & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
                             End If
@@ -222,15 +222,15 @@ Partial Public Class FrmPOR
                             nQ = ""
                             If ada = 0 Then
                                 If lastqty = "" Then
-                                    lastqty = "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & rp_tdisc & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
+                                    lastqty = "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & nomor & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
                                     txtket = "Update po2 set u_edit='" & Ps_User & "',qty_terima=qty_terima+" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
                                 Else
-                                    lastqty = lastqty & ",('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & rp_tdisc & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
+                                    lastqty = lastqty & ",('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & nomor & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
                                     txtket = txtket & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
                                 End If
                             ElseIf ubah = 1 Then
                                 nQ = "u_edit='" & Ps_User & "',komputer='" & sKomputer & "',barang='" & nom & "',qty=" & qty & ",satuan='" & satuan & "',harga=" & hrg & ",subtotal=" & subtot & ",disc=" & disc_i
-                                nQ = "Update detbeli2 set " & nQ & " where prefix='" & sPrefix & "' and nomor=" & rp_tdisc & " and urut=" & urut & ";"
+                                nQ = "Update detbeli2 set " & nQ & " where prefix='" & sPrefix & "' and nomor=" & nomor & " and urut=" & urut & ";"
                                 nQ = nQ & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & (xRow.Cells("Qty").Value - xRow.Cells("Qty_Lama").Value) & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
                                 If updpo = "" Then
                                     updpo = nQ
@@ -251,9 +251,9 @@ Partial Public Class FrmPOR
                 End If
 
                 If status = "Batal" Then
-                    MessageBox.Show(TBoxCons.Text.Trim & " " & rp_tdisc & " berhasil tersimpan. silahkan klik di tab daftar!")
+                    MessageBox.Show(TBoxCons.Text.Trim & " " & nomor & " berhasil tersimpan. silahkan klik di tab daftar!")
                 Else
-                    Dim six As DialogResult = MessageBox.Show(TBoxCons.Text.Trim & " " & rp_tdisc & " berhasil tersimpan")
+                    Dim six As DialogResult = MessageBox.Show(TBoxCons.Text.Trim & " " & nomor & " berhasil tersimpan")
                 End If
             Catch ex As Exception
                 Dim six As DialogResult = MessageBox.Show("Gagal simpan " & ex.Message().ToString)
