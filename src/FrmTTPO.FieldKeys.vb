@@ -39,7 +39,7 @@ Partial Public Class FrmTTPO
                     Exit Sub
                 End If
             ElseIf _GowControl = True And _AdtDetRec = False Then
-                TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
             DtpTgl.Focus()
         End If
@@ -61,9 +61,9 @@ Partial Public Class FrmTTPO
                 ' different time of day also counts as a change.
                 If DtpTgl.Value.ToString <> _TglPO.ToString Then
                     If _AdtDetRec = False Then
-                        If _GowControl = True Then TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                        If _GowControl = True Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     ElseIf _PD_POTgl = Xcc Then
-                        TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -105,7 +105,7 @@ Partial Public Class FrmTTPO
                                 ' but Staf and Owner pass only when it is False. So only Admin
                                 ' reaches the FTampil1 call below.
                                 If Ps_ap11 = UserLevel.Staf And _AdtDetRec = False Or Ps_ap11 = UserLevel.Admin Or Ps_ap11 = UserLevel.Owner And _AdtDetRec = False Then
-                                    TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                                    TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                                     If _AdtDetRec = True Then
                                         If FTampil1(CStr(CboSup.Rows(I).Cells(0).Value)) = False Then
                                             Pclear()
@@ -138,7 +138,7 @@ Partial Public Class FrmTTPO
                 If CboSup.Text.Trim = CboSup.Rows(I).Cells(1).Value.ToString.Trim Then
                     If _KodeSup <> CType(CboSup.Rows(I).Cells(0).Value, String) Then
                         If Ps_ap11 = UserLevel.Staf And _AdtDetRec = False Or Ps_ap11 = UserLevel.Admin Or Ps_ap11 = UserLevel.Owner And _AdtDetRec = False Then
-                            TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                            TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                             If _AdtDetRec = True Then
                                 If FTampil1(CStr(CboSup.Rows(I).Cells(0).Value)) = False Then
                                     Pclear()
@@ -173,9 +173,9 @@ Partial Public Class FrmTTPO
                 ' The text is compared untrimmed, so added spaces count as a change.
                 If TBoxDari.Text <> _KodeBrg Then
                     If _AdtDetRec = False Then
-                        If _GowControl = True Then TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                        If _GowControl = True Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     ElseIf _PD_POHrga = Xcc Then
-                        TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                        TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                     End If
                 End If
         End Select
@@ -188,16 +188,16 @@ Partial Public Class FrmTTPO
             ' This literal reads the same whether the culture puts the day or the month first.
             If GridFak.ActiveRow.Cells(8).Value <> CDate("01-01-1990") Then
                 If _AdtDetRec = False Then
-                    If _GowControl = True Then TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                    If _GowControl = True Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 ElseIf _PD_POKlrDt = Xcc Then
-                    TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                    TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             ElseIf GridFak.ActiveRow.Cells(8).Value = CDate("01-01-1990") Then
                 If _AdtDetRec = False Then
-                    If _GowControl = True Then TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                    If _GowControl = True Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 ElseIf _PD_POKlrDt = Xcc Then
                     GridFak.ActiveRow.Cells(8).Value = ColDef
-                    TBarMgr.Tools(CStr("Simpan")).SharedProps.Enabled = True
+                    TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             End If
         End If
