@@ -77,7 +77,7 @@ System.EventArgs) Handles MyBase.Load
                 ' Exit Do means only the first row is read; a null cabkode counts as 0 and leaves
                 ' tool 6 as it was.
                 Do While rd.Read
-                    If CInt(IIf(IsDBNull(rd("cabkode")) = True, CInt(0), rd("cabkode"))) >= 1 Then
+                    If CInt(IIf(IsDBNull(rd("cabkode")) = True, 0, rd("cabkode"))) >= 1 Then
                         TBarMgr.Tools(2).SharedProps.Visible = True
                     End If
                     Exit Do
