@@ -260,7 +260,7 @@ Partial Public Class FrmPO
             End If
 
             If strSQL.Trim <> "" Then
-                MyConnection = CType(ObjKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
+                MyConnection = ObjKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     MyConnection.Open()
                     MyCommand = New MySqlCommand(strSQL, MyConnection)
