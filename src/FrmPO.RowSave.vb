@@ -15,9 +15,9 @@ Partial Public Class FrmPO
     Dim MyConnection As MySqlConnection
     Dim MyCommand As MySqlCommand
     Dim fLoad As Boolean = True
-    Dim NoT4 As String = "", A1Mn1z6 As String = "", str2 As String = ""
+    Dim NoT4 As String = "", DocTable As String = "", str2 As String = ""
     Dim NamaKomputer As String = Environment.MachineName
-    Dim tHp9xx As String = "BtAktif"
+    Dim SaveToolKey As String = "BtAktif"
     Dim F_Tgl, F_TglDel As Date
     Dim F_Supp, F_SPK, F_Addr, F_Ket, F_KetC, F_Jenis As String
     Dim F_NoUrut As Integer
@@ -118,7 +118,7 @@ Partial Public Class FrmPO
             If fLoad Then
                 ' A new document gets its number here. Zero means no number was produced, and
                 ' nothing is written.
-                no = ObjTr.F_Generate(A1Mn1z6, str2)
+                no = ObjTr.F_Generate(DocTable, str2)
                 If no = 0 Then
                     MessageBox.Show(My.Resources.X1)
                     Exit Sub
@@ -130,7 +130,7 @@ Partial Public Class FrmPO
             KetCetak = ""
             If fLoad Then
                 KetCetak = My.Resources.Msg_94
-                KetCetak = KetCetak + " Values('" + Ps_User + "','" + NamaKomputer + "','" + A1Mn1z6 + "','" + CStr(no) + "','" + tANGGAL + "','" + MySqlHelper.EscapeString(TBoxSPK.Text) + "','" + MySqlHelper.EscapeString(nosupp) + "','" + MySqlHelper.EscapeString(suppname) + "','" + MySqlHelper.EscapeString(TBoxKet.Text) + "','" + PD + "','" + rcv + "','" + keteranganC + "','" + MySqlHelper.EscapeString(CBoJenis.Text) + "','" + CStr(nourut) + "','" + CStr(dis1) + "','" + CStr(DiscA) + "','" + CStr(Bayar) + "')"
+                KetCetak = KetCetak + " Values('" + Ps_User + "','" + NamaKomputer + "','" + DocTable + "','" + CStr(no) + "','" + tANGGAL + "','" + MySqlHelper.EscapeString(TBoxSPK.Text) + "','" + MySqlHelper.EscapeString(nosupp) + "','" + MySqlHelper.EscapeString(suppname) + "','" + MySqlHelper.EscapeString(TBoxKet.Text) + "','" + PD + "','" + rcv + "','" + keteranganC + "','" + MySqlHelper.EscapeString(CBoJenis.Text) + "','" + CStr(nourut) + "','" + CStr(dis1) + "','" + CStr(DiscA) + "','" + CStr(Bayar) + "')"
             Else
                 ' Each changed field adds one tab-indented entry, separated from earlier
                 ' entries by a comma. The F_ values hold what was saved last, so only changes
@@ -225,7 +225,7 @@ Partial Public Class FrmPO
                 ' one field changed. An unchanged header leaves KetCetak empty.
                 If KetCetak.Trim <> "" Then
                     KetCetak = "User : " + Ps_User + ", Komputer : " + NamaKomputer + "," + vbNewLine + KetCetak
-                    KetCetak = vbTab + "Dengan Perubahan : " + KetCetak + ", Tabel : " + A1Mn1z6 + ", Document No. " + CStr(no) + "."
+                    KetCetak = vbTab + "Dengan Perubahan : " + KetCetak + ", Tabel : " + DocTable + ", Document No. " + CStr(no) + "."
                 End If
             End If
             'End(Generate KetCetak)
@@ -249,10 +249,10 @@ Partial Public Class FrmPO
                 ' the Msg_99 text. If neither holds, KetCetak stays empty.
                 If SatBsar = 1 Then
                     KetCetak = My.Resources.Msg_96
-                    KetCetak = KetCetak + " Values('" + Ps_User + "','" + NamaKomputer + "','" + A1Mn1z6 + "','" + CStr(no) + "','" + MySqlHelper.EscapeString(BRPesan) + "'," + CStr(JmlPesan) + ",'" + MySqlHelper.EscapeString(KodeProduk) + "'," + CStr(JmlTerima) + "," + CStr(Harga) + "," + CStr(CashDiskon) + "," + CStr(ExpDate) + ")"
+                    KetCetak = KetCetak + " Values('" + Ps_User + "','" + NamaKomputer + "','" + DocTable + "','" + CStr(no) + "','" + MySqlHelper.EscapeString(BRPesan) + "'," + CStr(JmlPesan) + ",'" + MySqlHelper.EscapeString(KodeProduk) + "'," + CStr(JmlTerima) + "," + CStr(Harga) + "," + CStr(CashDiskon) + "," + CStr(ExpDate) + ")"
                 ElseIf Satkcil = 1 Then
                     KetCetak = "User : " + Ps_User + ", Komputer : " + NamaKomputer + ", PD Baru : " + MySqlHelper.EscapeString(BRPesan) + ", Qty : " + CStr(JmlPesan) + ", Kode : " + MySqlHelper.EscapeString(KodeProduk) + ", Qty OP : " + CStr(JmlTerima) + ", Nilai : " + CStr(Harga) + ", DiskA : " + CStr(CashDiskon)
-                    KetCetak = My.Resources.Msg_99 + KetCetak + ", Tabel : " + A1Mn1z6 + ", Document No. " + CStr(no) + ", Exp : " + CStr(ExpDate) + "."
+                    KetCetak = My.Resources.Msg_99 + KetCetak + ", Tabel : " + DocTable + ", Document No. " + CStr(no) + ", Exp : " + CStr(ExpDate) + "."
                 End If
                 ' The header and line parts are joined with "; ". An empty header part leaves
                 ' strSQL starting with "; ".
@@ -299,15 +299,15 @@ Partial Public Class FrmPO
             '==============================
             GrdPO.UpdateData()
             Dim ksukses As Boolean = True
-            ' Any DTPO row with Total 0 disables the tHp9xx tool. This method never re-enables
-            ' it.
+            ' Any DTPO row with Total 0 disables the Save tool (SaveToolKey). This method never
+            ' re-enables it.
             Dim gfx As DataRow() = DTPO.Select("Total=0", "Total,Bon0")
             For Each r As DataRow In gfx
                 ksukses = False
                 Exit For
             Next
             If Not ksukses Then
-                TBarMgr.Tools(tHp9xx).SharedProps.Enabled = False
+                TBarMgr.Tools(SaveToolKey).SharedProps.Enabled = False
             End If
         End If
     End Sub
