@@ -1,4 +1,0 @@
-Partial Class FrmGroup
-    Inherits System.Windows.Forms.Form
-
-End Class
