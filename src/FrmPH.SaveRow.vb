@@ -238,7 +238,7 @@ Partial Public Class FrmPH
             End If
 
             If str <> "" Then
-                Con = CType(Koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
+                Con = Koneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     Con.Open()
                     CMD = New MySqlCommand(str, Con)

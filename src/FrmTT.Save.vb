@@ -42,7 +42,7 @@ Partial Public Class FrmTT
 
         If Not salah Then
             cm = New MySqlCommand(Sql, kon)
-            kon = CType(Konek.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_), MySqlConnection)
+            kon = Konek.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Sql = ""
             Dim Idd As Integer
             Dim no As String
