@@ -198,7 +198,7 @@ End Sub
 Private Sub DTPGabung_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DTPGabung.KeyUp
     Dim keyCode As Keys = e.KeyCode
 
-    If keyCode = 13 Then
+    If keyCode = Keys.Enter Then
         Me.TBoxNama.Focus()
     ElseIf DTPGabung.Value <> AkDOB Then
         ' Save is only ever enabled here, never disabled. An existing customer needs HakAkses, and
@@ -218,7 +218,7 @@ End Sub
 Private Sub TBoxNama_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNama.KeyUp
     Dim keyCode As Keys = e.KeyCode
 
-    If keyCode = 13 Then
+    If keyCode = Keys.Enter Then
         CBoxSales.Focus()
     ElseIf TBoxNama.Text <> AkNama Then
         If Aktif Then

@@ -69,7 +69,7 @@ Partial Public Class FrmTT
     Private Sub CboCus_KeyUp(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.KeyEventArgs) Handles CboCus.KeyUp
         Dim KeyCode As Keys = e.KeyCode
-        If KeyCode = 13 Then
+        If KeyCode = Keys.Enter Then
             If StatComp Then
                 Dim Cek As String = ""
                 ' Looks up the trimmed text in column 0 of Dt0. An empty column 1 on the first
@@ -167,7 +167,7 @@ Partial Public Class FrmTT
     Private Sub TBoxDari_KeyUp(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxDari.KeyUp
         Dim KeyCode As Keys = e.KeyCode
-        If KeyCode = 13 Then
+        If KeyCode = Keys.Enter Then
             ' With no invoice rows, focus stays put. Otherwise the grid gets focus and cell 1 of
             ' row 0, then Enter is sent to it.
             If DTFak.Rows.Count > 0 Then
