@@ -74,7 +74,7 @@ Partial Public Class FrmPH
                                   "KodeBayar=@KodeBayar and Seri=@Seri;"
                         End If
 
-                        KKReal = CBool(0)
+                        KKReal = False
                         sCom = New MySqlCommand(Sqlstr, ConH)
                         sCom.Parameters.AddWithValue("@Produksi", KodeCabang)
                         sCom.Parameters.AddWithValue("@KodeTrans", KodeTransKK)
@@ -100,7 +100,7 @@ Partial Public Class FrmPH
                     End If
                     ' The button is disabled after any confirmed BAHAN delete, even if the
                     ' database call failed.
-                    TBarMgr.Tools("Delete").SharedProps.Enabled = CBool(0)
+                    TBarMgr.Tools("Delete").SharedProps.Enabled = False
                 End If
             Else
                 ' Cancelling keeps the row in the grid.
