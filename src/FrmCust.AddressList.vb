@@ -30,7 +30,7 @@ Partial Public Class FrmCust
             Dim pitung = 0
             While DbRead.Read
                 pitung = pitung + 1
-                'TAG:1441 lagi 2010 01 24: bila table point dikumpulkan bareng, point disini jadi 1,2,3,7,7.1,7.2,7.3,8. Nah bila di load 1,2,3,4.1,4.2,4.3,5. Maksudnya tetep supaya ga dobel nilai point nya
+                'bila table point dikumpulkan bareng, point disini jadi 1,2,3,7,7.1,7.2,7.3,8. Nah bila di load 1,2,3,4.1,4.2,4.3,5. Maksudnya tetep supaya ga dobel nilai point nya
                 Dim nRow As DataRow = DtAddr.NewRow
                 ' Column 0 is a running number 1, 2, 3 in point order, not idalamat; the stored
                 ' point stays in column 9.
