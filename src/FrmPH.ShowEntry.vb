@@ -20,7 +20,7 @@ Partial Public Class FrmPH
         ' sSQL is appended right after the NoTrans condition, so it must be empty or text that can
         ' follow a WHERE condition.
         Xsql = "Select * From " + mDBPrefix + DBName(3) + " Where NoTrans = @NoTrans " + sSQL
-        ' Reset so a value left from an earlier entry is not used by the edit check at 132.
+        ' Reset so a value left from an earlier entry is not used by the edit check below.
         kode_group = ""
 
         Dim myReader As MySqlDataReader
