@@ -7,7 +7,7 @@ Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' neww selects the Save rule: on a new record only User "SA" can enable Save, otherwise UBah
+    ''' neww selects the Save rule: on a new record only User "SA" can enable Save, otherwise ModeUbah
     ''' must be True and TUser must not be "SA".
     ''' </summary>
     Dim neww As Boolean
@@ -82,7 +82,7 @@ Partial Public Class FrmPH
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf ubahØ = True And TUser <> "SA" Then
+                    ElseIf ModeUbah = True And TUser <> "SA" Then
                         TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
                 End If
@@ -100,7 +100,7 @@ Partial Public Class FrmPH
                     If Ps_User = "SA" Then
                         TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
-                ElseIf ubahØ = True And TUser <> "SA" Then
+                ElseIf ModeUbah = True And TUser <> "SA" Then
                     TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                 End If
             End If
@@ -165,7 +165,7 @@ Partial Public Class FrmPH
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf ubahØ = True And TUser <> "SA" Then
+                    ElseIf ModeUbah = True And TUser <> "SA" Then
                         TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
                 End If
@@ -250,7 +250,7 @@ Partial Public Class FrmPH
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf ubahØ = True And TUser <> "SA" Then
+                    ElseIf ModeUbah = True And TUser <> "SA" Then
                         TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
 
@@ -272,7 +272,7 @@ Partial Public Class FrmPH
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf ubahØ = True And TUser <> "SA" Then
+                    ElseIf ModeUbah = True And TUser <> "SA" Then
                         TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
                 End If
@@ -295,7 +295,7 @@ Partial Public Class FrmPH
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
                         End If
-                    ElseIf ubahØ = True And TUser <> "SA" Then
+                    ElseIf ModeUbah = True And TUser <> "SA" Then
                         TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                     End If
                 End If

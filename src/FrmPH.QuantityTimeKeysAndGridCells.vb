@@ -9,7 +9,7 @@ Imports Infragistics.Win.UltraWinEditors
 Partial Public Class FrmPH
     Inherits System.Windows.Forms.Form
 
-    Dim ubahØ As Boolean
+    Dim ModeUbah As Boolean
     Dim dt As New DataTable
     Dim langkah1, langkah2 As Boolean
     Dim edtmd, CBol As String
@@ -27,9 +27,9 @@ Partial Public Class FrmPH
                 ' leaves it enabled. Enter is handled above, so pressing it alone never enables
                 ' Save.
                 If TBoxBagus.Value <> jumlah1 Then
-                    ' With ubahØ set, langkah2 alone decides. Otherwise langkah1 must be set and
+                    ' With ModeUbah set, langkah2 alone decides. Otherwise langkah1 must be set and
                     ' edtmd must not be a single space.
-                    If ubahØ = True Then
+                    If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
@@ -49,7 +49,7 @@ Partial Public Class FrmPH
                 CBoLok2.Focus()
             Case Else
                 If TBoxReject.Value <> jumlah2 Then
-                    If ubahØ = True Then
+                    If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
@@ -68,8 +68,8 @@ Partial Public Class FrmPH
                 TboxJ1.Focus()
             Case Else
                 ' This field has no snapshot to compare against. Any non-Enter key enables Save,
-                ' but only when ubahØ and langkah2 are both set.
-                If ubahØ = True And langkah2 = True Then
+                ' but only when ModeUbah and langkah2 are both set.
+                If ModeUbah = True And langkah2 = True Then
                     TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                 End If
         End Select
@@ -83,7 +83,7 @@ Partial Public Class FrmPH
                 ' MaskedTextBox.Text follows TextMaskFormat, so CBol must be captured in the same
                 ' format or every key will look like a change.
                 If TboxJ1.Text <> CBol Then
-                    If ubahØ = True Then
+                    If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
@@ -103,7 +103,7 @@ Partial Public Class FrmPH
                 TboxJT.Focus()
             Case Else
                 If TboxJ2.Text <> CBol2 Then
-                    If ubahØ = True Then
+                    If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
@@ -123,7 +123,7 @@ Partial Public Class FrmPH
                 TboxJS.Focus()
             Case Else
                 If TboxJT.Text <> CBol3 Then
-                    If ubahØ = True Then
+                    If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
@@ -163,7 +163,7 @@ Partial Public Class FrmPH
 
             Case Else
                 If TboxJS.Text <> CBol4 Then
-                    If ubahØ = True Then
+                    If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
                             Exit Sub
