@@ -22,11 +22,11 @@ Partial Public Class FrmPH
     ''' </summary>
     Dim flagC As String
     ''' <summary>
-    ''' Baseline for CBoMesin.Text, as A4 is for CBoOperator.Text and A1 for TBoxTotal.Value.
+    ''' Baseline for CBoMesin.Text, as OperatorAwal is for CBoOperator.Text and TotalAwal for TBoxTotal.Value.
     ''' </summary>
-    Dim A5 As String
-    Dim A4 As String
-    Dim A1 As Decimal
+    Dim MesinAwal As String
+    Dim OperatorAwal As String
+    Dim TotalAwal As Decimal
 
 #Region "defaultdangan no"
     ''' <summary>
@@ -242,9 +242,9 @@ Partial Public Class FrmPH
             Case Keys.Enter
                 CBoOperator.Focus()
             Case Else
-                ' Comparing with A5 keeps Save disabled while the machine text matches the loaded
+                ' Comparing with MesinAwal keeps Save disabled while the machine text matches the loaded
                 ' value.
-                If CBoMesin.Text <> A5 Then
+                If CBoMesin.Text <> MesinAwal Then
                     If neww = True Then
                         If Ps_User = "SA" Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
@@ -266,7 +266,7 @@ Partial Public Class FrmPH
             Case Keys.Enter
                 TBoxTotal.Focus()
             Case Else
-                If CBoOperator.Text <> A4 Then
+                If CBoOperator.Text <> OperatorAwal Then
                     If neww = True Then
                         If Ps_User = "SA" Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
@@ -287,9 +287,9 @@ Partial Public Class FrmPH
             Case Keys.Enter
                 TBoxBagus.Focus()
             Case Else
-                ' Any non-Enter key compares the amount with A1, so retyping the same amount does
+                ' Any non-Enter key compares the amount with TotalAwal, so retyping the same amount does
                 ' not enable Save.
-                If (TBoxTotal.Value <> A1) Then
+                If (TBoxTotal.Value <> TotalAwal) Then
                     If neww = True Then
                         If Ps_User = "SA" Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
