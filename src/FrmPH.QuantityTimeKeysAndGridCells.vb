@@ -12,8 +12,8 @@ Partial Public Class FrmPH
     Dim ModeUbah As Boolean
     Dim dt As New DataTable
     Dim langkah1, langkah2 As Boolean
-    Dim edtmd, CBol As String
-    Dim CBol2, CBol3, CBol4 As String
+    Dim edtmd, J1Awal As String
+    Dim J2Awal, JTAwal, JSAwal As String
     Dim jumlah1, jumlah2 As Decimal
 
     Private Sub TBoxBagus_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxBagus.KeyUp
@@ -80,9 +80,9 @@ Partial Public Class FrmPH
             Case Keys.Enter
                 TboxJ2.Focus()
             Case Else
-                ' MaskedTextBox.Text follows TextMaskFormat, so CBol must be captured in the same
+                ' MaskedTextBox.Text follows TextMaskFormat, so J1Awal must be captured in the same
                 ' format or every key will look like a change.
-                If TboxJ1.Text <> CBol Then
+                If TboxJ1.Text <> J1Awal Then
                     If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
@@ -102,7 +102,7 @@ Partial Public Class FrmPH
             Case Keys.Enter
                 TboxJT.Focus()
             Case Else
-                If TboxJ2.Text <> CBol2 Then
+                If TboxJ2.Text <> J2Awal Then
                     If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
@@ -122,7 +122,7 @@ Partial Public Class FrmPH
             Case Keys.Enter
                 TboxJS.Focus()
             Case Else
-                If TboxJT.Text <> CBol3 Then
+                If TboxJT.Text <> JTAwal Then
                     If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
@@ -162,7 +162,7 @@ Partial Public Class FrmPH
                 End If
 
             Case Else
-                If TboxJS.Text <> CBol4 Then
+                If TboxJS.Text <> JSAwal Then
                     If ModeUbah = True Then
                         If langkah2 = True Then
                             TBarMgr.Tools("Add | Save").SharedProps.Enabled = True
