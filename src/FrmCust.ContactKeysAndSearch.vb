@@ -9,21 +9,21 @@ Partial Public Class FrmCust
     Const f_Sales As String = "salesman"
     Const f_Cust As String = "custid"
     Dim qry As String
-    Dim c2 As String
-    Dim c3 As String
-    Dim c4 As String
-    Dim c5 As String
-    Dim c6 As String
-    Dim c7 As String
-    Dim c8 As String
-    Dim c9 As String
-    Dim c10 As String
-    Dim c11 As String
+    Dim SalesAwal As String
+    Dim AlamatAwal As String
+    Dim KotaAwal As String
+    Dim PosAwal As String
+    Dim TlpAwal As String
+    Dim FaxAwal As String
+    Dim PersonAwal As String
+    Dim HPAwal As String
+    Dim WebAwal As String
+    Dim EmailAwal As String
 
     Private Sub CBoxSales_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CBoxSales.KeyUp
         ' Save is only ever enabled here and is never disabled. If the text is typed back to its
         ' stored value, Save stays on.
-        If CBoxSales.Text <> c2 Then
+        If CBoxSales.Text <> SalesAwal Then
             If IsDataRecord = True Then
                 If RightsVar.Kedit Then
                     TBarM.Tools("Save").SharedProps.Enabled = True
@@ -54,7 +54,7 @@ Partial Public Class FrmCust
 
             Case Else
                 ' Enter skips this check. Only other keys can enable Save from this box.
-                If TBoxAlamat.Text <> c3 Then
+                If TBoxAlamat.Text <> AlamatAwal Then
                     If IsDataRecord = True Then
                         If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
@@ -74,7 +74,7 @@ Partial Public Class FrmCust
                 Dim s As Boolean = TBoxPos.Focus
 
             Case Else
-                If TBoxKota.Text <> c4 Then
+                If TBoxKota.Text <> KotaAwal Then
                     If IsDataRecord = True Then
                         If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
@@ -93,7 +93,7 @@ Partial Public Class FrmCust
             Case Keys.Enter
                 Dim s As Boolean = TBoxTlp.Focus
             Case Else
-                If TBoxPos.Text <> c5 Then
+                If TBoxPos.Text <> PosAwal Then
                     If IsDataRecord = True Then
                         If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
@@ -112,7 +112,7 @@ Partial Public Class FrmCust
             Case Keys.Enter
                 Dim s As Boolean = TBoxFax.Focus
             Case Else
-                If TBoxTlp.Text <> c6 Then
+                If TBoxTlp.Text <> TlpAwal Then
                     If IsDataRecord = True Then
                         If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
@@ -131,7 +131,7 @@ Partial Public Class FrmCust
             Case Keys.Enter
                 Dim s As Boolean = TBoxPerson.Focus
             Case Else
-                If TBoxFax.Text <> c7 Then
+                If TBoxFax.Text <> FaxAwal Then
                     If IsDataRecord = True Then
                         If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
@@ -150,7 +150,7 @@ Partial Public Class FrmCust
             Case Keys.Enter
                 Dim s As Boolean = TBoxHP.Focus
             Case Else
-                If TBoxPerson.Text <> c8 Then
+                If TBoxPerson.Text <> PersonAwal Then
                     If IsDataRecord = True Then
                         If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
@@ -169,7 +169,7 @@ Partial Public Class FrmCust
             Case Keys.Enter
                 Dim s As Boolean = TBoxWeb.Focus
             Case Else
-                If TBoxHP.Text <> c9 Then
+                If TBoxHP.Text <> HPAwal Then
                     If IsDataRecord = True Then
                         If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
@@ -188,7 +188,7 @@ Partial Public Class FrmCust
             Case Keys.Enter
                 Dim s As Boolean = TBoxEmail.Focus
             Case Else
-                If TBoxWeb.Text <> c10 Then
+                If TBoxWeb.Text <> WebAwal Then
                     If IsDataRecord = True Then
                         If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
@@ -208,7 +208,7 @@ Partial Public Class FrmCust
                 ' Enter from the last field moves focus to TBoxKode, ending the Enter chain.
                 TBoxKode.Focus()
             Case Else
-                If TBoxEmail.Text <> c11 Then
+                If TBoxEmail.Text <> EmailAwal Then
                     If IsDataRecord = True Then
                         If RightsVar.Kedit Then
                             TBarM.Tools("Save").SharedProps.Enabled = True
