@@ -76,7 +76,7 @@ Partial Public Class FrmPerlunasanFaktur
                 sql = "UPDATE bukakecb SET Coret='Y' WHERE Kode='" & gs_kode_bk & "' AND Nomor='" & no_bk & "';"
                 sql = sql & "UPDATE bukabank SET Coret='Y' WHERE Kode='" & gs_kode_bk & "' AND Nomor='" & no_bk & "';"
                 cmd = New MySqlCommand(sql, conn)
-                cmd.CommandTimeout = 120
+                cmd.CommandTimeout = CmdTimeOut
                 Dim al As Integer = cmd.ExecuteNonQuery
                 sql = ""
                 For Each Row As UltraGridRow In GrdAR.Rows
@@ -128,7 +128,7 @@ Partial Public Class FrmPerlunasanFaktur
                 End If
                 If sql <> "" Then
                     cmd = New MySqlCommand(sql, conn)
-                    cmd.CommandTimeout = 120
+                    cmd.CommandTimeout = CmdTimeOut
                     Dim ins As Integer = cmd.ExecuteNonQuery
                 End If
 
@@ -189,7 +189,7 @@ Partial Public Class FrmPerlunasanFaktur
                 If s_1 <> "" Or s_2 <> "" Then
                     s_1 = s_2 & " " & s_1 & " " & s_3
                     cmd = New MySqlCommand(s_1, conn)
-                    cmd.CommandTimeout = 120
+                    cmd.CommandTimeout = CmdTimeOut
                     Dim al As Integer = cmd.ExecuteNonQuery
                 End If
             End If
