@@ -20,7 +20,7 @@ Partial Public Class FrmPerlunasanFaktur
         'validasi data entry
         If obj_trans.F_Period(DTPTgl.Value) <> FX_PERIOD_NULL Then
             Cursor = Cursors.Default
-            MessageBox.Show("Tanggal Transaksi " & CDate(DTPTgl.Value) & " Posisi Periode Sudah Ditutup,,!!")
+            MessageBox.Show("Tanggal Transaksi " & DTPTgl.Value & " Posisi Periode Sudah Ditutup,,!!")
             Exit Sub
         End If
 
