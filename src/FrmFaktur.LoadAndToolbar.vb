@@ -33,7 +33,7 @@ Partial Public Class FrmFaktur
 
         TBarMgr.Tools("CmdUbah").SharedProps.Enabled = 1
         ' Save is always enabled, but delete is enabled only for level 1 users.
-        If Ps_ap11 = 1 Then
+        If Ps_ap11 = ADM Then
             TBarMgr.Tools("CmdHapus").SharedProps.Enabled = 1
         Else
             TBarMgr.Tools("CmdHapus").SharedProps.Enabled = 0
