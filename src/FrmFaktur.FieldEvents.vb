@@ -16,7 +16,7 @@ Partial Public Class FrmFaktur
 
     Private Sub TBoxNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
         If e.KeyCode = Keys.F2 Then
-            TBoxNo.Text = FBrw(CStr(FORM_ID.frm_FakturPenjualan), TBoxNo.Text)
+            TBoxNo.Text = FBrw(FORM_ID.frm_FakturPenjualan, TBoxNo.Text)
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo.Text.Trim <> "" Then
@@ -39,7 +39,7 @@ Partial Public Class FrmFaktur
 
     Private Sub TBoxNo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TBoxNo.Text = FBrw(CStr(FORM_ID.frm_FakturPenjualan), TBoxNo.Text)
+            TBoxNo.Text = FBrw(FORM_ID.frm_FakturPenjualan, TBoxNo.Text)
         End If
     End Sub
 
