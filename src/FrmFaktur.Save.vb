@@ -161,10 +161,10 @@ Partial Public Class FrmFaktur
                     HChr & HKn.Tgl & HChr2 & "," &
                     HChr & HKn.Kode & HChr2 & "," & viNo & "," &
                     HChr & vcPer & HChr2 & "," &
-                    HChr & MySqlHelper.EscapeString(Convert.ToString(vcNoGen)) & HChr2 & "," &
+                    HChr & MySqlHelper.EscapeString(vcNoGen) & HChr2 & "," &
                     HChr & MySqlHelper.EscapeString(Me.TBoxKet.Text) & HChr2 & "," &
-                    HChr & MySqlHelper.EscapeString(Convert.ToString(vcKdCus)) & HChr2 & "," &
-                    HChr & MySqlHelper.EscapeString(Convert.ToString(vcNmCus)) & HChr2 & "," &
+                    HChr & MySqlHelper.EscapeString(vcKdCus) & HChr2 & "," &
+                    HChr & MySqlHelper.EscapeString(vcNmCus) & HChr2 & "," &
                     vcDiscZ.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & vcDiscA.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & vcByr.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & viKons & ")"
                 Else
                     If DtpTgl.Value.ToString(HF3) <> visimpanTgl.ToString(HF3) Then
