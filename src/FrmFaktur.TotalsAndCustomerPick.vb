@@ -74,9 +74,9 @@ Partial Public Class FrmFaktur
             ' identical so both steps use the same factor.
             If msJenTrans = "T" Then
                 If DtpTgl.Value.DayOfWeek >= DayOfWeek.Monday Then
-                    CEdtTotal.Value = CDec(ldblTotal / sabtu)
+                    CEdtTotal.Value = ldblTotal / sabtu
                 Else
-                    CEdtTotal.Value = CDec(ldblTotal / senin)
+                    CEdtTotal.Value = ldblTotal / senin
                 End If
             Else
                 CEdtTotal.Value = ldblTotal
@@ -97,9 +97,9 @@ Partial Public Class FrmFaktur
             CEdtPPNB.Value = 0
             If msJenTrans = "T" Then
                 If DtpTgl.Value.DayOfWeek >= DayOfWeek.Monday Then
-                    CEdtPPN.Value = CDec(CEdtGTotal.Value * sabtu)
+                    CEdtPPN.Value = CEdtGTotal.Value * sabtu
                 Else
-                    CEdtPPN.Value = CDec(CEdtGTotal.Value * senin)
+                    CEdtPPN.Value = CEdtGTotal.Value * senin
                 End If
             End If
 
