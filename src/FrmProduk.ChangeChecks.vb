@@ -15,7 +15,7 @@ Partial Public Class FrmProduk
     Dim KategoriKLama As String = ""
     ' The user's level and the admin's, which the change checks compare; the form's mode.
     Dim UserKg As Integer = Ps_ap11
-    Const NamaAdm As Integer = 1
+    Const AdminLevel As Integer = 1
     Dim Mode As String
     Dim MinLama As Decimal
 
@@ -30,11 +30,11 @@ Partial Public Class FrmProduk
         ' PStduLama must hold a string before the first key press, since this handler has no Try.
         If TBoxPStdu.Text.Trim <> Satuan_1.Trim Then
             ' While Tambah is set, a change goes to CekDataPStdu instead of enabling Save
-            ' directly; both paths apply only when UserKg equals NamaAdm.
+            ' directly; both paths apply only when UserKg equals AdminLevel.
             If Tambah = True Then
-                If UserKg = NamaAdm Then CekDataPStdu()
+                If UserKg = AdminLevel Then CekDataPStdu()
             Else
-                If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                If UserKg = AdminLevel Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -52,9 +52,9 @@ Partial Public Class FrmProduk
         Try
             If CBoxPTipe.Text.Trim <> Id_1.Trim Then
                 If Tambah = True Then
-                    If UserKg = NamaAdm Then CekDataPTipe()
+                    If UserKg = AdminLevel Then CekDataPTipe()
                 Else
-                    If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                    If UserKg = AdminLevel Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             End If
         Catch ex As Exception
@@ -72,9 +72,9 @@ Partial Public Class FrmProduk
         End If
         If TBoxKKategori.Text.Trim <> KategoriKLama.Trim Then
             If Tambah = True Then
-                If UserKg = NamaAdm Then CekDataKKategori()
+                If UserKg = AdminLevel Then CekDataKKategori()
             Else
-                If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                If UserKg = AdminLevel Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -87,9 +87,9 @@ Partial Public Class FrmProduk
         End If
         If CBoxTKategori.Text.Trim <> KategoriTLama.Trim Then
             If Tambah = True Then
-                If UserKg = NamaAdm Then CekDataTKategori()
+                If UserKg = AdminLevel Then CekDataTKategori()
             Else
-                If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                If UserKg = AdminLevel Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -104,9 +104,9 @@ Partial Public Class FrmProduk
         End If
         If TBoxTTipe.Text.Trim <> TTipeLama.Trim Then
             If Tambah = True Then
-                If UserKg = NamaAdm Then CekDataTTipe()
+                If UserKg = AdminLevel Then CekDataTTipe()
             Else
-                If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                If UserKg = AdminLevel Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
             End If
         End If
     End Sub
@@ -181,9 +181,9 @@ Partial Public Class FrmProduk
         Try
             If TBoxMin.Value <> Min_1 Then
                 If Tambah = True Then
-                    If UserKg = NamaAdm Then CekDataMin()
+                    If UserKg = AdminLevel Then CekDataMin()
                 Else
-                    If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+                    If UserKg = AdminLevel Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
             End If
         Catch ex As Exception
@@ -195,9 +195,9 @@ Partial Public Class FrmProduk
     ''' </summary>
     Private Sub CBoxSet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBoxSet.Click
         If Tambah = True Then
-            If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+            If UserKg = AdminLevel Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
         Else
-            If UserKg = NamaAdm Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
+            If UserKg = AdminLevel Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
         End If
     End Sub
 
