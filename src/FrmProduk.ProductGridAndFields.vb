@@ -63,7 +63,7 @@ Partial Public Class FrmProduk
                 UpdatePrd = True
                 Baru = False
 
-                If Ps_ap11 = 1 Then
+                If Ps_ap11 = AdminLevel Then
                     TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 Else
                 End If
