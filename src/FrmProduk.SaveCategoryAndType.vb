@@ -93,7 +93,7 @@ Partial Public Class FrmProduk
         ' Each missing field gets its own error, so both can show at once.
         If CBoxTKategori.Text = "" Then ErrProv.SetError(CBoxTKategori, Pesan(10)) : kosong = True
         If TBoxTTipe.Text = "" Then ErrProv.SetError(TBoxTTipe, Pesan(23)) : kosong = True
-        ' Same precedence as in SaveDataJenis: this is kosong Or (Flagdet_Jenis And id empty).
+        ' Same precedence as in SaveKat: this is kosong Or (Flagdet_Jenis And id empty).
         If kosong = True Or Flagdet_Jenis = True And id = String.Empty Then Me.Cursor = Cursors.Default : Exit Sub
 
         Dim NCn As New MySqlConnection
