@@ -19,9 +19,9 @@ Partial Public Class FrmCab
             ErrProv.SetError(TBoxNama, pMessageErrorBlank)
             iAkses = True
         End If
-        ' A cAdd call while isAdd is set returns without touching the database, so the delete
+        ' A cDelete call while isAdd is set returns without touching the database, so the delete
         ' below only runs when isAdd is off.
-        If iAkses Or (AddAbl And pFlag = cAdd) Then
+        If iAkses Or (AddAbl And pFlag = cDelete) Then
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -54,9 +54,9 @@ Partial Public Class FrmCab
 
         Try
             Con.Open()
-            ' When pFlag equals cAdd, the row matching @kode is deleted; every other flag inserts
+            ' When pFlag equals cDelete, the row matching @kode is deleted; every other flag inserts
             ' or updates.
-            If Not pFlag <> cAdd Then
+            If Not pFlag <> cDelete Then
                 strSQL = "DELETE FROM rekanan WHERE kode = @kode"
                 sqlCommand.CommandText = strSQL
                 Dim RecUp As Integer = sqlCommand.ExecuteNonQuery
@@ -187,9 +187,9 @@ Partial Public Class FrmCab
                     ' made the edit.
                     If strSQL.Trim <> "" Then
                         strSQL = strSQL & ", entitas = @entitas, user_id = @user_id"
-                        ' pMsgUpdate goes in front of the SET list, and the WHERE on kode closes
+                        ' pSqlUpdate goes in front of the SET list, and the WHERE on kode closes
                         ' the statement.
-                        strSQL = pMsgUpdate & strSQL & " WHERE kode = @kode"
+                        strSQL = pSqlUpdate & strSQL & " WHERE kode = @kode"
                     End If
                 End If
                 ' With no changed field, no statement runs, yet the update message below still
@@ -200,10 +200,10 @@ Partial Public Class FrmCab
                 End If
             End If
             savedate = ""
-            If pFlag = cAdd Then
-                MessageBox.Show(String.Concat(TBoxNama.Text, pMsgSave))
+            If pFlag = cDelete Then
+                MessageBox.Show(String.Concat(TBoxNama.Text, pMsgDeleted))
             Else
-                MessageBox.Show(String.Concat(TBoxNama.Text, pMsgUpdate1))
+                MessageBox.Show(String.Concat(TBoxNama.Text, pMsgSaved))
             End If
         Catch ex As Exception
             ' Any failure from opening, deleting, inserting or updating ends up here as a message

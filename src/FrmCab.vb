@@ -132,10 +132,10 @@ Partial Public Class FrmCab
     End Class
 
     Const pMessageErrorBlank As String = "Tidak boleh kosong"
-    Const cAdd As String = "Edit"
-    Const pMsgSave As String = " Terhapus"
-    Const pMsgUpdate As String = "UPDATE rekanan SET "
-    Const pMsgUpdate1 As String = " Tersimpan"
+    Const cDelete As String = "Edit"
+    Const pMsgDeleted As String = " Terhapus"
+    Const pSqlUpdate As String = "UPDATE rekanan SET "
+    Const pMsgSaved As String = " Tersimpan"
     Dim savedate As String
     Dim newRNAMA, newXCAB, newNPWP, newPKP, newALAMAT, newKOTA, newPOS, newTLP, newFAX, newWEB, newEMAIL, newREM As String
     Dim newTGL, newPKPtgl As Date
