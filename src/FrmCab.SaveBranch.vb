@@ -5,7 +5,7 @@ Partial Public Class FrmCab
 
     ''' <summary>
     ''' Validates code and name, then deletes, inserts or updates the rekanan row keyed by kode,
-    ''' depending on pFlag and isAdd.
+    ''' depending on pFlag and AddAbl.
     ''' </summary>
     Private Sub SimpanSaveAdd(ByVal pFlag As String)
         Me.Cursor = Cursors.WaitCursor
@@ -19,8 +19,8 @@ Partial Public Class FrmCab
             ErrProv.SetError(TBoxNama, pMessageErrorBlank)
             iAkses = True
         End If
-        ' A cDelete call while isAdd is set returns without touching the database, so the delete
-        ' below only runs when isAdd is off.
+        ' A cDelete call while AddAbl is set returns without touching the database, so the delete
+        ' below only runs when AddAbl is off.
         If iAkses Or (AddAbl And pFlag = cDelete) Then
             Me.Cursor = Cursors.Default
             Exit Sub
