@@ -127,7 +127,7 @@ Partial Public Class FrmCab
 
     Dim AutoNo As Boolean
     Private Sub TBoxKode_TextChanged(sender As Object, e As EventArgs) Handles TBoxKode.TextChanged
-        ' The code is locked unless AutoNo is set, and any edit is reverted to Kode. The
+        ' The code is locked unless AddAbl is set, and any edit is reverted to Kode. The
         ' reassignment raises TextChanged again, which then matches Kode and stops.
         If AddAbl = False And TBoxKode.Text <> Kode Then
             ErrProv.SetError(TBoxKode, "Kode tidak boleh diubah")
