@@ -32,7 +32,7 @@ Partial Public Class FrmPerlunasanPO
             Conn.Open()
             Cmd = New MySql.Data.MySqlClient.MySqlCommand(Str, Conn)
             Cmd.Parameters.AddWithValue("@trno", strtrno)
-            Cmd.CommandTimeout = 0
+            Cmd.CommandTimeout = S.CommandTimeout
             DR = Cmd.ExecuteReader()
             Dim iditem, tempo As Integer
 
@@ -67,7 +67,7 @@ Partial Public Class FrmPerlunasanPO
                     "Where jr.trno = @trno"
                 Cmd = New MySql.Data.MySqlClient.MySqlCommand(Str, Conn)
                 Cmd.Parameters.AddWithValue("@trno", strtrno)
-                Cmd.CommandTimeout = 0
+                Cmd.CommandTimeout = S.CommandTimeout
                 DR = Cmd.ExecuteReader
                 nou = 0
 
@@ -105,7 +105,7 @@ Partial Public Class FrmPerlunasanPO
 
             Cmd = New MySql.Data.MySqlClient.MySqlCommand(Str, Conn)
             Cmd.Parameters.AddWithValue("@sup", Sup)
-            Cmd.CommandTimeout = 0
+            Cmd.CommandTimeout = S.CommandTimeout
             DR = Cmd.ExecuteReader
 
             While DR.Read
