@@ -64,37 +64,37 @@ Partial Public Class FrmMsk
             Catch ex As Exception
             End Try
             SimpanBarang = ""
-            Dim Tgl30e2 As String = DtpTgl.Value.ToString(MyFormatTgl)
-            Dim KodeSum30e2 As String = ""
+            Dim TglSimpan As String = DtpTgl.Value.ToString(MyFormatTgl)
+            Dim KodeLokasi As String = ""
             For Each r As DataRow In DtLokasi.Rows
                 If r(1).ToString.Trim = CboLokasi.Text.Trim Then
-                    ' If no location name matches, KodeSum30e2 stays empty and is still saved and
+                    ' If no location name matches, KodeLokasi stays empty and is still saved and
                     ' used for stock.
-                    KodeSum30e2 = r(0)
+                    KodeLokasi = r(0)
                     Exit For
                 End If
             Next
             Dim Grupnya As String = ""
-            Dim Pesan8030 As String = "semua"
+            Dim JenisDari As String = "semua"
             ' Grupnya comes from the first matching row: column 2 for "semua", column 0 otherwise.
-            ' An unknown source keeps Pesan8030 at "semua" with an empty group.
+            ' An unknown source keeps JenisDari at "semua" with an empty group.
             Select Case CBoDari1.Text.Trim.ToLower
                 Case "semua"
-                    Pesan8030 = "semua"
-                    For Each r30e2 As DataRow In DtTokoFilter.Select("grupkode='" & CBoDari.Text.Trim & "'", "grupkode")
-                        Grupnya = r30e2(2)
+                    JenisDari = "semua"
+                    For Each rDari As DataRow In DtTokoFilter.Select("grupkode='" & CBoDari.Text.Trim & "'", "grupkode")
+                        Grupnya = rDari(2)
                         Exit For
                     Next
                 Case "lokasi"
-                    Pesan8030 = "lokasi"
-                    For Each r30e2 As DataRow In DtLokasiFilter.Select("grupkode='" & CBoDari.Text.Trim & "'", "grupkode")
-                        Grupnya = r30e2(0)
+                    JenisDari = "lokasi"
+                    For Each rDari As DataRow In DtLokasiFilter.Select("grupkode='" & CBoDari.Text.Trim & "'", "grupkode")
+                        Grupnya = rDari(0)
                         Exit For
                     Next
                 Case "konso"
-                    Pesan8030 = "konso"
-                    For Each r30e2 As DataRow In DtLokasi.Select("grupkode='" & CBoDari.Text.Trim & "'", "grupkode")
-                        Grupnya = r30e2(0)
+                    JenisDari = "konso"
+                    For Each rDari As DataRow In DtLokasi.Select("grupkode='" & CBoDari.Text.Trim & "'", "grupkode")
+                        Grupnya = rDari(0)
                         Exit For
                     Next
             End Select
@@ -106,7 +106,7 @@ Partial Public Class FrmMsk
                 End If
             End If
 
-            Dim SimpanProduk30e2 As String = ""
+            Dim SqlSimpan As String = ""
             Dim ProdID As String = GridMasuk.Rows(intbaris).Cells(0).Value
             Dim ProdNama As String = GridMasuk.Rows(intbaris).Cells(1).Text
             Dim QtySjM As Decimal = GridMasuk.Rows(intbaris).Cells(2).Value
@@ -139,15 +139,15 @@ Partial Public Class FrmMsk
                 SimpanBarang = ""
                 If IsUpd Then
                     SimpanBarang = "insert into pbj"
-                    SimpanBarang += " values('" & Ps_User & "','" & MyTglJam & "','" & KodeCabang & "'," & NoBaru & ",'" & Tgl30e2 & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "'," & NoSjBaru & ",'" & Pesan8030 & "','" & MySqlHelper.EscapeString(Grupnya) & "','" & MySqlHelper.EscapeString(KodeSum30e2) & "','" & MySqlHelper.EscapeString(TBoxSj.Text) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & MySqlHelper.EscapeString(TBoxSPK.Text) & "');"
+                    SimpanBarang += " values('" & Ps_User & "','" & MyTglJam & "','" & KodeCabang & "'," & NoBaru & ",'" & TglSimpan & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "'," & NoSjBaru & ",'" & JenisDari & "','" & MySqlHelper.EscapeString(Grupnya) & "','" & MySqlHelper.EscapeString(KodeLokasi) & "','" & MySqlHelper.EscapeString(TBoxSj.Text) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & MySqlHelper.EscapeString(TBoxSPK.Text) & "');"
                 Else
                     ' The dates are compared as formatted strings, so a change in time alone does
                     ' not trigger an update.
                     If DtpTgl.Value.ToString(MyFormatTgl) <> FTglMKSJ.ToString(MyFormatTgl) Then
                         If SimpanBarang.Trim = "" Then
-                            SimpanBarang = "tgl='" & Tgl30e2 & "'"
+                            SimpanBarang = "tgl='" & TglSimpan & "'"
                         Else
-                            SimpanBarang += ",tgl='" & Tgl30e2 & "'"
+                            SimpanBarang += ",tgl='" & TglSimpan & "'"
                         End If
                     End If
                     If TBoxSj.Text.Trim <> FSuratJalan Then
@@ -173,38 +173,38 @@ Partial Public Class FrmMsk
                     End If
                 End If
 
-                SimpanProduk30e2 = SimpanBarang
+                SqlSimpan = SimpanBarang
                 SimpanBarang = ""
                 ' Status 1 inserts a new detail line and takes the full quantity off the
                 ' outstanding amount. Type 0 updates the existing line instead.
                 If ProdStatus = 1 Then
                     SimpanBarang = "insert into pbjdet"
                     SimpanBarang += " values('" & Ps_User & "','" & MyTglJam & "','" & KodeCabang & "','" & NoBaru & "','" & MySqlHelper.EscapeString(ProdID) & "','" & MySqlHelper.EscapeString(ProdNama) & "'," & QtySjM & ",'" & MySqlHelper.EscapeString(ProdKode) & "'," & QtySjK & ",'" & MySqlHelper.EscapeString(ProdSatuan) & "'," & QtyBeliRp & "," & QtyLabaRp & "," & ProdKategori & ");"
-                    SimpanProduk30e2 += SimpanBarang
+                    SqlSimpan += SimpanBarang
                     If CBoJenis.Text.ToLower = "masuk lain" Or CBoJenis.Text.ToLower = "masuk retur" Then
-                        SimpanProduk30e2 = SimpanProduk30e2 & "update ygharus set tgladm='" & Ps_User & "',tglupd='" & MyTglJam & "',nilai=nilai-" & QtySjM & " where idtoko='" & KodeCabang & "' and idtransaksi=" & NoSjBaru & " and idproduk='" & MySqlHelper.EscapeString(ProdID) & "';"
+                        SqlSimpan = SqlSimpan & "update ygharus set tgladm='" & Ps_User & "',tglupd='" & MyTglJam & "',nilai=nilai-" & QtySjM & " where idtoko='" & KodeCabang & "' and idtransaksi=" & NoSjBaru & " and idproduk='" & MySqlHelper.EscapeString(ProdID) & "';"
                     End If
                 ElseIf ProdJenis = 0 Then
                     SimpanBarang = "tgladm='" & Ps_User & "',tglupd='" & MyTglJam & "',idproduk='" & MySqlHelper.EscapeString(ProdID) & "',nama='" & MySqlHelper.EscapeString(ProdNama) & "',qtymasuk=" & QtySjM & ",kode='" & MySqlHelper.EscapeString(ProdKode) & "',qtykonversi=" & QtySjK & ",satuan='" & MySqlHelper.EscapeString(ProdSatuan) & "',hargabeli=" & QtyBeliRp & ",nilai=" & QtyLabaRp
                     ' The detail line is matched by kategori within the transaction, not by
                     ' product ID, so a changed product overwrites the same line.
                     SimpanBarang = "update pbjdet set " & SimpanBarang & " where idinvent='" & KodeCabang & "' and idtransaksi=" & NoBaru & " and kategori=" & ProdKategori & ";"
-                    SimpanProduk30e2 += SimpanBarang
+                    SqlSimpan += SimpanBarang
                     If CBoJenis.Text.ToLower = "masuk lain" Or CBoJenis.Text.ToLower = "masuk retur" Then
                         ' For an existing line only the change is taken off the outstanding
                         ' amount: cell 15 holds the quantity from the last save. With 10 saved and
                         ' 12 now, nilai drops by 2; with 8 now, it rises by 2.
-                        SimpanProduk30e2 = SimpanProduk30e2 & "update ygharus set tgladm='" & Ps_User & "',tglupd='" & MyTglJam & "',nilai=nilai-" & (QtySjM - GridMasuk.Rows(intbaris).Cells(15).Value) & " where idtoko='" & KodeCabang & "' and idtransaksi=" & NoSjBaru & " and idproduk='" & MySqlHelper.EscapeString(ProdID) & "';"
+                        SqlSimpan = SqlSimpan & "update ygharus set tgladm='" & Ps_User & "',tglupd='" & MyTglJam & "',nilai=nilai-" & (QtySjM - GridMasuk.Rows(intbaris).Cells(15).Value) & " where idtoko='" & KodeCabang & "' and idtransaksi=" & NoSjBaru & " and idproduk='" & MySqlHelper.EscapeString(ProdID) & "';"
                     End If
                 End If
 
-                If SimpanProduk30e2 <> "" Then
+                If SqlSimpan <> "" Then
                     CMysql = Fungsi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
                     Try
                         CMysql.Open()
-                        CMysqlCmd = New MySqlCommand(SimpanProduk30e2, CMysql)
-                        Dim tamp2888 As Integer = CMysqlCmd.ExecuteNonQuery
+                        CMysqlCmd = New MySqlCommand(SqlSimpan, CMysql)
+                        Dim Hasil As Integer = CMysqlCmd.ExecuteNonQuery
                         ' HapusProduk is set only when the batch runs without an exception.
                         ' Otherwise stock, grid and header snapshots stay as they were.
                         HapusProduk = True
@@ -218,14 +218,14 @@ Partial Public Class FrmMsk
             If HapusProduk Then
 
                 If ProdStatus = 1 Then
-                    Tra.StokUpd(KodeCabang, KodeSum30e2, ProdID, ProdNama, ProdSatuan, QtyLabaRp, QtySjK)
+                    Tra.StokUpd(KodeCabang, KodeLokasi, ProdID, ProdNama, ProdSatuan, QtyLabaRp, QtySjK)
                 ElseIf ProdJenis = 0 Then
                     ' The earlier posting is reversed first, using the saved product, name and
                     ' value in cells 16 to 18 and the negated saved quantity in cell 15. The new
                     ' posting follows. With 10 of A saved and 12 of B now, A moves by -10 and B by
                     ' +12.
-                    Tra.StokUpd(KodeCabang, KodeSum30e2, GridMasuk.Rows(intbaris).Cells(16).Text, GridMasuk.Rows(intbaris).Cells(17).Text, GridMasuk.Rows(intbaris).Cells(5).Text, GridMasuk.Rows(intbaris).Cells(18).Value, -GridMasuk.Rows(intbaris).Cells(15).Value)
-                    Tra.StokUpd(KodeCabang, KodeSum30e2, GridMasuk.Rows(intbaris).Cells(0).Text, GridMasuk.Rows(intbaris).Cells(1).Text, GridMasuk.Rows(intbaris).Cells(5).Text, GridMasuk.Rows(intbaris).Cells(10).Value, GridMasuk.Rows(intbaris).Cells(2).Value)
+                    Tra.StokUpd(KodeCabang, KodeLokasi, GridMasuk.Rows(intbaris).Cells(16).Text, GridMasuk.Rows(intbaris).Cells(17).Text, GridMasuk.Rows(intbaris).Cells(5).Text, GridMasuk.Rows(intbaris).Cells(18).Value, -GridMasuk.Rows(intbaris).Cells(15).Value)
+                    Tra.StokUpd(KodeCabang, KodeLokasi, GridMasuk.Rows(intbaris).Cells(0).Text, GridMasuk.Rows(intbaris).Cells(1).Text, GridMasuk.Rows(intbaris).Cells(5).Text, GridMasuk.Rows(intbaris).Cells(10).Value, GridMasuk.Rows(intbaris).Cells(2).Value)
                 End If
                 ' After a save, the header snapshots are reset to the saved values, so the next
                 ' save of this receipt only writes fields changed after this point.
@@ -234,9 +234,9 @@ Partial Public Class FrmMsk
                 FNoMKSJ = NoBaru
                 FTglMKSJ = DtpTgl.Value
                 FJenisMKSJ = CBoJenis.Text
-                FKodeSumMKSJ = KodeSum30e2
+                FKodeSumMKSJ = KodeLokasi
                 FGrupMKSJ = Grupnya
-                FDariMKSJ = Pesan8030
+                FDariMKSJ = JenisDari
                 FNoSjMKSJ = NoSjBaru
                 FSuratJalan = TBoxSj.Text
                 FCatatan = TBoxKet.Text
