@@ -52,8 +52,8 @@ Partial Public Class FrmCO
             sqlcmd = New MySql.Data.MySqlClient.MySqlCommand(Sjson, kon)
             sqlcmd.Parameters.AddWithValue("@ppnenable", CStr(M_PPNENABLE))
             sqlcmd.Parameters.AddWithValue("@trno", strtrno)
-            sqlcmd.Parameters.AddWithValue("@trc", CStr(trcO))
-            sqlcmd.Parameters.AddWithValue("@pc", CStr(NamePC))
+            sqlcmd.Parameters.AddWithValue("@trc", trcO)
+            sqlcmd.Parameters.AddWithValue("@pc", NamePC)
             NReader = sqlcmd.ExecuteReader()
             ' With several rows, the last row's address, discount and down payment win.
             While NReader.Read
@@ -66,12 +66,12 @@ Partial Public Class FrmCO
             If NCheck = True Then
                 Sjson = "call sp_COO(@vert, '', @trc, @query, @pc)"
                 sqlcmd = New MySql.Data.MySqlClient.MySqlCommand(Sjson, kon)
-                sqlcmd.Parameters.AddWithValue("@vert", CStr(vertt))
-                sqlcmd.Parameters.AddWithValue("@trc", CStr(trcO))
+                sqlcmd.Parameters.AddWithValue("@vert", vertt)
+                sqlcmd.Parameters.AddWithValue("@trc", trcO)
                 ' The order number is escaped because this text is concatenated into SQL that the
                 ' procedure runs.
                 sqlcmd.Parameters.AddWithValue("@query", "select * FROM TCOO WHERE txnO='" & Global.MySql.Data.MySqlClient.MySqlHelper.EscapeString(strtrno) & "' ORDER BY cIDA;")
-                sqlcmd.Parameters.AddWithValue("@pc", CStr(NamePC))
+                sqlcmd.Parameters.AddWithValue("@pc", NamePC)
                 NReader = sqlcmd.ExecuteReader()
                 While NReader.Read
                     M_BRCPH = IIf(IsDBNull(NReader("cTotal")), 0, NReader("cTotal"))
@@ -116,7 +116,7 @@ Partial Public Class FrmCO
             sqlcmd.Parameters.AddWithValue("@disch", CStr(M_DISCH))
             sqlcmd.Parameters.AddWithValue("@brcph", CStr(M_BRCPH))
             sqlcmd.Parameters.AddWithValue("@dp", CStr(M_DP))
-            sqlcmd.Parameters.AddWithValue("@pc", CStr(NamePC))
+            sqlcmd.Parameters.AddWithValue("@pc", NamePC)
             sqlcmd.Parameters.AddWithValue("@trno", strtrno)
             Dim N_Rec As Integer = sqlcmd.ExecuteNonQuery()
         Catch ex As Exception
