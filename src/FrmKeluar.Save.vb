@@ -97,7 +97,7 @@ Partial Public Class FrmKeluar
             Select Case CBoKe1.Text.Trim.ToLower
                 Case "ke wilayah"
                     fTabel = tblStokWil
-                    Dim dtt() As DataRow = CType(dtWil.Select("wil='" & CboKe.Text.Trim.Replace("'", "''") & "'", "kode"), DataRow())
+                    Dim dtt() As DataRow = dtWil.Select("wil='" & CboKe.Text.Trim.Replace("'", "''") & "'", "kode")
 
                     For Each row As DataRow In dtt
                         fPeriod = row("Per_terbit")
@@ -105,7 +105,7 @@ Partial Public Class FrmKeluar
                     Next
                 Case "ke comp"
                     fTabel = tblStokComp
-                    Dim dtk() As DataRow = CType(dtKom.Select("wil='" & CboKe.Text.Trim.Replace("'", "''") & "'", "kode"), DataRow())
+                    Dim dtk() As DataRow = dtKom.Select("wil='" & CboKe.Text.Trim.Replace("'", "''") & "'", "kode")
 
                     For Each row As DataRow In dtk
                         fPeriod = row("Per_terbit")
@@ -113,7 +113,7 @@ Partial Public Class FrmKeluar
                     Next
                 Case "ke retur"
                     fTabel = tblStokRetur
-                    Dim dtw() As DataRow = CType(dtRet.Select("wil='" & CboKe.Text.Trim.Replace("'", "''") & "'", "kode"), DataRow())
+                    Dim dtw() As DataRow = dtRet.Select("wil='" & CboKe.Text.Trim.Replace("'", "''") & "'", "kode")
 
                     For Each row As DataRow In dtw
                         fPeriod = row("Per_terbit")
