@@ -28,9 +28,9 @@ Partial Public Class FrmCO
 
     Private Sub GrdJadwal_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GrdJadwal.KeyUp
 
-        ' KeyData 38 and 40 are Up and Down with no modifier held; those, and a key release with
+        ' KeyData Up and Down match only with no modifier held; those, and a key release with
         ' no active cell, end at the Exit Sub below and never reach the Select Case.
-        If (e.KeyData = 38 Or e.KeyData = 40) Or IsNothing(GrdJadwal.ActiveCell) Then
+        If (e.KeyData = Keys.Up Or e.KeyData = Keys.Down) Or IsNothing(GrdJadwal.ActiveCell) Then
 
             ' Only an empty grid with no active cell gets a seed row: column 0 and column 3 are 0,
             ' and no_urut is left unset.
