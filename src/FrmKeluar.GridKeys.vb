@@ -48,8 +48,8 @@ Partial Public Class FrmKeluar
       End If
 
       Select Case e.KeyCode
-        ' 13 is Enter and 116 is F5; both confirm the current cell.
-        Case 13, 116
+        ' Enter and F5 both confirm the current cell.
+        Case Keys.Enter, Keys.F5
           ' Branches on the lower-cased column name, so the match ignores case.
           Select Case GridKeluar.ActiveCell.Column.ToString.ToLower
             Case "fvchnama"
@@ -229,9 +229,9 @@ Partial Public Class FrmKeluar
               End If
           End Select
 
-        ' 117 is F6: move down one row in the same column, appending a row at the end (not for
+        ' F6: move down one row in the same column, appending a row at the end (not for
         ' return types).
-        Case 117
+        Case Keys.F6
           '=============| BARIS BARU |=================
           Dim col = GridKeluar.ActiveCell.Column.Index
           If GridKeluar.ActiveRow.Index = GridKeluar.Rows.Count - 1 Then
@@ -252,9 +252,9 @@ Partial Public Class FrmKeluar
             SendKeys.Send("{right}")
           End If
 
-        ' 115 is F4. Plain F4 is handled at the top, so this runs only when F4 is pressed with a
+        ' Plain F4 is handled at the top, so this runs only when F4 is pressed with a
         ' modifier key.
-        Case 115
+        Case Keys.F4
           Dim col = GridKeluar.ActiveCell.Column.Index
           If GridKeluar.ActiveRow.Index > 0 Then
             GridKeluar.Rows(GridKeluar.ActiveRow.Index - 1).Activate()
@@ -262,9 +262,9 @@ Partial Public Class FrmKeluar
             SendKeys.Send("{right}")
           End If
 
-        ' 120 is F9: open a lookup for the active column. The query depends on whether the type is
+        ' F9: open a lookup for the active column. The query depends on whether the type is
         ' a return.
-        Case 120 '=============| BARIS Baru |=================
+        Case Keys.F9 '=============| BARIS Baru |=================
           Dim col = GridKeluar.ActiveCell.Column.Index
           Select Case col
             Case 2
@@ -353,9 +353,9 @@ Partial Public Class FrmKeluar
             End If
           End If
 
-        ' 119 is F8: stock information for the product in column 4, taken from either column 4 or
+        ' F8: stock information for the product in column 4, taken from either column 4 or
         ' column 6.
-        Case 119 '=============| Menampilkan BANTUAN RINCIAN FORM PENJUALAN |=================
+        Case Keys.F8 '=============| Menampilkan BANTUAN RINCIAN FORM PENJUALAN |=================
           Dim col = GridKeluar.ActiveCell.Column.Index
           Select Case col
             Case 4
