@@ -120,7 +120,7 @@ Partial Public Class FrmCO
             sqlcmd.Parameters.AddWithValue("@trno", strtrno)
             Dim N_Rec As Integer = sqlcmd.ExecuteNonQuery()
         Catch ex As Exception
-            Dim nres As DialogResult = MessageBox.Show(pMsg12 & ex.Message.ToString)
+            Dim nres As DialogResult = MessageBox.Show(pMsg12 & ex.Message)
         End Try
         kon.Close()
         Cursor = Cursors.Default

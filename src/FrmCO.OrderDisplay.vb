@@ -260,7 +260,7 @@ Partial Public Class FrmCO
             Dim dr As DialogResult
             ' After an error the method still returns IsAda, which is True if the header was
             ' already read.
-            dr = MessageBox.Show("Data Tampil Error :" & myerror.Message.ToString)
+            dr = MessageBox.Show("Data Tampil Error :" & myerror.Message)
         End Try
 
         ' Outside the Try, so the connection is closed even after an error.

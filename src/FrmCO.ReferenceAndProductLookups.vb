@@ -53,7 +53,7 @@ Partial Public Class FrmCO
             Loop
             rd.Close()
         Catch ex As Exception
-            Dim msgresult As DialogResult = MessageBox.Show(My.Resources.S0091 & ex.Message.ToString)
+            Dim msgresult As DialogResult = MessageBox.Show(My.Resources.S0091 & ex.Message)
         End Try
         C2.Close()
         Me.Cursor = Cursors.Default
@@ -92,7 +92,7 @@ Partial Public Class FrmCO
             Loop
             rd.Close()
         Catch ex As Exception
-            Dim msgresult As DialogResult = MessageBox.Show(My.Resources.S0091 & ex.Message.ToString)
+            Dim msgresult As DialogResult = MessageBox.Show(My.Resources.S0091 & ex.Message)
         End Try
         C2.Close()
         Me.Cursor = Cursors.Default

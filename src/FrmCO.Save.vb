@@ -413,7 +413,7 @@ Partial Public Class FrmCO
             Catch ex As Exception
                 ' Closes the connection so the next save can open it again.
                 Conn.Close()
-                Dim resultIn As DialogResult = MessageBox.Show("Gagal menyimpan data, " + ex.Message.ToString)
+                Dim resultIn As DialogResult = MessageBox.Show("Gagal menyimpan data, " + ex.Message)
             End Try
             Me.Cursor = Cursors.Default
             ' PClear runs after both success and a caught failure, so the form is reset either

@@ -208,7 +208,7 @@ Partial Public Class FrmCO
             ' The connection is closed on failure as well, so the next save can open it again.
             MySqlConn.Close()
             Dim XResult2 As DialogResult
-            XResult2 = MessageBox.Show(MsgMaster(MsgId.UpErr) & ex.Message.ToString)
+            XResult2 = MessageBox.Show(MsgMaster(MsgId.UpErr) & ex.Message)
         End Try
         Me.Cursor = Cursors.Default
     End Sub
