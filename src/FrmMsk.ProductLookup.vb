@@ -47,7 +47,7 @@ Partial Public Class FrmMsk
             End While
             dr.Close()
         Catch ex As Exception
-            Dim pesan As DialogResult = MessageBox.Show("Pesan Kesalahan : " & ex.Message.ToString)
+            Dim pesan As DialogResult = MessageBox.Show("Pesan Kesalahan : " & ex.Message)
         End Try
         ' Runs after the catch, so the connection is closed even when the query fails.
         Conn.Close()

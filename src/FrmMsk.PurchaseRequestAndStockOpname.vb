@@ -147,7 +147,7 @@ Partial Public Class FrmMsk
                 Next
             End If
         Catch ex As Exception
-            Dim Bln As DialogResult = MessageBox.Show("Error saat mengambil data dari TRANSAKSI !!! " & ex.Message.ToString)
+            Dim Bln As DialogResult = MessageBox.Show("Error saat mengambil data dari TRANSAKSI !!! " & ex.Message)
         End Try
 
         ' This runs after the catch block too, so the connection is closed even when reading
@@ -198,7 +198,7 @@ Partial Public Class FrmMsk
                 End While
                 reader.Close()
             Catch ex As Exception
-                MessageBox.Show("Error saat mengambil data PERIODE_TRANSAKSI !!! " & ex.Message.ToString)
+                MessageBox.Show("Error saat mengambil data PERIODE_TRANSAKSI !!! " & ex.Message)
                 cnn2.Close()
                 Exit Sub
             End Try

@@ -182,7 +182,7 @@ Partial Public Class FrmMsk
                 End If
             End If
         Catch ex As Exception
-            Dim pesan As DialogResult = MessageBox.Show("Error Found : " & ex.Message.ToString)
+            Dim pesan As DialogResult = MessageBox.Show("Error Found : " & ex.Message)
         End Try
         ' This runs after the Catch too, so the connection is closed even when a query fails.
         con.Close()

@@ -307,7 +307,7 @@ Partial Public Class FrmMsk
                     MessageBox.Show(TBoxCons.Text.Trim & "" & tNoBuk & "")
                 End If
             Catch ex As Exception
-                Dim result As DialogResult = MessageBox.Show("" & ex.Message.ToString())
+                Dim result As DialogResult = MessageBox.Show("" & ex.Message)
             End Try
 
             conn.Close()
