@@ -154,7 +154,7 @@ Partial Public Class FrmKeluar
         Catch ex As Exception
             ' After an error the function still closes the connection and returns the flag as it
             ' stood.
-            Dim msg = MessageBox.Show("terjadi kesalahan" & ex.Message.ToString)
+            Dim msg = MessageBox.Show("terjadi kesalahan" & ex.Message)
         End Try
 
         con.Close()

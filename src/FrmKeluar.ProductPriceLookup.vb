@@ -44,7 +44,7 @@ Partial Public Class FrmKeluar
             End While
             pr1.Close()
         Catch ex As Exception
-            MessageBox.Show("Baca Data nye Gagal" + ex.Message.ToString)
+            MessageBox.Show("Baca Data nye Gagal" + ex.Message)
         End Try
         Kon.Close()
         Me.Cursor = Cursors.Default

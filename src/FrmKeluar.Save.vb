@@ -349,7 +349,7 @@ Partial Public Class FrmKeluar
                 End If
 
             Catch ex As Exception
-                Dim res As DialogResult = MessageBox.Show(strErrDB & ex.Message.ToString)
+                Dim res As DialogResult = MessageBox.Show(strErrDB & ex.Message)
             End Try
             NewCN.Close()
             Me.Cursor = Cursors.Default

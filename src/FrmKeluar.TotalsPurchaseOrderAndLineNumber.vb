@@ -36,7 +36,7 @@ Partial Public Class FrmKeluar
             End If
 
         Catch ex As Exception
-            MessageBox.Show("Error : " + ex.Message.ToString)
+            MessageBox.Show("Error : " + ex.Message)
         End Try
     End Sub
 
@@ -154,7 +154,7 @@ Partial Public Class FrmKeluar
 
             End If
         Catch ex As Exception
-            MessageBox.Show("Error : " + ex.Message.ToString)
+            MessageBox.Show("Error : " + ex.Message)
         End Try
         ' Runs after the catch, so the connection is closed whether or not the load failed.
         Comc.Close()
