@@ -57,7 +57,7 @@ Partial Public Class FrmCO
     Dim TampilGrd As String
     Dim NoSOAwal As String
 
-    Private Sub ConTgl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnJadwal.Click
+    Private Sub BtnJadwal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnJadwal.Click
         Dim pesan As String
         Dim XTgl As Date
         Dim XPer As String
@@ -219,7 +219,7 @@ Partial Public Class FrmCO
         Return Nama
     End Function
 
-    Private Sub Form_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxPO.KeyUp
+    Private Sub TBoxPO_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxPO.KeyUp
         If e.KeyCode = Keys.Enter Then
             ' Enter only moves focus to the delivery date.
             If DtpDel.Focus Then
