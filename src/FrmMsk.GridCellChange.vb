@@ -12,7 +12,7 @@ Partial Public Class FrmMsk
         Edit
     End Enum
     Dim BtSimpan As BtSimpanMode
-    Private Sub GridMasuk_AfterCellUpdate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridMasuk.CellChange
+    Private Sub GridMasuk_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridMasuk.CellChange
         If e.Cell.DataChanged = True Then
             If GridMasuk.ActiveRow.Cells("Kode").Value = "" Then
 
