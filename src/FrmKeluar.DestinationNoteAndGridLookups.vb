@@ -35,7 +35,7 @@ Partial Public Class FrmKeluar
         End Select
     End Sub
 
-    Private Sub CboKe_TabIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CboKe.TextChanged
+    Private Sub CboKe_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CboKe.TextChanged
         If CboKe.Text <> CBKe11 Then
             ' Save is enabled only for a real change. A loaded record needs the edit right
             ' (HakUbah = 1). A new record needs the add right (HakTambah = 1) and a non-empty
