@@ -40,9 +40,9 @@ Partial Public Class FrmSJ
                     If cbxstatupdate = "Update" Then
                         Dim DateTgl = DtpTgl.Value
                         If DateTgl.ToString("") >= "" Then
-                            totbrt = CDec(totbrt) * 1.1
+                            totbrt = totbrt * 1.1
                         Else
-                            totbrt = CDec(totbrt) * 1.1
+                            totbrt = totbrt * 1.1
                         End If
                     End If
                 End If
