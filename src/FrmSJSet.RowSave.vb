@@ -128,9 +128,9 @@ Partial Public Class FrmSJSet
                     ' Both insert texts are joined with ";" and sent as one command, so every
                     ' statement shares the parameter set bound below.
                     cmd = New MySqlCommand(TraKodeN1 & ";" & Spembahan & "; COMMIT", koneksi)
-                    cmd.Parameters.AddWithValue("@KodeCab", CStr(KodeCabang))
-                    cmd.Parameters.AddWithValue("@UserID", CStr(Ps_ID))
-                    cmd.Parameters.AddWithValue("@TrNo", CStr(ClsFrmPa.iNoTrans))
+                    cmd.Parameters.AddWithValue("@KodeCab", KodeCabang)
+                    cmd.Parameters.AddWithValue("@UserID", Ps_ID)
+                    cmd.Parameters.AddWithValue("@TrNo", ClsFrmPa.iNoTrans)
                     cmd.Parameters.AddWithValue("@Line", CStr(Inttrno))
                     cmd.Parameters.AddWithValue("@KodeProduk", CekKdBrg)
                     cmd.Parameters.AddWithValue("@Produk", CekProduk)
