@@ -64,11 +64,11 @@ Partial Public Class FrmSample
         UserMgr.F_frmrights(Ps_ID10, "tambahan")
         ' Tools(3) (print) is always enabled. Tools(2) (search by form code) is enabled only for
         ' intuserlogin = 1.
-        Me.TBarMgr.Tools(3).SharedProps.Enabled = CBool(1)
+        Me.TBarMgr.Tools(3).SharedProps.Enabled = True
         If Ps_ap11 = 1 Then                                                'untuk superuser
-            Me.TBarMgr.Tools(2).SharedProps.Enabled = CBool(1)
+            Me.TBarMgr.Tools(2).SharedProps.Enabled = True
         Else
-            Me.TBarMgr.Tools(2).SharedProps.Enabled = CBool(0)
+            Me.TBarMgr.Tools(2).SharedProps.Enabled = False
         End If
     End Sub
 
@@ -78,17 +78,17 @@ Partial Public Class FrmSample
     ByVal e As System.EventArgs) Handles MyBase.Load
 
         UserMgr.F_frmrights(Ps_ID10, "tambahan")
-        Me.TBarMgr.Tools(3).SharedProps.Enabled = CBool(1)
+        Me.TBarMgr.Tools(3).SharedProps.Enabled = True
         If Ps_ap11 = 1 Then                                                'untuk superuser
-            Me.TBarMgr.Tools(2).SharedProps.Enabled = CBool(1)
+            Me.TBarMgr.Tools(2).SharedProps.Enabled = True
         Else
-            Me.TBarMgr.Tools(2).SharedProps.Enabled = CBool(0)
+            Me.TBarMgr.Tools(2).SharedProps.Enabled = False
         End If
 
         Me.TTips.SetToolTip(Me.TBoxNo, "Tekan F9 untuk mencari No.")
         Me.TTips.SetToolTip(Me.CboCus, "Tekan F9 untuk mencari Customer.")
 
-        Me.flgfullakses = CBool(0)
+        Me.flgfullakses = False
         ' strtrans must be set before F_formcode is called with it below.
         strtrans = "Sample"
 
@@ -132,7 +132,7 @@ Partial Public Class FrmSample
                     ' A null plant code counts as 0, which is not a branch.
                     Dim varplantcodecheck As Integer = IIf(IsDBNull(readersql("plantcode")), 0, readersql("plantcode"))
                     If varplantcodecheck >= 1 Then                               'cabang
-                        Me.TBarMgr.Tools(1).SharedProps.Visible = CBool(1)
+                        Me.TBarMgr.Tools(1).SharedProps.Visible = True
                     End If
                     ' Only the first tuserplant row is checked. An empty table leaves Tools(1)
                     ' visibility as it was.
@@ -141,7 +141,7 @@ Partial Public Class FrmSample
                 readersql.Close()
                 ' Tools(1) still hidden means no branch access. The message is shown and the form
                 ' closes.
-                If Me.TBarMgr.Tools(1).SharedProps.Visible = CBool(0) Then
+                If Me.TBarMgr.Tools(1).SharedProps.Visible = False Then
                     Me.m_varconn.Close()
                     MessageBox.Show("Anda tidak berhak atas menu ini." & Chr(13) & "Hubungi administrator untuk memberi hak akses.")
                     Me.Close()
