@@ -64,7 +64,7 @@ Partial Public Class FrmSJ
                                 MyChild.TBoxStdQSJ.Value = GridSJ.ActiveCell.Row.Cells("StdQSJ").Value
                             End If
                             ' A CekBO of "1" marks the detail as boobaru.
-                            If CType(GridSJ, UltraGridBase).ActiveRow.Cells("CekBO").Value = "1" Then
+                            If GridSJ.ActiveRow.Cells("CekBO").Value = "1" Then
                                 MyChild.boobaru = True
                             Else
                                 MyChild.boobaru = False
@@ -91,9 +91,9 @@ Partial Public Class FrmSJ
         ' Only the product-code column, index 9, triggers the lookup.
         If e.Cell.Column.Index = 9 Then
             Try
-                If CType(GridSJ, UltraGridBase).ActiveRow.Cells("Produk").Text.Trim = "" Then ' Kode Kosong ==> Kosongkan Keterangan
-                    CType(GridSJ, UltraGridBase).ActiveRow.Cells("ProdukNama").Value = ""
-                    CType(GridSJ, UltraGridBase).ActiveRow.Cells("StdU").Value = ""
+                If GridSJ.ActiveRow.Cells("Produk").Text.Trim = "" Then ' Kode Kosong ==> Kosongkan Keterangan
+                    GridSJ.ActiveRow.Cells("ProdukNama").Value = ""
+                    GridSJ.ActiveRow.Cells("StdU").Value = ""
 
 
                 Else
@@ -102,12 +102,12 @@ Partial Public Class FrmSJ
                     If dtProduct.Rows.Count > 0 Then
                         ' Doubling the quotes keeps a code that contains an apostrophe from
                         ' breaking the filter expression.
-                        Dim drx As System.Data.DataRow() = dtProduct.Select("Kode = '" & CType(GridSJ, UltraGridBase).ActiveRow.Cells("Produk").Text.Trim.Replace("'", "''") & "'", "Kode")
+                        Dim drx As System.Data.DataRow() = dtProduct.Select("Kode = '" & GridSJ.ActiveRow.Cells("Produk").Text.Trim.Replace("'", "''") & "'", "Kode")
                         ' Only the first match is used. If nothing matches, the previous name and
                         ' unit stay in the row.
                         For Each dr In drx
-                            CType(GridSJ, UltraGridBase).ActiveRow.Cells("ProdukNama").Value = dr.Item("Nama")
-                            CType(GridSJ, UltraGridBase).ActiveRow.Cells("StdU").Value = dr.Item("StdU")
+                            GridSJ.ActiveRow.Cells("ProdukNama").Value = dr.Item("Nama")
+                            GridSJ.ActiveRow.Cells("StdU").Value = dr.Item("StdU")
                             Exit For
                         Next
                     End If
