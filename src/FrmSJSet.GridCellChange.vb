@@ -27,10 +27,10 @@ Partial Public Class FrmSJSet
                 GridSJ.ActiveRow.Cells("ketua").Value = "N"
                 TBarMgr.Tools.Item("PLUNOTA").SharedProps.Enabled = True
             End If
-            If e.Cell.Column.Index = 1 Or e.Cell.Column.Index = 2 Or e.Cell.Column.Index = 3 Or e.Cell.Column.Index = 4 Then '(58) update harga satuan belakang koma
+            If e.Cell.Column.Index = 1 Or e.Cell.Column.Index = 2 Or e.Cell.Column.Index = 3 Or e.Cell.Column.Index = 4 Then 'update harga satuan belakang koma
                 Call PUnit(GridSJ.ActiveRow.Cells("hsat").Text.Trim)
             End If
-            If e.Cell.Column.Index = 5 Or e.Cell.Column.Index = 6 Then '(60) otomatis satuan belakangnya
+            If e.Cell.Column.Index = 5 Or e.Cell.Column.Index = 6 Then 'otomatis satuan belakangnya
                 Try
                     If GridSJ.ActiveRow.Cells("sat2").Text.Trim = "" Then
                         ' With an empty dTbl3, sat2 stays blank.
@@ -68,15 +68,15 @@ Partial Public Class FrmSJSet
 
             End If
             If e.Cell.Column.Index = 27 Then
-                Call P_total("T") '(102) total satuan terbesar
+                Call P_total("T") 'total satuan terbesar
             End If
             If e.Cell.Column.Index = 29 Then
-                Call P_total("N") '(102) total satuan terkecil
+                Call P_total("N") 'total satuan terkecil
             End If
             ' Column 5 also fills the default unit above, so PValStok sees the updated sat2 and
             ' cnv2.
             If e.Cell.Column.Index = 5 Or e.Cell.Column.Index = 7 Or e.Cell.Column.Index = 9 Or e.Cell.Column.Index = 11 Or
-                e.Cell.Column.Index = 23 Or e.Cell.Column.Index = 25 Then '(21) rumus stok kolom terikat 
+                e.Cell.Column.Index = 23 Or e.Cell.Column.Index = 25 Then 'rumus stok kolom terikat 
                 Call PValStok()
             End If
         End If
