@@ -90,44 +90,44 @@ Partial Public Class FrmSJ
         ' The "SJ" code shown here is what the Print tool passes to FrmSJPrint.
         TBoxCons.Text = MTra.F_formcode(StrCons)
         TBoxCons1.Text = MTra.F_formcode("SJK")
-        Dim col As New System.Data.DataColumn
-        Dim coc As New System.Data.DataColumn
-        Dim cob As New System.Data.DataColumn
-        Dim vd As New System.Data.DataColumn
-        Dim yg As New System.Data.DataColumn
-        Dim sg As New System.Data.DataColumn
-        Dim dv As New System.Data.DataColumn
-        Dim dvc As New System.Data.DataColumn
-        Dim mug As New System.Data.DataColumn
-        Dim mgug As New System.Data.DataColumn
-        Dim sah As New System.Data.DataColumn
-        coc.ColumnName = "kode"
-        col.ColumnName = "nama"
-        cob.ColumnName = "stok"
-        vd.ColumnName = "kants"
-        vd.DataType = System.Type.GetType("System.Boolean")
-        yg.ColumnName = "gdg"
-        sg.ColumnName = "rak"
-        dv.ColumnName = "shelf"
-        dvc.ColumnName = "bin"
-        mug.ColumnName = "lot"
-        mgug.ColumnName = "exp"
-        sah.ColumnName = "zona"
-        vd.DefaultValue = 0
+        Dim dcNama As New System.Data.DataColumn
+        Dim dcKode As New System.Data.DataColumn
+        Dim dcStok As New System.Data.DataColumn
+        Dim dcKants As New System.Data.DataColumn
+        Dim dcGdg As New System.Data.DataColumn
+        Dim dcRak As New System.Data.DataColumn
+        Dim dcShelf As New System.Data.DataColumn
+        Dim dcBin As New System.Data.DataColumn
+        Dim dcLot As New System.Data.DataColumn
+        Dim dcExp As New System.Data.DataColumn
+        Dim dcZona As New System.Data.DataColumn
+        dcKode.ColumnName = "kode"
+        dcNama.ColumnName = "nama"
+        dcStok.ColumnName = "stok"
+        dcKants.ColumnName = "kants"
+        dcKants.DataType = System.Type.GetType("System.Boolean")
+        dcGdg.ColumnName = "gdg"
+        dcRak.ColumnName = "rak"
+        dcShelf.ColumnName = "shelf"
+        dcBin.ColumnName = "bin"
+        dcLot.ColumnName = "lot"
+        dcExp.ColumnName = "exp"
+        dcZona.ColumnName = "zona"
+        dcKants.DefaultValue = 0
         ' The order of these adds sets the column positions used below. DTKons gets gdg 0, rak 1,
         ' shelf 2, bin 3, lot 4, exp 5 and zona 6, so exp and zona are the hidden ones. DTAddr
         ' gets stok 0 and kants 1.
-        DTCons.Columns.Add(col)
-        DTCons.Columns.Add(coc)
-        DTAddr.Columns.Add(cob)
-        DTAddr.Columns.Add(vd)
-        DTKons.Columns.Add(yg)
-        DTKons.Columns.Add(sg)
-        DTKons.Columns.Add(dv)
-        DTKons.Columns.Add(dvc)
-        DTKons.Columns.Add(mug)
-        DTKons.Columns.Add(mgug)
-        DTKons.Columns.Add(sah)
+        DTCons.Columns.Add(dcNama)
+        DTCons.Columns.Add(dcKode)
+        DTAddr.Columns.Add(dcStok)
+        DTAddr.Columns.Add(dcKants)
+        DTKons.Columns.Add(dcGdg)
+        DTKons.Columns.Add(dcRak)
+        DTKons.Columns.Add(dcShelf)
+        DTKons.Columns.Add(dcBin)
+        DTKons.Columns.Add(dcLot)
+        DTKons.Columns.Add(dcExp)
+        DTKons.Columns.Add(dcZona)
         intmode = 0
         MCon = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
