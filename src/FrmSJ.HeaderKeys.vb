@@ -10,8 +10,8 @@ Partial Public Class FrmSJ
     Dim Nows As DateTime
     Dim KodeStat As String
     Dim KetLama As String
-    Dim Ambu As String
-    Dim Abahu As String
+    Dim AddrLama As String
+    Dim PlatLama As String
 
     Private Sub KeyUp_No(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo.KeyUp
         If e.KeyCode = Keys.F1 Then
@@ -96,8 +96,8 @@ Partial Public Class FrmSJ
             Case Is = Keys.Enter
                 CboAddr.Focus()
             Case Else
-                ' Abahu is the plate value that edits are measured against.
-                If Not (TBoxPlat.Text = Abahu) Then
+                ' PlatLama is the plate value that edits are measured against.
+                If Not (TBoxPlat.Text = PlatLama) Then
                     If Ubah = True Then
                         If Ps_ap11 = 1 Then
                             TBarMgr.Tools("NEW").SharedProps.Enabled = False
@@ -114,8 +114,8 @@ Partial Public Class FrmSJ
     Private Sub CboAddr_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboAddr.ValueChanged
         Try
             ' The same check is in CboAddr_KeyUp, so picking from the list and typing both count
-            ' as a change from Ambu.
-            If CboAddr.Text <> Ambu Then
+            ' as a change from AddrLama.
+            If CboAddr.Text <> AddrLama Then
                 If Ubah = True Then
                     If Ps_ap11 = 1 Then
                         TBarMgr.Tools("NEW").SharedProps.Enabled = False
@@ -136,7 +136,7 @@ Partial Public Class FrmSJ
             Case Is = Keys.Enter
                 TBoxKet.Focus()
             Case Else
-                If CboAddr.Text <> Ambu Then
+                If CboAddr.Text <> AddrLama Then
                     If Ubah = True Then
                         If Ps_ap11 = 1 Then
                             TBarMgr.Tools("NEW").SharedProps.Enabled = False
