@@ -10,19 +10,19 @@ Partial Public Class FrmSJ
     Private pvar_stringSQL As String
     Private pub_perintah As MySqlCommand
     Private isi_nama_produk As String
-    Private pvar_intlnco, intlnnco As Integer
+    Private pvar_iditem, pvar_idgudang As Integer
 
     ''' <summary>
     ''' Returns the item name from the last matched row, or "" when nothing matched. Also sets
-    ''' isi_nama_produk, pvar_intlnco (iditem) and intlnnco (idgudang) from that same row.
+    ''' isi_nama_produk, pvar_iditem and pvar_idgudang from that same row.
     ''' </summary>
     Public Function FTampilProdukCO(ByVal stritem As String, ByVal strjns As String, ByVal intlnco As Int32) As String
         Me.Cursor = Cursors.WaitCursor
         pub_koneksi = pub_WELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         isi_nama_produk = ""
         ' These defaults remain when no row is read.
-        pvar_intlnco = 9
-        intlnnco = 30
+        pvar_iditem = 9
+        pvar_idgudang = 30
         ' Option Compare Text makes this match case-insensitive. If strjns matches neither type,
         ' pvar_stringSQL keeps the text built by the previous call.
         If strjns = "SO Borongan" Then
@@ -99,8 +99,8 @@ Partial Public Class FrmSJ
             End If
         End If
 
-        Dim pria_baca As MySqlDataReader
-        Dim strjnscari As String = ""
+        Dim pembaca As MySqlDataReader
+        Dim strnamaproduk As String = ""
         Try
             pub_koneksi.Open()
             pub_perintah = New MySqlCommand(pvar_stringSQL, pub_koneksi)
@@ -109,15 +109,15 @@ Partial Public Class FrmSJ
             pub_perintah.Parameters.AddWithValue("@stritem", "%" & stritem & "%")
             ' Rows whose unit equals SatPalet are excluded.
             pub_perintah.Parameters.AddWithValue("@satuan", SatPalet)
-            pria_baca = pub_perintah.ExecuteReader
+            pembaca = pub_perintah.ExecuteReader
             ' Each row overwrites the previous one, so the last row in item order wins.
-            While pria_baca.Read
-                strjnscari = IIf(IsDBNull(pria_baca.Item("item")), "", pria_baca.Item("item"))
-                isi_nama_produk = IIf(IsDBNull(pria_baca.Item("item")), "", pria_baca.Item("item"))
-                pvar_intlnco = IIf(IsDBNull(pria_baca.Item("iditem")), 0, pria_baca.Item("iditem"))
-                intlnnco = IIf(IsDBNull(pria_baca.Item("idgudang")), 0, pria_baca.Item("idgudang"))
+            While pembaca.Read
+                strnamaproduk = IIf(IsDBNull(pembaca.Item("item")), "", pembaca.Item("item"))
+                isi_nama_produk = IIf(IsDBNull(pembaca.Item("item")), "", pembaca.Item("item"))
+                pvar_iditem = IIf(IsDBNull(pembaca.Item("iditem")), 0, pembaca.Item("iditem"))
+                pvar_idgudang = IIf(IsDBNull(pembaca.Item("idgudang")), 0, pembaca.Item("idgudang"))
             End While
-            pria_baca.Close()
+            pembaca.Close()
 
         Catch ex As Exception
             Dim peringatan As DialogResult
@@ -128,7 +128,7 @@ Partial Public Class FrmSJ
         ' This runs whether or not the query failed.
         pub_koneksi.Close()
         Me.Cursor = Cursors.Default
-        Return strjnscari
+        Return strnamaproduk
 
     End Function
 End Class
