@@ -12,11 +12,11 @@ Partial Public Class FrmSJ
     ' addresses and numbers.
     Dim Conn_prdbase As String = ""
     Dim flg_New As Boolean = True
-    Dim Conv_kosong2null As String = ""
+    Dim Conv_nosj As String = ""
     Dim Conv_Tgl As Date
-    Dim Conv_sat, Conv_sat2, Conv_sat3, Conv_addr As String
+    Dim Conv_co, Conv_plat, Conv_ket, Conv_addr As String
     Dim Conv_omz As Decimal
-    Dim strerror As String
+    Dim strstatement As String
     Dim MySqlKonersi As MySqlConnection
     Dim MySqlComm As MySqlCommand
     Dim DTAdrSJ As DataTable = NewTable("kdaddr", "address", "daddr")
@@ -57,9 +57,9 @@ Partial Public Class FrmSJ
             ErrProv.SetError(CboAddr, "Tidak Boleh Kosong")
             blnError = True
         End If
-        ' A new note whose number box differs from Conv_kosong2null is blocked, and the error
+        ' A new note whose number box differs from Conv_nosj is blocked, and the error
         ' is shown on the date picker.
-        If flg_New = True And TBoxNo.Text.Trim <> Conv_kosong2null.Trim Then
+        If flg_New = True And TBoxNo.Text.Trim <> Conv_nosj.Trim Then
             ErrProv.SetError(DtpTgl, "periode bukan periode terbuka, tanggal harus di isi setelah tanggal ")
             blnError = True
         End If
@@ -68,22 +68,22 @@ Partial Public Class FrmSJ
         If GridSJ.Rows(intbaris).Cells("kdprd").Value = "" Then blnError = True
 
         If Not blnError Then
-            Dim inthost As Integer = 0
+            Dim intnoco As Integer = 0
             Try
-                ' A non-numeric order number leaves inthost at 0. That 0 is written as co and
+                ' A non-numeric order number leaves intnoco at 0. That 0 is written as co and
                 ' used as no_co in every tbl_co statement below.
-                inthost = Integer.Parse(TBoxCO.Text)
+                intnoco = Integer.Parse(TBoxCO.Text)
             Catch ex As Exception
             End Try
-            strerror = ""
+            strstatement = ""
             Dim stringtgl As String = DtpTgl.Value.ToString("yyyy/MM/dd")
             Dim stringsatno As String = ""
-            Dim stringsatket As String = ""
+            Dim stringaddress As String = ""
 
             ' Only the first address row matching the combo text is used. With no match, satno
             ' and address are saved as empty strings.
             For Each drAddr As DataRow In DTAdrSJ.Select("kdaddr ='" & CboAddr.Text.Trim & "'", "")
-                stringsatket = drAddr("address")
+                stringaddress = drAddr("address")
                 stringsatno = drAddr("daddr")
                 Exit For
             Next
@@ -160,12 +160,12 @@ Partial Public Class FrmSJ
             Dim strqry As String = ""
             Dim stringsql As String = ""
             Dim stringprd As String = CStr(GridSJ.Rows(intbaris).Cells("kdprd").Value)
-            Dim stringupper As String = GridSJ.Rows(intbaris).Cells("unit").Text
-            Dim stringlower As String = GridSJ.Rows(intbaris).Cells("nmmtuang").Text
+            Dim stringunit As String = GridSJ.Rows(intbaris).Cells("unit").Text
+            Dim stringnmmtuang As String = GridSJ.Rows(intbaris).Cells("nmmtuang").Text
             Dim decqty As Decimal = CDec(GridSJ.Rows(intbaris).Cells("qty").Value)
             Dim decqtyprd As Decimal = CDec(GridSJ.Rows(intbaris).Cells("jmlprd").Value)
-            Dim stringprice As String = GridSJ.Rows(intbaris).Cells("nmprd").Text
-            Dim stringamount As String = GridSJ.Rows(intbaris).Cells("satket").Text
+            Dim stringnmprd As String = GridSJ.Rows(intbaris).Cells("nmprd").Text
+            Dim stringsatket As String = GridSJ.Rows(intbaris).Cells("satket").Text
             Dim shtbaru As Short = CShort(GridSJ.Rows(intbaris).Cells("baru").Value)
             Dim shtedit As Short = CShort(GridSJ.Rows(intbaris).Cells("edit").Value)
             Dim shtseq As Short = CShort(GridSJ.Rows(intbaris).Cells("seq").Value)
@@ -178,7 +178,7 @@ Partial Public Class FrmSJ
             Dim deckomp As Decimal = CDec(GridSJ.Rows(intbaris).Cells("kmpnstk").Value)
             ' If code, qty, jmlprd, nmprd or satket is missing, no SQL is built. stringsql
             ' stays empty and the execution block below is skipped.
-            If stringprd.Trim <> "" And decqty > 0 And decqtyprd > 0 And stringprice.Trim <> "" And stringamount.Trim <> "" Then 'parameter kode barang tidak kosong
+            If stringprd.Trim <> "" And decqty > 0 And decqtyprd > 0 And stringnmprd.Trim <> "" And stringsatket.Trim <> "" Then 'parameter kode barang tidak kosong
                 If flg_New = True Then
                     'Get group id
                     groupno = objTra.F_Generate(KodeCabang, StrKdSJ)
@@ -192,95 +192,95 @@ Partial Public Class FrmSJ
                     ' Integer.Parse throws if the number box does not hold an integer.
                     groupno = Integer.Parse(TBoxNo.Text)
                 End If
-                strerror = ""
+                strstatement = ""
                 If flg_New = True Then
-                    strerror = "INSERT INTO tbl_SJ (kdcomp, usr, kd, no_sj, tgl_sj, co, satno, address, plat, ket, cust, awal, akhir, omz)"
-                    strerror = strerror & " VALUES ('" & MySqlHelper.EscapeString(Ps_comID) & "', '" & MySqlHelper.EscapeString(Ps_ID) & "', '" & MySqlHelper.EscapeString(KodeCabang) & "', " & groupno & ", '" & stringtgl & "', " & inthost _
-                        & ", '" & MySqlHelper.EscapeString(stringsatno) & "', '" & MySqlHelper.EscapeString(stringsatket) & "', '" & MySqlHelper.EscapeString(TBoxPlat.Text) & "', '" & MySqlHelper.EscapeString(TBoxKet.Text) & "', '" & MySqlHelper.EscapeString(stringcust) _
+                    strstatement = "INSERT INTO tbl_SJ (kdcomp, usr, kd, no_sj, tgl_sj, co, satno, address, plat, ket, cust, awal, akhir, omz)"
+                    strstatement = strstatement & " VALUES ('" & MySqlHelper.EscapeString(Ps_comID) & "', '" & MySqlHelper.EscapeString(Ps_ID) & "', '" & MySqlHelper.EscapeString(KodeCabang) & "', " & groupno & ", '" & stringtgl & "', " & intnoco _
+                        & ", '" & MySqlHelper.EscapeString(stringsatno) & "', '" & MySqlHelper.EscapeString(stringaddress) & "', '" & MySqlHelper.EscapeString(TBoxPlat.Text) & "', '" & MySqlHelper.EscapeString(TBoxKet.Text) & "', '" & MySqlHelper.EscapeString(stringcust) _
                         & "', " & intawal & ", " & intakhir & ", " & decomz & ");"
                 Else
                     ' An existing header is updated only in the columns that differ from the
                     ' Conv_* snapshot values. If nothing differs, no header statement is
                     ' produced and only the line and order statements run.
                     If DtpTgl.Value.ToString("yyyy/MM/dd") <> Conv_Tgl.ToString("yyyy/MM/dd") Then
-                        If strerror.Trim = "" Then
-                            strerror = "tgl_sj = '" & stringtgl & "'"
+                        If strstatement.Trim = "" Then
+                            strstatement = "tgl_sj = '" & stringtgl & "'"
                         Else
-                            strerror = strerror & ", tgl_sj = '" & stringtgl & "'"
+                            strstatement = strstatement & ", tgl_sj = '" & stringtgl & "'"
                         End If
                     End If
-                    If TBoxPlat.Text <> Conv_sat2 Then
-                        If strerror.Trim = "" Then
-                            strerror = "plat = '" & MySqlHelper.EscapeString(TBoxPlat.Text) & "'"
+                    If TBoxPlat.Text <> Conv_plat Then
+                        If strstatement.Trim = "" Then
+                            strstatement = "plat = '" & MySqlHelper.EscapeString(TBoxPlat.Text) & "'"
                         Else
-                            strerror = strerror & ", plat = '" & MySqlHelper.EscapeString(TBoxPlat.Text) & "'"
+                            strstatement = strstatement & ", plat = '" & MySqlHelper.EscapeString(TBoxPlat.Text) & "'"
                         End If
                     End If
-                    If stringsatket <> Conv_addr Then
-                        If strerror.Trim = "" Then
-                            strerror = "address = '" & MySqlHelper.EscapeString(stringsatket) & "'"
+                    If stringaddress <> Conv_addr Then
+                        If strstatement.Trim = "" Then
+                            strstatement = "address = '" & MySqlHelper.EscapeString(stringaddress) & "'"
                         Else
-                            strerror = strerror & ", address = '" & MySqlHelper.EscapeString(stringsatket) & "'"
+                            strstatement = strstatement & ", address = '" & MySqlHelper.EscapeString(stringaddress) & "'"
                         End If
                     End If
-                    If TBoxKet.Text <> Conv_sat3 Then
-                        If strerror.Trim = "" Then
-                            strerror = "ket = '" & MySqlHelper.EscapeString(TBoxKet.Text) & "'"
+                    If TBoxKet.Text <> Conv_ket Then
+                        If strstatement.Trim = "" Then
+                            strstatement = "ket = '" & MySqlHelper.EscapeString(TBoxKet.Text) & "'"
                         Else
-                            strerror = strerror & ", ket = '" & MySqlHelper.EscapeString(TBoxKet.Text) & "'"
+                            strstatement = strstatement & ", ket = '" & MySqlHelper.EscapeString(TBoxKet.Text) & "'"
                         End If
                     End If
                     If decomz <> Conv_omz Then
-                        If strerror.Trim = "" Then
-                            strerror = "omz = " & decomz
+                        If strstatement.Trim = "" Then
+                            strstatement = "omz = " & decomz
                         Else
-                            strerror = strerror & ", omz = " & decomz
+                            strstatement = strstatement & ", omz = " & decomz
                         End If
                     End If
-                    If strerror.Trim <> "" Then
-                        strerror = "kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', " & strerror
-                        strerror = "UPDATE tbl_SJ SET " & strerror & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_sj = " & groupno & ";"
+                    If strstatement.Trim <> "" Then
+                        strstatement = "kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', " & strstatement
+                        strstatement = "UPDATE tbl_SJ SET " & strstatement & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_sj = " & groupno & ";"
                     End If
                 End If
 
                 'Menentukan string sql yang harus di eksekusi
-                stringsql = strerror
-                ' strerror is reused for the line statement, because the header statement is
+                stringsql = strstatement
+                ' strstatement is reused for the line statement, because the header statement is
                 ' already held in stringsql.
-                strerror = ""
+                strstatement = ""
                 strqry = ""
                 If shtbaru = 1 Then
-                    strerror = "INSERT INTO tbl_SJ_dtl (kdcomp, usr, kd, no_sj, nmmtuang, kdprd, unit, qty, nmprd, jmlprd, satket, krtpngms, rate, amt1, kmpnstk2, specification, spc2, spc3, spc4, po, kmpnstk, seq, kombinasi)"
-                    strerror = strerror & " VALUES ('" & MySqlHelper.EscapeString(Ps_comID) & "', '" & MySqlHelper.EscapeString(Ps_ID) & "', '" & MySqlHelper.EscapeString(KodeCabang) & "', '" & groupno & "', '" & MySqlHelper.EscapeString(stringlower) _
-                        & "', '" & MySqlHelper.EscapeString(stringprd) & "', '" & MySqlHelper.EscapeString(stringupper) & "', " & decqty & ", '" & MySqlHelper.EscapeString(stringprice) & "', " & decqtyprd & ", '" & MySqlHelper.EscapeString(stringamount) & "', " & decklr _
+                    strstatement = "INSERT INTO tbl_SJ_dtl (kdcomp, usr, kd, no_sj, nmmtuang, kdprd, unit, qty, nmprd, jmlprd, satket, krtpngms, rate, amt1, kmpnstk2, specification, spc2, spc3, spc4, po, kmpnstk, seq, kombinasi)"
+                    strstatement = strstatement & " VALUES ('" & MySqlHelper.EscapeString(Ps_comID) & "', '" & MySqlHelper.EscapeString(Ps_ID) & "', '" & MySqlHelper.EscapeString(KodeCabang) & "', '" & groupno & "', '" & MySqlHelper.EscapeString(stringnmmtuang) _
+                        & "', '" & MySqlHelper.EscapeString(stringprd) & "', '" & MySqlHelper.EscapeString(stringunit) & "', " & decqty & ", '" & MySqlHelper.EscapeString(stringnmprd) & "', " & decqtyprd & ", '" & MySqlHelper.EscapeString(stringsatket) & "', " & decklr _
                         & ", " & GridSJ.Rows(intbaris).Cells("rate").Value & ", " & GridSJ.Rows(intbaris).Cells("amt1").Value & ", " & GridSJ.Rows(intbaris).Cells("kmpnstk2").Value _
                         & ", '" & MySqlHelper.EscapeString(stringspc) & "', '" & MySqlHelper.EscapeString(stringspc2) & "', '" & MySqlHelper.EscapeString(stringspc3) & "', '" & MySqlHelper.EscapeString(stringspc4) & "', '" & MySqlHelper.EscapeString(stringpo) _
                         & "', " & deckomp & ", " & shtseq & ", " & GridSJ.Rows(intbaris).Cells("kombinasi").Value & ");"
                     ' A new line reduces the order balance by its full quantity. The order row
                     ' is matched by kd, no_co and the row's seqco.
-                    strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', sisa = sisa - " & decqty & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & inthost & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
+                    strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', sisa = sisa - " & decqty & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & intnoco & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
                 ElseIf shtedit = 1 Then
-                    strerror = "kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', nmmtuang = '" & MySqlHelper.EscapeString(stringlower) & "', kdprd = '" & MySqlHelper.EscapeString(stringprd) _
-                        & "', unit = '" & MySqlHelper.EscapeString(stringupper) & "', qty = " & decqty & ", nmprd = '" & MySqlHelper.EscapeString(stringprice) & "', jmlprd = " & decqtyprd & ", satket = '" & MySqlHelper.EscapeString(stringamount) & "', krtpngms = " & decklr _
+                    strstatement = "kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', nmmtuang = '" & MySqlHelper.EscapeString(stringnmmtuang) & "', kdprd = '" & MySqlHelper.EscapeString(stringprd) _
+                        & "', unit = '" & MySqlHelper.EscapeString(stringunit) & "', qty = " & decqty & ", nmprd = '" & MySqlHelper.EscapeString(stringnmprd) & "', jmlprd = " & decqtyprd & ", satket = '" & MySqlHelper.EscapeString(stringsatket) & "', krtpngms = " & decklr _
                         & ", rate = " & GridSJ.Rows(intbaris).Cells("rate").Value & ", amt1 = " & GridSJ.Rows(intbaris).Cells("amt1").Value & ", kmpnstk2 = " & GridSJ.Rows(intbaris).Cells("kmpnstk2").Value _
                         & ", specification = '" & MySqlHelper.EscapeString(stringspc) & "', spc2 = '" & MySqlHelper.EscapeString(stringspc2) & "', spc3 = '" & MySqlHelper.EscapeString(stringspc3) & "', spc4 = '" & MySqlHelper.EscapeString(stringspc4) _
                         & "', po = '" & MySqlHelper.EscapeString(stringpo) & "', kmpnstk = " & deckomp & ", kombinasi = " & GridSJ.Rows(intbaris).Cells("kombinasi").Value
-                    strerror = "UPDATE tbl_SJ_dtl SET " & strerror & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_sj = " & groupno & " AND seq = " & shtseq & ";"
+                    strstatement = "UPDATE tbl_SJ_dtl SET " & strstatement & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_sj = " & groupno & " AND seq = " & shtseq & ";"
                     If GridSJ.Rows(intbaris).Cells("qty").Value <> GridSJ.Rows(intbaris).Cells("qty_old").Value Then
                         ' On an edit only the change in quantity moves the order balance:
                         ' qty_old 10 and qty 12 subtract 2 from sisa, while qty 8 gives "sisa
                         ' - -2", which adds 2 back.
                         strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', sisa = sisa - " & (decqty - GridSJ.Rows(intbaris).Cells("qty_old").Value) _
-                            & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & inthost & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
+                            & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & intnoco & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
                     End If
                 End If
-                stringsql = stringsql & strerror & strqry
+                stringsql = stringsql & strstatement & strqry
             End If
 
             If stringsql <> "" Then
                 ' This is appended whenever any statement was built, so every successful save
                 ' also sets stssj on the whole order.
-                stringsql = stringsql & "UPDATE tbl_co SET stssj = 1 WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & inthost & ";"
+                stringsql = stringsql & "UPDATE tbl_co SET stssj = 1 WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & intnoco & ";"
                 Cursor = Cursors.WaitCursor
                 MySqlKonersi = myReg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
@@ -327,11 +327,11 @@ Partial Public Class FrmSJ
                 ' These snapshots are what the next save compares against when it decides
                 ' which header columns to update.
                 TBoxNo.Text = groupno
-                Conv_kosong2null = groupno
+                Conv_nosj = groupno
                 Conv_Tgl = DtpTgl.Value
-                Conv_sat3 = TBoxKet.Text
-                Conv_sat = TBoxCO.Text
-                Conv_sat2 = TBoxPlat.Text
+                Conv_ket = TBoxKet.Text
+                Conv_co = TBoxCO.Text
+                Conv_plat = TBoxPlat.Text
 
                 ' The flags are cleared and the saved values are copied into the _old columns,
                 ' so the next save of this row is treated as an edit and diffs against what is
