@@ -57,27 +57,27 @@ Partial Public Class FrmSJ
                     ComLoad.Parameters.AddWithValue("@Kode", KodeCabang)
                     Dat = ComLoad.ExecuteReader
                     Dim StrDet As String
-                    Dim param, xID, ket, Kredit As String
-                    Dim Debet, Kredit2 As Decimal
+                    Dim kodeBaris, xID, ket, satuanBaris As String
+                    Dim qtyBaris, hargaBaris As Decimal
                     Dim ParDet As New List(Of MySqlParameter)
                     StrDet = ""
                     Do While Dat.Read
                         xID = IIf(IsDBNull(Dat("NID")), "", Dat("NID"))
-                        param = IIf(IsDBNull(Dat("NKode")), "", Dat("NKode"))
+                        kodeBaris = IIf(IsDBNull(Dat("NKode")), "", Dat("NKode"))
                         ket = IIf(IsDBNull(Dat("Ket")), "", Dat("Ket"))
-                        Debet = IIf(IsDBNull(Dat("NQty")), 0, Dat("NQty"))
-                        Kredit = IIf(IsDBNull(Dat("NSatuan")), "", Dat("NSatuan"))
-                        Kredit2 = IIf(IsDBNull(Dat("NHargaJ")), 0, Dat("NHargaJ"))
+                        qtyBaris = IIf(IsDBNull(Dat("NQty")), 0, Dat("NQty"))
+                        satuanBaris = IIf(IsDBNull(Dat("NSatuan")), "", Dat("NSatuan"))
+                        hargaBaris = IIf(IsDBNull(Dat("NHargaJ")), 0, Dat("NHargaJ"))
                         IdBrg = IIf(IsDBNull(Dat("NPoint")), "", Dat("NPoint"))
-                        MTra.StokUpd(KodeCabang, IdBrg, param, ket, Kredit, Kredit2, Debet)
+                        MTra.StokUpd(KodeCabang, IdBrg, kodeBaris, ket, satuanBaris, hargaBaris, qtyBaris)
                         ' Count is read before this row's three parameters are added, so each row
                         ' gets its own suffix. The first row uses @Qty0, @ID0 and @NKode0, and the
                         ' second uses @Qty3.
                         Dim nDet As String = CStr(ParDet.Count)
                         StrDet = StrDet & ";UPDATE " & SvrDB_ & "." & TblTrn & " SET Sisa=Sisa+@Qty" & nDet & " where Kode_Perush=@Kode and NID_Trn=@CO and NID=@ID" & nDet & " and NKode=@NKode" & nDet
-                        ParDet.Add(New MySqlParameter("@Qty" & nDet, Debet))
+                        ParDet.Add(New MySqlParameter("@Qty" & nDet, qtyBaris))
                         ParDet.Add(New MySqlParameter("@ID" & nDet, xID))
-                        ParDet.Add(New MySqlParameter("@NKode" & nDet, param))
+                        ParDet.Add(New MySqlParameter("@NKode" & nDet, kodeBaris))
                         bUpdate = True
                     Loop
                     ' The reader must be closed before another command can run on the same
