@@ -4,7 +4,7 @@ Partial Public Class FrmSJPrint
     Inherits System.Windows.Forms.Form
 
     Private FKoneksi As New WELTEVIK
-    Dim SCPY_STRING As String = "mdept"
+    Dim TabelDept As String = "mdept"
 
     Private Sub FrmSJPrint_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         TBoxNo1.Focus()
@@ -97,26 +97,26 @@ Partial Public Class FrmSJPrint
     ''' Returns True only when a row for this code exists with a positive ndept. It shows a wait
     ''' cursor while it runs and restores it before returning.
     ''' </summary>
-    Private Function cekdept(ByVal cKodeSO As String) As Boolean
+    Private Function cekdept(ByVal cKodeDept As String) As Boolean
         '----------> cek apakah nama dept ada
         Cursor = Cursors.WaitCursor
         Dim cn As New MySqlConnection
         cn = FKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim CmdString As String
         Dim mcek As Boolean = False
-        Dim idxBaris As Integer = 0
-        ' The table name comes from SCPY_STRING; only the code itself is passed as a parameter.
-        CmdString = "SELECT * FROM " & SCPY_STRING & " WHERE cdept = @cdept ;"
+        Dim intNdept As Integer = 0
+        ' The table name comes from TabelDept; only the code itself is passed as a parameter.
+        CmdString = "SELECT * FROM " & TabelDept & " WHERE cdept = @cdept ;"
         Try
             cn.Open()
             Dim myDSdetil As MySqlDataReader
             Dim cmd As New MySqlCommand(CmdString, cn)
-            cmd.Parameters.AddWithValue("@cdept", cKodeSO)
+            cmd.Parameters.AddWithValue("@cdept", cKodeDept)
             myDSdetil = cmd.ExecuteReader
             Do While myDSdetil.Read
                 ' Only the last matching row counts, and its ndept must be above zero; a null or
                 ' zero ndept makes the code count as unregistered.
-                idxBaris = CInt(IIf(IsDBNull(myDSdetil.Item("ndept")) = True, 0, myDSdetil.Item("ndept")))
+                intNdept = CInt(IIf(IsDBNull(myDSdetil.Item("ndept")) = True, 0, myDSdetil.Item("ndept")))
             Loop
             myDSdetil.Close()
         Catch myerror As Exception
@@ -125,7 +125,7 @@ Partial Public Class FrmSJPrint
         cn.Close()
         ' Any error inside the Try has already been shown to the user, so it ends up here as
         ' False.
-        If idxBaris > 0 Then mcek = True
+        If intNdept > 0 Then mcek = True
         Cursor = Cursors.Default
         Return mcek
     End Function
