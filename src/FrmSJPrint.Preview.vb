@@ -17,8 +17,8 @@ Partial Public Class FrmSJPrint
     Dim NmTrans As String = "NmTrans"
     Dim pjudul As String = "JUDUL"
     Dim pcons As String = "CONS"
-    Dim dolar As String = " "
-    Dim dsh As String = "0"
+    Dim pemisah As String = " "
+    Dim nolDepan As String = "0"
     Private Class FKode
         Public Const SuratJalan As String = "SJ"
     End Class
@@ -366,12 +366,12 @@ Partial Public Class FrmSJPrint
             RptSJPrint = New RptFrmSJPrint
 
             ' The title is the upper-cased company name, then the date and time separated by
-            ' dolar. Right(dsh & n, 2) keeps the last two characters, so a one-digit month or day
-            ' gets dsh in front. Hour, minute and second are not padded.
+            ' pemisah. Right(nolDepan & n, 2) keeps the last two characters, so a one-digit
+            ' month or day gets nolDepan in front. Hour, minute and second are not padded.
             strjdl = Trim(Ps_comID.ToUpper) & _
-                   dolar & Year(Now) & Strings.Right(dsh & Month(Now), 2) & _
-                   Strings.Right(dsh & DateAndTime.Day(Now), 2) & dolar & _
-                   Hour(TimeOfDay) & dolar & Minute(TimeOfDay) & dolar & _
+                   pemisah & Year(Now) & Strings.Right(nolDepan & Month(Now), 2) & _
+                   Strings.Right(nolDepan & DateAndTime.Day(Now), 2) & pemisah & _
+                   Hour(TimeOfDay) & pemisah & Minute(TimeOfDay) & pemisah & _
                     Second(TimeOfDay)
 
             RptSJPrint.SetDataSource(DSJual1)
@@ -395,9 +395,9 @@ Partial Public Class FrmSJPrint
             RptSJPrint = New RptFrmPLPrint
 
             strjdl = Trim(Ps_comID.ToUpper) & _
-                   dolar & Year(Now) & Strings.Right(dsh & Month(Now), 2) & _
-                   Strings.Right(dsh & DateAndTime.Day(Now), 2) & dolar & _
-                   Hour(TimeOfDay) & dolar & Minute(TimeOfDay) & dolar & _
+                   pemisah & Year(Now) & Strings.Right(nolDepan & Month(Now), 2) & _
+                   Strings.Right(nolDepan & DateAndTime.Day(Now), 2) & pemisah & _
+                   Hour(TimeOfDay) & pemisah & Minute(TimeOfDay) & pemisah & _
                     Second(TimeOfDay)
 
             RptSJPrint.SetDataSource(DSJual1)
