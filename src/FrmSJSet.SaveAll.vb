@@ -10,7 +10,7 @@ Partial Public Class FrmSJSet
     Dim CMDqr As MySqlCommand
     Dim StdQty, StdSat As Decimal
     Dim Gline As Integer
-    Dim fTalbeToko As String = KodeCabang
+    Dim fKodeToko As String = KodeCabang
     Private Class DMy
         Public Shared fkodereg As String = ""
         Public Shared fdbkredit As String = SvrDB_
@@ -22,18 +22,18 @@ Partial Public Class FrmSJSet
     ''' </summary>
     Private Sub Insert()
         Cursor = Cursors.WaitCursor
-        Dim itsakDo As Boolean = False
+        Dim bTolak As Boolean = False
         ' Commits any cell still being edited, so the checks below read the values on screen.
         GridSJ.UpdateData()
 
         Dim typeS As String
         Dim bx As New WELTEVIKTra
-        Dim Ttleds As Decimal
+        Dim sisaStok As Decimal
 
         ' The save is refused when the table is empty or when no grid row has a product name.
         If DTSJ.Rows.Count <= 0 Then
             MessageBox.Show("Silahkan input data transaksi barang keluar")
-            itsakDo = True
+            bTolak = True
         Else
             Dim IsNotHitung As Boolean = True
             For c As Integer = 0 To GridSJ.Rows.Count - 1
@@ -44,11 +44,11 @@ Partial Public Class FrmSJSet
             Next
             If IsNotHitung Then
                 Dim dlgu As DialogResult = MessageBox.Show("Silahkan input data transaksi barang keluar")
-                itsakDo = True
+                bTolak = True
             End If
         End If
 
-        If itsakDo = False Then
+        If bTolak = False Then
             noSO = ""
 
             For Each i As UltraGridRow In GridSJ.Rows
@@ -66,22 +66,22 @@ Partial Public Class FrmSJSet
                             ' product, unit or quantity differ from the values in the _l columns
                             ' and Quantity.
                             If i.Cells("NoGdg").Text <> i.Cells("NoGdg_l").Text Or i.Cells("Kode Barang").Text <> i.Cells("Kode Barang_l").Text Or i.Cells("KdSat").Text <> i.Cells("KdSat_l").Text Or i.Cells("Hitung Jml").Value <> i.Cells("Quantity").Value Then
-                                Ttleds = bx.F_stok(i.Cells("NoGdg").Text, i.Cells("Kode Barang").Text, i.Cells("KdSat").Text, i.Cells("type").Text, CDec(i.Cells("Hitung Jml").Value))
-                                If i.Cells("Hitung Jml").Value > Ttleds Then
+                                sisaStok = bx.F_stok(i.Cells("NoGdg").Text, i.Cells("Kode Barang").Text, i.Cells("KdSat").Text, i.Cells("type").Text, CDec(i.Cells("Hitung Jml").Value))
+                                If i.Cells("Hitung Jml").Value > sisaStok Then
                                     ' The message follows the first changed field in this order:
                                     ' warehouse or quantity, then unit, then product.
                                     If i.Cells("NoGdg").Text <> i.Cells("NoGdg_l").Text Or i.Cells("Hitung Jml").Value <> i.Cells("Quantity").Value Then
-                                        Dim ec As DialogResult = MessageBox.Show("Stok di gudang " & i.Cells("NoGdg").Text.Trim & " tidak mencukupi, sisa stok : " & Format(Ttleds, "#,##0.00"))
+                                        Dim ec As DialogResult = MessageBox.Show("Stok di gudang " & i.Cells("NoGdg").Text.Trim & " tidak mencukupi, sisa stok : " & Format(sisaStok, "#,##0.00"))
                                         Cursor = Cursors.Default
                                         Exit Sub
                                     End If
                                     If i.Cells("KdSat").Text <> i.Cells("KdSat_l").Text Then
-                                        Dim eq As DialogResult = MessageBox.Show("Stok satuan " & i.Cells("Satuan").Text.Trim & " tidak mencukupi, sisa stok : " & Format(Ttleds, "#,##0.00"))
+                                        Dim eq As DialogResult = MessageBox.Show("Stok satuan " & i.Cells("Satuan").Text.Trim & " tidak mencukupi, sisa stok : " & Format(sisaStok, "#,##0.00"))
                                         Cursor = Cursors.Default
                                         Exit Sub
                                     End If
                                     If i.Cells("Kode Barang").Text <> i.Cells("Kode Barang_l").Text Then
-                                        Dim fd As DialogResult = MessageBox.Show("Stok barang " & i.Cells("Nama Barang").Text.Trim & " tidak mencukupi, sisa stok : " & Format(Ttleds, "#,##0.00"))
+                                        Dim fd As DialogResult = MessageBox.Show("Stok barang " & i.Cells("Nama Barang").Text.Trim & " tidak mencukupi, sisa stok : " & Format(sisaStok, "#,##0.00"))
                                         Cursor = Cursors.Default
                                         Exit Sub
                                     End If
@@ -92,9 +92,9 @@ Partial Public Class FrmSJSet
                             ' of 5, which is rejected, and the message shows 10 + 3 = 13 as the
                             ' most allowed.
                             If i.Cells("Hitung Jml").Value > i.Cells("Quantity").Value Then
-                                Ttleds = bx.F_stok(i.Cells("NoGdg").Text, i.Cells("Kode Barang").Text, i.Cells("KdSat").Text, i.Cells("type").Text, CDec(i.Cells("Hitung Jml").Value))
-                                If i.Cells("Hitung Jml").Value - i.Cells("Quantity").Value > Ttleds Then
-                                    Dim gq As DialogResult = MessageBox.Show("Jumlah barang " & i.Cells("Nama Barang").Text.Trim & " melebihi stok tersedia : " & Format(i.Cells("Quantity").Value + Ttleds, "#,##0.00"))
+                                sisaStok = bx.F_stok(i.Cells("NoGdg").Text, i.Cells("Kode Barang").Text, i.Cells("KdSat").Text, i.Cells("type").Text, CDec(i.Cells("Hitung Jml").Value))
+                                If i.Cells("Hitung Jml").Value - i.Cells("Quantity").Value > sisaStok Then
+                                    Dim gq As DialogResult = MessageBox.Show("Jumlah barang " & i.Cells("Nama Barang").Text.Trim & " melebihi stok tersedia : " & Format(i.Cells("Quantity").Value + sisaStok, "#,##0.00"))
                                     Cursor = Cursors.Default
                                     Exit Sub
                                 End If
@@ -103,9 +103,9 @@ Partial Public Class FrmSJSet
                     Else
                         ' Lines with any other status must fit their full quantity in the
                         ' remaining stock.
-                        Ttleds = bx.F_stok(i.Cells("NoGdg").Text, i.Cells("Kode Barang").Text, i.Cells("KdSat").Text, i.Cells("type").Text, CDec(i.Cells("Hitung Jml").Value))
-                        If i.Cells("Hitung Jml").Value > Ttleds Then
-                            Dim hr As DialogResult = MessageBox.Show("Jumlah barang " & i.Cells("Nama Barang").Text.Trim & " melebihi stok tersedia : " & Format(Ttleds, "#,##0.00"))
+                        sisaStok = bx.F_stok(i.Cells("NoGdg").Text, i.Cells("Kode Barang").Text, i.Cells("KdSat").Text, i.Cells("type").Text, CDec(i.Cells("Hitung Jml").Value))
+                        If i.Cells("Hitung Jml").Value > sisaStok Then
+                            Dim hr As DialogResult = MessageBox.Show("Jumlah barang " & i.Cells("Nama Barang").Text.Trim & " melebihi stok tersedia : " & Format(sisaStok, "#,##0.00"))
                             Cursor = Cursors.Default
                             Exit Sub
                         End If
@@ -148,7 +148,7 @@ Partial Public Class FrmSJSet
                         Dim px As String = "_" & nRow
                         nRow += 1
                         cmdSJ.Parameters.AddWithValue("@KodeReg" & px, DMy.fkodereg)
-                        cmdSJ.Parameters.AddWithValue("@KodeToko" & px, fTalbeToko)
+                        cmdSJ.Parameters.AddWithValue("@KodeToko" & px, fKodeToko)
                         cmdSJ.Parameters.AddWithValue("@NoTrans" & px, Inttrno)
                         cmdSJ.Parameters.AddWithValue("@Type" & px, typeS)
                         cmdSJ.Parameters.AddWithValue("@NoGdg" & px, noR)
@@ -240,12 +240,12 @@ Partial Public Class FrmSJSet
                         ' Status 1 calls StokUpd once with the negated quantity. Status 2 calls it
                         ' twice, first with the positive amount and then with the negative.
                         If hcg.Cells("Status").Value = 1 Then
-                            bx.StokUpd(fTalbeToko, hcg.Cells("NoGdg").Text, hcg.Cells("kode bar").Text, hcg.Cells("KdSat").Text, _
+                            bx.StokUpd(fKodeToko, hcg.Cells("NoGdg").Text, hcg.Cells("kode bar").Text, hcg.Cells("KdSat").Text, _
                                          hcg.Cells("type").Text, CDec(hcg.Cells("HitungJml").Value), CDec(-hcg.Cells("HitungJml").Value))
                         ElseIf hcg.Cells("Status").Value = 2 Then
-                            bx.StokUpd(fTalbeToko, hcg.Cells("NoGdg").Text, hcg.Cells("kode bar").Text, hcg.Cells("KdSat").Text, _
+                            bx.StokUpd(fKodeToko, hcg.Cells("NoGdg").Text, hcg.Cells("kode bar").Text, hcg.Cells("KdSat").Text, _
                                          hcg.Cells("type").Text, CDec(hcg.Cells("HitungJml").Value), CDec(hcg.Cells("HitungJml").Value))
-                            bx.StokUpd(fTalbeToko, hcg.Cells("NoGdg").Text, hcg.Cells("kode bar").Text, hcg.Cells("KdSat").Text, _
+                            bx.StokUpd(fKodeToko, hcg.Cells("NoGdg").Text, hcg.Cells("kode bar").Text, hcg.Cells("KdSat").Text, _
                                          hcg.Cells("type").Text, CDec(hcg.Cells("HitungJml").Value), CDec(-hcg.Cells("HitungJml").Value))
                         End If
                     End If
@@ -295,7 +295,7 @@ Partial Public Class FrmSJSet
             Cursor = Cursors.Default
         Else
             Cursor = Cursors.Default
-        End If 'akhir itsakdo
+        End If 'akhir bTolak
     End Sub 'end insert
 
 End Class
