@@ -4,7 +4,7 @@ Partial Public Class FrmSJSet
     Inherits System.Windows.Forms.Form
 
     ' The row save's SQL text, and the line's quantities, position and note number.
-    Dim TraKodeN1 As String
+    Dim SqlBaris As String
     Private Class ClsFrmPa
         Public Shared iQtySJ, iQtySJ2 As Decimal
         Public Shared iGridline As Integer
@@ -28,9 +28,9 @@ Partial Public Class FrmSJSet
         If GridSJ.Rows(intbaris).Cells("KodeProduk").Value = "" Then
             BolRunPro = True
         End If
-        Dim bolok As Boolean
+        Dim bSukses As Boolean
         If BolRunPro = False Then
-            TraKodeN1 = ""
+            SqlBaris = ""
             If GridSJ.Rows(intbaris).Cells("KdBrg").Value <> "" Then
                 ' A blank lookup result means the product code was not found. The save stops
                 ' before anything is written.
@@ -80,54 +80,54 @@ Partial Public Class FrmSJSet
                 End If
             End If
 
-            Dim Spembahan As String = ""
+            Dim SqlBahan As String = ""
             Dim CekProduk As String = GridSJ.Rows(intbaris).Cells("Produk").Value
             Dim CekSKU As String = GridSJ.Rows(intbaris).Cells("SKU").Text
             CekKdBrg = GridSJ.Rows(intbaris).Cells("KodeProduk").Text
-            Dim CKK As Decimal = GridSJ.Rows(intbaris).Cells("Qty").Value
-            Dim CKK2 As Decimal = GridSJ.Rows(intbaris).Cells("StdQ").Value
+            Dim decQty As Decimal = GridSJ.Rows(intbaris).Cells("Qty").Value
+            Dim decStdQ As Decimal = GridSJ.Rows(intbaris).Cells("StdQ").Value
             Dim CekGdgAsl As String = GridSJ.Rows(intbaris).Cells("Gdg").Text
             Dim CekGdgTuj As String = GridSJ.Rows(intbaris).Cells("GdgTuj").Text
-            Dim CekSN3 As Short = GridSJ.Rows(intbaris).Cells("SN").Value
-            Dim CekSN4 As Short = GridSJ.Rows(intbaris).Cells("snTuj").Value
-            Dim CekSN34 As Short = GridSJ.Rows(intbaris).Cells("IN_OUT").Value
+            Dim shtSN As Short = GridSJ.Rows(intbaris).Cells("SN").Value
+            Dim shtSNTuj As Short = GridSJ.Rows(intbaris).Cells("snTuj").Value
+            Dim shtInOut As Short = GridSJ.Rows(intbaris).Cells("IN_OUT").Value
             Dim Hpp As Decimal = GridSJ.Rows(intbaris).Cells("Hpp").Value
             Dim Hpp2 As Decimal = GridSJ.Rows(intbaris).Cells("Hpp2").Value
-            Dim StdQBahan As Decimal = CKK2
-            ' TraKodeN1 is a form field, so it is cleared here. Otherwise SQL left over from an
+            Dim StdQBahan As Decimal = decStdQ
+            ' SqlBaris is a form field, so it is cleared here. Otherwise SQL left over from an
             ' earlier call would pass the non-empty check before execution.
-            TraKodeN1 = ""
+            SqlBaris = ""
 
             ' A row is written only when it has a product name, a positive Qty and StdQ, and both
             ' warehouses. Otherwise no SQL is built and the database step is skipped.
-            If CekProduk.Trim <> "" And CKK > 0 And CKK2 > 0 And CekGdgAsl.Trim <> "" And CekGdgTuj.Trim <> "" Then
+            If CekProduk.Trim <> "" And decQty > 0 And decStdQ > 0 And CekGdgAsl.Trim <> "" And CekGdgTuj.Trim <> "" Then
                 ClsFrmPa.iQtySJ = TBoxQtySJ.Value
                 ClsFrmPa.iQtySJ2 = TBoxStdQSJ.Value
                 ClsFrmPa.iGridline = IntGridline
                 boobaru = True
                 ' Because this is an ElseIf, the snTuj branch is only checked when SN is not 0. If
-                ' neither condition holds, TraKodeN1 stays empty and nothing is written.
-                If CekSN3 = 0 Then
-                    TraKodeN1 = "INSERT INTO TemWELTEVIKTremS (KodeCab,UserID,TrNo,Line,KodeProduk,Produk,Ket2,Stok,Gudang,StdQ,GudangTuj,Hpp,Hpp2,IN_OUT,TAG,Ket3) VALUES "
-                    TraKodeN1 = TraKodeN1 & "(@KodeCab,@UserID,@TrNo,@Line,@KodeProduk,@Produk,@Ket2,@Stok,@Gudang,@StdQ,@GudangTuj,@Hpp,@Hpp2,@IN_OUT,@TAG,@Ket3)"
-                    StdQBahan = CKK2
-                    Spembahan = "INSERT INTO WELTEVIKTremS (KodeCab,UserID,StdQ,TrNo,KodeCO,KodeProdukCO,Produk) VALUES (@KodeCab,@UserID,@StdQBahan,@TrNo,@KodeCO,@KodeProdukCO,@Produk)"
-                ElseIf CekSN4 = 1 Then
-                    TraKodeN1 = "INSERT INTO TemWELTEVIKTremS (KodeCab,UserID,KodeProduk,Produk,Ket2,Stok_2,Gudang,StdQ,GudangTuj,Hpp,Hpp2,TAG,Ket3) VALUES (@KodeCab,@UserID,@KodeProduk,@Produk,@Ket2,@Stok,@Gudang,@StdQ,@GudangTuj,@Hpp,@Hpp2,@TAG,@Ket3)"
-                    TraKodeN1 = "START TRANSACTION;" & TraKodeN1 & "; INSERT INTO TemWELTEVIKTremL (TrNo,Line,IN_OUT) VALUES (@TrNo,@Line,@IN_OUT)"
+                ' neither condition holds, SqlBaris stays empty and nothing is written.
+                If shtSN = 0 Then
+                    SqlBaris = "INSERT INTO TemWELTEVIKTremS (KodeCab,UserID,TrNo,Line,KodeProduk,Produk,Ket2,Stok,Gudang,StdQ,GudangTuj,Hpp,Hpp2,IN_OUT,TAG,Ket3) VALUES "
+                    SqlBaris = SqlBaris & "(@KodeCab,@UserID,@TrNo,@Line,@KodeProduk,@Produk,@Ket2,@Stok,@Gudang,@StdQ,@GudangTuj,@Hpp,@Hpp2,@IN_OUT,@TAG,@Ket3)"
+                    StdQBahan = decStdQ
+                    SqlBahan = "INSERT INTO WELTEVIKTremS (KodeCab,UserID,StdQ,TrNo,KodeCO,KodeProdukCO,Produk) VALUES (@KodeCab,@UserID,@StdQBahan,@TrNo,@KodeCO,@KodeProdukCO,@Produk)"
+                ElseIf shtSNTuj = 1 Then
+                    SqlBaris = "INSERT INTO TemWELTEVIKTremS (KodeCab,UserID,KodeProduk,Produk,Ket2,Stok_2,Gudang,StdQ,GudangTuj,Hpp,Hpp2,TAG,Ket3) VALUES (@KodeCab,@UserID,@KodeProduk,@Produk,@Ket2,@Stok,@Gudang,@StdQ,@GudangTuj,@Hpp,@Hpp2,@TAG,@Ket3)"
+                    SqlBaris = "START TRANSACTION;" & SqlBaris & "; INSERT INTO TemWELTEVIKTremL (TrNo,Line,IN_OUT) VALUES (@TrNo,@Line,@IN_OUT)"
                     ' StdQBahan is the StdQ value minus the Hpp cell. For example, StdQ 10 and Hpp
                     ' 2 give 8.
-                    StdQBahan = CKK2 - GridSJ.Rows(intbaris).Cells("Hpp").Value
-                    Spembahan = "INSERT INTO WELTEVIKTremS (KodeCab,UserID,StdQ,TrNo,KodeCO,KodeProdukCO,Produk) VALUES (@KodeCab,@UserID,@StdQBahan,@TrNo,@KodeCO,@KodeProdukCO,@Produk)"
+                    StdQBahan = decStdQ - GridSJ.Rows(intbaris).Cells("Hpp").Value
+                    SqlBahan = "INSERT INTO WELTEVIKTremS (KodeCab,UserID,StdQ,TrNo,KodeCO,KodeProdukCO,Produk) VALUES (@KodeCab,@UserID,@StdQBahan,@TrNo,@KodeCO,@KodeProdukCO,@Produk)"
                 End If
             End If
-            If TraKodeN1 <> "" Then
+            If SqlBaris <> "" Then
                 koneksi = ClsFrmDCbM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Try
                     koneksi.Open()
                     ' Both insert texts are joined with ";" and sent as one command, so every
                     ' statement shares the parameter set bound below.
-                    cmd = New MySqlCommand(TraKodeN1 & ";" & Spembahan & "; COMMIT", koneksi)
+                    cmd = New MySqlCommand(SqlBaris & ";" & SqlBahan & "; COMMIT", koneksi)
                     cmd.Parameters.AddWithValue("@KodeCab", KodeCabang)
                     cmd.Parameters.AddWithValue("@UserID", Ps_ID)
                     cmd.Parameters.AddWithValue("@TrNo", ClsFrmPa.iNoTrans)
@@ -137,36 +137,36 @@ Partial Public Class FrmSJSet
                     cmd.Parameters.AddWithValue("@Ket2", CekSKU)
                     ' The Stok column (Stok_2 in the snTuj insert) is filled from the Qty cell,
                     ' not from the Stok cell.
-                    cmd.Parameters.AddWithValue("@Stok", CKK)
+                    cmd.Parameters.AddWithValue("@Stok", decQty)
                     cmd.Parameters.AddWithValue("@Gudang", CekGdgAsl)
-                    cmd.Parameters.AddWithValue("@StdQ", CKK2)
+                    cmd.Parameters.AddWithValue("@StdQ", decStdQ)
                     cmd.Parameters.AddWithValue("@GudangTuj", CekGdgTuj)
                     cmd.Parameters.AddWithValue("@Hpp", Hpp)
                     cmd.Parameters.AddWithValue("@Hpp2", Hpp2)
-                    cmd.Parameters.AddWithValue("@IN_OUT", CekSN34)
+                    cmd.Parameters.AddWithValue("@IN_OUT", shtInOut)
                     cmd.Parameters.AddWithValue("@TAG", GridSJ.Rows(intbaris).Cells("TAG").Value)
                     cmd.Parameters.AddWithValue("@Ket3", GridSJ.Rows(intbaris).Cells("JnsStok").Text)
                     cmd.Parameters.AddWithValue("@StdQBahan", StdQBahan)
                     cmd.Parameters.AddWithValue("@KodeCO", TBoxCO.Text)
                     cmd.Parameters.AddWithValue("@KodeProdukCO", TBoxProduk.Text)
                     Dim reader As Integer = cmd.ExecuteNonQuery()
-                    ' bolok becomes True only when ExecuteNonQuery returns without an exception. A
+                    ' bSukses becomes True only when ExecuteNonQuery returns without an exception. A
                     ' failed insert leaves it False, so stock levels and the grid row are not
                     ' touched.
-                    bolok = True
+                    bSukses = True
                 Catch ex As Exception
                     Dim dr As DialogResult = MessageBox.Show("Error : " & ex.Message)
                 End Try
                 ' Close sits after the Try, so it runs whether the insert succeeded or failed.
                 koneksi.Close()
             End If
-            If TraKodeN1 <> "" And bolok Then
+            If SqlBaris <> "" And bSukses Then
                 ' When SN is 0, stock is changed by minus Qty. When snTuj is 1, StokUpd runs twice,
                 ' first with plus Qty for the destination warehouse and serial, and then with
                 ' minus Qty for the source warehouse and serial.
-                If CekSN3 = 0 Then
+                If shtSN = 0 Then
                     ClsTra.StokUpd(ClsFrmPa.iNoTrans, GridSJ.Rows(intbaris).Cells("KodeProduk").Text, GridSJ.Rows(intbaris).Cells("JnsStok").Text, GridSJ.Rows(intbaris).Cells("Gdg").Text, GridSJ.Rows(intbaris).Cells("SN").Text, GridSJ.Rows(intbaris).Cells("Qty").Value, -GridSJ.Rows(intbaris).Cells("Qty").Value)
-                ElseIf CekSN4 = 1 Then
+                ElseIf shtSNTuj = 1 Then
                     ClsTra.StokUpd(ClsFrmPa.iNoTrans, GridSJ.Rows(intbaris).Cells("KodeProduk").Text, GridSJ.Rows(intbaris).Cells("JnsStok").Text, GridSJ.Rows(intbaris).Cells("GdgTuj").Text, GridSJ.Rows(intbaris).Cells("snTuj").Text, GridSJ.Rows(intbaris).Cells("Qty").Value, GridSJ.Rows(intbaris).Cells("Qty").Value)
                     ClsTra.StokUpd(ClsFrmPa.iNoTrans, GridSJ.Rows(intbaris).Cells("KodeProduk").Text, GridSJ.Rows(intbaris).Cells("JnsStok").Text, GridSJ.Rows(intbaris).Cells("Gdg").Text, GridSJ.Rows(intbaris).Cells("SN").Text, GridSJ.Rows(intbaris).Cells("Qty").Value, -GridSJ.Rows(intbaris).Cells("Qty").Value)
                 End If
