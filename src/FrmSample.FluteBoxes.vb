@@ -15,12 +15,12 @@ Partial Public Class FrmSample
     ''' boxes. The handlers compare it with 0 for unchecked and 1 for checked, so any other stored
     ''' value makes either box state count as a change.
     ''' </summary>
-    Private MintITEMCODEX1 As Integer
-    Private MintITEMCODEX2 As Integer
-    Private MintITEMCODEX3 As Integer
-    Private MintITEMCODEX4 As Integer
-    Private MintITEMCODEX5 As Integer
-    Private MintITEMCODEX6 As Integer
+    Private MintFlute1 As Integer
+    Private MintFlute2 As Integer
+    Private MintFlute3 As Integer
+    Private MintFlute4 As Integer
+    Private MintFlute5 As Integer
+    Private MintFlute6 As Integer
     ' The code a user or group must hold to save, and the command meaning no data loaded.
     Private gstrCD As String = "", mNoDataCheck As String = ""
 
@@ -36,14 +36,14 @@ Partial Public Class FrmSample
             Case Else
                 ' Map the box state onto the 0/1 encoding of the loaded record so the two can be
                 ' compared.
-                Dim intItemCode As Integer
-                intItemCode = 0
+                Dim intCek As Integer
+                intCek = 0
                 If ChkBoxFlute1.Checked Then
-                    intItemCode = 1
+                    intCek = 1
                 End If
                 ' Nothing here ever disables Save. Once it is enabled, turning the box back to its
                 ' loaded state leaves Save enabled.
-                If intItemCode <> MintITEMCODEX1 Then
+                If intCek <> MintFlute1 Then
                     ' Add mode tests the group code alone. Edit mode tests the user code and the
                     ' current command instead.
                     If MblnAddState Then
@@ -68,12 +68,12 @@ Partial Public Class FrmSample
     ''' permission rules change.
     ''' </summary>
     Private Sub ChkBoxFlute1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBoxFlute1.Click
-        Dim intItemCode As Integer
-        intItemCode = 0
+        Dim intCek As Integer
+        intCek = 0
         If ChkBoxFlute1.Checked Then
-            intItemCode = 1
+            intCek = 1
         End If
-        If intItemCode <> MintITEMCODEX1 Then
+        If intCek <> MintFlute1 Then
             If MblnAddState Then
                 If Ps_ID10 = gstrCD Then
                     TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -91,12 +91,12 @@ Partial Public Class FrmSample
             Case Keys.Enter
                 Call ChkBoxFlute3.Focus()
             Case Else
-                Dim intItemCode As Integer
-                intItemCode = 0
+                Dim intCek As Integer
+                intCek = 0
                 If ChkBoxFlute2.Checked Then
-                    intItemCode = 1
+                    intCek = 1
                 End If
-                If intItemCode <> MintITEMCODEX2 Then
+                If intCek <> MintFlute2 Then
                     If MblnAddState Then
                         If Ps_ID10 = gstrCD Then
                             TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -111,12 +111,12 @@ Partial Public Class FrmSample
     End Sub
 
     Private Sub ChkBoxFlute2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBoxFlute2.Click
-        Dim intItemCode As Integer
-        intItemCode = 0
+        Dim intCek As Integer
+        intCek = 0
         If ChkBoxFlute2.Checked Then
-            intItemCode = 1
+            intCek = 1
         End If
-        If intItemCode <> MintITEMCODEX2 Then
+        If intCek <> MintFlute2 Then
             If MblnAddState Then
                 If Ps_ID10 = gstrCD Then
                     TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -134,12 +134,12 @@ Partial Public Class FrmSample
             Case Keys.Enter
                 Call ChkBoxFlute4.Focus()
             Case Else
-                Dim intItemCode As Integer
-                intItemCode = 0
+                Dim intCek As Integer
+                intCek = 0
                 If ChkBoxFlute3.Checked Then
-                    intItemCode = 1
+                    intCek = 1
                 End If
-                If intItemCode <> MintITEMCODEX3 Then
+                If intCek <> MintFlute3 Then
                     If MblnAddState Then
                         If Ps_ID10 = gstrCD Then
                             TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -154,12 +154,12 @@ Partial Public Class FrmSample
     End Sub
 
     Private Sub ChkBoxFlute3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBoxFlute3.Click
-        Dim intItemCode As Integer
-        intItemCode = 0
+        Dim intCek As Integer
+        intCek = 0
         If ChkBoxFlute3.Checked Then
-            intItemCode = 1
+            intCek = 1
         End If
-        If intItemCode <> MintITEMCODEX3 Then
+        If intCek <> MintFlute3 Then
             If MblnAddState Then
                 If Ps_ID10 = gstrCD Then
                     TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -177,12 +177,12 @@ Partial Public Class FrmSample
             Case Keys.Enter
                 Call ChkBoxFlute5.Focus()
             Case Else
-                Dim intItemCode As Integer
-                intItemCode = 0
+                Dim intCek As Integer
+                intCek = 0
                 If ChkBoxFlute4.Checked Then
-                    intItemCode = 1
+                    intCek = 1
                 End If
-                If intItemCode <> MintITEMCODEX4 Then
+                If intCek <> MintFlute4 Then
                     If MblnAddState Then
                         If Ps_ID10 = gstrCD Then
                             TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -197,12 +197,12 @@ Partial Public Class FrmSample
     End Sub
 
     Private Sub ChkBoxFlute4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBoxFlute4.Click
-        Dim intItemCode As Integer
-        intItemCode = 0
+        Dim intCek As Integer
+        intCek = 0
         If ChkBoxFlute4.Checked Then
-            intItemCode = 1
+            intCek = 1
         End If
-        If intItemCode <> MintITEMCODEX4 Then
+        If intCek <> MintFlute4 Then
             If MblnAddState Then
                 If Ps_ID10 = gstrCD Then
                     TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -220,12 +220,12 @@ Partial Public Class FrmSample
             Case Keys.Enter
                 Call ChkBoxFlute6.Focus()
             Case Else
-                Dim intItemCode As Integer
-                intItemCode = 0
+                Dim intCek As Integer
+                intCek = 0
                 If ChkBoxFlute5.Checked Then
-                    intItemCode = 1
+                    intCek = 1
                 End If
-                If intItemCode <> MintITEMCODEX5 Then
+                If intCek <> MintFlute5 Then
                     If MblnAddState Then
                         If Ps_ID10 = gstrCD Then
                             TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -240,12 +240,12 @@ Partial Public Class FrmSample
     End Sub
 
     Private Sub ChkBoxFlute5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBoxFlute5.Click
-        Dim intItemCode As Integer
-        intItemCode = 0
+        Dim intCek As Integer
+        intCek = 0
         If ChkBoxFlute5.Checked Then
-            intItemCode = 1
+            intCek = 1
         End If
-        If intItemCode <> MintITEMCODEX5 Then
+        If intCek <> MintFlute5 Then
             If MblnAddState Then
                 If Ps_ID10 = gstrCD Then
                     TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -264,12 +264,12 @@ Partial Public Class FrmSample
                 ' The last flute box hands focus to ChkBoxJ1, ending the chain.
                 Call ChkBoxJ1.Focus()
             Case Else
-                Dim intItemCode As Integer
-                intItemCode = 0
+                Dim intCek As Integer
+                intCek = 0
                 If ChkBoxFlute6.Checked Then
-                    intItemCode = 1
+                    intCek = 1
                 End If
-                If intItemCode <> MintITEMCODEX6 Then
+                If intCek <> MintFlute6 Then
                     If MblnAddState Then
                         If Ps_ID10 = gstrCD Then
                             TBarMgr.Tools("PO").SharedProps.Enabled = True
