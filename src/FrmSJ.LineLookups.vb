@@ -15,7 +15,7 @@ Partial Public Class FrmSJ
     Dim DTGdg As New System.Data.DataTable
     Dim kd_pel As String
 #Region "Area Event Grid"
-    Private Sub GridSJ_CellChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles CMnProduk.Opening
+    Private Sub CMnProduk_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles CMnProduk.Opening
         Try
             ' Branches go by column position, so reordering the grid columns changes which lookup
             ' runs.
