@@ -32,7 +32,7 @@ Partial Public Class FrmSJSet
             SendKeys.Send("{F4}")
         End If
     End Sub
-    Private Sub GridSJ_BeforeEnterEditMode(sender As Object, e As CancelEventArgs) Handles CMnProduk.Opening
+    Private Sub CMnProduk_Opening(sender As Object, e As CancelEventArgs) Handles CMnProduk.Opening
         Try
             Dim P As Integer = GridSJ.ActiveCell.Column.Index
             Select Case P
