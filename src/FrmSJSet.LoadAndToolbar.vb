@@ -11,11 +11,11 @@ Partial Public Class FrmSJSet
         TBoxQtySJ.Focus()
     End Sub
 
-    Private Sub FrmSJSet_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmSJSet_ActivatedRights(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ClsUser.F_frmrights(Ps_Group, Me.Name)
     End Sub
     Private Sub FrmSJSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Rights are applied on Load and again on every GotFocus.
+        ' Rights are applied on Load and again on every activation.
         ClsUser.F_frmrights(Ps_Group, Me.Name)
         Dim UnitNama, UnitSymbol As New DataColumn
         Dim UnitId As New DataColumn
