@@ -74,7 +74,7 @@ Partial Public Class FrmSample
 
 #Region "Form Load"
 
-    Private Sub FrmMasterM_Load(ByVal sender As Object, _
+    Private Sub FrmSample_Load(ByVal sender As Object, _
     ByVal e As System.EventArgs) Handles MyBase.Load
 
         UserMgr.F_frmrights(Ps_ID10, "tambahan")
@@ -205,7 +205,7 @@ Partial Public Class FrmSample
 
 #Region "Toolbar Event"
 
-    Private Sub TBtnR_ToolClick(ByVal sender As System.Object, _
+    Private Sub TBarMgr_ToolClick(ByVal sender As System.Object, _
                                 ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) _
                                 Handles TBarMgr.ToolClick
 
