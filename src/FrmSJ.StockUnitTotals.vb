@@ -10,8 +10,8 @@ Partial Public Class FrmSJ
     Dim myTB1 As DataTable = NewTable("Unit1", "Unit2")
     Dim StrPpn As String
     Dim DiskonPot As Decimal
-    Dim StrStok As Decimal
-    Dim DiskonPot2 As Decimal
+    Dim DiskonNominal As Decimal
+    Dim TotalJual As Decimal
 
     ''' <summary>
     ''' Caps the active row's Qty1 at the stock returned by F_stok and tells the user the available
@@ -106,24 +106,24 @@ Partial Public Class FrmSJ
         End Try
         Dim row As UltraGridRow
         ' Reset before summing so repeated calls do not accumulate.
-        DiskonPot2 = 0
+        TotalJual = 0
         For Each row In GridSJ.Rows
             If row.Cells("Sub2").Value <> "" Then
                 Dim tmp As Decimal = 0
                 tmp = row.Cells("Harga").Value * row.Cells("Qty1").Value
                 If row.Cells("DiskonPersen").Value > 0 Then
                     ' For example, Harga 50, Qty1 4 and 10% give 200 - 20 = 180.
-                    DiskonPot2 += tmp - (tmp * (row.Cells("DiskonPersen").Value / 100))
+                    TotalJual += tmp - (tmp * (row.Cells("DiskonPersen").Value / 100))
                 Else
-                    DiskonPot2 += tmp
+                    TotalJual += tmp
                 End If
             End If
         Next
         ' A total of zero skips the overall discount and tax.
-        If DiskonPot2 > 0 Then
+        If TotalJual > 0 Then
             If DiskonPot > 0 Then
-                StrStok = DiskonPot2 * (DiskonPot / 100)
-                DiskonPot2 -= StrStok
+                DiskonNominal = TotalJual * (DiskonPot / 100)
+                TotalJual -= DiskonNominal
             End If
             ' Only "I" adds tax. Any other value leaves the total untaxed.
             Select Case StrPpn
@@ -133,9 +133,9 @@ Partial Public Class FrmSJ
                     ' picks the rate. 1,000 becomes 1,120 or 1,100.
                     Select Case dt.ToString("yyyy-MM-dd")
                         Case Is >= "2022-02-16"
-                            DiskonPot2 *= 1.12
+                            TotalJual *= 1.12
                         Case Else
-                            DiskonPot2 *= 1.1
+                            TotalJual *= 1.1
                     End Select
             End Select
         End If
