@@ -26,7 +26,7 @@ Partial Public Class FrmSJ
                     TBoxNo.Focus()
                     Exit Sub
                 End If
-            ElseIf Ps_ap11 = 1 And Ubah = True Then
+            ElseIf Ps_ap11 = Cons.constYes And Ubah = True Then
                 TBarMgr.Tools("NEW").SharedProps.Enabled = False
             End If
             DtpTgl.Focus()
@@ -52,7 +52,7 @@ Partial Public Class FrmSJ
                     ' set, level 1 loses cancel; otherwise group 1 loses it unless KodeStat is
                     ' "ADM". These handlers only ever disable the button.
                     If Ubah = True Then
-                        If Ps_ap11 = 1 Then
+                        If Ps_ap11 = Cons.constYes Then
                             TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     Else
@@ -78,7 +78,7 @@ Partial Public Class FrmSJ
                     TBoxCO.Focus()
                     Exit Sub
                 End If
-            ElseIf Ps_ap11 = 1 And Ubah = True Then
+            ElseIf Ps_ap11 = Cons.constYes And Ubah = True Then
                 TBarMgr.Tools("NEW").SharedProps.Enabled = False
             End If
             TBoxPlat.Focus()
@@ -99,7 +99,7 @@ Partial Public Class FrmSJ
                 ' PlatLama is the plate value that edits are measured against.
                 If Not (TBoxPlat.Text = PlatLama) Then
                     If Ubah = True Then
-                        If Ps_ap11 = 1 Then
+                        If Ps_ap11 = Cons.constYes Then
                             TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     Else
@@ -117,7 +117,7 @@ Partial Public Class FrmSJ
             ' as a change from AddrLama.
             If CboAddr.Text <> AddrLama Then
                 If Ubah = True Then
-                    If Ps_ap11 = 1 Then
+                    If Ps_ap11 = Cons.constYes Then
                         TBarMgr.Tools("NEW").SharedProps.Enabled = False
                     End If
                 Else
@@ -138,7 +138,7 @@ Partial Public Class FrmSJ
             Case Else
                 If CboAddr.Text <> AddrLama Then
                     If Ubah = True Then
-                        If Ps_ap11 = 1 Then
+                        If Ps_ap11 = Cons.constYes Then
                             TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     Else
@@ -172,7 +172,7 @@ Partial Public Class FrmSJ
             Case Else
                 If TBoxKet.Text <> KetLama Then
                     If Ubah = True Then
-                        If Ps_ap11 = 1 Then
+                        If Ps_ap11 = Cons.constYes Then
                             TBarMgr.Tools("NEW").SharedProps.Enabled = False
                         End If
                     Else
