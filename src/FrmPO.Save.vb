@@ -12,10 +12,10 @@ Partial Public Class FrmPO
 
     ' The save's statement text, command and connection; the new-order flag, the number kept and
     ' the F_Generate argument; and the values of the order as loaded (compared to find changes).
-    Dim c2410580ef1b5b08058a1f803172b0b89 As String = ""
-    Dim c6ba953b7d424d84a9918b843fdc87fa7 As MySqlCommand
-    Dim c843c693983e78a2e1683c91941889327 As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-    Dim cfdd4d8c179e2625484d75852d5fab24e As Boolean = True
+    Dim TeksSql As String = ""
+    Dim KmdSql As MySqlCommand
+    Dim KoneksiDb As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+    Dim Baru As Boolean = True
     Dim c80b3bcb01f5bf9074d64b09b2e56c855 As String = "", c51eff789f50d2bf9ca9657579d1fbe95 As String = ""
     Dim c5000b9a4bbd635ed57dd2810790373b0, c00d79e08cb332ed687053cfe51b21c55 As Date
     Dim c8476d1f822340aa40a11365755b93d66, cbab19dd694f69e1673cfcfcdbfa5b7af, cc43ad2f8d6b07ffffc78fb71c289b968, cda4cfd130b032b8849ab12f24a54f1d4, cd9e1845afafe038f00bb49a8f31bff5b, cb5b8c9cc8b6e8504b39481e6f5869272 As String
@@ -52,10 +52,10 @@ Partial Public Class FrmPO
             ErrProv.SetError(CEdtBayar, "TOTAL yang akan dibayarkan belum diisi")
             adaError = True
         End If
-        ' When cfdd4d8c179e2625484d75852d5fab24e is not set, the number in TBoxNo must still equal
+        ' When Baru is not set, the number in TBoxNo must still equal
         ' the stored c80b3bcb01f5bf9074d64b09b2e56c855. If it differs, the date control is
         ' flagged.
-        If Not cfdd4d8c179e2625484d75852d5fab24e And TBoxNo.Text.Trim <> c80b3bcb01f5bf9074d64b09b2e56c855.Trim Then
+        If Not Baru And TBoxNo.Text.Trim <> c80b3bcb01f5bf9074d64b09b2e56c855.Trim Then
             ErrProv.SetError(DtpTgl, "Cek tgl transaksi")
             adaError = True
         End If
@@ -87,9 +87,9 @@ Partial Public Class FrmPO
         ' This block runs when adaError is False, or whenever mode is "Revisi". In revision mode,
         ' the errors flagged above do not stop it.
         If Not (adaError And mode <> "Revisi") Then 'jika tidak ada error aka siap disimpan
-            ' c2410580ef1b5b08058a1f803172b0b89 is reused as the text of every statement below, so
+            ' TeksSql is reused as the text of every statement below, so
             ' it is emptied before each use.
-            c2410580ef1b5b08058a1f803172b0b89 = ""
+            TeksSql = ""
             Dim tglPO As String = DtpTgl.Value.ToString("yyyy-MM-dd")
             Dim tglDel As String = DtpDel.Value.ToString("yyyy-MM-dd")
             ' The due date defaults to the order date. It moves only when a positive term is given
@@ -144,13 +144,13 @@ Partial Public Class FrmPO
             Try
                 ' The statements below are not wrapped in one transaction. Each ExecuteNonQuery
                 ' stands on its own.
-                c843c693983e78a2e1683c91941889327.Open()
+                KoneksiDb.Open()
 
                 Dim [noT] As Integer
-                ' With cfdd4d8c179e2625484d75852d5fab24e set, a new number comes from F_Generate,
+                ' With Baru set, a new number comes from F_Generate,
                 ' and 0 means no sequence is set up. Otherwise TBoxNo must parse as an integer. If
                 ' it does not, the exception is caught below.
-                If cfdd4d8c179e2625484d75852d5fab24e Then
+                If Baru Then
                     [noT] = cc.F_Generate(Ps_comID, c51eff789f50d2bf9ca9657579d1fbe95)
                     If [noT] = 0 Then
                         MessageBox.Show("Tentukan nomor urut pada prosedur")
@@ -159,167 +159,167 @@ Partial Public Class FrmPO
                 Else
                     [noT] = Integer.Parse(TBoxNo.Text)
                 End If
-                c2410580ef1b5b08058a1f803172b0b89 = ""
+                TeksSql = ""
                 ' A revision only copies the current header and lines into po_h and po_order_h.
                 ' Nothing else is written in this branch. The column layouts must match the source
                 ' tables because of select *.
                 If mode = "Revisi" Then
-                    c2410580ef1b5b08058a1f803172b0b89 = "insert into po_h select * from po where comp_cd=@kc and po_no=@no"
-                    c6ba953b7d424d84a9918b843fdc87fa7 = New MySql.Data.MySqlClient.MySqlCommand(c2410580ef1b5b08058a1f803172b0b89, c843c693983e78a2e1683c91941889327)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Ps_comID)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@no", [noT].ToString())
-                    Dim jmlHeader As Integer = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteNonQuery
+                    TeksSql = "insert into po_h select * from po where comp_cd=@kc and po_no=@no"
+                    KmdSql = New MySql.Data.MySqlClient.MySqlCommand(TeksSql, KoneksiDb)
+                    KmdSql.Parameters.AddWithValue("@kc", Ps_comID)
+                    KmdSql.Parameters.AddWithValue("@no", [noT].ToString())
+                    Dim jmlHeader As Integer = KmdSql.ExecuteNonQuery
 
-                    c2410580ef1b5b08058a1f803172b0b89 = "insert into po_order_h select * from po_order where comp_cd=@kc and po_no=@no"
-                    c6ba953b7d424d84a9918b843fdc87fa7 = New MySql.Data.MySqlClient.MySqlCommand(c2410580ef1b5b08058a1f803172b0b89, c843c693983e78a2e1683c91941889327)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Ps_comID)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@no", [noT].ToString())
-                    Dim jmlDetailLama As Integer = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteNonQuery
+                    TeksSql = "insert into po_order_h select * from po_order where comp_cd=@kc and po_no=@no"
+                    KmdSql = New MySql.Data.MySqlClient.MySqlCommand(TeksSql, KoneksiDb)
+                    KmdSql.Parameters.AddWithValue("@kc", Ps_comID)
+                    KmdSql.Parameters.AddWithValue("@no", [noT].ToString())
+                    Dim jmlDetailLama As Integer = KmdSql.ExecuteNonQuery
                 Else
-                    c2410580ef1b5b08058a1f803172b0b89 = ""
+                    TeksSql = ""
                     ' @ks, @kg, @kc and @no are shared by both the insert and the update text.
                     ' Other parameters are added only when their column is written.
-                    c6ba953b7d424d84a9918b843fdc87fa7 = New MySql.Data.MySqlClient.MySqlCommand("", c843c693983e78a2e1683c91941889327)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ks", KodeCabang)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kg", KG)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Ps_comID)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@no", [noT].ToString())
-                    If cfdd4d8c179e2625484d75852d5fab24e Then
-                        c2410580ef1b5b08058a1f803172b0b89 = "insert into po(cab_cd,gdg_cd,comp_cd,po_no,po_dt,ref_lpb,sup_kd,po_to_lokasi,po_ket,po_del_dt,po_tempo_dt,po_pay_by,jns_trn,po_tempo,po_disc,po_disc_amount,po_pay_total) values"
-                        c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "(@ks,@kg,@kc,@no,@tgl,@ref,@sup,@lokasi,@ket,@del,@tempo,@payby,@jns,@lama,@disc,@disca,@bayar)"
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@tgl", tglPO)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ref", TBoxSPK.Text)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@sup", kdSup)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@lokasi", kdLokasi)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ket", TBoxKet.Text)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@del", tglDel)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@tempo", tglTempo)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@payby", payBy)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@jns", CBoJenis.Text)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@lama", lama)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@disc", disc)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@disca", discA)
-                        c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@bayar", bayar)
+                    KmdSql = New MySql.Data.MySqlClient.MySqlCommand("", KoneksiDb)
+                    KmdSql.Parameters.AddWithValue("@ks", KodeCabang)
+                    KmdSql.Parameters.AddWithValue("@kg", KG)
+                    KmdSql.Parameters.AddWithValue("@kc", Ps_comID)
+                    KmdSql.Parameters.AddWithValue("@no", [noT].ToString())
+                    If Baru Then
+                        TeksSql = "insert into po(cab_cd,gdg_cd,comp_cd,po_no,po_dt,ref_lpb,sup_kd,po_to_lokasi,po_ket,po_del_dt,po_tempo_dt,po_pay_by,jns_trn,po_tempo,po_disc,po_disc_amount,po_pay_total) values"
+                        TeksSql = TeksSql & "(@ks,@kg,@kc,@no,@tgl,@ref,@sup,@lokasi,@ket,@del,@tempo,@payby,@jns,@lama,@disc,@disca,@bayar)"
+                        KmdSql.Parameters.AddWithValue("@tgl", tglPO)
+                        KmdSql.Parameters.AddWithValue("@ref", TBoxSPK.Text)
+                        KmdSql.Parameters.AddWithValue("@sup", kdSup)
+                        KmdSql.Parameters.AddWithValue("@lokasi", kdLokasi)
+                        KmdSql.Parameters.AddWithValue("@ket", TBoxKet.Text)
+                        KmdSql.Parameters.AddWithValue("@del", tglDel)
+                        KmdSql.Parameters.AddWithValue("@tempo", tglTempo)
+                        KmdSql.Parameters.AddWithValue("@payby", payBy)
+                        KmdSql.Parameters.AddWithValue("@jns", CBoJenis.Text)
+                        KmdSql.Parameters.AddWithValue("@lama", lama)
+                        KmdSql.Parameters.AddWithValue("@disc", disc)
+                        KmdSql.Parameters.AddWithValue("@disca", discA)
+                        KmdSql.Parameters.AddWithValue("@bayar", bayar)
                     Else
                         ' Each field goes into the SET list only when it differs from the value
                         ' held for the loaded order. Its parameter is added in the same step, so
                         ' text and parameters stay in step.
                         If DtpTgl.Value.ToString("yyyy-MM-dd") <> c5000b9a4bbd635ed57dd2810790373b0.ToString("yyyy-MM-dd") Then
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "po_dt=@tgl"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "po_dt=@tgl"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_dt=@tgl"
+                                TeksSql = TeksSql & "," & "po_dt=@tgl"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@tgl", tglPO)
+                            KmdSql.Parameters.AddWithValue("@tgl", tglPO)
                         End If
                         If kdSup <> c8476d1f822340aa40a11365755b93d66 Then
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "sup_kd=@sup"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "sup_kd=@sup"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "sup_kd=@sup"
+                                TeksSql = TeksSql & "," & "sup_kd=@sup"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@sup", kdSup)
+                            KmdSql.Parameters.AddWithValue("@sup", kdSup)
                         End If
                         If TBoxSPK.Text <> cbab19dd694f69e1673cfcfcdbfa5b7af Then
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "ref_lpb=@ref"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "ref_lpb=@ref"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "ref_lpb=@ref"
+                                TeksSql = TeksSql & "," & "ref_lpb=@ref"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ref", TBoxSPK.Text)
+                            KmdSql.Parameters.AddWithValue("@ref", TBoxSPK.Text)
                         End If
                         If CBoAddr.Text <> cc43ad2f8d6b07ffffc78fb71c289b968 Then
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "po_to_lokasi=@lokasi"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "po_to_lokasi=@lokasi"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_to_lokasi=@lokasi"
+                                TeksSql = TeksSql & "," & "po_to_lokasi=@lokasi"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@lokasi", kdLokasi)
+                            KmdSql.Parameters.AddWithValue("@lokasi", kdLokasi)
                         End If
                         If TBoxKet.Text <> cda4cfd130b032b8849ab12f24a54f1d4 Then
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "po_ket=@ket"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "po_ket=@ket"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_ket=@ket"
+                                TeksSql = TeksSql & "," & "po_ket=@ket"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ket", TBoxKet.Text)
+                            KmdSql.Parameters.AddWithValue("@ket", TBoxKet.Text)
                         End If
                         If payBy <> cd9e1845afafe038f00bb49a8f31bff5b Then
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "po_pay_by=@payby"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "po_pay_by=@payby"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_pay_by=@payby"
+                                TeksSql = TeksSql & "," & "po_pay_by=@payby"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@payby", payBy)
+                            KmdSql.Parameters.AddWithValue("@payby", payBy)
                         End If
                         If DtpDel.Value.ToString("yyyy-MM-dd") <> c00d79e08cb332ed687053cfe51b21c55.ToString("yyyy-MM-dd") Then
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "po_del_dt=@del"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "po_del_dt=@del"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_del_dt=@del"
+                                TeksSql = TeksSql & "," & "po_del_dt=@del"
                             End If
                             ' The list is already non-empty here, so the leading comma is always
                             ' valid. po_tempo_dt is written only together with po_del_dt.
-                            c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_tempo_dt=@tempo"
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@del", tglDel)
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@tempo", tglTempo)
+                            TeksSql = TeksSql & "," & "po_tempo_dt=@tempo"
+                            KmdSql.Parameters.AddWithValue("@del", tglDel)
+                            KmdSql.Parameters.AddWithValue("@tempo", tglTempo)
                         End If
 
                         If lama <> c25a4ce3b3a1e73838cc7cf4304940d5d Then
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "po_tempo=@lama"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "po_tempo=@lama"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_tempo=@lama"
+                                TeksSql = TeksSql & "," & "po_tempo=@lama"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@lama", lama)
+                            KmdSql.Parameters.AddWithValue("@lama", lama)
                         End If
 
                         If CBoJenis.Text <> cb5b8c9cc8b6e8504b39481e6f5869272 Then 'jika ada perubahan
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "jns_trn=@jns"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "jns_trn=@jns"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "jns_trn=@jns"
+                                TeksSql = TeksSql & "," & "jns_trn=@jns"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@jns", CBoJenis.Text)
+                            KmdSql.Parameters.AddWithValue("@jns", CBoJenis.Text)
                         End If
                         If CEdtDisc.Value <> ca0a43ecb63d36944fd8289d982c7326a Then 'jika ada perubahan
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "po_disc=@disc"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "po_disc=@disc"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_disc=@disc"
+                                TeksSql = TeksSql & "," & "po_disc=@disc"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@disc", CEdtDisc.Value)
+                            KmdSql.Parameters.AddWithValue("@disc", CEdtDisc.Value)
                         End If
                         If CEdtDiscA.Value <> c26e017240ebc9df52138190350e63f7a Then 'jika ada perubahan
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "po_disc_amount=@disca"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "po_disc_amount=@disca"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_disc_amount=@disca"
+                                TeksSql = TeksSql & "," & "po_disc_amount=@disca"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@disca", CEdtDiscA.Value)
+                            KmdSql.Parameters.AddWithValue("@disca", CEdtDiscA.Value)
                         End If
                         If bayar <> c51ab248b72eb589ee846505f485f1abe Then 'jika ada perubahan
-                            If c2410580ef1b5b08058a1f803172b0b89.Trim = "" Then
-                                c2410580ef1b5b08058a1f803172b0b89 = "po_pay_total=@bayar"
+                            If TeksSql.Trim = "" Then
+                                TeksSql = "po_pay_total=@bayar"
                             Else
-                                c2410580ef1b5b08058a1f803172b0b89 = c2410580ef1b5b08058a1f803172b0b89 & "," & "po_pay_total=@bayar"
+                                TeksSql = TeksSql & "," & "po_pay_total=@bayar"
                             End If
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@bayar", bayar)
+                            KmdSql.Parameters.AddWithValue("@bayar", bayar)
                         End If
 
                         ' With no changed field the text stays empty, and no header statement
                         ' runs. When anything changed, cab_cd and gdg_cd are always rewritten too.
-                        If c2410580ef1b5b08058a1f803172b0b89.Trim <> "" Then
-                            c2410580ef1b5b08058a1f803172b0b89 = " set cab_cd=@ks,gdg_cd=@kg," & c2410580ef1b5b08058a1f803172b0b89
-                            c2410580ef1b5b08058a1f803172b0b89 = "update po" & c2410580ef1b5b08058a1f803172b0b89 & " where comp_cd=@kc and po_no=@no"
+                        If TeksSql.Trim <> "" Then
+                            TeksSql = " set cab_cd=@ks,gdg_cd=@kg," & TeksSql
+                            TeksSql = "update po" & TeksSql & " where comp_cd=@kc and po_no=@no"
                         End If
                     End If
                     ' On the insert path the text is always set. On the update path it is empty
                     ' when nothing changed.
-                    If c2410580ef1b5b08058a1f803172b0b89 <> "" Then
+                    If TeksSql <> "" Then
 
-                        c6ba953b7d424d84a9918b843fdc87fa7.CommandText = c2410580ef1b5b08058a1f803172b0b89
-                        Dim jmlHeader As Integer = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteNonQuery
+                        KmdSql.CommandText = TeksSql
+                        Dim jmlHeader As Integer = KmdSql.ExecuteNonQuery
                     End If
 
                     Dim sqlInsert As String = ""
@@ -327,11 +327,11 @@ Partial Public Class FrmPO
                     Dim nBaris As Integer = 0
                     ' All line statements share one command. The suffix keeps parameter names
                     ' apart, so the third kept row uses @prd2, @qty2 and so on.
-                    c6ba953b7d424d84a9918b843fdc87fa7 = New MySql.Data.MySqlClient.MySqlCommand("", c843c693983e78a2e1683c91941889327)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@ks", KodeCabang)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kg", KG)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@kc", Ps_comID)
-                    c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@no", [noT].ToString())
+                    KmdSql = New MySql.Data.MySqlClient.MySqlCommand("", KoneksiDb)
+                    KmdSql.Parameters.AddWithValue("@ks", KodeCabang)
+                    KmdSql.Parameters.AddWithValue("@kg", KG)
+                    KmdSql.Parameters.AddWithValue("@kc", Ps_comID)
+                    KmdSql.Parameters.AddWithValue("@no", [noT].ToString())
                     For Each baris As UltraGridRow In GrdPO.Rows
                         ' CDec and CShort throw on empty cells. The exception is caught below and
                         ' reported as a save error.
@@ -347,16 +347,16 @@ Partial Public Class FrmPO
                         ' Rows with a blank code, quantity of zero or less, or price of zero or
                         ' less are skipped. They use no suffix, so suffixes stay consecutive.
                         If kdProduk.Trim <> "" And qty > 0 And harga > 0 Then
-                            c2410580ef1b5b08058a1f803172b0b89 = ""
+                            TeksSql = ""
                             Dim sfx As String = nBaris.ToString()
                             nBaris += 1
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@prd" & sfx, kdProduk)
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@qty" & sfx, qty)
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@sat" & sfx, satuan)
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@hrg" & sfx, harga)
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@dsc" & sfx, discItem)
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@tot" & sfx, total)
-                            c6ba953b7d424d84a9918b843fdc87fa7.Parameters.AddWithValue("@urut" & sfx, noUrut)
+                            KmdSql.Parameters.AddWithValue("@prd" & sfx, kdProduk)
+                            KmdSql.Parameters.AddWithValue("@qty" & sfx, qty)
+                            KmdSql.Parameters.AddWithValue("@sat" & sfx, satuan)
+                            KmdSql.Parameters.AddWithValue("@hrg" & sfx, harga)
+                            KmdSql.Parameters.AddWithValue("@dsc" & sfx, discItem)
+                            KmdSql.Parameters.AddWithValue("@tot" & sfx, total)
+                            KmdSql.Parameters.AddWithValue("@urut" & sfx, noUrut)
                             ' A new row becomes part of one multi-row insert. An edited row gets
                             ' its own update, keyed on its line number. A row with neither flag
                             ' gets parameters but no statement.
@@ -369,7 +369,7 @@ Partial Public Class FrmPO
                                 End If
 
                             ElseIf statusEdit = 1 Then 'edit
-                                c2410580ef1b5b08058a1f803172b0b89 = " set cab_cd=@ks,gdg_cd=@kg," &
+                                TeksSql = " set cab_cd=@ks,gdg_cd=@kg," &
                                     "prd_cd=@prd" & sfx & "," &
                                     "po_qty=@qty" & sfx & "," &
                                     "cons_cd=@sat" & sfx & "," &
@@ -378,11 +378,11 @@ Partial Public Class FrmPO
                                     "po_total=@tot" & sfx
                                 ' Each update ends with ";" so several can be joined into one
                                 ' command text.
-                                c2410580ef1b5b08058a1f803172b0b89 = "update po_order" & c2410580ef1b5b08058a1f803172b0b89 & " where comp_cd=@kc and po_no=@no and no=@urut" & sfx & ";"
+                                TeksSql = "update po_order" & TeksSql & " where comp_cd=@kc and po_no=@no and no=@urut" & sfx & ";"
                                 If sqlUpdate = "" Then
-                                    sqlUpdate = c2410580ef1b5b08058a1f803172b0b89
+                                    sqlUpdate = TeksSql
                                 Else
-                                    sqlUpdate = sqlUpdate & " " & c2410580ef1b5b08058a1f803172b0b89
+                                    sqlUpdate = sqlUpdate & " " & TeksSql
                                 End If
 
                             End If
@@ -397,8 +397,8 @@ Partial Public Class FrmPO
                         ' Updates come before the insert, and everything is sent in one
                         ' ExecuteNonQuery call.
                         sqlInsert = sqlUpdate & " " & sqlInsert
-                        c6ba953b7d424d84a9918b843fdc87fa7.CommandText = sqlInsert
-                        Dim jmlDetail As Integer = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteNonQuery
+                        KmdSql.CommandText = sqlInsert
+                        Dim jmlDetail As Integer = KmdSql.ExecuteNonQuery
                     End If
                 End If
 
@@ -412,7 +412,7 @@ Partial Public Class FrmPO
                 Dim hasilError As DialogResult = MessageBox.Show("Data Disimpan Error, " & ex.Message.ToString)
             End Try
             ' This is reached after success and after an error caught above.
-            c843c693983e78a2e1683c91941889327.Close()
+            KoneksiDb.Close()
             Cursor = Cursors.Default
             ' The form is cleared whether the save succeeded or failed.
             PClear()

@@ -15,10 +15,10 @@ Imports MySql.Data
 Partial Public Class FrmSPK
     Inherits System.Windows.Forms.Form
 
-    Private c67c8a199cc18d781150e69619d08de9d As New WELTEVIK
-    Private cfdd4d8c179e2625484d75852d5fab24e As Boolean
-    Private c2410580ef1b5b08058a1f803172b0b89 As String
-    Private c6ba953b7d424d84a9918b843fdc87fa7 As MySqlCommand
+    Private KlsKoneksi As New WELTEVIK
+    Private Baru As Boolean
+    Private TeksSql As String
+    Private KmdSql As MySqlCommand
 
     Private cee5045afb4c700f9c756edba263988ef As String
     ''' <summary>
@@ -44,9 +44,9 @@ Partial Public Class FrmSPK
                     ' c4a782652169049dfdb93cc0165ad4c06. Nothing here disables it again, even if
                     ' the text is changed back.
                     If TBoxKFilm.Text <> c4a782652169049dfdb93cc0165ad4c06 Then
-                        ' cfdd4d8c179e2625484d75852d5fab24e picks which permission flag applies.
+                        ' Baru picks which permission flag applies.
                         ' Only the False branch also checks cee5045afb4c700f9c756edba263988ef.
-                        If cfdd4d8c179e2625484d75852d5fab24e Then
+                        If Baru Then
                             If A.c12ff561f890d95a9067769bec9cede66.c9d24dede82977e56c69fd6c20ec15d39 = True Then
                                 TBarMgr.Tools.Item(A.c2c7cb5e59cd594d7633cec20bafaec17.cd0e51ab3771e33db816f21d20ea8fceb(250606)).SharedProps.Enabled = True
                             End If
@@ -70,7 +70,7 @@ Partial Public Class FrmSPK
             Case Else
                 Try
                     If TBoxKPisau.Text <> cf49ab6f4992e01c5379eaaacf58d6133 Then
-                        If cfdd4d8c179e2625484d75852d5fab24e Then
+                        If Baru Then
                             If A.c12ff561f890d95a9067769bec9cede66.c9d24dede82977e56c69fd6c20ec15d39 = True Then
                                 TBarMgr.Tools.Item(A.c2c7cb5e59cd594d7633cec20bafaec17.cd0e51ab3771e33db816f21d20ea8fceb(250646)).SharedProps.Enabled = True
                             End If
@@ -94,7 +94,7 @@ Partial Public Class FrmSPK
             Case Else
                 Try
                     If TBoxKet.Text <> c33170f12302d9a66c8927a1279840073 Then
-                        If cfdd4d8c179e2625484d75852d5fab24e Then
+                        If Baru Then
                             If A.c12ff561f890d95a9067769bec9cede66.c9d24dede82977e56c69fd6c20ec15d39 = True Then
                                 TBarMgr.Tools.Item(A.c2c7cb5e59cd594d7633cec20bafaec17.cd0e51ab3771e33db816f21d20ea8fceb(250686)).SharedProps.Enabled = True
                             End If
@@ -234,16 +234,16 @@ Partial Public Class FrmSPK
                     ' Jn holds the cell 2 value, already known to be zero or less here, e.g. 0 for
                     ' an unused line.
                     Jn = row.Cells.Item(2).Value
-                    Conn = c67c8a199cc18d781150e69619d08de9d.F_con(A.c12ff561f890d95a9067769bec9cede66.ca8cebc9256a0f7d5c71b8b48fae2687c, _
+                    Conn = KlsKoneksi.F_con(A.c12ff561f890d95a9067769bec9cede66.ca8cebc9256a0f7d5c71b8b48fae2687c, _
                                A.c12ff561f890d95a9067769bec9cede66.c6de97ebeba6045863b9a2e2da7792eec, _
                                A.c12ff561f890d95a9067769bec9cede66.c885c3a0429f884f85cecdb3f81426855, _
                                A.c12ff561f890d95a9067769bec9cede66.ca50c0767423bb379f0f5ff5d37377180)
                     Try
                         Conn.Open()
-                        c2410580ef1b5b08058a1f803172b0b89 = A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(296866) & A.c12ff561f890d95a9067769bec9cede66.cf286f5b995f2c58d7230bddaf1e0971e & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(37470) & Cek & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(37497) & Jn & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(35460)
-                        c6ba953b7d424d84a9918b843fdc87fa7 = New MySqlCommand(c2410580ef1b5b08058a1f803172b0b89, Conn)
+                        TeksSql = A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(296866) & A.c12ff561f890d95a9067769bec9cede66.cf286f5b995f2c58d7230bddaf1e0971e & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(37470) & Cek & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(37497) & Jn & A.c9450aa9672b505d8292388df13a4b576.cbe55709bfe1130adde3c11a816f56017(35460)
+                        KmdSql = New MySqlCommand(TeksSql, Conn)
                         Dim dr As Integer
-                        dr = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteNonQuery()
+                        dr = KmdSql.ExecuteNonQuery()
                     Catch ex As Exception
                         e.Cancel = True
                         Dim errorResult As DialogResult = _

@@ -2,13 +2,13 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmTT
     Inherits Form
 
-    Private c67c8a199cc18d781150e69619d08de9d As New WELTEVIK
+    Private KlsKoneksi As New WELTEVIK
     ' A piece of the open invoices' query.
     Dim gSqlPart As String = ""
 
-    Private c843c693983e78a2e1683c91941889327 As MySqlConnection
-    Private c2410580ef1b5b08058a1f803172b0b89 As String
-    Private c6ba953b7d424d84a9918b843fdc87fa7 As MySqlCommand
+    Private KoneksiDb As MySqlConnection
+    Private TeksSql As String
+    Private KmdSql As MySqlCommand
     Private cee5045afb4c700f9c756edba263988ef As String
 
     ''' <summary>
@@ -19,7 +19,7 @@ Partial Public Class FrmTT
         TBarMgr.Tools(K0000).SharedProps.Enabled = K0001
         TBarMgr.Tools(K0002).SharedProps.Enabled = K0003
         Me.Cursor = Cursors.WaitCursor
-        c843c693983e78a2e1683c91941889327 = c67c8a199cc18d781150e69619d08de9d.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+        KoneksiDb = KlsKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         cee5045afb4c700f9c756edba263988ef = ""
 
         Dim KRD As MySqlDataReader
@@ -29,14 +29,14 @@ Partial Public Class FrmTT
         ' previous supplier's rows.
         DTFak.Rows.Clear()
         Try
-            c843c693983e78a2e1683c91941889327.Open()
-            c2410580ef1b5b08058a1f803172b0b89 = "select t1.nokb_krd,t2.bayar,t1.total " _
+            KoneksiDb.Open()
+            TeksSql = "select t1.nokb_krd,t2.bayar,t1.total " _
                     & "FROM t_kb_hd t1 " _
                     & "LEFT JOIN t_kb_dt5 t2 ON t1.nokb_krd=t2.selected_krd " _
                     & "WHERE t1.sup_npwp=" & gSqlPart & K0005 & MySqlHelper.EscapeString(strsup) & K0006
-            c6ba953b7d424d84a9918b843fdc87fa7 = New MySqlCommand(c2410580ef1b5b08058a1f803172b0b89, c843c693983e78a2e1683c91941889327)
-            c6ba953b7d424d84a9918b843fdc87fa7.CommandTimeout = K0007
-            KRD = c6ba953b7d424d84a9918b843fdc87fa7.ExecuteReader
+            KmdSql = New MySqlCommand(TeksSql, KoneksiDb)
+            KmdSql.CommandTimeout = K0007
+            KRD = KmdSql.ExecuteReader
             i1 = K0008
             While KRD.Read
                 Dim KB As String = IIf(IsDBNull(KRD.Item(K0009)), "", KRD.Item(K0009))
@@ -72,7 +72,7 @@ Partial Public Class FrmTT
         End Try
 
         ' Runs even after an error, because the Catch block does not rethrow.
-        c843c693983e78a2e1683c91941889327.Close()
+        KoneksiDb.Close()
         Me.Cursor = Cursors.Default
         ' The tool is re-enabled only when at least one row was added and the user has the
         ' matching role.
