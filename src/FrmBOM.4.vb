@@ -4,13 +4,13 @@ Partial Public Class FrmBOM
     Inherits System.Windows.Forms.Form
 
     Private KlsKoneksi As New WELTEVIK
-    Private cbc1ceee36a8bec120dbeeaacd7578097 As New WELTEVIKUser
+    Private KlsUser As New WELTEVIKUser
     Private Baru As Boolean
     Private c7d8304bc2b046880d7e181374a0bdc9d As String
     Private cfcaf73d5513d181a4877bc9b487298b4 As String
     Private cb589f758bc783d87a375c9a83534cffa As String
     Private ca7d3996de7fdf4b497594e34d46bcc6f As String
-    Private cee1b0c51a4ffe42e809d618ed06d27dc As DateTime
+    Private WaktuBuka As DateTime
     Private c18bc2d75cf26848fb22a538d5894d2f1 As Integer
     Private cf318ad8bec026a2894e4a2f860d5c235 As Integer
     Private c50117ad788bd9a8173fac8b39f6fda03 As Integer
@@ -96,7 +96,7 @@ Partial Public Class FrmBOM
     Private Sub Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Rights are applied before the explicit Enabled settings below. For the tools set below,
         ' those later lines decide the final state.
-        cbc1ceee36a8bec120dbeeaacd7578097.F_frmrights(Ps_Group, Me.Name.ToString)
+        KlsUser.F_frmrights(Ps_Group, Me.Name.ToString)
         TBarMgr.Tools(KlsKoneksi.FTT(1).ToString).SharedProps.Enabled = KlsKoneksi.FTT(2)
         ' The user group picks which one of the two tools gets its Enabled state set. The other
         ' one keeps whatever state it already had.
@@ -212,7 +212,7 @@ Partial Public Class FrmBOM
         ' changes the starting value of all numeric fields at once.
         c7d8304bc2b046880d7e181374a0bdc9d = ""
         ' This stores the local time at which the form loaded, not a value read from the database.
-        cee1b0c51a4ffe42e809d618ed06d27dc = Now
+        WaktuBuka = Now
         cfcaf73d5513d181a4877bc9b487298b4 = ""
         cb589f758bc783d87a375c9a83534cffa = ""
         ca7d3996de7fdf4b497594e34d46bcc6f = ""
