@@ -16,11 +16,11 @@ Partial Public Class FrmPO
     Dim KmdSql As MySqlCommand
     Dim KoneksiDb As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
     Dim Baru As Boolean = True
-    Dim c80b3bcb01f5bf9074d64b09b2e56c855 As String = "", c51eff789f50d2bf9ca9657579d1fbe95 As String = ""
-    Dim c5000b9a4bbd635ed57dd2810790373b0, c00d79e08cb332ed687053cfe51b21c55 As Date
-    Dim c8476d1f822340aa40a11365755b93d66, cbab19dd694f69e1673cfcfcdbfa5b7af, cc43ad2f8d6b07ffffc78fb71c289b968, cda4cfd130b032b8849ab12f24a54f1d4, cd9e1845afafe038f00bb49a8f31bff5b, cb5b8c9cc8b6e8504b39481e6f5869272 As String
-    Dim c25a4ce3b3a1e73838cc7cf4304940d5d As Integer
-    Dim ca0a43ecb63d36944fd8289d982c7326a, c26e017240ebc9df52138190350e63f7a, c51ab248b72eb589ee846505f485f1abe As Decimal
+    Dim OldNo As String = "", c51eff789f50d2bf9ca9657579d1fbe95 As String = ""
+    Dim OldTgl, OldTglDel As Date
+    Dim OldSup, OldSPK, OldAddr, OldKet, OldPayBy, OldJenis As String
+    Dim OldTempo As Integer
+    Dim OldDisc, OldDiscA, OldBayar As Decimal
     ' The warehouse of the order (the session holds company and branch only).
     Dim KG As String = ""
 
@@ -53,9 +53,9 @@ Partial Public Class FrmPO
             adaError = True
         End If
         ' When Baru is not set, the number in TBoxNo must still equal
-        ' the stored c80b3bcb01f5bf9074d64b09b2e56c855. If it differs, the date control is
+        ' the stored OldNo. If it differs, the date control is
         ' flagged.
-        If Not Baru And TBoxNo.Text.Trim <> c80b3bcb01f5bf9074d64b09b2e56c855.Trim Then
+        If Not Baru And TBoxNo.Text.Trim <> OldNo.Trim Then
             ErrProv.SetError(DtpTgl, "Cek tgl transaksi")
             adaError = True
         End If
@@ -113,7 +113,7 @@ Partial Public Class FrmPO
             If RBtn3.Checked Then payBy = "Skontro"
             ' The supplier is matched by the name in column 1, and its code is taken from column
             ' 0. The first match wins, and with no match kdSup stays "".
-            For Each baris As DataRow In cac76cd0a99e39efe6e044973fd758783.Rows
+            For Each baris As DataRow In TblSup.Rows
                 If baris(1).ToString.Trim = CBoSup.Text.Trim Then
                     kdSup = CStr(baris(0))
                     Exit For
@@ -121,7 +121,7 @@ Partial Public Class FrmPO
             Next
             ' Single quotes are doubled so the name stays one literal in the DataTable filter
             ' expression. Only the first matching row is used. With no match, kdLokasi stays "".
-            Dim barisLokasi() As DataRow = c2e78b457a740d4dd491294caa0d559cc.Select("lokasi_nm='" & CBoAddr.Text.Trim.Replace("'", "''") & "'", "lokasi_nm")
+            Dim barisLokasi() As DataRow = TblAddr.Select("lokasi_nm='" & CBoAddr.Text.Trim.Replace("'", "''") & "'", "lokasi_nm")
             Dim idx As Integer = 0
             While idx < barisLokasi.Length
                 Dim lokasi As DataRow = barisLokasi(idx)
@@ -204,7 +204,7 @@ Partial Public Class FrmPO
                         ' Each field goes into the SET list only when it differs from the value
                         ' held for the loaded order. Its parameter is added in the same step, so
                         ' text and parameters stay in step.
-                        If DtpTgl.Value.ToString("yyyy-MM-dd") <> c5000b9a4bbd635ed57dd2810790373b0.ToString("yyyy-MM-dd") Then
+                        If DtpTgl.Value.ToString("yyyy-MM-dd") <> OldTgl.ToString("yyyy-MM-dd") Then
                             If TeksSql.Trim = "" Then
                                 TeksSql = "po_dt=@tgl"
                             Else
@@ -212,7 +212,7 @@ Partial Public Class FrmPO
                             End If
                             KmdSql.Parameters.AddWithValue("@tgl", tglPO)
                         End If
-                        If kdSup <> c8476d1f822340aa40a11365755b93d66 Then
+                        If kdSup <> OldSup Then
                             If TeksSql.Trim = "" Then
                                 TeksSql = "sup_kd=@sup"
                             Else
@@ -220,7 +220,7 @@ Partial Public Class FrmPO
                             End If
                             KmdSql.Parameters.AddWithValue("@sup", kdSup)
                         End If
-                        If TBoxSPK.Text <> cbab19dd694f69e1673cfcfcdbfa5b7af Then
+                        If TBoxSPK.Text <> OldSPK Then
                             If TeksSql.Trim = "" Then
                                 TeksSql = "ref_lpb=@ref"
                             Else
@@ -228,7 +228,7 @@ Partial Public Class FrmPO
                             End If
                             KmdSql.Parameters.AddWithValue("@ref", TBoxSPK.Text)
                         End If
-                        If CBoAddr.Text <> cc43ad2f8d6b07ffffc78fb71c289b968 Then
+                        If CBoAddr.Text <> OldAddr Then
                             If TeksSql.Trim = "" Then
                                 TeksSql = "po_to_lokasi=@lokasi"
                             Else
@@ -236,7 +236,7 @@ Partial Public Class FrmPO
                             End If
                             KmdSql.Parameters.AddWithValue("@lokasi", kdLokasi)
                         End If
-                        If TBoxKet.Text <> cda4cfd130b032b8849ab12f24a54f1d4 Then
+                        If TBoxKet.Text <> OldKet Then
                             If TeksSql.Trim = "" Then
                                 TeksSql = "po_ket=@ket"
                             Else
@@ -244,7 +244,7 @@ Partial Public Class FrmPO
                             End If
                             KmdSql.Parameters.AddWithValue("@ket", TBoxKet.Text)
                         End If
-                        If payBy <> cd9e1845afafe038f00bb49a8f31bff5b Then
+                        If payBy <> OldPayBy Then
                             If TeksSql.Trim = "" Then
                                 TeksSql = "po_pay_by=@payby"
                             Else
@@ -252,7 +252,7 @@ Partial Public Class FrmPO
                             End If
                             KmdSql.Parameters.AddWithValue("@payby", payBy)
                         End If
-                        If DtpDel.Value.ToString("yyyy-MM-dd") <> c00d79e08cb332ed687053cfe51b21c55.ToString("yyyy-MM-dd") Then
+                        If DtpDel.Value.ToString("yyyy-MM-dd") <> OldTglDel.ToString("yyyy-MM-dd") Then
                             If TeksSql.Trim = "" Then
                                 TeksSql = "po_del_dt=@del"
                             Else
@@ -265,7 +265,7 @@ Partial Public Class FrmPO
                             KmdSql.Parameters.AddWithValue("@tempo", tglTempo)
                         End If
 
-                        If lama <> c25a4ce3b3a1e73838cc7cf4304940d5d Then
+                        If lama <> OldTempo Then
                             If TeksSql.Trim = "" Then
                                 TeksSql = "po_tempo=@lama"
                             Else
@@ -274,7 +274,7 @@ Partial Public Class FrmPO
                             KmdSql.Parameters.AddWithValue("@lama", lama)
                         End If
 
-                        If CBoJenis.Text <> cb5b8c9cc8b6e8504b39481e6f5869272 Then 'jika ada perubahan
+                        If CBoJenis.Text <> OldJenis Then 'jika ada perubahan
                             If TeksSql.Trim = "" Then
                                 TeksSql = "jns_trn=@jns"
                             Else
@@ -282,7 +282,7 @@ Partial Public Class FrmPO
                             End If
                             KmdSql.Parameters.AddWithValue("@jns", CBoJenis.Text)
                         End If
-                        If CEdtDisc.Value <> ca0a43ecb63d36944fd8289d982c7326a Then 'jika ada perubahan
+                        If CEdtDisc.Value <> OldDisc Then 'jika ada perubahan
                             If TeksSql.Trim = "" Then
                                 TeksSql = "po_disc=@disc"
                             Else
@@ -290,7 +290,7 @@ Partial Public Class FrmPO
                             End If
                             KmdSql.Parameters.AddWithValue("@disc", CEdtDisc.Value)
                         End If
-                        If CEdtDiscA.Value <> c26e017240ebc9df52138190350e63f7a Then 'jika ada perubahan
+                        If CEdtDiscA.Value <> OldDiscA Then 'jika ada perubahan
                             If TeksSql.Trim = "" Then
                                 TeksSql = "po_disc_amount=@disca"
                             Else
@@ -298,7 +298,7 @@ Partial Public Class FrmPO
                             End If
                             KmdSql.Parameters.AddWithValue("@disca", CEdtDiscA.Value)
                         End If
-                        If bayar <> c51ab248b72eb589ee846505f485f1abe Then 'jika ada perubahan
+                        If bayar <> OldBayar Then 'jika ada perubahan
                             If TeksSql.Trim = "" Then
                                 TeksSql = "po_pay_total=@bayar"
                             Else

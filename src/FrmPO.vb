@@ -82,8 +82,8 @@ Partial Public Class FrmPO
     Dim DTAddr As New DataTable
     ' Load fills the supplier and address lists as Dset1/Dset2 (and units as Dset3); the other
     ' parts read the same lists under the names beside them.
-    Dim Dset1 As DataTable = DTSUP, cac76cd0a99e39efe6e044973fd758783 As DataTable = DTSUP, fTable As DataTable = DTSUP
-    Dim Dset2 As DataTable = DTAddr, DTADDR1 As DataTable = DTAddr, c2e78b457a740d4dd491294caa0d559cc As DataTable = DTAddr, fTableAddr As DataTable = DTAddr
+    Dim Dset1 As DataTable = DTSUP, TblSup As DataTable = DTSUP, fTable As DataTable = DTSUP
+    Dim Dset2 As DataTable = DTAddr, DTADDR1 As DataTable = DTAddr, TblAddr As DataTable = DTAddr, fTableAddr As DataTable = DTAddr
     Dim Dset3 As New DataTable, UNIT As DataTable = Dset3
     Dim DDUnit As New UltraDropDown
 
