@@ -24,9 +24,9 @@ Partial Public Class FrmSPK
     ''' <summary>
     ''' These hold the values the notes, film and die boxes are compared with to detect an edit.
     ''' </summary>
-    Private c33170f12302d9a66c8927a1279840073 As String
-    Private c4a782652169049dfdb93cc0165ad4c06 As String
-    Private cf49ab6f4992e01c5379eaaacf58d6133 As String
+    Private KetAwal As String
+    Private KFilmAwal As String
+    Private KPisauAwal As String
 
     ''' <summary>
     ''' KeyUp fires for every released key, so the comparison runs after each keystroke. Down only
@@ -41,9 +41,9 @@ Partial Public Class FrmSPK
                 ' was.
                 Try
                     ' The tool is enabled as soon as the text differs from
-                    ' c4a782652169049dfdb93cc0165ad4c06. Nothing here disables it again, even if
+                    ' KFilmAwal. Nothing here disables it again, even if
                     ' the text is changed back.
-                    If TBoxKFilm.Text <> c4a782652169049dfdb93cc0165ad4c06 Then
+                    If TBoxKFilm.Text <> KFilmAwal Then
                         ' Baru picks which permission flag applies.
                         ' Only the False branch also checks cee5045afb4c700f9c756edba263988ef.
                         If Baru Then
@@ -60,7 +60,7 @@ Partial Public Class FrmSPK
     End Sub
 
     ''' <summary>
-    ''' Same pattern as the film box, checked against cf49ab6f4992e01c5379eaaacf58d6133. Down moves
+    ''' Same pattern as the film box, checked against KPisauAwal. Down moves
     ''' to the notes box.
     ''' </summary>
     Private Sub TBoxKPisau_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxKPisau.KeyUp
@@ -69,7 +69,7 @@ Partial Public Class FrmSPK
                 Dim focused As Boolean = TBoxKet.Focus()
             Case Else
                 Try
-                    If TBoxKPisau.Text <> cf49ab6f4992e01c5379eaaacf58d6133 Then
+                    If TBoxKPisau.Text <> KPisauAwal Then
                         If Baru Then
                             If A.c12ff561f890d95a9067769bec9cede66.c9d24dede82977e56c69fd6c20ec15d39 = True Then
                                 TBarMgr.Tools.Item(A.c2c7cb5e59cd594d7633cec20bafaec17.cd0e51ab3771e33db816f21d20ea8fceb(250646)).SharedProps.Enabled = True
@@ -84,7 +84,7 @@ Partial Public Class FrmSPK
     End Sub
 
     ''' <summary>
-    ''' Same pattern, checked against c33170f12302d9a66c8927a1279840073. Down moves focus into the
+    ''' Same pattern, checked against KetAwal. Down moves focus into the
     ''' process grid.
     ''' </summary>
     Private Sub TBoxKet_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxKet.KeyUp
@@ -93,7 +93,7 @@ Partial Public Class FrmSPK
                 Dim focused As Boolean = GrdProses.Focus()
             Case Else
                 Try
-                    If TBoxKet.Text <> c33170f12302d9a66c8927a1279840073 Then
+                    If TBoxKet.Text <> KetAwal Then
                         If Baru Then
                             If A.c12ff561f890d95a9067769bec9cede66.c9d24dede82977e56c69fd6c20ec15d39 = True Then
                                 TBarMgr.Tools.Item(A.c2c7cb5e59cd594d7633cec20bafaec17.cd0e51ab3771e33db816f21d20ea8fceb(250686)).SharedProps.Enabled = True
