@@ -132,7 +132,7 @@ Public Class FrmSPKPrint
             MyData.Close()
 
         Catch ex As Exception
-            MessageBox.Show("Error Message : " + ex.Message.ToString)
+            MessageBox.Show("Error Message : " + ex.Message)
         End Try
         ' The connection is closed outside the Try, so it is also closed after an error.
         Mysql.Close()
