@@ -10,11 +10,11 @@ Partial Public Class FrmSPK
     ''' Activated fires each time the form becomes active, so the cursor returns to the order number
     ''' every time.
     ''' </summary>
-    Private Sub FrmAfter_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub FrmSPK_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         TBoxNo.Select()
     End Sub
 
-    Private Sub FrmAfter_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
+    Private Sub FrmSPK_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
         ' Runs before the toolbar checks so they read rights loaded for this form and record
         ' status, refreshed each time focus returns.
         _user.F_frmrights(Ps_Group, Me.Name)

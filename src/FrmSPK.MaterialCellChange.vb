@@ -22,10 +22,9 @@ Partial Public Class FrmSPK
 #Region "Event"
 
     ''' <summary>
-    ''' Wired to CellChange, so this runs on every edit to any cell in the grid, despite the
-    ''' AfterCellUpdate name.
+    ''' Runs on every edit to any cell in the grid.
     ''' </summary>
-    Private Sub GridBahan_AfterCellUpdate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GrdBahan.CellChange
+    Private Sub GrdBahan_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GrdBahan.CellChange
         If e.Cell.DataChanged = True Then
             If GrdBahan.ActiveRow.Cells("Terima_Barang").Value = False Then
                 ' Only ADM in mode "UT" turns save on; otherwise the button is left as it was.
