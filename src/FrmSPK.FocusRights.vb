@@ -19,14 +19,14 @@ Partial Public Class FrmSPK
         ' status, refreshed each time focus returns.
         _user.F_frmrights(Ps_Group, Me.Name)
 
-        ' Only a flag value of exactly 1 enables a command; 0 or any other value disables it.
-        TBarMgr.Tools(menutrans_pestana).SharedProps.Enabled = IIf((RightsVar.Kview), True, False)
+        ' Each command is enabled exactly when the user holds the matching right.
+        TBarMgr.Tools(menutrans_pestana).SharedProps.Enabled = RightsVar.Kview
         ' Received records use the cancel-received right for the status command; any other status
         ' uses the manual-close right instead.
         If trans_recidx = statreceived Then
-            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = IIf((RightsVar.Kpost), True, False)
+            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = RightsVar.Kpost
         Else
-            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = IIf((RightsVar.Kedit), True, False)
+            TBarMgr.Tools(menutrans_status).SharedProps.Enabled = RightsVar.Kedit
         End If
     End Sub
 

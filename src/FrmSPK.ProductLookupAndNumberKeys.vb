@@ -7,7 +7,7 @@ Partial Public Class FrmSPK
     Function FTampilProd(ByVal strprod As String) As Boolean
         Me.Cursor = Cursors.WaitCursor ''
         Dim dr As MySqlDataReader
-        FTampilProd = IIf(1 = 0, True, False)
+        FTampilProd = False
 
         conn = clWELTEVIK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
@@ -69,7 +69,7 @@ Partial Public Class FrmSPK
                 'Cavity
                 intcavity = IIf(IsDBNull(dr("McCav")), 1, dr("McCav"))
 
-                FTampilProd = IIf(1 = 1, True, False)
+                FTampilProd = True
                 Exit While
             End While
             dr.Close()
@@ -125,7 +125,7 @@ Partial Public Class FrmSPK
 
                 ' An order number that is not found keeps focus here and stops before the date
                 ' field.
-                If Not (FTampil1(TBoxNo.Text) = IIf(1 = 1, True, False)) Then
+                If Not (FTampil1(TBoxNo.Text) = True) Then
 
                     ErrProv.SetError(TBoxNo, "Data tidak ditemukan;")
 
