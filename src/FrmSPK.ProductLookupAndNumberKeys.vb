@@ -168,8 +168,7 @@ Partial Public Class FrmSPK
 
         Select Case e.KeyCode
 
-            ' 13 is the Enter key code.
-            Case 13
+            Case Keys.Enter
 
                 If RBtnJ1.Checked Then
 
