@@ -33,7 +33,7 @@ Partial Public Class FrmSPK
                 Dim frm As New FrmBrowse1
                 With frm
                     .strtransaksi = "EdSart"
-                    Dim di As Windows.Forms.DialogResult = .ShowDialog()
+                    .ShowDialog()
                     .Dispose()
                     If strBrw <> "" Then myvar2 = strBrw
                 End With
@@ -82,7 +82,7 @@ Partial Public Class FrmSPK
                         Next
                     End If
 
-                    Dim di As Windows.Forms.DialogResult = frm.ShowDialog()
+                    frm.ShowDialog()
                     strBrw = frm.Nilai_Balik1
                     frm.Dispose()
                     If strBrw <> "" Then
@@ -157,7 +157,7 @@ Partial Public Class FrmSPK
                             End If
                         Next
                     End If
-                    Dim di As Windows.Forms.DialogResult = frm.ShowDialog()
+                    frm.ShowDialog()
                     strBrw = frm.Nilai_Balik1
                     frm.Dispose()
                     If strBrw <> "" Then
@@ -243,7 +243,7 @@ Partial Public Class FrmSPK
                             End If
                         Next
                     End If
-                    Dim di As Windows.Forms.DialogResult = frm.ShowDialog()
+                    frm.ShowDialog()
                     strBrw = frm.Nilai_Balik1
                     frm.Dispose()
                     If strBrw <> "" Then
@@ -316,7 +316,7 @@ Partial Public Class FrmSPK
                         Next
                     End If
 
-                    Dim di As Windows.Forms.DialogResult = .ShowDialog()
+                    .ShowDialog()
                     strBrw = frm.Nilai_Balik1
                     frm.Dispose()
                     ' This branch does not set strBrw1_paksa, so the pick is returned only when

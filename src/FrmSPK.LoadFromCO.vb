@@ -110,7 +110,7 @@ Partial Public Class FrmSPK
         Catch ex As Exception
             ' Valid is not reset here, so a failure after the order row was read still returns
             ' True.
-            Dim Hasil As DialogResult = MessageBox.Show("CO, " & ex.Message.ToString)
+            MessageBox.Show("CO, " & ex.Message)
         End Try
         MyConn.Close()
         Me.Cursor = Cursors.Default

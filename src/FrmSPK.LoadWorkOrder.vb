@@ -270,7 +270,7 @@ Partial Public Class FrmSPK
             ' Any error in the queries ends up here. loaded keeps the value it had at that point,
             ' so if the header loaded and a later grid query failed, the form is still enabled as
             ' loaded.
-            Dim result As DialogResult = MessageBox.Show("Error = " & ex.Message.ToString)
+            MessageBox.Show("Error = " & ex.Message)
         End Try
         ' Runs both after success and after a handled error.
         con.Close()

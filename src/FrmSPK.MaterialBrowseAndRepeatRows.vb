@@ -99,7 +99,7 @@ Partial Public Class FrmSPK
             If row.Cells(cItemNo).Value > 1 Then
                 e.Cancel = True
 
-                Dim Hasil As DialogResult = MessageBox.Show(Msg_Hapus & "detail item " & row.Cells(cItem).Text & _Masih_digunakan_oleh_bom_detail, Caption)
+                MessageBox.Show(Msg_Hapus & "detail item " & row.Cells(cItem).Text & _Masih_digunakan_oleh_bom_detail, Caption)
                 Exit Sub
             End If
         Next
@@ -117,7 +117,7 @@ Partial Public Class FrmSPK
 
                     VSQL = "delete from " & SvrDB_ & ".vbom_dtl where mo_number = " & CStr(CNo) & " and item_no = " & CStr(NoItem) & " and mo_date < '2008-10-20'"
                     VcmdS = New MySqlCommand(VSQL, CnComm)
-                    Dim cuRR As Integer = VcmdS.ExecuteNonQuery()
+                    VcmdS.ExecuteNonQuery()
 
                 Catch ex As Exception
                     MessageBox.Show(Caption & _ER_save_DB & ex.Message)
@@ -129,7 +129,7 @@ Partial Public Class FrmSPK
                 CnComm.Close()
                 TBarMgr.Tools(cSave).SharedProps.Enabled = True
 
-                Dim Hasil As DialogResult = MessageBox.Show(Msg_Hapus & "detail item " & row.Cells(cItem).Text & " berhasil dihapus", Caption)
+                MessageBox.Show(Msg_Hapus & "detail item " & row.Cells(cItem).Text & " berhasil dihapus", Caption)
             End If
         Next
     End Sub

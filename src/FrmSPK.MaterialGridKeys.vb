@@ -130,7 +130,7 @@ Partial Public Class FrmSPK
                                     GrdBahan.ActiveRow.Cells("I_Name").Value = ""
                                     GrdBahan.ActiveRow.Cells("satuan").Value = "" ' -- 220307
                                     GrdBahan.ActiveRow.Cells("qty").Value = "" ' -- 220415
-                                    Dim dlgJawab As DialogResult = MessageBox.Show("Lanjutan baris :" & sNo)
+                                    MessageBox.Show("Lanjutan baris :" & sNo)
                                     Exit Sub
                                 End If
                                 Dim sProd As String
@@ -138,7 +138,7 @@ Partial Public Class FrmSPK
                                 ' and the found value is written back into I_Name.
                                 sProd = FTampilProduk(GrdBahan.ActiveCell.Text, "i_name") ' -- Ditambahkan type item khusus Barang -- 220307
                                 If sProd.Trim = "" Then
-                                    Dim dlgtanya As DialogResult = MessageBox.Show("Maaf Kode Item tersebut tidak ada")
+                                    MessageBox.Show("Maaf Kode Item tersebut tidak ada")
                                     GrdBahan.ActiveCell.Value = ""
                                     GrdBahan.ActiveRow.Cells("I_Name").Value = ""
                                     GrdBahan.ActiveRow.Cells("satuan").Value = "" ' -- 220307

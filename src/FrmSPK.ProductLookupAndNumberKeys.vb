@@ -103,7 +103,7 @@ Partial Public Class FrmSPK
 
         Catch ex As Exception
             ' After an error the function returns False unless a Mc row had already been read.
-            Dim Drt As DialogResult = MessageBox.Show("Gagal Koneksi System :" & ex.Message.ToString)
+            MessageBox.Show("Gagal Koneksi System :" & ex.Message)
         End Try
 
         conn.Close()

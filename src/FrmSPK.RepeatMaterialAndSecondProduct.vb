@@ -21,7 +21,7 @@ Partial Public Class FrmSPK
             ' The grid row index is taken from DtProd's row count, so grid rows must map
             ' one-to-one to DtProd rows.
             GrdBahanUlang.Rows(DtProd.Rows.Count - 1).Activate()
-            Dim Trial As Boolean = GrdBahanUlang.ActiveRow.Cells("Kode").Activate
+            GrdBahanUlang.ActiveRow.Cells("Kode").Activate()
             ' F2 puts the activated Kode cell into edit mode.
             SendKeys.Send("{F2}")
         End If

@@ -77,7 +77,7 @@ Partial Public Class FrmSPK
                                 If Str.Trim = "" Then
                                     ' The dialog has only an OK button, so the row is cleared
                                     ' whatever the reply.
-                                    Dim Addnew As DialogResult = MessageBox.Show("Data Tidak ada, Tambah Baru")
+                                    MessageBox.Show("Data Tidak ada, Tambah Baru")
                                     GrdBahanUlang.ActiveCell.Value = ""
                                     GrdBahanUlang.ActiveRow.Cells(3).Value = ""
                                     GrdBahanUlang.ActiveRow.Cells(2).Value = 1
@@ -118,12 +118,12 @@ Partial Public Class FrmSPK
                                     ' code branch uses 1.
                                     GrdBahanUlang.ActiveRow.Cells(2).Value = ""
                                     GrdBahanUlang.ActiveRow.Cells(4).Value = ""
-                                    Dim Addnew As DialogResult = MessageBox.Show("Data Sudah ada Pada No : " & bb)
+                                    MessageBox.Show("Data Sudah ada Pada No : " & bb)
                                     Exit Sub
                                 End If
                                 Dim Str As String = FTampilProduk(GrdBahanUlang.ActiveCell.Text, "nama")
                                 If Str.Trim = "" Then
-                                    Dim Addnew As DialogResult = MessageBox.Show("Data Tidak ada, Tambah Baru")
+                                    MessageBox.Show("Data Tidak ada, Tambah Baru")
                                     GrdBahanUlang.ActiveCell.Value = ""
                                     GrdBahanUlang.ActiveRow.Cells(3).Value = ""
                                     GrdBahanUlang.ActiveRow.Cells(2).Value = ""

@@ -225,7 +225,7 @@ Partial Public Class FrmSPK
 
                     If sSQL <> "" Then
                         CMDSQL = New MySqlCommand(sSQL, ConDB)
-                        Dim xs As Integer = CMDSQL.ExecuteNonQuery
+                        CMDSQL.ExecuteNonQuery()
                     End If
 
                     sSQLINS = ""
@@ -271,7 +271,7 @@ Partial Public Class FrmSPK
                     If sSQLINS <> "" Or Sda <> "" Then
                         sSQLINS = Sda & ";" & sSQLINS
                         CMDSQL = New MySqlCommand(sSQLINS, ConDB)
-                        Dim xs As Integer = CMDSQL.ExecuteNonQuery
+                        CMDSQL.ExecuteNonQuery()
                     End If
                     sSQLINS = ""
                     Sda = ""
@@ -310,7 +310,7 @@ Partial Public Class FrmSPK
                     If sSQLINS <> "" Or Sda <> "" Then
                         sSQLINS = Sda & ";" & sSQLINS & ";" & Penganut
                         CMDSQL = New MySqlCommand(sSQLINS, ConDB)
-                        Dim xs As Integer = CMDSQL.ExecuteNonQuery
+                        CMDSQL.ExecuteNonQuery()
                     End If
 
                     'bahan ulangan
@@ -351,7 +351,7 @@ Partial Public Class FrmSPK
                     If sSQLINS <> "" Or Sda <> "" Then
                         sSQLINS = Sda & ";" & sSQLINS & ";" & Penganut
                         CMDSQL = New MySqlCommand(sSQLINS, ConDB)
-                        Dim xs As Integer = CMDSQL.ExecuteNonQuery
+                        CMDSQL.ExecuteNonQuery()
                     End If
 
                 End If
@@ -364,7 +364,7 @@ Partial Public Class FrmSPK
 
 
             Catch ex As Exception
-                MessageBox.Show(" Simpan/Ganti Data Gagal" & ex.Message.ToString)
+                MessageBox.Show(" Simpan/Ganti Data Gagal" & ex.Message)
 
             End Try
 

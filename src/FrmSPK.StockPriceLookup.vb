@@ -38,7 +38,7 @@ Partial Public Class FrmSPK
             Loop
             dtrdrd.Close()
         Catch ex As Exception
-            Dim result As DialogResult = MessageBox.Show("Error : " & ex.Message.ToString)
+            MessageBox.Show("Error : " & ex.Message)
         End Try
         ' This is reached even after an error, because the Catch shows the message and does not
         ' rethrow.
