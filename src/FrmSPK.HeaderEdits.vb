@@ -9,13 +9,13 @@ Partial Public Class FrmSPK
     ''' equals TahapBaru. When False, save turns on only for AksesEdit with strKodeData differing
     ''' from KodeAwal.
     ''' </summary>
-    Private TXX As Boolean
+    Private UseNewEntryRule As Boolean
     ''' <summary>
     ''' Baselines the KeyUp handlers compare against. Save is enabled only once a field's text
-    ''' differs from its own baseline: TBoxSFJ uses strKotaData, TBoxUJ1 uses strNamaData and
-    ''' TBoxKDesign uses strAlamatData.
+    ''' differs from its own baseline: TBoxSFJ uses strSFJData, TBoxUJ1 uses strUJ1Data and
+    ''' TBoxKDesign uses strKDesignData.
     ''' </summary>
-    Private strKodeData, strKotaData, strNamaData, strAlamatData As String
+    Private strKodeData, strSFJData, strUJ1Data, strKDesignData As String
     ''' <summary>
     ''' Baseline for TBoxJlh.Value, which enables save only once the value differs from it.
     ''' </summary>
@@ -23,7 +23,7 @@ Partial Public Class FrmSPK
 
 #Region "Toolbars Setup"
     Private Sub RBtnJ2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBtnJ2.Click
-        If TXX = True Then
+        If UseNewEntryRule = True Then
             If TTahap = TahapBaru Then
                 TBarMgr.Tools(TbSave).SharedProps.Enabled = True
             End If
@@ -42,7 +42,7 @@ Partial Public Class FrmSPK
     End Sub
 
     Private Sub RBtn1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBtn1.Click
-        If TXX = True Then
+        If UseNewEntryRule = True Then
             If TTahap = TahapBaru Then
                 TBarMgr.Tools(TbSave).SharedProps.Enabled = True
             End If
@@ -52,7 +52,7 @@ Partial Public Class FrmSPK
     End Sub
 
     Private Sub RBtn2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBtn2.Click
-        If TXX = True Then
+        If UseNewEntryRule = True Then
             If TTahap = TahapBaru Then
                 TBarMgr.Tools(TbSave).SharedProps.Enabled = True
             End If
@@ -101,14 +101,14 @@ Partial Public Class FrmSPK
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             ' If FTampilCO rejects a non-blank code, the form is cleared and focus stays here. The
             ' save rule below is reached only when the code is blank.
-            If TBoxCO.Text.Trim <> "" And TXX = True Then
+            If TBoxCO.Text.Trim <> "" And UseNewEntryRule = True Then
                 If FTampilCO(TBoxCO.Text) = False Then
                     ErrProv.SetError(TBoxCO, "Costumer belum baku")
                     Call PClear()
                     TBoxCO.Focus()
                     Exit Sub
                 End If
-            ElseIf TTahap = TahapBaru And TXX = True Then
+            ElseIf TTahap = TahapBaru And UseNewEntryRule = True Then
                 TBarMgr.Tools(TbSave).SharedProps.Enabled = True
             End If
             ' Reached after an accepted code or a blank one.
@@ -166,8 +166,8 @@ Partial Public Class FrmSPK
                 Exit Sub
         End Select
         ' Unlike the other fields, this has no edit branch: save turns on only for TahapBaru with
-        ' TXX True. F7 and Enter exit before reaching it.
-        If TTahap = TahapBaru And TXX = True Then
+        ' UseNewEntryRule True. F7 and Enter exit before reaching it.
+        If TTahap = TahapBaru And UseNewEntryRule = True Then
             TBarMgr.Tools(TbSave).SharedProps.Enabled = True
         End If
     End Sub
@@ -182,7 +182,7 @@ Partial Public Class FrmSPK
         End Select
         Try
             If TBoxJlh.Value <> IntJumSatuan Then
-                If TXX = True Then
+                If UseNewEntryRule = True Then
                     If TTahap = TahapBaru Then
                         TBarMgr.Tools(TbSave).SharedProps.Enabled = True
                     End If
@@ -201,8 +201,8 @@ Partial Public Class FrmSPK
                 Exit Sub
         End Select
         Try
-            If TBoxSFJ.Text <> strKotaData Then
-                If TXX = True Then
+            If TBoxSFJ.Text <> strSFJData Then
+                If UseNewEntryRule = True Then
                     If TTahap = TahapBaru Then
                         TBarMgr.Tools(TbSave).SharedProps.Enabled = True
                     End If
@@ -223,7 +223,7 @@ Partial Public Class FrmSPK
         Try
             ' The total is recomputed only when TBoxUJ1 differs from its baseline. A change to
             ' TBoxUP1 alone does not refresh it here.
-            If TBoxUJ1.Text <> strNamaData Then
+            If TBoxUJ1.Text <> strUJ1Data Then
                 Try
                     ' If either side is non-numeric, including empty, TBoxJP is cleared. Any
                     ' failure in the conversion also clears it, so an outdated total is never left
@@ -238,7 +238,7 @@ Partial Public Class FrmSPK
                 Catch ex As Exception
                     TBoxJP.Text = ""
                 End Try
-                If TXX = True Then
+                If UseNewEntryRule = True Then
                     If TTahap = TahapBaru Then
                         TBarMgr.Tools(TbSave).SharedProps.Enabled = True
                     End If
@@ -257,8 +257,8 @@ Partial Public Class FrmSPK
                 Exit Sub
         End Select
         Try
-            If TBoxKDesign.Text <> strAlamatData Then
-                If TXX = True Then
+            If TBoxKDesign.Text <> strKDesignData Then
+                If UseNewEntryRule = True Then
                     If TTahap = TahapBaru Then
                         TBarMgr.Tools(TbSave).SharedProps.Enabled = True
                     End If
