@@ -15,14 +15,13 @@ Partial Public Class FrmBOM
         ' caption changes which rights apply. This runs before the Save and Delete flags are read
         ' below.
         uRight.F_frmrights(Ps_Group, LCase(Me.Text))
-        TBarMgr.Tools("BtnSave").SharedProps.Enabled = CBool(RightsVar.Kedit)
+        TBarMgr.Tools("BtnSave").SharedProps.Enabled = RightsVar.Kedit
         ' Only the user named "consultan" gets Delete from their rights. Every other user has
         ' Delete turned off, whatever their rights say.
         If Ps_User = "consultan" Then
-            TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = CBool(RightsVar.Kdel)
+            TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = RightsVar.Kdel
         Else
-            ' CBool(0) is False.
-            TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = CBool(0)
+            TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
         End If
         ' The Boolean result of Focus is stored but never read.
         Dim bln As Boolean = TBoxProduk.Focus()

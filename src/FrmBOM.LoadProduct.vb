@@ -425,7 +425,7 @@ Partial Public Class FrmBOM
             ' is shown.
             If dtAddr.Rows.Count > 1 Then
                 Dim oRowC() As DataRow
-                oRowC = dtAddr.Select("Custaddr_id = " & CStr(CBoAddrChk), "SeqNo")
+                oRowC = dtAddr.Select("Custaddr_id = " & CBoAddrChk, "SeqNo")
                 For Each oRowCusAddr As DataRow In oRowC
                     CboAddr.Text = CStr(oRowCusAddr(1))
                     Exit For

@@ -21,7 +21,7 @@ Partial Public Class FrmBOM
         ' The grid's own prompt is turned off because the message below asks instead. When TKdUser
         ' is "0", deletion is always cancelled.
         e.DisplayPromptMsg = False
-        If Ps_ID.ToString() = "0" Then
+        If Ps_ID = "0" Then
             e.Cancel = True
         Else
             Dim Pesan As New WELTEVIKTra
@@ -227,7 +227,7 @@ Partial Public Class FrmBOM
 
         ' Both sides are trimmed, so spaces alone do not enable a button. NoMC must be set before
         ' keys reach this box, because Trim on Nothing throws.
-        If TBoxNoMC.Text.ToString.Trim <> NoMC.Trim() Then
+        If TBoxNoMC.Text.Trim <> NoMC.Trim() Then
             If SdhCekEntry Then
                 If clGlobal.TDaftar = Pf.cColor(2879) Then
 

@@ -880,7 +880,7 @@ Partial Public Class FrmBOM
             ' Any failure during opening, insert, update or the grid batch ends up here. Only
             ' a message is shown, and execution continues to close the connection and clear
             ' the form.
-            MessageBox.Show("Proses Simpan Gagal :" & ex.Message.ToString)
+            MessageBox.Show("Proses Simpan Gagal :" & ex.Message)
         End Try
         cn.Close()
         Me.Cursor = Cursors.Default

@@ -281,7 +281,7 @@ Partial Public Class FrmBOM
             dtr.Close()
         Catch ex As Exception
             ' Errors are shown to the user and not rethrown, and the function still returns "".
-            MessageBox.Show("Gagal menampilkan data :" & ex.Message.ToString)
+            MessageBox.Show("Gagal menampilkan data :" & ex.Message)
 
         End Try
         ConMsSql.Close()
