@@ -74,7 +74,7 @@ Partial Public Class FrmBOM
     Private KdDept As Integer
     Private debug As Integer
     Private Const KEY_MANAGER As Integer = 1
-    Private XUsrLvl As String = If(Ps_ap11 = 1, "Admin", "")
+    Private XUsrLvl As String = If(Ps_ap11 = KEY_MANAGER, "Admin", "")
 
     Private Class modVar
         Public Shared S_acc_id, S_vou_id, S_emp_id, S_fab_id, S_fab_grp, S_col_id, S_ven_id, S_proc_id As String

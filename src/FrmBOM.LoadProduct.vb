@@ -435,7 +435,7 @@ Partial Public Class FrmBOM
             TboxPKertasNm.Text = FTampilProduk(BBoxPKertas)
 
             TBarMgr.Tools(0).SharedProps.Enabled = True
-            If Ps_ap11 = 1 Then
+            If Ps_ap11 = KEY_MANAGER Then
                 TBarMgr.Tools(0).SharedProps.Enabled = True
             End If
         End If
