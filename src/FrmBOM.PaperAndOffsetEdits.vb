@@ -38,9 +38,9 @@ Partial Public Class FrmBOM
     Private Sub TboxPUPotong_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPUPotong.KeyUp
         Dim kode As Integer = e.KeyValue
 
-        ' KeyValue 13 is Enter. It only moves focus and returns before the rights check, so
-        ' pressing Enter alone never changes the delete tool.
-        If kode = 13 Then
+        ' Enter only moves focus and returns before the rights check, so pressing Enter alone
+        ' never changes the delete tool.
+        If kode = Keys.Enter Then
             TboxPCruise.Focus()
             Exit Sub
         End If
@@ -67,7 +67,7 @@ Partial Public Class FrmBOM
     Private Sub TboxPCruise_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPCruise.KeyUp
         Dim kode As Integer = e.KeyValue
 
-        If kode = 13 Then
+        If kode = Keys.Enter Then
             TboxPSerat.Focus()
             Exit Sub
         End If
@@ -92,7 +92,7 @@ Partial Public Class FrmBOM
     Private Sub TboxPSerat_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPSerat.KeyUp
         Dim kode As Integer = e.KeyValue
 
-        If kode = 13 Then
+        If kode = Keys.Enter Then
             TboxPUp.Focus()
             Exit Sub
         End If
@@ -115,7 +115,7 @@ Partial Public Class FrmBOM
     Private Sub TboxPUp_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPUp.KeyUp
         Dim kode As Integer = e.KeyValue
 
-        If kode = 13 Then
+        If kode = Keys.Enter Then
             TboxPPlano.Focus()
             Exit Sub
         End If
@@ -137,7 +137,7 @@ Partial Public Class FrmBOM
     Private Sub TboxPPlano_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPPlano.KeyUp
         Dim kode As Integer = e.KeyValue
 
-        If kode = 13 Then
+        If kode = Keys.Enter Then
             TboxPPotong.Focus()
             Exit Sub
         End If
@@ -159,7 +159,7 @@ Partial Public Class FrmBOM
     Private Sub TboxPPotong_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPPotong.KeyUp
         Dim kode As Integer = e.KeyValue
 
-        If kode = 13 Then
+        If kode = Keys.Enter Then
             TboxPKertas.Focus()
             Exit Sub
         End If
@@ -194,7 +194,7 @@ Partial Public Class FrmBOM
     Private Sub TboxPKertas_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPKertas.KeyUp
         Dim kode As Integer = e.KeyValue
         Dim Nama As String
-        If kode = 13 Then
+        If kode = Keys.Enter Then
             Nama = FTampilProduk(TboxPKertas.Text)
             If Nama = "" Then
                 Dim Pesan As DialogResult = MessageBox.Show("Kode tidak didaftarkan")
@@ -219,9 +219,9 @@ Partial Public Class FrmBOM
             End If
             Exit Sub
         End If
-        ' KeyValue 113 is F2. It returns before the rights check, so choosing a code from the
-        ' lookup does not change the delete tool until another key is released.
-        If kode = 113 Then
+        ' F2 returns before the rights check, so choosing a code from the lookup does not
+        ' change the delete tool until another key is released.
+        If kode = Keys.F2 Then
             TboxPKertas.Text = FBrw("224", TboxPKertas.Text)
             Exit Sub
         End If
@@ -243,7 +243,7 @@ Partial Public Class FrmBOM
     Private Sub TboxPProses_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TboxPProses.KeyUp
         Dim kode As Integer = e.KeyValue
 
-        If kode = 13 Then
+        If kode = Keys.Enter Then
             ' The second tab (index 1) must be activated first, because a control on a hidden tab
             ' page cannot take focus.
             TabC.Tabs.Item(1).Active = True
@@ -309,7 +309,7 @@ Partial Public Class FrmBOM
     Private Sub TBoxOFilm_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TBoxOFilm.KeyUp
         Dim kode As Integer = e.KeyValue
 
-        If kode = 13 Then
+        If kode = Keys.Enter Then
             TBoxOMesin.Focus()
             Exit Sub
         End If
@@ -332,7 +332,7 @@ Partial Public Class FrmBOM
         Dim kode As Integer = e.KeyValue
 
         ' TBoxOMesin is the last field, so Enter has nowhere to move and only skips the check.
-        If kode = 13 Then
+        If kode = Keys.Enter Then
 
             Exit Sub
         End If

@@ -20,13 +20,13 @@ Partial Public Class FrmBOM
 #Region "Kontrol Ponding"
 
     ''' <summary>
-    ''' Enter (key value 13) only moves focus to the knife field and never enables saving. Any other
+    ''' Enter only moves focus to the knife field and never enables saving. Any other
     ''' key compares the trimmed text with XPond, so adding only leading or trailing spaces leaves
     ''' saving off. VB treats a Nothing string as "", so an empty field matches an unset XPond.
     ''' </summary>
     Private Sub TBoxPPond_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxPPond.KeyUp
         Select Case e.KeyValue
-            Case 13
+            Case Keys.Enter
                 TBoxPpisau.Focus()
             Case Else
                 ' Saving is enabled only when XUsrLvl is exactly "Admin", whichever value hapus
@@ -51,7 +51,7 @@ Partial Public Class FrmBOM
     ''' </summary>
     Private Sub TBoxPpisau_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxPpisau.KeyUp
         Select Case e.KeyValue
-            Case 13
+            Case Keys.Enter
             Case Else
                 If TBoxPpisau.Text.Trim <> XPisau Then
                     If hapus = True Then
@@ -143,7 +143,7 @@ Partial Public Class FrmBOM
     ''' </summary>
     Private Sub TBoxPL_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxPL.KeyUp
         Select Case e.KeyValue
-            Case 13
+            Case Keys.Enter
             Case Else
                 If TBoxPL.Text.Trim <> xPl Then
                     If hapus = True Then
@@ -229,7 +229,7 @@ Partial Public Class FrmBOM
     ''' </summary>
     Private Sub TBoxPJumlah_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxPJumlah.KeyUp
         Select Case e.KeyValue
-            Case 13
+            Case Keys.Enter
                 TBoxPLayer.Focus()
             Case Else
                 ' This field is compared with XPernisJlt, not with a variable named after the
@@ -253,7 +253,7 @@ Partial Public Class FrmBOM
     Private Sub TBoxPLayer_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxPLayer.KeyUp
 
         Select Case e.KeyValue
-            Case 13
+            Case Keys.Enter
             Case Else
                 If TBoxPLayer.Text.Trim <> xLayer Then
                     If hapus = True Then
