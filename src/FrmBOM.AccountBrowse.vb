@@ -40,7 +40,7 @@ Partial Public Class FrmBOM
                 dcol_nam = "SELECT acc_id, acc_nam, add1, add2 FROM " & S_sUsr & "acc_mast  where acc_end = 0 and group_id in('001','002','005','007','008','009','010','011','004') order by acc_nam"
                 Dim adp As New MySqlDataAdapter(dcol_nam, cnn)
                 Dim col1 As New DataColumn
-                Dim ecnt25 As Integer = adp.Fill(dc, "Table1")
+                adp.Fill(dc, "Table1")
                 Dim dCol As DataColumn
                 Dim str, str1 As String
                 Dim flex25 As Int16
@@ -144,7 +144,7 @@ Partial Public Class FrmBOM
                 dcol_nam = "SELECT acc_id, acc_nam FROM " & S_sUsr & "acc_mast  where acc_end = 0 and group_id in('001','002') order by acc_nam"
                 Dim adp As New MySqlDataAdapter(dcol_nam, cnn)
                 Dim col1 As New DataColumn
-                Dim ecnt25 As Integer = adp.Fill(dc, "Table1")
+                adp.Fill(dc, "Table1")
                 Dim dCol As DataColumn
                 Dim flex25 As Int16
                 For Each dCol In dc.Tables("Table1").Columns

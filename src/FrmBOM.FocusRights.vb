@@ -23,7 +23,6 @@ Partial Public Class FrmBOM
         Else
             TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = False
         End If
-        ' The Boolean result of Focus is stored but never read.
-        Dim bln As Boolean = TBoxProduk.Focus()
+        TBoxProduk.Focus()
     End Sub
 End Class

@@ -50,7 +50,7 @@ Partial Public Class FrmBOM
                     WCmd.Parameters.AddWithValue("@CusBOM", KdCus)
                     WCmd.Parameters.AddWithValue("@YMech", Periode_)
 
-                    Dim Tes As Integer = WCmd.ExecuteNonQuery
+                    WCmd.ExecuteNonQuery()
 
                 Catch ex As Exception
 

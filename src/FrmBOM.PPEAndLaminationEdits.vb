@@ -217,10 +217,9 @@ Partial Public Class FrmBOM
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
             End If
-            Dim t As Boolean
-            ' Focus returns False when the box cannot take focus, for example when it is hidden or
-            ' disabled. The result does not change what happens next.
-            t = TBoxLS.Focus
+            ' Focus does nothing when the box cannot take focus, for example when it is hidden or
+            ' disabled.
+            TBoxLS.Focus()
         Catch ex As Exception
         End Try
     End Sub
@@ -229,9 +228,8 @@ Partial Public Class FrmBOM
         Dim keycode As Integer
         keycode = e.KeyValue
         If keycode = Keys.Enter Then
-            Dim t As Boolean
-            ' A False result from Focus leaves the cursor in TBoxLS.
-            t = TboxLSheet.Focus()
+            ' When TboxLSheet cannot take focus, the cursor stays in TBoxLS.
+            TboxLSheet.Focus()
         Else
             If Not (TBoxLS.Text.Trim = ToolTipStrLS) Then
                 If TooltipFlg = True Then
@@ -252,8 +250,7 @@ Partial Public Class FrmBOM
         keycode = e.KeyValue
         ' Enter here goes to TboxLSheet, the same box that TBoxLS leads to.
         If keycode = Keys.Enter Then
-            Dim t As Boolean
-            t = TboxLSheet.Focus()
+            TboxLSheet.Focus()
         Else
             If Not (TboxLSF.Text.Trim = ToolTipStrLSF) Then
                 If TooltipFlg = True Then
@@ -274,8 +271,7 @@ Partial Public Class FrmBOM
         Dim keycode As Integer
         keycode = e.KeyValue
         If keycode = Keys.Enter Then
-            Dim t As Boolean
-            t = TboxLDuplex.Focus()
+            TboxLDuplex.Focus()
         Else
             If Not (TboxLSheet.Text.Trim = ToolTipStrLsheet) Then
                 If TooltipFlg = True Then

@@ -197,7 +197,7 @@ Partial Public Class FrmBOM
         If kode = Keys.Enter Then
             Nama = FTampilProduk(TboxPKertas.Text)
             If Nama = "" Then
-                Dim Pesan As DialogResult = MessageBox.Show("Kode tidak didaftarkan")
+                MessageBox.Show("Kode tidak didaftarkan")
                 TboxPKertas.Focus()
             Else
                 TboxPKertasNm.Text = Nama
