@@ -8,13 +8,13 @@ Partial Public Class FrmBOM
         Dim Cn As New MySqlConnection
         Dim Cmd As MySqlCommand
         Dim Dr1 As MySqlDataReader
-        Dim Del As Boolean
+        Dim Found As Boolean
         Dim SqlStr As String
 
         Cn = c.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-        ' Del becomes True as soon as either table returns a row. It decides whether the fallback
+        ' Found becomes True as soon as either table returns a row. It decides whether the fallback
         ' query runs and is also the return value.
-        Del = False
+        Found = False
         ' DtOffset is emptied before any query, so rows from the previously shown product never
         ' survive a failed or fallback lookup.
         DtOffset.Rows.Clear()
@@ -28,7 +28,7 @@ Partial Public Class FrmBOM
             ' If several rows share the code, each one overwrites the form, so the last row read
             ' wins.
             While Dr1.Read
-                Del = True
+                Found = True
                 ' SelP is False when the data came from the Product table. The fallback path sets
                 ' it to True.
                 SelP = False
@@ -45,7 +45,7 @@ Partial Public Class FrmBOM
                 GBoxHPS = IIf(IsDBNull(Dr1!Cus_Addr_Code), "", Dr1!Cus_Addr_Code)
                 CBoAddrChk = IIf(IsDBNull(Dr1!CBoAddrChk), "", Dr1!CBoAddrChk)
                 ' Tgl has no DBNull guard. CDate throws on a null date, control jumps to the
-                ' Catch, and the remaining fields of this row stay unloaded even though Del is
+                ' Catch, and the remaining fields of this row stay unloaded even though Found is
                 ' already True.
                 DtpTgl.Value = CDate(Dr1!Tgl)
                 TBoxNoMC.Text = NoMC
@@ -376,7 +376,7 @@ Partial Public Class FrmBOM
             Dr1.Close()
             ' Only name, type and unit are taken from the Offset table on this path. Customer,
             ' address and the option flags are not read here.
-            If Del = False Then
+            If Found = False Then
 
                 ' SelP is set before the query, so it is True even when the Offset table also has
                 ' no row.
@@ -386,7 +386,7 @@ Partial Public Class FrmBOM
                 Cmd.Parameters.AddWithValue("@ProdCode", TBoxProduk.Text)
                 Dr1 = Cmd.ExecuteReader
                 While Dr1.Read
-                    Del = True
+                    Found = True
                     TBoxNama.Text = IIf(IsDBNull(Dr1!ProdName), "", Dr1!ProdName)
                     TBoxTIpe.Text = IIf(IsDBNull(Dr1!ProdType), "", Dr1!ProdType)
                     TBoxStdu.Text = IIf(IsDBNull(Dr1!Std_Unit), "", Dr1!Std_Unit)
@@ -417,7 +417,7 @@ Partial Public Class FrmBOM
 
         ' Toolbar tool 0 is disabled first and turned back on only when a record was found.
         TBarMgr.Tools(0).SharedProps.Enabled = False
-        If Del = True Then
+        If Found = True Then
             ' PAddr is called with the customer code before dtCusAddr is searched.
             PAddr(GBoxHPP)
             ' An address is picked only when dtCusAddr has more than one row. Otherwise CboAddr
@@ -441,6 +441,6 @@ Partial Public Class FrmBOM
         End If
         ' False means neither table had the code, or the first query failed before any row was
         ' read.
-        Return Del
+        Return Found
     End Function
 End Class

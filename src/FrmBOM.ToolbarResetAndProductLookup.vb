@@ -265,7 +265,7 @@ Partial Public Class FrmBOM
         ConMsSql = c.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         strcmd = "select ITM_PRD_N from ITEM where ITM_ID=@ITM_ID and ITM_CMP=@ITM_CMP"
         Dim dtr As MySqlDataReader
-        Dim stgudang = ""
+        Dim itemName = ""
         Try
             ConMsSql.Open()
             Com = New MySqlCommand(strcmd, ConMsSql)
@@ -276,7 +276,7 @@ Partial Public Class FrmBOM
             While dtr.Read
                 ' A NULL name becomes an empty string, so callers get "" for no match, a NULL name
                 ' or an error.
-                stgudang = IIf(IsDBNull(dtr.Item("ITM_PRD_N")), "", dtr.Item("ITM_PRD_N"))
+                itemName = IIf(IsDBNull(dtr.Item("ITM_PRD_N")), "", dtr.Item("ITM_PRD_N"))
             End While
             dtr.Close()
         Catch ex As Exception
@@ -286,6 +286,6 @@ Partial Public Class FrmBOM
         End Try
         ConMsSql.Close()
         Me.Cursor = Cursors.Default
-        Return stgudang
+        Return itemName
     End Function
 End Class
