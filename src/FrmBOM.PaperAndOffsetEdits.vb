@@ -7,28 +7,26 @@ Partial Public Class FrmBOM
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Every handler below reads IsOke to decide whether an edit may enable the delete tool (True)
-    ''' or may disable it (False).
+    ''' Every handler below reads EditEnablesDelete to decide whether an edit may enable the delete
+    ''' tool (True) or may disable it (False).
     ''' </summary>
-    Dim IsOke As Boolean
+    Dim EditEnablesDelete As Boolean
 
     ''' <summary>
-    ''' These are the baselines each box's trimmed text is compared against: 001 for TboxPUp, 001Lm
-    ''' for TboxPProses, 002 for TboxPSerat, 003 for TboxPPlano, 004 for TboxPPotong, 005 for
-    ''' TboxPKertas, 90 for TboxPUPotong, 91 for TboxPCruise, 99 for TBoxOFilm and 100 for
-    ''' TBoxOMesin. VB string comparison treats Nothing as "", so an empty box matches a baseline
-    ''' that was never assigned.
+    ''' These are the baselines each box's trimmed text is compared against, one per box, named X
+    ''' and the box's name without TBox (XPUp for TboxPUp). VB string comparison treats Nothing as
+    ''' "", so an empty box matches a baseline that was never assigned.
     ''' </summary>
-    Dim TPMin001 As String
-    Dim TPMin001Lm As String
-    Dim TPMin002 As String
-    Dim TPMin003 As String
-    Dim TPMin004 As String
-    Dim TPMin005 As String
-    Dim TPMin99 As String
-    Dim TPMin90 As String
-    Dim TPMin91 As String
-    Dim TPMin100 As String
+    Dim XPUp As String
+    Dim XPProses As String
+    Dim XPSerat As String
+    Dim XPPlano As String
+    Dim XPPotong As String
+    Dim XPKertas As String
+    Dim XOFilm As String
+    Dim XPUPotong As String
+    Dim XPCruise As String
+    Dim XOMesin As String
 
     ''' <summary>
     ''' Enter walks the fields in this order: TboxPUPotong, TboxPCruise, TboxPSerat, TboxPUp,
@@ -46,11 +44,11 @@ Partial Public Class FrmBOM
         End If
 
         ' KeyUp fires for every key, including arrows and Tab, but the tool changes only while the
-        ' trimmed text differs from the baseline. When IsOke is True, only users whose Admind
-        ' matches get the tool enabled. When it is False, only users whose AdmindEdit matches get
-        ' it disabled. Everyone else keeps the current state.
-        If TboxPUPotong.Text.Trim <> TPMin90 Then
-            If IsOke = True Then
+        ' trimmed text differs from the baseline. When EditEnablesDelete is True, only users whose
+        ' Admind matches get the tool enabled. When it is False, only users whose AdmindEdit
+        ' matches get it disabled. Everyone else keeps the current state.
+        If TboxPUPotong.Text.Trim <> XPUPotong Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -72,8 +70,8 @@ Partial Public Class FrmBOM
             Exit Sub
         End If
 
-        If TboxPCruise.Text.Trim <> TPMin91 Then
-            If IsOke = True Then
+        If TboxPCruise.Text.Trim <> XPCruise Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -97,8 +95,8 @@ Partial Public Class FrmBOM
             Exit Sub
         End If
 
-        If TboxPSerat.Text.Trim <> TPMin002 Then
-            If IsOke = True Then
+        If TboxPSerat.Text.Trim <> XPSerat Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -120,8 +118,8 @@ Partial Public Class FrmBOM
             Exit Sub
         End If
 
-        If TboxPUp.Text.Trim <> TPMin001 Then
-            If IsOke = True Then
+        If TboxPUp.Text.Trim <> XPUp Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -142,8 +140,8 @@ Partial Public Class FrmBOM
             Exit Sub
         End If
 
-        If TboxPPlano.Text.Trim <> TPMin003 Then
-            If IsOke = True Then
+        If TboxPPlano.Text.Trim <> XPPlano Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -164,8 +162,8 @@ Partial Public Class FrmBOM
             Exit Sub
         End If
 
-        If TboxPPotong.Text.Trim <> TPMin004 Then
-            If IsOke = True Then
+        If TboxPPotong.Text.Trim <> XPPotong Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -203,8 +201,8 @@ Partial Public Class FrmBOM
                 TboxPKertasNm.Text = Nama
                 ' The rights check runs only after a valid code. Focus then moves on to
                 ' TboxPProses whatever the outcome.
-                If TboxPKertas.Text.Trim <> TPMin005 Then
-                    If IsOke = True Then
+                If TboxPKertas.Text.Trim <> XPKertas Then
+                    If EditEnablesDelete = True Then
                         If RightsVar.Kdel Then
                             TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                         End If
@@ -225,8 +223,8 @@ Partial Public Class FrmBOM
             TboxPKertas.Text = FBrw("224", TboxPKertas.Text)
             Exit Sub
         End If
-        If TboxPKertas.Text.Trim <> TPMin005 Then
-            If IsOke = True Then
+        If TboxPKertas.Text.Trim <> XPKertas Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -251,8 +249,8 @@ Partial Public Class FrmBOM
             Exit Sub
         End If
 
-        If TboxPProses.Text.Trim <> TPMin001Lm Then
-            If IsOke = True Then
+        If TboxPProses.Text.Trim <> XPProses Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -272,7 +270,7 @@ Partial Public Class FrmBOM
     ''' </summary>
     Private Sub ChkBoxOW1_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ChkBoxOW1.MouseClick
         Try
-            If IsOke = True Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -289,7 +287,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxOW2_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ChkBoxOW2.MouseClick
         Try
-            If IsOke = True Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                     Exit Sub
@@ -314,8 +312,8 @@ Partial Public Class FrmBOM
             Exit Sub
         End If
 
-        If TBoxOFilm.Text.Trim <> TPMin99 Then
-            If IsOke = True Then
+        If TBoxOFilm.Text.Trim <> XOFilm Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
@@ -337,8 +335,8 @@ Partial Public Class FrmBOM
             Exit Sub
         End If
 
-        If TBoxOMesin.Text.Trim <> TPMin100 Then
-            If IsOke = True Then
+        If TBoxOMesin.Text.Trim <> XOMesin Then
+            If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then
                     TBarMgr.Tools("Tool_Delete").SharedProps.Enabled = True
                 End If
