@@ -3,9 +3,9 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBOM
     Inherits System.Windows.Forms.Form
 
-    Private fAllowNotice As Boolean
-    Private fFillGuard As String
-    Private fLastSearchString As String
+    Private UseUserLevelRight As Boolean
+    Private XOVL As String
+    Private XPP As String
 
 #Region "Events"
 
@@ -16,9 +16,9 @@ Partial Public Class FrmBOM
         ' An exception here is discarded, so the tool keeps its state and any later step in the
         ' handler is skipped.
         Try
-            ' With fAllowNotice set only the user level is checked and the group is ignored; with
-            ' it clear only the group must equal getFN(). The two tests never combine.
-            If fAllowNotice Then
+            ' With UseUserLevelRight set only the user level is checked and the group is ignored;
+            ' with it clear only the group must equal getFN(). The two tests never combine.
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     ' Handlers here only ever enable the tool, so unticking a box leaves it
                     ' enabled until other code resets it.
@@ -33,7 +33,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxOv2_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv2.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -46,7 +46,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxOv3_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv3.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -59,7 +59,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxOv4_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv4.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -72,7 +72,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxOv5_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv5.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -85,7 +85,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxOv6_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv6.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -98,7 +98,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxOv7_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv7.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -111,7 +111,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxOv8_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv8.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -127,7 +127,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxOv9_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxOv9.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -153,8 +153,8 @@ Partial Public Class FrmBOM
             Case Else
                 ' The text is trimmed first, so leading or trailing spaces alone do not count as a
                 ' change. Any other key, arrows included, runs the check again.
-                If TBoxOVL.Text.Trim <> fFillGuard Then
-                    If fAllowNotice Then
+                If TBoxOVL.Text.Trim <> XOVL Then
+                    If UseUserLevelRight Then
                         If Ps_ap11 = KEY_MANAGER Then
                             TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                         End If
@@ -169,7 +169,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxP1_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxP1.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -182,7 +182,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxP2_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxP2.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -195,7 +195,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxP3_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxP3.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
@@ -214,10 +214,10 @@ Partial Public Class FrmBOM
             Case Keys.Enter
 
             Case Else
-                ' This field is compared with fLastSearchString, not fFillGuard as TBoxOVL is, so
-                ' the two fields decide "changed" against different values.
-                If TBoxPP.Text.Trim <> fLastSearchString Then
-                    If fAllowNotice Then
+                ' This field is compared with XPP, not XOVL as TBoxOVL is, so the two fields decide
+                ' "changed" against different values.
+                If TBoxPP.Text.Trim <> XPP Then
+                    If UseUserLevelRight Then
                         If Ps_ap11 = KEY_MANAGER Then
                             TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                         End If
@@ -232,7 +232,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxPE_MouseClick(sender As System.Object, e As System.EventArgs) Handles ChkBoxPE.MouseClick
         Try
-            If fAllowNotice Then
+            If UseUserLevelRight Then
                 If Ps_ap11 = KEY_MANAGER Then
                     TBarMgr.Tools(getCBBC()).SharedProps.Enabled = True
                 End If
