@@ -13,17 +13,17 @@ Partial Public Class FrmBOM
     ''' True means edits are gated by ProductionDashboard. False means they are gated by
     ''' MasterPlanning.
     ''' </summary>
-    Private TooltipFlg As Boolean
+    Private UseProductionDashboardRight As Boolean
     ''' <summary>
-    ''' Each ToolTipStr field holds the value its text box is compared with. A trimmed text equal to
-    ''' it counts as unchanged.
+    ''' Each X field holds the value its text box is compared with (XPPE for TBoxPPE). A trimmed
+    ''' text equal to it counts as unchanged.
     ''' </summary>
-    Private ToolTipStr As String
-    Private ToolTipStrLF As String
-    Private ToolTipStrLS As String
-    Private ToolTipStrLsheet As String
-    Private ToolTipStrLDup As String
-    Private ToolTipStrLSF As String
+    Private XPPE As String
+    Private XLF As String
+    Private XLS As String
+    Private XLSheet As String
+    Private XLDuplex As String
+    Private XLSF As String
 #End Region
 
     Private Sub TBoxPPE_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxPPE.KeyUp
@@ -38,11 +38,11 @@ Partial Public Class FrmBOM
         Else
             ' Leading and trailing spaces are ignored, so adding only spaces does not count as a
             ' change. Typing the compared value back in leaves Save enabled if it was already on.
-            If Not (TBoxPPE.Text.Trim = ToolTipStr) Then
-                ' TooltipFlg picks which permission applies: True checks ProductionDashboard,
-                ' False checks MasterPlanning. Only the exact string "yes" grants it. Save is only
-                ' ever switched on here, never off.
-                If TooltipFlg = True Then
+            If Not (TBoxPPE.Text.Trim = XPPE) Then
+                ' UseProductionDashboardRight picks which permission applies: True checks
+                ' ProductionDashboard, False checks MasterPlanning. Only the exact string "yes"
+                ' grants it. Save is only ever switched on here, never off.
+                If UseProductionDashboardRight = True Then
                     If (FrmDashBoard.ProductionDashboard = "yes") Then
                         ' SharedProps is shared by every instance of the "BtnSave" tool, so each
                         ' toolbar copy of the button is enabled together.
@@ -63,7 +63,7 @@ Partial Public Class FrmBOM
     ''' </summary>
     Private Sub ChkBoxLF1_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxLF1.MouseClick
         Try
-            If (TooltipFlg = True) Then
+            If (UseProductionDashboardRight = True) Then
                 If (FrmDashBoard.ProductionDashboard = "yes") Then
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -78,7 +78,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxLF2_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxLF2.MouseClick
         Try
-            If (TooltipFlg = True) Then
+            If (UseProductionDashboardRight = True) Then
                 If (FrmDashBoard.ProductionDashboard = "yes") Then
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -93,7 +93,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxLF3_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxLF3.MouseClick
         Try
-            If (TooltipFlg = True) Then
+            If (UseProductionDashboardRight = True) Then
                 If (FrmDashBoard.ProductionDashboard = "yes") Then
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -108,7 +108,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxLF4_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxLF4.MouseClick
         Try
-            If (TooltipFlg = True) Then
+            If (UseProductionDashboardRight = True) Then
                 If (FrmDashBoard.ProductionDashboard = "yes") Then
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -123,7 +123,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxLF5_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxLF5.MouseClick
         Try
-            If (TooltipFlg = True) Then
+            If (UseProductionDashboardRight = True) Then
                 If (FrmDashBoard.ProductionDashboard = "yes") Then
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -147,8 +147,8 @@ Partial Public Class FrmBOM
         If keycode = Keys.Enter Then
             TBoxLS.Focus()
         Else
-            If Not (TBoxLF.Text.Trim = ToolTipStrLF) Then
-                If TooltipFlg = True Then
+            If Not (TBoxLF.Text.Trim = XLF) Then
+                If UseProductionDashboardRight = True Then
                     If (FrmDashBoard.ProductionDashboard = "yes") Then
                         TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                     End If
@@ -164,7 +164,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxLS1_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxLS1.MouseClick
         Try
-            If (TooltipFlg = True) Then
+            If (UseProductionDashboardRight = True) Then
                 If (FrmDashBoard.ProductionDashboard = "yes") Then
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -179,7 +179,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxLS2_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxLS2.MouseClick
         Try
-            If (TooltipFlg = True) Then
+            If (UseProductionDashboardRight = True) Then
                 If (FrmDashBoard.ProductionDashboard = "yes") Then
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -193,7 +193,7 @@ Partial Public Class FrmBOM
     End Sub
     Private Sub ChkBoxLS3_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxLS3.MouseClick
         Try
-            If (TooltipFlg = True) Then
+            If (UseProductionDashboardRight = True) Then
                 If (FrmDashBoard.ProductionDashboard = "yes") Then
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -208,7 +208,7 @@ Partial Public Class FrmBOM
 
     Private Sub ChkBoxLS5_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxLS5.MouseClick
         Try
-            If (TooltipFlg = True) Then
+            If (UseProductionDashboardRight = True) Then
                 If (FrmDashBoard.ProductionDashboard = "yes") Then
                     TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -231,8 +231,8 @@ Partial Public Class FrmBOM
             ' When TboxLSheet cannot take focus, the cursor stays in TBoxLS.
             TboxLSheet.Focus()
         Else
-            If Not (TBoxLS.Text.Trim = ToolTipStrLS) Then
-                If TooltipFlg = True Then
+            If Not (TBoxLS.Text.Trim = XLS) Then
+                If UseProductionDashboardRight = True Then
                     If (FrmDashBoard.ProductionDashboard = "yes") Then
                         TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                     End If
@@ -252,8 +252,8 @@ Partial Public Class FrmBOM
         If keycode = Keys.Enter Then
             TboxLSheet.Focus()
         Else
-            If Not (TboxLSF.Text.Trim = ToolTipStrLSF) Then
-                If TooltipFlg = True Then
+            If Not (TboxLSF.Text.Trim = XLSF) Then
+                If UseProductionDashboardRight = True Then
                     If (FrmDashBoard.ProductionDashboard = "yes") Then
                         TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                     End If
@@ -273,8 +273,8 @@ Partial Public Class FrmBOM
         If keycode = Keys.Enter Then
             TboxLDuplex.Focus()
         Else
-            If Not (TboxLSheet.Text.Trim = ToolTipStrLsheet) Then
-                If TooltipFlg = True Then
+            If Not (TboxLSheet.Text.Trim = XLSheet) Then
+                If UseProductionDashboardRight = True Then
                     If (FrmDashBoard.ProductionDashboard = "yes") Then
                         TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                     End If
@@ -294,8 +294,8 @@ Partial Public Class FrmBOM
             ' This is the last box in the Enter chain, so Enter moves on to the second tab.
             TabC.Tabs(1).Active = True
         Else
-            If Not (TboxLDuplex.Text.Trim = ToolTipStrLDup) Then
-                If TooltipFlg = True Then
+            If Not (TboxLDuplex.Text.Trim = XLDuplex) Then
+                If UseProductionDashboardRight = True Then
                     If (FrmDashBoard.ProductionDashboard = "yes") Then
                         TBarMgr.Tools("BtnSave").SharedProps.Enabled = True
                     End If
