@@ -6,13 +6,13 @@ Partial Public Class FrmBOM
 
 #Region "Deklarasi Variabel"
     ''' <summary>
-    ''' XPond, XPisau, XPernisJlt, xPl and xLayer are the values the matching text boxes are
+    ''' XPond, XPisau, XPJumlah, xPl and xLayer are the values the matching text boxes are
     ''' compared with. A field enables saving only when its trimmed text differs from its value.
     ''' </summary>
     Private hapus As Boolean
     Private XPond As String
     Private XPisau As String
-    Private XPernisJlt As String
+    Private XPJumlah As String
     Private xPl As String
     Private xLayer As String
 #End Region
@@ -232,9 +232,7 @@ Partial Public Class FrmBOM
             Case Keys.Enter
                 TBoxPLayer.Focus()
             Case Else
-                ' This field is compared with XPernisJlt, not with a variable named after the
-                ' field.
-                If TBoxPJumlah.Text.Trim <> XPernisJlt Then
+                If TBoxPJumlah.Text.Trim <> XPJumlah Then
                     If hapus = True Then
                         If XUsrLvl = "Admin" Then
                             Me.TBarMgr.Tools("cmdSave").SharedProps.Enabled = True
