@@ -11,7 +11,7 @@ Partial Public Class FrmSM
     ''' back from another window or closing a dialog. Any caret position in another field is lost,
     ''' and the cursor returns to TBoxNo each time.
     ''' </summary>
-    Private Sub FrmSerahBaru_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmSM_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' Focus does nothing and returns False when TBoxNo is hidden or disabled, so the cursor
         ' then stays where it was.
         TBoxNo.Focus()

@@ -179,7 +179,7 @@ Partial Public Class FrmSM
     ''' Leave is raised when focus moves away from the location box, by the Tab key or
     ''' otherwise.
     ''' </summary>
-    Private Sub CboLokasi_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboLokasi.Leave
+    Private Sub CboLokasi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboLokasi.Leave
         If CboLokasi.Text <> CLok Then
             If FStatusEdit = True Then
                 If Ps_ap11 = 2 Then
