@@ -286,7 +286,7 @@ Partial Public Class FrmSM
                 Case Keys.F2
                     Select Case GridSM.ActiveCell.Column.Index
                         Case 0
-                            GridSM.ActiveCell.Value = FBrw("idbarang", CType(GridSM.ActiveCell.Text, String))
+                            GridSM.ActiveCell.Value = FBrw("idbarang", GridSM.ActiveCell.Text)
                             ' This reads txidsatuan, sSatuan, sIsi and FBrkIsUsed as they
                             ' stand after FBrw returns, so the order relative to the FBrw call
                             ' matters.
@@ -296,13 +296,13 @@ Partial Public Class FrmSM
                             End If
 
                         Case 1
-                            GridSM.ActiveCell.Value = FBrw("nabar", CType(GridSM.ActiveCell.Text, String))
+                            GridSM.ActiveCell.Value = FBrw("nabar", GridSM.ActiveCell.Text)
                             If txidsatuan <> "" And FBrkIsUsed = False Then
                                 GridSM.ActiveRow.Cells(23).Value = sSatuan
                                 GridSM.ActiveRow.Cells(24).Value = sIsi
                             End If
                         Case 3
-                            GridSM.ActiveCell.Value = FBrw("tampil", CType(GridSM.ActiveCell.Text, String))
+                            GridSM.ActiveCell.Value = FBrw("tampil", GridSM.ActiveCell.Text)
                             If FBrkIsUsed = False Then
                                 GridSM.ActiveRow.Cells(5).Value = sIsi
                                 GridSM.ActiveRow.Cells(10).Value = sAlias
@@ -384,9 +384,9 @@ Partial Public Class FrmSM
                 Case Keys.F3
                     Select Case GridSM.ActiveCell.Column.Index
                         Case 18
-                            Dim FMemo As String = FBrw("barang_memo_sm", CType(GridSM.ActiveCell.Text, String))
+                            Dim FMemo As String = FBrw("barang_memo_sm", GridSM.ActiveCell.Text)
                         Case 28
-                            Dim FMemo As String = FBrw("barang_memo_sm", CType(GridSM.ActiveRow.Cells(18).Text, String))
+                            Dim FMemo As String = FBrw("barang_memo_sm", GridSM.ActiveRow.Cells(18).Text)
                     End Select
             End Select
         End If

@@ -106,7 +106,7 @@ Partial Public Class FrmSM
                 DBReader.Close()
             End If
         Catch ex As Exception
-            MessageBox.Show("Gagal Menampilkan data ..." & vbCrLf & ex.Message.ToString())
+            MessageBox.Show("Gagal Menampilkan data ..." & vbCrLf & ex.Message)
         End Try
         ' This runs after the Try, so the connection is closed even when loading fails.
         CmpKonek.Close()

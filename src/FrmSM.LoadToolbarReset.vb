@@ -41,21 +41,21 @@ Partial Public Class FrmSM
         Else
             TBarMgr.Tools(mPerson_Delete).SharedProps.Enabled = WELTEVIK_FALSE
         End If
-        TTips.SetToolTip(TBoxNo, CStr("ENTER For Browse No. or ESC for Cancel"))
+        TTips.SetToolTip(TBoxNo, "ENTER For Browse No. or ESC for Cancel")
         BolAddGrid = WELTEVIK_FALSE
-        Kode1 = CStr("SM")
+        Kode1 = "SM"
         ' The prefix codes "SM" and "SPK" select which document number F_formcode builds for each
         ' box.
         TBoxCons.Text = WELTEVIKTra.F_formcode(Kode1)
-        TBoxCons1.Text = WELTEVIKTra.F_formcode(CStr("SPK"))
+        TBoxCons1.Text = WELTEVIKTra.F_formcode("SPK")
         Dim TloC As New DataColumn
         Dim TloN As New DataColumn
         Dim TlokC As New DataColumn
         Dim TlokN As New DataColumn
-        TloN.ColumnName = CStr("TloN")
-        TloC.ColumnName = CStr("TloC")
-        TlokC.ColumnName = CStr("TlokC")
-        TlokN.ColumnName = CStr("TlokN")
+        TloN.ColumnName = "TloN"
+        TloC.ColumnName = "TloC"
+        TlokC.ColumnName = "TlokC"
+        TlokN.ColumnName = "TlokN"
         TlokN.DataType = System.Type.[GetType]("System.Boolean")
         TlokN.DefaultValue = WELTEVIK_FALSE
         DtLokasi.Columns.Add(TloC)
@@ -113,22 +113,22 @@ Partial Public Class FrmSM
         ConDB.Close()
 
         CboLokasi.DataSource = DtLokasi
-        CboLokasi.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns(CStr("TloN")).Width = 300
+        CboLokasi.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns("TloN").Width = 300
 
         CboNo.DataSource = DtLokasi1
-        CboNo.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns(CStr("TlokN")).Width = 300
+        CboNo.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns("TlokN").Width = 300
 
         ' The KodeJs column must already exist in band 0, and its dropdown lists the rows of
         ' DtLokasi1 through CboNo.
-        GridSM.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns(CStr("KodeJs")).Style = Infragistics.Win.UltraWinGrid.ColumnStyle.DropDown
-        GridSM.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns(CStr("KodeJs")).ValueList = CboNo
+        GridSM.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns("KodeJs").Style = Infragistics.Win.UltraWinGrid.ColumnStyle.DropDown
+        GridSM.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Columns("KodeJs").ValueList = CboNo
 
         ErrProv.Clear()
-        strdotergrid = CStr(WELTEVIK_EmptyString)
-        strlokasino = CStr(WELTEVIK_EmptyString)
-        strnama = CStr(WELTEVIK_EmptyString)
+        strdotergrid = WELTEVIK_EmptyString
+        strlokasino = WELTEVIK_EmptyString
+        strnama = WELTEVIK_EmptyString
         LKSi = CStr(WELTEVIK_FALSE)
-        strdo = CStr("SPK")
+        strdo = "SPK"
     End Sub
 
     Private Sub TBarMgr_ToolClick(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles TBarMgr.ToolClick
@@ -169,17 +169,17 @@ Partial Public Class FrmSM
         Label3.Visible = WELTEVIK_TRUE
         TBoxCons1.Visible = WELTEVIK_TRUE
         TBoxSPK.Visible = WELTEVIK_TRUE
-        TBoxNo.Text = CStr(WELTEVIK_EmptyString)
+        TBoxNo.Text = WELTEVIK_EmptyString
         DtpTgl.Value = Now()
-        CBoJenis.Text = CStr("SPK")
-        CboLokasi.Text = CStr(WELTEVIK_EmptyString)
-        TBoxSPK.Text = CStr(WELTEVIK_EmptyString)
-        TBoxKet.Text = CStr(WELTEVIK_EmptyString)
-        strdo = CStr(WELTEVIK_EmptyString)
-        strdotergrid = CStr(WELTEVIK_EmptyString)
-        strnama = CStr(WELTEVIK_EmptyString)
-        strnamalks = CStr(WELTEVIK_EmptyString)
-        strlokasino = CStr(WELTEVIK_EmptyString)
+        CBoJenis.Text = "SPK"
+        CboLokasi.Text = WELTEVIK_EmptyString
+        TBoxSPK.Text = WELTEVIK_EmptyString
+        TBoxKet.Text = WELTEVIK_EmptyString
+        strdo = WELTEVIK_EmptyString
+        strdotergrid = WELTEVIK_EmptyString
+        strnama = WELTEVIK_EmptyString
+        strnamalks = WELTEVIK_EmptyString
+        strlokasino = WELTEVIK_EmptyString
         GridSM.DisplayLayout.Bands(WELTEVIK_EmptyNumber).Override.RowSelectors = WELTEVIK_TRUE
         TBoxNo.Focus()
     End Sub

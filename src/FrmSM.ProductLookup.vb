@@ -39,7 +39,7 @@ Partial Class FrmSM
             End While
             r.Close()
         Catch myerror As Exception
-            MessageBox.Show("Error message : " + myerror.Message.ToString)
+            MessageBox.Show("Error message : " + myerror.Message)
         End Try
         ' Errors are caught above, so the connection is closed and the cursor reset even after a
         ' failed query.

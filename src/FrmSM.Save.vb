@@ -279,7 +279,7 @@ Partial Public Class FrmSM
                 End If
 
             Catch ex As Exception
-                MessageBox.Show("saving error : " & ex.Message.ToString)
+                MessageBox.Show("saving error : " & ex.Message)
             End Try
             Con1.Close()
             Me.Cursor = Cursors.Default

@@ -86,7 +86,7 @@ Partial Public Class FrmSM
             Loop
             dr.Close()
         Catch ex As Exception
-            MessageBox.Show("Terjadi Kesalahan pada Saat Membuka Tabel SPK. " & ex.Message.ToString)
+            MessageBox.Show("Terjadi Kesalahan pada Saat Membuka Tabel SPK. " & ex.Message)
         End Try
         v_con.Close()
         If bStatus = True Then
