@@ -137,7 +137,7 @@ Partial Public Class FrmSM
 
                     ' ShowDialog blocks until the browser closes, so cTrn is read only after
                     ' the user has finished.
-                    Dim esoa As DialogResult = aFSO.ShowDialog
+                    aFSO.ShowDialog()
                     aFSO.Dispose()
 
                     ' Only this branch also requires GstsPilih to be True. Every other branch
@@ -194,7 +194,7 @@ Partial Public Class FrmSM
                         End If
                     Next
                 End If
-                Dim esoa As DialogResult = aPrw.ShowDialog
+                aPrw.ShowDialog()
                 aPrw.Dispose()
 
                 If cTrn <> "" Then
@@ -256,7 +256,7 @@ Partial Public Class FrmSM
                     Next
                 End If
 
-                Dim esoa As DialogResult = aIZ.ShowDialog
+                aIZ.ShowDialog()
                 aIZ.Dispose()
 
                 If cTrn <> "" Then
@@ -408,7 +408,7 @@ Partial Public Class FrmSM
                     Next
                 End If
 
-                Dim esoa As DialogResult = aFrw.ShowDialog
+                aFrw.ShowDialog()
                 aFrw.Dispose()
 
                 If cTrn <> "" Then
@@ -510,7 +510,7 @@ Partial Public Class FrmSM
                         End If
                     Next
                 End If
-                Dim esoa As DialogResult = aTkm.ShowDialog
+                aTkm.ShowDialog()
                 aTkm.Dispose()
 
                 If cTrn <> "" Then

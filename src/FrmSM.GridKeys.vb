@@ -89,8 +89,7 @@ Partial Public Class FrmSM
                                     ' A blank result from FTampilProduk means the item was not
                                     ' found.
                                     If kd.Trim = "" Then
-                                        Dim mg As DialogResult
-                                        mg = MessageBox.Show(pesanTampilData)
+                                        MessageBox.Show(pesanTampilData)
                                         GridSM.ActiveCell.Value = ""
                                         GridSM.ActiveRow.Cells(2).Value = ""
                                         GridSM.ActiveRow.Cells(3).Value = ""
@@ -148,8 +147,7 @@ Partial Public Class FrmSM
                                     ' In this branch, cell 1 is cleared and cell 2 is kept,
                                     ' unlike the idbarang case.
                                     If kd.Trim = "" Then
-                                        Dim mg As DialogResult
-                                        mg = MessageBox.Show(pesanTampilData)
+                                        MessageBox.Show(pesanTampilData)
                                         GridSM.ActiveCell.Value = ""
                                         GridSM.ActiveRow.Cells(1).Value = ""
                                         GridSM.ActiveRow.Cells(3).Value = ""
@@ -384,9 +382,9 @@ Partial Public Class FrmSM
                 Case Keys.F3
                     Select Case GridSM.ActiveCell.Column.Index
                         Case 18
-                            Dim FMemo As String = FBrw("barang_memo_sm", GridSM.ActiveCell.Text)
+                            FBrw("barang_memo_sm", GridSM.ActiveCell.Text)
                         Case 28
-                            Dim FMemo As String = FBrw("barang_memo_sm", GridSM.ActiveRow.Cells(18).Text)
+                            FBrw("barang_memo_sm", GridSM.ActiveRow.Cells(18).Text)
                     End Select
             End Select
         End If

@@ -50,9 +50,9 @@ Partial Public Class FrmSM
                 End If
                 Tstok = True
                 Cmd = New MySqlCommand(Sql, Ckon)
-                Dim RD As Integer = Cmd.ExecuteNonQuery
+                Cmd.ExecuteNonQuery()
             Catch ex As Exception
-                Dim PBy As DialogResult = MessageBox.Show("Error: " + ex.Message)
+                MessageBox.Show("Error: " + ex.Message)
             End Try
             Ckon.Close()
             If Tstok Then

@@ -102,11 +102,11 @@ Partial Public Class FrmSM
                 ' load goes on and still binds the combos and grid below.
                 If TBarMgr.Tools(mPerson_New).SharedProps.Visible = WELTEVIK_FALSE Then
                     ConDB.Close()
-                    Dim Msg1 = MessageBox.Show("No Rights")
+                    MessageBox.Show("No Rights")
                 End If
             End If
         Catch SMExc As Exception
-            Dim Msg = MessageBox.Show("F_GetDtLokasi " & SMExc.Message)
+            MessageBox.Show("F_GetDtLokasi " & SMExc.Message)
         End Try
         ' This runs after the Catch as well, so the connection is closed on both the normal and
         ' the error path.

@@ -135,7 +135,7 @@ Partial Public Class FrmSM
                         GridSM.ActiveRow.Cells("TotalRp").Value = GridSM.ActiveRow.Cells("TotalRp").Value / VolLama * Sisa
                     End If
                     ' Format "###0" shows the remaining stock as a whole number.
-                    Dim dr As DialogResult = MessageBox.Show("Stok masih ada yaitu  = " & Format(Sisa, "###0"))
+                    MessageBox.Show("Stok masih ada yaitu  = " & Format(Sisa, "###0"))
                 End If
                 'Kembali Cek pengambilan barang sebanyak Barang Permintaan ditambah barang yang dikembalikan
             ElseIf GridSM.ActiveRow.Cells("BahanId").Text <> "" Then
@@ -147,7 +147,7 @@ Partial Public Class FrmSM
                         If VolLama <> 0 Then
                             GridSM.ActiveRow.Cells("TotalRp").Value = GridSM.ActiveRow.Cells("TotalRp").Value / VolLama * GridSM.ActiveRow.Cells("Volume").Value
                         End If
-                        Dim dr As DialogResult = MessageBox.Show("Stok masih ada yaitu  = " & Format(GridSM.ActiveRow.Cells("Volume").Value, "###0"))
+                        MessageBox.Show("Stok masih ada yaitu  = " & Format(GridSM.ActiveRow.Cells("Volume").Value, "###0"))
                     End If
                 End If
             End If

@@ -20,7 +20,7 @@ Partial Public Class FrmSM
         Dim dret As New WELTEVIKTra
         ' A date outside the active period stops the save before any field is checked.
         If dret.F_Period(DtpTgl.Value) <> pPeriod Then
-            Dim pesanError = MessageBox.Show("Transakasi tgl. " & DtpTgl.Value.ToString & " diluar periode aktif tidak bisa disimpan")
+            MessageBox.Show("Transakasi tgl. " & DtpTgl.Value.ToString & " diluar periode aktif tidak bisa disimpan")
             Exit Sub
         End If
         If CBoJenis.Text.Trim = "" Then
@@ -65,7 +65,7 @@ Partial Public Class FrmSM
 
             pStok = dret.F_stok(GridSM.Rows(intbaris).Cells("Kode").Text, pNm, GridSM.Rows(intbaris).Cells("NoBatch").Text, GridSM.Rows(intbaris).Cells("satuan").Text, GridSM.Rows(intbaris).Cells("Qty").Value)
             If FTampilProduk(GridSM.Rows(intbaris).Cells("Produk").Text, "kode").Trim = "" Then
-                Dim pesanError = MessageBox.Show("Tidak ada kode Produk untuk " & GridSM.Rows(intbaris).Cells("Produk").Text & " sudah terdaftar...!")
+                MessageBox.Show("Tidak ada kode Produk untuk " & GridSM.Rows(intbaris).Cells("Produk").Text & " sudah terdaftar...!")
                 Exit Sub
             End If
             If GridSM.Rows(intbaris).Cells("Kode").Value <> "" Then
@@ -79,15 +79,15 @@ Partial Public Class FrmSM
                         ' warehouse.
                         If GridSM.Rows(intbaris).Cells("Qty").Value > pStok Then
                             If GridSM.Rows(intbaris).Cells("Satuan").Text <> GridSM.Rows(intbaris).Cells("SatuanO").Text Or GridSM.Rows(intbaris).Cells("Qty").Value <> GridSM.Rows(intbaris).Cells("QtyO").Value Then
-                                Dim pesanError = MessageBox.Show("Stok bahan " & GridSM.Rows(intbaris).Cells("Produk").Text.Trim & " sejumlah " & Format(pStok, sQty) & " tidak cukup untuk penjualan")
+                                MessageBox.Show("Stok bahan " & GridSM.Rows(intbaris).Cells("Produk").Text.Trim & " sejumlah " & Format(pStok, sQty) & " tidak cukup untuk penjualan")
                                 Exit Sub
                             End If
                             If GridSM.Rows(intbaris).Cells("NoBatch").Text <> GridSM.Rows(intbaris).Cells("NoBatchO").Text Then
-                                Dim pesanError = MessageBox.Show("No Batch bahan " & GridSM.Rows(intbaris).Cells("Produk").Text.Trim & " sejumlah " & Format(pStok, sQty) & " tidak cukup untuk penjualan")
+                                MessageBox.Show("No Batch bahan " & GridSM.Rows(intbaris).Cells("Produk").Text.Trim & " sejumlah " & Format(pStok, sQty) & " tidak cukup untuk penjualan")
                                 Exit Sub
                             End If
                             If GridSM.Rows(intbaris).Cells("Gudang").Text <> GridSM.Rows(intbaris).Cells("GudangO").Text Then
-                                Dim pesanError = MessageBox.Show("Gudang penyimpanan bahan " & GridSM.Rows(intbaris).Cells("Produk").Text.Trim & " sejumlah " & Format(pStok, sQty) & " tidak cukup untuk penjualan")
+                                MessageBox.Show("Gudang penyimpanan bahan " & GridSM.Rows(intbaris).Cells("Produk").Text.Trim & " sejumlah " & Format(pStok, sQty) & " tidak cukup untuk penjualan")
                                 Exit Sub
                             End If
                         End If
@@ -99,7 +99,7 @@ Partial Public Class FrmSM
                         ' than 5, so the save is refused and the message gives 4 + 5 = 9 as
                         ' the most allowed.
                         If (GridSM.Rows(intbaris).Cells("Qty").Value) - GridSM.Rows(intbaris).Cells("QtyO").Value > pStok Then
-                            Dim pesanError = MessageBox.Show("Penjualan " & GridSM.Rows(intbaris).Cells("Produk").Text.Trim & " lebih dari stok yang tersedia yaitu " & Format(GridSM.Rows(intbaris).Cells("QtyO").Value + pStok, sQty))
+                            MessageBox.Show("Penjualan " & GridSM.Rows(intbaris).Cells("Produk").Text.Trim & " lebih dari stok yang tersedia yaitu " & Format(GridSM.Rows(intbaris).Cells("QtyO").Value + pStok, sQty))
                             Exit Sub
                         End If
 
@@ -132,7 +132,7 @@ Partial Public Class FrmSM
                         ' number could be made.
                         NoBayar = dret.F_Generate(pTrasPenj, tglTra)
                         If NoBayar = 0 Then
-                            Dim pesanError = MessageBox.Show("Gagal membuat nomor urut tabel transaksi jual...!")
+                            MessageBox.Show("Gagal membuat nomor urut tabel transaksi jual...!")
                             Exit Sub
                         End If
                     Else
@@ -300,7 +300,7 @@ Partial Public Class FrmSM
                             ' the grid keeps its old state.
                             CekData1 = True
                         Catch exc As Exception
-                            Dim pesanError = MessageBox.Show("Ada kesalahan..: " & exc.Message)
+                            MessageBox.Show("Ada kesalahan..: " & exc.Message)
                         End Try
                         cntop.Close()
                     End If

@@ -34,7 +34,7 @@ Partial Public Class FrmSM
             Loop
             v_dr.Close()
         Catch ex As Exception
-            Dim dr As DialogResult = MessageBox.Show("Terjadi Kesalahan pada Saat Pembukaan Tabel Satuan. " & ex.Message)
+            MessageBox.Show("Terjadi Kesalahan pada Saat Pembukaan Tabel Satuan. " & ex.Message)
         End Try
         v_con.Close()
     End Sub
