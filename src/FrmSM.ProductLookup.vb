@@ -24,7 +24,7 @@ Partial Class FrmSM
         End If
 
         Dim r As MySql.Data.MySqlClient.MySqlDataReader
-        Dim vConst As String = ""
+        Dim description As String = ""
         Try
             conn.Open()
             cmd = New MySql.Data.MySqlClient.MySqlCommand(sql, conn)
@@ -34,7 +34,7 @@ Partial Class FrmSM
             ' When several rows match, the last row read wins. With no match, both values stay
             ' empty strings.
             While r.Read
-                vConst = IIf(IsDBNull(r("Description")) = True, "", r("Description"))
+                description = IIf(IsDBNull(r("Description")) = True, "", r("Description"))
                 Sqls = IIf(IsDBNull(r("Description")) = True, "", r("Description"))
             End While
             r.Close()
@@ -45,6 +45,6 @@ Partial Class FrmSM
         ' failed query.
         conn.Close()
         Me.Cursor = Cursors.Default
-        Return vConst
+        Return description
     End Function
 End Class
