@@ -50,7 +50,7 @@ CREATE TRIGGER groups_au AFTER UPDATE ON `groups` FOR EACH ROW
   INSERT INTO mgroup (X1Grup, X3Name, X4Endis) VALUES (NEW.gname, NEW.gnm, NEW.gaccess)
   ON DUPLICATE KEY UPDATE X3Name = NEW.gnm, X4Endis = NEW.gaccess;
 
--- The group's branches: saved into t_group_pri (FrmGroup.7.vb), listed through user_cabang,
+-- The group's branches: saved into t_group_pri (FrmGroup.SaveBranches.vb), listed through user_cabang,
 -- over the branches FrmCab keeps (rekanan).
 CREATE TABLE IF NOT EXISTS t_group_pri (
   gp_group VARCHAR(30) NOT NULL,
@@ -65,7 +65,7 @@ CREATE OR REPLACE VIEW user_authorize AS
   SELECT grp AS cuser, module AS cmodule, `POST` AS aactive, `VIEW` AS aview, `ADD` AS aadd, EDIT AS aupd, DEL AS adel
   FROM user_rights;
 
--- The group's users (the users tab) and their access rows (FrmGroup.8.vb).
+-- The group's users (the users tab) and their access rows (FrmGroup.SaveUsersAndCellChanges.vb).
 ALTER TABLE Users
   ADD COLUMN IF NOT EXISTS cuser VARCHAR(30),
   ADD COLUMN IF NOT EXISTS fullname VARCHAR(100);

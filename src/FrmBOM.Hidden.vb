@@ -1,5 +1,5 @@
-' Hidden lookups: FrmBOM.4.vb names its tool keys, column names, SQL texts, widths and start values
-' only as .FTT(n) on a WELTEVIK field, and FrmBOM.10.vb its messages, keys and formats as
+' Hidden lookups: FrmBOM.Load.vb names its tool keys, column names, SQL texts, widths and start values
+' only as .FTT(n) on a WELTEVIK field, and FrmBOM.OffsetGridAndHeaderKeys.vb its messages, keys and formats as
 ' Pf.cColor(n). They are read by name from the program's resources, the way My.Resources does; none
 ' of them is shipped here, so each reads as Nothing.
 Partial Public Class WELTEVIK

@@ -178,7 +178,7 @@ Partial Public Class FrmCab
     Dim IsHome As Integer = 0
     Dim IsHomeEdit As Integer = 0
 
-    ' Hidden lookup: the keys, tool keys and flags of the date and box handlers (FrmCab.7.vb).
+    ' Hidden lookup: the keys, tool keys and flags of the date and box handlers (FrmCab.DetailFieldKeys.vb).
     Private Class Umum
         Public Class Konstanta
             Public Shared Function Nilai(ByVal n As Integer) As Integer

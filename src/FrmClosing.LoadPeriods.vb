@@ -28,7 +28,7 @@ Partial Public Class FrmClosing
         cloumn5.Caption = "Tahun"
         cloumn2.DataType = Type.GetType("System.Int32")
         cloumn6.Caption = "Quarter"
-        ' The names BtnOk reads the chosen period by (FrmClosing.3.vb).
+        ' The names BtnOk reads the chosen period by (FrmClosing.RunClosing.vb).
         cloumn1.ColumnName = "Periode"
         cloumn2.ColumnName = "Tahun"
         cloumn3.ColumnName = "Kode"

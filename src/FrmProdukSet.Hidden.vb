@@ -1,4 +1,4 @@
-' Hidden lookups: FrmProdukSet's item list (FrmProdukSet.5.vb) names its column indexes, defaults,
+' Hidden lookups: FrmProdukSet's item list (FrmProdukSet.ItemList.vb) names its column indexes, defaults,
 ' tool keys and prompt texts only by number. They are read by name from the program's resources,
 ' the way My.Resources does; none of them is shipped here, so each reads as 0 or Nothing.
 Friend Class Angka

@@ -1,4 +1,4 @@
-' Hidden lookups: FrmSPK.12.vb names its tool and cell keys, texts, SQL pieces, flags and connection
+' Hidden lookups: FrmSPK.NotesFilmDieAndGrids.vb names its tool and cell keys, texts, SQL pieces, flags and connection
 ' values only by hex names and numbers. They are read by name from the program's resources, the way
 ' My.Resources does; none of them is shipped here, so each text reads as Nothing and each flag as False.
 Namespace Global.A

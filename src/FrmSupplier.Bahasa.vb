@@ -1,4 +1,4 @@
-' Hidden lookup: FrmSupplier's save (FrmSupplier.4.vb) names its texts, SQL fragments and messages
+' Hidden lookup: FrmSupplier's save (FrmSupplier.SaveAndRowPick.vb) names its texts, SQL fragments and messages
 ' only by number. They are read by name from the program's resources, the way My.Resources does;
 ' none of them is shipped here, so each reads as Nothing.
 Friend Class Bahasa
