@@ -12,11 +12,11 @@ Partial Public Class FrmCO
     ''' Activated fires each time the form becomes active again, so the cursor goes back to the
     ''' order number on every return.
     ''' </summary>
-    Private Sub FrmLay_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmCO_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         TBoxNo.Select()
     End Sub
 
-    Private Sub FrmCO_GotFocus(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub FrmCO_ActivatedRights(sender As Object, e As EventArgs) Handles Me.Activated
         ' Rights are re-applied on every focus gain, not once at load, so switching back to this
         ' form picks up the current main-menu state.
         cUser.F_frmrights(Ps_Group, Me.Name)

@@ -10,7 +10,7 @@ Partial Public Class FrmSupplier
         Dim retval As Boolean = TBoxNama.Focus()
     End Sub
 
-    Private Sub FrmSupplier_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmSupplier_ActivatedRights(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' This runs on every focus, not once at load, so the buttons are set again whenever the
         ' user comes back to the form. The form caption is the argument passed, so changing Text
         ' changes what is looked up.

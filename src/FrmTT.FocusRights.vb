@@ -20,7 +20,7 @@ Partial Public Class FrmTT
     ''' Button states are recomputed every time the form is activated or gets focus, so they always reflect the
     ''' current values of c_user, kdkd1 and kdkd3 rather than those at load time.
     ''' </summary>
-    Private Sub FrmPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.Activated
+    Private Sub FrmTT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.Activated
         UsrCode.F_frmrights(Ps_ID10, Me.Name)
 
         ' "BtnSave" and "BtnDelete" must match the tool keys defined on TBarMgr.
@@ -34,7 +34,7 @@ Partial Public Class FrmTT
         End If
     End Sub
 
-    Private Sub FrmPO_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmTT_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Runs on every activation, so switching back to this form always moves the cursor to the
         ' number field, even if another control last had focus.
         TBoxNo.Select()

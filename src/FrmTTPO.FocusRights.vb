@@ -9,7 +9,7 @@ Partial Public Class FrmTTPO
     ''' Runs every time the window comes forward, so the cursor returns to the number field even if
     ''' another field had it before.
     ''' </summary>
-    Private Sub FileStuff_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmTTPO_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         TBoxNo.Select()
     End Sub
 
@@ -17,7 +17,7 @@ Partial Public Class FrmTTPO
     ''' Rights are read again on every focus, so each toolbar state follows the current rights
     ''' values.
     ''' </summary>
-    Private Sub FileStuff_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub FrmTTPO_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Mid is 1-based, so this drops the first four characters of the form name. A length past
         ' the end just returns the rest, so a 7-character name yields characters 5 to 7. A name
         ' shorter than 5 characters yields an empty string.

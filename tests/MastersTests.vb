@@ -277,7 +277,7 @@ Public Class MastersTests
                 Dim frm As New FrmSupplier
                 frm.Show()
                 ' What the form does each time it is activated.
-                InvokePrivateMethod(frm, "FrmSupplier_GotFocus", frm, EventArgs.Empty)
+                InvokePrivateMethod(frm, "FrmSupplier_ActivatedRights", frm, EventArgs.Empty)
                 newOn = frm.TBarMgr.Tools("TBNew").SharedProps.Enabled
                 deleteOn = frm.TBarMgr.Tools("TBDelete").SharedProps.Enabled
                 frm.Close()
