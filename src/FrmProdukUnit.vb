@@ -376,8 +376,8 @@ Public Class FrmProdukUnit
     Private Sub TBoxUnit_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TBoxUnit.KeyUp
         Select Case e.KeyValue
 
-            ' Key 13 is Enter, which moves focus between the unit and factor fields.
-            Case 13
+            ' Enter moves focus between the unit and factor fields.
+            Case Keys.Enter
                 Dim OKA As Boolean = TBoxFaktor.Focus
             Case Else
                 If TBoxUnit.Text.Trim <> TSUNITM.Trim Then
@@ -401,7 +401,7 @@ Public Class FrmProdukUnit
     Private Sub TBoxFaktor_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TBoxFaktor.KeyUp
         Select Case e.KeyValue
 
-            Case 13
+            Case Keys.Enter
                 Dim ok As Boolean = TBoxUnit.Focus
             Case Else
                 Try

@@ -165,10 +165,10 @@ Public Class FrmSales
         Select Case e.KeyCode
             ' Enter moves to the next field and Esc to the previous one. Both leave before the
             ' change check.
-            Case 13
+            Case Keys.Enter
                 Dim g As Boolean = TBoxalamat.Focus()
                 Exit Sub
-            Case 27
+            Case Keys.Escape
                 Dim g As Boolean = TBoxKode.Focus()
                 Exit Sub
         End Select
@@ -187,10 +187,10 @@ Public Class FrmSales
 
     Private Sub TBoxalamat1_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxalamat.KeyUp
         Select Case e.KeyCode
-            Case 13
+            Case Keys.Enter
                 Dim f As Boolean = TBoxTlp.Focus()
                 Exit Sub
-            Case 27
+            Case Keys.Escape
                 Dim f As Boolean = TBoxNama.Focus()
                 Exit Sub
         End Select
@@ -207,10 +207,10 @@ Public Class FrmSales
 
     Private Sub TBoxTlp_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxTlp.KeyUp
         Select Case e.KeyCode
-            Case 13
+            Case Keys.Enter
                 Dim f As Boolean = DtpTgl.Focus()
                 Exit Sub
-            Case 27
+            Case Keys.Escape
                 Dim f As Boolean = TBoxalamat.Focus()
                 Exit Sub
         End Select
@@ -227,10 +227,10 @@ Public Class FrmSales
 
     Private Sub DtpTgl_KeyUp(sender As Object, e As KeyEventArgs) Handles DtpTgl.KeyUp
         Select Case e.KeyCode
-            Case 13
+            Case Keys.Enter
                 Dim f As Boolean = TBoxrem.Focus()
                 Exit Sub
-            Case 27
+            Case Keys.Escape
                 Dim f As Boolean = TBoxTlp.Focus()
                 Exit Sub
         End Select
@@ -258,11 +258,11 @@ Public Class FrmSales
 
     Private Sub TBoxrem_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxrem.KeyUp
         Select Case e.KeyCode
-            Case 13
+            Case Keys.Enter
                 ' Enter here wraps back to the name field.
                 Dim f As Boolean = TBoxNama.Focus()
                 Exit Sub
-            Case 27
+            Case Keys.Escape
                 Dim f As Boolean = DtpTgl.Focus()
                 Exit Sub
         End Select
