@@ -38,7 +38,7 @@ Public Class FrmCompany
         ' back to the name box.
         TBoxNama.Focus()
     End Sub
-    Private Sub FrmCompany_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub FrmCompany_ActivatedRights(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         'Form Rights
         User.F_frmrights(Ps_ID10, Me.Name)
         ' Unlike Load, this leaves Save alone, so a Save button already enabled by an edit stays

@@ -19,7 +19,7 @@ Public Class FrmLoginC
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Drawing.Point(iW, iH)
     End Sub
-    Private Sub TextBox1_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TBoxOPass.KeyUp
+    Private Sub TBoxOPass_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TBoxOPass.KeyUp
 
         If e.KeyCode = Keys.Enter Then
 
@@ -83,7 +83,7 @@ Public Class FrmLoginC
     End Sub
 
 
-    Private Sub TextBox2_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TBoxNPass.KeyUp
+    Private Sub TBoxNPass_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TBoxNPass.KeyUp
         Dim g As WELTEVIK = New WELTEVIK
         If iSsave = False Then
             ErrProv.SetError(TBoxOPass, " wrong password....!")

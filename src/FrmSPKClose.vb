@@ -45,7 +45,7 @@ Public Class FrmSPKClose
         End If
     End Sub
 
-    Private Sub FrmAswal_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub FrmSPKClose_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Try
             Dim ds As New DataSet
             Dim CnLocal As New MySqlConnection

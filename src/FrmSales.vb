@@ -185,7 +185,7 @@ Public Class FrmSales
         End If
     End Sub
 
-    Private Sub TBoxalamat1_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxalamat.KeyUp
+    Private Sub TBoxalamat_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxalamat.KeyUp
         Select Case e.KeyCode
             Case Keys.Enter
                 Dim f As Boolean = TBoxTlp.Focus()

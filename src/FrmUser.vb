@@ -145,7 +145,7 @@ Public Class FrmUser
         Dim setFc1 As Boolean
         setFc1 = TBoxUserid.Focus()
     End Sub
-    Private Sub TBoxUser_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxUserid.KeyUp
+    Private Sub TBoxUserid_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxUserid.KeyUp
         Dim Key As Keys = e.KeyCode
         If Key = Keys.Enter Then
             TBoxName.Focus()
@@ -289,7 +289,7 @@ Public Class FrmUser
         End If
     End Sub
 
-    Private Sub DtlUser_InitializeRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeRowEventArgs) Handles GridUser.InitializeRow
+    Private Sub GridUser_InitializeRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeRowEventArgs) Handles GridUser.InitializeRow
         If e.Row.Index Mod 2 = 1 Then
             e.Row.CellAppearance.BackColor = Color.Khaki
         End If
