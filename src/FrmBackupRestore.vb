@@ -133,7 +133,7 @@ Public Class FrmBackupRestore
     Private Sub CMBackup_Click(sender As Object, e As EventArgs) Handles CMBackup.Click
         Dim sHasil As String
         ' Stores the current folder as the default. The menu item stays disabled until the text
-        ' changes again at 418.
+        ' changes again (TBoxLokasi_TextChanged).
         sHasil = disp.F_setting01("Settingan", "Default Backup", Me.TBoxLokasi.Text, True)
         Me.CMBackup.Enabled = False
     End Sub
@@ -152,14 +152,15 @@ Public Class FrmBackupRestore
     ''' </summary>
     Sub PTransferAll()
         Me.Cursor = Cursors.WaitCursor
-        ' The trailing backslash lets df be built by plain concatenation at 437. Changing the text
+        ' The trailing backslash lets df be built by plain concatenation below. Changing the text
         ' also fires TextChanged, which enables CMBackup.
         If Microsoft.VisualBasic.Right(Me.TBoxLokasi.Text.Trim, 1) <> "\" Then
             Me.TBoxLokasi.Text = Me.TBoxLokasi.Text & "\"
         End If
 
-        ' This stops a second click from starting another export while this one runs. 789 turns
-        ' the button back on after every outcome, because all errors are caught above it.
+        ' This stops a second click from starting another export while this one runs. The end of
+        ' this routine turns the button back on after every outcome, because all errors are caught
+        ' above it.
         Me.BtnOk.Enabled = False
 
         'Membuat File Backup nya
@@ -277,7 +278,7 @@ Public Class FrmBackupRestore
                 ' Each pass first writes the row read on the previous pass and then builds the
                 ' current one into isiC5, so the last row is always left over for the block after
                 ' the loop. Example with 250 rows: rows 1-100 and 101-200 each form one INSERT
-                ' ending in ";", rows 201-249 end in ",", and row 250 is closed at 612.
+                ' ending in ";", rows 201-249 end in ",", and row 250 is closed after the loop.
                 Do While DTR.Read
                     If Field.Trim <> "" Then
                         ' A new INSERT header starts for the first row of a table and again after
@@ -304,7 +305,7 @@ Public Class FrmBackupRestore
                         End If
                     End If
                     ' The column list is built once per table from the first row's reader
-                    ' metadata; jumFieldV is reset to 0 for every table at 535.
+                    ' metadata; jumFieldV is reset to 0 before every table is read.
                     If jumFieldV = 0 Then
                         jumFieldV = DTR.FieldCount
                         Field = ""
@@ -337,7 +338,7 @@ Public Class FrmBackupRestore
                                 Case "datetime" 'Jika tipe Date
                                     ' A NULL, or a date outside the DateTimePicker's
                                     ' MinDate/MaxDate range (earliest 1 January 1753), throws here
-                                    ' and falls through to nl at 591.
+                                    ' and falls through to nl in the Catch below.
                                     DTPNow.Value = DTR.Item(i)
                                     ' Parts are not zero-padded and a comma separates date from
                                     ' time. For example, 9:05:00 on 7 March 2024 is written as
@@ -409,7 +410,7 @@ Public Class FrmBackupRestore
                 swd.Write(vbNewLine)
                 Con = cl.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, "ExelVPN")
                 Con.Open()
-                ' The name is passed as a parameter, lower-cased to match how 363 names the
+                ' The name is passed as a parameter, lower-cased to match how Load names the
                 ' companion schema.
                 sSQLb = "SELECT * FROM proyek WHERE NamaDB = @NamaDB"
                 Com = New MySql.Data.MySqlClient.MySqlCommand(sSQLb, Con)
@@ -419,7 +420,7 @@ Public Class FrmBackupRestore
                 Field = ""
                 isiC5 = ""
                 ' isiC5 is rebuilt for every row, so only the last matching row reaches the INSERT
-                ' at 691.
+                ' below.
                 Do While DTR.Read
                     If jumFieldV = 0 Then
                         jumFieldV = DTR.FieldCount
@@ -474,9 +475,9 @@ Public Class FrmBackupRestore
                         jumFieldV = DTR.FieldCount
                         Field = ""
                         For i = 0 To jumFieldV - 1
-                            ' ID, TglBuat and TglUbah are left out of the column list. 719 must
-                            ' apply exactly the same filter, or the value count will no longer
-                            ' match the column count.
+                            ' ID, TglBuat and TglUbah are left out of the column list. The value
+                            ' loop below must apply exactly the same filter, or the value count
+                            ' will no longer match the column count.
                             If DTR.GetName(i).ToString.Trim <> "ID" And DTR.GetName(i).ToString.Trim <> "TglBuat" And DTR.GetName(i).ToString.Trim <> "TglUbah" Then
                                 If Field.Trim = "" Then
                                     Field = ch & DTR.GetName(i).ToString.Trim & ch
@@ -543,8 +544,8 @@ Public Class FrmBackupRestore
             stardmp.Arguments = """" & df & """ """ & sf & """"
             P.StartInfo = stardmp
             Dim B As Boolean = P.Start
-            ' Waiting for exit keeps sf in place until the tool has finished with it, and 776 only
-            ' deletes it afterwards.
+            ' Waiting for exit keeps sf in place until the tool has finished with it; the delete
+            ' below runs only afterwards.
             P.WaitForExit()
 
 

@@ -12,8 +12,8 @@ Public Class FrmCOClose
 
     Private Sub DtGrid_CellChange(sender As Object, e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles DtGrid.CellChange
         If e.Cell.DataChanged Then
-            ' Only a column whose key is "close", in any letter case, writes back to the database;
-            ' edits in other columns stay in the grid.
+            ' Only the "Lock C.O.A" column (tbl_coa.close, renamed in Shown), in any letter case,
+            ' writes back to the database; edits in other columns stay in the grid.
             Select Case e.Cell.Column.Key.ToLower
                 Case "lock c.o.a"
                     Dim Dc As New MySql.Data.MySqlClient.MySqlConnection

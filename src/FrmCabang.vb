@@ -30,7 +30,7 @@ Partial Public Class FrmCab
             TBarMgr.Tools("HapusToolbar").SharedProps.Enabled = RightsVar.Kdel
         End If
 
-        ' The New button is enabled from AddAbl only when AuthRead is "Y". Otherwise it keeps
+        ' The New button follows the Add right only when AuthRead is "Y". Otherwise it keeps
         ' whatever state it already had.
         If AuthRead = "Y" Then
             BtnUNew.Enabled = RightsVar.Kadd

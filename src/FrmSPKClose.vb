@@ -30,8 +30,7 @@ Public Class FrmSPKClose
 
                 CMD = New MySqlCommand(StrSQL, CnLocal)
                 CMD.Parameters.AddWithValue("@UpdBy", Ps_User)
-                ' The server's date is used, not the local clock, so the stamp agrees across
-                ' workstations.
+                ' The stamp is this workstation's clock (Now), not the server's date.
                 CMD.Parameters.AddWithValue("@UpdDate", Now)
                 ' The order number comes from the first cell of the active row, so NoSpk must stay
                 ' first in the SELECT.
