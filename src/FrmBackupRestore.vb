@@ -99,15 +99,14 @@ Public Class FrmBackupRestore
                 Loop
                 dr.Close()
             Catch ex As Exception
-                Dim Result As DialogResult = MessageBox.Show("Error : " & ex.Message)
+                MessageBox.Show("Error : " & ex.Message)
             End Try
             Con.Close()
         End If
     End Sub
 
     Private Sub Btnbrowse_Click(sender As Object, e As EventArgs) Handles Btnbrowse.Click
-        Dim r As DialogResult
-        r = FBrwD.ShowDialog()
+        FBrwD.ShowDialog()
         TBoxLokasi.Text = FBrwD.SelectedPath
     End Sub
 
@@ -120,10 +119,10 @@ Public Class FrmBackupRestore
         ' written.
         If Me.TBoxLokasi.Text = "" Then
             Me.ErrProv.SetError(Me.TBoxLokasi, "Wajib Pilih/Masukkan Lokasi Backup")
-            Dim B As Boolean = TBoxLokasi.Focus
+            TBoxLokasi.Focus()
         ElseIf Not IO.Directory.Exists(Me.TBoxLokasi.Text) Then
             Me.ErrProv.SetError(Me.TBoxLokasi, "Folder Tersebut tidak ada, Pilih kembali Lokasi Backup")
-            Dim B As Boolean = TBoxLokasi.Focus
+            TBoxLokasi.Focus()
         Else
             PTransferAll()
         End If
@@ -131,10 +130,9 @@ Public Class FrmBackupRestore
     End Sub
 
     Private Sub CMBackup_Click(sender As Object, e As EventArgs) Handles CMBackup.Click
-        Dim sHasil As String
         ' Stores the current folder as the default. The menu item stays disabled until the text
         ' changes again (TBoxLokasi_TextChanged).
-        sHasil = disp.F_setting01("Settingan", "Default Backup", Me.TBoxLokasi.Text, True)
+        disp.F_setting01("Settingan", "Default Backup", Me.TBoxLokasi.Text, True)
         Me.CMBackup.Enabled = False
     End Sub
 
@@ -171,7 +169,7 @@ Public Class FrmBackupRestore
             Try
                 IO.File.Delete(sf)
             Catch ex As Exception
-                Dim r As DialogResult = MessageBox.Show("Error : " & ex.Message)
+                MessageBox.Show("Error : " & ex.Message)
             End Try
 
         End If
@@ -543,7 +541,7 @@ Public Class FrmBackupRestore
             ' is passed first and sf second.
             stardmp.Arguments = """" & df & """ """ & sf & """"
             P.StartInfo = stardmp
-            Dim B As Boolean = P.Start
+            P.Start()
             ' Waiting for exit keeps sf in place until the tool has finished with it; the delete
             ' below runs only afterwards.
             P.WaitForExit()
@@ -553,16 +551,16 @@ Public Class FrmBackupRestore
                 Try
                     IO.File.Delete(sf)
                 Catch ex As Exception
-                    Dim r As DialogResult = MessageBox.Show("Error : " & ex.Message)
+                    MessageBox.Show("Error : " & ex.Message)
                 End Try
             End If
 
         Catch ex As Exception
-            Dim r As DialogResult = MessageBox.Show("Gagal Export : " & ex.Message)
+            MessageBox.Show("Gagal Export : " & ex.Message)
         End Try
 
         '-------------------------------------------------------------------------------------------------------------------------------------------
-        Dim rs As DialogResult = MessageBox.Show("SELESAI, Backup Database : " & df)
+        MessageBox.Show("SELESAI, Backup Database : " & df)
         Me.Cursor = Cursors.Default
         BtnOk.Enabled = True
     End Sub

@@ -208,16 +208,16 @@ Public Class FrmCompany
             If Sqlstr.Trim <> "" Then
                 CMD.Connection = con
                 CMD.CommandText = Sqlstr
-                Dim intSave As Integer = CMD.ExecuteNonQuery()
+                CMD.ExecuteNonQuery()
                 Call psalin()
             End If
 
             ' This line runs whether or not an UPDATE was executed, so the message also appears
             ' when nothing changed.
-            Dim showmsg As DialogResult = MessageBox.Show(TBoxNama.Text & " saved successfully")
+            MessageBox.Show(TBoxNama.Text & " saved successfully")
 
         Catch ex As Exception
-            Dim showmsg As DialogResult = MessageBox.Show("Failed to save data : " & ex.Message.ToString)
+            MessageBox.Show("Failed to save data : " & ex.Message.ToString)
         End Try
 
         ' This runs after both success and failure, because the Catch above handles every

@@ -55,7 +55,7 @@ Public Class FrmLoginC
                     '' ## not save
 
                     ErrProv.SetError(TBoxOPass, " wrong password....!")
-                    Dim oF1 As Boolean = TBoxOPass.Focus()
+                    TBoxOPass.Focus()
                     myConn.Close()
                     myConn.Dispose()
 
@@ -67,7 +67,7 @@ Public Class FrmLoginC
                 myConn.Close()
                 myConn.Dispose()
 
-                Dim oK As Boolean = TBoxNPass.Focus()
+                TBoxNPass.Focus()
 
             Catch ex As Exception
                 myConn.Close()
@@ -75,7 +75,7 @@ Public Class FrmLoginC
 
                 MessageBox.Show("error " & ex.Message, "NOTICE", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
-                Dim oK As Boolean = TBoxOPass.Focus()
+                TBoxOPass.Focus()
 
             End Try
 
@@ -87,11 +87,11 @@ Public Class FrmLoginC
         Dim g As WELTEVIK = New WELTEVIK
         If iSsave = False Then
             ErrProv.SetError(TBoxOPass, " wrong password....!")
-            Dim oF1 As Boolean = TBoxOPass.Focus()
+            TBoxOPass.Focus()
             Exit Sub
         End If
         If e.KeyCode = Keys.Enter Then
-            Dim [oF] As Boolean = TBoxCPass.Focus()
+            TBoxCPass.Focus()
         End If
     End Sub
 
@@ -101,18 +101,18 @@ Public Class FrmLoginC
         Dim g As WELTEVIK = New WELTEVIK()
         If iSsave = False Then
             ErrProv.SetError(TBoxOPass, " wrong password....!")
-            Dim [oF] As Boolean = TBoxOPass.Focus()
+            TBoxOPass.Focus()
             Exit Sub
         End If
         If e.KeyCode = Keys.Enter Then
 
             If Not TBoxNPass.Text = TBoxCPass.Text Then
                 ErrProv.SetError(TBoxCPass, " not matching pass 1 and pass 2....!")
-                Dim of1 As Boolean = TBoxCPass.Focus()
+                TBoxCPass.Focus()
                 Exit Sub
             End If
 
-            Dim oK As Boolean = BtnOk.Focus()
+            BtnOk.Focus()
 
 
         End If
@@ -129,7 +129,7 @@ Public Class FrmLoginC
 
         If Not TBoxNPass.Text = TBoxCPass.Text Then
             ErrProv.SetError(TBoxCPass, " not matching pass 1 and pass 2....!")
-            Dim [oF] As Boolean = TBoxCPass.Focus()
+            TBoxCPass.Focus()
             Exit Sub
         End If
 
@@ -173,7 +173,7 @@ Public Class FrmLoginC
     End Sub
 
     Private Sub PictureBox1_DoubleClick(sender As Object, e As System.EventArgs)
-        Dim g As Process = Process.Start(Environment.SystemDirectory & "\TCPMON.exe")
+        Process.Start(Environment.SystemDirectory & "\TCPMON.exe")
 
     End Sub
 End Class

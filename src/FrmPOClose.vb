@@ -71,7 +71,7 @@ Public Class FrmPOClose
             da.SelectCommand.Parameters.AddWithValue("@id_area", KodeCabang)
             Dim myCol As New DataColumn
 
-            Dim count As Integer = da.Fill(ds, "qry")
+            da.Fill(ds, "qry")
             Dim Head, ColumnName As String
             Dim idx As Short
             ' Renaming is done by position. isorder must keep its name, because the checkbox
@@ -139,7 +139,7 @@ Public Class FrmPOClose
             DtGrid.DisplayLayout.Bands(0).Columns.Item(14).Width = 120
             DtGrid.DisplayLayout.Bands(0).Columns.Item(14).MaskInput = "{date}{time}:{LOC}{LOC}"
         Catch ex As Exception
-            Dim result As DialogResult = MessageBox.Show("EROR Tampil Data PO Closing : " & ex.Message)
+            MessageBox.Show("EROR Tampil Data PO Closing : " & ex.Message)
         End Try
     End Sub
 End Class

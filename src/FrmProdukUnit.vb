@@ -260,20 +260,20 @@ Public Class FrmProdukUnit
                 End If
                 If tsql.Trim <> "" Then
                     cmdSimpan.CommandText = tsql
-                    Dim dada As Integer = cmdSimpan.ExecuteNonQuery
+                    cmdSimpan.ExecuteNonQuery()
                 End If
             End If
             msAktif = ""
             If cfv = "HAPUS" Then
                 ' Here the active row is the unit row just deleted in the database. The grid
                 ' prompt is switched off in BeforeRowsDeleted.
-                Dim roProd As Boolean = GridProduk.ActiveRow.Delete
+                GridProduk.ActiveRow.Delete()
                 MessageBox.Show(TBoxUnit.Text + " Data Telah Dihapus")
             Else
                 If CmnIsBaru = False Then
                     ' On edit the old unit row is removed and a fresh one is added below with the
                     ' saved values.
-                    Dim roProd As Boolean = GridProduk.ActiveRow.Delete
+                    GridProduk.ActiveRow.Delete()
                 End If
                 Dim rs As MySqlDataReader
                 Dim i As Integer = 0
@@ -301,7 +301,7 @@ Public Class FrmProdukUnit
             End If
 
         Catch ex As Exception
-            Dim result As DialogResult = MessageBox.Show(("Catch " + ex.Message.ToString))
+            MessageBox.Show(("Catch " + ex.Message.ToString))
         End Try
         cnnv.Close()
         Cursor = Cursors.Default
@@ -322,7 +322,7 @@ Public Class FrmProdukUnit
         TBarMgr.Tools(2).SharedProps.Enabled = False
         ErrProv.Clear()
 
-        Dim bolok As Boolean = TBoxUnit.Focus
+        TBoxUnit.Focus()
     End Sub
 
 
@@ -332,9 +332,7 @@ Public Class FrmProdukUnit
             TBarMgr.Tools(1).SharedProps.Enabled = False
             TBarMgr.Tools(2).SharedProps.Enabled = False
 
-            Dim NamaKs As String = GridProduk.ActiveRow.Band.ToString.Trim.ToLower
-
-            Select Case NamaKs
+            Select Case GridProduk.ActiveRow.Band.ToString.Trim.ToLower
 
                 Case "produk"
                     TSUNITM = ""
@@ -378,7 +376,7 @@ Public Class FrmProdukUnit
 
             ' Enter moves focus between the unit and factor fields.
             Case Keys.Enter
-                Dim OKA As Boolean = TBoxFaktor.Focus
+                TBoxFaktor.Focus()
             Case Else
                 If TBoxUnit.Text.Trim <> TSUNITM.Trim Then
                     If CmnIsBaru = True Then
@@ -402,7 +400,7 @@ Public Class FrmProdukUnit
         Select Case e.KeyValue
 
             Case Keys.Enter
-                Dim ok As Boolean = TBoxUnit.Focus
+                TBoxUnit.Focus()
             Case Else
                 Try
                     ' A failing comparison is ignored and leaves the toolbar state unchanged.

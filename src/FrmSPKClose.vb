@@ -35,7 +35,7 @@ Public Class FrmSPKClose
                 ' The order number comes from the first cell of the active row, so NoSpk must stay
                 ' first in the SELECT.
                 CMD.Parameters.AddWithValue("@NoSpk", Me.DtGrid.ActiveRow.Cells(0).Text.Trim)
-                Dim affectedRows As Integer = CMD.ExecuteNonQuery()
+                CMD.ExecuteNonQuery()
             Catch ex As Exception
                 MessageBox.Show("Error : " & ex.Message)
             End Try
@@ -53,7 +53,7 @@ Public Class FrmSPKClose
             ' matching supplier, and Nama is null for them.
             StrSQL = "SELECT NoSpk,Nama,Tanggal,QtyTerima as 'SPK (Kg)',Close FROM " & SvrDB_ & ".spk_h LEFT JOIN " & SvrDB_ & ".rawat_suplier ON spk_h.Idsup=rawat_suplier.Id ORDER BY Tanggal DESC limit 500"
             Dim da As New MySqlDataAdapter(StrSQL, CnLocal) : Dim HeaderCol As New DataColumn
-            Dim recCnt As Integer = da.Fill(ds, "Alerts")
+            da.Fill(ds, "Alerts")
 
             For Each DCol As DataColumn In ds.Tables("Alerts").Columns
                 Dim ChngHeader As String = DCol.ColumnName : Dim DgCol As String = DCol.ColumnName

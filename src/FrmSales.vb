@@ -44,8 +44,7 @@ Public Class FrmSales
     Private Sub TBarMgr_ToolClick(sender As Object, e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles TBarMgr.ToolClick
         ' The index follows the order of Tools.AddRange in the designer: 0 New, 1 Save, 2 Delete,
         ' 3 Print, 4 Exit. Tools(1) and Tools(2) elsewhere rely on the same order.
-        Dim a As Integer = e.Tool.Index
-        Select Case a
+        Select Case e.Tool.Index
             Case 0
                 Pclear()
             Case 1
@@ -108,7 +107,7 @@ Public Class FrmSales
             End While
             dtreader.Close()
         Catch ex As Exception
-            Dim dr As DialogResult = MessageBox.Show(cn(123) & ex.Message)
+            MessageBox.Show(cn(123) & ex.Message)
         End Try
         Conn.Close()
         Me.Cursor = Cursors.Default
@@ -152,12 +151,12 @@ Public Class FrmSales
         TBarMgr.Tools(2).SharedProps.Enabled = False
         ErrProv.Clear()
         TBoxKode.Text = ""
-        Dim f As Boolean = TBoxKode.Focus()
+        TBoxKode.Focus()
     End Sub
 
     Private Sub TBoxKode_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxKode.KeyUp
         If e.KeyCode = Keys.Enter Then
-            Dim b As Boolean = TBoxNama.Focus()
+            TBoxNama.Focus()
         End If
     End Sub
 
@@ -166,10 +165,10 @@ Public Class FrmSales
             ' Enter moves to the next field and Esc to the previous one. Both leave before the
             ' change check.
             Case Keys.Enter
-                Dim g As Boolean = TBoxalamat.Focus()
+                TBoxalamat.Focus()
                 Exit Sub
             Case Keys.Escape
-                Dim g As Boolean = TBoxKode.Focus()
+                TBoxKode.Focus()
                 Exit Sub
         End Select
         ' Save is enabled once the text differs from the loaded value. New records need save
@@ -188,10 +187,10 @@ Public Class FrmSales
     Private Sub TBoxalamat_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxalamat.KeyUp
         Select Case e.KeyCode
             Case Keys.Enter
-                Dim f As Boolean = TBoxTlp.Focus()
+                TBoxTlp.Focus()
                 Exit Sub
             Case Keys.Escape
-                Dim f As Boolean = TBoxNama.Focus()
+                TBoxNama.Focus()
                 Exit Sub
         End Select
         If TBoxalamat.Text <> Salmt Then
@@ -208,10 +207,10 @@ Public Class FrmSales
     Private Sub TBoxTlp_KeyUp(sender As Object, e As KeyEventArgs) Handles TBoxTlp.KeyUp
         Select Case e.KeyCode
             Case Keys.Enter
-                Dim f As Boolean = DtpTgl.Focus()
+                DtpTgl.Focus()
                 Exit Sub
             Case Keys.Escape
-                Dim f As Boolean = TBoxalamat.Focus()
+                TBoxalamat.Focus()
                 Exit Sub
         End Select
         If TBoxTlp.Text <> Stlp Then
@@ -228,10 +227,10 @@ Public Class FrmSales
     Private Sub DtpTgl_KeyUp(sender As Object, e As KeyEventArgs) Handles DtpTgl.KeyUp
         Select Case e.KeyCode
             Case Keys.Enter
-                Dim f As Boolean = TBoxrem.Focus()
+                TBoxrem.Focus()
                 Exit Sub
             Case Keys.Escape
-                Dim f As Boolean = TBoxTlp.Focus()
+                TBoxTlp.Focus()
                 Exit Sub
         End Select
         If DtpTgl.Value <> Ssts Then
@@ -260,10 +259,10 @@ Public Class FrmSales
         Select Case e.KeyCode
             Case Keys.Enter
                 ' Enter here wraps back to the name field.
-                Dim f As Boolean = TBoxNama.Focus()
+                TBoxNama.Focus()
                 Exit Sub
             Case Keys.Escape
-                Dim f As Boolean = DtpTgl.Focus()
+                DtpTgl.Focus()
                 Exit Sub
         End Select
         If TBoxrem.Text <> Srem Then
@@ -317,7 +316,7 @@ Public Class FrmSales
             If Cf = cn(186) Then
                 S = "delete from sls where scd=@scd and scomp=@scomp"
                 Cmd.CommandText = S
-                Dim ExeS As Integer = Cmd.ExecuteNonQuery
+                Cmd.ExecuteNonQuery()
             Else
                 If uBoleh Then
                     S = "insert into sls(wtbuat,wbuat,scomp,scd,snm,salmt1,stlp,sts,drem) "
@@ -374,9 +373,9 @@ Public Class FrmSales
             End If
             Sr = ""
             If Cf = cn(186) Then
-                Dim rst As DialogResult = MessageBox.Show(TBoxNama.Text & cn(218))
+                MessageBox.Show(TBoxNama.Text & cn(218))
             Else
-                Dim rst As DialogResult = MessageBox.Show(TBoxNama.Text & cn(239))
+                MessageBox.Show(TBoxNama.Text & cn(239))
             End If
         Catch ex As Exception
             MessageBox.Show(cn(75) & ex.Message.ToString)
@@ -440,7 +439,7 @@ Public Class FrmSales
             End While
             dtreader.Close()
         Catch ex As Exception
-            Dim dr As DialogResult = MessageBox.Show(cn(123) & ex.Message)
+            MessageBox.Show(cn(123) & ex.Message)
         End Try
         Conn.Close()
         Me.Cursor = Cursors.Default
@@ -470,7 +469,7 @@ Public Class FrmSales
                         Cmd.CommandText = S
                         Cmd.Parameters.AddWithValue("@scd", Gridsls.ActiveRow.Cells(1).Text.Trim)
                         Cmd.Parameters.AddWithValue("@scomp", Ps_comID)
-                        Dim ExeS As Integer = Cmd.ExecuteNonQuery
+                        Cmd.ExecuteNonQuery()
                     Catch ex As Exception
                         e.Cell.CancelUpdate()
                         MessageBox.Show(cn(75) & ex.Message.ToString)

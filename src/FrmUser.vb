@@ -51,8 +51,7 @@ Public Class FrmUser
         TBoxName.Text = ""
         Uname = ""
         p_user()
-        Dim setFc1 As Boolean
-        setFc1 = TBoxUserid.Focus()
+        TBoxUserid.Focus()
     End Sub
     Sub p_user()
         TBarMgr.Tools(1).SharedProps.Enabled = False
@@ -119,7 +118,7 @@ Public Class FrmUser
             Loop
             dr.Close()
         Catch ex As Exception
-            Dim DialogResult1 As DialogResult = MessageBox.Show("sql err = " & ex.Message.ToString)
+            MessageBox.Show("sql err = " & ex.Message.ToString)
         End Try
         Conn.Close()
         Conn.Dispose()
@@ -142,12 +141,10 @@ Public Class FrmUser
         IsNew = True
         TBarMgr.Tools(1).SharedProps.Enabled = True
         TBarMgr.Tools(2).SharedProps.Enabled = True
-        Dim setFc1 As Boolean
-        setFc1 = TBoxUserid.Focus()
+        TBoxUserid.Focus()
     End Sub
     Private Sub TBoxUserid_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxUserid.KeyUp
-        Dim Key As Keys = e.KeyCode
-        If Key = Keys.Enter Then
+        If e.KeyCode = Keys.Enter Then
             TBoxName.Focus()
         End If
     End Sub
@@ -155,18 +152,15 @@ Public Class FrmUser
         If Not IsNew And CBool(TBoxUserid.Text <> Uuserid) Then
             ErrProv.SetError(TBoxUserid, "Sudah ada yang lain")
             TBoxUserid.Text = Uuserid
-            Dim setFc1 As Boolean
-            setFc1 = TBoxUserid.Focus()
+            TBoxUserid.Focus()
         End If
     End Sub
     Private Sub TBoxName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxName.KeyUp
         Select Case e.KeyCode
             Case Keys.Enter
-                Dim setFc1 As Boolean
-                setFc1 = TBoxPass.Focus()
+                TBoxPass.Focus()
             Case Keys.Up
-                Dim setFc1 As Boolean
-                setFc1 = TBoxUserid.Focus()
+                TBoxUserid.Focus()
             Case Else
                 If CBool(TBoxName.Text <> Uname) = True Then
                     If IsNew = True Then
@@ -182,8 +176,7 @@ Public Class FrmUser
             Case Keys.Enter
                 TBoxUserid.Focus()
             Case Keys.Up
-                Dim setFc1 As Boolean
-                setFc1 = TBoxName.Focus()
+                TBoxName.Focus()
             Case Else
                 If IsNew Then
                     If Ps_ap11 = 1 Then TBarMgr.Tools(1).SharedProps.Enabled = True
@@ -205,7 +198,7 @@ Public Class FrmUser
         End If
         If ErrorP = True Or IsNew = True And CBool(p_save = "DEL") = True Then Me.Cursor = Cursors.Default : Exit Sub
         Dim SqlStr As String, MyCommand As New MySqlCommand
-        Dim Conn As New MySqlConnection, Tambah As Integer
+        Dim Conn As New MySqlConnection
         Conn = ComNow.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         SQLstr = ""
         Try
@@ -214,7 +207,7 @@ Public Class FrmUser
                 SQLstr = "DELETE FROM `user` WHERE usrid = @usrid"
                 MyCommand = New MySqlCommand(SQLstr, Conn)
                 MyCommand.Parameters.AddWithValue("@usrid", TBoxUserid.Text)
-                Tambah = MyCommand.ExecuteNonQuery
+                MyCommand.ExecuteNonQuery()
             Else
                 If IsNew Then
                     SQLstr = "INSERT INTO `user`(idst,usrbuat,tgldibuat,usrid,usrname,passw)"
@@ -247,7 +240,7 @@ Public Class FrmUser
                     MyCommand.Parameters.AddWithValue("@usrid", TBoxUserid.Text)
                     MyCommand.Parameters.AddWithValue("@usrname", TBoxName.Text)
                     MyCommand.Parameters.AddWithValue("@passw", ComNow.EncryptText(TBoxPass.Text.Trim))
-                    Tambah = MyCommand.ExecuteNonQuery
+                    MyCommand.ExecuteNonQuery()
                 End If
             End If
             SQLAdd = ""
@@ -267,9 +260,7 @@ Public Class FrmUser
 
     Private Sub GridUser_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridUser.CellChange
         If e.Cell.DataChanged Then
-            Dim t As String
-            t = e.Cell.Column.Key.ToLower
-            If CBool(t = "lvl") Then
+            If e.Cell.Column.Key.ToLower = "lvl" Then
                 Dim Conn1 As New MySqlConnection
                 Dim MyCom As New MySqlCommand
                 Conn1 = ComNow.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
@@ -280,7 +271,7 @@ Public Class FrmUser
                     MyCom.Parameters.AddWithValue("@idst", KodeCabang)
                     MyCom.Parameters.AddWithValue("@usr", Ps_ID)
                     MyCom.Parameters.AddWithValue("@usrid", GridUser.ActiveRow.Cells(1).Text.Trim)
-                    Dim Tambah As Integer = MyCom.ExecuteNonQuery
+                    MyCom.ExecuteNonQuery()
                 Catch er As Exception
                 End Try
                 Conn1.Close()
