@@ -163,7 +163,7 @@ Public Class FrmBackupRestore
 
         'Membuat File Backup nya
         Dim fileBac As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\"
-        Dim sf As String = Environment.CurrentDirectory.ToString & "\File\All" & SvrDB_.ToUpper & "_" & IDProyek.Trim & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Now.Year & ".sql"
+        Dim sf As String = Environment.CurrentDirectory & "\File\All" & SvrDB_.ToUpper & "_" & IDProyek.Trim & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Now.Year & ".sql"
         Dim df As String = TBoxLokasi.Text & "Backup" & SvrDB_.ToUpper & "_" & IDProyek.Trim & Microsoft.VisualBasic.Right("0" & Now.Day, 2) & Microsoft.VisualBasic.Right("0" & Now.Month, 2) & Now.Year & ".acb"
         If Not IO.File.Exists(sf) Then
             Try
@@ -309,9 +309,9 @@ Public Class FrmBackupRestore
                         Field = ""
                         For i = 0 To jumFieldV - 1
                             If Field.Trim = "" Then
-                                Field = ch & DTR.GetName(i).ToString.Trim & ch
+                                Field = ch & DTR.GetName(i).Trim & ch
                             Else
-                                Field = Field & "," & ch & DTR.GetName(i).ToString.Trim & ch
+                                Field = Field & "," & ch & DTR.GetName(i).Trim & ch
                             End If
 
                         Next
@@ -320,7 +320,7 @@ Public Class FrmBackupRestore
                     For i = 0 To jumFieldV - 1
                         FieldIsiV = ""
                         Try
-                            Select Case DTR.GetFieldType(i).Name.ToString.ToLower.Trim
+                            Select Case DTR.GetFieldType(i).Name.ToLower.Trim
                                 Case "string"
                                     ' Strings are trimmed, so leading and trailing spaces are not
                                     ' kept. Any value equal to nl, whether it came from NULL or
@@ -425,9 +425,9 @@ Public Class FrmBackupRestore
                         Field = ""
                         For i = 0 To jumFieldV - 1
                             If Field.Trim = "" Then
-                                Field = ch & DTR.GetName(i).ToString.Trim & ch
+                                Field = ch & DTR.GetName(i).Trim & ch
                             Else
-                                Field = Field & "," & ch & DTR.GetName(i).ToString.Trim & ch
+                                Field = Field & "," & ch & DTR.GetName(i).Trim & ch
                             End If
                         Next
                     End If
@@ -435,7 +435,7 @@ Public Class FrmBackupRestore
                     For i = 0 To jumFieldV - 1
                         FieldIsiV = ""
                         Try
-                            Select Case DTR.GetFieldType(i).Name.ToString.ToLower.Trim
+                            Select Case DTR.GetFieldType(i).Name.ToLower.Trim
                                 Case "string"
                                     FieldIsiV = IIf(IsDBNull(DTR.Item(i)), nl, "'" & DTR.Item(i) & "'")
                                 Case "datetime", "date" 'Jika tipe Date
@@ -476,11 +476,11 @@ Public Class FrmBackupRestore
                             ' ID, TglBuat and TglUbah are left out of the column list. The value
                             ' loop below must apply exactly the same filter, or the value count
                             ' will no longer match the column count.
-                            If DTR.GetName(i).ToString.Trim <> "ID" And DTR.GetName(i).ToString.Trim <> "TglBuat" And DTR.GetName(i).ToString.Trim <> "TglUbah" Then
+                            If DTR.GetName(i).Trim <> "ID" And DTR.GetName(i).Trim <> "TglBuat" And DTR.GetName(i).Trim <> "TglUbah" Then
                                 If Field.Trim = "" Then
-                                    Field = ch & DTR.GetName(i).ToString.Trim & ch
+                                    Field = ch & DTR.GetName(i).Trim & ch
                                 Else
-                                    Field = Field & "," & ch & DTR.GetName(i).ToString.Trim & ch
+                                    Field = Field & "," & ch & DTR.GetName(i).Trim & ch
                                 End If
                             End If
                         Next
@@ -488,9 +488,9 @@ Public Class FrmBackupRestore
                     isiC5 = ""
                     For i = 0 To jumFieldV - 1
                         FieldIsiV = ""
-                        If DTR.GetName(i).ToString.Trim <> "ID" And DTR.GetName(i).ToString.Trim <> "TglBuat" And DTR.GetName(i).ToString.Trim <> "TglUbah" Then
+                        If DTR.GetName(i).Trim <> "ID" And DTR.GetName(i).Trim <> "TglBuat" And DTR.GetName(i).Trim <> "TglUbah" Then
                             Try
-                                Select Case DTR.GetFieldType(i).Name.ToString.ToLower.Trim
+                                Select Case DTR.GetFieldType(i).Name.ToLower.Trim
                                     Case "string"
                                         FieldIsiV = IIf(IsDBNull(DTR.Item(i)), nl, "'" & DTR.Item(i) & "'")
                                     Case Else

@@ -217,7 +217,7 @@ Public Class FrmCompany
             MessageBox.Show(TBoxNama.Text & " saved successfully")
 
         Catch ex As Exception
-            MessageBox.Show("Failed to save data : " & ex.Message.ToString)
+            MessageBox.Show("Failed to save data : " & ex.Message)
         End Try
 
         ' This runs after both success and failure, because the Catch above handles every

@@ -301,7 +301,7 @@ Public Class FrmProdukUnit
             End If
 
         Catch ex As Exception
-            MessageBox.Show(("Catch " + ex.Message.ToString))
+            MessageBox.Show(("Catch " + ex.Message))
         End Try
         cnnv.Close()
         Cursor = Cursors.Default

@@ -137,7 +137,7 @@ Partial Public Class FrmSJ
         Catch ex As Exception
             ' The error is shown and not rethrown. The method still closes the connection and
             ' returns whatever was loaded before the failure.
-            MessageBox.Show("Loading Data Error: " + ex.Message.ToString)
+            MessageBox.Show("Loading Data Error: " + ex.Message)
         End Try
         Cn_.Close()
         ' Only users with flag 1 get the save button and row selectors. For other users the save

@@ -378,7 +378,7 @@ Public Class FrmSales
                 MessageBox.Show(TBoxNama.Text & cn(239))
             End If
         Catch ex As Exception
-            MessageBox.Show(cn(75) & ex.Message.ToString)
+            MessageBox.Show(cn(75) & ex.Message)
             Conn.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
@@ -472,7 +472,7 @@ Public Class FrmSales
                         Cmd.ExecuteNonQuery()
                     Catch ex As Exception
                         e.Cell.CancelUpdate()
-                        MessageBox.Show(cn(75) & ex.Message.ToString)
+                        MessageBox.Show(cn(75) & ex.Message)
                     End Try
                     Conn.Close()
             End Select

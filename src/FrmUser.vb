@@ -88,7 +88,7 @@ Public Class FrmUser
             Loop
             dr.Close()
         Catch ex As Exception
-            MessageBox.Show("sql err = " & ex.Message.ToString)
+            MessageBox.Show("sql err = " & ex.Message)
         End Try
         Conn.Close()
         Conn.Dispose()
@@ -118,7 +118,7 @@ Public Class FrmUser
             Loop
             dr.Close()
         Catch ex As Exception
-            MessageBox.Show("sql err = " & ex.Message.ToString)
+            MessageBox.Show("sql err = " & ex.Message)
         End Try
         Conn.Close()
         Conn.Dispose()
@@ -149,7 +149,7 @@ Public Class FrmUser
         End If
     End Sub
     Private Sub TBoxUserid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBoxUserid.TextChanged
-        If Not IsNew And CBool(TBoxUserid.Text <> Uuserid) Then
+        If Not IsNew And TBoxUserid.Text <> Uuserid Then
             ErrProv.SetError(TBoxUserid, "Sudah ada yang lain")
             TBoxUserid.Text = Uuserid
             TBoxUserid.Focus()
@@ -162,7 +162,7 @@ Public Class FrmUser
             Case Keys.Up
                 TBoxUserid.Focus()
             Case Else
-                If CBool(TBoxName.Text <> Uname) = True Then
+                If TBoxName.Text <> Uname Then
                     If IsNew = True Then
                         If Ps_ap11 = 1 Then TBarMgr.Tools(1).SharedProps.Enabled = True
                     ElseIf Ps_ap11 = 1 Then
@@ -188,22 +188,22 @@ Public Class FrmUser
     Private Sub Psave(ByVal p_save As String)
         Me.Cursor = Cursors.WaitCursor
         Dim ErrorP As Boolean = False
-        If CBool(TBoxUserid.Text.Trim = "") Then
+        If TBoxUserid.Text.Trim = "" Then
             ErrProv.SetError(TBoxUserid, "Tidak  boleh kosong")
             ErrorP = True
         End If
-        If CBool(TBoxName.Text.Trim = "") Then
+        If TBoxName.Text.Trim = "" Then
             ErrProv.SetError(TBoxName, "Tidak boleh kosong")
             ErrorP = True
         End If
-        If ErrorP = True Or IsNew = True And CBool(p_save = "DEL") = True Then Me.Cursor = Cursors.Default : Exit Sub
+        If ErrorP = True Or IsNew = True And p_save = "DEL" Then Me.Cursor = Cursors.Default : Exit Sub
         Dim SqlStr As String, MyCommand As New MySqlCommand
         Dim Conn As New MySqlConnection
         Conn = ComNow.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         SQLstr = ""
         Try
             Conn.Open()
-            If CBool(p_save = "DEL") Then
+            If p_save = "DEL" Then
                 SQLstr = "DELETE FROM `user` WHERE usrid = @usrid"
                 MyCommand = New MySqlCommand(SQLstr, Conn)
                 MyCommand.Parameters.AddWithValue("@usrid", TBoxUserid.Text)
@@ -213,27 +213,27 @@ Public Class FrmUser
                     SQLstr = "INSERT INTO `user`(idst,usrbuat,tgldibuat,usrid,usrname,passw)"
                     SQLstr = SQLstr & " VALUES(@idst, @usr, NOW(), @usrid, @usrname, @passw)"
                 Else
-                    If CBool(TBoxName.Text <> Uname) Then
+                    If TBoxName.Text <> Uname Then
                         If SQLstr.Trim = "" Then
                             SQLstr = "usrname = @usrname"
                         Else
                             SQLstr = SQLstr & ", usrname = @usrname"
                         End If
                     End If
-                    If CBool(TBoxPass.Text <> Upass) Then
-                        If CBool(SQLstr.Trim = "") Then
+                    If TBoxPass.Text <> Upass Then
+                        If SQLstr.Trim = "" Then
                             SQLstr = "passw = @passw"
                         Else
                             SQLstr = SQLstr & ",passw = @passw"
                         End If
                     End If
 
-                    If CBool(SQLstr.Trim <> "") Then
+                    If SQLstr.Trim <> "" Then
                         SQLstr = SQLstr & ", idst = @idst, usrbuat = @usr, tgldibuat = NOW()"
                         SQLstr = "UPDATE `user` SET " & SQLstr & " WHERE usrid = @usrid"
                     End If
                 End If
-                If CBool(SQLstr.Trim <> "") Then
+                If SQLstr.Trim <> "" Then
                     MyCommand = New MySqlCommand(SQLstr, Conn)
                     MyCommand.Parameters.AddWithValue("@idst", KodeCabang)
                     MyCommand.Parameters.AddWithValue("@usr", Ps_ID)
@@ -244,13 +244,13 @@ Public Class FrmUser
                 End If
             End If
             SQLAdd = ""
-            If CBool(p_save = "DEL") Then
+            If p_save = "DEL" Then
                 MessageBox.Show(TBoxName.Text & " Terhapus")
             Else
                 MessageBox.Show(TBoxName.Text & " Tersimpan")
             End If
         Catch ex As Exception
-            MessageBox.Show("sql err = " & ex.Message.ToString)
+            MessageBox.Show("sql err = " & ex.Message)
         End Try
         Conn.Close()
         Conn.Dispose()
