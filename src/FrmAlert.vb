@@ -25,7 +25,7 @@ Public Class FrmAlert
         Myconn = Cfg.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Dim iRow As Integer
-            Dim stok1, stok2 As Decimal
+            Dim StokFisik, StokMinimal As Decimal
 
             Myconn.Open()
             A = "select *, "
@@ -34,20 +34,20 @@ Public Class FrmAlert
             Dim dr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
             DtStok.Rows.Clear()
             Do While dr.Read
-                stok1 = IIf(IsDBNull(dr("fisik")), 0, dr("fisik"))
-                stok2 = IIf(IsDBNull(dr("stokminimal")), 0, dr("stokminimal"))
+                StokFisik = IIf(IsDBNull(dr("fisik")), 0, dr("fisik"))
+                StokMinimal = IIf(IsDBNull(dr("stokminimal")), 0, dr("stokminimal"))
                 ' Strictly less: stock equal to the minimum is not listed. Fisik 8 and minimum
                 ' 10 give Selisih -2.
-                If stok1 < stok2 Then
+                If StokFisik < StokMinimal Then
                     iRow = iRow + 1
                     Dim dta As DataRow = DtStok.NewRow
                     ' No counts only the listed materials, not all materials read.
                     dta.Item(0) = iRow
                     dta.Item(1) = IIf(IsDBNull(dr("bahannama")), "", dr("bahannama"))
                     dta.Item(2) = IIf(IsDBNull(dr("Satuan")), "", dr("Satuan"))
-                    dta.Item(3) = stok1
-                    dta.Item(4) = stok2
-                    dta.Item(5) = stok1 - stok2
+                    dta.Item(3) = StokFisik
+                    dta.Item(4) = StokMinimal
+                    dta.Item(5) = StokFisik - StokMinimal
                     DtStok.Rows.Add(dta)
                 End If
             Loop

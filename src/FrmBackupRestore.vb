@@ -51,18 +51,18 @@ Public Class FrmBackupRestore
                 Dim cm As New MySql.Data.MySqlClient.MySqlCommand(Query, Con)
                 Dim dr As MySql.Data.MySqlClient.MySqlDataReader = cm.ExecuteReader
                 Do While dr.Read
-                    Dim screen As String = dr(0)
+                    Dim NamaTabel As String = dr(0)
                     ' A table name already in dtF is not added again.
                     Dim bfound As Boolean = False
                     For Each row As DataRow In dtF.Rows
-                        If row.Item(0) = screen Then
+                        If row.Item(0) = NamaTabel Then
                             bfound = True
                             Exit For
                         End If
                     Next
                     If Not bfound Then
                         Dim baru As DataRow = dtF.NewRow
-                        baru.Item(0) = screen
+                        baru.Item(0) = NamaTabel
                         dtF.Rows.Add(baru)
                     End If
                 Loop
@@ -83,17 +83,17 @@ Public Class FrmBackupRestore
                 Dim cm As New MySql.Data.MySqlClient.MySqlCommand(Query, Con)
                 Dim dr As MySql.Data.MySqlClient.MySqlDataReader = cm.ExecuteReader
                 Do While dr.Read
-                    Dim screen As String = dr(0)
+                    Dim NamaTabel As String = dr(0)
                     Dim bfound As Boolean = False
                     For Each row As DataRow In dtV.Rows
-                        If row.Item(0) = screen Then
+                        If row.Item(0) = NamaTabel Then
                             bfound = True
                             Exit For
                         End If
                     Next
                     If Not bfound Then
                         Dim baru As DataRow = dtV.NewRow
-                        baru.Item(0) = screen
+                        baru.Item(0) = NamaTabel
                         dtV.Rows.Add(baru)
                     End If
                 Loop
@@ -193,31 +193,31 @@ Public Class FrmBackupRestore
             Com.CommandTimeout = 0
             DTR = Com.ExecuteReader
 
-            Dim dtexel As New DataTable
+            Dim DtTabel As New DataTable
             Dim cl2 As New DataColumn
-            dtexel.Columns.Add(cl2)
+            DtTabel.Columns.Add(cl2)
 
             Dim swd As IO.StreamWriter
             Dim VtNow, isiC5, VtNameV As String
             Dim jumFieldV As Integer
             Dim Field, FieldIsiV As String
-            Dim JumVal2 As Integer
+            Dim JumBaris As Integer
             Dim DTPNow As DateTimePicker
-            Dim XBol As Boolean
+            Dim TabelBaru As Boolean
 
-            ' All table names are read into dtexel and the reader is closed before any other
+            ' All table names are read into DtTabel and the reader is closed before any other
             ' command runs, because a MySQL connection allows only one open reader at a time.
             Do While DTR.Read
-                Dim drw As DataRow = dtexel.NewRow
+                Dim drw As DataRow = DtTabel.NewRow
                 drw(0) = DTR(0)
-                dtexel.Rows.Add(drw)
+                DtTabel.Rows.Add(drw)
             Loop
             DTR.Close()
 
             swd = New IO.StreamWriter(sf)
 
             'Struktur tabel db Target
-            For Each vrcek As DataRow In dtexel.Rows
+            For Each vrcek As DataRow In DtTabel.Rows
                 VtNow = vrcek(0)
                 sSQLb = "SHOW CREATE TABLE " & ch & VtNow.Trim & ch
                 Com = New MySql.Data.MySqlClient.MySqlCommand(sSQLb, Con)
@@ -251,25 +251,25 @@ Public Class FrmBackupRestore
             swd.Write(vbNewLine)
 
             jumFieldV = 0
-            JumVal2 = 0
+            JumBaris = 0
             DTPNow = New DateTimePicker
             Field = ""
             VtNow = ""
             swd.Write(vbNewLine)
             Field = ""
-            XBol = True
+            TabelBaru = True
 
             'Isi data tabel db Target
-            For Each vrcek As DataRow In dtexel.Rows
+            For Each vrcek As DataRow In DtTabel.Rows
                 VtNow = vrcek(0)
-                XBol = True 'Cek bahwa itu tabel Baru atau tidak
+                TabelBaru = True 'Cek bahwa itu tabel Baru atau tidak
                 sSQLb = "SELECT * FROM " & ch & VtNow.Trim & ch
                 Com = New MySql.Data.MySqlClient.MySqlCommand(sSQLb, Con)
                 Com.CommandTimeout = 0
                 DTR = Com.ExecuteReader
 
                 jumFieldV = 0
-                JumVal2 = 0 'jumlah baris yang di tulis
+                JumBaris = 0 'jumlah baris yang di tulis
                 isiC5 = ""
                 Field = "" 'Nama variabel
 
@@ -281,20 +281,20 @@ Public Class FrmBackupRestore
                     If Field.Trim <> "" Then
                         ' A new INSERT header starts for the first row of a table and again after
                         ' every 100 rows, so no single statement holds more than 100 rows.
-                        If XBol Or (JumVal2 >= 100) Then 'jika variabel Baru
-                            JumVal2 = 0 'reset jumlah baris yang di tulis
+                        If TabelBaru Or (JumBaris >= 100) Then 'jika variabel Baru
+                            JumBaris = 0 'reset jumlah baris yang di tulis
                             'tulis nama variabel terlebih dahulu
                             swd.Write("INSERT INTO " & ch & VtNow.Trim & ch & " (" & Field & ") VALUES ")
-                            XBol = False
+                            TabelBaru = False
                         End If
 
                         ' A row whose values built to an empty string is skipped and does not
                         ' count toward the batch.
                         If isiC5.Trim <> "" Then
-                            JumVal2 = JumVal2 + 1
+                            JumBaris = JumBaris + 1
                             ' The 100th row of a batch ends its statement with ";"; every earlier
                             ' row ends with "," so the next row continues the same VALUES list.
-                            If JumVal2 >= 100 Then
+                            If JumBaris >= 100 Then
                                 swd.Write("(" & isiC5 & ")" & ";")
                                 swd.Write(vbNewLine)
                             Else
@@ -363,20 +363,20 @@ Public Class FrmBackupRestore
 
                 'Menulisakn data rows ke file
                 If Field.Trim <> "" And isiC5.Trim <> "" Then
-                    If XBol Or (JumVal2 >= 100) Then 'jika variabel Baru
-                        JumVal2 = 0 'reset jumlah baris yang di tulis
+                    If TabelBaru Or (JumBaris >= 100) Then 'jika variabel Baru
+                        JumBaris = 0 'reset jumlah baris yang di tulis
                         'tulis nama variabel terlebih dahulu
                         swd.Write("INSERT INTO " & ch & VtNow.Trim & ch & " (" & Field & ") VALUES ")
-                        XBol = False
+                        TabelBaru = False
                     End If
-                    JumVal2 = JumVal2 + 1
+                    JumBaris = JumBaris + 1
                     swd.Write("(" & isiC5 & ")" & ";")
                     swd.Write(vbNewLine)
                 End If
             Next
 
             'Trigger db Target
-            For Each vrcek As DataRow In dtexel.Rows
+            For Each vrcek As DataRow In DtTabel.Rows
                 VtNow = vrcek(0)
                 sSQLb = "SHOW TRIGGERS"
                 Com = New MySql.Data.MySqlClient.MySqlCommand(sSQLb, Con)
@@ -458,7 +458,7 @@ Public Class FrmBackupRestore
                 DTR.Close()
                 If Field.Trim <> "" And isiC5.Trim <> "" Then
                     swd.Write("INSERT INTO proyek (" & Field & ") VALUES ")
-                    JumVal2 = JumVal2 + 1
+                    JumBaris = JumBaris + 1
                     swd.Write("(" & isiC5 & ")" & ";")
                     swd.Write(vbNewLine)
                 End If
@@ -516,7 +516,7 @@ Public Class FrmBackupRestore
                 DTR.Close()
                 If Field.Trim <> "" And isiC5.Trim <> "" Then
                     swd.Write("INSERT INTO pengguna (" & Field & ") VALUES ")
-                    JumVal2 = JumVal2 + 1
+                    JumBaris = JumBaris + 1
                     swd.Write("(" & isiC5 & ")" & ";")
                     swd.Write(vbNewLine)
                 End If

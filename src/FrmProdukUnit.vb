@@ -6,11 +6,11 @@ Public Class FrmProdukUnit
     Dim DFuncTra As New WELTEVIKTra
     Dim CmnIsBaru As Boolean
     Dim DBGVI As New MySqlConnection
-    Dim TSKM, TSNILM, TSUNITM As String
+    Dim TSKM, NoProdukAktif, UnitAwal As String
     Dim msAktif As String
     Dim cmd As MySqlCommand
-    Dim iRowIdx As Integer
-    Dim deNilai As Decimal
+    Dim NoUrutAktif As Integer
+    Dim FaktorAwal As Decimal
 
     Private Sub FrmProdukUnit_GotFocus(sender As Object, e As System.EventArgs) Handles Me.GotFocus
 
@@ -38,10 +38,10 @@ Public Class FrmProdukUnit
         If RightsVar.Kadd Then
             BtnPNew.Enabled = True
         End If
-        TSNILM = ""
-        iRowIdx = 0
-        TSUNITM = ""
-        deNilai = 0
+        NoProdukAktif = ""
+        NoUrutAktif = 0
+        UnitAwal = ""
+        FaktorAwal = 0
         ErrProv.Clear()
         PRefresh()
     End Sub
@@ -102,7 +102,7 @@ Public Class FrmProdukUnit
         GridProduk.UpdateData()
         Try
             If GridProduk.Rows.Count > 0 Then
-                ' Activating a row fires AfterRowActivate, which fills TSNILM and the entry
+                ' Activating a row fires AfterRowActivate, which fills NoProdukAktif and the entry
                 ' fields.
                 GridProduk.Rows(0).Activate()
             End If
@@ -154,8 +154,8 @@ Public Class FrmProdukUnit
             ErrProv.SetError(TBoxUnit, "Isi Unit Produk !")
             bACCStatus = True
         End If
-        ' TSNILM is empty until a grid row has been activated.
-        If TSNILM.Trim = "" Then
+        ' NoProdukAktif is empty until a grid row has been activated.
+        If NoProdukAktif.Trim = "" Then
             ErrProv.SetError(TBoxUnit, "Isi Data Produk !")
             bACCStatus = True
         End If
@@ -190,8 +190,8 @@ Public Class FrmProdukUnit
                 tsql = "Delete from produk_unit WHERE KodePT=@KodePT AND NoProduk=@NoProduk AND NoUrut=@NoUrut"
                 Dim cmdHapus As New MySqlCommand(tsql, cnnv)
                 cmdHapus.Parameters.AddWithValue("@KodePT", Ps_comID)
-                cmdHapus.Parameters.AddWithValue("@NoProduk", TSNILM)
-                cmdHapus.Parameters.AddWithValue("@NoUrut", iRowIdx)
+                cmdHapus.Parameters.AddWithValue("@NoProduk", NoProdukAktif)
+                cmdHapus.Parameters.AddWithValue("@NoUrut", NoUrutAktif)
                 cmdHapus.ExecuteNonQuery()
             Else
                 Dim cmdSimpan As New MySqlCommand("", cnnv)
@@ -203,7 +203,7 @@ Public Class FrmProdukUnit
                     ' read from the in-memory unit rows, so the numbers follow what PRefresh last
                     ' loaded. Quotes are doubled because the filter is a DataTable expression, not
                     ' SQL.
-                    rowsx = DtUnit.Select("NoProduk='" + TSNILM.Replace("'", "''") + "'", "NoUrut DESC")
+                    rowsx = DtUnit.Select("NoProduk='" + NoProdukAktif.Replace("'", "''") + "'", "NoUrut DESC")
                     Dim iu1 As Integer = 0
                     While iu1 < rowsx.Length
                         iuv = rowsx(iu1).Item("NoUrut")
@@ -217,13 +217,13 @@ Public Class FrmProdukUnit
                     cmdSimpan.Parameters.AddWithValue("@TglUser", Now)
                     cmdSimpan.Parameters.AddWithValue("@UserID", Ps_ID)
                     cmdSimpan.Parameters.AddWithValue("@KodePT", Ps_comID)
-                    cmdSimpan.Parameters.AddWithValue("@NoProduk", TSNILM)
+                    cmdSimpan.Parameters.AddWithValue("@NoProduk", NoProdukAktif)
                     cmdSimpan.Parameters.AddWithValue("@Unit", TBoxUnit.Text)
                     cmdSimpan.Parameters.AddWithValue("@Faktor", deha)
                     cmdSimpan.Parameters.AddWithValue("@NoUrut", iuv)
                 Else
                     'Kalo ganti unit
-                    If TBoxUnit.Text <> TSUNITM Then
+                    If TBoxUnit.Text <> UnitAwal Then
                         ' Only changed columns go into the SET list. If neither unit nor factor
                         ' changed, tsql stays empty and no statement runs.
                         If tsql.Trim = "" Then
@@ -235,7 +235,7 @@ Public Class FrmProdukUnit
                     End If
 
                     'Kalo ganti faktor
-                    If deha <> deNilai Then
+                    If deha <> FaktorAwal Then
                         If tsql.Trim = "" Then
                             tsql = "Faktor=@Faktor"
                         Else
@@ -254,8 +254,8 @@ Public Class FrmProdukUnit
                         cmdSimpan.Parameters.AddWithValue("@TglGanti", Now)
                         cmdSimpan.Parameters.AddWithValue("@StaffGanti", Ps_ID)
                         cmdSimpan.Parameters.AddWithValue("@KodePT", Ps_comID)
-                        cmdSimpan.Parameters.AddWithValue("@NoProduk", TSNILM)
-                        cmdSimpan.Parameters.AddWithValue("@NoUrut", iRowIdx)
+                        cmdSimpan.Parameters.AddWithValue("@NoProduk", NoProdukAktif)
+                        cmdSimpan.Parameters.AddWithValue("@NoUrut", NoUrutAktif)
                     End If
                 End If
                 If tsql.Trim <> "" Then
@@ -282,7 +282,7 @@ Public Class FrmProdukUnit
                 tsql = "select*from produk_unit WHERE KodePT=@KodePT AND NoProduk=@NoProduk AND Unit=@Unit ORDER BY NoProduk"
                 Dim cmdCari As New MySqlCommand(tsql, cnnv)
                 cmdCari.Parameters.AddWithValue("@KodePT", Ps_comID)
-                cmdCari.Parameters.AddWithValue("@NoProduk", TSNILM)
+                cmdCari.Parameters.AddWithValue("@NoProduk", NoProdukAktif)
                 cmdCari.Parameters.AddWithValue("@Unit", TBoxUnit.Text.Trim)
                 rs = cmdCari.ExecuteReader
                 While rs.Read
@@ -294,7 +294,7 @@ Public Class FrmProdukUnit
                 Dim r As DataRow = DtUnit.NewRow
                 r.Item("Unit") = TBoxUnit.Text
                 r.Item("Faktor") = deha
-                r.Item("NoProduk") = TSNILM
+                r.Item("NoProduk") = NoProdukAktif
                 r.Item("NoUrut") = i
                 DtUnit.Rows.Add(r)
                 MessageBox.Show(TBoxUnit.Text + " Data Telah Diperbaiki")
@@ -316,8 +316,8 @@ Public Class FrmProdukUnit
         CmnIsBaru = True
         TBoxUnit.Text = ""
         TBoxFaktor.Value = 0
-        TSUNITM = ""
-        deNilai = 0
+        UnitAwal = ""
+        FaktorAwal = 0
         TBarMgr.Tools(1).SharedProps.Enabled = False
         TBarMgr.Tools(2).SharedProps.Enabled = False
         ErrProv.Clear()
@@ -335,12 +335,12 @@ Public Class FrmProdukUnit
             Select Case GridProduk.ActiveRow.Band.ToString.Trim.ToLower
 
                 Case "produk"
-                    TSUNITM = ""
-                    deNilai = 0
+                    UnitAwal = ""
+                    FaktorAwal = 0
                     ' The key used in SQL is the cell text with "GP" removed.
-                    TSNILM = GridProduk.ActiveRow.Cells("NoProduk").Text.Replace("GP", "")
-                    iRowIdx = 0
-                    TBoxUnit.Text = TSUNITM
+                    NoProdukAktif = GridProduk.ActiveRow.Cells("NoProduk").Text.Replace("GP", "")
+                    NoUrutAktif = 0
+                    TBoxUnit.Text = UnitAwal
                     TBoxFaktor.Value = 0
                     ' A product-band row puts the form in insert mode, so Simpan adds a new unit
                     ' to this product.
@@ -351,15 +351,15 @@ Public Class FrmProdukUnit
 
                 Case "produk_unit"
 
-                    TSUNITM = GridProduk.ActiveRow.Cells("Unit").Text
-                    ' deNilai and TSUNITM hold the loaded values. Save and the KeyUp handlers
+                    UnitAwal = GridProduk.ActiveRow.Cells("Unit").Text
+                    ' FaktorAwal and UnitAwal hold the loaded values. Save and the KeyUp handlers
                     ' compare against them to detect changes.
-                    deNilai = CDec(GridProduk.ActiveRow.Cells("Faktor").Value)
-                    TSNILM = GridProduk.ActiveRow.Cells("NoProduk").Text.Replace("GP", "")
-                    ' iRowIdx together with TSNILM identifies the unit row for UPDATE and DELETE.
-                    iRowIdx = CInt(GridProduk.ActiveRow.Cells("NoUrut").Value)
-                    TBoxUnit.Text = TSUNITM
-                    TBoxFaktor.Value = deNilai
+                    FaktorAwal = CDec(GridProduk.ActiveRow.Cells("Faktor").Value)
+                    NoProdukAktif = GridProduk.ActiveRow.Cells("NoProduk").Text.Replace("GP", "")
+                    ' NoUrutAktif together with NoProdukAktif identifies the unit row for UPDATE and DELETE.
+                    NoUrutAktif = CInt(GridProduk.ActiveRow.Cells("NoUrut").Value)
+                    TBoxUnit.Text = UnitAwal
+                    TBoxFaktor.Value = FaktorAwal
                     CmnIsBaru = False
 
                     If RightsVar.Kedit Then
@@ -378,7 +378,7 @@ Public Class FrmProdukUnit
             Case Keys.Enter
                 TBoxFaktor.Focus()
             Case Else
-                If TBoxUnit.Text.Trim <> TSUNITM.Trim Then
+                If TBoxUnit.Text.Trim <> UnitAwal.Trim Then
                     If CmnIsBaru = True Then
                         If RightsVar.Kadd Then
                             TBarMgr.Tools(1).SharedProps.Enabled = True
@@ -404,7 +404,7 @@ Public Class FrmProdukUnit
             Case Else
                 Try
                     ' A failing comparison is ignored and leaves the toolbar state unchanged.
-                    If TBoxFaktor.Value <> deNilai Then
+                    If TBoxFaktor.Value <> FaktorAwal Then
                         If CmnIsBaru = True Then
                             If RightsVar.Kadd Then
                                 TBarMgr.Tools(1).SharedProps.Enabled = True

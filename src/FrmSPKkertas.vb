@@ -32,7 +32,7 @@ Public Class FrmSPKkertas
         Dim Cmd As MySqlCommand
         Dim Rd As MySqlDataReader
         Dim Str, NmProduk As String
-        Dim sta, persen As Decimal
+        Dim SisaStok, Bagian As Decimal
         Cursor = Cursors.WaitCursor
         NmProduk = ""
         Con = F.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
@@ -68,34 +68,34 @@ Public Class FrmSPKkertas
             Cmd.Parameters.AddWithValue("@cabang", KodeCabang)
             Rd = Cmd.ExecuteReader
             While Rd.Read
-                sta = IIf(IsDBNull(Rd.Item("stok")) = True, 0, Rd.Item("stok"))
+                SisaStok = IIf(IsDBNull(Rd.Item("stok")) = True, 0, Rd.Item("stok"))
                 ' With zero or negative stock, every row keeps the saldo of 0 it was given when
                 ' loaded.
-                If sta <= 0 Then Exit While
+                If SisaStok <= 0 Then Exit While
                 ' "nomer" has no DataType, so it holds text and this order compares the values as
                 ' strings.
                 For Each row As DataRow In DtStok.Select("", "nomer DESC")
                     ' saldoall records the stock still left before this row takes its share.
-                    row("saldoall") = sta
+                    row("saldoall") = SisaStok
                     If row("kredit") > row("saldo") Then
-                        persen = row("kredit") - row("saldo")
-                        If persen <= sta Then
-                            row("saldo") = persen
-                            sta = sta - persen
+                        Bagian = row("kredit") - row("saldo")
+                        If Bagian <= SisaStok Then
+                            row("saldo") = Bagian
+                            SisaStok = SisaStok - Bagian
                             row("debet") = 0
                         Else
-                            row("saldo") = sta
-                            sta = 0
+                            row("saldo") = SisaStok
+                            SisaStok = 0
                             row("kredit") = row("kredit") - row("saldo")
                         End If
                     Else
-                        persen = 0
-                        sta = sta - persen
+                        Bagian = 0
+                        SisaStok = SisaStok - Bagian
                         row("debet") = 0
                     End If
                     ' Jumping to Lanjut leaves both the For and the While, so the reader is still
                     ' closed once the stock is used up.
-                    If sta = 0 Then GoTo Lanjut
+                    If SisaStok = 0 Then GoTo Lanjut
                 Next
             End While
 Lanjut:

@@ -1,9 +1,9 @@
 Imports MySql.Data.MySqlClient
 Public Class FrmSales
-    Dim Cfgn As New WELTEVIK
-    Dim Cfgn1 As New WELTEVIKUser
-    Dim Cfgn2 As New WELTEVIKTra
-    Dim uBoleh As Boolean
+    Dim KlsKoneksi As New WELTEVIK
+    Dim KlsUser As New WELTEVIKUser
+    Dim KlsTra As New WELTEVIKTra
+    Dim Baru As Boolean
     Dim Conn As New MySqlConnection
     Dim S As String
     Dim Sr As String
@@ -15,7 +15,7 @@ Public Class FrmSales
     End Sub
 
     Private Sub FrmSales_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
-        Cfgn1.F_frmrights(Ps_Group, cn(176))
+        KlsUser.F_frmrights(Ps_Group, cn(176))
         ' Save stays off until a field changes. Delete is enabled for any LevelUser other than 0.
         TBarMgr.Tools(1).SharedProps.Enabled = False
         If Ps_ap11 = 0 Then
@@ -26,14 +26,14 @@ Public Class FrmSales
     End Sub
 
     Private Sub FrmSales_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Cfgn1.F_frmrights(Ps_Group, cn(176))
+        KlsUser.F_frmrights(Ps_Group, cn(176))
         TBarMgr.Tools(1).SharedProps.Enabled = False
         If Ps_ap11 = 0 Then
             TBarMgr.Tools(2).SharedProps.Enabled = False
         Else
             TBarMgr.Tools(2).SharedProps.Enabled = True
         End If
-        uBoleh = True
+        Baru = True
         If RightsVar.Kadd Then
             BtnUNew.Enabled = True
         End If
@@ -71,7 +71,7 @@ Public Class FrmSales
     Sub Ptampil()
         Me.Cursor = Cursors.WaitCursor
         Dim Conn As New MySqlConnection
-        Conn = Cfgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+        Conn = KlsKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Rows are cleared before connecting, so a failed query leaves the grid empty.
         DTSls.Rows.Clear()
         Dim S As String
@@ -116,7 +116,7 @@ Public Class FrmSales
         TBarMgr.Tools(1).SharedProps.Enabled = False
         TBarMgr.Tools(2).SharedProps.Enabled = False
         ErrProv.Clear()
-        uBoleh = True
+        Baru = True
 
         TBoxKode.Text = ""
         TBoxNama.Text = ""
@@ -146,7 +146,7 @@ Public Class FrmSales
         Stlp = ""
         Srem = ""
         Ssts = Now
-        uBoleh = True
+        Baru = True
         TBarMgr.Tools(1).SharedProps.Enabled = False
         TBarMgr.Tools(2).SharedProps.Enabled = False
         ErrProv.Clear()
@@ -174,7 +174,7 @@ Public Class FrmSales
         ' Save is enabled once the text differs from the loaded value. New records need save
         ' rights; loaded ones need edit rights.
         If TBoxNama.Text <> Sn Then
-            If uBoleh = True Then
+            If Baru = True Then
                 If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
@@ -194,7 +194,7 @@ Public Class FrmSales
                 Exit Sub
         End Select
         If TBoxalamat.Text <> Salmt Then
-            If uBoleh = True Then
+            If Baru = True Then
                 If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
@@ -214,7 +214,7 @@ Public Class FrmSales
                 Exit Sub
         End Select
         If TBoxTlp.Text <> Stlp Then
-            If uBoleh = True Then
+            If Baru = True Then
                 If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
@@ -234,7 +234,7 @@ Public Class FrmSales
                 Exit Sub
         End Select
         If DtpTgl.Value <> Ssts Then
-            If uBoleh = True Then
+            If Baru = True Then
                 If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
@@ -245,7 +245,7 @@ Public Class FrmSales
     End Sub
     Private Sub DtpTgl_ValueChanged(sender As Object, e As EventArgs) Handles DtpTgl.ValueChanged
         If DtpTgl.Value <> Ssts.Date Then
-            If uBoleh = True Then
+            If Baru = True Then
                 If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
@@ -266,7 +266,7 @@ Public Class FrmSales
                 Exit Sub
         End Select
         If TBoxrem.Text <> Srem Then
-            If uBoleh = True Then
+            If Baru = True Then
                 If RightsVar.Kadd Then
                     TBarMgr.Tools(1).SharedProps.Enabled = True
                 End If
@@ -288,15 +288,15 @@ Public Class FrmSales
             ErrProv.SetError(TBoxNama, cn(238))
             Bsimpan = True
         End If
-        ' And binds tighter than Or, so this reads Bsimpan Or (uBoleh And deleting). It stops on a
+        ' And binds tighter than Or, so this reads Bsimpan Or (Baru And deleting). It stops on a
         ' missing code or name, and it stops a delete while no row is loaded from the grid.
-        If Bsimpan Or uBoleh And Cf = cn(186) Then
+        If Bsimpan Or Baru And Cf = cn(186) Then
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
         Dim Conn As New MySqlConnection
         Dim Cmd As New MySqlCommand
-        Conn = Cfgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+        Conn = KlsKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Dim S As String = ""
         Try
             Conn.Open()
@@ -318,7 +318,7 @@ Public Class FrmSales
                 Cmd.CommandText = S
                 Cmd.ExecuteNonQuery()
             Else
-                If uBoleh Then
+                If Baru Then
                     S = "insert into sls(wtbuat,wbuat,scomp,scd,snm,salmt1,stlp,sts,drem) "
                     S = S & "values(@waktu,@wuser,@scomp,@scd,@snm,@salmt1,@stlp,@sts,@drem)"
                 Else
@@ -399,7 +399,7 @@ Public Class FrmSales
     Sub ptampil2(strkey As String)
         Me.Cursor = Cursors.WaitCursor
         Dim Conn As New MySqlConnection
-        Conn = Cfgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+        Conn = KlsKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         ' Save and Delete start disabled. Delete comes back only with delete rights, and Save
         ' waits for an edit.
         TBarMgr.Tools(1).SharedProps.Enabled = False
@@ -422,7 +422,7 @@ Public Class FrmSales
                 ' against the loaded date and does not enable Save.
                 Ssts = dtreader.Item("sts")
 
-                ' Scl is assigned before this line. When uBoleh is already False from a previous
+                ' Scl is assigned before this line. When Baru is already False from a previous
                 ' row, TBoxKode_TextChanged then sees the same value and neither reverts nor flags
                 ' it.
                 TBoxKode.Text = Scl
@@ -432,7 +432,7 @@ Public Class FrmSales
                 DtpTgl.Value = Ssts
                 ' False switches the form to edit mode. TBoxKode_TextChanged locks the code, Save
                 ' needs edit rights, and Psimpan issues an update instead of an insert.
-                uBoleh = False
+                Baru = False
                 If RightsVar.Kdel Then
                     TBarMgr.Tools(2).SharedProps.Enabled = True
                 End If
@@ -447,7 +447,7 @@ Public Class FrmSales
 
     Private Sub TBoxKode_TextChanged(sender As Object, e As EventArgs) Handles TBoxKode.TextChanged
         ' Reverting to Scl raises TextChanged again, but then Text equals Scl and the check stops.
-        If uBoleh = False And TBoxKode.Text <> Scl Then
+        If Baru = False And TBoxKode.Text <> Scl Then
             ErrProv.SetError(TBoxKode, cn(190))
             TBoxKode.Text = Scl
             TBoxKode.Focus()
@@ -460,7 +460,7 @@ Public Class FrmSales
                 Case "datacolumn7"
                     Dim Conn As New MySqlConnection
                     Dim Cmd As New MySqlCommand
-                    Conn = Cfgn.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
+                    Conn = KlsKoneksi.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     Try
                         Conn.Open()
                         ' Any value other than 1 is written as 0.
