@@ -5,11 +5,11 @@ Partial Public Class FrmBOM
     Private objCon As New WELTEVIK
 
     ''' <summary>
-    ''' Shows an account lookup chosen by myvar1 (case-insensitive) with myvar2 as the typed text.
-    ''' Returns the picked acc_id, or myvar2 unchanged when nothing is picked or myvar1 matches no
+    ''' Shows an account lookup chosen by jenis (case-insensitive) with nilai as the typed text.
+    ''' Returns the picked acc_id, or nilai unchanged when nothing is picked or jenis matches no
     ''' case.
     ''' </summary>
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' Shared selection values are cleared first, so an S_acc_id left from an earlier lookup
         ' can't be read back as this pick.
         modVar.S_acc_id = ""
@@ -29,7 +29,7 @@ Partial Public Class FrmBOM
         modVar.S_conn = ""
         Dim dcol_nam As String = ""
         Dim dc As New DataSet
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case "customer"
                 modVar.S_form_nam = "select_acc"
                 Dim frmBrw As New FrmBrowse
@@ -68,13 +68,13 @@ Partial Public Class FrmBOM
                 frmBrw.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 250
 
                 Dim z2 As Infragistics.Win.UltraWinGrid.UltraGridRow
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each z2 In frmBrw.DtGrid.Rows
                         ' This is a case-insensitive prefix match on the trimmed text. For
                         ' example, "a1" matches "A105". Rows come sorted by name, so the first
                         ' match in name order wins, not the lowest id. If an id is shorter than
                         ' the typed text, Left returns the whole id, so that row never matches.
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(z2.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(z2.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             z2.Activated = True
                             Exit For
                         End If
@@ -83,9 +83,9 @@ Partial Public Class FrmBOM
                 frmBrw.ShowDialog()
                 frmBrw.Dispose()
                 ' The pick is taken only when an id was set and S_is_enter is True. Any other
-                ' close of the dialog leaves myvar2 as passed in.
+                ' close of the dialog leaves nilai as passed in.
                 If modVar.S_acc_id <> "" And modVar.S_is_enter = True Then
-                    myvar2 = modVar.S_acc_id
+                    nilai = modVar.S_acc_id
                     Exit Select
                 End If
 
@@ -121,9 +121,9 @@ Partial Public Class FrmBOM
                 frmBrw.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 250
 
                 Dim z2 As Infragistics.Win.UltraWinGrid.UltraGridRow
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each z2 In frmBrw.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(z2.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(z2.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             z2.Activated = True
                             Exit For
                         End If
@@ -132,7 +132,7 @@ Partial Public Class FrmBOM
                 frmBrw.ShowDialog()
                 frmBrw.Dispose()
                 If modVar.S_acc_id <> "" And modVar.S_is_enter = True Then
-                    myvar2 = modVar.S_acc_id
+                    nilai = modVar.S_acc_id
                     Exit Select
                 End If
 
@@ -165,10 +165,10 @@ Partial Public Class FrmBOM
                 frmBrw.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 100
                 frmBrw.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 250
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim z2 As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each z2 In frmBrw.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(z2.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(z2.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             z2.Activated = True
                             Exit For
                         End If
@@ -177,11 +177,11 @@ Partial Public Class FrmBOM
                 frmBrw.ShowDialog()
                 frmBrw.Dispose()
                 If modVar.S_acc_id <> "" And modVar.S_is_enter = True Then
-                    myvar2 = modVar.S_acc_id
+                    nilai = modVar.S_acc_id
                 End If
 
         End Select
-        Return myvar2
+        Return nilai
     End Function
 
 

@@ -168,11 +168,11 @@ Public Class FrmBrowse
 
     ''' <summary>
     ''' Lists the numbers of the table the print form's own check reads (key not case-sensitive), the
-    ''' row starting with myvar2 active, and returns the pick's column 0, or myvar2 as given.
+    ''' row starting with nilai active, and returns the pick's column 0, or nilai as given.
     ''' </summary>
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         Dim sqlstr As String = ""
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case "idkeluark"
                 sqlstr = "SELECT DISTINCT idkeluark FROM barangkeluark ORDER BY idkeluark DESC"
             Case "ttp"
@@ -204,7 +204,7 @@ Public Class FrmBrowse
             Case "reqfmnoid"
                 sqlstr = "SELECT DISTINCT reqfmnoID FROM masreqfrm ORDER BY reqfmnoID DESC"
             Case Else
-                Return myvar2
+                Return nilai
         End Select
         Try
             Dim disp As New FrmBrowse
@@ -214,21 +214,21 @@ Public Class FrmBrowse
             sda.Fill(ds, "ds")
             disp.DtGrid.DataSource = ds
             disp.DtGrid.DataMember = "ds"
-            disp.Name = myvar1
-            If myvar2.Trim <> "" Then
+            disp.Name = jenis
+            If nilai.Trim <> "" Then
                 For Each dr As Infragistics.Win.UltraWinGrid.UltraGridRow In disp.DtGrid.Rows
-                    If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(dr.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                    If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(dr.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                         dr.Activated = True
                         Exit For
                     End If
                 Next
             End If
             disp.ShowDialog()
-            If disp.FlagBrowse = False And disp.Nilai_Balik1 <> "" Then myvar2 = disp.Nilai_Balik1
+            If disp.FlagBrowse = False And disp.Nilai_Balik1 <> "" Then nilai = disp.Nilai_Balik1
             disp.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
-        Return myvar2
+        Return nilai
     End Function
 End Class

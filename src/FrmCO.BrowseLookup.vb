@@ -11,10 +11,10 @@ Partial Public Class FrmCO
     End Class
 
     ''' <summary>
-    ''' Opens the lookup dialog named by myvar1 and returns the chosen code. When nothing is picked,
-    ''' or myvar1 matches no case, it returns myvar2 as it was passed in.
+    ''' Opens the lookup dialog named by jenis and returns the chosen code. When nothing is picked,
+    ''' or jenis matches no case, it returns nilai as it was passed in.
     ''' </summary>
-    Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' Clears the shared hf fields before any dialog opens, so a code left from an earlier
         ' lookup cannot be returned as this one's result. This also clears hf.cSelect, because VB
         ' member names ignore case.
@@ -24,14 +24,14 @@ Partial Public Class FrmCO
         Dim sSQL As String = "" : Dim ds = New DataSet() : Dim baris As Integer
         Dim nKolom As Short = 0
         ' LCase makes the key case-insensitive, so "FJT" and "fjt" open the same dialog.
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case "jns_agg"
                 Dim browse1 = New FrmBrowse1
                 browse1.strtransaksi = "jns_agg"
                 Dim hasil2 = browse1.ShowDialog
                 browse1.Dispose()
                 ' This branch reads hf.cSelect, while the others read hf.CID.
-                If hf.cSelect <> "" Then myvar2 = hf.cSelect
+                If hf.cSelect <> "" Then nilai = hf.cSelect
             Case "fjt"
                 Dim browse As New FrmBrowse
                 Dim sAmbilConn As New MySqlConnection
@@ -76,19 +76,19 @@ Partial Public Class FrmCO
                 ' This replaces the format set on the same column three lines up, so "n0" is the
                 ' one in effect.
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(2).Format = "n0"
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each row1 As Infragistics.Win.UltraWinGrid.UltraGridRow In browse.DtGrid.Rows
                         ' This is a trimmed, case-insensitive prefix match on the code column. For
                         ' example, typing " 1.02 " compares "1.02" with the first 4 characters of
                         ' each code. The first matching row in query order is activated.
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row1.Cells(1).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row1.Cells(1).Text.ToLower, nilai.Trim.Length) Then
                             row1.Activated = True : Exit For
                         End If
                     Next
                 End If
                 Dim hasil = browse.ShowDialog()
                 browse.Dispose()
-                If hf.CID <> "" Then myvar2 = hf.CID
+                If hf.CID <> "" Then nilai = hf.CID
             Case "skpd"
                 ' This is set after the reset above, so the dialog sees "KP" instead of an empty
                 ' value.
@@ -116,18 +116,18 @@ Partial Public Class FrmCO
                 browse.Name = "FR"
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 200
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 50
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each row As Infragistics.Win.UltraWinGrid.UltraGridRow In browse.DtGrid.Rows
                         ' Matches against csatker only, not the combined ckel+csatker used for
                         ' ordering.
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(2).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(2).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = True : Exit For
                         End If
                     Next
                 End If
                 Dim hasil = browse.ShowDialog
                 browse.Dispose()
-                If hf.CID <> "" Then myvar2 = hf.CID
+                If hf.CID <> "" Then nilai = hf.CID
             Case "rek"
                 ' This is set after the reset, so the dialog sees "A".
                 hf.CFR_REK = "A"
@@ -162,11 +162,11 @@ Partial Public Class FrmCO
                 browse.Name = "FR"
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 70
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 550
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each row2 As Infragistics.Win.UltraWinGrid.UltraGridRow In browse.DtGrid.Rows
                         ' A short prefix can match a 4-part rek5 code before any longer rek6 code
                         ' under it. The first match in result order wins.
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row2.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row2.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row2.Activated = True : Exit For
                         End If
                     Next
@@ -174,9 +174,9 @@ Partial Public Class FrmCO
                 Dim hasil = browse.ShowDialog
                 browse.Dispose()
                 ' A code is returned only when the dialog set both hf.CID and hf.bcancel.
-                ' Otherwise myvar2 comes back unchanged.
+                ' Otherwise nilai comes back unchanged.
                 If (hf.CID <> "" And hf.bcancel = True) Then
-                    myvar2 = hf.CID
+                    nilai = hf.CID
                 End If
             ' All three keys share the same query and dialog.
             Case "barang", "bhp", "nmbrg"
@@ -211,11 +211,11 @@ Partial Public Class FrmCO
                 browse.Name = "FR"
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 400
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 120
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each row22 As Infragistics.Win.UltraWinGrid.UltraGridRow In browse.DtGrid.Rows
                         ' For these lookups the prefix is matched against the item name in column
                         ' 0, not the code.
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row22.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row22.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row22.Activated = True : Exit For
                         End If
                     Next
@@ -223,7 +223,7 @@ Partial Public Class FrmCO
                 Dim hasil = browse.ShowDialog
                 browse.Dispose()
                 If (hf.CID <> "" And hf.bcancel = True) Then
-                    myvar2 = hf.CID
+                    nilai = hf.CID
                 End If
             Case "nmbrg2"
                 hf.CFR_REK = "A"
@@ -253,9 +253,9 @@ Partial Public Class FrmCO
                 browse.Name = "FR"
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 300
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 120
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each row22 As Infragistics.Win.UltraWinGrid.UltraGridRow In browse.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row22.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row22.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row22.Activated = True : Exit For
                         End If
                     Next
@@ -263,7 +263,7 @@ Partial Public Class FrmCO
                 Dim hasil = browse.ShowDialog
                 browse.Dispose()
                 If (hf.CID <> "" And hf.bcancel = True) Then
-                    myvar2 = hf.CID
+                    nilai = hf.CID
                 End If
             Case "nmpeg"
                 Dim browse As New FrmBrowse
@@ -294,10 +294,10 @@ Partial Public Class FrmCO
                 browse.Name = "FR"
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 400
                 browse.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 120
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each row23 As Infragistics.Win.UltraWinGrid.UltraGridRow In browse.DtGrid.Rows
                         ' Matches on the employee name; the NIP is not searched.
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row23.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row23.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row23.Activated = True : Exit For
                         End If
                     Next
@@ -305,12 +305,12 @@ Partial Public Class FrmCO
                 Dim hasil = browse.ShowDialog
                 browse.Dispose()
                 If (hf.CID <> "" And hf.bcancel = True) Then
-                    myvar2 = hf.CID
+                    nilai = hf.CID
                 End If
 
         End Select
         ' Holds the picked code, or the original input when no selection was accepted.
-        Return myvar2
+        Return nilai
     End Function
 
 End Class

@@ -111,11 +111,11 @@ Partial Public Class FrmFaktur
 
     End Function
 
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         Dim idx As Short
 
         ' The shared lookup fields are reset first, so a cancelled dialog leaves mycari empty and
-        ' the caller gets myvar2 back unchanged.
+        ' the caller gets nilai back unchanged.
         KONSTAN.mycari = ""
         KONSTAN.NamaObject = ""
         KONSTAN.mykdsupp = ""
@@ -134,7 +134,7 @@ Partial Public Class FrmFaktur
 
         Dim StrSQL As String = ""
         Dim SearchDs = New DataSet()
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
 
 
             Case "nolink"
@@ -144,7 +144,7 @@ Partial Public Class FrmFaktur
                 dr = myDaftar.ShowDialog()
                 myDaftar.Dispose()
                 If KONSTAN.mycari <> "" Then
-                    myvar2 = KONSTAN.mycari
+                    nilai = KONSTAN.mycari
                 End If
             Case "kdcus"
                 Dim FBrowse = New FrmBrowse
@@ -193,12 +193,12 @@ Partial Public Class FrmFaktur
                 FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(5).MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeLiterals
                 FBrowse.DtGrid.DisplayLayout.Bands(0).Columns(5).MaskInput = "+99 999 999 99999"
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each row As Infragistics.Win.UltraWinGrid.UltraGridRow In FBrowse.DtGrid.Rows()
 
                         ' The first row whose column 2 text starts with the search value, ignoring
                         ' case, is activated.
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(2).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(2).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = True
                             Exit For
                         End If
@@ -208,10 +208,10 @@ Partial Public Class FrmFaktur
                 dr = FBrowse.ShowDialog()
                 FBrowse.Dispose()
                 If KONSTAN.mycari <> "" Then
-                    myvar2 = KONSTAN.mycari
+                    nilai = KONSTAN.mycari
                 End If
         End Select
-        Return myvar2
+        Return nilai
     End Function
 
 End Class

@@ -6,11 +6,11 @@ Partial Public Class FrmKeluar
 #Region "Function"
 
     ''' <summary>
-    ''' Opens the lookup dialog chosen by myvar1 (not case-sensitive) and returns the chosen code,
-    ''' or myvar2 unchanged when nothing is picked or the key matches no case. A non-empty myvar2 is
+    ''' Opens the lookup dialog chosen by jenis (not case-sensitive) and returns the chosen code,
+    ''' or nilai unchanged when nothing is picked or the key matches no case. A non-empty nilai is
     ''' used as a prefix to pre-select the first matching row.
     ''' </summary>
-    Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
 TryAgain:
         ' Clears every shared selection value before any dialog opens, so a value left over from
         ' an earlier lookup is not read as this lookup's choice.
@@ -33,14 +33,14 @@ TryAgain:
         Dim ds As New DataSet
         ' An unknown key opens no dialog and goes straight to the return, after the shared values
         ' have been cleared.
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case "fakturkeluar"
                 Dim disp As New FrmBrowse1
                 disp.strtransaksi = "fakturkeluar"
                 disp.ShowDialog()
                 ' This case uses FrmBrowse1 and checks only SearchCode, not BrowseDipilih as the
                 ' other cases do.
-                If SearchCode <> "" Then myvar2 = SearchCode
+                If SearchCode <> "" Then nilai = SearchCode
                 disp.Dispose()
                 GoTo tutupbrw1
             Case "belanja"
@@ -88,10 +88,10 @@ FilluserRelated1:
                 ' Activates the first row whose No_faktur starts with the typed text, ignoring
                 ' case. Example: "fk01" matches "FK0123". A cell shorter than the typed text
                 ' cannot match, because Left returns the whole shorter string.
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim dr As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each dr In disp.DtGrid.Rows
-                        If myvar2.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_faktur").Text.ToLower, myvar2.Trim.Length)) Then
+                        If nilai.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_faktur").Text.ToLower, nilai.Trim.Length)) Then
                             dr.Activated = True
                             Exit For
                         End If
@@ -100,7 +100,7 @@ FilluserRelated1:
                 disp.ShowDialog()
                 ' A code is taken only when the dialog set SearchCode and also set BrowseDipilih.
                 ' And evaluates both sides.
-                If SearchCode <> "" And BrowseDipilih = True Then myvar2 = SearchCode
+                If SearchCode <> "" And BrowseDipilih = True Then nilai = SearchCode
                 disp.Dispose()
                 ds.Dispose()
             Case "belanjaall"
@@ -138,17 +138,17 @@ FilluserRelated2:
                 disp.Name = "Belanja"
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("No_faktur").Width = "203"
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("No_Faktur").Width = "203"
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim dr As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each dr In disp.DtGrid.Rows
-                        If myvar2.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_faktur").Text.ToLower, myvar2.Trim.Length)) Then
+                        If nilai.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_faktur").Text.ToLower, nilai.Trim.Length)) Then
                             dr.Activated = True
                             Exit For
                         End If
                     Next
                 End If
                 disp.ShowDialog()
-                If SearchCode <> "" And BrowseDipilih = True Then myvar2 = SearchCode
+                If SearchCode <> "" And BrowseDipilih = True Then nilai = SearchCode
                 disp.Dispose()
                 GoTo tutupbrw1
             Case "barang"
@@ -207,10 +207,10 @@ FilluserRelated3:
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("tgl_terima").MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeLiteralsAndPromptChars
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("Tgl_Terima").Width = "130"
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("tgl_terima").MaskInput = "dd/mm/yyyy"
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim dr As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each dr In disp.DtGrid.Rows
-                        If myvar2.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_faktur").Text.ToLower, myvar2.Trim.Length)) Then
+                        If nilai.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_faktur").Text.ToLower, nilai.Trim.Length)) Then
                             dr.Activated = True
                             Exit For
                         End If
@@ -218,7 +218,7 @@ FilluserRelated3:
                 End If
                 disp.ShowDialog()
                 If SearchCode <> "" And BrowseDipilih = True Then
-                    myvar2 = SearchCode
+                    nilai = SearchCode
                     ' A confirmed pick is written into the active row of GridKeluar, so a row must
                     ' be active before this lookup is opened.
                     GridKeluar.ActiveRow.Cells("Kodebarang").Value = SearchCode
@@ -287,10 +287,10 @@ FilluserRelated4:
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("tgl_terima").MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeLiteralsAndPromptChars
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("Tgl_Terima").Width = "130"
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("tgl_terima").MaskInput = "dd/mm/yyyy"
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim dr As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each dr In disp.DtGrid.Rows
-                        If myvar2.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_faktur").Text.ToLower, myvar2.Trim.Length)) Then
+                        If nilai.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_faktur").Text.ToLower, nilai.Trim.Length)) Then
                             dr.Activated = True
                             Exit For
                         End If
@@ -298,7 +298,7 @@ FilluserRelated4:
                 End If
                 disp.ShowDialog()
                 If SearchCode <> "" And BrowseDipilih = True Then
-                    myvar2 = SearchCode
+                    nilai = SearchCode
                     GridKeluar.ActiveRow.Cells("Kodebarang").Value = SearchCode
                     GridKeluar.ActiveRow.Cells("NamaBarang").Value = CBarang
                     GridKeluar.ActiveRow.Cells("Kodesatuan").Value = CUOM
@@ -350,10 +350,10 @@ FilluserRelated5:
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("Stock").CellAppearance.ForeColor = Color.DarkGreen
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("Stock").Width = "85"
                 Dim dr As Infragistics.Win.UltraWinGrid.UltraGridRow
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each dr In disp.DtGrid.Rows
                         ' Here the prefix match is against KodeBarang, not an invoice number.
-                        If myvar2.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("KodeBarang").Text.ToLower, myvar2.Trim.Length)) Then
+                        If nilai.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("KodeBarang").Text.ToLower, nilai.Trim.Length)) Then
                             dr.Activated = True
                             Exit For
                         End If
@@ -363,7 +363,7 @@ FilluserRelated5:
                 ' The returned value is the code, but TBoxPO receives CBarang as set by the
                 ' dialog.
                 If SearchCode <> "" And BrowseDipilih = True Then
-                    myvar2 = SearchCode
+                    nilai = SearchCode
                     TBoxPO.Text = CBarang
                 End If
                 disp.Dispose()
@@ -380,7 +380,7 @@ FilluserRelated5:
                 Dim con As New MySqlConnection
                 con = DCO.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                 Dim a As String
-                Select Case LCase(myvar1)
+                Select Case LCase(jenis)
                     Case "po"
                         ' GROUP BY nopo gives one row per PO number. The left join keeps POs with
                         ' no matching supplier, and their namasupplier is then empty.
@@ -426,7 +426,7 @@ FilluserRelated6:
                 disp.DtGrid.DataMember = "ds"
                 disp.Name = "Belanja"
                 ' Width settings differ because each list is sorted by a different column.
-                Select Case LCase(myvar1)
+                Select Case LCase(jenis)
                     Case "po"
                         disp.DtGrid.DisplayLayout.Bands(0).Columns("No_PO").Width = "180"
                         disp.DtGrid.DisplayLayout.Bands(0).Columns("TglPO").Width = "110"
@@ -441,17 +441,17 @@ FilluserRelated6:
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("totalPO").MaskInput = "############"
                 ' statustransaksi is hidden because for "po" it only carries the filter value 0.
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("statustransaksi").Hidden = True
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim dr As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each dr In disp.DtGrid.Rows
-                        If myvar2.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_PO").Text.ToLower, myvar2.Trim.Length)) Then
+                        If nilai.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("No_PO").Text.ToLower, nilai.Trim.Length)) Then
                             dr.Activated = True
                             Exit For
                         End If
                     Next
                 End If
                 disp.ShowDialog()
-                If SearchCode <> "" And BrowseDipilih = True Then myvar2 = SearchCode
+                If SearchCode <> "" And BrowseDipilih = True Then nilai = SearchCode
                 disp.Dispose()
                 GoTo tutupbrw1
             ' Lists all POs still at statustransaksi 0 across all items, newest PO number first.
@@ -508,16 +508,16 @@ FilluserRelated7:
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("TotalRupiah").MaskInput = "############"
                 ' click1 is fetched but kept out of view.
                 disp.DtGrid.DisplayLayout.Bands(0).Columns("click1").Hidden = True
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim dr As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each dr In disp.DtGrid.Rows
-                        If myvar2.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("Nomor_purchase_order").Text.ToLower, myvar2.Trim.Length)) Then
+                        If nilai.Trim.ToLower = LCase(Microsoft.VisualBasic.Left(dr.Cells("Nomor_purchase_order").Text.ToLower, nilai.Trim.Length)) Then
                             dr.Activated = True
                             Exit For
                         End If
                     Next
                 End If
-                ' No selection is read back after this dialog, so the function returns myvar2 as
+                ' No selection is read back after this dialog, so the function returns nilai as
                 ' it was passed in.
                 disp.ShowDialog()
                 disp.Dispose()
@@ -526,7 +526,7 @@ FilluserRelated7:
 tutupbrw1:
         ds.Dispose()
         ' Returns either the code the user confirmed or the text passed in.
-        FBrw = myvar2
+        FBrw = nilai
     End Function
 
 #End Region

@@ -6,10 +6,10 @@ Partial Public Class FrmMsk
     Dim cb_Cash As String = ""
 
     ''' <summary>
-    ''' Opens the browse dialog chosen by myvar1 and returns the code picked in it. If nothing is
-    ''' picked, or the key matches no case, myvar2 comes back unchanged.
+    ''' Opens the browse dialog chosen by jenis and returns the code picked in it. If nothing is
+    ''' picked, or the key matches no case, nilai comes back unchanged.
     ''' </summary>
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' Clears the shared result fields first. After the dialog, a non-empty Rsmst is the only
         ' sign that a row was picked, so a value left over from an earlier lookup would look like
         ' a new choice.
@@ -17,12 +17,12 @@ Partial Public Class FrmMsk
         Dim s As String = "", ds As New DataSet()
 
         ' LCase makes the key case-insensitive, so "NmBhn" takes the same branch as "nmbhn".
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
 
             Case "tglolah"
                 ' The dialog is modal. Rsmst is read only after it closes, and a blank Rsmst keeps
                 ' the typed text.
-                Dim f As New FrmBrowse1 : f.strtransaksi = "sysdate()" : f.ShowDialog() : If Not Rsmst = "" Then myvar2 = Rsmst
+                Dim f As New FrmBrowse1 : f.strtransaksi = "sysdate()" : f.ShowDialog() : If Not Rsmst = "" Then nilai = Rsmst
                 f.Dispose()
 
             Case "jamo"
@@ -66,7 +66,7 @@ Partial Public Class FrmMsk
 
                 ' Typed text that is empty or only spaces skips pre-selection, and the grid opens
                 ' on its default row.
-                If myvar2.Trim = "" Then
+                If nilai.Trim = "" Then
                 Else
                     Dim rw As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each rw In f.DtGrid.Rows
@@ -74,7 +74,7 @@ Partial Public Class FrmMsk
                         ' Left returns the whole cell when it is shorter than the typed text, so a
                         ' shorter cell matches only if it equals the text. The first match in grid
                         ' order wins.
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, nilai.Trim.Length) Then
                             ' Activating the row makes the dialog open with it selected, so Enter
                             ' accepts it at once.
                             rw.Activated = True
@@ -84,7 +84,7 @@ Partial Public Class FrmMsk
                 End If
 
                 f.ShowDialog()
-                If Not Rsmst = "" Then myvar2 = Rsmst
+                If Not Rsmst = "" Then nilai = Rsmst
                 f.Dispose()
 
             ' Builds the same query, renames and layout as "jamo".
@@ -122,11 +122,11 @@ Partial Public Class FrmMsk
                 f.DtGrid.DisplayLayout.Bands(0).Columns(3).Width = 85
                 f.DtGrid.DisplayLayout.Bands(0).Columns(4).Width = 250
 
-                If myvar2.Trim = "" Then
+                If nilai.Trim = "" Then
                 Else
                     Dim rw As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each rw In f.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, nilai.Trim.Length) Then
                             rw.Activated = True
                             Exit For
                         End If
@@ -134,7 +134,7 @@ Partial Public Class FrmMsk
                 End If
 
                 f.ShowDialog()
-                If Not Rsmst = "" Then myvar2 = Rsmst
+                If Not Rsmst = "" Then nilai = Rsmst
                 f.Dispose()
 
             Case "nmbhn"
@@ -186,11 +186,11 @@ Partial Public Class FrmMsk
                 f.DtGrid.DisplayLayout.Bands(0).Columns(8).Width = 150
                 f.DtGrid.DisplayLayout.Bands(0).Columns(8).MaskInput = "{CURRENCY}"
 
-                If myvar2.Trim = "" Then
+                If nilai.Trim = "" Then
                 Else
                     Dim rw As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each rw In f.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, nilai.Trim.Length) Then
                             rw.Activated = True
                             Exit For
                         End If
@@ -200,7 +200,7 @@ Partial Public Class FrmMsk
                 f.ShowDialog()
                 ' Only a real pick changes the entry row. Cancelling leaves it untouched.
                 If Not Rsmst = "" Then
-                    myvar2 = Rsmst
+                    nilai = Rsmst
                     ' Copies Rsmst..Rsmst5 into cells 1..6 of the active row in that order.
                     ' GridMasuk must have an active row, or these assignments throw.
                     GridMasuk.ActiveRow.Cells(1).Value = Rsmst
@@ -263,11 +263,11 @@ Partial Public Class FrmMsk
                 f.DtGrid.DisplayLayout.Bands(0).Columns(8).Width = 150
                 f.DtGrid.DisplayLayout.Bands(0).Columns(8).MaskInput = "{CURRENCY}"
 
-                If myvar2.Trim = "" Then
+                If nilai.Trim = "" Then
                 Else
                     Dim rw As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each rw In f.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, nilai.Trim.Length) Then
                             rw.Activated = True
                             Exit For
                         End If
@@ -276,7 +276,7 @@ Partial Public Class FrmMsk
 
                 f.ShowDialog()
                 If Not Rsmst = "" Then
-                    myvar2 = Rsmst
+                    nilai = Rsmst
                     GridMasuk.ActiveRow.Cells(1).Value = Rsmst
                     GridMasuk.ActiveRow.Cells(2).Value = Rsmst1
                     GridMasuk.ActiveRow.Cells(3).Value = Rsmst2
@@ -325,11 +325,11 @@ Partial Public Class FrmMsk
                 f.DtGrid.DisplayLayout.Bands(0).Columns(3).CellAppearance.ForeColor = Drawing.Color.DarkGreen
                 f.DtGrid.DisplayLayout.Bands(0).Columns(4).Width = 225
 
-                If myvar2.Trim = "" Then
+                If nilai.Trim = "" Then
                 Else
                     Dim rw As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each rw In f.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(1).Text.ToLower, nilai.Trim.Length) Then
                             rw.Activated = True
                             Exit For
                         End If
@@ -337,12 +337,12 @@ Partial Public Class FrmMsk
                 End If
 
                 f.ShowDialog()
-                If Not Rsmst = "" Then myvar2 = Rsmst
+                If Not Rsmst = "" Then nilai = Rsmst
                 f.Dispose()
 
         End Select
         ' Returns either the picked code or the caller's original text.
-        Return myvar2
+        Return nilai
     End Function
 
 End Class

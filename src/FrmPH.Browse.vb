@@ -3,11 +3,11 @@ Partial Public Class FrmPH
     Dim FAlamat As String = "relasi.Alamat", DtLokasi As New DataTable
 
     ''' <summary>
-    ''' Runs the lookup named by myvar1 (matched case-insensitively) and returns the chosen code. If
-    ''' nothing is picked, or myvar1 matches no case, myvar2 comes back exactly as passed in,
+    ''' Runs the lookup named by jenis (matched case-insensitively) and returns the chosen code. If
+    ''' nothing is picked, or jenis matches no case, nilai comes back exactly as passed in,
     ''' untrimmed.
     ''' </summary>
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' The picker writes its result into these shared fields. Clearing them first means a code
         ' left over from an earlier lookup cannot be read back as this one's pick.
         FrmBrowse.Kode = ""
@@ -27,7 +27,7 @@ Partial Public Class FrmPH
         FrmBrowse.Kode7 = ""
         Dim str As String = ""
         Dim DS As New DataSet
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case "brnd"
                 Dim dx As New FrmBrowse1
                 dx.strtransaksi = "Buktikas"
@@ -36,7 +36,7 @@ Partial Public Class FrmPH
                 ' This branch checks only Kode, not Pilih, so any code the picker leaves in Kode
                 ' is taken.
                 If FrmBrowse.Kode <> "" Then
-                    myvar2 = FrmBrowse.Kode
+                    nilai = FrmBrowse.Kode
                 End If
 
             Case "nosup"
@@ -95,11 +95,11 @@ Partial Public Class FrmPH
                 ' whole text when the cell is shorter, so "PH0" does not match "ph01". Rows are in
                 ' date order, so among several matches the oldest wins. A blank code activates
                 ' nothing.
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     rws = d.DtGrid.Rows.GetEnumerator
                     Do While rws.MoveNext = True
                         rw = rws.Current
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             rw.Activated = True
                             Exit Do
                         End If
@@ -111,7 +111,7 @@ Partial Public Class FrmPH
                 ' Pilih must also be true. A non-empty Kode on its own does not count as a choice.
                 ' And evaluates both operands.
                 If FrmBrowse.Kode <> "" And FrmBrowse.Pilih = True Then
-                    myvar2 = FrmBrowse.Kode
+                    nilai = FrmBrowse.Kode
                 End If
 
             Case ""
@@ -150,11 +150,11 @@ Partial Public Class FrmPH
                 d.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 400
                 Dim rw As Infragistics.Win.UltraWinGrid.UltraGridRow
                 Dim rws As Infragistics.Win.UltraWinGrid.RowEnumerator
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     rws = d.DtGrid.Rows.GetEnumerator
                     Do While rws.MoveNext = True
                         rw = rws.Current
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             rw.Activated = True
                             Exit Do
                         End If
@@ -164,7 +164,7 @@ Partial Public Class FrmPH
                 d.ShowDialog()
                 d.Dispose()
                 If FrmBrowse.Kode <> "" And FrmBrowse.Pilih = True Then
-                    myvar2 = FrmBrowse.Kode
+                    nilai = FrmBrowse.Kode
                 End If
 
             Case ""
@@ -230,11 +230,11 @@ Partial Public Class FrmPH
                 d.DtGrid.DisplayLayout.Bands(0).Columns(6).MaskInput = ""
                 Dim rw As Infragistics.Win.UltraWinGrid.UltraGridRow
                 Dim rws As Infragistics.Win.UltraWinGrid.RowEnumerator
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     rws = d.DtGrid.Rows.GetEnumerator
                     Do While rws.MoveNext = True
                         rw = rws.Current
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             rw.Activated = True
                             Exit Do
                         End If
@@ -245,7 +245,7 @@ Partial Public Class FrmPH
                 d.Dispose()
                 ' Besides the code, this picker's Nama is copied into CboProses.
                 If FrmBrowse.Kode <> "" And FrmBrowse.Pilih = True Then
-                    myvar2 = FrmBrowse.Kode
+                    nilai = FrmBrowse.Kode
                     CboProses.Text = FrmBrowse.Nama
                 End If
 
@@ -314,11 +314,11 @@ Partial Public Class FrmPH
                 d.DtGrid.DisplayLayout.Bands(0).Columns(5).Hidden = True
                 Dim rw As Infragistics.Win.UltraWinGrid.UltraGridRow
                 Dim rws As Infragistics.Win.UltraWinGrid.RowEnumerator
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     rws = d.DtGrid.Rows.GetEnumerator
                     Do While rws.MoveNext = True
                         rw = rws.Current
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             rw.Activated = True
                             Exit Do
                         End If
@@ -328,7 +328,7 @@ Partial Public Class FrmPH
                 hasil = d.ShowDialog()
                 d.Dispose()
                 If FrmBrowse.Kode <> "" And FrmBrowse.Pilih = True Then
-                    myvar2 = FrmBrowse.Kode
+                    nilai = FrmBrowse.Kode
                 End If
 
             Case ""
@@ -373,12 +373,12 @@ Partial Public Class FrmPH
                 d.DtGrid.DisplayLayout.Bands(0).Columns(4).Width = 100
                 d.DtGrid.DisplayLayout.Bands(0).Columns(4).MaskInput = ""
                 d.DtGrid.DisplayLayout.Bands(0).Columns(5).Hidden = True
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim rw As Infragistics.Win.UltraWinGrid.UltraGridRow
                     Dim rws As Infragistics.Win.UltraWinGrid.RowEnumerator = d.DtGrid.Rows.GetEnumerator
                     Do While rws.MoveNext = True
                         rw = rws.Current
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rw.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             rw.Activated = True
                             Exit Do
                         End If
@@ -391,7 +391,7 @@ Partial Public Class FrmPH
             Case Else
         End Select
         ' Holds the picked code when a branch accepted one, otherwise the caller's original value.
-        Return myvar2
+        Return nilai
     End Function
 
 End Class

@@ -17,7 +17,7 @@ Partial Public Class FrmPO
     Dim vNoTrans, vEntry, vShipto, vFinal, vKet, vKey, vKategori, vtitel, vField, vKode, vstr1, vstr2, vstr3, vsql, vstr4, vstr5 As String
     Dim c_po, c_master_rack, c_customer, c_master_kota As String
 
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' Starts at 0, and only one case runs per call, so it indexes the result columns from the
         ' first.
         Dim ColCount As Int16
@@ -40,14 +40,14 @@ Partial Public Class FrmPO
         vstr4 = ""
         vstr5 = ""
         Dim dt_sinkron1 As New DataSet
-        ' Keys match case-insensitively, and an unknown key returns myvar2 as passed.
-        Select Case LCase(myvar1)
+        ' Keys match case-insensitively, and an unknown key returns nilai as passed.
+        Select Case LCase(jenis)
             Case "no"
                 Dim fb As New FrmBrowse1 With {.strtransaksi = c_po}
                 fb.ShowDialog()
                 fb.Dispose()
                 If vNoTrans <> "" Then
-                    myvar2 = vNoTrans
+                    nilai = vNoTrans
                 End If
 
             Case "nosj"
@@ -85,13 +85,13 @@ Partial Public Class FrmPO
                 fb.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 100
                 fb.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 120
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each row In fb.DtGrid.Rows
                         ' Case-insensitive prefix match on the first column, and only the first
                         ' hit is activated. Racks are ordered by RACK_NO, so "r1" meets "R1"
                         ' before "R10", and an exact code wins when it exists.
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = True : Exit For
                         End If
                     Next
@@ -100,10 +100,10 @@ Partial Public Class FrmPO
                 Dim d As DialogResult = fb.ShowDialog()
                 fb.Dispose()
 
-                ' Only a non-empty vNoTrans replaces myvar2, so closing the dialog without a pick
+                ' Only a non-empty vNoTrans replaces nilai, so closing the dialog without a pick
                 ' returns the caller's value unchanged.
                 If vNoTrans <> "" Then
-                    myvar2 = vNoTrans
+                    nilai = vNoTrans
                 End If
 
             Case "norck"
@@ -139,10 +139,10 @@ Partial Public Class FrmPO
                 fb.Name = "BROWSE"
                 fb.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 100
                 fb.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 250
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each row In fb.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = True : Exit For
                         End If
                     Next
@@ -151,7 +151,7 @@ Partial Public Class FrmPO
                 fb.ShowDialog()
                 fb.Dispose()
                 If vNoTrans <> "" Then
-                    myvar2 = vNoTrans
+                    nilai = vNoTrans
                 End If
 
             Case "customer"
@@ -202,7 +202,7 @@ Partial Public Class FrmPO
                 fb.Dispose()
 
         End Select
-        Return myvar2
+        Return nilai
     End Function
 
 End Class

@@ -133,7 +133,7 @@ Partial Public Class FrmPOR
         Return _Ok
     End Function
 
-    Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
 
         ' Every browse field is cleared first so a TampilNoTR left by an earlier dialog is not
         ' taken as this pick.
@@ -153,17 +153,17 @@ Partial Public Class FrmPOR
         GlobVar.strrowno = ""
         GlobVar.FieldsTampil = ""
         Dim myds As New DataSet
-        ' The match ignores case. Any other value returns myvar2 with no dialog shown.
-        Select Case LCase(myvar1)
+        ' The match ignores case. Any other value returns nilai with no dialog shown.
+        Select Case LCase(jenis)
             Case "crn"
                 Dim frm As New FrmBrowse1
                 frm.strtransaksi = "crn"
                 Dim dlg As DialogResult = frm.ShowDialog()
                 frm.Dispose()
-                ' The dialog result is ignored. If nothing was picked, myvar2 comes back
+                ' The dialog result is ignored. If nothing was picked, nilai comes back
                 ' unchanged.
                 If GlobVar.TampilNoTR <> "" Then
-                    myvar2 = GlobVar.TampilNoTR
+                    nilai = GlobVar.TampilNoTR
                 End If
             Case "price"
                 Dim frm As New FrmBrowse1
@@ -171,9 +171,9 @@ Partial Public Class FrmPOR
                 Dim dlg As DialogResult = frm.ShowDialog()
                 frm.Dispose()
                 If GlobVar.TampilNoTR <> "" Then
-                    myvar2 = GlobVar.TampilNoTR
+                    nilai = GlobVar.TampilNoTR
                 End If
         End Select
-        Return myvar2
+        Return nilai
     End Function
 End Class

@@ -169,9 +169,9 @@ Partial Public Class FrmPerlunasanFaktur
         TBoxNo.Focus()
 
     End Sub
-    Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
-        'myvar1 = Nama form yg akan dibuka
-        'myvar2 = nomor transaksi
+    Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
+        'jenis = Nama form yg akan dibuka
+        'nilai = nomor transaksi
         strno = ""
         strtgl = ""
         strtgl1 = ""
@@ -189,9 +189,9 @@ Partial Public Class FrmPerlunasanFaktur
         strtotal = ""
 
         Dim Ds As New DataSet
-        ' The match ignores case, and any other form name returns myvar2 unchanged without opening
+        ' The match ignores case, and any other form name returns nilai unchanged without opening
         ' a dialog.
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case "t_beli"
                 Dim vbro As New FrmBrowse1
                 vbro.strtransaksi = "BINV"
@@ -200,9 +200,9 @@ Partial Public Class FrmPerlunasanFaktur
                 vbro.Dispose()
                 ' If nothing was picked, strno stays empty and the passed transaction number is
                 ' returned.
-                If strno <> "" Then myvar2 = strno
+                If strno <> "" Then nilai = strno
         End Select
-        Return myvar2
+        Return nilai
 
     End Function
 

@@ -184,10 +184,10 @@ Partial Public Class FrmPerlunasanPO
 
     ''' <summary>
     ''' Shared browse results are blanked first so a code left by an earlier browse is not taken
-    ''' as this one's pick. myvar2 comes back unchanged unless "browse" is requested in any
+    ''' as this one's pick. nilai comes back unchanged unless "browse" is requested in any
     ''' letter case and a code is chosen.
     ''' </summary>
-    Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         WELTEVIKVarGlobal.formkode = ""
         WELTEVIKVarGlobal.kodebarang = ""
         WELTEVIKVarGlobal.kodewarna = ""
@@ -205,7 +205,7 @@ Partial Public Class FrmPerlunasanPO
         WELTEVIKVarGlobal.formnote = ""
         Dim dsbrw As DataSet
         dsbrw = New DataSet()
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case "browse"
                 Dim frmbrw As FrmBrowse1
                 frmbrw = New FrmBrowse1
@@ -213,10 +213,10 @@ Partial Public Class FrmPerlunasanPO
                 frmbrw.ShowDialog()
                 frmbrw.Dispose()
                 If WELTEVIKVarGlobal.formkode <> "" Then
-                    myvar2 = WELTEVIKVarGlobal.formkode
+                    nilai = WELTEVIKVarGlobal.formkode
                 End If
         End Select
-        Return myvar2
+        Return nilai
     End Function
 
 End Class

@@ -78,10 +78,10 @@ Partial Public Class FrmProdukSet
     End Sub
 
     ''' <summary>
-    ''' myvar1 picks the source table and is compared case-insensitively. Any other value returns
-    ''' myvar2 as is.
+    ''' jenis picks the source table and is compared case-insensitively. Any other value returns
+    ''' nilai as is.
     ''' </summary>
-    Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' These shared fields are reset so that a value left over from an earlier browse is not
         ' returned when the dialog closes without a pick.
         ItemNo = "" : ItemName = "" : Satuan = "" : Kelompok = "" : KategoriItem = "" : KdKelompok = "" : Keterangan = "" : StatusItem = "" : ItemKodeCari = "" : ItemNamaCari = "" : Kd_IKN = "" : KodeOB = "" : ItemNama = "" : NIK = "" : NAMA = ""
@@ -89,7 +89,7 @@ Partial Public Class FrmProdukSet
         Dim cekadadata As Integer
         Dim dataprodukxy As New DataSet
 
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case "itembarangxy"
                 ItemKodeCari = "ItemNo" : ItemNamaCari = "ItemName"
                 Dim objfrm As New FrmBrowse
@@ -128,13 +128,13 @@ Partial Public Class FrmProdukSet
                 ' This assumes the query returns at least four columns.
                 objfrm.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 250
                 objfrm.DtGrid.DisplayLayout.Bands(0).Columns(3).Width = 60
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each row In objfrm.DtGrid.Rows
                         ' This is a case-insensitive prefix match on the second grid column, and
                         ' only the first matching row is activated. For example, typing " ab"
                         ' matches "ABC-01".
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(1).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(1).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = 1
                             Exit For
                         End If
@@ -145,7 +145,7 @@ Partial Public Class FrmProdukSet
                 ' A non-empty ItemNo after the dialog replaces the typed text. Otherwise, the text
                 ' passed in is returned unchanged.
                 If ItemNo <> "" Then
-                    myvar2 = ItemNo
+                    nilai = ItemNo
                 End If
                 GoTo akhir
             Case "itembarang"
@@ -182,10 +182,10 @@ Partial Public Class FrmProdukSet
                 objfrm.Name = "Browse"
                 objfrm.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 250
                 objfrm.DtGrid.DisplayLayout.Bands(0).Columns(3).Width = 60
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each row In objfrm.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(1).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(1).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = 1
                             Exit For
                         End If
@@ -194,11 +194,11 @@ Partial Public Class FrmProdukSet
                 Dim statls As DialogResult = objfrm.ShowDialog
                 objfrm.Dispose()
                 If ItemNo <> "" Then
-                    myvar2 = ItemNo
+                    nilai = ItemNo
                 End If
         End Select
 akhir:
-        Return myvar2
+        Return nilai
     End Function
 
 

@@ -17,11 +17,11 @@ Partial Public Class FrmSJ
     Dim bcancel As Boolean
 
     ''' <summary>
-    ''' Opens the lookup dialog chosen by myvar1, ignoring case, and returns the picked value. If
-    ''' nothing is picked, or no branch matches the key, myvar2 comes back as passed. The dialog
+    ''' Opens the lookup dialog chosen by jenis, ignoring case, and returns the picked value. If
+    ''' nothing is picked, or no branch matches the key, nilai comes back as passed. The dialog
     ''' reports its choice through the shared strreturn1.
     ''' </summary>
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
 
         ' Clear every shared return and field slot first, so a value left by an earlier lookup is
         ' never read as this dialog's answer.
@@ -45,7 +45,7 @@ Partial Public Class FrmSJ
         Dim ds As New DataSet
 
 
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
 
             Case "co"
                 Dim frm As New FrmBrowse1
@@ -55,7 +55,7 @@ Partial Public Class FrmSJ
 
                 ' Only strreturn1 is read back from FrmBrowse1.
                 If strreturn1 <> "" Then
-                    myvar2 = strreturn1
+                    nilai = strreturn1
                 End If
 
 
@@ -79,7 +79,7 @@ Partial Public Class FrmSJ
                 str = "select nmcust,nmcust,almt,almt2,nmsales,kdc1 from " + SvrDB_ + ".thcust where nmcust =@kode order by nmcust"
 
                 Dim myadapter As New MySqlDataAdapter(str, con)
-                ' The filter value is TBoxCO.Text, not myvar2. myvar2 only drives which row is
+                ' The filter value is TBoxCO.Text, not nilai. nilai only drives which row is
                 ' pre-selected.
                 myadapter.SelectCommand.Parameters.AddWithValue("@kode", TBoxCO.Text)
                 Dim mydatacolumn As New DataColumn
@@ -123,13 +123,13 @@ Partial Public Class FrmSJ
                 If frm.DtGrid.DisplayLayout.Bands(0).Columns.Count > 7 Then frm.DtGrid.DisplayLayout.Bands(0).Columns(7).Hidden = True
 
                 Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
-                ' Pre-select the first row whose first cell starts with the trimmed myvar2,
-                ' ignoring case. For example, " ab " matches "ABC01". A myvar2 longer than the
-                ' cell text matches only if equal to it. A blank myvar2 skips the search, so no
+                ' Pre-select the first row whose first cell starts with the trimmed nilai,
+                ' ignoring case. For example, " ab " matches "ABC01". A nilai longer than the
+                ' cell text matches only if equal to it. A blank nilai skips the search, so no
                 ' row is activated.
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each row In frm.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = True
                             Exit For
                         End If
@@ -139,10 +139,10 @@ Partial Public Class FrmSJ
                 Dim hasil = frm.ShowDialog
                 frm.Dispose()
 
-                ' A dialog closed without a choice leaves strreturn1 empty, so myvar2 is returned
+                ' A dialog closed without a choice leaves strreturn1 empty, so nilai is returned
                 ' unchanged.
                 If strreturn1 <> "" Then
-                    myvar2 = strreturn1
+                    nilai = strreturn1
                 End If
 
             Case "kdc1"
@@ -200,9 +200,9 @@ Partial Public Class FrmSJ
                 If frm.DtGrid.DisplayLayout.Bands(0).Columns.Count > 7 Then frm.DtGrid.DisplayLayout.Bands(0).Columns(7).Hidden = True
 
                 Dim rowf As Infragistics.Win.UltraWinGrid.UltraGridRow
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each rowf In frm.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(rowf.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(rowf.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             rowf.Activated = True
                             Exit For
                         End If
@@ -212,7 +212,7 @@ Partial Public Class FrmSJ
                 frm.Dispose()
 
                 If strreturn1 <> "" Then
-                    myvar2 = strreturn1
+                    nilai = strreturn1
                 End If
 
             Case "leng"
@@ -257,9 +257,9 @@ Partial Public Class FrmSJ
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 300
 
                 Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each row In frm.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = True
                             Exit For
                         End If
@@ -269,7 +269,7 @@ Partial Public Class FrmSJ
                 frm.Dispose()
 
                 If strreturn1 <> "" Then
-                    myvar2 = strreturn1
+                    nilai = strreturn1
                 End If
 
             Case "namabrg1", "kodebrg1"
@@ -284,7 +284,7 @@ Partial Public Class FrmSJ
 
                 ' Both keys filter on kodebrg but swap the column order. Column 0 is hidden below,
                 ' so namabrg1 shows the name and kodebrg1 shows the code.
-                Select Case LCase(myvar1)
+                Select Case LCase(jenis)
                     Case "namabrg1"
                         str = "select kodebrg, namabrg from " + SvrDB_ + ".thbarang where kodebrg =@kode"
                         str += " order by kodebrg"
@@ -326,7 +326,7 @@ Partial Public Class FrmSJ
                 frm.DtGrid.DataMember = "browse"
                 frm.Name = "Browse"
 
-                Select Case LCase(myvar1)
+                Select Case LCase(jenis)
                     Case "namabrg1"
                         frm.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 500
                         frm.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 500
@@ -341,11 +341,11 @@ Partial Public Class FrmSJ
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(0).Hidden = True
 
                 Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
-                If myvar2.Trim <> "" Then
-                    ' The match reads column 0 even though it is hidden. For namabrg1, myvar2 is
+                If nilai.Trim <> "" Then
+                    ' The match reads column 0 even though it is hidden. For namabrg1, nilai is
                     ' compared with the code; for kodebrg1, with the name.
                     For Each row In frm.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = True
                             Exit For
                         End If
@@ -355,9 +355,9 @@ Partial Public Class FrmSJ
                 frm.Dispose()
 
                 ' Here the choice is also dropped while bcancel is True, so a cancelled dialog
-                ' returns myvar2 unchanged even if strreturn1 was filled.
+                ' returns nilai unchanged even if strreturn1 was filled.
                 If strreturn1 <> "" And bcancel = False Then
-                    myvar2 = strreturn1
+                    nilai = strreturn1
                 End If
 
             Case "gudang"
@@ -409,21 +409,21 @@ Partial Public Class FrmSJ
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(3).Width = 300
                 frm.DtGrid.DisplayLayout.Bands(0).Columns(3).MaskInput = ""
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
                     For Each row In frm.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             row.Activated = True
                             Exit For
                         End If
                     Next
                 End If
-                ' This branch never copies strreturn1 into myvar2, so the caller receives the
+                ' This branch never copies strreturn1 into nilai, so the caller receives the
                 ' value it passed in.
                 Dim hasil = frm.ShowDialog
                 frm.Dispose()
         End Select
-        Return myvar2
+        Return nilai
 
 
     End Function

@@ -16,11 +16,11 @@ Partial Public Class FrmSJSet
     Friend WithEvents TBoxBagian As New System.Windows.Forms.TextBox
 
     ''' <summary>
-    ''' Shows a browse grid chosen by myvar1 (compared case-insensitively) and returns the picked
-    ''' code. myvar2 is the typed text used to preselect a row. It is returned unchanged when
-    ''' nothing is picked or when myvar1 matches no lookup.
+    ''' Shows a browse grid chosen by jenis (compared case-insensitively) and returns the picked
+    ''' code. nilai is the typed text used to preselect a row. It is returned unchanged when
+    ''' nothing is picked or when jenis matches no lookup.
     ''' </summary>
-    Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         Dim isSQL As String = ""
         Dim dstTemp As New DataSet
         Dim IsField2 As String
@@ -46,7 +46,7 @@ Partial Public Class FrmSJSet
         vxScan = ""
         'END FIELD
 
-        If LCase(myvar1) = "sjset_row_barang_first" Or LCase(myvar1) = "sjset_row_barang_next" Then
+        If LCase(jenis) = "sjset_row_barang_first" Or LCase(jenis) = "sjset_row_barang_next" Then
 
             vxKode3 = "pertanian"
             vxNama3 = "Pertanian"
@@ -107,11 +107,11 @@ Partial Public Class FrmSJSet
             ' This is a prefix match that ignores case and surrounding spaces. Typed " ab1 "
             ' becomes "ab1" and matches code "AB123", since the first 3 characters of "ab123" are
             ' "ab1". Only the first match is activated, and rows come sorted by kode.
-            If Trim(myvar2) <> "" Then
+            If Trim(nilai) <> "" Then
                 Dim IsiGrid = scr.DtGrid.Rows.GetEnumerator
                 Do While IsiGrid.MoveNext
                     row = IsiGrid.Current
-                    If Trim(myvar2.ToLower) = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                    If Trim(nilai.ToLower) = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                         row.Activated = True
                         Exit Do
                     End If
@@ -124,10 +124,10 @@ Partial Public Class FrmSJSet
             ' vxKode was cleared at the start of this call, so a non-empty value means a code was
             ' set while the dialog was open. Otherwise the typed text is kept.
             If vxKode <> "" Then
-                myvar2 = vxKode
+                nilai = vxKode
             End If
 
-        ElseIf LCase(myvar1) = "sjset_row_jasa_first" Or LCase(myvar1) = "sjset_row_jasa_next" Then
+        ElseIf LCase(jenis) = "sjset_row_jasa_first" Or LCase(jenis) = "sjset_row_jasa_next" Then
             ' The services lookup runs the same query as products but leaves these three fields
             ' empty instead of setting the product values.
             vxKode3 = ""
@@ -175,12 +175,12 @@ Partial Public Class FrmSJSet
             scr.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 200
             ' Same prefix preselection as the product lookup: trimmed, case-insensitive, first
             ' match only.
-            If Trim(myvar2) <> "" Then
+            If Trim(nilai) <> "" Then
                 Dim rowx As UltraGridRow
                 Dim IsiGrid = scr.DtGrid.Rows.GetEnumerator
                 Do While IsiGrid.MoveNext
                     rowx = IsiGrid.Current
-                    If Trim(myvar2.ToLower) = Microsoft.VisualBasic.Left(rowx.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                    If Trim(nilai.ToLower) = Microsoft.VisualBasic.Left(rowx.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                         rowx.Activated = True
                         Exit Do
                     End If
@@ -189,17 +189,17 @@ Partial Public Class FrmSJSet
             scr.ShowDialog()
             scr.Dispose()
             If vxKode <> "" Then
-                myvar2 = vxKode
+                nilai = vxKode
             End If
 
-        ElseIf LCase(myvar1) = "sjset_satuan" Then
+        ElseIf LCase(jenis) = "sjset_satuan" Then
             vxKode3 = "pertanian"
             vxNama3 = "Pertanian"
             vxJnsSJ = "Salesman"
             Dim scr As New FrmBrowse
             Dim connsql As New MySqlConnection
             connsql = ClsFrmDCbM.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-            Select Case LCase(myvar1)
+            Select Case LCase(jenis)
                 Case "sjset_satuan"
                     ' Units are listed for the product code in TBoxProduk and the branch name in
                     ' TBoxStdQSJ.
@@ -235,12 +235,12 @@ Partial Public Class FrmSJSet
             scr.DtGrid.DisplayLayout.Bands(0).Columns(2).Width = 200
             ' The typed text is matched against the first column of mst_sat_beli, in the order
             ' select * returns the columns.
-            If Trim(myvar2) <> "" Then
+            If Trim(nilai) <> "" Then
                 Dim rowx As UltraGridRow
                 Dim IsiGrid = scr.DtGrid.Rows.GetEnumerator
                 Do While IsiGrid.MoveNext
                     rowx = IsiGrid.Current
-                    If Trim(myvar2.ToLower) = Microsoft.VisualBasic.Left(rowx.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                    If Trim(nilai.ToLower) = Microsoft.VisualBasic.Left(rowx.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                         rowx.Activated = True
                         Exit Do
                     End If
@@ -249,9 +249,9 @@ Partial Public Class FrmSJSet
             scr.ShowDialog()
             scr.Dispose()
             If vxKode <> "" Then
-                myvar2 = vxKode
+                nilai = vxKode
             End If
         End If
-        Return myvar2
+        Return nilai
     End Function
 End Class

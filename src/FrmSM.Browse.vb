@@ -16,11 +16,11 @@ Partial Public Class FrmSM
     Dim GstsPilih As Boolean
 
     ''' <summary>
-    ''' Opens a browser for the transaction type in myvar1 and returns the number the user
-    ''' picked. If nothing is picked, it returns the start number in myvar2 as passed in. All
+    ''' Opens a browser for the transaction type in jenis and returns the number the user
+    ''' picked. If nothing is picked, it returns the start number in nilai as passed in. All
     ''' selection results come back through the shared globals reset below.
     ''' </summary>
-    Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' cTrn is tested after every dialog below. It is cleared first so that a number left
         ' over from an earlier lookup is not returned as if it were picked now.
         cKet = ""
@@ -53,9 +53,9 @@ Partial Public Class FrmSM
         Dim cCol As New System.Data.DataColumn
         ' The type code is matched case-insensitively. A code with no branch here opens
         ' nothing and returns the start number unchanged.
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case Is = "fc"
-                If LCase(myvar1) = "fc" Then
+                If LCase(jenis) = "fc" Then
 
                     ' No query is run here. The form is given only the type code, and the pick
                     ' is still read back from cTrn.
@@ -66,12 +66,12 @@ Partial Public Class FrmSM
 
                     ' With nothing picked, the caller's start number is returned as given.
                     If cTrn <> "" Then
-                        myvar2 = cTrn
+                        nilai = cTrn
                     End If
 
                 End If
             Case Is = "so"
-                If LCase(myvar1) = "so" Then
+                If LCase(jenis) = "so" Then
 
                     cWs = "SO"
                     cJab = "FC"
@@ -126,9 +126,9 @@ Partial Public Class FrmSM
                     ' number begins with it, ignoring case, becomes the active row. For
                     ' example "so12" matches "SO1205" but not "SO1", because Left returns the
                     ' whole text when the text is shorter than the prefix.
-                    If myvar2.Trim <> "" Then
+                    If nilai.Trim <> "" Then
                         For Each aRow As UltraGridRow In aFSO.DtGrid.Rows
-                            If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, myvar2.Trim.Length) Then
+                            If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, nilai.Trim.Length) Then
                                 aRow.Activated = True
                                 Exit For
                             End If
@@ -144,7 +144,7 @@ Partial Public Class FrmSM
                     ' returns cTrn whenever it is non-empty.
                     If cTrn <> "" And GstsPilih = True Then
 
-                        myvar2 = cTrn
+                        nilai = cTrn
                     End If
 
                 End If
@@ -186,9 +186,9 @@ Partial Public Class FrmSM
                 aPrw.DtGrid.DisplayLayout.Bands(0).Columns("No.Transaksi").Width = 150
                 aPrw.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").Width = 90
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each aRow As UltraGridRow In aPrw.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, nilai.Trim.Length) Then
                             aRow.Activated = True
                             Exit For
                         End If
@@ -198,10 +198,10 @@ Partial Public Class FrmSM
                 aPrw.Dispose()
 
                 If cTrn <> "" Then
-                    myvar2 = cTrn
+                    nilai = cTrn
                 End If
             Case Is = "mr"
-                If LCase(myvar1) = "mr" Then
+                If LCase(jenis) = "mr" Then
                     cWs = "Master MR"
 
                     Dim aFMR As New FrmBrowse
@@ -210,7 +210,7 @@ Partial Public Class FrmSM
                     aFMR.Dispose()
                     ' This branch reads its result from cCr, not cTrn.
                     If cCr <> "" Then
-                        myvar2 = cCr
+                        nilai = cCr
                     End If
                 End If
 
@@ -246,10 +246,10 @@ Partial Public Class FrmSM
                 aIZ.DtGrid.DisplayLayout.Bands(0).Columns("No.Transaksi").Width = 150
                 aIZ.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").Width = 90
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each aRow As UltraGridRow In aIZ.DtGrid.Rows
 
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, nilai.Trim.Length) Then
                             aRow.Activated = True
                             Exit For
                         End If
@@ -261,7 +261,7 @@ Partial Public Class FrmSM
 
                 If cTrn <> "" Then
 
-                    myvar2 = cTrn
+                    nilai = cTrn
 
                 End If
 
@@ -301,9 +301,9 @@ Partial Public Class FrmSM
                 aTkv.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").Width = 90
                 aTkv.DtGrid.DisplayLayout.Bands(0).Columns("No.MR.").Width = 90
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each aRow As UltraGridRow In aTkv.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, nilai.Trim.Length) Then
                             aRow.Activated = True
                             Exit For
                         End If
@@ -314,7 +314,7 @@ Partial Public Class FrmSM
 
                 If cTrn <> "" Then
 
-                    myvar2 = cTrn
+                    nilai = cTrn
                 End If
             Case Is = "sst"
                 cWs = "Stock Soft Lens"
@@ -352,9 +352,9 @@ Partial Public Class FrmSM
                 aFsst.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").Width = 130
                 aFsst.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").MaskInput = "dd/mm/yyyy"
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each aRow As UltraGridRow In aFsst.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, nilai.Trim.Length) Then
                             aRow.Activated = True
                             Exit For
                         End If
@@ -366,7 +366,7 @@ Partial Public Class FrmSM
 
                 If cTrn <> "" Then
 
-                    myvar2 = cTrn
+                    nilai = cTrn
 
                 End If
 
@@ -399,9 +399,9 @@ Partial Public Class FrmSM
                 aFrw.DtGrid.DisplayLayout.Bands(0).Columns("No.Transaksi").Width = 150
                 aFrw.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").Width = 90
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each aRow As UltraGridRow In aFrw.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, nilai.Trim.Length) Then
                             aRow.Activated = True
                             Exit For
                         End If
@@ -413,7 +413,7 @@ Partial Public Class FrmSM
 
                 If cTrn <> "" Then
 
-                    myvar2 = cTrn
+                    nilai = cTrn
                 End If
 
             Case Is = "tkn"
@@ -450,9 +450,9 @@ Partial Public Class FrmSM
                 aTkn.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").Width = 130
                 aTkn.DtGrid.DisplayLayout.Bands(0).Columns("Tgl.Transaksi").MaskInput = "dd/mm/yyyy"
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each aRow As UltraGridRow In aTkn.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, nilai.Trim.Length) Then
                             aRow.Activated = True
                             Exit For
                         End If
@@ -463,7 +463,7 @@ Partial Public Class FrmSM
 
                 If cTrn <> "" Then
 
-                    myvar2 = cTrn
+                    nilai = cTrn
                 End If
 
             Case Is = "tkm"
@@ -502,9 +502,9 @@ Partial Public Class FrmSM
                 ' band even though it is not shown.
                 aTkm.DtGrid.DisplayLayout.Bands(0).Columns("No.MR.").Hidden = True
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each aRow As UltraGridRow In aTkm.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, nilai.Trim.Length) Then
                             aRow.Activated = True
                             Exit For
                         End If
@@ -515,7 +515,7 @@ Partial Public Class FrmSM
 
                 If cTrn <> "" Then
 
-                    myvar2 = cTrn
+                    nilai = cTrn
 
                 End If
             Case Is = "sppm"
@@ -548,9 +548,9 @@ Partial Public Class FrmSM
                 aFsst.DtGrid.DisplayLayout.Bands(0).Columns("Cabang").Width = 150
                 aFsst.DtGrid.DisplayLayout.Bands(0).Columns("ID").Width = 90
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     For Each aRow As UltraGridRow In aFsst.DtGrid.Rows
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(aRow.Cells("No.Transaksi").Text.ToLower, nilai.Trim.Length) Then
                             aRow.Activated = True
                             Exit For
                         End If
@@ -560,12 +560,12 @@ Partial Public Class FrmSM
                 aFsst.Dispose()
 
                 If cTrn <> "" Then
-                    myvar2 = cTrn
+                    nilai = cTrn
                 End If
         End Select
 
         ' This is either the picked number or the start number as passed in.
-        Return (myvar2)
+        Return (nilai)
 
     End Function
 

@@ -2,12 +2,12 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmSPK
 
     ''' <summary>
-    ''' Opens the lookup named by myvar1 and returns the chosen code, or myvar2 itself when nothing
+    ''' Opens the lookup named by jenis and returns the chosen code, or nilai itself when nothing
     ''' is picked.
     ''' </summary>
-    Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' The choice is read from strBrw after each dialog, so these are cleared first; a dialog
-        ' closed without a choice then leaves strBrw empty and myvar2 comes back unchanged instead
+        ' closed without a choice then leaves strBrw empty and nilai comes back unchanged instead
         ' of an earlier pick.
         strBrw = ""
         strBrw_produk = ""
@@ -27,15 +27,15 @@ Partial Public Class FrmSPK
         Dim str As String = ""
         Dim ds As New DataSet
         ' LCase makes the key case-insensitive, so "EdSart" and "EDSART" open the same dialog; an
-        ' unknown key returns myvar2 unchanged.
-        Select Case LCase(myvar1)
+        ' unknown key returns nilai unchanged.
+        Select Case LCase(jenis)
             Case "edsart"
                 Dim frm As New FrmBrowse1
                 With frm
                     .strtransaksi = "EdSart"
                     .ShowDialog()
                     .Dispose()
-                    If strBrw <> "" Then myvar2 = strBrw
+                    If strBrw <> "" Then nilai = strBrw
                 End With
             Case "eddoyk"
                 strBrw1_ket = string_doyok
@@ -73,9 +73,9 @@ Partial Public Class FrmSPK
                     ' Activates the first row, in query order, whose code starts with the typed
                     ' text, ignoring case and surrounding spaces; "ab" activates a row coded
                     ' "ABC1". With no match, no row is activated.
-                    If Trim(myvar2) <> "" Then
+                    If Trim(nilai) <> "" Then
                         For Each row In frm.DtGrid.Rows
-                            If Trim(myvar2).ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, Trim(myvar2).Length) Then
+                            If Trim(nilai).ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, Trim(nilai).Length) Then
                                 row.Activated = True
                                 Exit For
                             End If
@@ -86,7 +86,7 @@ Partial Public Class FrmSPK
                     strBrw = frm.Nilai_Balik1
                     frm.Dispose()
                     If strBrw <> "" Then
-                        myvar2 = strBrw
+                        nilai = strBrw
                     End If
                 End With
 
@@ -149,9 +149,9 @@ Partial Public Class FrmSPK
                     ' BahasaCd is still loaded for each row but hidden from the grid.
                     frm.DtGrid.DisplayLayout.Bands(0).Columns(8).Hidden = True
                     Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
-                    If Trim(myvar2) <> "" Then
+                    If Trim(nilai) <> "" Then
                         For Each row In frm.DtGrid.Rows
-                            If Trim(myvar2).ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, Trim(myvar2).Length) Then
+                            If Trim(nilai).ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, Trim(nilai).Length) Then
                                 row.Activated = True
                                 Exit For
                             End If
@@ -161,7 +161,7 @@ Partial Public Class FrmSPK
                     strBrw = frm.Nilai_Balik1
                     frm.Dispose()
                     If strBrw <> "" Then
-                        myvar2 = strBrw
+                        nilai = strBrw
                         ' strBrw1_paksa is set True before the dialog opens, so the order fields
                         ' below are filled only if it reads False once the dialog has closed.
                         If strBrw1_paksa = False Then
@@ -235,9 +235,9 @@ Partial Public Class FrmSPK
                     frm.DtGrid.DisplayLayout.Bands(0).Columns(3).Width = 140
                     frm.DtGrid.DisplayLayout.Bands(0).Columns(3).Format = "9999"
                     Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
-                    If Trim(myvar2) <> "" Then
+                    If Trim(nilai) <> "" Then
                         For Each row In frm.DtGrid.Rows
-                            If Trim(myvar2).ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, Trim(myvar2).Length) Then
+                            If Trim(nilai).ToLower = Microsoft.VisualBasic.Left(row.Cells(0).Text.ToLower, Trim(nilai).Length) Then
                                 row.Activated = True
                                 Exit For
                             End If
@@ -249,7 +249,7 @@ Partial Public Class FrmSPK
                     If strBrw <> "" Then
                         ' kdprod only returns the chosen code; unlike eddprod it fills no order
                         ' fields.
-                        myvar2 = strBrw
+                        nilai = strBrw
                     End If
                 End With
             Case "eddbhn_ulang"
@@ -305,11 +305,11 @@ Partial Public Class FrmSPK
 
                     Dim row As Infragistics.Win.UltraWinGrid.UltraGridRow
 
-                    If Trim(myvar2) <> "" Then
+                    If Trim(nilai) <> "" Then
                         For Each row In .DtGrid.Rows
                             ' Matches on column 3, the Barcode shown as Kode, not on the Id in
                             ' column 0.
-                            If Trim(myvar2).ToLower = Microsoft.VisualBasic.Left(row.Cells(3).Text.ToLower, Trim(myvar2).Length) Then
+                            If Trim(nilai).ToLower = Microsoft.VisualBasic.Left(row.Cells(3).Text.ToLower, Trim(nilai).Length) Then
                                 row.Activated = True
                                 Exit For
                             End If
@@ -322,13 +322,13 @@ Partial Public Class FrmSPK
                     ' This branch does not set strBrw1_paksa, so the pick is returned only when
                     ' the flag is already False from before.
                     If strBrw <> "" And strBrw1_paksa = False Then
-                        myvar2 = strBrw
+                        nilai = strBrw
                     End If
 
                 End With
 
         End Select
-        Return myvar2
+        Return nilai
     End Function
 
 End Class

@@ -45,10 +45,10 @@ Partial Public Class FrmSample
     End Function
 
     ''' <summary>
-    ''' myvar1 picks the browse type, in any case. myvar2 is the code already typed, and it is
+    ''' jenis picks the browse type, in any case. nilai is the code already typed, and it is
     ''' returned unchanged when nothing is chosen or the type is not recognised.
     ''' </summary>
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' These shared values are cleared first so that a choice left over from an earlier browse
         ' is never returned; the dialogs set mstritem when the user picks a row.
         mstritem = ""
@@ -69,14 +69,14 @@ Partial Public Class FrmSample
         Dim strSQL As String = ""
         Dim myds As New DataSet
 
-        Select Case LCase(myvar1)
+        Select Case LCase(jenis)
             Case "item"
                 Dim Fbrowse As New FrmBrowse1
                 Fbrowse.strtransaksi = "m_itemx"
                 Dim hasil As DialogResult = Fbrowse.ShowDialog()
                 Fbrowse.Dispose()
                 If mstritem <> "" Then
-                    myvar2 = mstritem
+                    nilai = mstritem
                 End If
             Case "aktiva"
                 mstrKategory = "aktiva"
@@ -111,7 +111,7 @@ Partial Public Class FrmSample
                 Fbrowse.DtGrid.DisplayLayout.Bands(0).Columns(0).Width = 120
                 Fbrowse.DtGrid.DisplayLayout.Bands(0).Columns(1).Width = 300
 
-                If myvar2.Trim <> "" Then
+                If nilai.Trim <> "" Then
                     Dim r As Infragistics.Win.UltraWinGrid.UltraGridRow
                     Dim E As Infragistics.Win.UltraWinGrid.RowEnumerator
                     E = Fbrowse.DtGrid.Rows.GetEnumerator
@@ -119,7 +119,7 @@ Partial Public Class FrmSample
                         r = E.Current
                         ' Case-insensitive prefix match that stops at the first hit, so typing
                         ' "ab" activates the first row whose code starts with "AB".
-                        If myvar2.Trim.ToLower = Microsoft.VisualBasic.Left(r.Cells(0).Text.ToLower, myvar2.Trim.Length) Then
+                        If nilai.Trim.ToLower = Microsoft.VisualBasic.Left(r.Cells(0).Text.ToLower, nilai.Trim.Length) Then
                             r.Activated = True
                             Exit Do
                         End If
@@ -130,13 +130,13 @@ Partial Public Class FrmSample
                 Fbrowse.Dispose()
                 ' Asset picks also need mbolOK, unlike item picks.
                 If mstritem <> "" And mbolOK = True Then
-                    myvar2 = mstritem
+                    nilai = mstritem
                 End If
 
 
         End Select
 
-        Return myvar2
+        Return nilai
     End Function
 
 End Class

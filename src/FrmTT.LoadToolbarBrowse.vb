@@ -155,7 +155,7 @@ Partial Public Class FrmTT
         TBoxNo.Focus()
     End Sub
 
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' The shared browse values are cleared first so that a value from an earlier browse is not
         ' returned.
         strbrwno = ""
@@ -176,20 +176,20 @@ Partial Public Class FrmTT
         str15 = ""
         Dim ds As New DataSet
         Dim trs As String
-        ' myvar1 is lowercased before the comparison, so TFtranno must be lower-case to ever
+        ' jenis is lowercased before the comparison, so TFtranno must be lower-case to ever
         ' match.
-        trs = LCase(myvar1)
+        trs = LCase(jenis)
         If trs = TFtranno Then
             Dim xNew As New FrmBrowse1
             xNew.strTransaksi = TFTranno0
             Dim dr As DialogResult
             dr = xNew.ShowDialog()
             xNew.Dispose()
-            ' The dialog result is ignored. If nothing was picked, myvar2 comes back unchanged.
+            ' The dialog result is ignored. If nothing was picked, nilai comes back unchanged.
             If strbrwno <> "" Then
-                myvar2 = strbrwno
+                nilai = strbrwno
             End If
         End If
-        Return myvar2
+        Return nilai
     End Function
 End Class

@@ -155,7 +155,7 @@ System.EventArgs) Handles MyBase.Load
         TBoxNo.Focus()
     End Sub
 
-    Public Function FBrw(ByVal myvar1 As String, ByVal myvar2 As String) As String
+    Public Function FBrw(ByVal jenis As String, ByVal nilai As String) As String
         ' The shared results are blanked first so that a lookup closed without a choice cannot
         ' reuse an earlier one.
         mstrpa1 = ""
@@ -175,19 +175,19 @@ System.EventArgs) Handles MyBase.Load
         mstrpa15 = ""
 
         Dim mydtrbrw As New DataSet
-        'myvar1 kodetransaksi
-        Select Case LCase(myvar1)
+        'jenis kodetransaksi
+        Select Case LCase(jenis)
             Case "po"
                 Dim FrBw As New FrmBrowse1
                 FrBw.strtransaksi = "PO"
                 FrBw.ShowDialog()
                 FrBw.Dispose()
-                If mstrpa1 <> "" Then myvar2 = mstrpa1
+                If mstrpa1 <> "" Then nilai = mstrpa1
             Case Else
 
         End Select
-        ' myvar2 comes back unchanged when the kind is not "po" or nothing was picked.
-        Return myvar2
+        ' nilai comes back unchanged when the kind is not "po" or nothing was picked.
+        Return nilai
     End Function
 
 End Class
