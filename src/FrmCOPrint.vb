@@ -121,7 +121,7 @@ Public Class FrmCOPrint
             End While
             Readerku.Close()
         Catch myerror As Exception
-            MessageBox.Show("Error Message : " & myerror.Message.ToString)
+            MessageBox.Show("Error Message : " & myerror.Message)
         End Try
         ' Runs outside the Try, so the connection is closed whether or not the query failed.
         tCon.Close()

@@ -128,7 +128,7 @@ Public Class FrmFakturPrint
             End While
             myData3.Close()
         Catch myerror As Exception
-            MessageBox.Show(er_re & myerror.Message.ToString)
+            MessageBox.Show(er_re & myerror.Message)
         End Try
         ' This close sits after the Try, so it also runs when the query failed.
         mysqlconn.Close()

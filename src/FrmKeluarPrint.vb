@@ -127,7 +127,7 @@ Public Class FrmKeluarPrint
             End While
             rdr.Close()
         Catch ex As Exception
-            MessageBox.Show("Error : Inbarangkeluark " & ex.Message.ToString)
+            MessageBox.Show("Error : Inbarangkeluark " & ex.Message)
         End Try
         ' Closed after the Try so the connection is released whether or not the query failed.
         conn.Close()
@@ -208,7 +208,7 @@ Public Class FrmKeluarPrint
             End While
             rdr.Close()
         Catch ex As Exception
-            MessageBox.Show("Error : Barangkeluark " & ex.Message.ToString)
+            MessageBox.Show("Error : Barangkeluark " & ex.Message)
         End Try
         ' The report is still built after a query error, from whatever V_Laporan holds at that
         ' point.

@@ -125,7 +125,7 @@ Public Class FrmMskPrint
             Loop
             Ds.Close()
         Catch ex As Exception
-            Dim ResError As DialogResult = MessageBox.Show("Error : " & ex.Message.ToString)
+            Dim ResError As DialogResult = MessageBox.Show("Error : " & ex.Message)
         End Try
         ' The connection is closed after the Try block, so it is released whether or not the query
         ' failed.

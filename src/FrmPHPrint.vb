@@ -126,7 +126,7 @@ Public Class FrmPHPrint
             End While
             CmRead.Close()
         Catch ex As Exception
-            MessageBox.Show("Periksa Kembali Database  " & ex.Message.ToString)
+            MessageBox.Show("Periksa Kembali Database  " & ex.Message)
         End Try
         ' Runs after the Catch as well, so the connection is closed even when the query fails.
         Cn.Close()

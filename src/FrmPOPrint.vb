@@ -131,7 +131,7 @@ Public Class FrmPOPrint
             Loop
             reader4.Close()
         Catch exc As Exception
-            Dim dlgres As DialogResult = MessageBox.Show("Terjadi kesalahan pada method F_Exist! Error Message:" & exc.Message.ToString)
+            Dim dlgres As DialogResult = MessageBox.Show("Terjadi kesalahan pada method F_Exist! Error Message:" & exc.Message)
         End Try
         ' This is outside the Try so the connection is closed even after an error.
         mycon.Close()

@@ -134,7 +134,7 @@ Public Class FrmPORPrint
             Loop
             Dr1.Close()
         Catch myerror As Exception
-            MessageBox.Show("Kesalahan Pada pembentukan Koneksi=>" & myerror.Message.ToString)
+            MessageBox.Show("Kesalahan Pada pembentukan Koneksi=>" & myerror.Message)
         End Try
         ' Closed outside the Try so it also runs after a failure.
         Cn2.Close()

@@ -133,7 +133,7 @@ Public Class FrmPerlunasanFakturPrint
             Loop
             dr.Close()
         Catch ex As Exception
-            MessageBox.Show("Error TRNPENJUALAN " & ex.Message.ToString)
+            MessageBox.Show("Error TRNPENJUALAN " & ex.Message)
         End Try
         ' This sits outside the Try so the connection is closed on both the success and error
         ' paths.

@@ -117,7 +117,7 @@ Public Class FrmPerlunasanPOPrint
             End While
             dr.Close()
         Catch myerror As Exception
-            MessageBox.Show(Pesan(StandardMsg.synerror) & myerror.Message.ToString)
+            MessageBox.Show(Pesan(StandardMsg.synerror) & myerror.Message)
         End Try
         Conn.Close()
         If intQty > 0 Then blnFGetData = True

@@ -109,7 +109,7 @@ Public Class FrmSMPrint
             End While
             MyReader.Close()
         Catch ex As Exception
-            Dim Dlr As DialogResult = MessageBox.Show("Gagal !! Melihat Data Tanggal." & ex.Message.ToString)
+            Dim Dlr As DialogResult = MessageBox.Show("Gagal !! Melihat Data Tanggal." & ex.Message)
         End Try
         ' This runs whether or not the query failed.
         MyCon.Close()

@@ -119,7 +119,7 @@ Public Class FrmSamplePrint
             mySqlReader.Close()
 
         Catch ex As Exception
-            MessageBox.Show("Error Message " & ex.Message.ToString)
+            MessageBox.Show("Error Message " & ex.Message)
         End Try
 
         ' Closing after the Try means the connection is also closed when the query threw.

@@ -127,7 +127,7 @@ Public Class FrmTTPOPrint
             dtrd.Close()
         Catch myerror As Exception
             Dim ip As DialogResult
-            ip = MessageBox.Show("Error Showing Data " + myerror.Message.ToString)
+            ip = MessageBox.Show("Error Showing Data " + myerror.Message)
         End Try
         ' The connection is closed after the Try, so it also runs when an error was caught and
         ' shown.

@@ -136,7 +136,7 @@ Public Class FrmTTPrint
             Loop
             dr.Close()
         Catch ex As Exception
-            MessageBox.Show("Error " & ex.Message.ToString)
+            MessageBox.Show("Error " & ex.Message)
         End Try
         cn.Close()
 
