@@ -167,8 +167,7 @@ Public Class FrmLapARAging
     End Sub
 
     Private Sub CBoPelanggan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CBoPelanggan.KeyUp
-        ' Key code 13 is Enter.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Call BtnPreview.Focus()
         End If
     End Sub

@@ -61,10 +61,10 @@ Public Class FrmPORPrint
             TBoxNo1.Text = FrmBrowse.FBrw("no", TBoxNo1.Text)
         End If
 
-        ' Enter (key code 13) validates. An unknown number clears the box and keeps the focus
+        ' Enter validates. An unknown number clears the box and keeps the focus
         ' there. A known one is copied into the second box, so a single request is the default
         ' range.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If TBoxNo1.Text.Trim <> "" Then
                 If Not CekKode(TBoxNo1.Text) Then
                     ErrProv.SetError(TBoxNo1, "Tidak Ada Nomor Pembelian Tsb.")
@@ -93,7 +93,7 @@ Public Class FrmPORPrint
 
         ' Same rule as the first box; on success or a blank box the focus moves to the preview
         ' button.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If TBoxNo2.Text.Trim <> "" Then
                 If Not CekKode(TBoxNo2.Text) Then
                     ErrProv.SetError(TBoxNo2, "Tidak Ada Nomor Pembelian Tsb.")
