@@ -13,17 +13,17 @@ Public Class FrmLapHutangPrint
     ' The plant join spliced after each FROM/JOIN; none here, so every plant is read.
     Dim XPlant As String = ""
 
-    Private Sub FrmLapPenjualanDetail_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmLapHutangPrint_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' The date picker gets focus on every activation, not only the first.
         Dtp1.Select()
     End Sub
 
-    Private Sub FrmLapPenjualanDetail_GotFocus(sender As Object, e As System.EventArgs) Handles Me.GotFocus
+    Private Sub FrmLapHutangPrint_GotFocus(sender As Object, e As System.EventArgs) Handles Me.GotFocus
         ' Rights are checked again on focus as well as on load.
         KU.F_frmrights(Ps_Group, "Report")
     End Sub
 
-    Private Sub FrmLapPenjualanDetail_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmLapHutangPrint_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         KU.F_frmrights(Ps_Group, "Report")
 
         Dim dcsup As DataColumn

@@ -10,16 +10,16 @@ Public Class FrmLapOutSPembelianPrint
     ' The active mark of the suppliers and receipts this report lists.
     Dim KodeAktif As String = "1"
 
-    Private Sub FrmLapKartuStok_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmLapOutSPembelianPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Dtp1.Select()
     End Sub
 
-    Private Sub FrmLapKartuStok_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub FrmLapOutSPembelianPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Form rights are reapplied each time the form gets focus, as well as on load.
         CUser.F_frmrights(Ps_Group, "FrmLapOutSPembelianPrint")
     End Sub
 
-    Private Sub FrmLapKartuStok_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmLapOutSPembelianPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CUser.F_frmrights(Ps_Group, "FrmLapOutSPembelianPrint")
         Dim T_Col1 As New DataColumn
         Dim T_Col2 As New DataColumn

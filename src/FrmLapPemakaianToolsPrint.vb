@@ -13,19 +13,18 @@ Public Class FrmLapPemakaianToolsPrint
     Dim C_cat As String = "1"
 
     ''' <summary>
-    ''' This handles Activated rather than GotFocus, so the start date gets focus each time the form
-    ''' is activated.
+    ''' The start date gets focus each time the form is activated.
     ''' </summary>
-    Private Sub Dtp1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmLapPemakaianToolsPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.Dtp1.Select()
     End Sub
 
-    Private Sub FrmLapProduksi2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub FrmLapPemakaianToolsPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Rights are checked again whenever the form gets focus, not only on load.
         Call ClsUser.F_frmrights(Ps_Group, "Lap.Pemakaian Tools Print")
     End Sub
 
-    Private Sub FrmLapProduksi2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmLapPemakaianToolsPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call ClsUser.F_frmrights(Ps_Group, "Lap.Pemakaian Tools Print")
 
         Dim ColIDD As New System.Data.DataColumn

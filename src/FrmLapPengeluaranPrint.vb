@@ -13,7 +13,7 @@ Public Class FrmLapPengeluaranPrint
     ' The warehouse this report covers (the code its queries name).
     Dim Gudang As String = "316"
 
-    Private Sub FrmAwalJournalPrint_Activated(sender As Object, e As System.EventArgs) Handles MyBase.Activated
+    Private Sub FrmLapPengeluaranPrint_Activated(sender As Object, e As System.EventArgs) Handles MyBase.Activated
         Dtp1.Select()
     End Sub
 
@@ -21,7 +21,7 @@ Public Class FrmLapPengeluaranPrint
     ''' The rights lookup is keyed by the form caption, so changing Me.Text changes which rights are
     ''' applied.
     ''' </summary>
-    Private Sub IniJournalPrint_GotFocus(sender As Object, e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub FrmLapPengeluaranPrint_GotFocus(sender As Object, e As System.EventArgs) Handles MyBase.GotFocus
         Aktivitas.F_frmrights(Ps_Group, Me.Text)
     End Sub
 
@@ -39,7 +39,7 @@ Public Class FrmLapPengeluaranPrint
     ''' Builds the product lookup from purchase-order lines of the current warehouse, with one row
     ''' per product code because of GROUP BY. NULL codes or names become "".
     ''' </summary>
-    Private Sub INIsf2Journalukuran5_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmLapPengeluaranPrint_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Aktivitas.F_frmrights(Ps_Group, Me.Text)
 
         Dim Col_Kode_Produk As New DataColumn

@@ -9,15 +9,15 @@ Public Class FrmLapReturPembelianPrint
     Dim Dta As System.Data.DataTable = New DataTable
     Dim Sqlstr As String
 
-    Private Sub DtpStart_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub FrmLapReturPembelianPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Dtp1.Select()
     End Sub
 
-    Private Sub FrmLapHBP_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub FrmLapReturPembelianPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
         FUser.F_frmrights(Ps_Group, "FrmLapReturPembelianPrint")
     End Sub
 
-    Private Sub FrmLapHBP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmLapReturPembelianPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FUser.F_frmrights(Ps_Group, "FrmLapReturPembelianPrint")
 
         Dim Col0, Col1 As DataColumn

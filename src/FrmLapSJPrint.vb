@@ -5,11 +5,11 @@ Public Class FrmLapSJPrint
     Dim ClsFr As New WELTEVIKTra
     Dim Cu As New WELTEVIKUser
 
-    Private Sub FrmLapBukti_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmLapSJPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Dtp1.Select()
     End Sub
 
-    Private Sub FrmLapBukti_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub FrmLapSJPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Rights are checked again whenever the form gets focus, not only at load.
         Call Cu.F_frmrights(Ps_Group, Me.Name)
     End Sub
@@ -21,7 +21,7 @@ Public Class FrmLapSJPrint
     ' The status of the customers the list offers.
     Dim GblIDStatus As String = "1"
 
-    Private Sub FrmLapBukti_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FrmLapSJPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Call Cu.F_frmrights(Ps_Group, Me.Name)
 
         'Masukin Column untuk Combo

@@ -22,11 +22,11 @@ Public Class FrmPHPrint
     ''' </summary>
     Public DSproduksi1 As New DSProduksi
 
-    Private Sub FrmPFOPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmPHPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         TBoxNo1.Focus()
     End Sub
 
-    Private Sub FrmPFOPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FrmPHPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim FrmMain As FrmMain = Me.MdiParent
         If FrmMain.Width >= 945 Then
             Me.Size = New Size(945, 541)

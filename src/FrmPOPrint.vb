@@ -21,7 +21,7 @@ Public Class FrmPOPrint
     ''' <summary>
     ''' Puts the cursor in the start box each time the form is activated.
     ''' </summary>
-    Private Sub FrmFAKPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmPOPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Dim ibcFocus As Boolean = Me.TBoxNo1.Focus()
     End Sub
 
@@ -29,7 +29,7 @@ Public Class FrmPOPrint
     ''' Assumes the form is shown as an MDI child of FrmMain. Without an MdiParent, FrmMDI is
     ''' Nothing and reading Width fails. The width is capped at 695.
     ''' </summary>
-    Private Sub FrmFAKPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmPOPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim FrmMDI As FrmMain = Me.MdiParent
         If FrmMDI.Width >= 695 Then
             Me.Size = New Size(695, 199)

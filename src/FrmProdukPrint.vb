@@ -10,7 +10,7 @@ Public Class FrmProdukPrint
     Dim MyStr As String
     Public intfprint As Integer
 
-    Private Sub FrmPihakKetiga_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmProdukPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
     Private Sub LblMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblMin.Click
         ' The box toggles between heights 108 and 147. The designer height of 113 matches neither,

@@ -93,7 +93,7 @@ Public Class FrmProdukSetPrint
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub Btnexit_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnexit.Click
+    Private Sub Btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnexit.Click
         Me.Close()
     End Sub
 End Class

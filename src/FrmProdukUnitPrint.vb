@@ -12,7 +12,7 @@ Public Class FrmProdukUnitPrint
     Dim StrSql As String
     Public intfprint As Integer
 
-    Private Sub FrmP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FrmProdukUnitPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
     Private Sub LblMin_Click(sender As Object, e As EventArgs) Handles LblMin.Click

@@ -116,7 +116,7 @@ Public Class FrmSMPrint
         If Jm > 0 Then CekTanggal = True
         Me.Cursor = Cursors.Default
     End Function
-    Private Sub BtnCls_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnexit.Click
+    Private Sub Btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnexit.Click
         Me.Close()
     End Sub
     Private Sub BtnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPreview.Click

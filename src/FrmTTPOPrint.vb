@@ -9,13 +9,13 @@ Public Class FrmTTPOPrint
     Public strpes, strcons As String
     Public intfprint As Integer
 
-    Private Sub FrmTTI_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmTTPOPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' The start box gets focus each time the form is activated.
         Dim bfk As Boolean
         bfk = TBoxNo1.Focus
     End Sub
 
-    Private Sub FrmUid_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmTTPOPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The form must be opened as an MDI child of FrmMain. It takes a fixed width when the
         ' parent is at least 625 wide, and otherwise the parent's width.
