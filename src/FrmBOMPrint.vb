@@ -84,8 +84,7 @@ Public Class FrmBOMPrint
         ' Nothing is queried when the combo is empty. Focus goes back to the combo so a product
         ' can be picked.
         If CBoProduk.Text = "" Then
-            Dim dr03 As DialogResult
-            dr03 = MessageBox.Show("Pilih dulu Nama Produk")
+            MessageBox.Show("Pilih dulu Nama Produk")
             CBoProduk.Focus()
         Else
             Dim MySqlConn As New MySqlConnection

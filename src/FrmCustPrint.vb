@@ -63,8 +63,7 @@ Public Class FrmCustPrint
             Loop
             MyDtr.Close()
         Catch ex As Exception
-            Dim Msg As DialogResult
-            Msg = MessageBox.Show("Error :" & ex.Message)
+            MessageBox.Show("Error :" & ex.Message)
         End Try
         ' This runs after the Catch, so the connection is closed even when the query fails.
         MyFCon.Close()

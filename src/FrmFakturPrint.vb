@@ -447,7 +447,7 @@ Public Class FrmFakturPrint
                 mUltimate = mRibuan
             End If
         Catch myerror As Exception
-            Dim Msg As MsgBoxResult = MsgBox(myerror.Source & My.Resources.MN_R100 & myerror.Message)
+            MsgBox(myerror.Source & My.Resources.MN_R100 & myerror.Message)
         End Try
         ' Proper case also joins the "Se" prefix to the next word, so "SeJuta " becomes "Sejuta".
         KonvertInd = StrConv(Trim(mUltimate), vbProperCase) & " Rupiah"
@@ -498,7 +498,7 @@ Public Class FrmFakturPrint
                 i = i + 1
             Loop While i <= 3
         Catch myerror As Exception
-            Dim Msg As MsgBoxResult = MsgBox(myerror.Source & My.Resources.MN_R100 & myerror.Message)
+            MsgBox(myerror.Source & My.Resources.MN_R100 & myerror.Message)
         End Try
         RatusanInd = mRatusan
     End Function

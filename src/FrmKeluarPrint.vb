@@ -12,7 +12,7 @@ Public Class FrmKeluarPrint
     Private Sub FrmKeluarPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Focus returns to the first code box each time the form is activated, not only when it
         ' opens.
-        Dim a As Boolean = TBoxNo1.Focus
+        TBoxNo1.Focus()
     End Sub
 
     Private Sub FrmKeluarPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -65,7 +65,7 @@ Public Class FrmKeluarPrint
                 If InbrBkeluar(a) = False Then
                     ErrProv.SetError(TBoxNo1, "Maaf Kode Transaksi Tidak Dikenal")
                     TBoxNo1.Text = ""
-                    Dim b = TBoxNo1.Focus()
+                    TBoxNo1.Focus()
                     Exit Sub
                 Else
                     ErrProv.SetError(TBoxNo1, "")
@@ -74,7 +74,7 @@ Public Class FrmKeluarPrint
                     TBoxNo2.Text = TBoxNo1.Text
                 End If
             End If
-            Dim d As Boolean = TBoxNo2.Focus()
+            TBoxNo2.Focus()
         End If
     End Sub
 
@@ -97,7 +97,7 @@ Public Class FrmKeluarPrint
                 If InbrBkeluar(a) = False Then
                     ErrProv.SetError(TBoxNo2, "Maaf Kode Transaksi Tidak Dikenal")
                     TBoxNo2.Text = ""
-                    Dim b As Boolean = TBoxNo2.Focus()
+                    TBoxNo2.Focus()
                     Exit Sub
                 End If
                 ErrProv.SetError(TBoxNo2, "")
@@ -146,7 +146,7 @@ Public Class FrmKeluarPrint
         ' matches numeric order.
         If TBoxNo2.Text.Trim < TBoxNo1.Text Then
             ErrProv.SetError(TBoxNo1, strpes)
-            Dim F As Boolean = TBoxNo1.Focus
+            TBoxNo1.Focus()
             Exit Sub
         End If
         ' Both radio buttons share one group box, so only one report runs per click.
@@ -289,7 +289,7 @@ Public Class FrmKeluarPrint
             End While
             rdr.Close()
         Catch ex As Exception
-            Dim Str As DialogResult = MessageBox.Show("Error : Barangkeluark " & ex.Message)
+            MessageBox.Show("Error : Barangkeluark " & ex.Message)
         End Try
         conn.Close()
         Dim RptLaporan As New RptFrmSJGudangPrint

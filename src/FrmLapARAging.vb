@@ -156,14 +156,12 @@ Public Class FrmLapARAging
     End Sub
 
     Private Sub DTPTgl1_ValueChanged(sender As Object, e As EventArgs) Handles DTPTgl1.ValueChanged
-        Dim IsFocus As Boolean
         ' Moves focus to the customer box once a date is picked.
-        IsFocus = CBoPelanggan.Focus
+        CBoPelanggan.Focus()
     End Sub
 
     Private Sub DTPTgl1_KeyUp(sender As Object, e As KeyEventArgs) Handles DTPTgl1.KeyUp
-        Dim IsFocus As Boolean
-        IsFocus = CBoPelanggan.Focus
+        CBoPelanggan.Focus()
     End Sub
 
     Private Sub CBoPelanggan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CBoPelanggan.KeyUp
@@ -362,7 +360,7 @@ Public Class FrmLapARAging
             MySQLRD.Close()
 
         Catch ex As Exception
-            Dim MBox As DialogResult = MessageBox.Show("Error  : " & ex.Message)
+            MessageBox.Show("Error  : " & ex.Message)
         End Try
         MyConn.Close()
         MyConn.Dispose()
@@ -409,7 +407,7 @@ Public Class FrmLapARAging
                 Next
             End If
         Catch ex As Exception
-            Dim MBox As DialogResult = MessageBox.Show("Error  : " & ex.Message)
+            MessageBox.Show("Error  : " & ex.Message)
         End Try
         Me.Cursor = Cursors.Default
     End Sub

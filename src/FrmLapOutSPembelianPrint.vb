@@ -225,7 +225,7 @@ Public Class FrmLapOutSPembelianPrint
         Catch ex As Exception
             ' After an error the report is still built from whatever rows were read before the
             ' failure.
-            Dim i As DialogResult = MessageBox.Show("PESAN KESALAHAN :" & vbCrLf & ex.Message)
+            MessageBox.Show("PESAN KESALAHAN :" & vbCrLf & ex.Message)
         End Try
         Sqlconn.Close()
         Dim Periode, w As String

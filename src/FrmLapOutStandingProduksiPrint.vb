@@ -55,7 +55,7 @@ Public Class FrmLapOutStandingProduksiPrint
             Loop
             Dr.Close()
         Catch ex As Exception
-            Dim Dh As DialogResult = MessageBox.Show(";Formulir Pemilik :" & ex.Message)
+            MessageBox.Show(";Formulir Pemilik :" & ex.Message)
         End Try
         ' This runs whether or not the query failed, so the combo is bound to whatever rows were
         ' read, possibly none.
@@ -383,7 +383,7 @@ Public Class FrmLapOutStandingProduksiPrint
             End While
             Dr0.Close()
         Catch ex As Exception
-            Dim Dh As DialogResult = MessageBox.Show("" & ex.Message)
+            MessageBox.Show("" & ex.Message)
         End Try
         Cn.Close()
 

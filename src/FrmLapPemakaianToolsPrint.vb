@@ -58,7 +58,7 @@ Public Class FrmLapPemakaianToolsPrint
             End While
             Readerpnl.Close()
         Catch ex As Exception
-            Dim Msgbx As DialogResult = MessageBox.Show("Error Connectio to Server" & ex.Message)
+            MessageBox.Show("Error Connectio to Server" & ex.Message)
         End Try
         ' The Catch only shows a message, so this line runs whether or not the query failed.
         Concpnl.Close()
@@ -174,7 +174,7 @@ Public Class FrmLapPemakaianToolsPrint
             End While
             Readerpnl.Close()
         Catch ex As Exception
-            Dim Msgbx As DialogResult = MessageBox.Show("Error Connection to Server" & ex.Message)
+            MessageBox.Show("Error Connection to Server" & ex.Message)
         End Try
 
         Conpnl.Close()

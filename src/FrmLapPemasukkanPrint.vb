@@ -384,7 +384,7 @@ Public Class FrmLapPemasukkanPrint
             dr.Close()
 
         Catch ex As Exception
-            Dim MsgRes As DialogResult = MessageBox.Show("Error Message..." & vbCrLf & ex.Message)
+            MessageBox.Show("Error Message..." & vbCrLf & ex.Message)
 
         End Try
         cn.Close()

@@ -194,8 +194,7 @@ Public Class FrmLapPembelianPrint
             End While
             Mrd.Close()
         Catch ex As Exception
-            Dim MsgRes As DialogResult
-            MsgRes = MessageBox.Show("Terjadi kesalahan pada function Data ... : " & ex.Message)
+            MessageBox.Show("Terjadi kesalahan pada function Data ... : " & ex.Message)
         End Try
         ConX.Close()
 

@@ -49,8 +49,7 @@ Public Class FrmLapPengeluaranMaterialPrint
             End While
             DRX.Close()
         Catch ex As Exception
-            Dim MsgBx As DialogResult
-            MsgBx = MessageBox.Show("Terjadi Kesalahan Pada Saat Mencari Data Kode Lokasi" & ex.Message)
+            MessageBox.Show("Terjadi Kesalahan Pada Saat Mencari Data Kode Lokasi" & ex.Message)
         End Try
         ' Closing sits outside the Try so the connection is closed even after an error.
         CONNX.Close()
@@ -152,8 +151,7 @@ Public Class FrmLapPengeluaranMaterialPrint
             End While
             DR.Close()
         Catch ex As Exception
-            Dim MsgBx As DialogResult
-            MsgBx = MessageBox.Show("Ada Kesalahan Pada Saat Mencari Data Ke Database - " & ex.Message)
+            MessageBox.Show("Ada Kesalahan Pada Saat Mencari Data Ke Database - " & ex.Message)
         End Try
         ' Rows read before an error stay in the table. The report below is still built and shows
         ' them.

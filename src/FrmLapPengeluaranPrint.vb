@@ -70,7 +70,7 @@ Public Class FrmLapPengeluaranPrint
             End While
             MySqlRd.Close()
         Catch myerror As Exception
-            Dim dr = MessageBox.Show("Eror Message : " & myerror.Message)
+            MessageBox.Show("Eror Message : " & myerror.Message)
         End Try
         MySqlConn.Close()
 

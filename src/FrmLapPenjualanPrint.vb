@@ -63,7 +63,7 @@ Public Class FrmLapPenjualanPrint
         Catch ex As Exception
             ' The error is shown and execution continues, so the report is still built from the
             ' rows read before the failure.
-            Dim d = MessageBox.Show("Error message: " & ex.Message)
+            MessageBox.Show("Error message: " & ex.Message)
         End Try
         ' This sits outside the Try, so the connection is closed whether or not the read failed.
         CN.Close()
@@ -217,7 +217,7 @@ Public Class FrmLapPenjualanPrint
             MyData.Close()
 
         Catch ex As Exception
-            Dim d = MessageBox.Show("Error message: " & ex.Message)
+            MessageBox.Show("Error message: " & ex.Message)
         End Try
 
         CN.Close()
@@ -348,7 +348,7 @@ Public Class FrmLapPenjualanPrint
             MyData.Close()
 
         Catch ex As Exception
-            Dim d = MessageBox.Show("Error message: " & ex.Message)
+            MessageBox.Show("Error message: " & ex.Message)
         End Try
 
         CN.Close()

@@ -51,7 +51,7 @@ Public Class FrmLapPiutangPrint
             End While
             Dr1.Close()
         Catch myerror As Exception
-            Dim MyMsgBox As DialogResult = MessageBox.Show("Error message :" & myerror.Message)
+            MessageBox.Show("Error message :" & myerror.Message)
         End Try
         ' The close runs after the Try as well, and the combo is bound even when loading failed
         ' part way, so it lists only the rows read so far.
@@ -96,7 +96,7 @@ Public Class FrmLapPiutangPrint
         ' starts and ends on the same day is therefore accepted.
         If Dtp1.Value.ToString("yyyy-MM-dd") > Dtp2.Value.ToString("yyyy-MM-dd") Then
             Me.ErrProv.SetError(Dtp1, "Tanggal Tdk Valid")
-            Dim message As Boolean = Dtp1.Focus()
+            Dtp1.Focus()
             Exit Sub
         End If
         Dim C2cls As New MySqlConnection
@@ -195,7 +195,7 @@ Public Class FrmLapPiutangPrint
     Sub PPerlunasan()
         If Dtp1.Value.ToString("yyyy-MM-dd") > Dtp2.Value.ToString("yyyy-MM-dd") Then
             Me.ErrProv.SetError(Dtp1, "Tanggal Tdk Valid")
-            Dim message As Boolean = Dtp1.Focus()
+            Dtp1.Focus()
             Exit Sub
         End If
         Dim C2cls As New MySqlConnection
@@ -243,7 +243,7 @@ Public Class FrmLapPiutangPrint
             End While
             Dr.Close()
         Catch ex As Exception
-            Dim MyMsgBox As DialogResult = MessageBox.Show("Sumthing Wrong" & ex.Message)
+            MessageBox.Show("Sumthing Wrong" & ex.Message)
         End Try
         C2cls.Close()
         '------------ report object

@@ -125,7 +125,7 @@ Public Class FrmMskPrint
             Loop
             Ds.Close()
         Catch ex As Exception
-            Dim ResError As DialogResult = MessageBox.Show("Error : " & ex.Message)
+            MessageBox.Show("Error : " & ex.Message)
         End Try
         ' The connection is closed after the Try block, so it is released whether or not the query
         ' failed.
@@ -237,7 +237,7 @@ Public Class FrmMskPrint
                 DSWH1.Tables("DatReq").Rows.Add(BN)
             Loop : Ds.Close()
         Catch ex As Exception
-            Dim ResError As DialogResult = MessageBox.Show("Error : " & ex.Message)
+            MessageBox.Show("Error : " & ex.Message)
             cn.Close()
             Me.Cursor = Cursors.Default
             Exit Sub

@@ -206,7 +206,7 @@ Public Class FrmPHPrint
                 End While
                 CmRead.Close()
             Catch ex As Exception
-                Dim EBM As DialogResult = MessageBox.Show("Periksa Kembali Database  " & ex.Message)
+                MessageBox.Show("Periksa Kembali Database  " & ex.Message)
             End Try
             ' The report is built even after a load error, using whatever rows were read.
             Cn.Close()

@@ -22,7 +22,7 @@ Public Class FrmPOPrint
     ''' Puts the cursor in the start box each time the form is activated.
     ''' </summary>
     Private Sub FrmPOPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        Dim ibcFocus As Boolean = Me.TBoxNo1.Focus()
+        Me.TBoxNo1.Focus()
     End Sub
 
     ''' <summary>
@@ -74,14 +74,14 @@ Public Class FrmPOPrint
                     ' The invalid entry is cleared and focus stays here. Exit Sub keeps focus from
                     ' moving to the end box.
                     Me.TBoxNo1.Text = ""
-                    Dim bFocus As Boolean = Me.TBoxNo1.Focus
+                    Me.TBoxNo1.Focus()
                     Exit Sub
                 Else
                     Me.ErrProv.SetError(Me.TBoxNo1, "")
                     Me.TBoxNo2.Text = Me.TBoxNo1.Text
                 End If
             End If
-            Dim ibcFocus As Boolean = Me.TBoxNo2.Focus()
+            Me.TBoxNo2.Focus()
         End If
     End Sub
     Private Sub TBoxNo2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TBoxNo2.MouseDown
@@ -99,7 +99,7 @@ Public Class FrmPOPrint
                 If Not F_Exist(Me.TBoxNo2.Text) Then
                     Me.ErrProv.SetError(Me.TBoxNo2, "Tidak temukan No. dalam Riwayat! Silahkan cari dengan F5 atau klik kanan Mouse!")
                     Me.TBoxNo2.Text = ""
-                    Dim abc As Boolean = Me.TBoxNo2.Focus
+                    Me.TBoxNo2.Focus()
                     Exit Sub
                 End If
                 Me.ErrProv.SetError(Me.TBoxNo2, "")
@@ -131,7 +131,7 @@ Public Class FrmPOPrint
             Loop
             reader4.Close()
         Catch exc As Exception
-            Dim dlgres As DialogResult = MessageBox.Show("Terjadi kesalahan pada method F_Exist! Error Message:" & exc.Message)
+            MessageBox.Show("Terjadi kesalahan pada method F_Exist! Error Message:" & exc.Message)
         End Try
         ' This is outside the Try so the connection is closed even after an error.
         mycon.Close()
@@ -151,7 +151,7 @@ Public Class FrmPOPrint
         ' numeric order. If it fails, strpes is shown on the start box.
         If Me.TBoxNo2.Text.Trim < Me.TBoxNo1.Text Then
             ErrProv.SetError(TBoxNo1, strpes)
-            Dim strfocus As Boolean = TBoxNo1.Focus
+            TBoxNo1.Focus()
             Exit Sub
         End If
         Dim mycon As New MySqlConnection
@@ -341,7 +341,7 @@ Public Class FrmPOPrint
                 reader2.Close()
             End If
         Catch exc As Exception
-            Dim dlgres As DialogResult = MessageBox.Show("Terjadi kesalahan pada method FrmFAKPrint.Ceklap! Error Message:" & exc.Message)
+            MessageBox.Show("Terjadi kesalahan pada method FrmFAKPrint.Ceklap! Error Message:" & exc.Message)
         End Try
         ' This runs after the Catch as well, so the report is built from whatever rows were loaded
         ' before an error.
@@ -443,7 +443,7 @@ Public Class FrmPOPrint
                 strRet = lastnillah
             End If
         Catch ex As Exception
-            Dim DlgRes As MsgBoxResult = MsgBox(ex.Source & ";" & ex.Message, vbOKOnly, " Error >> ")
+            MsgBox(ex.Source & ";" & ex.Message, vbOKOnly, " Error >> ")
         End Try
 
         KonvertInd = StrConv(Trim(strRet), vbProperCase) & " rupiah"
@@ -516,7 +516,7 @@ Public Class FrmPOPrint
                 End Select
             Next i
         Catch exc As Exception
-            Dim DlgRes As MsgBoxResult = MsgBox(exc.Source & ";" & exc.Message, vbOKOnly, " Error >> ")
+            MsgBox(exc.Source & ";" & exc.Message, vbOKOnly, " Error >> ")
         End Try
 
         RatusanInd = StrRtn

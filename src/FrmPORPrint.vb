@@ -259,7 +259,7 @@ Public Class FrmPORPrint
         Catch myerror As Exception
             ' The report below is still built after an error, from whatever rows were added before
             ' it.
-            Dim h As DialogResult = MessageBox.Show(" Kesalahan Pada Mengelola Data =>" & myerror.Message)
+            MessageBox.Show(" Kesalahan Pada Mengelola Data =>" & myerror.Message)
         End Try
         Cn2.Close()
 

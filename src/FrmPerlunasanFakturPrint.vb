@@ -8,8 +8,7 @@ Public Class FrmPerlunasanFakturPrint
     ' The invoice number prefix the checks and the report keep to (none: every number).
     Dim KD_TK As String = ""
     Private Sub FrmPerlunasanFakturPrint_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        Dim ok_ As Boolean
-        ok_ = TBoxNo1.Focus
+        TBoxNo1.Focus()
     End Sub
     Private Sub FrmPerlunasanFakturPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim formheight, formwidth As Integer
@@ -62,8 +61,7 @@ Public Class FrmPerlunasanFakturPrint
                 If FALLAMA(TBoxNo1.Text) = False Then
                     ErrProv.SetError(TBoxNo1, "No Faktur Tidak ada, Coba Lagi!")
                     TBoxNo1.Text = ""
-                    Dim ok_ As Boolean
-                    ok_ = TBoxNo1.Focus
+                    TBoxNo1.Focus()
                     Exit Sub
                 Else
                     ErrProv.SetError(TBoxNo1, "")
@@ -72,8 +70,7 @@ Public Class FrmPerlunasanFakturPrint
                     TBoxNo2.Text = TBoxNo1.Text
                 End If
             End If
-            Dim oke_ As Boolean
-            oke_ = TBoxNo2.Focus
+            TBoxNo2.Focus()
         End If
     End Sub
 
@@ -92,8 +89,7 @@ Public Class FrmPerlunasanFakturPrint
                 If FALLAMA(TBoxNo2.Text) = False Then
                     ErrProv.SetError(TBoxNo2, "No Faktur Tidak ada, Coba Lagi!")
                     TBoxNo2.Text = ""
-                    Dim ok_ As Boolean
-                    ok_ = TBoxNo2.Focus
+                    TBoxNo2.Focus()
                     Exit Sub
                 End If
                 ErrProv.SetError(TBoxNo2, "")
@@ -150,8 +146,7 @@ Public Class FrmPerlunasanFakturPrint
         If TBoxNo2.Text.Trim < TBoxNo1.Text Then
             ' strpes is set by the caller. An empty value leaves no visible error.
             ErrProv.SetError(TBoxNo1, strpes)
-            Dim OK_ As Boolean
-            OK_ = TBoxNo1.Focus
+            TBoxNo1.Focus()
             Exit Sub
         End If
         Dim con As New MySqlConnection
@@ -227,7 +222,7 @@ Public Class FrmPerlunasanFakturPrint
             Loop
             dtr.Close()
         Catch ex As Exception
-            Dim pesan As DialogResult = MessageBox.Show("Error Query " & ex.Message)
+            MessageBox.Show("Error Query " & ex.Message)
         End Try
         con.Close()
         Dim rptj As New RptFrmPerlunasanFakturPrint

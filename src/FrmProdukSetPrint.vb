@@ -65,7 +65,7 @@ Public Class FrmProdukSetPrint
             Loop
             dr.Close()
         Catch ex As Exception
-            Dim DlgResult As DialogResult = MessageBox.Show("Error Message : " & ex.Message)
+            MessageBox.Show("Error Message : " & ex.Message)
         End Try
         ' Runs even after a failed query, and the report is still bound with whatever rows were
         ' loaded, possibly none.

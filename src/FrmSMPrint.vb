@@ -6,7 +6,7 @@ Public Class FrmSMPrint
     Public intfprint As Integer
     Public DSproduksi1 As New DSProduksi
     Private Sub FrmSMPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        Dim bl As Boolean = TBoxNo1.Focus()
+        TBoxNo1.Focus()
     End Sub
     Private Sub FrmSMPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form must be an MDI child of FrmMain; it is capped at 1060 wide.
@@ -51,7 +51,7 @@ Public Class FrmSMPrint
                 If Not CekTanggal(TBoxNo1.Text) Then
                     ErrProv.SetError(TBoxNo1, "* Wajib diisi / Dengan Nilai Yang ada di Database")
                     TBoxNo1.Text = ""
-                    Dim bl As Boolean = TBoxNo1.Focus()
+                    TBoxNo1.Focus()
                     Return
                 Else
                     ErrProv.SetError(TBoxNo1, "")
@@ -60,7 +60,7 @@ Public Class FrmSMPrint
                     TBoxNo2.Text = TBoxNo1.Text
                 End If
             End If
-            Dim bo As Boolean = TBoxNo2.Focus()
+            TBoxNo2.Focus()
         End If
 
     End Sub
@@ -78,12 +78,12 @@ Public Class FrmSMPrint
                 If Not CekTanggal(TBoxNo2.Text) Then
                     ErrProv.SetError(TBoxNo2, "* Wajib diisi / Dengan Nilai Yang ada di Database")
                     TBoxNo2.Text = ""
-                    Dim bl As Boolean = TBoxNo2.Focus()
+                    TBoxNo2.Focus()
                     Return
                 End If
                 ErrProv.SetError(TBoxNo2, "")
             End If
-            Dim bo As Boolean = BtnPreview.Focus()
+            BtnPreview.Focus()
         End If
     End Sub
 #End Region
@@ -109,7 +109,7 @@ Public Class FrmSMPrint
             End While
             MyReader.Close()
         Catch ex As Exception
-            Dim Dlr As DialogResult = MessageBox.Show("Gagal !! Melihat Data Tanggal." & ex.Message)
+            MessageBox.Show("Gagal !! Melihat Data Tanggal." & ex.Message)
         End Try
         ' This runs whether or not the query failed.
         MyCon.Close()
@@ -125,7 +125,7 @@ Public Class FrmSMPrint
         ' boxes pass.
         If TBoxNo2.Text.Trim < TBoxNo1.Text Then
             ErrProv.SetError(TBoxNo1, strpes)
-            Dim bl As Boolean = TBoxNo1.Focus()
+            TBoxNo1.Focus()
             Return
         End If
         Dim MyCon = New MySqlConnection
@@ -181,7 +181,7 @@ Public Class FrmSMPrint
             End While
             MyReader.Close()
         Catch Ex As Exception
-            Dim Dlr As DialogResult = MessageBox.Show("Gagal !! Membuat Data SM_T." & Ex.Message)
+            MessageBox.Show("Gagal !! Membuat Data SM_T." & Ex.Message)
         End Try
         MyCon.Close()
         Dim RptFrmSMTPrint As New RptFrmSMPrint

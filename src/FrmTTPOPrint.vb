@@ -11,8 +11,7 @@ Public Class FrmTTPOPrint
 
     Private Sub FrmTTPOPrint_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' The start box gets focus each time the form is activated.
-        Dim bfk As Boolean
-        bfk = TBoxNo1.Focus
+        TBoxNo1.Focus()
     End Sub
 
     Private Sub FrmTTPOPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -57,7 +56,6 @@ Public Class FrmTTPOPrint
     End Sub
 
     Private Sub TBoxNo1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo1.KeyUp
-        Dim bh As Boolean
         If e.KeyCode = Keys.F4 Then
             TBoxNo1.Text = My.Forms.FrmBrowse.FBrw("TTP", TBoxNo1.Text)
         End If
@@ -68,7 +66,7 @@ Public Class FrmTTPOPrint
                     TBoxNo1.Text = ""
                     ' Focus stays on the cleared box, and Exit Sub skips moving on to the next
                     ' control.
-                    bh = TBoxNo1.Focus
+                    TBoxNo1.Focus()
                     Exit Sub
                 Else
                     ErrProv.SetError(TBoxNo1, "")
@@ -88,7 +86,6 @@ Public Class FrmTTPOPrint
     End Sub
 
     Private Sub TBoxNo2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNo2.KeyUp
-        Dim bh As Boolean
         If e.KeyCode = Keys.F4 Then
             TBoxNo2.Text = My.Forms.FrmBrowse.FBrw("TTP", TBoxNo2.Text)
         End If
@@ -97,12 +94,12 @@ Public Class FrmTTPOPrint
                 If FCek_TT(TBoxNo2.Text) = False Then
                     ErrProv.SetError(TBoxNo2, "Data TT Tidak Terdaftar")
                     TBoxNo2.Text = ""
-                    bh = TBoxNo2.Focus
+                    TBoxNo2.Focus()
                     Exit Sub
                 End If
                 ErrProv.SetError(TBoxNo2, "")
             End If
-            bh = BtnPreview.Focus
+            BtnPreview.Focus()
         End If
     End Sub
     Private Function FCek_TT(ByVal cekTT As String) As Boolean
@@ -126,8 +123,7 @@ Public Class FrmTTPOPrint
             Loop
             dtrd.Close()
         Catch myerror As Exception
-            Dim ip As DialogResult
-            ip = MessageBox.Show("Error Showing Data " + myerror.Message)
+            MessageBox.Show("Error Showing Data " + myerror.Message)
         End Try
         ' The connection is closed after the Try, so it also runs when an error was caught and
         ' shown.
@@ -149,7 +145,7 @@ Public Class FrmTTPOPrint
         ' share the fixed-width "00-0000" mask, so "02-0150" sorts before "10-0001".
         If TBoxNo2.Text.Trim < TBoxNo1.Text Then
             ErrProv.SetError(TBoxNo1, strpes)
-            Dim kk As Boolean = TBoxNo1.Focus
+            TBoxNo1.Focus()
             Exit Sub
         End If
         Dim scon As New MySqlConnection
@@ -201,8 +197,7 @@ Public Class FrmTTPOPrint
             Loop
             dtrd.Close()
         Catch myerror As Exception
-            Dim ip As DialogResult
-            ip = MessageBox.Show("Error Showing Table..." + myerror.Message)
+            MessageBox.Show("Error Showing Table..." + myerror.Message)
         End Try
         scon.Close()
 

@@ -11,8 +11,7 @@ Public Class FrmTTPrint
     Public intfprint As Integer
 
     Private Sub FrmTTPrint_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
-        Dim b As Boolean
-        b = TBoxNo1.Focus
+        TBoxNo1.Focus()
     End Sub
 
     Private Sub FrmTTPrint_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -74,8 +73,7 @@ Public Class FrmTTPrint
                 End If
             End If
 
-            Dim b As Boolean
-            b = TBoxNo2.Focus
+            TBoxNo2.Focus()
             Exit Sub
         End If
     End Sub
@@ -102,8 +100,7 @@ Public Class FrmTTPrint
                 End If
             End If
 
-            Dim b As Boolean
-            b = BtnPreview.Focus
+            BtnPreview.Focus()
             Exit Sub
         End If
     End Sub
@@ -155,8 +152,7 @@ Public Class FrmTTPrint
         ' falls through to the whole-branch query.
         If Not Val(TBoxNo2.Text.Trim) >= Val(TBoxNo1.Text.Trim) Then
             ErrProv.SetError(TBoxNo1, strpes)
-            Dim b As Boolean
-            b = TBoxNo1.Focus
+            TBoxNo1.Focus()
             Exit Sub
         End If
 
@@ -270,8 +266,7 @@ Public Class FrmTTPrint
             dred.Close()
 
         Catch ex As Exception
-            Dim hsl As DialogResult
-            hsl = MessageBox.Show("Error " & ex.Message)
+            MessageBox.Show("Error " & ex.Message)
         End Try
         ' Runs after a caught error too, so the report is still shown with whatever rows loaded
         ' before the failure.
