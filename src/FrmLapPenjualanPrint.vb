@@ -200,7 +200,7 @@ Public Class FrmLapPenjualanPrint
                 ' 75000.
                 If row("QPC") > 0 Then
                     dVal = (row("Disc") * (row("HJ") / row("QPC")))
-                    row("Disc") = CDec(dVal)
+                    row("Disc") = dVal
                     row("Netto") = row("Netto") - row("Disc")
                 End If
 
@@ -339,7 +339,7 @@ Public Class FrmLapPenjualanPrint
                 Dim dVal As Decimal = 0
                 If row("QPC") > 0 Then
                     dVal = (row("Disc") * (row("HJ") / row("QPC")))
-                    row("Disc") = CDec(dVal)
+                    row("Disc") = dVal
                     row("Netto") = row("Netto") - row("Disc")
                 End If
 

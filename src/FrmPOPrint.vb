@@ -192,7 +192,7 @@ Public Class FrmPOPrint
                 drow.Item(2) = IIf(IsDBNull(reader.Item("txt_pocusno")), "", reader.Item("txt_pocusno"))
                 intppn = IIf(IsDBNull(reader.Item("txt_ppnst")), 0, reader.Item("txt_ppnst"))
                 drow.Item(4) = IIf(IsDBNull(reader.Item("txt_potgl")), "", reader.Item("txt_potgl"))
-                If CStr(drow.Item(4).ToString.Trim) = "22-02-2010" And intppn > 0 Then
+                If drow.Item(4).ToString.Trim = "22-02-2010" And intppn > 0 Then
                     drow.Item(5) = CStr(intppn) & "%"
                 Else
                     drow.Item(5) = ""

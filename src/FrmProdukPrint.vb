@@ -45,7 +45,7 @@ Public Class FrmProdukPrint
 
             mycd = New MySqlCommand(MyStr, myConPrint)
             ' The store comes from the store chosen at login.
-            mycd.Parameters.AddWithValue("@store_code", CStr(KodeCabang))
+            mycd.Parameters.AddWithValue("@store_code", KodeCabang)
             myrd = mycd.ExecuteReader
 
             MyDS.Tables("Produk").Clear()
