@@ -58,11 +58,9 @@ Public Class FrmKeluarPrint
         ' check and just moves focus.
         If e.KeyCode = Keys.Enter Then
             If Not TBoxNo1.Text.Trim = "" Then
-                Dim a As String
-                a = TBoxNo1.Text
                 ' An unknown code sets the error, clears the box and keeps focus here, so the
                 ' second box is never reached with a bad start code.
-                If InbrBkeluar(a) = False Then
+                If InbrBkeluar(TBoxNo1.Text) = False Then
                     ErrProv.SetError(TBoxNo1, "Maaf Kode Transaksi Tidak Dikenal")
                     TBoxNo1.Text = ""
                     TBoxNo1.Focus()
@@ -90,11 +88,9 @@ Public Class FrmKeluarPrint
         End If
         If e.KeyCode = Keys.Enter Then
             If Not TBoxNo2.Text.Trim = "" Then
-                Dim a As String
-                a = TBoxNo2.Text
                 ' Same check as the first box; only a known code or an empty box lets focus reach
                 ' the OK button.
-                If InbrBkeluar(a) = False Then
+                If InbrBkeluar(TBoxNo2.Text) = False Then
                     ErrProv.SetError(TBoxNo2, "Maaf Kode Transaksi Tidak Dikenal")
                     TBoxNo2.Text = ""
                     TBoxNo2.Focus()

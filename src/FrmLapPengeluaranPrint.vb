@@ -185,9 +185,7 @@ Public Class FrmLapPengeluaranPrint
             MySqlCmd.CommandTimeout = 300
             ' @Produk is always bound, even when no WHERE clause was appended for it.
             MySqlCmd.Parameters.AddWithValue("@Produk", Me.CBoProduk.Text)
-            Dim MySqlRd As MySqlDataReader = MySqlCmd.ExecuteReader
-
-            Dim SdRd As MySqlDataReader = MySqlRd
+            Dim SdRd As MySqlDataReader = MySqlCmd.ExecuteReader
 
             DS.Tables("DT").Clear()
 
@@ -316,9 +314,7 @@ Public Class FrmLapPengeluaranPrint
             MySqlCmd.Parameters.AddWithValue("@Tgl2", Dtp2.Value.ToString("yyyy-MM-dd"))
             MySqlCmd.Parameters.AddWithValue("@Gudang", Gudang)
             MySqlCmd.Parameters.AddWithValue("@Produk", Me.CBoProduk.Text)
-            Dim MySqlRd As MySqlDataReader = MySqlCmd.ExecuteReader
-
-            Dim SdRd As MySqlDataReader = MySqlRd
+            Dim SdRd As MySqlDataReader = MySqlCmd.ExecuteReader
 
             DS.Tables("DT").Clear()
 
