@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' This form previews the bill-of-materials check sheet for one product. Print and export are shown
-''' only when CB.SNServer is set.
+''' only when SNServer is True.
 ''' </summary>
 Public Class FrmBOMPrint
     Dim F_WELTEVIK As New WELTEVIK
@@ -18,7 +18,7 @@ Public Class FrmBOMPrint
     Dim SNServer As Boolean = True
     ''' <summary>
     ''' The product combo is filled with the distinct codes and names from trBOMInJualH in the
-    ''' CB.KdBank schema.
+    ''' SvrDB_ schema.
     ''' </summary>
     Private Sub FrmBOMPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim New_column1 As New DataColumn
@@ -122,7 +122,7 @@ Public Class FrmBOMPrint
                          "where b.KdProduk = @KdProduk"
                 Dim CmdDAset As New MySqlCommand(StrSqlRpt, MySqlConn)
                 ' The combo text is sent as the product code, so only rows whose KdProduk equals
-                ' that text exactly are returned. It is passed as a parameter, while CB.KdBank is
+                ' that text exactly are returned. It is passed as a parameter, while SvrDB_ is
                 ' joined into the SQL as the schema name.
                 CmdDAset.Parameters.AddWithValue("@KdProduk", CBoProduk.Text)
                 Dim MySqlDAset As MySqlDataReader = CmdDAset.ExecuteReader()

@@ -244,7 +244,7 @@ Public Class FrmLapCOPrint
                 rp.SetParameterValue("Par2", Par2)
                 CRptV.Visible = True
                 SetReportSource(CRptV, rp)
-                ' Print and export buttons appear only when TouchScreen is 1.
+                ' Print and export buttons appear only when the user's level Ps_ap11 is 1.
                 If Ps_ap11 = 1 Then
                     CRptV.ShowPrintButton = True
                     CRptV.ShowExportButton = True

@@ -250,8 +250,8 @@ Public Class FrmLapHutangPrint
         CRptV.Visible = True
         SetReportSource(CRptV, ReportData)
 
-        ' Print and export are offered only when Pub_Hakakses is "SYSTEM". Every other value hides
-        ' both buttons.
+        ' Print and export are offered only when the user's level Ps_ap11 is 1. Every other value
+        ' hides both buttons.
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True

@@ -229,7 +229,8 @@ Public Class FrmLapOutSPembelianPrint
         End Try
         Sqlconn.Close()
         Dim Periode, w As String
-        ' CBoxPrice is visible only for UserLevel 1, so other users always get the second report.
+        ' CBoxPrice is visible only for user level 1 (Ps_ap11), so other users always get the second
+        ' report.
         If CBoxPrice.Checked = True Then
             Dim VRpt As New RptFrmLapOutSPembelianPrint1
             ' The time parts are zero-padded, so 09:05:07 prints as "090507".
@@ -245,7 +246,7 @@ Public Class FrmLapOutSPembelianPrint
             VRpt.SetParameterValue("Per", w)
             CRptV.Visible = True
             SetReportSource(CRptV, VRpt)
-            ' Only UserGroup 1 gets the print and export buttons.
+            ' Only user level 1 (Ps_ap11) gets the print and export buttons.
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True

@@ -284,8 +284,8 @@ Public Class FrmLapOutStandingProduksiPrint
         CRptV.Visible = True
         SetReportSource(CRptV, RptN)
 
-        ' Print and export appear only when HakCetak is exactly 1. The setting is reapplied on
-        ' every preview.
+        ' Print and export appear only when the user's level Ps_ap11 is exactly 1. The setting is
+        ' reapplied on every preview.
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True

@@ -198,7 +198,7 @@ Public Class FrmLapPemakaianToolsPrint
 
         SetReportSource(Me.CRptV, Rptds)
 
-        ' Only a user logged in exactly as "ADMINISTRATOR" gets print and export. This is set
+        ' Only a user whose level Ps_ap11 is 1 gets print and export. This is set
         ' again on every preview.
         If Ps_ap11 = 1 Then
             Me.CRptV.ShowPrintButton = True

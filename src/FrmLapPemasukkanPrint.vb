@@ -2,7 +2,8 @@ Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' Report form for incoming goods. The general report merges three receipt tables, and the purchase
-''' report reads tpb with discount and divisor adjustments. Print and export depend on sREPPRINT.
+''' report reads tpb with discount and divisor adjustments. Print and export depend on
+''' the user's level Ps_ap11.
 ''' </summary>
 Public Class FrmLapPemasukkanPrint
 
@@ -248,7 +249,7 @@ Public Class FrmLapPemasukkanPrint
 
         CRptV.Visible = True
         SetReportSource(CRptV, Rpt)
-        ' Print and export buttons appear only when sREPPRINT is 1.
+        ' Print and export buttons appear only when the user's level Ps_ap11 is 1.
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True

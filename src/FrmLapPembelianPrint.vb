@@ -216,8 +216,8 @@ Public Class FrmLapPembelianPrint
         CRptV.Visible = True
         SetReportSource(CRptV, Rpt1)
 
-        ' Print and export buttons appear only for user type 48. They are reset on every preview,
-        ' so an earlier state never carries over.
+        ' Print and export buttons appear only for user level 1 (Ps_ap11). They are reset on every
+        ' preview, so an earlier state never carries over.
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True

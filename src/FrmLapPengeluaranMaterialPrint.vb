@@ -170,8 +170,7 @@ Public Class FrmLapPengeluaranMaterialPrint
             report.SetParameterValue("ncode", TR.F_formcode("Laporan Aktivitas"))
             CRptV.Visible = True
             SetReportSource(CRptV, report)
-            ' Print and export appear only when the role is exactly "Admin". The comparison is
-            ' case-sensitive.
+            ' Print and export appear only when the user's level Ps_ap11 is 1.
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True

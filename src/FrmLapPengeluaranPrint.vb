@@ -236,8 +236,8 @@ Public Class FrmLapPengeluaranPrint
         CRptV.Visible = True
         SetReportSource(CRptV, CetakPO)
 
-        ' Only user level "0" gets the print and export buttons. The flags are set again on every
-        ' preview.
+        ' Only user level 1 (Ps_ap11) gets the print and export buttons. The flags are set again on
+        ' every preview.
         If Ps_ap11 = 1 Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True

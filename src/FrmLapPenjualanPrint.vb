@@ -241,7 +241,8 @@ Public Class FrmLapPenjualanPrint
 
         CRptV.Visible = True
         SetReportSource(CRptV, Rpt)
-        ' Print and export are shown only when LValue is 1; any other value hides both.
+        ' Print and export are shown only when the user's level Ps_ap11 is 1; any other value hides
+        ' both.
         If Ps_ap11 = 1 Then
             Me.CRptV.ShowPrintButton = True
             Me.CRptV.ShowExportButton = True

@@ -66,7 +66,8 @@ Public Class FrmLapSJPrint
         Me.CBoCus.DisplayLayout.Bands(0).Columns(0).Width = 150
         Me.CBoCus.DisplayLayout.Bands(0).Columns(1).Width = 400
 
-        ' For level SS the box is hidden while unchecked, so those users always get RptFrmLapSJ.
+        ' For a user level Ps_ap11 other than 1 the box is hidden while unchecked, so those users
+        ' always get RptFrmLapSJ.
         If Ps_ap11 <> 1 Then
             CBoxPrice.Visible = False
         Else
@@ -218,7 +219,8 @@ Public Class FrmLapSJPrint
             Rpt.SetParameterValue("Pers", ClsFr.F_formcode("ALLPRSH"))
             Me.CRptV.Visible = True
             SetReportSource(CRptV, Rpt)
-            ' Only level SP gets the print and export buttons. Every other level can only view.
+            ' Only user level 1 (Ps_ap11) gets the print and export buttons. Every other level can
+            ' only view.
             If Ps_ap11 = 1 Then
                 CRptV.ShowPrintButton = True
                 CRptV.ShowExportButton = True

@@ -216,7 +216,7 @@ Public Class FrmLapSPKPrint
     '----------------------------------------------------------------------------------------------
     CRptV.Visible = True
     SetReportSource(CRptV, RptProjemen)
-    ' Only login group 9999 gets the print and export buttons. This is reset on every refresh.
+    ' Only user level 1 (Ps_ap11) gets the print and export buttons. This is reset on every refresh.
     If Ps_ap11 = 1 Then
       CRptV.ShowPrintButton = True
       CRptV.ShowExportButton = True

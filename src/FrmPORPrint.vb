@@ -179,7 +179,7 @@ Public Class FrmPORPrint
                 "o.personalname,e.supnamateknik,e.suptlp,u.oporderno,b.pur2brgkode,d.brgnama, b.pur2jumlah, e.supfax,d.brgsatuan," & _
                 "b.pur2hrgsatuan, d.brgjmlstok, b.pur2hargaM, b.pur2disc1, b.pur2disc2, a.trkd2nilai, b.pur2sisahari,b.pur2keterangan as pesan"
                 ' po_rd2 is left-joined, but the inner join to brg on b.pur2brgkode drops requests
-                ' that have no lines. Only po_r is qualified with MasterP; the other tables
+                ' that have no lines. Only po_r is qualified with SvrDB_; the other tables
                 ' resolve in the connection's default database.
                 SqlStr = SqlStr & " From " & SvrDB_ & ".po_r a left join po_rd2 b on a.trnomor = b.pur2porr join sup c on c.supkode = a.pursupnomor" & _
                 " left join brgd3sup e on e.supkode = b.pur2brgsup and e.brgkode = b.pur2brgkode" & _

@@ -148,7 +148,7 @@ Public Class FrmPerlunasanPOPrint
 
             If Me.TBoxNo1.Text.Trim <> "" = True Or Me.TBoxNo2.Text.Trim <> "" = True Then
                 sqlstr = "Select * from tblPerlunasanPOTransaksi"
-                ' The column is qualified with the database name held in Status.SvrDtb.
+                ' The column is qualified with the database name held in SvrDB_.
                 sqlstr = sqlstr & " Where " & SvrDB_ & ".tblPerlunasanPOTransaksi.IDSup Between @No1 and @No2"
             Else
                 sqlstr = "Select * from tblPerlunasanPOTransaksi"

@@ -89,8 +89,8 @@ Public Class FrmSupplierPrint
         '====================================================
         CRptV.Visible = True
         SetReportSource(CRptV, rptdoc)
-        ' Only user level "001" may print or export; other levels can view only. This is set again
-        ' on every preview.
+        ' Only group id "001" (Ps_ID10) may print or export; other groups can view only. This is set
+        ' again on every preview.
         If Ps_ID10 = "001" Then
             CRptV.ShowPrintButton = True
             CRptV.ShowExportButton = True
