@@ -186,14 +186,14 @@ Public Class FrmLapHutangPrint
             V_CCmd.Parameters.AddWithValue("@sup", Xsup)
             V_CRd = V_CCmd.ExecuteReader
 
-            Dim _intjumlahdata As Integer
+            Dim _intpcode As Integer
             While V_CRd.Read
                 ' PCode is converted to Integer here, so a non-numeric code throws. The Catch
                 ' below reports it and the report is still shown with the rows gathered so far.
-                _intjumlahdata = IIf(IsDBNull(V_CRd("PCode")) = True, 0, V_CRd("PCode"))
+                _intpcode = IIf(IsDBNull(V_CRd("PCode")) = True, 0, V_CRd("PCode"))
                 ' Every order row with that PCode gets this detail's PQty added. A detail matching
                 ' no order row is skipped.
-                For Each baris As DataRow In DsLPembelian.Tables("DSPembelian").Select("PCode ='" & _intjumlahdata & "'", "")
+                For Each baris As DataRow In DsLPembelian.Tables("DSPembelian").Select("PCode ='" & _intpcode & "'", "")
                     With baris
                         .Item("PDtTotal") += IIf(IsDBNull(V_CRd("PQty")) = True, 0, V_CRd("PQty"))
                     End With
@@ -337,10 +337,10 @@ Public Class FrmLapHutangPrint
             V_CCmd.Parameters.AddWithValue("@sup", Xsup)
             V_CRd = V_CCmd.ExecuteReader
 
-            Dim _intjumlahdata As Integer
+            Dim _intpcode As Integer
             While V_CRd.Read
-                _intjumlahdata = IIf(IsDBNull(V_CRd("PCode")) = True, 0, V_CRd("PCode"))
-                For Each baris As DataRow In DsLPembelian.Tables("DSPembelian").Select("PCode ='" & _intjumlahdata & "'", "")
+                _intpcode = IIf(IsDBNull(V_CRd("PCode")) = True, 0, V_CRd("PCode"))
+                For Each baris As DataRow In DsLPembelian.Tables("DSPembelian").Select("PCode ='" & _intpcode & "'", "")
                     With baris
                         .Item("PDtTotal") += IIf(IsDBNull(V_CRd("PQty")) = True, 0, V_CRd("PQty"))
                     End With

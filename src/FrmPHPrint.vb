@@ -112,7 +112,7 @@ Public Class FrmPHPrint
         Dim Cm As MySql.Data.MySqlClient.MySqlCommand
         Dim CmRead As MySqlDataReader
         Dim strc As String
-        Dim hari As Integer = 0
+        Dim NoProses As Integer = 0
         Dim TFNoPro As Boolean = False
         strc = "Select * from PRDGdg where No_Proses = @NoPro"
         Cn = FLo.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
@@ -122,7 +122,7 @@ Public Class FrmPHPrint
             Cm.Parameters.AddWithValue("@NoPro", PNoPro)
             CmRead = Cm.ExecuteReader
             While CmRead.Read
-                hari = IIf(IsDBNull(CmRead("No_Proses")), 0, CmRead("No_Proses"))
+                NoProses = IIf(IsDBNull(CmRead("No_Proses")), 0, CmRead("No_Proses"))
             End While
             CmRead.Close()
         Catch ex As Exception
@@ -130,7 +130,7 @@ Public Class FrmPHPrint
         End Try
         ' Runs after the Catch as well, so the connection is closed even when the query fails.
         Cn.Close()
-        If hari > 0 Then
+        If NoProses > 0 Then
             TFNoPro = True
         End If
         Cursor = Cursors.Default

@@ -198,7 +198,7 @@ Public Class FrmSamplePrint
             ' the previous run.
             DSProduksi1.Tables("Sample_Print").Clear()
             Do While mySqlReader.Read
-                Dim mySql As String
+                Dim MataUang As String
                 Dim rdr As DataRow = DSProduksi1.Tables("Sample_Print").NewRow()
                 rdr(0) = IIf(IsDBNull(mySqlReader.Item("No_Faktur")), "", mySqlReader.Item("No_Faktur"))
                 rdr(1) = mySqlReader.Item("Nama_Gmbr")
@@ -219,10 +219,10 @@ Public Class FrmSamplePrint
                 rdr(14) = IIf(IsDBNull(mySqlReader.Item("Nama_Cv")), "", mySqlReader.Item("Nama_Cv"))
                 rdr(15) = IIf(IsDBNull(mySqlReader.Item("No_Surat_Jalan")), "", mySqlReader.Item("No_Surat_Jalan"))
 
-                mySql = IIf(IsDBNull(mySqlReader.Item("Curr")), "", mySqlReader.Item("Curr"))
+                MataUang = IIf(IsDBNull(mySqlReader.Item("Curr")), "", mySqlReader.Item("Curr"))
                 ' Only "IDR" and "-" set column 11 to 1. Any other currency leaves that column
                 ' unset in the new row.
-                Select Case mySql
+                Select Case MataUang
                     Case "IDR"
                         rdr(11) = 1
                     Case "-"
