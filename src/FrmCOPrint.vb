@@ -18,11 +18,11 @@ Public Class FrmCOPrint
         TBoxNo1.Focus()
     End Sub
     Private Sub FrmCOPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim AA As FrmMain = Me.MdiParent
-        If AA.Width >= 1000 Then
+        Dim FrmUtama As FrmMain = Me.MdiParent
+        If FrmUtama.Width >= 1000 Then
             Me.Size = New System.Drawing.Size(1000, 675)
         Else
-            Me.Size = New System.Drawing.Size(AA.Width, 675)
+            Me.Size = New System.Drawing.Size(FrmUtama.Width, 675)
         End If
 
         TTips.SetToolTip(TBoxNo1, "Tekan Enter Untuk Memilih NoForm")

@@ -10,11 +10,11 @@ Public Class FrmSMPrint
     End Sub
     Private Sub FrmSMPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form must be an MDI child of FrmMain; it is capped at 1060 wide.
-        Dim Fr As FrmMain = Me.MdiParent
-        If Fr.Width >= 1060 Then
+        Dim FrmUtama As FrmMain = Me.MdiParent
+        If FrmUtama.Width >= 1060 Then
             Me.Size = New Size(1060, 169)
         Else
-            Me.Size = New Size(Fr.Width, 169)
+            Me.Size = New Size(FrmUtama.Width, 169)
         End If
         TTips.SetToolTip(TBoxNo1, "Wajib Input")
         TTips.SetToolTip(TBoxNo2, "Wajib Input")
