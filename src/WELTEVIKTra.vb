@@ -439,7 +439,7 @@ jacek1:
                 End If
             Next i
         Catch ex As Exception
-            Dim msgHasil As MsgBoxResult = MsgBox(ex.Source & R.cv & ex.Message, 16, R.dn)
+            Dim msgHasil As MsgBoxResult = MsgBox(ex.Source & R.cv & ex.Message, MsgBoxStyle.Critical, R.dn)
         End Try
 
         RatusanInd = StrIndo
