@@ -29,7 +29,7 @@ Public Class WELTEVIKTra
             End With
         Catch ex As Exception
             strman = ""
-            Dim dlgHasil As DialogResult = MessageBox.Show(R.V + ex.Message)
+            MessageBox.Show(R.V + ex.Message)
         End Try
         ' Close sits after the Try, so it runs after both success and a caught failure.
         ConServet.Close()
@@ -59,12 +59,12 @@ Public Class WELTEVIKTra
                 .Parameters(R.cn.p).Direction = ParameterDirection.Input
                 .Parameters.Add(R.p.t, MySqlDbType.Int32)
                 .Parameters(R.p.t).Direction = ParameterDirection.Output
-                Dim intFlag As Integer = .ExecuteNonQuery()
+                .ExecuteNonQuery()
                 intHasil = .Parameters(R.p.t).Value
             End With
         Catch ex As Exception
             intHasil = 0
-            Dim dlgHasil As DialogResult = MessageBox.Show(R.bj + ex.Message)
+            MessageBox.Show(R.bj + ex.Message)
         End Try
         ConServet.Close()
         Return intHasil
@@ -169,10 +169,10 @@ Public Class WELTEVIKTra
                 .Parameters(R.bv).Direction = ParameterDirection.Input
                 .Parameters.AddWithValue(R.bw, decModal)
                 .Parameters(R.bw).Direction = ParameterDirection.Input
-                Dim intFlag As Integer = .ExecuteNonQuery()
+                .ExecuteNonQuery()
             End With
         Catch ex As Exception
-            Dim dlgHasil As DialogResult = MessageBox.Show("Kesalahan adalah " & ex.Message)
+            MessageBox.Show("Kesalahan adalah " & ex.Message)
         End Try
         ConServet.Close()
     End Sub
@@ -202,7 +202,7 @@ Public Class WELTEVIKTra
             End While
             DrMySql.Close()
         Catch ex As Exception
-            Dim dlgHasil As DialogResult = MessageBox.Show(R.t & ex.Message)
+            MessageBox.Show(R.t & ex.Message)
         End Try
         ConMySql.Close()
         ConMySql.Dispose()
@@ -270,7 +270,7 @@ Public Class WELTEVIKTra
                     DrMySql.Close()
             End Select
         Catch ex As Exception
-            Dim dlgHasil As DialogResult = MessageBox.Show(R.t & ex.Message)
+            MessageBox.Show(R.t & ex.Message)
         End Try
         ConMySql.Close()
         Return decAmount
@@ -299,12 +299,12 @@ Public Class WELTEVIKTra
                 .Parameters(R.cc).Direction = ParameterDirection.Input
                 .Parameters.Add(R.cd, MySqlDbType.VarChar)
                 .Parameters(R.cd).Direction = ParameterDirection.Output
-                Dim intFlag As Integer = .ExecuteNonQuery()
+                .ExecuteNonQuery()
                 strman = .Parameters(R.cd).Value
             End With
         Catch ex As Exception
             strman = ""
-            Dim dlgHasil As DialogResult = MessageBox.Show(R.ce + ex.Message)
+            MessageBox.Show(R.ce + ex.Message)
         End Try
         ConServet.Close()
         Return strman
@@ -325,9 +325,9 @@ Public Class WELTEVIKTra
             ConMySql.Open()
             strCmd = R.cf
             strCmd = strCmd & R.ah & R.ae & MySqlHelper.EscapeString(If(strusrx, "")) & R.bk & R.cg & Now.ToString(R.cl) & R.bk & R.cg & Now.ToString(R.ch) & R.bk & R.cg & Ps_comID & R.bk & R.cg & MySqlHelper.EscapeString(If(strtrx, "")) & R.bk & R.cg & MySqlHelper.EscapeString(If(strtrxno, "")) & R.bk & R.cg & MySqlHelper.EscapeString(If(stralasan, "")) & R.bk & R.cg & MySqlHelper.EscapeString(If(straction, "")) & R.p
-            Dim intHassil As Integer = New MySqlCommand(strCmd, ConMySql).ExecuteNonQuery
+            Call New MySqlCommand(strCmd, ConMySql).ExecuteNonQuery()
         Catch ex As Exception
-            Dim dlgHasil As DialogResult = MessageBox.Show(R.t & ex.Message)
+            MessageBox.Show(R.t & ex.Message)
         End Try
         ConMySql.Close()
     End Sub
@@ -439,7 +439,7 @@ jacek1:
                 End If
             Next i
         Catch ex As Exception
-            Dim msgHasil As MsgBoxResult = MsgBox(ex.Source & R.cv & ex.Message, MsgBoxStyle.Critical, R.dn)
+            MsgBox(ex.Source & R.cv & ex.Message, MsgBoxStyle.Critical, R.dn)
         End Try
 
         RatusanInd = StrIndo
