@@ -183,7 +183,6 @@ Public Class WELTEVIKTra
     ''' </summary>
     Public Function F_stok(ByVal strproduk As String, ByVal strcolli As String, ByVal strstdu As String, ByVal strlok As String, ByVal Decprice As Decimal) As Decimal
         Dim ConMySql As New MySqlConnection
-        Dim CmdMySql As New MySqlCommand
         Dim DrMySql As MySqlDataReader
         Dim Fcpserver As New WELTEVIK
         Dim strCmd As String
@@ -217,7 +216,6 @@ Public Class WELTEVIKTra
     ''' </summary>
     Public Function F_Harga(ByVal stritem As String, ByVal decqty As Decimal, ByVal Strjenis As String) As Decimal
         Dim ConMySql As New MySqlConnection
-        Dim CmdMySql As New MySqlCommand
         Dim DrMySql As MySqlDataReader
         Dim Fcpserver As New WELTEVIK
         Dim strCmd As String
@@ -315,7 +313,6 @@ Public Class WELTEVIKTra
     ''' </summary>
     Public Sub P_Trx(ByVal strusrx As String, ByVal strtrx As String, ByVal strtrxno As String, ByVal stralasan As String, ByVal straction As String)
         Dim ConMySql As New MySqlConnection
-        Dim CmdMySql As New MySqlCommand
         Dim Fcpserver As New WELTEVIK
         Dim strCmd As String
 
