@@ -92,7 +92,7 @@ Public Class WELTEVIKTra
             End While
             DrMySql.Close()
         Catch ex As Exception
-            MessageBox.Show(R.bk & ex.Message.ToString)
+            MessageBox.Show(R.bk & ex.Message)
         End Try
         ConMySql.Close()
 
