@@ -29,10 +29,10 @@ Public Class WELTEVIKUser
             While dtpr.Read
                 nrows = nrows + 1
                 If dtpr.Item("ADD") = 1 Then
-                    RightsVar.Kadd = 1
+                    RightsVar.Kadd = True
                 End If
                 If dtpr.Item("DEL") = 1 Then
-                    RightsVar.Kdel = 1
+                    RightsVar.Kdel = True
                 End If
                 If dtpr.Item("EDIT") = 1 Then
                     RightsVar.Kedit = True
