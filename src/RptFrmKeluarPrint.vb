@@ -124,8 +124,8 @@ Public Class RptFrmKeluarPrint
 
     Public Overrides Property NewGenerator() As Boolean
         Get
-            ' The integer 1 converts to True. Any value assigned through the setter is discarded.
-            Return 1
+            ' Any value assigned through the setter is discarded.
+            Return True
         End Get
         Set
         End Set

@@ -105,9 +105,8 @@ Public Class RptFrmMasukPrint
 
     Public Overrides Property NewGenerator() As Boolean
         Get
-            ' The integer 1 converts to True, and any value assigned through the setter is
-            ' dropped.
-            Return 1
+            ' Any value assigned through the setter is dropped.
+            Return True
         End Get
         Set
         End Set
