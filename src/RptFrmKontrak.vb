@@ -155,8 +155,6 @@ Public Class CachedRptFrmSPKPrintNew
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.[Shared].RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' Nothing means no custom key. The request argument is ignored, so caching does not depend
         ' on it.
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 End Class

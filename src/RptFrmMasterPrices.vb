@@ -155,8 +155,6 @@ Public Class CachedRptFrmSPKPrint
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.[Shared].RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' Nothing is returned as the key, and the request is never examined, so the key carries
         ' nothing from the request.
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 End Class

@@ -154,8 +154,6 @@ Public Class CachedRptFrmSPKPrintNew1
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.[Shared].RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' No custom key is supplied and the request is never read, so nothing from the request is
         ' added to the key.
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 End Class
