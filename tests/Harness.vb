@@ -64,11 +64,11 @@ Public Module Harness
     ''' <summary>Points the program's settings at the test database and logs in through FrmLogin.</summary>
     Public Function Login(Optional ByVal user As String = "admin", Optional ByVal pass As String = "admin") As Boolean
         Dim cfg As New Global.WELTEVIK.WELTEVIK
-        cfg.F_setting01(My_Key1, "Server", "127.0.0.1", True)
-        cfg.F_setting01(My_Key1, "Port", "3306", True)
-        cfg.F_setting01(My_Key1, "User", "weltevik", True)
-        cfg.F_setting01(My_Key1, "Password", cfg.EncryptText("weltevik"), True)
-        cfg.F_setting01(My_Key1, "Database", "weltevik", True)
+        cfg.F_setting01(ConnectionSection, "Server", "127.0.0.1", True)
+        cfg.F_setting01(ConnectionSection, "Port", "3306", True)
+        cfg.F_setting01(ConnectionSection, "User", "weltevik", True)
+        cfg.F_setting01(ConnectionSection, "Password", cfg.EncryptText("weltevik"), True)
+        cfg.F_setting01(ConnectionSection, "Database", "weltevik", True)
         Dim ok As Boolean
         Run(Sub()
                 Dim frm As New FrmLogin
@@ -82,7 +82,7 @@ Public Module Harness
         Return ok
     End Function
 
-    Private Const My_Key1 As String = "Connection"
+    Private Const ConnectionSection As String = "Connection"
 
     ''' <summary>Runs SQL on the test database; returns the first column of the first row.</summary>
     Public Function Sql(ByVal text As String, ParamArray args() As Object) As Object
