@@ -3,7 +3,7 @@
 -- FrmTTPOPrint) and goods received (FrmMsk, FrmMskPrint). The tables and columns the forms name in plain
 -- text, and the procedures they call. Where a form reads a table by position (select * ... GetDecimal(n)),
 -- the columns stand in that order.
--- Tables other slices also create (beli, brg, supplier, msupplier, product, unit) are created with one
+-- Tables other files also create (beli, brg, supplier, msupplier, product, unit) are created with one
 -- column and widened with ALTER TABLE ... ADD COLUMN IF NOT EXISTS, so the load order doesn't matter.
 
 -- FrmPO --------------------------------------------------------------------------------------------
