@@ -138,9 +138,9 @@ Partial Public Class FrmSM
             Case 0
                 PClear()
             Case 1
-                Pembayaran("")
+                Simpan("")
             Case 2
-                Pembayaran("Delete")
+                Simpan("Delete")
             Case 3
                 ' DirectCast throws if this form's MDI parent is not a FrmMain.
                 Dim FrmSMPrint As New FrmSMPrint, F As FrmMain = DirectCast(Me.MdiParent, FrmMain)

@@ -10,7 +10,7 @@ Partial Public Class FrmSM
     Dim dTglBukti, dTglLama As Date, cKetLama As String = ""
     Dim Con1 As MySqlConnection = New WELTEVIK().F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
 
-    Private Sub Pembayaran(ByVal cOpt As String)
+    Private Sub Simpan(ByVal cOpt As String)
         Me.Cursor = Cursors.WaitCursor
 
         Dim iCounter As Boolean = False
