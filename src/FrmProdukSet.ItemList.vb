@@ -55,7 +55,7 @@ Partial Public Class FrmProdukSet
 
     Private Sub GrdItem_BeforeRowsDeleted(sender As Object, e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles GrdItem.BeforeRowsDeleted
         e.DisplayPromptMsg = False
-        ' When F.BtnSave is 0, the delete is cancelled before any confirmation is shown.
+        ' When RightsVar.Kdel is False, the delete is cancelled before any confirmation is shown.
         If Not RightsVar.Kdel Then
             e.Cancel = 1
             Exit Sub

@@ -60,7 +60,7 @@ Partial Public Class FrmProdukSet
                 Next
 
                 ' On a duplicate, the looked-up values are cleared and the handler stops before
-                ' touching BtnSimpan.
+                ' touching the Tambah/Update tool.
                 If bAda Then
                     GrdItem.ActiveCell.Value = ""
                     GrdItem.ActiveRow.Cells("Item").Value = ""
@@ -70,8 +70,8 @@ Partial Public Class FrmProdukSet
                     Exit Sub
                 End If
 
-                ' Rows with status 1 (from BRW_DC) need vbHakUbah to enable saving. Any other row
-                ' needs vbHakTambah and is reset to status 0.
+                ' Rows with status 1 (from BRW_DC) need RightsVar.Kedit to enable saving. Any other
+                ' row needs RightsVar.Kadd and is reset to status 0.
                 If GrdItem.ActiveRow.Cells("Id_Jenis").Value = 1 Then
                     If RightsVar.Kedit Then
                         TBarMgr.Tools("Tambah/Update").SharedProps.Enabled = True
