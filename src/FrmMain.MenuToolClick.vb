@@ -26,8 +26,7 @@ Partial Public Class FrmMain
                 Dim frm As New FrmTTPO
                 frm.MdiParent = Me
                 frm.Show()
-            ' This key has a space and no "btn" prefix, and it must stay that way to match its
-            ' tool.
+            ' This key has no "btn" prefix, and it must stay that way to match its tool.
             Case "P1"
                 Dim frm As New FrmMsk
                 frm.MdiParent = Me
