@@ -17,8 +17,8 @@ Partial Public Class FrmLokasi
                 TBoxRem.Focus()
             Case Else
                 If TBoxNama.Text <> LNama Then
-                    ' With TDrag set, the tab check reads MNU.Name, otherwise MNU.ActiveName. Save
-                    ' is enabled only when that value equals CMN_TAB.
+                    ' Either way (TDrag set or not) the check reads TabCtrl.ActiveTab.Key. Save is
+                    ' enabled only when that value equals "P1".
                     If TDrag Then
                         If TabCtrl.ActiveTab.Key = "P1" Then
                             TBarM.Tools("BSave").SharedProps.Enabled = True
@@ -39,7 +39,7 @@ Partial Public Class FrmLokasi
 
             Case Else
 
-                ' The remarks baseline is BornCmb.
+                ' The remarks baseline is LRem.
                 If TBoxRem.Text <> LRem Then
                     If TDrag Then
 

@@ -170,7 +170,7 @@ Partial Public Class FrmLokasi
         KodeE = GrdLokasi.ActiveRow.Cells(1).Text
         TBoxNama.Text = GrdLokasi.ActiveRow.Cells(2).Text
         TBoxRem.Text = GrdLokasi.ActiveRow.Cells(3).Text
-        ' Cell 3 is not loaded into any field.
+        ' Cell 0 is not loaded into any field.
         CBoxPKat.Text = GrdLokasi.ActiveRow.Cells(4).Text
         TBoxKode.Text = KodeE
         LNama = TBoxNama.Text
