@@ -12,7 +12,7 @@ Partial Public Class FrmPOR
         If e.KeyCode = Keys.F2 Then TBoxNo.Text = FBrw("PLH", TBoxNo.Text)
         If e.KeyCode = Keys.Enter Then
             If TBoxNo.Text.Trim <> "" Then
-                ' A True result is treated as a failed lookup: the form is cleared and focus stays
+                ' A False result is treated as a failed lookup: the form is cleared and focus stays
                 ' here.
                 If FTampil1(TBoxNo.Text) = False Then
                     ErrProv.SetError(TBoxNo, MsgTampil)
