@@ -18,11 +18,10 @@ Partial Public Class FrmTTPO
     ''' values.
     ''' </summary>
     Private Sub FrmTTPO_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        ' Mid is 1-based, so this drops the first four characters of the form name. A length past
-        ' the end just returns the rest, so a 7-character name yields characters 5 to 7. A name
-        ' shorter than 5 characters yields an empty string.
+        ' The rights are read for the whole form name (Me.Name), with no characters dropped, and
+        ' for the current group (Ps_Group).
         ClsUser.F_frmrights(Ps_Group, Me.Name)
-        ' Enabled unless colnew equals tdk. This is read only after the rights call above.
+        ' Enabled when Kadd is set. This is read only after the rights call above.
         Me.TBarMgr.Tools(bt_new1).SharedProps.Enabled = Kadd
 
         If Clsq = ads Then

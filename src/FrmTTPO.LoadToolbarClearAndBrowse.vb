@@ -69,13 +69,13 @@ System.EventArgs) Handles MyBase.Load
                 DTSup.Rows.Add(myrow)
             Loop
             rd.Close()
-            ' The branch check runs only when mstrcabang is blank.
+            ' The branch check runs only when KodeCabang is blank.
             If KodeCabang.Trim() = "" Then
                 m_SQL = "select * from `m-cabang`"
                 MSQLCmd = New MySqlCommand(m_SQL, mycon)
                 rd = MSQLCmd.ExecuteReader
                 ' Exit Do means only the first row is read; a null cabkode counts as 0 and leaves
-                ' tool 6 as it was.
+                ' tool 2 as it was.
                 Do While rd.Read
                     If CInt(IIf(IsDBNull(rd("cabkode")) = True, 0, rd("cabkode"))) >= 1 Then
                         TBarMgr.Tools(2).SharedProps.Visible = True
@@ -83,7 +83,7 @@ System.EventArgs) Handles MyBase.Load
                     Exit Do
                 Loop
                 rd.Close()
-                ' Tool 6 is made visible only in the loop above, so this message appears when the
+                ' Tool 2 is made visible only in the loop above, so this message appears when the
                 ' first branch row did not do so.
                 If TBarMgr.Tools(2).SharedProps.Visible = False Then
                     mycon.Close()
