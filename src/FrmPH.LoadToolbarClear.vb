@@ -112,7 +112,7 @@ Partial Public Class FrmPH
                 myReader = myCommand.ExecuteReader()
                 While (myReader.Read())
                     ' Only the first row read decides, because both branches leave the loop. A
-                    ' first row of 0 leaves width2 as it was.
+                    ' first row of 0 leaves the Excel tool as it was.
                     If CInt(IIf(IsDBNull(myReader("fld_boleh")), 0, myReader("fld_boleh"))) < 1 Then Exit While
                     TBarMgr.Tools("Excel").SharedProps.Visible = True
                     Exit While

@@ -14,7 +14,7 @@ Partial Public Class FrmPH
 
 
     ''' <summary>
-    ''' Returns the item name for customer GLBkdcust, or "" when no row matches or nama is null.
+    ''' Returns the item name for customer Ps_comID, or "" when no row matches or nama is null.
     ''' </summary>
     Function FTampilProduk(stritem As String, strjns As String) As String
 
