@@ -206,8 +206,8 @@ Partial Public Class FrmCust
                 ' Enter only moves focus to NUDTOP and leaves the Save state unchanged.
                 NUDTOP.Focus()
             Case Else
-                ' Save is enabled only when the text differs from strAddrLama and
-                ' Frmmenu.kodeinduk is 2. Both lUbah branches apply the same rule, and nothing
+                ' Save is enabled only when the text differs from AkNPWP and
+                ' RightsVar.Kedit is set. Both Aktif branches apply the same rule, and nothing
                 ' here disables Save again.
                 If TBoxNPWP.Text <> AkNPWP Then
                     If Aktif = True Then

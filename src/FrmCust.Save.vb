@@ -8,8 +8,8 @@ Partial Public Class FrmCust
     Dim sesmember As String
 
     ''' <summary>
-    ''' Validates the form, then deletes the customer when stat is "NO", inserts when ceknew is
-    ''' set, or otherwise updates only the fields that differ from the old* values.
+    ''' Validates the form, then deletes the customer when stat is "NO", inserts when Aktif is
+    ''' False, or otherwise updates only the fields that differ from the Ak* values and oldTop.
     ''' </summary>
     Private Sub Psave(ByVal stat As String)
         Me.Cursor = Cursors.WaitCursor
