@@ -23,7 +23,7 @@ Partial Public Class FrmTT
     Private Sub FrmTT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.Activated
         UsrCode.F_frmrights(Ps_ID10, Me.Name)
 
-        ' "BtnSave" and "BtnDelete" must match the tool keys defined on TBarMgr.
+        ' "BtnSimpan" and "BtnDel" must match the tool keys defined on TBarMgr.
         TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = RightsVar.Kadd
         ' When c_user equals uname, delete follows the same flag as save (kdkd1); otherwise it
         ' follows kdkd3.

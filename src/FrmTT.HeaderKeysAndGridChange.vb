@@ -81,7 +81,7 @@ Partial Public Class FrmTT
                     End If
                 Next
                 If Cek.Trim <> "" Then
-                    ' The reload uses column 2 of the combo's active row, not the Dt0 row.
+                    ' The reload uses column 0 of the combo's active row, not the Dt0 row.
                     If Not FTampil1(CboCus.ActiveRow.Cells(0).Value) Then
                         Pclear()
                         CboCus.Focus()
