@@ -8,7 +8,7 @@ Partial Public Class FrmLokasi
     Dim BornCmbPKat As String
     ''' <summary>
     ''' Enter only moves focus and never enables Save. Any other key enables Save when the name
-    ''' differs from BornTxt. Nothing here disables Save, so typing the original name back leaves it
+    ''' differs from LNama. Nothing here disables Save, so typing the original name back leaves it
     ''' enabled.
     ''' </summary>
     Private Sub TBoxNama_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBoxNama.KeyUp

@@ -18,15 +18,15 @@ Partial Public Class FrmTT
 
     ''' <summary>
     ''' Button states are recomputed every time the form is activated or gets focus, so they always reflect the
-    ''' current values of c_user, kdkd1 and kdkd3 rather than those at load time.
+    ''' current values of Ps_User, RightsVar.Kadd and RightsVar.Kdel rather than those at load time.
     ''' </summary>
     Private Sub FrmTT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.Activated
         UsrCode.F_frmrights(Ps_ID10, Me.Name)
 
         ' "BtnSimpan" and "BtnDel" must match the tool keys defined on TBarMgr.
         TBarMgr.Tools("BtnSimpan").SharedProps.Enabled = RightsVar.Kadd
-        ' When c_user equals uname, delete follows the same flag as save (kdkd1); otherwise it
-        ' follows kdkd3.
+        ' When Ps_User equals uname, delete follows the same flag as save (Kadd); otherwise it
+        ' follows Kdel.
         If Ps_User = uname Then
             TBarMgr.Tools("BtnDel").SharedProps.Enabled = RightsVar.Kadd
         Else

@@ -95,7 +95,7 @@ Partial Public Class FrmTT
             End If
             TBoxDari.Focus()
         Else
-            ' A row whose column 2 equals ValCBo is treated as unchanged. The lock threshold here
+            ' A row whose column 0 equals ValCBo is treated as unchanged. The lock threshold here
             ' is Eskalasi > U2, while the date and time fields use U3.
             If CboCus.Rows.Count > 0 Then
                 For i As Integer = 0 To CboCus.Rows.Count - 1
