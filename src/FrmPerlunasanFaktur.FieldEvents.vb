@@ -23,8 +23,8 @@ Partial Public Class FrmPerlunasanFaktur
                     Exit Sub
                 End If
             Else
-                ' A blank number enables saving only when cFrm is True and a = 1. Focus still
-                ' moves on to the date.
+                ' A blank number enables saving only when cFrm is True and RightsVar.Kadd is True.
+                ' Focus still moves on to the date.
                 If RightsVar.Kadd And cFrm = True Then
                     TbarM.Tools("BtnSave").SharedProps.Enabled = True
                 End If
@@ -45,8 +45,8 @@ Partial Public Class FrmPerlunasanFaktur
                 CboCus.Focus()
             Case Else
                 ' The date counts as changed only when its text differs from DteTgl's, and any key
-                ' except Enter triggers this check. When cFrm is True and a is not 1, the b branch
-                ' is never tried.
+                ' except Enter triggers this check. When cFrm is True and Kadd is False, the Kedit
+                ' branch is never tried.
                 If Not DTPTgl.Value.ToString = DteTgl.ToString Then
                     If cFrm = True Then
                         If RightsVar.Kadd Then
@@ -184,8 +184,8 @@ Partial Public Class FrmPerlunasanFaktur
     Private Sub GrdAR_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GrdAR.CellChange
 
         If e.Cell.DataChanged Then
-            ' When x is 0, saving needs a = 1. Otherwise, with b = 1 and the document not posted,
-            ' Bayar is reset to 0.
+            ' When x is 0, saving needs RightsVar.Kadd. Otherwise, with RightsVar.Kedit and the
+            ' document not posted, Bayar is reset to 0.
             If GrdAR.ActiveRow.Cells("x").Value = 0 Then
                 If RightsVar.Kadd And StrStatus <> "Posting" Then
                     TbarM.Tools("BtnSave").SharedProps.Enabled = True

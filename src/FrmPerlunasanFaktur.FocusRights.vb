@@ -24,16 +24,16 @@ Partial Public Class FrmPerlunasanFaktur
         ' Rights are looked up on every focus, so the toolbar follows this user's current rights
         ' for the form named by Me.Tag.
         CU.F_frmrights(Ps_ID10, Me.Tag)
-        ' Save needs a nonzero ReadOnly value that also differs from Improvement.UserLevelx. Both
-        ' sides of And are always evaluated.
+        ' Save needs a nonzero RightsVar.Kedit value that also differs from
+        ' Improvement.UserLevelx. Both sides of And are always evaluated.
         TbarM.Tools(Improvement.Save).SharedProps.Enabled = (RightsVar.Kedit <> 0 And Not RightsVar.Kedit = Improvement.UserLevelx)
         If Ps_ap11 = Improvement.UserLevelx Then
-            ' Glob.UserLevel already equals Improvement.UserLevelx on this branch, so this is
-            ' always True and Add stays enabled even when ReadOnly is 0.
+            ' Ps_ap11 already equals Improvement.UserLevelx on this branch, so this is
+            ' always True and Add stays enabled even when RightsVar.Kadd is False.
             TbarM.Tools(Improvement.AddSet).SharedProps.Enabled = (RightsVar.Kadd <> 0 Or Ps_ap11 = Improvement.UserLevelx)
         Else
-            ' For every other user level, Add follows ReadOnly alone: 0 disables it, and any other
-            ' value enables it.
+            ' For every other user level, Add follows RightsVar.Kadd alone: False disables it, and
+            ' True enables it.
             TbarM.Tools(Improvement.AddSet).SharedProps.Enabled = (RightsVar.Kadd <> 0)
         End If
 
