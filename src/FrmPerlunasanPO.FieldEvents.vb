@@ -16,7 +16,7 @@ Partial Public Class FrmPerlunasanPO
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo.Text.Trim <> "" Then
-                ' A True result from FTampil0 is the failure case: the error is shown, the form is
+                ' A False result from FTampil0 is the failure case: the error is shown, the form is
                 ' cleared and focus stays on the number box.
                 If FTampil0(TBoxNo.Text) = False Then
                     ErrProv.SetError(TBoxNo, "Nomor Invoice Tidak Ada Atau Tanggal Pelunasan PPN Terlalu Lama!")
@@ -51,7 +51,7 @@ Partial Public Class FrmPerlunasanPO
                             TbarM.Tools("Save").SharedProps.Enabled = True
                         End If
                     Else
-                        ' When SaveMode is False, Save also needs AksesUh, and a StSave of "0"
+                        ' When SaveMode is False, Save also needs Kedit, and a StSave of "0"
                         ' keeps it disabled.
                         If Kedit And StSave <> "0" Then
                             TbarM.Tools("Save").SharedProps.Enabled = True
@@ -173,8 +173,8 @@ Partial Public Class FrmPerlunasanPO
         ' Events where the value did not actually change are ignored.
         If e.Cell.DataChanged = True Then
 
-            ' A line whose Flag is already 0 needs the AksesUm right to enable Save. Any other
-            ' line needs AksesUh and is then set to Flag 0, which marks it as edited.
+            ' A line whose Flag is already 0 needs the Kadd right to enable Save. Any other
+            ' line needs Kedit and is then set to Flag 0, which marks it as edited.
             If GrdAR.ActiveRow.Cells("Flag").Value = 0 Then
                 If Kadd And StSave <> "0" Then
                     TbarM.Tools("Save").SharedProps.Enabled = True

@@ -11,14 +11,14 @@ Partial Public Class FrmPerlunasanPO
         TBoxNo.Select()
     End Sub
     Private Sub FrmPerlunasanPO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        ' This runs before the toolbar lines below, so they read _Save, _Delete and _isAdmin as
+        ' This runs before the toolbar lines below, so they read Kadd, Kdel and Kadmin as
         ' they stand after this call, on each focus.
         Fr.F_frmrights(Ps_Group, Tag)
-        ' Save gets _Save itself only when it equals WOSave.Write, and False otherwise. The value
-        ' is converted to Boolean, so Save turns on only if WOSave.Write is nonzero.
+        ' Save gets Kadd itself only when it equals True, and False otherwise. The value
+        ' is converted to Boolean, so Save turns on only if Kadd is True.
         TbarM.Tools("Save").SharedProps.Enabled = IIf(Kadd = True, Kadd, False)
         If Kadmin = XNoDel Then
-            ' As with Save, Delete is on only when _Delete equals WODelete.Del and that value is
+            ' As with Save, Delete is on only when Kdel equals True, and that value is
             ' nonzero. Any other value turns it off.
             TbarM.Tools("Delete").SharedProps.Enabled = IIf(Kdel = True, Kdel, False)
         Else
