@@ -49,7 +49,7 @@ Partial Public Class FrmFaktur
         End Select
 
         ' Print is enabled only when the date's text differs from Tgl. With Frm set, the Add right
-        ' decides; otherwise ViewAll does, or View when KD equals UserName.
+        ' decides; otherwise Kadmin does, or Kview when KD equals Ps_User.
         If DtpTgl.Value.ToString <> Tgl.ToString Then
             If Frm Then
                 If RightsVar.Kadd Then TBarMgr.Tools(TOOL_PRINT).SharedProps.Enabled = True

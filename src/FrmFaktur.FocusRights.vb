@@ -22,8 +22,8 @@ Partial Public Class FrmFaktur
     ''' buttons follow the flags as they stand at that moment.
     ''' </summary>
     Private Sub FrmFaktur_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        ' Must stay before the toolbar lines below, so rights_add and rights_edit are read only
-        ' after this call has run for Auth.Fak and frm_noseq.
+        ' Must stay before the toolbar lines below, so RightsVar.Kadd and Kedit are read only
+        ' after this call has run for Ps_ID10 and Me.Name.
         WELTEVIKUser.F_frmrights(Ps_ID10, Me.Name)
         ' Any value other than FALSE turns Add on, so the flag does not have to be exactly TRUE.
         TBarMgr.Tools(ADD).SharedProps.Enabled = RightsVar.Kadd <> FALSE
