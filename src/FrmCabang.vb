@@ -64,7 +64,7 @@ Partial Public Class FrmCab
             Case 1
                 Select Case TabCtrl.ActiveTab.Key
                     Case "First"
-                        ' An empty argument saves a new record and "Edit" updates an existing one.
+                        ' An empty argument saves (inserts or updates) the record and "Edit" deletes it.
                         ' The list is reloaded afterwards to show the result.
                         SimpanSaveAdd("")
                         Ptampil()
