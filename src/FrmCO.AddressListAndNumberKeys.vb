@@ -69,7 +69,7 @@ Partial Public Class FrmCO
                     Exit Sub
                 End If
             Else
-                ' A blank number enables Save only when strU is "01" and ISUpdate is False.
+                ' A blank number enables Save only when RightsVar.Kedit is set and ISUpdate is False.
                 If RightsVar.Kedit And ISUpdate = False Then
                     TBarMgr.Tools("Save").SharedProps.Enabled = True
                 End If
@@ -96,7 +96,7 @@ Partial Public Class FrmCO
             Case Else
                 ' Dates are compared by their string form against dtpTglTemp. Any key other than
                 ' Enter that leaves a different date enables Save. Editing an existing entry needs
-                ' only strU "01", while other cases also need strIA "01".
+                ' only RightsVar.Kedit, while other cases also need RightsVar.Kadd.
                 If DtpTgl.Value.ToString <> dtpTglTemp.ToString Then
                     If ISUpdate = True Then
                         If RightsVar.Kedit Then

@@ -21,11 +21,11 @@ Partial Public Class FrmCO
         ' form picks up the current main-menu state.
         cUser.F_frmrights(Ps_Group, Me.Name)
 
-        ' This reads the main menu's TBBantu after the F_frmrights call, so it copies whatever
-        ' enabled state the main menu has at that point.
+        ' This reads RightsVar.Kview after the F_frmrights call, so Print copies whatever
+        ' view right that call has just set.
         TBarMgr.Tools("Print").SharedProps.Enabled = RightsVar.Kview
 
-        ' Only an empty MenuAktif enables TBBaru, and any other value disables it. In Visual
+        ' Only an empty MenuAktif enables New_, and any other value disables it. In Visual
         ' Basic, Nothing = "" is True, so an unset MenuAktif also enables it.
         If MenuAktif = "" Then
             TBarMgr.Tools("New_").SharedProps.Enabled = True
