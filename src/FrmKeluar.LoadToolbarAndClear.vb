@@ -29,10 +29,10 @@ Partial Public Class FrmKeluar
     End Sub
 
     Private Sub FrmKeluar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' BtnSave is forced on after F_frmrights runs, whatever that call set for it.
+        ' The save tool is forced on after F_frmrights runs, whatever rights that call set.
         duser.F_frmrights(Ps_Group, Me.Name)
         TBarMgr.Tools.Item("save").SharedProps.Enabled = True
-        ' When cb is 1, Clear stays disabled until PClear runs.
+        ' When Ps_ap11 is 1, Clear stays disabled until PClear runs.
         If Ps_ap11 = 1 Then TBarMgr.Tools.Item("new").SharedProps.Enabled = False Else TBarMgr.Tools.Item("new").SharedProps.Enabled = True
 
         TTips.SetToolTip(TBoxNo, "Shift+Enter untuk mencari data saat Search")
@@ -112,7 +112,7 @@ Partial Public Class FrmKeluar
             Loop
             Reader.Close()
 
-            ' Only the first row is checked: an nm_id below 4 (NULL counts as 0) keeps BtnVerify
+            ' Only the first row is checked: an nm_id below 4 (NULL counts as 0) keeps the save tool
             ' visible, and any other value hides it. With no rows it stays visible.
             If UserLevel.Trim = "" Then
                 Str = "SELECT DISTINCT e_id,no_reff,nm_id  FROM tr_m_fisik WHERE NOT(flag)"
@@ -187,7 +187,7 @@ Partial Public Class FrmKeluar
     End Sub
 
     ''' <summary>
-    ''' Unlike Load, this enables Clear regardless of cb.
+    ''' Unlike Load, this enables Clear regardless of Ps_ap11.
     ''' </summary>
     Public Sub PClear()
         TBarMgr.Tools.Item("save").SharedProps.Enabled = True

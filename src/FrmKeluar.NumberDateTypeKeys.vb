@@ -55,8 +55,8 @@ Partial Public Class FrmKeluar
 
     Private Sub CBoJenis_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBoJenis.SelectedValueChanged
         Try
-            ' Printing is enabled only when the type differs from AValue. In update mode this also
-            ' needs GLv = 0, otherwise it needs GLvUser = 1 and a non-empty XIUser.
+            ' Save is enabled only when the type differs from AValue. In update mode this also
+            ' needs Ps_ap11 = 0, otherwise it needs Ps_ap11 = 1 and a non-empty XIUser.
             If CBoJenis.Text <> AValue Then
                 If Upd Then
                     If Ps_ap11 = 0 Then
@@ -156,7 +156,7 @@ Partial Public Class FrmKeluar
         End If
         If e.KeyCode = Keys.F4 Then
             ' The order lookup runs only for a non-empty number in update mode. An empty number in
-            ' update mode with GLv = 0 enables printing instead.
+            ' update mode with Ps_ap11 = 0 enables Save instead.
             If Not TBoxNo1.Text.Trim = "" Then
                 ' On a failed lookup the form is cleared and focus stays here, so the description
                 ' field is not reached.

@@ -163,7 +163,7 @@ Partial Public Class FrmKeluar
         If BL = True Then
             GridKeluar.DisplayLayout.Bands(0).Columns("unit").CellActivation = Infragistics.Win.UltraWinGrid.Activation.ActivateOnly
 
-            ' Only gKodeUser 1 gets the EditCel tool, while both branches show row selectors.
+            ' Only Ps_ap11 1 gets the save tool enabled, while both branches show row selectors.
             If Ps_ap11 = 1 Then
                 TBarMgr.Tools("save").SharedProps.Enabled = True
                 GridKeluar.DisplayLayout.Bands(0).Override.RowSelectors = Infragistics.Win.DefaultableBoolean.True
