@@ -17,7 +17,7 @@ Partial Public Class FrmMsk
             If GridMasuk.ActiveRow.Cells("Kode").Value = "" Then
 
                 If BtSimpan = BtSimpan.Tambah And AddNew <> "Batal" Then
-                    ' The tool key includes the surrounding spaces and must match exactly.
+                    ' The tool key is the "Save" key that the designer gives the tool.
                     TBarMgr.Tools("Save").SharedProps.Enabled = True
                 End If
 

@@ -44,7 +44,7 @@ Partial Public Class FrmMsk
             Exit Sub
         End If
 
-        ' Columns 3 and 4 show the Pcs / Pack hint in status panel 13. Every other column clears
+        ' Columns 3 and 4 show the Pcs / Pack hint in status panel 1. Every other column clears
         ' it.
         If GridMasuk.ActiveCell.Column.Index = 3 Or GridMasuk.ActiveCell.Column.Index = 4 Then
             CType(Me.MdiParent, FrmMain).StBar.Panels(1).Text = "Pcs / Pack"
