@@ -188,7 +188,7 @@ Partial Public Class FrmSJ
         CboAddr.DisplayLayout.Bands(0).Columns(6).Hidden = True
         CboLokasi.DataSource = DTAddr
         CboLokasi.DisplayLayout.Bands(0).Columns(0).Width = 120
-        ' Band 0 of GridSJ must already have a "lks" column, or this lookup fails.
+        ' Band 0 of GridSJ must already have a "KD_CAB" column, or this lookup fails.
         GridSJ.DisplayLayout.Bands(0).Columns("KD_CAB").Style = ColumnStyle.DropDown
         GridSJ.DisplayLayout.Bands(0).Columns("KD_CAB").ValueList = CboLokasi
         ErrProv.Clear()
@@ -213,8 +213,8 @@ Partial Public Class FrmSJ
             Case FToolBar.Nw
                 PClear()
             Case FToolBar.Sv
-                ' Save and Edit differ only in the argument to panjang: empty for Save, "*" for
-                ' Edit.
+                ' Save and Delete differ only in the argument to Simpan: empty for Save, "True" for
+                ' Delete.
                 Simpan("")
             Case FToolBar.Ed
                 Simpan("True")
@@ -259,7 +259,7 @@ Partial Public Class FrmSJ
         dblQty3 = 0
         dblQty4 = 0
         dblQty5 = 0
-        ' These values live on myReg rather than on the form, and they are reset here too.
+        ' These values also live on the form, and they are reset here too.
         Qtyx = 0
         Qtyin = 0
         sisax_qtynw = False
