@@ -63,7 +63,7 @@ Partial Public Class FrmSample
         ' The same rights setup runs in Load. Keep both copies in step.
         UserMgr.F_frmrights(Ps_ID10, "tambahan")
         ' Tools(3) (print) is always enabled. Tools(2) (search by form code) is enabled only for
-        ' intuserlogin = 1.
+        ' Ps_ap11 = 1.
         Me.TBarMgr.Tools(3).SharedProps.Enabled = True
         If Ps_ap11 = 1 Then                                                'untuk superuser
             Me.TBarMgr.Tools(2).SharedProps.Enabled = True
