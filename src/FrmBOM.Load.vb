@@ -82,8 +82,8 @@ Partial Public Class FrmBOM
     Private c2b6c7934bfdabc7d7905e6d1676cb7d0 As String
     Private c142f4072603b6b1954f44b797d6f8c8d As String
     ''' <summary>
-    ''' These three tables back the sales, customer and address drop-downs. Their columns are
-    ''' created in Load.
+    ''' Nothing uses these three tables: Load fills DtSales, DtCus and DtAddr for the sales,
+    ''' customer and address drop-downs.
     ''' </summary>
     Private c1fc107e79af1ea90a7c5ee5a42035d49 As DataTable
     Private c10917c0bd49f298b05d52b3c237c83aa As DataTable

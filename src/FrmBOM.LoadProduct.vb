@@ -418,9 +418,9 @@ Partial Public Class FrmBOM
         ' Toolbar tool 0 is disabled first and turned back on only when a record was found.
         TBarMgr.Tools(0).SharedProps.Enabled = False
         If Found = True Then
-            ' PAddr is called with the customer code before dtCusAddr is searched.
+            ' PAddr is called with the customer code before dtAddr is searched.
             PAddr(GBoxHPP)
-            ' An address is picked only when dtCusAddr has more than one row. Otherwise CboAddr
+            ' An address is picked only when dtAddr has more than one row. Otherwise CboAddr
             ' keeps the blank set earlier. Rows are sorted by SeqNo and the first one's column 1
             ' is shown.
             If dtAddr.Rows.Count > 1 Then

@@ -44,9 +44,9 @@ Partial Public Class FrmBOM
         End If
 
         ' KeyUp fires for every key, including arrows and Tab, but the tool changes only while the
-        ' trimmed text differs from the baseline. When EditEnablesDelete is True, only users whose
-        ' Admind matches get the tool enabled. When it is False, only users whose AdmindEdit
-        ' matches get it disabled. Everyone else keeps the current state.
+        ' trimmed text differs from the baseline. When EditEnablesDelete is True, only users with
+        ' RightsVar.Kdel get the tool enabled. When it is False, only users with RightsVar.Kedit
+        ' get it disabled. Everyone else keeps the current state.
         If TboxPUPotong.Text.Trim <> XPUPotong Then
             If EditEnablesDelete = True Then
                 If RightsVar.Kdel Then

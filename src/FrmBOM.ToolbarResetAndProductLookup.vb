@@ -229,8 +229,8 @@ Partial Public Class FrmBOM
                 TBoxProduk.Text = FBrw(AccProduk, TBoxProduk.Text)
 
             Case Else
-                ' Any other key enables delete, but only when SecDel is set and AccDel equals
-                ' A_H_All.
+                ' Any other key enables delete, but only when SecDel is set and RightsVar.Kdel
+                ' is True.
                 If SecDel = True Then
                     If RightsVar.Kdel Then
                         TBarMgr.Tools(DelAct).SharedProps.Enabled = True
