@@ -18,7 +18,7 @@ Partial Public Class FrmCO
 
     Private Sub FrmCO_ActivatedRights(sender As Object, e As EventArgs) Handles Me.Activated
         ' Rights are re-applied on every focus gain, not once at load, so switching back to this
-        ' form picks up the current main-menu state.
+        ' form picks up the group's current rights.
         cUser.F_frmrights(Ps_Group, Me.Name)
 
         ' This reads RightsVar.Kview after the F_frmrights call, so Print copies whatever
