@@ -831,8 +831,17 @@ Partial Public Class FrmBOM
                     sSql = ""
                     ' Every ticked row is added to a single multi-row VALUES list. Example:
                     ' two ticked rows give "Insert Into Data_LB2 Values (...),(...);". Inserts
-                    ' use the code in TBoxProduk, while deletes match OldProduk.
+                    ' use the code in TBoxProduk, while deletes match OldProduk. A ticked row
+                    ' first deletes the row saved under the TBoxProduk code for its material, so
+                    ' saving again adds no second row.
                     If R.Cells(1).Value = True Then
+                        Dim cmdHapus As New MySqlCommand("Delete From Data_LB2 Where Kode_Comp = @comp And Kode_Cabang = @cab And Kode_Cust = @cust And Kode_Produk = @prod And Kode_Bahan = @bahan", cn)
+                        cmdHapus.Parameters.AddWithValue("@comp", Ps_comID)
+                        cmdHapus.Parameters.AddWithValue("@cab", KodeCabang)
+                        cmdHapus.Parameters.AddWithValue("@cust", KodeCust0)
+                        cmdHapus.Parameters.AddWithValue("@prod", TBoxProduk.Text)
+                        cmdHapus.Parameters.AddWithValue("@bahan", R.Cells(0).Text)
+                        cmdHapus.ExecuteNonQuery()
                         If pes1 = "" Then
                             pes1 = "('" & Ps_comID & "','" & KodeCabang & "','" & KodeCust0 & "','" & EscSql(TBoxProduk.Text) & "','" & EscSql(R.Cells(0).Text) & "'," & R.Cells(2).Value & ")"
                         Else

@@ -424,6 +424,28 @@ Public Class SpkBomTests
     End Sub
 
     <Fact>
+    Public Sub BomSavedTwiceKeepsOneRowPerTickedMaterial()
+        Sql("DELETE FROM product WHERE ProdCode='BP-3'")
+        Sql("DELETE FROM `offset` WHERE ProdCode='BP-3'")
+        Sql("DELETE FROM Data_LB1 WHERE Kode_Produk='BP-3'")
+        Sql("DELETE FROM Data_LB2 WHERE Kode_Produk='BP-3'")
+        Sql("INSERT INTO product (ProdCode, ProdName, Tgl) VALUES ('BP-3', 'Dus Teh', '2024-02-03')")
+        Sql("INSERT INTO `offset` (ProdCode, PaBoxHead, SeqNo) VALUES ('BP-3', 'Tinta', 1), ('BP-3', 'Plat', 1)")
+        Sql("INSERT INTO Data_LB1 (Kode_Comp, Kode_Cabang, Kode_Cust, Kode_Produk, No_MC) VALUES (@p0, @p1, '0', 'BP-3', 'lama')", Ps_comID, KodeCabang)
+        Run(Sub()
+                Dim frm = OpenMdiChild(Of FrmBOM)(main)
+                For n = 1 To 2
+                    frm.TBoxProduk.Text = "BP-3"
+                    RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
+                    ClickToolbarTool(frm, "BtnSave")
+                Next
+                Assert.True(AnyMessageContains("BP-3 Telah Terupdate...!"))
+                frm.Close()
+            End Sub)
+        Assert.Equal("Plat,Tinta", Sql("SELECT GROUP_CONCAT(Kode_Bahan ORDER BY Kode_Bahan) FROM Data_LB2 WHERE Kode_Produk='BP-3'"))
+    End Sub
+
+    <Fact>
     Public Sub BomKeyInAnEmptyAddressRaisesNoError()
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmBOM)(main)
