@@ -79,8 +79,8 @@ Partial Public Class FrmCust
             Else
                 If Aktif = False Then
                     qry = "INSERT INTO `MCustomer` (`Cust` ,`Custname` ,`Alamat` ,`Kota` ,`Kodepos` ,`Telp` ,`Fax` ,`Web` ,`Email` ,`Contactperson` ,`Nohp` ,`Nippnpwp`, `Persen`, `Flag_Point`,`Sales`, `Tgl_gabung`, `Ket`, DTOP, `User_ID`, `Created` ,`Last_Updated_By` ,`Last_Updated`, `Kdtoko`) "
-                    qry = qry + "VALUES (@user,now(),@tgl,@toko,@kode,@nama,@alamat,@kota,@pos,@tlp"
-                    qry = qry + ",@fax,@web,@email,@person,@hp,@npwp,@sales,@gabung," + CStr(NUDTOP.Value) + "," + CStr(top) + ")"
+                    qry = qry + "VALUES (@kode,@nama,@alamat,@kota,@pos,@tlp,@fax,@web,@email,@person,@hp,@npwp,NULL,NULL"
+                    qry = qry + ",@sales,@gabung,NULL," + CStr(NUDTOP.Value) + ",@user,now(),@user,@tgl,@toko)"
                 Else
                     ' Each block below appends a "column = @param" fragment only when the
                     ' field differs from its stored old value. The first fragment gets no
