@@ -9,8 +9,8 @@ Partial Public Class FrmCust
     Dim cmd As MySqlCommand
 
     ''' <summary>
-    ''' Saves the address grid for the active customer. Passing "EDIT" only re-points address rows
-    ''' to the code in TBoxKode; any other value inserts or updates rows from GridAddr.
+    ''' Saves the address grid for the active customer. Passing "EDIT" only re-points that customer's
+    ''' address rows to the code in TBoxKode; any other value inserts or updates rows from GridAddr.
     ''' </summary>
     Public Sub PsaveAddr(ByVal strstat As String)
         Me.Cursor = Cursors.WaitCursor
@@ -29,8 +29,10 @@ Partial Public Class FrmCust
         Try
             cnn.Open()
             If strstat = "EDIT" Then
-                strinsertaddr = "Update appia_cust_addr set CustKode='" & MySqlHelper.EscapeString(TBoxKode.Text) & "' where CustPrsh=" & Ps_comID & ";"
+                strinsertaddr = "Update appia_cust_addr set CustKode=@kode where CustPrsh=" & Ps_comID & " and CustKode=@custcode;"
                 cmd = New MySqlCommand(strinsertaddr, cnn)
+                cmd.Parameters.AddWithValue("@kode", TBoxKode.Text)
+                cmd.Parameters.AddWithValue("@custcode", custcode)
                 cmd.ExecuteNonQuery()
             Else
                 For Each rowdet In GridAddr.Rows

@@ -365,6 +365,26 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub CustAddressEditRepointsOnlyTheChosenCustomersAddresses()
+        Assert.True(Login())
+        Sql("DELETE FROM appia_cust_addr WHERE CustKode LIKE 'TCA%'")
+        Sql("INSERT INTO appia_cust_addr (CustKode, CustPrsh, CustAddrType, CustAddress1) VALUES ('TCA1', 1, 1, 'Jl. Satu'), ('TCA2', 1, 1, 'Jl. Dua')")
+        Run(Sub()
+                Dim frm As New FrmCust
+                frm.Show()
+                Dim r As DataRow = frm.DTCus.NewRow
+                r("Kode") = "TCA1"
+                frm.DTCus.Rows.Add(r)
+                frm.GrdCus.Rows(0).Activate()
+                frm.TBoxKode.Text = "TCA9"
+                frm.PsaveAddr("EDIT")
+                frm.Close()
+            End Sub)
+        Assert.Equal("TCA9", Sql("SELECT CustKode FROM appia_cust_addr WHERE CustAddress1 = 'Jl. Satu'"))
+        Assert.Equal("TCA2", Sql("SELECT CustKode FROM appia_cust_addr WHERE CustAddress1 = 'Jl. Dua'"))
+    End Sub
+
+    <Fact>
     Public Sub CustPrintPreviewShowsTodaysRepairOrders()
         Assert.True(Login())
         Sql("DELETE FROM tr_order_repair WHERE noso LIKE 'TSO%'")
