@@ -334,9 +334,10 @@ Public Class FrmFakturPrint
                     ItGuTot = IIf(IsDBNull(myData2("nm_panjang")) = True, 0, myData2("nm_panjang"))
 
                     ' The upper bound is fixed when the For starts, so rows added inside do not
-                    ' extend this pass. Each detail row read adds one row for every row in
-                    ' DSJual1.Tables(0).
+                    ' extend this pass. Each detail row read adds one row, for the invoice row in
+                    ' DSJual1.Tables(0) whose number is the line's own.
                     For i As Integer = 0 To DSJual1.Tables(0).Rows.Count - 1
+                        If DSJual1.Tables(0).Rows(i).Item("nomor_inden").ToString.Trim <> myData2("tx_data").ToString.Trim Then Continue For
 
                         Dim dr1 As DataRow = Me.DSJual1.Tables("Tbl_Print1").NewRow
                         dr1("ckd_nota") = intrec
