@@ -43,20 +43,20 @@ Partial Public Class FrmCO
         End If
         If CBoSales.Text.Trim = "" Then
             Me.ErrProv.SetError(CBoSales, "Belum isi NAMA SALES")
-            berhasil = 0
+            berhasil = 1
         End If
         If CboCus.Text.Trim = "" Then
             Me.ErrProv.SetError(CboCus, "Belum isi NAMA CUSTOMER")
-            berhasil = 0
+            berhasil = 1
         End If
         If CEdtBayar.Value = 0 Then
             Me.ErrProv.SetError(CEdtBayar, "Belum isi JUMLAH PENGAJUAN")
-            berhasil = 0
+            berhasil = 1
         End If
         ' This compares strings, not numbers, so "9" sorts after "10".
         If Not Baru And Trim(TBoxNo.Text) > Trim(KodeAkhirCo) Then
             Me.ErrProv.SetError(DtpTgl, "Hanya bisa mengupdate data Tanggal paling rendah yang paling akhir bisa diupdate")
-            berhasil = 0
+            berhasil = 1
         End If
         ' The product code is looked up only when cell 10 holds a value.
         If GrdCO.Rows(intbaris).Cells(10).Value <> "" Then
