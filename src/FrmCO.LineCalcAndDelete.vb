@@ -102,13 +102,13 @@ Partial Public Class FrmCO
             Conn = ObjKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 Conn.Open()
-                Cek = True
                 ' Both deletes run in one command against the period's table pair. No and Baris
                 ' pick the line.
                 SqlKonT = "DELETE FROM `KMBGNCO" & Periode_ & "` WHERE No = " & NOMER & " and Baris = " & BARIS & ";"
                 SqlKonT = SqlKonT & "DELETE FROM `GRDCO" & Periode_ & "` WHERE No = " & NOMER & " and Baris = " & BARIS & ";"
                 CmdTeksT = New MySqlCommand(SqlKonT, Conn)
                 Dim existComm As Integer = CmdTeksT.ExecuteNonQuery
+                Cek = True
             Catch ex As Exception
                 MessageBox.Show("Proses penyimpanan gagal." & ex.Message)
             End Try
