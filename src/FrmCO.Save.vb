@@ -193,7 +193,7 @@ Partial Public Class FrmCO
                 Else
                     cscom = ""
                     If vCekOtoGenerate = True Then
-                        cscom = "insert into t_sales (user_p,tgl_update,Kode_Cab,no_sales,tgl_penj,alamat_kirim,no_order,id_customer,id_sales,nm_sales,keterangan,"
+                        cscom = "insert into t_sales (user_p,tgl_update,Kode_Cab,no_sales,tgl_penj,alamat_kirim,no_order,id_customer,id_sales,nm_sales,keterangan,tgl_kirim,top,jenis,lama,dp,Disc_B,Disc_C,total,jatuh_tempo) values "
                         cscom &= "('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & VTgl & "','" & MySqlHelper.EscapeString(TBoxPO.Text) & "'," & NoInsert & ",'" & MySqlHelper.EscapeString(VKdCus) & "','" & VKdSales & "','" & MySqlHelper.EscapeString(VNmSales) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & VTglDel & "','" & VJT & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "','" & VJml & "','" & xVDP & "','" & VDisc1 & "','" & VDisc2 & "'," & Vbayar & ",'" & VDtpJT & "')"
                         If NoInsert > 0 Then
                             ' Moves t_order rows from the temporary number NoInsert to the
