@@ -58,7 +58,7 @@ Partial Public Class FrmKeluar
             If CBoJenis.Text.ToLower = "spro" Then
                 StrSql = "SELECT jual.trno,jualdt.vno, " & _
                     "date_format(jual.tgl, '%d %M %Y') AS tgl,jual.sup,jualdt.kobar," & _
-                    "jualdt.barang, jualdt.banyak,jualdt.unit,jualdt.keket,jualdt.kepel FROM " & _
+                    "jualdt.barang, jualdt.banyak,jualdt.unit,jualdt.keket,jualdt.kepel,jualdt.faktor,jualdt.unitasli FROM " & _
                     "jualdt LEFT JOIN jual ON jualdt.trno=jual.trno where kao=@trno and jual.app=@app"
             End If
 
@@ -66,7 +66,7 @@ Partial Public Class FrmKeluar
                 StrSql = "SELECT beli.trno, belidt.vno, " & _
                     "date_format(beli.tgl, '%d %M %Y') AS tgl, beli.prs AS sup, " & _
                     "belidt.kobar, belidt.barang, belidt.banyak, belidt.unit, " & _
-                    "belidt.keket,belidt.kepel FROM " & _
+                    "belidt.keket,belidt.kepel,belidt.faktor,belidt.unitasli FROM " & _
                     "belidt LEFT JOIN beli ON belidt.trno=beli.trno where kao=@trno and beli.app=@app"
             End If
 

@@ -391,6 +391,36 @@ Public Class ProductionTests
     End Sub
 
     <Fact>
+    Public Sub GoodsOutOrderNumberF4LoadsTheOrderLinesWithTheirFactorAndBaseUnit()
+        Sql("DELETE FROM jualdt WHERE kao='KAO20'")
+        Sql("DELETE FROM jual WHERE trno='JT20'")
+        Sql("INSERT INTO jual (trno, tgl, sup, app) VALUES ('JT20', '2024-07-03', 'S20', '1')")
+        Sql("INSERT INTO jualdt (trno, vno, kobar, barang, banyak, unit, keket, kepel, faktor, unitasli, kao) VALUES " &
+            "('JT20', 'V20', 'BR20', 'Kain', 3, 'DUS', 'uji', 'PO20', 12, 'PCS', 'KAO20')")
+        Try
+            Run(Sub()
+                    Dim frm = OpenMdiChild(Of FrmKeluar)(main)
+                    Dim opened = Messages.Count
+                    frm.CBoJenis.Text = "spro"
+                    frm.TBoxNo1.Text = "KAO20"
+                    RaiseKeyUp(frm.TBoxNo1, Keys.F4)
+                    Assert.Empty(Messages.Skip(opened))
+                    Assert.Equal(1, frm.DTKeluar.Rows.Count)
+                    Dim r = frm.DTKeluar.Rows(0)
+                    Assert.Equal("BR20", CStr(r("kdbarang")))
+                    Assert.Equal("DUS", CStr(r("unit")))
+                    Assert.Equal(12D, CDec(r("faktor")))
+                    Assert.Equal("PCS", CStr(r("unitasli")))
+                    Assert.Equal("V20", frm.TBoxPO.Text)
+                    frm.Close()
+                End Sub)
+        Finally
+            Sql("DELETE FROM jualdt WHERE kao='KAO20'")
+            Sql("DELETE FROM jual WHERE trno='JT20'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GoodsOutLineRecomputesItsBaseQuantityWhenTheTypedCellIsLeft()
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmKeluar)(main)
