@@ -120,7 +120,7 @@ Public Class FrmLapOutSPembelianPrint
             FcT = CGlobalTrans.F_formcode("FrmLapOutSPembelianPrint")
             If Kd_Sup.Trim = "" Then
                 Sqlstr = "SELECT rincpenerimaanbrg.KD_Brg,barang.Nm_Brg,rincpenerimaanbrg.TGL_SBeli,rincpenerimaanbrg.NoNota_S,rincpenerimaanbrg.Kd_Pnrm,rincpenerimaanbrg.QTY,rincpenerimaanbrg.Hrg_Beli, " _
-               & "rincpenerimaanbrg.Diskon,rincpenerimaanbrg.QTY*rincpenerimaanbrg.Hrg_Beli AS Total,suplier.Nm_Sup,unit.Nm_Unit," _
+               & "rincpenerimaanbrg.Diskon,rincpenerimaanbrg.QTY*rincpenerimaanbrg.Hrg_Beli AS Total,suplier.KD_Sup,suplier.Nm_Sup,unit.Nm_Unit," _
                & " SUM(t_stok_bayar.Bayar) AS Bayar,SUM(restur_beli.Restur) AS Restur "
                 ' Payments and returns are summed per note, item and delivery inside their own
                 ' subqueries before joining. Joining the raw rows instead would multiply them: two
@@ -150,7 +150,7 @@ Public Class FrmLapOutSPembelianPrint
                 Sqlstr = Sqlstr & "GROUP BY rincpenerimaanbrg.NoNota_S,rincpenerimaanbrg.KD_Brg"
             Else
                 Sqlstr = "SELECT rincpenerimaanbrg.KD_Brg,barang.Nm_Brg,rincpenerimaanbrg.TGL_SBeli,rincpenerimaanbrg.NoNota_S,rincpenerimaanbrg.Kd_Pnrm,rincpenerimaanbrg.QTY,rincpenerimaanbrg.Hrg_Beli, " _
-               & "rincpenerimaanbrg.Diskon,rincpenerimaanbrg.QTY*rincpenerimaanbrg.Hrg_Beli AS Total,suplier.Nm_Sup,unit.Nm_Unit," _
+               & "rincpenerimaanbrg.Diskon,rincpenerimaanbrg.QTY*rincpenerimaanbrg.Hrg_Beli AS Total,suplier.KD_Sup,suplier.Nm_Sup,unit.Nm_Unit," _
                & " SUM(t_stok_bayar.Bayar) AS Bayar,SUM(restur_beli.Restur) AS Restur "
                 Sqlstr = Sqlstr & "FROM rincpenerimaanbrg " _
                & "INNER JOIN penerimaanbrg ON rincpenerimaanbrg.KD_SJ = penerimaanbrg.Kd_Pnrm " _
@@ -203,6 +203,7 @@ Public Class FrmLapOutSPembelianPrint
                 ' DBNull rather than 0.
                 r("BAYAR") = Sqldr("Bayar")
                 r("Restur") = IIf(IsDBNull(Sqldr("Restur")), 0, Sqldr("Restur"))
+                r("SupCode") = IIf(IsDBNull(Sqldr("KD_Sup")), "", Sqldr("KD_Sup"))
                 ' For rows whose Kd_Pnrm is "VOID", the total is divided by 1.1, so 110000 becomes
                 ' 100000. Both date branches apply the same division.
                 If CStr(IIf(IsDBNull(Sqldr("Kd_Pnrm")), 0, Sqldr("Kd_Pnrm"))) = "VOID" Then

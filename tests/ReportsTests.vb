@@ -143,6 +143,9 @@ Public Class ReportsTests
                 Assert.Equal(900D, CDec(r("HPP")))
                 Assert.Equal(3000D, CDec(r("TOTAL")))
                 Assert.Equal(500D, CDec(r("BAYAR")))
+                ' The supplier's code is read with the line, and its name found by it.
+                Assert.Equal("T6S1", Convert.ToString(r("SupCode")))
+                Assert.Equal("Sup Enam", Convert.ToString(r("NAMA")))
                 Assert.IsType(Of RptFrmLapOutSPembelianPrint)(f.CRptV.ReportSource)
             End Sub)
     End Sub
