@@ -217,16 +217,6 @@ Public Class FrmLapOutStandingProduksiPrint
             End While
             Dr0.Close()
             If Ds.Tables("DtLapFrmProduksi").Rows.Count > 0 Then
-                ' Select returns an array, so deleting rows while looping does not disturb the
-                ' iteration.
-                Dim Urut() As DataRow = Ds.Tables("DtLapFrmProduksi").Select("", "Keterangan")
-                For Each Baris As DataRow In Urut
-                    ' Acukarex is still 0 for every row at this point, so this removes rows whose
-                    ' KetGrade is zero, negative or null.
-                    If Baris("Bng") <= Baris("Acukarex") Then
-                        Baris.Delete()
-                    End If
-                Next
                 '$---------Celup--------
                 Strsql = "SELECT Ur,UrFrm,Jumlah FROM TBlapProduksi"
                 ' UNION ALL keeps duplicate rows, so every SK celup row and every SJ row adds its
@@ -240,7 +230,6 @@ Public Class FrmLapOutStandingProduksiPrint
                 Formcode = BSatuan.F_formcode(colFrmCelup)
                 While Dr0.Read
                     Urt = IIf(IsDBNull(Dr0("Ur")), 999, Dr0("Ur"))
-                    ' Select skips deleted rows, so forms removed above take no celup data.
                     Dim Cari As DataRow() = Ds.Tables("DtLapFrmProduksi").Select(" Urur=" & Urt, "Keterangan")
                     For Each FCDyeingF As DataRow In Cari
                         If FCDyeingF("Enzym").ToString.Trim = "" Then
@@ -255,6 +244,16 @@ Public Class FrmLapOutStandingProduksiPrint
                     Next
                 End While
                 Dr0.Close()
+                ' Select returns an array, so deleting rows while looping does not disturb the
+                ' iteration.
+                Dim Urut() As DataRow = Ds.Tables("DtLapFrmProduksi").Select("", "Keterangan")
+                For Each Baris As DataRow In Urut
+                    ' Acukarex now holds the summed celup and SJ amounts, so this removes forms
+                    ' they cover, and rows whose KetGrade is zero, negative or null.
+                    If Baris("Bng") <= Baris("Acukarex") Then
+                        Baris.Delete()
+                    End If
+                Next
             End If
         Catch ex As Exception
             MessageBox.Show("" & ex.Message)

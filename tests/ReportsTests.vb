@@ -483,6 +483,17 @@ Public Class ReportsTests
                 Assert.Equal(4D, CDec(r(10)))
                 Assert.Equal("PER BULAN : " & #3/31/2024#.ToString("dd/MMMM/yyyy"), ReportDocumentOf(f.CRptV).ParameterValues("JdlLap2"))
             End Sub)
+        ' Delivered 6 of the grade's 10: the form stays outstanding; 4 more cover it, and it leaves the report.
+        Sql("INSERT INTO tblapproduksi (Transaksi, Ur, UrFrm, Tglpro, Jumlah) VALUES ('SJ', 96, 'J1', '20240310', 6)")
+        Run(Sub()
+                f.BtnPreview.PerformClick()
+                Assert.Equal(6D, CDec(Baris(f.CRptV, "DtLapFrmProduksi", "Urur", "96").Single()("Acukarex")))
+            End Sub)
+        Sql("INSERT INTO tblapproduksi (Transaksi, Ur, UrFrm, Tglpro, Jumlah) VALUES ('SJ', 96, 'J2', '20240320', 4)")
+        Run(Sub()
+                f.BtnPreview.PerformClick()
+                Assert.Empty(ReportTable(f.CRptV, "DtLapFrmProduksi").Rows.Cast(Of DataRow).Where(Function(r) r.RowState <> DataRowState.Deleted AndAlso CStr(r("Urur")) = "96"))
+            End Sub)
     End Sub
 
     <Fact>
