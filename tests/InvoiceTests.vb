@@ -483,10 +483,20 @@ Public Class InvoiceTests
         Sql("DELETE FROM ms_customer WHERE kd_customer = 'C1'")
         Sql("DELETE FROM ms_karyawan WHERE kd_karyawan = 'K1'")
         Sql("DELETE FROM ms_jasa_kirim WHERE kd_jsk = 'J1'")
+        Sql("DELETE FROM ms_barang WHERE kd_brg IN ('L1', 'L2')")
+        Sql("DELETE FROM ms_merek WHERE kd_merek = 'M1'")
+        Sql("DELETE FROM ms_jenis WHERE kd_jenis = 'N1'")
+        Sql("DELETE FROM ms_tipe WHERE kd_tipe IN ('T1', 'T2')")
+        Sql("DELETE FROM ms_panjang WHERE kd_panjang = 'P1'")
         Sql("INSERT INTO ms_customer VALUES ('C1', 'PT Satu', 'Jl A')")
         Sql("INSERT INTO ms_karyawan VALUES ('K1', 'Budi')")
         Sql("INSERT INTO ms_jasa_kirim VALUES ('J1', 'JNE', 'Darat')")
-        Sql("INSERT INTO tx_jual (tx_data, tx_tanggal, nu_hari, nu_jmh, kd_cs, kd_ks, kd_jsk, kd_brg) VALUES ('00001', '2024-01-05', 1250, 1000, 'C1', 'K1', 'J1', 'B1'), ('00002', '2024-01-06', 500, 2000, 'C1', 'K1', 'J1', 'B1')")
+        Sql("INSERT INTO ms_merek VALUES ('M1')")
+        Sql("INSERT INTO ms_jenis VALUES ('N1')")
+        Sql("INSERT INTO ms_tipe VALUES ('T1', 'Kaos'), ('T2', 'Topi')")
+        Sql("INSERT INTO ms_panjang VALUES ('P1', '10')")
+        Sql("INSERT INTO ms_barang VALUES ('L1', 'M1', 'N1', 'T1', 'P1'), ('L2', 'M1', 'N1', 'T2', 'P1')")
+        Sql("INSERT INTO tx_jual (tx_data, tx_tanggal, nu_hari, nu_jmh, kd_cs, kd_ks, kd_jsk, kd_brg) VALUES ('00001', '2024-01-05', 1250, 1000, 'C1', 'K1', 'J1', 'L1'), ('00002', '2024-01-06', 500, 2000, 'C1', 'K1', 'J1', 'L2')")
         Dim errNo As String = ""
         Dim tbl As DataTable = Nothing
         Run(Sub()
@@ -506,45 +516,6 @@ Public Class InvoiceTests
                 main.Close()
             End Sub)
         Assert.Equal("Nomor Tidak Terdaftar!", errNo)
-        Assert.Equal(2, tbl.Rows.Count)
-        Assert.Equal("PT Satu", tbl.Rows(0)("ckp"))
-        Assert.Equal("Satu Ribu Dua Ratus Lima Puluh Rupiah/01/1250", tbl.Rows(0)("keterangan"))
-        Assert.Equal("Lima Ratus Rupiah", tbl.Rows(1)("singkatan"))
-    End Sub
-
-    <Fact>
-    Public Sub InvoicePrintGivesEachInvoiceItsOwnLines()
-        Assert.True(Login())
-        Sql("DELETE FROM tx_jual")
-        Sql("DELETE FROM ms_customer WHERE kd_customer = 'C1'")
-        Sql("DELETE FROM ms_karyawan WHERE kd_karyawan = 'K1'")
-        Sql("DELETE FROM ms_jasa_kirim WHERE kd_jsk = 'J1'")
-        Sql("DELETE FROM ms_barang WHERE kd_brg IN ('L1', 'L2')")
-        Sql("DELETE FROM ms_merek WHERE kd_merek = 'M1'")
-        Sql("DELETE FROM ms_jenis WHERE kd_jenis = 'N1'")
-        Sql("DELETE FROM ms_tipe WHERE kd_tipe IN ('T1', 'T2')")
-        Sql("DELETE FROM ms_panjang WHERE kd_panjang = 'P1'")
-        Sql("INSERT INTO ms_customer VALUES ('C1', 'PT Satu', 'Jl A')")
-        Sql("INSERT INTO ms_karyawan VALUES ('K1', 'Budi')")
-        Sql("INSERT INTO ms_jasa_kirim VALUES ('J1', 'JNE', 'Darat')")
-        Sql("INSERT INTO ms_merek VALUES ('M1')")
-        Sql("INSERT INTO ms_jenis VALUES ('N1')")
-        Sql("INSERT INTO ms_tipe VALUES ('T1', 'Kaos'), ('T2', 'Topi')")
-        Sql("INSERT INTO ms_panjang VALUES ('P1', '10')")
-        Sql("INSERT INTO ms_barang VALUES ('L1', 'M1', 'N1', 'T1', 'P1'), ('L2', 'M1', 'N1', 'T2', 'P1')")
-        Sql("INSERT INTO tx_jual (tx_data, tx_tanggal, nu_hari, nu_jmh, kd_cs, kd_ks, kd_jsk, kd_brg) VALUES ('00001', '2024-01-05', 1250, 1000, 'C1', 'K1', 'J1', 'L1'), ('00002', '2024-01-06', 500, 2000, 'C1', 'K1', 'J1', 'L2')")
-        Dim tbl As DataTable = Nothing
-        Run(Sub()
-                Dim main As New FrmMain
-                main.Show()
-                Dim frm = OpenMdiChild(Of FrmFakturPrint)(main)
-                frm.TBoxNo1.Text = "00001"
-                frm.TBoxNo2.Text = "00002"
-                frm.BtnPreview.PerformClick()
-                tbl = ReportTable(frm.CRptV, "Tbl_Print1")
-                frm.Close()
-                main.Close()
-            End Sub)
         ' Two invoice rows, then one line each: the line carries its own invoice's nu_hari (jml_inden).
         Dim lines = tbl.Rows.Cast(Of DataRow).Where(Function(r) Not IsDBNull(r("kd_lep"))).ToList
         Assert.Equal(4, tbl.Rows.Count)
@@ -553,6 +524,9 @@ Public Class InvoiceTests
         Assert.Equal(1250L, CLng(lines(0)("jml_inden")))
         Assert.Equal("Topi", lines(1)("kd_lep"))
         Assert.Equal(500L, CLng(lines(1)("jml_inden")))
+        Assert.Equal("PT Satu", tbl.Rows(0)("ckp"))
+        Assert.Equal("Satu Ribu Dua Ratus Lima Puluh Rupiah/01/1250", tbl.Rows(0)("keterangan"))
+        Assert.Equal("Lima Ratus Rupiah", tbl.Rows(1)("singkatan"))
     End Sub
 
     <Fact>
