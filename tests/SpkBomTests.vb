@@ -415,34 +415,16 @@ Public Class SpkBomTests
                 ClickToolbarTool(frm, "BtnSave")
                 Assert.True(AnyMessageContains("BP-2 Telah Terupdate...!"))
                 Assert.Equal("", frm.TBoxProduk.Text)
+                ' Saved again as loaded: the ticked row is not added a second time.
+                frm.TBoxProduk.Text = "BP-2"
+                RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
+                ClickToolbarTool(frm, "BtnSave")
             End Sub)
         Assert.Equal("MC-77", Sql("SELECT No_MC FROM Data_LB1 WHERE Kode_Produk='BP-2'"))
         Assert.Equal(1, CInt(Sql("SELECT Chk_2 FROM Data_LB1 WHERE Kode_Produk='BP-2'")))
         Assert.Equal("glossy", Sql("SELECT PP FROM Data_LB1 WHERE Kode_Produk='BP-2'"))
-        ' The ticked offset row is added, the unticked one deleted.
+        ' The ticked offset row is added once, the unticked one deleted.
         Assert.Equal("Tinta", Sql("SELECT GROUP_CONCAT(Kode_Bahan) FROM Data_LB2 WHERE Kode_Produk='BP-2'"))
-    End Sub
-
-    <Fact>
-    Public Sub BomSavedTwiceKeepsOneRowPerTickedMaterial()
-        Sql("DELETE FROM product WHERE ProdCode='BP-3'")
-        Sql("DELETE FROM `offset` WHERE ProdCode='BP-3'")
-        Sql("DELETE FROM Data_LB1 WHERE Kode_Produk='BP-3'")
-        Sql("DELETE FROM Data_LB2 WHERE Kode_Produk='BP-3'")
-        Sql("INSERT INTO product (ProdCode, ProdName, Tgl) VALUES ('BP-3', 'Dus Teh', '2024-02-03')")
-        Sql("INSERT INTO `offset` (ProdCode, PaBoxHead, SeqNo) VALUES ('BP-3', 'Tinta', 1), ('BP-3', 'Plat', 1)")
-        Sql("INSERT INTO Data_LB1 (Kode_Comp, Kode_Cabang, Kode_Cust, Kode_Produk, No_MC) VALUES (@p0, @p1, '0', 'BP-3', 'lama')", Ps_comID, KodeCabang)
-        Run(Sub()
-                Dim frm = OpenMdiChild(Of FrmBOM)(main)
-                For n = 1 To 2
-                    frm.TBoxProduk.Text = "BP-3"
-                    RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
-                    ClickToolbarTool(frm, "BtnSave")
-                Next
-                Assert.True(AnyMessageContains("BP-3 Telah Terupdate...!"))
-                frm.Close()
-            End Sub)
-        Assert.Equal("Plat,Tinta", Sql("SELECT GROUP_CONCAT(Kode_Bahan ORDER BY Kode_Bahan) FROM Data_LB2 WHERE Kode_Produk='BP-3'"))
     End Sub
 
     <Fact>
