@@ -63,11 +63,11 @@ Partial Public Class FrmMsk
                             WeltevikCmd.Parameters.AddWithValue("@kode", Convert.ToString(GridMasuk.ActiveRow.Cells("Barang").Value))
                             WeltevikCmd.Parameters.AddWithValue("@nomor1", Integer.Parse(TBoxNo1.Text).ToString())
                         End If
-                        NoAmbil = True
 
                         WeltevikCmd.CommandText = sqlQuery
                         WeltevikCmd.Connection = Koneksi
                         WeltevikCmd.ExecuteNonQuery()
+                        NoAmbil = True
                     Catch ex As Exception
                         Dim result As DialogResult = (MessageBox.Show("Maaf..!!" & ex.Message))
                     End Try
@@ -76,6 +76,10 @@ Partial Public Class FrmMsk
                     If NoAmbil = True Then ''----D/ Masuk
                         ' A negative quantity reverses the stock added when the line was entered.
                         WeltevikTraClass.StokUpd(SvrDB_, LokNo, GridMasuk.ActiveRow.Cells("Barang").Text, GridMasuk.ActiveRow.Cells("Item").Text, GridMasuk.ActiveRow.Cells("Satuan").Text, CDec(GridMasuk.ActiveRow.Cells("Berat").Value), CDec(-GridMasuk.ActiveRow.Cells("Jumlah").Value))
+                    Else
+                        ' The delete failed, so the row stays in the grid.
+                        e.Cancel = True
+                        Exit Sub
                     End If
                     Dim Hapus As DialogResult = MessageBox.Show("Data Entry " & GridMasuk.ActiveRow.Cells("Nama").Text & MsgJntHps, MsgBoxBox)
                     ' Leaving without e.Cancel lets the grid remove the row.
