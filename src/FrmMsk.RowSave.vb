@@ -253,6 +253,7 @@ Partial Public Class FrmMsk
                 GridMasuk.Rows(intbaris).Cells(13).Value = 1
                 GridMasuk.Rows(intbaris).Cells(3).Value = 0
                 GridMasuk.Rows(intbaris).Cells(4).Value = GridMasuk.Rows(intbaris).Cells(3).Text
+                GridMasuk.Rows(intbaris).Cells(6).Value = 0
                 GridMasuk.Rows(intbaris).Cells(7).Value = GridMasuk.Rows(intbaris).Cells(6).Text
                 ' Cells 14 to 18 store the state just saved, which the next save of this row diffs
                 ' against and reverses. They come after the return step so that cell 18 takes the
