@@ -43,7 +43,7 @@ suppliername
 " & SvrDB_ & ".d_productbuy AS PRO
 WHERE
 pricetype = '4' AND PRO.supplieridnumber=@strsup
-AND PRO.bayar = pro.total and 
+AND PRO.bayar < pro.total and 
                                         (pro.paymentselain <=0
                                          and pro.paymentcek<=0 and pro.paymentdp<=0)  
 ORDER BY tdate"
