@@ -77,7 +77,7 @@ Partial Public Class FrmPerlunasanPO
                     Next
 
                     If supcd.Trim <> "" Then
-                        If FTampil1(CboSup.ActiveRow.Cells("Sup_CD").Text) = False Then
+                        If FTampil1(supcd) = False Then
                             Pclear()
                             CboSup.Focus()
                             Exit Sub
