@@ -144,10 +144,10 @@ Partial Public Class FrmProduk
                     End If
 
                     If query.Trim <> "" Then
-                        query = "UPDATE tbproduk_price SET " & query & " WHERE `no_produk`= @no_produk and `stuan` = @stuan"
+                        query = "UPDATE tbproduk_price SET " & query & " WHERE `no_produk`= @no_produk and `stuan` = @awal_stuan"
                         If TBoxPStdu.Text <> Satuan_1 Then
-                            ' This second statement matches on the original unit, so it renames
-                            ' the unit of the row still stored under that unit.
+                            ' The first statement already matches on the original unit and renames
+                            ' it, so this second one finds no row left under that unit.
                             query = query & ";UPDATE tbproduk_price SET `stuan` = @stuan WHERE `no_produk`= @no_produk and `stuan` = @awal_stuan"
                         End If
                     End If

@@ -441,7 +441,8 @@ Public Class MastersTests
     <Fact>
     Public Sub ProdukSaveInsertsNewProductsUpdatesALoadedOneAndMarksAnEmptyName()
         Assert.True(Login())
-        Sql("DELETE FROM tbproduk_price WHERE no_produk LIKE 'T33%'")
+        Sql("DELETE FROM tbproduk_price WHERE no_produk LIKE 'T33%';" &
+            "INSERT INTO tbproduk_price (no_produk, nama, kategori, stuan, PPN) VALUES ('T33D', 'Ring', 'T33 Besi', 'PCS', 1)")
         Dim err As String = Nothing, kodeBaru As String = Nothing
         Run(Sub()
                 Dim frm As New FrmProduk
@@ -464,6 +465,13 @@ Public Class MastersTests
                 ' After the edit's save, New gives an empty code box again.
                 Click(frm.BtnPNew)
                 kodeBaru = frm.TBoxPProduct.Text
+                ' A unit changed together with the name lands on the loaded row.
+                frm.DTProduk.Rows.Add("T33D", "Ring", "", "T33 Besi", 0, "PCS", "", 0, 0, "PAJAK")
+                FindGridRow(frm.GridProduk, "KodeProduk", "T33D").Activate()
+                frm.TBoxPNama.Text = "Ring Besar"
+                frm.TBoxPStdu.Text = "BOX"
+                RaiseKeyUp(frm.TBoxPNama, Keys.A)
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
         Assert.Equal("", kodeBaru)
@@ -472,6 +480,7 @@ Public Class MastersTests
         Assert.Equal("Mur|T33 Besi|PCS|1", CStr(Sql("SELECT CONCAT_WS('|', nama, kategori, stuan, PPN) FROM tbproduk_price WHERE no_produk = 'T33B'")))
         Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM tbproduk_price WHERE no_produk = 'T33A'")))
         Assert.Equal("Baut Baja", CStr(Sql("SELECT nama FROM tbproduk_price WHERE no_produk = 'T33A'")))
+        Assert.Equal("Ring Besar|BOX", CStr(Sql("SELECT GROUP_CONCAT(CONCAT_WS('|', nama, stuan)) FROM tbproduk_price WHERE no_produk = 'T33D'")))
     End Sub
 
     <Fact>
