@@ -60,7 +60,7 @@ Partial Public Class FrmPOR
                         Exit For
                     End If
                 Next
-                If datacek Then
+                If Not datacek Then
                     Dim siks As DialogResult = MessageBox.Show("No. PO masih kosong!")
                     cancel = 1
                 End If
