@@ -5,8 +5,9 @@ Partial Public Class FrmPO
 
     ''' <summary>
     ''' Saves grid row intbaris. It stops without writing if the period is closed, a required
-    ''' header field is blank, or the product code is unknown. The header text and the line text
-    ''' are joined and run as one command.
+    ''' header field is blank, or the product code is unknown. A new document's header insert and
+    ''' the line text are joined and run as one command; an existing document's change description
+    ''' is text, not a statement, and is not run.
     ''' </summary>
     ' The row save's log text, its connection, the new-document flag with the number kept, the
     ' F_Generate arguments, and the header values as last saved.
@@ -230,7 +231,7 @@ Partial Public Class FrmPO
             End If
             'End(Generate KetCetak)
 
-            strSQL = KetCetak
+            If fLoad Then strSQL = KetCetak Else strSQL = ""
 
             Dim BRPesan As String = CStr(GrdPO.Rows(intbaris).Cells(3).Value)
             Dim KodeProduk As String = GrdPO.Rows(intbaris).Cells(0).Text
@@ -254,9 +255,9 @@ Partial Public Class FrmPO
                     KetCetak = "User : " + Ps_User + ", Komputer : " + NamaKomputer + ", PD Baru : " + MySqlHelper.EscapeString(BRPesan) + ", Qty : " + CStr(JmlPesan) + ", Kode : " + MySqlHelper.EscapeString(KodeProduk) + ", Qty OP : " + CStr(JmlTerima) + ", Nilai : " + CStr(Harga) + ", DiskA : " + CStr(CashDiskon)
                     KetCetak = My.Resources.Msg_99 + KetCetak + ", Tabel : " + DocTable + ", Document No. " + CStr(no) + ", Exp : " + CStr(ExpDate) + "."
                 End If
-                ' The header and line parts are joined with "; ". An empty header part leaves
-                ' strSQL starting with "; ".
-                strSQL = strSQL + "; " + KetCetak
+                ' The header and line parts are joined with "; ". With no header part the line
+                ' part stands alone.
+                If strSQL.Trim = "" Then strSQL = KetCetak Else strSQL = strSQL + "; " + KetCetak
             End If
 
             If strSQL.Trim <> "" Then
