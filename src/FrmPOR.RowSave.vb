@@ -255,8 +255,9 @@ Partial Public Class FrmPOR
             End If
 
 
-            ' The header part always comes before the line part in the batch.
-            strError = strError & ";" & strSQLUtama
+            ' The header part always comes before the line part in the batch. With no header part
+            ' the line part stands alone.
+            If strError = "" Then strError = strSQLUtama Else strError = strError & ";" & strSQLUtama
 
 
             If strError <> "" Then
