@@ -19,9 +19,8 @@ Partial Public Class FrmSample
 
 	''' <summary>
 	''' Click is raised after the box has toggled, so Checked already holds the new state. The test
-	''' compares against the saved value, not the previous click. With Prevflute6 = 1, unchecking
-	''' disables the command. Rechecking then matches again, but the command stays disabled because
-	''' these handlers only ever set Enabled to False.
+	''' compares against the loaded record's value, not the previous click, and is the same as the
+	''' non-Enter branch of the KeyUp handler: a change enables Save, and nothing here disables it.
 	''' </summary>
 	Private Sub ChkBoxFlute6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxFlute6.Click
         Dim bCekChange As Integer = 0
@@ -29,19 +28,19 @@ Partial Public Class FrmSample
 		If ChkBoxFlute6.Checked Then
 			bCekChange = 1
 		End If
-		If bCekChange <> Prevflute6 Then
-			' While bPross6 is set, only the user level is tested. The sales and location test
-			' runs only when bPross6 is clear.
-			If bPross6 Then
-                ' Option Compare Text makes these string tests ignore case, so levels or locations
-                ' differing only in case count as equal.
-                If StrGblLvlUser = LvlHansip Then
+		If bCekChange <> MintFlute6 Then
+			' Add mode tests the group code alone. Edit mode tests the user code and the current
+			' command instead.
+			If MblnAddState Then
+                ' Option Compare Text makes these string tests ignore case, so codes differing
+                ' only in case count as equal.
+                If Ps_ID10 = gstrCD Then
                     ' The tool is looked up by this key string, which must match the key the tool
                     ' has in the toolbar manager.
-                    TBarMgr.Tools("PO").SharedProps.Enabled = False
+                    TBarMgr.Tools("PO").SharedProps.Enabled = True
                 End If
-            ElseIf StrGblLvlAkses = LvlSales And StrGblLvlLokasi6 <> StrGblLvlEdit Then
-                TBarMgr.Tools("PO").SharedProps.Enabled = False
+            ElseIf Ps_ID = gstrCD And MstrCommand <> mNoDataCheck Then
+                TBarMgr.Tools("PO").SharedProps.Enabled = True
             End If
 		End If
 	End Sub
