@@ -17,7 +17,9 @@ Partial Public Class FrmSample
     ''' Baselines for change detection: each key-up compares a box's text against one of these.
     ''' </summary>
     Private originalWarna As String
+    Private originalKelengkapan As String
     Private originalMasalah As String
+    Private originalPeraturan As String
     Private originalKeterangan As String
     ' The add and edit rights (RightsVar) and their allowed mark.
     Private Class ModAccess
@@ -82,7 +84,7 @@ Partial Public Class FrmSample
             Case System.Windows.Forms.Keys.Enter
                 Call TboxMasalah.Focus()
             Case Else
-                If TBoxWarna.Text <> originalWarna Then
+                If TBoxKelengkapan.Text <> originalKelengkapan Then
                     If addMode = True Then
                         If ModAccess.AddRight.ToUpper = AccessConst.AddAllowed Then
                             TBarMgr.Tools("PO").SharedProps.Enabled = True
@@ -122,7 +124,7 @@ Partial Public Class FrmSample
             Case System.Windows.Forms.Keys.Enter
                 Call TBoxKeterangan.Focus()
             Case Else
-                If TBoxKeterangan.Text <> originalKeterangan Then
+                If TboxPeraturan.Text <> originalPeraturan Then
                     If addMode = True Then
                         If ModAccess.AddRight.ToUpper = AccessConst.AddAllowed Then
                             TBarMgr.Tools("PO").SharedProps.Enabled = True
