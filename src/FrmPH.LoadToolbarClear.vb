@@ -118,10 +118,12 @@ Partial Public Class FrmPH
                     Exit While
                 End While
                 myReader.Close()
-                ' The message is shown but loading goes on, and the form stays open.
+                ' The message is shown and the form closes.
                 If TBarMgr.Tools("Excel").SharedProps.Visible = False Then
                     conn.Close()
                     Dim result As DialogResult = MessageBox.Show("Akses tidak diizinkan.")
+                    Me.Close()
+                    Exit Sub
                 End If
             End If
         Catch myerror As Exception
