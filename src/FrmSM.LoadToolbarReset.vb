@@ -98,11 +98,13 @@ Partial Public Class FrmSM
                     Exit While
                 End While
                 DR.Close()
-                ' If New is still hidden, the connection is closed and "No Rights" shown, but the
-                ' load goes on and still binds the combos and grid below.
+                ' If New is still hidden, the connection is closed, "No Rights" shown and the form
+                ' closes.
                 If TBarMgr.Tools(mPerson_New).SharedProps.Visible = WELTEVIK_FALSE Then
                     ConDB.Close()
                     MessageBox.Show("No Rights")
+                    Me.Close()
+                    Exit Sub
                 End If
             End If
         Catch SMExc As Exception
