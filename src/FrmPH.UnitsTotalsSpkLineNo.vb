@@ -81,7 +81,7 @@ Partial Public Class FrmPH
         Dim ketemu As Boolean = False
         Try
             cn.Open()
-            Me.strsql = "SELECT stdsa, kdpro3, hrgsa, ketdt2 FROM " & SvrDB_ & ".table1 WHERE trno = @trno AND rdno = @rdno ORDER BY trno;"
+            Me.strsql = "SELECT stdsa, kdpro3, hrgsa, qtkg, ketdt2 FROM " & SvrDB_ & ".table1 WHERE trno = @trno AND rdno = @rdno ORDER BY trno;"
             Me.cmd = New MySqlCommand(strsql, cn)
             Me.cmd.Parameters.AddWithValue("@trno", strtrno)
             ' The process number is read from the combo text, so CboProses must be set before

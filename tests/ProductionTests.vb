@@ -292,6 +292,29 @@ Public Class ProductionTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ProductionResultSpkEnterFillsTheEntryFromTheWorkOrder()
+        Sql("DELETE FROM table1 WHERE trno='24-06-01-00-29'")
+        Sql("INSERT INTO table1 (trno, rdno, stdsa, kdpro3, hrgsa, ketdt2, qtkg) VALUES ('24-06-01-00-29', 'Print', 'PRD-29', 'Kain Cetak', '4', 'U1', 12)")
+        Try
+            Run(Sub()
+                    Dim frm = OpenMdiChild(Of FrmPH)(main)
+                    Dim opened = Messages.Count
+                    frm.CboProses.Text = "Print"
+                    frm.TboxSPK.Text = "2406010029"
+                    RaiseKeyUp(frm.TboxSPK, Keys.Enter)
+                    Assert.Empty(Messages.Skip(opened))
+                    Assert.Equal("", frm.ErrProv.GetError(frm.TboxSPK))
+                    Assert.Equal("PRD-29", frm.TBoxProduct.Text)
+                    Assert.Equal(12D, frm.TBoxTotal.Value)
+                    Assert.Equal("U1", frm.TBoxStdu.Text)
+                    frm.Close()
+                End Sub)
+        Finally
+            Sql("DELETE FROM table1 WHERE trno='24-06-01-00-29'")
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- FrmPHPrint
 
     <Fact>
