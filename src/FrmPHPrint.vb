@@ -62,8 +62,8 @@ Public Class FrmPHPrint
         End If
         If e.KeyCode = Keys.Enter Then
             If TBoxNo1.Text.Trim <> "" Then 'jika diisi
-                ' The number is looked up in PRDGdg.No_Proses. On success it is copied into the
-                ' end box, so the default range is a single receipt.
+                ' The number is looked up in FPenerimaanLg.No_Terima. On success it is copied into
+                ' the end box, so the default range is a single receipt.
                 If FNoPro(TBoxNo1.Text) = False Then
                     ErrProv.SetError(TBoxNo1, strpes)
                     TBoxNo1.Text = ""
@@ -103,8 +103,8 @@ Public Class FrmPHPrint
     End Sub
 
     ''' <summary>
-    ''' Returns True only if a PRDGdg row matches and the last row read has a No_Proses above 0. A
-    ''' database error shows a message and returns False.
+    ''' Returns True only if an FPenerimaanLg row has this No_Terima. A database error shows a
+    ''' message and returns False.
     ''' </summary>
     Private Function FNoPro(ByVal PNoPro As String) As Boolean
         Cursor = Cursors.WaitCursor
@@ -114,7 +114,7 @@ Public Class FrmPHPrint
         Dim strc As String
         Dim NoProses As Integer = 0
         Dim TFNoPro As Boolean = False
-        strc = "Select * from PRDGdg where No_Proses = @NoPro"
+        strc = "Select No_Terima from FPenerimaanLg where No_Terima = @NoPro"
         Cn = FLo.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
         Try
             Cn.Open()
@@ -122,7 +122,7 @@ Public Class FrmPHPrint
             Cm.Parameters.AddWithValue("@NoPro", PNoPro)
             CmRead = Cm.ExecuteReader
             While CmRead.Read
-                NoProses = IIf(IsDBNull(CmRead("No_Proses")), 0, CmRead("No_Proses"))
+                NoProses = NoProses + 1
             End While
             CmRead.Close()
         Catch ex As Exception

@@ -336,6 +336,9 @@ Public Class ProductionTests
 
     <Fact>
     Public Sub ProductionResultPrintRejectsAnUnknownProcessNumber()
+        Sql("DELETE FROM FPenerimaanLg WHERE No_Terima IN ('999999', '1031')")
+        Sql("DELETE FROM PRDGdg WHERE No_Proses IN (999999, 1031)")
+        Sql("INSERT INTO FPenerimaanLg (No_Terima, Tgl_Terima, NmBrg, Berat) VALUES ('1031', '2024-06-03', 'Emas', 1)")
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmPHPrint)(main)
                 frm.strpes = "Nomor tidak ada"
@@ -343,6 +346,12 @@ Public Class ProductionTests
                 RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
                 Assert.Equal("Nomor tidak ada", frm.ErrProv.GetError(frm.TBoxNo1))
                 Assert.Equal("", frm.TBoxNo1.Text)
+                ' A receipt in FPenerimaanLg is taken, and copied into the end box.
+                frm.TBoxNo1.Text = "1031"
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
+                Assert.Equal("", frm.ErrProv.GetError(frm.TBoxNo1))
+                Assert.Equal("1031", frm.TBoxNo1.Text)
+                Assert.Equal("1031", frm.TBoxNo2.Text)
                 frm.Close()
             End Sub)
     End Sub
