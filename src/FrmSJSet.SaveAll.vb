@@ -189,7 +189,7 @@ Partial Public Class FrmSJSet
                             "@KodeReg" & px & ",@QtyDus" & px & ",@KodeToko" & px & "," & _
                             "@CodeCo" & px & ",@NamaCo" & px & ",@NoGdg" & px & ");"
 
-                        ElseIf isistaO = 2 Then
+                        ElseIf ketstatus = 2 Then
 
                             ' noSO holds only this row's UPDATE statement, which is then appended
                             ' to strInsertO.
