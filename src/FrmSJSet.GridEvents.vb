@@ -87,6 +87,7 @@ Partial Public Class FrmSJSet
                 sukses = True
             Catch er As Exception
                 Dim Di As DialogResult = MessageBox.Show("Gagal Menghapus : " & er.Message)
+                e.Cancel = True
             End Try
             Con.Close()
             ' Stock is updated only after a successful delete, using the row's values before the
