@@ -225,9 +225,9 @@ Partial Public Class FrmSJSet
 
                 If tmpSO <> "" Or strInsertO <> "" Then
                     ' The final order is the updates, then START TRANSACTION with the inserts,
-                    ' then the pby_temp3 rows. typeSO only grows together with one of the other
-                    ' two strings, so it never runs alone.
-                    tmpSO = strInsertO & " " & tmpSO & " " & typeSO
+                    ' then the pby_temp3 rows, then COMMIT. typeSO only grows together with one of
+                    ' the other two strings, so it never runs alone.
+                    tmpSO = strInsertO & " " & tmpSO & " " & typeSO & " COMMIT;"
                     CMDqr = cmdSJ
                     CMDqr.Connection = MyCn
                     CMDqr.CommandText = tmpSO
