@@ -252,25 +252,25 @@ Partial Public Class FrmSJ
                 If shtbaru = 1 Then
                     strstatement = "INSERT INTO tbl_SJ_dtl (kdcomp, usr, kd, no_sj, nmmtuang, kdprd, unit, qty, nmprd, jmlprd, satket, krtpngms, rate, amt1, kmpnstk2, specification, spc2, spc3, spc4, po, kmpnstk, seq, kombinasi)"
                     strstatement = strstatement & " VALUES ('" & MySqlHelper.EscapeString(Ps_comID) & "', '" & MySqlHelper.EscapeString(Ps_ID) & "', '" & MySqlHelper.EscapeString(KodeCabang) & "', '" & groupno & "', '" & MySqlHelper.EscapeString(stringnmmtuang) _
-                        & "', '" & MySqlHelper.EscapeString(stringprd) & "', '" & MySqlHelper.EscapeString(stringunit) & "', " & decqty & ", '" & MySqlHelper.EscapeString(stringnmprd) & "', " & decqtyprd & ", '" & MySqlHelper.EscapeString(stringsatket) & "', " & decklr _
-                        & ", " & GridSJ.Rows(intbaris).Cells("rate").Value & ", " & GridSJ.Rows(intbaris).Cells("amt1").Value & ", " & GridSJ.Rows(intbaris).Cells("kmpnstk2").Value _
+                        & "', '" & MySqlHelper.EscapeString(stringprd) & "', '" & MySqlHelper.EscapeString(stringunit) & "', @qty, '" & MySqlHelper.EscapeString(stringnmprd) & "', @jmlprd, '" & MySqlHelper.EscapeString(stringsatket) & "', @krtpngms" _
+                        & ", @rate, @amt1, @kmpnstk2" _
                         & ", '" & MySqlHelper.EscapeString(stringspc) & "', '" & MySqlHelper.EscapeString(stringspc2) & "', '" & MySqlHelper.EscapeString(stringspc3) & "', '" & MySqlHelper.EscapeString(stringspc4) & "', '" & MySqlHelper.EscapeString(stringpo) _
-                        & "', " & deckomp & ", " & shtseq & ", " & GridSJ.Rows(intbaris).Cells("kombinasi").Value & ");"
+                        & "', @kmpnstk, " & shtseq & ", @kombinasi);"
                     ' A new line reduces the order balance by its full quantity. The order row
                     ' is matched by kd, no_co and the row's seqco.
-                    strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', sisa = sisa - " & decqty & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & intnoco & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
+                    strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', sisa = sisa - @qty WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & intnoco & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
                 ElseIf shtedit = 1 Then
                     strstatement = "kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', nmmtuang = '" & MySqlHelper.EscapeString(stringnmmtuang) & "', kdprd = '" & MySqlHelper.EscapeString(stringprd) _
-                        & "', unit = '" & MySqlHelper.EscapeString(stringunit) & "', qty = " & decqty & ", nmprd = '" & MySqlHelper.EscapeString(stringnmprd) & "', jmlprd = " & decqtyprd & ", satket = '" & MySqlHelper.EscapeString(stringsatket) & "', krtpngms = " & decklr _
-                        & ", rate = " & GridSJ.Rows(intbaris).Cells("rate").Value & ", amt1 = " & GridSJ.Rows(intbaris).Cells("amt1").Value & ", kmpnstk2 = " & GridSJ.Rows(intbaris).Cells("kmpnstk2").Value _
+                        & "', unit = '" & MySqlHelper.EscapeString(stringunit) & "', qty = @qty, nmprd = '" & MySqlHelper.EscapeString(stringnmprd) & "', jmlprd = @jmlprd, satket = '" & MySqlHelper.EscapeString(stringsatket) & "', krtpngms = @krtpngms" _
+                        & ", rate = @rate, amt1 = @amt1, kmpnstk2 = @kmpnstk2" _
                         & ", specification = '" & MySqlHelper.EscapeString(stringspc) & "', spc2 = '" & MySqlHelper.EscapeString(stringspc2) & "', spc3 = '" & MySqlHelper.EscapeString(stringspc3) & "', spc4 = '" & MySqlHelper.EscapeString(stringspc4) _
-                        & "', po = '" & MySqlHelper.EscapeString(stringpo) & "', kmpnstk = " & deckomp & ", kombinasi = " & GridSJ.Rows(intbaris).Cells("kombinasi").Value
+                        & "', po = '" & MySqlHelper.EscapeString(stringpo) & "', kmpnstk = @kmpnstk, kombinasi = @kombinasi"
                     strstatement = "UPDATE tbl_SJ_dtl SET " & strstatement & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_sj = " & groupno & " AND seq = " & shtseq & ";"
                     If GridSJ.Rows(intbaris).Cells("qty").Value <> GridSJ.Rows(intbaris).Cells("qty_old").Value Then
                         ' On an edit only the change in quantity moves the order balance:
-                        ' qty_old 10 and qty 12 subtract 2 from sisa, while qty 8 gives "sisa
-                        ' - -2", which adds 2 back.
-                        strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', sisa = sisa - " & (decqty - GridSJ.Rows(intbaris).Cells("qty_old").Value) _
+                        ' qty_old 10 and qty 12 subtract 2 from sisa, while qty 8 subtracts -2,
+                        ' which adds 2 back.
+                        strqry = "UPDATE tbl_co SET kdcomp = '" & MySqlHelper.EscapeString(Ps_comID) & "', usr = '" & MySqlHelper.EscapeString(Ps_ID) & "', sisa = sisa - (@qty - @qty_old)" _
                             & " WHERE kd = '" & MySqlHelper.EscapeString(KodeCabang) & "' AND no_co = " & intnoco & " AND seq = " & GridSJ.Rows(intbaris).Cells("seqco").Value & ";"
                     End If
                 End If
@@ -289,6 +289,17 @@ Partial Public Class FrmSJ
                     ' a single ExecuteNonQuery. blnSukses is set only when that call returns
                     ' without an exception.
                     MySqlComm = New MySqlCommand(stringsql, MySqlKonersi)
+                    ' The line's numbers go as parameters, so a decimal comma of the machine's
+                    ' culture never reaches the SQL text.
+                    MySqlComm.Parameters.AddWithValue("@qty", decqty)
+                    MySqlComm.Parameters.AddWithValue("@qty_old", GridSJ.Rows(intbaris).Cells("qty_old").Value)
+                    MySqlComm.Parameters.AddWithValue("@jmlprd", decqtyprd)
+                    MySqlComm.Parameters.AddWithValue("@krtpngms", decklr)
+                    MySqlComm.Parameters.AddWithValue("@rate", GridSJ.Rows(intbaris).Cells("rate").Value)
+                    MySqlComm.Parameters.AddWithValue("@amt1", GridSJ.Rows(intbaris).Cells("amt1").Value)
+                    MySqlComm.Parameters.AddWithValue("@kmpnstk2", GridSJ.Rows(intbaris).Cells("kmpnstk2").Value)
+                    MySqlComm.Parameters.AddWithValue("@kmpnstk", deckomp)
+                    MySqlComm.Parameters.AddWithValue("@kombinasi", GridSJ.Rows(intbaris).Cells("kombinasi").Value)
                     Dim nRow As Integer = MySqlComm.ExecuteNonQuery()
                     blnSukses = True
                 Catch ex As Exception
