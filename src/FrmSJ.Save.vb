@@ -225,7 +225,7 @@ Partial Public Class FrmSJ
                     Kd = CStr(IIf(IsDBNull(Rd("Kd")), "", Rd("Kd")))
                     'update stok
                     KBT.StokUpd(KodeCabang, Kd, TPNG_ID, TPRO_ID, TJB_ID, SatBahan, TQTY_ALL)
-                    SQLpen = SQLpen & "update tdo" & PrdThn & "_" & PrdBln & " set QtyKirim = QtyKirim - " & TQTY_ALL &
+                    SQLpen = SQLpen & "update tdo" & PrdThn & "_" & PrdBln & " set QtyKirim = QtyKirim - " & TQTY_ALL.ToString(System.Globalization.CultureInfo.InvariantCulture) &
                              " where Cab='" & KodeCabang & "' and No_Id='" & MySqlHelper.EscapeString(TBoxCO.Text) &
                              "' and DO_Id='" & TDOid & "' and PNG_Id='" & TPNG_ID & "';"
                     adaData = True
@@ -244,7 +244,7 @@ Partial Public Class FrmSJ
                 SQLc = ""
                 For Each row As UltraGridRow In GridSJ.Rows
                     If row.Cells("colTQTY_ALL").Value > 0 Then
-                        SQLc = SQLc & "update tdo" & PrdThn & "_" & PrdBln & " set QtySJ = QtySJ - " & row.Cells("colTQTY_ALL").Value &
+                        SQLc = SQLc & "update tdo" & PrdThn & "_" & PrdBln & " set QtySJ = QtySJ - " & Convert.ToString(row.Cells("colTQTY_ALL").Value, System.Globalization.CultureInfo.InvariantCulture) &
                                " where Cab='" & KodeCabang & "' and No_Id='" & nn & "' and Kd_Id='" & MySqlHelper.EscapeString(CStr(row.Cells("colDO_Id").Value)) & "';"
                     End If
                 Next
@@ -338,27 +338,27 @@ Partial Public Class FrmSJ
                         If IsiBANTU = 1 Then
                             If SQLdet = "" Then
                                 SQLdet = "('" & PrdThn & "-" & PrdBln & "','" & KodeCabang & "','" & Lastno & "','" & Kd & "','" & TDOid & "','" &
-                                         TPRO_ID & "'," & TQTY1 & ",'" & TISB_ID & "'," & TQTY_ALL & ",'" & TJB_ID & "'," & SatBANTU & "," &
-                                         row.Cells("colHrg1").Value & "," & row.Cells("colHrg2").Value & "," & row.Cells("colHrg3").Value & ",'" &
-                                         TOK_ID & "','" & MTKR_ID & "','" & Ket1 & "','" & Ket2 & "','" & Ket3 & "'," & SatBahan & "," &
+                                         TPRO_ID & "'," & TQTY1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & TISB_ID & "'," & TQTY_ALL.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & TJB_ID & "'," & SatBANTU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
+                                         Convert.ToString(row.Cells("colHrg1").Value, System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(row.Cells("colHrg2").Value, System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(row.Cells("colHrg3").Value, System.Globalization.CultureInfo.InvariantCulture) & ",'" &
+                                         TOK_ID & "','" & MTKR_ID & "','" & Ket1 & "','" & Ket2 & "','" & Ket3 & "'," & SatBahan.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
                                          Urut & "," & row.Cells("colKd2").Value & ")"
                             Else
                                 SQLdet = SQLdet & ",('" & PrdThn & "-" & PrdBln & "','" & KodeCabang & "','" & Lastno & "','" & Kd & "','" & TDOid & "','" &
-                                         TPRO_ID & "'," & TQTY1 & ",'" & TISB_ID & "'," & TQTY_ALL & ",'" & TJB_ID & "'," & SatBANTU & "," &
-                                         row.Cells("colHrg1").Value & "," & row.Cells("colHrg2").Value & "," & row.Cells("colHrg3").Value & ",'" &
-                                         TOK_ID & "','" & MTKR_ID & "','" & Ket1 & "','" & Ket2 & "','" & Ket3 & "'," & SatBahan & "," &
+                                         TPRO_ID & "'," & TQTY1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & TISB_ID & "'," & TQTY_ALL.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & TJB_ID & "'," & SatBANTU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
+                                         Convert.ToString(row.Cells("colHrg1").Value, System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(row.Cells("colHrg2").Value, System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(row.Cells("colHrg3").Value, System.Globalization.CultureInfo.InvariantCulture) & ",'" &
+                                         TOK_ID & "','" & MTKR_ID & "','" & Ket1 & "','" & Ket2 & "','" & Ket3 & "'," & SatBahan.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
                                          Urut & "," & row.Cells("colKd2").Value & ")"
                             End If
                             If row.Cells("colTQty1").Value <> row.Cells("colQtyDO").Value Then
-                                SQLstok = SQLstok & "update tdo" & PrdThn & "_" & PrdBln & " set QtySJ = QtySJ + " & TQTY1 &
+                                SQLstok = SQLstok & "update tdo" & PrdThn & "_" & PrdBln & " set QtySJ = QtySJ + " & TQTY1.ToString(System.Globalization.CultureInfo.InvariantCulture) &
                                           " where Cab='" & KodeCabang & "' and No_Id='" & nn & "' and Kd_Id='" & TDOid & "';"
                             End If
                         ElseIf StatRow = 1 Then
                             SQLc = "Prd = '" & PrdThn & "-" & PrdBln & "', Kd = '" & Kd & "', DO_Id = '" & TDOid & "', Pro_Id = '" & TPRO_ID &
-                                   "', Qty1 = " & TQTY1 & ", Isb = '" & TISB_ID & "', QtyAll = " & TQTY_ALL & ", JB_Id = '" & TJB_ID &
-                                   "', SatBantu = " & SatBANTU & ", Hrg1 = " & row.Cells("colHrg1").Value & ", Hrg2 = " & row.Cells("colHrg2").Value &
-                                   ", Hrg3 = " & row.Cells("colHrg3").Value & ", OK_Id = '" & TOK_ID & "', Mtkr_Id = '" & MTKR_ID &
-                                   "', Ket1 = '" & Ket1 & "', Ket2 = '" & Ket2 & "', Ket3 = '" & Ket3 & "', SatBahan = " & SatBahan &
+                                   "', Qty1 = " & TQTY1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", Isb = '" & TISB_ID & "', QtyAll = " & TQTY_ALL.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", JB_Id = '" & TJB_ID &
+                                   "', SatBantu = " & SatBANTU.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", Hrg1 = " & Convert.ToString(row.Cells("colHrg1").Value, System.Globalization.CultureInfo.InvariantCulture) & ", Hrg2 = " & Convert.ToString(row.Cells("colHrg2").Value, System.Globalization.CultureInfo.InvariantCulture) &
+                                   ", Hrg3 = " & Convert.ToString(row.Cells("colHrg3").Value, System.Globalization.CultureInfo.InvariantCulture) & ", OK_Id = '" & TOK_ID & "', Mtkr_Id = '" & MTKR_ID &
+                                   "', Ket1 = '" & Ket1 & "', Ket2 = '" & Ket2 & "', Ket3 = '" & Ket3 & "', SatBahan = " & SatBahan.ToString(System.Globalization.CultureInfo.InvariantCulture) &
                                    ", Kd2 = " & row.Cells("colKd2").Value
                             SQLc = "update tdetsj set " & SQLc & " where Cab='" & KodeCabang & "' and No_Id='" & Lastno & "' and Kd_Id='" & Urut & "';"
                             If SQLpen = "" Then
@@ -367,7 +367,7 @@ Partial Public Class FrmSJ
                                 SQLpen = SQLpen & " " & SQLc
                             End If
                             If row.Cells("colTQty1").Value <> row.Cells("colQtyDO").Value Then
-                                SQLstok = SQLstok & "update tdo" & PrdThn & "_" & PrdBln & " set QtySJ = QtySJ + " & (TQTY1 - row.Cells("colQtyDO").Value) &
+                                SQLstok = SQLstok & "update tdo" & PrdThn & "_" & PrdBln & " set QtySJ = QtySJ + " & Convert.ToString(TQTY1 - row.Cells("colQtyDO").Value, System.Globalization.CultureInfo.InvariantCulture) &
                                           " where Cab='" & KodeCabang & "' and No_Id='" & nn & "' and Kd_Id='" & TDOid & "';"
                             End If
                         End If
