@@ -93,7 +93,7 @@ Partial Public Class FrmSJ
             End If
 
             ' MJBTOT receives the discount amount and MJBDISCOUNT the net total.
-            sSQL = "UPDATE " & SvrDB_ & "." & StrTblJual & " SET MJBTOT = " & NOMPPN & ", MJBDISCOUNT = " & NOMDISCOUNT
+            sSQL = "UPDATE " & SvrDB_ & "." & StrTblJual & " SET MJBTOT = " & NOMPPN.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", MJBDISCOUNT = " & NOMDISCOUNT.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
             cmd = New MySqlCommand("CALL SP_UPDATE_NOTA_JUAL_SO(@sql, @user, @trno, @nom)", cn)
             cmd.Parameters.AddWithValue("@sql", sSQL)
