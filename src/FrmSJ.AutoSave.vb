@@ -368,24 +368,24 @@ Partial Public Class FrmSJ
                         If iAddr = 1 Then
                             If SQL1 = "" Then
                                 SQL1 = B2 & SvrDB_ & B3 & DbPre & B4 & KdTrans & B4 & i & B4 & xKtr & B4 & xKdBrg & B4 & xGrd & B5 &
-                                    xQtA & B6 & xKgs & B5 & xHgA & B6 & xHg & B5 & xSHA & Cr1 &
+                                    xQtA.ToString(System.Globalization.CultureInfo.InvariantCulture) & B6 & xKgs & B5 & xHgA.ToString(System.Globalization.CultureInfo.InvariantCulture) & B6 & xHg & B5 & xSHA.ToString(System.Globalization.CultureInfo.InvariantCulture) & Cr1 &
                                     r.Cells(Ph).Value & Cr1 & r.Cells(Pw1).Value & Cr1 & r.Cells(Pc1).Value & B6 &
                                     xPtA & B4 & xUrg & B4 & xThk & B4 & xQRemark & B4 & Pdp & B5 &
-                                    xQHRate & Cr1 & iTbl & Cr1 & r.Cells(P7).Value & D3
+                                    xQHRate.ToString(System.Globalization.CultureInfo.InvariantCulture) & Cr1 & iTbl & Cr1 & r.Cells(P7).Value & D3
                             Else
                                 SQL1 = SQL1 & D4 & SvrDB_ & B3 & DbPre & B4 & KdTrans & B4 & i & B4 & xKtr & B4 & xKdBrg & B4 & xGrd & B5 &
-                                    xQtA & B6 & xKgs & B5 & xHgA & B6 & xHg & B5 & xSHA & Cr1 &
+                                    xQtA.ToString(System.Globalization.CultureInfo.InvariantCulture) & B6 & xKgs & B5 & xHgA.ToString(System.Globalization.CultureInfo.InvariantCulture) & B6 & xHg & B5 & xSHA.ToString(System.Globalization.CultureInfo.InvariantCulture) & Cr1 &
                                     r.Cells(Ph).Value & Cr1 & r.Cells(Pw1).Value & Cr1 & r.Cells(Pc1).Value & B6 &
                                     xPtA & B4 & xUrg & B4 & xThk & B4 & xQRemark & B4 & Pdp & B5 &
-                                    xQHRate & Cr1 & iTbl & Cr1 & r.Cells(P7).Value & D3
+                                    xQHRate.ToString(System.Globalization.CultureInfo.InvariantCulture) & Cr1 & iTbl & Cr1 & r.Cells(P7).Value & D3
                             End If
-                            SQLStok = SQLStok & D5 & SvrDB_ & D6 & DbPre & D7 & xQtA & D8 & KdTrans & C11 & TVal & D9 &
+                            SQLStok = SQLStok & D5 & SvrDB_ & D6 & DbPre & D7 & xQtA.ToString(System.Globalization.CultureInfo.InvariantCulture) & D8 & KdTrans & C11 & TVal & D9 &
                                 xKdBrg & D10
                         ElseIf iKondisi = 1 Then
-                            SQL = C6 & SvrDB_ & C8 & DbPre & E1 & xKtr & E2 & xKdBrg & E3 & xGrd & E4 & xQtA & E5 &
-                                xKgs & E6 & xHgA & E7 & xHg & E8 & xSHA & F0 &
+                            SQL = C6 & SvrDB_ & C8 & DbPre & E1 & xKtr & E2 & xKdBrg & E3 & xGrd & E4 & xQtA.ToString(System.Globalization.CultureInfo.InvariantCulture) & E5 &
+                                xKgs & E6 & xHgA.ToString(System.Globalization.CultureInfo.InvariantCulture) & E7 & xHg & E8 & xSHA.ToString(System.Globalization.CultureInfo.InvariantCulture) & F0 &
                                 r.Cells(Ph).Value & F1 & r.Cells(Pw1).Value & F2 & r.Cells(Pc1).Value & F3 &
-                                xPtA & F4 & xUrg & F5 & xThk & F6 & xQRemark & F7 & Pdp & F8 & xQHRate & F9 &
+                                xPtA & F4 & xUrg & F5 & xThk & F6 & xQRemark & F7 & Pdp & F8 & xQHRate.ToString(System.Globalization.CultureInfo.InvariantCulture) & F9 &
                                 r.Cells(P7).Value
                             SQL = G0 & SQL & C10 & KdTrans & C11 & i & D9 & iTbl & D10
                             If SQL2 = "" Then
@@ -394,7 +394,7 @@ Partial Public Class FrmSJ
                                 SQL2 = SQL2 & G1 & SQL
                             End If
                             If r.Cells(Pqty).Value <> r.Cells(P4).Value Then
-                                SQLStok = SQLStok & D5 & SvrDB_ & D6 & DbPre & D7 & (xQtA - r.Cells(P4).Value) & D8 &
+                                SQLStok = SQLStok & D5 & SvrDB_ & D6 & DbPre & D7 & Convert.ToString(xQtA - r.Cells(P4).Value, System.Globalization.CultureInfo.InvariantCulture) & D8 &
                                     KdTrans & C11 & TVal & D9 & xKdBrg & D10
                             End If
                         End If
