@@ -11,7 +11,7 @@ Partial Public Class FrmSJ
         ' every step below.
         If e.Cell.DataChanged = True Then
             If GridSJ.ActiveRow.Cells("visi").Value = "1" Then
-                If RightsVar.Kedit = "false" And sp = "false" Then
+                If RightsVar.Kedit = "true" And sp = "false" Then
                     TBarMgr.Tools("SAVE").SharedProps.Enabled = "true"
                 End If
             Else
