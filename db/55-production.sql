@@ -255,8 +255,6 @@ CREATE TABLE IF NOT EXISTS table1 (
 );
 
 -- ---------------------------------------------------------------- FrmPHPrint
--- No_Proses is numeric: FNoPro reads it into an Integer.
-CREATE TABLE IF NOT EXISTS PRDGdg (No_Proses INT NOT NULL PRIMARY KEY);
 CREATE TABLE IF NOT EXISTS FPenerimaanLg (
   No_Terima VARCHAR(30) NOT NULL PRIMARY KEY,
   Tgl_Terima VARCHAR(20),

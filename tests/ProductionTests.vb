@@ -337,7 +337,6 @@ Public Class ProductionTests
     <Fact>
     Public Sub ProductionResultPrintRejectsAnUnknownProcessNumber()
         Sql("DELETE FROM FPenerimaanLg WHERE No_Terima IN ('999999', '1031')")
-        Sql("DELETE FROM PRDGdg WHERE No_Proses IN (999999, 1031)")
         Sql("INSERT INTO FPenerimaanLg (No_Terima, Tgl_Terima, NmBrg, Berat) VALUES ('1031', '2024-06-03', 'Emas', 1)")
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmPHPrint)(main)
