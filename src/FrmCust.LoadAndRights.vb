@@ -59,15 +59,13 @@ Partial Public Class FrmCust
             Dim DReader As MySqlDataReader = CCmd_O.ExecuteReader
 
             While DReader.Read
-                ' The first part of each entry comes from the user-name column and the second from
-                ' the user-ID column.
-                Dim uid As String = IIf(IsDBNull(DReader(CFUserName)), "", DReader(CFUserName))
-                Dim uname As String = IIf(IsDBNull(DReader(CFUserID)), "", DReader(CFUserID))
+                ' The first part of each entry comes from the user-ID column and the second from
+                ' the user-name column.
+                Dim uid As String = IIf(IsDBNull(DReader(CFUserID)), "", DReader(CFUserID))
+                Dim uname As String = IIf(IsDBNull(DReader(CFUserName)), "", DReader(CFUserName))
 
-                ' The first part is padded to SMAXUSERID characters so the " | " separators line
-                ' up; with a width of 10, "ANA" gets 7 spaces. A value longer than that width
-                ' gives Space a negative count, which raises an error and ends the fill at the
-                ' message below.
+                ' The first part is padded to SMAXUSERID characters, the user-ID column's width, so
+                ' the " | " separators line up; "ANA" gets 27 spaces.
                 Dim AddItem As Integer = CBoxSales.Items.Add(uid & Space(SMAXUSERID - uid.Length) & " | " & uname)
             End While
 
