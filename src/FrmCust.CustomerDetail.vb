@@ -160,8 +160,8 @@ Sub ptampil2(ByVal strkey As String)
             End If
 
 
-            ' Aktif is set only when a row was read. From then on, the code box refuses edits, and
-            ' Save is governed by HakAkses instead of HakAkses2.
+            ' Aktif is set only when a row was read. From then on, until Pclear or New clears it,
+            ' the code box refuses edits, and Save is governed by HakAkses instead of HakAkses2.
             Aktif = 1    
             TBoxKode.Text = AkCode
 
@@ -188,7 +188,7 @@ Private Sub TBoxKode_KeyUp(ByVal sender As Object, ByVal e As System.Windows.For
     If e.KeyCode = Keys.Enter Then
         ptampil2(TBoxKode.Text)
         DTPGabung.Focus()
-    ElseIf Aktif = 1 And TBoxKode.Text <> AkCode Then
+    ElseIf Aktif And TBoxKode.Text <> AkCode Then
         ErrProv.SetError(TBoxKode, "Kode Pelanggan yang diubah harap Dikonsultasikan dengan Program Aplikasi !!")
         TBoxKode.Text = AkCode
         TBoxKode.Focus()

@@ -84,6 +84,7 @@ Partial Public Class FrmCust
 
         ErrProv.Clear()
         mdfcust = False
+        Aktif = False
         TBoxKode.Text = ""
         ' The join date defaults to the current time, not to a blank value.
         DTPGabung.Value = Now
@@ -162,6 +163,7 @@ Partial Public Class FrmCust
         p_qty = msgnum(81674)
         TBoxKode.Enabled = True
         mdfcust = False
+        Aktif = False
         TBarM.Tools(msgnum(81686)).SharedProps.Enabled = True
         TBarM.Tools(msgnum(81694)).SharedProps.Enabled = False
 

@@ -316,9 +316,12 @@ Public Class MastersTests
     Public Sub CustCodeEnterFillsTheBoxesAndNewClearsThem()
         Assert.True(Login())
         Sql("DELETE FROM atcust WHERE custid LIKE 'TC%'")
-        Sql("INSERT INTO atcust (custid, compid, custname, custaddr, custcity, custtilp, contpers, custnpwp, head_TOP, KenaBerikat) " &
-            "VALUES ('TC1', '1', 'Toko Maju', 'Jl. Pasar 3', 'Solo', '0271', 'Joko', '01.234', 30, 1)")
-        Dim nama, kota, person, npwp, afterUnknown, afterNew As String
+        Sql("INSERT INTO atcust (custid, compid, custname, custaddr, custcity, custtilp, contpers, custnpwp, head_TOP, KenaBerikat, salespers) " &
+            "VALUES ('TC1', '1', 'Toko Maju', 'Jl. Pasar 3', 'Solo', '0271', 'Joko', '01.234', 30, 1, 'T6')")
+        ' The salesperson list comes from the users; one has a name longer than a user ID can be.
+        Sql("DELETE FROM `user` WHERE usrid IN ('T5', 'T6')")
+        Sql("INSERT INTO `user` (usrid, usrname) VALUES ('T5', 'Koordinator Penjualan Wilayah Jawa Tengah'), ('T6', 'Sari')")
+        Dim nama, kota, person, npwp, sales, kodeTyped, kodeErr, afterUnknown, afterNew As String
         Dim top As Decimal
         Dim berikat As Boolean
         Run(Sub()
@@ -332,19 +335,31 @@ Public Class MastersTests
                 npwp = frm.TBoxNPWP.Text
                 top = frm.NUDTOP.Value
                 berikat = frm.ChkBoxBerikat.Checked
+                sales = frm.CBoxSales.Text
+                ' A key typed into the loaded customer's code.
+                frm.TBoxKode.Text = "TC1X"
+                RaiseKeyUp(frm.TBoxKode, Keys.X)
+                kodeTyped = frm.TBoxKode.Text
+                kodeErr = frm.ErrProv.GetError(frm.TBoxKode)
                 Click(frm.BtnUNew)
                 afterNew = frm.TBoxNama.Text & frm.TBoxKota.Text & frm.TBoxKode.Text
+                ' After New another code is typed, its last key, then Enter.
                 frm.TBoxKode.Text = "TC-NONE"
+                RaiseKeyUp(frm.TBoxKode, Keys.E)
                 RaiseKeyUp(frm.TBoxKode, Keys.Enter)
                 afterUnknown = frm.TBoxNama.Text & frm.TBoxKota.Text
                 frm.Close()
             End Sub)
+        Sql("DELETE FROM `user` WHERE usrid IN ('T5', 'T6')")
         Assert.Equal("Toko Maju", nama)
         Assert.Equal("Solo", kota)
         Assert.Equal("Joko", person)
         Assert.Equal("01.234", npwp)
         Assert.Equal(30D, top)
         Assert.True(berikat)
+        Assert.Equal("T6" & Space(28) & " | Sari", sales)
+        Assert.Equal("TC1", kodeTyped)
+        Assert.Equal("Kode Pelanggan yang diubah harap Dikonsultasikan dengan Program Aplikasi !!", kodeErr)
         Assert.Equal("", afterNew)
         Assert.Equal("", afterUnknown)
     End Sub
