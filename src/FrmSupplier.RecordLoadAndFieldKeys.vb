@@ -75,6 +75,7 @@ Partial Public Class FrmSupplier
                 WebSpplr = TBoxWeb.Text
                 Email = TBoxEmail.Text
                 Country = TBoxNegara.Text
+                fpersonBeforeEdit = TBoxPerson.Text
                 ' Set only when at least one row was read. This marks the form as holding a loaded
                 ' record, which the edit-mode checks rely on.
                 VisInputData = ngTxtbok.drow
