@@ -31,9 +31,9 @@ Partial Public Class FrmGroup
                         Cmd.ExecuteNonQuery()
                     Else
                         Dim chk As Short = CK_OFF
-                        ' chk turns on whenever DtBranch holds a row with bra_code BRA_KT,
-                        ' whatever that row's gp_check value is.
-                        For Each dr As DataRow In DtBranch.Select("bra_code='" & BRA_KT & "'")
+                        ' chk turns on when DtBranch holds a row with bra_code BRA_KT that
+                        ' is ticked.
+                        For Each dr As DataRow In DtBranch.Select("bra_code='" & BRA_KT & "' AND gp_check=" & CK_ON)
                             chk = CK_ON
                             Exit For
                         Next
@@ -43,7 +43,7 @@ Partial Public Class FrmGroup
 
                         For Each rr In DtBranch.Rows
                             ' With chk on, every other branch is unticked in DtBranch itself, so
-                            ' the grid shows the cleared state too.
+                            ' the grid shows the cleared state too, and BRA_KT alone is saved.
                             If chk = CK_ON Then
                                 If rr.Item("bra_code") <> BRA_KT Then
                                     If rr.Item("gp_check") > 0 Then
@@ -51,7 +51,7 @@ Partial Public Class FrmGroup
                                     End If
                                 End If
                                 If rr.Item("gp_check") = CK_ON Then
-                                    If rr.Item("bra_code") <> BRA_KT Then
+                                    If rr.Item("bra_code") = BRA_KT Then
                                         If rr.Item("gp_check") > 0 Then
                                             If txt_shop = "" Then
                                                 Dim qrr_shop() = {

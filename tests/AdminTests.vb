@@ -288,6 +288,7 @@ Public Class AdminTests
         Sql("DELETE FROM mgroup WHERE X1Grup = @p0", "TG1")
         Sql("DELETE FROM t_group_pri WHERE gp_group = @p0", "TG1")
         Sql("INSERT IGNORE INTO rekanan (kode, nama) VALUES ('TB09', 'Cabang Sembilan')")
+        Sql("INSERT IGNORE INTO rekanan (kode, nama) VALUES ('KT', 'Cabang Khusus')")
         Dim listed As Boolean, ticked As String = ""
         Run(Sub()
                 Dim frm As New FrmGroup
@@ -305,12 +306,19 @@ Public Class AdminTests
                 FindGridRow(frm.GridGroup, 0, "TG1").Activate()
                 frm.TabSCtl.ActiveTab = frm.TabSCtl.Tabs("3")
                 ticked = frm.DtBranch.Select("ndetil = 'TB09'")(0)("acheck").ToString
+                ' The special branch KT ticked with another: KT alone is saved.
+                FindGridRow(frm.GridBra, "ndetil", "KT").Cells("gp_check").Value = 1
+                FindGridRow(frm.GridBra, "ndetil", "TB09").Cells("gp_check").Value = 1
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
+        Dim kt = Sql("SELECT COUNT(*) FROM t_group_pri WHERE gp_group = @p0 AND gp_bra = @p1", "TG1", "KT")
+        Sql("DELETE FROM rekanan WHERE kode = @p0", "KT")
         Assert.True(listed)
         Assert.Equal("Test Group", Sql("SELECT X3Name FROM mgroup WHERE X1Grup = @p0", "TG1"))
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM t_group_pri WHERE gp_group = @p0 AND gp_bra = @p1", "TG1", "TB09"))
         Assert.Equal("Yes", ticked)
+        Assert.Equal(1L, kt)
     End Sub
 
     <Fact>
