@@ -68,7 +68,8 @@ CREATE OR REPLACE VIEW user_authorize AS
 -- The group's users (the users tab) and their access rows (FrmGroup.SaveUsersAndCellChanges.vb).
 ALTER TABLE Users
   ADD COLUMN IF NOT EXISTS cuser VARCHAR(30),
-  ADD COLUMN IF NOT EXISTS fullname VARCHAR(100);
+  ADD COLUMN IF NOT EXISTS fullname VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS cgroup VARCHAR(30);
 CREATE TABLE IF NOT EXISTS mgroup_aks (
   v_grp VARCHAR(30)
 );
