@@ -156,7 +156,7 @@ Partial Public Class FrmGroup
 
         Me.Cursor = Cursors.WaitCursor
         cn = z_dal.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
-        strquery = "SELECT cuser, fullname from users order by cuser"
+        strquery = "SELECT cuser, fullname, cgroup from users order by cuser"
         Dim myreader As MySqlDataReader
 
         DtUser.Rows.Clear()
@@ -169,11 +169,11 @@ Partial Public Class FrmGroup
                 rowToAdd = DtUser.NewRow
                 rowToAdd("nmaster") = IIf(IsDBNull(myreader("cuser")), "", myreader("cuser"))
                 rowToAdd("ndetil") = IIf(IsDBNull(myreader("fullname")), "", myreader("fullname"))
-                Dim StrCgroup As String = IIf(IsDBNull(myreader("fullname")), "", myreader("fullname"))
+                Dim StrCgroup As String = IIf(IsDBNull(myreader("cgroup")), "", myreader("cgroup"))
                 rowToAdd("acheck") = "No"
                 rowToAdd("aview") = "No"
-                ' A user starts checked only when its fullname equals StrGGp exactly, and a NULL
-                ' fullname compares as "".
+                ' A user starts checked only when its group equals StrGGp exactly, and a NULL
+                ' group compares as "".
                 If StrCgroup = StrGGp Then
                     rowToAdd("acheck") = "Yes"
                     rowToAdd("aview") = "Yes"

@@ -341,6 +341,26 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub GroupUsersTabTicksTheGroupsMembers()
+        Assert.True(Login())
+        Sql("DELETE FROM Users WHERE UserID IN ('tgu1', 'tgu2')")
+        Sql("INSERT INTO Users (UserID, cuser, fullname, cgroup) VALUES ('tgu1', 'tgu1', 'Budi Santoso', 'ADM'), ('tgu2', 'tgu2', 'Sri Rahayu', 'TG9')")
+        Dim member As String = "", other As String = ""
+        Run(Sub()
+                Dim frm As New FrmGroup
+                frm.Show()
+                FindGridRow(frm.GridGroup, 0, "ADM").Activate()
+                frm.TabSCtl.ActiveTab = frm.TabSCtl.Tabs("4")
+                member = frm.DtUser.Select("nmaster = 'tgu1'")(0)("acheck").ToString
+                other = frm.DtUser.Select("nmaster = 'tgu2'")(0)("acheck").ToString
+                frm.Close()
+            End Sub)
+        Sql("DELETE FROM Users WHERE UserID IN ('tgu1', 'tgu2')")
+        Assert.Equal("Yes", member)
+        Assert.Equal("No", other)
+    End Sub
+
+    <Fact>
     Public Sub BackupEmptyOrMissingFolderGetsItsText()
         Assert.True(Login())
         Dim empty As String = "", missing As String = ""
