@@ -477,7 +477,7 @@ Public Class FrmCompany
             Case Keys.Back
                 TBoxFax.Focus()
             Case Else
-                If TBoxFax.Text <> TFax Then
+                If TBoxPerson.Text <> TPerson Then
                     If RightsVar.Kedit Then
                         Me.TBarMgr.Tools(1).SharedProps.Enabled = True
                     End If

@@ -133,17 +133,21 @@ Public Class AdminTests
     Public Sub CompanyPhoneIsSavedAndShownOnReopen()
         Assert.True(Login())
         Sql("UPDATE Company SET GZN = 'PT Test', Phone = '111' WHERE ID = 1")
-        Dim shown As String = ""
+        Dim shown As String = "", personLights As Boolean
         Run(Sub()
                 Dim frm As New FrmCompany
                 frm.Show()
                 shown = frm.TBoxNama.Text
+                frm.TBoxPerson.Text = "Budi"
+                RaiseKeyUp(frm.TBoxPerson, Keys.I)
+                personLights = frm.TBarMgr.Toolbars(0).Tools(1).ToolStripItem.Enabled
                 frm.TBoxTlp.Text = "555-1234"
                 RaiseKeyUp(frm.TBoxTlp, Keys.D4)
                 ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
         Assert.Equal("PT Test", shown)
+        Assert.True(personLights)
         Assert.Contains(Messages, Function(m) m.Contains("PT Test saved successfully"))
         Assert.Equal("555-1234", Sql("SELECT Phone FROM Company WHERE ID = 1"))
         Run(Sub()
