@@ -67,9 +67,9 @@ Partial Public Class FrmGroup
                     Q = Q + "; Update `col_groups` SET `c_groupid`=@grp "
                     Q = Q + "where c_groupid_notapprove=@grp "
                 Else
-                    ' Only fields that differ from the loaded gnm and gacc are written. If none
-                    ' differ, no command runs but the success message still shows.
-                    If TBoxGnm.Text <> gnm Then
+                    ' Only fields that differ from the loaded GGroup and GAccrights are written. If
+                    ' none differ, no command runs but the success message still shows.
+                    If TBoxGnm.Text <> GGroup Then
                         If Q.Trim = "" Then
                             Q = "Update groups SET gnm_notapprove=@gnm"
                         Else
@@ -77,7 +77,7 @@ Partial Public Class FrmGroup
                         End If
 
                     End If
-                    If ga <> gacc Then
+                    If ga <> GAccrights Then
                         If Q.Trim = "" Then
                             Q = "Update `groups` SET gaccess_notapprove=" & ga.ToString
                         Else

@@ -338,10 +338,17 @@ Public Class AdminTests
                 frm.BtnGNew.PerformClick()
                 frm.TBoxGGroup.Text = "TG2"
                 frm.TBoxGnm.Text = "Test Group Dua"
+                frm.ChkBoxGAccess.Checked = True
+                ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
+                ' The group loaded again and its access box clicked off: the edit is kept pending.
+                FindGridRow(frm.GridGroup, 0, "TG2").Activate()
+                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                    .Invoke(frm.ChkBoxGAccess, New Object() {EventArgs.Empty})
                 ClickEnabledFirstToolbarToolAt(frm.TBarMgr, 1)
                 frm.Close()
             End Sub)
         Assert.Equal("TG2", Sql("SELECT c_groupid FROM col_groups WHERE c_groupid_notapprove = @p0", "TG2"))
+        Assert.Equal(0, Sql("SELECT gaccess_notapprove FROM `groups` WHERE gname = @p0", "TG2"))
     End Sub
 
     <Fact>
