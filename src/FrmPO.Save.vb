@@ -154,6 +154,8 @@ Partial Public Class FrmPO
                     [noT] = cc.F_Generate(Ps_comID, c51eff789f50d2bf9ca9657579d1fbe95)
                     If [noT] = 0 Then
                         MessageBox.Show("Tentukan nomor urut pada prosedur")
+                        KoneksiDb.Close()
+                        Cursor = Cursors.Default
                         Exit Sub
                     End If
                 Else
