@@ -35,6 +35,7 @@ Partial Public Class FrmPO
         ' Form1.Prd stops the save with only this message.
         If Not cc.F_Period(DtpTgl.Value) = Periode_ Then
             MessageBox.Show("Periode transaksi berbeda, periode yang aktif pada prosedur ini adalah periode " & Periode_ & " sedangkan periode " & CDate(DtpTgl.Value).ToString("MMM yyyy") & " dipilih pada saat penginputan data.")
+            Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -136,6 +137,7 @@ Partial Public Class FrmPO
                 If baris.Cells(0).Value <> "" Then
                     If FTampilProduk(baris.Cells(0).Text.Trim, "").Trim = "" Then
                         MessageBox.Show("Produk dengan kode " & baris.Cells(0).Text & " tidak terdaftar, lakukan pengecekan kode produk pada isi outlet")
+                        Cursor = Cursors.Default
                         Exit Sub
                     End If
                 End If
@@ -419,6 +421,7 @@ Partial Public Class FrmPO
             ' The form is cleared whether the save succeeded or failed.
             PClear()
         End If
+        Cursor = Cursors.Default
     End Sub
 
 End Class

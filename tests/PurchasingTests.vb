@@ -37,6 +37,8 @@ Public Class PurchasingTests
                 ClickManagerToolAt(frm, 1)
                 ' The period check (hidden procedure) comes first; past it, the supplier is required.
                 Assert.True(AnyMessageContains("Periode transaksi berbeda") OrElse frm.ErrProv.GetError(frm.CBoSup) = "Tentukan Supplier", String.Join(" | ", Messages))
+                ' The refused save gives the cursor back.
+                Assert.Equal(Cursors.Default, frm.Cursor)
                 frm.Close()
             End Sub)
         Assert.Equal(before, Count("po"))
