@@ -38,6 +38,7 @@ Partial Public Class FrmPO
             ' The document date must fall in the open period FLPeriod. This check returns
             ' before the other checks and before anything is written.
             Dim A = MessageBox.Show("Forbidden!" + vbNewLine + "Document Period : " + DtpTgl.Value.ToString("dd MMMM yyyy") + vbNewLine + "Has Been Closed.")
+            Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -62,6 +63,7 @@ Partial Public Class FrmPO
             fsukses = False
         End If
         If Not fsukses Then
+            Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -113,6 +115,7 @@ Partial Public Class FrmPO
         If GrdPO.Rows(intbaris).Cells(0).Text <> "" Then
             If FTampilProduk(GrdPO.Rows(intbaris).Cells(0).Text, "").Trim = "" Then
                 Dim A = MessageBox.Show("Produk " + GrdPO.Rows(intbaris).Cells(0).Text + " Tidak Valid...!!!")
+                Cursor = Cursors.Default
                 Exit Sub
             End If
             Dim no As Integer
@@ -122,6 +125,7 @@ Partial Public Class FrmPO
                 no = ObjTr.F_Generate(DocTable, str2)
                 If no = 0 Then
                     MessageBox.Show(My.Resources.X1)
+                    Cursor = Cursors.Default
                     Exit Sub
                 End If
             Else
@@ -311,6 +315,7 @@ Partial Public Class FrmPO
                 TBarMgr.Tools(SaveToolKey).SharedProps.Enabled = False
             End If
         End If
+        Cursor = Cursors.Default
     End Sub
 
 End Class

@@ -187,6 +187,7 @@ Public Class PurchasingTests
                 PressGridKeys(frm.GrdPO, Keys.Tab)
                 Assert.Equal(2, frm.DTPO.Rows.Count)
                 Assert.Equal(1, grid.ActiveRow.Index)
+                Assert.Equal(Cursors.Default, frm.Cursor)
                 TypePoCell(frm, "KodeItem", "BRG-71")
                 grid.ActiveRow.Cells("KodeItem").Activate()
                 PressGridKeys(frm.GrdPO, Keys.Tab)
