@@ -271,6 +271,7 @@ Partial Public Class FrmPOR
                 Catch myerror As Exception
                     Dim dlgi As New DialogResult
                     dlgi = MessageBox.Show("Error : " & myerror.Message)
+                    IsError = True
                 End Try
 
                 Con.Close()
@@ -278,6 +279,9 @@ Partial Public Class FrmPOR
             End If
 
             Me.Cursor = Cursors.Default
+            ' A failed write leaves the mode, the baseline and the row as they were, so the row can
+            ' be saved again.
+            If IsError Then Exit Sub
 
             ' From here the form is in edit mode and the Mod* values are the baseline for the next
             ' change check.
