@@ -271,14 +271,16 @@ Partial Public Class FrmPO
                     MyCommand = New MySqlCommand(strSQL, MyConnection)
                     MyCommand.ExecuteNonQuery()
                 Catch myerror As Exception
-                    ' The error is only shown. The steps below still run, so the number and
-                    ' stored values are updated even after a failed write.
+                    ' The error is shown, and the number and stored values below stay as they
+                    ' were, so the line can be saved again.
                     Dim A = MessageBox.Show(My.Resources.X2 + myerror.Message)
+                    fsukses = False
                 End Try
                 MyConnection.Close()
             End If
 
             Me.Cursor = Cursors.Default
+            If Not fsukses Then Exit Sub
             ' From now on the document is treated as existing. The next line saved reuses this
             ' number and takes the change-log path.
             fLoad = False
