@@ -98,6 +98,11 @@ Partial Public Class FrmKeluar
                 ' This starts at 0 and is set by the second query for matching rows.
                 DRw1("banyakasli") = 0
                 DRw1("unitasli") = IIf(IsDBNull(DR("unitasli")) = True, 0, DR("unitasli"))
+                ' The keys the second query's lines are matched on: vno, item code and the factor
+                ' as the whole number ctr holds.
+                DRw1("isjudul") = IIf(IsDBNull(DR("vno")) = True, "", DR("vno"))
+                DRw1("isupplier") = DRw1("kdbarang")
+                DRw1("ctr") = CInt(IIf(IsDBNull(DR("faktor")) = True, 0, DR("faktor")))
                 ' The party code is taken from the first row that has one.
                 If strkdsup.Trim = "" Then
                     strkdsup = IIf(IsDBNull(DR("sup")) = True, "", DR("sup"))

@@ -442,6 +442,8 @@ Public Class ProductionTests
                     Assert.Equal("DUS", CStr(r("unit")))
                     Assert.Equal(12D, CDec(r("faktor")))
                     Assert.Equal("PCS", CStr(r("unitasli")))
+                    ' The order's second query finds the line again (vno, item, factor) and gives it its quantity.
+                    Assert.Equal(3D, CDec(r("banyakasli")))
                     Assert.Equal("V20", frm.TBoxPO.Text)
                     frm.Close()
                 End Sub)
