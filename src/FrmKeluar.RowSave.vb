@@ -369,6 +369,12 @@ Partial Public Class FrmKeluar
                 GridKeluar.Rows(intbaris).Cells(cGridSiapK).Value = GridKeluar.Rows(intbaris).Cells(cGridQty).Value
                 GridKeluar.Rows(intbaris).Cells(cGridNoBox).Value = GridKeluar.Rows(intbaris).Cells(cGridRak).Text
                 GridKeluar.Rows(intbaris).Cells(cGridBoxMnl).Value = GridKeluar.Rows(intbaris).Cells(cGridBin).Text
+                ' An inserted row is now a saved one (Tipe 1, TipeTrans 2), so its next save updates
+                ' it and adds only the difference.
+                If tipeD = 0 Then
+                    GridKeluar.Rows(intbaris).Cells(cGridTipe).Value = 1
+                    GridKeluar.Rows(intbaris).Cells(cGridTipeTrans).Value = 2
+                End If
                 GridKeluar.UpdateData()
                 CBoJenis.Enabled = True
                 CboKe.Enabled = True
