@@ -138,8 +138,8 @@ Public Class FrmLapPiutangPrint
                 Dim XVoucher As String = IIf(IsDBNull(Dr.Item("VOUCHER")) = True, "", Dr.Item("VOUCHER"))
                 Dim XSation As String = IIf(IsDBNull(Dr.Item("SPC")) = True, "", Dr.Item("SPC"))
                 Dim NewRowPenjualanw As DataRow = dscnw.Tables("TDS").NewRow()
-                NewRowPenjualanw.Item("SPC") = IIf(IsDBNull(Dr.Item("SSPC")) = True, "", Dr.Item("SSPC"))
-                NewRowPenjualanw.Item("SSPC") = FormCodeSPC & "-" & NewRowPenjualanw.Item("SSPC")
+                NewRowPenjualanw.Item("SPC") = XSation
+                NewRowPenjualanw.Item("SSPC") = FormCodeSPC & "-" & IIf(IsDBNull(Dr.Item("SSPC")) = True, "", Dr.Item("SSPC"))
                 NewRowPenjualanw.Item("TDATE") = Dr.Item("TDATE")
                 ' BAmount holds the rate, not an amount. A null rate becomes 0.
                 NewRowPenjualanw.Item("BAmount") = IIf(IsDBNull(Dr.Item("RATE")) = True, 0, Dr.Item("RATE"))
@@ -230,8 +230,8 @@ Public Class FrmLapPiutangPrint
                 Dim XSation As String = IIf(IsDBNull(Dr.Item("SPC")) = True, "", Dr.Item("SPC"))
                 Dim XSname As String = IIf(IsDBNull(Dr.Item("SSPC")) = True, "", Dr.Item("SSPC"))
                 Dim NewRowPenjualanw As DataRow = dscnw.Tables("TDS").NewRow()
-                NewRowPenjualanw.Item("SPC") = IIf(IsDBNull(Dr.Item("SSPC")) = True, "", Dr.Item("SSPC"))
-                NewRowPenjualanw.Item("SSPC") = FormCodeSPC & "-" & NewRowPenjualanw.Item("SSPC")
+                NewRowPenjualanw.Item("SPC") = XSation
+                NewRowPenjualanw.Item("SSPC") = FormCodeSPC & "-" & XSname
                 NewRowPenjualanw.Item("TDATE") = Dr.Item("TDATE")
                 ' SREF is the form code joined to the settlement remark. A null remark leaves only
                 ' the code and the dash.

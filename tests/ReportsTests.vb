@@ -332,8 +332,10 @@ Public Class ReportsTests
                 f.Dtp1.Value = #3/1/2024# : f.Dtp2.Value = #3/31/2024#
                 f.BtnPreview.PerformClick()
                 ' A matching without voucher does not end the read.
-                Assert.Equal(1, Baris(f.CRptV, "TDS", "SPC", "SS2").Length)
-                Dim r = Baris(f.CRptV, "TDS", "SPC", "SS1").Single
+                Assert.Equal(1, Baris(f.CRptV, "TDS", "SPC", "T6XX").Length)
+                ' SPC holds the customer code; SSPC the form code (hidden: empty here), a dash and the row's SSPC.
+                Dim r = Baris(f.CRptV, "TDS", "SPC", "T6CU").Single
+                Assert.Equal("-SS1", r("SSPC"))
                 Assert.Equal(1000D, CDec(r("CAmount")))
                 Assert.Equal(Math.Round(1 / 1.1, 6), Math.Round(CDbl(r("BAmount")), 6))
                 f.CBoCus.Text = "Cust Piutang"
@@ -355,6 +357,8 @@ Public Class ReportsTests
                 Assert.IsType(Of RptFrmLapPerlunasan)(f.CRptV.ReportSource)
                 Dim r = ReportTable(f.CRptV, "TDS").Rows.Cast(Of DataRow).Single
                 Assert.Equal(400D, CDec(r("BALANCE")))
+                Assert.Equal("T6CU", r("SPC"))
+                Assert.Equal("-SS1", r("SSPC"))
                 Assert.Equal("-Lunas", r("SREF"))
                 f.Dtp1.Value = #4/1/2024#
                 f.BtnPreview.PerformClick()
