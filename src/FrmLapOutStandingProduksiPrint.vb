@@ -34,10 +34,10 @@ Public Class FrmLapOutStandingProduksiPrint
         User.F_frmrights(Ps_Group, "Lap. Out Standing Form Produksi Print")
         Dim Cl As New DataColumn
         Dim Cl2 As New DataColumn
-        ' Column 0 is the name and column 1 the code. The widths below and the Cells(0) reads in
+        ' Column 0 is the code and column 1 the name. The widths below and the Cells(0) reads in
         ' Pout and PPros rely on this order.
-        Cl.ColumnName = "Nama Pemilik"
-        Cl2.ColumnName = "Kode"
+        Cl.ColumnName = "Kode"
+        Cl2.ColumnName = "Nama Pemilik"
         DSC.Columns.Add(Cl)
         DSC.Columns.Add(Cl2)
         Cn = CK.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
@@ -49,8 +49,8 @@ Public Class FrmLapOutStandingProduksiPrint
             Do While Dr.Read
                 Dim R As DataRow = DSC.NewRow
                 ' A DBNull becomes an empty string, so the combo source never holds nulls.
-                R(1) = IIf(IsDBNull(Dr("Pemilik")), "", Dr("Pemilik"))
-                R(0) = IIf(IsDBNull(Dr("Nama")), "", Dr("Nama"))
+                R(0) = IIf(IsDBNull(Dr("Pemilik")), "", Dr("Pemilik"))
+                R(1) = IIf(IsDBNull(Dr("Nama")), "", Dr("Nama"))
                 DSC.Rows.Add(R)
             Loop
             Dr.Close()
