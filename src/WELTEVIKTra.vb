@@ -349,7 +349,7 @@ Public Class WELTEVIKTra
                 strTextKoma = R.cs
             ElseIf InStr(mNilai, R.b) <> 0 Then
                 mCekKoma = Mid(mNilai, InStr(mNilai, R.b) + 1)
-                mNilai = AmbilSblmKoma(mNilai)
+                mNilai = Left(mNilai, InStr(mNilai, R.b) - 1)
                 strTextKoma = R.ct
             End If
 
