@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmBOM
     ''' <summary>
     ''' Loads the product code in TBoxProduk into the form. It returns True when the Product table
-    ''' or, failing that, the Offset table has a row for the code.
+    ''' or, failing that, the Offset table has a row for the code and the load ends without error.
     ''' </summary>
     Public Function FTampil() As Boolean
         Dim Cn As New MySqlConnection
@@ -45,8 +45,8 @@ Partial Public Class FrmBOM
                 GBoxHPS = IIf(IsDBNull(Dr1!Cus_Addr_Code), "", Dr1!Cus_Addr_Code)
                 CBoAddrChk = IIf(IsDBNull(Dr1!CBoAddrChk), "", Dr1!CBoAddrChk)
                 ' Tgl has no DBNull guard. CDate throws on a null date, control jumps to the
-                ' Catch, and the remaining fields of this row stay unloaded even though Found is
-                ' already True.
+                ' Catch, and the remaining fields of this row stay unloaded; the Catch turns Found
+                ' back to False.
                 DtpTgl.Value = CDate(Dr1!Tgl)
                 TBoxNoMC.Text = NoMC
                 EDChange = DtpTgl.Value
@@ -410,6 +410,7 @@ Partial Public Class FrmBOM
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Found = False
         End Try
         ' This sits outside the Try and runs after an exception too, because the Catch lets
         ' execution continue.
@@ -439,8 +440,7 @@ Partial Public Class FrmBOM
                 TBarMgr.Tools(0).SharedProps.Enabled = True
             End If
         End If
-        ' False means neither table had the code, or the first query failed before any row was
-        ' read.
+        ' False means neither table had the code, or a query or a row's read failed.
         Return Found
     End Function
 End Class

@@ -357,12 +357,14 @@ Public Class SpkBomTests
 
     <Fact>
     Public Sub BomProductEnterShowsTheProductItsPaperAndOffsets()
-        Sql("DELETE FROM product WHERE ProdCode='BP-1'")
-        Sql("DELETE FROM `offset` WHERE ProdCode='BP-1'")
+        Sql("DELETE FROM product WHERE ProdCode IN ('BP-1', 'BP-3')")
+        Sql("DELETE FROM `offset` WHERE ProdCode IN ('BP-1', 'BP-3')")
         Sql("DELETE FROM item WHERE ITM_ID='KRT-9'")
         Sql("INSERT INTO product (ProdCode, ProdName, ProdType, Std_Unit, MCInitial, Tgl, PKertas, PBoxHead3Chk, TBoxPP) VALUES ('BP-1', 'Dus Mie', 'Box', 'PCS', 'MC-1', '2024-02-03', 'KRT-9', 1, 'pp')")
         Sql("INSERT INTO `offset` (ProdCode, PaBoxHead, SeqNo) VALUES ('BP-1', 'Tinta', 1), ('BP-1', 'Plat', 0)")
         Sql("INSERT INTO item (itemno, ITM_ID, ITM_PRD_N, ITM_CMP) VALUES ('KRT-9', 'KRT-9', 'Kertas Duplex', @p0)", Ps_comID)
+        Sql("INSERT INTO product (ProdCode, ProdName) VALUES ('BP-3', 'Dus Teh')")
+        Sql("INSERT INTO `offset` (ProdCode, PaBoxHead, SeqNo) VALUES ('BP-3', 'Tinta', 1)")
         Run(Sub()
                 Dim frm = OpenMdiChild(Of FrmBOM)(main)
                 frm.TBoxProduk.Text = "BP-1"
@@ -378,6 +380,12 @@ Public Class SpkBomTests
 
                 ' An unknown product clears the box.
                 frm.TBoxProduk.Text = "BP-X"
+                RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
+                Assert.Equal("", frm.TBoxProduk.Text)
+
+                ' A product whose load stops at an error (here its date is empty) is not taken as
+                ' loaded: the box is cleared as for an unknown one.
+                frm.TBoxProduk.Text = "BP-3"
                 RaiseKeyUp(frm.TBoxProduk, Keys.Enter)
                 Assert.Equal("", frm.TBoxProduk.Text)
                 frm.Close()
