@@ -378,8 +378,9 @@ Public Class FrmBackupRestore
             'Trigger db Target
             For Each vrcek As DataRow In DtTabel.Rows
                 VtNow = vrcek(0)
-                sSQLb = "SHOW TRIGGERS"
+                sSQLb = "SHOW TRIGGERS WHERE " & ch & "Table" & ch & " = @Tabel"
                 Com = New MySql.Data.MySqlClient.MySqlCommand(sSQLb, Con)
+                Com.Parameters.AddWithValue("@Tabel", VtNow.Trim)
                 Com.CommandTimeout = 0
                 DTR = Com.ExecuteReader
                 Do While DTR.Read

@@ -418,6 +418,8 @@ Public Class AdminTests
         Assert.Contains("CREATE TABLE `user`", text)
         Assert.Contains("INSERT INTO `user`", text)
         Assert.Contains("'admin'", text)
+        ' Each trigger is written once (db/ ships groups_ai on groups), not once per table.
+        Assert.Equal(2, text.Split(New String() {"CREATE TRIGGER groups_ai "}, StringSplitOptions.None).Length)
     End Sub
 
     <Fact>
