@@ -343,7 +343,7 @@ Public Class FrmBackupRestore
                                     ' '2024-3-7,9:5:0'.
                                     FieldIsiV = "'" & DTPNow.Value.Year & "-" & DTPNow.Value.Month & "-" & DTPNow.Value.Day & "," & DTPNow.Value.Hour & ":" & DTPNow.Value.Minute & ":" & DTPNow.Value.Second & "'"
                                 Case Else
-                                    FieldIsiV = IIf(IsDBNull(DTR.Item(i)), nl, DTR.Item(i))
+                                    FieldIsiV = IIf(IsDBNull(DTR.Item(i)), nl, Convert.ToString(DTR.Item(i), System.Globalization.CultureInfo.InvariantCulture))
                             End Select
 
                         Catch ex As Exception
@@ -443,7 +443,7 @@ Public Class FrmBackupRestore
                                     DTPNow.Value = DTR.Item(i)
                                     FieldIsiV = "'" & DTPNow.Value.Year & "-" & DTPNow.Value.Month & "-" & DTPNow.Value.Day & "," & DTPNow.Value.Hour & ":" & DTPNow.Value.Minute & ":" & DTPNow.Value.Second & "'"
                                 Case Else
-                                    FieldIsiV = IIf(IsDBNull(DTR.Item(i)), nl, DTR.Item(i))
+                                    FieldIsiV = IIf(IsDBNull(DTR.Item(i)), nl, Convert.ToString(DTR.Item(i), System.Globalization.CultureInfo.InvariantCulture))
                             End Select
                         Catch ex As Exception
                             FieldIsiV = nl
@@ -495,7 +495,7 @@ Public Class FrmBackupRestore
                                     Case "string"
                                         FieldIsiV = IIf(IsDBNull(DTR.Item(i)), nl, "'" & DTR.Item(i) & "'")
                                     Case Else
-                                        FieldIsiV = IIf(IsDBNull(DTR.Item(i)), nl, DTR.Item(i))
+                                        FieldIsiV = IIf(IsDBNull(DTR.Item(i)), nl, Convert.ToString(DTR.Item(i), System.Globalization.CultureInfo.InvariantCulture))
                                 End Select
                                 If i = 1 Then
                                     If FieldIsiV.Trim.ToLower = "admin" Then

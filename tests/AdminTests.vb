@@ -400,24 +400,36 @@ Public Class AdminTests
         Dim bin As String = IO.Path.GetDirectoryName(GetType(FrmBackupRestore).Assembly.Location)
         Dim sf As String = IO.Path.Combine(bin, "File", "AllWELTEVIK_" & Now.ToString("ddMMyyyy") & ".sql")
         If IO.File.Exists(sf) Then IO.File.Delete(sf)
+        Sql("DELETE FROM tb_saldo WHERE IDProduk = 'BK1'")
+        Sql("INSERT INTO tb_saldo (IDProduk, StockAwal) VALUES ('BK1', 2.5)")
         Dim here As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = bin
         Try
             Run(Sub()
-                    Dim frm As New FrmBackupRestore
-                    frm.Show()
-                    frm.TBoxLokasi.Text = folder
-                    frm.BtnOk.PerformClick()
-                    frm.Close()
+                    ' On a machine whose decimal separator is a comma.
+                    Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+                    Try
+                        Dim frm As New FrmBackupRestore
+                        frm.Show()
+                        frm.TBoxLokasi.Text = folder
+                        frm.BtnOk.PerformClick()
+                        frm.Close()
+                    Finally
+                        Threading.Thread.CurrentThread.CurrentCulture = culture
+                    End Try
                 End Sub)
         Finally
             Environment.CurrentDirectory = here
         End Try
+        Sql("DELETE FROM tb_saldo WHERE IDProduk = 'BK1'")
         Assert.Contains(Messages, Function(m) m.Contains("SELESAI, Backup Database : "))
         Dim text As String = IO.File.ReadAllText(sf)
         Assert.Contains("CREATE TABLE `user`", text)
         Assert.Contains("INSERT INTO `user`", text)
         Assert.Contains("'admin'", text)
+        ' A decimal is written with a point, so the row keeps its column count.
+        Assert.Contains("('BK1',2.5000,", text)
         ' Each trigger is written once (db/ ships groups_ai on groups), not once per table.
         Assert.Equal(2, text.Split(New String() {"CREATE TRIGGER groups_ai "}, StringSplitOptions.None).Length)
     End Sub
