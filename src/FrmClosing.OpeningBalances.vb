@@ -902,7 +902,7 @@ Partial Public Class FrmClosing
                     Dim IdxSaldo As Integer = CmdSaldo.Parameters.Count
                     CmdSaldo.Parameters.AddWithValue("@sb" & IdxSaldo, dtrow("BrgCode").ToString())
                     CmdSaldo.Parameters.AddWithValue("@sg" & IdxSaldo, dtrow("GdgCode").ToString())
-                    CmdSaldo.Parameters.AddWithValue("@sq" & IdxSaldo, dtrow("SaldoAwal").ToString())
+                    CmdSaldo.Parameters.AddWithValue("@sq" & IdxSaldo, dtrow("SaldoAwal"))
                     ' The first row opens a multi-row INSERT ... VALUES(...), and later rows
                     ' append ,(...) to the same statement.
                     If RichEditControl1.Text = "" Then

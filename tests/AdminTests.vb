@@ -467,12 +467,19 @@ Public Class AdminTests
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath, "admin-closing-test")
         IO.Directory.CreateDirectory(folder)
         Run(Sub()
-                Dim frm As New FrmClosing
-                frm.Show()
-                frm.CboPeriode.ActiveRow = frm.CboPeriode.Rows(0)
-                frm.TBoxLokasi.Text = folder
-                frm.BtnOk.PerformClick()
-                frm.Close()
+                ' On a machine whose decimal separator is a comma.
+                Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+                Try
+                    Dim frm As New FrmClosing
+                    frm.Show()
+                    frm.CboPeriode.ActiveRow = frm.CboPeriode.Rows(0)
+                    frm.TBoxLokasi.Text = folder
+                    frm.BtnOk.PerformClick()
+                    frm.Close()
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = culture
+                End Try
             End Sub)
         ' The export it hands to the outside tool stays beside the program when that tool can't run.
         Dim detail As String = IO.Path.Combine(Application.StartupPath, Ps_Server & "KC01" & Now.ToString("ddMMyyyy") & "tb_closing_detail000.txt")
