@@ -169,7 +169,7 @@ Partial Public Class FrmClosing
                                          & CStr(dbdate.Value.Day) & " " & CStr(dbdate.Value.Hour) & ":" _
                                                              & CStr(dbdate.Value.Minute) & ":" & CStr(dbdate.Value.Second) & "'"
                                     Case Else
-                                        str5 = IIf(IsDBNull(drHead.Item(i2)), "null", drHead.Item(i2))
+                                        str5 = IIf(IsDBNull(drHead.Item(i2)), "null", Convert.ToString(drHead.Item(i2), System.Globalization.CultureInfo.InvariantCulture))
                                 End Select
 
 lanjut_read_col:
