@@ -136,9 +136,9 @@ Public Class FrmCOPrint
     End Sub
 
     Private Sub BtnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPreview.Click
-        ' Compares the two numbers as text, not as numbers. strpes is the message set by the
-        ' caller.
-        If TBoxNo2.Text.Trim < Me.TBoxNo1.Text Then
+        ' Compares the two numbers as numbers, so 9 to 10 is a valid range. strpes is the message
+        ' set by the caller.
+        If Val(TBoxNo2.Text.Trim) < Val(Me.TBoxNo1.Text) Then
             ErrProv.SetError(TBoxNo1, strpes)
             Me.TBoxNo1.Focus()
             Exit Sub

@@ -78,8 +78,10 @@ Public Class SalesTests
         Sql("DELETE FROM tr_coout1")
         Sql("INSERT INTO tr_coout1 (CoCd, Cnt, TglVerf, BNo_Verf, BCust, BName, Qty_Sat, HrgSat, Remark) VALUES (5, 1, 20240115, 'V5', 'CUST', 'PT A', 2, 10, '[ N/A')")
         Sql("INSERT INTO tr_coout1 (CoCd, Cnt, TglVerf, BNo_Verf, BCust, BName, Qty_Sat, HrgSat, Remark) VALUES (6, 1, 20240116, 'V6', 'CUST', 'PT B', 3, 10, 'x')")
+        Sql("INSERT INTO tr_coout1 (CoCd, Cnt, TglVerf, BNo_Verf, BCust, BName, Qty_Sat, HrgSat, Remark) VALUES (9, 1, 20240117, 'V9', 'CUST', 'PT C', 1, 10, 'x'), (10, 1, 20240118, 'V10', 'CUST', 'PT D', 1, 10, 'x')")
         Dim rows As Integer
         Dim total As Decimal
+        Dim forms9To10 As New List(Of String)
         Run(Sub()
                 Dim main As New FrmMain
                 Dim frm = OpenMdiChild(Of FrmCOPrint)(main)
@@ -91,11 +93,21 @@ Public Class SalesTests
                 Dim tbl = ReportTable(frm.CRptV, "mCOut1")
                 rows = tbl.Rows.Count
                 total = CDec(tbl.Rows(1)("TnkFCif"))
+                ' A range from a one-digit to a two-digit number.
+                frm.TBoxNo1.Text = "9"
+                RaiseKeyUp(frm.TBoxNo1, Keys.Enter)
+                frm.TBoxNo2.Text = "10"
+                RaiseKeyUp(frm.TBoxNo2, Keys.Enter)
+                frm.BtnPreview.PerformClick()
+                For Each r As DataRow In ReportTable(frm.CRptV, "mCOut1").Rows
+                    forms9To10.Add(r("BNo_Verf").ToString)
+                Next
                 frm.Close()
                 main.Close()
             End Sub)
         Assert.Equal(2, rows)
         Assert.Equal(30D, total)
+        Assert.Equal({"V9", "V10"}, forms9To10.ToArray)
     End Sub
 
     <Fact>
