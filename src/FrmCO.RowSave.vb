@@ -53,8 +53,8 @@ Partial Public Class FrmCO
             Me.ErrProv.SetError(CEdtBayar, "Belum isi JUMLAH PENGAJUAN")
             berhasil = 1
         End If
-        ' This compares strings, not numbers, so "9" sorts after "10".
-        If Not Baru And Trim(TBoxNo.Text) > Trim(KodeAkhirCo) Then
+        ' This compares numbers, not strings, so 9 comes before 10.
+        If Not Baru And Val(TBoxNo.Text) > Val(KodeAkhirCo) Then
             Me.ErrProv.SetError(DtpTgl, "Hanya bisa mengupdate data Tanggal paling rendah yang paling akhir bisa diupdate")
             berhasil = 1
         End If
