@@ -194,7 +194,7 @@ Partial Public Class FrmCO
                     cscom = ""
                     If vCekOtoGenerate = True Then
                         cscom = "insert into t_sales (user_p,tgl_update,Kode_Cab,no_sales,tgl_penj,alamat_kirim,no_order,id_customer,id_sales,nm_sales,keterangan,tgl_kirim,top,jenis,lama,dp,Disc_B,Disc_C,total,jatuh_tempo) values "
-                        cscom &= "('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & VTgl & "','" & MySqlHelper.EscapeString(TBoxPO.Text) & "'," & NoInsert & ",'" & MySqlHelper.EscapeString(VKdCus) & "','" & VKdSales & "','" & MySqlHelper.EscapeString(VNmSales) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & VTglDel & "','" & VJT & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "','" & VJml & "','" & xVDP & "','" & VDisc1 & "','" & VDisc2 & "'," & Vbayar & ",'" & VDtpJT & "')"
+                        cscom &= "('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & VTgl & "','" & MySqlHelper.EscapeString(TBoxPO.Text) & "'," & NoInsert & ",'" & MySqlHelper.EscapeString(VKdCus) & "','" & VKdSales & "','" & MySqlHelper.EscapeString(VNmSales) & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & VTglDel & "','" & VJT & "','" & MySqlHelper.EscapeString(CBoJenis.Text) & "','" & VJml & "','" & xVDP.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & VDisc1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & VDisc2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," & Vbayar.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & VDtpJT & "')"
                         If NoInsert > 0 Then
                             ' Moves t_order rows from the temporary number NoInsert to the
                             ' generated invoice number.
@@ -278,30 +278,30 @@ Partial Public Class FrmCO
                         End If
                         If CEdtDP.Value <> xCls_DP Then
                             If cscom.Trim = "" Then
-                                cscom = "dp = '" & CEdtDP.Value & "'"
+                                cscom = "dp = '" & CEdtDP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             Else
-                                cscom &= ",dp = '" & CEdtDP.Value & "'"
+                                cscom &= ",dp = '" & CEdtDP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             End If
                         End If
                         If CEdtDisc.Value <> CS_Disc1 Then
                             If cscom.Trim = "" Then
-                                cscom = "Disc_B = '" & CEdtDisc.Value & "'"
+                                cscom = "Disc_B = '" & CEdtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             Else
-                                cscom &= ",Disc_B = '" & CEdtDisc.Value & "'"
+                                cscom &= ",Disc_B = '" & CEdtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             End If
                         End If
                         If CEdtDiscA.Value <> CS_Disc2 Then
                             If cscom.Trim = "" Then
-                                cscom = "Disc_C = '" & CEdtDiscA.Value & "'"
+                                cscom = "Disc_C = '" & CEdtDiscA.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             Else
-                                cscom &= ",Disc_C = '" & CEdtDiscA.Value & "'"
+                                cscom &= ",Disc_C = '" & CEdtDiscA.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             End If
                         End If
                         If Vbayar <> CS_Total Then
                             If cscom.Trim = "" Then
-                                cscom = "total = '" & Vbayar & "'"
+                                cscom = "total = '" & Vbayar.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             Else
-                                cscom &= ",total = '" & Vbayar & "'"
+                                cscom &= ",total = '" & Vbayar.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             End If
                         End If
                         If cscom.Trim <> "" Then
@@ -340,12 +340,12 @@ Partial Public Class FrmCO
                             ' id_barang from column 9. Other lines are not written.
                             If VItem_ID = 1 Then
                                 If vAddrInsert = "" Then
-                                    vAddrInsert = "('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & MySqlHelper.EscapeString(VnoSer) & "'," & VHrg & ",'" & MySqlHelper.EscapeString(VKdProd) & "'," & VDisc & "," & vDpp & "," & VPpnA & ",'" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'," & VTot_Del & ")"
+                                    vAddrInsert = "('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & MySqlHelper.EscapeString(VnoSer) & "'," & VHrg.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(VKdProd) & "'," & VDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & vDpp.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & VPpnA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'," & VTot_Del & ")"
                                 Else
-                                    vAddrInsert = vAddrInsert & ",('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & MySqlHelper.EscapeString(VnoSer) & "'," & VHrg & ",'" & MySqlHelper.EscapeString(VKdProd) & "'," & VDisc & "," & vDpp & "," & VPpnA & ",'" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'," & VTot_Del & ")"
+                                    vAddrInsert = vAddrInsert & ",('" & MySqlHelper.EscapeString(Ps_User) & "','" & G_sys_date & "','" & KodeCabang & "','" & Vno & "','" & MySqlHelper.EscapeString(VnoSer) & "'," & VHrg.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(VKdProd) & "'," & VDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & vDpp.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & VPpnA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'," & VTot_Del & ")"
                                 End If
                             ElseIf VItem_KET = 2 Then
-                                cscom = "user_p = '" & MySqlHelper.EscapeString(Ps_User) & "',tgl_update = '" & G_sys_date & "',id_jual = '" & MySqlHelper.EscapeString(VnoSer) & "',harga1 = " & VHrg & ",kd_produk = '" & MySqlHelper.EscapeString(VKdProd) & "',disc_a = " & VDisc & ",dpp = " & vDpp & ",ppn = " & VPpnA & ",kd_aks = '" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'"
+                                cscom = "user_p = '" & MySqlHelper.EscapeString(Ps_User) & "',tgl_update = '" & G_sys_date & "',id_jual = '" & MySqlHelper.EscapeString(VnoSer) & "',harga1 = " & VHrg.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",kd_produk = '" & MySqlHelper.EscapeString(VKdProd) & "',disc_a = " & VDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",dpp = " & vDpp.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",ppn = " & VPpnA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",kd_aks = '" & MySqlHelper.EscapeString(Convert.ToString(rowIn.Cells(2).Value)) & "'"
                                 cscom = "update t_salesdetail set " & cscom & " where Kode_Cab = '" & KodeCabang & "' and no_sales = '" & Vno & "' and id_barang = '" & VTot_Del & "'; "
                                 If vAddrFix = "" Then
                                     vAddrFix = cscom
