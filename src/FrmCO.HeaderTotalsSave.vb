@@ -113,9 +113,9 @@ Partial Public Class FrmCO
             ' Runs even without recalculation, and then stores zero discount and balance.
             Sjson = "call sp_MGCRYHROCRD(@disch, @brcph, @dp, 'BRTCO', @pc, @trno)"
             sqlcmd = New MySql.Data.MySqlClient.MySqlCommand(Sjson, kon)
-            sqlcmd.Parameters.AddWithValue("@disch", CStr(M_DISCH))
-            sqlcmd.Parameters.AddWithValue("@brcph", CStr(M_BRCPH))
-            sqlcmd.Parameters.AddWithValue("@dp", CStr(M_DP))
+            sqlcmd.Parameters.AddWithValue("@disch", M_DISCH.ToString(System.Globalization.CultureInfo.InvariantCulture))
+            sqlcmd.Parameters.AddWithValue("@brcph", M_BRCPH.ToString(System.Globalization.CultureInfo.InvariantCulture))
+            sqlcmd.Parameters.AddWithValue("@dp", M_DP.ToString(System.Globalization.CultureInfo.InvariantCulture))
             sqlcmd.Parameters.AddWithValue("@pc", NamePC)
             sqlcmd.Parameters.AddWithValue("@trno", strtrno)
             Dim N_Rec As Integer = sqlcmd.ExecuteNonQuery()
