@@ -114,7 +114,7 @@ Partial Public Class FrmPerlunasanFaktur
                 row(TP.Urut) = row(TP.No)
                 DtAr.Rows.Add(row)
                 BolOK = True
-                ii = ii + row(TP.JmlOriginal_Pelunasan)
+                ii = ii + row(TP.Nilai)
 
             End While
             DR.Close()

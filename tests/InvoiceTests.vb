@@ -186,6 +186,7 @@ Public Class InvoiceTests
         Sql("INSERT INTO bukakecbdtl (Kode, Nomor, Jumlah, NomorNota) VALUES ('BK', 3501, 100, 11), ('BK', 3501, 250, 12)")
         Dim ket As String = "", cus As String = "", ketAfter As String = "x"
         Dim lines As Decimal() = Nothing
+        Dim paid As Decimal = -1
         Dim rowsAfter As Integer = -1
         Run(Sub()
                 Dim main As New FrmMain
@@ -196,6 +197,7 @@ Public Class InvoiceTests
                 ket = frm.TBoxRem.Text
                 cus = frm.CboCus.Text
                 lines = frm.DtAr.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Jumlah"))).ToArray
+                paid = frm.CEdtBayar.Value
                 frm.TBoxNo.Text = "3509"
                 RaiseKeyUp(frm.TBoxNo, Keys.Enter)
                 ketAfter = frm.TBoxRem.Text
@@ -206,6 +208,8 @@ Public Class InvoiceTests
         Assert.Equal("Lunas 35", ket)
         Assert.Equal("PT Satu", cus)
         Assert.Equal({100D, 250D}, lines)
+        ' The paid field shows the sum of the payment's lines.
+        Assert.Equal(350D, paid)
         Assert.Equal("", ketAfter)
         Assert.Equal(0, rowsAfter)
     End Sub
