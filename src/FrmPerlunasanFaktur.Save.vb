@@ -81,8 +81,8 @@ Partial Public Class FrmPerlunasanFaktur
                 sql = ""
                 For Each Row As UltraGridRow In GrdAR.Rows
                     If Row.Cells("debet").Value > 0 Then
-                        sql = sql & "UPDATE piutang SET Kanwil='" & Ps_comID & "',Bayar=Bayar-" & Row.Cells("nomor").Value _
-                            & " WHERE Kode='" & gs_kode_bk & "' AND Nomor=" & Row.Cells("Jumlah").Value & ";"
+                        sql = sql & "UPDATE piutang SET Kanwil='" & Ps_comID & "',Bayar=Bayar-" & Row.Cells("Jumlah").Value _
+                            & " WHERE Kode='" & gs_kode_bk & "' AND Nomor=" & Row.Cells("kurs").Value & ";"
                     End If
                 Next
                 If sql <> "" Then
