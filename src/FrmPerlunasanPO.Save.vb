@@ -243,7 +243,7 @@ Partial Public Class FrmPerlunasanPO
                             ' A zero amount on a tCN = 3 row clears that line and gives back what
                             ' it paid before (cell 10).
                             If Decimal.Compare(tAmt, 0) = 0 Then
-                                SqlCmd = "UPDATE ap_perlunasan_d SET PEPJumlah = 0 where PEPKodeDiv = @div and PEPNo = @no and PEPPeriod = " & BindValue(cmd, tperiod) & "; "
+                                SqlCmd = "UPDATE ap_perlunasan_d SET PEPJumlah = 0 where PEPKodeDiv = @div and PEPNo = @no and PEPNoUrut = " & BindValue(cmd, vNo) & "; "
                                 sqlAR = sqlAR & "UPDATE ap_piutangdagang SET UserID = @uid, ARsaldo = ARsaldo + " & BindValue(cmd, h.Cells(10).Value) & " where KodeDiv = @div and NoBukti = " & BindValue(cmd, h.Cells(2).Value) & "; "
                                 sqlAR = sqlAR & "UPDATE ap_piutangdagang_d SET UserID = @uid, ARsaldo = ARsaldo + " & BindValue(cmd, h.Cells(10).Value) & " where KodeDiv = @div and NoBukti = " & BindValue(cmd, vNo) & "; "
                             Else
@@ -251,7 +251,7 @@ Partial Public Class FrmPerlunasanPO
                                 ' by the difference. With 300 paid before, 500 now lowers the
                                 ' balance by 200, while 100 now raises it by 200.
                                 SqlCmd = " SET UserID = @uid, UserPC = @upc, PEPJumlah = " & BindValue(cmd, tAmt)
-                                SqlCmd = "UPDATE ap_perlunasan_d" & SqlCmd & " where PEPKodeDiv = @div and PEPNo = @no and PEPPeriod = " & BindValue(cmd, tperiod) & "; "
+                                SqlCmd = "UPDATE ap_perlunasan_d" & SqlCmd & " where PEPKodeDiv = @div and PEPNo = @no and PEPNoUrut = " & BindValue(cmd, vNo) & "; "
                                 sqlAR = sqlAR & "UPDATE ap_piutangdagang SET UserID = @uid, ARsaldo = ARsaldo - " & BindValue(cmd, tAmt - h.Cells(10).Value) & " where KodeDiv = @div and NoBukti = " & BindValue(cmd, h.Cells(2).Value) & "; "
                                 sqlAR = sqlAR & "UPDATE ap_piutangdagang_d SET UserID = @uid, ARsaldo = ARsaldo - " & BindValue(cmd, tAmt - h.Cells(10).Value) & " where KodeDiv = @div and NoBukti = " & BindValue(cmd, vNo) & "; "
                             End If
