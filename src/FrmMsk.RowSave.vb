@@ -218,7 +218,7 @@ Partial Public Class FrmMsk
             If HapusProduk Then
 
                 If ProdStatus = 1 Then
-                    Tra.StokUpd(KodeCabang, KodeLokasi, ProdID, ProdNama, ProdSatuan, QtyLabaRp, QtySjK)
+                    Tra.StokUpd(KodeCabang, KodeLokasi, ProdID, ProdNama, ProdSatuan, QtyLabaRp, QtySjM)
                 ElseIf ProdJenis = 0 Then
                     ' The earlier posting is reversed first, using the saved product, name and
                     ' value in cells 16 to 18 and the negated saved quantity in cell 15. The new
