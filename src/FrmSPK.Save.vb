@@ -52,7 +52,7 @@ Partial Public Class FrmSPK
             sNoOrd = Me.DtpTgl.Value.ToString("yyyy-MM-dd")
             cPel = ""
 
-            Dim tblPelanggan As DataRow() = C_Pelanggan.Select("Kode='" & TboxPelanggan.Text & "'", "")
+            Dim tblPelanggan As DataRow() = C_Pelanggan.Select("Kode='" & TboxPelanggan.Text.Replace("'", "''") & "'", "")
             For Each difRow As DataRow In tblPelanggan
                 cPel = difRow(1)
                 Exit For
@@ -61,7 +61,7 @@ Partial Public Class FrmSPK
             nKode = 0
             Dim tblCabang As DataTable = c_OutToKota
 
-            Dim dRow1 As DataRow() = tblCabang.Select("Nama='" & TBoxAlamat.Text & "' And Kota='" & cPel & "'", "")
+            Dim dRow1 As DataRow() = tblCabang.Select("Nama='" & TBoxAlamat.Text.Replace("'", "''") & "' And Kota='" & cPel.Replace("'", "''") & "'", "")
             For Each difRow1 As DataRow In dRow1
                 nKode = difRow1(0)
                 Exit For
