@@ -21,7 +21,7 @@ Partial Public Class FrmSample
         s = "call selectSPK(" + strtrno + ",'" + NmTabel + "'," + sL + ")"
         cmd = ""
         Dim dr As MySqlDataReader
-        Dim fB As Boolean = True
+        Dim fB As Boolean = False
         Try
             Con.Open()
             CmdS = New MySqlCommand(s, Con)
@@ -125,6 +125,7 @@ Partial Public Class FrmSample
             Loop
             dr.Close()
         Catch ex As Exception
+            fB = False
             MessageBox.Show("Terjadi kesalahan : " + ex.Message.ToString)
         End Try
         Con.Close()
