@@ -124,9 +124,9 @@ Partial Public Class FrmPOR
             strSQLUtama = ""
             If NewMode = True Then
                 strSQLUtama = "INSERT INTO " & YG01 & " (bln, thn, kode_cab, nopor, nopo, tgl, nam_sup, ket, kurs, disc, discA, tot) VALUES ("
-                strSQLUtama += "'" & UserBulan & "', '" & UserTahun & "', '" & KodeCabang & "', " & noTran & ", " & noTranPo & ", '" & tgl & "', '" & MySqlHelper.EscapeString(nam_sup) & "', '" & MySqlHelper.EscapeString(TBoxKet.Text) & "', '" & strtipeuang & "', " & dbdisc & ", " & dbdiscA & ", " & dbtot & ")"
+                strSQLUtama += "'" & UserBulan & "', '" & UserTahun & "', '" & KodeCabang & "', " & noTran & ", " & noTranPo & ", '" & tgl & "', '" & MySqlHelper.EscapeString(nam_sup) & "', '" & MySqlHelper.EscapeString(TBoxKet.Text) & "', '" & strtipeuang & "', " & dbdisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & dbdiscA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & dbtot.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 ' A new receipt adds its whole total to the order's bayar.
-                strSQLUtama += "; UPDATE tb_po SET bln='" & UserBulan & "', thn='" & UserTahun & "', bayar = bayar + " & dbtot & " WHERE kode_cab = '" & KodeCabang & "' AND nopo=" & noTranPo & " "
+                strSQLUtama += "; UPDATE tb_po SET bln='" & UserBulan & "', thn='" & UserTahun & "', bayar = bayar + " & dbtot.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE kode_cab = '" & KodeCabang & "' AND nopo=" & noTranPo & " "
 
             Else
 
@@ -166,25 +166,25 @@ Partial Public Class FrmPOR
 
                 If CEdtDisc.Value <> ModDisc Then
                     If strSQLUtama.Trim = "" Then
-                        strSQLUtama = "disc='" & CEdtDisc.Value & "'"
+                        strSQLUtama = "disc='" & CEdtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                     Else
-                        strSQLUtama += ", disc='" & CEdtDisc.Value & "'"
+                        strSQLUtama += ", disc='" & CEdtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                     End If
                 End If
 
                 If CEdtDiscA.Value <> ModDiscA Then
                     If strSQLUtama.Trim = "" Then
-                        strSQLUtama = "discA='" & CEdtDiscA.Value & "'"
+                        strSQLUtama = "discA='" & CEdtDiscA.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                     Else
-                        strSQLUtama += ", discA='" & CEdtDiscA.Value & "'"
+                        strSQLUtama += ", discA='" & CEdtDiscA.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                     End If
                 End If
 
                 If dbtot <> ModBayar Then
                     If strSQLUtama.Trim = "" Then
-                        strSQLUtama = "tot='" & dbtot & "'"
+                        strSQLUtama = "tot='" & dbtot.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                     Else
-                        strSQLUtama += ", tot='" & dbtot & "'"
+                        strSQLUtama += ", tot='" & dbtot.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                     End If
                 End If
 
@@ -196,7 +196,7 @@ Partial Public Class FrmPOR
                     If dbtot <> ModBayar Then
                         ' Only the difference is added, e.g. previous total 500 and new total 700
                         ' gives bayar + 200, so bayar keeps the sum of the receipts.
-                        strSQLUtama += "; UPDATE tb_po SET bln='" & UserBulan & "', thn='" & UserTahun & "', bayar = bayar + " & (dbtot - ModBayar) & " WHERE kode_cab = '" & KodeCabang & "' AND nopo=" & noTranPo & " "
+                        strSQLUtama += "; UPDATE tb_po SET bln='" & UserBulan & "', thn='" & UserTahun & "', bayar = bayar + " & (dbtot - ModBayar).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE kode_cab = '" & KodeCabang & "' AND nopo=" & noTranPo & " "
                     End If
                 End If
 
@@ -240,15 +240,15 @@ Partial Public Class FrmPOR
                 ' sends no line statement.
                 If intTOP1 = 0 Then
                     strSQLUtama = "INSERT INTO " & YG02 & " (bln, thn, kode_cab, nopor, kode_bar, qty, nam_brg, harga, disc, discA, nT2) VALUES ("
-                    strSQLUtama += "'" & UserBulan & "', '" & UserTahun & "', '" & KodeCabang & "', '" & noTran & "', '" & MySqlHelper.EscapeString(str_kode_bar) & "', " & dbQty & ", '" & MySqlHelper.EscapeString(str_nam_brg) & "', " & dbHarga & ", " & dbDisc1 & ", " & dbDisc2 & ", " & intTop & ")"
-                    strSQLUtama = strSQLUtama & "; UPDATE tb_po_det SET bln='" & UserBulan & "', terima = terima + " & dbTerima & " WHERE kode_cab='" & KodeCabang & "' AND nopo=" & noTranPo & " AND nT2=" & intTop & " "
+                    strSQLUtama += "'" & UserBulan & "', '" & UserTahun & "', '" & KodeCabang & "', '" & noTran & "', '" & MySqlHelper.EscapeString(str_kode_bar) & "', " & dbQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & MySqlHelper.EscapeString(str_nam_brg) & "', " & dbHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & dbDisc1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & dbDisc2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & intTop & ")"
+                    strSQLUtama = strSQLUtama & "; UPDATE tb_po_det SET bln='" & UserBulan & "', terima = terima + " & dbTerima.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE kode_cab='" & KodeCabang & "' AND nopo=" & noTranPo & " AND nT2=" & intTop & " "
 
                 ElseIf intCetak = 1 Then
-                    strSQLUtama = "bln='" & UserBulan & "', thn='" & UserTahun & "', kode_bar='" & MySqlHelper.EscapeString(str_kode_bar) & "', qty = " & dbQty & ", nam_brg='" & MySqlHelper.EscapeString(str_nam_brg) & "', harga = " & dbHarga & ", disc = " & dbDisc1 & ", discA = " & dbDisc2
+                    strSQLUtama = "bln='" & UserBulan & "', thn='" & UserTahun & "', kode_bar='" & MySqlHelper.EscapeString(str_kode_bar) & "', qty = " & dbQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", nam_brg='" & MySqlHelper.EscapeString(str_nam_brg) & "', harga = " & dbHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", disc = " & dbDisc1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", discA = " & dbDisc2.ToString(System.Globalization.CultureInfo.InvariantCulture)
                     strSQLUtama = "UPDATE " & YG02 & " SET " & strSQLUtama & " WHERE kode_cab='" & KodeCabang & "' AND nopor=" & noTran & " AND nT2=" & intTop & " "
                     ' discB holds the strf02 value from the last save, so only the change reaches
                     ' terima, e.g. discB 10 and strf02 15 gives terima + 5.
-                    strSQLUtama = strSQLUtama & "; UPDATE tb_po_det SET bln='" & UserBulan & "', thn='" & UserTahun & "', terima = terima + " & (dbTerima - CDec(GrdPO.Rows(intbaris).Cells("discB").Value)) & " WHERE kode_cab='" & KodeCabang & "' AND nopo=" & noTranPo & " AND nT2=" & intTop & " "
+                    strSQLUtama = strSQLUtama & "; UPDATE tb_po_det SET bln='" & UserBulan & "', thn='" & UserTahun & "', terima = terima + " & (dbTerima - CDec(GrdPO.Rows(intbaris).Cells("discB").Value)).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE kode_cab='" & KodeCabang & "' AND nopo=" & noTranPo & " AND nT2=" & intTop & " "
 
                 End If
 
