@@ -254,7 +254,7 @@ Partial Public Class FrmPO
                 ' the Msg_99 text. If neither holds, KetCetak stays empty.
                 If SatBsar = 1 Then
                     KetCetak = My.Resources.Msg_96
-                    KetCetak = KetCetak + " Values('" + Ps_User + "','" + NamaKomputer + "','" + DocTable + "','" + CStr(no) + "','" + MySqlHelper.EscapeString(BRPesan) + "'," + CStr(JmlPesan) + ",'" + MySqlHelper.EscapeString(KodeProduk) + "'," + CStr(JmlTerima) + "," + CStr(Harga) + "," + CStr(CashDiskon) + "," + CStr(ExpDate) + ")"
+                    KetCetak = KetCetak + " Values('" + Ps_User + "','" + NamaKomputer + "','" + DocTable + "','" + CStr(no) + "','" + MySqlHelper.EscapeString(BRPesan) + "'," + JmlPesan.ToString(System.Globalization.CultureInfo.InvariantCulture) + ",'" + MySqlHelper.EscapeString(KodeProduk) + "'," + JmlTerima.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + CashDiskon.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + CStr(ExpDate) + ")"
                 ElseIf Satkcil = 1 Then
                     KetCetak = "User : " + Ps_User + ", Komputer : " + NamaKomputer + ", PD Baru : " + MySqlHelper.EscapeString(BRPesan) + ", Qty : " + CStr(JmlPesan) + ", Kode : " + MySqlHelper.EscapeString(KodeProduk) + ", Qty OP : " + CStr(JmlTerima) + ", Nilai : " + CStr(Harga) + ", DiskA : " + CStr(CashDiskon)
                     KetCetak = My.Resources.Msg_99 + KetCetak + ", Tabel : " + DocTable + ", Document No. " + CStr(no) + ", Exp : " + CStr(ExpDate) + "."
