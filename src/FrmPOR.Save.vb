@@ -111,11 +111,11 @@ Partial Public Class FrmPOR
                 If status = "Batal" Then
                     nQ = "Update beli set status='Batal' where prefix='" & sPrefix & "' and nomor=" & nomor & ";"
                     nQ = nQ & "Update detbeli2 set status='Batal' where prefix='" & sPrefix & "' and nomor=" & nomor & ";"
-                    nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima-" & Bayar & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
+                    nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima-" & Bayar.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
                     CCmd = New MySqlCommand(nQ, CKon)
                     Dim t1 As Integer = CCmd.ExecuteNonQuery
                     For Each xRow As UltraGridRow In GrdPO.Rows
-                        txtket = txtket & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima-" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & xRow.Cells("Urut").Value & ";"
+                        txtket = txtket & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima-" & CDec(xRow.Cells("Qty").Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & xRow.Cells("Urut").Value & ";"
                     Next
                     If txtket <> "" Then
                         CCmd = New MySqlCommand(txtket, CKon)
@@ -130,8 +130,8 @@ Partial Public Class FrmPOR
                     nQ = ""
                     If cek_baru Then
                         nQ = "Insert into beli(u_entry,komputer,prefix,nomor,no_po,tanggal,sup_id,alamat,lokasi,disc,disc_p,bayar) values "
-                        nQ = nQ & "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "'," & nomor & "," & nopo & ",'" & tgl & "','" & supid & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & loc & "'," & Pdisc & "," & Pdisc_a & "," & Bayar & ");"
-                        nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima+" & Bayar & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
+                        nQ = nQ & "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "'," & nomor & "," & nopo & ",'" & tgl & "','" & supid & "','" & MySqlHelper.EscapeString(TBoxKet.Text) & "','" & loc & "'," & Pdisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Pdisc_a.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Bayar.ToString(System.Globalization.CultureInfo.InvariantCulture) & ");"
+                        nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima+" & Bayar.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
                     Else
                         'cek perubahan master
                         If DtpTgl.Value.ToString("yyyy-MM-dd") <> cTgl.ToString("yyyy-MM-dd") Then
@@ -167,25 +167,25 @@ Partial Public Class FrmPOR
 
                         If CEdtDisc.Value <> cDisc Then
                             If nQ.Trim = "" Then
-                                nQ = "disc='" & CEdtDisc.Value & "'"
+                                nQ = "disc='" & CEdtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             Else
-                                nQ = nQ & ",disc='" & CEdtDisc.Value & "'"
+                                nQ = nQ & ",disc='" & CEdtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             End If
                         End If
 
                         If CEdtDiscA.Value <> cDiscA Then
                             If nQ.Trim = "" Then
-                                nQ = "disc_p='" & CEdtDiscA.Value & "'"
+                                nQ = "disc_p='" & CEdtDiscA.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             Else
-                                nQ = nQ & ",disc_p='" & CEdtDiscA.Value & "'"
+                                nQ = nQ & ",disc_p='" & CEdtDiscA.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             End If
                         End If
 
                         If Bayar <> cBayar Then
                             If nQ.Trim = "" Then
-                                nQ = "bayar='" & Bayar & "'"
+                                nQ = "bayar='" & Bayar.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             Else
-                                nQ = nQ & ",bayar='" & Bayar & "'"
+                                nQ = nQ & ",bayar='" & Bayar.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'"
                             End If
                         End If
 
@@ -193,7 +193,7 @@ Partial Public Class FrmPOR
                             nQ = "u_edit='" & Ps_User & "',komputer='" & sKomputer & "'," & nQ
                             nQ = "Update beli set " & nQ & " where prefix='" & sPrefix & "' and nomor=" & nomor & ";"
                             If Bayar <> cBayar Then
-                                nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima+" & (Bayar - cBayar) & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
+                                nQ = nQ & "Update po set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',terima=terima+" & (Bayar - cBayar).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where prefix='" & sPrefix & "' and no_po=" & nopo & ";"
                             End If
                         End If
                     End If
@@ -222,16 +222,16 @@ Partial Public Class FrmPOR
                             nQ = ""
                             If ada = 0 Then
                                 If lastqty = "" Then
-                                    lastqty = "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & nomor & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
-                                    txtket = "Update po2 set u_edit='" & Ps_User & "',qty_terima=qty_terima+" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
+                                    lastqty = "('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & nomor & "','" & nom & "'," & qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & satuan & "'," & hrg.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & subtot.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & disc_i.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & urut & ")"
+                                    txtket = "Update po2 set u_edit='" & Ps_User & "',qty_terima=qty_terima+" & CDec(xRow.Cells("Qty").Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
                                 Else
-                                    lastqty = lastqty & ",('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & nomor & "','" & nom & "'," & qty & ",'" & satuan & "'," & hrg & "," & subtot & "," & disc_i & "," & urut & ")"
-                                    txtket = txtket & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & xRow.Cells("Qty").Value & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
+                                    lastqty = lastqty & ",('" & Ps_User & "','" & sKomputer & "','" & sPrefix & "','" & nomor & "','" & nom & "'," & qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & satuan & "'," & hrg.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & subtot.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & disc_i.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & urut & ")"
+                                    txtket = txtket & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & CDec(xRow.Cells("Qty").Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
                                 End If
                             ElseIf ubah = 1 Then
-                                nQ = "u_edit='" & Ps_User & "',komputer='" & sKomputer & "',barang='" & nom & "',qty=" & qty & ",satuan='" & satuan & "',harga=" & hrg & ",subtotal=" & subtot & ",disc=" & disc_i
+                                nQ = "u_edit='" & Ps_User & "',komputer='" & sKomputer & "',barang='" & nom & "',qty=" & qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",satuan='" & satuan & "',harga=" & hrg.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",subtotal=" & subtot.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",disc=" & disc_i.ToString(System.Globalization.CultureInfo.InvariantCulture)
                                 nQ = "Update detbeli2 set " & nQ & " where prefix='" & sPrefix & "' and nomor=" & nomor & " and urut=" & urut & ";"
-                                nQ = nQ & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & (xRow.Cells("Qty").Value - xRow.Cells("Qty_Lama").Value) & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
+                                nQ = nQ & "Update po2 set u_edit='" & Ps_User & "',komputer='" & sKomputer & "',qty_terima=qty_terima+" & CDec(xRow.Cells("Qty").Value - xRow.Cells("Qty_Lama").Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where prefix='" & sPrefix & "' and no_po=" & nopo & " and urut=" & urut & ";"
                                 If updpo = "" Then
                                     updpo = nQ
                                 Else
