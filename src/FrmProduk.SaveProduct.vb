@@ -88,7 +88,7 @@ Partial Public Class FrmProduk
                          "`stuan`=@stuan," & _
                          "`tipe`= @tipe," & _
                          "`min_stok`='" & min & "',`PPN`='" & pn & "'," & _
-                         "`setengah_jadi`='" & set_ & "' WHERE `no_produk`= @no_produk and `stuan` = @stuan"
+                         "`setengah_jadi`='" & set_ & "' WHERE `no_produk`= @no_produk and `stuan` = @awal_stuan"
                 Else
                     ' Each changed field adds one "column = value" pair, with a comma before every
                     ' pair after the first. If nothing changed, query stays empty.
