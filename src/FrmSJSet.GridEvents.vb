@@ -65,14 +65,15 @@ Partial Public Class FrmSJSet
                 Exit Sub
         End Select
 
-        Dim sukses As Boolean
+        For Each DelRow As Infragistics.Win.UltraWinGrid.UltraGridRow In e.Rows
+        Dim sukses As Boolean = False
         ' Rows with a non-empty cell 1 skip the database delete and stock update, but the grid
         ' still removes them.
-        If GridSJ.ActiveRow.Cells(1).Value = "" Then
+        If DelRow.Cells(1).Value = "" Then
 
             Dim Con As New MySqlConnection
             Dim Co = Integer.Parse(TBoxNo.Text)
-            Dim It = CInt(GridSJ.ActiveRow.Cells(0).Value)
+            Dim It = CInt(DelRow.Cells(0).Value)
             Con = ObjKon.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
             Try
                 Con.Open()
@@ -92,8 +93,9 @@ Partial Public Class FrmSJSet
             Con.Close()
             ' Stock is updated only after a successful delete, using the row's values before the
             ' grid removes it.
-            If sukses Then ObjTra.StokUpd(mStSJ, GridSJ.ActiveRow.Cells(2).Text, GridSJ.ActiveRow.Cells(3).Text, GridSJ.ActiveRow.Cells(4).Text, GridSJ.ActiveRow.Cells(5).Text, CDec(GridSJ.ActiveRow.Cells(6).Value), CDec(GridSJ.ActiveRow.Cells(4).Value))
+            If sukses Then ObjTra.StokUpd(mStSJ, DelRow.Cells(2).Text, DelRow.Cells(3).Text, DelRow.Cells(4).Text, DelRow.Cells(5).Text, CDec(DelRow.Cells(6).Value), CDec(DelRow.Cells(4).Value))
             TBarMgr.Tools(1).SharedProps.Enabled = True
         End If
+        Next
     End Sub
 End Class
