@@ -54,14 +54,15 @@ Partial Public Class FrmProdukPrice
         Else
             Dim Answer As DialogResult = MessageBox.Show("Hapus Data Dengan Kode " & GrdHarga.ActiveRow.Cells(0).Value & " ?", "Konfirmasi Delete Data", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If vbYes = Answer Then
+                For Each DelRow As Infragistics.Win.UltraWinGrid.UltraGridRow In e.Rows
                 ' A row with no key in column 0 was never stored, so it is only removed from the
                 ' grid.
-                If IsDBNull(GrdHarga.ActiveRow.Cells(0).Value) Then
+                If IsDBNull(DelRow.Cells(0).Value) Then
                     e.Cancel = False
                 Else
                     Dim Kdkprod As Integer
                     Dim Cn78 As New MySqlConnection
-                    Kdkprod = GrdHarga.ActiveRow.Cells(0).Value
+                    Kdkprod = DelRow.Cells(0).Value
                     Cn78 = fungsikonek.F_con(Ps_Server, Ps_User_A, Ps_Pass_S, SvrDB_)
                     Try
                         Cn78.Open()
@@ -78,6 +79,7 @@ Partial Public Class FrmProdukPrice
                     End Try
                     Cn78.Close()
                 End If
+                Next
             Else
                 e.Cancel = True
             End If

@@ -720,6 +720,30 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub ProdukPriceSelectedTiersAreAllDeleted()
+        Assert.True(Login())
+        Sql("DELETE FROM tbl_produk_harga WHERE fNote = 'TH3'")
+        Sql("DELETE FROM HargaProduk WHERE Kd_Produk = 'TH3'")
+        Sql("INSERT INTO tbl_produk_harga (fVersi, fNote, CoID) VALUES ('Harga Paku', 'TH3', '1')")
+        Sql("INSERT INTO HargaProduk (Kd_Produk, IdHarga, Qty, Uraian, Satuan, Harga) VALUES ('TH3', 1, 1, '10', NULL, 300), ('TH3', 2, 10, '20', NULL, 280), ('TH3', 3, 50, '30', NULL, 250)")
+        Dim left As Integer
+        Run(Sub()
+                Dim frm As New FrmProdukPrice
+                frm.Show()
+                FindGridRow(frm.GridProduk, "Kode", "TH3").Activate()
+                ' Two tiers selected, the first one active, are deleted together with the Delete key.
+                frm.GrdHarga.Rows(0).Activate()
+                frm.GrdHarga.DataGridView.Rows(0).Selected = True
+                frm.GrdHarga.DataGridView.Rows(1).Selected = True
+                PressGridKeys(frm.GrdHarga, Keys.Delete)
+                left = frm.GrdHarga.Rows.Count
+                frm.Close()
+            End Sub)
+        Assert.Equal(1, left)
+        Assert.Equal("3", CStr(Sql("SELECT GROUP_CONCAT(IdHarga) FROM HargaProduk WHERE Kd_Produk = 'TH3'")))
+    End Sub
+
+    <Fact>
     Public Sub ProdukSetToolNewListsTheSets()
         Assert.True(Login())
         Sql("DELETE FROM itemset WHERE ItemSetNum LIKE 'TS%'")
