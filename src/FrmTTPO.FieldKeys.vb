@@ -186,13 +186,13 @@ Partial Public Class FrmTTPO
     Private Sub GridFak_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridFak.CellChange
         If e.Cell.DataChanged Then
             ' This literal reads the same whether the culture puts the day or the month first.
-            If GridFak.ActiveRow.Cells(8).Value <> CDate("01-01-1990") Then
+            If Not Equals(GridFak.ActiveRow.Cells(8).Value, CDate("01-01-1990")) Then
                 If _AdtDetRec = False Then
                     If _GowControl = True Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 ElseIf _PD_POKlrDt = Xcc Then
                     TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 End If
-            ElseIf GridFak.ActiveRow.Cells(8).Value = CDate("01-01-1990") Then
+            ElseIf Equals(GridFak.ActiveRow.Cells(8).Value, CDate("01-01-1990")) Then
                 If _AdtDetRec = False Then
                     If _GowControl = True Then TBarMgr.Tools("Simpan").SharedProps.Enabled = True
                 ElseIf _PD_POKlrDt = Xcc Then
