@@ -358,7 +358,7 @@ Partial Class FrmTTPO
         '
         Me.DataColumn2.Caption = "Total"
         Me.DataColumn2.ColumnName = "Jumlah"
-        Me.DataColumn2.DefaultValue = ""
+        Me.DataColumn2.DataType = GetType(Decimal)
         '
         'DataColumn3
         '
@@ -370,7 +370,7 @@ Partial Class FrmTTPO
         '
         Me.DataColumn4.Caption = "Ket"
         Me.DataColumn4.ColumnName = "Ket"
-        Me.DataColumn4.DataType = GetType(Decimal)
+        Me.DataColumn4.DefaultValue = ""
         '
         'DataColumn5
         '

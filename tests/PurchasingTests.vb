@@ -483,6 +483,12 @@ Public Class PurchasingTests
                     Assert.False(AnyMessageContains("GTRA-Error"), String.Join(" | ", Messages))
                     ' Its invoices fill the grid, one line each.
                     Assert.Equal({"F341", "F342"}, frm.DTFak.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kode_Ref"))))
+                    ' A note typed into a line's note column is kept.
+                    frm.GridFak.Rows(0).Cells("Ket").Activate()
+                    frm.GridFak.DataGridView.BeginEdit(True)
+                    PressGridKeys(frm.GridFak, "12/3456/2024")
+                    frm.GridFak.UpdateData()
+                    Assert.Equal("12/3456/2024", CStr(frm.DTFak.Rows(0)("Ket")))
                     frm.Close()
                 End Sub)
         Finally
