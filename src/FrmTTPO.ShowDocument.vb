@@ -125,6 +125,7 @@ Partial Public Class FrmTTPO
         Catch ex As Exception
             ' On error, the rows already loaded stay in the grid.
             MessageBox.Show("GTRA-Error on Load Data " & ex.Message.ToString)
+            stsedit = False
         End Try
         cn.Close()
         If stsedit = True Then
