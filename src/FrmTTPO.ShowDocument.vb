@@ -123,7 +123,7 @@ Partial Public Class FrmTTPO
             DR.Close()
 
         Catch ex As Exception
-            ' On error, the rows already loaded stay in the grid.
+            ' On error the load reports not found, so the caller clears the form.
             MessageBox.Show("GTRA-Error on Load Data " & ex.Message.ToString)
             stsedit = False
         End Try
