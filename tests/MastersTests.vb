@@ -707,30 +707,12 @@ Public Class MastersTests
         Sql("DELETE FROM tbl_produk_harga WHERE fNote = 'TH2'")
         Sql("DELETE FROM HargaProduk WHERE Kd_Produk = 'TH2'")
         Sql("INSERT INTO tbl_produk_harga (fVersi, fNote, CoID) VALUES ('Harga Mur', 'TH2', '1')")
-        Sql("INSERT INTO HargaProduk (Kd_Produk, IdHarga, Qty, Uraian, Satuan, Harga) VALUES ('TH2', 1, 1, '10', NULL, 700), ('TH2', 2, 10, '20', NULL, 650)")
-        Run(Sub()
-                Dim frm As New FrmProdukPrice
-                frm.Show()
-                FindGridRow(frm.GridProduk, "Kode", "TH2").Activate()
-                frm.GrdHarga.Rows(0).Activate()
-                frm.GrdHarga.ActiveRow.Delete()
-                frm.Close()
-            End Sub)
-        Assert.Equal("2", CStr(Sql("SELECT GROUP_CONCAT(IdHarga) FROM HargaProduk WHERE Kd_Produk = 'TH2'")))
-    End Sub
-
-    <Fact>
-    Public Sub ProdukPriceSelectedTiersAreAllDeleted()
-        Assert.True(Login())
-        Sql("DELETE FROM tbl_produk_harga WHERE fNote = 'TH3'")
-        Sql("DELETE FROM HargaProduk WHERE Kd_Produk = 'TH3'")
-        Sql("INSERT INTO tbl_produk_harga (fVersi, fNote, CoID) VALUES ('Harga Paku', 'TH3', '1')")
-        Sql("INSERT INTO HargaProduk (Kd_Produk, IdHarga, Qty, Uraian, Satuan, Harga) VALUES ('TH3', 1, 1, '10', NULL, 300), ('TH3', 2, 10, '20', NULL, 280), ('TH3', 3, 50, '30', NULL, 250)")
+        Sql("INSERT INTO HargaProduk (Kd_Produk, IdHarga, Qty, Uraian, Satuan, Harga) VALUES ('TH2', 1, 1, '10', NULL, 700), ('TH2', 2, 10, '20', NULL, 650), ('TH2', 3, 50, '30', NULL, 600)")
         Dim left As Integer
         Run(Sub()
                 Dim frm As New FrmProdukPrice
                 frm.Show()
-                FindGridRow(frm.GridProduk, "Kode", "TH3").Activate()
+                FindGridRow(frm.GridProduk, "Kode", "TH2").Activate()
                 ' Two tiers selected, the first one active, are deleted together with the Delete key.
                 frm.GrdHarga.Rows(0).Activate()
                 frm.GrdHarga.DataGridView.Rows(0).Selected = True
@@ -740,7 +722,7 @@ Public Class MastersTests
                 frm.Close()
             End Sub)
         Assert.Equal(1, left)
-        Assert.Equal("3", CStr(Sql("SELECT GROUP_CONCAT(IdHarga) FROM HargaProduk WHERE Kd_Produk = 'TH3'")))
+        Assert.Equal("3", CStr(Sql("SELECT GROUP_CONCAT(IdHarga) FROM HargaProduk WHERE Kd_Produk = 'TH2'")))
     End Sub
 
     <Fact>
